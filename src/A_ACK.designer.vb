@@ -1,0 +1,199 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class A_ACK
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(A_ACK))
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.XGrid2 = New eyaz.XGrid()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.Button1 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Button4 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button2 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button3 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel1.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(3, 12)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(53, 13)
+        Me.Label1.TabIndex = 86
+        Me.Label1.Text = "Açıklama "
+        '
+        'XGrid2
+        '
+        Me.XGrid2.BackColor = System.Drawing.Color.White
+        Me.XGrid2.DataSource = Nothing
+        Me.XGrid2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.XGrid2.Location = New System.Drawing.Point(0, 0)
+        Me.XGrid2.Name = "XGrid2"
+        Me.XGrid2.RowCount = 0
+        Me.XGrid2.Size = New System.Drawing.Size(659, 480)
+        Me.XGrid2.TabIndex = 0
+        Me.XGrid2.X_RowCount = 0
+        Me.XGrid2.X_Secili_Satir = -2147483648
+        Me.XGrid2.X_Secili_Sutun = ""
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TextBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
+        Me.TextBox1.Location = New System.Drawing.Point(3, 28)
+        Me.TextBox1.MaxLength = 100
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(398, 23)
+        Me.TextBox1.TabIndex = 1
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
+        Me.PictureBox1.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.PictureBox1.Location = New System.Drawing.Point(497, 5)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(34, 48)
+        Me.PictureBox1.TabIndex = 85
+        Me.PictureBox1.TabStop = False
+        '
+        'Button1
+        '
+        Me.Button1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Button1.Appearance.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
+        Me.Button1.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.Button1.Appearance.Options.UseFont = True
+        Me.Button1.Appearance.Options.UseForeColor = True
+        Me.Button1.Location = New System.Drawing.Point(418, 5)
+        Me.Button1.LookAndFeel.SkinName = "Lilian"
+        Me.Button1.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(32, 46)
+        Me.Button1.TabIndex = 2
+        Me.Button1.Text = "+"
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Controls.Add(Me.TextBox1)
+        Me.Panel1.Controls.Add(Me.PictureBox1)
+        Me.Panel1.Controls.Add(Me.Button1)
+        Me.Panel1.Controls.Add(Me.Button4)
+        Me.Panel1.Controls.Add(Me.Button2)
+        Me.Panel1.Controls.Add(Me.Button3)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel1.Location = New System.Drawing.Point(0, 424)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(659, 56)
+        Me.Panel1.TabIndex = 89
+        '
+        'Button4
+        '
+        Me.Button4.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Button4.Appearance.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
+        Me.Button4.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.Button4.Appearance.Options.UseFont = True
+        Me.Button4.Appearance.Options.UseForeColor = True
+        Me.Button4.Location = New System.Drawing.Point(539, 5)
+        Me.Button4.LookAndFeel.SkinName = "Lilian"
+        Me.Button4.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.Button4.Name = "Button4"
+        Me.Button4.Size = New System.Drawing.Size(56, 46)
+        Me.Button4.TabIndex = 5
+        Me.Button4.Text = "&Seç"
+        '
+        'Button2
+        '
+        Me.Button2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Button2.Appearance.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
+        Me.Button2.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.Button2.Appearance.Options.UseFont = True
+        Me.Button2.Appearance.Options.UseForeColor = True
+        Me.Button2.Location = New System.Drawing.Point(454, 5)
+        Me.Button2.LookAndFeel.SkinName = "Lilian"
+        Me.Button2.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(32, 46)
+        Me.Button2.TabIndex = 3
+        Me.Button2.Text = "-"
+        '
+        'Button3
+        '
+        Me.Button3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Button3.Appearance.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
+        Me.Button3.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.Button3.Appearance.Options.UseFont = True
+        Me.Button3.Appearance.Options.UseForeColor = True
+        Me.Button3.Location = New System.Drawing.Point(597, 5)
+        Me.Button3.LookAndFeel.SkinName = "Lilian"
+        Me.Button3.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(56, 46)
+        Me.Button3.TabIndex = 4
+        Me.Button3.Tag = "0"
+        Me.Button3.Text = "Çıkış"
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.XGrid2)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Location = New System.Drawing.Point(0, 0)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(659, 480)
+        Me.Panel2.TabIndex = 90
+        '
+        'A_ACK
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(659, 480)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.Panel2)
+        Me.ForeColor = System.Drawing.Color.DimGray
+        Me.Name = "A_ACK"
+        Me.Text = "Açıklama Listesi"
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.Panel2.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents XGrid2 As eyaz.XGrid
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Button1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Button4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+End Class

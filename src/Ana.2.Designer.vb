@@ -1,0 +1,57 @@
+Partial Class Ana
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuItem85 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem86 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem192 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem228 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem234 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem105 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem58 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem72 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem95 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem74 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem77 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem112 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem113 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem114 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem121 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem122 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem111 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem52 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem127 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem196 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem243 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem46 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem56 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem39 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem51 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem54 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem93 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem55 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem48 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem49 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem47 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem193 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem208 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem218 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem223 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem251 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem253 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem36 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem37 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem38 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem173 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem176 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem177 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem175 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem179 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem174 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem172 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem117 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem73 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem189 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem204 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem205 As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,55 @@
+Partial Class Ana
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuItem206 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem216 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem217 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem219 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem221 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem225 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem230 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem232 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem247 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem257 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem265 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem42 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem41 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem66 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem115 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem116 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem45 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem266 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents MenuItem30 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem184 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem244 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem249 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem250 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem252 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem254 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem255 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem81 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem82 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem159 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem160 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem224 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem103 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem104 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem183 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem241 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem64 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem246 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem65 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem22 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem63 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem139 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem329 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem61 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem90 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem233 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem236 As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,54 @@
+Partial Class Ana
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuItem235 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem89 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem91 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem92 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem157 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem137 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem29 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem130 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem128 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem143 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem150 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem151 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem194 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem75 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem76 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem78 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem138 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem33 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem34 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem188 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem87 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem169 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem88 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem80 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem141 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem152 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem32 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem101 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem100 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem102 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem23 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem24 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem26 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem268 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem269 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem270 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem187 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem201 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem222 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem262 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItem263 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem264 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem237 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem238 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem239 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem240 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem300 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem301 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem302 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem303 As System.Windows.Forms.ToolStripMenuItem
+End Class

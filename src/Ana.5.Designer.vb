@@ -1,0 +1,54 @@
+Partial Class Ana
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuItem304 As ToolStripMenuItem
+    Friend WithEvents Label1 As Label
+    Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
+    Friend WithEvents YukarıdaToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents AşağıdaToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents MenuItem305 As ToolStripMenuItem
+    Friend WithEvents MenuItem132 As ToolStripMenuItem
+    Friend WithEvents MenuItem308 As ToolStripMenuItem
+    Friend WithEvents MenuItem271 As ToolStripMenuItem
+    Friend WithEvents MenuItem309 As ToolStripMenuItem
+    Friend WithEvents MenuItem310 As ToolStripMenuItem
+    Friend WithEvents MenuItem311 As ToolStripMenuItem
+    Friend WithEvents MenuItem312 As ToolStripMenuItem
+    Friend WithEvents MenuItem313 As ToolStripMenuItem
+    Friend WithEvents MenuItem314 As ToolStripMenuItem
+    Friend WithEvents MenuItem307 As ToolStripMenuItem
+    Friend WithEvents MenuItem315 As ToolStripMenuItem
+    Friend WithEvents MenuItem316 As ToolStripMenuItem
+    Friend WithEvents MenuItem317 As ToolStripMenuItem
+    Friend WithEvents MenuItem94 As ToolStripMenuItem
+    Friend WithEvents MenuItem318 As ToolStripMenuItem
+    Friend WithEvents MenuItem319 As ToolStripMenuItem
+    Friend WithEvents MenuItem320 As ToolStripMenuItem
+    Friend WithEvents MenuItem321 As ToolStripMenuItem
+    Friend WithEvents MenuItem322 As ToolStripMenuItem
+    Friend WithEvents MenuItem229 As ToolStripMenuItem
+    Friend WithEvents MenuItem323 As ToolStripMenuItem
+    Friend WithEvents MenuItem324 As ToolStripMenuItem
+    Friend WithEvents MenuItem325 As ToolStripMenuItem
+    Friend WithEvents MenuItem27 As ToolStripMenuItem
+    Friend WithEvents MenuItem330 As ToolStripMenuItem
+    Friend WithEvents MenuItem331 As ToolStripMenuItem
+    Friend WithEvents MenuItem332 As ToolStripMenuItem
+    Friend WithEvents MenuItem333 As ToolStripMenuItem
+    Friend WithEvents MenuItem334 As ToolStripMenuItem
+    Friend WithEvents MenuItem335 As ToolStripSeparator
+    Friend WithEvents MenuItem336 As ToolStripMenuItem
+    Friend WithEvents MenuItem337 As ToolStripMenuItem
+    Friend WithEvents MenuItem340 As ToolStripMenuItem
+    Friend WithEvents MenuItem338 As ToolStripMenuItem
+    Friend WithEvents MenuItem339 As ToolStripMenuItem
+    Friend WithEvents MenuItem341 As ToolStripMenuItem
+    Friend WithEvents MenuItem342 As ToolStripMenuItem
+    Friend WithEvents MenuItem350 As ToolStripMenuItem
+    Friend WithEvents MenuItem351 As ToolStripMenuItem
+    Friend WithEvents MenuItem353 As ToolStripSeparator
+    Friend WithEvents MenuItem352 As ToolStripMenuItem
+    Friend WithEvents MenuItem354 As ToolStripMenuItem
+    Friend WithEvents MenuItem306 As ToolStripMenuItem
+    Friend WithEvents MenuItem5 As ToolStripMenuItem
+End Class

@@ -1,0 +1,52 @@
+Partial Class CARI
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button65 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button64 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button66 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TbTarih5 As eyaz.TbTarih
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage14 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage15 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents S_Cikis As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents S_Ekle As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents S_Duzelt As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents S_Incele As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents S_Rapor As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents XGrid1 As eyaz.XGrid
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents Tmetin2 As eyaz.Tmetin
+    Friend WithEvents Tmetin1 As eyaz.Tmetin
+    Public WithEvents S_Bul As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents TV1 As System.Windows.Forms.TreeView
+    Friend WithEvents S_LBul As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents Tmetin9 As eyaz.Tmetin
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents Tmetin8 As eyaz.Tmetin
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents Tmetin7 As eyaz.Tmetin
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Tmetin6 As eyaz.Tmetin
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents Tmetin5 As eyaz.Tmetin
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents Tmetin4 As eyaz.Tmetin
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Tmetin3 As eyaz.Tmetin
+    Friend WithEvents DG4 As eyaz.XGrid
+    Friend WithEvents DG1 As eyaz.XGrid
+    Friend WithEvents DG2 As eyaz.XGrid
+    Friend WithEvents DGV1 As eyaz.XGrid
+    Friend WithEvents DGV5 As eyaz.XGrid
+End Class

@@ -1,0 +1,60 @@
+Partial Class DEPISTEK
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents S_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents DC_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox6 As System.Windows.Forms.ComboBox
+    Friend WithEvents TbTarih2 As eyaz.TbTarih
+    Friend WithEvents TbTarih1 As eyaz.TbTarih
+    Friend WithEvents TbTarih4 As eyaz.TbTarih
+    Friend WithEvents TbTarih3 As eyaz.TbTarih
+    Friend WithEvents CC_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents GG_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents SS_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents MinimumStokSeviyesineGöreÖneriOluşturToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SatışToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ÇıkışMiktarlarınaGöreÖneriOluşturToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button12 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TbTarih6 As eyaz.TbTarih
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents TbTarih5 As eyaz.TbTarih
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Button14 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents DGV2 As System.Windows.Forms.DataGridView
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents DGV1 As eyaz.XGrid
+    Friend WithEvents BIRIMLER As System.Windows.Forms.ComboBox
+    Friend WithEvents XGrid2 As eyaz.XGrid
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton5 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents VerilenSiparişOluşturToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents CARI As HL_LISTE
+    Friend WithEvents OtomatikVerilenSipaişOluşturToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BekleyenDepoİstekBelgeleriToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StokHareketleriToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SiparişHareketleriToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XGrid1 As eyaz.XGrid
+
+End Class

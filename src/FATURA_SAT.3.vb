@@ -1,0 +1,4 @@
+Partial Class FATURA_SAT
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class FATURA_SAT_BAR
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LinkLabel3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents MenuItem32 As System.Windows.Forms.MenuItem
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents BIRIMLER As System.Windows.Forms.ComboBox
+    Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
+    Friend WithEvents MenuItem41 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem42 As System.Windows.Forms.MenuItem
+    Friend WithEvents Button40 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button41 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button42 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents S_GRP_GUN As System.Windows.Forms.GroupBox
+    Friend WithEvents B_grup6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_grup5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_grup_Kapat As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents C_grup6 As System.Windows.Forms.ComboBox
+    Friend WithEvents C_grup5 As System.Windows.Forms.ComboBox
+    Friend WithEvents L_GRP6 As System.Windows.Forms.Label
+    Friend WithEvents L_GRP5 As System.Windows.Forms.Label
+    Friend WithEvents MenuItem43 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents DGV2 As System.Windows.Forms.DataGridView
+    Friend WithEvents Button43 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ComboBox21 As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBox4 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox31 As System.Windows.Forms.TextBox
+    Friend WithEvents ComboBox22 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox23 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents Tsayi1 As eyaz.TNsayi
+    Friend WithEvents H_Islem As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents H_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents H_Label As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox24 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox1x As System.Windows.Forms.ComboBox
+    Friend WithEvents DGV3 As System.Windows.Forms.DataGridView
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents XGrid1 As eyaz.XGrid
+    Friend WithEvents MenuItem39 As MenuItem
+    Friend WithEvents Miktar_Yay As MenuItem
+End Class

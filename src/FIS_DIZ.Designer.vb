@@ -1,0 +1,51 @@
+Partial Class FIS_DIZ
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents FTUR As System.Windows.Forms.Label
+    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox6 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox9 As System.Windows.Forms.ComboBox
+    Friend WithEvents Button2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Tsayi1 As eyaz.Tsayi
+    Friend WithEvents Button4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox10 As System.Windows.Forms.ComboBox
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents ComboBox13 As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Button6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button7 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button8 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents DGV1 As System.Windows.Forms.DataGridView
+    Friend WithEvents ComboBox17 As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents DGV0 As System.Windows.Forms.DataGridView
+    Friend WithEvents Button9 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextBox9 As System.Windows.Forms.TextBox
+    Friend WithEvents TGrid_A As eyaz.TGrid
+    Friend WithEvents TGrid_B As eyaz.TGrid
+    Friend WithEvents TGrid_C As eyaz.TGrid
+    Friend WithEvents TGrid_D As eyaz.TGrid
+End Class

@@ -1,0 +1,4 @@
+Partial Class IRSALIYE_AL
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,64 @@
+Partial Class IRSALIYE_SAT
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuItem15 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem12 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem9 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem10 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem13 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem4 As System.Windows.Forms.MenuItem
+    Friend WithEvents ComboBox14 As Windows.Forms.ComboBox
+    Friend WithEvents Label54 As Windows.Forms.Label
+    Friend WithEvents MenuItem6 As Windows.Forms.MenuItem
+    Friend WithEvents KDVT_YUV As Windows.Forms.TextBox
+    Friend WithEvents Label72 As Windows.Forms.Label
+    Friend WithEvents Panel3 As Windows.Forms.Panel
+    Friend WithEvents Panel2 As Windows.Forms.Panel
+    Friend WithEvents Panel4 As Windows.Forms.Panel
+    Friend WithEvents Panel5 As Windows.Forms.Panel
+    Friend WithEvents Panel6 As Windows.Forms.Panel
+    Friend WithEvents Panel7 As Windows.Forms.Panel
+    Friend WithEvents Label45 As Windows.Forms.Label
+    Friend WithEvents Button24 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents DGV2 As Windows.Forms.DataGridView
+    Friend WithEvents Button19 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ADRES_SEVK As Windows.Forms.ComboBox
+    Friend WithEvents Label79 As Windows.Forms.Label
+    Friend WithEvents Button21 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ComboBox6 As Windows.Forms.ComboBox
+    Friend WithEvents Label25 As Windows.Forms.Label
+    Friend WithEvents Button22 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupBox3 As Windows.Forms.GroupBox
+    Friend WithEvents Button28 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button27 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Tmetin1 As eyaz.Tmetin
+    Friend WithEvents Label35 As Windows.Forms.Label
+    Friend WithEvents TbTarih1 As eyaz.TbTarih
+    Friend WithEvents Label26 As Windows.Forms.Label
+    Friend WithEvents Label36 As Windows.Forms.Label
+    Friend WithEvents Button45 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label87 As Windows.Forms.Label
+    Friend WithEvents Label86 As Windows.Forms.Label
+    Friend WithEvents Label88 As Windows.Forms.Label
+    Friend WithEvents Label38 As Windows.Forms.Label
+    Friend WithEvents ComboBox7 As Windows.Forms.ComboBox
+    Friend WithEvents Label39 As Windows.Forms.Label
+    Friend WithEvents Label40 As Windows.Forms.Label
+    Friend WithEvents Label41 As Windows.Forms.Label
+    Friend WithEvents Label42 As Windows.Forms.Label
+    Friend WithEvents Label43 As Windows.Forms.Label
+    Friend WithEvents Tsayi1 As eyaz.TNsayi
+    Friend WithEvents Label44 As Windows.Forms.Label
+    Friend WithEvents Label46 As Windows.Forms.Label
+    Friend WithEvents ContextMenu3 As Windows.Forms.ContextMenu
+    Friend WithEvents MenuItem33 As Windows.Forms.MenuItem
+    Friend WithEvents MenuItem34 As Windows.Forms.MenuItem
+    Friend WithEvents MenuItem35 As Windows.Forms.MenuItem
+    Friend WithEvents MenuItem36 As Windows.Forms.MenuItem
+    Friend WithEvents MenuItem38 As Windows.Forms.MenuItem
+    Friend WithEvents DGV1 As eyaz.XGrid
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class KASA
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LinkLabel2 As LinkLabel
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents TbTarih2 As eyaz.TbTarih
+    Friend WithEvents TbTarih1 As eyaz.TbTarih
+    Friend WithEvents CheckBox11 As CheckBox
+    Friend WithEvents Label28 As Label
+    Friend WithEvents Label27 As Label
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents Button47 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label24 As Label
+    Friend WithEvents ComboBox10 As ComboBox
+    Friend WithEvents Button46 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Label44 As Label
+    Friend WithEvents H_DBTUR As Label
+    Friend WithEvents H_DALACAK As Label
+    Friend WithEvents H_DBORC As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label53 As Label
+    Friend WithEvents Label54 As Label
+    Friend WithEvents H_DBAKIYE As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Tsayi2 As eyaz.Tsayi
+    Friend WithEvents Tsayi1 As eyaz.Tsayi
+    Friend WithEvents Label33 As Label
+    Friend WithEvents ComboBox2 As ComboBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents CB_IS_SUBE As ComboBox
+    Friend WithEvents CbM_Sube As eyaz.CbMs
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents XGrid1 As eyaz.XGrid
+    Friend WithEvents XGrid2 As eyaz.XGrid
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Ttextbox3 As eyaz.TbTarih
+    Friend WithEvents Label39 As Label
+    Friend WithEvents Ttextbox4 As eyaz.TbTarih
+    Friend WithEvents Label40 As Label
+    Friend WithEvents ComboBox7 As ComboBox
+    Friend WithEvents ComboBox6 As ComboBox
+    Friend WithEvents Label38 As Label
+    Friend WithEvents TNsayi2 As eyaz.TNsayi
+    Friend WithEvents Label37 As Label
+    Friend WithEvents TNsayi1 As eyaz.TNsayi
+    Friend WithEvents LinkLabel3 As LinkLabel
+    Friend WithEvents Button32 As DevExpress.XtraEditors.SimpleButton
+End Class

@@ -1,0 +1,51 @@
+Partial Class MUHFIS
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button15 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents V_SQL As System.Windows.Forms.TextBox
+    Friend WithEvents LinkLabel5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Button21 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button24 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenu
+    Friend WithEvents MenuItem33 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem34 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem35 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem36 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem37 As System.Windows.Forms.MenuItem
+    Friend WithEvents DGV1 As eyaz.XGrid
+    Friend WithEvents XGrid1 As eyaz.XGrid
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents TextBox6 As TextBox
+    Friend WithEvents TbTarih2 As eyaz.TbTarih
+    Friend WithEvents TbTarih1 As eyaz.TbTarih
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents Lbl_Sifre As Label
+    Friend WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TxtSifre As TextBox
+    Friend WithEvents CbMs1 As eyaz.CbMs
+    Friend WithEvents MenuItem4 As MenuItem
+    Friend WithEvents CMS_1 As ContextMenuStrip
+    Friend WithEvents ArayaSatırEkleToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F6BorçAlacakEşitleToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F7KDVToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F8AçıklamaKopyalaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F9AçıklamaYapıştırToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LBL_HesapDurum As Label
+    Friend WithEvents MavinRaporuToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MenuItem5 As MenuItem
+    Friend WithEvents CMS1 As ContextMenuStrip
+End Class

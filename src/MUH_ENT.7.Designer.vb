@@ -1,0 +1,4 @@
+Partial Class MUH_ENT
+    Inherits System.Windows.Forms.Form
+
+End Class

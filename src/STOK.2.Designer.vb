@@ -1,0 +1,4 @@
+Partial Class STOK
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class STOK_SORULAN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents V_SQL As System.Windows.Forms.TextBox
+    Friend WithEvents Button5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Ttextbox1 As eyaz.Ttextbox
+    Friend WithEvents Ttextbox2 As eyaz.Ttextbox
+    Friend WithEvents Button6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ara As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents TTel1 As eyaz.TTel
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents Button7 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button8 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents SU_Label1 As System.Windows.Forms.Label
+    Friend WithEvents SU_SEC As System.Windows.Forms.ComboBox
+    Friend WithEvents Button9 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents ContextMenu2 As System.Windows.Forms.ContextMenu
+    Friend WithEvents SU_MenuItem7 As System.Windows.Forms.MenuItem
+    Friend WithEvents SU_MenuItem8 As System.Windows.Forms.MenuItem
+    Friend WithEvents SU_MenuItem9 As System.Windows.Forms.MenuItem
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents XGrid1 As eyaz.XGrid
+    Friend WithEvents XGrid2 As eyaz.XGrid
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
+    Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextBox9 As System.Windows.Forms.TextBox
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+End Class

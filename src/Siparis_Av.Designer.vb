@@ -1,0 +1,49 @@
+Partial Class SIPARIS_AV
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Button7 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents Button8 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button9 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Button12 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Button13 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents D_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents CHK_ILET As System.Windows.Forms.CheckBox
+    Friend WithEvents Cmb_ILET As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents B_GRUP6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents T_GRUP6 As System.Windows.Forms.TextBox
+    Friend WithEvents B_GRUP5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents T_GRUP5 As System.Windows.Forms.TextBox
+    Friend WithEvents CHK_BAGIMSIZ As System.Windows.Forms.CheckBox
+    Friend WithEvents SGruplar1 As GALBEREX.SGruplar
+    Friend WithEvents CHK_GRP As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents XDG2 As eyaz.XGrid
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents XDG1 As eyaz.XGrid
+    Friend WithEvents D_Label As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,948 @@
+Partial Class Stok_Kavala
+    Inherits System.Windows.Forms.Form
+
+    'NOT: Aşağıdaki yordam Windows Form Tasarımcısı için gereklidir.
+    'Windows Form Tasarımcısı kullanılarak değiştirilebilir.  
+    'Kod düzenleyicisini kullanarak değiştirmeyin.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Stok_Kavala))
+        Me.TabControl1 = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.XGrid1 = New eyaz.XGrid()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.B_SEC = New DevExpress.XtraEditors.SimpleButton()
+        Me.B_CIKIS = New DevExpress.XtraEditors.SimpleButton()
+        Me.B_INCELE = New DevExpress.XtraEditors.SimpleButton()
+        Me.B_SIL = New DevExpress.XtraEditors.SimpleButton()
+        Me.B_YAZDIR = New DevExpress.XtraEditors.SimpleButton()
+        Me.B_DUZELT = New DevExpress.XtraEditors.SimpleButton()
+        Me.B_EKLE = New DevExpress.XtraEditors.SimpleButton()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.B_BUL = New DevExpress.XtraEditors.SimpleButton()
+        Me.Tm_Arama = New eyaz.Tmetin()
+        Me.CB_Kriter = New System.Windows.Forms.ComboBox()
+        Me.CB_Alanlar = New System.Windows.Forms.ComboBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TabPage2 = New System.Windows.Forms.TabPage()
+        Me.Panel5 = New System.Windows.Forms.Panel()
+        Me.LBL_KOD = New System.Windows.Forms.Label()
+        Me.TM_KOD = New eyaz.Tmetin()
+        Me.LBL_ADI = New System.Windows.Forms.Label()
+        Me.TM_ADI = New eyaz.Tmetin()
+        Me.LBL_KAV1 = New System.Windows.Forms.Label()
+        Me.TM_KAV1 = New eyaz.Tmetin()
+        Me.LBL_KAV2 = New System.Windows.Forms.Label()
+        Me.TM_KAV2 = New eyaz.Tmetin()
+        Me.LBL_KAV3 = New System.Windows.Forms.Label()
+        Me.TM_KAV3 = New eyaz.Tmetin()
+        Me.LBL_KAV4 = New System.Windows.Forms.Label()
+        Me.TM_KAV4 = New eyaz.Tmetin()
+        Me.LBL_KAV5 = New System.Windows.Forms.Label()
+        Me.TM_KAV5 = New eyaz.Tmetin()
+        Me.LBL_KAV6 = New System.Windows.Forms.Label()
+        Me.TM_KAV6 = New eyaz.Tmetin()
+        Me.LBL_KAV7 = New System.Windows.Forms.Label()
+        Me.TM_KAV7 = New eyaz.Tmetin()
+        Me.LBL_KAV8 = New System.Windows.Forms.Label()
+        Me.TM_KAV8 = New eyaz.Tmetin()
+        Me.LBL_KAV9 = New System.Windows.Forms.Label()
+        Me.TM_KAV9 = New eyaz.Tmetin()
+        Me.LBL_KAV10 = New System.Windows.Forms.Label()
+        Me.TM_KAV10 = New eyaz.Tmetin()
+        Me.LBL_KAV11 = New System.Windows.Forms.Label()
+        Me.TM_KAV11 = New eyaz.Tmetin()
+        Me.LBL_KAV12 = New System.Windows.Forms.Label()
+        Me.TM_KAV12 = New eyaz.Tmetin()
+        Me.LBL_KAV13 = New System.Windows.Forms.Label()
+        Me.TM_KAV13 = New eyaz.Tmetin()
+        Me.LBL_KAV14 = New System.Windows.Forms.Label()
+        Me.TM_KAV14 = New eyaz.Tmetin()
+        Me.LBL_KAV15 = New System.Windows.Forms.Label()
+        Me.TM_KAV15 = New eyaz.Tmetin()
+        Me.LBL_KAV16 = New System.Windows.Forms.Label()
+        Me.TM_KAV16 = New eyaz.Tmetin()
+        Me.LBL_KAV17 = New System.Windows.Forms.Label()
+        Me.TM_KAV17 = New eyaz.Tmetin()
+        Me.LBL_KAV18 = New System.Windows.Forms.Label()
+        Me.TM_KAV18 = New eyaz.Tmetin()
+        Me.LBL_KAV19 = New System.Windows.Forms.Label()
+        Me.TM_KAV19 = New eyaz.Tmetin()
+        Me.LBL_KAV20 = New System.Windows.Forms.Label()
+        Me.TM_KAV20 = New eyaz.Tmetin()
+        Me.Panel6 = New System.Windows.Forms.Panel()
+        Me.Chb_Sgir = New System.Windows.Forms.CheckBox()
+        Me.B_KAYDET = New DevExpress.XtraEditors.SimpleButton()
+        Me.B_YENI = New DevExpress.XtraEditors.SimpleButton()
+        Me.B_KAPAT = New DevExpress.XtraEditors.SimpleButton()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.LinkLabel1 = New System.Windows.Forms.LinkLabel()
+        Me.KKON = New System.Windows.Forms.Label()
+        Me.TabControl1.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.TabPage2.SuspendLayout()
+        Me.Panel5.SuspendLayout()
+        Me.Panel6.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'TabControl1
+        '
+        Me.TabControl1.Controls.Add(Me.TabPage1)
+        Me.TabControl1.Controls.Add(Me.TabPage2)
+        Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControl1.Location = New System.Drawing.Point(0, 0)
+        Me.TabControl1.Name = "TabControl1"
+        Me.TabControl1.SelectedIndex = 0
+        Me.TabControl1.Size = New System.Drawing.Size(840, 526)
+        Me.TabControl1.TabIndex = 0
+        '
+        'TabPage1
+        '
+        Me.TabPage1.Controls.Add(Me.Panel2)
+        Me.TabPage1.Controls.Add(Me.Panel3)
+        Me.TabPage1.Controls.Add(Me.Panel1)
+        Me.TabPage1.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage1.Size = New System.Drawing.Size(832, 500)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "Bulunan Kayıtlar"
+        Me.TabPage1.UseVisualStyleBackColor = True
+        '
+        'Panel2
+        '
+        Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel2.Controls.Add(Me.XGrid1)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Location = New System.Drawing.Point(3, 60)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(826, 383)
+        Me.Panel2.TabIndex = 3
+        '
+        'XGrid1
+        '
+        Me.XGrid1.BackColor = System.Drawing.Color.White
+        Me.XGrid1.DataSource = Nothing
+        Me.XGrid1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.XGrid1.Location = New System.Drawing.Point(0, 0)
+        Me.XGrid1.Name = "XGrid1"
+        Me.XGrid1.RowCount = 0
+        Me.XGrid1.Size = New System.Drawing.Size(824, 381)
+        Me.XGrid1.TabIndex = 0
+        Me.XGrid1.X_RowCount = 0
+        Me.XGrid1.X_Secili_Satir = 0
+        Me.XGrid1.X_Secili_Sutun = ""
+        '
+        'Panel3
+        '
+        Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel3.Controls.Add(Me.B_SEC)
+        Me.Panel3.Controls.Add(Me.B_CIKIS)
+        Me.Panel3.Controls.Add(Me.B_INCELE)
+        Me.Panel3.Controls.Add(Me.B_SIL)
+        Me.Panel3.Controls.Add(Me.B_YAZDIR)
+        Me.Panel3.Controls.Add(Me.B_DUZELT)
+        Me.Panel3.Controls.Add(Me.B_EKLE)
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel3.Location = New System.Drawing.Point(3, 443)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(826, 54)
+        Me.Panel3.TabIndex = 2
+        '
+        'B_SEC
+        '
+        Me.B_SEC.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.B_SEC.Enabled = False
+        Me.B_SEC.Image = My.Resources.Resources.sec
+        Me.B_SEC.Location = New System.Drawing.Point(2, 1)
+        Me.B_SEC.LookAndFeel.SkinName = "Lilian"
+        Me.B_SEC.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.B_SEC.Name = "B_SEC"
+        Me.B_SEC.Size = New System.Drawing.Size(101, 49)
+        Me.B_SEC.TabIndex = 178
+        Me.B_SEC.Text = "&Seç"
+        '
+        'B_CIKIS
+        '
+        Me.B_CIKIS.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.B_CIKIS.Image = My.Resources.Resources.cikis
+        Me.B_CIKIS.Location = New System.Drawing.Point(723, 1)
+        Me.B_CIKIS.LookAndFeel.SkinName = "Lilian"
+        Me.B_CIKIS.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.B_CIKIS.Name = "B_CIKIS"
+        Me.B_CIKIS.Size = New System.Drawing.Size(101, 49)
+        Me.B_CIKIS.TabIndex = 172
+        Me.B_CIKIS.Text = "Çıkış"
+        '
+        'B_INCELE
+        '
+        Me.B_INCELE.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.B_INCELE.Image = My.Resources.Resources.duzelt
+        Me.B_INCELE.Location = New System.Drawing.Point(317, 1)
+        Me.B_INCELE.LookAndFeel.SkinName = "Lilian"
+        Me.B_INCELE.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.B_INCELE.Name = "B_INCELE"
+        Me.B_INCELE.Size = New System.Drawing.Size(101, 49)
+        Me.B_INCELE.TabIndex = 177
+        Me.B_INCELE.Text = "&İncele"
+        '
+        'B_SIL
+        '
+        Me.B_SIL.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.B_SIL.Image = My.Resources.Resources.sil
+        Me.B_SIL.Location = New System.Drawing.Point(560, 1)
+        Me.B_SIL.LookAndFeel.SkinName = "Lilian"
+        Me.B_SIL.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.B_SIL.Name = "B_SIL"
+        Me.B_SIL.Size = New System.Drawing.Size(101, 49)
+        Me.B_SIL.TabIndex = 176
+        Me.B_SIL.Text = "Sil"
+        '
+        'B_YAZDIR
+        '
+        Me.B_YAZDIR.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.B_YAZDIR.Image = My.Resources.Resources.rapor
+        Me.B_YAZDIR.Location = New System.Drawing.Point(423, 1)
+        Me.B_YAZDIR.LookAndFeel.SkinName = "Lilian"
+        Me.B_YAZDIR.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.B_YAZDIR.Name = "B_YAZDIR"
+        Me.B_YAZDIR.Size = New System.Drawing.Size(101, 49)
+        Me.B_YAZDIR.TabIndex = 175
+        Me.B_YAZDIR.Text = "&Yazdır"
+        '
+        'B_DUZELT
+        '
+        Me.B_DUZELT.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.B_DUZELT.Image = My.Resources.Resources.duzelt
+        Me.B_DUZELT.Location = New System.Drawing.Point(212, 1)
+        Me.B_DUZELT.LookAndFeel.SkinName = "Lilian"
+        Me.B_DUZELT.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.B_DUZELT.Name = "B_DUZELT"
+        Me.B_DUZELT.Size = New System.Drawing.Size(101, 49)
+        Me.B_DUZELT.TabIndex = 174
+        Me.B_DUZELT.Text = "&Düzelt"
+        '
+        'B_EKLE
+        '
+        Me.B_EKLE.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.B_EKLE.Image = My.Resources.Resources.ekle
+        Me.B_EKLE.Location = New System.Drawing.Point(107, 1)
+        Me.B_EKLE.LookAndFeel.SkinName = "Lilian"
+        Me.B_EKLE.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.B_EKLE.Name = "B_EKLE"
+        Me.B_EKLE.Size = New System.Drawing.Size(101, 49)
+        Me.B_EKLE.TabIndex = 173
+        Me.B_EKLE.Text = "&Ekle"
+        '
+        'Panel1
+        '
+        Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel1.Controls.Add(Me.B_BUL)
+        Me.Panel1.Controls.Add(Me.Tm_Arama)
+        Me.Panel1.Controls.Add(Me.CB_Kriter)
+        Me.Panel1.Controls.Add(Me.CB_Alanlar)
+        Me.Panel1.Controls.Add(Me.Label3)
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel1.Location = New System.Drawing.Point(3, 3)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(826, 57)
+        Me.Panel1.TabIndex = 0
+        '
+        'B_BUL
+        '
+        Me.B_BUL.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.B_BUL.Image = My.Resources.Resources.ara
+        Me.B_BUL.Location = New System.Drawing.Point(723, 4)
+        Me.B_BUL.LookAndFeel.SkinName = "Lilian"
+        Me.B_BUL.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.B_BUL.Name = "B_BUL"
+        Me.B_BUL.Size = New System.Drawing.Size(101, 49)
+        Me.B_BUL.TabIndex = 10
+        Me.B_BUL.Text = "&Bul"
+        '
+        'Tm_Arama
+        '
+        Me.Tm_Arama.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Tm_Arama.BackColor = System.Drawing.Color.White
+        Me.Tm_Arama.Location = New System.Drawing.Point(275, 26)
+        Me.Tm_Arama.Name = "Tm_Arama"
+        Me.Tm_Arama.Size = New System.Drawing.Size(442, 24)
+        Me.Tm_Arama.TabIndex = 16
+        '
+        'CB_Kriter
+        '
+        Me.CB_Kriter.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CB_Kriter.FormattingEnabled = True
+        Me.CB_Kriter.Location = New System.Drawing.Point(170, 27)
+        Me.CB_Kriter.Name = "CB_Kriter"
+        Me.CB_Kriter.Size = New System.Drawing.Size(99, 21)
+        Me.CB_Kriter.TabIndex = 15
+        '
+        'CB_Alanlar
+        '
+        Me.CB_Alanlar.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CB_Alanlar.FormattingEnabled = True
+        Me.CB_Alanlar.Location = New System.Drawing.Point(7, 27)
+        Me.CB_Alanlar.Name = "CB_Alanlar"
+        Me.CB_Alanlar.Size = New System.Drawing.Size(157, 21)
+        Me.CB_Alanlar.TabIndex = 14
+        '
+        'Label3
+        '
+        Me.Label3.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label3.Location = New System.Drawing.Point(275, 4)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(442, 20)
+        Me.Label3.TabIndex = 13
+        Me.Label3.Text = "Aranılan İfade"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(170, 4)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(99, 20)
+        Me.Label2.TabIndex = 12
+        Me.Label2.Text = "Kriter"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(4, 4)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(160, 20)
+        Me.Label1.TabIndex = 11
+        Me.Label1.Text = "Arama Yapılacak Alan Seçimi"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TabPage2
+        '
+        Me.TabPage2.Controls.Add(Me.Panel5)
+        Me.TabPage2.Controls.Add(Me.Panel6)
+        Me.TabPage2.Controls.Add(Me.Panel4)
+        Me.TabPage2.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage2.Name = "TabPage2"
+        Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage2.Size = New System.Drawing.Size(832, 500)
+        Me.TabPage2.TabIndex = 1
+        Me.TabPage2.Text = "İşlenen Kayıt"
+        Me.TabPage2.UseVisualStyleBackColor = True
+        '
+        'Panel5
+        '
+        Me.Panel5.AutoScroll = True
+        Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel5.Controls.Add(Me.LBL_KOD)
+        Me.Panel5.Controls.Add(Me.TM_KOD)
+        Me.Panel5.Controls.Add(Me.LBL_ADI)
+        Me.Panel5.Controls.Add(Me.TM_ADI)
+        Me.Panel5.Controls.Add(Me.LBL_KAV1)
+        Me.Panel5.Controls.Add(Me.TM_KAV1)
+        Me.Panel5.Controls.Add(Me.LBL_KAV2)
+        Me.Panel5.Controls.Add(Me.TM_KAV2)
+        Me.Panel5.Controls.Add(Me.LBL_KAV3)
+        Me.Panel5.Controls.Add(Me.TM_KAV3)
+        Me.Panel5.Controls.Add(Me.LBL_KAV4)
+        Me.Panel5.Controls.Add(Me.TM_KAV4)
+        Me.Panel5.Controls.Add(Me.LBL_KAV5)
+        Me.Panel5.Controls.Add(Me.TM_KAV5)
+        Me.Panel5.Controls.Add(Me.LBL_KAV6)
+        Me.Panel5.Controls.Add(Me.TM_KAV6)
+        Me.Panel5.Controls.Add(Me.LBL_KAV7)
+        Me.Panel5.Controls.Add(Me.TM_KAV7)
+        Me.Panel5.Controls.Add(Me.LBL_KAV8)
+        Me.Panel5.Controls.Add(Me.TM_KAV8)
+        Me.Panel5.Controls.Add(Me.LBL_KAV9)
+        Me.Panel5.Controls.Add(Me.TM_KAV9)
+        Me.Panel5.Controls.Add(Me.LBL_KAV10)
+        Me.Panel5.Controls.Add(Me.TM_KAV10)
+        Me.Panel5.Controls.Add(Me.LBL_KAV11)
+        Me.Panel5.Controls.Add(Me.TM_KAV11)
+        Me.Panel5.Controls.Add(Me.LBL_KAV12)
+        Me.Panel5.Controls.Add(Me.TM_KAV12)
+        Me.Panel5.Controls.Add(Me.LBL_KAV13)
+        Me.Panel5.Controls.Add(Me.TM_KAV13)
+        Me.Panel5.Controls.Add(Me.LBL_KAV14)
+        Me.Panel5.Controls.Add(Me.TM_KAV14)
+        Me.Panel5.Controls.Add(Me.LBL_KAV15)
+        Me.Panel5.Controls.Add(Me.TM_KAV15)
+        Me.Panel5.Controls.Add(Me.LBL_KAV16)
+        Me.Panel5.Controls.Add(Me.TM_KAV16)
+        Me.Panel5.Controls.Add(Me.LBL_KAV17)
+        Me.Panel5.Controls.Add(Me.TM_KAV17)
+        Me.Panel5.Controls.Add(Me.LBL_KAV18)
+        Me.Panel5.Controls.Add(Me.TM_KAV18)
+        Me.Panel5.Controls.Add(Me.LBL_KAV19)
+        Me.Panel5.Controls.Add(Me.TM_KAV19)
+        Me.Panel5.Controls.Add(Me.LBL_KAV20)
+        Me.Panel5.Controls.Add(Me.TM_KAV20)
+        Me.Panel5.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel5.Location = New System.Drawing.Point(3, 34)
+        Me.Panel5.Name = "Panel5"
+        Me.Panel5.Size = New System.Drawing.Size(826, 407)
+        Me.Panel5.TabIndex = 3
+        '
+        'LBL_KOD
+        '
+        Me.LBL_KOD.Location = New System.Drawing.Point(10, 25)
+        Me.LBL_KOD.Name = "LBL_KOD"
+        Me.LBL_KOD.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KOD.TabIndex = 8
+        Me.LBL_KOD.Text = "Kodu"
+        Me.LBL_KOD.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KOD
+        '
+        Me.TM_KOD.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KOD.BackColor = System.Drawing.Color.White
+        Me.TM_KOD.Location = New System.Drawing.Point(120, 25)
+        Me.TM_KOD.Name = "TM_KOD"
+        Me.TM_KOD.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KOD.TabIndex = 0
+        '
+        'LBL_ADI
+        '
+        Me.LBL_ADI.Location = New System.Drawing.Point(10, 50)
+        Me.LBL_ADI.Name = "LBL_ADI"
+        Me.LBL_ADI.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_ADI.TabIndex = 8
+        Me.LBL_ADI.Text = "Adı"
+        Me.LBL_ADI.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_ADI
+        '
+        Me.TM_ADI.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_ADI.BackColor = System.Drawing.Color.White
+        Me.TM_ADI.Location = New System.Drawing.Point(120, 50)
+        Me.TM_ADI.Name = "TM_ADI"
+        Me.TM_ADI.Size = New System.Drawing.Size(487, 24)
+        Me.TM_ADI.TabIndex = 1
+        '
+        'LBL_KAV1
+        '
+        Me.LBL_KAV1.Location = New System.Drawing.Point(10, 75)
+        Me.LBL_KAV1.Name = "LBL_KAV1"
+        Me.LBL_KAV1.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV1.TabIndex = 8
+        Me.LBL_KAV1.Text = "Kavala 1"
+        Me.LBL_KAV1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV1
+        '
+        Me.TM_KAV1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV1.BackColor = System.Drawing.Color.White
+        Me.TM_KAV1.Location = New System.Drawing.Point(120, 75)
+        Me.TM_KAV1.Name = "TM_KAV1"
+        Me.TM_KAV1.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV1.TabIndex = 2
+        '
+        'LBL_KAV2
+        '
+        Me.LBL_KAV2.Location = New System.Drawing.Point(10, 100)
+        Me.LBL_KAV2.Name = "LBL_KAV2"
+        Me.LBL_KAV2.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV2.TabIndex = 8
+        Me.LBL_KAV2.Text = "Kavala 2"
+        Me.LBL_KAV2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV2
+        '
+        Me.TM_KAV2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV2.BackColor = System.Drawing.Color.White
+        Me.TM_KAV2.Location = New System.Drawing.Point(120, 100)
+        Me.TM_KAV2.Name = "TM_KAV2"
+        Me.TM_KAV2.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV2.TabIndex = 3
+        '
+        'LBL_KAV3
+        '
+        Me.LBL_KAV3.Location = New System.Drawing.Point(10, 125)
+        Me.LBL_KAV3.Name = "LBL_KAV3"
+        Me.LBL_KAV3.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV3.TabIndex = 8
+        Me.LBL_KAV3.Text = "Kavala 3"
+        Me.LBL_KAV3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV3
+        '
+        Me.TM_KAV3.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV3.BackColor = System.Drawing.Color.White
+        Me.TM_KAV3.Location = New System.Drawing.Point(120, 125)
+        Me.TM_KAV3.Name = "TM_KAV3"
+        Me.TM_KAV3.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV3.TabIndex = 4
+        '
+        'LBL_KAV4
+        '
+        Me.LBL_KAV4.Location = New System.Drawing.Point(10, 150)
+        Me.LBL_KAV4.Name = "LBL_KAV4"
+        Me.LBL_KAV4.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV4.TabIndex = 8
+        Me.LBL_KAV4.Text = "Kavala 4"
+        Me.LBL_KAV4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV4
+        '
+        Me.TM_KAV4.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV4.BackColor = System.Drawing.Color.White
+        Me.TM_KAV4.Location = New System.Drawing.Point(120, 150)
+        Me.TM_KAV4.Name = "TM_KAV4"
+        Me.TM_KAV4.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV4.TabIndex = 5
+        '
+        'LBL_KAV5
+        '
+        Me.LBL_KAV5.Location = New System.Drawing.Point(10, 175)
+        Me.LBL_KAV5.Name = "LBL_KAV5"
+        Me.LBL_KAV5.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV5.TabIndex = 8
+        Me.LBL_KAV5.Text = "Kavala 5"
+        Me.LBL_KAV5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV5
+        '
+        Me.TM_KAV5.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV5.BackColor = System.Drawing.Color.White
+        Me.TM_KAV5.Location = New System.Drawing.Point(120, 175)
+        Me.TM_KAV5.Name = "TM_KAV5"
+        Me.TM_KAV5.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV5.TabIndex = 6
+        '
+        'LBL_KAV6
+        '
+        Me.LBL_KAV6.Location = New System.Drawing.Point(10, 200)
+        Me.LBL_KAV6.Name = "LBL_KAV6"
+        Me.LBL_KAV6.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV6.TabIndex = 8
+        Me.LBL_KAV6.Text = "Kavala 6"
+        Me.LBL_KAV6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV6
+        '
+        Me.TM_KAV6.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV6.BackColor = System.Drawing.Color.White
+        Me.TM_KAV6.Location = New System.Drawing.Point(120, 200)
+        Me.TM_KAV6.Name = "TM_KAV6"
+        Me.TM_KAV6.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV6.TabIndex = 7
+        '
+        'LBL_KAV7
+        '
+        Me.LBL_KAV7.Location = New System.Drawing.Point(10, 225)
+        Me.LBL_KAV7.Name = "LBL_KAV7"
+        Me.LBL_KAV7.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV7.TabIndex = 8
+        Me.LBL_KAV7.Text = "Kavala 7"
+        Me.LBL_KAV7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV7
+        '
+        Me.TM_KAV7.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV7.BackColor = System.Drawing.Color.White
+        Me.TM_KAV7.Location = New System.Drawing.Point(120, 225)
+        Me.TM_KAV7.Name = "TM_KAV7"
+        Me.TM_KAV7.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV7.TabIndex = 8
+        '
+        'LBL_KAV8
+        '
+        Me.LBL_KAV8.Location = New System.Drawing.Point(10, 250)
+        Me.LBL_KAV8.Name = "LBL_KAV8"
+        Me.LBL_KAV8.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV8.TabIndex = 8
+        Me.LBL_KAV8.Text = "Kavala 8"
+        Me.LBL_KAV8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV8
+        '
+        Me.TM_KAV8.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV8.BackColor = System.Drawing.Color.White
+        Me.TM_KAV8.Location = New System.Drawing.Point(120, 250)
+        Me.TM_KAV8.Name = "TM_KAV8"
+        Me.TM_KAV8.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV8.TabIndex = 9
+        '
+        'LBL_KAV9
+        '
+        Me.LBL_KAV9.Location = New System.Drawing.Point(10, 275)
+        Me.LBL_KAV9.Name = "LBL_KAV9"
+        Me.LBL_KAV9.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV9.TabIndex = 8
+        Me.LBL_KAV9.Text = "Kavala 9"
+        Me.LBL_KAV9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV9
+        '
+        Me.TM_KAV9.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV9.BackColor = System.Drawing.Color.White
+        Me.TM_KAV9.Location = New System.Drawing.Point(120, 275)
+        Me.TM_KAV9.Name = "TM_KAV9"
+        Me.TM_KAV9.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV9.TabIndex = 10
+        '
+        'LBL_KAV10
+        '
+        Me.LBL_KAV10.Location = New System.Drawing.Point(10, 300)
+        Me.LBL_KAV10.Name = "LBL_KAV10"
+        Me.LBL_KAV10.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV10.TabIndex = 8
+        Me.LBL_KAV10.Text = "Kavala 10"
+        Me.LBL_KAV10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV10
+        '
+        Me.TM_KAV10.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV10.BackColor = System.Drawing.Color.White
+        Me.TM_KAV10.Location = New System.Drawing.Point(120, 300)
+        Me.TM_KAV10.Name = "TM_KAV10"
+        Me.TM_KAV10.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV10.TabIndex = 11
+        '
+        'LBL_KAV11
+        '
+        Me.LBL_KAV11.Location = New System.Drawing.Point(10, 325)
+        Me.LBL_KAV11.Name = "LBL_KAV11"
+        Me.LBL_KAV11.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV11.TabIndex = 8
+        Me.LBL_KAV11.Text = "Kavala 11"
+        Me.LBL_KAV11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV11
+        '
+        Me.TM_KAV11.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV11.BackColor = System.Drawing.Color.White
+        Me.TM_KAV11.Location = New System.Drawing.Point(120, 325)
+        Me.TM_KAV11.Name = "TM_KAV11"
+        Me.TM_KAV11.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV11.TabIndex = 12
+        '
+        'LBL_KAV12
+        '
+        Me.LBL_KAV12.Location = New System.Drawing.Point(10, 350)
+        Me.LBL_KAV12.Name = "LBL_KAV12"
+        Me.LBL_KAV12.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV12.TabIndex = 8
+        Me.LBL_KAV12.Text = "Kavala 12"
+        Me.LBL_KAV12.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV12
+        '
+        Me.TM_KAV12.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV12.BackColor = System.Drawing.Color.White
+        Me.TM_KAV12.Location = New System.Drawing.Point(120, 350)
+        Me.TM_KAV12.Name = "TM_KAV12"
+        Me.TM_KAV12.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV12.TabIndex = 13
+        '
+        'LBL_KAV13
+        '
+        Me.LBL_KAV13.Location = New System.Drawing.Point(10, 375)
+        Me.LBL_KAV13.Name = "LBL_KAV13"
+        Me.LBL_KAV13.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV13.TabIndex = 8
+        Me.LBL_KAV13.Text = "Kavala 13"
+        Me.LBL_KAV13.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV13
+        '
+        Me.TM_KAV13.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV13.BackColor = System.Drawing.Color.White
+        Me.TM_KAV13.Location = New System.Drawing.Point(120, 375)
+        Me.TM_KAV13.Name = "TM_KAV13"
+        Me.TM_KAV13.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV13.TabIndex = 14
+        '
+        'LBL_KAV14
+        '
+        Me.LBL_KAV14.Location = New System.Drawing.Point(10, 400)
+        Me.LBL_KAV14.Name = "LBL_KAV14"
+        Me.LBL_KAV14.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV14.TabIndex = 8
+        Me.LBL_KAV14.Text = "Kavala 14"
+        Me.LBL_KAV14.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV14
+        '
+        Me.TM_KAV14.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV14.BackColor = System.Drawing.Color.White
+        Me.TM_KAV14.Location = New System.Drawing.Point(120, 400)
+        Me.TM_KAV14.Name = "TM_KAV14"
+        Me.TM_KAV14.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV14.TabIndex = 15
+        '
+        'LBL_KAV15
+        '
+        Me.LBL_KAV15.Location = New System.Drawing.Point(10, 425)
+        Me.LBL_KAV15.Name = "LBL_KAV15"
+        Me.LBL_KAV15.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV15.TabIndex = 8
+        Me.LBL_KAV15.Text = "Kavala 15"
+        Me.LBL_KAV15.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV15
+        '
+        Me.TM_KAV15.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV15.BackColor = System.Drawing.Color.White
+        Me.TM_KAV15.Location = New System.Drawing.Point(120, 425)
+        Me.TM_KAV15.Name = "TM_KAV15"
+        Me.TM_KAV15.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV15.TabIndex = 16
+        '
+        'LBL_KAV16
+        '
+        Me.LBL_KAV16.Location = New System.Drawing.Point(10, 450)
+        Me.LBL_KAV16.Name = "LBL_KAV16"
+        Me.LBL_KAV16.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV16.TabIndex = 8
+        Me.LBL_KAV16.Text = "Kavala 16"
+        Me.LBL_KAV16.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV16
+        '
+        Me.TM_KAV16.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV16.BackColor = System.Drawing.Color.White
+        Me.TM_KAV16.Location = New System.Drawing.Point(120, 450)
+        Me.TM_KAV16.Name = "TM_KAV16"
+        Me.TM_KAV16.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV16.TabIndex = 17
+        '
+        'LBL_KAV17
+        '
+        Me.LBL_KAV17.Location = New System.Drawing.Point(10, 475)
+        Me.LBL_KAV17.Name = "LBL_KAV17"
+        Me.LBL_KAV17.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV17.TabIndex = 8
+        Me.LBL_KAV17.Text = "Kavala 17"
+        Me.LBL_KAV17.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV17
+        '
+        Me.TM_KAV17.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV17.BackColor = System.Drawing.Color.White
+        Me.TM_KAV17.Location = New System.Drawing.Point(120, 475)
+        Me.TM_KAV17.Name = "TM_KAV17"
+        Me.TM_KAV17.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV17.TabIndex = 18
+        '
+        'LBL_KAV18
+        '
+        Me.LBL_KAV18.Location = New System.Drawing.Point(10, 500)
+        Me.LBL_KAV18.Name = "LBL_KAV18"
+        Me.LBL_KAV18.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV18.TabIndex = 8
+        Me.LBL_KAV18.Text = "Kavala 18"
+        Me.LBL_KAV18.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV18
+        '
+        Me.TM_KAV18.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV18.BackColor = System.Drawing.Color.White
+        Me.TM_KAV18.Location = New System.Drawing.Point(120, 500)
+        Me.TM_KAV18.Name = "TM_KAV18"
+        Me.TM_KAV18.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV18.TabIndex = 19
+        '
+        'LBL_KAV19
+        '
+        Me.LBL_KAV19.Location = New System.Drawing.Point(10, 525)
+        Me.LBL_KAV19.Name = "LBL_KAV19"
+        Me.LBL_KAV19.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV19.TabIndex = 8
+        Me.LBL_KAV19.Text = "Kavala 19"
+        Me.LBL_KAV19.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV19
+        '
+        Me.TM_KAV19.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV19.BackColor = System.Drawing.Color.White
+        Me.TM_KAV19.Location = New System.Drawing.Point(120, 525)
+        Me.TM_KAV19.Name = "TM_KAV19"
+        Me.TM_KAV19.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV19.TabIndex = 20
+        '
+        'LBL_KAV20
+        '
+        Me.LBL_KAV20.Location = New System.Drawing.Point(10, 550)
+        Me.LBL_KAV20.Name = "LBL_KAV20"
+        Me.LBL_KAV20.Size = New System.Drawing.Size(100, 20)
+        Me.LBL_KAV20.TabIndex = 8
+        Me.LBL_KAV20.Text = "Kavala 20"
+        Me.LBL_KAV20.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TM_KAV20
+        '
+        Me.TM_KAV20.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TM_KAV20.BackColor = System.Drawing.Color.White
+        Me.TM_KAV20.Location = New System.Drawing.Point(120, 550)
+        Me.TM_KAV20.Name = "TM_KAV20"
+        Me.TM_KAV20.Size = New System.Drawing.Size(487, 24)
+        Me.TM_KAV20.TabIndex = 21
+        '
+        'Panel6
+        '
+        Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel6.Controls.Add(Me.Chb_Sgir)
+        Me.Panel6.Controls.Add(Me.B_KAYDET)
+        Me.Panel6.Controls.Add(Me.B_YENI)
+        Me.Panel6.Controls.Add(Me.B_KAPAT)
+        Me.Panel6.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel6.Location = New System.Drawing.Point(3, 441)
+        Me.Panel6.Name = "Panel6"
+        Me.Panel6.Size = New System.Drawing.Size(826, 56)
+        Me.Panel6.TabIndex = 2
+        '
+        'Chb_Sgir
+        '
+        Me.Chb_Sgir.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.Chb_Sgir.AutoSize = True
+        Me.Chb_Sgir.Location = New System.Drawing.Point(223, 19)
+        Me.Chb_Sgir.Name = "Chb_Sgir"
+        Me.Chb_Sgir.Size = New System.Drawing.Size(81, 17)
+        Me.Chb_Sgir.TabIndex = 176
+        Me.Chb_Sgir.Text = "Sürekli Giriş"
+        Me.Chb_Sgir.UseVisualStyleBackColor = True
+        '
+        'B_KAYDET
+        '
+        Me.B_KAYDET.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.B_KAYDET.Image = My.Resources.Resources.kaydet
+        Me.B_KAYDET.Location = New System.Drawing.Point(110, 2)
+        Me.B_KAYDET.LookAndFeel.SkinName = "Lilian"
+        Me.B_KAYDET.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.B_KAYDET.Name = "B_KAYDET"
+        Me.B_KAYDET.Size = New System.Drawing.Size(101, 49)
+        Me.B_KAYDET.TabIndex = 175
+        Me.B_KAYDET.Text = "&Kaydet"
+        '
+        'B_YENI
+        '
+        Me.B_YENI.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.B_YENI.Image = My.Resources.Resources.yenile
+        Me.B_YENI.Location = New System.Drawing.Point(3, 2)
+        Me.B_YENI.LookAndFeel.SkinName = "Lilian"
+        Me.B_YENI.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.B_YENI.Name = "B_YENI"
+        Me.B_YENI.Size = New System.Drawing.Size(101, 49)
+        Me.B_YENI.TabIndex = 174
+        Me.B_YENI.Text = "&Yeni"
+        '
+        'B_KAPAT
+        '
+        Me.B_KAPAT.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.B_KAPAT.Image = My.Resources.Resources.cikis
+        Me.B_KAPAT.Location = New System.Drawing.Point(722, 2)
+        Me.B_KAPAT.LookAndFeel.SkinName = "Lilian"
+        Me.B_KAPAT.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.B_KAPAT.Name = "B_KAPAT"
+        Me.B_KAPAT.Size = New System.Drawing.Size(101, 49)
+        Me.B_KAPAT.TabIndex = 173
+        Me.B_KAPAT.Text = "&Geri Dön"
+        '
+        'Panel4
+        '
+        Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel4.Controls.Add(Me.PictureBox1)
+        Me.Panel4.Controls.Add(Me.LinkLabel1)
+        Me.Panel4.Controls.Add(Me.KKON)
+        Me.Panel4.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel4.Location = New System.Drawing.Point(3, 3)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.Size = New System.Drawing.Size(826, 31)
+        Me.Panel4.TabIndex = 0
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
+        Me.PictureBox1.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.PictureBox1.Location = New System.Drawing.Point(708, 1)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(34, 30)
+        Me.PictureBox1.TabIndex = 89
+        Me.PictureBox1.TabStop = False
+        '
+        'LinkLabel1
+        '
+        Me.LinkLabel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.LinkLabel1.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.LinkLabel1.LinkArea = New System.Windows.Forms.LinkArea(0, 13)
+        Me.LinkLabel1.Location = New System.Drawing.Point(748, 6)
+        Me.LinkLabel1.Name = "LinkLabel1"
+        Me.LinkLabel1.Size = New System.Drawing.Size(77, 16)
+        Me.LinkLabel1.TabIndex = 88
+        Me.LinkLabel1.TabStop = True
+        Me.LinkLabel1.Text = "Kayıt Bilgisi"
+        '
+        'KKON
+        '
+        Me.KKON.Dock = System.Windows.Forms.DockStyle.Top
+        Me.KKON.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.KKON.ForeColor = System.Drawing.Color.Green
+        Me.KKON.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.KKON.Location = New System.Drawing.Point(0, 0)
+        Me.KKON.Name = "KKON"
+        Me.KKON.Size = New System.Drawing.Size(824, 24)
+        Me.KKON.TabIndex = 87
+        Me.KKON.Text = "YENİ KAYIT"
+        Me.KKON.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'Stok_Kavala
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(840, 526)
+        Me.Controls.Add(Me.TabControl1)
+        Me.Name = "Stok_Kavala"
+        Me.Text = "Kavala Tanımları"
+        Me.TabControl1.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel3.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        Me.TabPage2.ResumeLayout(False)
+        Me.Panel5.ResumeLayout(False)
+        Me.Panel6.ResumeLayout(False)
+        Me.Panel6.PerformLayout()
+        Me.Panel4.ResumeLayout(False)
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class

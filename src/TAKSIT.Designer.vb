@@ -1,0 +1,56 @@
+Partial Class TAKSIT
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents L_Tak_Top As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Button3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents L_Odeme_Top As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Button5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents L_Vade_Farki As System.Windows.Forms.TextBox
+    Friend WithEvents Button6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Ttextbox1 As eyaz.TbTarih
+    Friend WithEvents Tsayi1 As eyaz.Tsayi
+    Friend WithEvents Button7 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button8 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents L_Ode_Top As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Button9 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents TbTarih1 As eyaz.TbTarih
+    Friend WithEvents LBL_SUBEID As System.Windows.Forms.Label
+    Friend WithEvents XGrid1 As eyaz.XGrid
+    Friend WithEvents TN_Pesin As eyaz.TNsayi
+    Friend WithEvents TN_TakTut As eyaz.TNsayi
+    Friend WithEvents TN_TakSay As eyaz.TNsayi
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents L_ORT_VGUN As System.Windows.Forms.Label
+    Friend WithEvents L_ORT_VTAR As System.Windows.Forms.Label
+    Friend WithEvents TbTarih2 As eyaz.TbTarih
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents L_BanKas As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents BT_Bul As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents L_Kal_Top As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,57 @@
+Partial Class TEKLIFLER
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Ack_Yay As System.Windows.Forms.MenuItem
+    Friend WithEvents EkNotGetir As System.Windows.Forms.MenuItem
+    Friend WithEvents FaturaGoster As System.Windows.Forms.MenuItem
+    Friend WithEvents SiparisGoster As System.Windows.Forms.MenuItem
+    Friend WithEvents TeklifDetay As System.Windows.Forms.MenuItem
+    Friend WithEvents Grup_Yay As System.Windows.Forms.MenuItem
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents XGrid1 As eyaz.XGrid
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button42 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button41 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button40 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextBox13 As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents TextBox22 As System.Windows.Forms.TextBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents TextBox23 As System.Windows.Forms.TextBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents TextBox24 As System.Windows.Forms.TextBox
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents TextBox25 As System.Windows.Forms.TextBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents SimpleButton5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ComboBox14 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Personel_Yay As System.Windows.Forms.MenuItem
+    Friend WithEvents GBKDVT As System.Windows.Forms.GroupBox
+    Friend WithEvents KDVT_YUV As System.Windows.Forms.TextBox
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents KDVT_TUT As System.Windows.Forms.TextBox
+    Friend WithEvents KDVT_OR As System.Windows.Forms.TextBox
+    Friend WithEvents B_KDVT1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LKDVT2 As System.Windows.Forms.Label
+    Friend WithEvents LKDVT1 As System.Windows.Forms.Label
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox13 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox15 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox16 As System.Windows.Forms.ComboBox
+    Friend WithEvents SimpleButton6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents MenuItem4 As System.Windows.Forms.MenuItem
+    Friend WithEvents XGrid2 As eyaz.XGrid
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
+    Friend WithEvents MenuItem5 As System.Windows.Forms.MenuItem
+    Friend WithEvents SimpleButton7 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+End Class

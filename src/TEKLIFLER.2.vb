@@ -1,0 +1,3 @@
+Partial Public Class TEKLIFLER
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,64 @@
+Partial Class TEKLIFLER
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button33 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Button32 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button31 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button30 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button29 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextBox21 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox18 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox17 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox16 As System.Windows.Forms.TextBox
+    Friend WithEvents Button28 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ComboBox9 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox10 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox11 As System.Windows.Forms.ComboBox
+    Friend WithEvents Button27 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents DGV1 As eyaz.XGrid
+    Friend WithEvents ComboBox12 As System.Windows.Forms.ComboBox
+    Friend WithEvents D_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents D_Label As System.Windows.Forms.Label
+    Friend WithEvents BIRIMLER As System.Windows.Forms.ComboBox
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents L_GISKTOP As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents L_TOP As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents L_ARATOP As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents L_GNLTOP As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents L_KDVTOP As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents L_KISKTOP As System.Windows.Forms.Label
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenu
+    Friend WithEvents SU_MenuItem7 As System.Windows.Forms.MenuItem
+    Friend WithEvents SU_MenuItem8 As System.Windows.Forms.MenuItem
+    Friend WithEvents CbM_Sube As eyaz.CbMs
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents CB_IS_SUBE As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents L_FLISTE As System.Windows.Forms.Label
+    Friend WithEvents B_FLST As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents L_FLBAS As System.Windows.Forms.Label
+    Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ContextMenu2 As System.Windows.Forms.ContextMenu
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents Miktar_Yay As System.Windows.Forms.MenuItem
+    Friend WithEvents BrmFiyat_Yay As System.Windows.Forms.MenuItem
+    Friend WithEvents Kdv_Yay As System.Windows.Forms.MenuItem
+    Friend WithEvents Isk_Yay As System.Windows.Forms.MenuItem
+
+End Class

@@ -1,0 +1,60 @@
+Partial Class URETIM_PLANLAMA
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents KKON As System.Windows.Forms.Label
+    Friend WithEvents B_BUL As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_CIKIS As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_EKLE As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_DUZELT As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_YAZDIR As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_SIL As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents XGrid1 As eyaz.XGrid
+    Friend WithEvents XGrid2 As eyaz.XGrid
+    Friend WithEvents B_KAPAT As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_KAYDET As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_YENI As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_INCELE As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_SEC As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LBL_KOD As System.Windows.Forms.Label
+    Friend WithEvents TM_KOD As eyaz.Tmetin
+    Friend WithEvents LBL_ADI As System.Windows.Forms.Label
+    Friend WithEvents TM_ADI As eyaz.Tmetin
+    Friend WithEvents LBL_TAR As System.Windows.Forms.Label
+    Friend WithEvents TB_TAR As eyaz.TbTarih
+    Friend WithEvents LBL_CID As System.Windows.Forms.Label
+    Friend WithEvents TB_CID As eyaz.Tmetin
+    Friend WithEvents BT_CID As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LB_CID As System.Windows.Forms.Label
+    Friend WithEvents LBL_UAID As System.Windows.Forms.Label
+    Friend WithEvents TB_UAID As eyaz.Tmetin
+    Friend WithEvents BT_UAID As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LB_UAID As System.Windows.Forms.Label
+    Friend WithEvents LBL_MIKTAR As System.Windows.Forms.Label
+    Friend WithEvents TN_MIKTAR As eyaz.TNsayi
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents C_depo As System.Windows.Forms.ComboBox
+    Friend WithEvents G_depo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents TbTarih1 As eyaz.TbTarih
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents TbTarih2 As eyaz.TbTarih
+End Class

@@ -1,0 +1,4 @@
+Partial Class rapor_KDVB
+    Inherits System.Windows.Forms.Form
+
+End Class

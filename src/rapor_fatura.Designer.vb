@@ -1,0 +1,55 @@
+Partial Class rapor_fatura
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents G3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents G2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents G1 As System.Windows.Forms.TextBox
+    Public WithEvents Button50 As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents Button53 As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents Button51 As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents Button52 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents TbSaat2 As eyaz.TBSaat
+    Friend WithEvents TbSaat1 As eyaz.TBSaat
+    Public WithEvents SimpleButton6 As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents SimpleButton5 As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox7 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents CbM_Sube As eyaz.CbMs
+    Friend WithEvents CB_IS_SUBE As System.Windows.Forms.ComboBox
+    Friend WithEvents YAZAR As GALBEREX.HL_LISTE
+    Friend WithEvents YAYINCI As GALBEREX.HL_LISTE
+    Friend WithEvents PNL_YazarYayin As System.Windows.Forms.Panel
+    Friend WithEvents CGrp As GALBEREX.CGruplar
+    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CbM_Depo As eyaz.CbMs
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents CbMs1 As eyaz.CbMs
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents DGV1 As eyaz.XGrid
+    Friend WithEvents ContextMenu2 As System.Windows.Forms.ContextMenu
+    Friend WithEvents SU_MenuItem7 As System.Windows.Forms.MenuItem
+    Friend WithEvents SU_MenuItem8 As System.Windows.Forms.MenuItem
+    Friend WithEvents SU_MenuItem9 As System.Windows.Forms.MenuItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents SimpleButton7 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents HL_LISTE1 As GALBEREX.HL_LISTE
+    Friend WithEvents ComboBox8 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents SimpleButton8 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents CbMs2 As eyaz.CbMs
+    Friend WithEvents ComboBox9 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Button6 As DevExpress.XtraEditors.SimpleButton
+End Class
