@@ -28,7 +28,7 @@ Imports System.Data.DataRow
 Imports DevExpress.XtraCharts
 Imports System.Drawing.Printing
 
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 Imports GALBEREX.TSET_KULLANICI
 
 Imports System.Net.Sockets

@@ -1,5 +1,5 @@
 Imports DevExpress.Utils
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 Partial Public Class A_BAKIM_H
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 Partial Public Class A_BAKIM_H
     Inherits System.Windows.Forms.Form
 
@@ -180,11 +180,11 @@ Partial Public Class A_BAKIM_H
 
     End Sub
     Sub kart_id_yenile()
-        Dim sinifdb As New lannolix.eyazdll4.sinifdb
+        Dim sinifdb As New eyaz.eyazdll4.sinifdb
         sinifdb.kart_id_max(KUL.tfrm)
     End Sub
     Sub islem_id_yenile()
-        Dim sinifdb As New lannolix.eyazdll4.sinifdb
+        Dim sinifdb As New eyaz.eyazdll4.sinifdb
         sinifdb.islem_id_max(KUL.tper)
     End Sub
 

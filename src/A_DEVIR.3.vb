@@ -1,5 +1,5 @@
-Imports lannolix
-Imports lannolix.eyazdll4
+Imports eyaz
+Imports eyaz.eyazdll4
 
 Partial Public Class A_DEVIR
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 Partial Public Class A_DEVIR
     Inherits System.Windows.Forms.Form
 

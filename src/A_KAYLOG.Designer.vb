@@ -22,8 +22,8 @@ Partial Class A_KAYLOG
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
     Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
-    Friend WithEvents Ttextbox1 As lannolix.TbTarih
-    Friend WithEvents Ttextbox2 As lannolix.TbTarih
+    Friend WithEvents Ttextbox1 As eyaz.TbTarih
+    Friend WithEvents Ttextbox2 As eyaz.TbTarih
     Friend WithEvents Button1 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
@@ -33,7 +33,7 @@ Partial Class A_KAYLOG
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
     Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
     Friend WithEvents Panel4 As System.Windows.Forms.Panel
-    Friend WithEvents XGrid1 As lannolix.XGrid
+    Friend WithEvents XGrid1 As eyaz.XGrid
     Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
 
     <System.Diagnostics.DebuggerStepThrough()> _
@@ -45,8 +45,8 @@ Partial Class A_KAYLOG
         Me.Label3 = New System.Windows.Forms.Label()
         Me.ComboBox1 = New System.Windows.Forms.ComboBox()
         Me.ComboBox2 = New System.Windows.Forms.ComboBox()
-        Me.Ttextbox1 = New lannolix.TbTarih()
-        Me.Ttextbox2 = New lannolix.TbTarih()
+        Me.Ttextbox1 = New eyaz.TbTarih()
+        Me.Ttextbox2 = New eyaz.TbTarih()
         Me.Button1 = New DevExpress.XtraEditors.SimpleButton()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
@@ -55,7 +55,7 @@ Partial Class A_KAYLOG
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.Panel3 = New System.Windows.Forms.Panel()
-        Me.XGrid1 = New lannolix.XGrid()
+        Me.XGrid1 = New eyaz.XGrid()
         Me.Splitter1 = New System.Windows.Forms.Splitter()
         Me.Panel4 = New System.Windows.Forms.Panel()
         Me.Panel1.SuspendLayout()

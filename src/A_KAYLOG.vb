@@ -1,4 +1,4 @@
-Imports lannolix
+Imports eyaz
 
 Public Class A_KAYLOG
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

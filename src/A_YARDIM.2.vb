@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.Data.DataTable
 Imports System.Data.DataSet
 
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 Partial Public Class A_YARDIM
     Inherits Form

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 Imports DevExpress.XtraEditors
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 ''' <summary>
 ''' Picker whose result is left in the public L_FIRMA, L_SUBE, L_DEPARTMAN and L_BIRIM labels (Text
 ''' is the name, Tag is the id). SECIM sets the level that must be chosen, and Me.Tag decides

@@ -1,4 +1,4 @@
-Imports lannolix
+Imports eyaz
 
 Public Class Ambar_Nakil
     Private Sub B_CIK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_CIK.Click
@@ -16,21 +16,21 @@ Public Class Ambar_Nakil
         Sorgu = "SELECT a_id, a_adi"
         Sorgu = Sorgu & " FROM " & KUL.tfrm & "ambar"
         Sorgu = Sorgu & " ORDER BY a_adi"
-        MyTable = lannolix.SQL_TABLO(Sorgu, "T", False, False, False)
+        MyTable = eyaz.SQL_TABLO(Sorgu, "T", False, False, False)
 
         ComboBox1.Items.Clear()
         ComboBox2.Items.Clear()
         For i As Long = 0 To MyTable.Rows.Count - 1
             ' The id follows the name field of width 200, and B_YENI_Click reads it back by that
             ' position.
-            ComboBox1.Items.Add(lannolix.Yasla(lannolix.NULA(MyTable, i, "a_adi"), 200, "SOL") & lannolix.NULN(MyTable, i, "a_id"))
-            ComboBox2.Items.Add(lannolix.Yasla(lannolix.NULA(MyTable, i, "a_adi"), 200, "SOL") & lannolix.NULN(MyTable, i, "a_id"))
+            ComboBox1.Items.Add(eyaz.Yasla(eyaz.NULA(MyTable, i, "a_adi"), 200, "SOL") & eyaz.NULN(MyTable, i, "a_id"))
+            ComboBox2.Items.Add(eyaz.Yasla(eyaz.NULA(MyTable, i, "a_adi"), 200, "SOL") & eyaz.NULN(MyTable, i, "a_id"))
         Next
     End Sub
 
     Private Sub Ambar_Nakil_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         depo_doldur()
-        lannolix.Lisan_Yukle("T-SET", Me)
+        eyaz.Lisan_Yukle("T-SET", Me)
     End Sub
 
     Private Sub B_YENI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_YENI.Click
@@ -41,7 +41,7 @@ Public Class Ambar_Nakil
         Dim YeniDepoNo As Long = 0
 
         If CheckBox1.Checked = False Then
-            lannolix.SORU("Bilgi", "Depo nakil işlemimi onaylamanız gerekiyor.", "T")
+            eyaz.SORU("Bilgi", "Depo nakil işlemimi onaylamanız gerekiyor.", "T")
             ComboBox1.Focus()
             Exit Sub
         End If
@@ -55,20 +55,20 @@ Public Class Ambar_Nakil
 
         ' With neither box selected both numbers are 0 and the run stops here.
         If EskiDepoNo = YeniDepoNo Then
-            lannolix.SORU("Uyarı", "Aynı depo üzerinde transfer gerçekleştirilemez.", "T")
+            eyaz.SORU("Uyarı", "Aynı depo üzerinde transfer gerçekleştirilemez.", "T")
             ComboBox1.Focus()
             Exit Sub
         End If
 
         ' Only a No answer aborts; any other return goes on.
-        If lannolix.SORU("Uyarı", "Depo nakil işlemi başlatılsın mı ? ", "HE") = lannolix.XL_Hayir Then
+        If eyaz.SORU("Uyarı", "Depo nakil işlemi başlatılsın mı ? ", "HE") = eyaz.XL_Hayir Then
             ComboBox1.Focus()
             Exit Sub
         End If
 
         ' Every exit after this line calls FARE(Me, 0) to undo it, including the normal end of the
         ' method.
-        lannolix.FARE(Me, 1)
+        eyaz.FARE(Me, 1)
 
         ' With deletion not confirmed, any transfer slip between the two warehouses, in either
         ' direction, stops the merge, because the updates below would turn it into a slip from the
@@ -79,22 +79,22 @@ Public Class Ambar_Nakil
             Sorgu = "SELECT a_ambar_id, a_oplan_id"
             Sorgu = Sorgu & " FROM " & KUL.tper & "stkhmas"
             Sorgu = Sorgu & " WHERE (a_tur = 49 or a_tur = 50) AND (a_ambar_id = " & YeniDepoNo & ") AND (a_oplan_id = " & EskiDepoNo & ")"
-            MyTable = lannolix.SQL_TABLO(Sorgu, "T", False, False, False)
+            MyTable = eyaz.SQL_TABLO(Sorgu, "T", False, False, False)
             If MyTable.Rows.Count <> 0 Then
-                lannolix.SORU("Uyarı", "(G/Ç) İki Depo Arası depo transfer fişleri mevcut.", "T")
+                eyaz.SORU("Uyarı", "(G/Ç) İki Depo Arası depo transfer fişleri mevcut.", "T")
                 ComboBox1.Focus()
-                lannolix.FARE(Me, 0)
+                eyaz.FARE(Me, 0)
                 Exit Sub
             End If
             Sorgu = ""
             Sorgu = "SELECT a_ambar_id, a_oplan_id"
             Sorgu = Sorgu & " FROM " & KUL.tper & "stkhmas"
             Sorgu = Sorgu & " WHERE (a_tur = 49 or a_tur = 50) AND (a_ambar_id = " & EskiDepoNo & ") AND (a_oplan_id = " & YeniDepoNo & ")"
-            MyTable = lannolix.SQL_TABLO(Sorgu, "T", False, False, False)
+            MyTable = eyaz.SQL_TABLO(Sorgu, "T", False, False, False)
             If MyTable.Rows.Count <> 0 Then
-                lannolix.SORU("Uyarı", "(Ç/G) İki Depo Arası depo transfer fişleri mevcut.", "T")
+                eyaz.SORU("Uyarı", "(Ç/G) İki Depo Arası depo transfer fişleri mevcut.", "T")
                 ComboBox1.Focus()
-                lannolix.FARE(Me, 0)
+                eyaz.FARE(Me, 0)
                 Exit Sub
             End If
 
@@ -107,52 +107,52 @@ Public Class Ambar_Nakil
             Sorgu = "SELECT a_tur , a_id , a_ambar_id, a_oplan_id"
             Sorgu = Sorgu & " FROM " & KUL.tper & "stkhmas"
             Sorgu = Sorgu & " WHERE (a_tur = 49 or a_tur = 50) AND (a_ambar_id = " & YeniDepoNo & ") AND (a_oplan_id = " & EskiDepoNo & ")"
-            MyTable = lannolix.SQL_TABLO(Sorgu, "T", False, False, False)
+            MyTable = eyaz.SQL_TABLO(Sorgu, "T", False, False, False)
             For i = 0 To MyTable.Rows.Count - 1
 
                 Sorgu = ""
                 Sorgu = "DELETE "
                 Sorgu = Sorgu & " FROM " & KUL.tper & "stkhdet"
-                Sorgu = Sorgu & " WHERE (a_tur = " & lannolix.NULN(MyTable, i, "a_tur") & ") AND (a_id = " & lannolix.NULN(MyTable, i, "a_id") & ")"
-                lannolix.SQL_KOS(Sorgu, False)
+                Sorgu = Sorgu & " WHERE (a_tur = " & eyaz.NULN(MyTable, i, "a_tur") & ") AND (a_id = " & eyaz.NULN(MyTable, i, "a_id") & ")"
+                eyaz.SQL_KOS(Sorgu, False)
 
                 Sorgu = ""
                 Sorgu = "DELETE "
                 Sorgu = Sorgu & " FROM " & KUL.tper & "stkhdet"
                 ' Type 50 detail rows with the same a_id are deleted as well, whatever the
                 ' header's own type.
-                Sorgu = Sorgu & " WHERE (a_tur = 50) AND (a_id = " & lannolix.NULN(MyTable, i, "a_id") & ")"
-                lannolix.SQL_KOS(Sorgu, False)
+                Sorgu = Sorgu & " WHERE (a_tur = 50) AND (a_id = " & eyaz.NULN(MyTable, i, "a_id") & ")"
+                eyaz.SQL_KOS(Sorgu, False)
 
                 Sorgu = ""
                 Sorgu = "DELETE "
                 Sorgu = Sorgu & " FROM " & KUL.tper & "stkhmas"
-                Sorgu = Sorgu & " WHERE (a_tur = " & lannolix.NULN(MyTable, i, "a_tur") & ") AND (a_id = " & lannolix.NULN(MyTable, i, "a_id") & ")"
-                lannolix.SQL_KOS(Sorgu, False)
+                Sorgu = Sorgu & " WHERE (a_tur = " & eyaz.NULN(MyTable, i, "a_tur") & ") AND (a_id = " & eyaz.NULN(MyTable, i, "a_id") & ")"
+                eyaz.SQL_KOS(Sorgu, False)
             Next
             Sorgu = ""
             Sorgu = "SELECT a_tur , a_id , a_ambar_id, a_oplan_id"
             Sorgu = Sorgu & " FROM " & KUL.tper & "stkhmas"
             Sorgu = Sorgu & " WHERE (a_tur = 49 or a_tur = 50) AND (a_ambar_id = " & EskiDepoNo & ") AND (a_oplan_id = " & YeniDepoNo & ")"
-            MyTable = lannolix.SQL_TABLO(Sorgu, "T", False, False, False)
+            MyTable = eyaz.SQL_TABLO(Sorgu, "T", False, False, False)
             For i = 0 To MyTable.Rows.Count - 1
                 Sorgu = ""
                 Sorgu = "DELETE "
                 Sorgu = Sorgu & " FROM " & KUL.tper & "stkhdet"
-                Sorgu = Sorgu & " WHERE (a_tur = " & lannolix.NULN(MyTable, i, "a_tur") & ") AND (a_id = " & lannolix.NULN(MyTable, i, "a_id") & ")"
-                lannolix.SQL_KOS(Sorgu, False)
+                Sorgu = Sorgu & " WHERE (a_tur = " & eyaz.NULN(MyTable, i, "a_tur") & ") AND (a_id = " & eyaz.NULN(MyTable, i, "a_id") & ")"
+                eyaz.SQL_KOS(Sorgu, False)
 
                 Sorgu = ""
                 Sorgu = "DELETE "
                 Sorgu = Sorgu & " FROM " & KUL.tper & "stkhdet"
-                Sorgu = Sorgu & " WHERE (a_tur = 50) AND (a_id = " & lannolix.NULN(MyTable, i, "a_id") & ")"
-                lannolix.SQL_KOS(Sorgu, False)
+                Sorgu = Sorgu & " WHERE (a_tur = 50) AND (a_id = " & eyaz.NULN(MyTable, i, "a_id") & ")"
+                eyaz.SQL_KOS(Sorgu, False)
 
                 Sorgu = ""
                 Sorgu = "DELETE "
                 Sorgu = Sorgu & " FROM " & KUL.tper & "stkhmas"
-                Sorgu = Sorgu & " WHERE (a_tur = " & lannolix.NULN(MyTable, i, "a_tur") & ") AND (a_id = " & lannolix.NULN(MyTable, i, "a_id") & ")"
-                lannolix.SQL_KOS(Sorgu, False)
+                Sorgu = Sorgu & " WHERE (a_tur = " & eyaz.NULN(MyTable, i, "a_tur") & ") AND (a_id = " & eyaz.NULN(MyTable, i, "a_id") & ")"
+                eyaz.SQL_KOS(Sorgu, False)
             Next
         End If
 
@@ -163,49 +163,49 @@ Public Class Ambar_Nakil
         Sorgu = "UPDATE " & KUL.tper & "sipdet "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "sipmas "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "stkcdet "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "stkcmas "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "stkgdet "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "stkgmas "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "stkhdet "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "stkhmas "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         ' a_oplan_id holds a warehouse only on slips of type 49 or 50, so only those rows have it
         ' moved.
@@ -213,43 +213,43 @@ Public Class Ambar_Nakil
         Sorgu = "UPDATE " & KUL.tper & "stkhmas "
         Sorgu = Sorgu & " SET  a_oplan_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE (a_tur = 49 or a_tur = 50) AND (a_oplan_id = " & EskiDepoNo & ")"
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "stsaydet "
         Sorgu = Sorgu & " SET  a_depo_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_depo_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "stsaymas "
         Sorgu = Sorgu & " SET  a_depo_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_depo_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "tekdet "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "tekmas "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "uagacdet "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tper & "uagacmas "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         ' Unlike the other tables, rows here are deleted for the old warehouse rather than moved
@@ -257,25 +257,25 @@ Public Class Ambar_Nakil
         Sorgu = "DELETE "
         Sorgu = Sorgu & " FROM " & KUL.tfrm & "stokdeg"
         Sorgu = Sorgu & " WHERE (a_ambid = " & EskiDepoNo & ")"
-        lannolix.SQL_KOS(Sorgu, False)
+        eyaz.SQL_KOS(Sorgu, False)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tfrm & "stoksoru "
         Sorgu = Sorgu & " SET  a_depo_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_depo_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tfrm & "Teklifmas "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE " & KUL.tfrm & "Teklifdet "
         Sorgu = Sorgu & " SET  a_ambar_id = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_ambar_id = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         ' No firm filter applies here, so every user pointing at the old warehouse id is changed;
@@ -283,7 +283,7 @@ Public Class Ambar_Nakil
         Sorgu = "UPDATE tbl_user "
         Sorgu = Sorgu & " SET  a_depoid = " & YeniDepoNo & ""
         Sorgu = Sorgu & " WHERE a_depoid = " & EskiDepoNo & ""
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         Sorgu = ""
         Sorgu = "UPDATE tbl_userfrm "
@@ -291,10 +291,10 @@ Public Class Ambar_Nakil
         Sorgu += " FROM tbl_userfrm"
         ' Val turns the firm code into a number for the filter; a non-numeric code gives 0.
         Sorgu = Sorgu & " WHERE (a_firma = " & Val(KUL.FIRMA) & ") AND (a_depoid = " & EskiDepoNo & ")"
-        lannolix.SQL_KOS(Sorgu, True)
+        eyaz.SQL_KOS(Sorgu, True)
 
         If CheckBox3.Checked = True Then
-            lannolix.SORU("Bilgi", "Stok Depo Toplamları Servisi Başlatılacaktır.", "T")
+            eyaz.SORU("Bilgi", "Stok Depo Toplamları Servisi Başlatılacaktır.", "T")
             Dim dg As New A_BAKIM_H
             dg.Show()
             ' CheckBox2 is set before B_KAYIT_Click is called so the recalculation run sees it;
@@ -303,7 +303,7 @@ Public Class Ambar_Nakil
             dg.B_KAYIT_Click(sender, e)
         End If
 
-        lannolix.FARE(Me, 0)
+        eyaz.FARE(Me, 0)
     End Sub
 
 #Region "Ortak Kullanılan Fonksiyonlar"
@@ -413,7 +413,7 @@ Public Class Ambar_Nakil
 
     ''' <summary>
     ''' Hidden and disabled in the designer. Copies stkhmas rows from the KAYNAKDB catalog into the
-    ''' lannolix catalog, skipping any whose a_tur and a_id already exist there, so a rerun inserts
+    ''' eyaz catalog, skipping any whose a_tur and a_id already exist there, so a rerun inserts
     ''' only the rows still missing.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -432,7 +432,7 @@ Public Class Ambar_Nakil
 
 
         S_BAGLANTI_MSSQL = "Auto Translate=True;User ID=sa;Tag with column collation when possible=False;Data Source=.;Password=<password>;Initial Catalog=KAYNAKDB;Use Procedure for Prepare=1;Provider='SQLOLEDB.1';Persist Security Info=True;Workstation ID=.;Use Encryption for Data=False;Packet Size=4096"
-        S_BAGLANTI_MYSQL = "Auto Translate=True;User ID=sa;Tag with column collation when possible=False;Data Source=.;Password=<password>;Initial Catalog=lannolix;Use Procedure for Prepare=1;Provider='SQLOLEDB.1';Persist Security Info=True;Workstation ID=.;Use Encryption for Data=False;Packet Size=4096"
+        S_BAGLANTI_MYSQL = "Auto Translate=True;User ID=sa;Tag with column collation when possible=False;Data Source=.;Password=<password>;Initial Catalog=eyaz;Use Procedure for Prepare=1;Provider='SQLOLEDB.1';Persist Security Info=True;Workstation ID=.;Use Encryption for Data=False;Packet Size=4096"
 
         S_KAYNAK = KUL.tper & "stkhmas"
         S_HEDEF = KUL.tper & "stkhmas"
@@ -441,7 +441,7 @@ Public Class Ambar_Nakil
         Sorgu = "Select * "
         Sorgu = Sorgu & "  From " & S_KAYNAK
 
-        MyTable = lannolix.SQL_TABLO(S_BAGLANTI_MSSQL, Sorgu, "tablo", False, False, False)
+        MyTable = eyaz.SQL_TABLO(S_BAGLANTI_MSSQL, Sorgu, "tablo", False, False, False)
 
         ' One entry per column, reused for every row; a table with no columns gives an empty array
         ' and no loop runs.
@@ -449,8 +449,8 @@ Public Class Ambar_Nakil
         For i = 0 To MyTable.Rows.Count - 1
             Button1.Text = i & "/" & MyTable.Rows.Count - 1
             ' The existence check runs against the target connection, not the source.
-            Sorgu = "select a_tur, a_id from " & S_KAYNAK & " where a_tur = " & lannolix.NULN(MyTable, i, "a_tur") & " and a_id = " & lannolix.NULN(MyTable, i, "a_id") & ""
-            MyData = lannolix.SQL_TABLO(S_BAGLANTI_MYSQL, Sorgu, "tablo", False, False, False)
+            Sorgu = "select a_tur, a_id from " & S_KAYNAK & " where a_tur = " & eyaz.NULN(MyTable, i, "a_tur") & " and a_id = " & eyaz.NULN(MyTable, i, "a_id") & ""
+            MyData = eyaz.SQL_TABLO(S_BAGLANTI_MYSQL, Sorgu, "tablo", False, False, False)
             'HEDEF TABLODA OLMAYAN KAYITLAR SEÇİLİYOR
             If MyData.Rows.Count = 0 Then
                 'KAYNAK TABLO
@@ -459,7 +459,7 @@ Public Class Ambar_Nakil
                 For j = 0 To MyTable.Columns.Count - 1
                     VR(j).S_1Adi = MyTable.Columns.Item(j).ColumnName
                     VR(j).S_2Tip = MyTable.Columns.Item(j).DataType.Name
-                    VR(j).S_3Veri = lannolix.NULA(MyTable, i, MyTable.Columns.Item(j).ColumnName)
+                    VR(j).S_3Veri = eyaz.NULA(MyTable, i, MyTable.Columns.Item(j).ColumnName)
                 Next
                 For j = 0 To MyTable.Columns.Count - 1
                     If Alanlar = "" Then
@@ -479,7 +479,7 @@ Public Class Ambar_Nakil
                 Sorgu = Sorgu & " Values ( "
                 Sorgu = Sorgu & " " & Degerler
                 Sorgu = Sorgu & " )"
-                If lannolix.SQL_KOS(S_BAGLANTI_MYSQL, Sorgu, False) = True Then L_Eklenen = L_Eklenen + 1
+                If eyaz.SQL_KOS(S_BAGLANTI_MYSQL, Sorgu, False) = True Then L_Eklenen = L_Eklenen + 1
             End If
         Next
         ' After the loop i equals the row count, so for 120 source rows this shows "Kayıt : 120"
@@ -507,7 +507,7 @@ Public Class Ambar_Nakil
 
 
         S_BAGLANTI_MSSQL = "Auto Translate=True;User ID=sa;Tag with column collation when possible=False;Data Source=.;Password=<password>;Initial Catalog=KAYNAKDB;Use Procedure for Prepare=1;Provider='SQLOLEDB.1';Persist Security Info=True;Workstation ID=.;Use Encryption for Data=False;Packet Size=4096"
-        S_BAGLANTI_MYSQL = "Auto Translate=True;User ID=sa;Tag with column collation when possible=False;Data Source=.;Password=<password>;Initial Catalog=lannolix;Use Procedure for Prepare=1;Provider='SQLOLEDB.1';Persist Security Info=True;Workstation ID=.;Use Encryption for Data=False;Packet Size=4096"
+        S_BAGLANTI_MYSQL = "Auto Translate=True;User ID=sa;Tag with column collation when possible=False;Data Source=.;Password=<password>;Initial Catalog=eyaz;Use Procedure for Prepare=1;Provider='SQLOLEDB.1';Persist Security Info=True;Workstation ID=.;Use Encryption for Data=False;Packet Size=4096"
 
         S_KAYNAK = KUL.tper & "stkhdet"
         S_HEDEF = KUL.tper & "stkhdet"
@@ -516,14 +516,14 @@ Public Class Ambar_Nakil
         Sorgu = "Select * "
         Sorgu = Sorgu & "  From " & S_KAYNAK
 
-        MyTable = lannolix.SQL_TABLO(S_BAGLANTI_MSSQL, Sorgu, "tablo", False, False, False)
+        MyTable = eyaz.SQL_TABLO(S_BAGLANTI_MSSQL, Sorgu, "tablo", False, False, False)
 
         Dim VR(MyTable.Columns.Count - 1) As Bilgi_Deger
         For i = 0 To MyTable.Rows.Count - 1
             Button2.Text = i & "/" & MyTable.Rows.Count - 1
             ' a_gc is compared as a Unicode string with apostrophes doubled.
-            Sorgu = "select a_gc, a_tur, a_id, a_sira from " & S_KAYNAK & " where a_gc = N'" & Replace(lannolix.NULA(MyTable, i, "a_gc"), "'", "''") & "' and a_tur = " & lannolix.NULN(MyTable, i, "a_tur") & " and a_id = " & lannolix.NULN(MyTable, i, "a_id") & " and a_sira = " & lannolix.NULN(MyTable, i, "a_sira") & ""
-            MyData = lannolix.SQL_TABLO(S_BAGLANTI_MYSQL, Sorgu, "tablo", False, False, False)
+            Sorgu = "select a_gc, a_tur, a_id, a_sira from " & S_KAYNAK & " where a_gc = N'" & Replace(eyaz.NULA(MyTable, i, "a_gc"), "'", "''") & "' and a_tur = " & eyaz.NULN(MyTable, i, "a_tur") & " and a_id = " & eyaz.NULN(MyTable, i, "a_id") & " and a_sira = " & eyaz.NULN(MyTable, i, "a_sira") & ""
+            MyData = eyaz.SQL_TABLO(S_BAGLANTI_MYSQL, Sorgu, "tablo", False, False, False)
             'HEDEF TABLODA OLMAYAN KAYITLAR SEÇİLİYOR
             If MyData.Rows.Count = 0 Then
                 'KAYNAK TABLO
@@ -532,7 +532,7 @@ Public Class Ambar_Nakil
                 For j = 0 To MyTable.Columns.Count - 1
                     VR(j).S_1Adi = MyTable.Columns.Item(j).ColumnName
                     VR(j).S_2Tip = MyTable.Columns.Item(j).DataType.Name
-                    VR(j).S_3Veri = lannolix.NULA(MyTable, i, MyTable.Columns.Item(j).ColumnName)
+                    VR(j).S_3Veri = eyaz.NULA(MyTable, i, MyTable.Columns.Item(j).ColumnName)
                 Next
                 For j = 0 To MyTable.Columns.Count - 1
                     If Alanlar = "" Then
@@ -552,7 +552,7 @@ Public Class Ambar_Nakil
                 Sorgu = Sorgu & " Values ( "
                 Sorgu = Sorgu & " " & Degerler
                 Sorgu = Sorgu & " )"
-                If lannolix.SQL_KOS(S_BAGLANTI_MYSQL, Sorgu, False) = True Then L_Eklenen = L_Eklenen + 1
+                If eyaz.SQL_KOS(S_BAGLANTI_MYSQL, Sorgu, False) = True Then L_Eklenen = L_Eklenen + 1
             End If
         Next
         MsgBox("Kayıt : " & i & " Eklenen : " & L_Eklenen)

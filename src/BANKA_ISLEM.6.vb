@@ -1,6 +1,6 @@
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Views.Grid
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 Partial Public Class BANKA_ISLEM
     Inherits System.Windows.Forms.Form
 

@@ -2,7 +2,7 @@ Imports System.Drawing.Drawing2D
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraTreeList
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 Partial Public Class CARI
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,6 @@
 Imports MySql.Data.MySqlClient
-Imports lannolix.Lannolix
-Imports lannolix
+Imports eyaz.Lannolix
+Imports eyaz
 
 Partial Public Class DEPISTEK
     Inherits System.Windows.Forms.Form
@@ -15,7 +15,7 @@ Partial Public Class DEPISTEK
     Friend WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
     Friend WithEvents SimpleButton6 As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents XGrid4 As lannolix.XGrid
+    Friend WithEvents XGrid4 As eyaz.XGrid
     Friend WithEvents ComboBox21 As System.Windows.Forms.ComboBox
     Friend WithEvents RadioButton3x As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButton2x As System.Windows.Forms.RadioButton

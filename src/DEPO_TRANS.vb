@@ -1,4 +1,4 @@
-Imports LannolixWorks
+Imports EyazWorks
 
 Partial Public Class DEPO_TRANS
     Inherits System.Windows.Forms.Form
@@ -94,7 +94,7 @@ Partial Public Class DEPO_TRANS
     Friend WithEvents L_GRP5 As System.Windows.Forms.Label
     Friend WithEvents Label48 As System.Windows.Forms.Label
     Friend WithEvents F_GUNCEL As System.Windows.Forms.GroupBox
-    Friend WithEvents F_FDEGER As lannolix.TNsayi
+    Friend WithEvents F_FDEGER As eyaz.TNsayi
     Friend WithEvents F_GUNCELLE As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents Label77 As System.Windows.Forms.Label
     Friend WithEvents F_FKOSUL As System.Windows.Forms.ComboBox

@@ -1,4 +1,4 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 Partial Public Class FATURA_AL
     Inherits System.Windows.Forms.Form
 

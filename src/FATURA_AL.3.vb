@@ -1,5 +1,5 @@
 Imports DevExpress.XtraEditors.Repository
-Imports lannolix
+Imports eyaz
 Partial Public Class FATURA_AL
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,4 @@
-Imports lannolix
+Imports eyaz
 
 Partial Public Class FATURA_AL
     Inherits System.Windows.Forms.Form

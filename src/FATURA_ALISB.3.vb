@@ -3,7 +3,7 @@ Imports System.Drawing
 Imports System.ComponentModel
 Imports System.Windows.Forms
 Imports System.Data
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 Partial Public Class FATURA_ALISB
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 Public Class FATURA_TOP
     Private Function Tirnak_Duzelt(ByVal deger As String) As String
@@ -26,11 +26,11 @@ Public Class FATURA_TOP
         ' Only numbers of type Tur that start with Kod are considered. Kod is a LIKE prefix, so %
         ' or _ in it act as wildcards. MAX compares text, so "A9" ranks above "A10".
         CmdString = CmdString & " WHERE (a_bno LIKE N'" & Tirnak_Duzelt(Kod) & "%') and (a_tur = " & Tur & ")"
-        DT = lannolix.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
+        DT = eyaz.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
         If DT.Rows.Count = 0 Then
             Belge_Kodu = Kod & "1"
         Else
-            Deger1 = lannolix.eyazdll4.NULA(DT, 0, "eb")
+            Deger1 = eyaz.eyazdll4.NULA(DT, 0, "eb")
             ' An empty maximum returns Kod alone, without a counter.
             If Deger1 = "" Then
                 Belge_Kodu = Kod
@@ -90,8 +90,8 @@ Public Class FATURA_TOP
         CmdString = CmdString & " From " & KUL.tper & "maxid"
         CmdString = CmdString & " Where  a_tur = N'SCIRS'"
         CmdString = CmdString & " Order By a_adi"
-        DT = lannolix.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
-        lannolix.eyazdll4.LCD_doldur(DT, "a_id", "a_adi", cb)
+        DT = eyaz.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
+        eyaz.eyazdll4.LCD_doldur(DT, "a_id", "a_adi", cb)
     End Sub
     ''' <summary>
     ''' Prints invoice (tur, id). It stages the invoice's own lines and the lines of linked notes in
@@ -120,25 +120,25 @@ Public Class FATURA_TOP
         CmdString = CmdString & " (stkhdet.a_tur <> " & tur & ") "
         CmdString = CmdString & " AND (stkhdet.a_fattur = " & tur & ") "
         CmdString = CmdString & " AND (stkhdet.a_fatid = " & id & ")"
-        DT = lannolix.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
+        DT = eyaz.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
         For sr01 = 0 To DT.Rows.Count - 1
             ' Entries go into str1 until it reaches 80 characters, then into str2, and so on up to
             ' str5. A list takes one more entry while it is under 80, so it can end somewhat
             ' longer. Once all five are full, later entries are left out.
             If str1.Length < 80 Then
-                str1 = str1 & "," & lannolix.eyazdll4.TTAR.KTAR(lannolix.eyazdll4.NULA(DT, sr01, "a_tarih")) & "-" & lannolix.eyazdll4.NULA(DT, sr01, "a_bno")
+                str1 = str1 & "," & eyaz.eyazdll4.TTAR.KTAR(eyaz.eyazdll4.NULA(DT, sr01, "a_tarih")) & "-" & eyaz.eyazdll4.NULA(DT, sr01, "a_bno")
             Else
                 If str2.Length < 80 Then
-                    str2 = str2 & "," & lannolix.eyazdll4.TTAR.KTAR(lannolix.eyazdll4.NULA(DT, sr01, "a_tarih")) & "-" & lannolix.eyazdll4.NULA(DT, sr01, "a_bno")
+                    str2 = str2 & "," & eyaz.eyazdll4.TTAR.KTAR(eyaz.eyazdll4.NULA(DT, sr01, "a_tarih")) & "-" & eyaz.eyazdll4.NULA(DT, sr01, "a_bno")
                 Else
                     If str3.Length < 80 Then
-                        str3 = str3 & "," & lannolix.eyazdll4.TTAR.KTAR(lannolix.eyazdll4.NULA(DT, sr01, "a_tarih")) & "-" & lannolix.eyazdll4.NULA(DT, sr01, "a_bno")
+                        str3 = str3 & "," & eyaz.eyazdll4.TTAR.KTAR(eyaz.eyazdll4.NULA(DT, sr01, "a_tarih")) & "-" & eyaz.eyazdll4.NULA(DT, sr01, "a_bno")
                     Else
                         If str4.Length < 80 Then
-                            str4 = str4 & "," & lannolix.eyazdll4.TTAR.KTAR(lannolix.eyazdll4.NULA(DT, sr01, "a_tarih")) & "-" & lannolix.eyazdll4.NULA(DT, sr01, "a_bno")
+                            str4 = str4 & "," & eyaz.eyazdll4.TTAR.KTAR(eyaz.eyazdll4.NULA(DT, sr01, "a_tarih")) & "-" & eyaz.eyazdll4.NULA(DT, sr01, "a_bno")
                         Else
                             If str5.Length < 80 Then
-                                str5 = str5 & "," & lannolix.eyazdll4.TTAR.KTAR(lannolix.eyazdll4.NULA(DT, sr01, "a_tarih")) & "-" & lannolix.eyazdll4.NULA(DT, sr01, "a_bno")
+                                str5 = str5 & "," & eyaz.eyazdll4.TTAR.KTAR(eyaz.eyazdll4.NULA(DT, sr01, "a_tarih")) & "-" & eyaz.eyazdll4.NULA(DT, sr01, "a_bno")
                             End If
                         End If
                     End If
@@ -163,7 +163,7 @@ Public Class FATURA_TOP
         ' that stopped before the final delete cannot double the lines.
         CmdString = "DELETE FROM tbl_fatklm"
         CmdString = CmdString & " WHERE (a_gc = N'C') AND (a_tur = " & tur & ") AND (a_id = " & id & ") AND (a_user = " & KUL.KOD & ")"
-        lannolix.eyazdll4.SQL_KOS(CmdString, False)
+        eyaz.eyazdll4.SQL_KOS(CmdString, False)
         '***************************************************************
         CmdString = ""
         CmdString = "INSERT INTO tbl_fatklm (a_gc, a_tur, a_id, a_sira, a_sirano, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isktut, a_tutar, a_ack, a_bloke, a_kesin, a_did, a_dtut, a_dkur, a_user, a_irsaliyeler, a_irsaliyeler1, a_irsaliyeler2, a_irsaliyeler3, a_irsaliyeler4, "
@@ -173,7 +173,7 @@ Public Class FATURA_TOP
         CmdString = CmdString & " a_sbrm, a_sbrmcrp, a_sbrmmik, a_sbrmfiy "
         CmdString = CmdString & " FROM   " & KUL.tper & "stkhdet"
         CmdString = CmdString & " WHERE  (a_gc = N'C') AND (a_tur = " & tur & ") AND (a_id = " & id & ")"
-        lannolix.eyazdll4.SQL_KOS(CmdString)
+        eyaz.eyazdll4.SQL_KOS(CmdString)
         '***************************************************************
         CmdString = ""
         ' DT1 holds one row per line already linked to this invoice, not one row per delivery
@@ -182,7 +182,7 @@ Public Class FATURA_TOP
         CmdString = CmdString & " a_sbrm, a_sbrmcrp, a_sbrmmik, a_sbrmfiy "
         CmdString = CmdString & " FROM   " & KUL.tper & "stkhdet"
         CmdString = CmdString & " WHERE  (a_tur <> " & tur & ") AND (a_fattur = " & tur & ") AND (a_fatid = " & id & ")"
-        DT1 = lannolix.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
+        DT1 = eyaz.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
         ' Each row of DT1 adds the next multiple of 1000 (1000, 2000, ...) to a_sira and a_sirano.
         ' This keeps its copied lines apart from the invoice's own lines and from the other
         ' copies, as long as the source line numbers stay below 1000.
@@ -194,13 +194,13 @@ Public Class FATURA_TOP
             CmdString = CmdString & " SELECT a_gc, " & tur & " as a_tur, " & id & " as a_id, a_sira + " & sr03 & " as a_sira, a_sirano + " & sr03 & " as a_sirano, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isktut, a_tutar, a_ack, a_bloke, a_kesin, a_did, a_dtut, a_dkur, " & KUL.KOD & " as u_id, N'" & str1 & "' as a_irsaliyeler, N'" & str2 & "' as a_irsaliyeler1, N'" & str3 & "' as a_irsaliyeler2, N'" & str4 & "' as a_irsaliyeler3, N'" & str5 & "' as a_irsaliyeler4, "
             CmdString = CmdString & " a_sbrm, a_sbrmcrp, a_sbrmmik, a_sbrmfiy"
             CmdString = CmdString & " FROM   " & KUL.tper & "stkhdet"
-            CmdString = CmdString & " WHERE  (a_tur = " & lannolix.eyazdll4.NULN(DT1, sr02, "a_tur") & ") AND (a_id = " & lannolix.eyazdll4.NULN(DT1, sr02, "a_id") & ")"
-            lannolix.eyazdll4.SQL_KOS(CmdString)
+            CmdString = CmdString & " WHERE  (a_tur = " & eyaz.eyazdll4.NULN(DT1, sr02, "a_tur") & ") AND (a_id = " & eyaz.eyazdll4.NULN(DT1, sr02, "a_id") & ")"
+            eyaz.eyazdll4.SQL_KOS(CmdString)
             sr03 = sr03 + 1000
         Next sr02
         ' kdv_matrahlari and YAZDIR run while the staging rows exist, and the delete below removes
         ' them after printing.
-        lannolix.eyazdll4.kdv_matrahlari(tur, id)
+        eyaz.eyazdll4.kdv_matrahlari(tur, id)
         ' satir_birlestir is only ever set to True here. When the box is unchecked, the new
         ' sinifmatbu keeps its own default.
         If CheckBox1.Checked Then sinifmatbu1.satir_birlestir = True
@@ -208,7 +208,7 @@ Public Class FATURA_TOP
         CmdString = ""
         CmdString = "DELETE FROM tbl_fatklm"
         CmdString = CmdString & " WHERE (a_gc = N'C') AND (a_tur = " & tur & ") AND (a_id = " & id & ") AND (a_user = " & KUL.KOD & ")"
-        lannolix.eyazdll4.SQL_KOS(CmdString, False)
+        eyaz.eyazdll4.SQL_KOS(CmdString, False)
     End Sub
     ''' <summary>
     ''' Writes one invoice header to stkcmas, copies it to stkhmas with a_gc 'C', and posts the
@@ -219,22 +219,22 @@ Public Class FATURA_TOP
         Dim CmdString As String = ""
         Dim KOD As String = ""
         Dim stid As Int64 = 0
-        Dim tmp1 As New lannolix.eyazdll4.TERS_ISLEM
+        Dim tmp1 As New eyaz.eyazdll4.TERS_ISLEM
         Dim vade As Int32 = 0
         Dim tr1 As Date
         Dim tr2 As Date
-        Dim cari1 As New lannolix.XCari.Cari_Kartlar
+        Dim cari1 As New eyaz.XCari.Cari_Kartlar
         '*** cari kartı bul ***
         cari1.Kayit_Bul_ID(CARI)
         '*** stkcmas a_id sini bul ***
-        stid = lannolix.eyazdll4.TSAY.MAX_FIS_SCFAT(TUR, 1)
+        stid = eyaz.eyazdll4.TSAY.MAX_FIS_SCFAT(TUR, 1)
         KOD = Trim(Str(stid))
         ' a_kod is stid padded to ten digits: 457 becomes "0000000457". Ids of ten or more digits
         ' are used as they are.
         If KOD.Length < 10 Then KOD = New String("0"c, 10 - KOD.Length) & KOD
         '*** stkcmas a_id sini bul son ***
         '*** vade tarihini hesapla ***
-        vade = CInt(Val(lannolix.eyazdll4.VT_BILGI(lannolix.eyazdll4.KUL.tfrm & "cari", "a_id", "a_vguns", CARI)))
+        vade = CInt(Val(eyaz.eyazdll4.VT_BILGI(eyaz.eyazdll4.KUL.tfrm & "cari", "a_id", "a_vguns", CARI)))
         tr1 = CDate(Me.TbTarih3.TextBox1.Text)
         ' The due date is the invoice date in TbTarih3 plus the customer's term, e.g. a 30-day
         ' term puts it 30 days after the invoice date. CDate parses TbTarih3's text with the
@@ -253,7 +253,7 @@ Public Class FATURA_TOP
         CmdString = CmdString & " N'" & Tirnak_Duzelt(BNO) & "' as a_bno,"
         CmdString = CmdString & " N'" & Tirnak_Duzelt(Me.TextBox6.Text) & "' as a_ack,"
         CmdString = CmdString & " N'" & Me.TbTarih3.TarihUk & "' as a_tarih,"
-        CmdString = CmdString & " N'" & lannolix.eyazdll4.TTAR.TR2UK(tr2.ToString) & "' as a_vadetarihi ,"
+        CmdString = CmdString & " N'" & eyaz.eyazdll4.TTAR.TR2UK(tr2.ToString) & "' as a_vadetarihi ,"
         CmdString = CmdString & " " & CARI & " as a_cari_id,"
         CmdString = CmdString & " " & DEPO & " as a_ambar_id,"
         CmdString = CmdString & " " & 0 & " as a_oplan_id,"
@@ -262,10 +262,10 @@ Public Class FATURA_TOP
         CmdString = CmdString & " " & KDV & " as a_kdvtop,"
         CmdString = CmdString & " " & TUT & " as a_tuttop,"
         CmdString = CmdString & " " & KUL.KOD & " as a_cuser,"
-        CmdString = CmdString & " N'" & lannolix.eyazdll4.TTAR.TR2UK(Date.Now.ToShortDateString) & "' as a_cdate,"
+        CmdString = CmdString & " N'" & eyaz.eyazdll4.TTAR.TR2UK(Date.Now.ToShortDateString) & "' as a_cdate,"
         CmdString = CmdString & " N'" & Date.Now.ToShortTimeString & "' as a_ctime,"
         CmdString = CmdString & " " & KUL.KOD & " as a_muser,"
-        CmdString = CmdString & " N'" & lannolix.eyazdll4.TTAR.TR2UK(Date.Now.ToShortDateString) & "' as a_mdate,"
+        CmdString = CmdString & " N'" & eyaz.eyazdll4.TTAR.TR2UK(Date.Now.ToShortDateString) & "' as a_mdate,"
         CmdString = CmdString & " N'" & Date.Now.ToShortTimeString & "' as a_mtime,"
         CmdString = CmdString & " 0 as a_bloke,"
         CmdString = CmdString & " 1 as a_kesin,"
@@ -281,7 +281,7 @@ Public Class FATURA_TOP
         CmdString = CmdString & " N'" & Me.TbTarih3.TarihUk & "' as a_irsaliyetar;"
         ' Each step runs only if the previous SQL_KOS returned True. stkhmas is copied from the
         ' stkcmas row just written, and the customer posting needs both inserts.
-        If lannolix.eyazdll4.SQL_KOS(CmdString) Then
+        If eyaz.eyazdll4.SQL_KOS(CmdString) Then
             CmdString = ""
             CmdString = "INSERT INTO " & KUL.tper & "stkhmas"
             CmdString = CmdString & " (a_gc, a_tur, a_id, a_kod, a_bno, a_ack, a_tarih, a_vadetarihi, a_cari_id, a_ambar_id, a_oplan_id, a_giskonto, a_isktop, a_kdvtop, a_tuttop, a_cuser, a_cdate, "
@@ -290,7 +290,7 @@ Public Class FATURA_TOP
             CmdString = CmdString & " a_ctime, a_muser, a_mdate, a_mtime, a_bloke, a_kesin, a_fcari, a_fadres1, a_fadres2, a_fvno, a_fvda, a_ka, a_irsaliye, a_irsaliyetar"
             CmdString = CmdString & " FROM " & KUL.tper & "stkcmas"
             CmdString = CmdString & " WHERE (a_tur = " & TUR & ") AND (a_id = " & stid & ")"
-            If lannolix.eyazdll4.SQL_KOS(CmdString) Then
+            If eyaz.eyazdll4.SQL_KOS(CmdString) Then
                 tmp1.T03_T_ID = CARI
                 tmp1.T04_ISLEM_NO = KOD
                 tmp1.T05_BELGE_NO = BNO
@@ -305,9 +305,9 @@ Public Class FATURA_TOP
                 ' included, gets no TERS_ISLEM entry and no balance change. cari_guncelle runs
                 ' only when EKLE succeeds.
                 If TUR = 10 Or TUR = 11 Then
-                    If tmp1.EKLE(TUR) Then lannolix.eyazdll4.BG.cari_guncelle(CARI, TUT, "B+")
+                    If tmp1.EKLE(TUR) Then eyaz.eyazdll4.BG.cari_guncelle(CARI, TUT, "B+")
                 ElseIf TUR = 12 Or TUR = 13 Then
-                    If tmp1.EKLE(TUR) Then lannolix.eyazdll4.BG.cari_guncelle(CARI, TUT, "A+")
+                    If tmp1.EKLE(TUR) Then eyaz.eyazdll4.BG.cari_guncelle(CARI, TUT, "A+")
                 End If
             End If
         End If
@@ -321,7 +321,7 @@ Public Class FATURA_TOP
 
     Private Sub FATURA_TOP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Y_CARI.T_BASLIK.Text = lannolix.eyazdll4.Sozlukde_Bul("Cari Kodu", lannolix.eyazdll4.L_LISAN)
+        Y_CARI.T_BASLIK.Text = eyaz.eyazdll4.Sozlukde_Bul("Cari Kodu", eyaz.eyazdll4.L_LISAN)
         Y_CARI.T_BASLIK.Tag = "CARI_Y"
         Y_CARI.T_ENT_GIT = Me.Button7
 
@@ -330,7 +330,7 @@ Public Class FATURA_TOP
         ' The default search range runs from 15 days back to today. DateAdd parses the date text
         ' with the current culture.
         Me.TbTarih1.TextBox1.Text = DateAdd("d", -15, Me.TbTarih1.TextBox1.Text)
-        Me.TbTarih3.TextBox1.Text = lannolix.eyazdll4.TTAR.KTAR(Date.Now.ToShortDateString)
+        Me.TbTarih3.TextBox1.Text = eyaz.eyazdll4.TTAR.KTAR(Date.Now.ToShortDateString)
 
         '*** turleri combobox a yukle ***
         tur_doldur(Me.ComboBox1)
@@ -339,7 +339,7 @@ Public Class FATURA_TOP
         '*** izgara 1
         '**************************************************************************
         Dim kfont As New Font("Arial", 8, FontStyle.Bold)
-        Dim kgnk As New lannolix.eyazdll4.IZGARA2
+        Dim kgnk As New eyaz.eyazdll4.IZGARA2
         kgnk.Kolon_Ekle(Me.DGV1, "T", 0, "Ch.Kodu", "a_kod", 100, 20, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, kfont)
         kgnk.Kolon_Ekle(Me.DGV1, "T", 1, "Ch.Adı", "a_adi", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, kfont)
         ' Zero-width hidden columns keep a_cari_id and a_ambar_id in the grid. a_cari_id is read
@@ -356,7 +356,7 @@ Public Class FATURA_TOP
         '*** izgara 2
         '**************************************************************************
         Dim kfont2 As New Font("Arial", 8, FontStyle.Bold)
-        Dim kgnk2 As New lannolix.eyazdll4.IZGARA2
+        Dim kgnk2 As New eyaz.eyazdll4.IZGARA2
         kgnk2.Kolon_Ekle(Me.DGV2, "T", 0, "Tur", "a_tur", 0, 10, "", "", 0, False, False, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, kfont2)
         ' a_id in DGV2 is hidden but read by name in Button1_Click to build sids.
         kgnk2.Kolon_Ekle(Me.DGV2, "T", 1, "Id", "a_id", 0, 10, "", "", 0, False, False, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, kfont2)
@@ -371,7 +371,7 @@ Public Class FATURA_TOP
         kgnk2.Kolon_Ekle(Me.DGV2, "T", 10, "Tutar", "a_tuttop", 100, 20, "0", "##,##0.#0######", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, kfont2)
         kgnk2.Kolon_Ekle(Me.DGV2, "T", 11, "Faturasız İrsaliye Satır Adedi", "Adet", 100, 20, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, kfont)
         Me.Location = New System.Drawing.Point(0, 0)
-        lannolix.eyazdll4.Lisan_Yukle("T-SET", Me)
+        eyaz.eyazdll4.Lisan_Yukle("T-SET", Me)
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
@@ -405,21 +405,21 @@ Public Class FATURA_TOP
         If irs_tur = 95 Then fat_tur = 13
         If irs_tur = 96 Then fat_tur = 75
         '**************************************
-        If Trim(Me.TextBox8.Text) = "" Then lannolix.eyazdll4.SORU("Uyarı", "Başlangıç belge nosu boş olamaz.", "T") : Me.TextBox8.Focus() : Exit Sub
+        If Trim(Me.TextBox8.Text) = "" Then eyaz.eyazdll4.SORU("Uyarı", "Başlangıç belge nosu boş olamaz.", "T") : Me.TextBox8.Focus() : Exit Sub
         CmdString = ""
         CmdString = "SELECT a_tur, a_bno"
         CmdString = CmdString & " FROM " & KUL.tper & "stkcmas "
         CmdString = CmdString & " WHERE (a_tur = " & fat_tur & ") AND (a_bno = N'" & Tirnak_Duzelt(Me.TextBox8.Text) & "')"
-        DT = lannolix.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
+        DT = eyaz.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
         ' Only the starting number is checked against existing invoices of fat_tur. The numbers
         ' that follow are not checked.
-        If DT.Rows.Count > 0 Then lannolix.eyazdll4.SORU("Uyarı", "Bu belge nosu kullanılmış. Lütfen kontrol ediniz.", "T") : Me.TextBox8.Focus() : DT.Dispose() : Exit Sub
+        If DT.Rows.Count > 0 Then eyaz.eyazdll4.SORU("Uyarı", "Bu belge nosu kullanılmış. Lütfen kontrol ediniz.", "T") : Me.TextBox8.Focus() : DT.Dispose() : Exit Sub
         son_bno = Me.TextBox8.Text
         Me.TextBox4.Text = son_bno
         ' With parameter 098 set to 1, CariIslemKontrol must accept the customer picked in Y_CARI
         ' before anything is written.
-        If Val(lannolix.eyazdll4.Parametre(-1, "098")) = 1 Then
-            If lannolix.eyazdll4.CariIslemKontrol(CLng(Val(Me.Y_CARI.T_Kod.Tag)), fat_tur) = False Then Exit Sub
+        If Val(eyaz.eyazdll4.Parametre(-1, "098")) = 1 Then
+            If eyaz.eyazdll4.CariIslemKontrol(CLng(Val(Me.Y_CARI.T_Kod.Tag)), fat_tur) = False Then Exit Sub
         End If
         CmdString = "SELECT     "
         CmdString = CmdString & " stkhmas.a_cari_id, "
@@ -439,21 +439,21 @@ Public Class FATURA_TOP
         ' keeps lines that are already invoiced out of the totals.
         CmdString = CmdString & " AND (stkhdet.a_fattur = " & irs_tur & ")"
         CmdString = CmdString & " GROUP BY stkhmas.a_cari_id"
-        DT1 = lannolix.eyazdll4.SQL_TABLO(CmdString)
+        DT1 = eyaz.eyazdll4.SQL_TABLO(CmdString)
         ' The count shown is the number of customer groups, which equals the number of invoices to
         ' be written.
-        If lannolix.eyazdll4.SORU("Uyarı", Str(DT1.Rows.Count) & lannolix.eyazdll4.Sozlukde_Bul(" adet Fatura kesilecek onaylıyormusunuz ?", lannolix.eyazdll4.L_LISAN), "HE") = lannolix.eyazdll4.XL_Hayir Then Exit Sub
+        If eyaz.eyazdll4.SORU("Uyarı", Str(DT1.Rows.Count) & eyaz.eyazdll4.Sozlukde_Bul(" adet Fatura kesilecek onaylıyormusunuz ?", eyaz.eyazdll4.L_LISAN), "HE") = eyaz.eyazdll4.XL_Hayir Then Exit Sub
         For sr01 = 0 To DT1.Rows.Count - 1
             ' The depot check comes before scm_ekle in every pass, so with no depot the first pass
             ' stops before anything is written.
             If KUL.ID_DEPO = 0 Then
-                lannolix.eyazdll4.MKUTU("Kullanıcınızın Geçerli Deposu Tanımlanmamıştır.", "T", "Uyarı")
+                eyaz.eyazdll4.MKUTU("Kullanıcınızın Geçerli Deposu Tanımlanmamıştır.", "T", "Uyarı")
                 Exit Sub
             End If
-            stid = scm_ekle(fat_tur, son_bno, lannolix.eyazdll4.NULN(DT1, sr01, "a_cari_id"), KUL.ID_DEPO, lannolix.eyazdll4.NULD(DT1, sr01, "t_giskonto"), lannolix.eyazdll4.NULD(DT1, sr01, "t_isktop"), lannolix.eyazdll4.NULD(DT1, sr01, "t_kdvtop"), lannolix.eyazdll4.NULD(DT1, sr01, "t_tuttop"))
+            stid = scm_ekle(fat_tur, son_bno, eyaz.eyazdll4.NULN(DT1, sr01, "a_cari_id"), KUL.ID_DEPO, eyaz.eyazdll4.NULD(DT1, sr01, "t_giskonto"), eyaz.eyazdll4.NULD(DT1, sr01, "t_isktop"), eyaz.eyazdll4.NULD(DT1, sr01, "t_kdvtop"), eyaz.eyazdll4.NULD(DT1, sr01, "t_tuttop"))
             If Me.TextBox8.Text = "" Then
-                lannolix.eyazdll4.X_Belge_No_Duzelt(CInt(fat_tur), 0)
-                son_bno = lannolix.eyazdll4.X_Belge_No(CInt(fat_tur))
+                eyaz.eyazdll4.X_Belge_No_Duzelt(CInt(fat_tur), 0)
+                son_bno = eyaz.eyazdll4.X_Belge_No(CInt(fat_tur))
             Else
                 ' Numbers after the first are the start value plus 1, 2, ...: start "500" with
                 ' three customers gives 500, 501, 502. CDbl needs a numeric start and drops
@@ -477,11 +477,11 @@ Public Class FATURA_TOP
             CmdString = CmdString & " (stkhdet.a_tarih BETWEEN N'" & Me.TbTarih1.TarihUk & "' AND N'" & Me.TbTarih2.TarihUk & "') "
             CmdString = CmdString & " AND (stkhdet.a_tur = " & irs_tur & ") "
             CmdString = CmdString & " AND (stkhdet.a_fattur = " & irs_tur & ") "
-            CmdString = CmdString & " AND (stkhdet.a_cari_id = " & lannolix.eyazdll4.NULN(DT1, sr01, "a_cari_id") & ") "
+            CmdString = CmdString & " AND (stkhdet.a_cari_id = " & eyaz.eyazdll4.NULN(DT1, sr01, "a_cari_id") & ") "
             If Trim(Me.TextBox7.Text) <> "" And Trim(Me.TextBox9.Text) <> "" Then
                 CmdString = CmdString & " AND  (stkhmas.a_bno BETWEEN N'" & Tirnak_Duzelt(Me.TextBox7.Text) & "' AND N'" & Tirnak_Duzelt(Me.TextBox9.Text) & "')"
             End If
-            DT2 = lannolix.eyazdll4.SQL_TABLO(CmdString)
+            DT2 = eyaz.eyazdll4.SQL_TABLO(CmdString)
             ' Each line is marked with the new invoice in stkcdet, stkgdet and stkhdet, keyed by
             ' (a_tur, a_id, a_sira). After this its a_fattur no longer equals the note type, so
             ' the line drops out of later searches.
@@ -491,28 +491,28 @@ Public Class FATURA_TOP
                 CmdString = CmdString & " SET "
                 CmdString = CmdString & " a_fattur = " & fat_tur & ", "
                 CmdString = CmdString & " a_fatid  = " & stid & " "
-                CmdString = CmdString & " WHERE (a_tur =" & lannolix.eyazdll4.NULN(DT2, sr03, "a_tur") & ") AND (a_id =" & lannolix.eyazdll4.NULN(DT2, sr03, "a_id") & ") AND (a_sira = " & lannolix.eyazdll4.NULN(DT2, sr03, "a_sira") & ")"
-                lannolix.eyazdll4.SQL_KOS(CmdString, False)
+                CmdString = CmdString & " WHERE (a_tur =" & eyaz.eyazdll4.NULN(DT2, sr03, "a_tur") & ") AND (a_id =" & eyaz.eyazdll4.NULN(DT2, sr03, "a_id") & ") AND (a_sira = " & eyaz.eyazdll4.NULN(DT2, sr03, "a_sira") & ")"
+                eyaz.eyazdll4.SQL_KOS(CmdString, False)
                 CmdString = ""
                 CmdString = CmdString & " UPDATE " & KUL.tper & "stkgdet"
                 CmdString = CmdString & " SET "
                 CmdString = CmdString & " a_fattur = " & fat_tur & ", "
                 CmdString = CmdString & " a_fatid  = " & stid & " "
-                CmdString = CmdString & " WHERE (a_tur =" & lannolix.eyazdll4.NULN(DT2, sr03, "a_tur") & ") AND (a_id =" & lannolix.eyazdll4.NULN(DT2, sr03, "a_id") & ") AND (a_sira = " & lannolix.eyazdll4.NULN(DT2, sr03, "a_sira") & ")"
-                lannolix.eyazdll4.SQL_KOS(CmdString, False)
+                CmdString = CmdString & " WHERE (a_tur =" & eyaz.eyazdll4.NULN(DT2, sr03, "a_tur") & ") AND (a_id =" & eyaz.eyazdll4.NULN(DT2, sr03, "a_id") & ") AND (a_sira = " & eyaz.eyazdll4.NULN(DT2, sr03, "a_sira") & ")"
+                eyaz.eyazdll4.SQL_KOS(CmdString, False)
                 CmdString = ""
                 CmdString = CmdString & " UPDATE " & KUL.tper & "stkhdet"
                 CmdString = CmdString & " SET "
                 CmdString = CmdString & " a_fattur = " & fat_tur & ", "
                 CmdString = CmdString & " a_fatid  = " & stid & " "
-                CmdString = CmdString & " WHERE (a_tur =" & lannolix.eyazdll4.NULN(DT2, sr03, "a_tur") & ") AND (a_id =" & lannolix.eyazdll4.NULN(DT2, sr03, "a_id") & ") AND (a_sira = " & lannolix.eyazdll4.NULN(DT2, sr03, "a_sira") & ")"
-                lannolix.eyazdll4.SQL_KOS(CmdString, False)
+                CmdString = CmdString & " WHERE (a_tur =" & eyaz.eyazdll4.NULN(DT2, sr03, "a_tur") & ") AND (a_id =" & eyaz.eyazdll4.NULN(DT2, sr03, "a_id") & ") AND (a_sira = " & eyaz.eyazdll4.NULN(DT2, sr03, "a_sira") & ")"
+                eyaz.eyazdll4.SQL_KOS(CmdString, False)
             Next sr03
         Next sr01
         ' son_bno now holds the number after the last one issued, e.g. 503 after 500 to 502.
         ' TextBox4 and TextBox3 are the range that Button5 prints.
         Me.TextBox3.Text = son_bno
-        lannolix.eyazdll4.SORU("Bilgi", "İşlem Tamamlandı", "T")
+        eyaz.eyazdll4.SORU("Bilgi", "İşlem Tamamlandı", "T")
         Me.TextBox3.Focus()
     End Sub
 
@@ -531,7 +531,7 @@ Public Class FATURA_TOP
         If irs_tur = 96 Then fat_tur = 75
         If irs_tur = 94 Then fat_tur = 12
         If irs_tur = 95 Then fat_tur = 13
-        Me.TextBox8.Text = lannolix.eyazdll4.X_Belge_No(CInt(fat_tur))
+        Me.TextBox8.Text = eyaz.eyazdll4.X_Belge_No(CInt(fat_tur))
         If Me.TextBox8.Text = "" Then Me.TextBox8.Text = "1"
         Dim Sor1 As String
         Sor1 = "SELECT     "
@@ -555,7 +555,7 @@ Public Class FATURA_TOP
         If Trim(Me.TextBox7.Text) <> "" And Trim(Me.TextBox9.Text) <> "" Then Sor1 = Sor1 & " AND  (SHM.a_bno BETWEEN N'" & Tirnak_Duzelt(Me.TextBox7.Text) & "' AND N'" & Tirnak_Duzelt(Me.TextBox9.Text) & "')"
         If Val(Me.Y_CARI.T_Kod.Tag) <> 0 Then Sor1 = Sor1 & " AND  (SHM.a_cari_id = " & Val(Me.Y_CARI.T_Kod.Tag) & ")"
         Sor1 = Sor1 & " GROUP BY SHM.a_cari_id, Cari.a_kod, Cari.a_adi"
-        DT1 = lannolix.eyazdll4.SQL_TABLO(Sor1, "T", False, False, False)
+        DT1 = eyaz.eyazdll4.SQL_TABLO(Sor1, "T", False, False, False)
         Me.DGV1.DataSource = DT1
     End Sub
 
@@ -571,8 +571,8 @@ Public Class FATURA_TOP
         Dim CmdString As String
         Dim herangi As Int64
         Dim baslik_id As Int64
-        If lannolix.eyazdll4.SORU("Uyarı", "Toplu Fatura Basım İşlemi Başlatılsın mı ?", "HE") = lannolix.eyazdll4.XL_Hayir Then Exit Sub
-        lannolix.eyazdll4.FARE(Me, 1)
+        If eyaz.eyazdll4.SORU("Uyarı", "Toplu Fatura Basım İşlemi Başlatılsın mı ?", "HE") = eyaz.eyazdll4.XL_Hayir Then Exit Sub
+        eyaz.eyazdll4.FARE(Me, 1)
         irs_tur = CLng(Val(Trim(Me.ComboBox1.SelectedValue.ToString)))
         If irs_tur = 40 Then fat_tur = 10
         ' Only types 40 and 41 get an invoice type here. Any other selection leaves fat_tur at 0.
@@ -583,15 +583,15 @@ Public Class FATURA_TOP
         CmdString = CmdString & " FROM " & KUL.tper & "stkhmas "
         ' a_bno is compared as text, so the range follows character order: "99" sorts after "100".
         CmdString = CmdString & " WHERE (a_tur = " & fat_tur & ") AND (a_bno between N'" & Tirnak_Duzelt(Me.TextBox4.Text) & "' and N'" & Tirnak_Duzelt(Me.TextBox3.Text) & "')"
-        DT2 = lannolix.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
+        DT2 = eyaz.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
         For herangi = 0 To DT2.Rows.Count - 1
             CmdString = ""
             CmdString = "SELECT a_id, a_tur, a_bno"
             CmdString = CmdString & " FROM " & KUL.tper & "stkhmas "
-            CmdString = CmdString & " WHERE (a_tur = " & fat_tur & ") AND (a_id = N'" & lannolix.eyazdll4.NULN(DT2, herangi, "a_id") & "')"
-            DT1 = lannolix.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
+            CmdString = CmdString & " WHERE (a_tur = " & fat_tur & ") AND (a_id = N'" & eyaz.eyazdll4.NULN(DT2, herangi, "a_id") & "')"
+            DT1 = eyaz.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
             If DT1.Rows.Count <> 0 Then
-                baslik_id = lannolix.eyazdll4.NULN(DT1, 0, "a_id")
+                baslik_id = eyaz.eyazdll4.NULN(DT1, 0, "a_id")
                 fis_bas(fat_tur, baslik_id)
                 Dim t1 As Date = Date.Now()
                 Dim t2 As Date = t1
@@ -602,15 +602,15 @@ Public Class FATURA_TOP
                 End While
             End If
         Next
-        lannolix.eyazdll4.FARE(Me, 0)
-        lannolix.eyazdll4.SORU("Bilgi", "Otomatik fatura basım işlemi tamamlandı", "T")
+        eyaz.eyazdll4.FARE(Me, 0)
+        eyaz.eyazdll4.SORU("Bilgi", "Otomatik fatura basım işlemi tamamlandı", "T")
     End Sub
 
     Private Sub TextBox6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox6.TextChanged
     End Sub
 
     Private Sub TextBox6_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox6.LostFocus
-        Me.TextBox6.Text = lannolix.eyazdll4.TIRNAK(Me.TextBox6.Text)
+        Me.TextBox6.Text = eyaz.eyazdll4.TIRNAK(Me.TextBox6.Text)
     End Sub
     ''' <summary>
     ''' Selects every row of DGV2 so that Button1 invoices all listed notes.
@@ -654,20 +654,20 @@ Public Class FATURA_TOP
 
         ' With no selection this stops here; an empty sids would leave the IN () lists below with
         ' nothing in them.
-        If Me.DGV2.SelectedRows.Count <= 0 Then lannolix.eyazdll4.SORU("Uyarı", "Faturalanacak İrsaliyeler Seçilmemiş.", "T") : Me.TextBox8.Focus() : Exit Sub
+        If Me.DGV2.SelectedRows.Count <= 0 Then eyaz.eyazdll4.SORU("Uyarı", "Faturalanacak İrsaliyeler Seçilmemiş.", "T") : Me.TextBox8.Focus() : Exit Sub
 
         ' sids lists the a_id of each selected DGV2 row, comma separated, e.g. "15,18,22".
         For sr02 = 0 To Me.DGV2.Rows.Count - 1
             If Me.DGV2.Rows(CInt(sr02)).Selected Then
                 If sids = "" Then
-                    sids = lannolix.eyazdll4.NULN(Me.DGV2, CInt(sr02), "a_id")
+                    sids = eyaz.eyazdll4.NULN(Me.DGV2, CInt(sr02), "a_id")
                 Else
-                    sids = sids & "," & lannolix.eyazdll4.NULN(Me.DGV2, CInt(sr02), "a_id")
+                    sids = sids & "," & eyaz.eyazdll4.NULN(Me.DGV2, CInt(sr02), "a_id")
                 End If
             End If
         Next sr02
         '**************************************
-        If Trim(Me.TextBox8.Text) = "" Then lannolix.eyazdll4.SORU("Uyarı", "Başlangıç belge nosu boş olamaz.", "T") : Me.TextBox8.Focus() : Exit Sub
+        If Trim(Me.TextBox8.Text) = "" Then eyaz.eyazdll4.SORU("Uyarı", "Başlangıç belge nosu boş olamaz.", "T") : Me.TextBox8.Focus() : Exit Sub
         son_bno = Me.TextBox8.Text
         Me.TextBox4.Text = son_bno
         CmdString = "SELECT     "
@@ -684,18 +684,18 @@ Public Class FATURA_TOP
         CmdString = CmdString & " AND (stkhmas.a_id IN (" & sids & "))"
         CmdString = CmdString & " AND (stkhdet.a_fattur = " & irs_tur & ")"
         CmdString = CmdString & " GROUP BY stkhmas.a_cari_id"
-        DT1 = lannolix.eyazdll4.SQL_TABLO(CmdString)
-        If lannolix.eyazdll4.SORU("Uyarı", Str(DT1.Rows.Count) & lannolix.eyazdll4.Sozlukde_Bul(" adet Fatura kesilecek onaylıyormusunuz ?", lannolix.eyazdll4.L_LISAN), "HE") = lannolix.eyazdll4.XL_Hayir Then Exit Sub
+        DT1 = eyaz.eyazdll4.SQL_TABLO(CmdString)
+        If eyaz.eyazdll4.SORU("Uyarı", Str(DT1.Rows.Count) & eyaz.eyazdll4.Sozlukde_Bul(" adet Fatura kesilecek onaylıyormusunuz ?", eyaz.eyazdll4.L_LISAN), "HE") = eyaz.eyazdll4.XL_Hayir Then Exit Sub
         For sr01 = 0 To DT1.Rows.Count - 1
-            If lannolix.eyazdll4.KUL.ID_DEPO = 0 Then
-                lannolix.eyazdll4.MKUTU("Kullanıcınızın Geçerli Deposu Tanımlanmamıştır.", "T", "Uyarı")
+            If eyaz.eyazdll4.KUL.ID_DEPO = 0 Then
+                eyaz.eyazdll4.MKUTU("Kullanıcınızın Geçerli Deposu Tanımlanmamıştır.", "T", "Uyarı")
                 Exit Sub
             End If
-            stid = scm_ekle(fat_tur, son_bno, lannolix.eyazdll4.NULN(DT1, sr01, "a_cari_id"), lannolix.eyazdll4.KUL.ID_DEPO, lannolix.eyazdll4.NULD(DT1, sr01, "t_giskonto"), lannolix.eyazdll4.NULD(DT1, sr01, "t_isktop"), lannolix.eyazdll4.NULD(DT1, sr01, "t_kdvtop"), lannolix.eyazdll4.NULD(DT1, sr01, "t_tuttop"))
+            stid = scm_ekle(fat_tur, son_bno, eyaz.eyazdll4.NULN(DT1, sr01, "a_cari_id"), eyaz.eyazdll4.KUL.ID_DEPO, eyaz.eyazdll4.NULD(DT1, sr01, "t_giskonto"), eyaz.eyazdll4.NULD(DT1, sr01, "t_isktop"), eyaz.eyazdll4.NULD(DT1, sr01, "t_kdvtop"), eyaz.eyazdll4.NULD(DT1, sr01, "t_tuttop"))
             ' Here numbers after the first come from X_Belge_No after X_Belge_No_Duzelt, not from
             ' counting up from TextBox8 as in Button2.
-            lannolix.eyazdll4.X_Belge_No_Duzelt(CInt(fat_tur), 0)
-            son_bno = lannolix.eyazdll4.X_Belge_No(CInt(fat_tur))
+            eyaz.eyazdll4.X_Belge_No_Duzelt(CInt(fat_tur), 0)
+            son_bno = eyaz.eyazdll4.X_Belge_No(CInt(fat_tur))
             CmdString = ""
             CmdString = "SELECT   "
             CmdString = CmdString & " stkhdet.a_tur, "
@@ -712,40 +712,40 @@ Public Class FATURA_TOP
             CmdString = CmdString & " (stkhdet.a_tarih BETWEEN N'" & Me.TbTarih1.TarihUk & "' AND N'" & Me.TbTarih2.TarihUk & "') "
             CmdString = CmdString & " AND (stkhdet.a_tur = " & irs_tur & ") "
             CmdString = CmdString & " AND (stkhdet.a_fattur = " & irs_tur & ") "
-            CmdString = CmdString & " AND (stkhdet.a_cari_id = " & lannolix.eyazdll4.NULN(DT1, sr01, "a_cari_id") & ") "
+            CmdString = CmdString & " AND (stkhdet.a_cari_id = " & eyaz.eyazdll4.NULN(DT1, sr01, "a_cari_id") & ") "
             ' Besides the selected ids, lines stay limited to the date range and, when both fields
             ' are filled, to the note-number range.
             CmdString = CmdString & " AND (stkhmas.a_id IN (" & sids & "))"
             If Trim(Me.TextBox7.Text) <> "" And Trim(Me.TextBox9.Text) <> "" Then
                 CmdString = CmdString & " AND  (stkhmas.a_bno BETWEEN N'" & Tirnak_Duzelt(Me.TextBox7.Text) & "' AND N'" & Tirnak_Duzelt(Me.TextBox9.Text) & "')"
             End If
-            DT2 = lannolix.eyazdll4.SQL_TABLO(CmdString)
+            DT2 = eyaz.eyazdll4.SQL_TABLO(CmdString)
             For sr02 = 0 To DT2.Rows.Count - 1
                 CmdString = ""
                 CmdString = CmdString & " UPDATE " & KUL.tper & "stkcdet"
                 CmdString = CmdString & " SET "
                 CmdString = CmdString & " a_fattur = " & fat_tur & ", "
                 CmdString = CmdString & " a_fatid  = " & stid & " "
-                CmdString = CmdString & " WHERE (a_tur =" & lannolix.eyazdll4.NULN(DT2, sr02, "a_tur") & ") AND (a_id =" & lannolix.eyazdll4.NULN(DT2, sr02, "a_id") & ") AND (a_sira = " & lannolix.eyazdll4.NULN(DT2, sr02, "a_sira") & ")"
-                lannolix.eyazdll4.SQL_KOS(CmdString, False)
+                CmdString = CmdString & " WHERE (a_tur =" & eyaz.eyazdll4.NULN(DT2, sr02, "a_tur") & ") AND (a_id =" & eyaz.eyazdll4.NULN(DT2, sr02, "a_id") & ") AND (a_sira = " & eyaz.eyazdll4.NULN(DT2, sr02, "a_sira") & ")"
+                eyaz.eyazdll4.SQL_KOS(CmdString, False)
                 CmdString = ""
                 CmdString = CmdString & " UPDATE " & KUL.tper & "stkgdet"
                 CmdString = CmdString & " SET "
                 CmdString = CmdString & " a_fattur = " & fat_tur & ", "
                 CmdString = CmdString & " a_fatid  = " & stid & " "
-                CmdString = CmdString & " WHERE (a_tur =" & lannolix.eyazdll4.NULN(DT2, sr02, "a_tur") & ") AND (a_id =" & lannolix.eyazdll4.NULN(DT2, sr02, "a_id") & ") AND (a_sira = " & lannolix.eyazdll4.NULN(DT2, sr02, "a_sira") & ")"
-                lannolix.eyazdll4.SQL_KOS(CmdString, False)
+                CmdString = CmdString & " WHERE (a_tur =" & eyaz.eyazdll4.NULN(DT2, sr02, "a_tur") & ") AND (a_id =" & eyaz.eyazdll4.NULN(DT2, sr02, "a_id") & ") AND (a_sira = " & eyaz.eyazdll4.NULN(DT2, sr02, "a_sira") & ")"
+                eyaz.eyazdll4.SQL_KOS(CmdString, False)
                 CmdString = ""
                 CmdString = CmdString & " UPDATE " & KUL.tper & "stkhdet"
                 CmdString = CmdString & " SET "
                 CmdString = CmdString & " a_fattur = " & fat_tur & ", "
                 CmdString = CmdString & " a_fatid  = " & stid & " "
-                CmdString = CmdString & " WHERE (a_tur =" & lannolix.eyazdll4.NULN(DT2, sr02, "a_tur") & ") AND (a_id =" & lannolix.eyazdll4.NULN(DT2, sr02, "a_id") & ") AND (a_sira = " & lannolix.eyazdll4.NULN(DT2, sr02, "a_sira") & ")"
-                lannolix.eyazdll4.SQL_KOS(CmdString, False)
+                CmdString = CmdString & " WHERE (a_tur =" & eyaz.eyazdll4.NULN(DT2, sr02, "a_tur") & ") AND (a_id =" & eyaz.eyazdll4.NULN(DT2, sr02, "a_id") & ") AND (a_sira = " & eyaz.eyazdll4.NULN(DT2, sr02, "a_sira") & ")"
+                eyaz.eyazdll4.SQL_KOS(CmdString, False)
             Next sr02
         Next sr01
         Me.TextBox3.Text = son_bno
-        lannolix.eyazdll4.SORU("Bilgi", "İşlem Tamamlandı", "T")
+        eyaz.eyazdll4.SORU("Bilgi", "İşlem Tamamlandı", "T")
         Me.TextBox3.Focus()
     End Sub
 
@@ -786,9 +786,9 @@ Public Class FATURA_TOP
             CmdString = CmdString & " (SHM.a_tur = " & fat_tur & ") "
             ' CurrentCell is Nothing when DGV1 has no current row, so reading RowIndex throws here
             ' and control moves to the catch.
-            CmdString = CmdString & " AND (SHM.a_cari_id = " & lannolix.eyazdll4.NULN(Me.DGV1, Me.DGV1.CurrentCell.RowIndex, "a_cari_id") & ") "
+            CmdString = CmdString & " AND (SHM.a_cari_id = " & eyaz.eyazdll4.NULN(Me.DGV1, Me.DGV1.CurrentCell.RowIndex, "a_cari_id") & ") "
             If Trim(Me.TextBox7.Text) <> "" And Trim(Me.TextBox9.Text) <> "" Then CmdString = CmdString & " AND  (SHM.a_bno BETWEEN N'" & Tirnak_Duzelt(Me.TextBox7.Text) & "' AND N'" & Tirnak_Duzelt(Me.TextBox9.Text) & "')"
-            DT = lannolix.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
+            DT = eyaz.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
             Me.DGV2.DataSource = DT
         Catch ex As Exception
             ' The fallback selects the same column names with every key filtered to 0, so DGV2
@@ -799,7 +799,7 @@ Public Class FATURA_TOP
             CmdString = CmdString & " (a_tur = " & 0 & ") "
             CmdString = CmdString & " AND (a_cari_id = " & 0 & ") "
             CmdString = CmdString & " AND (a_ambar_id = " & 0 & ")"
-            DT = lannolix.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
+            DT = eyaz.eyazdll4.SQL_TABLO(CmdString, "T", False, False, False)
             Me.DGV2.DataSource = DT
         End Try
         ' Binding can leave a row selected. Clearing all rows means Button1 acts only on rows the

@@ -1,5 +1,5 @@
 Imports System.Data
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 Public Class FIRMA_DEG
     ''' <summary>
     ''' Loads the chosen company and period into the shared KUL session, then opens the main window

@@ -1,5 +1,5 @@
-Imports lannolix
-Imports lannolix.eyazdll4
+Imports eyaz
+Imports eyaz.eyazdll4
 
 Imports System.Data
 Imports System.Data.SqlTypes

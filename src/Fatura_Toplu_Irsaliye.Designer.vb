@@ -52,9 +52,9 @@ Partial Class FATURA_TOP
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.DGV2 = New System.Windows.Forms.DataGridView()
-        Me.TbTarih3 = New lannolix.TbTarih()
-        Me.TbTarih2 = New lannolix.TbTarih()
-        Me.TbTarih1 = New lannolix.TbTarih()
+        Me.TbTarih3 = New eyaz.TbTarih()
+        Me.TbTarih2 = New eyaz.TbTarih()
+        Me.TbTarih1 = New eyaz.TbTarih()
         Me.Button1 = New DevExpress.XtraEditors.SimpleButton()
         Me.Y_CARI = New GALBEREX.HL_LISTE()
         Me.Button16 = New DevExpress.XtraEditors.SimpleButton()
@@ -560,9 +560,9 @@ Partial Class FATURA_TOP
     Friend WithEvents Button15 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents Y_CARI As GALBEREX.HL_LISTE
     Friend WithEvents Button1 As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents TbTarih1 As lannolix.TbTarih
-    Friend WithEvents TbTarih2 As lannolix.TbTarih
-    Friend WithEvents TbTarih3 As lannolix.TbTarih
+    Friend WithEvents TbTarih1 As eyaz.TbTarih
+    Friend WithEvents TbTarih2 As eyaz.TbTarih
+    Friend WithEvents TbTarih3 As eyaz.TbTarih
     Friend WithEvents DGV2 As System.Windows.Forms.DataGridView
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents TextBox9 As System.Windows.Forms.TextBox

@@ -1,8 +1,8 @@
-Imports lannolix.eyazdll4.KUL
-Imports lannolix.eyazdll4
-Imports lannolix.eyazdll4.TTAR
+Imports eyaz.eyazdll4.KUL
+Imports eyaz.eyazdll4
+Imports eyaz.eyazdll4.TTAR
 Imports DevExpress.XtraPrinting
-Imports lannolix.eyazdll4.GRID
+Imports eyaz.eyazdll4.GRID
 
 Partial Module genel
 

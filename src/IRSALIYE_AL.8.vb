@@ -1,4 +1,4 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 Partial Public Class IRSALIYE_AL
     Inherits Form
@@ -23,8 +23,8 @@ Partial Public Class IRSALIYE_AL
         DGV1.X_Kolon_Ekle("CH", 9, "Onay", "a_kesin", 60, 20, "", "", HorzAlignment.Center, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, Ft)
         DGV1.X_Kolon_Ekle("CH", 10, "Onay", "a_onay", 60, 20, "", "", HorzAlignment.Default, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, Ft)
         DGV1.X_Kolon_Ekle("T", 11, "Şube Adı", "a_subeadi", 150, 200, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, Ft)
-        DGV1.X_Kolon_Ekle("T", 12, "Faturalanmayan Satır", "FSIZ", 100, 20, "", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
-        DGV1.X_Kolon_Ekle("T", 13, "Faturalanan Satır", "FLI", 100, 20, "", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
+        DGV1.X_Kolon_Ekle("T", 12, "Faturalanmayan Satır", "FSIZ", 100, 20, "", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
+        DGV1.X_Kolon_Ekle("T", 13, "Faturalanan Satır", "FLI", 100, 20, "", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
         DGV1.X_Kolon_Ekle("T", 14, "İrsaliye Ch.Adı", "a_fcari", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
         DGV1.X_Kolon_Ekle("T", 15, "İrsaliye Ch.Adres1", "a_fadres1", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
         DGV1.X_Kolon_Ekle("T", 16, "İrsaliye Ch.Adres2", "a_fadres2", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
@@ -45,30 +45,30 @@ Partial Public Class IRSALIYE_AL
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 4, "Tarih", "tarih", 100, 20, "", "dd.MM.yyyy", HorzAlignment.Default, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 5, "Stok Kodu", "skod", 100, 20, "", "", HorzAlignment.Default, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 6, "Stok Adı", "sadi", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 7, "Miktar", "miktar", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 8, "Kapanan", "kapanan", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 9, "Kalan", "kalan", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 7, "Miktar", "miktar", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 8, "Kapanan", "kapanan", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 9, "Kalan", "kalan", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 10, "Cari Kodu", "ckod", 100, 20, "", "", HorzAlignment.Default, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 11, "Cari Adı", "cadi", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 12, "Yazar", "yazar", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 13, "Yayın Evi", "yayinevi", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 14, "Telefon", "a_tel", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 15, "Açıklama", "a_ack", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 16, "Fiyat", "a_brmfiy", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 17, "Kdv%", "a_kdv", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 18, "İsk%", "a_isk", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 16, "Fiyat", "a_brmfiy", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 17, "Kdv%", "a_kdv", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 18, "İsk%", "a_isk", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 19, "Belge No", "a_bno", 100, 20, "", "", HorzAlignment.Default, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 20, "İsk1%", "a_isk1", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 21, "İsk2%", "a_isk2", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 22, "İsk3%", "a_isk3", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 23, "İsk4%", "a_isk4", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 24, "İsk5%", "a_isk5", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 20, "İsk1%", "a_isk1", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 21, "İsk2%", "a_isk2", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 22, "İsk3%", "a_isk3", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 23, "İsk4%", "a_isk4", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 24, "İsk5%", "a_isk5", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 25, "Depo Adı", "a_ambar_adi", 100, 20, "", "", HorzAlignment.Default, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 26, "Depo ID", "a_ambar_id", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 27, "Rez Depo ID", "a_cambar_id", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 28, "Doviz Tur", "a_did", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 29, "Doviz Kur", "a_dkur", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
-        IZ_DGV2.Kolon_Ekle(DGV2, "T", 30, "Tutar", "a_tutar", 100, 20, "0", "", lannolix.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 26, "Depo ID", "a_ambar_id", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 27, "Rez Depo ID", "a_cambar_id", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 28, "Doviz Tur", "a_did", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 29, "Doviz Kur", "a_dkur", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
+        IZ_DGV2.Kolon_Ekle(DGV2, "T", 30, "Tutar", "a_tutar", 100, 20, "0", "", eyaz.eyazdll4.HorzAlignment.Far, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "CH", 31, "Kur Güncelle", "KURGUNCEL", 50, 50, "", "", HorzAlignment.Default, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 32, "İ.Birimi", "a_sbrm", 100, 20, "", "", HorzAlignment.Default, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
         IZ_DGV2.Kolon_Ekle(DGV2, "T", 33, "İ.B. Çarpanı", "a_sbrmcrp", 100, 20, "", "", HorzAlignment.Default, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft2)
@@ -131,7 +131,7 @@ Partial Public Class IRSALIYE_AL
             Frm.Form_Adi = Me.Name
             Frm.ShowDialog()
         End If
-        lannolix.eyazdll4.KeyDown_DATE(TextBox1, e)
+        eyaz.eyazdll4.KeyDown_DATE(TextBox1, e)
     End Sub
 
     Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
@@ -140,7 +140,7 @@ Partial Public Class IRSALIYE_AL
             TextBox2.Focus()
             e.Handled = True
         End If
-        lannolix.eyazdll4.KeyPress_DATE(TextBox1, e)
+        eyaz.eyazdll4.KeyPress_DATE(TextBox1, e)
     End Sub
     Private Sub TextBox2_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox2.KeyDown
         If e.KeyCode = Keys.F3 Then
@@ -148,7 +148,7 @@ Partial Public Class IRSALIYE_AL
             Frm.Form_Adi = Me.Name
             Frm.ShowDialog()
         End If
-        lannolix.eyazdll4.KeyDown_DATE(TextBox2, e)
+        eyaz.eyazdll4.KeyDown_DATE(TextBox2, e)
     End Sub
     Private Sub TextBox2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox2.KeyPress
         ' Enter moves focus on to TextBox14 and is marked handled before KeyPress_DATE sees it.
@@ -156,7 +156,7 @@ Partial Public Class IRSALIYE_AL
             TextBox14.Focus()
             e.Handled = True
         End If
-        lannolix.eyazdll4.KeyPress_DATE(TextBox2, e)
+        eyaz.eyazdll4.KeyPress_DATE(TextBox2, e)
     End Sub
 
 
@@ -218,12 +218,12 @@ Partial Public Class IRSALIYE_AL
         ' parameter "088" reads as 0. A blank parameter also counts as 0. Answering no puts focus
         ' on TextBox9 and leaves the note open.
         If KKON.Text <> X_YENI_KAYIT And Button7.Enabled = True Then
-            If Val(lannolix.eyazdll4.Parametre(-1, "088")) = 0 Then If lannolix.eyazdll4.SORU("Dikkat", "Belgeyi onaylamadınız. Çıkmak istiyormusunuz?", "HE") = lannolix.eyazdll4.XL_Hayir Then TextBox9.Focus() : Exit Sub
+            If Val(eyaz.eyazdll4.Parametre(-1, "088")) = 0 Then If eyaz.eyazdll4.SORU("Dikkat", "Belgeyi onaylamadınız. Çıkmak istiyormusunuz?", "HE") = eyaz.eyazdll4.XL_Hayir Then TextBox9.Focus() : Exit Sub
         End If
         ' A new record with a nonzero K_ID has already been given an id, so leaving it needs its
         ' own confirmation.
         If KKON.Text = X_YENI_KAYIT And Val(K_ID.Text) <> 0 Then
-            If lannolix.eyazdll4.SORU("Dikkat", "Yeni belgeyi kaydetmeden çıkmak istiyormusunuz?", "HE") = lannolix.eyazdll4.XL_Hayir Then TextBox9.Focus() : Exit Sub
+            If eyaz.eyazdll4.SORU("Dikkat", "Yeni belgeyi kaydetmeden çıkmak istiyormusunuz?", "HE") = eyaz.eyazdll4.XL_Hayir Then TextBox9.Focus() : Exit Sub
         End If
         Belge_Ac("IRSALIYE", Val(FTUR.Tag), Val(K_ID.Text), 0)
         TabControl1.SelectedTab = TabControl1.TabPages(0)

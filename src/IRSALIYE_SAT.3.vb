@@ -1,5 +1,5 @@
-Imports lannolix.eyazdll4
-Imports lannolix.eyazdll4.TTAR
+Imports eyaz.eyazdll4
+Imports eyaz.eyazdll4.TTAR
 Imports DevExpress.Utils
 Imports DevExpress.XtraGrid.Views.Grid
 

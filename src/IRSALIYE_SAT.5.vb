@@ -11,22 +11,22 @@ Partial Public Class IRSALIYE_SAT
         Dim O As Double = 0
         Dim dt1 As New DataTable
         Dim Dt2 As New DataTable
-        Dim XPF As New lannolix.X_Fiyat_Bilgi
+        Dim XPF As New eyaz.X_Fiyat_Bilgi
 
         Dim SGN_stk As Long = 0
         Dim SGN_vlu As Long = 0
         N = Satirx
         ' BUL also loads ST_KART, which everything below reads. An empty code exits silently. A
         ' code that is still unknown after the create dialog is cleared from the row.
-        If Not lannolix.eyazdll4.ST_KART.BUL(KOD) Then
+        If Not eyaz.eyazdll4.ST_KART.BUL(KOD) Then
             If KOD <> "" Then
-                If lannolix.eyazdll4.SORU("Dikkat", "Stok kaydı bulunamadı. Yeni bir tane açılsın mı ?", "EH") = lannolix.eyazdll4.XL_Evet Then
+                If eyaz.eyazdll4.SORU("Dikkat", "Stok kaydı bulunamadı. Yeni bir tane açılsın mı ?", "EH") = eyaz.eyazdll4.XL_Evet Then
                     Dim STP As New STOK_A
                     STP.TextBox1.Text = KOD
                     STP.TextBox2.Text = KOD
                     STP.ShowDialog()
                 End If
-                If Not lannolix.eyazdll4.ST_KART.BUL(KOD) Then
+                If Not eyaz.eyazdll4.ST_KART.BUL(KOD) Then
                     XGrid1.GridView1.SetRowCellValue(Satirx, "skod", "")
                     XGrid1.Focus()
                     Exit Sub
@@ -37,24 +37,24 @@ Partial Public Class IRSALIYE_SAT
         End If
         ' A new document is saved first so that K_ID holds a real id for the sequence query and
         ' the INSERT. If that save fails, no line is added.
-        If KKON.Text = lannolix.eyazdll4.X_YENI_KAYIT Then
+        If KKON.Text = eyaz.eyazdll4.X_YENI_KAYIT Then
             If Not EVRAK_EKLE() Then
                 Exit Sub
             End If
         End If
         ' A quantity bound to the barcode replaces the quantity passed in.
-        If lannolix.eyazdll4.ST_KART.SKART.S100_BarMik <> 0 Then
-            Miktar = lannolix.eyazdll4.ST_KART.SKART.S100_BarMik
+        If eyaz.eyazdll4.ST_KART.SKART.S100_BarMik <> 0 Then
+            Miktar = eyaz.eyazdll4.ST_KART.SKART.S100_BarMik
         End If
         Dim ReferansTuruX As String = "null"
         ' Stock with reftip "A" always enters with a zero quantity and reference type RBK.
-        If lannolix.eyazdll4.ST_KART.SKART.S43_a_reftip = "A" Then
+        If eyaz.eyazdll4.ST_KART.SKART.S43_a_reftip = "A" Then
             Miktar = 0
             ReferansTuruX = "'RBK'"
         End If
-        If lannolix.eyazdll4.ST_KART.SKART.S14_tur = "PAKET" Then
+        If eyaz.eyazdll4.ST_KART.SKART.S14_tur = "PAKET" Then
             Dim DTX As New DataTable
-            DTX = lannolix.eyazdll4.SQL_TABLO("select top 1 a_pakettur from " & lannolix.eyazdll4.KUL.tper & "uagacmas where a_bastar is null and a_cari_id=" & lannolix.eyazdll4.ST_KART.SKART.S00_id.ToString)
+            DTX = eyaz.eyazdll4.SQL_TABLO("select top 1 a_pakettur from " & eyaz.eyazdll4.KUL.tper & "uagacmas where a_bastar is null and a_cari_id=" & eyaz.eyazdll4.ST_KART.SKART.S00_id.ToString)
             ' Package type 1 gives DPK with a zero quantity, and type 0 gives SPK. Any other
             ' value, or no row, leaves the reference type as it was.
             If DTX.Rows.Count = 1 Then
@@ -71,18 +71,18 @@ Partial Public Class IRSALIYE_SAT
         ' The line takes the next sequence after the highest one stored for this document type and
         ' id. The grid's sira and sirano both get this value.
         SQLCMD = "SELECT MAX(a_sira) AS EBID"
-        SQLCMD = SQLCMD & " FROM " & lannolix.eyazdll4.KUL.tper & "stkcdet"
+        SQLCMD = SQLCMD & " FROM " & eyaz.eyazdll4.KUL.tper & "stkcdet"
         SQLCMD = SQLCMD & " WHERE (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ")"
-        DT4 = lannolix.eyazdll4.SQL_TABLO(SQLCMD, "Y", False, False, False)
-        S = lannolix.eyazdll4.NULN(DT4, 0, "EBID") + 1
+        DT4 = eyaz.eyazdll4.SQL_TABLO(SQLCMD, "Y", False, False, False)
+        S = eyaz.eyazdll4.NULN(DT4, 0, "EBID") + 1
 
         ' Types 94 and 95 take the unit price of this customer's newest earlier line for the same
         ' stock. Type 94 looks at type 40 and type 95 at 41, 42 and 96. If there is none, F stays
         ' 0.
         If (Val(FTUR.Tag) = 94 Or Val(FTUR.Tag) = 95) Then
-            SQLCMD = " select top 1 a_brmfiy from " & lannolix.eyazdll4.KUL.tper & "stkhdet SD INNER JOIN " & lannolix.eyazdll4.KUL.tper & "stkhmas SM on SD.a_id=SM.a_id and SD.a_tur=SM.a_tur "
-            SQLCMD &= " where SD.a_fattur in (" & IIf(Val(FTUR.Tag) = 94, "40", "41,42,96") & ") and SD.a_stok_id=" & lannolix.eyazdll4.ST_KART.SKART.S00_id.ToString & " and SM.a_cari_id=" & Val(TextBox19.Tag).ToString & " ORDER BY SM.a_tarih+SM.a_ctime desc"
-            Dim DTX As DataTable = lannolix.eyazdll4.SQL_TABLO_2005(SQLCMD)
+            SQLCMD = " select top 1 a_brmfiy from " & eyaz.eyazdll4.KUL.tper & "stkhdet SD INNER JOIN " & eyaz.eyazdll4.KUL.tper & "stkhmas SM on SD.a_id=SM.a_id and SD.a_tur=SM.a_tur "
+            SQLCMD &= " where SD.a_fattur in (" & IIf(Val(FTUR.Tag) = 94, "40", "41,42,96") & ") and SD.a_stok_id=" & eyaz.eyazdll4.ST_KART.SKART.S00_id.ToString & " and SM.a_cari_id=" & Val(TextBox19.Tag).ToString & " ORDER BY SM.a_tarih+SM.a_ctime desc"
+            Dim DTX As DataTable = eyaz.eyazdll4.SQL_TABLO_2005(SQLCMD)
             If DTX.Rows.Count > 0 Then
                 F = Convert.ToDouble(DTX.Rows(0).Item(0))
             End If
@@ -94,32 +94,32 @@ Partial Public Class IRSALIYE_SAT
             XPF.Fil_Cari_Kod = TextBox19.Text
             XPF.Fil_Sube_Id = Val(CB_IS_SUBE.SelectedValue)
             XPF.Fil_Isl_Tarih = TextBox5.Text
-            XPF.Fil_STB = lannolix.eyazdll4.ST_KART
+            XPF.Fil_STB = eyaz.eyazdll4.ST_KART
             XPF.X_Fiyat_Getir()
             F = XPF.RET_Fiyat
         End If
 
-        XGrid1.GridView1.SetRowCellValue(Satirx, "sdovtur", lannolix.eyazdll4.ST_KART.SKART.S06_01_sfdovid)
-        XGrid1.GridView1.SetRowCellValue(Satirx, "sdovkur", lannolix.eyazdll4.doviz_kuru(lannolix.eyazdll4.ST_KART.SKART.S06_01_sfdovid, TextBox5.Text))
-        XGrid1.GridView1.SetRowCellValue(Satirx, "sdovadi", lannolix.eyazdll4.VT_BILGI("tbl_doviz", "a_id", "a_kod", lannolix.eyazdll4.ST_KART.SKART.S06_01_sfdovid))
+        XGrid1.GridView1.SetRowCellValue(Satirx, "sdovtur", eyaz.eyazdll4.ST_KART.SKART.S06_01_sfdovid)
+        XGrid1.GridView1.SetRowCellValue(Satirx, "sdovkur", eyaz.eyazdll4.doviz_kuru(eyaz.eyazdll4.ST_KART.SKART.S06_01_sfdovid, TextBox5.Text))
+        XGrid1.GridView1.SetRowCellValue(Satirx, "sdovadi", eyaz.eyazdll4.VT_BILGI("tbl_doviz", "a_id", "a_kod", eyaz.eyazdll4.ST_KART.SKART.S06_01_sfdovid))
         ' This setting forces a zero price, whatever was found above.
         If genel.PS_FIY_Yok = True Then
             F = 0
             XGrid1.GridView1.SetRowCellValue(N, "sfiyat", 0)
         End If
-        XGrid1.GridView1.SetRowCellValue(N, "sid", lannolix.eyazdll4.ST_KART.SKART.S00_id)
-        XGrid1.GridView1.SetRowCellValue(N, "skod", lannolix.eyazdll4.ST_KART.SKART.S01_kod)
-        XGrid1.GridView1.SetRowCellValue(N, "sadi", lannolix.eyazdll4.ST_KART.SKART.S02_adi)
-        XGrid1.GridView1.SetRowCellValue(N, "sack", lannolix.eyazdll4.ST_KART.SKART.S02_adi)
+        XGrid1.GridView1.SetRowCellValue(N, "sid", eyaz.eyazdll4.ST_KART.SKART.S00_id)
+        XGrid1.GridView1.SetRowCellValue(N, "skod", eyaz.eyazdll4.ST_KART.SKART.S01_kod)
+        XGrid1.GridView1.SetRowCellValue(N, "sadi", eyaz.eyazdll4.ST_KART.SKART.S02_adi)
+        XGrid1.GridView1.SetRowCellValue(N, "sack", eyaz.eyazdll4.ST_KART.SKART.S02_adi)
         XGrid1.GridView1.SetRowCellValue(N, "smik", Miktar)
-        XGrid1.GridView1.SetRowCellValue(N, "sbrm", lannolix.eyazdll4.ST_KART.SKART.S03_birim)
+        XGrid1.GridView1.SetRowCellValue(N, "sbrm", eyaz.eyazdll4.ST_KART.SKART.S03_birim)
         XGrid1.GridView1.SetRowCellValue(N, "a_reftur", IIf(ReferansTuruX = "null", String.Empty, ReferansTuruX.Replace("'", String.Empty)))
         ' These three fields are filled only when the row still holds zero, so values typed in
         ' earlier are kept.
-        If lannolix.eyazdll4.NULD(XGrid1, N, "sfiyat") = 0 Then XGrid1.GridView1.SetRowCellValue(N, "sfiyat", F)
-        If lannolix.eyazdll4.NULD(XGrid1, N, "skdvo") = 0 Then XGrid1.GridView1.SetRowCellValue(N, "skdvo", Val(lannolix.eyazdll4.ST_KART.SKART.S08_sakdvor))
-        If lannolix.eyazdll4.NULD(XGrid1, N, "sisko") = 0 Then XGrid1.GridView1.SetRowCellValue(N, "sisko", Val(lannolix.eyazdll4.ST_KART.SKART.S10_sisk))
-        O = Val(lannolix.eyazdll4.VT_BILGI(lannolix.eyazdll4.KUL.tfrm & "cari", "a_id", "a_iskoran", Val(TextBox19.Tag)))
+        If eyaz.eyazdll4.NULD(XGrid1, N, "sfiyat") = 0 Then XGrid1.GridView1.SetRowCellValue(N, "sfiyat", F)
+        If eyaz.eyazdll4.NULD(XGrid1, N, "skdvo") = 0 Then XGrid1.GridView1.SetRowCellValue(N, "skdvo", Val(eyaz.eyazdll4.ST_KART.SKART.S08_sakdvor))
+        If eyaz.eyazdll4.NULD(XGrid1, N, "sisko") = 0 Then XGrid1.GridView1.SetRowCellValue(N, "sisko", Val(eyaz.eyazdll4.ST_KART.SKART.S10_sisk))
+        O = Val(eyaz.eyazdll4.VT_BILGI(eyaz.eyazdll4.KUL.tfrm & "cari", "a_id", "a_iskoran", Val(TextBox19.Tag)))
         If O <> 0 Then XGrid1.GridView1.SetRowCellValue(N, "sisko", O)
 
         'Eger Liste ve stok gruplarindan iskonto gelmis ise
@@ -130,63 +130,63 @@ Partial Public Class IRSALIYE_SAT
         XGrid1.GridView1.SetRowCellValue(N, "sisko4", XPF.RET_Isk5)
         XGrid1.GridView1.SetRowCellValue(N, "sisko5", XPF.RET_Isk6)
 
-        XGrid1.GridView1.SetRowCellValue(N, "stutar", lannolix.eyazdll4.NULD(XGrid1, N, "sfiyat"))
+        XGrid1.GridView1.SetRowCellValue(N, "stutar", eyaz.eyazdll4.NULD(XGrid1, N, "sfiyat"))
         XGrid1.GridView1.SetRowCellValue(N, "sira", S)
         XGrid1.GridView1.SetRowCellValue(N, "sirano", S)
-        XGrid1.GridView1.SetRowCellValue(N, "a_selo", lannolix.eyazdll4.ST_KART.SKART.S22_selo)
+        XGrid1.GridView1.SetRowCellValue(N, "a_selo", eyaz.eyazdll4.ST_KART.SKART.S22_selo)
 
         ' When the code matched the first or second unit barcode, the unit price is the base price
         ' times that unit's multiplier. For example, 2.50 times 12 gives 30.00. sfiyat was already
         ' set and stays the base unit price. sbrmmik always takes Miktar unscaled.
-        Select Case lannolix.eyazdll4.ST_KART.SKART.S99_Nerede_Buldun
+        Select Case eyaz.eyazdll4.ST_KART.SKART.S99_Nerede_Buldun
             Case "a_1brmbar"
-                F = F * lannolix.eyazdll4.ST_KART.SKART.S25_a_1brmcar
+                F = F * eyaz.eyazdll4.ST_KART.SKART.S25_a_1brmcar
                 XGrid1.GridView1.SetRowCellValue(N, "sbrmmik", Miktar)
-                XGrid1.GridView1.SetRowCellValue(N, "sabirim", lannolix.eyazdll4.ST_KART.SKART.S24_a_1birim)
+                XGrid1.GridView1.SetRowCellValue(N, "sabirim", eyaz.eyazdll4.ST_KART.SKART.S24_a_1birim)
                 XGrid1.GridView1.SetRowCellValue(N, "sbrmfiy", F)
-                XGrid1.GridView1.SetRowCellValue(N, "sbrmcarp", lannolix.eyazdll4.ST_KART.SKART.S25_a_1brmcar)
+                XGrid1.GridView1.SetRowCellValue(N, "sbrmcarp", eyaz.eyazdll4.ST_KART.SKART.S25_a_1brmcar)
             Case "a_2brmbar"
-                F = F * lannolix.eyazdll4.ST_KART.SKART.S30_a_2brmcar
+                F = F * eyaz.eyazdll4.ST_KART.SKART.S30_a_2brmcar
                 XGrid1.GridView1.SetRowCellValue(N, "sbrmmik", Miktar)
-                XGrid1.GridView1.SetRowCellValue(N, "sabirim", lannolix.eyazdll4.ST_KART.SKART.S29_a_2birim)
+                XGrid1.GridView1.SetRowCellValue(N, "sabirim", eyaz.eyazdll4.ST_KART.SKART.S29_a_2birim)
                 XGrid1.GridView1.SetRowCellValue(N, "sbrmfiy", F)
-                XGrid1.GridView1.SetRowCellValue(N, "sbrmcarp", lannolix.eyazdll4.ST_KART.SKART.S30_a_2brmcar)
+                XGrid1.GridView1.SetRowCellValue(N, "sbrmcarp", eyaz.eyazdll4.ST_KART.SKART.S30_a_2brmcar)
             Case Else
                 XGrid1.GridView1.SetRowCellValue(N, "sbrmmik", Miktar)
-                XGrid1.GridView1.SetRowCellValue(N, "sabirim", lannolix.eyazdll4.ST_KART.SKART.S03_birim)
-                XGrid1.GridView1.SetRowCellValue(N, "sbrmfiy", lannolix.eyazdll4.NULD(XGrid1, N, "sfiyat"))
+                XGrid1.GridView1.SetRowCellValue(N, "sabirim", eyaz.eyazdll4.ST_KART.SKART.S03_birim)
+                XGrid1.GridView1.SetRowCellValue(N, "sbrmfiy", eyaz.eyazdll4.NULD(XGrid1, N, "sfiyat"))
                 XGrid1.GridView1.SetRowCellValue(N, "sbrmcarp", 1)
         End Select
         XGrid1.GridView1.SetRowCellValue(N, "a_ambar_adi", Label21.Text)
         XGrid1.GridView1.SetRowCellValue(N, "a_ambar_id", Val(TextBox12.Tag))
         XGrid1.GridView1.SetRowCellValue(N, "a_indirim", 0)
-        XGrid1.GridView1.SetRowCellValue(N, "a_reftip", lannolix.eyazdll4.ST_KART.SKART.S43_a_reftip)
-        XGrid1.GridView1.SetRowCellValue(N, "a_otvturu", lannolix.eyazdll4.VT_BILGI(lannolix.eyazdll4.KUL.tfrm & "otv", "a_id", "a_tur", Val(lannolix.eyazdll4.ST_KART.SKART.S15_otv)))
+        XGrid1.GridView1.SetRowCellValue(N, "a_reftip", eyaz.eyazdll4.ST_KART.SKART.S43_a_reftip)
+        XGrid1.GridView1.SetRowCellValue(N, "a_otvturu", eyaz.eyazdll4.VT_BILGI(eyaz.eyazdll4.KUL.tfrm & "otv", "a_id", "a_tur", Val(eyaz.eyazdll4.ST_KART.SKART.S15_otv)))
         Dim dt As Double = 0
 
         ' A stock with no tax id gets zero tax. Unknown tax types are treated like "Oran".
-        If Val(lannolix.eyazdll4.ST_KART.SKART.S15_otv) = 0 Then
+        If Val(eyaz.eyazdll4.ST_KART.SKART.S15_otv) = 0 Then
             XGrid1.GridView1.SetRowCellValue(N, "otvy", 0)
             XGrid1.GridView1.SetRowCellValue(N, "otvt", 0)
         Else
-            Select Case lannolix.eyazdll4.VT_BILGI(lannolix.eyazdll4.KUL.tfrm & "otv", "a_id", "a_tur", Val(lannolix.eyazdll4.ST_KART.SKART.S15_otv))
+            Select Case eyaz.eyazdll4.VT_BILGI(eyaz.eyazdll4.KUL.tfrm & "otv", "a_id", "a_tur", Val(eyaz.eyazdll4.ST_KART.SKART.S15_otv))
                 Case "Oran"
                     dt = 0
-                    XGrid1.GridView1.SetRowCellValue(N, "otvy", Val(lannolix.eyazdll4.VT_BILGI(lannolix.eyazdll4.KUL.tfrm & "otv", "a_id", "a_oran", Val(lannolix.eyazdll4.ST_KART.SKART.S15_otv))))
+                    XGrid1.GridView1.SetRowCellValue(N, "otvy", Val(eyaz.eyazdll4.VT_BILGI(eyaz.eyazdll4.KUL.tfrm & "otv", "a_id", "a_oran", Val(eyaz.eyazdll4.ST_KART.SKART.S15_otv))))
                     ' With an "Oran" rate the tax is a percentage of the unit price. For example,
                     ' a price of 200 at a rate of 10 gives an otvt of 20.
-                    XGrid1.GridView1.SetRowCellValue(N, "otvt", lannolix.eyazdll4.NULD(XGrid1, N, "sfiyat") / 100 * lannolix.eyazdll4.NULD(XGrid1, N, "otvy"))
+                    XGrid1.GridView1.SetRowCellValue(N, "otvt", eyaz.eyazdll4.NULD(XGrid1, N, "sfiyat") / 100 * eyaz.eyazdll4.NULD(XGrid1, N, "otvy"))
                 Case "Fiyat"
                     ' With a "Fiyat" type the tax is a fixed amount: S58_a_xagir times Miktar
                     ' times a_mebla. For example, 0.5 × 4 × 3 = 6. It is stored in otvy, with otvt
                     ' left at 0.
-                    dt = lannolix.eyazdll4.ST_KART.SKART.S58_a_xagir * Miktar * Val(lannolix.eyazdll4.VT_BILGI(lannolix.eyazdll4.KUL.tfrm & "otv", "a_id", "a_mebla", Val(lannolix.eyazdll4.ST_KART.SKART.S15_otv)))
+                    dt = eyaz.eyazdll4.ST_KART.SKART.S58_a_xagir * Miktar * Val(eyaz.eyazdll4.VT_BILGI(eyaz.eyazdll4.KUL.tfrm & "otv", "a_id", "a_mebla", Val(eyaz.eyazdll4.ST_KART.SKART.S15_otv)))
                     XGrid1.GridView1.SetRowCellValue(N, "otvy", dt)
                     XGrid1.GridView1.SetRowCellValue(N, "otvt", 0)
                 Case Else
                     dt = 0
-                    XGrid1.GridView1.SetRowCellValue(N, "otvy", Val(lannolix.eyazdll4.VT_BILGI(lannolix.eyazdll4.KUL.tfrm & "otv", "a_id", "a_oran", Val(lannolix.eyazdll4.ST_KART.SKART.S15_otv))))
-                    XGrid1.GridView1.SetRowCellValue(N, "otvt", lannolix.eyazdll4.NULD(XGrid1, N, "sfiyat") / 100 * lannolix.eyazdll4.NULD(XGrid1, N, "otvy"))
+                    XGrid1.GridView1.SetRowCellValue(N, "otvy", Val(eyaz.eyazdll4.VT_BILGI(eyaz.eyazdll4.KUL.tfrm & "otv", "a_id", "a_oran", Val(eyaz.eyazdll4.ST_KART.SKART.S15_otv))))
+                    XGrid1.GridView1.SetRowCellValue(N, "otvt", eyaz.eyazdll4.NULD(XGrid1, N, "sfiyat") / 100 * eyaz.eyazdll4.NULD(XGrid1, N, "otvy"))
             End Select
         End If
 
@@ -207,10 +207,10 @@ Partial Public Class IRSALIYE_SAT
         ' must run before the SQL is built.
         T_TOPLAM_HESAPLA()
 
-        genel.BAS_BILGI(lannolix.eyazdll4.ST_KART.SKART.S01_kod, Label45, CLng(Val(TextBox12.Tag)))
+        genel.BAS_BILGI(eyaz.eyazdll4.ST_KART.SKART.S01_kod, Label45, CLng(Val(TextBox12.Tag)))
 
         SQLCMD = ""
-        SQLCMD = "INSERT INTO " & lannolix.eyazdll4.KUL.tper & "stkcdet"
+        SQLCMD = "INSERT INTO " & eyaz.eyazdll4.KUL.tper & "stkcdet"
         SQLCMD = SQLCMD & " (a_tur, a_id, a_sira, a_sirano, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isk1, a_isk2, a_isk3, a_isk4, a_isk5, a_isktut, a_tutar, a_ack, a_otv, a_otvtut, a_bloke, a_kesin, a_perid, a_fattur, a_fatid, a_sbrm, a_sbrmcrp, a_sbrmmik, a_sbrmfiy, a_indirim, a_gsisko, a_gsiskt, a_did, a_dtut, a_dkur, a_fatfiyat,a_reftur) "
         SQLCMD = SQLCMD & " Select "
         SQLCMD = SQLCMD & " " & Val(FTUR.Tag) & " as a_tur,"
@@ -218,10 +218,10 @@ Partial Public Class IRSALIYE_SAT
         SQLCMD = SQLCMD & " " & XGrid1.X_NULN(Satirx, "sira") & " as a_sira,"
         SQLCMD = SQLCMD & " " & XGrid1.X_NULN(Satirx, "sirano") & " as a_sirano,"
         ' The date is converted with TR2UK and its quotes are doubled before quoting.
-        SQLCMD = SQLCMD & " N'" & Replace(lannolix.eyazdll4.TTAR.TR2UK(TextBox5.Text), "'", "''") & "' as a_tarih,"
+        SQLCMD = SQLCMD & " N'" & Replace(eyaz.eyazdll4.TTAR.TR2UK(TextBox5.Text), "'", "''") & "' as a_tarih,"
         SQLCMD = SQLCMD & " " & Val(TextBox19.Tag) & " as a_cari_id,"
         SQLCMD = SQLCMD & " " & XGrid1.X_NULN(Satirx, "sid") & " as a_stok_id,"
-        SQLCMD = SQLCMD & " " & lannolix.eyazdll4.NULN(XGrid1, Satirx, "a_ambar_id") & " as a_ambar_id,"
+        SQLCMD = SQLCMD & " " & eyaz.eyazdll4.NULN(XGrid1, Satirx, "a_ambar_id") & " as a_ambar_id,"
         SQLCMD = SQLCMD & " " & XGrid1.X_NULD(Satirx, "smik") & " as a_mik,"
         SQLCMD = SQLCMD & " " & XGrid1.X_NULD(Satirx, "sfiyat") & " as a_brmfiy,"
         SQLCMD = SQLCMD & " " & XGrid1.X_NULD(Satirx, "skdvo") & " as a_kdv,"
@@ -257,11 +257,11 @@ Partial Public Class IRSALIYE_SAT
         SQLCMD = SQLCMD & " " & ReferansTuruX & " as a_reftur"
 
         ' Assortment and package follow-ups run only when the INSERT succeeded.
-        If lannolix.eyazdll4.SQL_KOS(SQLCMD) Then
+        If eyaz.eyazdll4.SQL_KOS(SQLCMD) Then
             ' An assortment adds its member lines under this line's sira. Totals are then
             ' recalculated and focus moves to the code column of the last row.
-            If lannolix.eyazdll4.ST_KART.SKART.S99_Nerede_Buldun = "a_asorti" Then
-                genel.asorti_ekle(lannolix.eyazdll4.ST_KART.SKART.S101_asorti_id, CLng(Val(FTUR.Tag)), CLng(Val(K_ID.Text)), lannolix.eyazdll4.NULN(XGrid1, Satirx, "sira"), False)
+            If eyaz.eyazdll4.ST_KART.SKART.S99_Nerede_Buldun = "a_asorti" Then
+                genel.asorti_ekle(eyaz.eyazdll4.ST_KART.SKART.S101_asorti_id, CLng(Val(FTUR.Tag)), CLng(Val(K_ID.Text)), eyaz.eyazdll4.NULN(XGrid1, Satirx, "sira"), False)
                 stok_fisi(CLng(Val(FTUR.Tag)), CLng(Val(K_ID.Text)))
                 T_TOPLAM_HESAPLA()
                 XGrid1.GridView1.ClearSelection()

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports DevExpress.XtraNavBar
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Repository
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 Partial Public Class KULLANICI
     Inherits Form

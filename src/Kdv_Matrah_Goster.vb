@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 Public Class Kdv_Matrah_Goster
     ''' <summary>
     ''' Set these before showing the form, because Load reads them to pick the table and the record.

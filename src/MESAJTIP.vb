@@ -1,5 +1,5 @@
-Imports LannolixWorks.SQL
-Imports lannolix.eyazdll4
+Imports EyazWorks.SQL
+Imports eyaz.eyazdll4
 
 Public Class MESAJTIP
 

@@ -1,4 +1,4 @@
-Imports lannolix
+Imports eyaz
 Partial Public Class MUH_ENT
     Inherits Form
 

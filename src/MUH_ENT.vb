@@ -1,4 +1,4 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 Partial Public Class MUH_ENT
     Inherits System.Windows.Forms.Form
@@ -26,7 +26,7 @@ Partial Public Class MUH_ENT
 
         SQL_CUMLE = ""
         SQL_CUMLE = "SELECT a_id, a_adi"
-        SQL_CUMLE &= " FROM " & lannolix.eyazdll4.KUL.tfrm & "muhentsabl"
+        SQL_CUMLE &= " FROM " & eyaz.eyazdll4.KUL.tfrm & "muhentsabl"
         SQL_CUMLE &= " ORDER BY a_adi"
 
         DS = SQL_TABLO(SQL_CUMLE)

@@ -1,6 +1,6 @@
 Imports DevExpress.XtraCharts
 Imports System.Data.OleDb
-Imports lannolix
+Imports eyaz
 Partial Public Class MUH_ENTEGRE
     Inherits System.Windows.Forms.Form
 

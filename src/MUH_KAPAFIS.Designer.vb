@@ -27,8 +27,8 @@ Partial Class MUH_KAPAFIS
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.Ttextbox1 = New lannolix.TbTarih()
-        Me.Ttextbox2 = New lannolix.TbTarih()
+        Me.Ttextbox1 = New eyaz.TbTarih()
+        Me.Ttextbox2 = New eyaz.TbTarih()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
@@ -185,7 +185,7 @@ Partial Class MUH_KAPAFIS
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents Ttextbox1 As lannolix.TbTarih
+    Friend WithEvents Ttextbox1 As eyaz.TbTarih
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents Ttextbox2 As lannolix.TbTarih
+    Friend WithEvents Ttextbox2 As eyaz.TbTarih
 End Class

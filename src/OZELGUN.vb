@@ -1,5 +1,5 @@
 Imports DevExpress.XtraEditors
-Imports lannolix
+Imports eyaz
 Public Class OZELGUN
     Public TABLO As String = ""
     Public Const ALANLAR As String = "a_id, a_kod, a_adi, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime"

@@ -1,4 +1,4 @@
-Imports lannolix
+Imports eyaz
 Partial Public Class rapor_cari
     Inherits System.Windows.Forms.Form
 

@@ -28,19 +28,19 @@ Partial Class R_PersonelPrim
         Me.Button1 = New DevExpress.XtraEditors.SimpleButton()
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
         Me.CB_IS_SUBE = New System.Windows.Forms.ComboBox()
-        Me.CbM_Depo = New lannolix.CbMs()
-        Me.CbMs_Personel = New lannolix.CbMs()
-        Me.CbM_Belge = New lannolix.CbMs()
-        Me.TbTarih2 = New lannolix.TbTarih()
-        Me.TbTarih1 = New lannolix.TbTarih()
-        Me.CbM_Sube = New lannolix.CbMs()
+        Me.CbM_Depo = New eyaz.CbMs()
+        Me.CbMs_Personel = New eyaz.CbMs()
+        Me.CbM_Belge = New eyaz.CbMs()
+        Me.TbTarih2 = New eyaz.TbTarih()
+        Me.TbTarih1 = New eyaz.TbTarih()
+        Me.CbM_Sube = New eyaz.CbMs()
         Me.Label98 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.XGrid1 = New lannolix.XGrid()
+        Me.XGrid1 = New eyaz.XGrid()
         Me.Panel1.SuspendLayout()
         CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SplitContainer1.Panel1.SuspendLayout()
@@ -310,19 +310,19 @@ Partial Class R_PersonelPrim
 
     Friend WithEvents Panel1 As Panel
     Friend WithEvents SplitContainer1 As SplitContainer
-    Friend WithEvents CbM_Depo As lannolix.CbMs
-    Friend WithEvents CbMs_Personel As lannolix.CbMs
-    Friend WithEvents CbM_Belge As lannolix.CbMs
-    Friend WithEvents TbTarih2 As lannolix.TbTarih
-    Friend WithEvents TbTarih1 As lannolix.TbTarih
-    Friend WithEvents CbM_Sube As lannolix.CbMs
+    Friend WithEvents CbM_Depo As eyaz.CbMs
+    Friend WithEvents CbMs_Personel As eyaz.CbMs
+    Friend WithEvents CbM_Belge As eyaz.CbMs
+    Friend WithEvents TbTarih2 As eyaz.TbTarih
+    Friend WithEvents TbTarih1 As eyaz.TbTarih
+    Friend WithEvents CbM_Sube As eyaz.CbMs
     Friend WithEvents Label98 As Label
     Friend WithEvents Label4 As Label
     Friend WithEvents Label3 As Label
     Friend WithEvents Label6 As Label
     Friend WithEvents Label7 As Label
     Friend WithEvents Label2 As Label
-    Friend WithEvents XGrid1 As lannolix.XGrid
+    Friend WithEvents XGrid1 As eyaz.XGrid
     Friend WithEvents B_CIK As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents Button1 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents CB_IS_SUBE As ComboBox

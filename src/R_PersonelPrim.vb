@@ -1,7 +1,7 @@
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.XtraGrid.Views.Grid
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 Public Class R_PersonelPrim
 

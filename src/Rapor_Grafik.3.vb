@@ -5,12 +5,12 @@ Imports System.Resources
 Imports System.Security.Cryptography
 Imports DevExpress.XtraEditors
 
-Imports lannolix.LannolixList
-Imports lannolix.LannolixQuery
-Imports lannolix.eyazdll4
-Imports lannolix.CS
-Imports lannolix.LannolixGrid
-Imports lannolix.LannolixGridView
+Imports eyaz.LannolixList
+Imports eyaz.LannolixQuery
+Imports eyaz.eyazdll4
+Imports eyaz.CS
+Imports eyaz.LannolixGrid
+Imports eyaz.LannolixGridView
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraCharts
 Imports DevExpress.XtraGrid
@@ -311,24 +311,24 @@ Partial Class Rapor_Grafik
   ' Sorting by name means the selector order does not follow the id order.
   a &= " Order By a_adi"
   ' The result replaces the empty table created at the top of the method.
-  dt = lannolix.eyazdll4.SQL_TABLO(a, "T", False, False, False)
+  dt = eyaz.eyazdll4.SQL_TABLO(a, "T", False, False, False)
   CbMs2.Ekle_Data(dt, "a_id", "a_adi", True)
 
 
   ' The first argument is the value the selector carries for each stock type. The numbers are
   ' fixed here and not read from a table, so renumbering an entry changes what a chosen type
   ' stands for.
-  CBM_StkTur.Ekle_Veri(1, lannolix.eyazdll4.XL_MALZEME, True)
-  CBM_StkTur.Ekle_Veri(2, lannolix.eyazdll4.XL_MAMUL, True)
-  CBM_StkTur.Ekle_Veri(3, lannolix.eyazdll4.XL_Y_MAMUL, True)
-  CBM_StkTur.Ekle_Veri(4, lannolix.eyazdll4.XL_HAMMADDE, True)
-  CBM_StkTur.Ekle_Veri(5, lannolix.eyazdll4.XL_HIZMET, True)
-  CBM_StkTur.Ekle_Veri(6, lannolix.eyazdll4.XL_INDIRIM, True)
-  CBM_StkTur.Ekle_Veri(7, lannolix.eyazdll4.XL_MASRAF, True)
-  CBM_StkTur.Ekle_Veri(8, lannolix.eyazdll4.XL_DEPOZIT, True)
-  CBM_StkTur.Ekle_Veri(9, lannolix.eyazdll4.XL_DEMIRBAS, True)
-  CBM_StkTur.Ekle_Veri(10, lannolix.eyazdll4.XL_ESER, True)
-  CBM_StkTur.Ekle_Veri(11, lannolix.eyazdll4.XL_PAKET, True)
+  CBM_StkTur.Ekle_Veri(1, eyaz.eyazdll4.XL_MALZEME, True)
+  CBM_StkTur.Ekle_Veri(2, eyaz.eyazdll4.XL_MAMUL, True)
+  CBM_StkTur.Ekle_Veri(3, eyaz.eyazdll4.XL_Y_MAMUL, True)
+  CBM_StkTur.Ekle_Veri(4, eyaz.eyazdll4.XL_HAMMADDE, True)
+  CBM_StkTur.Ekle_Veri(5, eyaz.eyazdll4.XL_HIZMET, True)
+  CBM_StkTur.Ekle_Veri(6, eyaz.eyazdll4.XL_INDIRIM, True)
+  CBM_StkTur.Ekle_Veri(7, eyaz.eyazdll4.XL_MASRAF, True)
+  CBM_StkTur.Ekle_Veri(8, eyaz.eyazdll4.XL_DEPOZIT, True)
+  CBM_StkTur.Ekle_Veri(9, eyaz.eyazdll4.XL_DEMIRBAS, True)
+  CBM_StkTur.Ekle_Veri(10, eyaz.eyazdll4.XL_ESER, True)
+  CBM_StkTur.Ekle_Veri(11, eyaz.eyazdll4.XL_PAKET, True)
 
  End Sub
 End Class

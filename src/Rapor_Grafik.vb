@@ -8,10 +8,10 @@ Partial Public Class Rapor_Grafik
     ''' </summary>
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents XGrid14 As lannolix.XGrid
+    Friend WithEvents XGrid14 As eyaz.XGrid
     Friend WithEvents SplitContainer10 As SplitContainer
-    Friend WithEvents XGrid15 As lannolix.XGrid
-    Friend WithEvents XGrid16 As lannolix.XGrid
+    Friend WithEvents XGrid15 As eyaz.XGrid
+    Friend WithEvents XGrid16 As eyaz.XGrid
     Friend WithEvents ChartControl4 As DevExpress.XtraCharts.ChartControl
     Friend WithEvents CB_IS_SUBE As ComboBox
     Friend WithEvents ChartControl1 As DevExpress.XtraCharts.ChartControl
@@ -20,14 +20,14 @@ Partial Public Class Rapor_Grafik
     Friend WithEvents TabPage11 As TabPage
     Friend WithEvents Panel6 As Panel
     Friend WithEvents SimpleButton6 As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents DGV1 As lannolix.XGrid
+    Friend WithEvents DGV1 As eyaz.XGrid
     Friend WithEvents Label10 As Label
     Friend WithEvents Label9 As Label
-    Friend WithEvents CBM_StkTur As lannolix.CbMs
+    Friend WithEvents CBM_StkTur As eyaz.CbMs
     Friend WithEvents Label11 As Label
     Friend WithEvents CheckBox2 As CheckBox
-    Friend WithEvents TbSaat2 As lannolix.TBSaat
-    Friend WithEvents TbSaat1 As lannolix.TBSaat
+    Friend WithEvents TbSaat2 As eyaz.TBSaat
+    Friend WithEvents TbSaat1 As eyaz.TBSaat
     Friend WithEvents CB_Doviz As ComboBox
 
     Private Fark As Integer

@@ -1,5 +1,5 @@
 Imports System.Net
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 Public Class SQL_DB_GUNCELLE
     Public IS1 As String = "init"

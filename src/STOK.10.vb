@@ -1,4 +1,4 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 Imports DevExpress
 Imports DevExpress.XtraNavBar
 Imports DevExpress.XtraEditors

@@ -1,5 +1,5 @@
-Imports lannolix.eyazdll4
-Imports lannolix.eyazdll
+Imports eyaz.eyazdll4
+Imports eyaz.eyazdll
 Imports DevExpress.XtraEditors.Repository
 Imports System.Data.OleDb
 Partial Public Class STOK_ISLEM_C
@@ -12,7 +12,7 @@ Partial Public Class STOK_ISLEM_C
     Friend WithEvents Panel5 As Panel
     Friend WithEvents BIRIMLER As ComboBox
     Friend WithEvents TextBox18 As TextBox
-    Friend WithEvents DG2 As lannolix.XGrid
+    Friend WithEvents DG2 As eyaz.XGrid
     Friend WithEvents GroupBox5 As GroupBox
     Friend WithEvents RB_Guncelle As RadioButton
 

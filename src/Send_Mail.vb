@@ -1,4 +1,4 @@
-Imports lannolix
+Imports eyaz
 ''' <summary>
 ''' Mail compose window; settings for the user in KUL.KOD are read from tbl_user_mail on load and
 ''' again on send.

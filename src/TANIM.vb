@@ -1,4 +1,4 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 ''' <summary>
 ''' One form serves three code lists; max_tur 0, 1 or 2 picks which, and TABLO names the table. Both

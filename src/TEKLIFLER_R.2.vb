@@ -1,9 +1,9 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 Partial Public Class TEKLIFLER_R
     Inherits Form
 
     Public Sub dg5_init()
-        Dim T As New lannolix.eyazdll4.IZGARA
+        Dim T As New eyaz.eyazdll4.IZGARA
         Call T.Yeni("PRM", 15)
         Call T.Kolon_Ekle("Özellik", "a_ozellik", 100, "", "", 0, True, 50)
         Call T.Kolon_Ekle("Değeri", "a_izahat", 250, "", "", 0, True, 200)

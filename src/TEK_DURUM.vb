@@ -1,4 +1,4 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 ''' <summary>
 ''' Maintenance screen for quote statuses; TABLO, KKON and K_ID together decide whether saving
 ''' inserts or updates.

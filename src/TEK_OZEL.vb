@@ -1,4 +1,4 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 ''' <summary>
 ''' Screen for quotation features: a master row of code and name, plus ordered detail lines of

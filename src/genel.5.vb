@@ -6,8 +6,8 @@ Imports DevExpress.LookAndFeel
 Imports System.IO
 Imports System.IO.Compression
 Imports Microsoft.Win32
-Imports lannolix
-Imports lannolix.eyazdll4
+Imports eyaz
+Imports eyaz.eyazdll4
 
 Partial Module genel
 

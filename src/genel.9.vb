@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports Microsoft.Win32
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 Partial Module genel
 

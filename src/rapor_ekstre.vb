@@ -1,4 +1,4 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 
 ''' <summary>
 ''' Statement form. The caller sets K_ID (customer, cash register or bank id), TUR (which

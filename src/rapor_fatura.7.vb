@@ -1,6 +1,6 @@
-Imports LannolixWorks.T_Araclar
-Imports LannolixWorks
-Imports lannolix
+Imports EyazWorks.T_Araclar
+Imports EyazWorks
+Imports eyaz
 Partial Public Class rapor_fatura
     Inherits System.Windows.Forms.Form
 
@@ -595,7 +595,7 @@ Partial Public Class rapor_fatura
 
     End Sub
 
-    Private Sub Tmetin1_xLANNOLIX_KeyDown(sender As Object, e As KeyEventArgs) Handles Tmetin1.xLANNOLIX_KeyDown
+    Private Sub Tmetin1_xLANNOLIX_KeyDown(sender As Object, e As KeyEventArgs) Handles Tmetin1.xEYAZ_KeyDown
         ' F3 opens the same picker as the button next to the field.
         If e.KeyCode = Keys.F3 Then
             SimpleButton3_Click(sender, e)
@@ -606,7 +606,7 @@ Partial Public Class rapor_fatura
     Private Sub Tmetin2_Load(sender As Object, e As EventArgs) Handles Tmetin2.Load
     End Sub
 
-    Private Sub Tmetin2_xLANNOLIX_KeyDown(sender As Object, e As KeyEventArgs) Handles Tmetin2.xLANNOLIX_KeyDown
+    Private Sub Tmetin2_xLANNOLIX_KeyDown(sender As Object, e As KeyEventArgs) Handles Tmetin2.xEYAZ_KeyDown
         If e.KeyCode = Keys.F3 Then
             SimpleButton4_Click(sender, e)
         End If
@@ -615,7 +615,7 @@ Partial Public Class rapor_fatura
     Private Sub Tmetin3_Load(sender As Object, e As EventArgs) Handles Tmetin3.Load
     End Sub
 
-    Private Sub Tmetin3_xLANNOLIX_KeyDown(sender As Object, e As KeyEventArgs) Handles Tmetin3.xLANNOLIX_KeyDown
+    Private Sub Tmetin3_xLANNOLIX_KeyDown(sender As Object, e As KeyEventArgs) Handles Tmetin3.xEYAZ_KeyDown
         If e.KeyCode = Keys.F3 Then
             SimpleButton6_Click(sender, e)
         End If
@@ -624,7 +624,7 @@ Partial Public Class rapor_fatura
     Private Sub Tmetin4_Load(sender As Object, e As EventArgs) Handles Tmetin4.Load
     End Sub
 
-    Private Sub Tmetin4_xLANNOLIX_KeyDown(sender As Object, e As KeyEventArgs) Handles Tmetin4.xLANNOLIX_KeyDown
+    Private Sub Tmetin4_xLANNOLIX_KeyDown(sender As Object, e As KeyEventArgs) Handles Tmetin4.xEYAZ_KeyDown
         If e.KeyCode = Keys.F3 Then
             SimpleButton5_Click(sender, e)
         End If

@@ -1,9 +1,9 @@
-Imports lannolix.eyazdll4
+Imports eyaz.eyazdll4
 Partial Public Class rapor_tahliste
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents Ttextbox1 As lannolix.TbTarih
-    Friend WithEvents Ttextbox2 As lannolix.TbTarih
+    Friend WithEvents Ttextbox1 As eyaz.TbTarih
+    Friend WithEvents Ttextbox2 As eyaz.TbTarih
 
     ''' <summary>
     ''' Fills tbl_gtahsilatliste with this customer's open debts for the current user, then spends
