@@ -57,6 +57,5 @@ Partial Public Class MUH_ENTEGRE
     ''' control moves the handlers to it, and assigning Nothing detaches them.
     ''' </summary>
     Friend WithEvents B_CIK As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents EntegrasyonuİptelEtToolStripMenuItem As ToolStripMenuItem
 
 End Class

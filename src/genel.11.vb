@@ -529,12 +529,6 @@ Partial Module genel
         Dim LisansPaketBilgisi As String
     End Structure
 
-    Public Structure SECURITY_ATTRIBUTES
-        Private nLength As Integer
-        Private lpSecurityDescriptor As Integer
-        Private bInheritHandle As Integer
-    End Structure
-
     Public Structure TabIndexItem
         Public kontrol As Control
         Public handler As Boolean

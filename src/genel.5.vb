@@ -11,7 +11,6 @@ Imports eyaz.eyazdll4
 
 Partial Module genel
 
-    Public paket_mod As String
 
     ''' <summary>
     ''' Builds four data sets for the points statement report of one invoice and shows it.

@@ -2,7 +2,6 @@ Imports eyaz.eyazdll4
 Partial Public Class rapor_bilanco
     Inherits System.Windows.Forms.Form
 
-    Public TUR As Long
 
     ''' <summary>
     ''' Fills cb with the templates' ids and names, listed in name order.

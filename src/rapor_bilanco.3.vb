@@ -3,7 +3,6 @@ Imports eyaz.eyazdll4
 Partial Public Class rapor_bilanco
     Inherits System.Windows.Forms.Form
 
-    Public MAD As String
 
     Private Sub B_KAYIT_Click(sender As Object, e As EventArgs) Handles B_KAYIT.Click
         Dim M_SOR As String = ""

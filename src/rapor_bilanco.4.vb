@@ -3,7 +3,6 @@ Imports eyaz.eyazdll4
 Partial Public Class rapor_bilanco
     Inherits System.Windows.Forms.Form
 
-    Public SECIM As Byte
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         GroupBox3.Left = 3

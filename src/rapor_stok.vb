@@ -8,24 +8,6 @@ Partial Public Class rapor_stok
     ''' on it throws.
     ''' </summary>
     Public r_dosya As String
-    Public tar_stkhdet As String
-    Public depo As String
-    Public stok As String
-    Public stokadi As String
-    Public stokaadi As String
-    Public ykkisim As String
-    Public grup As String
-    Public grup2 As String
-    Public grup3 As String
-    Public grup4 As String
-    Public grup5 As String
-    Public grup6 As String
-    Public durum As String
-    Public sturu As String
-    Public sbirimi As String
-    Public depo1 As String
-    Public depo_har As String
-    Public hareket As String
     ''' <summary>
     ''' WithEvents lets Handles clauses bind to these controls. Assigning a new instance to one of
     ''' these fields moves the handlers from the old control to the new one, and setting it to
