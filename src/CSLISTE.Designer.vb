@@ -36,4 +36,6 @@ Partial Class CSLISTE
     Friend WithEvents DGV1 As System.Windows.Forms.DataGridView
     Friend WithEvents Button38 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Button3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button6 As DevExpress.XtraEditors.SimpleButton
 End Class

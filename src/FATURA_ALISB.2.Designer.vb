@@ -8,4 +8,7 @@ Partial Class FATURA_ALISB
     Friend WithEvents TextBox15 As TextBox
     Friend WithEvents Label35 As Label
     Friend WithEvents Button6 As Button
+    Friend WithEvents Button11 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button13 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
 End Class

@@ -10,6 +10,7 @@ Partial Public Class FATURA_ALISB
     Public tablo As DataTable
     Public eb_sira As Int64
     Public DEPO As Int64
+    Public KASA As Int64 = 0, BANKA As Int64 = 0
     Public KPUAN As Double
     Public CARI As Int64
 

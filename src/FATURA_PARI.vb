@@ -14,6 +14,7 @@ Partial Public Class FATURA_PARI
     Public eb_sira As Long
 
     Public DEPO As Long
+    Public KASA As Long = 0, BANKA As Long = 0
     Public KPUAN As Double
     Public CARI As Long
 

@@ -49,4 +49,6 @@ Partial Class IDEF_ISLEM
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents FTUR As System.Windows.Forms.Label
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Button15 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
 End Class

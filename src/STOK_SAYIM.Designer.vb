@@ -1221,4 +1221,54 @@ Partial Class STOK_SAYIM
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Button2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Ttextbox2 As eyaz.TbTarih
+    Friend WithEvents Ttextbox1 As eyaz.TbTarih
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Button3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button17 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Button20 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Button19 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button18 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Button8 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Button16 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button13 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button12 As DevExpress.XtraEditors.SimpleButton
 End Class

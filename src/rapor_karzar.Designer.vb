@@ -619,4 +619,34 @@ Partial Class rapor_karzar
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents B_CIK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_BUL As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents B_SIL As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button20 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button8 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button7 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Button9 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button11 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button17 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Button14 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button13 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button12 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button16 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button15 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Button18 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button19 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label13 As System.Windows.Forms.Label
 End Class

@@ -63,4 +63,9 @@ Partial Class rapor_sip
     Friend WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents CB_Uretim As System.Windows.Forms.ComboBox
     Friend WithEvents ContextMenu2 As System.Windows.Forms.ContextMenu
+    Friend WithEvents B_CIK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
 End Class

@@ -55,11 +55,6 @@ Partial Public Class rapor_stok
     Friend WithEvents Label20 As Label
     Friend WithEvents cmbStkBrm As ComboBox
     Friend WithEvents Label21 As Label
-    ''' <summary>
-    ''' This is another public string that starts as Nothing until assigned, with the same caution
-    ''' as the fields above.
-    ''' </summary>
-    Public hareketdepo As String
     Private components As System.ComponentModel.IContainer
     Friend WithEvents Button1 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents B_CIK As DevExpress.XtraEditors.SimpleButton

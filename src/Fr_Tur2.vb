@@ -1,0 +1,16 @@
+Imports eyaz.eyazdll4
+
+''' <summary>
+''' Report types window. Nothing in the program opens it; Ana builds it only to collect its caption
+''' (Anasayfa.vb), so it holds no more than its title and a close button.
+''' </summary>
+Public Class Fr_Tur2
+
+    Private Sub Fr_Tur2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Lisan_Yukle("T-SET", Me)
+    End Sub
+
+    Private Sub B_CIK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_CIK.Click
+        Me.Close()
+    End Sub
+End Class

@@ -1,0 +1,1202 @@
+-- GALBEREX database: the tables of one period of a firm. T-SQL for SQL Server. The prefix is left
+-- open as the token tbl_FFF_PP_ (FFF: the firm's three-digit code, PP: the period's two-digit
+-- number, e.g. tbl_FFF_PP_stkhdet is tbl_001_01_stkhdet, as FIRMA_DEG builds KUL.tper). Replace
+-- tbl_FFF_PP_ first, then tbl_FFF_ (none here). Written from the columns that the program's
+-- queries read and write.
+
+CREATE TABLE [dbo].[tbl_FFF_PP_bnkvirdet] (
+    [a_ack] [nvarchar](max) NULL,
+    [a_banka_id] [int] NULL,
+    [a_mebla] [float] NULL,
+    [a_ngc_id] [int] NULL,
+    [a_ngc_tur] [float] NULL,
+    [a_tarih] [datetime] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_csbdet] (
+    [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [a_islemid] [int] NULL,
+    [a_isturid] [int] NULL,
+    [a_kartid] [int] NULL,
+    [a_key] [nvarchar](255) NULL,
+    [a_masid] [int] NULL,
+    [a_masmer] [float] NULL,
+    [a_masyer] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_csbmas] (
+    [a_tur] [int] NULL,
+    [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [a_aciklama] [nvarchar](max) NULL,
+    [a_bid] [int] NULL,
+    [a_bloke] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_cid] [int] NULL,
+    [a_cuser] [int] NULL,
+    [a_devir] [nvarchar](255) NULL,
+    [a_istar] [datetime] NULL,
+    [a_kesin] [int] NULL,
+    [a_key] [nvarchar](255) NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_mdate] [datetime] NULL,
+    [a_muhent] [float] NULL,
+    [a_muhid] [int] NULL,
+    [a_muhtur] [float] NULL,
+    [a_muser] [int] NULL,
+    [a_subeid] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tutar] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_csdurum] (
+    [a_id] [int] NULL,
+    [a_adi] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_csislem] (
+    [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [a_ack] [nvarchar](max) NULL,
+    [a_bdetid] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_cuser] [int] NULL,
+    [a_durum] [int] NULL,
+    [a_isturid] [int] NULL,
+    [a_kartid] [int] NULL,
+    [a_key] [nvarchar](255) NULL,
+    [a_masid] [int] NULL,
+    [a_ngc_id] [int] NULL,
+    [a_ngc_tur] [float] NULL,
+    [a_tanzimtar] [datetime] NULL,
+    [a_vadetar] [datetime] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_csistur] (
+    [a_id] [int] NULL,
+    [a_adi] [nvarchar](255) NULL,
+    [a_bc] [nvarchar](255) NULL,
+    [a_cs] [nvarchar](255) NULL,
+    [a_durumid] [int] NULL,
+    [a_grp] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_cskart] (
+    [a_tur] [int] NULL,
+    [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [a_banka] [nvarchar](255) NULL,
+    [a_bankaid] [int] NULL,
+    [a_borclu] [nvarchar](255) NULL,
+    [a_cdate] [datetime] NULL,
+    [a_cid] [int] NULL,
+    [a_cirocari] [float] NULL,
+    [a_cuser] [int] NULL,
+    [a_devdurum] [float] NULL,
+    [a_devir] [nvarchar](255) NULL,
+    [a_did] [int] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_durum] [int] NULL,
+    [a_grpid] [int] NULL,
+    [a_hesap] [nvarchar](255) NULL,
+    [a_iban] [nvarchar](255) NULL,
+    [a_ilsube] [nvarchar](255) NULL,
+    [a_kefil1] [nvarchar](255) NULL,
+    [a_kefil2] [nvarchar](255) NULL,
+    [a_key] [nvarchar](255) NULL,
+    [a_mdate] [datetime] NULL,
+    [a_muser] [int] NULL,
+    [a_odyeri] [nvarchar](255) NULL,
+    [a_partah] [nvarchar](255) NULL,
+    [a_portno] [nvarchar](255) NULL,
+    [a_puladet] [float] NULL,
+    [a_refid] [int] NULL,
+    [a_serino] [nvarchar](255) NULL,
+    [a_sube] [nvarchar](255) NULL,
+    [a_tahtembanka] [float] NULL,
+    [a_tanzimtar] [datetime] NULL,
+    [a_tcnosu] [nvarchar](255) NULL,
+    [a_tutar] [float] NULL,
+    [a_vadetar] [datetime] NULL,
+    [a_vdairesi] [nvarchar](255) NULL,
+    [a_vnosu] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_cskrtgrp] (
+    [a_id] [int] NULL,
+    [a_adi] [nvarchar](255) NULL,
+    [a_cs] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_depistbag] (
+    [a_dif_id] [int] NULL,
+    [a_dif_tur] [float] NULL,
+    [a_dtf_id] [int] NULL,
+    [a_dtf_tur] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_depistdet] (
+    [a_id] [int] NULL,
+    [a_sira] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_fiyat] [float] NULL,
+    [a_hesmik] [float] NULL,
+    [a_kapamik] [float] NULL,
+    [a_mdate] [datetime] NULL,
+    [a_miktar] [float] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_pdasevk] [nvarchar](255) NULL,
+    [a_sack] [nvarchar](max) NULL,
+    [a_sbrm] [nvarchar](255) NULL,
+    [a_sbrmcrp] [float] NULL,
+    [a_sbrmfiy] [float] NULL,
+    [a_sbrmmik] [float] NULL,
+    [a_stok_id] [int] NULL,
+    [a_tutar] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_depistmas] (
+    [a_id] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_bno] [nvarchar](255) NULL,
+    [a_cdate] [datetime] NULL,
+    [a_cdepo_id] [int] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_gdepo_id] [int] NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_kulonay] [float] NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_starih] [datetime] NULL,
+    [a_statu] [float] NULL,
+    [a_sube_id] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tutar] [float] NULL,
+    [a_yononay] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_fatirs] (
+    [f_id] [int] NULL,
+    [f_tur] [int] NULL,
+    [i_id] [int] NULL,
+    [i_tur] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_faturakapat] (
+    [a_sira] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_cekimtaksit] [float] NULL,
+    [a_cekimturu] [nvarchar](255) NULL,
+    [a_cihazid] [int] NULL,
+    [a_cstur] [nvarchar](255) NULL,
+    [a_eid] [int] NULL,
+    [a_etur] [float] NULL,
+    [a_evrak] [nvarchar](255) NULL,
+    [a_fid] [int] NULL,
+    [a_ftur] [float] NULL,
+    [a_masterid] [int] NULL,
+    [a_refid] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tutar] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_faturaode] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_gidermakbuz] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_oran1] [float] NULL,
+    [a_oran2] [float] NULL,
+    [a_toplam] [float] NULL,
+    [a_tutar1] [float] NULL,
+    [a_tutar2] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_giderpus] (
+    [a_id] [int] NULL,
+    [mf_id] [int] NULL,
+    [mf_tur] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_idefter] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_aciklama] [nvarchar](max) NULL,
+    [a_belge] [nvarchar](255) NULL,
+    [a_bloke] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_depid] [int] NULL,
+    [a_fiyat] [float] NULL,
+    [a_isltip] [nvarchar](255) NULL,
+    [a_istisna] [float] NULL,
+    [a_kdvdh] [nvarchar](255) NULL,
+    [a_kdvtut] [float] NULL,
+    [a_kdvyuzde] [float] NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_mdate] [datetime] NULL,
+    [a_miktar] [float] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_nettut] [float] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tutar] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_maxid] (
+    [a_tur] [nvarchar](255) NULL,
+    [a_id] [int] NULL,
+    [a_adi] [nvarchar](255) NULL,
+    [a_deger] [float] NULL,
+    [a_gc] [nvarchar](255) NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_sablon] [nvarchar](max) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_mizdet] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_sira] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_alacak] [float] NULL,
+    [a_belgetur] [float] NULL,
+    [a_bloke] [int] NULL,
+    [a_bno] [nvarchar](255) NULL,
+    [a_borc] [float] NULL,
+    [a_btarih] [datetime] NULL,
+    [a_did] [int] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_dtuta] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_kod] [int] NULL,
+    [a_sirano] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_vtarih] [datetime] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_mizmas] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_alacak] [float] NULL,
+    [a_bloke] [int] NULL,
+    [a_bno] [nvarchar](255) NULL,
+    [a_borc] [float] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_kesin] [int] NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_statu] [float] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_yevmno] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_muhdet] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_sira] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_alacak] [float] NULL,
+    [a_belgetur] [float] NULL,
+    [a_bloke] [int] NULL,
+    [a_bno] [nvarchar](255) NULL,
+    [a_borc] [float] NULL,
+    [a_btarih] [datetime] NULL,
+    [a_cdepo] [float] NULL,
+    [a_did] [int] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_dtuta] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_kod] [int] NULL,
+    [a_sirano] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_vtarih] [datetime] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_muhmas] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_alacak] [float] NULL,
+    [a_bloke] [int] NULL,
+    [a_bno] [nvarchar](255) NULL,
+    [a_borc] [float] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_grup1] [float] NULL,
+    [a_grup2] [float] NULL,
+    [a_grup3] [float] NULL,
+    [a_grup4] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_statu] [float] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_yevmno] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_mustahsil] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_bagkuroran] [float] NULL,
+    [a_bagkurtutar] [float] NULL,
+    [a_meraoran] [float] NULL,
+    [a_meratutar] [float] NULL,
+    [a_stopajoran] [float] NULL,
+    [a_stopajtutar] [float] NULL,
+    [a_toplam] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_nakitgc] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_banka_id] [int] NULL,
+    [a_belgeno] [nvarchar](255) NULL,
+    [a_bloke] [int] NULL,
+    [a_cari_id] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_cka] [nvarchar](255) NULL,
+    [a_ckasa_id] [int] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_ctimeorder] [nvarchar](255) NULL,
+    [a_cuser] [int] NULL,
+    [a_did] [int] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_gc] [nvarchar](255) NULL,
+    [a_hplan_id] [int] NULL,
+    [a_islemno] [nvarchar](255) NULL,
+    [a_kasa_id] [int] NULL,
+    [a_kkt_komy] [float] NULL,
+    [a_kkt_mas] [float] NULL,
+    [a_masmer] [float] NULL,
+    [a_masyer] [float] NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mebla] [float] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_odenen] [float] NULL,
+    [a_odid] [int] NULL,
+    [a_odyer] [nvarchar](255) NULL,
+    [a_personel_id] [int] NULL,
+    [a_ref_id] [int] NULL,
+    [a_sube_id] [int] NULL,
+    [a_taksay] [float] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tektal] [float] NULL,
+    [a_tip] [nvarchar](255) NULL,
+    [a_ttarih] [datetime] NULL,
+    [a_vtarih] [datetime] NULL,
+    [a_yedekle] [float] NULL,
+    [a_yer] [nvarchar](255) NULL,
+    [a_yerid] [int] NULL,
+    [a_yertur] [float] NULL,
+    [mf_id] [int] NULL,
+    [mf_tur] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_nots] (
+    [a_tur] [int] NULL,
+    [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [a_not] [nvarchar](max) NULL,
+    [a_uyar] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_puantaj] (
+    [a_ay] [int] NULL,
+    [a_calsaat] [float] NULL,
+    [a_calucret] [float] NULL,
+    [a_messaat] [float] NULL,
+    [a_mesucret] [float] NULL,
+    [a_personel] [int] NULL,
+    [a_yil] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_sipbag] (
+    [a_fisid] [int] NULL,
+    [a_fissira] [int] NULL,
+    [a_fistur] [float] NULL,
+    [a_sipid] [int] NULL,
+    [a_sipsira] [int] NULL,
+    [a_siptur] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_sipdet] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_sira] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_akcari_id] [int] NULL,
+    [a_ambar_id] [int] NULL,
+    [a_asorti_id] [int] NULL,
+    [a_asorti_mik] [float] NULL,
+    [a_atar] [datetime] NULL,
+    [a_barkod] [nvarchar](255) NULL,
+    [a_bloke] [int] NULL,
+    [a_brmfiy] [float] NULL,
+    [a_cari_id] [int] NULL,
+    [a_did] [int] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_durum] [int] NULL,
+    [a_gsisko] [float] NULL,
+    [a_gsiskt] [float] NULL,
+    [a_indirim] [float] NULL,
+    [a_isk] [float] NULL,
+    [a_isk1] [float] NULL,
+    [a_isk2] [float] NULL,
+    [a_isk3] [float] NULL,
+    [a_isk4] [float] NULL,
+    [a_isk5] [float] NULL,
+    [a_isktut] [float] NULL,
+    [a_kapamik] [float] NULL,
+    [a_kdv] [float] NULL,
+    [a_kdvtut] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_mik] [float] NULL,
+    [a_miktar] [float] NULL,
+    [a_perid] [int] NULL,
+    [a_recete_id] [int] NULL,
+    [a_refsira] [int] NULL,
+    [a_reftur] [nvarchar](255) NULL,
+    [a_sbrm] [nvarchar](255) NULL,
+    [a_sbrmcrp] [float] NULL,
+    [a_sbrmfiy] [float] NULL,
+    [a_sbrmmik] [float] NULL,
+    [a_sirano] [int] NULL,
+    [a_stok_id] [int] NULL,
+    [a_sube_id] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tel] [nvarchar](255) NULL,
+    [a_teslim] [nvarchar](255) NULL,
+    [a_tutar] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_sipmas] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_ambar_id] [int] NULL,
+    [a_bloke] [int] NULL,
+    [a_bno] [nvarchar](255) NULL,
+    [a_cambar_id] [int] NULL,
+    [a_cari_id] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_cyansit] [nvarchar](255) NULL,
+    [a_did] [int] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_fadres1] [nvarchar](max) NULL,
+    [a_fadres2] [nvarchar](max) NULL,
+    [a_fcari] [nvarchar](255) NULL,
+    [a_fl_id] [int] NULL,
+    [a_fvda] [nvarchar](255) NULL,
+    [a_fvno] [nvarchar](255) NULL,
+    [a_gelsip] [float] NULL,
+    [a_giskonto] [float] NULL,
+    [a_is_ambsek] [nvarchar](255) NULL,
+    [a_is_naksek] [nvarchar](255) NULL,
+    [a_is_odesek] [nvarchar](255) NULL,
+    [a_is_sevsek] [nvarchar](255) NULL,
+    [a_isktop] [float] NULL,
+    [a_kalisktop] [float] NULL,
+    [a_kapat] [float] NULL,
+    [a_kdvtevora] [float] NULL,
+    [a_kdvtevtut] [float] NULL,
+    [a_kdvtop] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_kur_guncelle] [float] NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_sadres1] [nvarchar](max) NULL,
+    [a_sadres2] [nvarchar](max) NULL,
+    [a_scari] [nvarchar](255) NULL,
+    [a_sipaltur] [float] NULL,
+    [a_sube_id] [int] NULL,
+    [a_svda] [nvarchar](255) NULL,
+    [a_svno] [nvarchar](255) NULL,
+    [a_syansit] [nvarchar](255) NULL,
+    [a_tah_bnk] [nvarchar](255) NULL,
+    [a_tah_kup] [nvarchar](255) NULL,
+    [a_tah_tak] [nvarchar](255) NULL,
+    [a_tah_tur] [nvarchar](255) NULL,
+    [a_tah_tut] [float] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_teslim] [datetime] NULL,
+    [a_tuttop] [float] NULL,
+    [a_vadetarihi] [datetime] NULL,
+    [a_webonay] [nvarchar](255) NULL,
+    [a_websipid] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_smm] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_belgeno] [nvarchar](255) NULL,
+    [a_cdate] [datetime] NULL,
+    [a_cid] [int] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_gvs] [nvarchar](255) NULL,
+    [a_islemno] [nvarchar](255) NULL,
+    [a_kdv] [float] NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mebla] [float] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_net] [float] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_toplam] [float] NULL,
+    [a_yekun] [nvarchar](255) NULL,
+    [a_ygvs] [nvarchar](255) NULL,
+    [a_ykdv] [float] NULL,
+    [mf_id] [int] NULL,
+    [mf_tur] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_stkcdet] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_sira] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_ambar_id] [int] NULL,
+    [a_asorti_id] [int] NULL,
+    [a_asorti_mik] [float] NULL,
+    [a_atar] [datetime] NULL,
+    [a_barkod] [nvarchar](255) NULL,
+    [a_bloke] [int] NULL,
+    [a_brmfiy] [float] NULL,
+    [a_cari_id] [int] NULL,
+    [a_did] [int] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_durum] [int] NULL,
+    [a_fateh] [nvarchar](255) NULL,
+    [a_fatfiyat] [float] NULL,
+    [a_fatid] [int] NULL,
+    [a_fattur] [float] NULL,
+    [a_giskonto] [float] NULL,
+    [a_gsisko] [float] NULL,
+    [a_gsiskt] [float] NULL,
+    [a_indirim] [float] NULL,
+    [a_isk] [float] NULL,
+    [a_isk1] [float] NULL,
+    [a_isk2] [float] NULL,
+    [a_isk3] [float] NULL,
+    [a_isk4] [float] NULL,
+    [a_isk5] [float] NULL,
+    [a_isktop] [float] NULL,
+    [a_isktut] [float] NULL,
+    [a_kdv] [float] NULL,
+    [a_kdvtop] [float] NULL,
+    [a_kdvtut] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_masmer] [float] NULL,
+    [a_masraf] [float] NULL,
+    [a_masyer] [float] NULL,
+    [a_mik] [float] NULL,
+    [a_miktar] [float] NULL,
+    [a_oivt] [float] NULL,
+    [a_oivy] [float] NULL,
+    [a_otv] [float] NULL,
+    [a_otvtut] [float] NULL,
+    [a_perid] [int] NULL,
+    [a_refsira] [int] NULL,
+    [a_reftur] [nvarchar](255) NULL,
+    [a_sbrm] [nvarchar](255) NULL,
+    [a_sbrmcrp] [float] NULL,
+    [a_sbrmfiy] [float] NULL,
+    [a_sbrmmik] [float] NULL,
+    [a_sirano] [int] NULL,
+    [a_stok_id] [int] NULL,
+    [a_sube_id] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tutar] [float] NULL,
+    [a_tuttop] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_stkcmas] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_adresid] [int] NULL,
+    [a_ambar_id] [int] NULL,
+    [a_bloke] [int] NULL,
+    [a_bno] [nvarchar](255) NULL,
+    [a_cari_id] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_ciktur] [nvarchar](255) NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_did] [int] NULL,
+    [a_dkatur] [float] NULL,
+    [a_dkayer] [float] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtaksay] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_efat] [float] NULL,
+    [a_fadres1] [nvarchar](max) NULL,
+    [a_fadres2] [nvarchar](max) NULL,
+    [a_fattur] [float] NULL,
+    [a_fcari] [nvarchar](255) NULL,
+    [a_fl_id] [int] NULL,
+    [a_fvda] [nvarchar](255) NULL,
+    [a_fvno] [nvarchar](255) NULL,
+    [a_giskonto] [float] NULL,
+    [a_harpuan] [float] NULL,
+    [a_indirtop] [float] NULL,
+    [a_irsaliye] [nvarchar](255) NULL,
+    [a_irsaliyetar] [datetime] NULL,
+    [a_isktop] [float] NULL,
+    [a_ka] [nvarchar](255) NULL,
+    [a_kalisktop] [float] NULL,
+    [a_katur] [float] NULL,
+    [a_kayer] [float] NULL,
+    [a_kdvtevora] [float] NULL,
+    [a_kdvtevtut] [float] NULL,
+    [a_kdvtop] [float] NULL,
+    [a_kdvyuv] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_komtut] [float] NULL,
+    [a_masraftop] [float] NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_oivt] [float] NULL,
+    [a_oplan_id] [int] NULL,
+    [a_otvtop] [float] NULL,
+    [a_personel] [int] NULL,
+    [a_sipno] [nvarchar](255) NULL,
+    [a_sube_id] [int] NULL,
+    [a_taksay] [float] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tuttop] [float] NULL,
+    [a_vadetarihi] [datetime] NULL,
+    [a_yer] [nvarchar](255) NULL,
+    [a_yerid] [int] NULL,
+    [a_yertur] [float] NULL,
+    [a_yurtdisi] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_stkgdet] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_sira] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_ambar_id] [int] NULL,
+    [a_asorti_id] [int] NULL,
+    [a_asorti_mik] [float] NULL,
+    [a_atar] [datetime] NULL,
+    [a_bloke] [int] NULL,
+    [a_brmfiy] [float] NULL,
+    [a_cari_id] [int] NULL,
+    [a_did] [int] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_durum] [int] NULL,
+    [a_fateh] [nvarchar](255) NULL,
+    [a_fatfiyat] [float] NULL,
+    [a_fatid] [int] NULL,
+    [a_fattur] [float] NULL,
+    [a_giskonto] [float] NULL,
+    [a_gsisko] [float] NULL,
+    [a_gsiskt] [float] NULL,
+    [a_indirim] [float] NULL,
+    [a_isk] [float] NULL,
+    [a_isk1] [float] NULL,
+    [a_isk2] [float] NULL,
+    [a_isk3] [float] NULL,
+    [a_isk4] [float] NULL,
+    [a_isk5] [float] NULL,
+    [a_isktop] [float] NULL,
+    [a_isktut] [float] NULL,
+    [a_kdv] [float] NULL,
+    [a_kdvtop] [float] NULL,
+    [a_kdvtut] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_masmer] [float] NULL,
+    [a_masraf] [float] NULL,
+    [a_masyer] [float] NULL,
+    [a_mik] [float] NULL,
+    [a_oivt] [float] NULL,
+    [a_oivy] [float] NULL,
+    [a_otv] [float] NULL,
+    [a_otvtut] [float] NULL,
+    [a_perid] [int] NULL,
+    [a_refsira] [int] NULL,
+    [a_reftur] [nvarchar](255) NULL,
+    [a_sbrm] [nvarchar](255) NULL,
+    [a_sbrmcrp] [float] NULL,
+    [a_sbrmfiy] [float] NULL,
+    [a_sbrmmik] [float] NULL,
+    [a_sirano] [int] NULL,
+    [a_stok_id] [int] NULL,
+    [a_sube_id] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_teslim] [nvarchar](255) NULL,
+    [a_tutar] [float] NULL,
+    [a_tuttop] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_stkgmas] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_adresid] [int] NULL,
+    [a_ambar_id] [int] NULL,
+    [a_bloke] [int] NULL,
+    [a_bno] [nvarchar](255) NULL,
+    [a_cari_id] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_ciktur] [nvarchar](255) NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_did] [int] NULL,
+    [a_dkatur] [float] NULL,
+    [a_dkayer] [float] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtaksay] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_efat] [float] NULL,
+    [a_fadres1] [nvarchar](max) NULL,
+    [a_fadres2] [nvarchar](max) NULL,
+    [a_fattur] [float] NULL,
+    [a_fcari] [nvarchar](255) NULL,
+    [a_fl_id] [int] NULL,
+    [a_fvda] [nvarchar](255) NULL,
+    [a_fvno] [nvarchar](255) NULL,
+    [a_giskonto] [float] NULL,
+    [a_harpuan] [float] NULL,
+    [a_indirtop] [float] NULL,
+    [a_irsaliye] [nvarchar](255) NULL,
+    [a_irsaliyetar] [datetime] NULL,
+    [a_isktop] [float] NULL,
+    [a_ka] [nvarchar](255) NULL,
+    [a_kalisktop] [float] NULL,
+    [a_katur] [float] NULL,
+    [a_kayer] [float] NULL,
+    [a_kdvtevora] [float] NULL,
+    [a_kdvtevtut] [float] NULL,
+    [a_kdvtop] [float] NULL,
+    [a_kdvyuv] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_komtut] [float] NULL,
+    [a_masraftop] [float] NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_oivt] [float] NULL,
+    [a_oplan_id] [int] NULL,
+    [a_otvtop] [float] NULL,
+    [a_personel] [int] NULL,
+    [a_sipno] [nvarchar](255) NULL,
+    [a_sube_id] [int] NULL,
+    [a_taksay] [float] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tuttop] [float] NULL,
+    [a_vadetarihi] [datetime] NULL,
+    [a_yer] [nvarchar](255) NULL,
+    [a_yerid] [int] NULL,
+    [a_yertur] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_stkhdet] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_sira] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_ambar_id] [int] NULL,
+    [a_asorti_id] [int] NULL,
+    [a_asorti_mik] [float] NULL,
+    [a_atar] [datetime] NULL,
+    [a_barkod] [nvarchar](255) NULL,
+    [a_bloke] [int] NULL,
+    [a_brmfiy] [float] NULL,
+    [a_cari_id] [int] NULL,
+    [a_did] [int] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_durum] [int] NULL,
+    [a_fateh] [nvarchar](255) NULL,
+    [a_fatfiyat] [float] NULL,
+    [a_fatid] [int] NULL,
+    [a_fattur] [float] NULL,
+    [a_gc] [nvarchar](255) NULL,
+    [a_giskonto] [float] NULL,
+    [a_gsisko] [float] NULL,
+    [a_gsiskt] [float] NULL,
+    [a_indirim] [float] NULL,
+    [a_isk] [float] NULL,
+    [a_isk1] [float] NULL,
+    [a_isk2] [float] NULL,
+    [a_isk3] [float] NULL,
+    [a_isk4] [float] NULL,
+    [a_isk5] [float] NULL,
+    [a_isktop] [float] NULL,
+    [a_isktut] [float] NULL,
+    [a_kdv] [float] NULL,
+    [a_kdvtop] [float] NULL,
+    [a_kdvtut] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_masmer] [float] NULL,
+    [a_masraf] [float] NULL,
+    [a_masyer] [float] NULL,
+    [a_mik] [float] NULL,
+    [a_oivt] [float] NULL,
+    [a_oivy] [float] NULL,
+    [a_otv] [float] NULL,
+    [a_otvtut] [float] NULL,
+    [a_perid] [int] NULL,
+    [a_refsira] [int] NULL,
+    [a_reftur] [nvarchar](255) NULL,
+    [a_sbrm] [nvarchar](255) NULL,
+    [a_sbrmcrp] [float] NULL,
+    [a_sbrmfiy] [float] NULL,
+    [a_sbrmmik] [float] NULL,
+    [a_sirano] [int] NULL,
+    [a_stok_id] [int] NULL,
+    [a_sube_id] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tutar] [float] NULL,
+    [a_tuttop] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_stkhmas] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_adresid] [int] NULL,
+    [a_ambar_id] [int] NULL,
+    [a_bloke] [int] NULL,
+    [a_bno] [nvarchar](255) NULL,
+    [a_cari_id] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_ciktur] [nvarchar](255) NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_did] [int] NULL,
+    [a_dkatur] [float] NULL,
+    [a_dkayer] [float] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtaksay] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_efat] [float] NULL,
+    [a_fadres1] [nvarchar](max) NULL,
+    [a_fadres2] [nvarchar](max) NULL,
+    [a_fatbag] [nvarchar](255) NULL,
+    [a_fattur] [float] NULL,
+    [a_fcari] [nvarchar](255) NULL,
+    [a_fl_id] [int] NULL,
+    [a_fvda] [nvarchar](255) NULL,
+    [a_fvno] [nvarchar](255) NULL,
+    [a_gc] [nvarchar](255) NULL,
+    [a_giskonto] [float] NULL,
+    [a_harpuan] [float] NULL,
+    [a_indirtop] [float] NULL,
+    [a_irsaliye] [nvarchar](255) NULL,
+    [a_irsaliyetar] [datetime] NULL,
+    [a_isktop] [float] NULL,
+    [a_ka] [nvarchar](255) NULL,
+    [a_kalisktop] [float] NULL,
+    [a_katur] [float] NULL,
+    [a_kayer] [float] NULL,
+    [a_kdvtevora] [float] NULL,
+    [a_kdvtevtut] [float] NULL,
+    [a_kdvtop] [float] NULL,
+    [a_kdvyuv] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_komtut] [float] NULL,
+    [a_masraftop] [float] NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_oivt] [float] NULL,
+    [a_oplan_id] [int] NULL,
+    [a_otvtop] [float] NULL,
+    [a_personel] [int] NULL,
+    [a_sipno] [nvarchar](255) NULL,
+    [a_sube_id] [int] NULL,
+    [a_taksay] [float] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tuttop] [float] NULL,
+    [a_vadetarihi] [datetime] NULL,
+    [a_yazsay] [float] NULL,
+    [a_yer] [nvarchar](255) NULL,
+    [a_yerid] [int] NULL,
+    [a_yertur] [float] NULL,
+    [a_yurtdisi] [float] NULL,
+    [mf_id] [int] NULL,
+    [mf_tur] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_stsaydet] (
+    [a_id] [int] NULL,
+    [a_sira] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_depo_id] [int] NULL,
+    [a_fiyat] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_mevcut] [float] NULL,
+    [a_mikdur] [nvarchar](255) NULL,
+    [a_miktar] [float] NULL,
+    [a_sayilan] [float] NULL,
+    [a_seriack] [nvarchar](max) NULL,
+    [a_serilot] [nvarchar](255) NULL,
+    [a_serilotmik] [nvarchar](255) NULL,
+    [a_seriparti] [nvarchar](255) NULL,
+    [a_stok_id] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tutar] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_stsaymas] (
+    [a_id] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_bno] [nvarchar](255) NULL,
+    [a_cdate] [datetime] NULL,
+    [a_cfisid] [int] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_depo_id] [int] NULL,
+    [a_gfisid] [int] NULL,
+    [a_kesin] [int] NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tutar] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_takdet] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_sira] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_borcu] [float] NULL,
+    [a_cari] [int] NULL,
+    [a_fisno] [int] NULL,
+    [a_gun] [int] NULL,
+    [a_kalan] [float] NULL,
+    [a_odenen] [float] NULL,
+    [a_odetur] [nvarchar](255) NULL,
+    [a_otarih] [datetime] NULL,
+    [a_pesinat] [float] NULL,
+    [a_sube_id] [int] NULL,
+    [a_tbtarih] [datetime] NULL,
+    [a_ttarih] [datetime] NULL,
+    [a_tutar] [float] NULL,
+    [a_vadefark] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_takdetode] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_sira] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_cid] [int] NULL,
+    [a_ctur] [nvarchar](255) NULL,
+    [a_fisno] [int] NULL,
+    [a_odenen] [float] NULL,
+    [a_odetur] [nvarchar](255) NULL,
+    [a_oid] [int] NULL,
+    [a_osira] [int] NULL,
+    [a_otarih] [datetime] NULL,
+    [a_otur] [float] NULL,
+    [a_ttarih] [datetime] NULL,
+    [a_tutar] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_takdetodecs] (
+    [a_cid] [int] NULL,
+    [a_cskartid] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_tekdet] (
+    [a_ambar_id] [int] NULL,
+    [a_cari_id] [int] NULL,
+    [a_stok_id] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_tekmas] (
+    [a_ambar_id] [int] NULL,
+    [a_cari_id] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_uagacdet] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_sira] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_ambar_id] [int] NULL,
+    [a_bloke] [int] NULL,
+    [a_brmfiy] [float] NULL,
+    [a_cari_id] [int] NULL,
+    [a_did] [int] NULL,
+    [a_dkur] [float] NULL,
+    [a_dtut] [float] NULL,
+    [a_isk] [float] NULL,
+    [a_isktut] [float] NULL,
+    [a_kdv] [float] NULL,
+    [a_kdvtut] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_mik] [float] NULL,
+    [a_stok_id] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_tutar] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_uagacmas] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_adet] [float] NULL,
+    [a_ambar_id] [int] NULL,
+    [a_bastar] [datetime] NULL,
+    [a_bloke] [int] NULL,
+    [a_bno] [nvarchar](255) NULL,
+    [a_cari_id] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_ebat] [nvarchar](255) NULL,
+    [a_giskonto] [float] NULL,
+    [a_isktop] [float] NULL,
+    [a_isleyis] [float] NULL,
+    [a_kdvtop] [float] NULL,
+    [a_kesin] [int] NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_oplan_id] [int] NULL,
+    [a_otour] [nvarchar](255) NULL,
+    [a_pakettur] [float] NULL,
+    [a_renk] [float] NULL,
+    [a_sipadi] [nvarchar](255) NULL,
+    [a_sipal] [nvarchar](255) NULL,
+    [a_sipdur] [nvarchar](255) NULL,
+    [a_sipozel1] [nvarchar](255) NULL,
+    [a_sipozel2] [nvarchar](255) NULL,
+    [a_sipozel3] [nvarchar](255) NULL,
+    [a_subeid] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_testar] [datetime] NULL,
+    [a_tuttop] [float] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_uretimgc] (
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_banka_id] [int] NULL,
+    [a_belgeno] [nvarchar](255) NULL,
+    [a_cari_id] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_cdepo] [float] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_cuser] [int] NULL,
+    [a_gc] [nvarchar](255) NULL,
+    [a_gdepo] [float] NULL,
+    [a_islemno] [nvarchar](255) NULL,
+    [a_kasa_id] [int] NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mebla] [float] NULL,
+    [a_mtime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_onay] [float] NULL,
+    [a_per_id] [int] NULL,
+    [a_personel_id] [int] NULL,
+    [a_planid] [int] NULL,
+    [a_ref_id] [int] NULL,
+    [a_tarih] [datetime] NULL,
+    [a_yer] [nvarchar](255) NULL,
+    [a_yerid] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_virdet] (
+    [a_tur] [int] NULL,
+    [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_PP_virmas] (
+    [a_tur] [int] NULL,
+    [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [a_bno] [nvarchar](255) NULL,
+    [mf_id] [int] NULL,
+    [mf_tur] [int] NULL
+);
+GO

@@ -1,0 +1,996 @@
+' Stands in for DevExpress (DevExpress.XtraGrid.Views.Grid.GridView): the grid view, driving the
+' DataGridView of its grid control. Row handles are the rows' places on screen.
+Imports System.ComponentModel
+Imports DevExpress.Utils
+Imports DevExpress.XtraEditors.Repository
+Imports DevExpress.XtraGrid.Columns
+Imports DevExpress.XtraGrid.Views.Base
+
+Namespace DevExpress.XtraGrid.Views.Grid
+
+    Public Class GridView
+        Inherits ColumnView
+
+        Private Const DugmeGen As Integer = 18
+        Private _izgara As GridIzgara
+        Private _kuruluyor As Boolean
+        Private _oncekiSatir As Integer = GridControl.InvalidRowHandle
+        Private _oncekiKolon As GridColumn
+        Private _rowHeight As Integer = -1
+        Private _editor As Control
+        Private ReadOnly _fontlar As New Dictionary(Of Tuple(Of Font, FontStyle), Font)
+
+        Public ReadOnly Property OptionsBehavior As New ColumnViewOptionsBehavior
+        Public ReadOnly Property OptionsSelection As New GridOptionsSelection
+        Public ReadOnly Property OptionsView As New GridOptionsView
+        Public ReadOnly Property OptionsCustomization As New GridOptionsCustomization
+        Public ReadOnly Property Appearance As New GridViewAppearances
+        Public Property GroupPanelText As String = ""
+
+        Public Event Click As EventHandler
+        Public Event DoubleClick As EventHandler
+        Public Event KeyDown As KeyEventHandler
+        Public Event KeyPress As KeyPressEventHandler
+        Public Event KeyUp As KeyEventHandler
+        Public Event MouseDown As MouseEventHandler
+        Public Event MouseUp As MouseEventHandler
+        Public Event FocusedRowChanged As FocusedRowChangedEventHandler
+        Public Event FocusedColumnChanged As FocusedColumnChangedEventHandler
+        Public Event CellValueChanged As CellValueChangedEventHandler
+        Public Event CellValueChanging As CellValueChangedEventHandler
+        Public Event RowCellClick As RowCellClickEventHandler
+        Public Event RowCellStyle As RowCellStyleEventHandler
+        Public Event ShownEditor As EventHandler
+        Public Event HiddenEditor As EventHandler
+        Public Event TopRowChanged As EventHandler
+        Public Event LeftCoordChanged As EventHandler
+        Public Event ColumnPositionChanged As EventHandler
+        Public Event SelectionChanged As EventHandler
+
+        Public Sub New()
+            Dim d As Action = Sub() SecenekleriUygula()
+            OptionsBehavior.Degisti = d
+            OptionsSelection.Degisti = d
+            OptionsView.Degisti = d
+            OptionsCustomization.Degisti = d
+            Appearance.Degisti = d
+        End Sub
+
+        ''' <summary>The appearance the view is drawn with.</summary>
+        Public ReadOnly Property PaintAppearance As GridViewAppearances
+            Get
+                Return Appearance
+            End Get
+        End Property
+
+        Public ReadOnly Property ActiveEditor As Control
+            Get
+                Return _editor
+            End Get
+        End Property
+
+        Public ReadOnly Property IsEditing As Boolean
+            Get
+                Return _izgara IsNot Nothing AndAlso _izgara.IsCurrentCellInEditMode
+            End Get
+        End Property
+
+        Public Property RowHeight As Integer
+            Get
+                Return _rowHeight
+            End Get
+            Set(value As Integer)
+                _rowHeight = value
+                If _izgara Is Nothing OrElse value <= 0 Then Return
+                _izgara.RowTemplate.Height = value
+                For Each r As DataGridViewRow In _izgara.Rows
+                    r.Height = value
+                Next
+            End Set
+        End Property
+
+        Public Overrides ReadOnly Property RowCount As Integer
+            Get
+                Return If(_izgara Is Nothing, 0, _izgara.Rows.Count)
+            End Get
+        End Property
+
+        Public Property TopRowIndex As Integer
+            Get
+                Return If(_izgara Is Nothing, 0, Math.Max(0, _izgara.FirstDisplayedScrollingRowIndex))
+            End Get
+            Set(value As Integer)
+                If SatirGecerli(value) Then _izgara.FirstDisplayedScrollingRowIndex = value
+            End Set
+        End Property
+
+#Region "Bağlantı"
+
+        Protected Overrides Sub Bagla(grid As GridControl)
+            _izgara = grid.Izgara
+            AddHandler _izgara.CurrentCellChanged, AddressOf Izgara_CurrentCellChanged
+            AddHandler _izgara.CellValueChanged, AddressOf Izgara_CellValueChanged
+            AddHandler _izgara.CurrentCellDirtyStateChanged, AddressOf Izgara_CurrentCellDirtyStateChanged
+            AddHandler _izgara.CellMouseClick, AddressOf Izgara_CellMouseClick
+            AddHandler _izgara.CellFormatting, AddressOf Izgara_CellFormatting
+            AddHandler _izgara.CellPainting, AddressOf Izgara_CellPainting
+            AddHandler _izgara.CellValidating, AddressOf Izgara_CellValidating
+            AddHandler _izgara.DataError, AddressOf Izgara_DataError
+            AddHandler _izgara.EditingControlShowing, AddressOf Izgara_EditingControlShowing
+            AddHandler _izgara.CellEndEdit, AddressOf Izgara_CellEndEdit
+            AddHandler _izgara.KeyDown, AddressOf Izgara_KeyDown
+            AddHandler _izgara.KeyPress, AddressOf Izgara_KeyPress
+            AddHandler _izgara.KeyUp, AddressOf Izgara_KeyUp
+            AddHandler _izgara.MouseDown, AddressOf Izgara_MouseDown
+            AddHandler _izgara.MouseUp, AddressOf Izgara_MouseUp
+            AddHandler _izgara.Click, AddressOf Izgara_Click
+            AddHandler _izgara.DoubleClick, AddressOf Izgara_DoubleClick
+            AddHandler _izgara.Scroll, AddressOf Izgara_Scroll
+            AddHandler _izgara.ColumnDisplayIndexChanged, AddressOf Izgara_ColumnDisplayIndexChanged
+            AddHandler _izgara.ColumnWidthChanged, AddressOf Izgara_ColumnWidthChanged
+            AddHandler _izgara.SelectionChanged, AddressOf Izgara_SelectionChanged
+            AddHandler _izgara.DataBindingComplete, AddressOf Izgara_DataBindingComplete
+            AddHandler _izgara.EditorTusu, AddressOf Editor_KeyDown
+            SecenekleriUygula()
+            KaynakDegisti()
+        End Sub
+
+        Protected Overrides Sub Coz(grid As GridControl)
+            Dim g = grid.Izgara
+            RemoveHandler g.CurrentCellChanged, AddressOf Izgara_CurrentCellChanged
+            RemoveHandler g.CellValueChanged, AddressOf Izgara_CellValueChanged
+            RemoveHandler g.CurrentCellDirtyStateChanged, AddressOf Izgara_CurrentCellDirtyStateChanged
+            RemoveHandler g.CellMouseClick, AddressOf Izgara_CellMouseClick
+            RemoveHandler g.CellFormatting, AddressOf Izgara_CellFormatting
+            RemoveHandler g.CellPainting, AddressOf Izgara_CellPainting
+            RemoveHandler g.CellValidating, AddressOf Izgara_CellValidating
+            RemoveHandler g.DataError, AddressOf Izgara_DataError
+            RemoveHandler g.EditingControlShowing, AddressOf Izgara_EditingControlShowing
+            RemoveHandler g.CellEndEdit, AddressOf Izgara_CellEndEdit
+            RemoveHandler g.KeyDown, AddressOf Izgara_KeyDown
+            RemoveHandler g.KeyPress, AddressOf Izgara_KeyPress
+            RemoveHandler g.KeyUp, AddressOf Izgara_KeyUp
+            RemoveHandler g.MouseDown, AddressOf Izgara_MouseDown
+            RemoveHandler g.MouseUp, AddressOf Izgara_MouseUp
+            RemoveHandler g.Click, AddressOf Izgara_Click
+            RemoveHandler g.DoubleClick, AddressOf Izgara_DoubleClick
+            RemoveHandler g.Scroll, AddressOf Izgara_Scroll
+            RemoveHandler g.ColumnDisplayIndexChanged, AddressOf Izgara_ColumnDisplayIndexChanged
+            RemoveHandler g.ColumnWidthChanged, AddressOf Izgara_ColumnWidthChanged
+            RemoveHandler g.SelectionChanged, AddressOf Izgara_SelectionChanged
+            RemoveHandler g.DataBindingComplete, AddressOf Izgara_DataBindingComplete
+            RemoveHandler g.EditorTusu, AddressOf Editor_KeyDown
+            If _izgara Is g Then _izgara = Nothing
+        End Sub
+
+        ''' <summary>Applies the options and appearances to the DataGridView.</summary>
+        Private Sub SecenekleriUygula()
+            If _izgara Is Nothing Then Return
+            Dim hucreSec As Boolean = OptionsSelection.MultiSelect AndAlso OptionsSelection.MultiSelectMode = GridMultiSelectMode.CellSelect
+            _izgara.SelectionMode = If(hucreSec, DataGridViewSelectionMode.CellSelect, DataGridViewSelectionMode.FullRowSelect)
+            _izgara.MultiSelect = OptionsSelection.MultiSelect
+            _izgara.ReadOnly = Not OptionsBehavior.Editable OrElse OptionsBehavior.ReadOnly
+            Dim a = Appearance
+            Dim st = _izgara.DefaultCellStyle
+            If a.Row.Options.UseBackColor Then st.BackColor = a.Row.BackColor
+            If a.Row.Options.UseForeColor Then st.ForeColor = a.Row.ForeColor
+            If a.Row.FontSet Then st.Font = a.Row.Font
+            Dim secili = If(a.SelectedRow.Options.UseBackColor, a.SelectedRow, a.FocusedRow)
+            If secili.Options.UseBackColor Then st.SelectionBackColor = secili.BackColor
+            If secili.Options.UseForeColor Then st.SelectionForeColor = secili.ForeColor Else If secili.Options.UseBackColor Then st.SelectionForeColor = st.ForeColor
+            _izgara.AlternatingRowsDefaultCellStyle.BackColor = If(OptionsView.EnableAppearanceEvenRow AndAlso a.EvenRow.Options.UseBackColor, a.EvenRow.BackColor, Color.Empty)
+            If a.HeaderPanel.Options.UseBackColor OrElse a.HeaderPanel.Options.UseForeColor OrElse a.HeaderPanel.FontSet Then
+                _izgara.EnableHeadersVisualStyles = False
+                Dim h = _izgara.ColumnHeadersDefaultCellStyle
+                If a.HeaderPanel.Options.UseBackColor Then h.BackColor = a.HeaderPanel.BackColor
+                If a.HeaderPanel.Options.UseForeColor Then h.ForeColor = a.HeaderPanel.ForeColor
+                If a.HeaderPanel.FontSet Then h.Font = a.HeaderPanel.Font
+            End If
+            GridControl.UstBoslukAyarla(If(OptionsView.ShowViewCaption, Math.Max(22, a.ViewCaption.Font.Height + 8), 0))
+            KolonlariKur()
+        End Sub
+
+#End Region
+
+#Region "Kolonlar ve veri"
+
+        ''' <summary>The table behind the data source, if it is one.</summary>
+        Private Function Tablo() As DataTable
+            Dim k As Object = DataSource
+            If TypeOf k Is DataView Then Return DirectCast(k, DataView).Table
+            If TypeOf k Is BindingSource Then k = DirectCast(k, BindingSource).List
+            If TypeOf k Is DataTable Then Return DirectCast(k, DataTable)
+            If TypeOf k Is DataView Then Return DirectCast(k, DataView).Table
+            If TypeOf k Is DataSet Then
+                Dim ds = DirectCast(k, DataSet)
+                If GridControl.DataMember <> "" AndAlso ds.Tables.Contains(GridControl.DataMember) Then Return ds.Tables(GridControl.DataMember)
+                If ds.Tables.Count > 0 Then Return ds.Tables(0)
+            End If
+            Return Nothing
+        End Function
+
+        Friend Overrides Sub KolonlarDegisti()
+            KolonlariKur()
+        End Sub
+
+        Friend Overrides Sub KolonDegisti(c As GridColumn)
+            If _kuruluyor OrElse _izgara Is Nothing Then Return
+            If IzgaraKolonu(c) Is Nothing Then KolonlariKur() : Return
+            _kuruluyor = True
+            Try
+                KolonUygula(c)
+                SiraUygula()
+            Finally
+                _kuruluyor = False
+            End Try
+        End Sub
+
+        ''' <summary>Binds the DataGridView to the control's data source; with no columns yet, makes one for each field.</summary>
+        Friend Overrides Sub KaynakDegisti()
+            If _izgara Is Nothing Then Return
+            _izgara.EndEdit()
+            Dim kaynak = DataSource
+            If Columns.Count = 0 AndAlso kaynak IsNot Nothing Then PopulateColumns()
+            HesapliKolonlar()
+            KolonlariKur()
+            _kuruluyor = True
+            Try
+                _izgara.DataMember = ""
+                _izgara.DataSource = Liste()
+            Finally
+                _kuruluyor = False
+            End Try
+            RowHeight = _rowHeight
+            OdakBildir()
+        End Sub
+
+        ''' <summary>Turns a column's UnboundExpression into a computed column of the table.</summary>
+        Private Sub HesapliKolonlar()
+            Dim t = Tablo()
+            If t Is Nothing Then Return
+            For Each c In Columns
+                If c.UnboundExpression = "" OrElse c.FieldName = "" Then Continue For
+                Dim ifade = c.UnboundExpression.Replace("==", "=").Replace("!=", "<>").Replace("&&", " AND ").Replace("||", " OR ")
+                If t.Columns.Contains(c.FieldName) Then
+                    Dim dc = t.Columns(c.FieldName)
+                    If dc.Expression <> "" AndAlso dc.Expression <> ifade Then dc.Expression = ifade
+                    Continue For
+                End If
+                Dim tip As Type = GetType(Object)
+                Select Case c.UnboundType
+                    Case Data.UnboundColumnType.Boolean : tip = GetType(Boolean)
+                    Case Data.UnboundColumnType.Integer : tip = GetType(Integer)
+                    Case Data.UnboundColumnType.Decimal : tip = GetType(Decimal)
+                    Case Data.UnboundColumnType.DateTime : tip = GetType(DateTime)
+                    Case Data.UnboundColumnType.String : tip = GetType(String)
+                    Case Else
+                        If Text.RegularExpressions.Regex.IsMatch(ifade, ",\s*(True|False)\s*,\s*(True|False)\s*\)\s*$", Text.RegularExpressions.RegexOptions.IgnoreCase) Then tip = GetType(Boolean)
+                End Select
+                t.Columns.Add(c.FieldName, tip, ifade)
+            Next
+        End Sub
+
+        Private Function VeriTipi(c As GridColumn) As Type
+            Dim t = Tablo()
+            If t IsNot Nothing AndAlso c.FieldName <> "" AndAlso t.Columns.Contains(c.FieldName) Then Return t.Columns(c.FieldName).DataType
+            Return Nothing
+        End Function
+
+        Private Function IzgaraKolonu(c As GridColumn) As DataGridViewColumn
+            If _izgara Is Nothing OrElse c Is Nothing Then Return Nothing
+            For Each k As DataGridViewColumn In _izgara.Columns
+                If k.Tag Is c Then Return k
+            Next
+            Return Nothing
+        End Function
+
+        Private Function GridKolonu(index As Integer) As GridColumn
+            If _izgara Is Nothing OrElse index < 0 OrElse index >= _izgara.Columns.Count Then Return Nothing
+            Return TryCast(_izgara.Columns(index).Tag, GridColumn)
+        End Function
+
+        ''' <summary>Makes the DataGridView's columns match the view's columns.</summary>
+        Private Sub KolonlariKur()
+            If _izgara Is Nothing OrElse _kuruluyor Then Return
+            _kuruluyor = True
+            Try
+                For i = _izgara.Columns.Count - 1 To 0 Step -1
+                    Dim gc = TryCast(_izgara.Columns(i).Tag, GridColumn)
+                    If gc Is Nothing OrElse Not Columns.Contains(gc) Then _izgara.Columns.RemoveAt(i)
+                Next
+                For Each gc In Columns
+                    KolonUygula(gc)
+                Next
+                SiraUygula()
+            Finally
+                _kuruluyor = False
+            End Try
+        End Sub
+
+        ''' <summary>Makes (or remakes, when its kind of cell changes) the DataGridView column of a view column and sets it.</summary>
+        Private Sub KolonUygula(gc As GridColumn)
+            Dim tip = VeriTipi(gc)
+            Dim onay As Boolean = tip Is GetType(Boolean)
+            Dim k = IzgaraKolonu(gc)
+            If k IsNot Nothing AndAlso (TypeOf k Is DataGridViewCheckBoxColumn) <> onay Then _izgara.Columns.Remove(k) : k = Nothing
+            If k Is Nothing Then
+                k = If(onay, CType(New DataGridViewCheckBoxColumn, DataGridViewColumn), New DataGridViewTextBoxColumn)
+                k.Tag = gc
+                _izgara.Columns.Add(k)
+            End If
+            k.Name = If(gc.Name <> "", gc.Name, gc.FieldName)
+            k.DataPropertyName = gc.FieldName
+            k.HeaderText = gc.GetCaption
+            k.Visible = gc.Visible
+            If gc.Width > 0 Then k.Width = gc.Width
+            k.ReadOnly = _izgara.ReadOnly OrElse Not gc.OptionsColumn.AllowEdit OrElse gc.OptionsColumn.ReadOnly OrElse
+                         (gc.ColumnEdit IsNot Nothing AndAlso gc.ColumnEdit.ReadOnly) OrElse gc.UnboundExpression <> ""
+            k.SortMode = If(OptionsCustomization.AllowSort AndAlso gc.OptionsColumn.AllowSort <> DefaultBoolean.False,
+                            DataGridViewColumnSortMode.Automatic, DataGridViewColumnSortMode.NotSortable)
+            Dim st = k.DefaultCellStyle
+            st.Format = gc.DisplayFormat.HucreBicimi
+            Dim ac = gc.AppearanceCell
+            If ac.Options.UseBackColor Then st.BackColor = ac.BackColor
+            If ac.Options.UseForeColor Then st.ForeColor = ac.ForeColor
+            If ac.FontSet Then st.Font = ac.Font
+            Select Case ac.TextOptions.HAlignment
+                Case HorzAlignment.Near : st.Alignment = DataGridViewContentAlignment.MiddleLeft
+                Case HorzAlignment.Center : st.Alignment = DataGridViewContentAlignment.MiddleCenter
+                Case HorzAlignment.Far : st.Alignment = DataGridViewContentAlignment.MiddleRight
+                Case Else
+                    If tip IsNot Nothing AndAlso (tip Is GetType(Decimal) OrElse tip Is GetType(Double) OrElse tip Is GetType(Single) OrElse
+                       tip Is GetType(Integer) OrElse tip Is GetType(Long) OrElse tip Is GetType(Short)) Then st.Alignment = DataGridViewContentAlignment.MiddleRight
+            End Select
+            Dim ah = gc.AppearanceHeader
+            If ah.Options.UseBackColor OrElse ah.Options.UseForeColor OrElse ah.FontSet Then
+                _izgara.EnableHeadersVisualStyles = False
+                If ah.Options.UseBackColor Then k.HeaderCell.Style.BackColor = ah.BackColor
+                If ah.Options.UseForeColor Then k.HeaderCell.Style.ForeColor = ah.ForeColor
+                If ah.FontSet Then k.HeaderCell.Style.Font = ah.Font
+            End If
+        End Sub
+
+        ''' <summary>Screen order: visible columns by VisibleIndex, the hidden ones after them.</summary>
+        Private Sub SiraUygula()
+            Dim sira = Columns.OrderBy(Function(c) If(c.Visible, c.VisibleIndex, Integer.MaxValue)).ThenBy(Function(c) Columns.IndexOf(c)).ToList()
+            For i = 0 To sira.Count - 1
+                Dim k = IzgaraKolonu(sira(i))
+                If k IsNot Nothing AndAlso k.DisplayIndex <> i Then k.DisplayIndex = i
+            Next
+        End Sub
+
+        ''' <summary>Makes a visible column for each field of the data source, replacing the columns.</summary>
+        Public Sub PopulateColumns()
+            Dim alanlar As New List(Of String)
+            Dim t = Tablo()
+            If t IsNot Nothing Then
+                For Each dc As DataColumn In t.Columns
+                    alanlar.Add(dc.ColumnName)
+                Next
+            ElseIf TypeOf DataSource Is IList AndAlso DirectCast(DataSource, IList).Count > 0 Then
+                For Each p As PropertyDescriptor In TypeDescriptor.GetProperties(DirectCast(DataSource, IList)(0))
+                    alanlar.Add(p.Name)
+                Next
+            End If
+            Dim eski = _kuruluyor
+            _kuruluyor = True
+            Try
+                Columns.Clear()
+                For Each a In alanlar
+                    Columns.AddVisible(a, a)
+                Next
+            Finally
+                _kuruluyor = eski
+            End Try
+            KolonlariKur()
+        End Sub
+
+        Public Overrides Sub RefreshData()
+            If _izgara IsNot Nothing Then _izgara.Refresh()
+        End Sub
+
+        Public Sub RefreshRow(rowHandle As Integer)
+            If SatirGecerli(rowHandle) Then _izgara.InvalidateRow(rowHandle)
+        End Sub
+
+        Public Sub ClearColumnsFilter()
+            Dim dv = TryCast(DataSource, DataView)
+            If dv IsNot Nothing Then dv.RowFilter = ""
+        End Sub
+
+        Public Sub ClearSorting()
+            Dim dv = TryCast(DataSource, DataView)
+            If dv IsNot Nothing Then dv.Sort = ""
+            If _izgara IsNot Nothing Then
+                For Each k As DataGridViewColumn In _izgara.Columns
+                    k.HeaderCell.SortGlyphDirection = SortOrder.None
+                Next
+            End If
+        End Sub
+
+#End Region
+
+#Region "Satırlar ve hücreler"
+
+        Private Function SatirGecerli(rowHandle As Integer) As Boolean
+            Return _izgara IsNot Nothing AndAlso rowHandle >= 0 AndAlso rowHandle < _izgara.Rows.Count
+        End Function
+
+        Private Function KolonBul(column As Object) As GridColumn
+            If TypeOf column Is GridColumn Then Return DirectCast(column, GridColumn)
+            Dim ad = Convert.ToString(column)
+            Return Columns(ad)
+        End Function
+
+        Private Function AlanAdi(column As Object) As String
+            If TypeOf column Is GridColumn Then Return DirectCast(column, GridColumn).FieldName
+            Return Convert.ToString(column)
+        End Function
+
+        ''' <summary>The value of a row's field (DBNull for an empty field of a table), or Nothing for no such row.</summary>
+        Public Overrides Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
+            If Not SatirGecerli(rowHandle) Then Return Nothing
+            Dim alan = AlanAdi(column)
+            Dim oge = _izgara.Rows(rowHandle).DataBoundItem
+            Dim drv = TryCast(oge, DataRowView)
+            If drv IsNot Nothing Then
+                If drv.Row.Table.Columns.Contains(alan) Then Return drv(alan)
+            ElseIf oge IsNot Nothing Then
+                Dim p = TypeDescriptor.GetProperties(oge).Find(alan, True)
+                If p IsNot Nothing Then Return p.GetValue(oge)
+            End If
+            Dim k = IzgaraKolonu(KolonBul(column))
+            If k IsNot Nothing Then Return _izgara.Rows(rowHandle).Cells(k.Index).Value
+            Return Nothing
+        End Function
+
+        Public Function GetFocusedRowCellValue(column As Object) As Object
+            Return GetRowCellValue(FocusedRowHandle, column)
+        End Function
+
+        Public Function GetRowCellDisplayText(rowHandle As Integer, column As Object) As String
+            If Not SatirGecerli(rowHandle) Then Return ""
+            Dim k = IzgaraKolonu(KolonBul(column))
+            If k IsNot Nothing Then Return Convert.ToString(_izgara.Rows(rowHandle).Cells(k.Index).FormattedValue)
+            Dim v = GetRowCellValue(rowHandle, column)
+            Return If(v Is Nothing OrElse v Is DBNull.Value, "", Convert.ToString(v))
+        End Function
+
+        Public Function GetDataRow(rowHandle As Integer) As DataRow
+            If Not SatirGecerli(rowHandle) Then Return Nothing
+            Dim drv = TryCast(_izgara.Rows(rowHandle).DataBoundItem, DataRowView)
+            Return If(drv Is Nothing, Nothing, drv.Row)
+        End Function
+
+        Public Function GetFocusedDataRow() As DataRow
+            Return GetDataRow(FocusedRowHandle)
+        End Function
+
+        Private Shared Function Donustur(value As Object, tip As Type) As Object
+            If value Is Nothing OrElse value Is DBNull.Value Then Return DBNull.Value
+            If tip Is Nothing OrElse tip Is GetType(Object) OrElse tip.IsInstanceOfType(value) Then Return value
+            If tip Is GetType(String) Then Return Convert.ToString(value)
+            If TypeOf value Is String AndAlso DirectCast(value, String).Trim() = "" Then Return DBNull.Value
+            Try
+                Return Convert.ChangeType(value, tip, Globalization.CultureInfo.CurrentCulture)
+            Catch ex As Exception
+                Return Convert.ChangeType(value, tip, Globalization.CultureInfo.InvariantCulture)
+            End Try
+        End Function
+
+        ''' <summary>Writes a row's field and raises CellValueChanged for its column.</summary>
+        Public Overrides Sub SetRowCellValue(rowHandle As Integer, column As Object, value As Object)
+            If Not SatirGecerli(rowHandle) Then Return
+            Dim gc = KolonBul(column)
+            Dim alan = AlanAdi(column)
+            Dim oge = _izgara.Rows(rowHandle).DataBoundItem
+            Dim drv = TryCast(oge, DataRowView)
+            If drv IsNot Nothing AndAlso drv.Row.Table.Columns.Contains(alan) Then
+                Dim dc = drv.Row.Table.Columns(alan)
+                If dc.Expression <> "" Then Return
+                drv(alan) = Donustur(value, dc.DataType)
+            ElseIf drv Is Nothing AndAlso oge IsNot Nothing AndAlso TypeDescriptor.GetProperties(oge).Find(alan, True) IsNot Nothing Then
+                Dim p = TypeDescriptor.GetProperties(oge).Find(alan, True)
+                p.SetValue(oge, If(value Is DBNull.Value, Nothing, Donustur(value, p.PropertyType)))
+            Else
+                Dim k = IzgaraKolonu(gc)
+                If k Is Nothing Then Return
+                _izgara.Rows(rowHandle).Cells(k.Index).Value = value
+                Return
+            End If
+            _izgara.InvalidateRow(rowHandle)
+            If gc IsNot Nothing Then RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(rowHandle, gc, value))
+        End Sub
+
+        Public Sub SetFocusedRowCellValue(column As Object, value As Object)
+            SetRowCellValue(FocusedRowHandle, column, value)
+        End Sub
+
+        ''' <summary>Adds an empty row to the data (a table of the columns' fields when there is none yet) and focuses it.</summary>
+        Public Sub AddNewRow()
+            If _izgara Is Nothing Then Return
+            _izgara.EndEdit()
+            Dim t = Tablo()
+            If t Is Nothing AndAlso GridControl.DataSource Is Nothing Then
+                t = New DataTable
+                For Each c In Columns
+                    If c.FieldName <> "" AndAlso Not t.Columns.Contains(c.FieldName) Then t.Columns.Add(c.FieldName, GetType(Object))
+                Next
+                GridControl.DataSource = t
+            End If
+            Dim yeni As Object
+            If t IsNot Nothing Then
+                Dim r = t.NewRow()
+                t.Rows.Add(r)
+                yeni = r
+            ElseIf TypeOf DataSource Is IBindingList AndAlso DirectCast(DataSource, IBindingList).AllowNew Then
+                yeni = DirectCast(DataSource, IBindingList).AddNew()
+            Else
+                Return
+            End If
+            For i = _izgara.Rows.Count - 1 To 0 Step -1
+                Dim oge = _izgara.Rows(i).DataBoundItem
+                If oge Is yeni OrElse (TypeOf oge Is DataRowView AndAlso DirectCast(oge, DataRowView).Row Is yeni) Then
+                    FocusedRowHandle = i
+                    Exit For
+                End If
+            Next
+        End Sub
+
+        Public Sub DeleteRow(rowHandle As Integer)
+            If Not SatirGecerli(rowHandle) Then Return
+            If _izgara.IsCurrentCellInEditMode Then _izgara.CancelEdit() : _izgara.EndEdit()
+            Dim oge = _izgara.Rows(rowHandle).DataBoundItem
+            If TypeOf oge Is DataRowView Then
+                DirectCast(oge, DataRowView).Delete()
+            ElseIf TypeOf DataSource Is IList AndAlso Not DirectCast(DataSource, IList).IsFixedSize Then
+                DirectCast(DataSource, IList).Remove(oge)
+            ElseIf GridControl.DataSource Is Nothing Then
+                _izgara.Rows.RemoveAt(rowHandle)
+            End If
+        End Sub
+
+        Public Sub DeleteSelectedRows()
+            For Each h In GetSelectedRows().OrderByDescending(Function(x) x)
+                DeleteRow(h)
+            Next
+        End Sub
+
+#End Region
+
+#Region "Odak ve seçim"
+
+        Public Overrides Property FocusedRowHandle As Integer
+            Get
+                If _izgara Is Nothing OrElse _izgara.CurrentCellAddress.Y < 0 Then Return GridControl.InvalidRowHandle
+                Return _izgara.CurrentCellAddress.Y
+            End Get
+            Set(value As Integer)
+                If _izgara Is Nothing OrElse _izgara.Rows.Count = 0 Then Return
+                If value >= _izgara.Rows.Count Then value = _izgara.Rows.Count - 1
+                If value < 0 Then Return
+                Dim k As Integer = _izgara.CurrentCellAddress.X
+                If k < 0 OrElse Not _izgara.Columns(k).Visible Then
+                    Dim ilk = _izgara.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                    If ilk Is Nothing Then Return
+                    k = ilk.Index
+                End If
+                Try
+                    _izgara.CurrentCell = _izgara(k, value)
+                Catch ex As InvalidOperationException
+                End Try
+            End Set
+        End Property
+
+        Public Overrides Property FocusedColumn As GridColumn
+            Get
+                If _izgara Is Nothing Then Return Nothing
+                Return GridKolonu(_izgara.CurrentCellAddress.X)
+            End Get
+            Set(value As GridColumn)
+                Dim k = IzgaraKolonu(value)
+                If k Is Nothing OrElse Not k.Visible OrElse _izgara.Rows.Count = 0 Then Return
+                Dim s = Math.Max(0, _izgara.CurrentCellAddress.Y)
+                Try
+                    _izgara.CurrentCell = _izgara(k.Index, s)
+                Catch ex As InvalidOperationException
+                End Try
+            End Set
+        End Property
+
+        ''' <summary>Raises FocusedRowChanged and FocusedColumnChanged when the current cell has moved.</summary>
+        Private Sub OdakBildir()
+            Dim satir = FocusedRowHandle
+            Dim kolon = FocusedColumn
+            If satir <> _oncekiSatir Then
+                Dim onceki = _oncekiSatir
+                _oncekiSatir = satir
+                GridControl.DetaylariGoster()
+                RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(onceki, satir))
+            End If
+            If kolon IsNot _oncekiKolon Then
+                Dim onceki = _oncekiKolon
+                _oncekiKolon = kolon
+                RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(onceki, kolon))
+            End If
+        End Sub
+
+        Public Function GetSelectedRows() As Integer()
+            If _izgara Is Nothing Then Return New Integer() {}
+            Dim l As New SortedSet(Of Integer)
+            If _izgara.SelectionMode = DataGridViewSelectionMode.FullRowSelect Then
+                For Each r As DataGridViewRow In _izgara.SelectedRows
+                    l.Add(r.Index)
+                Next
+            Else
+                For Each c As DataGridViewCell In _izgara.SelectedCells
+                    l.Add(c.RowIndex)
+                Next
+            End If
+            Return l.ToArray()
+        End Function
+
+        Public ReadOnly Property SelectedRowsCount As Integer
+            Get
+                Return GetSelectedRows().Length
+            End Get
+        End Property
+
+        Public Function IsRowSelected(rowHandle As Integer) As Boolean
+            If Not SatirGecerli(rowHandle) Then Return False
+            Dim r = _izgara.Rows(rowHandle)
+            If r.Selected Then Return True
+            For Each c As DataGridViewCell In r.Cells
+                If c.Selected Then Return True
+            Next
+            Return False
+        End Function
+
+        Public Sub SelectRow(rowHandle As Integer)
+            If Not SatirGecerli(rowHandle) Then Return
+            If _izgara.SelectionMode = DataGridViewSelectionMode.FullRowSelect Then
+                _izgara.Rows(rowHandle).Selected = True
+            Else
+                For Each c As DataGridViewCell In _izgara.Rows(rowHandle).Cells
+                    If c.Visible Then c.Selected = True
+                Next
+            End If
+        End Sub
+
+        Public Overrides Sub UnselectRow(rowHandle As Integer)
+            If Not SatirGecerli(rowHandle) Then Return
+            _izgara.Rows(rowHandle).Selected = False
+            For Each c As DataGridViewCell In _izgara.Rows(rowHandle).Cells
+                c.Selected = False
+            Next
+        End Sub
+
+        Public Sub ClearSelection()
+            If _izgara IsNot Nothing Then _izgara.ClearSelection()
+        End Sub
+
+        Public Sub SelectAll()
+            If _izgara IsNot Nothing AndAlso _izgara.MultiSelect Then _izgara.SelectAll()
+        End Sub
+
+#End Region
+
+#Region "Düzenleyici"
+
+        Public Sub ShowEditor()
+            If _izgara IsNot Nothing AndAlso _izgara.CurrentCell IsNot Nothing Then _izgara.BeginEdit(True)
+        End Sub
+
+        ''' <summary>Closes the editor, dropping what was typed.</summary>
+        Public Sub HideEditor()
+            If _izgara Is Nothing OrElse Not _izgara.IsCurrentCellInEditMode Then Return
+            _izgara.CancelEdit()
+            _izgara.EndEdit()
+        End Sub
+
+        ''' <summary>Closes the editor, keeping what was typed.</summary>
+        Public Sub CloseEditor()
+            If _izgara IsNot Nothing AndAlso _izgara.IsCurrentCellInEditMode Then _izgara.EndEdit()
+        End Sub
+
+        Public Function PostEditor() As Boolean
+            If _izgara Is Nothing OrElse Not _izgara.IsCurrentCellInEditMode Then Return True
+            Return _izgara.CommitEdit(DataGridViewDataErrorContexts.Commit)
+        End Function
+
+        Public Function UpdateCurrentRow() As Boolean
+            If _izgara Is Nothing Then Return True
+            Dim ok = _izgara.EndEdit()
+            If DataSource IsNot Nothing AndAlso _izgara.BindingContext IsNot Nothing Then
+                Try
+                    _izgara.BindingContext(DataSource, _izgara.DataMember).EndCurrentEdit()
+                Catch ex As Exception
+                End Try
+            End If
+            Return ok
+        End Function
+
+#End Region
+
+#Region "Düzen"
+
+        ''' <summary>Writes the columns' captions, places and widths to an XML file.</summary>
+        Public Sub SaveLayoutToXml(xmlFile As String)
+            Dim x As New Xml.XmlDocument
+            Dim kok = x.CreateElement("XtraSerializer")
+            x.AppendChild(kok)
+            Dim ks = x.CreateElement("Columns")
+            kok.AppendChild(ks)
+            For Each c In Columns
+                Dim e = x.CreateElement("Column")
+                e.SetAttribute("Name", c.Name)
+                e.SetAttribute("FieldName", c.FieldName)
+                e.SetAttribute("Caption", c.Caption)
+                e.SetAttribute("Visible", If(c.Visible, "true", "false"))
+                e.SetAttribute("VisibleIndex", c.VisibleIndex.ToString(Globalization.CultureInfo.InvariantCulture))
+                Dim k = IzgaraKolonu(c)
+                e.SetAttribute("Width", If(k Is Nothing, c.Width, k.Width).ToString(Globalization.CultureInfo.InvariantCulture))
+                ks.AppendChild(e)
+            Next
+            x.Save(xmlFile)
+        End Sub
+
+        ''' <summary>Applies a layout written by SaveLayoutToXml to the columns that are here.</summary>
+        Public Sub RestoreLayoutFromXml(xmlFile As String)
+            Dim x As New Xml.XmlDocument
+            x.Load(xmlFile)
+            _kuruluyor = True
+            Try
+                For Each e As Xml.XmlElement In x.SelectNodes("//Column")
+                    Dim c = If(Columns.ColumnByName(e.GetAttribute("Name")), Columns.ColumnByFieldName(e.GetAttribute("FieldName")))
+                    If c Is Nothing Then Continue For
+                    c.Caption = e.GetAttribute("Caption")
+                    Dim w As Integer
+                    If Integer.TryParse(e.GetAttribute("Width"), w) Then c.Width = w
+                    Dim vi As Integer
+                    If Integer.TryParse(e.GetAttribute("VisibleIndex"), vi) Then c.VisibleIndex = If(e.GetAttribute("Visible") = "false", -1, vi)
+                Next
+            Finally
+                _kuruluyor = False
+            End Try
+            KolonlariKur()
+        End Sub
+
+        Public Function GetViewInfo() As ViewInfo.GridViewInfo
+            If GridControl Is Nothing Then Return New ViewInfo.GridViewInfo(Rectangle.Empty, Rectangle.Empty)
+            Return New ViewInfo.GridViewInfo(GridControl.BaslikAlani, _izgara.Bounds)
+        End Function
+
+#End Region
+
+#Region "DataGridView olayları"
+
+        ''' <summary>A point of the DataGridView in the grid control's coordinates.</summary>
+        Private Function Kaydir(e As MouseEventArgs) As MouseEventArgs
+            Return New MouseEventArgs(e.Button, e.Clicks, e.X + _izgara.Left, e.Y + _izgara.Top, e.Delta)
+        End Function
+
+        Private Sub Izgara_CurrentCellChanged(sender As Object, e As EventArgs)
+            If _kuruluyor Then Return
+            OdakBildir()
+        End Sub
+
+        Private Sub Izgara_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs)
+            If _rowHeight > 0 Then RowHeight = _rowHeight
+            If Not _kuruluyor Then OdakBildir()
+        End Sub
+
+        Private Sub Izgara_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs)
+            If _kuruluyor OrElse e.RowIndex < 0 Then Return
+            Dim gc = GridKolonu(e.ColumnIndex)
+            If gc Is Nothing Then Return
+            RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(e.RowIndex, gc, _izgara(e.ColumnIndex, e.RowIndex).Value))
+        End Sub
+
+        Private Sub Izgara_CurrentCellDirtyStateChanged(sender As Object, e As EventArgs)
+            If Not _izgara.IsCurrentCellDirty OrElse _izgara.CurrentCell Is Nothing Then Return
+            Dim c = _izgara.CurrentCell
+            If Not TypeOf c Is DataGridViewCheckBoxCell Then Return
+            Dim gc = GridKolonu(c.ColumnIndex)
+            If gc IsNot Nothing Then RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(c.RowIndex, gc, c.EditedFormattedValue))
+            _izgara.CommitEdit(DataGridViewDataErrorContexts.Commit)
+        End Sub
+
+        Private Function DugmeAlani(kolon As Integer, satir As Integer) As Rectangle
+            Dim r = _izgara.GetCellDisplayRectangle(kolon, satir, False)
+            Return New Rectangle(r.Right - DugmeGen - 1, r.Top + 1, DugmeGen, r.Height - 3)
+        End Function
+
+        Private Sub Izgara_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs)
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            Dim gc = GridKolonu(e.ColumnIndex)
+            Dim r = _izgara.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
+            Dim m As New MouseEventArgs(e.Button, e.Clicks, r.X + e.X + _izgara.Left, r.Y + e.Y + _izgara.Top, e.Delta)
+            RaiseEvent RowCellClick(Me, New RowCellClickEventArgs(m, e.RowIndex, gc, GetRowCellValue(e.RowIndex, gc)))
+            Dim be = If(gc Is Nothing, Nothing, TryCast(gc.ColumnEdit, RepositoryItemButtonEdit))
+            If be IsNot Nothing AndAlso e.Button = MouseButtons.Left AndAlso DugmeAlani(e.ColumnIndex, e.RowIndex).Contains(r.X + e.X, r.Y + e.Y) Then
+                be.DugmeBas(Me)
+            End If
+        End Sub
+
+        Private Function CizimFontu(temel As Font, a As AppearanceObject) As Font
+            If Not a.FontSet AndAlso a.FontStyleDelta = FontStyle.Regular Then Return Nothing
+            Dim f = If(a.FontSet, a.Font, temel)
+            If a.FontStyleDelta = FontStyle.Regular Then Return f
+            Dim anahtar = Tuple.Create(f, a.FontStyleDelta)
+            Dim sonuc As Font = Nothing
+            If Not _fontlar.TryGetValue(anahtar, sonuc) Then sonuc = New Font(f, f.Style Or a.FontStyleDelta) : _fontlar(anahtar) = sonuc
+            Return sonuc
+        End Function
+
+        Private Sub Izgara_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            Dim a As New AppearanceObject
+            RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(e.RowIndex, GridKolonu(e.ColumnIndex), e.Value, a))
+            If a.Options.UseBackColor AndAlso Not a.BackColor.IsEmpty Then e.CellStyle.BackColor = a.BackColor
+            If a.Options.UseForeColor AndAlso Not a.ForeColor.IsEmpty Then e.CellStyle.ForeColor = a.ForeColor
+            Dim f = CizimFontu(If(e.CellStyle.Font, _izgara.Font), a)
+            If f IsNot Nothing Then e.CellStyle.Font = f
+        End Sub
+
+        ''' <summary>Draws the button of a button-editor column at the right of its cells.</summary>
+        Private Sub Izgara_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs)
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            Dim gc = GridKolonu(e.ColumnIndex)
+            Dim be = If(gc Is Nothing, Nothing, TryCast(gc.ColumnEdit, RepositoryItemButtonEdit))
+            If be Is Nothing Then Return
+            e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
+            Dim r As New Rectangle(e.CellBounds.Right - DugmeGen - 1, e.CellBounds.Top + 1, DugmeGen, e.CellBounds.Height - 3)
+            ButtonRenderer.DrawButton(e.Graphics, r, VisualStyles.PushButtonState.Normal)
+            Dim yazi = If(be.Buttons.Count > 0, be.Buttons(0).Yazi, "...")
+            TextRenderer.DrawText(e.Graphics, yazi, _izgara.Font, r, SystemColors.ControlText, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            e.Handled = True
+        End Sub
+
+        ''' <summary>A numeric editor column takes only numbers.</summary>
+        Private Sub Izgara_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs)
+            If e.RowIndex < 0 OrElse Not _izgara.IsCurrentCellInEditMode Then Return
+            Dim gc = GridKolonu(e.ColumnIndex)
+            If gc Is Nothing OrElse Not TypeOf gc.ColumnEdit Is RepositoryItemCalcEdit Then Return
+            Dim s = Convert.ToString(e.FormattedValue).Trim()
+            Dim d As Double
+            If s <> "" AndAlso Not Double.TryParse(s, Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, d) Then e.Cancel = True
+        End Sub
+
+        ''' <summary>A value the field cannot hold keeps the editor open instead of showing the DataGridView's dialog.</summary>
+        Private Sub Izgara_DataError(sender As Object, e As DataGridViewDataErrorEventArgs)
+            e.ThrowException = False
+            e.Cancel = True
+        End Sub
+
+        Private Sub Izgara_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
+            If _editor IsNot Nothing Then
+                RemoveHandler _editor.KeyDown, AddressOf Editor_KeyDown
+                RemoveHandler _editor.KeyPress, AddressOf Editor_KeyPress
+                RemoveHandler _editor.KeyUp, AddressOf Editor_KeyUp
+                RemoveHandler _editor.TextChanged, AddressOf Editor_TextChanged
+            End If
+            _editor = e.Control
+            AddHandler _editor.KeyDown, AddressOf Editor_KeyDown
+            AddHandler _editor.KeyPress, AddressOf Editor_KeyPress
+            AddHandler _editor.KeyUp, AddressOf Editor_KeyUp
+            AddHandler _editor.TextChanged, AddressOf Editor_TextChanged
+            RaiseEvent ShownEditor(Me, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>Typing in a cell editor raises CellValueChanging with the text so far.</summary>
+        Private Sub Editor_TextChanged(sender As Object, e As EventArgs)
+            If _izgara Is Nothing OrElse Not _izgara.IsCurrentCellInEditMode OrElse _izgara.CurrentCell Is Nothing Then Return
+            Dim gc = EditorKolonu()
+            If gc IsNot Nothing Then RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(_izgara.CurrentCell.RowIndex, gc, DirectCast(sender, Control).Text))
+        End Sub
+
+        Private Sub Izgara_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
+            RaiseEvent HiddenEditor(Me, EventArgs.Empty)
+        End Sub
+
+        Private Function EditorKolonu() As GridColumn
+            If _izgara Is Nothing OrElse _izgara.CurrentCell Is Nothing Then Return Nothing
+            Return GridKolonu(_izgara.CurrentCell.ColumnIndex)
+        End Function
+
+        ''' <summary>Keys typed in a cell editor go to its column's repository item; F4 presses a button editor's button.</summary>
+        Private Sub Editor_KeyDown(sender As Object, e As KeyEventArgs)
+            Dim gc = EditorKolonu()
+            If gc Is Nothing OrElse gc.ColumnEdit Is Nothing Then Return
+            gc.ColumnEdit.TusBasildi(sender, e)
+            If Not e.Handled AndAlso (e.KeyCode = Keys.F4 OrElse (e.Alt AndAlso e.KeyCode = Keys.Down)) AndAlso TypeOf gc.ColumnEdit Is RepositoryItemButtonEdit Then
+                DirectCast(gc.ColumnEdit, RepositoryItemButtonEdit).DugmeBas(Me)
+                e.Handled = True
+            End If
+        End Sub
+
+        Private Sub Editor_KeyPress(sender As Object, e As KeyPressEventArgs)
+            Dim gc = EditorKolonu()
+            If gc IsNot Nothing AndAlso gc.ColumnEdit IsNot Nothing Then gc.ColumnEdit.TusYazildi(sender, e)
+        End Sub
+
+        Private Sub Editor_KeyUp(sender As Object, e As KeyEventArgs)
+            Dim gc = EditorKolonu()
+            If gc IsNot Nothing AndAlso gc.ColumnEdit IsNot Nothing Then gc.ColumnEdit.TusBirakildi(sender, e)
+        End Sub
+
+        Private Sub Izgara_KeyDown(sender As Object, e As KeyEventArgs)
+            RaiseEvent KeyDown(Me, e)
+            If e.Handled OrElse e.KeyCode <> Keys.F4 Then Return
+            Dim gc = EditorKolonu()
+            If gc IsNot Nothing AndAlso TypeOf gc.ColumnEdit Is RepositoryItemButtonEdit Then
+                DirectCast(gc.ColumnEdit, RepositoryItemButtonEdit).DugmeBas(Me)
+                e.Handled = True
+            End If
+        End Sub
+
+        Private Sub Izgara_KeyPress(sender As Object, e As KeyPressEventArgs)
+            RaiseEvent KeyPress(Me, e)
+        End Sub
+
+        Private Sub Izgara_KeyUp(sender As Object, e As KeyEventArgs)
+            RaiseEvent KeyUp(Me, e)
+        End Sub
+
+        Private Sub Izgara_MouseDown(sender As Object, e As MouseEventArgs)
+            RaiseEvent MouseDown(Me, Kaydir(e))
+        End Sub
+
+        Private Sub Izgara_MouseUp(sender As Object, e As MouseEventArgs)
+            RaiseEvent MouseUp(Me, Kaydir(e))
+        End Sub
+
+        Private Sub Izgara_Click(sender As Object, e As EventArgs)
+            RaiseEvent Click(Me, e)
+        End Sub
+
+        Private Sub Izgara_DoubleClick(sender As Object, e As EventArgs)
+            RaiseEvent DoubleClick(Me, e)
+        End Sub
+
+        Private Sub Izgara_Scroll(sender As Object, e As ScrollEventArgs)
+            If e.ScrollOrientation = ScrollOrientation.VerticalScroll Then
+                RaiseEvent TopRowChanged(Me, EventArgs.Empty)
+            Else
+                RaiseEvent LeftCoordChanged(Me, EventArgs.Empty)
+            End If
+        End Sub
+
+        ''' <summary>A column dragged to another place: the columns' VisibleIndex follow the screen order.</summary>
+        Private Sub Izgara_ColumnDisplayIndexChanged(sender As Object, e As DataGridViewColumnEventArgs)
+            If _kuruluyor Then Return
+            _kuruluyor = True
+            Try
+                Dim sira = _izgara.Columns.Cast(Of DataGridViewColumn)().Where(Function(k) k.Visible).OrderBy(Function(k) k.DisplayIndex).ToList()
+                For i = 0 To sira.Count - 1
+                    Dim gc = TryCast(sira(i).Tag, GridColumn)
+                    If gc IsNot Nothing Then gc.VisibleIndex = i
+                Next
+            Finally
+                _kuruluyor = False
+            End Try
+            RaiseEvent ColumnPositionChanged(GridKolonu(e.Column.Index), EventArgs.Empty)
+        End Sub
+
+        Private Sub Izgara_ColumnWidthChanged(sender As Object, e As DataGridViewColumnEventArgs)
+            If _kuruluyor Then Return
+            Dim gc = TryCast(e.Column.Tag, GridColumn)
+            If gc Is Nothing Then Return
+            _kuruluyor = True
+            Try
+                gc.Width = e.Column.Width
+            Finally
+                _kuruluyor = False
+            End Try
+        End Sub
+
+        Private Sub Izgara_SelectionChanged(sender As Object, e As EventArgs)
+            RaiseEvent SelectionChanged(Me, e)
+        End Sub
+
+#End Region
+
+    End Class
+
+End Namespace

@@ -1,0 +1,283 @@
+' Stand-in for the eyaz library: the classes that the program names under eyaz.eyazdll4 (TERS_ISLEM, IZGARA,
+' IZGARA2, Kul_Param, CCARD, Cek_Seyir, bilgi), written from their callers; they read and write the
+' firm's and period's tables through stubs/sqlserver.
+Imports SqlServer
+
+Namespace eyaz
+
+    Partial Public Module eyazdll4
+
+        ''' <summary>
+        ''' The account movement that a document leaves behind (a row of the period's nakitgc): T03_T_ID is the
+        ''' account (customer, or cash/bank as ODE_TUR says), T11_YER_ID/T12_YER_TUR the document it belongs to.
+        ''' </summary>
+        Public Class TERS_ISLEM
+            Public T00_TERS_ID As Long
+            Public T03_T_ID As Long
+            Public T04_ISLEM_NO As String = ""
+            Public T05_BELGE_NO As String = ""
+            Public T06_REF_ID As Long
+            Public T07_TARIH As String = ""
+            Public T08_ACK As String = ""
+            Public T09_MEBLA As Double
+            Public T10_YER As String = ""
+            Public T11_YER_ID As Long
+            Public T12_YER_TUR As Long
+            Public T13_TIP As String = ""
+            Public T14_VTARIH As String = ""
+            Public T15_D_ID As Long
+            Public T16_D_TUT As Double
+            Public T17_D_KUR As Double = 1
+            Public T18_SUBE_ID As Long
+            ''' <summary>Normal: a customer account; Kasa: a cash box; Banka: a bank account.</summary>
+            Public ODE_TUR As String = "Normal"
+
+            ''' <summary>Purchases and credit notes (12, 13, 23) credit the account (C); the other types debit it (G).</summary>
+            Friend Shared Function GC_Bul(ByVal tur As Long) As String
+                Select Case tur
+                    Case 12, 13, 23, 27, 29, 30
+                        Return If(tur = 27 OrElse tur = 29, "G", "C")
+                    Case Else
+                        Return "G"
+                End Select
+            End Function
+
+            Private Function Alanlar(ByVal tur As Long, ByVal id As Long, ByVal yeni As Boolean) As Dictionary(Of String, Object)
+                Dim a As New Dictionary(Of String, Object)
+                If yeni Then
+                    a("a_tur") = tur : a("a_id") = id : a("a_gc") = GC_Bul(tur)
+                    Select Case UCase(ODE_TUR)
+                        Case "KASA" : a("a_kasa_id") = T03_T_ID
+                        Case "BANKA" : a("a_banka_id") = T03_T_ID
+                        Case Else : a("a_cari_id") = T03_T_ID
+                    End Select
+                    a("a_yer") = T10_YER : a("a_yerid") = T11_YER_ID : a("a_yertur") = T12_YER_TUR : a("a_tip") = T13_TIP
+                End If
+                a("a_islemno") = T04_ISLEM_NO : a("a_belgeno") = T05_BELGE_NO : a("a_ref_id") = T06_REF_ID
+                a("a_tarih") = Kayit.Tarih(T07_TARIH) : a("a_vtarih") = Kayit.Tarih(If(T14_VTARIH = "", T07_TARIH, T14_VTARIH))
+                a("a_ack") = T08_ACK : a("a_mebla") = T09_MEBLA
+                a("a_did") = T15_D_ID : a("a_dtut") = If(T16_D_TUT = 0, T09_MEBLA, T16_D_TUT) : a("a_dkur") = If(T17_D_KUR = 0, 1, T17_D_KUR)
+                a("a_sube_id") = T18_SUBE_ID
+                Kayit.Damga(a, yeni)
+                Return a
+            End Function
+
+            ''' <summary>Writes the movement of document T11_YER_ID of type tur (a_tur = tur, a_id = the document).</summary>
+            Public Function EKLE(ByVal tur As Long) As Boolean
+                Try
+                    T00_TERS_ID = T11_YER_ID
+                    Return Kayit.Ekle(KUL.tper & "nakitgc", Alanlar(tur, T11_YER_ID, True)) > 0
+                Catch ex As Exception
+                    Return False
+                End Try
+            End Function
+
+            ''' <summary>Writes a customer dekont of type tur under a new number, kept in T00_TERS_ID.</summary>
+            Public Function CARI_EKLE(ByVal tur As Long) As Boolean
+                Try
+                    T00_TERS_ID = Kayit.Yeni_No(tur)
+                    If T00_TERS_ID = 0 Then Return False
+                    Dim a = Alanlar(tur, T00_TERS_ID, True)
+                    If T04_ISLEM_NO = "" Then a("a_islemno") = tur & "-" & T00_TERS_ID
+                    Return Kayit.Ekle(KUL.tper & "nakitgc", a) > 0
+                Catch ex As Exception
+                    Return False
+                End Try
+            End Function
+
+            ''' <summary>Changes the movement that document (tur, id) left behind.</summary>
+            Public Function GUNCELLE(ByVal tur As Long, ByVal id As Long) As Boolean
+                Try
+                    Dim a = Alanlar(tur, id, False)
+                    a.Remove("a_ref_id")
+                    If T03_T_ID <> 0 Then a("a_cari_id") = T03_T_ID
+                    Return Kayit.Guncelle(KUL.tper & "nakitgc", a, "a_yertur = @YT AND a_yerid = @YI AND NOT (a_tur = @YT AND a_id = @YI)", "@YT", tur, "@YI", id) >= 0
+                Catch ex As Exception
+                    Return False
+                End Try
+            End Function
+
+            ''' <summary>Removes the movement of document (tur, id).</summary>
+            Public Function ISLEM_SIL(ByVal tur As Long, ByVal id As Long) As Boolean
+                Try
+                    Kayit.Sil(KUL.tper & "nakitgc", "a_tur = @T AND a_id = @I", "@T", tur, "@I", id)
+                    Return True
+                Catch ex As Exception
+                    Return False
+                End Try
+            End Function
+        End Class
+
+        ''' <summary>Column setup for a DataGridView (IZGARA2) in the program's way.</summary>
+        Public Class IZGARA2
+            Friend Shared Function Hiza(ByVal h As Object) As DataGridViewContentAlignment
+                If h Is Nothing Then Return DataGridViewContentAlignment.NotSet
+                If TypeOf h Is X_Kolon_Tur.Text Then
+                    Return If(CType(h, X_Kolon_Tur.Text) = X_Kolon_Tur.Text.Numeric, DataGridViewContentAlignment.MiddleRight, DataGridViewContentAlignment.MiddleLeft)
+                End If
+                Dim i As Integer = CInt(Val(CObj(CInt(h))))
+                Select Case i
+                    Case 4, 64, 1024 : Return DataGridViewContentAlignment.MiddleRight
+                    Case 2, 32, 512 : Return DataGridViewContentAlignment.MiddleCenter
+                    Case 0 : Return DataGridViewContentAlignment.NotSet
+                    Case Else : Return DataGridViewContentAlignment.MiddleLeft
+                End Select
+            End Function
+
+            Public Function Kolon_Ekle(ByVal DGV As DataGridView, ByVal Tur As String, ByVal Sira As Integer, ByVal Baslik As String, ByVal Alan As String,
+                                       ByVal Genislik As Integer, ByVal Uzunluk As Integer, ByVal Varsayilan As String, ByVal Format As String, ByVal Hizasi As Object,
+                                       ByVal SaltOkunur As Boolean, ByVal Gorunur As Boolean, ByVal Arka As Color, ByVal Yazi As Color,
+                                       ByVal Siralama As DataGridViewColumnSortMode, Optional ByVal Yazi_Tipi As Font = Nothing) As DataGridViewColumn
+                Dim k As DataGridViewColumn
+                If UCase(Trim(Tur)).StartsWith("CH") Then
+                    k = New DataGridViewCheckBoxColumn With {.TrueValue = 1, .FalseValue = 0}
+                Else
+                    k = New DataGridViewTextBoxColumn With {.MaxInputLength = If(Uzunluk > 0, Uzunluk, 32767)}
+                End If
+                k.Name = Alan : k.DataPropertyName = Alan : k.HeaderText = Baslik
+                k.Width = Math.Max(Genislik, 5) : k.ReadOnly = SaltOkunur : k.Visible = Gorunur : k.SortMode = Siralama
+                k.DefaultCellStyle.BackColor = Arka : k.DefaultCellStyle.ForeColor = Yazi
+                If Format <> "" Then k.DefaultCellStyle.Format = Format
+                Dim h = Hiza(Hizasi)
+                If h <> DataGridViewContentAlignment.NotSet Then k.DefaultCellStyle.Alignment = h
+                If Varsayilan <> "" Then k.DefaultCellStyle.NullValue = Varsayilan
+                If Yazi_Tipi IsNot Nothing Then k.DefaultCellStyle.Font = Yazi_Tipi
+                If DGV.Columns.Contains(Alan) Then DGV.Columns.Remove(Alan)
+                DGV.Columns.Insert(Math.Min(Math.Max(Sira, 0), DGV.Columns.Count), k)
+                Return k
+            End Function
+
+            ''' <summary>The same without a length.</summary>
+            Public Function Kolon_Ekle(ByVal DGV As DataGridView, ByVal Tur As String, ByVal Sira As Integer, ByVal Baslik As String, ByVal Alan As String,
+                                       ByVal Genislik As Integer, ByVal Varsayilan As String, ByVal Format As String, ByVal Hizasi As Object,
+                                       ByVal SaltOkunur As Boolean, ByVal Gorunur As Boolean, ByVal Arka As Color, ByVal Yazi As Color,
+                                       ByVal Siralama As DataGridViewColumnSortMode, Optional ByVal Yazi_Tipi As Font = Nothing) As DataGridViewColumn
+                Return Kolon_Ekle(DGV, Tur, Sira, Baslik, Alan, Genislik, 0, Varsayilan, Format, Hizasi, SaltOkunur, Gorunur, Arka, Yazi, Siralama, Yazi_Tipi)
+            End Function
+        End Class
+
+        ''' <summary>Column setup for the older DataGrid (a table style mapped to one table name), and for a DataGridView like IZGARA2.</summary>
+        Public Class IZGARA
+            Inherits IZGARA2
+            Private ReadOnly Stil As New DataGridTableStyle
+
+            ''' <summary>Starts a table style for the table named Tablo_Adi, rows Satir_Yuksekligi high.</summary>
+            Public Sub Yeni(ByVal Tablo_Adi As String, Optional ByVal Satir_Yuksekligi As Integer = 0)
+                Stil.MappingName = Tablo_Adi
+                Stil.GridColumnStyles.Clear()
+                Stil.PreferredRowHeight = If(Satir_Yuksekligi > 0, Satir_Yuksekligi, Stil.PreferredRowHeight)
+            End Sub
+
+            Public Overloads Sub Kolon_Ekle(ByVal Baslik As String, ByVal Alan As String, ByVal Genislik As Integer, ByVal Bos_Metin As String, ByVal Format As String,
+                                  ByVal Hizasi As Integer, ByVal Gorunur As Boolean, Optional ByVal Uzunluk As Integer = 0)
+                Dim k As New DataGridTextBoxColumn With {.HeaderText = Baslik, .MappingName = Alan, .Width = If(Gorunur, Genislik, 0),
+                    .NullText = Bos_Metin, .Format = Format}
+                Dim h = Hiza(Hizasi)
+                If h = DataGridViewContentAlignment.MiddleRight Then k.Alignment = HorizontalAlignment.Right
+                If h = DataGridViewContentAlignment.MiddleCenter Then k.Alignment = HorizontalAlignment.Center
+                If Uzunluk > 0 Then k.TextBox.MaxLength = Uzunluk
+                Stil.GridColumnStyles.Add(k)
+            End Sub
+
+            ''' <summary>Gives the style to the grid: read-only or not, with its caption.</summary>
+            Public Sub Yukle(ByVal DG As DataGrid, ByVal SaltOkunur As Boolean, ByVal Baslik As String, Optional ByVal Baslik_Gorunur As Boolean = True)
+                DG.TableStyles.Clear()
+                DG.TableStyles.Add(Stil)
+                DG.ReadOnly = SaltOkunur
+                DG.CaptionText = Baslik
+                DG.CaptionVisible = Baslik_Gorunur OrElse Baslik <> ""
+            End Sub
+        End Class
+
+        ''' <summary>
+        ''' A user's own settings (window sizes, chosen printers ...) kept in tbl_kulparam, one row per user and setting code.
+        ''' </summary>
+        Public Class Kul_Param
+            Public Class Kul_Param_Veri
+                Public a_1kulid As Long
+                Public a_2kod As String = ""
+                Public a_3grup As String = ""
+                Public a_4sdeger As String = ""
+                Public a_5ldeger As Long
+                Public a_6ideger As Long
+                Public a_7ack As String = ""
+            End Class
+            Public Veri As New Kul_Param_Veri
+
+            ''' <summary>Reads the setting Kod of user Kul into Veri; False when it was never stored.</summary>
+            Public Function Bul(ByVal Kul As Long, ByVal Kod As String) As Boolean
+                Veri = New Kul_Param_Veri With {.a_1kulid = Kul, .a_2kod = Kod}
+                Try
+                    Dim t = Kayit.Oku("SELECT * FROM tbl_kulparam WHERE a_1kulid = @K AND a_2kod = @D", "@K", Kul, "@D", Kod)
+                    If t.Rows.Count = 0 Then Return False
+                    Veri.a_3grup = NULA(t, 0, "a_3grup")
+                    Veri.a_4sdeger = NULA(t, 0, "a_4sdeger")
+                    Veri.a_5ldeger = CLng(NULN(t, 0, "a_5ldeger"))
+                    Veri.a_6ideger = CLng(NULN(t, 0, "a_6ideger"))
+                    Veri.a_7ack = NULA(t, 0, "a_7ack")
+                    Return True
+                Catch ex As Exception
+                    Return False
+                End Try
+            End Function
+
+            ''' <summary>Stores the setting Kod of user Kul (a new row, or the one there changed).</summary>
+            Public Function Ekle_Guncelle(ByVal Kul As Long, ByVal Kod As String, ByVal Grup As String, ByVal SDeger As String,
+                                          ByVal LDeger As Long, ByVal IDeger As Long, Optional ByVal Ack As String = "") As Boolean
+                Try
+                    Dim a As New Dictionary(Of String, Object) From {{"a_3grup", Grup}, {"a_4sdeger", SDeger}, {"a_5ldeger", LDeger}, {"a_6ideger", IDeger}, {"a_7ack", Ack}}
+                    If Kayit.Guncelle("tbl_kulparam", a, "a_1kulid = @K AND a_2kod = @D", "@K", Kul, "@D", Kod) = 0 Then
+                        a("a_1kulid") = Kul : a("a_2kod") = Kod
+                        Kayit.Ekle("tbl_kulparam", a)
+                    End If
+                    Veri = New Kul_Param_Veri With {.a_1kulid = Kul, .a_2kod = Kod, .a_3grup = Grup, .a_4sdeger = SDeger, .a_5ldeger = LDeger, .a_6ideger = IDeger, .a_7ack = Ack}
+                    Return True
+                Catch ex As Exception
+                    Return False
+                End Try
+            End Function
+        End Class
+
+        ''' <summary>A cheque or note card (the period's cskart) found by its id.</summary>
+        Public Class CCARD
+            Public Veri As DataTable
+            Public ID As Long
+            Public Function BUL_ID(ByVal Id As Object) As Boolean
+                Try
+                    Veri = Kayit.Oku("SELECT * FROM " & KUL.tper & "cskart WHERE a_id = @I", "@I", CLng(Val(Id)))
+                    ID = If(Veri.Rows.Count > 0, CLng(Val(Id)), 0)
+                    Return Veri.Rows.Count > 0
+                Catch ex As Exception
+                    Return False
+                End Try
+            End Function
+        End Class
+
+        ''' <summary>One step in the history of a cheque or note slip (the firm's bordroseyir, a_tur and a_masterid naming the slip).</summary>
+        Public Class Cek_Seyir
+            Public C_TUR As String = ""
+            Public C_MASTERID As Long
+            Public C_ID As Long
+            Public C_DURUM As String = ""
+            Public C_TARIH As String = ""
+            Public C_ACIKLAMA As String = ""
+
+            Public Function EKLE_cek_seyir() As Boolean
+                Try
+                    Dim a As New Dictionary(Of String, Object) From {{"a_tur", C_TUR}, {"a_masterid", C_MASTERID}, {"a_id", C_ID}, {"a_durum", C_DURUM},
+                        {"a_tarih", Kayit.Tarih(C_TARIH)}, {"a_ack", C_ACIKLAMA}}
+                    Kayit.Damga(a, True)
+                    Return Kayit.Ekle(KUL.tfrm & "bordroseyir", a) > 0
+                Catch ex As Exception
+                    Return False
+                End Try
+            End Function
+        End Class
+
+        ''' <summary>The program keeps one of these (genel.BP) and reads nothing from it.</summary>
+        Public Class bilgi
+        End Class
+
+    End Module
+
+End Namespace

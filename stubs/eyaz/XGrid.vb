@@ -1,0 +1,530 @@
+' Stand-in for the eyaz library's XGrid: a user control holding a grid control (GridControl1) and its
+' grid view (GridView1) from the DevExpress stand-in, with the column setup (X_Kolon_Ekle), the saved
+' layout (X_Tasarim_*), DataGridView-like access (CurrentCell, Rows, Item) and the XGrid_ events that the
+' program's forms handle, written from the program's callers.
+Imports System.IO
+Imports DevExpress.XtraEditors.Controls
+Imports DevExpress.XtraEditors.Repository
+Imports DevExpress.XtraGrid
+Imports DevExpress.XtraGrid.Columns
+Imports DevExpress.XtraGrid.Views.Base
+Imports DevExpress.XtraGrid.Views.Grid
+
+Namespace eyaz
+
+    Public Class XGrid
+        Inherits UserControl
+
+        Public Event XGrid_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        Public Event XGrid_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+        Public Event XGrid_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Public Event XGrid_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+        Public Event XGrid_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Public Event XGrid_CellValueChanged(ByVal sender As Object, ByVal e As CellValueChangedEventArgs)
+        Public Event XGrid_CellValueChanging(ByVal sender As Object, ByVal e As CellValueChangedEventArgs)
+        Public Event XGrid_RowCellClick(ByVal sender As Object, ByVal e As RowCellClickEventArgs)
+        Public Event XGrid_RowCellStyle(ByVal sender As Object, ByVal e As RowCellStyleEventArgs)
+        Public Event XGrid_But_Click(ByVal sender As Object, ByVal e As ButtonPressedEventArgs)
+        Public Event XGrid_Text_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        Public Event XGrid_Text_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+        Public Event XGrid_FocusedRowChanged(ByVal sender As Object, ByVal e As FocusedRowChangedEventArgs)
+        Public Event XGrid_FocusedColumnChanged(ByVal sender As Object, ByVal e As FocusedColumnChangedEventArgs)
+        Public Event XGrid_LeftCoordChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Public Event XGrid_TopRowChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Public Event XGrid_ColumnPositionChanged(ByVal sender As Object, ByVal e As EventArgs)
+
+        Public WithEvents GridControl1 As New GridControl
+        Public WithEvents GridView1 As New GridView
+        Private ReadOnly Menu As New ContextMenuStrip
+        ''' <summary>The filter row on or off.</summary>
+        Public WithEvents MenuItem28 As New ToolStripMenuItem("Filtre Satırı")
+        Public WithEvents MenuItem29 As New ToolStripMenuItem("Excel'e Aktar")
+        Public WithEvents MenuItem30 As New ToolStripMenuItem("Yazdır")
+        Public WithEvents MenuItem31 As New ToolStripMenuItem("Tasarımı Kaydet")
+        Public WithEvents MenuItem32 As New ToolStripMenuItem("Tasarımı Sil")
+        Private _renk As Boolean
+
+        Public Sub New()
+            GridControl1.Dock = DockStyle.Fill
+            GridControl1.MainView = GridView1
+            GridView1.OptionsView.ShowGroupPanel = False
+            Controls.Add(GridControl1)
+            Menu.Items.AddRange({MenuItem28, MenuItem29, MenuItem30, MenuItem31, MenuItem32})
+            GridControl1.ContextMenuStrip = Menu
+            Size = New Size(300, 200)
+        End Sub
+
+        ''' <summary>A cell of the grid, as CurrentCell and Item give it.</summary>
+        Public Class Yapi
+            Private ReadOnly Izgara As XGrid
+            Public ReadOnly RowIndex As Integer
+            Public ReadOnly ColumnName As String
+            Friend Sub New(ByVal g As XGrid, ByVal satir As Integer, ByVal kolon As String)
+                Izgara = g : RowIndex = satir : ColumnName = kolon
+            End Sub
+            ''' <summary>The column's place among the grid's columns.</summary>
+            Public ReadOnly Property ColumnIndex As Integer
+                Get
+                    Dim c = Izgara.GridView1.Columns.ColumnByFieldName(ColumnName)
+                    Return If(c Is Nothing, -1, Izgara.GridView1.Columns.IndexOf(c))
+                End Get
+            End Property
+            Public ReadOnly Property ColIndex As Integer
+                Get
+                    Return ColumnIndex
+                End Get
+            End Property
+            Public Property Value As Object
+                Get
+                    Return Izgara.GetRowCellValue(RowIndex, ColumnName)
+                End Get
+                Set(ByVal v As Object)
+                    Izgara.GridView1.SetRowCellValue(RowIndex, ColumnName, v)
+                End Set
+            End Property
+        End Class
+
+        ''' <summary>A row of the grid, as Rows gives it.</summary>
+        Public Class Satir
+            Private ReadOnly Izgara As XGrid
+            Public ReadOnly Index As Integer
+            Friend Sub New(ByVal g As XGrid, ByVal i As Integer)
+                Izgara = g : Index = i
+            End Sub
+            Public Property Selected As Boolean
+                Get
+                    Return Izgara.GridView1.IsRowSelected(Index)
+                End Get
+                Set(ByVal value As Boolean)
+                    If value Then Izgara.GridView1.SelectRow(Index) Else Izgara.GridView1.UnselectRow(Index)
+                End Set
+            End Property
+            Public ReadOnly Property Cells(ByVal Kolon As Object) As Yapi
+                Get
+                    Return Izgara.Item(Kolon, Index)
+                End Get
+            End Property
+        End Class
+
+        ''' <summary>The rows of the grid.</summary>
+        Public Class Satirlar
+            Private ReadOnly Izgara As XGrid
+            Friend Sub New(ByVal g As XGrid)
+                Izgara = g
+            End Sub
+            Public ReadOnly Property Count As Integer
+                Get
+                    Return Izgara.GridView1.RowCount
+                End Get
+            End Property
+            Default Public ReadOnly Property Item(ByVal i As Integer) As Satir
+                Get
+                    Return New Satir(Izgara, i)
+                End Get
+            End Property
+        End Class
+
+#Region "Veri"
+
+        ''' <summary>What the grid shows: a DataTable (or any list) given to the grid control.</summary>
+        Public Property DataSource As Object
+            Get
+                Return GridControl1.DataSource
+            End Get
+            Set(ByVal value As Object)
+                GridControl1.DataSource = value
+            End Set
+        End Property
+
+        ''' <summary>The number of rows shown; the designer's 0 leaves it to the data.</summary>
+        Public Property RowCount As Integer
+            Get
+                Return GridView1.RowCount
+            End Get
+            Set(ByVal value As Integer)
+            End Set
+        End Property
+
+        Public Property X_RowCount As Integer
+            Get
+                Return GridView1.RowCount
+            End Get
+            Set(ByVal value As Integer)
+            End Set
+        End Property
+
+        Public ReadOnly Property ColumnCount As Integer
+            Get
+                Return GridView1.Columns.Count
+            End Get
+        End Property
+
+        Public ReadOnly Property Rows As Satirlar
+            Get
+                Return New Satirlar(Me)
+            End Get
+        End Property
+
+        ''' <summary>The focused row.</summary>
+        Public Property X_Secili_Satir As Integer
+            Get
+                Return GridView1.FocusedRowHandle
+            End Get
+            Set(ByVal value As Integer)
+                If value >= 0 AndAlso value < GridView1.RowCount Then GridView1.FocusedRowHandle = value
+            End Set
+        End Property
+
+        Public ReadOnly Property Sec_Sat As Integer
+            Get
+                Return GridView1.FocusedRowHandle
+            End Get
+        End Property
+
+        ''' <summary>The field of the focused column.</summary>
+        Public Property X_Secili_Sutun As String
+            Get
+                Return If(GridView1.FocusedColumn Is Nothing, "", GridView1.FocusedColumn.FieldName)
+            End Get
+            Set(ByVal value As String)
+                Dim c = If(String.IsNullOrEmpty(value), Nothing, GridView1.Columns.ColumnByFieldName(value))
+                If c IsNot Nothing Then GridView1.FocusedColumn = c
+            End Set
+        End Property
+
+        ''' <summary>The focused cell; setting it moves the focus there.</summary>
+        Public Property CurrentCell As Yapi
+            Get
+                Return New Yapi(Me, GridView1.FocusedRowHandle, X_Secili_Sutun)
+            End Get
+            Set(ByVal value As Yapi)
+                If value Is Nothing Then Return
+                X_SetCurrentCell(value.RowIndex, value.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>The cell of column Kolon (its field or its place) in row Satir.</summary>
+        Public ReadOnly Property Item(ByVal Kolon As Object, ByVal Satir As Integer) As Yapi
+            Get
+                Return New Yapi(Me, Satir, Kolon_Adi(Kolon))
+            End Get
+        End Property
+
+        Private Function Kolon_Adi(ByVal Kolon As Object) As String
+            If TypeOf Kolon Is String Then Return CStr(Kolon)
+            If TypeOf Kolon Is GridColumn Then Return CType(Kolon, GridColumn).FieldName
+            Dim i As Integer = CInt(Kolon)
+            If i >= 0 AndAlso i < GridView1.Columns.Count Then Return GridView1.Columns(i).FieldName
+            Return ""
+        End Function
+
+        Public Function GetRowCellValue(ByVal Satir As Integer, ByVal Kolon As Object) As Object
+            Dim ad As String = Kolon_Adi(Kolon)
+            If Satir < 0 OrElse Satir >= GridView1.RowCount OrElse GridView1.Columns.ColumnByFieldName(ad) Is Nothing AndAlso Not Tabloda_Var(ad) Then Return Nothing
+            Return GridView1.GetRowCellValue(Satir, ad)
+        End Function
+
+        Private Function Tabloda_Var(ByVal ad As String) As Boolean
+            Dim t = TryCast(DataSource, DataTable)
+            If t Is Nothing AndAlso TypeOf DataSource Is DataView Then t = CType(DataSource, DataView).Table
+            Return t IsNot Nothing AndAlso t.Columns.Contains(ad)
+        End Function
+
+        Public Function X_NULA(ByVal Satir As Integer, ByVal Kolon As String) As String
+            Dim d = GetRowCellValue(Satir, Kolon)
+            If d Is Nothing OrElse IsDBNull(d) Then Return ""
+            If TypeOf d Is Date Then Return CDate(d).ToString("dd.MM.yyyy")
+            Return CStr(d)
+        End Function
+
+        Public Function X_NULN(ByVal Satir As Integer, ByVal Kolon As String) As Double
+            Return X_NULD(Satir, Kolon)
+        End Function
+
+        Public Function X_NULD(ByVal Satir As Integer, ByVal Kolon As String) As Double
+            Dim d = GetRowCellValue(Satir, Kolon)
+            If d Is Nothing OrElse IsDBNull(d) Then Return 0
+            If TypeOf d Is Boolean Then Return If(CBool(d), 1, 0)
+            If IsNumeric(d) Then Return CDbl(d)
+            Return Val(CStr(d))
+        End Function
+
+        Public Function X_IsRowSelected(ByVal Satir As Integer) As Boolean
+            Return GridView1.IsRowSelected(Satir)
+        End Function
+
+        Public ReadOnly Property SelectedRowsCount As Integer
+            Get
+                Return GridView1.SelectedRowsCount
+            End Get
+        End Property
+
+        ''' <summary>Focuses row Satir at column Kolon (a field name or the column's place).</summary>
+        Public Sub X_SetCurrentCell(ByVal Satir As Integer, ByVal Kolon As Object)
+            If Satir >= 0 AndAlso Satir < GridView1.RowCount Then GridView1.FocusedRowHandle = Satir
+            Dim c = GridView1.Columns.ColumnByFieldName(Kolon_Adi(Kolon))
+            If c IsNot Nothing Then GridView1.FocusedColumn = c
+        End Sub
+
+        ''' <summary>Where cell (Satir, column number Kolon) is on this control.</summary>
+        Public Function X_Koordinat(ByVal Satir As Integer, ByVal Kolon As Integer) As Rectangle
+            Dim g = GridControl1.Izgara
+            If Kolon < 0 OrElse Kolon >= GridView1.Columns.Count OrElse Satir < 0 OrElse Satir >= g.Rows.Count Then Return Rectangle.Empty
+            Dim gc = GridView1.Columns(Kolon)
+            For Each k As DataGridViewColumn In g.Columns
+                If k.Tag Is gc Then
+                    Dim r = g.GetCellDisplayRectangle(k.Index, Satir, False)
+                    r.Offset(GridControl1.Left + g.Left, GridControl1.Top + g.Top)
+                    Return r
+                End If
+            Next
+            Return Rectangle.Empty
+        End Function
+
+#End Region
+
+#Region "Kolonlar"
+
+        ''' <summary>
+        ''' Adds (or sets again) the column of field Alan at place Sira. Tur: T text, HM/HMZ amounts (Z: with a total),
+        ''' TZ text with a count, CH/CHK check box, BT text with a button (XGrid_But_Click), TAR/TB date, SAAT time,
+        ''' X text. Hizasi: a DataGridViewContentAlignment value (DGHC, HorzAlignment, X_Kolon_Tur.Text).
+        ''' </summary>
+        Public Function X_Kolon_Ekle(ByVal Tur As String, ByVal Sira As Integer, ByVal Baslik As String, ByVal Alan As String, ByVal Genislik As Integer,
+                                     Optional ByVal Uzunluk As Integer = 0, Optional ByVal Varsayilan As String = "", Optional ByVal Format As String = "",
+                                     Optional ByVal Hizasi As Object = Nothing, Optional ByVal SaltOkunur As Boolean = False, Optional ByVal Gorunur As Boolean = True,
+                                     Optional ByVal Arka As Color = Nothing, Optional ByVal Yazi As Color = Nothing,
+                                     Optional ByVal Siralama As DataGridViewColumnSortMode = DataGridViewColumnSortMode.Automatic,
+                                     Optional ByVal Yazi_Tipi As Font = Nothing) As GridColumn
+            Tur = UCase(Trim(If(Tur, "T")))
+            Dim c = GridView1.Columns.ColumnByFieldName(Alan)
+            If c Is Nothing Then
+                c = New GridColumn With {.FieldName = Alan, .Name = Alan}
+                GridView1.Columns.Add(c)
+            End If
+            c.Caption = Baslik
+            If Genislik > 0 Then c.Width = Genislik
+            c.Visible = Gorunur
+            If Gorunur Then c.VisibleIndex = Sira
+            c.OptionsColumn.AllowEdit = Not SaltOkunur
+            c.OptionsColumn.AllowSort = If(Siralama = DataGridViewColumnSortMode.NotSortable, DevExpress.Utils.DefaultBoolean.False, DevExpress.Utils.DefaultBoolean.Default)
+            If Not Arka.IsEmpty Then c.AppearanceCell.BackColor = Arka
+            If Not Yazi.IsEmpty Then c.AppearanceCell.ForeColor = Yazi
+            If Yazi_Tipi IsNot Nothing Then c.AppearanceCell.Font = Yazi_Tipi
+            Select Case eyazdll4.IZGARA2.Hiza(Hizasi)
+                Case DataGridViewContentAlignment.MiddleRight : c.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+                Case DataGridViewContentAlignment.MiddleCenter : c.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+                Case DataGridViewContentAlignment.MiddleLeft : c.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
+            End Select
+            If Format <> "" Then
+                c.DisplayFormat.FormatType = If(Tur = "TAR" OrElse Tur = "TB" OrElse Format.Contains("yy"), DevExpress.Utils.FormatType.DateTime, DevExpress.Utils.FormatType.Numeric)
+                c.DisplayFormat.FormatString = Format
+            ElseIf Tur = "TAR" OrElse Tur = "TB" Then
+                c.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+                c.DisplayFormat.FormatString = "dd.MM.yyyy"
+            ElseIf Tur = "SAAT" Then
+                c.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+                c.DisplayFormat.FormatString = "HH:mm"
+            End If
+            c.Tag = Varsayilan
+            c.ColumnEdit = Duzenleyici(Tur, Uzunluk)
+            Return c
+        End Function
+
+        ''' <summary>The same for a column whose values are chosen from Tablo (CB, CBRO, CBROO, XCB).</summary>
+        Public Function X_Kolon_Ekle(ByVal Tur As String, ByVal Tablo As DataTable, ByVal Sira As Integer, ByVal Baslik As String, ByVal Alan As String, ByVal Genislik As Integer,
+                                     Optional ByVal Uzunluk As Integer = 0, Optional ByVal Varsayilan As String = "", Optional ByVal Format As String = "",
+                                     Optional ByVal Hizasi As Object = Nothing, Optional ByVal SaltOkunur As Boolean = False, Optional ByVal Gorunur As Boolean = True,
+                                     Optional ByVal Arka As Color = Nothing, Optional ByVal Yazi As Color = Nothing,
+                                     Optional ByVal Siralama As DataGridViewColumnSortMode = DataGridViewColumnSortMode.Automatic,
+                                     Optional ByVal Yazi_Tipi As Font = Nothing) As GridColumn
+            Dim c = X_Kolon_Ekle(Tur, Sira, Baslik, Alan, Genislik, Uzunluk, Varsayilan, Format, Hizasi, SaltOkunur, Gorunur, Arka, Yazi, Siralama, Yazi_Tipi)
+            Secenekler(Alan) = Tablo
+            Return c
+        End Function
+
+        ''' <summary>The choice tables of the drop-down columns, by field.</summary>
+        Public ReadOnly Secenekler As New Dictionary(Of String, DataTable)
+
+        Private Function Duzenleyici(ByVal Tur As String, ByVal Uzunluk As Integer) As RepositoryItem
+            Dim r As RepositoryItem
+            If Tur = "BT" Then
+                Dim b As New RepositoryItemButtonEdit
+                AddHandler b.ButtonClick, Sub(s, e) RaiseEvent XGrid_But_Click(s, e)
+                r = b
+            ElseIf Tur = "HM" OrElse Tur = "HMZ" Then
+                r = New RepositoryItemCalcEdit
+            Else
+                r = New RepositoryItemTextEdit
+            End If
+            AddHandler r.KeyDown, Sub(s, e) RaiseEvent XGrid_Text_KeyDown(s, e)
+            AddHandler r.KeyPress, Sub(s, e) RaiseEvent XGrid_Text_KeyPress(s, e)
+            Return r
+        End Function
+
+        ''' <summary>Turns the filter row off and clears the filters.</summary>
+        Public Sub Filtre_Kapat()
+            GridView1.OptionsView.ShowAutoFilterRow = False
+            GridView1.ClearColumnsFilter()
+        End Sub
+
+        ''' <summary>Rows in two colours.</summary>
+        Public Property Renk_Tayfi As Boolean
+            Get
+                Return _renk
+            End Get
+            Set(ByVal value As Boolean)
+                _renk = value
+                GridView1.OptionsView.EnableAppearanceEvenRow = value
+                If value Then GridView1.Appearance.EvenRow.BackColor = Color.FromArgb(235, 242, 250)
+            End Set
+        End Property
+
+        ''' <summary>Asks for a text and focuses the next row holding it in any shown column; the row, or -1.</summary>
+        Public Function Tabloda_Arama() As Long
+            Dim aranan As String = InputBox("Aranacak metin", "Tabloda Arama")
+            If aranan = "" Then Return -1
+            Dim bas As Integer = Math.Max(GridView1.FocusedRowHandle + 1, 0)
+            For n As Integer = 0 To GridView1.RowCount - 1
+                Dim i As Integer = (bas + n) Mod Math.Max(GridView1.RowCount, 1)
+                For Each c In GridView1.Columns
+                    If c.Visible AndAlso CStr(If(GridView1.GetRowCellDisplayText(i, c), "")).IndexOf(aranan, StringComparison.CurrentCultureIgnoreCase) >= 0 Then
+                        GridView1.FocusedRowHandle = i
+                        GridView1.FocusedColumn = c
+                        Return i
+                    End If
+                Next
+            Next
+            Return -1
+        End Function
+
+#End Region
+
+#Region "Tasarım"
+
+        ''' <summary>Where this grid's layout is kept: Tasarim\FORM_GRID.xml beside the program.</summary>
+        Private Function Tasarim_Dosyasi() As String
+            Dim f = FindForm()
+            Return Path.Combine(Application.StartupPath, "Tasarim", If(f Is Nothing, "", f.Name) & "_" & Name & ".xml")
+        End Function
+
+        ''' <summary>Gives the columns the widths and order saved with X_Tasarim_Kaydet, if any.</summary>
+        Public Sub X_Tasarim_Yukle()
+            Try
+                Dim d = Tasarim_Dosyasi()
+                If File.Exists(d) Then GridView1.RestoreLayoutFromXml(d)
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        Public Sub X_Tasarim_Kaydet()
+            Try
+                Dim d = Tasarim_Dosyasi()
+                Directory.CreateDirectory(Path.GetDirectoryName(d))
+                GridView1.SaveLayoutToXml(d)
+            Catch ex As Exception
+                eyazdll4.MKUTU("Tasarım kaydedilemedi: " & ex.Message, "T", "Uyarı")
+            End Try
+        End Sub
+
+        Public Sub X_Tasarim_Sil()
+            Try
+                Dim d = Tasarim_Dosyasi()
+                If File.Exists(d) Then File.Delete(d)
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        Private Sub MenuItem28_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem28.Click
+            GridView1.OptionsView.ShowAutoFilterRow = Not GridView1.OptionsView.ShowAutoFilterRow
+            If Not GridView1.OptionsView.ShowAutoFilterRow Then GridView1.ClearColumnsFilter()
+        End Sub
+
+        Private Sub MenuItem29_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem29.Click
+            Using d As New SaveFileDialog With {.Filter = "Excel (*.xlsx)|*.xlsx", .FileName = Name & ".xlsx"}
+                If d.ShowDialog(FindForm()) = DialogResult.OK Then GridControl1.ExportToXlsx(d.FileName)
+            End Using
+        End Sub
+
+        Private Sub MenuItem30_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem30.Click
+            GridControl1.ShowPrintPreview()
+        End Sub
+
+        Private Sub MenuItem31_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem31.Click
+            X_Tasarim_Kaydet()
+        End Sub
+
+        Private Sub MenuItem32_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem32.Click
+            X_Tasarim_Sil()
+        End Sub
+
+#End Region
+
+#Region "Olaylar"
+
+        Private Sub GridView1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles GridView1.KeyDown
+            RaiseEvent XGrid_KeyDown(sender, e)
+        End Sub
+
+        Private Sub GridView1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles GridView1.KeyPress
+            RaiseEvent XGrid_KeyPress(sender, e)
+        End Sub
+
+        Private Sub GridView1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles GridView1.Click
+            RaiseEvent XGrid_Click(sender, e)
+        End Sub
+
+        Private Sub GridView1_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles GridView1.DoubleClick
+            RaiseEvent XGrid_DoubleClick(sender, e)
+        End Sub
+
+        Private Sub GridView1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles GridView1.MouseDown
+            RaiseEvent XGrid_MouseDown(sender, e)
+        End Sub
+
+        Private Sub GridView1_CellValueChanged(ByVal sender As Object, ByVal e As CellValueChangedEventArgs) Handles GridView1.CellValueChanged
+            RaiseEvent XGrid_CellValueChanged(sender, e)
+        End Sub
+
+        Private Sub GridView1_CellValueChanging(ByVal sender As Object, ByVal e As CellValueChangedEventArgs) Handles GridView1.CellValueChanging
+            RaiseEvent XGrid_CellValueChanging(sender, e)
+        End Sub
+
+        Private Sub GridView1_RowCellClick(ByVal sender As Object, ByVal e As RowCellClickEventArgs) Handles GridView1.RowCellClick
+            RaiseEvent XGrid_RowCellClick(sender, e)
+        End Sub
+
+        Private Sub GridView1_RowCellStyle(ByVal sender As Object, ByVal e As RowCellStyleEventArgs) Handles GridView1.RowCellStyle
+            RaiseEvent XGrid_RowCellStyle(sender, e)
+        End Sub
+
+        Private Sub GridView1_FocusedRowChanged(ByVal sender As Object, ByVal e As FocusedRowChangedEventArgs) Handles GridView1.FocusedRowChanged
+            RaiseEvent XGrid_FocusedRowChanged(sender, e)
+        End Sub
+
+        Private Sub GridView1_FocusedColumnChanged(ByVal sender As Object, ByVal e As FocusedColumnChangedEventArgs) Handles GridView1.FocusedColumnChanged
+            RaiseEvent XGrid_FocusedColumnChanged(sender, e)
+        End Sub
+
+        Private Sub GridView1_LeftCoordChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GridView1.LeftCoordChanged
+            RaiseEvent XGrid_LeftCoordChanged(sender, e)
+        End Sub
+
+        Private Sub GridView1_TopRowChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GridView1.TopRowChanged
+            RaiseEvent XGrid_TopRowChanged(sender, e)
+        End Sub
+
+        Private Sub GridView1_ColumnPositionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GridView1.ColumnPositionChanged
+            RaiseEvent XGrid_ColumnPositionChanged(sender, e)
+        End Sub
+
+        Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
+            MyBase.OnGotFocus(e)
+            GridControl1.Izgara.Focus()
+        End Sub
+
+#End Region
+
+    End Class
+
+End Namespace

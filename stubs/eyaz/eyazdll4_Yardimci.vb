@@ -1,0 +1,139 @@
+' Stands in for the maker's library eyaz (module eyazdll4): small helpers the forms call without naming the library:
+' control setters safe from worker threads (N_*), number to words (SOKU), printer text (TURK), written from their callers.
+Imports System.Globalization
+
+Namespace eyaz
+    Partial Public Module eyazdll4
+
+        ''' <summary>Runs an action on the control's own thread.</summary>
+        Private Sub Kontrolde(ByVal c As Control, ByVal islem As Action)
+            If c Is Nothing Then Exit Sub
+            If c.InvokeRequired Then c.Invoke(islem) Else islem()
+        End Sub
+
+        Public Sub N_Text(ByVal c As Control, ByVal metin As String)
+            Kontrolde(c, Sub() c.Text = metin)
+        End Sub
+
+        ''' <summary>Adds a line to a text box.</summary>
+        Public Sub N_TextEkle(ByVal c As Control, ByVal metin As String)
+            Kontrolde(c, Sub()
+                             If TypeOf c Is TextBoxBase Then
+                                 CType(c, TextBoxBase).AppendText(metin & vbCrLf)
+                             Else
+                                 c.Text &= metin & vbCrLf
+                             End If
+                         End Sub)
+        End Sub
+
+        Public Sub N_Checked(ByVal c As CheckBox, ByVal deger As Boolean)
+            Kontrolde(c, Sub() c.Checked = deger)
+        End Sub
+
+        Public Sub N_Enabled(ByVal c As Control, ByVal deger As Boolean)
+            Kontrolde(c, Sub() c.Enabled = deger)
+        End Sub
+
+        Public Sub N_Visibled(ByVal c As Control, ByVal deger As Boolean)
+            Kontrolde(c, Sub() c.Visible = deger)
+        End Sub
+
+        Public Sub N_Value(ByVal c As ProgressBar, ByVal deger As Integer)
+            Kontrolde(c, Sub() c.Value = Math.Max(c.Minimum, Math.Min(c.Maximum, deger)))
+        End Sub
+
+        Public Sub N_ValueEkle(ByVal c As ProgressBar, ByVal deger As Integer)
+            Kontrolde(c, Sub() c.Value = Math.Max(c.Minimum, Math.Min(c.Maximum, c.Value + deger)))
+        End Sub
+
+        Public Sub N_MinMax(ByVal c As ProgressBar, ByVal en_az As Integer, ByVal en_cok As Integer)
+            Kontrolde(c, Sub()
+                             c.Minimum = en_az
+                             c.Maximum = en_cok
+                         End Sub)
+        End Sub
+
+        ''' <summary>A bit value read back: anything but 0 is True.</summary>
+        Public Function DOGRU_YANLIS_T(ByVal deger As Object) As Boolean
+            Return Sayi(deger) <> 0
+        End Function
+
+        ''' <summary>Shows the text of a DataGrid's current cell in a text box.</summary>
+        Public Sub DG_TEXT(ByVal izgara As DataGrid, ByVal kutu As Control)
+            Try
+                kutu.Text = Metin(izgara(izgara.CurrentCell))
+            Catch ex As Exception
+                kutu.Text = ""
+            End Try
+        End Sub
+
+        ''' <summary>Puts a menu's item texts in the session's language.</summary>
+        Public Sub Menuleri_Cevir(ByVal menu As Menu)
+            For Each m As MenuItem In menu.MenuItems
+                m.Text = Sozlukde_Bul(m.Text, L_LISAN)
+                Menuleri_Cevir(m)
+            Next
+        End Sub
+
+        ''' <summary>A date (dd.MM.yyyy) moved by a number of months.</summary>
+        Public Function AY_ARTTIR(ByVal tarih As Object, ByVal ay As Integer) As String
+            Dim d As Date
+            If Not TTAR.Coz(tarih, d) Then Return Metin(tarih)
+            Return d.AddMonths(ay).ToString("dd.MM.yyyy", CultureInfo.InvariantCulture)
+        End Function
+
+        ''' <summary>A random code of letters and digits.</summary>
+        Public Function sifre_uret(ByVal uzunluk As Integer) As String
+            Const harfler As String = "ABCDEFGHJKLMNPRSTUVYZ23456789"
+            Dim r As New Random(Guid.NewGuid.GetHashCode)
+            Dim s As New Text.StringBuilder
+            For i As Integer = 1 To uzunluk
+                s.Append(harfler(r.Next(harfler.Length)))
+            Next
+            Return s.ToString
+        End Function
+
+        ''' <summary>Text for a dot-matrix printer without Turkish letters: 1 (or 0) writes them as their plain Latin letters.</summary>
+        Public Function TURK(ByVal metin As Object, ByVal tur As Integer) As String
+            Dim s As String = Metin(metin)
+            Dim a As String = "İıŞşĞğÜüÖöÇç", b As String = "IiSsGgUuOoCc"
+            For i As Integer = 0 To a.Length - 1
+                s = s.Replace(a(i), b(i))
+            Next
+            Return s
+        End Function
+
+        ''' <summary>An amount in Turkish words, as on an invoice: "YALNIZ" then the whole part with its currency and the cents with theirs.</summary>
+        Public Function SOKU(ByVal tutar As Object, ByVal doviz_adi As String, ByVal kurus_adi As String) As String
+            Dim d As Decimal = Math.Round(CDec(Math.Abs(Sayi(V_SIL(tutar)))), 2)
+            Dim tam As Long = CLng(Math.Floor(d))
+            Dim krs As Integer = CInt((d - tam) * 100)
+            If doviz_adi Is Nothing OrElse doviz_adi = "" Then doviz_adi = "TL"
+            If kurus_adi Is Nothing OrElse kurus_adi = "" Then kurus_adi = "Kr"
+            Dim s As String = "YALNIZ " & If(tam = 0, "SIFIR", Yaziyla(tam)) & " " & doviz_adi
+            If krs > 0 Then s &= " " & Yaziyla(krs) & " " & kurus_adi
+            Return s
+        End Function
+
+        Private Function Yaziyla(ByVal n As Long) As String
+            Dim birler() As String = {"", "BİR", "İKİ", "ÜÇ", "DÖRT", "BEŞ", "ALTI", "YEDİ", "SEKİZ", "DOKUZ"}
+            Dim onlar() As String = {"", "ON", "YİRMİ", "OTUZ", "KIRK", "ELLİ", "ALTMIŞ", "YETMİŞ", "SEKSEN", "DOKSAN"}
+            Dim buyuk() As String = {"", "BİN", "MİLYON", "MİLYAR", "TRİLYON"}
+            Dim s As String = ""
+            Dim k As Integer = 0
+            While n > 0
+                Dim uc As Integer = CInt(n Mod 1000)
+                If uc > 0 Then
+                    Dim y As Integer = uc \ 100, o As Integer = (uc \ 10) Mod 10, b As Integer = uc Mod 10
+                    Dim p As String = If(y = 0, "", If(y = 1, "", birler(y)) & "YÜZ") & onlar(o) & birler(b)
+                    If k = 1 AndAlso uc = 1 Then p = ""
+                    s = p & buyuk(k) & s
+                End If
+                n \= 1000
+                k += 1
+            End While
+            Return s
+        End Function
+
+    End Module
+End Namespace

@@ -1,0 +1,141 @@
+-- Stands in for SQL Server: the functions, operators and casts of T-SQL that PostgreSQL can hold,
+-- loaded once by baslat.sh (as superuser) into the database galberex. Veritabani.Cevir rewrites the rest.
+
+SET client_min_messages = warning;
+
+-- + joins strings
+CREATE OR REPLACE FUNCTION tsql_birles(text, text) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT $1 || $2';
+DROP OPERATOR IF EXISTS + (text, text);
+CREATE OPERATOR + (LEFTARG = text, RIGHTARG = text, FUNCTION = tsql_birles);
+
+-- bit columns are boolean: they take 0 and 1 and compare with them
+UPDATE pg_cast SET castcontext = 'a'
+ WHERE (castsource, casttarget) IN (('integer'::regtype, 'boolean'::regtype), ('boolean'::regtype, 'integer'::regtype));
+CREATE OR REPLACE FUNCTION tsql_bit_esit(boolean, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1 = ($2 <> 0)';
+CREATE OR REPLACE FUNCTION tsql_bit_esit(integer, boolean) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $2 = ($1 <> 0)';
+CREATE OR REPLACE FUNCTION tsql_bit_farkli(boolean, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1 <> ($2 <> 0)';
+CREATE OR REPLACE FUNCTION tsql_bit_farkli(integer, boolean) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $2 <> ($1 <> 0)';
+DROP OPERATOR IF EXISTS = (boolean, integer);
+DROP OPERATOR IF EXISTS = (integer, boolean);
+DROP OPERATOR IF EXISTS <> (boolean, integer);
+DROP OPERATOR IF EXISTS <> (integer, boolean);
+CREATE OPERATOR = (LEFTARG = boolean, RIGHTARG = integer, FUNCTION = tsql_bit_esit, COMMUTATOR = =, NEGATOR = <>);
+CREATE OPERATOR = (LEFTARG = integer, RIGHTARG = boolean, FUNCTION = tsql_bit_esit, COMMUTATOR = =, NEGATOR = <>);
+CREATE OPERATOR <> (LEFTARG = boolean, RIGHTARG = integer, FUNCTION = tsql_bit_farkli, COMMUTATOR = <>, NEGATOR = =);
+CREATE OPERATOR <> (LEFTARG = integer, RIGHTARG = boolean, FUNCTION = tsql_bit_farkli, COMMUTATOR = <>, NEGATOR = =);
+
+-- text compared with a number is read as a number, and text is stored into number and date columns,
+-- as SQL Server converts them
+CREATE OR REPLACE FUNCTION tsql_metin_sayi_esit(text, numeric) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1::numeric = $2';
+CREATE OR REPLACE FUNCTION tsql_metin_sayi_esit(numeric, text) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1 = $2::numeric';
+CREATE OR REPLACE FUNCTION tsql_metin_sayi_farkli(text, numeric) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1::numeric <> $2';
+CREATE OR REPLACE FUNCTION tsql_metin_sayi_farkli(numeric, text) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1 <> $2::numeric';
+DROP OPERATOR IF EXISTS = (text, numeric);
+DROP OPERATOR IF EXISTS = (numeric, text);
+DROP OPERATOR IF EXISTS <> (text, numeric);
+DROP OPERATOR IF EXISTS <> (numeric, text);
+CREATE OPERATOR = (LEFTARG = text, RIGHTARG = numeric, FUNCTION = tsql_metin_sayi_esit, COMMUTATOR = =, NEGATOR = <>);
+CREATE OPERATOR = (LEFTARG = numeric, RIGHTARG = text, FUNCTION = tsql_metin_sayi_esit, COMMUTATOR = =, NEGATOR = <>);
+CREATE OPERATOR <> (LEFTARG = text, RIGHTARG = numeric, FUNCTION = tsql_metin_sayi_farkli, COMMUTATOR = <>, NEGATOR = =);
+CREATE OPERATOR <> (LEFTARG = numeric, RIGHTARG = text, FUNCTION = tsql_metin_sayi_farkli, COMMUTATOR = <>, NEGATOR = =);
+DO $$
+DECLARE k text; h text;
+BEGIN
+  FOREACH k IN ARRAY ARRAY['text', 'varchar'] LOOP
+    FOREACH h IN ARRAY ARRAY['timestamp', 'integer', 'bigint', 'smallint', 'numeric', 'double precision'] LOOP
+      IF NOT EXISTS (SELECT 1 FROM pg_cast WHERE castsource = k::regtype AND casttarget = h::regtype) THEN
+        EXECUTE format('CREATE CAST (%s AS %s) WITH INOUT AS ASSIGNMENT', k, h);
+      END IF;
+    END LOOP;
+  END LOOP;
+END $$;
+
+CREATE OR REPLACE FUNCTION isnull(anycompatible, anycompatible) RETURNS anycompatible LANGUAGE sql IMMUTABLE AS 'SELECT coalesce($1, $2)';
+CREATE OR REPLACE FUNCTION isnull(boolean, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT coalesce($1, $2 <> 0)';
+CREATE OR REPLACE FUNCTION iif(boolean, anycompatible, anycompatible) RETURNS anycompatible LANGUAGE sql IMMUTABLE AS 'SELECT CASE WHEN $1 THEN $2 ELSE $3 END';
+CREATE OR REPLACE FUNCTION getdate() RETURNS timestamp LANGUAGE sql STABLE AS 'SELECT localtimestamp';
+CREATE OR REPLACE FUNCTION len(text) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT length(rtrim($1))';
+CREATE OR REPLACE FUNCTION charindex(text, text) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT strpos($2, $1)';
+CREATE OR REPLACE FUNCTION str(double precision) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT lpad(round($1)::text, 10)';
+CREATE OR REPLACE FUNCTION round(double precision, integer) RETURNS double precision LANGUAGE sql IMMUTABLE AS 'SELECT round($1::numeric, $2)::double precision';
+CREATE OR REPLACE FUNCTION scope_identity() RETURNS numeric LANGUAGE sql VOLATILE AS 'SELECT lastval()::numeric';
+CREATE OR REPLACE FUNCTION year(timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT extract(year FROM $1)::integer';
+CREATE OR REPLACE FUNCTION month(timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT extract(month FROM $1)::integer';
+CREATE OR REPLACE FUNCTION day(timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT extract(day FROM $1)::integer';
+
+-- date-part words: Cevir turns DATEADD(day, ...) into dateadd('day', ...)
+CREATE OR REPLACE FUNCTION tsql_kisim(text) RETURNS text LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE lower($1)
+    WHEN 'yy' THEN 'year' WHEN 'yyyy' THEN 'year' WHEN 'qq' THEN 'quarter' WHEN 'q' THEN 'quarter'
+    WHEN 'mm' THEN 'month' WHEN 'm' THEN 'month' WHEN 'dy' THEN 'dayofyear' WHEN 'y' THEN 'dayofyear'
+    WHEN 'dd' THEN 'day' WHEN 'd' THEN 'day' WHEN 'wk' THEN 'week' WHEN 'ww' THEN 'week'
+    WHEN 'dw' THEN 'weekday' WHEN 'w' THEN 'weekday' WHEN 'hh' THEN 'hour' WHEN 'mi' THEN 'minute'
+    WHEN 'n' THEN 'minute' WHEN 'ss' THEN 'second' WHEN 's' THEN 'second' WHEN 'ms' THEN 'millisecond'
+    ELSE lower($1) END $$;
+
+CREATE OR REPLACE FUNCTION dateadd(text, double precision, timestamp) RETURNS timestamp LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE tsql_kisim($1)
+    WHEN 'year' THEN $3 + make_interval(years => trunc($2)::integer)
+    WHEN 'quarter' THEN $3 + make_interval(months => 3 * trunc($2)::integer)
+    WHEN 'month' THEN $3 + make_interval(months => trunc($2)::integer)
+    WHEN 'week' THEN $3 + make_interval(weeks => trunc($2)::integer)
+    WHEN 'hour' THEN $3 + make_interval(hours => trunc($2)::integer)
+    WHEN 'minute' THEN $3 + make_interval(mins => trunc($2)::integer)
+    WHEN 'second' THEN $3 + make_interval(secs => trunc($2))
+    WHEN 'millisecond' THEN $3 + make_interval(secs => trunc($2) / 1000)
+    ELSE $3 + make_interval(days => trunc($2)::integer) END $$;
+
+-- DATEDIFF counts the boundaries crossed, as SQL Server does
+CREATE OR REPLACE FUNCTION datediff(text, timestamp, timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS $$
+  SELECT (CASE tsql_kisim($1)
+    WHEN 'year' THEN extract(year FROM $3) - extract(year FROM $2)
+    WHEN 'quarter' THEN (extract(year FROM $3) - extract(year FROM $2)) * 4 + extract(quarter FROM $3) - extract(quarter FROM $2)
+    WHEN 'month' THEN (extract(year FROM $3) - extract(year FROM $2)) * 12 + extract(month FROM $3) - extract(month FROM $2)
+    WHEN 'week' THEN ((date_trunc('day', $3)::date - extract(dow FROM $3)::integer) - (date_trunc('day', $2)::date - extract(dow FROM $2)::integer)) / 7
+    WHEN 'hour' THEN floor(extract(epoch FROM date_trunc('hour', $3) - date_trunc('hour', $2)) / 3600)
+    WHEN 'minute' THEN floor(extract(epoch FROM date_trunc('minute', $3) - date_trunc('minute', $2)) / 60)
+    WHEN 'second' THEN floor(extract(epoch FROM date_trunc('second', $3) - date_trunc('second', $2)))
+    WHEN 'millisecond' THEN floor(extract(epoch FROM $3 - $2) * 1000)
+    ELSE $3::date - $2::date END)::integer $$;
+
+-- weeks begin on Monday (DATEFIRST 1 of a Turkish login); week 1 holds 1 January
+CREATE OR REPLACE FUNCTION datepart(text, timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS $$
+  SELECT (CASE tsql_kisim($1)
+    WHEN 'dayofyear' THEN extract(doy FROM $2)
+    WHEN 'weekday' THEN extract(isodow FROM $2)
+    WHEN 'week' THEN floor((extract(doy FROM $2) + extract(isodow FROM date_trunc('year', $2)) - 2) / 7) + 1
+    WHEN 'millisecond' THEN floor(extract(milliseconds FROM $2)) - 1000 * floor(extract(second FROM $2))
+    WHEN 'second' THEN floor(extract(second FROM $2))
+    ELSE date_part(tsql_kisim($1), $2) END)::integer $$;
+CREATE OR REPLACE FUNCTION week(timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT datepart(''week'', $1)';
+
+-- CONVERT(varchar, tarih, stil): Cevir turns it into tsql_cevir(tarih, stil)
+CREATE OR REPLACE FUNCTION tsql_cevir(timestamp, integer) RETURNS text LANGUAGE sql IMMUTABLE AS $$
+  SELECT to_char($1, CASE $2
+    WHEN 1 THEN 'MM/DD/YY' WHEN 101 THEN 'MM/DD/YYYY' WHEN 3 THEN 'DD/MM/YY' WHEN 103 THEN 'DD/MM/YYYY'
+    WHEN 4 THEN 'DD.MM.YY' WHEN 104 THEN 'DD.MM.YYYY' WHEN 8 THEN 'HH24:MI:SS' WHEN 108 THEN 'HH24:MI:SS'
+    WHEN 12 THEN 'YYMMDD' WHEN 112 THEN 'YYYYMMDD' WHEN 23 THEN 'YYYY-MM-DD'
+    WHEN 21 THEN 'YYYY-MM-DD HH24:MI:SS.MS' WHEN 121 THEN 'YYYY-MM-DD HH24:MI:SS.MS'
+    ELSE 'YYYY-MM-DD HH24:MI:SS' END) $$;
+
+-- SET IDENTITY_INSERT t OFF: Cevir calls this so that the next id follows the ones written by hand
+CREATE OR REPLACE PROCEDURE tsql_kimlik_esitle(tablo text) LANGUAGE plpgsql AS $$
+DECLARE k text;
+BEGIN
+  FOR k IN SELECT attname FROM pg_attribute WHERE attrelid = tablo::regclass AND attidentity <> '' LOOP
+    EXECUTE format('SELECT setval(pg_get_serial_sequence(%L, %L), coalesce(max(%I), 0) + 1, false) FROM %s', tablo, k, k, tablo::regclass);
+  END LOOP;
+END $$;
+
+-- the table list that SQL Server keeps in sysobjects (xtype U: tables, V: views)
+CREATE OR REPLACE VIEW sysobjects AS
+  SELECT c.relname::varchar AS name, c.oid::integer AS id, CASE c.relkind WHEN 'v' THEN 'V' ELSE 'U' END::varchar AS xtype
+    FROM pg_class c WHERE c.relnamespace = 'public'::regnamespace AND c.relkind IN ('r', 'v', 'p');
+GRANT SELECT ON sysobjects TO PUBLIC;
+-- and their columns (status 8: takes NULL)
+CREATE OR REPLACE VIEW syscolumns AS
+  SELECT a.attname::varchar AS name, a.attrelid::integer AS id, a.attnum::smallint AS colid, format_type(a.atttypid, a.atttypmod)::varchar AS type,
+         CASE WHEN a.attnotnull THEN 0 ELSE 8 END::smallint AS status
+    FROM pg_attribute a JOIN pg_class c ON c.oid = a.attrelid
+   WHERE c.relnamespace = 'public'::regnamespace AND a.attnum > 0 AND NOT a.attisdropped;
+GRANT SELECT ON syscolumns TO PUBLIC;
