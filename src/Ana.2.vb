@@ -10,7 +10,7 @@ Partial Public Class Ana
     ''' change to paket_mod does not reach it. Val reads only the leading number and gives 0 for
     ''' blank or non-numeric text. CLng then rounds half to even, so "2.5" gives 2.
     ''' </summary>
-    Dim YETxxx As New menu_yetki(CLng(Val(Trim(paket_mod))))
+    Friend YETxxx As New menu_yetki(CLng(Val(Trim(paket_mod))))
     Dim B2BMaxID As Int64 = 0
 
     Public Sub New()

@@ -2,7 +2,7 @@ Imports eyaz.eyazdll4
 
 Partial Public Class Ana
     ''' <summary>Every item of the main menu, at any depth.</summary>
-    Private Function Menu_Ogeleri(ByVal Ogeler As ToolStripItemCollection) As List(Of ToolStripMenuItem)
+    Friend Function Menu_Ogeleri(ByVal Ogeler As ToolStripItemCollection) As List(Of ToolStripMenuItem)
         Dim Liste As New List(Of ToolStripMenuItem)
         For Each O As ToolStripItem In Ogeler
             Dim M As ToolStripMenuItem = TryCast(O, ToolStripMenuItem)

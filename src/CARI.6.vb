@@ -1,3 +1,4 @@
+Imports eyaz.eyazdll4
 Partial Public Class CARI
     Inherits System.Windows.Forms.Form
 

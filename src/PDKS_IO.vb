@@ -320,8 +320,8 @@ Public Class PDKS_IO
         SQL = "SELECT a_saat   "
         SQL = SQL + " FROM " + KUL.tfrm & "eyaz_gircik"
         SQL = SQL + " WHERE a_user='" & NULA(RTA, 0, "a_pdks") & "'"
-        SQL = SQL + " AND a_tarih BETWEEN '" & TTAR.TR2UK(Ttextbox1.TextBox1.Text) & "'"
-        SQL = SQL + " AND '" & TTAR.TR2UK(Ttextbox2.TextBox1.Text) & "'"
+        SQL = SQL + " AND a_tarih BETWEEN '" & eyaz.eyazdll4.TTAR.TR2UK(Ttextbox1.TextBox1.Text) & "'"
+        SQL = SQL + " AND '" & eyaz.eyazdll4.TTAR.TR2UK(Ttextbox2.TextBox1.Text) & "'"
         IKI = SQL_TABLO(SQL, "T", False, False, False)
         If IKI.Rows.Count = 0 Then
 

@@ -130,8 +130,8 @@ Public Class PDKS_VERI
                 ' a_saat is the date plus the time as typed, so "08:00" and "08:00:00" are
                 ' different values.
                 KOM = KOM & " WHERE a_ip=N'AKTARIM' AND a_user=N'" & Replace(eyaz.eyazdll4.NULA(DG1, sayac, "a_kod"), "'", "''") & "' AND " &
-                            "a_tarih=N'" & eyaz.eyazdll4.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & "' AND " &
-                            "a_saat=N'" & eyaz.eyazdll4.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " " & Replace(eyaz.eyazdll4.NULA(DG1, sayac, "a_girsaat"), "'", "''") & "'"
+                            "a_tarih=N'" & eyaz.eyazdll4.TTAR.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & "' AND " &
+                            "a_saat=N'" & eyaz.eyazdll4.TTAR.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " " & Replace(eyaz.eyazdll4.NULA(DG1, sayac, "a_girsaat"), "'", "''") & "'"
                 dt = eyaz.eyazdll4.SQL_TABLO(KOM, "T")
                 If dt.Rows.Count = 0 Then
                     ' The counter rises here only when an entry row is inserted.
@@ -143,8 +143,8 @@ Public Class PDKS_VERI
                     KOM = KOM & " 'AKTARIM', "
                     KOM = KOM & "  " & eid01 & " , "
                     KOM = KOM & " '" & Replace(eyaz.eyazdll4.NULA(DG1, sayac, "a_kod"), "'", "''") & "', "
-                    KOM = KOM & " '" & eyaz.eyazdll4.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & "', "
-                    KOM = KOM & " '" & eyaz.eyazdll4.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " " & Replace(eyaz.eyazdll4.NULA(DG1, sayac, "a_girsaat"), "'", "''") & "', "
+                    KOM = KOM & " '" & eyaz.eyazdll4.TTAR.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & "', "
+                    KOM = KOM & " '" & eyaz.eyazdll4.TTAR.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " " & Replace(eyaz.eyazdll4.NULA(DG1, sayac, "a_girsaat"), "'", "''") & "', "
                     KOM = KOM & "  " & eyaz.eyazdll4.TTAR.SENE(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " , "
                     KOM = KOM & "  " & eyaz.eyazdll4.TTAR.AY(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " , "
                     KOM = KOM & "  " & eyaz.eyazdll4.TTAR.GUN(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " , "
@@ -170,8 +170,8 @@ Public Class PDKS_VERI
                 KOM = "SELECT a_sira"
                 KOM = KOM & " FROM " & eyaz.eyazdll4.KUL.tfrm & "eyaz_gircik "
                 KOM = KOM & " WHERE a_ip=N'AKTARIM' AND a_user=N'" & Replace(eyaz.eyazdll4.NULA(DG1, sayac, "a_kod"), "'", "''") & "' AND " &
-                            "a_tarih=N'" & eyaz.eyazdll4.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & "' AND " &
-                            "a_saat=N'" & eyaz.eyazdll4.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " " & Replace(eyaz.eyazdll4.NULA(DG1, sayac, "a_ciksaat"), "'", "''") & "'"
+                            "a_tarih=N'" & eyaz.eyazdll4.TTAR.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & "' AND " &
+                            "a_saat=N'" & eyaz.eyazdll4.TTAR.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " " & Replace(eyaz.eyazdll4.NULA(DG1, sayac, "a_ciksaat"), "'", "''") & "'"
                 dt = eyaz.eyazdll4.SQL_TABLO(KOM, "T")
                 If dt.Rows.Count = 0 Then
                     KOM = ""
@@ -181,8 +181,8 @@ Public Class PDKS_VERI
                     KOM = KOM & " 'AKTARIM', "
                     KOM = KOM & "  " & eid01 & " , "
                     KOM = KOM & " '" & Replace(eyaz.eyazdll4.NULA(DG1, sayac, "a_kod"), "'", "''") & "', "
-                    KOM = KOM & " '" & eyaz.eyazdll4.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & "', "
-                    KOM = KOM & " '" & eyaz.eyazdll4.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " " & Replace(eyaz.eyazdll4.NULA(DG1, sayac, "a_ciksaat"), "'", "''") & "', "
+                    KOM = KOM & " '" & eyaz.eyazdll4.TTAR.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & "', "
+                    KOM = KOM & " '" & eyaz.eyazdll4.TTAR.TR2UK(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " " & Replace(eyaz.eyazdll4.NULA(DG1, sayac, "a_ciksaat"), "'", "''") & "', "
                     KOM = KOM & "  " & eyaz.eyazdll4.TTAR.SENE(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " , "
                     KOM = KOM & "  " & eyaz.eyazdll4.TTAR.AY(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " , "
                     KOM = KOM & "  " & eyaz.eyazdll4.TTAR.GUN(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " , "

@@ -28,6 +28,8 @@ Partial Public Class STOK_Y
     Public ARA_TUR As String
     Public ARA_DEG As String
     Public RENKLENDIR As String
+    Public REFTUR As String = ""
+    Public STU As String = ""
     Public Sub sec()
         Dim i As Long = 0
         ' Clearing before the read means an aborted pick returns empty code, name, id, barcode and

@@ -139,7 +139,7 @@ Partial Module genel
     ''' last item gets its own index, so focus does not wrap around to the first item.
     ''' </summary>
     Public Sub TabIndexAyarla(lst As List(Of TabIndexItem))
-
+        Tab_Listeleri.Add(lst)
         For i As Integer = 0 To lst.Count - 1
 
             ' index is declared inside the loop, so each lambda captures its own value. Example

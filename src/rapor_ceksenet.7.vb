@@ -1,4 +1,4 @@
-Imports GALBEREX.eyaz.eyazdll4
+Imports eyaz.eyazdll4
 
 Partial Public Class rapor_ceksenet
     Inherits System.Windows.Forms.Form

@@ -274,7 +274,9 @@ CREATE TABLE [dbo].[tbl_FFF_PP_maxid] (
     [a_deger] [float] NULL,
     [a_gc] [nvarchar](255) NULL,
     [a_kod] [nvarchar](255) NULL,
-    [a_sablon] [nvarchar](max) NULL
+    [a_sablon] [nvarchar](max) NULL,
+    [a_max] [int] NULL,
+    [a_belgeno] [nvarchar](50) NULL
 );
 GO
 

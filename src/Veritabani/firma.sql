@@ -2566,7 +2566,7 @@ CREATE TABLE [dbo].[tbl_FFF_urtplmas] (
     [a_key] [nvarchar](255) NULL,
     [a_kod] [nvarchar](255) NULL,
     [a_mdate] [datetime] NULL,
-    [a_miktar] [datetime] NULL,
+    [a_miktar] [float] NULL,
     [a_muser] [int] NULL,
     [a_tarih] [datetime] NULL,
     [a_uaid] [int] NULL,

@@ -91,7 +91,11 @@ CREATE TABLE [dbo].[tbl_dgv_col_set] (
     [a_dgvname] [nvarchar](255) NULL,
     [a_form] [nvarchar](255) NULL,
     [a_proje] [nvarchar](255) NULL,
-    [a_userid] [int] NULL
+    [a_userid] [int] NULL,
+    [a_kolon] [nvarchar](255) NULL,
+    [a_sira] [int] NULL,
+    [a_genislik] [int] NULL,
+    [a_gorunur] [bit] NULL
 );
 GO
 
@@ -118,6 +122,22 @@ GO
 CREATE TABLE [dbo].[tbl_dovkur] (
     [a_did] [int] NULL,
     [a_spsatis] [nvarchar](255) NULL,
+    [a_spalis] [nvarchar](255) NULL,
+    [a_tarih] [datetime] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_sillog] (
+    [a_firma] [int] NULL,
+    [a_modul] [nvarchar](255) NULL,
+    [a_islem] [nvarchar](255) NULL,
+    [a_tur] [int] NULL,
+    [a_id] [int] NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_belgeno] [nvarchar](255) NULL,
+    [a_turadi] [nvarchar](255) NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_user] [int] NULL,
     [a_tarih] [datetime] NULL
 );
 GO

@@ -64,7 +64,6 @@ Namespace DevExpress.XtraGrid
         Implements ISupportInitialize
 
         Public Const InvalidRowHandle As Integer = Integer.MinValue
-        Public Const NewItemRowHandle As Integer = Integer.MinValue + 1
 
         Private _mainView As BaseView
         Private _dataSource As Object
@@ -73,7 +72,6 @@ Namespace DevExpress.XtraGrid
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
         Public ReadOnly Property LevelTree As New GridLevelNode
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
-        Public Property DataMember As String = ""
 
         Public Sub New()
             LevelTree.Nodes.Sahip = Me
@@ -116,18 +114,6 @@ Namespace DevExpress.XtraGrid
         Friend ReadOnly Property AnaGorunum As BaseView
             Get
                 Return _mainView
-            End Get
-        End Property
-
-        Public ReadOnly Property DefaultView As BaseView
-            Get
-                Return MainView
-            End Get
-        End Property
-
-        Public ReadOnly Property FocusedView As BaseView
-            Get
-                Return MainView
             End Get
         End Property
 
@@ -200,31 +186,10 @@ Namespace DevExpress.XtraGrid
             XlsxYazici.Yaz(filePath, basliklar, satirlar)
         End Sub
 
-        Public Sub ExportToXls(filePath As String)
-            ExportToXlsx(filePath)
-        End Sub
-
         Public Sub ShowPrintPreview()
             Dim v = TryCast(MainView, ColumnView)
             If v Is Nothing Then Return
-            Using d = TabloYazdirici.Belge(v)
-                Using p As New PrintPreviewDialog With {.Document = d, .Width = 900, .Height = 700}
-                    p.ShowDialog(FindForm())
-                End Using
-            End Using
-        End Sub
-
-        Public Sub Print()
-            Dim v = TryCast(MainView, ColumnView)
-            If v Is Nothing Then Return
-            Using d = TabloYazdirici.Belge(v)
-                d.Print()
-            End Using
-        End Sub
-
-        Public Sub RefreshDataSource()
-            Dim v = TryCast(MainView, ColumnView)
-            If v IsNot Nothing Then v.RefreshData()
+            TabloYazdirici.Onizle(v, FindForm())
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -291,7 +256,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim k = _grid.DataSource
             If TypeOf k Is DataSet AndAlso DirectCast(k, DataSet).Tables.Count > 0 Then
                 Dim ds = DirectCast(k, DataSet)
-                k = If(_grid.DataMember <> "" AndAlso ds.Tables.Contains(_grid.DataMember), ds.Tables(_grid.DataMember), ds.Tables(0))
+                k = ds.Tables(0)
             End If
             Dim t = TryCast(k, DataTable)
             If t Is Nothing Then _tablo = Nothing : _tabloGorunumu = Nothing : Return k
@@ -342,7 +307,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend MustOverride Sub KaynakDegisti()
         Public MustOverride Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
         Public MustOverride Sub SetRowCellValue(rowHandle As Integer, column As Object, value As Object)
-        Public MustOverride Sub RefreshData()
         Public MustOverride Property FocusedRowHandle As Integer
         Public MustOverride Property FocusedColumn As GridColumn
         Public MustOverride Sub UnselectRow(rowHandle As Integer)

@@ -48,7 +48,7 @@ Namespace DevExpress.XtraGrid.Columns
 
     Public Class OptionsColumn
         Friend Degisti As Action
-        Private _allowEdit As Boolean = True, _readOnly As Boolean, _allowFocus As Boolean = True
+        Private _allowEdit As Boolean = True, _readOnly As Boolean
         Public Property AllowEdit As Boolean
             Get
                 Return _allowEdit
@@ -63,14 +63,6 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
             Set(value As Boolean)
                 _readOnly = value : Degisti?.Invoke()
-            End Set
-        End Property
-        Public Property AllowFocus As Boolean
-            Get
-                Return _allowFocus
-            End Get
-            Set(value As Boolean)
-                _allowFocus = value : Degisti?.Invoke()
             End Set
         End Property
         Public Property AllowSort As DefaultBoolean = DefaultBoolean.Default
@@ -91,7 +83,6 @@ Namespace DevExpress.XtraGrid.Columns
         Public ReadOnly Property AppearanceHeader As New AppearanceObject
         Public ReadOnly Property DisplayFormat As New FormatInfo
         Public Property Tag As Object
-        Public Property UnboundType As Data.UnboundColumnType
 
         Public Sub New()
             Dim d As Action = Sub() Degisti()
@@ -188,7 +179,7 @@ Namespace DevExpress.XtraGrid.Columns
                 Return ColumnHandle
             End Get
         End Property
-        Public ReadOnly Property GetCaption As String
+        Friend ReadOnly Property GetCaption As String
             Get
                 Return If(_caption <> "", _caption, _fieldName)
             End Get
@@ -213,6 +204,12 @@ Namespace DevExpress.XtraGrid.Columns
                 Return _liste(index)
             End Get
         End Property
+        ''' <summary>The column at a place given as a Long (a loop counter of that type).</summary>
+        Default Public ReadOnly Property Item(index As Long) As GridColumn
+            Get
+                Return _liste(CInt(index))
+            End Get
+        End Property
         ''' <summary>The column of this field (or, failing that, of this name).</summary>
         Default Public ReadOnly Property Item(fieldName As String) As GridColumn
             Get
@@ -227,7 +224,7 @@ Namespace DevExpress.XtraGrid.Columns
         Public Function ColumnByFieldName(fieldName As String) As GridColumn
             Return _liste.FirstOrDefault(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
         End Function
-        Public Function ColumnByName(name As String) As GridColumn
+        Friend Function ColumnByName(name As String) As GridColumn
             Return _liste.FirstOrDefault(Function(c) String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase))
         End Function
         Public Function IndexOf(column As GridColumn) As Integer
@@ -240,34 +237,14 @@ Namespace DevExpress.XtraGrid.Columns
             _view.KolonlarDegisti()
             Return column
         End Function
-        Public Function Add() As GridColumn
-            Return Add(New GridColumn)
-        End Function
-        Public Function AddField(fieldName As String) As GridColumn
-            Return Add(New GridColumn With {.FieldName = fieldName, .Name = "col" & fieldName})
-        End Function
-        Public Function AddVisible(fieldName As String, Optional caption As String = "") As GridColumn
-            Dim c = AddField(fieldName)
-            c.Caption = caption
-            c.Visible = True
-            Return c
-        End Function
         Public Sub AddRange(columns As GridColumn())
             For Each c In columns
                 If Not _liste.Contains(c) Then c.View = _view : _liste.Add(c)
             Next
             _view.KolonlarDegisti()
         End Sub
-        Public Sub Insert(index As Integer, column As GridColumn)
-            column.View = _view
-            _liste.Insert(index, column)
-            _view.KolonlarDegisti()
-        End Sub
         Public Sub Remove(column As GridColumn)
             If _liste.Remove(column) Then column.View = Nothing : _view.KolonlarDegisti()
-        End Sub
-        Public Sub RemoveAt(index As Integer)
-            Remove(_liste(index))
         End Sub
         Public Sub Clear()
             For Each c In _liste
@@ -283,20 +260,6 @@ Namespace DevExpress.XtraGrid.Columns
             Return _liste.GetEnumerator()
         End Function
     End Class
-
-End Namespace
-
-Namespace DevExpress.Data
-
-    Public Enum UnboundColumnType
-        Bound = 0
-        [Integer] = 1
-        [Decimal] = 2
-        DateTime = 3
-        [String] = 4
-        [Boolean] = 5
-        [Object] = 6
-    End Enum
 
 End Namespace
 
@@ -395,7 +358,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 _mode = value : Bildir()
             End Set
         End Property
-        Public Property EnableAppearanceFocusedCell As Boolean = True
     End Class
 
     Public Class GridOptionsView
@@ -404,8 +366,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ShowGroupPanel As Boolean = True
         Public Property ShowFooter As Boolean
         Public Property ShowAutoFilterRow As Boolean
-        Public Property ColumnAutoWidth As Boolean = True
-        Public Property ShowIndicator As Boolean = True
         Public Property ShowViewCaption As Boolean
             Get
                 Return _caption
@@ -438,22 +398,18 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property AllowFilter As Boolean = True
         Public Property AllowGroup As Boolean = True
         Public Property AllowQuickHideColumns As Boolean = True
-        Public Property AllowColumnMoving As Boolean = True
     End Class
 
     Public Class GridViewAppearances
         Friend Degisti As Action
         Public ReadOnly Property Row As New AppearanceObject
         Public ReadOnly Property EvenRow As New AppearanceObject
-        Public ReadOnly Property OddRow As New AppearanceObject
         Public ReadOnly Property SelectedRow As New AppearanceObject
         Public ReadOnly Property FocusedRow As New AppearanceObject
-        Public ReadOnly Property FocusedCell As New AppearanceObject
         Public ReadOnly Property HeaderPanel As New AppearanceObject
         Public ReadOnly Property ViewCaption As New AppearanceObject
-        Public ReadOnly Property GroupPanel As New AppearanceObject
         Public Sub New()
-            For Each a In {Row, EvenRow, OddRow, SelectedRow, FocusedRow, FocusedCell, HeaderPanel, ViewCaption}
+            For Each a In {Row, EvenRow, SelectedRow, FocusedRow, HeaderPanel, ViewCaption}
                 AddHandler a.Changed, Sub() Degisti?.Invoke()
             Next
         End Sub
@@ -497,10 +453,8 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
     ''' <summary>Where the parts of a grid view lie, in the grid control's coordinates.</summary>
     Public Class GridViewInfo
         Public ReadOnly Property ViewCaptionBounds As Rectangle
-        Public ReadOnly Property ClientBounds As Rectangle
-        Public Sub New(viewCaptionBounds As Rectangle, clientBounds As Rectangle)
+        Public Sub New(viewCaptionBounds As Rectangle)
             Me.ViewCaptionBounds = viewCaptionBounds
-            Me.ClientBounds = clientBounds
         End Sub
     End Class
 

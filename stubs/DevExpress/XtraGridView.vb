@@ -31,9 +31,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event DoubleClick As EventHandler
         Public Event KeyDown As KeyEventHandler
         Public Event KeyPress As KeyPressEventHandler
-        Public Event KeyUp As KeyEventHandler
         Public Event MouseDown As MouseEventHandler
-        Public Event MouseUp As MouseEventHandler
         Public Event FocusedRowChanged As FocusedRowChangedEventHandler
         Public Event FocusedColumnChanged As FocusedColumnChangedEventHandler
         Public Event CellValueChanged As CellValueChangedEventHandler
@@ -41,11 +39,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event RowCellClick As RowCellClickEventHandler
         Public Event RowCellStyle As RowCellStyleEventHandler
         Public Event ShownEditor As EventHandler
-        Public Event HiddenEditor As EventHandler
         Public Event TopRowChanged As EventHandler
         Public Event LeftCoordChanged As EventHandler
         Public Event ColumnPositionChanged As EventHandler
-        Public Event SelectionChanged As EventHandler
 
         Public Sub New()
             Dim d As Action = Sub() SecenekleriUygula()
@@ -60,18 +56,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property PaintAppearance As GridViewAppearances
             Get
                 Return Appearance
-            End Get
-        End Property
-
-        Public ReadOnly Property ActiveEditor As Control
-            Get
-                Return _editor
-            End Get
-        End Property
-
-        Public ReadOnly Property IsEditing As Boolean
-            Get
-                Return _izgara IsNot Nothing AndAlso _izgara.IsCurrentCellInEditMode
             End Get
         End Property
 
@@ -95,15 +79,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Get
         End Property
 
-        Public Property TopRowIndex As Integer
-            Get
-                Return If(_izgara Is Nothing, 0, Math.Max(0, _izgara.FirstDisplayedScrollingRowIndex))
-            End Get
-            Set(value As Integer)
-                If SatirGecerli(value) Then _izgara.FirstDisplayedScrollingRowIndex = value
-            End Set
-        End Property
-
 #Region "Bağlantı"
 
         Protected Overrides Sub Bagla(grid As GridControl)
@@ -117,18 +92,14 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler _izgara.CellValidating, AddressOf Izgara_CellValidating
             AddHandler _izgara.DataError, AddressOf Izgara_DataError
             AddHandler _izgara.EditingControlShowing, AddressOf Izgara_EditingControlShowing
-            AddHandler _izgara.CellEndEdit, AddressOf Izgara_CellEndEdit
             AddHandler _izgara.KeyDown, AddressOf Izgara_KeyDown
             AddHandler _izgara.KeyPress, AddressOf Izgara_KeyPress
-            AddHandler _izgara.KeyUp, AddressOf Izgara_KeyUp
             AddHandler _izgara.MouseDown, AddressOf Izgara_MouseDown
-            AddHandler _izgara.MouseUp, AddressOf Izgara_MouseUp
             AddHandler _izgara.Click, AddressOf Izgara_Click
             AddHandler _izgara.DoubleClick, AddressOf Izgara_DoubleClick
             AddHandler _izgara.Scroll, AddressOf Izgara_Scroll
             AddHandler _izgara.ColumnDisplayIndexChanged, AddressOf Izgara_ColumnDisplayIndexChanged
             AddHandler _izgara.ColumnWidthChanged, AddressOf Izgara_ColumnWidthChanged
-            AddHandler _izgara.SelectionChanged, AddressOf Izgara_SelectionChanged
             AddHandler _izgara.DataBindingComplete, AddressOf Izgara_DataBindingComplete
             AddHandler _izgara.EditorTusu, AddressOf Editor_KeyDown
             SecenekleriUygula()
@@ -146,18 +117,14 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RemoveHandler g.CellValidating, AddressOf Izgara_CellValidating
             RemoveHandler g.DataError, AddressOf Izgara_DataError
             RemoveHandler g.EditingControlShowing, AddressOf Izgara_EditingControlShowing
-            RemoveHandler g.CellEndEdit, AddressOf Izgara_CellEndEdit
             RemoveHandler g.KeyDown, AddressOf Izgara_KeyDown
             RemoveHandler g.KeyPress, AddressOf Izgara_KeyPress
-            RemoveHandler g.KeyUp, AddressOf Izgara_KeyUp
             RemoveHandler g.MouseDown, AddressOf Izgara_MouseDown
-            RemoveHandler g.MouseUp, AddressOf Izgara_MouseUp
             RemoveHandler g.Click, AddressOf Izgara_Click
             RemoveHandler g.DoubleClick, AddressOf Izgara_DoubleClick
             RemoveHandler g.Scroll, AddressOf Izgara_Scroll
             RemoveHandler g.ColumnDisplayIndexChanged, AddressOf Izgara_ColumnDisplayIndexChanged
             RemoveHandler g.ColumnWidthChanged, AddressOf Izgara_ColumnWidthChanged
-            RemoveHandler g.SelectionChanged, AddressOf Izgara_SelectionChanged
             RemoveHandler g.DataBindingComplete, AddressOf Izgara_DataBindingComplete
             RemoveHandler g.EditorTusu, AddressOf Editor_KeyDown
             If _izgara Is g Then _izgara = Nothing
@@ -197,16 +164,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>The table behind the data source, if it is one.</summary>
         Private Function Tablo() As DataTable
             Dim k As Object = DataSource
-            If TypeOf k Is DataView Then Return DirectCast(k, DataView).Table
             If TypeOf k Is BindingSource Then k = DirectCast(k, BindingSource).List
-            If TypeOf k Is DataTable Then Return DirectCast(k, DataTable)
             If TypeOf k Is DataView Then Return DirectCast(k, DataView).Table
-            If TypeOf k Is DataSet Then
-                Dim ds = DirectCast(k, DataSet)
-                If GridControl.DataMember <> "" AndAlso ds.Tables.Contains(GridControl.DataMember) Then Return ds.Tables(GridControl.DataMember)
-                If ds.Tables.Count > 0 Then Return ds.Tables(0)
-            End If
-            Return Nothing
+            Return TryCast(k, DataTable)
         End Function
 
         Friend Overrides Sub KolonlarDegisti()
@@ -256,16 +216,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     If dc.Expression <> "" AndAlso dc.Expression <> ifade Then dc.Expression = ifade
                     Continue For
                 End If
-                Dim tip As Type = GetType(Object)
-                Select Case c.UnboundType
-                    Case Data.UnboundColumnType.Boolean : tip = GetType(Boolean)
-                    Case Data.UnboundColumnType.Integer : tip = GetType(Integer)
-                    Case Data.UnboundColumnType.Decimal : tip = GetType(Decimal)
-                    Case Data.UnboundColumnType.DateTime : tip = GetType(DateTime)
-                    Case Data.UnboundColumnType.String : tip = GetType(String)
-                    Case Else
-                        If Text.RegularExpressions.Regex.IsMatch(ifade, ",\s*(True|False)\s*,\s*(True|False)\s*\)\s*$", Text.RegularExpressions.RegexOptions.IgnoreCase) Then tip = GetType(Boolean)
-                End Select
+                ' A choice between True and False makes a check box column.
+                Dim tip As Type = If(Text.RegularExpressions.Regex.IsMatch(ifade, ",\s*(True|False)\s*,\s*(True|False)\s*\)\s*$", Text.RegularExpressions.RegexOptions.IgnoreCase), GetType(Boolean), GetType(Object))
                 t.Columns.Add(c.FieldName, tip, ifade)
             Next
         End Sub
@@ -377,20 +329,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Try
                 Columns.Clear()
                 For Each a In alanlar
-                    Columns.AddVisible(a, a)
+                    Columns.Add(New GridColumn With {.FieldName = a, .Name = "col" & a, .Caption = a, .Visible = True})
                 Next
             Finally
                 _kuruluyor = eski
             End Try
             KolonlariKur()
-        End Sub
-
-        Public Overrides Sub RefreshData()
-            If _izgara IsNot Nothing Then _izgara.Refresh()
-        End Sub
-
-        Public Sub RefreshRow(rowHandle As Integer)
-            If SatirGecerli(rowHandle) Then _izgara.InvalidateRow(rowHandle)
         End Sub
 
         Public Sub ClearColumnsFilter()
@@ -456,7 +400,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return If(v Is Nothing OrElse v Is DBNull.Value, "", Convert.ToString(v))
         End Function
 
-        Public Function GetDataRow(rowHandle As Integer) As DataRow
+        Private Function GetDataRow(rowHandle As Integer) As DataRow
             If Not SatirGecerli(rowHandle) Then Return Nothing
             Dim drv = TryCast(_izgara.Rows(rowHandle).DataBoundItem, DataRowView)
             Return If(drv Is Nothing, Nothing, drv.Row)
@@ -500,10 +444,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End If
             _izgara.InvalidateRow(rowHandle)
             If gc IsNot Nothing Then RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(rowHandle, gc, value))
-        End Sub
-
-        Public Sub SetFocusedRowCellValue(column As Object, value As Object)
-            SetRowCellValue(FocusedRowHandle, column, value)
         End Sub
 
         ''' <summary>Adds an empty row to the data (a table of the columns' fields when there is none yet) and focuses it.</summary>
@@ -693,23 +633,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _izgara IsNot Nothing AndAlso _izgara.IsCurrentCellInEditMode Then _izgara.EndEdit()
         End Sub
 
-        Public Function PostEditor() As Boolean
-            If _izgara Is Nothing OrElse Not _izgara.IsCurrentCellInEditMode Then Return True
-            Return _izgara.CommitEdit(DataGridViewDataErrorContexts.Commit)
-        End Function
-
-        Public Function UpdateCurrentRow() As Boolean
-            If _izgara Is Nothing Then Return True
-            Dim ok = _izgara.EndEdit()
-            If DataSource IsNot Nothing AndAlso _izgara.BindingContext IsNot Nothing Then
-                Try
-                    _izgara.BindingContext(DataSource, _izgara.DataMember).EndCurrentEdit()
-                Catch ex As Exception
-                End Try
-            End If
-            Return ok
-        End Function
-
 #End Region
 
 #Region "Düzen"
@@ -757,8 +680,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Public Function GetViewInfo() As ViewInfo.GridViewInfo
-            If GridControl Is Nothing Then Return New ViewInfo.GridViewInfo(Rectangle.Empty, Rectangle.Empty)
-            Return New ViewInfo.GridViewInfo(GridControl.BaslikAlani, _izgara.Bounds)
+            If GridControl Is Nothing Then Return New ViewInfo.GridViewInfo(Rectangle.Empty)
+            Return New ViewInfo.GridViewInfo(GridControl.BaslikAlani)
         End Function
 
 #End Region
@@ -867,13 +790,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _editor IsNot Nothing Then
                 RemoveHandler _editor.KeyDown, AddressOf Editor_KeyDown
                 RemoveHandler _editor.KeyPress, AddressOf Editor_KeyPress
-                RemoveHandler _editor.KeyUp, AddressOf Editor_KeyUp
                 RemoveHandler _editor.TextChanged, AddressOf Editor_TextChanged
             End If
             _editor = e.Control
             AddHandler _editor.KeyDown, AddressOf Editor_KeyDown
             AddHandler _editor.KeyPress, AddressOf Editor_KeyPress
-            AddHandler _editor.KeyUp, AddressOf Editor_KeyUp
             AddHandler _editor.TextChanged, AddressOf Editor_TextChanged
             RaiseEvent ShownEditor(Me, EventArgs.Empty)
         End Sub
@@ -883,10 +804,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _izgara Is Nothing OrElse Not _izgara.IsCurrentCellInEditMode OrElse _izgara.CurrentCell Is Nothing Then Return
             Dim gc = EditorKolonu()
             If gc IsNot Nothing Then RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(_izgara.CurrentCell.RowIndex, gc, DirectCast(sender, Control).Text))
-        End Sub
-
-        Private Sub Izgara_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
-            RaiseEvent HiddenEditor(Me, EventArgs.Empty)
         End Sub
 
         Private Function EditorKolonu() As GridColumn
@@ -910,11 +827,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If gc IsNot Nothing AndAlso gc.ColumnEdit IsNot Nothing Then gc.ColumnEdit.TusYazildi(sender, e)
         End Sub
 
-        Private Sub Editor_KeyUp(sender As Object, e As KeyEventArgs)
-            Dim gc = EditorKolonu()
-            If gc IsNot Nothing AndAlso gc.ColumnEdit IsNot Nothing Then gc.ColumnEdit.TusBirakildi(sender, e)
-        End Sub
-
         Private Sub Izgara_KeyDown(sender As Object, e As KeyEventArgs)
             RaiseEvent KeyDown(Me, e)
             If e.Handled OrElse e.KeyCode <> Keys.F4 Then Return
@@ -929,16 +841,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseEvent KeyPress(Me, e)
         End Sub
 
-        Private Sub Izgara_KeyUp(sender As Object, e As KeyEventArgs)
-            RaiseEvent KeyUp(Me, e)
-        End Sub
-
         Private Sub Izgara_MouseDown(sender As Object, e As MouseEventArgs)
             RaiseEvent MouseDown(Me, Kaydir(e))
-        End Sub
-
-        Private Sub Izgara_MouseUp(sender As Object, e As MouseEventArgs)
-            RaiseEvent MouseUp(Me, Kaydir(e))
         End Sub
 
         Private Sub Izgara_Click(sender As Object, e As EventArgs)
@@ -983,10 +887,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Finally
                 _kuruluyor = False
             End Try
-        End Sub
-
-        Private Sub Izgara_SelectionChanged(sender As Object, e As EventArgs)
-            RaiseEvent SelectionChanged(Me, e)
         End Sub
 
 #End Region

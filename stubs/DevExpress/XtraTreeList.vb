@@ -235,7 +235,7 @@ Namespace DevExpress.XtraTreeList.Nodes
 
     ''' <summary>A node of the tree list: one data row, its child nodes, its values by column name.</summary>
     Public Class TreeListNode
-        Public ReadOnly TreeNode As TreeNode
+        Friend ReadOnly TreeNode As TreeNode
         Friend ReadOnly Satir As DataRow
         Private ReadOnly _liste As TreeList
         Private ReadOnly _nodes As TreeListNodes

@@ -1,4 +1,4 @@
-' Stands in for DevExpress (XtraPrinting and the grid's export): prints a grid view's rows as a plain
+' Stands in for DevExpress (XtraPrinting and the grid's export): previews a grid view's rows as a plain
 ' table through System.Drawing.Printing, and writes them to an .xlsx workbook.
 Imports System.Drawing.Printing
 Imports System.IO
@@ -7,56 +7,84 @@ Imports DevExpress.XtraGrid.Views.Base
 
 Namespace DevExpress.XtraGrid
 
-    ''' <summary>A print document of a view's visible columns and rows, over as many pages as they need.</summary>
+    ''' <summary>A view's visible columns and rows as a plain table, page by page: to a printer, or
+    ''' previewed on screen (drawn on page images when no printer is installed).</summary>
     Friend NotInheritable Class TabloYazdirici
         Private Sub New()
         End Sub
 
-        Public Shared Function Belge(v As ColumnView) As PrintDocument
+        ''' <summary>Draws the rows from satir on into alan; returns the first row left for the next page.</summary>
+        Private Shared Function SayfaCiz(v As ColumnView, g As Graphics, alan As Rectangle, satir As Integer) As Integer
             Dim kolonlar = v.GorunenKolonlar()
-            Dim satir As Integer = 0
-            Dim d As New PrintDocument With {.DocumentName = If(v.ViewCaption <> "", v.ViewCaption, v.Name)}
-            AddHandler d.BeginPrint, Sub() satir = 0
-            AddHandler d.PrintPage,
-                Sub(sender As Object, e As PrintPageEventArgs)
-                    Dim g = e.Graphics
-                    Dim alan = e.MarginBounds
-                    Using f As New Font("Arial", 8), fb As New Font("Arial", 8, FontStyle.Bold)
-                        Dim yuk As Integer = f.Height + 4
-                        Dim toplam = Math.Max(1, kolonlar.Sum(Function(c) Math.Max(20, c.Width)))
-                        Dim olcek As Single = CSng(Math.Min(1.0, alan.Width / toplam))
-                        Dim y As Integer = alan.Top
-                        If v.ViewCaption <> "" AndAlso satir = 0 Then
-                            g.DrawString(v.ViewCaption, fb, Brushes.Black, alan.Left, y) : y += yuk + 4
-                        End If
-                        Dim x As Single = alan.Left
-                        For Each c In kolonlar
-                            Dim w = Math.Max(20, c.Width) * olcek
-                            g.FillRectangle(Brushes.Gainsboro, x, y, w, yuk)
-                            g.DrawRectangle(Pens.Gray, x, y, w, yuk)
-                            g.DrawString(c.GetCaption, fb, Brushes.Black, New RectangleF(x + 2, y + 2, w - 4, yuk - 2))
-                            x += w
-                        Next
-                        y += yuk
-                        While satir < v.RowCount AndAlso y + yuk <= alan.Bottom
-                            x = alan.Left
-                            For Each c In kolonlar
-                                Dim w = Math.Max(20, c.Width) * olcek
-                                Dim deger = v.GetRowCellValue(satir, c)
-                                Dim yazi = If(deger Is Nothing OrElse deger Is DBNull.Value, "", If(c.DisplayFormat.HucreBicimi <> "" AndAlso TypeOf deger Is IFormattable,
-                                              DirectCast(deger, IFormattable).ToString(c.DisplayFormat.HucreBicimi, Nothing), Convert.ToString(deger)))
-                                g.DrawRectangle(Pens.LightGray, x, y, w, yuk)
-                                g.DrawString(yazi, f, Brushes.Black, New RectangleF(x + 2, y + 2, w - 4, yuk - 2))
-                                x += w
-                            Next
-                            y += yuk
-                            satir += 1
-                        End While
-                    End Using
-                    e.HasMorePages = satir < v.RowCount
-                End Sub
-            Return d
+            Using f As New Font("Arial", 8), fb As New Font("Arial", 8, FontStyle.Bold)
+                Dim yuk As Integer = f.Height + 4
+                Dim toplam = Math.Max(1, kolonlar.Sum(Function(c) Math.Max(20, c.Width)))
+                Dim olcek As Single = CSng(Math.Min(1.0, alan.Width / toplam))
+                Dim y As Integer = alan.Top
+                If v.ViewCaption <> "" AndAlso satir = 0 Then
+                    g.DrawString(v.ViewCaption, fb, Brushes.Black, alan.Left, y) : y += yuk + 4
+                End If
+                Dim x As Single = alan.Left
+                For Each c In kolonlar
+                    Dim w = Math.Max(20, c.Width) * olcek
+                    g.FillRectangle(Brushes.Gainsboro, x, y, w, yuk)
+                    g.DrawRectangle(Pens.Gray, x, y, w, yuk)
+                    g.DrawString(c.GetCaption, fb, Brushes.Black, New RectangleF(x + 2, y + 2, w - 4, yuk - 2))
+                    x += w
+                Next
+                y += yuk
+                While satir < v.RowCount AndAlso y + yuk <= alan.Bottom
+                    x = alan.Left
+                    For Each c In kolonlar
+                        Dim w = Math.Max(20, c.Width) * olcek
+                        Dim deger = v.GetRowCellValue(satir, c)
+                        Dim yazi = If(deger Is Nothing OrElse deger Is DBNull.Value, "", If(c.DisplayFormat.HucreBicimi <> "" AndAlso TypeOf deger Is IFormattable,
+                                      DirectCast(deger, IFormattable).ToString(c.DisplayFormat.HucreBicimi, Nothing), Convert.ToString(deger)))
+                        g.DrawRectangle(Pens.LightGray, x, y, w, yuk)
+                        g.DrawString(yazi, f, Brushes.Black, New RectangleF(x + 2, y + 2, w - 4, yuk - 2))
+                        x += w
+                    Next
+                    y += yuk
+                    satir += 1
+                End While
+            End Using
+            Return satir
         End Function
+
+        Public Shared Sub Onizle(v As ColumnView, sahip As IWin32Window)
+            If PrinterSettings.InstalledPrinters.Count > 0 Then
+                Dim satir As Integer = 0
+                Using d As New PrintDocument With {.DocumentName = If(v.ViewCaption <> "", v.ViewCaption, v.Name)}
+                    AddHandler d.BeginPrint, Sub() satir = 0
+                    AddHandler d.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
+                                                satir = SayfaCiz(v, e.Graphics, e.MarginBounds, satir)
+                                                e.HasMorePages = satir < v.RowCount
+                                            End Sub
+                    Using p As New PrintPreviewDialog With {.Document = d, .Width = 900, .Height = 700}
+                        p.ShowDialog(sahip)
+                    End Using
+                End Using
+                Return
+            End If
+            ' No printer: A4 pages at 100 dots an inch, one under another.
+            Using f As New Form With {.Text = If(v.ViewCaption <> "", v.ViewCaption, "Önizleme"), .Width = 900, .Height = 700, .StartPosition = FormStartPosition.CenterParent}
+                Dim panel As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .BackColor = Color.DimGray}
+                f.Controls.Add(panel)
+                Dim satir As Integer = 0
+                Do
+                    Dim bmp As New Bitmap(827, 1169)
+                    Using g = Graphics.FromImage(bmp)
+                        g.Clear(Color.White)
+                        satir = SayfaCiz(v, g, New Rectangle(50, 50, 727, 1069), satir)
+                    End Using
+                    panel.Controls.Add(New PictureBox With {.Image = bmp, .Size = bmp.Size, .Margin = New Padding(10)})
+                Loop While satir < v.RowCount
+                f.ShowDialog(sahip)
+                For Each p As PictureBox In panel.Controls
+                    p.Image.Dispose()
+                Next
+            End Using
+        End Sub
     End Class
 
     ''' <summary>Writes one sheet of a header row and value rows as an Office Open XML workbook.</summary>

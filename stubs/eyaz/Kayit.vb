@@ -33,8 +33,46 @@ Namespace eyaz
             Return p.ToArray
         End Function
 
+        Private ReadOnly Kolon_Onbellek As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
+
+        ''' <summary>
+        ''' Leaves out the columns that the table does not have (a document class fills every column its kind of
+        ''' document can hold, the schema holds those that the program's queries use), and gives a number or date
+        ''' column a value of its type when a text is handed to it.
+        ''' </summary>
+        Private Function Suz(ByVal tablo As String, ByVal alanlar As Dictionary(Of String, Object)) As Dictionary(Of String, Object)
+            Dim k As Dictionary(Of String, String) = Nothing
+            If Not Kolon_Onbellek.TryGetValue(tablo, k) Then
+                k = New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+                Try
+                    For Each r As DataRow In Veritabani.Tablo(eyazdll4.B_SQL, "SELECT column_name, data_type FROM information_schema.columns WHERE LOWER(table_name) = LOWER(@T)", "@T", tablo).Rows
+                        k(CStr(r(0))) = LCase(CStr(r(1)))
+                    Next
+                Catch ex As Exception
+                End Try
+                If k.Count > 0 Then Kolon_Onbellek(tablo) = k
+            End If
+            If k.Count = 0 Then Return alanlar
+            Dim kalan As New Dictionary(Of String, Object)
+            For Each a In alanlar
+                Dim tip As String = Nothing
+                If Not k.TryGetValue(a.Key, tip) Then Continue For
+                Dim d As Object = a.Value
+                If TypeOf d Is String Then
+                    If tip.Contains("int") OrElse tip.Contains("double") OrElse tip.Contains("numeric") OrElse tip.Contains("real") Then
+                        d = If(Trim(CStr(d)) = "", CObj(0), CObj(Val(CStr(d))))
+                    ElseIf tip.Contains("timestamp") OrElse tip = "date" Then
+                        d = Tarih(d)
+                    End If
+                End If
+                kalan(a.Key) = d
+            Next
+            Return kalan
+        End Function
+
         ''' <summary>INSERT INTO tablo (columns) VALUES (@columns); the count of rows written.</summary>
         Friend Function Ekle(ByVal tablo As String, ByVal alanlar As Dictionary(Of String, Object)) As Integer
+            alanlar = Suz(tablo, alanlar)
             Dim sql As String = "INSERT INTO " & tablo & " (" & String.Join(", ", alanlar.Keys) & ") VALUES (" &
                 String.Join(", ", alanlar.Keys.Select(Function(k) "@" & k)) & ")"
             Return Veritabani.Calistir(eyazdll4.B_SQL, sql, Prm(alanlar, Nothing))
@@ -42,6 +80,8 @@ Namespace eyaz
 
         ''' <summary>UPDATE tablo SET columns WHERE sart (sart's own parameters in ek); the count of rows changed.</summary>
         Friend Function Guncelle(ByVal tablo As String, ByVal alanlar As Dictionary(Of String, Object), ByVal sart As String, ByVal ParamArray ek As Object()) As Integer
+            alanlar = Suz(tablo, alanlar)
+            If alanlar.Count = 0 Then Return 0
             Dim sql As String = "UPDATE " & tablo & " SET " & String.Join(", ", alanlar.Keys.Select(Function(k) k & " = @" & k)) & " WHERE " & sart
             Return Veritabani.Calistir(eyazdll4.B_SQL, sql, Prm(alanlar, ek))
         End Function

@@ -115,8 +115,7 @@ Namespace eyaz
                 If TypeOf h Is X_Kolon_Tur.Text Then
                     Return If(CType(h, X_Kolon_Tur.Text) = X_Kolon_Tur.Text.Numeric, DataGridViewContentAlignment.MiddleRight, DataGridViewContentAlignment.MiddleLeft)
                 End If
-                Dim i As Integer = CInt(Val(CObj(CInt(h))))
-                Select Case i
+                Select Case CInt(h)
                     Case 4, 64, 1024 : Return DataGridViewContentAlignment.MiddleRight
                     Case 2, 32, 512 : Return DataGridViewContentAlignment.MiddleCenter
                     Case 0 : Return DataGridViewContentAlignment.NotSet
@@ -125,9 +124,10 @@ Namespace eyaz
             End Function
 
             Public Function Kolon_Ekle(ByVal DGV As DataGridView, ByVal Tur As String, ByVal Sira As Integer, ByVal Baslik As String, ByVal Alan As String,
-                                       ByVal Genislik As Integer, ByVal Uzunluk As Integer, ByVal Varsayilan As String, ByVal Format As String, ByVal Hizasi As Object,
-                                       ByVal SaltOkunur As Boolean, ByVal Gorunur As Boolean, ByVal Arka As Color, ByVal Yazi As Color,
-                                       ByVal Siralama As DataGridViewColumnSortMode, Optional ByVal Yazi_Tipi As Font = Nothing) As DataGridViewColumn
+                                       ByVal Genislik As Integer, ByVal Uzunluk As Integer, Optional ByVal Varsayilan As String = "", Optional ByVal Format As String = "",
+                                       Optional ByVal Hizasi As Object = Nothing, Optional ByVal SaltOkunur As Boolean = False, Optional ByVal Gorunur As Boolean = True,
+                                       Optional ByVal Arka As Color = Nothing, Optional ByVal Yazi As Color = Nothing,
+                                       Optional ByVal Siralama As DataGridViewColumnSortMode = DataGridViewColumnSortMode.Automatic, Optional ByVal Yazi_Tipi As Font = Nothing) As DataGridViewColumn
                 Dim k As DataGridViewColumn
                 If UCase(Trim(Tur)).StartsWith("CH") Then
                     k = New DataGridViewCheckBoxColumn With {.TrueValue = 1, .FalseValue = 0}
@@ -136,7 +136,8 @@ Namespace eyaz
                 End If
                 k.Name = Alan : k.DataPropertyName = Alan : k.HeaderText = Baslik
                 k.Width = Math.Max(Genislik, 5) : k.ReadOnly = SaltOkunur : k.Visible = Gorunur : k.SortMode = Siralama
-                k.DefaultCellStyle.BackColor = Arka : k.DefaultCellStyle.ForeColor = Yazi
+                If Not Arka.IsEmpty Then k.DefaultCellStyle.BackColor = Arka
+                If Not Yazi.IsEmpty Then k.DefaultCellStyle.ForeColor = Yazi
                 If Format <> "" Then k.DefaultCellStyle.Format = Format
                 Dim h = Hiza(Hizasi)
                 If h <> DataGridViewContentAlignment.NotSet Then k.DefaultCellStyle.Alignment = h
@@ -273,6 +274,43 @@ Namespace eyaz
                 End Try
             End Function
         End Class
+
+        ''' <summary>A customer card read by its code into CARI.</summary>
+        Public Class CARI_BILGI
+            Public Class Cari_Karti
+                Public C00_id As Long
+                Public C01_kod As String = ""
+                Public C02_adi As String = ""
+                Public C06_fadres1 As String = ""
+                Public C07_fadres2 As String = ""
+                Public C08_fadres3 As String = ""
+                Public C09_ftel As String = ""
+                Public C10_ffax As String = ""
+                Public C12_fsehir As String = ""
+            End Class
+            Public CARI As New Cari_Karti
+            ''' <summary>Whether the last BUL_KOD found the card.</summary>
+            Public BULDUK_MU As Boolean
+
+            Public Function BUL_KOD(ByVal Kod As Object) As Boolean
+                CARI = New Cari_Karti
+                BULDUK_MU = False
+                Try
+                    Dim t = Kayit.Oku("SELECT * FROM " & KUL.tfrm & "cari WHERE a_kod = @K", "@K", CStr(Kod))
+                    If t.Rows.Count = 0 Then Return False
+                    CARI.C00_id = CLng(NULN(t, 0, "a_id")) : CARI.C01_kod = NULA(t, 0, "a_kod") : CARI.C02_adi = NULA(t, 0, "a_adi")
+                    CARI.C06_fadres1 = NULA(t, 0, "a_fadres1") : CARI.C07_fadres2 = NULA(t, 0, "a_fadres2") : CARI.C08_fadres3 = NULA(t, 0, "a_fadres3")
+                    CARI.C09_ftel = NULA(t, 0, "a_ftel") : CARI.C10_ffax = NULA(t, 0, "a_ffax") : CARI.C12_fsehir = NULA(t, 0, "a_fsehir")
+                    BULDUK_MU = True
+                    Return True
+                Catch ex As Exception
+                    Return False
+                End Try
+            End Function
+        End Class
+
+        ''' <summary>The customer card reader the address labels use.</summary>
+        Public CA_KART As New CARI_BILGI
 
         ''' <summary>The program keeps one of these (genel.BP) and reads nothing from it.</summary>
         Public Class bilgi

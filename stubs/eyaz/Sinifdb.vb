@@ -76,20 +76,30 @@ Namespace eyaz
                 Return Sema_Calistir("donem.sql", New Dictionary(Of String, String) From {{"tbl_FFF_PP_", "tbl_" & Firma & "_" & Donem & "_"}, {"tbl_FFF_", "tbl_" & Firma & "_"}}) AndAlso f
             End Function
 
-            ''' <summary>Gives the period a counter row (maxid) for every document type of the firm's movement and invoice types.</summary>
+            ''' <summary>
+            ''' Gives a new period the document types (the rows of its maxid: a_tur group, a_id type, a_adi, a_deger,
+            ''' a_gc, a_kod) of the firm's latest other period that has them, each counter starting again at 0.
+            ''' </summary>
             Public Function tur_olustur(ByVal Firma As String, ByVal Donem As String) As Boolean
-                Dim frm As String = "tbl_" & Firma & "_", per As String = frm & Donem & "_"
+                Dim per As String = "tbl_" & Firma & "_" & Donem & "_"
                 Try
-                    Dim turler As New SortedSet(Of Long)
-                    For Each t In {"harekettur", "faturatur"}
-                        If Not Tablo_Var(frm & t) Then Continue For
-                        For Each r As DataRow In Veritabani.Tablo(B_SQL, "SELECT a_id FROM " & frm & t).Rows
-                            If Not IsDBNull(r(0)) Then turler.Add(CLng(r(0)))
+                    If Veritabani.Tablo(B_SQL, "SELECT a_id FROM " & per & "maxid").Rows.Count > 0 Then Return True
+                    Dim kaynaklar = Veritabani.Tablo(B_SQL, "SELECT table_name FROM information_schema.tables WHERE LOWER(table_name) LIKE LOWER(@T) ORDER BY table_name DESC",
+                                                     "@T", "tbl_" & Firma & "%maxid")
+                    Dim donem_tablosu As New Regex("^tbl_" & Regex.Escape(Firma) & "_\d\d_maxid$", RegexOptions.IgnoreCase)
+                    For Each r As DataRow In kaynaklar.Rows
+                        Dim kaynak As String = CStr(r(0))
+                        If Not donem_tablosu.IsMatch(kaynak) OrElse kaynak.Equals(per & "maxid", StringComparison.OrdinalIgnoreCase) Then Continue For
+                        Dim t = Veritabani.Tablo(B_SQL, "SELECT * FROM " & kaynak)
+                        If t.Rows.Count = 0 Then Continue For
+                        For Each satir As DataRow In t.Rows
+                            Dim a As New Dictionary(Of String, Object)
+                            For Each c As DataColumn In t.Columns
+                                a(c.ColumnName) = If(c.ColumnName.Equals("a_max", StringComparison.OrdinalIgnoreCase), CObj(0), satir(c))
+                            Next
+                            Kayit.Ekle(per & "maxid", a)
                         Next
-                    Next
-                    For Each tur In turler
-                        Dim n = Veritabani.Tablo(B_SQL, "SELECT a_max FROM " & per & "maxid WHERE a_id = @I", "@I", tur)
-                        If n.Rows.Count = 0 Then Veritabani.Calistir(B_SQL, "INSERT INTO " & per & "maxid (a_id, a_tur, a_max) VALUES (@I, @T, 0)", "@I", tur, "@T", "FIS")
+                        Return True
                     Next
                     Return True
                 Catch ex As Exception

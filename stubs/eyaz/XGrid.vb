@@ -204,7 +204,7 @@ Namespace eyaz
         End Property
 
         ''' <summary>The cell of column Kolon (its field or its place) in row Satir.</summary>
-        Public ReadOnly Property Item(ByVal Kolon As Object, ByVal Satir As Integer) As Yapi
+        Default Public ReadOnly Property Item(ByVal Kolon As Object, ByVal Satir As Integer) As Yapi
             Get
                 Return New Yapi(Me, Satir, Kolon_Adi(Kolon))
             End Get

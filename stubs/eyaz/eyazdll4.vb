@@ -136,6 +136,30 @@ Namespace eyaz
             Return SQL_KOS_2005(B_SQL, sql, mesaj)
         End Function
 
+        Public Function SQL_KOS(ByVal baglanti As String, ByVal sql As String, ByVal mesaj As Boolean) As Boolean
+            Return SQL_KOS_2005(baglanti, sql, mesaj)
+        End Function
+
+        ''' <summary>Runs an INSERT on the connection (B_SQL when empty) and gives the id it made; the number of rows when the table
+        ''' has no identity; 0 when it failed.</summary>
+        Public Function SQL_KOS_ID(ByVal sql As String, Optional ByVal mesaj As Boolean = True, Optional ByVal baglanti As String = "") As Long
+            If baglanti Is Nothing OrElse baglanti = "" Then baglanti = B_SQL
+            Try
+                Using bag = Veritabani.Ac(baglanti)
+                    Dim n As Integer = Veritabani.Komut(bag, sql).ExecuteNonQuery
+                    Try
+                        Dim id As Object = Veritabani.Komut(bag, "SELECT SCOPE_IDENTITY()").ExecuteScalar
+                        If Sayi(id) > 0 Then Return CLng(Sayi(id))
+                    Catch ex As Exception
+                    End Try
+                    Return n
+                End Using
+            Catch ex As Exception
+                Hata_Yaz(baglanti, sql, ex, mesaj)
+                Return 0
+            End Try
+        End Function
+
         Public Function SQL_KOS_2005(ByVal baglanti As String, ByVal sql As String, Optional ByVal mesaj As Boolean = True) As Boolean
             Try
                 Veritabani.Calistir(baglanti, sql)
@@ -148,8 +172,10 @@ Namespace eyaz
 
         '---------------------------------------------------------------- değer okuma
         ''' <summary>The cell of a DataTable, DataView, DataRow (satir ignored) or grid row; Nothing when it is missing.</summary>
-        Private Function Hucre(ByVal kaynak As Object, ByVal satir As Integer, ByVal kolon As String) As Object
+        Private Function Hucre(ByVal kaynak As Object, ByVal sira As Object, ByVal ad As Object) As Object
             Try
+                Dim satir As Integer = CInt(Sayi(sira))
+                Dim kolon As String = Metin(ad)
                 If kaynak Is Nothing Then Return Nothing
                 If TypeOf kaynak Is DataTable Then
                     Dim t As DataTable = kaynak
@@ -179,17 +205,33 @@ Namespace eyaz
         End Function
 
         ''' <summary>A cell as text; "" for NULL or a missing row/column. Dates read dd.MM.yyyy HH:mm:ss.</summary>
-        Public Function NULA(ByVal kaynak As Object, ByVal satir As Integer, ByVal kolon As String) As String
+        Public Function NULA(ByVal kaynak As Object, ByVal satir As Object, ByVal kolon As Object) As String
             Return Metin(Hucre(kaynak, satir, kolon))
         End Function
 
         ''' <summary>A cell as a number; 0 for NULL, a missing row/column or text that is no number.</summary>
-        Public Function NULN(ByVal kaynak As Object, ByVal satir As Integer, ByVal kolon As String) As Double
+        Public Function NULN(ByVal kaynak As Object, ByVal satir As Object, ByVal kolon As Object) As Double
             Return Sayi(Hucre(kaynak, satir, kolon))
         End Function
 
-        Public Function NULD(ByVal kaynak As Object, ByVal satir As Integer, ByVal kolon As String) As Double
+        Public Function NULD(ByVal kaynak As Object, ByVal satir As Object, ByVal kolon As Object) As Double
             Return Sayi(Hucre(kaynak, satir, kolon))
+        End Function
+
+        ' the same readers called on a table (tablo.NULA(satir, kolon))
+        <Runtime.CompilerServices.Extension()>
+        Public Function NULA(ByVal tablo As DataTable, ByVal satir As Object, ByVal kolon As Object) As String
+            Return Metin(Hucre(tablo, satir, kolon))
+        End Function
+
+        <Runtime.CompilerServices.Extension()>
+        Public Function NULN(ByVal tablo As DataTable, ByVal satir As Object, ByVal kolon As Object) As Double
+            Return Sayi(Hucre(tablo, satir, kolon))
+        End Function
+
+        <Runtime.CompilerServices.Extension()>
+        Public Function NULD(ByVal tablo As DataTable, ByVal satir As Object, ByVal kolon As Object) As Double
+            Return Sayi(Hucre(tablo, satir, kolon))
         End Function
 
         Friend Function Metin(ByVal d As Object) As String
@@ -237,6 +279,11 @@ Namespace eyaz
         ''' <summary>One column of the first row whose aranan column equals deger ("" when none).</summary>
         Public Function VT_BILGI(ByVal tablo As String, ByVal aranan As String, ByVal istenen As String, ByVal deger As Object) As String
             Return NULA(Tablo_Al_P(B_SQL, "SELECT " & istenen & " FROM " & tablo & " WHERE " & aranan & " = @DEGER", deger), 0, istenen)
+        End Function
+
+        ''' <summary>As VT_BILGI, as a number (0 when there is none).</summary>
+        Public Function VT_BILGI_Double(ByVal tablo As String, ByVal aranan As String, ByVal istenen As String, ByVal deger As Object) As Double
+            Return Sayi(VT_BILGI(tablo, aranan, istenen, deger))
         End Function
 
         ''' <summary>As VT_BILGI, reading the value through the dictionary (the text in L_LISAN).</summary>

@@ -7,6 +7,8 @@ Namespace eyaz
     Partial Public Module eyazdll4
 
         '---------------------------------------------------------------- sabit metinler
+        Public X_ON As Boolean = True
+        Public X_OFF As Boolean = False
         Public X_YENI_KAYIT As String = "Yeni Kayıt"
         Public X_ESKI_KAYIT As String = "Eski Kayıt"
         Public XL_Evet As String = "Evet"
@@ -35,6 +37,17 @@ Namespace eyaz
         Public XL_DEPOMERKEZ As String = "Merkez Depo"
         Public XL_DEPOREZERV As String = "Rezerv Depo"
         Public XL_DEPOTALI As String = "Tali Depo"
+        ' the choices of the stock card's movement list, the account plan's kinds and the bank kinds
+        Public LX_ISLEMSEC As String = "İşlem Seçiniz"
+        Public LX_ALISBUL As String = "Alışları Bul"
+        Public LX_SATISBUL As String = "Satışları Bul"
+        Public LX_TUMGIRIS As String = "Tüm Girişler"
+        Public LX_TUMCIKIS As String = "Tüm Çıkışlar"
+        Public LX_YAZDIR As String = "Yazdır"
+        Public LX_MUHANAHESAP As String = "Ana Hesap"
+        Public LX_MUHTALIHESAP As String = "Tali Hesap"
+        Public LX_BANKATICARI As String = "Ticari"
+        Public LX_BANKAKREDI As String = "Kredi"
         ''' <summary>The collation clause the program's CREATE TABLE texts put after text columns (none on this server).</summary>
         Public XL_SQL_DIL As String = ""
         ' price kinds: the leading number is the kind that FIYAT_BUL_X takes
@@ -80,9 +93,6 @@ Namespace eyaz
         End Enum
 
         Public Enum HorzAlignment
-            [Default] = DataGridViewContentAlignment.NotSet
-            Near = DataGridViewContentAlignment.MiddleLeft
-            Center = DataGridViewContentAlignment.MiddleCenter
             Far = DataGridViewContentAlignment.MiddleRight
         End Enum
 
@@ -168,8 +178,9 @@ Namespace eyaz
         End Function
 
         ''' <summary>The text in the given language; the Turkish text itself when the language is Turkish or it has no entry.</summary>
-        Public Function Sozlukde_Bul(ByVal metin As String, ByVal lisan As String) As String
+        Public Function Sozlukde_Bul(ByVal metin As String, Optional ByVal lisan As String = Nothing) As String
             If metin Is Nothing Then Return ""
+            If lisan Is Nothing Then lisan = L_LISAN
             If Turkce_mi(lisan) OrElse metin.Trim = "" Then Return metin
             Dim k As String = Nothing
             If Sozluk_Al(lisan).TryGetValue(metin, k) Then Return k
@@ -206,8 +217,19 @@ Namespace eyaz
         End Sub
 
         '---------------------------------------------------------------- ekran yardımcıları
-        ''' <summary>Binds a list or combo box to a table: the deger column is the value, the metin column is shown.</summary>
-        Public Sub LCD_doldur(ByVal tablo As DataTable, ByVal deger As String, ByVal metin As String, ByVal kutu As Object)
+        ''' <summary>
+        ''' Binds a list or combo box to a table: the deger column is the value, the metin column is shown. With ilk_metin
+        ''' a first entry (ilk_deger, ilk_metin) such as "Tümü" comes before the table's rows.
+        ''' </summary>
+        Public Sub LCD_doldur(ByVal tablo As DataTable, ByVal deger As String, ByVal metin As String, ByVal kutu As Object,
+                              Optional ByVal ilk_deger As Object = Nothing, Optional ByVal ilk_metin As String = Nothing)
+            If ilk_metin IsNot Nothing AndAlso tablo.Columns.Contains(deger) AndAlso tablo.Columns.Contains(metin) Then
+                tablo = tablo.Copy
+                Dim r As DataRow = tablo.NewRow
+                r(deger) = Convert.ChangeType(ilk_deger, tablo.Columns(deger).DataType)
+                r(metin) = ilk_metin
+                tablo.Rows.InsertAt(r, 0)
+            End If
             kutu.DataSource = Nothing
             kutu.DisplayMember = metin
             kutu.ValueMember = deger
@@ -319,6 +341,13 @@ Namespace eyaz
             Catch ex As Exception
                 Hata_Yaz(B_SQL, "tbl_DGV_COL_SET " & form.Name, ex, True)
             End Try
+        End Sub
+
+        ''' <summary>Forgets a grid's saved column layout for the user.</summary>
+        Public Sub Tablo_Kolon_Sil(ByVal ad As String, ByVal izgara As DataGridView, ByVal form As Control)
+            If form Is Nothing Then Exit Sub
+            Kos("DELETE FROM tbl_DGV_COL_SET WHERE a_proje = @PROJE AND a_form = @FORM AND a_dgvname = @DGV AND a_userid = @USER",
+                "@PROJE", "T-SET", "@FORM", form.Name, "@DGV", ad, "@USER", CLng(Val(KUL.KOD)))
         End Sub
 
         ''' <summary>Puts back the column layout that Tablo_Kolon_Kaydet saved (nothing when none is saved).</summary>

@@ -27,7 +27,7 @@ Namespace eyaz
         End Function
 
         ''' <summary>Keeps a number as the type's last document number; with 0 the number X_Belge_No gave is taken as used.</summary>
-        Public Sub X_Belge_No_Duzelt(ByVal tur As Object, ByVal belge_no As Object)
+        Public Sub X_Belge_No_Duzelt(ByVal tur As Object, Optional ByVal belge_no As Object = 0)
             Dim no As String = Metin(belge_no)
             If no = "" OrElse no = "0" Then no = X_Belge_No(tur)
             If no = "" Then Exit Sub

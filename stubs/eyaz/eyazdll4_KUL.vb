@@ -59,11 +59,6 @@ Namespace eyaz
             Public Shared PRM_EHa_degkasa As String = ""
             Public Shared PRM_EHa_degbank As String = ""
             Public Shared PRM_EHa_SIPKURGUNCELLE As Boolean
-
-            ''' <summary>The module's SQL_TABLO, reached through KUL by callers that import it.</summary>
-            Public Shared Function SQL_TABLO(ByVal sql As String, Optional ByVal ad As String = "T", Optional ByVal mesaj As Boolean = False, Optional ByVal b2 As Boolean = False, Optional ByVal b3 As Boolean = False) As DataTable
-                Return eyazdll4.SQL_TABLO(sql, ad, mesaj, b2, b3)
-            End Function
         End Class
 
         ''' <summary>Dates: the screens show dd.MM.yyyy, SQL gets yyyy-MM-dd.</summary>
@@ -207,9 +202,18 @@ Namespace eyaz
 
             ''' <summary>
             ''' The counter row (a_id, a_tur) of a maxid table: n = 1 raises a_max by one and returns it; n = 0 returns a_max + 1.
-            ''' A counter never gives an id that veri_tablo (the table it numbers, when known) already holds.
+            ''' A counter never gives an id that veri_tablo (the table it numbers, when known; veri_sart narrows it to the
+            ''' counter's document type) already holds.
             ''' </summary>
-            Friend Shared Function Sayac(ByVal baglanti As String, ByVal tablo As String, ByVal id As Long, ByVal tur As String, ByVal n As Integer, Optional ByVal veri_tablo As String = "") As Long
+            Friend Shared Function Sayac(ByVal baglanti As String, ByVal tablo As String, ByVal id As Long, ByVal tur As String, ByVal n As Integer,
+                                         Optional ByVal veri_tablo As String = "", Optional ByVal veri_sart As String = "") As Long
+                Dim dolu As Long = 0
+                If veri_tablo <> "" Then
+                    Try
+                        dolu = CLng(Sayi(Veritabani.Deger(baglanti, "SELECT MAX(a_id) FROM " & veri_tablo & veri_sart, "@ID", id)))
+                    Catch ex As Exception
+                    End Try
+                End If
                 Try
                     Using bag = Veritabani.Ac(baglanti)
                         Using tx = bag.BeginTransaction
@@ -220,13 +224,7 @@ Namespace eyaz
                             k.Transaction = tx
                             Dim o As Object = k.ExecuteScalar
                             Dim varmi As Boolean = o IsNot Nothing
-                            Dim son As Long = CLng(Sayi(o))
-                            If veri_tablo <> "" Then
-                                Dim m = Veritabani.Komut(bag, "SELECT MAX(a_id) FROM " & veri_tablo)
-                                m.Transaction = tx
-                                son = Math.Max(son, CLng(Sayi(m.ExecuteScalar)))
-                            End If
-                            Dim yeni As Long = son + 1
+                            Dim yeni As Long = Math.Max(CLng(Sayi(o)), dolu) + 1
                             If n <> 0 Then
                                 Dim u As Common.DbCommand
                                 If varmi Then
@@ -247,8 +245,16 @@ Namespace eyaz
                 End Try
             End Function
 
+            ' the period's table that holds each group's documents
+            Private Shared ReadOnly Fis_Tablolari As New Dictionary(Of String, String) From {
+                {"SC", "stkcmas"}, {"SCFAT", "stkcmas"}, {"SCIRS", "stkcmas"}, {"SG", "stkgmas"}, {"SGFAT", "stkgmas"}, {"SGIRS", "stkgmas"},
+                {"SIPFIS", "sipmas"}, {"BANKA", "nakitgc"}, {"KASA", "nakitgc"}, {"CH", "nakitgc"}, {"PERSONEL", "nakitgc"}, {"MUH", "muhmas"},
+                {"URETGC", "uretimgc"}, {"DEPO", "depistmas"}, {"VIR", "virmas"}, {"SMM", "smm"}, {"IDEF", "idefter"}}
+
             Private Function Fis(ByVal grup As String, ByVal tur As Object, ByVal n As Integer) As Long
-                Return Sayac(B_SQL, KUL.tper & "maxid", CLng(Val(tur)), grup, n)
+                Dim veri As String = ""
+                If Fis_Tablolari.ContainsKey(grup) Then veri = KUL.tper & Fis_Tablolari(grup)
+                Return Sayac(B_SQL, KUL.tper & "maxid", CLng(Val(tur)), grup, n, veri, " WHERE a_tur = @ID")
             End Function
 
             Public Function MAX_Stok(ByVal n As Integer) As Long

@@ -211,10 +211,10 @@ Namespace eyaz
                 Return Miktar_Yaz(KUL.tfrm & "stokdeg", " WHERE a_ambid = @DEPO AND a_id = @ID", miktar, islem, "@DEPO", d, "@ID", s)
             End Function
 
-            ''' <summary>The total of a cheque/note slip (the period's csbordro a_tutar of the slip), "+" adds, "-" takes away.</summary>
+            ''' <summary>The total of a cheque/note slip (the firm's bordro: a_tur its kind such as "ÇÇC", a_toplam), "+" adds, "-" takes away.</summary>
             Public Shared Function bordro_guncelle(ByVal tur As Object, ByVal id As Object, ByVal tutar As Object, ByVal islem As String) As Boolean
                 Dim t As Double = Sayi(tutar) * If(islem = "-", -1, 1)
-                Return Kos("UPDATE " & KUL.tper & "csbordro SET a_tutar = COALESCE(a_tutar, 0) + @TUTAR WHERE a_tur = @TUR AND a_id = @ID", "@TUTAR", t, "@TUR", CLng(Sayi(tur)), "@ID", CLng(Sayi(id)))
+                Return Kos("UPDATE " & KUL.tfrm & "bordro SET a_toplam = COALESCE(a_toplam, 0) + @TUTAR WHERE a_tur = @TUR AND a_id = @ID", "@TUTAR", t, "@TUR", Metin(tur), "@ID", CLng(Sayi(id)))
             End Function
         End Class
 

@@ -82,6 +82,23 @@ Namespace eyaz
             Return d.AddMonths(ay).ToString("dd.MM.yyyy", CultureInfo.InvariantCulture)
         End Function
 
+        ''' <summary>A text as the hexadecimal digits of its UTF-8 bytes, the form in which the program keeps SQL texts in its tables.</summary>
+        Public Function String2HEX(ByVal metin As String) As String
+            If metin Is Nothing Then Return ""
+            Return BitConverter.ToString(Text.Encoding.UTF8.GetBytes(metin)).Replace("-", "")
+        End Function
+
+        ''' <summary>The text that String2HEX wrote.</summary>
+        Public Function Hexd2String(ByVal hex As String) As String
+            If hex Is Nothing Then Return ""
+            hex = hex.Trim
+            Dim b(hex.Length \ 2 - 1) As Byte
+            For i As Integer = 0 To b.Length - 1
+                b(i) = Convert.ToByte(hex.Substring(2 * i, 2), 16)
+            Next
+            Return Text.Encoding.UTF8.GetString(b)
+        End Function
+
         ''' <summary>A random code of letters and digits.</summary>
         Public Function sifre_uret(ByVal uzunluk As Integer) As String
             Const harfler As String = "ABCDEFGHJKLMNPRSTUVYZ23456789"
@@ -94,7 +111,7 @@ Namespace eyaz
         End Function
 
         ''' <summary>Text for a dot-matrix printer without Turkish letters: 1 (or 0) writes them as their plain Latin letters.</summary>
-        Public Function TURK(ByVal metin As Object, ByVal tur As Integer) As String
+        Public Function TURK(ByVal metin As Object, Optional ByVal tur As Integer = 0) As String
             Dim s As String = Metin(metin)
             Dim a As String = "İıŞşĞğÜüÖöÇç", b As String = "IiSsGgUuOoCc"
             For i As Integer = 0 To a.Length - 1
