@@ -73,7 +73,709 @@ Partial Class FATURA_PARI
     'NOTE: The following procedure is required by the Windows Form Designer
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.TextBox2 = New System.Windows.Forms.TextBox()
+        Me.TextBox4 = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.TextBox11 = New System.Windows.Forms.TextBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.CheckBox2 = New System.Windows.Forms.CheckBox()
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.TextBox14 = New System.Windows.Forms.TextBox()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.Button5 = New System.Windows.Forms.Button()
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox()
+        Me.Button16 = New System.Windows.Forms.Button()
+        Me.TextBox21 = New System.Windows.Forms.TextBox()
+        Me.Label39 = New System.Windows.Forms.Label()
+        Me.TextBox18 = New System.Windows.Forms.TextBox()
+        Me.Label38 = New System.Windows.Forms.Label()
+        Me.TextBox17 = New System.Windows.Forms.TextBox()
+        Me.Label37 = New System.Windows.Forms.Label()
+        Me.TextBox16 = New System.Windows.Forms.TextBox()
+        Me.Label36 = New System.Windows.Forms.Label()
+        Me.TextBox15 = New System.Windows.Forms.TextBox()
+        Me.Label35 = New System.Windows.Forms.Label()
+        Me.Button17 = New System.Windows.Forms.Button()
+        Me.Label31 = New System.Windows.Forms.Label()
+        Me.Label48 = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.CheckBox3 = New System.Windows.Forms.CheckBox()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.Label40 = New System.Windows.Forms.Label()
+        Me.Label41 = New System.Windows.Forms.Label()
+        Me.Label42 = New System.Windows.Forms.Label()
+        Me.Label43 = New System.Windows.Forms.Label()
+        Me.Label45 = New System.Windows.Forms.Label()
+        Me.Label49 = New System.Windows.Forms.Label()
+        Me.Label50 = New System.Windows.Forms.Label()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.Label32 = New System.Windows.Forms.Label()
+        Me.Label51 = New System.Windows.Forms.Label()
+        Me.ComboBox3 = New System.Windows.Forms.ComboBox()
+        Me.Button4 = New System.Windows.Forms.Button()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.CheckBox4 = New System.Windows.Forms.CheckBox()
+        Me.Button6 = New System.Windows.Forms.Button()
+        Me.TextBox5 = New System.Windows.Forms.TextBox()
+        Me.TextBox7 = New System.Windows.Forms.TextBox()
+        Me.TextBox8 = New System.Windows.Forms.TextBox()
+        Me.TextBox9 = New System.Windows.Forms.TextBox()
+        Me.KKON = New System.Windows.Forms.Label()
+        Me.Button10 = New System.Windows.Forms.Button()
+        Me.K_ID = New System.Windows.Forms.Label()
+        Me.TextBox12 = New System.Windows.Forms.TextBox()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.TextBox13 = New System.Windows.Forms.TextBox()
+        Me.BFis_Kaydet = New System.Windows.Forms.Button()
+        Me.TextBox19 = New System.Windows.Forms.TextBox()
+        Me.FTUR = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.TextBox20 = New System.Windows.Forms.TextBox()
+        Me.Button7 = New System.Windows.Forms.Button()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.Label24 = New System.Windows.Forms.Label()
+        Me.TextBox10 = New System.Windows.Forms.TextBox()
+        Me.Label34 = New System.Windows.Forms.Label()
+        Me.Label27 = New System.Windows.Forms.TextBox()
+        Me.GroupBox3.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        Me.Panel2.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New System.Drawing.Point(111, 42)
+        Me.TextBox1.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.TabIndex = 3
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(276, 46)
+        Me.Label2.Size = New System.Drawing.Size(102, 13)
+        Me.Label2.AutoSize = True
+        Me.Label2.Name = "Label2"
+        Me.Label2.TabIndex = 6
+        Me.Label2.Text = ""
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New System.Drawing.Point(381, 42)
+        Me.TextBox2.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.TabIndex = 4
+        '
+        'TextBox4
+        '
+        Me.TextBox4.Location = New System.Drawing.Point(651, 42)
+        Me.TextBox4.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.TabIndex = 5
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(6, 71)
+        Me.Label3.Size = New System.Drawing.Size(102, 13)
+        Me.Label3.AutoSize = True
+        Me.Label3.Name = "Label3"
+        Me.Label3.TabIndex = 9
+        Me.Label3.Text = ""
+        '
+        'TextBox11
+        '
+        Me.TextBox11.Location = New System.Drawing.Point(111, 67)
+        Me.TextBox11.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox11.Name = "TextBox11"
+        Me.TextBox11.TabIndex = 7
+        '
+        'Label6
+        '
+        Me.Label6.Location = New System.Drawing.Point(276, 71)
+        Me.Label6.Size = New System.Drawing.Size(260, 13)
+        Me.Label6.AutoSize = True
+        Me.Label6.Name = "Label6"
+        Me.Label6.TabIndex = 10
+        Me.Label6.Text = ""
+        '
+        'CheckBox2
+        '
+        Me.CheckBox2.Location = New System.Drawing.Point(546, 67)
+        Me.CheckBox2.Size = New System.Drawing.Size(260, 21)
+        Me.CheckBox2.Name = "CheckBox2"
+        Me.CheckBox2.TabIndex = 8
+        Me.CheckBox2.Text = ""
+        '
+        'ComboBox1
+        '
+        Me.ComboBox1.Location = New System.Drawing.Point(111, 92)
+        Me.ComboBox1.Size = New System.Drawing.Size(155, 21)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.TabIndex = 11
+        '
+        'Label10
+        '
+        Me.Label10.Location = New System.Drawing.Point(276, 96)
+        Me.Label10.Size = New System.Drawing.Size(102, 13)
+        Me.Label10.AutoSize = True
+        Me.Label10.Name = "Label10"
+        Me.Label10.TabIndex = 13
+        Me.Label10.Text = ""
+        '
+        'TextBox14
+        '
+        Me.TextBox14.Location = New System.Drawing.Point(381, 92)
+        Me.TextBox14.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox14.Name = "TextBox14"
+        Me.TextBox14.TabIndex = 12
+        '
+        'Button2
+        '
+        Me.Button2.Location = New System.Drawing.Point(6, 6)
+        Me.Button2.Size = New System.Drawing.Size(100, 30)
+        Me.Button2.Name = "Button2"
+        Me.Button2.TabIndex = 0
+        Me.Button2.Text = "..."
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(112, 6)
+        Me.Button3.Size = New System.Drawing.Size(100, 30)
+        Me.Button3.Name = "Button3"
+        Me.Button3.TabIndex = 1
+        Me.Button3.Text = "..."
+        '
+        'Button5
+        '
+        Me.Button5.Location = New System.Drawing.Point(218, 6)
+        Me.Button5.Size = New System.Drawing.Size(100, 30)
+        Me.Button5.Name = "Button5"
+        Me.Button5.TabIndex = 2
+        Me.Button5.Text = "..."
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.Controls.Add(Me.Button16)
+        Me.GroupBox3.Controls.Add(Me.TextBox21)
+        Me.GroupBox3.Controls.Add(Me.Label39)
+        Me.GroupBox3.Controls.Add(Me.TextBox18)
+        Me.GroupBox3.Controls.Add(Me.Label38)
+        Me.GroupBox3.Controls.Add(Me.TextBox17)
+        Me.GroupBox3.Controls.Add(Me.Label37)
+        Me.GroupBox3.Controls.Add(Me.TextBox16)
+        Me.GroupBox3.Controls.Add(Me.Label36)
+        Me.GroupBox3.Controls.Add(Me.TextBox15)
+        Me.GroupBox3.Controls.Add(Me.Label35)
+        Me.GroupBox3.Controls.Add(Me.Button17)
+        Me.GroupBox3.Controls.Add(Me.Label31)
+        Me.GroupBox3.Controls.Add(Me.Label48)
+        Me.GroupBox3.Controls.Add(Me.Label8)
+        Me.GroupBox3.Controls.Add(Me.CheckBox3)
+        Me.GroupBox3.Controls.Add(Me.Label9)
+        Me.GroupBox3.Controls.Add(Me.Label40)
+        Me.GroupBox3.Controls.Add(Me.Label41)
+        Me.GroupBox3.Controls.Add(Me.Label42)
+        Me.GroupBox3.Controls.Add(Me.Label43)
+        Me.GroupBox3.Controls.Add(Me.Label45)
+        Me.GroupBox3.Controls.Add(Me.Label49)
+        Me.GroupBox3.Controls.Add(Me.Label50)
+        Me.GroupBox3.Controls.Add(Me.Button1)
+        Me.GroupBox3.Controls.Add(Me.Label32)
+        Me.GroupBox3.Controls.Add(Me.Label51)
+        Me.GroupBox3.Controls.Add(Me.ComboBox3)
+        Me.GroupBox3.Controls.Add(Me.Button4)
+        Me.GroupBox3.Location = New System.Drawing.Point(6, 121)
+        Me.GroupBox3.Size = New System.Drawing.Size(822, 241)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.TabIndex = 14
+        Me.GroupBox3.Text = ""
+        '
+        'Button16
+        '
+        Me.Button16.Location = New System.Drawing.Point(6, 20)
+        Me.Button16.Size = New System.Drawing.Size(100, 30)
+        Me.Button16.Name = "Button16"
+        Me.Button16.TabIndex = 0
+        Me.Button16.Text = "..."
+        '
+        'TextBox21
+        '
+        Me.TextBox21.Location = New System.Drawing.Point(111, 56)
+        Me.TextBox21.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox21.Name = "TextBox21"
+        Me.TextBox21.TabIndex = 4
+        '
+        'Label39
+        '
+        Me.Label39.Location = New System.Drawing.Point(276, 60)
+        Me.Label39.Size = New System.Drawing.Size(102, 13)
+        Me.Label39.AutoSize = True
+        Me.Label39.Name = "Label39"
+        Me.Label39.TabIndex = 7
+        Me.Label39.Text = ""
+        '
+        'TextBox18
+        '
+        Me.TextBox18.Location = New System.Drawing.Point(381, 56)
+        Me.TextBox18.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox18.Name = "TextBox18"
+        Me.TextBox18.TabIndex = 5
+        '
+        'Label38
+        '
+        Me.Label38.Location = New System.Drawing.Point(546, 60)
+        Me.Label38.Size = New System.Drawing.Size(102, 13)
+        Me.Label38.AutoSize = True
+        Me.Label38.Name = "Label38"
+        Me.Label38.TabIndex = 8
+        Me.Label38.Text = ""
+        '
+        'TextBox17
+        '
+        Me.TextBox17.Location = New System.Drawing.Point(651, 56)
+        Me.TextBox17.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox17.Name = "TextBox17"
+        Me.TextBox17.TabIndex = 6
+        '
+        'Label37
+        '
+        Me.Label37.Location = New System.Drawing.Point(6, 85)
+        Me.Label37.Size = New System.Drawing.Size(102, 13)
+        Me.Label37.AutoSize = True
+        Me.Label37.Name = "Label37"
+        Me.Label37.TabIndex = 11
+        Me.Label37.Text = ""
+        '
+        'TextBox16
+        '
+        Me.TextBox16.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox16.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox16.Name = "TextBox16"
+        Me.TextBox16.TabIndex = 9
+        '
+        'Label36
+        '
+        Me.Label36.Location = New System.Drawing.Point(276, 85)
+        Me.Label36.Size = New System.Drawing.Size(102, 13)
+        Me.Label36.AutoSize = True
+        Me.Label36.Name = "Label36"
+        Me.Label36.TabIndex = 12
+        Me.Label36.Text = ""
+        '
+        'TextBox15
+        '
+        Me.TextBox15.Location = New System.Drawing.Point(381, 81)
+        Me.TextBox15.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox15.Name = "TextBox15"
+        Me.TextBox15.TabIndex = 10
+        '
+        'Label35
+        '
+        Me.Label35.Location = New System.Drawing.Point(546, 85)
+        Me.Label35.Size = New System.Drawing.Size(260, 13)
+        Me.Label35.AutoSize = True
+        Me.Label35.Name = "Label35"
+        Me.Label35.TabIndex = 13
+        Me.Label35.Text = ""
+        '
+        'Button17
+        '
+        Me.Button17.Location = New System.Drawing.Point(112, 20)
+        Me.Button17.Size = New System.Drawing.Size(100, 30)
+        Me.Button17.Name = "Button17"
+        Me.Button17.TabIndex = 1
+        Me.Button17.Text = "..."
+        '
+        'Label31
+        '
+        Me.Label31.Location = New System.Drawing.Point(6, 110)
+        Me.Label31.Size = New System.Drawing.Size(260, 13)
+        Me.Label31.AutoSize = True
+        Me.Label31.Name = "Label31"
+        Me.Label31.TabIndex = 14
+        Me.Label31.Text = ""
+        '
+        'Label48
+        '
+        Me.Label48.Location = New System.Drawing.Point(276, 110)
+        Me.Label48.Size = New System.Drawing.Size(260, 13)
+        Me.Label48.AutoSize = True
+        Me.Label48.Name = "Label48"
+        Me.Label48.TabIndex = 15
+        Me.Label48.Text = ""
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(546, 110)
+        Me.Label8.Size = New System.Drawing.Size(260, 13)
+        Me.Label8.AutoSize = True
+        Me.Label8.Name = "Label8"
+        Me.Label8.TabIndex = 16
+        Me.Label8.Text = ""
+        '
+        'CheckBox3
+        '
+        Me.CheckBox3.Location = New System.Drawing.Point(6, 131)
+        Me.CheckBox3.Size = New System.Drawing.Size(260, 21)
+        Me.CheckBox3.Name = "CheckBox3"
+        Me.CheckBox3.TabIndex = 17
+        Me.CheckBox3.Text = ""
+        '
+        'Label9
+        '
+        Me.Label9.Location = New System.Drawing.Point(276, 135)
+        Me.Label9.Size = New System.Drawing.Size(260, 13)
+        Me.Label9.AutoSize = True
+        Me.Label9.Name = "Label9"
+        Me.Label9.TabIndex = 18
+        Me.Label9.Text = ""
+        '
+        'Label40
+        '
+        Me.Label40.Location = New System.Drawing.Point(546, 135)
+        Me.Label40.Size = New System.Drawing.Size(260, 13)
+        Me.Label40.AutoSize = True
+        Me.Label40.Name = "Label40"
+        Me.Label40.TabIndex = 19
+        Me.Label40.Text = ""
+        '
+        'Label41
+        '
+        Me.Label41.Location = New System.Drawing.Point(6, 160)
+        Me.Label41.Size = New System.Drawing.Size(260, 13)
+        Me.Label41.AutoSize = True
+        Me.Label41.Name = "Label41"
+        Me.Label41.TabIndex = 20
+        Me.Label41.Text = ""
+        '
+        'Label42
+        '
+        Me.Label42.Location = New System.Drawing.Point(276, 160)
+        Me.Label42.Size = New System.Drawing.Size(260, 13)
+        Me.Label42.AutoSize = True
+        Me.Label42.Name = "Label42"
+        Me.Label42.TabIndex = 21
+        Me.Label42.Text = ""
+        '
+        'Label43
+        '
+        Me.Label43.Location = New System.Drawing.Point(546, 160)
+        Me.Label43.Size = New System.Drawing.Size(260, 13)
+        Me.Label43.AutoSize = True
+        Me.Label43.Name = "Label43"
+        Me.Label43.TabIndex = 22
+        Me.Label43.Text = ""
+        '
+        'Label45
+        '
+        Me.Label45.Location = New System.Drawing.Point(6, 185)
+        Me.Label45.Size = New System.Drawing.Size(260, 13)
+        Me.Label45.AutoSize = True
+        Me.Label45.Name = "Label45"
+        Me.Label45.TabIndex = 23
+        Me.Label45.Text = ""
+        '
+        'Label49
+        '
+        Me.Label49.Location = New System.Drawing.Point(276, 185)
+        Me.Label49.Size = New System.Drawing.Size(260, 13)
+        Me.Label49.AutoSize = True
+        Me.Label49.Name = "Label49"
+        Me.Label49.TabIndex = 24
+        Me.Label49.Text = ""
+        '
+        'Label50
+        '
+        Me.Label50.Location = New System.Drawing.Point(546, 185)
+        Me.Label50.Size = New System.Drawing.Size(260, 13)
+        Me.Label50.AutoSize = True
+        Me.Label50.Name = "Label50"
+        Me.Label50.TabIndex = 25
+        Me.Label50.Text = ""
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(218, 20)
+        Me.Button1.Size = New System.Drawing.Size(100, 30)
+        Me.Button1.Name = "Button1"
+        Me.Button1.TabIndex = 2
+        Me.Button1.Text = "..."
+        '
+        'Label32
+        '
+        Me.Label32.Location = New System.Drawing.Point(6, 210)
+        Me.Label32.Size = New System.Drawing.Size(260, 13)
+        Me.Label32.AutoSize = True
+        Me.Label32.Name = "Label32"
+        Me.Label32.TabIndex = 27
+        Me.Label32.Text = ""
+        '
+        'Label51
+        '
+        Me.Label51.Location = New System.Drawing.Point(276, 210)
+        Me.Label51.Size = New System.Drawing.Size(102, 13)
+        Me.Label51.AutoSize = True
+        Me.Label51.Name = "Label51"
+        Me.Label51.TabIndex = 28
+        Me.Label51.Text = ""
+        '
+        'ComboBox3
+        '
+        Me.ComboBox3.Location = New System.Drawing.Point(381, 206)
+        Me.ComboBox3.Size = New System.Drawing.Size(155, 21)
+        Me.ComboBox3.Name = "ComboBox3"
+        Me.ComboBox3.TabIndex = 26
+        '
+        'Button4
+        '
+        Me.Button4.Location = New System.Drawing.Point(324, 20)
+        Me.Button4.Size = New System.Drawing.Size(100, 30)
+        Me.Button4.Name = "Button4"
+        Me.Button4.TabIndex = 3
+        Me.Button4.Text = "..."
+        '
+        'Panel4
+        '
+        Me.Panel4.Location = New System.Drawing.Point(6, 368)
+        Me.Panel4.Size = New System.Drawing.Size(282, 6)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.TabIndex = 15
+        '
+        'Panel3
+        '
+        Me.Panel3.Location = New System.Drawing.Point(294, 368)
+        Me.Panel3.Size = New System.Drawing.Size(282, 6)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.TabIndex = 16
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.CheckBox4)
+        Me.Panel2.Controls.Add(Me.Button6)
+        Me.Panel2.Controls.Add(Me.TextBox5)
+        Me.Panel2.Controls.Add(Me.TextBox7)
+        Me.Panel2.Controls.Add(Me.TextBox8)
+        Me.Panel2.Controls.Add(Me.TextBox9)
+        Me.Panel2.Controls.Add(Me.KKON)
+        Me.Panel2.Controls.Add(Me.Button10)
+        Me.Panel2.Controls.Add(Me.K_ID)
+        Me.Panel2.Controls.Add(Me.TextBox12)
+        Me.Panel2.Controls.Add(Me.Label21)
+        Me.Panel2.Controls.Add(Me.TextBox13)
+        Me.Panel2.Controls.Add(Me.BFis_Kaydet)
+        Me.Panel2.Controls.Add(Me.TextBox19)
+        Me.Panel2.Controls.Add(Me.FTUR)
+        Me.Panel2.Controls.Add(Me.Label5)
+        Me.Panel2.Controls.Add(Me.TextBox20)
+        Me.Panel2.Controls.Add(Me.Button7)
+        Me.Panel2.Controls.Add(Me.Label12)
+        Me.Panel2.Controls.Add(Me.Label17)
+        Me.Panel2.Controls.Add(Me.Label24)
+        Me.Panel2.Controls.Add(Me.TextBox10)
+        Me.Panel2.Controls.Add(Me.Label34)
+        Me.Panel2.Controls.Add(Me.Label27)
+        Me.Panel2.Location = New System.Drawing.Point(6, 380)
+        Me.Panel2.Size = New System.Drawing.Size(822, 177)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.TabIndex = 17
+        '
+        'CheckBox4
+        '
+        Me.CheckBox4.Location = New System.Drawing.Point(6, 42)
+        Me.CheckBox4.Size = New System.Drawing.Size(260, 21)
+        Me.CheckBox4.Name = "CheckBox4"
+        Me.CheckBox4.TabIndex = 4
+        Me.CheckBox4.Text = ""
+        '
+        'Button6
+        '
+        Me.Button6.Location = New System.Drawing.Point(6, 6)
+        Me.Button6.Size = New System.Drawing.Size(100, 30)
+        Me.Button6.Name = "Button6"
+        Me.Button6.TabIndex = 0
+        Me.Button6.Text = "..."
+        '
+        'TextBox5
+        '
+        Me.TextBox5.Location = New System.Drawing.Point(381, 42)
+        Me.TextBox5.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.TabIndex = 5
+        '
+        'TextBox7
+        '
+        Me.TextBox7.Location = New System.Drawing.Point(651, 42)
+        Me.TextBox7.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox7.Name = "TextBox7"
+        Me.TextBox7.TabIndex = 6
+        '
+        'TextBox8
+        '
+        Me.TextBox8.Location = New System.Drawing.Point(111, 67)
+        Me.TextBox8.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox8.Name = "TextBox8"
+        Me.TextBox8.TabIndex = 7
+        '
+        'TextBox9
+        '
+        Me.TextBox9.Location = New System.Drawing.Point(381, 67)
+        Me.TextBox9.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox9.Name = "TextBox9"
+        Me.TextBox9.TabIndex = 8
+        '
+        'KKON
+        '
+        Me.KKON.Location = New System.Drawing.Point(546, 71)
+        Me.KKON.Size = New System.Drawing.Size(260, 13)
+        Me.KKON.AutoSize = True
+        Me.KKON.Name = "KKON"
+        Me.KKON.TabIndex = 9
+        Me.KKON.Text = "Kkon"
+        '
+        'Button10
+        '
+        Me.Button10.Location = New System.Drawing.Point(112, 6)
+        Me.Button10.Size = New System.Drawing.Size(100, 30)
+        Me.Button10.Name = "Button10"
+        Me.Button10.TabIndex = 1
+        Me.Button10.Text = "..."
+        '
+        'K_ID
+        '
+        Me.K_ID.Location = New System.Drawing.Point(6, 96)
+        Me.K_ID.Size = New System.Drawing.Size(102, 13)
+        Me.K_ID.AutoSize = True
+        Me.K_ID.Name = "K_ID"
+        Me.K_ID.TabIndex = 13
+        Me.K_ID.Text = "K Id"
+        '
+        'TextBox12
+        '
+        Me.TextBox12.Location = New System.Drawing.Point(111, 92)
+        Me.TextBox12.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox12.Name = "TextBox12"
+        Me.TextBox12.TabIndex = 10
+        '
+        'Label21
+        '
+        Me.Label21.Location = New System.Drawing.Point(276, 96)
+        Me.Label21.Size = New System.Drawing.Size(102, 13)
+        Me.Label21.AutoSize = True
+        Me.Label21.Name = "Label21"
+        Me.Label21.TabIndex = 14
+        Me.Label21.Text = ""
+        '
+        'TextBox13
+        '
+        Me.TextBox13.Location = New System.Drawing.Point(381, 92)
+        Me.TextBox13.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox13.Name = "TextBox13"
+        Me.TextBox13.TabIndex = 11
+        '
+        'BFis_Kaydet
+        '
+        Me.BFis_Kaydet.Location = New System.Drawing.Point(218, 6)
+        Me.BFis_Kaydet.Size = New System.Drawing.Size(100, 30)
+        Me.BFis_Kaydet.Name = "BFis_Kaydet"
+        Me.BFis_Kaydet.TabIndex = 2
+        Me.BFis_Kaydet.Text = "Bfis Kaydet"
+        '
+        'TextBox19
+        '
+        Me.TextBox19.Location = New System.Drawing.Point(651, 92)
+        Me.TextBox19.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox19.Name = "TextBox19"
+        Me.TextBox19.TabIndex = 12
+        '
+        'FTUR
+        '
+        Me.FTUR.Location = New System.Drawing.Point(6, 121)
+        Me.FTUR.Size = New System.Drawing.Size(260, 13)
+        Me.FTUR.AutoSize = True
+        Me.FTUR.Name = "FTUR"
+        Me.FTUR.TabIndex = 16
+        Me.FTUR.Text = "Ftur"
+        '
+        'Label5
+        '
+        Me.Label5.Location = New System.Drawing.Point(276, 121)
+        Me.Label5.Size = New System.Drawing.Size(102, 13)
+        Me.Label5.AutoSize = True
+        Me.Label5.Name = "Label5"
+        Me.Label5.TabIndex = 17
+        Me.Label5.Text = ""
+        '
+        'TextBox20
+        '
+        Me.TextBox20.Location = New System.Drawing.Point(381, 117)
+        Me.TextBox20.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox20.Name = "TextBox20"
+        Me.TextBox20.TabIndex = 15
+        '
+        'Button7
+        '
+        Me.Button7.Location = New System.Drawing.Point(324, 6)
+        Me.Button7.Size = New System.Drawing.Size(100, 30)
+        Me.Button7.Name = "Button7"
+        Me.Button7.TabIndex = 3
+        Me.Button7.Text = "..."
+        '
+        'Label12
+        '
+        Me.Label12.Location = New System.Drawing.Point(546, 121)
+        Me.Label12.Size = New System.Drawing.Size(260, 13)
+        Me.Label12.AutoSize = True
+        Me.Label12.Name = "Label12"
+        Me.Label12.TabIndex = 18
+        Me.Label12.Text = ""
+        '
+        'Label17
+        '
+        Me.Label17.Location = New System.Drawing.Point(6, 146)
+        Me.Label17.Size = New System.Drawing.Size(260, 13)
+        Me.Label17.AutoSize = True
+        Me.Label17.Name = "Label17"
+        Me.Label17.TabIndex = 21
+        Me.Label17.Text = ""
+        '
+        'Label24
+        '
+        Me.Label24.Location = New System.Drawing.Point(276, 146)
+        Me.Label24.Size = New System.Drawing.Size(102, 13)
+        Me.Label24.AutoSize = True
+        Me.Label24.Name = "Label24"
+        Me.Label24.TabIndex = 22
+        Me.Label24.Text = ""
+        '
+        'TextBox10
+        '
+        Me.TextBox10.Location = New System.Drawing.Point(381, 142)
+        Me.TextBox10.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox10.Name = "TextBox10"
+        Me.TextBox10.TabIndex = 19
+        '
+        'Label34
+        '
+        Me.Label34.Location = New System.Drawing.Point(546, 146)
+        Me.Label34.Size = New System.Drawing.Size(102, 13)
+        Me.Label34.AutoSize = True
+        Me.Label34.Name = "Label34"
+        Me.Label34.TabIndex = 23
+        Me.Label34.Text = ""
+        '
+        'Label27
+        '
+        Me.Label27.Location = New System.Drawing.Point(651, 142)
+        Me.Label27.Size = New System.Drawing.Size(155, 21)
+        Me.Label27.Name = "Label27"
+        Me.Label27.TabIndex = 20
         '
         'FATURA_PARI
         '
@@ -81,9 +783,31 @@ Partial Class FATURA_PARI
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.Panel3)
+        Me.Controls.Add(Me.Panel4)
+        Me.Controls.Add(Me.GroupBox3)
+        Me.Controls.Add(Me.Button5)
+        Me.Controls.Add(Me.Button3)
+        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.TextBox14)
+        Me.Controls.Add(Me.Label10)
+        Me.Controls.Add(Me.ComboBox1)
+        Me.Controls.Add(Me.CheckBox2)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.TextBox11)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.TextBox4)
+        Me.Controls.Add(Me.TextBox2)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.TextBox1)
         Me.Name = "FATURA_PARI"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Hızlı Satış İade Faturası"
+        Me.GroupBox3.ResumeLayout(False)
+        Me.Panel4.ResumeLayout(False)
+        Me.Panel3.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

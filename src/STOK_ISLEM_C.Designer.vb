@@ -68,4 +68,705 @@ Partial Class STOK_ISLEM_C
     Friend WithEvents Button13 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents BFis_Kaydet As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents Label5 As Label
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.RB_Yeni = New System.Windows.Forms.RadioButton()
+        Me.Button20 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton5 = New DevExpress.XtraEditors.SimpleButton()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.TabPage2 = New System.Windows.Forms.TabPage()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.Button2 = New DevExpress.XtraEditors.SimpleButton()
+        Me.TextBox2 = New System.Windows.Forms.TextBox()
+        Me.TabControl1 = New System.Windows.Forms.TabControl()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.TextBox4 = New System.Windows.Forms.TextBox()
+        Me.Button4 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button5 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button6 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button3 = New DevExpress.XtraEditors.SimpleButton()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.TextBox5 = New System.Windows.Forms.TextBox()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.Button7 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.TextBox6 = New System.Windows.Forms.TextBox()
+        Me.TextBox7 = New System.Windows.Forms.TextBox()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.TextBox8 = New System.Windows.Forms.TextBox()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.TextBox9 = New System.Windows.Forms.TextBox()
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.TextBox10 = New System.Windows.Forms.TextBox()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.Button8 = New DevExpress.XtraEditors.SimpleButton()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.KKON = New System.Windows.Forms.Label()
+        Me.Button10 = New DevExpress.XtraEditors.SimpleButton()
+        Me.K_ID = New System.Windows.Forms.Label()
+        Me.Button11 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.TextBox11 = New System.Windows.Forms.TextBox()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.ComboBox2 = New System.Windows.Forms.ComboBox()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.Button12 = New DevExpress.XtraEditors.SimpleButton()
+        Me.TextBox12 = New System.Windows.Forms.TextBox()
+        Me.Label20 = New System.Windows.Forms.Label()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.Label22 = New System.Windows.Forms.Label()
+        Me.TextBox3 = New System.Windows.Forms.TextBox()
+        Me.Button13 = New DevExpress.XtraEditors.SimpleButton()
+        Me.BFis_Kaydet = New DevExpress.XtraEditors.SimpleButton()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.TextBox15 = New System.Windows.Forms.TextBox()
+        Me.TextBox16 = New System.Windows.Forms.TextBox()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.Panel6 = New System.Windows.Forms.Panel()
+        Me.Panel5 = New System.Windows.Forms.Panel()
+        Me.BIRIMLER = New System.Windows.Forms.ComboBox()
+        Me.TextBox18 = New System.Windows.Forms.TextBox()
+        Me.DG2 = New eyaz.XGrid()
+        Me.GroupBox5 = New System.Windows.Forms.GroupBox()
+        Me.RB_Guncelle = New System.Windows.Forms.RadioButton()
+        Me.TabPage1.SuspendLayout()
+        Me.TabPage2.SuspendLayout()
+        Me.TabControl1.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        Me.Panel6.SuspendLayout()
+        Me.Panel5.SuspendLayout()
+        Me.GroupBox5.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'RB_Yeni
+        '
+        Me.RB_Yeni.Location = New System.Drawing.Point(6, 42)
+        Me.RB_Yeni.Size = New System.Drawing.Size(260, 21)
+        Me.RB_Yeni.Name = "RB_Yeni"
+        Me.RB_Yeni.TabIndex = 3
+        Me.RB_Yeni.Text = "Rb Yeni"
+        '
+        'Button20
+        '
+        Me.Button20.Location = New System.Drawing.Point(6, 6)
+        Me.Button20.Size = New System.Drawing.Size(100, 30)
+        Me.Button20.Name = "Button20"
+        Me.Button20.TabIndex = 0
+        Me.Button20.Text = "..."
+        '
+        'SimpleButton2
+        '
+        Me.SimpleButton2.Location = New System.Drawing.Point(112, 6)
+        Me.SimpleButton2.Size = New System.Drawing.Size(100, 30)
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.TabIndex = 1
+        Me.SimpleButton2.Text = "..."
+        '
+        'SimpleButton5
+        '
+        Me.SimpleButton5.Location = New System.Drawing.Point(218, 6)
+        Me.SimpleButton5.Size = New System.Drawing.Size(100, 30)
+        Me.SimpleButton5.Name = "SimpleButton5"
+        Me.SimpleButton5.TabIndex = 2
+        Me.SimpleButton5.Text = "..."
+        '
+        'TabPage1
+        '
+        Me.TabPage1.Controls.Add(Me.GroupBox1)
+        Me.TabPage1.Controls.Add(Me.GroupBox2)
+        Me.TabPage1.Controls.Add(Me.Panel3)
+        Me.TabPage1.Controls.Add(Me.Panel6)
+        Me.TabPage1.Controls.Add(Me.Panel5)
+        Me.TabPage1.Controls.Add(Me.GroupBox5)
+        Me.TabPage1.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage1.Size = New System.Drawing.Size(980, 537)
+        Me.TabPage1.AutoScroll = True
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Text = "Fiş"
+        Me.TabPage1.UseVisualStyleBackColor = True
+        '
+        'TabPage2
+        '
+        Me.TabPage2.Controls.Add(Me.Label2)
+        Me.TabPage2.Controls.Add(Me.Label4)
+        Me.TabPage2.Controls.Add(Me.Label3)
+        Me.TabPage2.Controls.Add(Me.TextBox1)
+        Me.TabPage2.Controls.Add(Me.Button2)
+        Me.TabPage2.Controls.Add(Me.TextBox2)
+        Me.TabPage2.Controls.Add(Me.Label7)
+        Me.TabPage2.Controls.Add(Me.TextBox4)
+        Me.TabPage2.Controls.Add(Me.Button4)
+        Me.TabPage2.Controls.Add(Me.Button5)
+        Me.TabPage2.Controls.Add(Me.Button6)
+        Me.TabPage2.Controls.Add(Me.Button3)
+        Me.TabPage2.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage2.Size = New System.Drawing.Size(980, 537)
+        Me.TabPage2.Name = "TabPage2"
+        Me.TabPage2.Text = "Liste"
+        Me.TabPage2.UseVisualStyleBackColor = True
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(6, 46)
+        Me.Label2.Size = New System.Drawing.Size(260, 13)
+        Me.Label2.AutoSize = True
+        Me.Label2.Name = "Label2"
+        Me.Label2.TabIndex = 6
+        Me.Label2.Text = ""
+        '
+        'Label4
+        '
+        Me.Label4.Location = New System.Drawing.Point(276, 46)
+        Me.Label4.Size = New System.Drawing.Size(260, 13)
+        Me.Label4.AutoSize = True
+        Me.Label4.Name = "Label4"
+        Me.Label4.TabIndex = 7
+        Me.Label4.Text = ""
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(546, 46)
+        Me.Label3.Size = New System.Drawing.Size(102, 13)
+        Me.Label3.AutoSize = True
+        Me.Label3.Name = "Label3"
+        Me.Label3.TabIndex = 8
+        Me.Label3.Text = ""
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New System.Drawing.Point(651, 42)
+        Me.TextBox1.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.TabIndex = 5
+        '
+        'Button2
+        '
+        Me.Button2.Location = New System.Drawing.Point(6, 6)
+        Me.Button2.Size = New System.Drawing.Size(100, 30)
+        Me.Button2.Name = "Button2"
+        Me.Button2.TabIndex = 0
+        Me.Button2.Text = "..."
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New System.Drawing.Point(111, 67)
+        Me.TextBox2.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.TabIndex = 9
+        '
+        'TabControl1
+        '
+        Me.TabControl1.Controls.Add(Me.TabPage1)
+        Me.TabControl1.Controls.Add(Me.TabPage2)
+        Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TabControl1.Location = New System.Drawing.Point(6, 71)
+        Me.TabControl1.Size = New System.Drawing.Size(988, 563)
+        Me.TabControl1.Name = "TabControl1"
+        Me.TabControl1.TabIndex = 4
+        '
+        'Label7
+        '
+        Me.Label7.Location = New System.Drawing.Point(276, 71)
+        Me.Label7.Size = New System.Drawing.Size(102, 13)
+        Me.Label7.AutoSize = True
+        Me.Label7.Name = "Label7"
+        Me.Label7.TabIndex = 11
+        Me.Label7.Text = ""
+        '
+        'TextBox4
+        '
+        Me.TextBox4.Location = New System.Drawing.Point(381, 67)
+        Me.TextBox4.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.TabIndex = 10
+        '
+        'Button4
+        '
+        Me.Button4.Location = New System.Drawing.Point(112, 6)
+        Me.Button4.Size = New System.Drawing.Size(100, 30)
+        Me.Button4.Name = "Button4"
+        Me.Button4.TabIndex = 1
+        Me.Button4.Text = "..."
+        '
+        'Button5
+        '
+        Me.Button5.Location = New System.Drawing.Point(218, 6)
+        Me.Button5.Size = New System.Drawing.Size(100, 30)
+        Me.Button5.Name = "Button5"
+        Me.Button5.TabIndex = 2
+        Me.Button5.Text = "..."
+        '
+        'Button6
+        '
+        Me.Button6.Location = New System.Drawing.Point(324, 6)
+        Me.Button6.Size = New System.Drawing.Size(100, 30)
+        Me.Button6.Name = "Button6"
+        Me.Button6.TabIndex = 3
+        Me.Button6.Text = "..."
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(430, 6)
+        Me.Button3.Size = New System.Drawing.Size(100, 30)
+        Me.Button3.Name = "Button3"
+        Me.Button3.TabIndex = 4
+        Me.Button3.Text = "..."
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.TextBox5)
+        Me.GroupBox1.Controls.Add(Me.Label11)
+        Me.GroupBox1.Controls.Add(Me.Button7)
+        Me.GroupBox1.Controls.Add(Me.Label13)
+        Me.GroupBox1.Controls.Add(Me.TextBox6)
+        Me.GroupBox1.Controls.Add(Me.TextBox7)
+        Me.GroupBox1.Controls.Add(Me.Label14)
+        Me.GroupBox1.Controls.Add(Me.TextBox8)
+        Me.GroupBox1.Controls.Add(Me.Label15)
+        Me.GroupBox1.Controls.Add(Me.TextBox9)
+        Me.GroupBox1.Controls.Add(Me.Label16)
+        Me.GroupBox1.Controls.Add(Me.TextBox10)
+        Me.GroupBox1.Controls.Add(Me.Label17)
+        Me.GroupBox1.Controls.Add(Me.Button8)
+        Me.GroupBox1.Location = New System.Drawing.Point(6, 6)
+        Me.GroupBox1.Size = New System.Drawing.Size(552, 166)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.TabIndex = 0
+        Me.GroupBox1.Text = ""
+        '
+        'TextBox5
+        '
+        Me.TextBox5.Location = New System.Drawing.Point(111, 56)
+        Me.TextBox5.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.TabIndex = 2
+        '
+        'Label11
+        '
+        Me.Label11.Location = New System.Drawing.Point(276, 60)
+        Me.Label11.Size = New System.Drawing.Size(260, 13)
+        Me.Label11.AutoSize = True
+        Me.Label11.Name = "Label11"
+        Me.Label11.TabIndex = 3
+        Me.Label11.Text = ""
+        '
+        'Button7
+        '
+        Me.Button7.Location = New System.Drawing.Point(6, 20)
+        Me.Button7.Size = New System.Drawing.Size(100, 30)
+        Me.Button7.Name = "Button7"
+        Me.Button7.TabIndex = 0
+        Me.Button7.Text = "..."
+        '
+        'Label13
+        '
+        Me.Label13.Location = New System.Drawing.Point(6, 85)
+        Me.Label13.Size = New System.Drawing.Size(102, 13)
+        Me.Label13.AutoSize = True
+        Me.Label13.Name = "Label13"
+        Me.Label13.TabIndex = 6
+        Me.Label13.Text = ""
+        '
+        'TextBox6
+        '
+        Me.TextBox6.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox6.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox6.Name = "TextBox6"
+        Me.TextBox6.TabIndex = 4
+        '
+        'TextBox7
+        '
+        Me.TextBox7.Location = New System.Drawing.Point(381, 81)
+        Me.TextBox7.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox7.Name = "TextBox7"
+        Me.TextBox7.TabIndex = 5
+        '
+        'Label14
+        '
+        Me.Label14.Location = New System.Drawing.Point(6, 110)
+        Me.Label14.Size = New System.Drawing.Size(102, 13)
+        Me.Label14.AutoSize = True
+        Me.Label14.Name = "Label14"
+        Me.Label14.TabIndex = 9
+        Me.Label14.Text = ""
+        '
+        'TextBox8
+        '
+        Me.TextBox8.Location = New System.Drawing.Point(111, 106)
+        Me.TextBox8.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox8.Name = "TextBox8"
+        Me.TextBox8.TabIndex = 7
+        '
+        'Label15
+        '
+        Me.Label15.Location = New System.Drawing.Point(276, 110)
+        Me.Label15.Size = New System.Drawing.Size(102, 13)
+        Me.Label15.AutoSize = True
+        Me.Label15.Name = "Label15"
+        Me.Label15.TabIndex = 10
+        Me.Label15.Text = ""
+        '
+        'TextBox9
+        '
+        Me.TextBox9.Location = New System.Drawing.Point(381, 106)
+        Me.TextBox9.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox9.Name = "TextBox9"
+        Me.TextBox9.TabIndex = 8
+        '
+        'Label16
+        '
+        Me.Label16.Location = New System.Drawing.Point(6, 135)
+        Me.Label16.Size = New System.Drawing.Size(102, 13)
+        Me.Label16.AutoSize = True
+        Me.Label16.Name = "Label16"
+        Me.Label16.TabIndex = 12
+        Me.Label16.Text = ""
+        '
+        'TextBox10
+        '
+        Me.TextBox10.Location = New System.Drawing.Point(111, 131)
+        Me.TextBox10.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox10.Name = "TextBox10"
+        Me.TextBox10.TabIndex = 11
+        '
+        'Label17
+        '
+        Me.Label17.Location = New System.Drawing.Point(276, 135)
+        Me.Label17.Size = New System.Drawing.Size(260, 13)
+        Me.Label17.AutoSize = True
+        Me.Label17.Name = "Label17"
+        Me.Label17.TabIndex = 13
+        Me.Label17.Text = ""
+        '
+        'Button8
+        '
+        Me.Button8.Location = New System.Drawing.Point(112, 20)
+        Me.Button8.Size = New System.Drawing.Size(100, 30)
+        Me.Button8.Name = "Button8"
+        Me.Button8.TabIndex = 1
+        Me.Button8.Text = "..."
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.KKON)
+        Me.GroupBox2.Controls.Add(Me.Button10)
+        Me.GroupBox2.Controls.Add(Me.K_ID)
+        Me.GroupBox2.Controls.Add(Me.Button11)
+        Me.GroupBox2.Controls.Add(Me.Label1)
+        Me.GroupBox2.Controls.Add(Me.ComboBox1)
+        Me.GroupBox2.Controls.Add(Me.Label8)
+        Me.GroupBox2.Controls.Add(Me.TextBox11)
+        Me.GroupBox2.Controls.Add(Me.Label10)
+        Me.GroupBox2.Controls.Add(Me.ComboBox2)
+        Me.GroupBox2.Controls.Add(Me.Label18)
+        Me.GroupBox2.Controls.Add(Me.Label19)
+        Me.GroupBox2.Controls.Add(Me.Button12)
+        Me.GroupBox2.Controls.Add(Me.TextBox12)
+        Me.GroupBox2.Controls.Add(Me.Label20)
+        Me.GroupBox2.Controls.Add(Me.Label21)
+        Me.GroupBox2.Controls.Add(Me.Label22)
+        Me.GroupBox2.Controls.Add(Me.TextBox3)
+        Me.GroupBox2.Controls.Add(Me.Button13)
+        Me.GroupBox2.Controls.Add(Me.BFis_Kaydet)
+        Me.GroupBox2.Controls.Add(Me.Label5)
+        Me.GroupBox2.Controls.Add(Me.TextBox15)
+        Me.GroupBox2.Controls.Add(Me.TextBox16)
+        Me.GroupBox2.Location = New System.Drawing.Point(6, 178)
+        Me.GroupBox2.Size = New System.Drawing.Size(822, 166)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.TabIndex = 1
+        Me.GroupBox2.Text = ""
+        '
+        'KKON
+        '
+        Me.KKON.Location = New System.Drawing.Point(6, 60)
+        Me.KKON.Size = New System.Drawing.Size(260, 13)
+        Me.KKON.AutoSize = True
+        Me.KKON.Name = "KKON"
+        Me.KKON.TabIndex = 6
+        Me.KKON.Text = "Kkon"
+        '
+        'Button10
+        '
+        Me.Button10.Location = New System.Drawing.Point(6, 20)
+        Me.Button10.Size = New System.Drawing.Size(100, 30)
+        Me.Button10.Name = "Button10"
+        Me.Button10.TabIndex = 0
+        Me.Button10.Text = "..."
+        '
+        'K_ID
+        '
+        Me.K_ID.Location = New System.Drawing.Point(276, 60)
+        Me.K_ID.Size = New System.Drawing.Size(260, 13)
+        Me.K_ID.AutoSize = True
+        Me.K_ID.Name = "K_ID"
+        Me.K_ID.TabIndex = 7
+        Me.K_ID.Text = "K Id"
+        '
+        'Button11
+        '
+        Me.Button11.Location = New System.Drawing.Point(112, 20)
+        Me.Button11.Size = New System.Drawing.Size(100, 30)
+        Me.Button11.Name = "Button11"
+        Me.Button11.TabIndex = 1
+        Me.Button11.Text = "..."
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(546, 60)
+        Me.Label1.Size = New System.Drawing.Size(102, 13)
+        Me.Label1.AutoSize = True
+        Me.Label1.Name = "Label1"
+        Me.Label1.TabIndex = 8
+        Me.Label1.Text = ""
+        '
+        'ComboBox1
+        '
+        Me.ComboBox1.Location = New System.Drawing.Point(651, 56)
+        Me.ComboBox1.Size = New System.Drawing.Size(155, 21)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.TabIndex = 5
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(6, 85)
+        Me.Label8.Size = New System.Drawing.Size(102, 13)
+        Me.Label8.AutoSize = True
+        Me.Label8.Name = "Label8"
+        Me.Label8.TabIndex = 11
+        Me.Label8.Text = ""
+        '
+        'TextBox11
+        '
+        Me.TextBox11.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox11.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox11.Name = "TextBox11"
+        Me.TextBox11.TabIndex = 9
+        '
+        'Label10
+        '
+        Me.Label10.Location = New System.Drawing.Point(276, 85)
+        Me.Label10.Size = New System.Drawing.Size(102, 13)
+        Me.Label10.AutoSize = True
+        Me.Label10.Name = "Label10"
+        Me.Label10.TabIndex = 12
+        Me.Label10.Text = ""
+        '
+        'ComboBox2
+        '
+        Me.ComboBox2.Location = New System.Drawing.Point(381, 81)
+        Me.ComboBox2.Size = New System.Drawing.Size(155, 21)
+        Me.ComboBox2.Name = "ComboBox2"
+        Me.ComboBox2.TabIndex = 10
+        '
+        'Label18
+        '
+        Me.Label18.Location = New System.Drawing.Point(546, 85)
+        Me.Label18.Size = New System.Drawing.Size(260, 13)
+        Me.Label18.AutoSize = True
+        Me.Label18.Name = "Label18"
+        Me.Label18.TabIndex = 13
+        Me.Label18.Text = ""
+        '
+        'Label19
+        '
+        Me.Label19.Location = New System.Drawing.Point(6, 110)
+        Me.Label19.Size = New System.Drawing.Size(102, 13)
+        Me.Label19.AutoSize = True
+        Me.Label19.Name = "Label19"
+        Me.Label19.TabIndex = 15
+        Me.Label19.Text = ""
+        '
+        'Button12
+        '
+        Me.Button12.Location = New System.Drawing.Point(218, 20)
+        Me.Button12.Size = New System.Drawing.Size(100, 30)
+        Me.Button12.Name = "Button12"
+        Me.Button12.TabIndex = 2
+        Me.Button12.Text = "..."
+        '
+        'TextBox12
+        '
+        Me.TextBox12.Location = New System.Drawing.Point(111, 106)
+        Me.TextBox12.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox12.Name = "TextBox12"
+        Me.TextBox12.TabIndex = 14
+        '
+        'Label20
+        '
+        Me.Label20.Location = New System.Drawing.Point(276, 110)
+        Me.Label20.Size = New System.Drawing.Size(260, 13)
+        Me.Label20.AutoSize = True
+        Me.Label20.Name = "Label20"
+        Me.Label20.TabIndex = 16
+        Me.Label20.Text = ""
+        '
+        'Label21
+        '
+        Me.Label21.Location = New System.Drawing.Point(546, 110)
+        Me.Label21.Size = New System.Drawing.Size(260, 13)
+        Me.Label21.AutoSize = True
+        Me.Label21.Name = "Label21"
+        Me.Label21.TabIndex = 17
+        Me.Label21.Text = ""
+        '
+        'Label22
+        '
+        Me.Label22.Location = New System.Drawing.Point(6, 135)
+        Me.Label22.Size = New System.Drawing.Size(102, 13)
+        Me.Label22.AutoSize = True
+        Me.Label22.Name = "Label22"
+        Me.Label22.TabIndex = 21
+        Me.Label22.Text = ""
+        '
+        'TextBox3
+        '
+        Me.TextBox3.Location = New System.Drawing.Point(111, 131)
+        Me.TextBox3.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.TabIndex = 18
+        '
+        'Button13
+        '
+        Me.Button13.Location = New System.Drawing.Point(324, 20)
+        Me.Button13.Size = New System.Drawing.Size(100, 30)
+        Me.Button13.Name = "Button13"
+        Me.Button13.TabIndex = 3
+        Me.Button13.Text = "..."
+        '
+        'BFis_Kaydet
+        '
+        Me.BFis_Kaydet.Location = New System.Drawing.Point(430, 20)
+        Me.BFis_Kaydet.Size = New System.Drawing.Size(100, 30)
+        Me.BFis_Kaydet.Name = "BFis_Kaydet"
+        Me.BFis_Kaydet.TabIndex = 4
+        Me.BFis_Kaydet.Text = "Bfis Kaydet"
+        '
+        'Label5
+        '
+        Me.Label5.Location = New System.Drawing.Point(276, 135)
+        Me.Label5.Size = New System.Drawing.Size(102, 13)
+        Me.Label5.AutoSize = True
+        Me.Label5.Name = "Label5"
+        Me.Label5.TabIndex = 22
+        Me.Label5.Text = ""
+        '
+        'TextBox15
+        '
+        Me.TextBox15.Location = New System.Drawing.Point(381, 131)
+        Me.TextBox15.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox15.Name = "TextBox15"
+        Me.TextBox15.TabIndex = 19
+        '
+        'TextBox16
+        '
+        Me.TextBox16.Location = New System.Drawing.Point(651, 131)
+        Me.TextBox16.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox16.Name = "TextBox16"
+        Me.TextBox16.TabIndex = 20
+        '
+        'Panel3
+        '
+        Me.Panel3.Location = New System.Drawing.Point(6, 350)
+        Me.Panel3.Size = New System.Drawing.Size(282, 6)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.TabIndex = 2
+        '
+        'Panel6
+        '
+        Me.Panel6.Location = New System.Drawing.Point(294, 350)
+        Me.Panel6.Size = New System.Drawing.Size(282, 6)
+        Me.Panel6.Name = "Panel6"
+        Me.Panel6.TabIndex = 3
+        '
+        'Panel5
+        '
+        Me.Panel5.Controls.Add(Me.BIRIMLER)
+        Me.Panel5.Controls.Add(Me.TextBox18)
+        Me.Panel5.Controls.Add(Me.DG2)
+        Me.Panel5.Location = New System.Drawing.Point(582, 350)
+        Me.Panel5.Size = New System.Drawing.Size(282, 252)
+        Me.Panel5.Name = "Panel5"
+        Me.Panel5.TabIndex = 4
+        '
+        'BIRIMLER
+        '
+        Me.BIRIMLER.Location = New System.Drawing.Point(111, 6)
+        Me.BIRIMLER.Size = New System.Drawing.Size(155, 21)
+        Me.BIRIMLER.Name = "BIRIMLER"
+        Me.BIRIMLER.TabIndex = 0
+        '
+        'TextBox18
+        '
+        Me.TextBox18.Location = New System.Drawing.Point(111, 31)
+        Me.TextBox18.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox18.Name = "TextBox18"
+        Me.TextBox18.TabIndex = 1
+        '
+        'DG2
+        '
+        Me.DG2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DG2.Location = New System.Drawing.Point(6, 60)
+        Me.DG2.Size = New System.Drawing.Size(270, 180)
+        Me.DG2.BackColor = System.Drawing.Color.White
+        Me.DG2.Name = "DG2"
+        Me.DG2.TabIndex = 2
+        '
+        'GroupBox5
+        '
+        Me.GroupBox5.Controls.Add(Me.RB_Guncelle)
+        Me.GroupBox5.Location = New System.Drawing.Point(6, 608)
+        Me.GroupBox5.Size = New System.Drawing.Size(282, 55)
+        Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.TabIndex = 5
+        Me.GroupBox5.Text = ""
+        '
+        'RB_Guncelle
+        '
+        Me.RB_Guncelle.Location = New System.Drawing.Point(6, 20)
+        Me.RB_Guncelle.Size = New System.Drawing.Size(260, 21)
+        Me.RB_Guncelle.Name = "RB_Guncelle"
+        Me.RB_Guncelle.TabIndex = 0
+        Me.RB_Guncelle.Text = "Rb Guncelle"
+        '
+        'STOK_ISLEM_C
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(1000, 640)
+        Me.Controls.Add(Me.TabControl1)
+        Me.Controls.Add(Me.SimpleButton5)
+        Me.Controls.Add(Me.SimpleButton2)
+        Me.Controls.Add(Me.Button20)
+        Me.Controls.Add(Me.RB_Yeni)
+        Me.Name = "STOK_ISLEM_C"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Stok Çıkış Fişi"
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage2.ResumeLayout(False)
+        Me.TabControl1.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox2.ResumeLayout(False)
+        Me.Panel3.ResumeLayout(False)
+        Me.Panel6.ResumeLayout(False)
+        Me.Panel5.ResumeLayout(False)
+        Me.GroupBox5.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
 End Class

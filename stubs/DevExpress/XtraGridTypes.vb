@@ -365,7 +365,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _caption As Boolean, _evenRow As Boolean
         Public Property ShowGroupPanel As Boolean = True
         Public Property ShowFooter As Boolean
+        Private _filtre As Boolean
         Public Property ShowAutoFilterRow As Boolean
+            Get
+                Return _filtre
+            End Get
+            Set(value As Boolean)
+                _filtre = value : Degisti?.Invoke()
+            End Set
+        End Property
         Public Property ShowViewCaption As Boolean
             Get
                 Return _caption

@@ -19,6 +19,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _rowHeight As Integer = -1
         Private _editor As Control
         Private ReadOnly _fontlar As New Dictionary(Of Tuple(Of Font, FontStyle), Font)
+        Private _suzmePanel As Panel
+        Private ReadOnly _suzmeler As New Dictionary(Of GridColumn, String)
 
         Public ReadOnly Property OptionsBehavior As New ColumnViewOptionsBehavior
         Public ReadOnly Property OptionsSelection As New GridOptionsSelection
@@ -155,6 +157,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End If
             GridControl.UstBoslukAyarla(If(OptionsView.ShowViewCaption, Math.Max(22, a.ViewCaption.Font.Height + 8), 0))
             KolonlariKur()
+            SuzmeSatiriUygula()
         End Sub
 
 #End Region
@@ -257,6 +260,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Finally
                 _kuruluyor = False
             End Try
+            SuzmeKutulariniDiz()
         End Sub
 
         ''' <summary>Makes (or remakes, when its kind of cell changes) the DataGridView column of a view column and sets it.</summary>
@@ -686,6 +690,68 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
 #End Region
 
+#Region "Süzme satırı"
+
+        ''' <summary>Shows or hides the filter boxes above the rows; hiding them drops their filter.</summary>
+        Private Sub SuzmeSatiriUygula()
+            If _izgara Is Nothing Then Return
+            If _suzmePanel Is Nothing Then
+                If Not OptionsView.ShowAutoFilterRow Then Return
+                _suzmePanel = New Panel With {.Dock = DockStyle.Top, .Height = 22}
+                GridControl.Controls.Add(_suzmePanel)
+                _suzmePanel.SendToBack()
+            End If
+            _suzmePanel.Visible = OptionsView.ShowAutoFilterRow
+            If Not OptionsView.ShowAutoFilterRow AndAlso _suzmeler.Count > 0 Then
+                _suzmeler.Clear()
+                SuzmeyiUygula()
+            End If
+            SuzmeKutulariniDiz()
+        End Sub
+
+        ''' <summary>Puts one filter box over each visible column, as wide as the column.</summary>
+        Private Sub SuzmeKutulariniDiz()
+            If _suzmePanel Is Nothing OrElse Not _suzmePanel.Visible Then Return
+            _suzmePanel.SuspendLayout()
+            For Each c As Control In _suzmePanel.Controls.Cast(Of Control)().ToList()
+                c.Dispose()
+            Next
+            For Each k As DataGridViewColumn In _izgara.Columns
+                Dim gc = TryCast(k.Tag, GridColumn)
+                If gc Is Nothing OrElse Not k.Visible Then Continue For
+                Dim r = _izgara.GetColumnDisplayRectangle(k.Index, False)
+                If r.Width <= 0 Then Continue For
+                Dim metin As String = Nothing
+                _suzmeler.TryGetValue(gc, metin)
+                Dim t As New TextBox With {.Bounds = New Rectangle(_izgara.Left + r.X, 0, r.Width, _suzmePanel.Height), .Text = If(metin, ""), .Tag = gc}
+                AddHandler t.TextChanged, Sub(s, e)
+                                              Dim kutu = DirectCast(s, TextBox)
+                                              _suzmeler(DirectCast(kutu.Tag, GridColumn)) = kutu.Text
+                                              SuzmeyiUygula()
+                                          End Sub
+                _suzmePanel.Controls.Add(t)
+            Next
+            _suzmePanel.ResumeLayout()
+        End Sub
+
+        ''' <summary>Keeps the rows whose fields contain what is typed in their filter boxes.</summary>
+        Private Sub SuzmeyiUygula()
+            Dim dv = TryCast(DataSource, DataView)
+            If dv Is Nothing Then Return
+            Dim kosullar As New List(Of String)
+            For Each p In _suzmeler
+                If p.Value = "" OrElse p.Key.FieldName = "" OrElse Not dv.Table.Columns.Contains(p.Key.FieldName) Then Continue For
+                Dim aranan As New Text.StringBuilder
+                For Each ch In p.Value
+                    If "*%[]".Contains(ch) Then aranan.Append("[" & ch & "]") Else If ch = "'"c Then aranan.Append("''") Else aranan.Append(ch)
+                Next
+                kosullar.Add("CONVERT([" & p.Key.FieldName.Replace("]", "\]") & "], 'System.String') LIKE '%" & aranan.ToString() & "%'")
+            Next
+            dv.RowFilter = String.Join(" AND ", kosullar)
+        End Sub
+
+#End Region
+
 #Region "DataGridView olayları"
 
         ''' <summary>A point of the DataGridView in the grid control's coordinates.</summary>
@@ -857,6 +923,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If e.ScrollOrientation = ScrollOrientation.VerticalScroll Then
                 RaiseEvent TopRowChanged(Me, EventArgs.Empty)
             Else
+                SuzmeKutulariniDiz()
                 RaiseEvent LeftCoordChanged(Me, EventArgs.Empty)
             End If
         End Sub
@@ -874,6 +941,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Finally
                 _kuruluyor = False
             End Try
+            SuzmeKutulariniDiz()
             RaiseEvent ColumnPositionChanged(GridKolonu(e.Column.Index), EventArgs.Empty)
         End Sub
 
@@ -887,6 +955,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Finally
                 _kuruluyor = False
             End Try
+            SuzmeKutulariniDiz()
         End Sub
 
 #End Region

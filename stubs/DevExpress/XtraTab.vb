@@ -285,7 +285,7 @@ Namespace DevExpress.XtraTab
         End Sub
 
         Protected Overrides Sub OnSelecting(e As TabControlCancelEventArgs)
-            If _diziliyor Then Return
+            If _diziliyor OrElse _baslatiliyor Then Return
             MyBase.OnSelecting(e)
         End Sub
 

@@ -6,7 +6,7 @@ Namespace eyaz
         Inherits UserControl
 
         Private ReadOnly Yazi As New TextBox With {.ReadOnly = True, .Dock = DockStyle.Fill, .BackColor = Color.White}
-        Private ReadOnly Dugme As New Button With {.Text = "▼", .Dock = DockStyle.Right, .Width = 22, .FlatStyle = FlatStyle.Flat}
+        Private ReadOnly Dugme As New Button With {.Dock = DockStyle.Right, .Width = 20, .FlatStyle = FlatStyle.Flat}
         Private ReadOnly Liste As New CheckedListBox With {.CheckOnClick = True, .IntegralHeight = False, .BorderStyle = BorderStyle.FixedSingle}
         Private Acilir As ToolStripDropDown
         ''' <summary>ID, AD and DR (chosen) of every line.</summary>
@@ -22,6 +22,7 @@ Namespace eyaz
             Controls.Add(Dugme)
             Size = New Size(150, 21)
             AddHandler Dugme.Click, AddressOf Ac
+            AddHandler Dugme.Paint, Sub(o, e) ControlPaint.DrawComboButton(e.Graphics, Dugme.ClientRectangle, If(Enabled, ButtonState.Flat, ButtonState.Inactive))
             AddHandler Yazi.Click, AddressOf Ac
             AddHandler Liste.ItemCheck, AddressOf Liste_ItemCheck
         End Sub
