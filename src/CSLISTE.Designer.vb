@@ -156,7 +156,7 @@ Partial Class CSLISTE
         Me.GB1.Controls.Add(Me.Label25)
         Me.GB1.Controls.Add(Me.Label26)
         Me.GB1.Location = New System.Drawing.Point(6, 35)
-        Me.GB1.Size = New System.Drawing.Size(822, 762)
+        Me.GB1.Size = New System.Drawing.Size(822, 582)
         Me.GB1.Name = "GB1"
         Me.GB1.TabIndex = 2
         Me.GB1.Text = "Gb1"
@@ -242,21 +242,18 @@ Partial Class CSLISTE
         '
         'HL_LISTE1
         '
-        Me.HL_LISTE1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.HL_LISTE1.Location = New System.Drawing.Point(6, 210)
-        Me.HL_LISTE1.Size = New System.Drawing.Size(810, 176)
+        Me.HL_LISTE1.Size = New System.Drawing.Size(402, 177)
         Me.HL_LISTE1.Name = "HL_LISTE1"
         Me.HL_LISTE1.TabIndex = 25
-        Me.HL_LISTE1.Text = "Hl Liste1"
         '
         'HL_LISTE2
         '
         Me.HL_LISTE2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.HL_LISTE2.Location = New System.Drawing.Point(6, 392)
-        Me.HL_LISTE2.Size = New System.Drawing.Size(810, 176)
+        Me.HL_LISTE2.Location = New System.Drawing.Point(414, 210)
+        Me.HL_LISTE2.Size = New System.Drawing.Size(402, 177)
         Me.HL_LISTE2.Name = "HL_LISTE2"
         Me.HL_LISTE2.TabIndex = 26
-        Me.HL_LISTE2.Text = "Hl Liste2"
         '
         'Button4
         '
@@ -276,12 +273,10 @@ Partial Class CSLISTE
         '
         'HL_LISTE3
         '
-        Me.HL_LISTE3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.HL_LISTE3.Location = New System.Drawing.Point(6, 574)
-        Me.HL_LISTE3.Size = New System.Drawing.Size(810, 176)
+        Me.HL_LISTE3.Location = New System.Drawing.Point(6, 393)
+        Me.HL_LISTE3.Size = New System.Drawing.Size(402, 177)
         Me.HL_LISTE3.Name = "HL_LISTE3"
         Me.HL_LISTE3.TabIndex = 27
-        Me.HL_LISTE3.Text = "Hl Liste3"
         '
         'ComboBox5
         '
@@ -401,14 +396,14 @@ Partial Class CSLISTE
         '
         'Panel1
         '
-        Me.Panel1.Location = New System.Drawing.Point(6, 803)
+        Me.Panel1.Location = New System.Drawing.Point(6, 623)
         Me.Panel1.Size = New System.Drawing.Size(282, 6)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.TabIndex = 3
         '
         'Panel2
         '
-        Me.Panel2.Location = New System.Drawing.Point(294, 803)
+        Me.Panel2.Location = New System.Drawing.Point(294, 623)
         Me.Panel2.Size = New System.Drawing.Size(282, 6)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.TabIndex = 4
@@ -430,7 +425,7 @@ Partial Class CSLISTE
         Me.Panel3.Controls.Add(Me.Label7)
         Me.Panel3.Controls.Add(Me.Ttextbox3)
         Me.Panel3.Controls.Add(Me.Button5)
-        Me.Panel3.Location = New System.Drawing.Point(6, 815)
+        Me.Panel3.Location = New System.Drawing.Point(6, 635)
         Me.Panel3.Size = New System.Drawing.Size(552, 347)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.TabIndex = 5

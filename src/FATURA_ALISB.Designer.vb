@@ -77,6 +77,13 @@ Partial Class FATURA_ALISB
     'NOTE: The following procedure is required by the Windows Form Designer
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.TextBox17 = New System.Windows.Forms.TextBox()
+        Me.Label37 = New System.Windows.Forms.Label()
+        Me.TextBox16 = New System.Windows.Forms.TextBox()
+        Me.Label36 = New System.Windows.Forms.Label()
+        Me.TextBox15 = New System.Windows.Forms.TextBox()
+        Me.Label35 = New System.Windows.Forms.Label()
+        Me.Button6 = New System.Windows.Forms.Button()
         Me.Button11 = New DevExpress.XtraEditors.SimpleButton()
         Me.Button13 = New DevExpress.XtraEditors.SimpleButton()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
@@ -141,6 +148,28 @@ Partial Class FATURA_ALISB
         Me.Label39 = New System.Windows.Forms.Label()
         Me.TextBox18 = New System.Windows.Forms.TextBox()
         Me.Label38 = New System.Windows.Forms.Label()
+        Me.TextBox5 = New System.Windows.Forms.TextBox()
+        Me.TextBox7 = New System.Windows.Forms.TextBox()
+        Me.TextBox8 = New System.Windows.Forms.TextBox()
+        Me.TextBox9 = New System.Windows.Forms.TextBox()
+        Me.KKON = New System.Windows.Forms.Label()
+        Me.Button10 = New System.Windows.Forms.Button()
+        Me.K_ID = New System.Windows.Forms.Label()
+        Me.TextBox12 = New System.Windows.Forms.TextBox()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.TextBox13 = New System.Windows.Forms.TextBox()
+        Me.BFis_Kaydet = New System.Windows.Forms.Button()
+        Me.TextBox19 = New System.Windows.Forms.TextBox()
+        Me.FTUR = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.TextBox20 = New System.Windows.Forms.TextBox()
+        Me.Button7 = New System.Windows.Forms.Button()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.Label24 = New System.Windows.Forms.Label()
+        Me.TextBox10 = New System.Windows.Forms.TextBox()
+        Me.Label34 = New System.Windows.Forms.Label()
+        Me.Label27 = New System.Windows.Forms.TextBox()
         Me.GroupBox1.SuspendLayout()
         Me.GroupBox5.SuspendLayout()
         Me.Panel2.SuspendLayout()
@@ -150,20 +179,76 @@ Partial Class FATURA_ALISB
         Me.GroupBox3.SuspendLayout()
         Me.SuspendLayout()
         '
+        'TextBox17
+        '
+        Me.TextBox17.Location = New System.Drawing.Point(111, 42)
+        Me.TextBox17.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox17.Name = "TextBox17"
+        Me.TextBox17.TabIndex = 3
+        '
+        'Label37
+        '
+        Me.Label37.Location = New System.Drawing.Point(276, 46)
+        Me.Label37.Size = New System.Drawing.Size(102, 13)
+        Me.Label37.AutoSize = True
+        Me.Label37.Name = "Label37"
+        Me.Label37.TabIndex = 6
+        Me.Label37.Text = ""
+        '
+        'TextBox16
+        '
+        Me.TextBox16.Location = New System.Drawing.Point(381, 42)
+        Me.TextBox16.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox16.Name = "TextBox16"
+        Me.TextBox16.TabIndex = 4
+        '
+        'Label36
+        '
+        Me.Label36.Location = New System.Drawing.Point(546, 46)
+        Me.Label36.Size = New System.Drawing.Size(102, 13)
+        Me.Label36.AutoSize = True
+        Me.Label36.Name = "Label36"
+        Me.Label36.TabIndex = 7
+        Me.Label36.Text = ""
+        '
+        'TextBox15
+        '
+        Me.TextBox15.Location = New System.Drawing.Point(651, 42)
+        Me.TextBox15.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox15.Name = "TextBox15"
+        Me.TextBox15.TabIndex = 5
+        '
+        'Label35
+        '
+        Me.Label35.Location = New System.Drawing.Point(6, 71)
+        Me.Label35.Size = New System.Drawing.Size(260, 13)
+        Me.Label35.AutoSize = True
+        Me.Label35.Name = "Label35"
+        Me.Label35.TabIndex = 8
+        Me.Label35.Text = ""
+        '
+        'Button6
+        '
+        Me.Button6.Location = New System.Drawing.Point(6, 6)
+        Me.Button6.Size = New System.Drawing.Size(100, 30)
+        Me.Button6.Name = "Button6"
+        Me.Button6.TabIndex = 0
+        Me.Button6.Text = "..."
+        '
         'Button11
         '
-        Me.Button11.Location = New System.Drawing.Point(6, 6)
+        Me.Button11.Location = New System.Drawing.Point(112, 6)
         Me.Button11.Size = New System.Drawing.Size(100, 30)
         Me.Button11.Name = "Button11"
-        Me.Button11.TabIndex = 0
+        Me.Button11.TabIndex = 1
         Me.Button11.Text = "Yeni Belge"
         '
         'Button13
         '
-        Me.Button13.Location = New System.Drawing.Point(112, 6)
+        Me.Button13.Location = New System.Drawing.Point(218, 6)
         Me.Button13.Size = New System.Drawing.Size(100, 30)
         Me.Button13.Name = "Button13"
-        Me.Button13.TabIndex = 1
+        Me.Button13.TabIndex = 2
         Me.Button13.Text = "Kalem Sil"
         '
         'GroupBox1
@@ -188,10 +273,10 @@ Partial Class FATURA_ALISB
         Me.GroupBox1.Controls.Add(Me.Label48)
         Me.GroupBox1.Controls.Add(Me.Label8)
         Me.GroupBox1.Controls.Add(Me.CheckBox3)
-        Me.GroupBox1.Location = New System.Drawing.Point(6, 42)
+        Me.GroupBox1.Location = New System.Drawing.Point(6, 96)
         Me.GroupBox1.Size = New System.Drawing.Size(822, 166)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.TabIndex = 2
+        Me.GroupBox1.TabIndex = 9
         Me.GroupBox1.Text = ""
         '
         'Button8
@@ -379,10 +464,10 @@ Partial Class FATURA_ALISB
         Me.GroupBox5.Controls.Add(Me.Label52)
         Me.GroupBox5.Controls.Add(Me.TextBox24)
         Me.GroupBox5.Controls.Add(Me.Button4)
-        Me.GroupBox5.Location = New System.Drawing.Point(6, 214)
+        Me.GroupBox5.Location = New System.Drawing.Point(6, 268)
         Me.GroupBox5.Size = New System.Drawing.Size(822, 191)
         Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.TabIndex = 3
+        Me.GroupBox5.TabIndex = 10
         Me.GroupBox5.Text = ""
         '
         'TextBox23
@@ -574,7 +659,6 @@ Partial Class FATURA_ALISB
         'ContextMenu1
         '
         Me.ContextMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem1, Me.MenuItem18, Me.MenuItem2, Me.MenuItem3, Me.MenuItem4, Me.MenuItem5})
-        Me.ContextMenu1.Text = "Contextmenu1"
         '
         'MenuItem1
         '
@@ -608,32 +692,32 @@ Partial Class FATURA_ALISB
         '
         'Panel2
         '
-        Me.Panel2.Location = New System.Drawing.Point(6, 411)
+        Me.Panel2.Location = New System.Drawing.Point(6, 465)
         Me.Panel2.Size = New System.Drawing.Size(282, 6)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.TabIndex = 4
+        Me.Panel2.TabIndex = 11
         '
         'Panel3
         '
-        Me.Panel3.Location = New System.Drawing.Point(294, 411)
+        Me.Panel3.Location = New System.Drawing.Point(294, 465)
         Me.Panel3.Size = New System.Drawing.Size(282, 6)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.TabIndex = 5
+        Me.Panel3.TabIndex = 12
         '
         'Panel4
         '
-        Me.Panel4.Location = New System.Drawing.Point(582, 411)
+        Me.Panel4.Location = New System.Drawing.Point(582, 465)
         Me.Panel4.Size = New System.Drawing.Size(282, 6)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.TabIndex = 6
+        Me.Panel4.TabIndex = 13
         '
         'Panel5
         '
         Me.Panel5.Controls.Add(Me.CB_Puan)
-        Me.Panel5.Location = New System.Drawing.Point(6, 423)
+        Me.Panel5.Location = New System.Drawing.Point(6, 477)
         Me.Panel5.Size = New System.Drawing.Size(282, 41)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.TabIndex = 7
+        Me.Panel5.TabIndex = 14
         '
         'CB_Puan
         '
@@ -650,10 +734,32 @@ Partial Class FATURA_ALISB
         Me.GroupBox3.Controls.Add(Me.Label39)
         Me.GroupBox3.Controls.Add(Me.TextBox18)
         Me.GroupBox3.Controls.Add(Me.Label38)
-        Me.GroupBox3.Location = New System.Drawing.Point(294, 423)
-        Me.GroupBox3.Size = New System.Drawing.Size(282, 141)
+        Me.GroupBox3.Controls.Add(Me.TextBox5)
+        Me.GroupBox3.Controls.Add(Me.TextBox7)
+        Me.GroupBox3.Controls.Add(Me.TextBox8)
+        Me.GroupBox3.Controls.Add(Me.TextBox9)
+        Me.GroupBox3.Controls.Add(Me.KKON)
+        Me.GroupBox3.Controls.Add(Me.Button10)
+        Me.GroupBox3.Controls.Add(Me.K_ID)
+        Me.GroupBox3.Controls.Add(Me.TextBox12)
+        Me.GroupBox3.Controls.Add(Me.Label21)
+        Me.GroupBox3.Controls.Add(Me.TextBox13)
+        Me.GroupBox3.Controls.Add(Me.BFis_Kaydet)
+        Me.GroupBox3.Controls.Add(Me.TextBox19)
+        Me.GroupBox3.Controls.Add(Me.FTUR)
+        Me.GroupBox3.Controls.Add(Me.Label5)
+        Me.GroupBox3.Controls.Add(Me.TextBox20)
+        Me.GroupBox3.Controls.Add(Me.Button7)
+        Me.GroupBox3.Controls.Add(Me.Label12)
+        Me.GroupBox3.Controls.Add(Me.Label17)
+        Me.GroupBox3.Controls.Add(Me.Label24)
+        Me.GroupBox3.Controls.Add(Me.TextBox10)
+        Me.GroupBox3.Controls.Add(Me.Label34)
+        Me.GroupBox3.Controls.Add(Me.Label27)
+        Me.GroupBox3.Location = New System.Drawing.Point(6, 524)
+        Me.GroupBox3.Size = New System.Drawing.Size(822, 216)
         Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.TabIndex = 8
+        Me.GroupBox3.TabIndex = 15
         Me.GroupBox3.Text = ""
         '
         'Button16
@@ -669,32 +775,207 @@ Partial Class FATURA_ALISB
         Me.TextBox21.Location = New System.Drawing.Point(111, 56)
         Me.TextBox21.Size = New System.Drawing.Size(155, 21)
         Me.TextBox21.Name = "TextBox21"
-        Me.TextBox21.TabIndex = 1
+        Me.TextBox21.TabIndex = 4
         '
         'Label39
         '
-        Me.Label39.Location = New System.Drawing.Point(6, 85)
+        Me.Label39.Location = New System.Drawing.Point(276, 60)
         Me.Label39.Size = New System.Drawing.Size(102, 13)
         Me.Label39.AutoSize = True
         Me.Label39.Name = "Label39"
-        Me.Label39.TabIndex = 3
+        Me.Label39.TabIndex = 7
         Me.Label39.Text = ""
         '
         'TextBox18
         '
-        Me.TextBox18.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox18.Location = New System.Drawing.Point(381, 56)
         Me.TextBox18.Size = New System.Drawing.Size(155, 21)
         Me.TextBox18.Name = "TextBox18"
-        Me.TextBox18.TabIndex = 2
+        Me.TextBox18.TabIndex = 5
         '
         'Label38
         '
-        Me.Label38.Location = New System.Drawing.Point(6, 110)
-        Me.Label38.Size = New System.Drawing.Size(260, 13)
+        Me.Label38.Location = New System.Drawing.Point(546, 60)
+        Me.Label38.Size = New System.Drawing.Size(102, 13)
         Me.Label38.AutoSize = True
         Me.Label38.Name = "Label38"
-        Me.Label38.TabIndex = 4
+        Me.Label38.TabIndex = 8
         Me.Label38.Text = ""
+        '
+        'TextBox5
+        '
+        Me.TextBox5.Location = New System.Drawing.Point(651, 56)
+        Me.TextBox5.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.TabIndex = 6
+        '
+        'TextBox7
+        '
+        Me.TextBox7.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox7.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox7.Name = "TextBox7"
+        Me.TextBox7.TabIndex = 9
+        '
+        'TextBox8
+        '
+        Me.TextBox8.Location = New System.Drawing.Point(381, 81)
+        Me.TextBox8.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox8.Name = "TextBox8"
+        Me.TextBox8.TabIndex = 10
+        '
+        'TextBox9
+        '
+        Me.TextBox9.Location = New System.Drawing.Point(651, 81)
+        Me.TextBox9.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox9.Name = "TextBox9"
+        Me.TextBox9.TabIndex = 11
+        '
+        'KKON
+        '
+        Me.KKON.Location = New System.Drawing.Point(6, 110)
+        Me.KKON.Size = New System.Drawing.Size(260, 13)
+        Me.KKON.AutoSize = True
+        Me.KKON.Name = "KKON"
+        Me.KKON.TabIndex = 14
+        Me.KKON.Text = "Kkon"
+        '
+        'Button10
+        '
+        Me.Button10.Location = New System.Drawing.Point(112, 20)
+        Me.Button10.Size = New System.Drawing.Size(100, 30)
+        Me.Button10.Name = "Button10"
+        Me.Button10.TabIndex = 1
+        Me.Button10.Text = "Gizle"
+        '
+        'K_ID
+        '
+        Me.K_ID.Location = New System.Drawing.Point(276, 110)
+        Me.K_ID.Size = New System.Drawing.Size(102, 13)
+        Me.K_ID.AutoSize = True
+        Me.K_ID.Name = "K_ID"
+        Me.K_ID.TabIndex = 15
+        Me.K_ID.Text = "K Id"
+        '
+        'TextBox12
+        '
+        Me.TextBox12.Location = New System.Drawing.Point(381, 106)
+        Me.TextBox12.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox12.Name = "TextBox12"
+        Me.TextBox12.TabIndex = 12
+        '
+        'Label21
+        '
+        Me.Label21.Location = New System.Drawing.Point(546, 110)
+        Me.Label21.Size = New System.Drawing.Size(102, 13)
+        Me.Label21.AutoSize = True
+        Me.Label21.Name = "Label21"
+        Me.Label21.TabIndex = 16
+        Me.Label21.Text = ""
+        '
+        'TextBox13
+        '
+        Me.TextBox13.Location = New System.Drawing.Point(651, 106)
+        Me.TextBox13.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox13.Name = "TextBox13"
+        Me.TextBox13.TabIndex = 13
+        '
+        'BFis_Kaydet
+        '
+        Me.BFis_Kaydet.Location = New System.Drawing.Point(218, 20)
+        Me.BFis_Kaydet.Size = New System.Drawing.Size(100, 30)
+        Me.BFis_Kaydet.Name = "BFis_Kaydet"
+        Me.BFis_Kaydet.TabIndex = 2
+        Me.BFis_Kaydet.Text = "Bfis Kaydet"
+        '
+        'TextBox19
+        '
+        Me.TextBox19.Location = New System.Drawing.Point(111, 131)
+        Me.TextBox19.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox19.Name = "TextBox19"
+        Me.TextBox19.TabIndex = 17
+        '
+        'FTUR
+        '
+        Me.FTUR.Location = New System.Drawing.Point(276, 135)
+        Me.FTUR.Size = New System.Drawing.Size(260, 13)
+        Me.FTUR.AutoSize = True
+        Me.FTUR.Name = "FTUR"
+        Me.FTUR.TabIndex = 19
+        Me.FTUR.Text = "Ftur"
+        '
+        'Label5
+        '
+        Me.Label5.Location = New System.Drawing.Point(546, 135)
+        Me.Label5.Size = New System.Drawing.Size(102, 13)
+        Me.Label5.AutoSize = True
+        Me.Label5.Name = "Label5"
+        Me.Label5.TabIndex = 20
+        Me.Label5.Text = ""
+        '
+        'TextBox20
+        '
+        Me.TextBox20.Location = New System.Drawing.Point(651, 131)
+        Me.TextBox20.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox20.Name = "TextBox20"
+        Me.TextBox20.TabIndex = 18
+        '
+        'Button7
+        '
+        Me.Button7.Location = New System.Drawing.Point(324, 20)
+        Me.Button7.Size = New System.Drawing.Size(100, 30)
+        Me.Button7.Name = "Button7"
+        Me.Button7.TabIndex = 3
+        Me.Button7.Text = "..."
+        '
+        'Label12
+        '
+        Me.Label12.Location = New System.Drawing.Point(6, 160)
+        Me.Label12.Size = New System.Drawing.Size(260, 13)
+        Me.Label12.AutoSize = True
+        Me.Label12.Name = "Label12"
+        Me.Label12.TabIndex = 22
+        Me.Label12.Text = ""
+        '
+        'Label17
+        '
+        Me.Label17.Location = New System.Drawing.Point(276, 160)
+        Me.Label17.Size = New System.Drawing.Size(260, 13)
+        Me.Label17.AutoSize = True
+        Me.Label17.Name = "Label17"
+        Me.Label17.TabIndex = 23
+        Me.Label17.Text = ""
+        '
+        'Label24
+        '
+        Me.Label24.Location = New System.Drawing.Point(546, 160)
+        Me.Label24.Size = New System.Drawing.Size(102, 13)
+        Me.Label24.AutoSize = True
+        Me.Label24.Name = "Label24"
+        Me.Label24.TabIndex = 24
+        Me.Label24.Text = ""
+        '
+        'TextBox10
+        '
+        Me.TextBox10.Location = New System.Drawing.Point(651, 156)
+        Me.TextBox10.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox10.Name = "TextBox10"
+        Me.TextBox10.TabIndex = 21
+        '
+        'Label34
+        '
+        Me.Label34.Location = New System.Drawing.Point(6, 185)
+        Me.Label34.Size = New System.Drawing.Size(102, 13)
+        Me.Label34.AutoSize = True
+        Me.Label34.Name = "Label34"
+        Me.Label34.TabIndex = 26
+        Me.Label34.Text = ""
+        '
+        'Label27
+        '
+        Me.Label27.Location = New System.Drawing.Point(111, 181)
+        Me.Label27.Size = New System.Drawing.Size(155, 21)
+        Me.Label27.Name = "Label27"
+        Me.Label27.TabIndex = 25
         '
         'FATURA_ALISB
         '
@@ -711,6 +992,13 @@ Partial Class FATURA_ALISB
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Button13)
         Me.Controls.Add(Me.Button11)
+        Me.Controls.Add(Me.Button6)
+        Me.Controls.Add(Me.Label35)
+        Me.Controls.Add(Me.TextBox15)
+        Me.Controls.Add(Me.Label36)
+        Me.Controls.Add(Me.TextBox16)
+        Me.Controls.Add(Me.Label37)
+        Me.Controls.Add(Me.TextBox17)
         Me.Name = "FATURA_ALISB"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Hızlı Alış Faturası"

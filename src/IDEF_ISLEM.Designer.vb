@@ -127,9 +127,13 @@ Partial Class IDEF_ISLEM
         Me.ComboBox2 = New System.Windows.Forms.ComboBox()
         Me.ComboBox5 = New System.Windows.Forms.ComboBox()
         Me.TextBox16 = New System.Windows.Forms.TextBox()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.TabPage2 = New System.Windows.Forms.TabPage()
         Me.TabControl1.SuspendLayout()
         Me.GroupBox2.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        Me.TabPage2.SuspendLayout()
         Me.SuspendLayout()
         '
         'V_SQL
@@ -188,6 +192,8 @@ Partial Class IDEF_ISLEM
         '
         'TabControl1
         '
+        Me.TabControl1.Controls.Add(Me.TabPage1)
+        Me.TabControl1.Controls.Add(Me.TabPage2)
         Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.TabControl1.Location = New System.Drawing.Point(6, 171)
         Me.TabControl1.Size = New System.Drawing.Size(988, 463)
@@ -212,9 +218,11 @@ Partial Class IDEF_ISLEM
         '
         'DG1
         '
+        Me.DG1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DG1.Location = New System.Drawing.Point(0, 0)
+        Me.DG1.Size = New System.Drawing.Size(980, 437)
         Me.DG1.Name = "DG1"
         Me.DG1.TabIndex = 0
-        Me.DG1.Text = "Dg1"
         '
         'Button4
         '
@@ -386,169 +394,271 @@ Partial Class IDEF_ISLEM
         '
         'GroupBox2
         '
+        Me.GroupBox2.Controls.Add(Me.KKON)
+        Me.GroupBox2.Controls.Add(Me.Button10)
+        Me.GroupBox2.Controls.Add(Me.K_ID)
+        Me.GroupBox2.Controls.Add(Me.Button11)
+        Me.GroupBox2.Controls.Add(Me.Label10)
+        Me.GroupBox2.Controls.Add(Me.Label18)
+        Me.GroupBox2.Controls.Add(Me.Button12)
+        Me.GroupBox2.Controls.Add(Me.Button13)
+        Me.GroupBox2.Controls.Add(Me.CheckBox1)
+        Me.GroupBox2.Controls.Add(Me.LinkLabel1)
+        Me.GroupBox2.Controls.Add(Me.ComboBox4)
+        Me.GroupBox2.Controls.Add(Me.Label9)
+        Me.GroupBox2.Controls.Add(Me.Button14)
+        Me.GroupBox2.Location = New System.Drawing.Point(6, 6)
+        Me.GroupBox2.Size = New System.Drawing.Size(552, 166)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.TabIndex = 0
         Me.GroupBox2.Text = ""
         '
         'KKON
         '
+        Me.KKON.Location = New System.Drawing.Point(6, 60)
+        Me.KKON.Size = New System.Drawing.Size(260, 13)
         Me.KKON.AutoSize = True
         Me.KKON.Name = "KKON"
-        Me.KKON.TabIndex = 0
+        Me.KKON.TabIndex = 5
         Me.KKON.Text = "Kkon"
         '
         'Button10
         '
+        Me.Button10.Location = New System.Drawing.Point(6, 20)
+        Me.Button10.Size = New System.Drawing.Size(100, 30)
         Me.Button10.Name = "Button10"
         Me.Button10.TabIndex = 0
         Me.Button10.Text = "Hesapla"
         '
         'K_ID
         '
+        Me.K_ID.Location = New System.Drawing.Point(276, 60)
+        Me.K_ID.Size = New System.Drawing.Size(260, 13)
         Me.K_ID.AutoSize = True
         Me.K_ID.Name = "K_ID"
-        Me.K_ID.TabIndex = 0
+        Me.K_ID.TabIndex = 6
         Me.K_ID.Text = "K Id"
         '
         'Button11
         '
+        Me.Button11.Location = New System.Drawing.Point(112, 20)
+        Me.Button11.Size = New System.Drawing.Size(100, 30)
         Me.Button11.Name = "Button11"
-        Me.Button11.TabIndex = 0
+        Me.Button11.TabIndex = 1
         Me.Button11.Text = "..."
         '
         'Label10
         '
+        Me.Label10.Location = New System.Drawing.Point(6, 85)
+        Me.Label10.Size = New System.Drawing.Size(260, 13)
         Me.Label10.AutoSize = True
         Me.Label10.Name = "Label10"
-        Me.Label10.TabIndex = 0
+        Me.Label10.TabIndex = 7
         Me.Label10.Text = ""
         '
         'Label18
         '
+        Me.Label18.Location = New System.Drawing.Point(276, 85)
+        Me.Label18.Size = New System.Drawing.Size(260, 13)
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
-        Me.Label18.TabIndex = 0
+        Me.Label18.TabIndex = 8
         Me.Label18.Text = ""
         '
         'Button12
         '
+        Me.Button12.Location = New System.Drawing.Point(218, 20)
+        Me.Button12.Size = New System.Drawing.Size(100, 30)
         Me.Button12.Name = "Button12"
-        Me.Button12.TabIndex = 0
+        Me.Button12.TabIndex = 2
         Me.Button12.Text = "..."
         '
         'Button13
         '
+        Me.Button13.Location = New System.Drawing.Point(324, 20)
+        Me.Button13.Size = New System.Drawing.Size(100, 30)
         Me.Button13.Name = "Button13"
-        Me.Button13.TabIndex = 0
+        Me.Button13.TabIndex = 3
         Me.Button13.Text = "Button2 Click"
         '
         'CheckBox1
         '
+        Me.CheckBox1.Location = New System.Drawing.Point(6, 106)
+        Me.CheckBox1.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.TabIndex = 0
+        Me.CheckBox1.TabIndex = 9
         Me.CheckBox1.Text = ""
         '
         'LinkLabel1
         '
+        Me.LinkLabel1.Location = New System.Drawing.Point(276, 110)
+        Me.LinkLabel1.Size = New System.Drawing.Size(102, 13)
         Me.LinkLabel1.Name = "LinkLabel1"
-        Me.LinkLabel1.TabIndex = 0
+        Me.LinkLabel1.TabIndex = 11
         Me.LinkLabel1.Text = ""
         '
         'ComboBox4
         '
+        Me.ComboBox4.Location = New System.Drawing.Point(381, 106)
+        Me.ComboBox4.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox4.Name = "ComboBox4"
-        Me.ComboBox4.TabIndex = 0
+        Me.ComboBox4.TabIndex = 10
         '
         'Label9
         '
+        Me.Label9.Location = New System.Drawing.Point(6, 135)
+        Me.Label9.Size = New System.Drawing.Size(260, 13)
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
-        Me.Label9.TabIndex = 0
+        Me.Label9.TabIndex = 12
         Me.Label9.Text = ""
         '
         'Button14
         '
+        Me.Button14.Location = New System.Drawing.Point(430, 20)
+        Me.Button14.Size = New System.Drawing.Size(100, 30)
         Me.Button14.Name = "Button14"
-        Me.Button14.TabIndex = 0
+        Me.Button14.TabIndex = 4
         Me.Button14.Text = "..."
         '
         'GroupBox1
         '
+        Me.GroupBox1.Controls.Add(Me.FTUR)
+        Me.GroupBox1.Controls.Add(Me.ComboBox1)
+        Me.GroupBox1.Controls.Add(Me.Button15)
+        Me.GroupBox1.Controls.Add(Me.PictureBox1)
+        Me.GroupBox1.Controls.Add(Me.Label19)
+        Me.GroupBox1.Controls.Add(Me.Label20)
+        Me.GroupBox1.Controls.Add(Me.TextBox12)
+        Me.GroupBox1.Controls.Add(Me.TextBox13)
+        Me.GroupBox1.Controls.Add(Me.TextBox14)
+        Me.GroupBox1.Controls.Add(Me.TextBox15)
+        Me.GroupBox1.Controls.Add(Me.ComboBox2)
+        Me.GroupBox1.Controls.Add(Me.ComboBox5)
+        Me.GroupBox1.Controls.Add(Me.TextBox16)
+        Me.GroupBox1.Location = New System.Drawing.Point(6, 178)
+        Me.GroupBox1.Size = New System.Drawing.Size(552, 297)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.TabIndex = 0
+        Me.GroupBox1.TabIndex = 1
         Me.GroupBox1.Text = ""
         '
         'FTUR
         '
+        Me.FTUR.Location = New System.Drawing.Point(6, 60)
+        Me.FTUR.Size = New System.Drawing.Size(102, 13)
         Me.FTUR.AutoSize = True
         Me.FTUR.Name = "FTUR"
-        Me.FTUR.TabIndex = 0
+        Me.FTUR.TabIndex = 2
         Me.FTUR.Text = "Ftur"
         '
         'ComboBox1
         '
+        Me.ComboBox1.Location = New System.Drawing.Point(111, 56)
+        Me.ComboBox1.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox1.Name = "ComboBox1"
-        Me.ComboBox1.TabIndex = 0
+        Me.ComboBox1.TabIndex = 1
         '
         'Button15
         '
+        Me.Button15.Location = New System.Drawing.Point(6, 20)
+        Me.Button15.Size = New System.Drawing.Size(100, 30)
         Me.Button15.Name = "Button15"
         Me.Button15.TabIndex = 0
         Me.Button15.Text = "..."
         '
         'PictureBox1
         '
+        Me.PictureBox1.Location = New System.Drawing.Point(6, 185)
+        Me.PictureBox1.Size = New System.Drawing.Size(120, 100)
         Me.PictureBox1.Name = "PictureBox1"
-        Me.PictureBox1.TabIndex = 0
+        Me.PictureBox1.TabIndex = 12
         '
         'Label19
         '
+        Me.Label19.Location = New System.Drawing.Point(276, 60)
+        Me.Label19.Size = New System.Drawing.Size(260, 13)
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
-        Me.Label19.TabIndex = 0
+        Me.Label19.TabIndex = 3
         Me.Label19.Text = ""
         '
         'Label20
         '
+        Me.Label20.Location = New System.Drawing.Point(6, 85)
+        Me.Label20.Size = New System.Drawing.Size(102, 13)
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
-        Me.Label20.TabIndex = 0
+        Me.Label20.TabIndex = 6
         Me.Label20.Text = ""
         '
         'TextBox12
         '
+        Me.TextBox12.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox12.Size = New System.Drawing.Size(155, 21)
         Me.TextBox12.Name = "TextBox12"
-        Me.TextBox12.TabIndex = 0
+        Me.TextBox12.TabIndex = 4
         '
         'TextBox13
         '
+        Me.TextBox13.Location = New System.Drawing.Point(381, 81)
+        Me.TextBox13.Size = New System.Drawing.Size(155, 21)
         Me.TextBox13.Name = "TextBox13"
-        Me.TextBox13.TabIndex = 0
+        Me.TextBox13.TabIndex = 5
         '
         'TextBox14
         '
+        Me.TextBox14.Location = New System.Drawing.Point(111, 106)
+        Me.TextBox14.Size = New System.Drawing.Size(155, 21)
         Me.TextBox14.Name = "TextBox14"
-        Me.TextBox14.TabIndex = 0
+        Me.TextBox14.TabIndex = 7
         '
         'TextBox15
         '
+        Me.TextBox15.Location = New System.Drawing.Point(381, 106)
+        Me.TextBox15.Size = New System.Drawing.Size(155, 21)
         Me.TextBox15.Name = "TextBox15"
-        Me.TextBox15.TabIndex = 0
+        Me.TextBox15.TabIndex = 8
         '
         'ComboBox2
         '
+        Me.ComboBox2.Location = New System.Drawing.Point(111, 131)
+        Me.ComboBox2.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox2.Name = "ComboBox2"
-        Me.ComboBox2.TabIndex = 0
+        Me.ComboBox2.TabIndex = 9
         '
         'ComboBox5
         '
+        Me.ComboBox5.Location = New System.Drawing.Point(381, 131)
+        Me.ComboBox5.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox5.Name = "ComboBox5"
-        Me.ComboBox5.TabIndex = 0
+        Me.ComboBox5.TabIndex = 10
         '
         'TextBox16
         '
+        Me.TextBox16.Location = New System.Drawing.Point(111, 156)
+        Me.TextBox16.Size = New System.Drawing.Size(155, 21)
         Me.TextBox16.Name = "TextBox16"
-        Me.TextBox16.TabIndex = 0
+        Me.TextBox16.TabIndex = 11
+        '
+        'TabPage1
+        '
+        Me.TabPage1.Controls.Add(Me.DG1)
+        Me.TabPage1.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage1.Size = New System.Drawing.Size(980, 437)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Text = "Liste"
+        Me.TabPage1.UseVisualStyleBackColor = True
+        '
+        'TabPage2
+        '
+        Me.TabPage2.Controls.Add(Me.GroupBox2)
+        Me.TabPage2.Controls.Add(Me.GroupBox1)
+        Me.TabPage2.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage2.Size = New System.Drawing.Size(980, 437)
+        Me.TabPage2.AutoScroll = True
+        Me.TabPage2.Name = "TabPage2"
+        Me.TabPage2.Text = "Fiş"
+        Me.TabPage2.UseVisualStyleBackColor = True
         '
         'IDEF_ISLEM
         '
@@ -593,8 +703,12 @@ Partial Class IDEF_ISLEM
         Me.TabControl1.ResumeLayout(False)
         Me.GroupBox2.ResumeLayout(False)
         Me.GroupBox1.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage2.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
 End Class

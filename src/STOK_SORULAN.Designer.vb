@@ -162,7 +162,6 @@ Partial Class STOK_SORULAN
         '
         'ContextMenu1
         '
-        Me.ContextMenu1.Text = "Contextmenu1"
         '
         'Button2
         '
@@ -480,7 +479,6 @@ Partial Class STOK_SORULAN
         'ContextMenu2
         '
         Me.ContextMenu2.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.SU_MenuItem7, Me.SU_MenuItem8, Me.SU_MenuItem9, Me.MenuItem1, Me.MenuItem2, Me.MenuItem3, Me.MenuItem4, Me.MenuItem5})
-        Me.ContextMenu2.Text = "Contextmenu2"
         '
         'SU_MenuItem7
         '

@@ -87,9 +87,21 @@ Partial Class TAKSIT_ODE
         Me.SimpleButton4 = New DevExpress.XtraEditors.SimpleButton()
         Me.SplitContainer2 = New System.Windows.Forms.SplitContainer()
         Me.XGrid3 = New eyaz.XGrid()
+        Me.CB_IS_SUBE = New System.Windows.Forms.ComboBox()
+        Me.Label30 = New System.Windows.Forms.Label()
         Me.XGrid4 = New eyaz.XGrid()
         Me.SimpleButton5 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Label41 = New System.Windows.Forms.Label()
+        Me.Label40 = New System.Windows.Forms.Label()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Label22 = New System.Windows.Forms.Label()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
         Me.SimpleButton6 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Label16 = New System.Windows.Forms.TextBox()
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.TextBox6 = New System.Windows.Forms.TextBox()
         Me.TextBox11 = New System.Windows.Forms.TextBox()
@@ -254,15 +266,27 @@ Partial Class TAKSIT_ODE
         Me.GroupBox5.Controls.Add(Me.Label39)
         Me.GroupBox5.Controls.Add(Me.Button10)
         Me.GroupBox5.Controls.Add(Me.SimpleButton4)
+        Me.GroupBox5.Controls.Add(Me.CB_IS_SUBE)
+        Me.GroupBox5.Controls.Add(Me.Label30)
         Me.GroupBox5.Controls.Add(Me.SimpleButton5)
+        Me.GroupBox5.Controls.Add(Me.Label41)
+        Me.GroupBox5.Controls.Add(Me.Label40)
+        Me.GroupBox5.Controls.Add(Me.Label17)
+        Me.GroupBox5.Controls.Add(Me.Label8)
+        Me.GroupBox5.Controls.Add(Me.Label7)
+        Me.GroupBox5.Controls.Add(Me.Label22)
+        Me.GroupBox5.Controls.Add(Me.Label21)
+        Me.GroupBox5.Controls.Add(Me.CheckBox1)
         Me.GroupBox5.Controls.Add(Me.SimpleButton6)
+        Me.GroupBox5.Controls.Add(Me.Label16)
+        Me.GroupBox5.Controls.Add(Me.ComboBox1)
         Me.GroupBox5.Controls.Add(Me.Label5)
         Me.GroupBox5.Controls.Add(Me.TextBox6)
         Me.GroupBox5.Controls.Add(Me.TextBox11)
         Me.GroupBox5.Controls.Add(Me.DG1)
         Me.GroupBox5.Controls.Add(Me.TbTarih3)
         Me.GroupBox5.Location = New System.Drawing.Point(6, 218)
-        Me.GroupBox5.Size = New System.Drawing.Size(822, 352)
+        Me.GroupBox5.Size = New System.Drawing.Size(822, 452)
         Me.GroupBox5.Name = "GroupBox5"
         Me.GroupBox5.TabIndex = 12
         Me.GroupBox5.Text = ""
@@ -357,7 +381,7 @@ Partial Class TAKSIT_ODE
         Me.SplitContainer1.Panel1.Controls.Add(Me.XGrid1)
         Me.SplitContainer1.Panel2.Controls.Add(Me.SplitContainer2)
         Me.SplitContainer1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SplitContainer1.Location = New System.Drawing.Point(6, 576)
+        Me.SplitContainer1.Location = New System.Drawing.Point(6, 676)
         Me.SplitContainer1.Size = New System.Drawing.Size(988, 180)
         Me.SplitContainer1.Orientation = System.Windows.Forms.Orientation.Horizontal
         Me.SplitContainer1.SplitterDistance = 220
@@ -385,7 +409,7 @@ Partial Class TAKSIT_ODE
         'Label39
         '
         Me.Label39.Location = New System.Drawing.Point(276, 110)
-        Me.Label39.Size = New System.Drawing.Size(260, 13)
+        Me.Label39.Size = New System.Drawing.Size(102, 13)
         Me.Label39.AutoSize = True
         Me.Label39.Name = "Label39"
         Me.Label39.TabIndex = 16
@@ -428,6 +452,22 @@ Partial Class TAKSIT_ODE
         Me.XGrid3.Name = "XGrid3"
         Me.XGrid3.TabIndex = 0
         '
+        'CB_IS_SUBE
+        '
+        Me.CB_IS_SUBE.Location = New System.Drawing.Point(381, 106)
+        Me.CB_IS_SUBE.Size = New System.Drawing.Size(155, 21)
+        Me.CB_IS_SUBE.Name = "CB_IS_SUBE"
+        Me.CB_IS_SUBE.TabIndex = 14
+        '
+        'Label30
+        '
+        Me.Label30.Location = New System.Drawing.Point(546, 110)
+        Me.Label30.Size = New System.Drawing.Size(260, 13)
+        Me.Label30.AutoSize = True
+        Me.Label30.Name = "Label30"
+        Me.Label30.TabIndex = 17
+        Me.Label30.Text = ""
+        '
         'XGrid4
         '
         Me.XGrid4.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -445,6 +485,77 @@ Partial Class TAKSIT_ODE
         Me.SimpleButton5.TabIndex = 4
         Me.SimpleButton5.Text = "..."
         '
+        'Label41
+        '
+        Me.Label41.Location = New System.Drawing.Point(6, 135)
+        Me.Label41.Size = New System.Drawing.Size(260, 13)
+        Me.Label41.AutoSize = True
+        Me.Label41.Name = "Label41"
+        Me.Label41.TabIndex = 18
+        Me.Label41.Text = ""
+        '
+        'Label40
+        '
+        Me.Label40.Location = New System.Drawing.Point(276, 135)
+        Me.Label40.Size = New System.Drawing.Size(260, 13)
+        Me.Label40.AutoSize = True
+        Me.Label40.Name = "Label40"
+        Me.Label40.TabIndex = 19
+        Me.Label40.Text = ""
+        '
+        'Label17
+        '
+        Me.Label17.Location = New System.Drawing.Point(546, 135)
+        Me.Label17.Size = New System.Drawing.Size(260, 13)
+        Me.Label17.AutoSize = True
+        Me.Label17.Name = "Label17"
+        Me.Label17.TabIndex = 20
+        Me.Label17.Text = ""
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(6, 160)
+        Me.Label8.Size = New System.Drawing.Size(260, 13)
+        Me.Label8.AutoSize = True
+        Me.Label8.Name = "Label8"
+        Me.Label8.TabIndex = 21
+        Me.Label8.Text = ""
+        '
+        'Label7
+        '
+        Me.Label7.Location = New System.Drawing.Point(276, 160)
+        Me.Label7.Size = New System.Drawing.Size(260, 13)
+        Me.Label7.AutoSize = True
+        Me.Label7.Name = "Label7"
+        Me.Label7.TabIndex = 22
+        Me.Label7.Text = ""
+        '
+        'Label22
+        '
+        Me.Label22.Location = New System.Drawing.Point(546, 160)
+        Me.Label22.Size = New System.Drawing.Size(260, 13)
+        Me.Label22.AutoSize = True
+        Me.Label22.Name = "Label22"
+        Me.Label22.TabIndex = 23
+        Me.Label22.Text = ""
+        '
+        'Label21
+        '
+        Me.Label21.Location = New System.Drawing.Point(6, 185)
+        Me.Label21.Size = New System.Drawing.Size(260, 13)
+        Me.Label21.AutoSize = True
+        Me.Label21.Name = "Label21"
+        Me.Label21.TabIndex = 26
+        Me.Label21.Text = ""
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.Location = New System.Drawing.Point(276, 181)
+        Me.CheckBox1.Size = New System.Drawing.Size(260, 21)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.TabIndex = 24
+        Me.CheckBox1.Text = ""
+        '
         'SimpleButton6
         '
         Me.SimpleButton6.Location = New System.Drawing.Point(536, 20)
@@ -453,37 +564,50 @@ Partial Class TAKSIT_ODE
         Me.SimpleButton6.TabIndex = 5
         Me.SimpleButton6.Text = "..."
         '
+        'Label16
+        '
+        Me.Label16.Location = New System.Drawing.Point(651, 181)
+        Me.Label16.Size = New System.Drawing.Size(155, 21)
+        Me.Label16.Name = "Label16"
+        Me.Label16.TabIndex = 25
+        '
+        'ComboBox1
+        '
+        Me.ComboBox1.Location = New System.Drawing.Point(111, 206)
+        Me.ComboBox1.Size = New System.Drawing.Size(155, 21)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.TabIndex = 27
+        '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(546, 110)
+        Me.Label5.Location = New System.Drawing.Point(276, 210)
         Me.Label5.Size = New System.Drawing.Size(102, 13)
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
-        Me.Label5.TabIndex = 17
+        Me.Label5.TabIndex = 30
         Me.Label5.Text = ""
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(651, 106)
+        Me.TextBox6.Location = New System.Drawing.Point(381, 206)
         Me.TextBox6.Size = New System.Drawing.Size(155, 21)
         Me.TextBox6.Name = "TextBox6"
-        Me.TextBox6.TabIndex = 14
+        Me.TextBox6.TabIndex = 28
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New System.Drawing.Point(111, 131)
+        Me.TextBox11.Location = New System.Drawing.Point(651, 206)
         Me.TextBox11.Size = New System.Drawing.Size(155, 21)
         Me.TextBox11.Name = "TextBox11"
-        Me.TextBox11.TabIndex = 18
+        Me.TextBox11.TabIndex = 29
         '
         'DG1
         '
         Me.DG1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DG1.Location = New System.Drawing.Point(6, 160)
+        Me.DG1.Location = New System.Drawing.Point(6, 260)
         Me.DG1.Size = New System.Drawing.Size(810, 180)
         Me.DG1.Name = "DG1"
-        Me.DG1.TabIndex = 20
-        Me.DG1.Text = "Dg1"
+        Me.DG1.TabIndex = 32
         '
         'XGrid1
         '
@@ -496,11 +620,11 @@ Partial Class TAKSIT_ODE
         '
         'TbTarih3
         '
-        Me.TbTarih3.Location = New System.Drawing.Point(381, 131)
+        Me.TbTarih3.Location = New System.Drawing.Point(111, 231)
         Me.TbTarih3.Size = New System.Drawing.Size(155, 21)
         Me.TbTarih3.BackColor = System.Drawing.Color.White
         Me.TbTarih3.Name = "TbTarih3"
-        Me.TbTarih3.TabIndex = 19
+        Me.TbTarih3.TabIndex = 31
         '
         'TAKSIT_ODE
         '

@@ -120,11 +120,18 @@ Partial Class rapor_sip
         Me.TbTarih2 = New eyaz.TbTarih()
         Me.TbTarih1 = New eyaz.TbTarih()
         Me.CBM_Depo = New eyaz.CbMs()
+        Me.Panel1 = New System.Windows.Forms.Panel()
         Me.CbMs1 = New eyaz.CbMs()
+        Me.Label22 = New System.Windows.Forms.Label()
         Me.TbTarih4 = New eyaz.TbTarih()
+        Me.Label21 = New System.Windows.Forms.Label()
         Me.TbTarih3 = New eyaz.TbTarih()
+        Me.Label20 = New System.Windows.Forms.Label()
+        Me.CheckBox6 = New System.Windows.Forms.CheckBox()
         Me.CbMs2 = New eyaz.CbMs()
+        Me.Label23 = New System.Windows.Forms.Label()
         Me.TbTarih5 = New eyaz.TbTarih()
+        Me.Label24 = New System.Windows.Forms.Label()
         Me.SimpleButton3 = New DevExpress.XtraEditors.SimpleButton()
         Me.ComboBox8 = New System.Windows.Forms.ComboBox()
         Me.Label28 = New System.Windows.Forms.Label()
@@ -133,6 +140,8 @@ Partial Class rapor_sip
         Me.TextBox5 = New System.Windows.Forms.TextBox()
         Me.Label27 = New System.Windows.Forms.Label()
         Me.ComboBox5 = New System.Windows.Forms.ComboBox()
+        Me.Label25 = New System.Windows.Forms.Label()
+        Me.Label29 = New System.Windows.Forms.Label()
         Me.SimpleButton4 = New DevExpress.XtraEditors.SimpleButton()
         Me.CB_Uretim = New System.Windows.Forms.ComboBox()
         Me.ContextMenu2 = New System.Windows.Forms.ContextMenu()
@@ -154,6 +163,7 @@ Partial Class rapor_sip
         Me.TabControl1.SuspendLayout()
         Me.TabPage1.SuspendLayout()
         Me.TabPage2.SuspendLayout()
+        Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '
         'Button5
@@ -384,11 +394,11 @@ Partial Class rapor_sip
         '
         Me.TabControl1.Controls.Add(Me.TabPage1)
         Me.TabControl1.Controls.Add(Me.TabPage2)
-        Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TabControl1.Location = New System.Drawing.Point(6, 243)
-        Me.TabControl1.Size = New System.Drawing.Size(988, 391)
+        Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TabControl1.Location = New System.Drawing.Point(6, 526)
+        Me.TabControl1.Size = New System.Drawing.Size(988, 180)
         Me.TabControl1.Name = "TabControl1"
-        Me.TabControl1.TabIndex = 26
+        Me.TabControl1.TabIndex = 27
         '
         'TabPage1
         '
@@ -396,37 +406,8 @@ Partial Class rapor_sip
         Me.TabPage1.Controls.Add(Me.TbTarih2)
         Me.TabPage1.Controls.Add(Me.TbTarih1)
         Me.TabPage1.Controls.Add(Me.CBM_Depo)
-        Me.TabPage1.Controls.Add(Me.CbMs1)
-        Me.TabPage1.Controls.Add(Me.TbTarih4)
-        Me.TabPage1.Controls.Add(Me.TbTarih3)
-        Me.TabPage1.Controls.Add(Me.CbMs2)
-        Me.TabPage1.Controls.Add(Me.TbTarih5)
-        Me.TabPage1.Controls.Add(Me.SimpleButton3)
-        Me.TabPage1.Controls.Add(Me.ComboBox8)
-        Me.TabPage1.Controls.Add(Me.Label28)
-        Me.TabPage1.Controls.Add(Me.SimpleButton2)
-        Me.TabPage1.Controls.Add(Me.Label26)
-        Me.TabPage1.Controls.Add(Me.TextBox5)
-        Me.TabPage1.Controls.Add(Me.Label27)
-        Me.TabPage1.Controls.Add(Me.ComboBox5)
-        Me.TabPage1.Controls.Add(Me.SimpleButton4)
-        Me.TabPage1.Controls.Add(Me.CB_Uretim)
-        Me.TabPage1.Controls.Add(Me.B_CIK)
-        Me.TabPage1.Controls.Add(Me.Button1)
-        Me.TabPage1.Controls.Add(Me.ComboBox2)
-        Me.TabPage1.Controls.Add(Me.ComboBox4)
-        Me.TabPage1.Controls.Add(Me.TextBox2)
-        Me.TabPage1.Controls.Add(Me.CheckBox1)
-        Me.TabPage1.Controls.Add(Me.ComboBox1)
-        Me.TabPage1.Controls.Add(Me.ComboBox3)
-        Me.TabPage1.Controls.Add(Me.ComboBox6)
-        Me.TabPage1.Controls.Add(Me.TextBox1)
-        Me.TabPage1.Controls.Add(Me.TextBox3)
-        Me.TabPage1.Controls.Add(Me.TextBox4)
-        Me.TabPage1.Controls.Add(Me.TextBox7)
-        Me.TabPage1.Controls.Add(Me.TextBox8)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage1.Size = New System.Drawing.Size(980, 365)
+        Me.TabPage1.Size = New System.Drawing.Size(980, 154)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Text = "Kriterler"
         Me.TabPage1.UseVisualStyleBackColor = True
@@ -435,7 +416,7 @@ Partial Class rapor_sip
         '
         Me.TabPage2.Controls.Add(Me.DGV1)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage2.Size = New System.Drawing.Size(980, 365)
+        Me.TabPage2.Size = New System.Drawing.Size(980, 154)
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Text = "Liste"
         Me.TabPage2.UseVisualStyleBackColor = True
@@ -444,82 +425,179 @@ Partial Class rapor_sip
         '
         Me.DGV1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DGV1.Location = New System.Drawing.Point(0, 0)
-        Me.DGV1.Size = New System.Drawing.Size(980, 365)
+        Me.DGV1.Size = New System.Drawing.Size(980, 154)
         Me.DGV1.BackColor = System.Drawing.Color.White
         Me.DGV1.Name = "DGV1"
         Me.DGV1.TabIndex = 0
         '
         'CheckBox4
         '
-        Me.CheckBox4.Location = New System.Drawing.Point(6, 42)
+        Me.CheckBox4.Location = New System.Drawing.Point(6, 6)
         Me.CheckBox4.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox4.Name = "CheckBox4"
-        Me.CheckBox4.TabIndex = 5
+        Me.CheckBox4.TabIndex = 0
         Me.CheckBox4.Text = ""
         '
         'TbTarih2
         '
-        Me.TbTarih2.Location = New System.Drawing.Point(381, 42)
+        Me.TbTarih2.Location = New System.Drawing.Point(381, 6)
         Me.TbTarih2.Size = New System.Drawing.Size(155, 21)
         Me.TbTarih2.BackColor = System.Drawing.Color.White
         Me.TbTarih2.Name = "TbTarih2"
-        Me.TbTarih2.TabIndex = 6
+        Me.TbTarih2.TabIndex = 1
         '
         'TbTarih1
         '
-        Me.TbTarih1.Location = New System.Drawing.Point(651, 42)
+        Me.TbTarih1.Location = New System.Drawing.Point(651, 6)
         Me.TbTarih1.Size = New System.Drawing.Size(155, 21)
         Me.TbTarih1.BackColor = System.Drawing.Color.White
         Me.TbTarih1.Name = "TbTarih1"
-        Me.TbTarih1.TabIndex = 7
+        Me.TbTarih1.TabIndex = 2
         '
         'CBM_Depo
         '
-        Me.CBM_Depo.Location = New System.Drawing.Point(111, 67)
+        Me.CBM_Depo.Location = New System.Drawing.Point(111, 31)
         Me.CBM_Depo.Size = New System.Drawing.Size(155, 21)
         Me.CBM_Depo.BackColor = System.Drawing.Color.White
         Me.CBM_Depo.Name = "CBM_Depo"
-        Me.CBM_Depo.TabIndex = 8
+        Me.CBM_Depo.TabIndex = 3
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.CbMs1)
+        Me.Panel1.Controls.Add(Me.Label22)
+        Me.Panel1.Controls.Add(Me.TbTarih4)
+        Me.Panel1.Controls.Add(Me.Label21)
+        Me.Panel1.Controls.Add(Me.TbTarih3)
+        Me.Panel1.Controls.Add(Me.Label20)
+        Me.Panel1.Controls.Add(Me.CheckBox6)
+        Me.Panel1.Controls.Add(Me.CbMs2)
+        Me.Panel1.Controls.Add(Me.Label23)
+        Me.Panel1.Controls.Add(Me.TbTarih5)
+        Me.Panel1.Controls.Add(Me.Label24)
+        Me.Panel1.Controls.Add(Me.SimpleButton3)
+        Me.Panel1.Controls.Add(Me.ComboBox8)
+        Me.Panel1.Controls.Add(Me.Label28)
+        Me.Panel1.Controls.Add(Me.SimpleButton2)
+        Me.Panel1.Controls.Add(Me.Label26)
+        Me.Panel1.Controls.Add(Me.TextBox5)
+        Me.Panel1.Controls.Add(Me.Label27)
+        Me.Panel1.Controls.Add(Me.ComboBox5)
+        Me.Panel1.Controls.Add(Me.Label25)
+        Me.Panel1.Controls.Add(Me.Label29)
+        Me.Panel1.Controls.Add(Me.SimpleButton4)
+        Me.Panel1.Controls.Add(Me.CB_Uretim)
+        Me.Panel1.Controls.Add(Me.B_CIK)
+        Me.Panel1.Controls.Add(Me.Button1)
+        Me.Panel1.Controls.Add(Me.ComboBox2)
+        Me.Panel1.Controls.Add(Me.ComboBox4)
+        Me.Panel1.Controls.Add(Me.TextBox2)
+        Me.Panel1.Controls.Add(Me.CheckBox1)
+        Me.Panel1.Controls.Add(Me.ComboBox1)
+        Me.Panel1.Controls.Add(Me.ComboBox3)
+        Me.Panel1.Controls.Add(Me.ComboBox6)
+        Me.Panel1.Controls.Add(Me.TextBox1)
+        Me.Panel1.Controls.Add(Me.TextBox3)
+        Me.Panel1.Controls.Add(Me.TextBox4)
+        Me.Panel1.Controls.Add(Me.TextBox7)
+        Me.Panel1.Controls.Add(Me.TextBox8)
+        Me.Panel1.Location = New System.Drawing.Point(6, 243)
+        Me.Panel1.Size = New System.Drawing.Size(822, 277)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.TabIndex = 26
         '
         'CbMs1
         '
-        Me.CbMs1.Location = New System.Drawing.Point(381, 67)
+        Me.CbMs1.Location = New System.Drawing.Point(111, 42)
         Me.CbMs1.Size = New System.Drawing.Size(155, 21)
         Me.CbMs1.BackColor = System.Drawing.Color.White
         Me.CbMs1.Name = "CbMs1"
-        Me.CbMs1.TabIndex = 9
+        Me.CbMs1.TabIndex = 5
+        '
+        'Label22
+        '
+        Me.Label22.Location = New System.Drawing.Point(276, 46)
+        Me.Label22.Size = New System.Drawing.Size(102, 13)
+        Me.Label22.AutoSize = True
+        Me.Label22.Name = "Label22"
+        Me.Label22.TabIndex = 8
+        Me.Label22.Text = ""
         '
         'TbTarih4
         '
-        Me.TbTarih4.Location = New System.Drawing.Point(651, 67)
+        Me.TbTarih4.Location = New System.Drawing.Point(381, 42)
         Me.TbTarih4.Size = New System.Drawing.Size(155, 21)
         Me.TbTarih4.BackColor = System.Drawing.Color.White
         Me.TbTarih4.Name = "TbTarih4"
-        Me.TbTarih4.TabIndex = 10
+        Me.TbTarih4.TabIndex = 6
+        '
+        'Label21
+        '
+        Me.Label21.Location = New System.Drawing.Point(546, 46)
+        Me.Label21.Size = New System.Drawing.Size(102, 13)
+        Me.Label21.AutoSize = True
+        Me.Label21.Name = "Label21"
+        Me.Label21.TabIndex = 9
+        Me.Label21.Text = ""
         '
         'TbTarih3
         '
-        Me.TbTarih3.Location = New System.Drawing.Point(111, 92)
+        Me.TbTarih3.Location = New System.Drawing.Point(651, 42)
         Me.TbTarih3.Size = New System.Drawing.Size(155, 21)
         Me.TbTarih3.BackColor = System.Drawing.Color.White
         Me.TbTarih3.Name = "TbTarih3"
-        Me.TbTarih3.TabIndex = 11
+        Me.TbTarih3.TabIndex = 7
+        '
+        'Label20
+        '
+        Me.Label20.Location = New System.Drawing.Point(6, 71)
+        Me.Label20.Size = New System.Drawing.Size(260, 13)
+        Me.Label20.AutoSize = True
+        Me.Label20.Name = "Label20"
+        Me.Label20.TabIndex = 12
+        Me.Label20.Text = ""
+        '
+        'CheckBox6
+        '
+        Me.CheckBox6.Location = New System.Drawing.Point(276, 67)
+        Me.CheckBox6.Size = New System.Drawing.Size(260, 21)
+        Me.CheckBox6.Name = "CheckBox6"
+        Me.CheckBox6.TabIndex = 10
+        Me.CheckBox6.Text = ""
         '
         'CbMs2
         '
-        Me.CbMs2.Location = New System.Drawing.Point(381, 92)
+        Me.CbMs2.Location = New System.Drawing.Point(651, 67)
         Me.CbMs2.Size = New System.Drawing.Size(155, 21)
         Me.CbMs2.BackColor = System.Drawing.Color.White
         Me.CbMs2.Name = "CbMs2"
-        Me.CbMs2.TabIndex = 12
+        Me.CbMs2.TabIndex = 11
+        '
+        'Label23
+        '
+        Me.Label23.Location = New System.Drawing.Point(6, 96)
+        Me.Label23.Size = New System.Drawing.Size(102, 13)
+        Me.Label23.AutoSize = True
+        Me.Label23.Name = "Label23"
+        Me.Label23.TabIndex = 15
+        Me.Label23.Text = ""
         '
         'TbTarih5
         '
-        Me.TbTarih5.Location = New System.Drawing.Point(651, 92)
+        Me.TbTarih5.Location = New System.Drawing.Point(111, 92)
         Me.TbTarih5.Size = New System.Drawing.Size(155, 21)
         Me.TbTarih5.BackColor = System.Drawing.Color.White
         Me.TbTarih5.Name = "TbTarih5"
         Me.TbTarih5.TabIndex = 13
+        '
+        'Label24
+        '
+        Me.Label24.Location = New System.Drawing.Point(276, 96)
+        Me.Label24.Size = New System.Drawing.Size(102, 13)
+        Me.Label24.AutoSize = True
+        Me.Label24.Name = "Label24"
+        Me.Label24.TabIndex = 16
+        Me.Label24.Text = ""
         '
         'SimpleButton3
         '
@@ -531,18 +609,18 @@ Partial Class rapor_sip
         '
         'ComboBox8
         '
-        Me.ComboBox8.Location = New System.Drawing.Point(111, 117)
+        Me.ComboBox8.Location = New System.Drawing.Point(381, 92)
         Me.ComboBox8.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox8.Name = "ComboBox8"
         Me.ComboBox8.TabIndex = 14
         '
         'Label28
         '
-        Me.Label28.Location = New System.Drawing.Point(276, 121)
+        Me.Label28.Location = New System.Drawing.Point(546, 96)
         Me.Label28.Size = New System.Drawing.Size(260, 13)
         Me.Label28.AutoSize = True
         Me.Label28.Name = "Label28"
-        Me.Label28.TabIndex = 16
+        Me.Label28.TabIndex = 17
         Me.Label28.Text = ""
         '
         'SimpleButton2
@@ -555,23 +633,23 @@ Partial Class rapor_sip
         '
         'Label26
         '
-        Me.Label26.Location = New System.Drawing.Point(546, 121)
+        Me.Label26.Location = New System.Drawing.Point(6, 121)
         Me.Label26.Size = New System.Drawing.Size(102, 13)
         Me.Label26.AutoSize = True
         Me.Label26.Name = "Label26"
-        Me.Label26.TabIndex = 17
+        Me.Label26.TabIndex = 20
         Me.Label26.Text = ""
         '
         'TextBox5
         '
-        Me.TextBox5.Location = New System.Drawing.Point(651, 117)
+        Me.TextBox5.Location = New System.Drawing.Point(111, 117)
         Me.TextBox5.Size = New System.Drawing.Size(155, 21)
         Me.TextBox5.Name = "TextBox5"
-        Me.TextBox5.TabIndex = 15
+        Me.TextBox5.TabIndex = 18
         '
         'Label27
         '
-        Me.Label27.Location = New System.Drawing.Point(6, 146)
+        Me.Label27.Location = New System.Drawing.Point(276, 121)
         Me.Label27.Size = New System.Drawing.Size(102, 13)
         Me.Label27.AutoSize = True
         Me.Label27.Name = "Label27"
@@ -580,10 +658,28 @@ Partial Class rapor_sip
         '
         'ComboBox5
         '
-        Me.ComboBox5.Location = New System.Drawing.Point(111, 142)
+        Me.ComboBox5.Location = New System.Drawing.Point(381, 117)
         Me.ComboBox5.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox5.Name = "ComboBox5"
-        Me.ComboBox5.TabIndex = 18
+        Me.ComboBox5.TabIndex = 19
+        '
+        'Label25
+        '
+        Me.Label25.Location = New System.Drawing.Point(546, 121)
+        Me.Label25.Size = New System.Drawing.Size(260, 13)
+        Me.Label25.AutoSize = True
+        Me.Label25.Name = "Label25"
+        Me.Label25.TabIndex = 22
+        Me.Label25.Text = ""
+        '
+        'Label29
+        '
+        Me.Label29.Location = New System.Drawing.Point(6, 146)
+        Me.Label29.Size = New System.Drawing.Size(102, 13)
+        Me.Label29.AutoSize = True
+        Me.Label29.Name = "Label29"
+        Me.Label29.TabIndex = 26
+        Me.Label29.Text = ""
         '
         'SimpleButton4
         '
@@ -595,14 +691,13 @@ Partial Class rapor_sip
         '
         'CB_Uretim
         '
-        Me.CB_Uretim.Location = New System.Drawing.Point(381, 142)
+        Me.CB_Uretim.Location = New System.Drawing.Point(111, 142)
         Me.CB_Uretim.Size = New System.Drawing.Size(155, 21)
         Me.CB_Uretim.Name = "CB_Uretim"
-        Me.CB_Uretim.TabIndex = 19
+        Me.CB_Uretim.TabIndex = 23
         '
         'ContextMenu2
         '
-        Me.ContextMenu2.Text = "Contextmenu2"
         '
         'B_CIK
         '
@@ -622,95 +717,97 @@ Partial Class rapor_sip
         '
         'ComboBox2
         '
-        Me.ComboBox2.Location = New System.Drawing.Point(651, 142)
+        Me.ComboBox2.Location = New System.Drawing.Point(381, 142)
         Me.ComboBox2.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox2.Name = "ComboBox2"
-        Me.ComboBox2.TabIndex = 20
+        Me.ComboBox2.TabIndex = 24
         '
         'ComboBox4
         '
-        Me.ComboBox4.Location = New System.Drawing.Point(111, 167)
+        Me.ComboBox4.Location = New System.Drawing.Point(651, 142)
         Me.ComboBox4.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox4.Name = "ComboBox4"
-        Me.ComboBox4.TabIndex = 22
+        Me.ComboBox4.TabIndex = 25
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(381, 167)
+        Me.TextBox2.Location = New System.Drawing.Point(111, 167)
         Me.TextBox2.Size = New System.Drawing.Size(155, 21)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.TabIndex = 23
+        Me.TextBox2.TabIndex = 27
         '
         'CheckBox1
         '
-        Me.CheckBox1.Location = New System.Drawing.Point(546, 167)
+        Me.CheckBox1.Location = New System.Drawing.Point(276, 167)
         Me.CheckBox1.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.TabIndex = 24
+        Me.CheckBox1.TabIndex = 28
         Me.CheckBox1.Text = ""
         '
         'ComboBox1
         '
-        Me.ComboBox1.Location = New System.Drawing.Point(111, 192)
+        Me.ComboBox1.Location = New System.Drawing.Point(651, 167)
         Me.ComboBox1.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox1.Name = "ComboBox1"
-        Me.ComboBox1.TabIndex = 25
+        Me.ComboBox1.TabIndex = 29
         '
         'ComboBox3
         '
-        Me.ComboBox3.Location = New System.Drawing.Point(381, 192)
+        Me.ComboBox3.Location = New System.Drawing.Point(111, 192)
         Me.ComboBox3.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox3.Name = "ComboBox3"
-        Me.ComboBox3.TabIndex = 26
+        Me.ComboBox3.TabIndex = 30
         '
         'ComboBox6
         '
-        Me.ComboBox6.Location = New System.Drawing.Point(651, 192)
+        Me.ComboBox6.Location = New System.Drawing.Point(381, 192)
         Me.ComboBox6.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox6.Name = "ComboBox6"
-        Me.ComboBox6.TabIndex = 27
+        Me.ComboBox6.TabIndex = 31
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(111, 217)
+        Me.TextBox1.Location = New System.Drawing.Point(651, 192)
         Me.TextBox1.Size = New System.Drawing.Size(155, 21)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.TabIndex = 28
+        Me.TextBox1.TabIndex = 32
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(381, 217)
+        Me.TextBox3.Location = New System.Drawing.Point(111, 217)
         Me.TextBox3.Size = New System.Drawing.Size(155, 21)
         Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.TabIndex = 29
+        Me.TextBox3.TabIndex = 33
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(651, 217)
+        Me.TextBox4.Location = New System.Drawing.Point(381, 217)
         Me.TextBox4.Size = New System.Drawing.Size(155, 21)
         Me.TextBox4.Name = "TextBox4"
-        Me.TextBox4.TabIndex = 30
+        Me.TextBox4.TabIndex = 34
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(111, 242)
+        Me.TextBox7.Location = New System.Drawing.Point(651, 217)
         Me.TextBox7.Size = New System.Drawing.Size(155, 21)
         Me.TextBox7.Name = "TextBox7"
-        Me.TextBox7.TabIndex = 31
+        Me.TextBox7.TabIndex = 35
         '
         'TextBox8
         '
-        Me.TextBox8.Location = New System.Drawing.Point(381, 242)
+        Me.TextBox8.Location = New System.Drawing.Point(111, 242)
         Me.TextBox8.Size = New System.Drawing.Size(155, 21)
         Me.TextBox8.Name = "TextBox8"
-        Me.TextBox8.TabIndex = 32
+        Me.TextBox8.TabIndex = 36
         '
         'rapor_sip
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScroll = True
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
+        Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.TabControl1)
         Me.Controls.Add(Me.PNL_YazarYayin)
         Me.Controls.Add(Me.TextBox12)
@@ -745,6 +842,7 @@ Partial Class rapor_sip
         Me.TabControl1.ResumeLayout(False)
         Me.TabPage1.ResumeLayout(False)
         Me.TabPage2.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -285,6 +285,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                             DataGridViewColumnSortMode.Automatic, DataGridViewColumnSortMode.NotSortable)
             Dim st = k.DefaultCellStyle
             st.Format = gc.DisplayFormat.HucreBicimi
+            st.Padding = If(TypeOf gc.ColumnEdit Is RepositoryItemButtonEdit, New Padding(0, 0, DugmeGen + 2, 0), Padding.Empty)
             Dim ac = gc.AppearanceCell
             If ac.Options.UseBackColor Then st.BackColor = ac.BackColor
             If ac.Options.UseForeColor Then st.ForeColor = ac.ForeColor

@@ -115,6 +115,14 @@ Namespace eyaz
                 If TypeOf h Is X_Kolon_Tur.Text Then
                     Return If(CType(h, X_Kolon_Tur.Text) = X_Kolon_Tur.Text.Numeric, DataGridViewContentAlignment.MiddleRight, DataGridViewContentAlignment.MiddleLeft)
                 End If
+                If TypeOf h Is HorzAlignment OrElse TypeOf h Is DevExpress.Utils.HorzAlignment Then
+                    Select Case CInt(h)
+                        Case 3 : Return DataGridViewContentAlignment.MiddleRight
+                        Case 2 : Return DataGridViewContentAlignment.MiddleCenter
+                        Case 1 : Return DataGridViewContentAlignment.MiddleLeft
+                        Case Else : Return DataGridViewContentAlignment.NotSet
+                    End Select
+                End If
                 Select Case CInt(h)
                     Case 4, 64, 1024 : Return DataGridViewContentAlignment.MiddleRight
                     Case 2, 32, 512 : Return DataGridViewContentAlignment.MiddleCenter

@@ -92,8 +92,12 @@ Namespace eyaz
             Saga = DataGridViewContentAlignment.MiddleRight
         End Enum
 
+        ''' <summary>Cell alignments, with the values of DevExpress.Utils.HorzAlignment, so either passes for the other.</summary>
         Public Enum HorzAlignment
-            Far = DataGridViewContentAlignment.MiddleRight
+            [Default] = 0
+            Near = 1
+            Center = 2
+            Far = 3
         End Enum
 
         '---------------------------------------------------------------- sorular
