@@ -431,7 +431,7 @@ Partial Public Class Ana
         End If
         If Menuye_Yetkili_mi("MenuItem257", Val(KUL.KOD)) Then
             If Parametre(-1, "040") = XL_Evet Then
-                Dim AJNDAX As New eyaz.Ajanda
+                Dim AJNDAX As New Ajanda
                 AJNDAX.Tag = "0"
                 AJNDAX.MdiParent = Me
                 AJNDAX.Show()

@@ -402,7 +402,7 @@ Partial Public Class IRSALIYE_SAT
                 If XGrid1.Rows(II).Selected = True Then
                     ' Only rows whose a_sipdur is "1" have an order link to undo.
                     If XGrid1.X_NULA(II, "a_sipdur") = "1" Then
-                        Bagli_Siparis_Sil(II)
+                        Sip_Bag_Sil(II)
                     End If
                     T_kalem_sil(XGrid1.X_NULN(II, "sira"), II)
                 End If

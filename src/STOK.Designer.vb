@@ -1517,7 +1517,7 @@ Partial Class STOK
         Me.L_OZEL_KOD.AutoSize = True
         Me.L_OZEL_KOD.Name = "L_OZEL_KOD"
         Me.L_OZEL_KOD.TabIndex = 1
-        Me.L_OZEL_KOD.Text = "Ozel Kod"
+        Me.L_OZEL_KOD.Text = "Özel Kodu"
         '
         'TextBox5
         '
@@ -1561,7 +1561,7 @@ Partial Class STOK
         Me.L_BIR_BIRIM.AutoSize = True
         Me.L_BIR_BIRIM.Name = "L_BIR_BIRIM"
         Me.L_BIR_BIRIM.TabIndex = 4
-        Me.L_BIR_BIRIM.Text = "Bir Birim"
+        Me.L_BIR_BIRIM.Text = "1. Birim"
         '
         'TextBox6
         '
@@ -1585,7 +1585,7 @@ Partial Class STOK
         Me.L_IKI_BIRIM.AutoSize = True
         Me.L_IKI_BIRIM.Name = "L_IKI_BIRIM"
         Me.L_IKI_BIRIM.TabIndex = 5
-        Me.L_IKI_BIRIM.Text = "Iki Birim"
+        Me.L_IKI_BIRIM.Text = "2. Birim"
         '
         'TextBox7
         '
@@ -1647,10 +1647,10 @@ Partial Class STOK
         Me.GroupBox4.Controls.Add(Me.L_ETIC_KOD)
         Me.GroupBox4.Controls.Add(Me.TextBox4)
         Me.GroupBox4.Controls.Add(Me.TextBox13)
-        Me.GroupBox4.Location = New System.Drawing.Point(6, 218)
+        Me.GroupBox4.Location = New System.Drawing.Point(6, 60)
         Me.GroupBox4.Size = New System.Drawing.Size(282, 105)
         Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.TabIndex = 7
+        Me.GroupBox4.TabIndex = 6
         Me.GroupBox4.Text = ""
         '
         'L_ETIC_ADI
@@ -1660,7 +1660,7 @@ Partial Class STOK
         Me.L_ETIC_ADI.AutoSize = True
         Me.L_ETIC_ADI.Name = "L_ETIC_ADI"
         Me.L_ETIC_ADI.TabIndex = 1
-        Me.L_ETIC_ADI.Text = "Etic Adi"
+        Me.L_ETIC_ADI.Text = "E-Ticaret Adı"
         '
         'TextBox12
         '
@@ -1676,7 +1676,7 @@ Partial Class STOK
         Me.L_ETIC_KOD.AutoSize = True
         Me.L_ETIC_KOD.Name = "L_ETIC_KOD"
         Me.L_ETIC_KOD.TabIndex = 3
-        Me.L_ETIC_KOD.Text = "Etic Kod"
+        Me.L_ETIC_KOD.Text = "E-Ticaret Kodu"
         '
         'TextBox4
         '
@@ -1712,10 +1712,10 @@ Partial Class STOK
         Me.GroupBox5.Controls.Add(Me.Label22)
         Me.GroupBox5.Controls.Add(Me.L_DIG_GIRIS)
         Me.GroupBox5.Controls.Add(Me.Label24)
-        Me.GroupBox5.Location = New System.Drawing.Point(6, 329)
+        Me.GroupBox5.Location = New System.Drawing.Point(6, 218)
         Me.GroupBox5.Size = New System.Drawing.Size(822, 191)
         Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.TabIndex = 8
+        Me.GroupBox5.TabIndex = 7
         Me.GroupBox5.Text = ""
         '
         'L_DIG_MAX_STOK
@@ -1725,7 +1725,7 @@ Partial Class STOK
         Me.L_DIG_MAX_STOK.AutoSize = True
         Me.L_DIG_MAX_STOK.Name = "L_DIG_MAX_STOK"
         Me.L_DIG_MAX_STOK.TabIndex = 4
-        Me.L_DIG_MAX_STOK.Text = "Dig Max Stok"
+        Me.L_DIG_MAX_STOK.Text = "Diğer Azami Stok"
         '
         'TextBox14
         '
@@ -1741,7 +1741,7 @@ Partial Class STOK
         Me.L_DIG_MIN_STOK.AutoSize = True
         Me.L_DIG_MIN_STOK.Name = "L_DIG_MIN_STOK"
         Me.L_DIG_MIN_STOK.TabIndex = 5
-        Me.L_DIG_MIN_STOK.Text = "Dig Min Stok"
+        Me.L_DIG_MIN_STOK.Text = "Diğer Asgari Stok"
         '
         'TextBox15
         '
@@ -1757,7 +1757,7 @@ Partial Class STOK
         Me.L_DIG_ABC_KOD.AutoSize = True
         Me.L_DIG_ABC_KOD.Name = "L_DIG_ABC_KOD"
         Me.L_DIG_ABC_KOD.TabIndex = 6
-        Me.L_DIG_ABC_KOD.Text = "Dig Abc Kod"
+        Me.L_DIG_ABC_KOD.Text = "Diğer Abc Kodu"
         '
         'ComboBox2
         '
@@ -1772,7 +1772,7 @@ Partial Class STOK
         Me.B_DIG_UYGULA.Size = New System.Drawing.Size(100, 30)
         Me.B_DIG_UYGULA.Name = "B_DIG_UYGULA"
         Me.B_DIG_UYGULA.TabIndex = 0
-        Me.B_DIG_UYGULA.Text = "Dig Uygula"
+        Me.B_DIG_UYGULA.Text = "Diğer Uygula"
         '
         'Label51
         '
@@ -1790,7 +1790,7 @@ Partial Class STOK
         Me.L_Top_Cik.AutoSize = True
         Me.L_Top_Cik.Name = "L_Top_Cik"
         Me.L_Top_Cik.TabIndex = 8
-        Me.L_Top_Cik.Text = "Top Cik"
+        Me.L_Top_Cik.Text = "Toplam Çıkan"
         '
         'Label48
         '
@@ -1808,7 +1808,7 @@ Partial Class STOK
         Me.L_Top_Gir.AutoSize = True
         Me.L_Top_Gir.Name = "L_Top_Gir"
         Me.L_Top_Gir.TabIndex = 10
-        Me.L_Top_Gir.Text = "Top Gir"
+        Me.L_Top_Gir.Text = "Toplam Giren"
         '
         'Label20
         '
@@ -1826,7 +1826,7 @@ Partial Class STOK
         Me.L_Top_Kalan.AutoSize = True
         Me.L_Top_Kalan.Name = "L_Top_Kalan"
         Me.L_Top_Kalan.TabIndex = 12
-        Me.L_Top_Kalan.Text = "Top Kalan"
+        Me.L_Top_Kalan.Text = "Toplam Kalan"
         '
         'Label10
         '
@@ -1844,7 +1844,7 @@ Partial Class STOK
         Me.L_DIG_CIKIS.AutoSize = True
         Me.L_DIG_CIKIS.Name = "L_DIG_CIKIS"
         Me.L_DIG_CIKIS.TabIndex = 14
-        Me.L_DIG_CIKIS.Text = "Dig Cikis"
+        Me.L_DIG_CIKIS.Text = "Diğer Çıkış"
         '
         'Label22
         '
@@ -1862,7 +1862,7 @@ Partial Class STOK
         Me.L_DIG_GIRIS.AutoSize = True
         Me.L_DIG_GIRIS.Name = "L_DIG_GIRIS"
         Me.L_DIG_GIRIS.TabIndex = 16
-        Me.L_DIG_GIRIS.Text = "Dig Giris"
+        Me.L_DIG_GIRIS.Text = "Diğer Giriş"
         '
         'Label24
         '
@@ -1880,15 +1880,15 @@ Partial Class STOK
         Me.L_DIG_KALAN.AutoSize = True
         Me.L_DIG_KALAN.Name = "L_DIG_KALAN"
         Me.L_DIG_KALAN.TabIndex = 4
-        Me.L_DIG_KALAN.Text = "Dig Kalan"
+        Me.L_DIG_KALAN.Text = "Diğer Kalan"
         '
         'GroupBox6
         '
         Me.GroupBox6.Controls.Add(Me.TextBox16)
-        Me.GroupBox6.Location = New System.Drawing.Point(6, 526)
+        Me.GroupBox6.Location = New System.Drawing.Point(6, 415)
         Me.GroupBox6.Size = New System.Drawing.Size(282, 55)
         Me.GroupBox6.Name = "GroupBox6"
-        Me.GroupBox6.TabIndex = 9
+        Me.GroupBox6.TabIndex = 8
         Me.GroupBox6.Text = ""
         '
         'TextBox16
@@ -1900,10 +1900,10 @@ Partial Class STOK
         '
         'GroupBox7
         '
-        Me.GroupBox7.Location = New System.Drawing.Point(6, 146)
+        Me.GroupBox7.Location = New System.Drawing.Point(294, 415)
         Me.GroupBox7.Size = New System.Drawing.Size(282, 6)
         Me.GroupBox7.Name = "GroupBox7"
-        Me.GroupBox7.TabIndex = 16
+        Me.GroupBox7.TabIndex = 9
         Me.GroupBox7.Text = ""
         '
         'GroupBox10
@@ -1924,64 +1924,64 @@ Partial Class STOK
         Me.GroupBox10.Controls.Add(Me.TextBox25)
         Me.GroupBox10.Controls.Add(Me.TextBox26)
         Me.GroupBox10.Controls.Add(Me.TextBox27)
-        Me.GroupBox10.Location = New System.Drawing.Point(294, 146)
-        Me.GroupBox10.Size = New System.Drawing.Size(552, 230)
+        Me.GroupBox10.Location = New System.Drawing.Point(6, 146)
+        Me.GroupBox10.Size = New System.Drawing.Size(552, 155)
         Me.GroupBox10.Name = "GroupBox10"
-        Me.GroupBox10.TabIndex = 17
+        Me.GroupBox10.TabIndex = 19
         Me.GroupBox10.Text = ""
         '
         'Label28
         '
         Me.Label28.Location = New System.Drawing.Point(6, 24)
-        Me.Label28.Size = New System.Drawing.Size(260, 13)
+        Me.Label28.Size = New System.Drawing.Size(102, 13)
         Me.Label28.AutoSize = True
         Me.Label28.Name = "Label28"
-        Me.Label28.TabIndex = 0
+        Me.Label28.TabIndex = 2
         Me.Label28.Text = ""
         '
         'Label29
         '
         Me.Label29.Location = New System.Drawing.Point(276, 24)
-        Me.Label29.Size = New System.Drawing.Size(260, 13)
+        Me.Label29.Size = New System.Drawing.Size(102, 13)
         Me.Label29.AutoSize = True
         Me.Label29.Name = "Label29"
-        Me.Label29.TabIndex = 1
+        Me.Label29.TabIndex = 3
         Me.Label29.Text = ""
         '
         'Label30
         '
         Me.Label30.Location = New System.Drawing.Point(6, 49)
-        Me.Label30.Size = New System.Drawing.Size(260, 13)
+        Me.Label30.Size = New System.Drawing.Size(102, 13)
         Me.Label30.AutoSize = True
         Me.Label30.Name = "Label30"
-        Me.Label30.TabIndex = 2
+        Me.Label30.TabIndex = 6
         Me.Label30.Text = ""
         '
         'Label31
         '
         Me.Label31.Location = New System.Drawing.Point(276, 49)
-        Me.Label31.Size = New System.Drawing.Size(260, 13)
+        Me.Label31.Size = New System.Drawing.Size(102, 13)
         Me.Label31.AutoSize = True
         Me.Label31.Name = "Label31"
-        Me.Label31.TabIndex = 3
+        Me.Label31.TabIndex = 7
         Me.Label31.Text = ""
         '
         'Label32
         '
         Me.Label32.Location = New System.Drawing.Point(6, 74)
-        Me.Label32.Size = New System.Drawing.Size(260, 13)
+        Me.Label32.Size = New System.Drawing.Size(102, 13)
         Me.Label32.AutoSize = True
         Me.Label32.Name = "Label32"
-        Me.Label32.TabIndex = 4
+        Me.Label32.TabIndex = 10
         Me.Label32.Text = ""
         '
         'Label33
         '
         Me.Label33.Location = New System.Drawing.Point(276, 74)
-        Me.Label33.Size = New System.Drawing.Size(260, 13)
+        Me.Label33.Size = New System.Drawing.Size(102, 13)
         Me.Label33.AutoSize = True
         Me.Label33.Name = "Label33"
-        Me.Label33.TabIndex = 5
+        Me.Label33.TabIndex = 11
         Me.Label33.Text = ""
         '
         'Label34
@@ -1990,68 +1990,68 @@ Partial Class STOK
         Me.Label34.Size = New System.Drawing.Size(102, 13)
         Me.Label34.AutoSize = True
         Me.Label34.Name = "Label34"
-        Me.Label34.TabIndex = 8
+        Me.Label34.TabIndex = 14
         Me.Label34.Text = ""
         '
         'TextBox19
         '
-        Me.TextBox19.Location = New System.Drawing.Point(111, 95)
+        Me.TextBox19.Location = New System.Drawing.Point(111, 20)
         Me.TextBox19.Size = New System.Drawing.Size(155, 21)
         Me.TextBox19.Name = "TextBox19"
-        Me.TextBox19.TabIndex = 6
+        Me.TextBox19.TabIndex = 0
         '
         'TextBox20
         '
-        Me.TextBox20.Location = New System.Drawing.Point(381, 95)
+        Me.TextBox20.Location = New System.Drawing.Point(381, 20)
         Me.TextBox20.Size = New System.Drawing.Size(155, 21)
         Me.TextBox20.Name = "TextBox20"
-        Me.TextBox20.TabIndex = 7
+        Me.TextBox20.TabIndex = 1
         '
         'TextBox21
         '
-        Me.TextBox21.Location = New System.Drawing.Point(111, 120)
+        Me.TextBox21.Location = New System.Drawing.Point(111, 45)
         Me.TextBox21.Size = New System.Drawing.Size(155, 21)
         Me.TextBox21.Name = "TextBox21"
-        Me.TextBox21.TabIndex = 9
+        Me.TextBox21.TabIndex = 4
         '
         'TextBox22
         '
-        Me.TextBox22.Location = New System.Drawing.Point(381, 120)
+        Me.TextBox22.Location = New System.Drawing.Point(381, 45)
         Me.TextBox22.Size = New System.Drawing.Size(155, 21)
         Me.TextBox22.Name = "TextBox22"
-        Me.TextBox22.TabIndex = 10
+        Me.TextBox22.TabIndex = 5
         '
         'TextBox23
         '
-        Me.TextBox23.Location = New System.Drawing.Point(111, 145)
+        Me.TextBox23.Location = New System.Drawing.Point(111, 70)
         Me.TextBox23.Size = New System.Drawing.Size(155, 21)
         Me.TextBox23.Name = "TextBox23"
-        Me.TextBox23.TabIndex = 11
+        Me.TextBox23.TabIndex = 8
         '
         'TextBox24
         '
-        Me.TextBox24.Location = New System.Drawing.Point(381, 145)
+        Me.TextBox24.Location = New System.Drawing.Point(381, 70)
         Me.TextBox24.Size = New System.Drawing.Size(155, 21)
         Me.TextBox24.Name = "TextBox24"
-        Me.TextBox24.TabIndex = 12
+        Me.TextBox24.TabIndex = 9
         '
         'TextBox25
         '
-        Me.TextBox25.Location = New System.Drawing.Point(111, 170)
+        Me.TextBox25.Location = New System.Drawing.Point(111, 95)
         Me.TextBox25.Size = New System.Drawing.Size(155, 21)
         Me.TextBox25.Name = "TextBox25"
-        Me.TextBox25.TabIndex = 13
+        Me.TextBox25.TabIndex = 12
         '
         'TextBox26
         '
-        Me.TextBox26.Location = New System.Drawing.Point(381, 170)
+        Me.TextBox26.Location = New System.Drawing.Point(381, 95)
         Me.TextBox26.Size = New System.Drawing.Size(155, 21)
         Me.TextBox26.Name = "TextBox26"
-        Me.TextBox26.TabIndex = 14
+        Me.TextBox26.TabIndex = 13
         '
         'TextBox27
         '
-        Me.TextBox27.Location = New System.Drawing.Point(111, 195)
+        Me.TextBox27.Location = New System.Drawing.Point(111, 120)
         Me.TextBox27.Size = New System.Drawing.Size(155, 21)
         Me.TextBox27.Name = "TextBox27"
         Me.TextBox27.TabIndex = 15
@@ -2076,10 +2076,10 @@ Partial Class STOK
         Me.GroupBox11.Controls.Add(Me.Label41)
         Me.GroupBox11.Controls.Add(Me.TextBox38)
         Me.GroupBox11.Controls.Add(Me.TextBox39)
-        Me.GroupBox11.Location = New System.Drawing.Point(6, 382)
+        Me.GroupBox11.Location = New System.Drawing.Point(6, 307)
         Me.GroupBox11.Size = New System.Drawing.Size(822, 180)
         Me.GroupBox11.Name = "GroupBox11"
-        Me.GroupBox11.TabIndex = 18
+        Me.GroupBox11.TabIndex = 20
         Me.GroupBox11.Text = ""
         '
         'TextBox28
@@ -2178,7 +2178,7 @@ Partial Class STOK
         Me.Label38.Size = New System.Drawing.Size(260, 13)
         Me.Label38.AutoSize = True
         Me.Label38.Name = "Label38"
-        Me.Label38.TabIndex = 12
+        Me.Label38.TabIndex = 13
         Me.Label38.Text = ""
         '
         'Label39
@@ -2187,16 +2187,16 @@ Partial Class STOK
         Me.Label39.Size = New System.Drawing.Size(260, 13)
         Me.Label39.AutoSize = True
         Me.Label39.Name = "Label39"
-        Me.Label39.TabIndex = 13
+        Me.Label39.TabIndex = 14
         Me.Label39.Text = ""
         '
         'Label40
         '
         Me.Label40.Location = New System.Drawing.Point(546, 124)
-        Me.Label40.Size = New System.Drawing.Size(260, 13)
+        Me.Label40.Size = New System.Drawing.Size(102, 13)
         Me.Label40.AutoSize = True
         Me.Label40.Name = "Label40"
-        Me.Label40.TabIndex = 14
+        Me.Label40.TabIndex = 15
         Me.Label40.Text = ""
         '
         'Label41
@@ -2210,14 +2210,14 @@ Partial Class STOK
         '
         'TextBox38
         '
-        Me.TextBox38.Location = New System.Drawing.Point(111, 145)
+        Me.TextBox38.Location = New System.Drawing.Point(651, 120)
         Me.TextBox38.Size = New System.Drawing.Size(155, 21)
         Me.TextBox38.Name = "TextBox38"
-        Me.TextBox38.TabIndex = 15
+        Me.TextBox38.TabIndex = 12
         '
         'TextBox39
         '
-        Me.TextBox39.Location = New System.Drawing.Point(381, 145)
+        Me.TextBox39.Location = New System.Drawing.Point(111, 145)
         Me.TextBox39.Size = New System.Drawing.Size(155, 21)
         Me.TextBox39.Name = "TextBox39"
         Me.TextBox39.TabIndex = 16
@@ -2228,7 +2228,7 @@ Partial Class STOK
         Me.Label44.Size = New System.Drawing.Size(260, 13)
         Me.Label44.AutoSize = True
         Me.Label44.Name = "Label44"
-        Me.Label44.TabIndex = 5
+        Me.Label44.TabIndex = 6
         Me.Label44.Text = ""
         '
         'Label45
@@ -2237,7 +2237,7 @@ Partial Class STOK
         Me.Label45.Size = New System.Drawing.Size(102, 13)
         Me.Label45.AutoSize = True
         Me.Label45.Name = "Label45"
-        Me.Label45.TabIndex = 6
+        Me.Label45.TabIndex = 7
         Me.Label45.Text = ""
         '
         'TextBox40
@@ -2245,7 +2245,7 @@ Partial Class STOK
         Me.TextBox40.Location = New System.Drawing.Point(381, 42)
         Me.TextBox40.Size = New System.Drawing.Size(155, 21)
         Me.TextBox40.Name = "TextBox40"
-        Me.TextBox40.TabIndex = 3
+        Me.TextBox40.TabIndex = 4
         '
         'L_Alternatif_Adi
         '
@@ -2253,15 +2253,15 @@ Partial Class STOK
         Me.L_Alternatif_Adi.Size = New System.Drawing.Size(102, 13)
         Me.L_Alternatif_Adi.AutoSize = True
         Me.L_Alternatif_Adi.Name = "L_Alternatif_Adi"
-        Me.L_Alternatif_Adi.TabIndex = 7
-        Me.L_Alternatif_Adi.Text = "Alternatif Adi"
+        Me.L_Alternatif_Adi.TabIndex = 8
+        Me.L_Alternatif_Adi.Text = "Alternatif Adı"
         '
         'TextBox41
         '
         Me.TextBox41.Location = New System.Drawing.Point(651, 42)
         Me.TextBox41.Size = New System.Drawing.Size(155, 21)
         Me.TextBox41.Name = "TextBox41"
-        Me.TextBox41.TabIndex = 4
+        Me.TextBox41.TabIndex = 5
         '
         'L_BARKOD
         '
@@ -2269,7 +2269,7 @@ Partial Class STOK
         Me.L_BARKOD.Size = New System.Drawing.Size(260, 13)
         Me.L_BARKOD.AutoSize = True
         Me.L_BARKOD.Name = "L_BARKOD"
-        Me.L_BARKOD.TabIndex = 9
+        Me.L_BARKOD.TabIndex = 10
         Me.L_BARKOD.Text = "Barkod"
         '
         'B_RAPOR
@@ -2293,7 +2293,7 @@ Partial Class STOK
         Me.CheckBox2.Location = New System.Drawing.Point(276, 67)
         Me.CheckBox2.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox2.Name = "CheckBox2"
-        Me.CheckBox2.TabIndex = 8
+        Me.CheckBox2.TabIndex = 9
         Me.CheckBox2.Text = ""
         '
         'LinkLabel1
@@ -2301,17 +2301,17 @@ Partial Class STOK
         Me.LinkLabel1.Location = New System.Drawing.Point(546, 71)
         Me.LinkLabel1.Size = New System.Drawing.Size(260, 13)
         Me.LinkLabel1.Name = "LinkLabel1"
-        Me.LinkLabel1.TabIndex = 10
+        Me.LinkLabel1.TabIndex = 11
         Me.LinkLabel1.Text = ""
         '
         'L_GRUP1
         '
         Me.L_GRUP1.Location = New System.Drawing.Point(6, 96)
-        Me.L_GRUP1.Size = New System.Drawing.Size(260, 13)
+        Me.L_GRUP1.Size = New System.Drawing.Size(102, 13)
         Me.L_GRUP1.AutoSize = True
         Me.L_GRUP1.Name = "L_GRUP1"
-        Me.L_GRUP1.TabIndex = 13
-        Me.L_GRUP1.Text = "Grup1"
+        Me.L_GRUP1.TabIndex = 15
+        Me.L_GRUP1.Text = "Grup 1"
         '
         'L_GRUP2
         '
@@ -2319,15 +2319,15 @@ Partial Class STOK
         Me.L_GRUP2.Size = New System.Drawing.Size(102, 13)
         Me.L_GRUP2.AutoSize = True
         Me.L_GRUP2.Name = "L_GRUP2"
-        Me.L_GRUP2.TabIndex = 14
-        Me.L_GRUP2.Text = "Grup2"
+        Me.L_GRUP2.TabIndex = 16
+        Me.L_GRUP2.Text = "Grup 2"
         '
         'ComboBox3
         '
-        Me.ComboBox3.Location = New System.Drawing.Point(381, 92)
+        Me.ComboBox3.Location = New System.Drawing.Point(111, 92)
         Me.ComboBox3.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox3.Name = "ComboBox3"
-        Me.ComboBox3.TabIndex = 11
+        Me.ComboBox3.TabIndex = 12
         '
         'B_FIYAT_BILGI
         '
@@ -2335,7 +2335,7 @@ Partial Class STOK
         Me.B_FIYAT_BILGI.Size = New System.Drawing.Size(100, 30)
         Me.B_FIYAT_BILGI.Name = "B_FIYAT_BILGI"
         Me.B_FIYAT_BILGI.TabIndex = 1
-        Me.B_FIYAT_BILGI.Text = "Fiyat Bilgi"
+        Me.B_FIYAT_BILGI.Text = "Fiyatı Bilgi"
         '
         'Button10
         '
@@ -2347,43 +2347,43 @@ Partial Class STOK
         '
         'TextBox42
         '
-        Me.TextBox42.Location = New System.Drawing.Point(651, 92)
+        Me.TextBox42.Location = New System.Drawing.Point(381, 92)
         Me.TextBox42.Size = New System.Drawing.Size(155, 21)
         Me.TextBox42.Name = "TextBox42"
-        Me.TextBox42.TabIndex = 12
+        Me.TextBox42.TabIndex = 13
         '
         'L_BAR_TAS_DOSYA
         '
-        Me.L_BAR_TAS_DOSYA.Location = New System.Drawing.Point(6, 121)
-        Me.L_BAR_TAS_DOSYA.Size = New System.Drawing.Size(260, 13)
+        Me.L_BAR_TAS_DOSYA.Location = New System.Drawing.Point(546, 96)
+        Me.L_BAR_TAS_DOSYA.Size = New System.Drawing.Size(102, 13)
         Me.L_BAR_TAS_DOSYA.AutoSize = True
         Me.L_BAR_TAS_DOSYA.Name = "L_BAR_TAS_DOSYA"
-        Me.L_BAR_TAS_DOSYA.TabIndex = 15
-        Me.L_BAR_TAS_DOSYA.Text = "Bar Tas Dosya"
+        Me.L_BAR_TAS_DOSYA.TabIndex = 17
+        Me.L_BAR_TAS_DOSYA.Text = "Barkod Tasarım Dosyası"
         '
         'TextBox45
         '
-        Me.TextBox45.Location = New System.Drawing.Point(111, 76)
+        Me.TextBox45.Location = New System.Drawing.Point(651, 92)
         Me.TextBox45.Size = New System.Drawing.Size(155, 21)
         Me.TextBox45.Name = "TextBox45"
-        Me.TextBox45.TabIndex = 11
+        Me.TextBox45.TabIndex = 14
         '
         'L_BAR_BAS_ADET
         '
-        Me.L_BAR_BAS_ADET.Location = New System.Drawing.Point(276, 80)
+        Me.L_BAR_BAS_ADET.Location = New System.Drawing.Point(6, 121)
         Me.L_BAR_BAS_ADET.Size = New System.Drawing.Size(260, 13)
         Me.L_BAR_BAS_ADET.AutoSize = True
         Me.L_BAR_BAS_ADET.Name = "L_BAR_BAS_ADET"
-        Me.L_BAR_BAS_ADET.TabIndex = 12
-        Me.L_BAR_BAS_ADET.Text = "Bar Bas Adet"
+        Me.L_BAR_BAS_ADET.TabIndex = 18
+        Me.L_BAR_BAS_ADET.Text = "Barkod Basım Adedi"
         '
         'B_BARKOD_BAS
         '
-        Me.B_BARKOD_BAS.Location = New System.Drawing.Point(6, 6)
+        Me.B_BARKOD_BAS.Location = New System.Drawing.Point(324, 6)
         Me.B_BARKOD_BAS.Size = New System.Drawing.Size(100, 30)
         Me.B_BARKOD_BAS.Name = "B_BARKOD_BAS"
-        Me.B_BARKOD_BAS.TabIndex = 0
-        Me.B_BARKOD_BAS.Text = "Barkod Bas"
+        Me.B_BARKOD_BAS.TabIndex = 3
+        Me.B_BARKOD_BAS.Text = "Barkod Basım"
         '
         'GroupBox13
         '
@@ -2405,10 +2405,10 @@ Partial Class STOK
         Me.GroupBox13.Controls.Add(Me.TextBox47)
         Me.GroupBox13.Controls.Add(Me.TextBox48)
         Me.GroupBox13.Controls.Add(Me.Button12)
-        Me.GroupBox13.Location = New System.Drawing.Point(6, 280)
-        Me.GroupBox13.Size = New System.Drawing.Size(822, 191)
+        Me.GroupBox13.Location = New System.Drawing.Point(6, 171)
+        Me.GroupBox13.Size = New System.Drawing.Size(822, 166)
         Me.GroupBox13.Name = "GroupBox13"
-        Me.GroupBox13.TabIndex = 35
+        Me.GroupBox13.TabIndex = 7
         Me.GroupBox13.Text = ""
         '
         'RadioButton3
@@ -2437,29 +2437,29 @@ Partial Class STOK
         'L_AL_FIYAT
         '
         Me.L_AL_FIYAT.Location = New System.Drawing.Point(6, 85)
-        Me.L_AL_FIYAT.Size = New System.Drawing.Size(260, 13)
+        Me.L_AL_FIYAT.Size = New System.Drawing.Size(102, 13)
         Me.L_AL_FIYAT.AutoSize = True
         Me.L_AL_FIYAT.Name = "L_AL_FIYAT"
-        Me.L_AL_FIYAT.TabIndex = 4
-        Me.L_AL_FIYAT.Text = "Al Fiyat"
+        Me.L_AL_FIYAT.TabIndex = 7
+        Me.L_AL_FIYAT.Text = "Alış Fiyatı"
         '
         'L_SAT_FIYAT
         '
         Me.L_SAT_FIYAT.Location = New System.Drawing.Point(276, 85)
-        Me.L_SAT_FIYAT.Size = New System.Drawing.Size(260, 13)
+        Me.L_SAT_FIYAT.Size = New System.Drawing.Size(102, 13)
         Me.L_SAT_FIYAT.AutoSize = True
         Me.L_SAT_FIYAT.Name = "L_SAT_FIYAT"
-        Me.L_SAT_FIYAT.TabIndex = 5
-        Me.L_SAT_FIYAT.Text = "Sat Fiyat"
+        Me.L_SAT_FIYAT.TabIndex = 8
+        Me.L_SAT_FIYAT.Text = "Satış Fiyatı"
         '
         'L_SAT_POL
         '
         Me.L_SAT_POL.Location = New System.Drawing.Point(546, 85)
-        Me.L_SAT_POL.Size = New System.Drawing.Size(260, 13)
+        Me.L_SAT_POL.Size = New System.Drawing.Size(102, 13)
         Me.L_SAT_POL.AutoSize = True
         Me.L_SAT_POL.Name = "L_SAT_POL"
-        Me.L_SAT_POL.TabIndex = 6
-        Me.L_SAT_POL.Text = "Sat Pol"
+        Me.L_SAT_POL.TabIndex = 9
+        Me.L_SAT_POL.Text = "Satış Politikası"
         '
         'L_AL_POL
         '
@@ -2467,81 +2467,81 @@ Partial Class STOK
         Me.L_AL_POL.Size = New System.Drawing.Size(102, 13)
         Me.L_AL_POL.AutoSize = True
         Me.L_AL_POL.Name = "L_AL_POL"
-        Me.L_AL_POL.TabIndex = 10
-        Me.L_AL_POL.Text = "Al Pol"
+        Me.L_AL_POL.TabIndex = 13
+        Me.L_AL_POL.Text = "Alış Politikası"
         '
         'ComboBox4
         '
-        Me.ComboBox4.Location = New System.Drawing.Point(111, 106)
+        Me.ComboBox4.Location = New System.Drawing.Point(111, 81)
         Me.ComboBox4.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox4.Name = "ComboBox4"
-        Me.ComboBox4.TabIndex = 7
+        Me.ComboBox4.TabIndex = 4
         '
         'ComboBox5
         '
-        Me.ComboBox5.Location = New System.Drawing.Point(381, 106)
+        Me.ComboBox5.Location = New System.Drawing.Point(381, 81)
         Me.ComboBox5.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox5.Name = "ComboBox5"
-        Me.ComboBox5.TabIndex = 8
+        Me.ComboBox5.TabIndex = 5
         '
         'ComboBox6
         '
-        Me.ComboBox6.Location = New System.Drawing.Point(651, 106)
+        Me.ComboBox6.Location = New System.Drawing.Point(651, 81)
         Me.ComboBox6.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox6.Name = "ComboBox6"
-        Me.ComboBox6.TabIndex = 9
+        Me.ComboBox6.TabIndex = 6
         '
         'ComboBox7
         '
-        Me.ComboBox7.Location = New System.Drawing.Point(111, 131)
+        Me.ComboBox7.Location = New System.Drawing.Point(111, 106)
         Me.ComboBox7.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox7.Name = "ComboBox7"
-        Me.ComboBox7.TabIndex = 11
+        Me.ComboBox7.TabIndex = 10
         '
         'L_FIY_CARP
         '
-        Me.L_FIY_CARP.Location = New System.Drawing.Point(276, 135)
+        Me.L_FIY_CARP.Location = New System.Drawing.Point(276, 110)
         Me.L_FIY_CARP.Size = New System.Drawing.Size(102, 13)
         Me.L_FIY_CARP.AutoSize = True
         Me.L_FIY_CARP.Name = "L_FIY_CARP"
-        Me.L_FIY_CARP.TabIndex = 13
-        Me.L_FIY_CARP.Text = "Fiy Carp"
+        Me.L_FIY_CARP.TabIndex = 14
+        Me.L_FIY_CARP.Text = "Fiy Çarpanı"
         '
         'TextBox46
         '
-        Me.TextBox46.Location = New System.Drawing.Point(381, 131)
+        Me.TextBox46.Location = New System.Drawing.Point(381, 106)
         Me.TextBox46.Size = New System.Drawing.Size(155, 21)
         Me.TextBox46.Name = "TextBox46"
-        Me.TextBox46.TabIndex = 12
+        Me.TextBox46.TabIndex = 11
         '
         'L_ETIC_ESER
         '
-        Me.L_ETIC_ESER.Location = New System.Drawing.Point(546, 135)
-        Me.L_ETIC_ESER.Size = New System.Drawing.Size(260, 13)
+        Me.L_ETIC_ESER.Location = New System.Drawing.Point(546, 110)
+        Me.L_ETIC_ESER.Size = New System.Drawing.Size(102, 13)
         Me.L_ETIC_ESER.AutoSize = True
         Me.L_ETIC_ESER.Name = "L_ETIC_ESER"
-        Me.L_ETIC_ESER.TabIndex = 14
-        Me.L_ETIC_ESER.Text = "Etic Eser"
+        Me.L_ETIC_ESER.TabIndex = 15
+        Me.L_ETIC_ESER.Text = "E-Ticaret Eser"
         '
         'L_ETIC_SATICI
         '
-        Me.L_ETIC_SATICI.Location = New System.Drawing.Point(6, 160)
+        Me.L_ETIC_SATICI.Location = New System.Drawing.Point(6, 135)
         Me.L_ETIC_SATICI.Size = New System.Drawing.Size(102, 13)
         Me.L_ETIC_SATICI.AutoSize = True
         Me.L_ETIC_SATICI.Name = "L_ETIC_SATICI"
         Me.L_ETIC_SATICI.TabIndex = 17
-        Me.L_ETIC_SATICI.Text = "Etic Satici"
+        Me.L_ETIC_SATICI.Text = "E-Ticaret Satıcı"
         '
         'TextBox47
         '
-        Me.TextBox47.Location = New System.Drawing.Point(111, 156)
+        Me.TextBox47.Location = New System.Drawing.Point(651, 106)
         Me.TextBox47.Size = New System.Drawing.Size(155, 21)
         Me.TextBox47.Name = "TextBox47"
-        Me.TextBox47.TabIndex = 15
+        Me.TextBox47.TabIndex = 12
         '
         'TextBox48
         '
-        Me.TextBox48.Location = New System.Drawing.Point(381, 156)
+        Me.TextBox48.Location = New System.Drawing.Point(111, 131)
         Me.TextBox48.Size = New System.Drawing.Size(155, 21)
         Me.TextBox48.Name = "TextBox48"
         Me.TextBox48.TabIndex = 16
@@ -2556,398 +2556,398 @@ Partial Class STOK
         '
         'Button13
         '
-        Me.Button13.Location = New System.Drawing.Point(112, 6)
+        Me.Button13.Location = New System.Drawing.Point(6, 6)
         Me.Button13.Size = New System.Drawing.Size(100, 30)
         Me.Button13.Name = "Button13"
-        Me.Button13.TabIndex = 1
+        Me.Button13.TabIndex = 0
         Me.Button13.Text = "..."
         '
         'Label64
         '
-        Me.Label64.Location = New System.Drawing.Point(546, 80)
+        Me.Label64.Location = New System.Drawing.Point(6, 80)
         Me.Label64.Size = New System.Drawing.Size(260, 13)
         Me.Label64.AutoSize = True
         Me.Label64.Name = "Label64"
-        Me.Label64.TabIndex = 13
+        Me.Label64.TabIndex = 19
         Me.Label64.Text = ""
         '
         'Label65
         '
-        Me.Label65.Location = New System.Drawing.Point(6, 105)
+        Me.Label65.Location = New System.Drawing.Point(276, 80)
         Me.Label65.Size = New System.Drawing.Size(260, 13)
         Me.Label65.AutoSize = True
         Me.Label65.Name = "Label65"
-        Me.Label65.TabIndex = 14
+        Me.Label65.TabIndex = 20
         Me.Label65.Text = ""
         '
         'L_MUH_ALIM
         '
-        Me.L_MUH_ALIM.Location = New System.Drawing.Point(276, 105)
-        Me.L_MUH_ALIM.Size = New System.Drawing.Size(260, 13)
+        Me.L_MUH_ALIM.Location = New System.Drawing.Point(546, 80)
+        Me.L_MUH_ALIM.Size = New System.Drawing.Size(102, 13)
         Me.L_MUH_ALIM.AutoSize = True
         Me.L_MUH_ALIM.Name = "L_MUH_ALIM"
-        Me.L_MUH_ALIM.TabIndex = 15
-        Me.L_MUH_ALIM.Text = "Muh Alim"
+        Me.L_MUH_ALIM.TabIndex = 21
+        Me.L_MUH_ALIM.Text = "Alımlar"
         '
         'L_MUH_SATIS
         '
-        Me.L_MUH_SATIS.Location = New System.Drawing.Point(546, 105)
-        Me.L_MUH_SATIS.Size = New System.Drawing.Size(260, 13)
+        Me.L_MUH_SATIS.Location = New System.Drawing.Point(6, 105)
+        Me.L_MUH_SATIS.Size = New System.Drawing.Size(102, 13)
         Me.L_MUH_SATIS.AutoSize = True
         Me.L_MUH_SATIS.Name = "L_MUH_SATIS"
-        Me.L_MUH_SATIS.TabIndex = 16
-        Me.L_MUH_SATIS.Text = "Muh Satis"
+        Me.L_MUH_SATIS.TabIndex = 25
+        Me.L_MUH_SATIS.Text = "Satışlar"
         '
         'L_MUH_SARF
         '
-        Me.L_MUH_SARF.Location = New System.Drawing.Point(6, 130)
-        Me.L_MUH_SARF.Size = New System.Drawing.Size(260, 13)
+        Me.L_MUH_SARF.Location = New System.Drawing.Point(276, 105)
+        Me.L_MUH_SARF.Size = New System.Drawing.Size(102, 13)
         Me.L_MUH_SARF.AutoSize = True
         Me.L_MUH_SARF.Name = "L_MUH_SARF"
-        Me.L_MUH_SARF.TabIndex = 17
-        Me.L_MUH_SARF.Text = "Muh Sarf"
+        Me.L_MUH_SARF.TabIndex = 26
+        Me.L_MUH_SARF.Text = "Sarflar"
         '
         'L_MUH_FIRE
         '
-        Me.L_MUH_FIRE.Location = New System.Drawing.Point(276, 130)
-        Me.L_MUH_FIRE.Size = New System.Drawing.Size(260, 13)
+        Me.L_MUH_FIRE.Location = New System.Drawing.Point(546, 105)
+        Me.L_MUH_FIRE.Size = New System.Drawing.Size(102, 13)
         Me.L_MUH_FIRE.AutoSize = True
         Me.L_MUH_FIRE.Name = "L_MUH_FIRE"
-        Me.L_MUH_FIRE.TabIndex = 18
-        Me.L_MUH_FIRE.Text = "Muh Fire"
+        Me.L_MUH_FIRE.TabIndex = 27
+        Me.L_MUH_FIRE.Text = "Fireler"
         '
         'L_MUH_URGIR
         '
-        Me.L_MUH_URGIR.Location = New System.Drawing.Point(546, 130)
-        Me.L_MUH_URGIR.Size = New System.Drawing.Size(260, 13)
+        Me.L_MUH_URGIR.Location = New System.Drawing.Point(6, 130)
+        Me.L_MUH_URGIR.Size = New System.Drawing.Size(102, 13)
         Me.L_MUH_URGIR.AutoSize = True
         Me.L_MUH_URGIR.Name = "L_MUH_URGIR"
-        Me.L_MUH_URGIR.TabIndex = 19
-        Me.L_MUH_URGIR.Text = "Muh Urgir"
+        Me.L_MUH_URGIR.TabIndex = 31
+        Me.L_MUH_URGIR.Text = "Üretimden Giriş"
         '
         'L_MUH_ALIADE
         '
-        Me.L_MUH_ALIADE.Location = New System.Drawing.Point(6, 155)
-        Me.L_MUH_ALIADE.Size = New System.Drawing.Size(260, 13)
+        Me.L_MUH_ALIADE.Location = New System.Drawing.Point(276, 130)
+        Me.L_MUH_ALIADE.Size = New System.Drawing.Size(102, 13)
         Me.L_MUH_ALIADE.AutoSize = True
         Me.L_MUH_ALIADE.Name = "L_MUH_ALIADE"
-        Me.L_MUH_ALIADE.TabIndex = 21
-        Me.L_MUH_ALIADE.Text = "Muh Aliade"
+        Me.L_MUH_ALIADE.TabIndex = 32
+        Me.L_MUH_ALIADE.Text = "Alış İadeleri"
         '
         'L_MUH_SATIADE
         '
-        Me.L_MUH_SATIADE.Location = New System.Drawing.Point(276, 155)
-        Me.L_MUH_SATIADE.Size = New System.Drawing.Size(260, 13)
+        Me.L_MUH_SATIADE.Location = New System.Drawing.Point(546, 130)
+        Me.L_MUH_SATIADE.Size = New System.Drawing.Size(102, 13)
         Me.L_MUH_SATIADE.AutoSize = True
         Me.L_MUH_SATIADE.Name = "L_MUH_SATIADE"
-        Me.L_MUH_SATIADE.TabIndex = 22
-        Me.L_MUH_SATIADE.Text = "Muh Satiade"
+        Me.L_MUH_SATIADE.TabIndex = 33
+        Me.L_MUH_SATIADE.Text = "Satış İadeleri"
         '
         'L_MUH_DIGERGIR
         '
-        Me.L_MUH_DIGERGIR.Location = New System.Drawing.Point(546, 155)
+        Me.L_MUH_DIGERGIR.Location = New System.Drawing.Point(6, 155)
         Me.L_MUH_DIGERGIR.Size = New System.Drawing.Size(102, 13)
         Me.L_MUH_DIGERGIR.AutoSize = True
         Me.L_MUH_DIGERGIR.Name = "L_MUH_DIGERGIR"
-        Me.L_MUH_DIGERGIR.TabIndex = 23
-        Me.L_MUH_DIGERGIR.Text = "Muh Digergir"
+        Me.L_MUH_DIGERGIR.TabIndex = 37
+        Me.L_MUH_DIGERGIR.Text = "Diğer Girişler"
         '
         'TextBox50
         '
-        Me.TextBox50.Location = New System.Drawing.Point(651, 151)
+        Me.TextBox50.Location = New System.Drawing.Point(651, 76)
         Me.TextBox50.Size = New System.Drawing.Size(155, 21)
         Me.TextBox50.Name = "TextBox50"
-        Me.TextBox50.TabIndex = 20
+        Me.TextBox50.TabIndex = 18
         '
         'TextBox49
         '
-        Me.TextBox49.Location = New System.Drawing.Point(111, 176)
+        Me.TextBox49.Location = New System.Drawing.Point(111, 101)
         Me.TextBox49.Size = New System.Drawing.Size(155, 21)
         Me.TextBox49.Name = "TextBox49"
-        Me.TextBox49.TabIndex = 24
+        Me.TextBox49.TabIndex = 22
         '
         'TextBox51
         '
-        Me.TextBox51.Location = New System.Drawing.Point(381, 176)
+        Me.TextBox51.Location = New System.Drawing.Point(381, 101)
         Me.TextBox51.Size = New System.Drawing.Size(155, 21)
         Me.TextBox51.Name = "TextBox51"
-        Me.TextBox51.TabIndex = 25
+        Me.TextBox51.TabIndex = 23
         '
         'TextBox52
         '
-        Me.TextBox52.Location = New System.Drawing.Point(651, 176)
+        Me.TextBox52.Location = New System.Drawing.Point(651, 101)
         Me.TextBox52.Size = New System.Drawing.Size(155, 21)
         Me.TextBox52.Name = "TextBox52"
-        Me.TextBox52.TabIndex = 26
+        Me.TextBox52.TabIndex = 24
         '
         'TextBox54
         '
-        Me.TextBox54.Location = New System.Drawing.Point(111, 201)
+        Me.TextBox54.Location = New System.Drawing.Point(111, 126)
         Me.TextBox54.Size = New System.Drawing.Size(155, 21)
         Me.TextBox54.Name = "TextBox54"
-        Me.TextBox54.TabIndex = 27
+        Me.TextBox54.TabIndex = 28
         '
         'TextBox55
         '
-        Me.TextBox55.Location = New System.Drawing.Point(381, 201)
+        Me.TextBox55.Location = New System.Drawing.Point(381, 126)
         Me.TextBox55.Size = New System.Drawing.Size(155, 21)
         Me.TextBox55.Name = "TextBox55"
-        Me.TextBox55.TabIndex = 28
+        Me.TextBox55.TabIndex = 29
         '
         'TextBox56
         '
-        Me.TextBox56.Location = New System.Drawing.Point(651, 201)
+        Me.TextBox56.Location = New System.Drawing.Point(651, 126)
         Me.TextBox56.Size = New System.Drawing.Size(155, 21)
         Me.TextBox56.Name = "TextBox56"
-        Me.TextBox56.TabIndex = 29
+        Me.TextBox56.TabIndex = 30
         '
         'TextBox57
         '
-        Me.TextBox57.Location = New System.Drawing.Point(111, 226)
+        Me.TextBox57.Location = New System.Drawing.Point(111, 151)
         Me.TextBox57.Size = New System.Drawing.Size(155, 21)
         Me.TextBox57.Name = "TextBox57"
-        Me.TextBox57.TabIndex = 30
+        Me.TextBox57.TabIndex = 34
         '
         'Button14
         '
-        Me.Button14.Location = New System.Drawing.Point(218, 6)
+        Me.Button14.Location = New System.Drawing.Point(112, 6)
         Me.Button14.Size = New System.Drawing.Size(100, 30)
         Me.Button14.Name = "Button14"
-        Me.Button14.TabIndex = 2
+        Me.Button14.TabIndex = 1
         Me.Button14.Text = "..."
         '
         'Button15
         '
-        Me.Button15.Location = New System.Drawing.Point(324, 6)
+        Me.Button15.Location = New System.Drawing.Point(218, 6)
         Me.Button15.Size = New System.Drawing.Size(100, 30)
         Me.Button15.Name = "Button15"
-        Me.Button15.TabIndex = 3
+        Me.Button15.TabIndex = 2
         Me.Button15.Text = "..."
         '
         'Button16
         '
-        Me.Button16.Location = New System.Drawing.Point(430, 6)
+        Me.Button16.Location = New System.Drawing.Point(324, 6)
         Me.Button16.Size = New System.Drawing.Size(100, 30)
         Me.Button16.Name = "Button16"
-        Me.Button16.TabIndex = 4
+        Me.Button16.TabIndex = 3
         Me.Button16.Text = "..."
         '
         'Button17
         '
-        Me.Button17.Location = New System.Drawing.Point(536, 6)
+        Me.Button17.Location = New System.Drawing.Point(430, 6)
         Me.Button17.Size = New System.Drawing.Size(100, 30)
         Me.Button17.Name = "Button17"
-        Me.Button17.TabIndex = 5
+        Me.Button17.TabIndex = 4
         Me.Button17.Text = "..."
         '
         'Button19
         '
-        Me.Button19.Location = New System.Drawing.Point(642, 6)
+        Me.Button19.Location = New System.Drawing.Point(536, 6)
         Me.Button19.Size = New System.Drawing.Size(100, 30)
         Me.Button19.Name = "Button19"
-        Me.Button19.TabIndex = 6
+        Me.Button19.TabIndex = 5
         Me.Button19.Text = "..."
         '
         'Button20
         '
-        Me.Button20.Location = New System.Drawing.Point(748, 6)
+        Me.Button20.Location = New System.Drawing.Point(642, 6)
         Me.Button20.Size = New System.Drawing.Size(100, 30)
         Me.Button20.Name = "Button20"
-        Me.Button20.TabIndex = 7
+        Me.Button20.TabIndex = 6
         Me.Button20.Text = "..."
         '
         'Button21
         '
-        Me.Button21.Location = New System.Drawing.Point(854, 6)
+        Me.Button21.Location = New System.Drawing.Point(748, 6)
         Me.Button21.Size = New System.Drawing.Size(100, 30)
         Me.Button21.Name = "Button21"
-        Me.Button21.TabIndex = 8
+        Me.Button21.TabIndex = 7
         Me.Button21.Text = "..."
         '
         'Button22
         '
-        Me.Button22.Location = New System.Drawing.Point(6, 40)
+        Me.Button22.Location = New System.Drawing.Point(854, 6)
         Me.Button22.Size = New System.Drawing.Size(100, 30)
         Me.Button22.Name = "Button22"
-        Me.Button22.TabIndex = 9
+        Me.Button22.TabIndex = 8
         Me.Button22.Text = "..."
         '
         'Button26
         '
-        Me.Button26.Location = New System.Drawing.Point(112, 40)
+        Me.Button26.Location = New System.Drawing.Point(6, 40)
         Me.Button26.Size = New System.Drawing.Size(100, 30)
         Me.Button26.Name = "Button26"
-        Me.Button26.TabIndex = 10
+        Me.Button26.TabIndex = 9
         Me.Button26.Text = "..."
         '
         'L_H_TARIH_ARALIK
         '
-        Me.L_H_TARIH_ARALIK.Location = New System.Drawing.Point(276, 230)
+        Me.L_H_TARIH_ARALIK.Location = New System.Drawing.Point(276, 155)
         Me.L_H_TARIH_ARALIK.Size = New System.Drawing.Size(102, 13)
         Me.L_H_TARIH_ARALIK.AutoSize = True
         Me.L_H_TARIH_ARALIK.Name = "L_H_TARIH_ARALIK"
-        Me.L_H_TARIH_ARALIK.TabIndex = 33
-        Me.L_H_TARIH_ARALIK.Text = "H Tarih Aralik"
+        Me.L_H_TARIH_ARALIK.TabIndex = 38
+        Me.L_H_TARIH_ARALIK.Text = "Hareket Tarih Aralığı"
         '
         'TextBox61
         '
-        Me.TextBox61.Location = New System.Drawing.Point(381, 226)
+        Me.TextBox61.Location = New System.Drawing.Point(381, 151)
         Me.TextBox61.Size = New System.Drawing.Size(155, 21)
         Me.TextBox61.Name = "TextBox61"
-        Me.TextBox61.TabIndex = 31
+        Me.TextBox61.TabIndex = 35
         '
         'TextBox62
         '
-        Me.TextBox62.Location = New System.Drawing.Point(651, 226)
+        Me.TextBox62.Location = New System.Drawing.Point(651, 151)
         Me.TextBox62.Size = New System.Drawing.Size(155, 21)
         Me.TextBox62.Name = "TextBox62"
-        Me.TextBox62.TabIndex = 32
+        Me.TextBox62.TabIndex = 36
         '
         'L_H_CARI_KOD
         '
-        Me.L_H_CARI_KOD.Location = New System.Drawing.Point(6, 255)
-        Me.L_H_CARI_KOD.Size = New System.Drawing.Size(260, 13)
+        Me.L_H_CARI_KOD.Location = New System.Drawing.Point(6, 180)
+        Me.L_H_CARI_KOD.Size = New System.Drawing.Size(102, 13)
         Me.L_H_CARI_KOD.AutoSize = True
         Me.L_H_CARI_KOD.Name = "L_H_CARI_KOD"
-        Me.L_H_CARI_KOD.TabIndex = 34
-        Me.L_H_CARI_KOD.Text = "H Cari Kod"
+        Me.L_H_CARI_KOD.TabIndex = 42
+        Me.L_H_CARI_KOD.Text = "Hareket Cari Kodu"
         '
         'TextBox63
         '
-        Me.TextBox63.Location = New System.Drawing.Point(111, 42)
+        Me.TextBox63.Location = New System.Drawing.Point(111, 176)
         Me.TextBox63.Size = New System.Drawing.Size(155, 21)
         Me.TextBox63.Name = "TextBox63"
-        Me.TextBox63.TabIndex = 8
+        Me.TextBox63.TabIndex = 39
         '
         'Button30
         '
-        Me.Button30.Location = New System.Drawing.Point(6, 6)
+        Me.Button30.Location = New System.Drawing.Point(112, 40)
         Me.Button30.Size = New System.Drawing.Size(100, 30)
         Me.Button30.Name = "Button30"
-        Me.Button30.TabIndex = 0
+        Me.Button30.TabIndex = 10
         Me.Button30.Text = "..."
         '
         'Label81
         '
-        Me.Label81.Location = New System.Drawing.Point(276, 46)
-        Me.Label81.Size = New System.Drawing.Size(260, 13)
+        Me.Label81.Location = New System.Drawing.Point(276, 180)
+        Me.Label81.Size = New System.Drawing.Size(102, 13)
         Me.Label81.AutoSize = True
         Me.Label81.Name = "Label81"
-        Me.Label81.TabIndex = 9
+        Me.Label81.TabIndex = 43
         Me.Label81.Text = ""
         '
         'Label82
         '
-        Me.Label82.Location = New System.Drawing.Point(546, 46)
-        Me.Label82.Size = New System.Drawing.Size(260, 13)
+        Me.Label82.Location = New System.Drawing.Point(546, 180)
+        Me.Label82.Size = New System.Drawing.Size(102, 13)
         Me.Label82.AutoSize = True
         Me.Label82.Name = "Label82"
-        Me.Label82.TabIndex = 10
+        Me.Label82.TabIndex = 44
         Me.Label82.Text = ""
         '
         'L_EK_BARKOD
         '
-        Me.L_EK_BARKOD.Location = New System.Drawing.Point(6, 71)
+        Me.L_EK_BARKOD.Location = New System.Drawing.Point(6, 205)
         Me.L_EK_BARKOD.Size = New System.Drawing.Size(102, 13)
         Me.L_EK_BARKOD.AutoSize = True
         Me.L_EK_BARKOD.Name = "L_EK_BARKOD"
-        Me.L_EK_BARKOD.TabIndex = 13
+        Me.L_EK_BARKOD.TabIndex = 46
         Me.L_EK_BARKOD.Text = "Ek Barkod"
         '
         'TextBox64
         '
-        Me.TextBox64.Location = New System.Drawing.Point(111, 67)
+        Me.TextBox64.Location = New System.Drawing.Point(381, 176)
         Me.TextBox64.Size = New System.Drawing.Size(155, 21)
         Me.TextBox64.Name = "TextBox64"
-        Me.TextBox64.TabIndex = 11
+        Me.TextBox64.TabIndex = 40
         '
         'Button31
         '
-        Me.Button31.Location = New System.Drawing.Point(112, 6)
+        Me.Button31.Location = New System.Drawing.Point(218, 40)
         Me.Button31.Size = New System.Drawing.Size(100, 30)
         Me.Button31.Name = "Button31"
-        Me.Button31.TabIndex = 1
+        Me.Button31.TabIndex = 11
         Me.Button31.Text = "..."
         '
         'Button32
         '
-        Me.Button32.Location = New System.Drawing.Point(218, 6)
+        Me.Button32.Location = New System.Drawing.Point(324, 40)
         Me.Button32.Size = New System.Drawing.Size(100, 30)
         Me.Button32.Name = "Button32"
-        Me.Button32.TabIndex = 2
+        Me.Button32.TabIndex = 12
         Me.Button32.Text = "..."
         '
         'L_ETIC_KRESIM
         '
-        Me.L_ETIC_KRESIM.Location = New System.Drawing.Point(276, 71)
+        Me.L_ETIC_KRESIM.Location = New System.Drawing.Point(6, 10)
         Me.L_ETIC_KRESIM.Size = New System.Drawing.Size(260, 13)
         Me.L_ETIC_KRESIM.AutoSize = True
         Me.L_ETIC_KRESIM.Name = "L_ETIC_KRESIM"
-        Me.L_ETIC_KRESIM.TabIndex = 14
-        Me.L_ETIC_KRESIM.Text = "Etic Kresim"
+        Me.L_ETIC_KRESIM.TabIndex = 0
+        Me.L_ETIC_KRESIM.Text = "E-Ticaret Küçük Resim"
         '
         'L_ETIC_BRESIM
         '
-        Me.L_ETIC_BRESIM.Location = New System.Drawing.Point(546, 71)
-        Me.L_ETIC_BRESIM.Size = New System.Drawing.Size(102, 13)
+        Me.L_ETIC_BRESIM.Location = New System.Drawing.Point(276, 10)
+        Me.L_ETIC_BRESIM.Size = New System.Drawing.Size(260, 13)
         Me.L_ETIC_BRESIM.AutoSize = True
         Me.L_ETIC_BRESIM.Name = "L_ETIC_BRESIM"
-        Me.L_ETIC_BRESIM.TabIndex = 15
-        Me.L_ETIC_BRESIM.Text = "Etic Bresim"
+        Me.L_ETIC_BRESIM.TabIndex = 1
+        Me.L_ETIC_BRESIM.Text = "E-Ticaret Büyük Resim"
         '
         'TextBox65
         '
-        Me.TextBox65.Location = New System.Drawing.Point(651, 67)
+        Me.TextBox65.Location = New System.Drawing.Point(651, 176)
         Me.TextBox65.Size = New System.Drawing.Size(155, 21)
         Me.TextBox65.Name = "TextBox65"
-        Me.TextBox65.TabIndex = 12
+        Me.TextBox65.TabIndex = 41
         '
         'TextBox66
         '
-        Me.TextBox66.Location = New System.Drawing.Point(111, 92)
+        Me.TextBox66.Location = New System.Drawing.Point(111, 201)
         Me.TextBox66.Size = New System.Drawing.Size(155, 21)
         Me.TextBox66.Name = "TextBox66"
-        Me.TextBox66.TabIndex = 16
+        Me.TextBox66.TabIndex = 45
         '
         'Button33
         '
-        Me.Button33.Location = New System.Drawing.Point(324, 6)
+        Me.Button33.Location = New System.Drawing.Point(430, 40)
         Me.Button33.Size = New System.Drawing.Size(100, 30)
         Me.Button33.Name = "Button33"
-        Me.Button33.TabIndex = 3
+        Me.Button33.TabIndex = 13
         Me.Button33.Text = "..."
         '
         'Button34
         '
-        Me.Button34.Location = New System.Drawing.Point(430, 6)
+        Me.Button34.Location = New System.Drawing.Point(536, 40)
         Me.Button34.Size = New System.Drawing.Size(100, 30)
         Me.Button34.Name = "Button34"
-        Me.Button34.TabIndex = 4
+        Me.Button34.TabIndex = 14
         Me.Button34.Text = "..."
         '
         'Button35
         '
-        Me.Button35.Location = New System.Drawing.Point(536, 6)
+        Me.Button35.Location = New System.Drawing.Point(642, 40)
         Me.Button35.Size = New System.Drawing.Size(100, 30)
         Me.Button35.Name = "Button35"
-        Me.Button35.TabIndex = 5
+        Me.Button35.TabIndex = 15
         Me.Button35.Text = "..."
         '
         'Button36
         '
-        Me.Button36.Location = New System.Drawing.Point(642, 6)
+        Me.Button36.Location = New System.Drawing.Point(748, 40)
         Me.Button36.Size = New System.Drawing.Size(100, 30)
         Me.Button36.Name = "Button36"
-        Me.Button36.TabIndex = 6
+        Me.Button36.TabIndex = 16
         Me.Button36.Text = "..."
         '
         'B_MUH_HESAP
         '
-        Me.B_MUH_HESAP.Location = New System.Drawing.Point(748, 6)
+        Me.B_MUH_HESAP.Location = New System.Drawing.Point(854, 40)
         Me.B_MUH_HESAP.Size = New System.Drawing.Size(100, 30)
         Me.B_MUH_HESAP.Name = "B_MUH_HESAP"
-        Me.B_MUH_HESAP.TabIndex = 7
-        Me.B_MUH_HESAP.Text = "Muh Hesap"
+        Me.B_MUH_HESAP.TabIndex = 17
+        Me.B_MUH_HESAP.Text = "Hesapları"
         '
         'GroupBox14
         '
@@ -2969,10 +2969,10 @@ Partial Class STOK
         Me.GroupBox14.Controls.Add(Me.ComboBox11)
         Me.GroupBox14.Controls.Add(Me.ComboBox12)
         Me.GroupBox14.Controls.Add(Me.ComboBox13)
-        Me.GroupBox14.Location = New System.Drawing.Point(6, 121)
-        Me.GroupBox14.Size = New System.Drawing.Size(822, 180)
+        Me.GroupBox14.Location = New System.Drawing.Point(6, 71)
+        Me.GroupBox14.Size = New System.Drawing.Size(822, 130)
         Me.GroupBox14.Name = "GroupBox14"
-        Me.GroupBox14.TabIndex = 17
+        Me.GroupBox14.TabIndex = 7
         Me.GroupBox14.Text = ""
         '
         'ComboBox8
@@ -2996,7 +2996,7 @@ Partial Class STOK
         Me.L_OZ_FI_1.AutoSize = True
         Me.L_OZ_FI_1.Name = "L_OZ_FI_1"
         Me.L_OZ_FI_1.TabIndex = 3
-        Me.L_OZ_FI_1.Text = "Oz Fi 1"
+        Me.L_OZ_FI_1.Text = "Özel Fiyat 1"
         '
         'TextBox67
         '
@@ -3015,38 +3015,38 @@ Partial Class STOK
         'L_OZ_FI_2
         '
         Me.L_OZ_FI_2.Location = New System.Drawing.Point(276, 49)
-        Me.L_OZ_FI_2.Size = New System.Drawing.Size(260, 13)
+        Me.L_OZ_FI_2.Size = New System.Drawing.Size(102, 13)
         Me.L_OZ_FI_2.AutoSize = True
         Me.L_OZ_FI_2.Name = "L_OZ_FI_2"
-        Me.L_OZ_FI_2.TabIndex = 5
-        Me.L_OZ_FI_2.Text = "Oz Fi 2"
+        Me.L_OZ_FI_2.TabIndex = 7
+        Me.L_OZ_FI_2.Text = "Özel Fiyat 2"
         '
         'L_OZ_FI_3
         '
         Me.L_OZ_FI_3.Location = New System.Drawing.Point(546, 49)
-        Me.L_OZ_FI_3.Size = New System.Drawing.Size(260, 13)
+        Me.L_OZ_FI_3.Size = New System.Drawing.Size(102, 13)
         Me.L_OZ_FI_3.AutoSize = True
         Me.L_OZ_FI_3.Name = "L_OZ_FI_3"
-        Me.L_OZ_FI_3.TabIndex = 6
-        Me.L_OZ_FI_3.Text = "Oz Fi 3"
+        Me.L_OZ_FI_3.TabIndex = 8
+        Me.L_OZ_FI_3.Text = "Özel Fiyat 3"
         '
         'L_OZ_FI_4
         '
         Me.L_OZ_FI_4.Location = New System.Drawing.Point(6, 74)
-        Me.L_OZ_FI_4.Size = New System.Drawing.Size(260, 13)
+        Me.L_OZ_FI_4.Size = New System.Drawing.Size(102, 13)
         Me.L_OZ_FI_4.AutoSize = True
         Me.L_OZ_FI_4.Name = "L_OZ_FI_4"
-        Me.L_OZ_FI_4.TabIndex = 8
-        Me.L_OZ_FI_4.Text = "Oz Fi 4"
+        Me.L_OZ_FI_4.TabIndex = 12
+        Me.L_OZ_FI_4.Text = "Özel Fiyat 4"
         '
         'L_OZ_FI_5
         '
         Me.L_OZ_FI_5.Location = New System.Drawing.Point(276, 74)
-        Me.L_OZ_FI_5.Size = New System.Drawing.Size(260, 13)
+        Me.L_OZ_FI_5.Size = New System.Drawing.Size(102, 13)
         Me.L_OZ_FI_5.AutoSize = True
         Me.L_OZ_FI_5.Name = "L_OZ_FI_5"
-        Me.L_OZ_FI_5.TabIndex = 9
-        Me.L_OZ_FI_5.Text = "Oz Fi 5"
+        Me.L_OZ_FI_5.TabIndex = 13
+        Me.L_OZ_FI_5.Text = "Özel Fiyat 5"
         '
         'L_OZ_FI_6
         '
@@ -3054,61 +3054,61 @@ Partial Class STOK
         Me.L_OZ_FI_6.Size = New System.Drawing.Size(102, 13)
         Me.L_OZ_FI_6.AutoSize = True
         Me.L_OZ_FI_6.Name = "L_OZ_FI_6"
-        Me.L_OZ_FI_6.TabIndex = 10
-        Me.L_OZ_FI_6.Text = "Oz Fi 6"
+        Me.L_OZ_FI_6.TabIndex = 14
+        Me.L_OZ_FI_6.Text = "Özel Fiyat 6"
         '
         'TextBox69
         '
-        Me.TextBox69.Location = New System.Drawing.Point(651, 70)
+        Me.TextBox69.Location = New System.Drawing.Point(381, 45)
         Me.TextBox69.Size = New System.Drawing.Size(155, 21)
         Me.TextBox69.Name = "TextBox69"
-        Me.TextBox69.TabIndex = 7
+        Me.TextBox69.TabIndex = 5
         '
         'TextBox70
         '
-        Me.TextBox70.Location = New System.Drawing.Point(111, 95)
+        Me.TextBox70.Location = New System.Drawing.Point(651, 45)
         Me.TextBox70.Size = New System.Drawing.Size(155, 21)
         Me.TextBox70.Name = "TextBox70"
-        Me.TextBox70.TabIndex = 11
+        Me.TextBox70.TabIndex = 6
         '
         'TextBox71
         '
-        Me.TextBox71.Location = New System.Drawing.Point(381, 95)
+        Me.TextBox71.Location = New System.Drawing.Point(111, 70)
         Me.TextBox71.Size = New System.Drawing.Size(155, 21)
         Me.TextBox71.Name = "TextBox71"
-        Me.TextBox71.TabIndex = 12
+        Me.TextBox71.TabIndex = 9
         '
         'TextBox72
         '
-        Me.TextBox72.Location = New System.Drawing.Point(651, 95)
+        Me.TextBox72.Location = New System.Drawing.Point(381, 70)
         Me.TextBox72.Size = New System.Drawing.Size(155, 21)
         Me.TextBox72.Name = "TextBox72"
-        Me.TextBox72.TabIndex = 13
+        Me.TextBox72.TabIndex = 10
         '
         'ComboBox10
         '
-        Me.ComboBox10.Location = New System.Drawing.Point(111, 120)
+        Me.ComboBox10.Location = New System.Drawing.Point(651, 70)
         Me.ComboBox10.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox10.Name = "ComboBox10"
-        Me.ComboBox10.TabIndex = 14
+        Me.ComboBox10.TabIndex = 11
         '
         'ComboBox11
         '
-        Me.ComboBox11.Location = New System.Drawing.Point(381, 120)
+        Me.ComboBox11.Location = New System.Drawing.Point(111, 95)
         Me.ComboBox11.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox11.Name = "ComboBox11"
         Me.ComboBox11.TabIndex = 15
         '
         'ComboBox12
         '
-        Me.ComboBox12.Location = New System.Drawing.Point(651, 120)
+        Me.ComboBox12.Location = New System.Drawing.Point(381, 95)
         Me.ComboBox12.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox12.Name = "ComboBox12"
         Me.ComboBox12.TabIndex = 16
         '
         'ComboBox13
         '
-        Me.ComboBox13.Location = New System.Drawing.Point(111, 145)
+        Me.ComboBox13.Location = New System.Drawing.Point(651, 95)
         Me.ComboBox13.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox13.Name = "ComboBox13"
         Me.ComboBox13.TabIndex = 17
@@ -3117,15 +3117,15 @@ Partial Class STOK
         '
         Me.TabControl2.Controls.Add(Me.TabPage10)
         Me.TabControl2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TabControl2.Location = New System.Drawing.Point(6, 171)
-        Me.TabControl2.Size = New System.Drawing.Size(980, 359)
+        Me.TabControl2.Location = New System.Drawing.Point(6, 207)
+        Me.TabControl2.Size = New System.Drawing.Size(980, 323)
         Me.TabControl2.Name = "TabControl2"
-        Me.TabControl2.TabIndex = 25
+        Me.TabControl2.TabIndex = 8
         '
         'TabPage10
         '
         Me.TabPage10.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage10.Size = New System.Drawing.Size(972, 333)
+        Me.TabPage10.Size = New System.Drawing.Size(972, 297)
         Me.TabPage10.Name = "TabPage10"
         Me.TabPage10.Text = "Diğer"
         Me.TabPage10.UseVisualStyleBackColor = True
@@ -3144,8 +3144,8 @@ Partial Class STOK
         Me.L_DIG_SEC_DEPO.Size = New System.Drawing.Size(260, 13)
         Me.L_DIG_SEC_DEPO.AutoSize = True
         Me.L_DIG_SEC_DEPO.Name = "L_DIG_SEC_DEPO"
-        Me.L_DIG_SEC_DEPO.TabIndex = 6
-        Me.L_DIG_SEC_DEPO.Text = "Dig Sec Depo"
+        Me.L_DIG_SEC_DEPO.TabIndex = 4
+        Me.L_DIG_SEC_DEPO.Text = "Diğer Seçili Depo"
         '
         'Label93
         '
@@ -3153,7 +3153,7 @@ Partial Class STOK
         Me.Label93.Size = New System.Drawing.Size(260, 13)
         Me.Label93.AutoSize = True
         Me.Label93.Name = "Label93"
-        Me.Label93.TabIndex = 7
+        Me.Label93.TabIndex = 5
         Me.Label93.Text = ""
         '
         'B_KOPYALA
@@ -3170,7 +3170,7 @@ Partial Class STOK
         Me.B_YAPISTIR.Size = New System.Drawing.Size(100, 30)
         Me.B_YAPISTIR.Name = "B_YAPISTIR"
         Me.B_YAPISTIR.TabIndex = 2
-        Me.B_YAPISTIR.Text = "Yapistir"
+        Me.B_YAPISTIR.Text = "Yapıştır"
         '
         'Label94
         '
@@ -3178,7 +3178,7 @@ Partial Class STOK
         Me.Label94.Size = New System.Drawing.Size(102, 13)
         Me.Label94.AutoSize = True
         Me.Label94.Name = "Label94"
-        Me.Label94.TabIndex = 8
+        Me.Label94.TabIndex = 6
         Me.Label94.Text = ""
         '
         'TextBox73
@@ -3186,325 +3186,325 @@ Partial Class STOK
         Me.TextBox73.Location = New System.Drawing.Point(651, 42)
         Me.TextBox73.Size = New System.Drawing.Size(155, 21)
         Me.TextBox73.Name = "TextBox73"
-        Me.TextBox73.TabIndex = 5
+        Me.TextBox73.TabIndex = 3
         '
         'L_H_DEPO_SEC
         '
-        Me.L_H_DEPO_SEC.Location = New System.Drawing.Point(6, 71)
+        Me.L_H_DEPO_SEC.Location = New System.Drawing.Point(6, 46)
         Me.L_H_DEPO_SEC.Size = New System.Drawing.Size(102, 13)
         Me.L_H_DEPO_SEC.AutoSize = True
         Me.L_H_DEPO_SEC.Name = "L_H_DEPO_SEC"
-        Me.L_H_DEPO_SEC.TabIndex = 12
-        Me.L_H_DEPO_SEC.Text = "H Depo Sec"
+        Me.L_H_DEPO_SEC.TabIndex = 6
+        Me.L_H_DEPO_SEC.Text = "Hareket Depo Seçili"
         '
         'ComboBox14
         '
-        Me.ComboBox14.Location = New System.Drawing.Point(111, 67)
+        Me.ComboBox14.Location = New System.Drawing.Point(111, 42)
         Me.ComboBox14.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox14.Name = "ComboBox14"
-        Me.ComboBox14.TabIndex = 9
+        Me.ComboBox14.TabIndex = 3
         '
         'L_DIG_SAY_SONUC
         '
-        Me.L_DIG_SAY_SONUC.Location = New System.Drawing.Point(276, 71)
+        Me.L_DIG_SAY_SONUC.Location = New System.Drawing.Point(276, 46)
         Me.L_DIG_SAY_SONUC.Size = New System.Drawing.Size(102, 13)
         Me.L_DIG_SAY_SONUC.AutoSize = True
         Me.L_DIG_SAY_SONUC.Name = "L_DIG_SAY_SONUC"
-        Me.L_DIG_SAY_SONUC.TabIndex = 13
-        Me.L_DIG_SAY_SONUC.Text = "Dig Say Sonuc"
+        Me.L_DIG_SAY_SONUC.TabIndex = 7
+        Me.L_DIG_SAY_SONUC.Text = "Diğer Sayım Sonucu"
         '
         'TextBox74
         '
-        Me.TextBox74.Location = New System.Drawing.Point(381, 67)
+        Me.TextBox74.Location = New System.Drawing.Point(381, 42)
         Me.TextBox74.Size = New System.Drawing.Size(155, 21)
         Me.TextBox74.Name = "TextBox74"
-        Me.TextBox74.TabIndex = 10
+        Me.TextBox74.TabIndex = 4
         '
         'ComboBox15
         '
-        Me.ComboBox15.Location = New System.Drawing.Point(651, 67)
+        Me.ComboBox15.Location = New System.Drawing.Point(651, 42)
         Me.ComboBox15.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox15.Name = "ComboBox15"
-        Me.ComboBox15.TabIndex = 11
+        Me.ComboBox15.TabIndex = 5
         '
         'B_ISLEM_GERCEK
         '
-        Me.B_ISLEM_GERCEK.Location = New System.Drawing.Point(324, 6)
+        Me.B_ISLEM_GERCEK.Location = New System.Drawing.Point(6, 6)
         Me.B_ISLEM_GERCEK.Size = New System.Drawing.Size(100, 30)
         Me.B_ISLEM_GERCEK.Name = "B_ISLEM_GERCEK"
-        Me.B_ISLEM_GERCEK.TabIndex = 3
-        Me.B_ISLEM_GERCEK.Text = "Islem Gercek"
+        Me.B_ISLEM_GERCEK.TabIndex = 0
+        Me.B_ISLEM_GERCEK.Text = "İşlemi Gerçekleştir"
         '
         'C_BARKOD
         '
-        Me.C_BARKOD.Location = New System.Drawing.Point(111, 92)
+        Me.C_BARKOD.Location = New System.Drawing.Point(111, 67)
         Me.C_BARKOD.Size = New System.Drawing.Size(155, 21)
         Me.C_BARKOD.Name = "C_BARKOD"
-        Me.C_BARKOD.TabIndex = 14
+        Me.C_BARKOD.TabIndex = 8
         '
         'B_DETAY_GOR
         '
-        Me.B_DETAY_GOR.Location = New System.Drawing.Point(430, 6)
+        Me.B_DETAY_GOR.Location = New System.Drawing.Point(112, 6)
         Me.B_DETAY_GOR.Size = New System.Drawing.Size(100, 30)
         Me.B_DETAY_GOR.Name = "B_DETAY_GOR"
-        Me.B_DETAY_GOR.TabIndex = 4
-        Me.B_DETAY_GOR.Text = "Detay Gor"
+        Me.B_DETAY_GOR.TabIndex = 1
+        Me.B_DETAY_GOR.Text = "Detay Gör"
         '
         'L_RAF_YERI
         '
-        Me.L_RAF_YERI.Location = New System.Drawing.Point(276, 96)
+        Me.L_RAF_YERI.Location = New System.Drawing.Point(276, 71)
         Me.L_RAF_YERI.Size = New System.Drawing.Size(102, 13)
         Me.L_RAF_YERI.AutoSize = True
         Me.L_RAF_YERI.Name = "L_RAF_YERI"
-        Me.L_RAF_YERI.TabIndex = 16
+        Me.L_RAF_YERI.TabIndex = 11
         Me.L_RAF_YERI.Text = "Raf Yeri"
         '
         'TextBox79
         '
-        Me.TextBox79.Location = New System.Drawing.Point(381, 92)
+        Me.TextBox79.Location = New System.Drawing.Point(381, 67)
         Me.TextBox79.Size = New System.Drawing.Size(155, 21)
         Me.TextBox79.Name = "TextBox79"
-        Me.TextBox79.TabIndex = 15
+        Me.TextBox79.TabIndex = 9
         '
         'L_GRUP5
         '
-        Me.L_GRUP5.Location = New System.Drawing.Point(546, 96)
-        Me.L_GRUP5.Size = New System.Drawing.Size(260, 13)
+        Me.L_GRUP5.Location = New System.Drawing.Point(546, 71)
+        Me.L_GRUP5.Size = New System.Drawing.Size(102, 13)
         Me.L_GRUP5.AutoSize = True
         Me.L_GRUP5.Name = "L_GRUP5"
-        Me.L_GRUP5.TabIndex = 17
-        Me.L_GRUP5.Text = "Grup5"
+        Me.L_GRUP5.TabIndex = 12
+        Me.L_GRUP5.Text = "Grup 5"
         '
         'L_GRUP6
         '
-        Me.L_GRUP6.Location = New System.Drawing.Point(6, 121)
+        Me.L_GRUP6.Location = New System.Drawing.Point(6, 96)
         Me.L_GRUP6.Size = New System.Drawing.Size(102, 13)
         Me.L_GRUP6.AutoSize = True
         Me.L_GRUP6.Name = "L_GRUP6"
-        Me.L_GRUP6.TabIndex = 21
-        Me.L_GRUP6.Text = "Grup6"
+        Me.L_GRUP6.TabIndex = 16
+        Me.L_GRUP6.Text = "Grup 6"
         '
         'TextBox81
         '
-        Me.TextBox81.Location = New System.Drawing.Point(111, 117)
+        Me.TextBox81.Location = New System.Drawing.Point(651, 67)
         Me.TextBox81.Size = New System.Drawing.Size(155, 21)
         Me.TextBox81.Name = "TextBox81"
-        Me.TextBox81.TabIndex = 18
+        Me.TextBox81.TabIndex = 10
         '
         'TextBox82
         '
-        Me.TextBox82.Location = New System.Drawing.Point(381, 117)
+        Me.TextBox82.Location = New System.Drawing.Point(111, 92)
         Me.TextBox82.Size = New System.Drawing.Size(155, 21)
         Me.TextBox82.Name = "TextBox82"
-        Me.TextBox82.TabIndex = 19
+        Me.TextBox82.TabIndex = 13
         '
         'L_BAR_KOP_SAY
         '
-        Me.L_BAR_KOP_SAY.Location = New System.Drawing.Point(546, 121)
+        Me.L_BAR_KOP_SAY.Location = New System.Drawing.Point(276, 96)
         Me.L_BAR_KOP_SAY.Size = New System.Drawing.Size(102, 13)
         Me.L_BAR_KOP_SAY.AutoSize = True
         Me.L_BAR_KOP_SAY.Name = "L_BAR_KOP_SAY"
-        Me.L_BAR_KOP_SAY.TabIndex = 22
-        Me.L_BAR_KOP_SAY.Text = "Bar Kop Say"
+        Me.L_BAR_KOP_SAY.TabIndex = 17
+        Me.L_BAR_KOP_SAY.Text = "Barkod Kopya Sayım"
         '
         'TextBox83
         '
-        Me.TextBox83.Location = New System.Drawing.Point(651, 117)
+        Me.TextBox83.Location = New System.Drawing.Point(381, 92)
         Me.TextBox83.Size = New System.Drawing.Size(155, 21)
         Me.TextBox83.Name = "TextBox83"
-        Me.TextBox83.TabIndex = 20
+        Me.TextBox83.TabIndex = 14
         '
         'ComboBox16
         '
-        Me.ComboBox16.Location = New System.Drawing.Point(111, 142)
+        Me.ComboBox16.Location = New System.Drawing.Point(651, 92)
         Me.ComboBox16.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox16.Name = "ComboBox16"
-        Me.ComboBox16.TabIndex = 23
+        Me.ComboBox16.TabIndex = 15
         '
         'ComboBox17
         '
-        Me.ComboBox17.Location = New System.Drawing.Point(381, 142)
+        Me.ComboBox17.Location = New System.Drawing.Point(111, 117)
         Me.ComboBox17.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox17.Name = "ComboBox17"
-        Me.ComboBox17.TabIndex = 24
+        Me.ComboBox17.TabIndex = 18
         '
         'ComboBox16_1
         '
-        Me.ComboBox16_1.Location = New System.Drawing.Point(111, 42)
+        Me.ComboBox16_1.Location = New System.Drawing.Point(381, 117)
         Me.ComboBox16_1.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox16_1.Name = "ComboBox16_1"
-        Me.ComboBox16_1.TabIndex = 1
+        Me.ComboBox16_1.TabIndex = 19
         '
         'ComboBox17_1
         '
-        Me.ComboBox17_1.Location = New System.Drawing.Point(381, 42)
+        Me.ComboBox17_1.Location = New System.Drawing.Point(651, 117)
         Me.ComboBox17_1.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox17_1.Name = "ComboBox17_1"
-        Me.ComboBox17_1.TabIndex = 2
+        Me.ComboBox17_1.TabIndex = 20
         '
         'L_ETIC_PESFIYAT
         '
-        Me.L_ETIC_PESFIYAT.Location = New System.Drawing.Point(546, 46)
-        Me.L_ETIC_PESFIYAT.Size = New System.Drawing.Size(102, 13)
+        Me.L_ETIC_PESFIYAT.Location = New System.Drawing.Point(546, 10)
+        Me.L_ETIC_PESFIYAT.Size = New System.Drawing.Size(260, 13)
         Me.L_ETIC_PESFIYAT.AutoSize = True
         Me.L_ETIC_PESFIYAT.Name = "L_ETIC_PESFIYAT"
-        Me.L_ETIC_PESFIYAT.TabIndex = 4
-        Me.L_ETIC_PESFIYAT.Text = "Etic Pesfiyat"
+        Me.L_ETIC_PESFIYAT.TabIndex = 2
+        Me.L_ETIC_PESFIYAT.Text = "E-Ticaret Peşin Fiyat"
         '
         'TextBox43
         '
-        Me.TextBox43.Location = New System.Drawing.Point(651, 42)
+        Me.TextBox43.Location = New System.Drawing.Point(111, 142)
         Me.TextBox43.Size = New System.Drawing.Size(155, 21)
         Me.TextBox43.Name = "TextBox43"
-        Me.TextBox43.TabIndex = 3
+        Me.TextBox43.TabIndex = 21
         '
         'L_ETIC_VADEFIYAT
         '
-        Me.L_ETIC_VADEFIYAT.Location = New System.Drawing.Point(6, 71)
-        Me.L_ETIC_VADEFIYAT.Size = New System.Drawing.Size(102, 13)
+        Me.L_ETIC_VADEFIYAT.Location = New System.Drawing.Point(6, 35)
+        Me.L_ETIC_VADEFIYAT.Size = New System.Drawing.Size(260, 13)
         Me.L_ETIC_VADEFIYAT.AutoSize = True
         Me.L_ETIC_VADEFIYAT.Name = "L_ETIC_VADEFIYAT"
-        Me.L_ETIC_VADEFIYAT.TabIndex = 8
-        Me.L_ETIC_VADEFIYAT.Text = "Etic Vadefiyat"
+        Me.L_ETIC_VADEFIYAT.TabIndex = 3
+        Me.L_ETIC_VADEFIYAT.Text = "E-Ticaret Vadeli Fiyat"
         '
         'TextBox44
         '
-        Me.TextBox44.Location = New System.Drawing.Point(111, 67)
+        Me.TextBox44.Location = New System.Drawing.Point(381, 142)
         Me.TextBox44.Size = New System.Drawing.Size(155, 21)
         Me.TextBox44.Name = "TextBox44"
-        Me.TextBox44.TabIndex = 5
+        Me.TextBox44.TabIndex = 22
         '
         'TextBox76
         '
-        Me.TextBox76.Location = New System.Drawing.Point(381, 67)
+        Me.TextBox76.Location = New System.Drawing.Point(651, 142)
         Me.TextBox76.Size = New System.Drawing.Size(155, 21)
         Me.TextBox76.Name = "TextBox76"
-        Me.TextBox76.TabIndex = 6
+        Me.TextBox76.TabIndex = 23
         '
         'L_EXT_POS_KISIM
         '
-        Me.L_EXT_POS_KISIM.Location = New System.Drawing.Point(546, 71)
+        Me.L_EXT_POS_KISIM.Location = New System.Drawing.Point(6, 171)
         Me.L_EXT_POS_KISIM.Size = New System.Drawing.Size(102, 13)
         Me.L_EXT_POS_KISIM.AutoSize = True
         Me.L_EXT_POS_KISIM.Name = "L_EXT_POS_KISIM"
-        Me.L_EXT_POS_KISIM.TabIndex = 9
-        Me.L_EXT_POS_KISIM.Text = "Ext Pos Kisim"
+        Me.L_EXT_POS_KISIM.TabIndex = 26
+        Me.L_EXT_POS_KISIM.Text = "Pos Kısım"
         '
         'TextBox75
         '
-        Me.TextBox75.Location = New System.Drawing.Point(651, 67)
+        Me.TextBox75.Location = New System.Drawing.Point(111, 167)
         Me.TextBox75.Size = New System.Drawing.Size(155, 21)
         Me.TextBox75.Name = "TextBox75"
-        Me.TextBox75.TabIndex = 7
+        Me.TextBox75.TabIndex = 24
         '
         'L_EXT_TERAZI
         '
-        Me.L_EXT_TERAZI.Location = New System.Drawing.Point(6, 96)
+        Me.L_EXT_TERAZI.Location = New System.Drawing.Point(276, 171)
         Me.L_EXT_TERAZI.Size = New System.Drawing.Size(260, 13)
         Me.L_EXT_TERAZI.AutoSize = True
         Me.L_EXT_TERAZI.Name = "L_EXT_TERAZI"
-        Me.L_EXT_TERAZI.TabIndex = 11
-        Me.L_EXT_TERAZI.Text = "Ext Terazi"
+        Me.L_EXT_TERAZI.TabIndex = 27
+        Me.L_EXT_TERAZI.Text = "Terazi"
         '
         'Button25
         '
-        Me.Button25.Location = New System.Drawing.Point(6, 6)
+        Me.Button25.Location = New System.Drawing.Point(218, 6)
         Me.Button25.Size = New System.Drawing.Size(100, 30)
         Me.Button25.Name = "Button25"
-        Me.Button25.TabIndex = 0
+        Me.Button25.TabIndex = 2
         Me.Button25.Text = "..."
         '
         'Label78
         '
-        Me.Label78.Location = New System.Drawing.Point(276, 96)
+        Me.Label78.Location = New System.Drawing.Point(546, 171)
         Me.Label78.Size = New System.Drawing.Size(102, 13)
         Me.Label78.AutoSize = True
         Me.Label78.Name = "Label78"
-        Me.Label78.TabIndex = 12
+        Me.Label78.TabIndex = 28
         Me.Label78.Text = ""
         '
         'TextBox60
         '
-        Me.TextBox60.Location = New System.Drawing.Point(381, 92)
+        Me.TextBox60.Location = New System.Drawing.Point(651, 167)
         Me.TextBox60.Size = New System.Drawing.Size(155, 21)
         Me.TextBox60.Name = "TextBox60"
-        Me.TextBox60.TabIndex = 10
+        Me.TextBox60.TabIndex = 25
         '
         'L_EXT_OTV_KOD
         '
-        Me.L_EXT_OTV_KOD.Location = New System.Drawing.Point(546, 96)
+        Me.L_EXT_OTV_KOD.Location = New System.Drawing.Point(6, 196)
         Me.L_EXT_OTV_KOD.Size = New System.Drawing.Size(260, 13)
         Me.L_EXT_OTV_KOD.AutoSize = True
         Me.L_EXT_OTV_KOD.Name = "L_EXT_OTV_KOD"
-        Me.L_EXT_OTV_KOD.TabIndex = 13
-        Me.L_EXT_OTV_KOD.Text = "Ext Otv Kod"
+        Me.L_EXT_OTV_KOD.TabIndex = 31
+        Me.L_EXT_OTV_KOD.Text = "ÖTV Kodu"
         '
         'L_GRUP3
         '
-        Me.L_GRUP3.Location = New System.Drawing.Point(6, 121)
-        Me.L_GRUP3.Size = New System.Drawing.Size(260, 13)
+        Me.L_GRUP3.Location = New System.Drawing.Point(276, 196)
+        Me.L_GRUP3.Size = New System.Drawing.Size(102, 13)
         Me.L_GRUP3.AutoSize = True
         Me.L_GRUP3.Name = "L_GRUP3"
-        Me.L_GRUP3.TabIndex = 16
-        Me.L_GRUP3.Text = "Grup3"
+        Me.L_GRUP3.TabIndex = 32
+        Me.L_GRUP3.Text = "Grup 3"
         '
         'L_GRUP4
         '
-        Me.L_GRUP4.Location = New System.Drawing.Point(276, 121)
+        Me.L_GRUP4.Location = New System.Drawing.Point(546, 196)
         Me.L_GRUP4.Size = New System.Drawing.Size(102, 13)
         Me.L_GRUP4.AutoSize = True
         Me.L_GRUP4.Name = "L_GRUP4"
-        Me.L_GRUP4.TabIndex = 17
-        Me.L_GRUP4.Text = "Grup4"
+        Me.L_GRUP4.TabIndex = 33
+        Me.L_GRUP4.Text = "Grup 4"
         '
         'ComboBox20
         '
-        Me.ComboBox20.Location = New System.Drawing.Point(381, 117)
+        Me.ComboBox20.Location = New System.Drawing.Point(381, 192)
         Me.ComboBox20.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox20.Name = "ComboBox20"
-        Me.ComboBox20.TabIndex = 14
+        Me.ComboBox20.TabIndex = 29
         '
         'ComboBox20_1
         '
-        Me.ComboBox20_1.Location = New System.Drawing.Point(651, 117)
+        Me.ComboBox20_1.Location = New System.Drawing.Point(651, 192)
         Me.ComboBox20_1.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox20_1.Name = "ComboBox20_1"
-        Me.ComboBox20_1.TabIndex = 15
+        Me.ComboBox20_1.TabIndex = 30
         '
         'Panel1
         '
-        Me.Panel1.Location = New System.Drawing.Point(6, 146)
+        Me.Panel1.Location = New System.Drawing.Point(6, 221)
         Me.Panel1.Size = New System.Drawing.Size(282, 6)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.TabIndex = 18
+        Me.Panel1.TabIndex = 34
         '
         'Panel2
         '
-        Me.Panel2.Location = New System.Drawing.Point(294, 146)
+        Me.Panel2.Location = New System.Drawing.Point(294, 221)
         Me.Panel2.Size = New System.Drawing.Size(282, 6)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.TabIndex = 19
+        Me.Panel2.TabIndex = 35
         '
         'Panel3
         '
-        Me.Panel3.Location = New System.Drawing.Point(582, 146)
+        Me.Panel3.Location = New System.Drawing.Point(582, 221)
         Me.Panel3.Size = New System.Drawing.Size(282, 6)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.TabIndex = 20
+        Me.Panel3.TabIndex = 36
         '
         'Panel4
         '
-        Me.Panel4.Location = New System.Drawing.Point(6, 158)
+        Me.Panel4.Location = New System.Drawing.Point(6, 233)
         Me.Panel4.Size = New System.Drawing.Size(282, 6)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.TabIndex = 21
+        Me.Panel4.TabIndex = 37
         '
         'GroupBox8
         '
-        Me.GroupBox8.Location = New System.Drawing.Point(294, 158)
+        Me.GroupBox8.Location = New System.Drawing.Point(294, 233)
         Me.GroupBox8.Size = New System.Drawing.Size(282, 6)
         Me.GroupBox8.Name = "GroupBox8"
-        Me.GroupBox8.TabIndex = 22
+        Me.GroupBox8.TabIndex = 38
         Me.GroupBox8.Text = ""
         '
         'GroupBox15
@@ -3522,10 +3522,10 @@ Partial Class STOK
         Me.GroupBox15.Controls.Add(Me.ComboBox23)
         Me.GroupBox15.Controls.Add(Me.ComboBox22)
         Me.GroupBox15.Controls.Add(Me.PictureBox2)
-        Me.GroupBox15.Location = New System.Drawing.Point(6, 170)
+        Me.GroupBox15.Location = New System.Drawing.Point(6, 146)
         Me.GroupBox15.Size = New System.Drawing.Size(552, 408)
         Me.GroupBox15.Name = "GroupBox15"
-        Me.GroupBox15.TabIndex = 23
+        Me.GroupBox15.TabIndex = 21
         Me.GroupBox15.Text = ""
         '
         'LinkLabel2
@@ -3574,7 +3574,7 @@ Partial Class STOK
         Me.B_EXT_YEDEKLE.Size = New System.Drawing.Size(100, 30)
         Me.B_EXT_YEDEKLE.Name = "B_EXT_YEDEKLE"
         Me.B_EXT_YEDEKLE.TabIndex = 2
-        Me.B_EXT_YEDEKLE.Text = "Ext Yedekle"
+        Me.B_EXT_YEDEKLE.Text = "Yedekle"
         '
         'Button2
         '
@@ -3651,10 +3651,10 @@ Partial Class STOK
         Me.GroupBox16.Controls.Add(Me.Label4)
         Me.GroupBox16.Controls.Add(Me.TextBox59)
         Me.GroupBox16.Controls.Add(Me.Label11)
-        Me.GroupBox16.Location = New System.Drawing.Point(6, 221)
+        Me.GroupBox16.Location = New System.Drawing.Point(6, 560)
         Me.GroupBox16.Size = New System.Drawing.Size(822, 155)
         Me.GroupBox16.Name = "GroupBox16"
-        Me.GroupBox16.TabIndex = 28
+        Me.GroupBox16.TabIndex = 22
         Me.GroupBox16.Text = ""
         '
         'L_YAORT
@@ -3664,7 +3664,7 @@ Partial Class STOK
         Me.L_YAORT.AutoSize = True
         Me.L_YAORT.Name = "L_YAORT"
         Me.L_YAORT.TabIndex = 0
-        Me.L_YAORT.Text = "Yaort"
+        Me.L_YAORT.Text = "Yürüyen Ortalama"
         '
         'L_FIFO
         '
@@ -3717,7 +3717,7 @@ Partial Class STOK
         Me.Label8.Size = New System.Drawing.Size(260, 13)
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
-        Me.Label8.TabIndex = 6
+        Me.Label8.TabIndex = 7
         Me.Label8.Text = ""
         '
         'Label6
@@ -3726,16 +3726,16 @@ Partial Class STOK
         Me.Label6.Size = New System.Drawing.Size(260, 13)
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
-        Me.Label6.TabIndex = 7
+        Me.Label6.TabIndex = 8
         Me.Label6.Text = ""
         '
         'Label5
         '
         Me.Label5.Location = New System.Drawing.Point(546, 74)
-        Me.Label5.Size = New System.Drawing.Size(260, 13)
+        Me.Label5.Size = New System.Drawing.Size(102, 13)
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
-        Me.Label5.TabIndex = 8
+        Me.Label5.TabIndex = 9
         Me.Label5.Text = ""
         '
         'Label3
@@ -3744,20 +3744,20 @@ Partial Class STOK
         Me.Label3.Size = New System.Drawing.Size(102, 13)
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
-        Me.Label3.TabIndex = 12
+        Me.Label3.TabIndex = 13
         Me.Label3.Text = ""
         '
         'Tmetin2
         '
-        Me.Tmetin2.Location = New System.Drawing.Point(111, 95)
+        Me.Tmetin2.Location = New System.Drawing.Point(651, 70)
         Me.Tmetin2.Size = New System.Drawing.Size(155, 21)
         Me.Tmetin2.BackColor = System.Drawing.Color.White
         Me.Tmetin2.Name = "Tmetin2"
-        Me.Tmetin2.TabIndex = 9
+        Me.Tmetin2.TabIndex = 6
         '
         'Tmetin1
         '
-        Me.Tmetin1.Location = New System.Drawing.Point(381, 95)
+        Me.Tmetin1.Location = New System.Drawing.Point(111, 95)
         Me.Tmetin1.Size = New System.Drawing.Size(155, 21)
         Me.Tmetin1.BackColor = System.Drawing.Color.White
         Me.Tmetin1.Name = "Tmetin1"
@@ -3765,30 +3765,30 @@ Partial Class STOK
         '
         'Label2
         '
-        Me.Label2.Location = New System.Drawing.Point(546, 99)
+        Me.Label2.Location = New System.Drawing.Point(276, 99)
         Me.Label2.Size = New System.Drawing.Size(102, 13)
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
-        Me.Label2.TabIndex = 13
+        Me.Label2.TabIndex = 14
         Me.Label2.Text = ""
         '
         'ComboBox25
         '
-        Me.ComboBox25.Location = New System.Drawing.Point(651, 95)
+        Me.ComboBox25.Location = New System.Drawing.Point(381, 95)
         Me.ComboBox25.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox25.Name = "ComboBox25"
         Me.ComboBox25.TabIndex = 11
         '
         'ComboBox24
         '
-        Me.ComboBox24.Location = New System.Drawing.Point(111, 120)
+        Me.ComboBox24.Location = New System.Drawing.Point(651, 95)
         Me.ComboBox24.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox24.Name = "ComboBox24"
-        Me.ComboBox24.TabIndex = 14
+        Me.ComboBox24.TabIndex = 12
         '
         'Label4
         '
-        Me.Label4.Location = New System.Drawing.Point(276, 124)
+        Me.Label4.Location = New System.Drawing.Point(6, 124)
         Me.Label4.Size = New System.Drawing.Size(102, 13)
         Me.Label4.AutoSize = True
         Me.Label4.Name = "Label4"
@@ -3797,14 +3797,14 @@ Partial Class STOK
         '
         'TextBox59
         '
-        Me.TextBox59.Location = New System.Drawing.Point(381, 120)
+        Me.TextBox59.Location = New System.Drawing.Point(111, 120)
         Me.TextBox59.Size = New System.Drawing.Size(155, 21)
         Me.TextBox59.Name = "TextBox59"
         Me.TextBox59.TabIndex = 15
         '
         'Label11
         '
-        Me.Label11.Location = New System.Drawing.Point(546, 124)
+        Me.Label11.Location = New System.Drawing.Point(276, 124)
         Me.Label11.Size = New System.Drawing.Size(260, 13)
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
@@ -3814,7 +3814,7 @@ Partial Class STOK
         'Label18
         '
         Me.Label18.Location = New System.Drawing.Point(6, 46)
-        Me.Label18.Size = New System.Drawing.Size(260, 13)
+        Me.Label18.Size = New System.Drawing.Size(102, 13)
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
         Me.Label18.TabIndex = 8
@@ -3823,7 +3823,7 @@ Partial Class STOK
         'Label23
         '
         Me.Label23.Location = New System.Drawing.Point(276, 46)
-        Me.Label23.Size = New System.Drawing.Size(260, 13)
+        Me.Label23.Size = New System.Drawing.Size(102, 13)
         Me.Label23.AutoSize = True
         Me.Label23.Name = "Label23"
         Me.Label23.TabIndex = 9
@@ -3832,7 +3832,7 @@ Partial Class STOK
         'Label25
         '
         Me.Label25.Location = New System.Drawing.Point(546, 46)
-        Me.Label25.Size = New System.Drawing.Size(260, 13)
+        Me.Label25.Size = New System.Drawing.Size(102, 13)
         Me.Label25.AutoSize = True
         Me.Label25.Name = "Label25"
         Me.Label25.TabIndex = 10
@@ -3865,95 +3865,95 @@ Partial Class STOK
         '
         'Tsayi8
         '
-        Me.Tsayi8.Location = New System.Drawing.Point(111, 67)
+        Me.Tsayi8.Location = New System.Drawing.Point(111, 42)
         Me.Tsayi8.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi8.BackColor = System.Drawing.Color.White
         Me.Tsayi8.Name = "Tsayi8"
-        Me.Tsayi8.TabIndex = 11
+        Me.Tsayi8.TabIndex = 5
         '
         'Tsayi7
         '
-        Me.Tsayi7.Location = New System.Drawing.Point(381, 67)
+        Me.Tsayi7.Location = New System.Drawing.Point(381, 42)
         Me.Tsayi7.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi7.BackColor = System.Drawing.Color.White
         Me.Tsayi7.Name = "Tsayi7"
-        Me.Tsayi7.TabIndex = 12
+        Me.Tsayi7.TabIndex = 6
         '
         'Tsayi6
         '
-        Me.Tsayi6.Location = New System.Drawing.Point(651, 67)
+        Me.Tsayi6.Location = New System.Drawing.Point(651, 42)
         Me.Tsayi6.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi6.BackColor = System.Drawing.Color.White
         Me.Tsayi6.Name = "Tsayi6"
-        Me.Tsayi6.TabIndex = 13
+        Me.Tsayi6.TabIndex = 7
         '
         'Tsayi5
         '
-        Me.Tsayi5.Location = New System.Drawing.Point(111, 92)
+        Me.Tsayi5.Location = New System.Drawing.Point(111, 67)
         Me.Tsayi5.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi5.BackColor = System.Drawing.Color.White
         Me.Tsayi5.Name = "Tsayi5"
-        Me.Tsayi5.TabIndex = 15
+        Me.Tsayi5.TabIndex = 11
         '
         'Tsayi4
         '
-        Me.Tsayi4.Location = New System.Drawing.Point(381, 92)
+        Me.Tsayi4.Location = New System.Drawing.Point(381, 67)
         Me.Tsayi4.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi4.BackColor = System.Drawing.Color.White
         Me.Tsayi4.Name = "Tsayi4"
-        Me.Tsayi4.TabIndex = 16
+        Me.Tsayi4.TabIndex = 12
         '
         'Tsayi3
         '
-        Me.Tsayi3.Location = New System.Drawing.Point(651, 92)
+        Me.Tsayi3.Location = New System.Drawing.Point(651, 67)
         Me.Tsayi3.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi3.BackColor = System.Drawing.Color.White
         Me.Tsayi3.Name = "Tsayi3"
-        Me.Tsayi3.TabIndex = 17
+        Me.Tsayi3.TabIndex = 13
         '
         'Label50
         '
-        Me.Label50.Location = New System.Drawing.Point(6, 121)
+        Me.Label50.Location = New System.Drawing.Point(6, 96)
         Me.Label50.Size = New System.Drawing.Size(260, 13)
         Me.Label50.AutoSize = True
         Me.Label50.Name = "Label50"
-        Me.Label50.TabIndex = 18
+        Me.Label50.TabIndex = 15
         Me.Label50.Text = ""
         '
         'Label49
         '
-        Me.Label49.Location = New System.Drawing.Point(276, 121)
+        Me.Label49.Location = New System.Drawing.Point(276, 96)
         Me.Label49.Size = New System.Drawing.Size(260, 13)
         Me.Label49.AutoSize = True
         Me.Label49.Name = "Label49"
-        Me.Label49.TabIndex = 19
+        Me.Label49.TabIndex = 16
         Me.Label49.Text = ""
         '
         'Label47
         '
-        Me.Label47.Location = New System.Drawing.Point(546, 121)
+        Me.Label47.Location = New System.Drawing.Point(546, 96)
         Me.Label47.Size = New System.Drawing.Size(260, 13)
         Me.Label47.AutoSize = True
         Me.Label47.Name = "Label47"
-        Me.Label47.TabIndex = 20
+        Me.Label47.TabIndex = 17
         Me.Label47.Text = ""
         '
         'Label46
         '
-        Me.Label46.Location = New System.Drawing.Point(6, 146)
+        Me.Label46.Location = New System.Drawing.Point(6, 121)
         Me.Label46.Size = New System.Drawing.Size(260, 13)
         Me.Label46.AutoSize = True
         Me.Label46.Name = "Label46"
-        Me.Label46.TabIndex = 22
+        Me.Label46.TabIndex = 19
         Me.Label46.Text = ""
         '
         'Label43
         '
-        Me.Label43.Location = New System.Drawing.Point(276, 146)
+        Me.Label43.Location = New System.Drawing.Point(276, 121)
         Me.Label43.Size = New System.Drawing.Size(260, 13)
         Me.Label43.AutoSize = True
         Me.Label43.Name = "Label43"
-        Me.Label43.TabIndex = 23
+        Me.Label43.TabIndex = 20
         Me.Label43.Text = ""
         '
         'Button65
@@ -3982,82 +3982,82 @@ Partial Class STOK
         '
         'CheckBox3
         '
-        Me.CheckBox3.Location = New System.Drawing.Point(546, 142)
+        Me.CheckBox3.Location = New System.Drawing.Point(546, 117)
         Me.CheckBox3.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox3.Name = "CheckBox3"
-        Me.CheckBox3.TabIndex = 21
+        Me.CheckBox3.TabIndex = 18
         Me.CheckBox3.Text = ""
         '
         'Button28
         '
-        Me.Button28.Location = New System.Drawing.Point(536, 6)
+        Me.Button28.Location = New System.Drawing.Point(6, 6)
         Me.Button28.Size = New System.Drawing.Size(100, 30)
         Me.Button28.Name = "Button28"
-        Me.Button28.TabIndex = 5
+        Me.Button28.TabIndex = 0
         Me.Button28.Text = "..."
         '
         'Button29
         '
-        Me.Button29.Location = New System.Drawing.Point(642, 6)
+        Me.Button29.Location = New System.Drawing.Point(112, 6)
         Me.Button29.Size = New System.Drawing.Size(100, 30)
         Me.Button29.Name = "Button29"
-        Me.Button29.TabIndex = 6
+        Me.Button29.TabIndex = 1
         Me.Button29.Text = "..."
         '
         'CheckBox_Int_Aktif
         '
-        Me.CheckBox_Int_Aktif.Location = New System.Drawing.Point(6, 167)
+        Me.CheckBox_Int_Aktif.Location = New System.Drawing.Point(6, 42)
         Me.CheckBox_Int_Aktif.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox_Int_Aktif.Name = "CheckBox_Int_Aktif"
-        Me.CheckBox_Int_Aktif.TabIndex = 24
-        Me.CheckBox_Int_Aktif.Text = "Checkbox Int Aktif"
+        Me.CheckBox_Int_Aktif.TabIndex = 7
+        Me.CheckBox_Int_Aktif.Text = "Checkbox İnternet Aktif"
         '
         'PictureBox4
         '
-        Me.PictureBox4.Location = New System.Drawing.Point(834, 221)
+        Me.PictureBox4.Location = New System.Drawing.Point(6, 96)
         Me.PictureBox4.Size = New System.Drawing.Size(120, 100)
         Me.PictureBox4.Name = "PictureBox4"
-        Me.PictureBox4.TabIndex = 29
+        Me.PictureBox4.TabIndex = 13
         '
         'PictureBox3
         '
-        Me.PictureBox3.Location = New System.Drawing.Point(960, 221)
+        Me.PictureBox3.Location = New System.Drawing.Point(132, 96)
         Me.PictureBox3.Size = New System.Drawing.Size(120, 100)
         Me.PictureBox3.Name = "PictureBox3"
-        Me.PictureBox3.TabIndex = 30
+        Me.PictureBox3.TabIndex = 14
         '
         'EKKON
         '
-        Me.EKKON.Location = New System.Drawing.Point(276, 171)
+        Me.EKKON.Location = New System.Drawing.Point(276, 46)
         Me.EKKON.Size = New System.Drawing.Size(260, 13)
         Me.EKKON.AutoSize = True
         Me.EKKON.Name = "EKKON"
-        Me.EKKON.TabIndex = 25
+        Me.EKKON.TabIndex = 8
         Me.EKKON.Text = "Ekkon"
         '
         'ERESIM
         '
-        Me.ERESIM.Location = New System.Drawing.Point(546, 171)
+        Me.ERESIM.Location = New System.Drawing.Point(546, 46)
         Me.ERESIM.Size = New System.Drawing.Size(260, 13)
         Me.ERESIM.AutoSize = True
         Me.ERESIM.Name = "ERESIM"
-        Me.ERESIM.TabIndex = 26
+        Me.ERESIM.TabIndex = 9
         Me.ERESIM.Text = "Eresim"
         '
         'CheckBox5
         '
-        Me.CheckBox5.Location = New System.Drawing.Point(6, 192)
+        Me.CheckBox5.Location = New System.Drawing.Point(6, 67)
         Me.CheckBox5.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox5.Name = "CheckBox5"
-        Me.CheckBox5.TabIndex = 27
+        Me.CheckBox5.TabIndex = 10
         Me.CheckBox5.Text = ""
         '
         'Button37
         '
-        Me.Button37.Location = New System.Drawing.Point(748, 6)
+        Me.Button37.Location = New System.Drawing.Point(218, 6)
         Me.Button37.Size = New System.Drawing.Size(100, 30)
         Me.Button37.Name = "Button37"
-        Me.Button37.TabIndex = 7
+        Me.Button37.TabIndex = 2
         Me.Button37.Text = "..."
         '
         'GroupBox17
@@ -4080,7 +4080,7 @@ Partial Class STOK
         Me.GroupBox17.Controls.Add(Me.Tsayi1)
         Me.GroupBox17.Controls.Add(Me.Label57)
         Me.GroupBox17.Controls.Add(Me.Label58)
-        Me.GroupBox17.Location = New System.Drawing.Point(6, 121)
+        Me.GroupBox17.Location = New System.Drawing.Point(6, 202)
         Me.GroupBox17.Size = New System.Drawing.Size(822, 191)
         Me.GroupBox17.Name = "GroupBox17"
         Me.GroupBox17.TabIndex = 15
@@ -4185,7 +4185,7 @@ Partial Class STOK
         'Label55
         '
         Me.Label55.Location = New System.Drawing.Point(6, 135)
-        Me.Label55.Size = New System.Drawing.Size(260, 13)
+        Me.Label55.Size = New System.Drawing.Size(102, 13)
         Me.Label55.AutoSize = True
         Me.Label55.Name = "Label55"
         Me.Label55.TabIndex = 14
@@ -4202,7 +4202,7 @@ Partial Class STOK
         '
         'Tsayi2
         '
-        Me.Tsayi2.Location = New System.Drawing.Point(381, 131)
+        Me.Tsayi2.Location = New System.Drawing.Point(111, 131)
         Me.Tsayi2.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi2.BackColor = System.Drawing.Color.White
         Me.Tsayi2.Name = "Tsayi2"
@@ -4210,7 +4210,7 @@ Partial Class STOK
         '
         'Tsayi1
         '
-        Me.Tsayi1.Location = New System.Drawing.Point(651, 131)
+        Me.Tsayi1.Location = New System.Drawing.Point(381, 131)
         Me.Tsayi1.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi1.BackColor = System.Drawing.Color.White
         Me.Tsayi1.Name = "Tsayi1"
@@ -4218,7 +4218,7 @@ Partial Class STOK
         '
         'Label57
         '
-        Me.Label57.Location = New System.Drawing.Point(6, 160)
+        Me.Label57.Location = New System.Drawing.Point(546, 135)
         Me.Label57.Size = New System.Drawing.Size(260, 13)
         Me.Label57.AutoSize = True
         Me.Label57.Name = "Label57"
@@ -4227,7 +4227,7 @@ Partial Class STOK
         '
         'Label58
         '
-        Me.Label58.Location = New System.Drawing.Point(276, 160)
+        Me.Label58.Location = New System.Drawing.Point(6, 160)
         Me.Label58.Size = New System.Drawing.Size(260, 13)
         Me.Label58.AutoSize = True
         Me.Label58.Name = "Label58"
@@ -4236,167 +4236,167 @@ Partial Class STOK
         '
         'SimpleButton1
         '
-        Me.SimpleButton1.Location = New System.Drawing.Point(6, 6)
+        Me.SimpleButton1.Location = New System.Drawing.Point(324, 6)
         Me.SimpleButton1.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton1.Name = "SimpleButton1"
-        Me.SimpleButton1.TabIndex = 0
+        Me.SimpleButton1.TabIndex = 3
         Me.SimpleButton1.Text = "..."
         '
         'SimpleButton2
         '
-        Me.SimpleButton2.Location = New System.Drawing.Point(112, 6)
+        Me.SimpleButton2.Location = New System.Drawing.Point(430, 6)
         Me.SimpleButton2.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton2.Name = "SimpleButton2"
-        Me.SimpleButton2.TabIndex = 1
+        Me.SimpleButton2.TabIndex = 4
         Me.SimpleButton2.Text = "..."
         '
         'DG3
         '
         Me.DG3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DG3.Location = New System.Drawing.Point(6, 318)
-        Me.DG3.Size = New System.Drawing.Size(980, 177)
+        Me.DG3.Location = New System.Drawing.Point(6, 399)
+        Me.DG3.Size = New System.Drawing.Size(980, 180)
         Me.DG3.BackColor = System.Drawing.Color.White
         Me.DG3.Name = "DG3"
         Me.DG3.TabIndex = 16
         '
         'Label83
         '
-        Me.Label83.Location = New System.Drawing.Point(6, 46)
+        Me.Label83.Location = New System.Drawing.Point(276, 71)
         Me.Label83.Size = New System.Drawing.Size(102, 13)
         Me.Label83.AutoSize = True
         Me.Label83.Name = "Label83"
-        Me.Label83.TabIndex = 7
+        Me.Label83.TabIndex = 12
         Me.Label83.Text = ""
         '
         'DGV2
         '
         Me.DGV2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DGV2.Location = New System.Drawing.Point(0, 0)
-        Me.DGV2.Size = New System.Drawing.Size(972, 151)
+        Me.DGV2.Size = New System.Drawing.Size(984, 510)
         Me.DGV2.BackColor = System.Drawing.Color.White
         Me.DGV2.Name = "DGV2"
         Me.DGV2.TabIndex = 0
         '
         'SimpleButton3
         '
-        Me.SimpleButton3.Location = New System.Drawing.Point(218, 6)
+        Me.SimpleButton3.Location = New System.Drawing.Point(536, 6)
         Me.SimpleButton3.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton3.Name = "SimpleButton3"
-        Me.SimpleButton3.TabIndex = 2
+        Me.SimpleButton3.TabIndex = 5
         Me.SimpleButton3.Text = "..."
         '
         'SimpleButton4
         '
-        Me.SimpleButton4.Location = New System.Drawing.Point(324, 6)
+        Me.SimpleButton4.Location = New System.Drawing.Point(642, 6)
         Me.SimpleButton4.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton4.Name = "SimpleButton4"
-        Me.SimpleButton4.TabIndex = 3
+        Me.SimpleButton4.TabIndex = 6
         Me.SimpleButton4.Text = "..."
         '
         'B_BOYGRUP
         '
-        Me.B_BOYGRUP.Location = New System.Drawing.Point(111, 42)
+        Me.B_BOYGRUP.Location = New System.Drawing.Point(381, 67)
         Me.B_BOYGRUP.Size = New System.Drawing.Size(155, 21)
         Me.B_BOYGRUP.Name = "B_BOYGRUP"
-        Me.B_BOYGRUP.TabIndex = 5
+        Me.B_BOYGRUP.TabIndex = 11
         '
         'Label59
         '
-        Me.Label59.Location = New System.Drawing.Point(276, 46)
+        Me.Label59.Location = New System.Drawing.Point(6, 46)
         Me.Label59.Size = New System.Drawing.Size(260, 13)
         Me.Label59.AutoSize = True
         Me.Label59.Name = "Label59"
-        Me.Label59.TabIndex = 8
+        Me.Label59.TabIndex = 3
         Me.Label59.Text = ""
         '
         'CheckBox12
         '
-        Me.CheckBox12.Location = New System.Drawing.Point(546, 42)
+        Me.CheckBox12.Location = New System.Drawing.Point(276, 42)
         Me.CheckBox12.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox12.Name = "CheckBox12"
-        Me.CheckBox12.TabIndex = 6
+        Me.CheckBox12.TabIndex = 1
         Me.CheckBox12.Text = ""
         '
         'Label17
         '
-        Me.Label17.Location = New System.Drawing.Point(6, 71)
-        Me.Label17.Size = New System.Drawing.Size(260, 13)
+        Me.Label17.Location = New System.Drawing.Point(546, 46)
+        Me.Label17.Size = New System.Drawing.Size(102, 13)
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
-        Me.Label17.TabIndex = 11
+        Me.Label17.TabIndex = 4
         Me.Label17.Text = ""
         '
         'Label12
         '
-        Me.Label12.Location = New System.Drawing.Point(276, 71)
+        Me.Label12.Location = New System.Drawing.Point(6, 71)
         Me.Label12.Size = New System.Drawing.Size(102, 13)
         Me.Label12.AutoSize = True
         Me.Label12.Name = "Label12"
-        Me.Label12.TabIndex = 12
+        Me.Label12.TabIndex = 8
         Me.Label12.Text = ""
         '
         'SimpleButton5
         '
-        Me.SimpleButton5.Location = New System.Drawing.Point(430, 6)
+        Me.SimpleButton5.Location = New System.Drawing.Point(6, 6)
         Me.SimpleButton5.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton5.Name = "SimpleButton5"
-        Me.SimpleButton5.TabIndex = 4
+        Me.SimpleButton5.TabIndex = 0
         Me.SimpleButton5.Text = "..."
         '
         'TextBox77
         '
-        Me.TextBox77.Location = New System.Drawing.Point(381, 67)
+        Me.TextBox77.Location = New System.Drawing.Point(651, 42)
         Me.TextBox77.Size = New System.Drawing.Size(155, 21)
         Me.TextBox77.Name = "TextBox77"
-        Me.TextBox77.TabIndex = 9
+        Me.TextBox77.TabIndex = 2
         '
         'Tsayi10
         '
-        Me.Tsayi10.Location = New System.Drawing.Point(651, 67)
+        Me.Tsayi10.Location = New System.Drawing.Point(111, 67)
         Me.Tsayi10.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi10.BackColor = System.Drawing.Color.White
         Me.Tsayi10.Name = "Tsayi10"
-        Me.Tsayi10.TabIndex = 10
+        Me.Tsayi10.TabIndex = 5
         '
         'Label19
         '
-        Me.Label19.Location = New System.Drawing.Point(6, 96)
+        Me.Label19.Location = New System.Drawing.Point(276, 71)
         Me.Label19.Size = New System.Drawing.Size(102, 13)
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
-        Me.Label19.TabIndex = 14
+        Me.Label19.TabIndex = 9
         Me.Label19.Text = ""
         '
         'Tsayi9
         '
-        Me.Tsayi9.Location = New System.Drawing.Point(111, 92)
+        Me.Tsayi9.Location = New System.Drawing.Point(381, 67)
         Me.Tsayi9.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi9.BackColor = System.Drawing.Color.White
         Me.Tsayi9.Name = "Tsayi9"
-        Me.Tsayi9.TabIndex = 13
+        Me.Tsayi9.TabIndex = 6
         '
         'CheckBox15
         '
-        Me.CheckBox15.Location = New System.Drawing.Point(6, 6)
+        Me.CheckBox15.Location = New System.Drawing.Point(546, 67)
         Me.CheckBox15.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox15.Name = "CheckBox15"
-        Me.CheckBox15.TabIndex = 0
+        Me.CheckBox15.TabIndex = 7
         Me.CheckBox15.Text = ""
         '
         'CheckBox14
         '
-        Me.CheckBox14.Location = New System.Drawing.Point(276, 6)
+        Me.CheckBox14.Location = New System.Drawing.Point(6, 92)
         Me.CheckBox14.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox14.Name = "CheckBox14"
-        Me.CheckBox14.TabIndex = 1
+        Me.CheckBox14.TabIndex = 10
         Me.CheckBox14.Text = ""
         '
         'CheckBox13
         '
-        Me.CheckBox13.Location = New System.Drawing.Point(546, 6)
+        Me.CheckBox13.Location = New System.Drawing.Point(276, 92)
         Me.CheckBox13.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox13.Name = "CheckBox13"
-        Me.CheckBox13.TabIndex = 2
+        Me.CheckBox13.TabIndex = 11
         Me.CheckBox13.Text = ""
         '
         'Panel5
@@ -4406,10 +4406,10 @@ Partial Class STOK
         Me.Panel5.Controls.Add(Me.Label60)
         Me.Panel5.Controls.Add(Me.SimpleButton6)
         Me.Panel5.Controls.Add(Me.XGrid1)
-        Me.Panel5.Location = New System.Drawing.Point(6, 35)
+        Me.Panel5.Location = New System.Drawing.Point(6, 121)
         Me.Panel5.Size = New System.Drawing.Size(282, 313)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.TabIndex = 3
+        Me.Panel5.TabIndex = 12
         '
         'Label62
         '
@@ -4457,10 +4457,10 @@ Partial Class STOK
         '
         'Panel6
         '
-        Me.Panel6.Location = New System.Drawing.Point(294, 35)
+        Me.Panel6.Location = New System.Drawing.Point(294, 121)
         Me.Panel6.Size = New System.Drawing.Size(282, 6)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.TabIndex = 4
+        Me.Panel6.TabIndex = 13
         '
         'GroupBox19
         '
@@ -4468,10 +4468,10 @@ Partial Class STOK
         Me.GroupBox19.Controls.Add(Me.Label70)
         Me.GroupBox19.Controls.Add(Me.SimpleButton9)
         Me.GroupBox19.Controls.Add(Me.Label69)
-        Me.GroupBox19.Location = New System.Drawing.Point(582, 35)
+        Me.GroupBox19.Location = New System.Drawing.Point(582, 121)
         Me.GroupBox19.Size = New System.Drawing.Size(282, 141)
         Me.GroupBox19.Name = "GroupBox19"
-        Me.GroupBox19.TabIndex = 5
+        Me.GroupBox19.TabIndex = 14
         Me.GroupBox19.Text = ""
         '
         'Label71
@@ -4526,10 +4526,10 @@ Partial Class STOK
         Me.GroupBox18.Controls.Add(Me.Label80)
         Me.GroupBox18.Controls.Add(Me.Label79)
         Me.GroupBox18.Controls.Add(Me.Label84)
-        Me.GroupBox18.Location = New System.Drawing.Point(6, 354)
+        Me.GroupBox18.Location = New System.Drawing.Point(6, 440)
         Me.GroupBox18.Size = New System.Drawing.Size(552, 216)
         Me.GroupBox18.Name = "GroupBox18"
-        Me.GroupBox18.TabIndex = 6
+        Me.GroupBox18.TabIndex = 15
         Me.GroupBox18.Text = ""
         '
         'Label66
@@ -4666,10 +4666,10 @@ Partial Class STOK
         '
         'Panel7
         '
-        Me.Panel7.Location = New System.Drawing.Point(564, 354)
+        Me.Panel7.Location = New System.Drawing.Point(564, 440)
         Me.Panel7.Size = New System.Drawing.Size(282, 6)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.TabIndex = 7
+        Me.Panel7.TabIndex = 16
         '
         'Panel8
         '
@@ -4691,7 +4691,7 @@ Partial Class STOK
         Me.Panel8.Controls.Add(Me.Tmetin9)
         Me.Panel8.Controls.Add(Me.Tmetin8)
         Me.Panel8.Controls.Add(Me.Tmetin7)
-        Me.Panel8.Location = New System.Drawing.Point(6, 310)
+        Me.Panel8.Location = New System.Drawing.Point(6, 260)
         Me.Panel8.Size = New System.Drawing.Size(822, 363)
         Me.Panel8.Name = "Panel8"
         Me.Panel8.TabIndex = 35
@@ -4778,7 +4778,7 @@ Partial Class STOK
         '
         Me.XGrid2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.XGrid2.Location = New System.Drawing.Point(0, 0)
-        Me.XGrid2.Size = New System.Drawing.Size(972, 151)
+        Me.XGrid2.Size = New System.Drawing.Size(984, 510)
         Me.XGrid2.BackColor = System.Drawing.Color.White
         Me.XGrid2.Name = "XGrid2"
         Me.XGrid2.TabIndex = 0
@@ -4795,17 +4795,17 @@ Partial Class STOK
         '
         Me.TabControl3.Controls.Add(Me.TabPage15)
         Me.TabControl3.Controls.Add(Me.TabPage16)
-        Me.TabControl3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TabControl3.Location = New System.Drawing.Point(6, 501)
-        Me.TabControl3.Size = New System.Drawing.Size(980, 177)
+        Me.TabControl3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControl3.Location = New System.Drawing.Point(0, 0)
+        Me.TabControl3.Size = New System.Drawing.Size(992, 536)
         Me.TabControl3.Name = "TabControl3"
-        Me.TabControl3.TabIndex = 17
+        Me.TabControl3.TabIndex = 0
         '
         'TabPage15
         '
         Me.TabPage15.Controls.Add(Me.DGV2)
         Me.TabPage15.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage15.Size = New System.Drawing.Size(972, 151)
+        Me.TabPage15.Size = New System.Drawing.Size(984, 510)
         Me.TabPage15.Name = "TabPage15"
         Me.TabPage15.Text = "Stok Hareketleri"
         Me.TabPage15.UseVisualStyleBackColor = True
@@ -4814,7 +4814,7 @@ Partial Class STOK
         '
         Me.TabPage16.Controls.Add(Me.XGrid2)
         Me.TabPage16.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage16.Size = New System.Drawing.Size(972, 151)
+        Me.TabPage16.Size = New System.Drawing.Size(984, 510)
         Me.TabPage16.Name = "TabPage16"
         Me.TabPage16.Text = "Belge Hareketleri"
         Me.TabPage16.UseVisualStyleBackColor = True
@@ -5021,7 +5021,7 @@ Partial Class STOK
         Me.Label108.Size = New System.Drawing.Size(260, 13)
         Me.Label108.AutoSize = True
         Me.Label108.Name = "Label108"
-        Me.Label108.TabIndex = 15
+        Me.Label108.TabIndex = 16
         Me.Label108.Text = ""
         '
         'Label107
@@ -5030,52 +5030,52 @@ Partial Class STOK
         Me.Label107.Size = New System.Drawing.Size(260, 13)
         Me.Label107.AutoSize = True
         Me.Label107.Name = "Label107"
-        Me.Label107.TabIndex = 16
+        Me.Label107.TabIndex = 17
         Me.Label107.Text = ""
         '
         'Label106
         '
         Me.Label106.Location = New System.Drawing.Point(546, 135)
-        Me.Label106.Size = New System.Drawing.Size(260, 13)
+        Me.Label106.Size = New System.Drawing.Size(102, 13)
         Me.Label106.AutoSize = True
         Me.Label106.Name = "Label106"
-        Me.Label106.TabIndex = 17
+        Me.Label106.TabIndex = 18
         Me.Label106.Text = ""
         '
         'Label105
         '
         Me.Label105.Location = New System.Drawing.Point(6, 160)
-        Me.Label105.Size = New System.Drawing.Size(260, 13)
+        Me.Label105.Size = New System.Drawing.Size(102, 13)
         Me.Label105.AutoSize = True
         Me.Label105.Name = "Label105"
-        Me.Label105.TabIndex = 18
+        Me.Label105.TabIndex = 22
         Me.Label105.Text = ""
         '
         'Label104
         '
         Me.Label104.Location = New System.Drawing.Point(276, 160)
-        Me.Label104.Size = New System.Drawing.Size(260, 13)
+        Me.Label104.Size = New System.Drawing.Size(102, 13)
         Me.Label104.AutoSize = True
         Me.Label104.Name = "Label104"
-        Me.Label104.TabIndex = 19
+        Me.Label104.TabIndex = 23
         Me.Label104.Text = ""
         '
         'Label103
         '
         Me.Label103.Location = New System.Drawing.Point(546, 160)
-        Me.Label103.Size = New System.Drawing.Size(260, 13)
+        Me.Label103.Size = New System.Drawing.Size(102, 13)
         Me.Label103.AutoSize = True
         Me.Label103.Name = "Label103"
-        Me.Label103.TabIndex = 20
+        Me.Label103.TabIndex = 24
         Me.Label103.Text = ""
         '
         'Label102
         '
         Me.Label102.Location = New System.Drawing.Point(6, 185)
-        Me.Label102.Size = New System.Drawing.Size(260, 13)
+        Me.Label102.Size = New System.Drawing.Size(102, 13)
         Me.Label102.AutoSize = True
         Me.Label102.Name = "Label102"
-        Me.Label102.TabIndex = 23
+        Me.Label102.TabIndex = 27
         Me.Label102.Text = ""
         '
         'Label110
@@ -5084,60 +5084,60 @@ Partial Class STOK
         Me.Label110.Size = New System.Drawing.Size(102, 13)
         Me.Label110.AutoSize = True
         Me.Label110.Name = "Label110"
-        Me.Label110.TabIndex = 24
+        Me.Label110.TabIndex = 28
         Me.Label110.Text = ""
         '
         'TNsayi2
         '
-        Me.TNsayi2.Location = New System.Drawing.Point(381, 181)
+        Me.TNsayi2.Location = New System.Drawing.Point(651, 131)
         Me.TNsayi2.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi2.BackColor = System.Drawing.Color.White
         Me.TNsayi2.Name = "TNsayi2"
-        Me.TNsayi2.TabIndex = 21
+        Me.TNsayi2.TabIndex = 15
         '
         'TNsayi7
         '
-        Me.TNsayi7.Location = New System.Drawing.Point(651, 181)
+        Me.TNsayi7.Location = New System.Drawing.Point(111, 156)
         Me.TNsayi7.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi7.BackColor = System.Drawing.Color.White
         Me.TNsayi7.Name = "TNsayi7"
-        Me.TNsayi7.TabIndex = 22
+        Me.TNsayi7.TabIndex = 19
         '
         'TNsayi6
         '
-        Me.TNsayi6.Location = New System.Drawing.Point(111, 206)
+        Me.TNsayi6.Location = New System.Drawing.Point(381, 156)
         Me.TNsayi6.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi6.BackColor = System.Drawing.Color.White
         Me.TNsayi6.Name = "TNsayi6"
-        Me.TNsayi6.TabIndex = 25
+        Me.TNsayi6.TabIndex = 20
         '
         'TNsayi5
         '
-        Me.TNsayi5.Location = New System.Drawing.Point(381, 206)
+        Me.TNsayi5.Location = New System.Drawing.Point(651, 156)
         Me.TNsayi5.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi5.BackColor = System.Drawing.Color.White
         Me.TNsayi5.Name = "TNsayi5"
-        Me.TNsayi5.TabIndex = 26
+        Me.TNsayi5.TabIndex = 21
         '
         'TNsayi4
         '
-        Me.TNsayi4.Location = New System.Drawing.Point(651, 206)
+        Me.TNsayi4.Location = New System.Drawing.Point(111, 181)
         Me.TNsayi4.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi4.BackColor = System.Drawing.Color.White
         Me.TNsayi4.Name = "TNsayi4"
-        Me.TNsayi4.TabIndex = 27
+        Me.TNsayi4.TabIndex = 25
         '
         'TNsayi3
         '
-        Me.TNsayi3.Location = New System.Drawing.Point(111, 231)
+        Me.TNsayi3.Location = New System.Drawing.Point(381, 181)
         Me.TNsayi3.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi3.BackColor = System.Drawing.Color.White
         Me.TNsayi3.Name = "TNsayi3"
-        Me.TNsayi3.TabIndex = 28
+        Me.TNsayi3.TabIndex = 26
         '
         'hf_6
         '
-        Me.hf_6.Location = New System.Drawing.Point(276, 235)
+        Me.hf_6.Location = New System.Drawing.Point(546, 185)
         Me.hf_6.Size = New System.Drawing.Size(260, 13)
         Me.hf_6.AutoSize = True
         Me.hf_6.Name = "hf_6"
@@ -5146,7 +5146,7 @@ Partial Class STOK
         '
         'hf_5
         '
-        Me.hf_5.Location = New System.Drawing.Point(546, 235)
+        Me.hf_5.Location = New System.Drawing.Point(6, 210)
         Me.hf_5.Size = New System.Drawing.Size(260, 13)
         Me.hf_5.AutoSize = True
         Me.hf_5.Name = "hf_5"
@@ -5155,7 +5155,7 @@ Partial Class STOK
         '
         'hf_4
         '
-        Me.hf_4.Location = New System.Drawing.Point(6, 260)
+        Me.hf_4.Location = New System.Drawing.Point(276, 210)
         Me.hf_4.Size = New System.Drawing.Size(260, 13)
         Me.hf_4.AutoSize = True
         Me.hf_4.Name = "hf_4"
@@ -5164,7 +5164,7 @@ Partial Class STOK
         '
         'hf_3
         '
-        Me.hf_3.Location = New System.Drawing.Point(276, 260)
+        Me.hf_3.Location = New System.Drawing.Point(546, 210)
         Me.hf_3.Size = New System.Drawing.Size(260, 13)
         Me.hf_3.AutoSize = True
         Me.hf_3.Name = "hf_3"
@@ -5173,7 +5173,7 @@ Partial Class STOK
         '
         'hf_2
         '
-        Me.hf_2.Location = New System.Drawing.Point(546, 260)
+        Me.hf_2.Location = New System.Drawing.Point(6, 235)
         Me.hf_2.Size = New System.Drawing.Size(260, 13)
         Me.hf_2.AutoSize = True
         Me.hf_2.Name = "hf_2"
@@ -5182,7 +5182,7 @@ Partial Class STOK
         '
         'hf_1
         '
-        Me.hf_1.Location = New System.Drawing.Point(6, 285)
+        Me.hf_1.Location = New System.Drawing.Point(276, 235)
         Me.hf_1.Size = New System.Drawing.Size(260, 13)
         Me.hf_1.AutoSize = True
         Me.hf_1.Name = "hf_1"
@@ -5230,7 +5230,7 @@ Partial Class STOK
         Me.PNL_YazarYayin.Controls.Add(Me.Label116)
         Me.PNL_YazarYayin.Controls.Add(Me.Label117)
         Me.PNL_YazarYayin.Controls.Add(Me.Label118)
-        Me.PNL_YazarYayin.Location = New System.Drawing.Point(6, 171)
+        Me.PNL_YazarYayin.Location = New System.Drawing.Point(6, 146)
         Me.PNL_YazarYayin.Size = New System.Drawing.Size(822, 166)
         Me.PNL_YazarYayin.Name = "PNL_YazarYayin"
         Me.PNL_YazarYayin.TabIndex = 17
@@ -5417,19 +5417,19 @@ Partial Class STOK
         'Label122
         '
         Me.Label122.Location = New System.Drawing.Point(6, 96)
-        Me.Label122.Size = New System.Drawing.Size(260, 13)
+        Me.Label122.Size = New System.Drawing.Size(102, 13)
         Me.Label122.AutoSize = True
         Me.Label122.Name = "Label122"
-        Me.Label122.TabIndex = 8
+        Me.Label122.TabIndex = 11
         Me.Label122.Text = ""
         '
         'Label123
         '
         Me.Label123.Location = New System.Drawing.Point(276, 96)
-        Me.Label123.Size = New System.Drawing.Size(260, 13)
+        Me.Label123.Size = New System.Drawing.Size(102, 13)
         Me.Label123.AutoSize = True
         Me.Label123.Name = "Label123"
-        Me.Label123.TabIndex = 9
+        Me.Label123.TabIndex = 12
         Me.Label123.Text = ""
         '
         'SimpleButton15
@@ -5451,10 +5451,10 @@ Partial Class STOK
         'Label124
         '
         Me.Label124.Location = New System.Drawing.Point(546, 96)
-        Me.Label124.Size = New System.Drawing.Size(260, 13)
+        Me.Label124.Size = New System.Drawing.Size(102, 13)
         Me.Label124.AutoSize = True
         Me.Label124.Name = "Label124"
-        Me.Label124.TabIndex = 10
+        Me.Label124.TabIndex = 13
         Me.Label124.Text = ""
         '
         'Label125
@@ -5463,42 +5463,42 @@ Partial Class STOK
         Me.Label125.Size = New System.Drawing.Size(102, 13)
         Me.Label125.AutoSize = True
         Me.Label125.Name = "Label125"
-        Me.Label125.TabIndex = 14
+        Me.Label125.TabIndex = 15
         Me.Label125.Text = ""
         '
         'TextBox78
         '
-        Me.TextBox78.Location = New System.Drawing.Point(111, 117)
+        Me.TextBox78.Location = New System.Drawing.Point(111, 92)
         Me.TextBox78.Size = New System.Drawing.Size(155, 21)
         Me.TextBox78.Name = "TextBox78"
-        Me.TextBox78.TabIndex = 11
+        Me.TextBox78.TabIndex = 8
         '
         'TextBox80
         '
-        Me.TextBox80.Location = New System.Drawing.Point(381, 117)
+        Me.TextBox80.Location = New System.Drawing.Point(381, 92)
         Me.TextBox80.Size = New System.Drawing.Size(155, 21)
         Me.TextBox80.Name = "TextBox80"
-        Me.TextBox80.TabIndex = 12
+        Me.TextBox80.TabIndex = 9
         '
         'TNsayi9
         '
-        Me.TNsayi9.Location = New System.Drawing.Point(651, 117)
+        Me.TNsayi9.Location = New System.Drawing.Point(651, 92)
         Me.TNsayi9.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi9.BackColor = System.Drawing.Color.White
         Me.TNsayi9.Name = "TNsayi9"
-        Me.TNsayi9.TabIndex = 13
+        Me.TNsayi9.TabIndex = 10
         '
         'TNsayi8
         '
-        Me.TNsayi8.Location = New System.Drawing.Point(111, 142)
+        Me.TNsayi8.Location = New System.Drawing.Point(111, 117)
         Me.TNsayi8.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi8.BackColor = System.Drawing.Color.White
         Me.TNsayi8.Name = "TNsayi8"
-        Me.TNsayi8.TabIndex = 15
+        Me.TNsayi8.TabIndex = 14
         '
         'Label126
         '
-        Me.Label126.Location = New System.Drawing.Point(276, 146)
+        Me.Label126.Location = New System.Drawing.Point(276, 121)
         Me.Label126.Size = New System.Drawing.Size(260, 13)
         Me.Label126.AutoSize = True
         Me.Label126.Name = "Label126"
@@ -5709,7 +5709,7 @@ Partial Class STOK
         Me.RB_BarkodEk.Size = New System.Drawing.Size(260, 21)
         Me.RB_BarkodEk.Name = "RB_BarkodEk"
         Me.RB_BarkodEk.TabIndex = 1
-        Me.RB_BarkodEk.Text = "Rb Barkodek"
+        Me.RB_BarkodEk.Text = "Barkodek"
         '
         'CB_EkBarkod
         '
@@ -5724,7 +5724,7 @@ Partial Class STOK
         Me.RB_Barkod2.Size = New System.Drawing.Size(260, 21)
         Me.RB_Barkod2.Name = "RB_Barkod2"
         Me.RB_Barkod2.TabIndex = 3
-        Me.RB_Barkod2.Text = "Rb Barkod2"
+        Me.RB_Barkod2.Text = "Barkod2"
         '
         'RB_Barkod1
         '
@@ -5732,7 +5732,7 @@ Partial Class STOK
         Me.RB_Barkod1.Size = New System.Drawing.Size(260, 21)
         Me.RB_Barkod1.Name = "RB_Barkod1"
         Me.RB_Barkod1.TabIndex = 4
-        Me.RB_Barkod1.Text = "Rb Barkod1"
+        Me.RB_Barkod1.Text = "Barkod1"
         '
         'RB_Barkod
         '
@@ -5740,7 +5740,7 @@ Partial Class STOK
         Me.RB_Barkod.Size = New System.Drawing.Size(260, 21)
         Me.RB_Barkod.Name = "RB_Barkod"
         Me.RB_Barkod.TabIndex = 5
-        Me.RB_Barkod.Text = "Rb Barkod"
+        Me.RB_Barkod.Text = "Barkod"
         '
         'Label130
         '
@@ -5898,7 +5898,7 @@ Partial Class STOK
         Me.Lbl_SipCari.AutoSize = True
         Me.Lbl_SipCari.Name = "Lbl_SipCari"
         Me.Lbl_SipCari.TabIndex = 9
-        Me.Lbl_SipCari.Text = "Sipcari"
+        Me.Lbl_SipCari.Text = "Cari"
         '
         'CB_SipTur
         '
@@ -6084,7 +6084,7 @@ Partial Class STOK
         Me.PNL_Grup7.Location = New System.Drawing.Point(6, 35)
         Me.PNL_Grup7.Size = New System.Drawing.Size(822, 127)
         Me.PNL_Grup7.Name = "PNL_Grup7"
-        Me.PNL_Grup7.TabIndex = 1
+        Me.PNL_Grup7.TabIndex = 4
         '
         'Btn_Grup7
         '
@@ -6092,7 +6092,7 @@ Partial Class STOK
         Me.Btn_Grup7.Size = New System.Drawing.Size(100, 30)
         Me.Btn_Grup7.Name = "Btn_Grup7"
         Me.Btn_Grup7.TabIndex = 0
-        Me.Btn_Grup7.Text = "Btn Grup7"
+        Me.Btn_Grup7.Text = "Grup7"
         '
         'Txt_Grup7
         '
@@ -6129,7 +6129,7 @@ Partial Class STOK
         'Label144
         '
         Me.Label144.Location = New System.Drawing.Point(6, 71)
-        Me.Label144.Size = New System.Drawing.Size(260, 13)
+        Me.Label144.Size = New System.Drawing.Size(102, 13)
         Me.Label144.AutoSize = True
         Me.Label144.Name = "Label144"
         Me.Label144.TabIndex = 11
@@ -6162,30 +6162,30 @@ Partial Class STOK
         '
         'TextBox90
         '
-        Me.TextBox90.Location = New System.Drawing.Point(381, 67)
+        Me.TextBox90.Location = New System.Drawing.Point(111, 67)
         Me.TextBox90.Size = New System.Drawing.Size(155, 21)
         Me.TextBox90.Name = "TextBox90"
         Me.TextBox90.TabIndex = 9
         '
         'TextBox91
         '
-        Me.TextBox91.Location = New System.Drawing.Point(651, 67)
+        Me.TextBox91.Location = New System.Drawing.Point(381, 67)
         Me.TextBox91.Size = New System.Drawing.Size(155, 21)
         Me.TextBox91.Name = "TextBox91"
         Me.TextBox91.TabIndex = 10
         '
         'Label146
         '
-        Me.Label146.Location = New System.Drawing.Point(6, 96)
+        Me.Label146.Location = New System.Drawing.Point(546, 71)
         Me.Label146.Size = New System.Drawing.Size(260, 13)
         Me.Label146.AutoSize = True
         Me.Label146.Name = "Label146"
-        Me.Label146.TabIndex = 15
+        Me.Label146.TabIndex = 13
         Me.Label146.Text = ""
         '
         'Label147
         '
-        Me.Label147.Location = New System.Drawing.Point(276, 96)
+        Me.Label147.Location = New System.Drawing.Point(6, 96)
         Me.Label147.Size = New System.Drawing.Size(102, 13)
         Me.Label147.AutoSize = True
         Me.Label147.Name = "Label147"
@@ -6194,14 +6194,14 @@ Partial Class STOK
         '
         'CB_Uretim
         '
-        Me.CB_Uretim.Location = New System.Drawing.Point(381, 92)
+        Me.CB_Uretim.Location = New System.Drawing.Point(111, 92)
         Me.CB_Uretim.Size = New System.Drawing.Size(155, 21)
         Me.CB_Uretim.Name = "CB_Uretim"
-        Me.CB_Uretim.TabIndex = 13
+        Me.CB_Uretim.TabIndex = 14
         '
         'Label148
         '
-        Me.Label148.Location = New System.Drawing.Point(546, 96)
+        Me.Label148.Location = New System.Drawing.Point(276, 96)
         Me.Label148.Size = New System.Drawing.Size(102, 13)
         Me.Label148.AutoSize = True
         Me.Label148.Name = "Label148"
@@ -6226,18 +6226,18 @@ Partial Class STOK
         '
         'TextBox92
         '
-        Me.TextBox92.Location = New System.Drawing.Point(651, 92)
+        Me.TextBox92.Location = New System.Drawing.Point(381, 92)
         Me.TextBox92.Size = New System.Drawing.Size(155, 21)
         Me.TextBox92.Name = "TextBox92"
-        Me.TextBox92.TabIndex = 14
+        Me.TextBox92.TabIndex = 15
         '
         'Label149
         '
         Me.Label149.Location = New System.Drawing.Point(6, 10)
-        Me.Label149.Size = New System.Drawing.Size(260, 13)
+        Me.Label149.Size = New System.Drawing.Size(102, 13)
         Me.Label149.AutoSize = True
         Me.Label149.Name = "Label149"
-        Me.Label149.TabIndex = 0
+        Me.Label149.TabIndex = 2
         Me.Label149.Text = ""
         '
         'TabPage20
@@ -6245,7 +6245,7 @@ Partial Class STOK
         Me.TabPage20.Location = New System.Drawing.Point(4, 22)
         Me.TabPage20.Size = New System.Drawing.Size(992, 536)
         Me.TabPage20.Name = "TabPage20"
-        Me.TabPage20.Text = "Etiket"
+        Me.TabPage20.Text = "Sayfa 20"
         '
         'Panel11
         '
@@ -6253,7 +6253,7 @@ Partial Class STOK
         Me.Panel11.Location = New System.Drawing.Point(6, 168)
         Me.Panel11.Size = New System.Drawing.Size(282, 6)
         Me.Panel11.Name = "Panel11"
-        Me.Panel11.TabIndex = 2
+        Me.Panel11.TabIndex = 5
         '
         'XGrid8
         '
@@ -6283,7 +6283,7 @@ Partial Class STOK
         Me.Panel12.Location = New System.Drawing.Point(294, 168)
         Me.Panel12.Size = New System.Drawing.Size(552, 161)
         Me.Panel12.Name = "Panel12"
-        Me.Panel12.TabIndex = 3
+        Me.Panel12.TabIndex = 6
         '
         'Button41
         '
@@ -6403,7 +6403,7 @@ Partial Class STOK
         Me.Panel15.Location = New System.Drawing.Point(6, 335)
         Me.Panel15.Size = New System.Drawing.Size(282, 6)
         Me.Panel15.Name = "Panel15"
-        Me.Panel15.TabIndex = 4
+        Me.Panel15.TabIndex = 7
         '
         'Panel13
         '
@@ -6425,10 +6425,10 @@ Partial Class STOK
         Me.Panel13.Controls.Add(Me.Label158)
         Me.Panel13.Controls.Add(Me.Label56)
         Me.Panel13.Controls.Add(Me.ComboBox19)
-        Me.Panel13.Location = New System.Drawing.Point(6, 35)
+        Me.Panel13.Location = New System.Drawing.Point(6, 343)
         Me.Panel13.Size = New System.Drawing.Size(822, 152)
         Me.Panel13.Name = "Panel13"
-        Me.Panel13.TabIndex = 5
+        Me.Panel13.TabIndex = 8
         '
         'C_Bar_Depo
         '
@@ -6452,7 +6452,7 @@ Partial Class STOK
         Me.CheckBox_WebAktif.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox_WebAktif.Name = "CheckBox_WebAktif"
         Me.CheckBox_WebAktif.TabIndex = 4
-        Me.CheckBox_WebAktif.Text = "Checkbox Webaktif"
+        Me.CheckBox_WebAktif.Text = "Checkbox Web Aktif"
         '
         'SimpleButton38
         '
@@ -6506,7 +6506,7 @@ Partial Class STOK
         'Label157
         '
         Me.Label157.Location = New System.Drawing.Point(6, 96)
-        Me.Label157.Size = New System.Drawing.Size(260, 13)
+        Me.Label157.Size = New System.Drawing.Size(102, 13)
         Me.Label157.AutoSize = True
         Me.Label157.Name = "Label157"
         Me.Label157.TabIndex = 12
@@ -6531,30 +6531,30 @@ Partial Class STOK
         '
         'TextBox95
         '
-        Me.TextBox95.Location = New System.Drawing.Point(381, 92)
+        Me.TextBox95.Location = New System.Drawing.Point(111, 92)
         Me.TextBox95.Size = New System.Drawing.Size(155, 21)
         Me.TextBox95.Name = "TextBox95"
         Me.TextBox95.TabIndex = 10
         '
         'TextBox94
         '
-        Me.TextBox94.Location = New System.Drawing.Point(651, 92)
+        Me.TextBox94.Location = New System.Drawing.Point(381, 92)
         Me.TextBox94.Size = New System.Drawing.Size(155, 21)
         Me.TextBox94.Name = "TextBox94"
         Me.TextBox94.TabIndex = 11
         '
         'Label159
         '
-        Me.Label159.Location = New System.Drawing.Point(6, 121)
+        Me.Label159.Location = New System.Drawing.Point(546, 96)
         Me.Label159.Size = New System.Drawing.Size(260, 13)
         Me.Label159.AutoSize = True
         Me.Label159.Name = "Label159"
-        Me.Label159.TabIndex = 15
+        Me.Label159.TabIndex = 14
         Me.Label159.Text = ""
         '
         'Label158
         '
-        Me.Label158.Location = New System.Drawing.Point(276, 121)
+        Me.Label158.Location = New System.Drawing.Point(6, 121)
         Me.Label158.Size = New System.Drawing.Size(260, 13)
         Me.Label158.AutoSize = True
         Me.Label158.Name = "Label158"
@@ -6563,7 +6563,7 @@ Partial Class STOK
         '
         'Label56
         '
-        Me.Label56.Location = New System.Drawing.Point(546, 121)
+        Me.Label56.Location = New System.Drawing.Point(276, 121)
         Me.Label56.Size = New System.Drawing.Size(102, 13)
         Me.Label56.AutoSize = True
         Me.Label56.Name = "Label56"
@@ -6572,19 +6572,19 @@ Partial Class STOK
         '
         'ComboBox19
         '
-        Me.ComboBox19.Location = New System.Drawing.Point(651, 117)
+        Me.ComboBox19.Location = New System.Drawing.Point(381, 117)
         Me.ComboBox19.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox19.Name = "ComboBox19"
-        Me.ComboBox19.TabIndex = 14
+        Me.ComboBox19.TabIndex = 15
         '
         'L_ETIC_MODEL
         '
-        Me.L_ETIC_MODEL.Location = New System.Drawing.Point(6, 10)
-        Me.L_ETIC_MODEL.Size = New System.Drawing.Size(102, 13)
+        Me.L_ETIC_MODEL.Location = New System.Drawing.Point(276, 35)
+        Me.L_ETIC_MODEL.Size = New System.Drawing.Size(260, 13)
         Me.L_ETIC_MODEL.AutoSize = True
         Me.L_ETIC_MODEL.Name = "L_ETIC_MODEL"
-        Me.L_ETIC_MODEL.TabIndex = 2
-        Me.L_ETIC_MODEL.Text = "Etic Model"
+        Me.L_ETIC_MODEL.TabIndex = 4
+        Me.L_ETIC_MODEL.Text = "E-Ticaret Model"
         '
         'ComboBox18
         '
@@ -6595,12 +6595,12 @@ Partial Class STOK
         '
         'L_ETIC_MARKA
         '
-        Me.L_ETIC_MARKA.Location = New System.Drawing.Point(276, 10)
-        Me.L_ETIC_MARKA.Size = New System.Drawing.Size(102, 13)
+        Me.L_ETIC_MARKA.Location = New System.Drawing.Point(546, 35)
+        Me.L_ETIC_MARKA.Size = New System.Drawing.Size(260, 13)
         Me.L_ETIC_MARKA.AutoSize = True
         Me.L_ETIC_MARKA.Name = "L_ETIC_MARKA"
-        Me.L_ETIC_MARKA.TabIndex = 3
-        Me.L_ETIC_MARKA.Text = "Etic Marka"
+        Me.L_ETIC_MARKA.TabIndex = 5
+        Me.L_ETIC_MARKA.Text = "E-Ticaret Marka"
         '
         'Tsayi11
         '
@@ -6616,7 +6616,7 @@ Partial Class STOK
         Me.Label160.Size = New System.Drawing.Size(260, 13)
         Me.Label160.AutoSize = True
         Me.Label160.Name = "Label160"
-        Me.Label160.TabIndex = 4
+        Me.Label160.TabIndex = 3
         Me.Label160.Text = ""
         '
         'pnlEticaretFiyat
@@ -6624,10 +6624,10 @@ Partial Class STOK
         Me.pnlEticaretFiyat.Controls.Add(Me.LinkLabel3)
         Me.pnlEticaretFiyat.Controls.Add(Me.SimpleButton17)
         Me.pnlEticaretFiyat.Controls.Add(Me.SimpleButton20)
-        Me.pnlEticaretFiyat.Location = New System.Drawing.Point(6, 193)
+        Me.pnlEticaretFiyat.Location = New System.Drawing.Point(6, 501)
         Me.pnlEticaretFiyat.Size = New System.Drawing.Size(282, 77)
         Me.pnlEticaretFiyat.Name = "pnlEticaretFiyat"
-        Me.pnlEticaretFiyat.TabIndex = 6
+        Me.pnlEticaretFiyat.TabIndex = 9
         '
         'LinkLabel3
         '
@@ -6647,7 +6647,7 @@ Partial Class STOK
         '
         'TabControl1
         '
-        Me.TabControl1.TabPages.AddRange(New DevExpress.XtraTab.XtraTabPage() {Me.TabPage20, Me.TabPage7, Me.TabPage0, Me.TabPage1, Me.TabPage2, Me.TabPage3, Me.TabPage4, Me.TabPage5, Me.TabPage6, Me.TabPage8, Me.TabPage9, Me.TabPage13, Me.TabPage14, Me.TabPage12, Me.TabPage17, Me.TabPage18, Me.TabPage19})
+        Me.TabControl1.TabPages.AddRange(New DevExpress.XtraTab.XtraTabPage() {Me.TabPage0, Me.TabPage1, Me.TabPage2, Me.TabPage3, Me.TabPage4, Me.TabPage5, Me.TabPage6, Me.TabPage7, Me.TabPage8, Me.TabPage9, Me.TabPage12, Me.TabPage13, Me.TabPage14, Me.TabPage17, Me.TabPage18, Me.TabPage19, Me.TabPage20})
         Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.TabControl1.Location = New System.Drawing.Point(0, 98)
         Me.TabControl1.Size = New System.Drawing.Size(1000, 562)
@@ -6656,27 +6656,9 @@ Partial Class STOK
         '
         'TabPage7
         '
-        Me.TabPage7.Controls.Add(Me.GroupBox17)
-        Me.TabPage7.Controls.Add(Me.SimpleButton1)
-        Me.TabPage7.Controls.Add(Me.SimpleButton2)
-        Me.TabPage7.Controls.Add(Me.DG3)
-        Me.TabPage7.Controls.Add(Me.Label83)
-        Me.TabPage7.Controls.Add(Me.SimpleButton3)
-        Me.TabPage7.Controls.Add(Me.SimpleButton4)
-        Me.TabPage7.Controls.Add(Me.B_BOYGRUP)
-        Me.TabPage7.Controls.Add(Me.Label59)
-        Me.TabPage7.Controls.Add(Me.CheckBox12)
-        Me.TabPage7.Controls.Add(Me.Label17)
-        Me.TabPage7.Controls.Add(Me.Label12)
-        Me.TabPage7.Controls.Add(Me.SimpleButton5)
-        Me.TabPage7.Controls.Add(Me.TextBox77)
-        Me.TabPage7.Controls.Add(Me.Tsayi10)
-        Me.TabPage7.Controls.Add(Me.Label19)
-        Me.TabPage7.Controls.Add(Me.Tsayi9)
         Me.TabPage7.Controls.Add(Me.TabControl3)
         Me.TabPage7.Location = New System.Drawing.Point(4, 22)
         Me.TabPage7.Size = New System.Drawing.Size(992, 536)
-        Me.TabPage7.AutoScroll = True
         Me.TabPage7.Name = "TabPage7"
         Me.TabPage7.Text = "Hareketler"
         '
@@ -6688,19 +6670,17 @@ Partial Class STOK
         Me.TabPage0.Controls.Add(Me.Button1)
         Me.TabPage0.Controls.Add(Me.GroupBox1)
         Me.TabPage0.Controls.Add(Me.GroupBox2)
-        Me.TabPage0.Controls.Add(Me.GroupBox4)
         Me.TabPage0.Controls.Add(Me.GroupBox5)
         Me.TabPage0.Controls.Add(Me.L_DIG_KALAN)
         Me.TabPage0.Controls.Add(Me.GroupBox6)
+        Me.TabPage0.Controls.Add(Me.GroupBox7)
         Me.TabPage0.Location = New System.Drawing.Point(4, 22)
         Me.TabPage0.Size = New System.Drawing.Size(992, 536)
-        Me.TabPage0.AutoScroll = True
         Me.TabPage0.Name = "TabPage0"
         Me.TabPage0.Text = "Genel"
         '
         'TabPage1
         '
-        Me.TabPage1.Controls.Add(Me.GroupBox7)
         Me.TabPage1.Controls.Add(Me.GroupBox10)
         Me.TabPage1.Controls.Add(Me.GroupBox11)
         Me.TabPage1.Controls.Add(Me.Label44)
@@ -6719,18 +6699,16 @@ Partial Class STOK
         Me.TabPage1.Controls.Add(Me.Button10)
         Me.TabPage1.Controls.Add(Me.TextBox42)
         Me.TabPage1.Controls.Add(Me.L_BAR_TAS_DOSYA)
+        Me.TabPage1.Controls.Add(Me.TextBox45)
+        Me.TabPage1.Controls.Add(Me.L_BAR_BAS_ADET)
+        Me.TabPage1.Controls.Add(Me.B_BARKOD_BAS)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Size = New System.Drawing.Size(992, 536)
-        Me.TabPage1.AutoScroll = True
         Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Text = "Sayfa 1"
+        Me.TabPage1.Text = "Barkod / Etiket"
         '
         'TabPage2
         '
-        Me.TabPage2.Controls.Add(Me.TextBox45)
-        Me.TabPage2.Controls.Add(Me.L_BAR_BAS_ADET)
-        Me.TabPage2.Controls.Add(Me.B_BARKOD_BAS)
-        Me.TabPage2.Controls.Add(Me.GroupBox13)
         Me.TabPage2.Controls.Add(Me.Button13)
         Me.TabPage2.Controls.Add(Me.Label64)
         Me.TabPage2.Controls.Add(Me.Label65)
@@ -6763,76 +6741,83 @@ Partial Class STOK
         Me.TabPage2.Controls.Add(Me.TextBox61)
         Me.TabPage2.Controls.Add(Me.TextBox62)
         Me.TabPage2.Controls.Add(Me.L_H_CARI_KOD)
+        Me.TabPage2.Controls.Add(Me.TextBox63)
+        Me.TabPage2.Controls.Add(Me.Button30)
+        Me.TabPage2.Controls.Add(Me.Label81)
+        Me.TabPage2.Controls.Add(Me.Label82)
+        Me.TabPage2.Controls.Add(Me.L_EK_BARKOD)
+        Me.TabPage2.Controls.Add(Me.TextBox64)
+        Me.TabPage2.Controls.Add(Me.Button31)
+        Me.TabPage2.Controls.Add(Me.Button32)
+        Me.TabPage2.Controls.Add(Me.TextBox65)
+        Me.TabPage2.Controls.Add(Me.TextBox66)
+        Me.TabPage2.Controls.Add(Me.Button33)
+        Me.TabPage2.Controls.Add(Me.Button34)
+        Me.TabPage2.Controls.Add(Me.Button35)
+        Me.TabPage2.Controls.Add(Me.Button36)
+        Me.TabPage2.Controls.Add(Me.B_MUH_HESAP)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Size = New System.Drawing.Size(992, 536)
         Me.TabPage2.Name = "TabPage2"
-        Me.TabPage2.Text = "Sayfa 2"
+        Me.TabPage2.Text = "Muhasebe"
         '
         'TabPage3
         '
-        Me.TabPage3.Controls.Add(Me.TextBox63)
-        Me.TabPage3.Controls.Add(Me.Button30)
-        Me.TabPage3.Controls.Add(Me.Label81)
-        Me.TabPage3.Controls.Add(Me.Label82)
-        Me.TabPage3.Controls.Add(Me.L_EK_BARKOD)
-        Me.TabPage3.Controls.Add(Me.TextBox64)
-        Me.TabPage3.Controls.Add(Me.Button31)
-        Me.TabPage3.Controls.Add(Me.Button32)
-        Me.TabPage3.Controls.Add(Me.L_ETIC_KRESIM)
-        Me.TabPage3.Controls.Add(Me.L_ETIC_BRESIM)
-        Me.TabPage3.Controls.Add(Me.TextBox65)
-        Me.TabPage3.Controls.Add(Me.TextBox66)
-        Me.TabPage3.Controls.Add(Me.Button33)
-        Me.TabPage3.Controls.Add(Me.Button34)
-        Me.TabPage3.Controls.Add(Me.Button35)
-        Me.TabPage3.Controls.Add(Me.Button36)
-        Me.TabPage3.Controls.Add(Me.B_MUH_HESAP)
         Me.TabPage3.Controls.Add(Me.GroupBox14)
+        Me.TabPage3.Controls.Add(Me.TabControl2)
+        Me.TabPage3.Controls.Add(Me.B_LISTE)
+        Me.TabPage3.Controls.Add(Me.L_DIG_SEC_DEPO)
+        Me.TabPage3.Controls.Add(Me.Label93)
+        Me.TabPage3.Controls.Add(Me.B_KOPYALA)
+        Me.TabPage3.Controls.Add(Me.B_YAPISTIR)
+        Me.TabPage3.Controls.Add(Me.Label94)
+        Me.TabPage3.Controls.Add(Me.TextBox73)
         Me.TabPage3.Location = New System.Drawing.Point(4, 22)
         Me.TabPage3.Size = New System.Drawing.Size(992, 536)
         Me.TabPage3.Name = "TabPage3"
-        Me.TabPage3.Text = "Sayfa 3"
+        Me.TabPage3.Text = "Özel Fiyatlar"
         '
         'TabPage4
         '
-        Me.TabPage4.Controls.Add(Me.TabControl2)
-        Me.TabPage4.Controls.Add(Me.B_LISTE)
-        Me.TabPage4.Controls.Add(Me.L_DIG_SEC_DEPO)
-        Me.TabPage4.Controls.Add(Me.Label93)
-        Me.TabPage4.Controls.Add(Me.B_KOPYALA)
-        Me.TabPage4.Controls.Add(Me.B_YAPISTIR)
-        Me.TabPage4.Controls.Add(Me.Label94)
-        Me.TabPage4.Controls.Add(Me.TextBox73)
-        Me.TabPage4.Controls.Add(Me.L_H_DEPO_SEC)
-        Me.TabPage4.Controls.Add(Me.ComboBox14)
-        Me.TabPage4.Controls.Add(Me.L_DIG_SAY_SONUC)
-        Me.TabPage4.Controls.Add(Me.TextBox74)
-        Me.TabPage4.Controls.Add(Me.ComboBox15)
-        Me.TabPage4.Controls.Add(Me.B_ISLEM_GERCEK)
-        Me.TabPage4.Controls.Add(Me.C_BARKOD)
-        Me.TabPage4.Controls.Add(Me.B_DETAY_GOR)
-        Me.TabPage4.Controls.Add(Me.L_RAF_YERI)
-        Me.TabPage4.Controls.Add(Me.TextBox79)
-        Me.TabPage4.Controls.Add(Me.L_GRUP5)
-        Me.TabPage4.Controls.Add(Me.L_GRUP6)
-        Me.TabPage4.Controls.Add(Me.TextBox81)
-        Me.TabPage4.Controls.Add(Me.TextBox82)
-        Me.TabPage4.Controls.Add(Me.L_BAR_KOP_SAY)
-        Me.TabPage4.Controls.Add(Me.TextBox83)
-        Me.TabPage4.Controls.Add(Me.ComboBox16)
-        Me.TabPage4.Controls.Add(Me.ComboBox17)
+        Me.TabPage4.Controls.Add(Me.GroupBox4)
+        Me.TabPage4.Controls.Add(Me.GroupBox13)
+        Me.TabPage4.Controls.Add(Me.L_ETIC_KRESIM)
+        Me.TabPage4.Controls.Add(Me.L_ETIC_BRESIM)
+        Me.TabPage4.Controls.Add(Me.L_ETIC_PESFIYAT)
+        Me.TabPage4.Controls.Add(Me.L_ETIC_VADEFIYAT)
+        Me.TabPage4.Controls.Add(Me.Panel13)
+        Me.TabPage4.Controls.Add(Me.L_ETIC_MODEL)
+        Me.TabPage4.Controls.Add(Me.L_ETIC_MARKA)
+        Me.TabPage4.Controls.Add(Me.pnlEticaretFiyat)
         Me.TabPage4.Location = New System.Drawing.Point(4, 22)
         Me.TabPage4.Size = New System.Drawing.Size(992, 536)
+        Me.TabPage4.AutoScroll = True
         Me.TabPage4.Name = "TabPage4"
         Me.TabPage4.Text = "E-Ticaret"
         '
         'TabPage5
         '
+        Me.TabPage5.Controls.Add(Me.L_H_DEPO_SEC)
+        Me.TabPage5.Controls.Add(Me.ComboBox14)
+        Me.TabPage5.Controls.Add(Me.L_DIG_SAY_SONUC)
+        Me.TabPage5.Controls.Add(Me.TextBox74)
+        Me.TabPage5.Controls.Add(Me.ComboBox15)
+        Me.TabPage5.Controls.Add(Me.B_ISLEM_GERCEK)
+        Me.TabPage5.Controls.Add(Me.C_BARKOD)
+        Me.TabPage5.Controls.Add(Me.B_DETAY_GOR)
+        Me.TabPage5.Controls.Add(Me.L_RAF_YERI)
+        Me.TabPage5.Controls.Add(Me.TextBox79)
+        Me.TabPage5.Controls.Add(Me.L_GRUP5)
+        Me.TabPage5.Controls.Add(Me.L_GRUP6)
+        Me.TabPage5.Controls.Add(Me.TextBox81)
+        Me.TabPage5.Controls.Add(Me.TextBox82)
+        Me.TabPage5.Controls.Add(Me.L_BAR_KOP_SAY)
+        Me.TabPage5.Controls.Add(Me.TextBox83)
+        Me.TabPage5.Controls.Add(Me.ComboBox16)
+        Me.TabPage5.Controls.Add(Me.ComboBox17)
         Me.TabPage5.Controls.Add(Me.ComboBox16_1)
         Me.TabPage5.Controls.Add(Me.ComboBox17_1)
-        Me.TabPage5.Controls.Add(Me.L_ETIC_PESFIYAT)
         Me.TabPage5.Controls.Add(Me.TextBox43)
-        Me.TabPage5.Controls.Add(Me.L_ETIC_VADEFIYAT)
         Me.TabPage5.Controls.Add(Me.TextBox44)
         Me.TabPage5.Controls.Add(Me.TextBox76)
         Me.TabPage5.Controls.Add(Me.L_EXT_POS_KISIM)
@@ -6851,15 +6836,14 @@ Partial Class STOK
         Me.TabPage5.Controls.Add(Me.Panel3)
         Me.TabPage5.Controls.Add(Me.Panel4)
         Me.TabPage5.Controls.Add(Me.GroupBox8)
-        Me.TabPage5.Controls.Add(Me.GroupBox15)
         Me.TabPage5.Location = New System.Drawing.Point(4, 22)
         Me.TabPage5.Size = New System.Drawing.Size(992, 536)
-        Me.TabPage5.AutoScroll = True
         Me.TabPage5.Name = "TabPage5"
-        Me.TabPage5.Text = "Sayfa 5"
+        Me.TabPage5.Text = "Ek Bilgiler"
         '
         'TabPage6
         '
+        Me.TabPage6.Controls.Add(Me.GroupBox15)
         Me.TabPage6.Controls.Add(Me.GroupBox16)
         Me.TabPage6.Controls.Add(Me.Label18)
         Me.TabPage6.Controls.Add(Me.Label23)
@@ -6882,30 +6866,31 @@ Partial Class STOK
         Me.TabPage6.Controls.Add(Me.Button64)
         Me.TabPage6.Controls.Add(Me.Button27)
         Me.TabPage6.Controls.Add(Me.CheckBox3)
-        Me.TabPage6.Controls.Add(Me.Button28)
-        Me.TabPage6.Controls.Add(Me.Button29)
-        Me.TabPage6.Controls.Add(Me.CheckBox_Int_Aktif)
-        Me.TabPage6.Controls.Add(Me.PictureBox4)
-        Me.TabPage6.Controls.Add(Me.PictureBox3)
-        Me.TabPage6.Controls.Add(Me.EKKON)
-        Me.TabPage6.Controls.Add(Me.ERESIM)
-        Me.TabPage6.Controls.Add(Me.CheckBox5)
-        Me.TabPage6.Controls.Add(Me.Button37)
         Me.TabPage6.Location = New System.Drawing.Point(4, 22)
         Me.TabPage6.Size = New System.Drawing.Size(992, 536)
+        Me.TabPage6.AutoScroll = True
         Me.TabPage6.Name = "TabPage6"
-        Me.TabPage6.Text = "Sayfa 6"
+        Me.TabPage6.Text = "Açıklamalar"
         '
         'TabPage8
         '
-        Me.TabPage8.Controls.Add(Me.CheckBox15)
-        Me.TabPage8.Controls.Add(Me.CheckBox14)
-        Me.TabPage8.Controls.Add(Me.CheckBox13)
-        Me.TabPage8.Controls.Add(Me.Panel5)
-        Me.TabPage8.Controls.Add(Me.Panel6)
-        Me.TabPage8.Controls.Add(Me.GroupBox19)
-        Me.TabPage8.Controls.Add(Me.GroupBox18)
-        Me.TabPage8.Controls.Add(Me.Panel7)
+        Me.TabPage8.Controls.Add(Me.Button28)
+        Me.TabPage8.Controls.Add(Me.Button29)
+        Me.TabPage8.Controls.Add(Me.CheckBox_Int_Aktif)
+        Me.TabPage8.Controls.Add(Me.PictureBox4)
+        Me.TabPage8.Controls.Add(Me.PictureBox3)
+        Me.TabPage8.Controls.Add(Me.EKKON)
+        Me.TabPage8.Controls.Add(Me.ERESIM)
+        Me.TabPage8.Controls.Add(Me.CheckBox5)
+        Me.TabPage8.Controls.Add(Me.Button37)
+        Me.TabPage8.Controls.Add(Me.GroupBox17)
+        Me.TabPage8.Controls.Add(Me.SimpleButton1)
+        Me.TabPage8.Controls.Add(Me.SimpleButton2)
+        Me.TabPage8.Controls.Add(Me.DG3)
+        Me.TabPage8.Controls.Add(Me.Label83)
+        Me.TabPage8.Controls.Add(Me.SimpleButton3)
+        Me.TabPage8.Controls.Add(Me.SimpleButton4)
+        Me.TabPage8.Controls.Add(Me.B_BOYGRUP)
         Me.TabPage8.Location = New System.Drawing.Point(4, 22)
         Me.TabPage8.Size = New System.Drawing.Size(992, 536)
         Me.TabPage8.AutoScroll = True
@@ -6914,42 +6899,23 @@ Partial Class STOK
         '
         'TabPage9
         '
-        Me.TabPage9.Controls.Add(Me.Panel8)
-        Me.TabPage9.Controls.Add(Me.Tmetin6)
-        Me.TabPage9.Controls.Add(Me.Tmetin5)
-        Me.TabPage9.Controls.Add(Me.Tmetin4)
-        Me.TabPage9.Controls.Add(Me.Tmetin3)
-        Me.TabPage9.Controls.Add(Me.Label97)
-        Me.TabPage9.Controls.Add(Me.Label98)
-        Me.TabPage9.Controls.Add(Me.Label99)
-        Me.TabPage9.Controls.Add(Me.Label100)
-        Me.TabPage9.Controls.Add(Me.Label101)
-        Me.TabPage9.Controls.Add(Me.Label96)
-        Me.TabPage9.Controls.Add(Me.Label95)
-        Me.TabPage9.Controls.Add(Me.Label92)
-        Me.TabPage9.Controls.Add(Me.Label91)
-        Me.TabPage9.Controls.Add(Me.Label63)
-        Me.TabPage9.Controls.Add(Me.Label109)
-        Me.TabPage9.Controls.Add(Me.Label108)
-        Me.TabPage9.Controls.Add(Me.Label107)
-        Me.TabPage9.Controls.Add(Me.Label106)
-        Me.TabPage9.Controls.Add(Me.Label105)
-        Me.TabPage9.Controls.Add(Me.Label104)
-        Me.TabPage9.Controls.Add(Me.Label103)
-        Me.TabPage9.Controls.Add(Me.Label102)
-        Me.TabPage9.Controls.Add(Me.Label110)
-        Me.TabPage9.Controls.Add(Me.TNsayi2)
-        Me.TabPage9.Controls.Add(Me.TNsayi7)
-        Me.TabPage9.Controls.Add(Me.TNsayi6)
-        Me.TabPage9.Controls.Add(Me.TNsayi5)
-        Me.TabPage9.Controls.Add(Me.TNsayi4)
-        Me.TabPage9.Controls.Add(Me.TNsayi3)
-        Me.TabPage9.Controls.Add(Me.hf_6)
-        Me.TabPage9.Controls.Add(Me.hf_5)
-        Me.TabPage9.Controls.Add(Me.hf_4)
-        Me.TabPage9.Controls.Add(Me.hf_3)
-        Me.TabPage9.Controls.Add(Me.hf_2)
-        Me.TabPage9.Controls.Add(Me.hf_1)
+        Me.TabPage9.Controls.Add(Me.Label59)
+        Me.TabPage9.Controls.Add(Me.CheckBox12)
+        Me.TabPage9.Controls.Add(Me.Label17)
+        Me.TabPage9.Controls.Add(Me.Label12)
+        Me.TabPage9.Controls.Add(Me.SimpleButton5)
+        Me.TabPage9.Controls.Add(Me.TextBox77)
+        Me.TabPage9.Controls.Add(Me.Tsayi10)
+        Me.TabPage9.Controls.Add(Me.Label19)
+        Me.TabPage9.Controls.Add(Me.Tsayi9)
+        Me.TabPage9.Controls.Add(Me.CheckBox15)
+        Me.TabPage9.Controls.Add(Me.CheckBox14)
+        Me.TabPage9.Controls.Add(Me.CheckBox13)
+        Me.TabPage9.Controls.Add(Me.Panel5)
+        Me.TabPage9.Controls.Add(Me.Panel6)
+        Me.TabPage9.Controls.Add(Me.GroupBox19)
+        Me.TabPage9.Controls.Add(Me.GroupBox18)
+        Me.TabPage9.Controls.Add(Me.Panel7)
         Me.TabPage9.Location = New System.Drawing.Point(4, 22)
         Me.TabPage9.Size = New System.Drawing.Size(992, 536)
         Me.TabPage9.AutoScroll = True
@@ -6958,65 +6924,97 @@ Partial Class STOK
         '
         'TabPage13
         '
-        Me.TabPage13.Controls.Add(Me.XGrid5)
-        Me.TabPage13.Controls.Add(Me.Panel14)
-        Me.TabPage13.Controls.Add(Me.CB_DipDov)
-        Me.TabPage13.Controls.Add(Me.RB_BarkodEk)
-        Me.TabPage13.Controls.Add(Me.CB_EkBarkod)
-        Me.TabPage13.Controls.Add(Me.RB_Barkod2)
-        Me.TabPage13.Controls.Add(Me.RB_Barkod1)
-        Me.TabPage13.Controls.Add(Me.RB_Barkod)
-        Me.TabPage13.Controls.Add(Me.Label130)
-        Me.TabPage13.Controls.Add(Me.Label129)
-        Me.TabPage13.Controls.Add(Me.Label127)
+        Me.TabPage13.Controls.Add(Me.C_BARKOD2BRM)
+        Me.TabPage13.Controls.Add(Me.C_BARKOD1BRM)
+        Me.TabPage13.Controls.Add(Me.ComboBox28)
+        Me.TabPage13.Controls.Add(Me.PNL_YazarYayin)
+        Me.TabPage13.Controls.Add(Me.Label119)
+        Me.TabPage13.Controls.Add(Me.Label120)
+        Me.TabPage13.Controls.Add(Me.Label121)
+        Me.TabPage13.Controls.Add(Me.Label122)
+        Me.TabPage13.Controls.Add(Me.Label123)
+        Me.TabPage13.Controls.Add(Me.SimpleButton15)
+        Me.TabPage13.Controls.Add(Me.SimpleButton16)
+        Me.TabPage13.Controls.Add(Me.Label124)
+        Me.TabPage13.Controls.Add(Me.Label125)
+        Me.TabPage13.Controls.Add(Me.TextBox78)
+        Me.TabPage13.Controls.Add(Me.TextBox80)
+        Me.TabPage13.Controls.Add(Me.TNsayi9)
+        Me.TabPage13.Controls.Add(Me.TNsayi8)
+        Me.TabPage13.Controls.Add(Me.Label126)
         Me.TabPage13.Location = New System.Drawing.Point(4, 22)
         Me.TabPage13.Size = New System.Drawing.Size(992, 536)
-        Me.TabPage13.AutoScroll = True
         Me.TabPage13.Name = "TabPage13"
         Me.TabPage13.Text = "Sayfa 13"
         '
         'TabPage14
         '
-        Me.TabPage14.Controls.Add(Me.XGrid6)
-        Me.TabPage14.Controls.Add(Me.Panel9)
-        Me.TabPage14.Controls.Add(Me.Panel10)
+        Me.TabPage14.Controls.Add(Me.XGrid5)
+        Me.TabPage14.Controls.Add(Me.Panel14)
+        Me.TabPage14.Controls.Add(Me.CB_DipDov)
+        Me.TabPage14.Controls.Add(Me.RB_BarkodEk)
+        Me.TabPage14.Controls.Add(Me.CB_EkBarkod)
+        Me.TabPage14.Controls.Add(Me.RB_Barkod2)
+        Me.TabPage14.Controls.Add(Me.RB_Barkod1)
+        Me.TabPage14.Controls.Add(Me.RB_Barkod)
+        Me.TabPage14.Controls.Add(Me.Label130)
+        Me.TabPage14.Controls.Add(Me.Label129)
+        Me.TabPage14.Controls.Add(Me.Label127)
         Me.TabPage14.Location = New System.Drawing.Point(4, 22)
         Me.TabPage14.Size = New System.Drawing.Size(992, 536)
+        Me.TabPage14.AutoScroll = True
         Me.TabPage14.Name = "TabPage14"
-        Me.TabPage14.Text = "Maliyet"
+        Me.TabPage14.Text = "Miktarlar"
         '
         'TabPage12
         '
-        Me.TabPage12.Controls.Add(Me.C_BARKOD2BRM)
-        Me.TabPage12.Controls.Add(Me.C_BARKOD1BRM)
-        Me.TabPage12.Controls.Add(Me.ComboBox28)
-        Me.TabPage12.Controls.Add(Me.PNL_YazarYayin)
-        Me.TabPage12.Controls.Add(Me.Label119)
-        Me.TabPage12.Controls.Add(Me.Label120)
-        Me.TabPage12.Controls.Add(Me.Label121)
-        Me.TabPage12.Controls.Add(Me.Label122)
-        Me.TabPage12.Controls.Add(Me.Label123)
-        Me.TabPage12.Controls.Add(Me.SimpleButton15)
-        Me.TabPage12.Controls.Add(Me.SimpleButton16)
-        Me.TabPage12.Controls.Add(Me.Label124)
-        Me.TabPage12.Controls.Add(Me.Label125)
-        Me.TabPage12.Controls.Add(Me.TextBox78)
-        Me.TabPage12.Controls.Add(Me.TextBox80)
-        Me.TabPage12.Controls.Add(Me.TNsayi9)
-        Me.TabPage12.Controls.Add(Me.TNsayi8)
-        Me.TabPage12.Controls.Add(Me.Label126)
+        Me.TabPage12.Controls.Add(Me.Panel8)
+        Me.TabPage12.Controls.Add(Me.Tmetin6)
+        Me.TabPage12.Controls.Add(Me.Tmetin5)
+        Me.TabPage12.Controls.Add(Me.Tmetin4)
+        Me.TabPage12.Controls.Add(Me.Tmetin3)
+        Me.TabPage12.Controls.Add(Me.Label97)
+        Me.TabPage12.Controls.Add(Me.Label98)
+        Me.TabPage12.Controls.Add(Me.Label99)
+        Me.TabPage12.Controls.Add(Me.Label100)
+        Me.TabPage12.Controls.Add(Me.Label101)
+        Me.TabPage12.Controls.Add(Me.Label96)
+        Me.TabPage12.Controls.Add(Me.Label95)
+        Me.TabPage12.Controls.Add(Me.Label92)
+        Me.TabPage12.Controls.Add(Me.Label91)
+        Me.TabPage12.Controls.Add(Me.Label63)
+        Me.TabPage12.Controls.Add(Me.Label109)
+        Me.TabPage12.Controls.Add(Me.Label108)
+        Me.TabPage12.Controls.Add(Me.Label107)
+        Me.TabPage12.Controls.Add(Me.Label106)
+        Me.TabPage12.Controls.Add(Me.Label105)
+        Me.TabPage12.Controls.Add(Me.Label104)
+        Me.TabPage12.Controls.Add(Me.Label103)
+        Me.TabPage12.Controls.Add(Me.Label102)
+        Me.TabPage12.Controls.Add(Me.Label110)
+        Me.TabPage12.Controls.Add(Me.TNsayi2)
+        Me.TabPage12.Controls.Add(Me.TNsayi7)
+        Me.TabPage12.Controls.Add(Me.TNsayi6)
+        Me.TabPage12.Controls.Add(Me.TNsayi5)
+        Me.TabPage12.Controls.Add(Me.TNsayi4)
+        Me.TabPage12.Controls.Add(Me.TNsayi3)
+        Me.TabPage12.Controls.Add(Me.hf_6)
+        Me.TabPage12.Controls.Add(Me.hf_5)
+        Me.TabPage12.Controls.Add(Me.hf_4)
+        Me.TabPage12.Controls.Add(Me.hf_3)
+        Me.TabPage12.Controls.Add(Me.hf_2)
+        Me.TabPage12.Controls.Add(Me.hf_1)
         Me.TabPage12.Location = New System.Drawing.Point(4, 22)
         Me.TabPage12.Size = New System.Drawing.Size(992, 536)
+        Me.TabPage12.AutoScroll = True
         Me.TabPage12.Name = "TabPage12"
-        Me.TabPage12.Text = "Sayfa 12"
+        Me.TabPage12.Text = "Hızlı Fiyatlar"
         '
         'TabPage17
         '
-        Me.TabPage17.Controls.Add(Me.PNL_Grup7)
-        Me.TabPage17.Controls.Add(Me.Label149)
-        Me.TabPage17.Controls.Add(Me.Panel11)
-        Me.TabPage17.Controls.Add(Me.Panel12)
-        Me.TabPage17.Controls.Add(Me.Panel15)
+        Me.TabPage17.Controls.Add(Me.XGrid6)
+        Me.TabPage17.Controls.Add(Me.Panel9)
+        Me.TabPage17.Controls.Add(Me.Panel10)
         Me.TabPage17.Location = New System.Drawing.Point(4, 22)
         Me.TabPage17.Size = New System.Drawing.Size(992, 536)
         Me.TabPage17.Name = "TabPage17"
@@ -7024,13 +7022,14 @@ Partial Class STOK
         '
         'TabPage18
         '
-        Me.TabPage18.Controls.Add(Me.Panel13)
-        Me.TabPage18.Controls.Add(Me.L_ETIC_MODEL)
+        Me.TabPage18.Controls.Add(Me.PNL_Grup7)
+        Me.TabPage18.Controls.Add(Me.Label149)
+        Me.TabPage18.Controls.Add(Me.Panel11)
+        Me.TabPage18.Controls.Add(Me.Panel12)
+        Me.TabPage18.Controls.Add(Me.Panel15)
         Me.TabPage18.Controls.Add(Me.ComboBox18)
-        Me.TabPage18.Controls.Add(Me.L_ETIC_MARKA)
         Me.TabPage18.Controls.Add(Me.Tsayi11)
         Me.TabPage18.Controls.Add(Me.Label160)
-        Me.TabPage18.Controls.Add(Me.pnlEticaretFiyat)
         Me.TabPage18.Location = New System.Drawing.Point(4, 22)
         Me.TabPage18.Size = New System.Drawing.Size(992, 536)
         Me.TabPage18.Name = "TabPage18"

@@ -289,7 +289,7 @@ Partial Class STOK_SORULAN
         'Label6
         '
         Me.Label6.Location = New System.Drawing.Point(6, 71)
-        Me.Label6.Size = New System.Drawing.Size(260, 13)
+        Me.Label6.Size = New System.Drawing.Size(102, 13)
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
         Me.Label6.TabIndex = 9
@@ -306,75 +306,75 @@ Partial Class STOK_SORULAN
         '
         'ara
         '
-        Me.ara.Location = New System.Drawing.Point(381, 67)
+        Me.ara.Location = New System.Drawing.Point(111, 67)
         Me.ara.Size = New System.Drawing.Size(155, 21)
         Me.ara.Name = "ara"
         Me.ara.TabIndex = 7
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(651, 67)
+        Me.TextBox6.Location = New System.Drawing.Point(381, 67)
         Me.TextBox6.Size = New System.Drawing.Size(155, 21)
         Me.TextBox6.Name = "TextBox6"
         Me.TextBox6.TabIndex = 8
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(6, 96)
+        Me.Label8.Location = New System.Drawing.Point(546, 71)
         Me.Label8.Size = New System.Drawing.Size(260, 13)
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
-        Me.Label8.TabIndex = 12
+        Me.Label8.TabIndex = 11
         Me.Label8.Text = ""
         '
         'Label9
         '
-        Me.Label9.Location = New System.Drawing.Point(276, 96)
+        Me.Label9.Location = New System.Drawing.Point(6, 96)
         Me.Label9.Size = New System.Drawing.Size(260, 13)
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
-        Me.Label9.TabIndex = 13
+        Me.Label9.TabIndex = 14
         Me.Label9.Text = ""
         '
         'Label10
         '
-        Me.Label10.Location = New System.Drawing.Point(546, 96)
+        Me.Label10.Location = New System.Drawing.Point(276, 96)
         Me.Label10.Size = New System.Drawing.Size(102, 13)
         Me.Label10.AutoSize = True
         Me.Label10.Name = "Label10"
-        Me.Label10.TabIndex = 14
+        Me.Label10.TabIndex = 15
         Me.Label10.Text = ""
         '
         'ComboBox1
         '
-        Me.ComboBox1.Location = New System.Drawing.Point(651, 92)
+        Me.ComboBox1.Location = New System.Drawing.Point(381, 92)
         Me.ComboBox1.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox1.Name = "ComboBox1"
-        Me.ComboBox1.TabIndex = 11
+        Me.ComboBox1.TabIndex = 12
         '
         'Label11
         '
-        Me.Label11.Location = New System.Drawing.Point(6, 121)
+        Me.Label11.Location = New System.Drawing.Point(546, 96)
         Me.Label11.Size = New System.Drawing.Size(102, 13)
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
-        Me.Label11.TabIndex = 18
+        Me.Label11.TabIndex = 16
         Me.Label11.Text = ""
         '
         'TTel1
         '
-        Me.TTel1.Location = New System.Drawing.Point(111, 117)
+        Me.TTel1.Location = New System.Drawing.Point(651, 92)
         Me.TTel1.Size = New System.Drawing.Size(155, 21)
         Me.TTel1.BackColor = System.Drawing.Color.White
         Me.TTel1.Name = "TTel1"
-        Me.TTel1.TabIndex = 15
+        Me.TTel1.TabIndex = 13
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(381, 117)
+        Me.TextBox7.Location = New System.Drawing.Point(111, 117)
         Me.TextBox7.Size = New System.Drawing.Size(155, 21)
         Me.TextBox7.Name = "TextBox7"
-        Me.TextBox7.TabIndex = 16
+        Me.TextBox7.TabIndex = 17
         '
         'Button7
         '
@@ -394,23 +394,23 @@ Partial Class STOK_SORULAN
         '
         'ComboBox2
         '
-        Me.ComboBox2.Location = New System.Drawing.Point(651, 117)
+        Me.ComboBox2.Location = New System.Drawing.Point(381, 117)
         Me.ComboBox2.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox2.Name = "ComboBox2"
-        Me.ComboBox2.TabIndex = 17
+        Me.ComboBox2.TabIndex = 18
         '
         'SU_Label1
         '
-        Me.SU_Label1.Location = New System.Drawing.Point(6, 146)
+        Me.SU_Label1.Location = New System.Drawing.Point(546, 121)
         Me.SU_Label1.Size = New System.Drawing.Size(102, 13)
         Me.SU_Label1.AutoSize = True
         Me.SU_Label1.Name = "SU_Label1"
-        Me.SU_Label1.TabIndex = 21
+        Me.SU_Label1.TabIndex = 20
         Me.SU_Label1.Text = "Su Label1"
         '
         'SU_SEC
         '
-        Me.SU_SEC.Location = New System.Drawing.Point(111, 142)
+        Me.SU_SEC.Location = New System.Drawing.Point(651, 117)
         Me.SU_SEC.Size = New System.Drawing.Size(155, 21)
         Me.SU_SEC.Name = "SU_SEC"
         Me.SU_SEC.TabIndex = 19
@@ -425,7 +425,7 @@ Partial Class STOK_SORULAN
         '
         'Label12
         '
-        Me.Label12.Location = New System.Drawing.Point(276, 146)
+        Me.Label12.Location = New System.Drawing.Point(6, 146)
         Me.Label12.Size = New System.Drawing.Size(102, 13)
         Me.Label12.AutoSize = True
         Me.Label12.Name = "Label12"
@@ -434,10 +434,10 @@ Partial Class STOK_SORULAN
         '
         'ComboBox3
         '
-        Me.ComboBox3.Location = New System.Drawing.Point(381, 142)
+        Me.ComboBox3.Location = New System.Drawing.Point(111, 142)
         Me.ComboBox3.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox3.Name = "ComboBox3"
-        Me.ComboBox3.TabIndex = 20
+        Me.ComboBox3.TabIndex = 21
         '
         'Panel1
         '
@@ -566,10 +566,10 @@ Partial Class STOK_SORULAN
         'Label15
         '
         Me.Label15.Location = New System.Drawing.Point(6, 71)
-        Me.Label15.Size = New System.Drawing.Size(260, 13)
+        Me.Label15.Size = New System.Drawing.Size(102, 13)
         Me.Label15.AutoSize = True
         Me.Label15.Name = "Label15"
-        Me.Label15.TabIndex = 9
+        Me.Label15.TabIndex = 10
         Me.Label15.Text = ""
         '
         'Label14
@@ -578,7 +578,7 @@ Partial Class STOK_SORULAN
         Me.Label14.Size = New System.Drawing.Size(102, 13)
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
-        Me.Label14.TabIndex = 10
+        Me.Label14.TabIndex = 11
         Me.Label14.Text = ""
         '
         'SimpleButton2
@@ -591,7 +591,7 @@ Partial Class STOK_SORULAN
         '
         'TextBox9
         '
-        Me.TextBox9.Location = New System.Drawing.Point(381, 67)
+        Me.TextBox9.Location = New System.Drawing.Point(111, 67)
         Me.TextBox9.Size = New System.Drawing.Size(155, 21)
         Me.TextBox9.Name = "TextBox9"
         Me.TextBox9.TabIndex = 8
@@ -631,28 +631,28 @@ Partial Class STOK_SORULAN
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(111, 92)
+        Me.TextBox1.Location = New System.Drawing.Point(381, 67)
         Me.TextBox1.Size = New System.Drawing.Size(155, 21)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.TabIndex = 11
+        Me.TextBox1.TabIndex = 9
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(381, 92)
+        Me.TextBox2.Location = New System.Drawing.Point(111, 92)
         Me.TextBox2.Size = New System.Drawing.Size(155, 21)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.TabIndex = 12
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(111, 117)
+        Me.TextBox3.Location = New System.Drawing.Point(381, 92)
         Me.TextBox3.Size = New System.Drawing.Size(155, 21)
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.TabIndex = 13
         '
         'TNsayi1
         '
-        Me.TNsayi1.Location = New System.Drawing.Point(381, 117)
+        Me.TNsayi1.Location = New System.Drawing.Point(111, 117)
         Me.TNsayi1.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi1.BackColor = System.Drawing.Color.White
         Me.TNsayi1.Name = "TNsayi1"

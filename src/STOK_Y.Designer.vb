@@ -207,8 +207,8 @@ Partial Class STOK_Y
         'Button4
         '
         Me.Button4.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button4.Location = New System.Drawing.Point(842, 40)
-        Me.Button4.Size = New System.Drawing.Size(75, 30)
+        Me.Button4.Location = New System.Drawing.Point(820, 40)
+        Me.Button4.Size = New System.Drawing.Size(86, 30)
         Me.Button4.Name = "Button4"
         Me.Button4.TabIndex = 16
         Me.Button4.Text = "Kriter Düzeni"
@@ -241,8 +241,8 @@ Partial Class STOK_Y
         'SimpleButton2
         '
         Me.SimpleButton2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SimpleButton2.Location = New System.Drawing.Point(921, 40)
-        Me.SimpleButton2.Size = New System.Drawing.Size(75, 30)
+        Me.SimpleButton2.Location = New System.Drawing.Point(910, 40)
+        Me.SimpleButton2.Size = New System.Drawing.Size(86, 30)
         Me.SimpleButton2.Name = "SimpleButton2"
         Me.SimpleButton2.TabIndex = 17
         Me.SimpleButton2.Text = "Stok Kartı"
@@ -259,24 +259,24 @@ Partial Class STOK_Y
         '
         'Tsayi1
         '
-        Me.Tsayi1.Location = New System.Drawing.Point(752, 8)
-        Me.Tsayi1.Size = New System.Drawing.Size(80, 21)
+        Me.Tsayi1.Location = New System.Drawing.Point(746, 8)
+        Me.Tsayi1.Size = New System.Drawing.Size(66, 21)
         Me.Tsayi1.BackColor = System.Drawing.Color.White
         Me.Tsayi1.Name = "Tsayi1"
         Me.Tsayi1.TabIndex = 6
         '
         'Tsayi2
         '
-        Me.Tsayi2.Location = New System.Drawing.Point(752, 35)
-        Me.Tsayi2.Size = New System.Drawing.Size(80, 21)
+        Me.Tsayi2.Location = New System.Drawing.Point(746, 35)
+        Me.Tsayi2.Size = New System.Drawing.Size(66, 21)
         Me.Tsayi2.BackColor = System.Drawing.Color.White
         Me.Tsayi2.Name = "Tsayi2"
         Me.Tsayi2.TabIndex = 13
         '
         'Tsayi3
         '
-        Me.Tsayi3.Location = New System.Drawing.Point(752, 62)
-        Me.Tsayi3.Size = New System.Drawing.Size(80, 21)
+        Me.Tsayi3.Location = New System.Drawing.Point(746, 62)
+        Me.Tsayi3.Size = New System.Drawing.Size(66, 21)
         Me.Tsayi3.BackColor = System.Drawing.Color.White
         Me.Tsayi3.Name = "Tsayi3"
         Me.Tsayi3.TabIndex = 22
@@ -284,8 +284,8 @@ Partial Class STOK_Y
         'XBUL
         '
         Me.XBUL.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XBUL.Location = New System.Drawing.Point(842, 6)
-        Me.XBUL.Size = New System.Drawing.Size(75, 30)
+        Me.XBUL.Location = New System.Drawing.Point(820, 6)
+        Me.XBUL.Size = New System.Drawing.Size(86, 30)
         Me.XBUL.Name = "XBUL"
         Me.XBUL.TabIndex = 0
         Me.XBUL.Text = "Bul"
@@ -293,8 +293,8 @@ Partial Class STOK_Y
         'XCIK
         '
         Me.XCIK.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XCIK.Location = New System.Drawing.Point(921, 74)
-        Me.XCIK.Size = New System.Drawing.Size(75, 30)
+        Me.XCIK.Location = New System.Drawing.Point(910, 74)
+        Me.XCIK.Size = New System.Drawing.Size(86, 30)
         Me.XCIK.Name = "XCIK"
         Me.XCIK.TabIndex = 25
         Me.XCIK.Text = "Çıkış"
@@ -302,8 +302,8 @@ Partial Class STOK_Y
         'XSEC
         '
         Me.XSEC.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XSEC.Location = New System.Drawing.Point(921, 6)
-        Me.XSEC.Size = New System.Drawing.Size(75, 30)
+        Me.XSEC.Location = New System.Drawing.Point(910, 6)
+        Me.XSEC.Size = New System.Drawing.Size(86, 30)
         Me.XSEC.Name = "XSEC"
         Me.XSEC.TabIndex = 1
         Me.XSEC.Text = "Seç"
@@ -383,7 +383,7 @@ Partial Class STOK_Y
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(720, 12)
+        Me.Label5.Location = New System.Drawing.Point(716, 12)
         Me.Label5.Size = New System.Drawing.Size(30, 13)
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
@@ -392,7 +392,7 @@ Partial Class STOK_Y
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(720, 39)
+        Me.Label6.Location = New System.Drawing.Point(716, 39)
         Me.Label6.Size = New System.Drawing.Size(30, 13)
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
@@ -401,7 +401,7 @@ Partial Class STOK_Y
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(720, 66)
+        Me.Label7.Location = New System.Drawing.Point(716, 66)
         Me.Label7.Size = New System.Drawing.Size(30, 13)
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"

@@ -313,7 +313,7 @@ Partial Module genel
             sql = sql & " N'" & ds & "', "
             sql = sql & " N'" & dm & "', "
             sql = sql & " " & Val(KOD) & ", "
-            sql = sql & " " & Val(FIRMA) & ""
+            sql = sql & " " & Val(KUL.FIRMA) & ""
             sql = sql & " )"
             SQL_KOS(sql, False)
         End If

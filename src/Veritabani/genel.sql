@@ -127,6 +127,17 @@ CREATE TABLE [dbo].[tbl_dovkur] (
 );
 GO
 
+CREATE TABLE [dbo].[tbl_kulparam] (
+    [a_1kulid] [int] NULL,
+    [a_2kod] [nvarchar](255) NULL,
+    [a_3grup] [nvarchar](255) NULL,
+    [a_4sdeger] [nvarchar](max) NULL,
+    [a_5ldeger] [int] NULL,
+    [a_6ideger] [int] NULL,
+    [a_7ack] [nvarchar](max) NULL
+);
+GO
+
 CREATE TABLE [dbo].[tbl_sillog] (
     [a_firma] [int] NULL,
     [a_modul] [nvarchar](255) NULL,

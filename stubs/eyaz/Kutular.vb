@@ -179,9 +179,12 @@ Namespace eyaz
 
         Public ReadOnly Property D_Deger() As Double
             Get
-                Dim d As Double
-                If Double.TryParse(Kutu.Text, NumberStyles.Any, CultureInfo.CurrentCulture, d) Then Return d
-                Return Val(Kutu.Text)
+                ' the screen's decimal mark; a text with a point alone (as the program writes numbers) reads as invariant
+                Dim d As Double, s As String = Kutu.Text.Trim
+                Dim k = CultureInfo.CurrentCulture
+                If k.NumberFormat.NumberDecimalSeparator = "," AndAlso s.Contains(".") AndAlso Not s.Contains(",") Then k = CultureInfo.InvariantCulture
+                If Double.TryParse(s, NumberStyles.Any, k, d) Then Return d
+                Return Val(s)
             End Get
         End Property
 

@@ -1,5 +1,5 @@
 ' Stand-in for the eyaz library: the classes that the program names under eyaz.eyazdll4 (TERS_ISLEM, IZGARA,
-' IZGARA2, Kul_Param, CCARD, Cek_Seyir, bilgi), written from their callers; they read and write the
+' IZGARA2, Kul_Param, CCARD, Cek_Seyir, CA_KART, bilgi), written from their callers; they read and write the
 ' firm's and period's tables through stubs/sqlserver.
 Imports SqlServer
 
@@ -114,6 +114,15 @@ Namespace eyaz
                 If h Is Nothing Then Return DataGridViewContentAlignment.NotSet
                 If TypeOf h Is X_Kolon_Tur.Text Then
                     Return If(CType(h, X_Kolon_Tur.Text) = X_Kolon_Tur.Text.Numeric, DataGridViewContentAlignment.MiddleRight, DataGridViewContentAlignment.MiddleLeft)
+                End If
+                ' HorzAlignment (this library's or DevExpress's) by its name
+                If TypeOf h Is [Enum] AndAlso h.GetType.Name = "HorzAlignment" Then
+                    Select Case h.ToString
+                        Case "Near" : Return DataGridViewContentAlignment.MiddleLeft
+                        Case "Center" : Return DataGridViewContentAlignment.MiddleCenter
+                        Case "Far" : Return DataGridViewContentAlignment.MiddleRight
+                        Case Else : Return DataGridViewContentAlignment.NotSet
+                    End Select
                 End If
                 If TypeOf h Is HorzAlignment OrElse TypeOf h Is DevExpress.Utils.HorzAlignment Then
                     Select Case CInt(h)
@@ -284,7 +293,7 @@ Namespace eyaz
         End Class
 
         ''' <summary>A customer card read by its code into CARI.</summary>
-        Public Class CARI_BILGI
+        Public Class Cari_Bilgi_Karti
             Public Class Cari_Karti
                 Public C00_id As Long
                 Public C01_kod As String = ""
@@ -318,10 +327,18 @@ Namespace eyaz
         End Class
 
         ''' <summary>The customer card reader the address labels use.</summary>
-        Public CA_KART As New CARI_BILGI
+        Public CA_KART As New Cari_Bilgi_Karti
 
-        ''' <summary>The program keeps one of these (genel.BP) and reads nothing from it.</summary>
+        ''' <summary>
+        ''' The library's information window: the program keeps one (genel.BP) and lists it among its forms
+        ''' (Anasayfa); nothing reads or sets anything on it.
+        ''' </summary>
         Public Class bilgi
+            Inherits Form
+            Public Sub New()
+                Text = "Bilgi"
+                StartPosition = FormStartPosition.CenterScreen
+            End Sub
         End Class
 
     End Module

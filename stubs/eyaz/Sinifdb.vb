@@ -145,7 +145,13 @@ Namespace eyaz
                     Dim enbuyuk As New Dictionary(Of Long, Long)
                     For Each t In {"stkhmas", "sipmas", "nakitgc", "csbmas", "muhmas", "uretimgc", "depistmas", "mizmas"}
                         If Not Tablo_Var(tper & t) Then Continue For
-                        For Each r As DataRow In Veritabani.Tablo(B_SQL, "SELECT a_tur, MAX(a_id) AS M FROM " & tper & t & " GROUP BY a_tur").Rows
+                        Dim satirlar As DataTable
+                        Try
+                            satirlar = Veritabani.Tablo(B_SQL, "SELECT a_tur, MAX(a_id) AS M FROM " & tper & t & " GROUP BY a_tur")
+                        Catch ex As Exception
+                            Continue For ' a table without a_tur/a_id numbers no documents
+                        End Try
+                        For Each r As DataRow In satirlar.Rows
                             If IsDBNull(r(0)) OrElse IsDBNull(r(1)) OrElse Not IsNumeric(r(0)) Then Continue For
                             Dim tur As Long = CLng(r(0)), m As Long = CLng(r(1))
                             If Not enbuyuk.ContainsKey(tur) OrElse enbuyuk(tur) < m Then enbuyuk(tur) = m

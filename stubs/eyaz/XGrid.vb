@@ -192,9 +192,10 @@ Namespace eyaz
             End Set
         End Property
 
-        ''' <summary>The focused cell; setting it moves the focus there.</summary>
+        ''' <summary>The focused cell (Nothing when no row is focused); setting it moves the focus there.</summary>
         Public Property CurrentCell As Yapi
             Get
+                If GridView1.FocusedRowHandle < 0 OrElse GridView1.FocusedRowHandle >= GridView1.RowCount Then Return Nothing
                 Return New Yapi(Me, GridView1.FocusedRowHandle, X_Secili_Sutun)
             End Get
             Set(ByVal value As Yapi)
@@ -317,7 +318,8 @@ Namespace eyaz
                 Case DataGridViewContentAlignment.MiddleLeft : c.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
             End Select
             If Format <> "" Then
-                c.DisplayFormat.FormatType = If(Tur = "TAR" OrElse Tur = "TB" OrElse Format.Contains("yy"), DevExpress.Utils.FormatType.DateTime, DevExpress.Utils.FormatType.Numeric)
+                c.DisplayFormat.FormatType = If(Tur = "TAR" OrElse Tur = "TB" OrElse Tur = "SAAT" OrElse Format.Contains("yy") OrElse Format.Contains("HH"),
+                                                DevExpress.Utils.FormatType.DateTime, DevExpress.Utils.FormatType.Numeric)
                 c.DisplayFormat.FormatString = Format
             ElseIf Tur = "TAR" OrElse Tur = "TB" Then
                 c.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
@@ -516,6 +518,22 @@ Namespace eyaz
 
         Private Sub GridView1_ColumnPositionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GridView1.ColumnPositionChanged
             RaiseEvent XGrid_ColumnPositionChanged(sender, e)
+        End Sub
+
+        ''' <summary>A drop-down column's editor offers the names of its choice table as the user types.</summary>
+        Private Sub GridView1_ShownEditor(ByVal sender As Object, ByVal e As EventArgs) Handles GridView1.ShownEditor
+            Dim t As DataTable = Nothing
+            Dim kutu = TryCast(GridControl1.Izgara.EditingControl, TextBox)
+            If kutu Is Nothing OrElse GridView1.FocusedColumn Is Nothing OrElse Not Secenekler.TryGetValue(GridView1.FocusedColumn.FieldName, t) OrElse t Is Nothing Then Return
+            Dim kolon As DataColumn = If(t.Columns.Contains("a_adi"), t.Columns("a_adi"), t.Columns.Cast(Of DataColumn)().LastOrDefault(Function(c) c.DataType Is GetType(String)))
+            If kolon Is Nothing Then Return
+            Dim liste As New AutoCompleteStringCollection
+            For Each r As DataRow In t.Rows
+                If Not IsDBNull(r(kolon)) Then liste.Add(CStr(r(kolon)))
+            Next
+            kutu.AutoCompleteCustomSource = liste
+            kutu.AutoCompleteSource = AutoCompleteSource.CustomSource
+            kutu.AutoCompleteMode = AutoCompleteMode.SuggestAppend
         End Sub
 
         Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)

@@ -10,6 +10,8 @@ Namespace eyaz
         Public Class KUL
             Public Shared KOD As String = ""
             Public Shared ADI As String = ""
+            ''' <summary>The id of this sign-in's row in tbl_kul_io (genel.Giris_Cikis).</summary>
+            Public Shared TPID As String = ""
             Public Shared FIRMA As String = ""
             Public Shared FIRAD As String = ""
             Public Shared FIRMA_Yetkili As String = ""
