@@ -75,10 +75,10 @@ Partial Class A_DEVIR
         'ListBox1
         '
         Me.ListBox1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ListBox1.Location = New System.Drawing.Point(6, 374)
-        Me.ListBox1.Size = New System.Drawing.Size(988, 260)
+        Me.ListBox1.Location = New System.Drawing.Point(564, 221)
+        Me.ListBox1.Size = New System.Drawing.Size(430, 413)
         Me.ListBox1.Name = "ListBox1"
-        Me.ListBox1.TabIndex = 24
+        Me.ListBox1.TabIndex = 23
         '
         'ComboBox1
         '
@@ -240,10 +240,11 @@ Partial Class A_DEVIR
         '
         Me.Panel1.Controls.Add(Me.CheckBox11)
         Me.Panel1.Controls.Add(Me.PictureBox1)
-        Me.Panel1.Location = New System.Drawing.Point(132, 221)
+        Me.Panel1.Location = New System.Drawing.Point(6, 327)
         Me.Panel1.Size = New System.Drawing.Size(282, 147)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.TabIndex = 23
+        Me.Panel1.TabIndex = 24
+        Me.Panel1.Text = ""
         '
         'CheckBox11
         '

@@ -25,8 +25,7 @@ Partial Public Class Ana
     End Sub
 
     Private Sub Menu_Link_Tiklandi(ByVal sender As Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs)
-        Dim Bulunan() As ToolStripItem = Ana_Menu.Items.Find(e.Link.Item.Name, True)
-        If Bulunan.Length > 0 AndAlso Bulunan(0).Enabled Then Bulunan(0).PerformClick()
+        Menuye_Tikla(e.Link.Item.Name)
     End Sub
 
     ''' <summary>

@@ -3,7 +3,8 @@ Imports eyaz.eyazdll4
 
 ''' <summary>
 ''' What the document forms share: the invoice line calculation that FATURA_SAT, FATURA_SAT_BAR and
-''' FATURA_AL call through their T_KALEM_HESAPLA, and the look-ups of a document's process number.
+''' FATURA_AL call through their T_KALEM_HESAPLA, the look-ups of a document's process number, a date
+''' as an SQL parameter and the message that the order and invoice forms leave on the message board.
 ''' </summary>
 Module Belge_Ortak
 
@@ -133,6 +134,12 @@ Module Belge_Ortak
         End With
     End Sub
 
+    ''' <summary>A date typed in a box as an SQL parameter: yyyy-MM-dd, or NULL when the box holds no date.</summary>
+    Public Function Tarih_Prm(ByVal metin As String) As Object
+        If TTAR.tarih_kontrol(metin) = "" Then Return DBNull.Value
+        Return TTAR.TR2UK(metin)
+    End Function
+
     ''' <summary>The process number (a_kod) of sales document (TUR, ID), from stkcmas; "" when there is none.</summary>
     Public Function ID_TO_KOD_SCM(ByVal TUR As Long, ByVal ID As Long) As String
         Return NULA(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_kod FROM " & KUL.tper & "stkcmas WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID), 0, "a_kod")
@@ -142,5 +149,11 @@ Module Belge_Ortak
     Public Function ID_TO_KOD_SGM(ByVal TUR As Long, ByVal ID As Long) As String
         Return NULA(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_kod FROM " & KUL.tper & "stkgmas WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID), 0, "a_kod")
     End Function
+
+    ''' <summary>Leaves a message for user KIME on the message board (tbl_mpano, that A_MPANO reads).</summary>
+    Public Sub Mesaj_Gonder(ByVal KIME As Long, ByVal MESAJ As String)
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_mpano (a_tarih, a_gonderen, a_alici, a_mesaj, a_okundu) VALUES (@TARIH, @GONDEREN, @ALICI, @MESAJ, 0)",
+            "@TARIH", Now, "@GONDEREN", CLng(Val(KUL.KOD)), "@ALICI", KIME, "@MESAJ", MESAJ)
+    End Sub
 
 End Module

@@ -136,11 +136,8 @@ Partial Class CSLISTE
         Me.GB1.Controls.Add(Me.CSNO)
         Me.GB1.Controls.Add(Me.Label23)
         Me.GB1.Controls.Add(Me.TextBox2)
-        Me.GB1.Controls.Add(Me.HL_LISTE1)
-        Me.GB1.Controls.Add(Me.HL_LISTE2)
         Me.GB1.Controls.Add(Me.Button4)
         Me.GB1.Controls.Add(Me.V_SQL)
-        Me.GB1.Controls.Add(Me.HL_LISTE3)
         Me.GB1.Controls.Add(Me.ComboBox5)
         Me.GB1.Controls.Add(Me.CPNO)
         Me.GB1.Controls.Add(Me.ComboBox6)
@@ -156,10 +153,10 @@ Partial Class CSLISTE
         Me.GB1.Controls.Add(Me.Label25)
         Me.GB1.Controls.Add(Me.Label26)
         Me.GB1.Location = New System.Drawing.Point(6, 35)
-        Me.GB1.Size = New System.Drawing.Size(822, 582)
+        Me.GB1.Size = New System.Drawing.Size(552, 266)
         Me.GB1.Name = "GB1"
         Me.GB1.TabIndex = 2
-        Me.GB1.Text = "Gb1"
+        Me.GB1.Text = ""
         '
         'Label19
         '
@@ -181,7 +178,7 @@ Partial Class CSLISTE
         '
         'Label21
         '
-        Me.Label21.Location = New System.Drawing.Point(546, 60)
+        Me.Label21.Location = New System.Drawing.Point(6, 85)
         Me.Label21.Size = New System.Drawing.Size(260, 13)
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
@@ -190,7 +187,7 @@ Partial Class CSLISTE
         '
         'Label22
         '
-        Me.Label22.Location = New System.Drawing.Point(6, 85)
+        Me.Label22.Location = New System.Drawing.Point(276, 85)
         Me.Label22.Size = New System.Drawing.Size(260, 13)
         Me.Label22.AutoSize = True
         Me.Label22.Name = "Label22"
@@ -199,38 +196,38 @@ Partial Class CSLISTE
         '
         'CSTUR
         '
-        Me.CSTUR.Location = New System.Drawing.Point(276, 85)
+        Me.CSTUR.Location = New System.Drawing.Point(6, 110)
         Me.CSTUR.Size = New System.Drawing.Size(260, 13)
         Me.CSTUR.AutoSize = True
         Me.CSTUR.Name = "CSTUR"
-        Me.CSTUR.TabIndex = 7
-        Me.CSTUR.Text = "Cstur"
+        Me.CSTUR.TabIndex = 8
+        Me.CSTUR.Text = ""
         '
         'SCID
         '
-        Me.SCID.Location = New System.Drawing.Point(546, 85)
-        Me.SCID.Size = New System.Drawing.Size(260, 13)
+        Me.SCID.Location = New System.Drawing.Point(276, 110)
+        Me.SCID.Size = New System.Drawing.Size(102, 13)
         Me.SCID.AutoSize = True
         Me.SCID.Name = "SCID"
-        Me.SCID.TabIndex = 8
-        Me.SCID.Text = "Scid"
+        Me.SCID.TabIndex = 9
+        Me.SCID.Text = ""
         '
         'CSNO
         '
-        Me.CSNO.Location = New System.Drawing.Point(6, 110)
-        Me.CSNO.Size = New System.Drawing.Size(260, 13)
+        Me.CSNO.Location = New System.Drawing.Point(6, 135)
+        Me.CSNO.Size = New System.Drawing.Size(102, 13)
         Me.CSNO.AutoSize = True
         Me.CSNO.Name = "CSNO"
-        Me.CSNO.TabIndex = 11
-        Me.CSNO.Text = "Csno"
+        Me.CSNO.TabIndex = 12
+        Me.CSNO.Text = ""
         '
         'Label23
         '
-        Me.Label23.Location = New System.Drawing.Point(276, 110)
+        Me.Label23.Location = New System.Drawing.Point(276, 135)
         Me.Label23.Size = New System.Drawing.Size(102, 13)
         Me.Label23.AutoSize = True
         Me.Label23.Name = "Label23"
-        Me.Label23.TabIndex = 12
+        Me.Label23.TabIndex = 13
         Me.Label23.Text = ""
         '
         'TextBox2
@@ -238,22 +235,23 @@ Partial Class CSLISTE
         Me.TextBox2.Location = New System.Drawing.Point(381, 106)
         Me.TextBox2.Size = New System.Drawing.Size(155, 21)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.TabIndex = 9
+        Me.TextBox2.TabIndex = 7
         '
         'HL_LISTE1
         '
-        Me.HL_LISTE1.Location = New System.Drawing.Point(6, 210)
-        Me.HL_LISTE1.Size = New System.Drawing.Size(402, 177)
+        Me.HL_LISTE1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.HL_LISTE1.Location = New System.Drawing.Point(564, 35)
+        Me.HL_LISTE1.Size = New System.Drawing.Size(430, 145)
         Me.HL_LISTE1.Name = "HL_LISTE1"
-        Me.HL_LISTE1.TabIndex = 25
+        Me.HL_LISTE1.TabIndex = 3
         '
         'HL_LISTE2
         '
         Me.HL_LISTE2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.HL_LISTE2.Location = New System.Drawing.Point(414, 210)
-        Me.HL_LISTE2.Size = New System.Drawing.Size(402, 177)
+        Me.HL_LISTE2.Location = New System.Drawing.Point(564, 186)
+        Me.HL_LISTE2.Size = New System.Drawing.Size(430, 145)
         Me.HL_LISTE2.Name = "HL_LISTE2"
-        Me.HL_LISTE2.TabIndex = 26
+        Me.HL_LISTE2.TabIndex = 4
         '
         'Button4
         '
@@ -265,7 +263,7 @@ Partial Class CSLISTE
         '
         'V_SQL
         '
-        Me.V_SQL.Location = New System.Drawing.Point(651, 106)
+        Me.V_SQL.Location = New System.Drawing.Point(111, 131)
         Me.V_SQL.Size = New System.Drawing.Size(155, 21)
         Me.V_SQL.Name = "V_SQL"
         Me.V_SQL.TabIndex = 10
@@ -273,37 +271,38 @@ Partial Class CSLISTE
         '
         'HL_LISTE3
         '
-        Me.HL_LISTE3.Location = New System.Drawing.Point(6, 393)
-        Me.HL_LISTE3.Size = New System.Drawing.Size(402, 177)
+        Me.HL_LISTE3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.HL_LISTE3.Location = New System.Drawing.Point(564, 337)
+        Me.HL_LISTE3.Size = New System.Drawing.Size(430, 145)
         Me.HL_LISTE3.Name = "HL_LISTE3"
-        Me.HL_LISTE3.TabIndex = 27
+        Me.HL_LISTE3.TabIndex = 8
         '
         'ComboBox5
         '
-        Me.ComboBox5.Location = New System.Drawing.Point(111, 131)
+        Me.ComboBox5.Location = New System.Drawing.Point(381, 131)
         Me.ComboBox5.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox5.Name = "ComboBox5"
-        Me.ComboBox5.TabIndex = 13
+        Me.ComboBox5.TabIndex = 11
         '
         'CPNO
         '
-        Me.CPNO.Location = New System.Drawing.Point(276, 135)
+        Me.CPNO.Location = New System.Drawing.Point(6, 160)
         Me.CPNO.Size = New System.Drawing.Size(102, 13)
         Me.CPNO.AutoSize = True
         Me.CPNO.Name = "CPNO"
         Me.CPNO.TabIndex = 16
-        Me.CPNO.Text = "Cpno"
+        Me.CPNO.Text = ""
         '
         'ComboBox6
         '
-        Me.ComboBox6.Location = New System.Drawing.Point(381, 131)
+        Me.ComboBox6.Location = New System.Drawing.Point(111, 156)
         Me.ComboBox6.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox6.Name = "ComboBox6"
         Me.ComboBox6.TabIndex = 14
         '
         'Label3
         '
-        Me.Label3.Location = New System.Drawing.Point(546, 135)
+        Me.Label3.Location = New System.Drawing.Point(276, 160)
         Me.Label3.Size = New System.Drawing.Size(102, 13)
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
@@ -312,7 +311,7 @@ Partial Class CSLISTE
         '
         'ComboBox7
         '
-        Me.ComboBox7.Location = New System.Drawing.Point(651, 131)
+        Me.ComboBox7.Location = New System.Drawing.Point(381, 156)
         Me.ComboBox7.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox7.Name = "ComboBox7"
         Me.ComboBox7.TabIndex = 15
@@ -327,7 +326,7 @@ Partial Class CSLISTE
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(6, 160)
+        Me.Label6.Location = New System.Drawing.Point(6, 185)
         Me.Label6.Size = New System.Drawing.Size(102, 13)
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
@@ -336,7 +335,7 @@ Partial Class CSLISTE
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(111, 156)
+        Me.TextBox1.Location = New System.Drawing.Point(111, 181)
         Me.TextBox1.Size = New System.Drawing.Size(155, 21)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.TabIndex = 18
@@ -351,7 +350,7 @@ Partial Class CSLISTE
         '
         'Label9
         '
-        Me.Label9.Location = New System.Drawing.Point(276, 160)
+        Me.Label9.Location = New System.Drawing.Point(276, 185)
         Me.Label9.Size = New System.Drawing.Size(260, 13)
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
@@ -360,7 +359,7 @@ Partial Class CSLISTE
         '
         'Label13
         '
-        Me.Label13.Location = New System.Drawing.Point(546, 160)
+        Me.Label13.Location = New System.Drawing.Point(6, 210)
         Me.Label13.Size = New System.Drawing.Size(260, 13)
         Me.Label13.AutoSize = True
         Me.Label13.Name = "Label13"
@@ -369,7 +368,7 @@ Partial Class CSLISTE
         '
         'Label14
         '
-        Me.Label14.Location = New System.Drawing.Point(6, 185)
+        Me.Label14.Location = New System.Drawing.Point(276, 210)
         Me.Label14.Size = New System.Drawing.Size(260, 13)
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
@@ -378,7 +377,7 @@ Partial Class CSLISTE
         '
         'Label25
         '
-        Me.Label25.Location = New System.Drawing.Point(276, 185)
+        Me.Label25.Location = New System.Drawing.Point(6, 235)
         Me.Label25.Size = New System.Drawing.Size(260, 13)
         Me.Label25.AutoSize = True
         Me.Label25.Name = "Label25"
@@ -387,7 +386,7 @@ Partial Class CSLISTE
         '
         'Label26
         '
-        Me.Label26.Location = New System.Drawing.Point(546, 185)
+        Me.Label26.Location = New System.Drawing.Point(276, 235)
         Me.Label26.Size = New System.Drawing.Size(260, 13)
         Me.Label26.AutoSize = True
         Me.Label26.Name = "Label26"
@@ -396,21 +395,22 @@ Partial Class CSLISTE
         '
         'Panel1
         '
-        Me.Panel1.Location = New System.Drawing.Point(6, 623)
-        Me.Panel1.Size = New System.Drawing.Size(282, 6)
+        Me.Panel1.Location = New System.Drawing.Point(6, 307)
+        Me.Panel1.Size = New System.Drawing.Size(10, 4)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.TabIndex = 3
+        Me.Panel1.TabIndex = 5
+        Me.Panel1.Text = ""
         '
         'Panel2
         '
-        Me.Panel2.Location = New System.Drawing.Point(294, 623)
-        Me.Panel2.Size = New System.Drawing.Size(282, 6)
+        Me.Panel2.Location = New System.Drawing.Point(6, 307)
+        Me.Panel2.Size = New System.Drawing.Size(10, 4)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.TabIndex = 4
+        Me.Panel2.TabIndex = 6
+        Me.Panel2.Text = ""
         '
         'Panel3
         '
-        Me.Panel3.Controls.Add(Me.DGV1)
         Me.Panel3.Controls.Add(Me.Button38)
         Me.Panel3.Controls.Add(Me.Label24)
         Me.Panel3.Controls.Add(Me.Button3)
@@ -425,18 +425,19 @@ Partial Class CSLISTE
         Me.Panel3.Controls.Add(Me.Label7)
         Me.Panel3.Controls.Add(Me.Ttextbox3)
         Me.Panel3.Controls.Add(Me.Button5)
-        Me.Panel3.Location = New System.Drawing.Point(6, 635)
-        Me.Panel3.Size = New System.Drawing.Size(552, 347)
+        Me.Panel3.Location = New System.Drawing.Point(6, 307)
+        Me.Panel3.Size = New System.Drawing.Size(552, 161)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.TabIndex = 5
+        Me.Panel3.TabIndex = 7
+        Me.Panel3.Text = ""
         '
         'DGV1
         '
-        Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DGV1.Location = New System.Drawing.Point(6, 155)
-        Me.DGV1.Size = New System.Drawing.Size(540, 180)
+        Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DGV1.Location = New System.Drawing.Point(564, 488)
+        Me.DGV1.Size = New System.Drawing.Size(430, 145)
         Me.DGV1.Name = "DGV1"
-        Me.DGV1.TabIndex = 14
+        Me.DGV1.TabIndex = 9
         '
         'Button38
         '
@@ -493,7 +494,7 @@ Partial Class CSLISTE
         Me.B_CIK.Size = New System.Drawing.Size(100, 30)
         Me.B_CIK.Name = "B_CIK"
         Me.B_CIK.TabIndex = 3
-        Me.B_CIK.Text = "Cik"
+        Me.B_CIK.Text = "Çıkan"
         '
         'ComboBox1
         '
@@ -547,7 +548,7 @@ Partial Class CSLISTE
         Me.Button5.Size = New System.Drawing.Size(100, 30)
         Me.Button5.Name = "Button5"
         Me.Button5.TabIndex = 5
-        Me.Button5.Text = "Button1 Click"
+        Me.Button5.Text = "..."
         '
         'CSLISTE
         '
@@ -555,9 +556,13 @@ Partial Class CSLISTE
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
+        Me.Controls.Add(Me.DGV1)
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.HL_LISTE3)
+        Me.Controls.Add(Me.HL_LISTE2)
+        Me.Controls.Add(Me.HL_LISTE1)
         Me.Controls.Add(Me.GB1)
         Me.Controls.Add(Me.ComboBox4)
         Me.Controls.Add(Me.Label11)

@@ -370,7 +370,7 @@ Partial Public Class DEPO_TRANS
             Exit Sub
         End If
 
-        CIKART("Depo Transfer İşlemleri")
+        U_YONET.CIKART("Depo Transfer İşlemleri")
     End Sub
 
 End Class

@@ -329,6 +329,15 @@ Partial Public Class FATURA_AL
             Exit Sub
         End If
         Belge_Goster(dtb)
+        ' The document page is shown; an approved invoice's lines stay read-only.
+        TAB_IZIN = True
+        TabControl1.SelectedTab = TabControl1.TabPages(1)
+        TAB_IZIN = False
+        GroupBox1.Visible = True
+        GroupBox2.Visible = False
+        XGrid1.GridView1.OptionsBehavior.Editable = (NULN(dtb, 0, "a_kesin") = 0)
+        KULLANICI_DE_YETKI()
+        TextBox7.Focus()
     End Sub
 
 End Class

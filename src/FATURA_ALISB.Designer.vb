@@ -692,32 +692,36 @@ Partial Class FATURA_ALISB
         '
         'Panel2
         '
-        Me.Panel2.Location = New System.Drawing.Point(6, 465)
-        Me.Panel2.Size = New System.Drawing.Size(282, 6)
+        Me.Panel2.Location = New System.Drawing.Point(834, 268)
+        Me.Panel2.Size = New System.Drawing.Size(10, 4)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.TabIndex = 11
+        Me.Panel2.Text = ""
         '
         'Panel3
         '
-        Me.Panel3.Location = New System.Drawing.Point(294, 465)
-        Me.Panel3.Size = New System.Drawing.Size(282, 6)
+        Me.Panel3.Location = New System.Drawing.Point(850, 268)
+        Me.Panel3.Size = New System.Drawing.Size(10, 4)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.TabIndex = 12
+        Me.Panel3.Text = ""
         '
         'Panel4
         '
-        Me.Panel4.Location = New System.Drawing.Point(582, 465)
-        Me.Panel4.Size = New System.Drawing.Size(282, 6)
+        Me.Panel4.Location = New System.Drawing.Point(866, 268)
+        Me.Panel4.Size = New System.Drawing.Size(10, 4)
         Me.Panel4.Name = "Panel4"
         Me.Panel4.TabIndex = 13
+        Me.Panel4.Text = ""
         '
         'Panel5
         '
         Me.Panel5.Controls.Add(Me.CB_Puan)
-        Me.Panel5.Location = New System.Drawing.Point(6, 477)
+        Me.Panel5.Location = New System.Drawing.Point(6, 465)
         Me.Panel5.Size = New System.Drawing.Size(282, 41)
         Me.Panel5.Name = "Panel5"
         Me.Panel5.TabIndex = 14
+        Me.Panel5.Text = ""
         '
         'CB_Puan
         '
@@ -756,7 +760,7 @@ Partial Class FATURA_ALISB
         Me.GroupBox3.Controls.Add(Me.TextBox10)
         Me.GroupBox3.Controls.Add(Me.Label34)
         Me.GroupBox3.Controls.Add(Me.Label27)
-        Me.GroupBox3.Location = New System.Drawing.Point(6, 524)
+        Me.GroupBox3.Location = New System.Drawing.Point(6, 512)
         Me.GroupBox3.Size = New System.Drawing.Size(822, 216)
         Me.GroupBox3.Name = "GroupBox3"
         Me.GroupBox3.TabIndex = 15
@@ -837,7 +841,7 @@ Partial Class FATURA_ALISB
         Me.KKON.AutoSize = True
         Me.KKON.Name = "KKON"
         Me.KKON.TabIndex = 14
-        Me.KKON.Text = "Kkon"
+        Me.KKON.Text = ""
         '
         'Button10
         '
@@ -854,7 +858,7 @@ Partial Class FATURA_ALISB
         Me.K_ID.AutoSize = True
         Me.K_ID.Name = "K_ID"
         Me.K_ID.TabIndex = 15
-        Me.K_ID.Text = "K Id"
+        Me.K_ID.Text = ""
         '
         'TextBox12
         '
@@ -901,7 +905,7 @@ Partial Class FATURA_ALISB
         Me.FTUR.AutoSize = True
         Me.FTUR.Name = "FTUR"
         Me.FTUR.TabIndex = 19
-        Me.FTUR.Text = "Ftur"
+        Me.FTUR.Text = ""
         '
         'Label5
         '

@@ -543,17 +543,19 @@ Partial Class FATURA_PARI
         '
         'Panel4
         '
-        Me.Panel4.Location = New System.Drawing.Point(6, 368)
-        Me.Panel4.Size = New System.Drawing.Size(282, 6)
+        Me.Panel4.Location = New System.Drawing.Point(834, 121)
+        Me.Panel4.Size = New System.Drawing.Size(10, 4)
         Me.Panel4.Name = "Panel4"
         Me.Panel4.TabIndex = 15
+        Me.Panel4.Text = ""
         '
         'Panel3
         '
-        Me.Panel3.Location = New System.Drawing.Point(294, 368)
-        Me.Panel3.Size = New System.Drawing.Size(282, 6)
+        Me.Panel3.Location = New System.Drawing.Point(850, 121)
+        Me.Panel3.Size = New System.Drawing.Size(10, 4)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.TabIndex = 16
+        Me.Panel3.Text = ""
         '
         'Panel2
         '
@@ -581,10 +583,11 @@ Partial Class FATURA_PARI
         Me.Panel2.Controls.Add(Me.TextBox10)
         Me.Panel2.Controls.Add(Me.Label34)
         Me.Panel2.Controls.Add(Me.Label27)
-        Me.Panel2.Location = New System.Drawing.Point(6, 380)
+        Me.Panel2.Location = New System.Drawing.Point(6, 368)
         Me.Panel2.Size = New System.Drawing.Size(822, 177)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.TabIndex = 17
+        Me.Panel2.Text = ""
         '
         'CheckBox4
         '
@@ -637,7 +640,7 @@ Partial Class FATURA_PARI
         Me.KKON.AutoSize = True
         Me.KKON.Name = "KKON"
         Me.KKON.TabIndex = 9
-        Me.KKON.Text = "Kkon"
+        Me.KKON.Text = ""
         '
         'Button10
         '
@@ -654,7 +657,7 @@ Partial Class FATURA_PARI
         Me.K_ID.AutoSize = True
         Me.K_ID.Name = "K_ID"
         Me.K_ID.TabIndex = 13
-        Me.K_ID.Text = "K Id"
+        Me.K_ID.Text = ""
         '
         'TextBox12
         '
@@ -701,7 +704,7 @@ Partial Class FATURA_PARI
         Me.FTUR.AutoSize = True
         Me.FTUR.Name = "FTUR"
         Me.FTUR.TabIndex = 16
-        Me.FTUR.Text = "Ftur"
+        Me.FTUR.Text = ""
         '
         'Label5
         '

@@ -12,10 +12,12 @@ Partial Public Class FATURA_SAT
 
     ''' <summary>
     ''' Writes one grid row back to its stkcdet line (as IRSALIYE_SAT.T_kalem_guncelle does, with the
-    ''' invoice's ÖİV). The line is found by form type, document id and the row's sira.
+    ''' invoice's ÖİV). The line is found by form type, document id and the row's sira. A row of a
+    ''' linked waybill (itur, ino) is left alone: its sira counts in that waybill.
     ''' </summary>
     Public Sub T_kalem_guncelle(ByVal Satirx As Integer)
         Dim S As String
+        If XGrid1.X_NULN(Satirx, "itur") <> 0 AndAlso XGrid1.X_NULN(Satirx, "itur") <> Val(FTUR.Tag) Then Exit Sub
         S = "UPDATE " & KUL.tper & "stkcdet SET"
         S &= " a_sirano = @SIRANO, a_tarih = @TARIH, a_cari_id = @CARI, a_stok_id = @STOK, a_ambar_id = @AMBAR,"
         S &= " a_mik = @MIK, a_brmfiy = @BRMFIY, a_kdv = @KDV, a_kdvtut = @KDVTUT,"
@@ -27,7 +29,7 @@ Partial Public Class FATURA_SAT
         S &= " WHERE a_tur = @TUR AND a_id = @ID AND a_sira = @SIRA"
         With XGrid1
             Global.SqlServer.Veritabani.Calistir(B_SQL, S,
-                "@SIRANO", .X_NULN(Satirx, "sirano"), "@TARIH", TTAR.TR2UK(TextBox5.Text), "@CARI", Val(TextBox19.Tag),
+                "@SIRANO", .X_NULN(Satirx, "sirano"), "@TARIH", Tarih_Prm(TextBox5.Text), "@CARI", Val(TextBox19.Tag),
                 "@STOK", .X_NULN(Satirx, "sid"), "@AMBAR", .X_NULN(Satirx, "a_ambar_id"),
                 "@MIK", .X_NULD(Satirx, "smik"), "@BRMFIY", .X_NULD(Satirx, "sfiyat"), "@KDV", .X_NULD(Satirx, "skdvo"), "@KDVTUT", .X_NULD(Satirx, "tut_kdv"),
                 "@ISK", .X_NULD(Satirx, "sisko"), "@ISK1", .X_NULD(Satirx, "sisko1"), "@ISK2", .X_NULD(Satirx, "sisko2"),
@@ -99,12 +101,6 @@ Partial Public Class FATURA_SAT
         Next
     End Sub
 
-    ''' <summary>Leaves a message for user KIME on the message board (tbl_mpano, that A_MPANO reads).</summary>
-    Sub Mesaj_Gonder(ByVal KIME As Long, ByVal MESAJ As String)
-        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_mpano (a_tarih, a_gonderen, a_alici, a_mesaj, a_okundu) VALUES (@TARIH, @GONDEREN, @ALICI, @MESAJ, 0)",
-            "@TARIH", Now, "@GONDEREN", CLng(Val(KUL.KOD)), "@ALICI", KIME, "@MESAJ", MESAJ)
-    End Sub
-
     ''' <summary>
     ''' Returns the remaining credit room for a customer. It returns 0 when a_risk is 0, and also
     ''' when a_bakiyetur is anything other than "B", "A" or empty.
@@ -115,7 +111,6 @@ Partial Public Class FATURA_SAT
         Dim BAKIYE As Double = 0
         Dim R_SIP_TUTAR As Double = 0
         Dim Bakiye_tur As String = ""
-
 
         Dim Sorgu As String = ""
         Dim TBLL As New DataTable

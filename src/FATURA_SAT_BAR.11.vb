@@ -232,7 +232,7 @@ Partial Public Class FATURA_SAT_BAR
 
 
     Private Sub TextBox19_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox19.KeyDown
-        If e.KeyCode = vbKeyF3 Then
+        If e.KeyCode = Keys.F3 Then
             Dim D_TB As New CARI_Y
             ' When both Shift and Ctrl are held, the Ctrl branch runs last, so Bul_Sira ends as 1.
             If e.Shift = True Then
@@ -256,7 +256,7 @@ Partial Public Class FATURA_SAT_BAR
             D_TB.Dispose()
             TextBox19.Focus()
         End If
-        If e.KeyCode = vbKeyF5 Then
+        If e.KeyCode = Keys.F5 Then
             Dim F_ID As New CARI
             F_ID.TextBox56.Text = 1
             Dim Bos_E As New System.EventArgs

@@ -269,16 +269,16 @@ Partial Class IDEF_ISLEM
         Me.Label11.Size = New System.Drawing.Size(260, 13)
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
-        Me.Label11.TabIndex = 18
+        Me.Label11.TabIndex = 19
         Me.Label11.Text = ""
         '
         'Label12
         '
         Me.Label12.Location = New System.Drawing.Point(276, 96)
-        Me.Label12.Size = New System.Drawing.Size(260, 13)
+        Me.Label12.Size = New System.Drawing.Size(102, 13)
         Me.Label12.AutoSize = True
         Me.Label12.Name = "Label12"
-        Me.Label12.TabIndex = 19
+        Me.Label12.TabIndex = 20
         Me.Label12.Text = ""
         '
         'Button7
@@ -295,74 +295,74 @@ Partial Class IDEF_ISLEM
         Me.Label13.Size = New System.Drawing.Size(102, 13)
         Me.Label13.AutoSize = True
         Me.Label13.Name = "Label13"
-        Me.Label13.TabIndex = 20
+        Me.Label13.TabIndex = 21
         Me.Label13.Text = ""
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(651, 92)
+        Me.TextBox6.Location = New System.Drawing.Point(381, 92)
         Me.TextBox6.Size = New System.Drawing.Size(155, 21)
         Me.TextBox6.Name = "TextBox6"
         Me.TextBox6.TabIndex = 17
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(111, 117)
+        Me.TextBox7.Location = New System.Drawing.Point(651, 92)
         Me.TextBox7.Size = New System.Drawing.Size(155, 21)
         Me.TextBox7.Name = "TextBox7"
-        Me.TextBox7.TabIndex = 21
+        Me.TextBox7.TabIndex = 18
         '
         'Label14
         '
-        Me.Label14.Location = New System.Drawing.Point(276, 121)
+        Me.Label14.Location = New System.Drawing.Point(6, 121)
         Me.Label14.Size = New System.Drawing.Size(102, 13)
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
-        Me.Label14.TabIndex = 24
+        Me.Label14.TabIndex = 25
         Me.Label14.Text = ""
         '
         'TextBox8
         '
-        Me.TextBox8.Location = New System.Drawing.Point(381, 117)
+        Me.TextBox8.Location = New System.Drawing.Point(111, 117)
         Me.TextBox8.Size = New System.Drawing.Size(155, 21)
         Me.TextBox8.Name = "TextBox8"
         Me.TextBox8.TabIndex = 22
         '
         'Label15
         '
-        Me.Label15.Location = New System.Drawing.Point(546, 121)
+        Me.Label15.Location = New System.Drawing.Point(276, 121)
         Me.Label15.Size = New System.Drawing.Size(102, 13)
         Me.Label15.AutoSize = True
         Me.Label15.Name = "Label15"
-        Me.Label15.TabIndex = 25
+        Me.Label15.TabIndex = 26
         Me.Label15.Text = ""
         '
         'TextBox9
         '
-        Me.TextBox9.Location = New System.Drawing.Point(651, 117)
+        Me.TextBox9.Location = New System.Drawing.Point(381, 117)
         Me.TextBox9.Size = New System.Drawing.Size(155, 21)
         Me.TextBox9.Name = "TextBox9"
         Me.TextBox9.TabIndex = 23
         '
         'Label16
         '
-        Me.Label16.Location = New System.Drawing.Point(6, 146)
+        Me.Label16.Location = New System.Drawing.Point(546, 121)
         Me.Label16.Size = New System.Drawing.Size(102, 13)
         Me.Label16.AutoSize = True
         Me.Label16.Name = "Label16"
-        Me.Label16.TabIndex = 28
+        Me.Label16.TabIndex = 27
         Me.Label16.Text = ""
         '
         'TextBox10
         '
-        Me.TextBox10.Location = New System.Drawing.Point(111, 142)
+        Me.TextBox10.Location = New System.Drawing.Point(651, 117)
         Me.TextBox10.Size = New System.Drawing.Size(155, 21)
         Me.TextBox10.Name = "TextBox10"
-        Me.TextBox10.TabIndex = 26
+        Me.TextBox10.TabIndex = 24
         '
         'Label17
         '
-        Me.Label17.Location = New System.Drawing.Point(276, 146)
+        Me.Label17.Location = New System.Drawing.Point(6, 146)
         Me.Label17.Size = New System.Drawing.Size(102, 13)
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
@@ -387,10 +387,10 @@ Partial Class IDEF_ISLEM
         '
         'ComboBox3
         '
-        Me.ComboBox3.Location = New System.Drawing.Point(381, 142)
+        Me.ComboBox3.Location = New System.Drawing.Point(111, 142)
         Me.ComboBox3.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox3.Name = "ComboBox3"
-        Me.ComboBox3.TabIndex = 27
+        Me.ComboBox3.TabIndex = 28
         '
         'GroupBox2
         '
@@ -420,7 +420,7 @@ Partial Class IDEF_ISLEM
         Me.KKON.AutoSize = True
         Me.KKON.Name = "KKON"
         Me.KKON.TabIndex = 5
-        Me.KKON.Text = "Kkon"
+        Me.KKON.Text = ""
         '
         'Button10
         '
@@ -437,7 +437,7 @@ Partial Class IDEF_ISLEM
         Me.K_ID.AutoSize = True
         Me.K_ID.Name = "K_ID"
         Me.K_ID.TabIndex = 6
-        Me.K_ID.Text = "K Id"
+        Me.K_ID.Text = ""
         '
         'Button11
         '
@@ -537,7 +537,7 @@ Partial Class IDEF_ISLEM
         Me.GroupBox1.Controls.Add(Me.ComboBox5)
         Me.GroupBox1.Controls.Add(Me.TextBox16)
         Me.GroupBox1.Location = New System.Drawing.Point(6, 178)
-        Me.GroupBox1.Size = New System.Drawing.Size(552, 297)
+        Me.GroupBox1.Size = New System.Drawing.Size(552, 272)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.TabIndex = 1
         Me.GroupBox1.Text = ""
@@ -548,8 +548,8 @@ Partial Class IDEF_ISLEM
         Me.FTUR.Size = New System.Drawing.Size(102, 13)
         Me.FTUR.AutoSize = True
         Me.FTUR.Name = "FTUR"
-        Me.FTUR.TabIndex = 2
-        Me.FTUR.Text = "Ftur"
+        Me.FTUR.TabIndex = 3
+        Me.FTUR.Text = ""
         '
         'ComboBox1
         '
@@ -568,7 +568,7 @@ Partial Class IDEF_ISLEM
         '
         'PictureBox1
         '
-        Me.PictureBox1.Location = New System.Drawing.Point(6, 185)
+        Me.PictureBox1.Location = New System.Drawing.Point(6, 160)
         Me.PictureBox1.Size = New System.Drawing.Size(120, 100)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.TabIndex = 12
@@ -576,10 +576,10 @@ Partial Class IDEF_ISLEM
         'Label19
         '
         Me.Label19.Location = New System.Drawing.Point(276, 60)
-        Me.Label19.Size = New System.Drawing.Size(260, 13)
+        Me.Label19.Size = New System.Drawing.Size(102, 13)
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
-        Me.Label19.TabIndex = 3
+        Me.Label19.TabIndex = 4
         Me.Label19.Text = ""
         '
         'Label20
@@ -588,54 +588,54 @@ Partial Class IDEF_ISLEM
         Me.Label20.Size = New System.Drawing.Size(102, 13)
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
-        Me.Label20.TabIndex = 6
+        Me.Label20.TabIndex = 7
         Me.Label20.Text = ""
         '
         'TextBox12
         '
-        Me.TextBox12.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox12.Location = New System.Drawing.Point(381, 56)
         Me.TextBox12.Size = New System.Drawing.Size(155, 21)
         Me.TextBox12.Name = "TextBox12"
-        Me.TextBox12.TabIndex = 4
+        Me.TextBox12.TabIndex = 2
         '
         'TextBox13
         '
-        Me.TextBox13.Location = New System.Drawing.Point(381, 81)
+        Me.TextBox13.Location = New System.Drawing.Point(111, 81)
         Me.TextBox13.Size = New System.Drawing.Size(155, 21)
         Me.TextBox13.Name = "TextBox13"
         Me.TextBox13.TabIndex = 5
         '
         'TextBox14
         '
-        Me.TextBox14.Location = New System.Drawing.Point(111, 106)
+        Me.TextBox14.Location = New System.Drawing.Point(381, 81)
         Me.TextBox14.Size = New System.Drawing.Size(155, 21)
         Me.TextBox14.Name = "TextBox14"
-        Me.TextBox14.TabIndex = 7
+        Me.TextBox14.TabIndex = 6
         '
         'TextBox15
         '
-        Me.TextBox15.Location = New System.Drawing.Point(381, 106)
+        Me.TextBox15.Location = New System.Drawing.Point(111, 106)
         Me.TextBox15.Size = New System.Drawing.Size(155, 21)
         Me.TextBox15.Name = "TextBox15"
         Me.TextBox15.TabIndex = 8
         '
         'ComboBox2
         '
-        Me.ComboBox2.Location = New System.Drawing.Point(111, 131)
+        Me.ComboBox2.Location = New System.Drawing.Point(381, 106)
         Me.ComboBox2.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox2.Name = "ComboBox2"
         Me.ComboBox2.TabIndex = 9
         '
         'ComboBox5
         '
-        Me.ComboBox5.Location = New System.Drawing.Point(381, 131)
+        Me.ComboBox5.Location = New System.Drawing.Point(111, 131)
         Me.ComboBox5.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox5.Name = "ComboBox5"
         Me.ComboBox5.TabIndex = 10
         '
         'TextBox16
         '
-        Me.TextBox16.Location = New System.Drawing.Point(111, 156)
+        Me.TextBox16.Location = New System.Drawing.Point(381, 131)
         Me.TextBox16.Size = New System.Drawing.Size(155, 21)
         Me.TextBox16.Name = "TextBox16"
         Me.TextBox16.TabIndex = 11

@@ -129,7 +129,7 @@ Partial Public Class IRSALIYE_AL
         SQL &= " VALUES (@TUR, @ID, @SIRA, @SIRA, @TARIH, @CARI, @STOK, @AMBAR, @MIK, @BRMFIY, @KDV, @KDVTUT, @ISK, @ISK1, @ISK2, @ISK3, @ISK4, @ISK5, @ISKTUT, @TUTAR, @ACK, @OTV, @OTVTUT, 0, 0, 0, @TUR, @ID, @SBRM, @SBRMCRP, @SBRMMIK, @SBRMFIY, @INDIRIM, @GSISKO, @GSISKT, @DID, @DTUT, @DKUR, @REFTUR)"
         With XGrid1
             If Global.SqlServer.Veritabani.Calistir(B_SQL, SQL,
-                "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text), "@SIRA", S, "@TARIH", TTAR.TR2UK(TextBox5.Text), "@CARI", Val(TextBox19.Tag),
+                "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text), "@SIRA", S, "@TARIH", Tarih_Prm(TextBox5.Text), "@CARI", Val(TextBox19.Tag),
                 "@STOK", .X_NULN(Satirx, "sid"), "@AMBAR", .X_NULN(Satirx, "a_ambar_id"), "@MIK", .X_NULD(Satirx, "smik"), "@BRMFIY", .X_NULD(Satirx, "sfiyat"),
                 "@KDV", .X_NULD(Satirx, "skdvo"), "@KDVTUT", .X_NULD(Satirx, "tut_kdv"), "@ISK", .X_NULD(Satirx, "sisko"), "@ISK1", .X_NULD(Satirx, "sisko1"),
                 "@ISK2", .X_NULD(Satirx, "sisko2"), "@ISK3", .X_NULD(Satirx, "sisko3"), "@ISK4", .X_NULD(Satirx, "sisko4"), "@ISK5", .X_NULD(Satirx, "sisko5"),

@@ -210,7 +210,7 @@ Partial Class IRSALIYE_ALISB
         Me.KKON.AutoSize = True
         Me.KKON.Name = "KKON"
         Me.KKON.TabIndex = 19
-        Me.KKON.Text = "Kkon"
+        Me.KKON.Text = ""
         '
         'K_ID
         '
@@ -219,7 +219,7 @@ Partial Class IRSALIYE_ALISB
         Me.K_ID.AutoSize = True
         Me.K_ID.Name = "K_ID"
         Me.K_ID.TabIndex = 21
-        Me.K_ID.Text = "K Id"
+        Me.K_ID.Text = ""
         '
         'FTUR
         '
@@ -228,7 +228,7 @@ Partial Class IRSALIYE_ALISB
         Me.FTUR.AutoSize = True
         Me.FTUR.Name = "FTUR"
         Me.FTUR.TabIndex = 22
-        Me.FTUR.Text = "Ftur"
+        Me.FTUR.Text = ""
         '
         'Label5
         '
@@ -249,10 +249,10 @@ Partial Class IRSALIYE_ALISB
         'Label12
         '
         Me.Label12.Location = New System.Drawing.Point(6, 171)
-        Me.Label12.Size = New System.Drawing.Size(260, 13)
+        Me.Label12.Size = New System.Drawing.Size(102, 13)
         Me.Label12.AutoSize = True
         Me.Label12.Name = "Label12"
-        Me.Label12.TabIndex = 26
+        Me.Label12.TabIndex = 27
         Me.Label12.Text = ""
         '
         'Label17
@@ -261,40 +261,40 @@ Partial Class IRSALIYE_ALISB
         Me.Label17.Size = New System.Drawing.Size(102, 13)
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
-        Me.Label17.TabIndex = 27
+        Me.Label17.TabIndex = 28
         Me.Label17.Text = ""
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(381, 167)
+        Me.TextBox1.Location = New System.Drawing.Point(111, 167)
         Me.TextBox1.Size = New System.Drawing.Size(155, 21)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.TabIndex = 24
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(651, 167)
+        Me.TextBox2.Location = New System.Drawing.Point(381, 167)
         Me.TextBox2.Size = New System.Drawing.Size(155, 21)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.TabIndex = 25
         '
         'TextBox14
         '
-        Me.TextBox14.Location = New System.Drawing.Point(111, 192)
+        Me.TextBox14.Location = New System.Drawing.Point(651, 167)
         Me.TextBox14.Size = New System.Drawing.Size(155, 21)
         Me.TextBox14.Name = "TextBox14"
-        Me.TextBox14.TabIndex = 28
+        Me.TextBox14.TabIndex = 26
         '
         'ComboBox3
         '
-        Me.ComboBox3.Location = New System.Drawing.Point(381, 192)
+        Me.ComboBox3.Location = New System.Drawing.Point(111, 192)
         Me.ComboBox3.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox3.Name = "ComboBox3"
         Me.ComboBox3.TabIndex = 29
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(546, 196)
+        Me.Label7.Location = New System.Drawing.Point(276, 196)
         Me.Label7.Size = New System.Drawing.Size(102, 13)
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
@@ -303,7 +303,7 @@ Partial Class IRSALIYE_ALISB
         '
         'TextBox13
         '
-        Me.TextBox13.Location = New System.Drawing.Point(651, 192)
+        Me.TextBox13.Location = New System.Drawing.Point(381, 192)
         Me.TextBox13.Size = New System.Drawing.Size(155, 21)
         Me.TextBox13.Name = "TextBox13"
         Me.TextBox13.TabIndex = 30

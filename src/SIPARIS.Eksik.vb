@@ -112,16 +112,14 @@ Partial Public Class SIPARIS
         S &= " a_perid = @PERID, a_recete_id = @RECETE"
         S &= " WHERE a_tur = @TUR AND a_id = @ID AND a_sira = @SIRA"
         With XGrid1
-            Dim ATAR As Object = DBNull.Value
-            If TTAR.tarih_kontrol(.X_NULA(Satirx, "a_atar")) <> "" Then ATAR = TTAR.TR2UK(.X_NULA(Satirx, "a_atar"))
             Return Global.SqlServer.Veritabani.Calistir(B_SQL, S,
-                "@SIRANO", .X_NULN(Satirx, "sirano"), "@TARIH", TTAR.TR2UK(TextBox5.Text), "@TESLIM", TTAR.TR2UK(TextBox3.Text),
+                "@SIRANO", .X_NULN(Satirx, "sirano"), "@TARIH", Tarih_Prm(TextBox5.Text), "@TESLIM", Tarih_Prm(TextBox3.Text),
                 "@CARI", Val(TextBox19.Tag), "@STOK", .X_NULN(Satirx, "sid"), "@AMBAR", .X_NULN(Satirx, "depoid"),
                 "@MIK", .X_NULD(Satirx, "smik"), "@BRMFIY", .X_NULD(Satirx, "sfiyat"), "@KDV", .X_NULD(Satirx, "skdvo"), "@KDVTUT", .X_NULD(Satirx, "tut_kdv"),
                 "@ISK", .X_NULD(Satirx, "sisko"), "@ISK1", .X_NULD(Satirx, "sisko1"), "@ISK2", .X_NULD(Satirx, "sisko2"), "@ISK3", .X_NULD(Satirx, "sisko3"),
                 "@ISK4", .X_NULD(Satirx, "sisko4"), "@ISK5", .X_NULD(Satirx, "sisko5"), "@ISKTUT", .X_NULD(Satirx, "tut_isk"), "@TUTAR", .X_NULD(Satirx, "tut_top"),
                 "@INDIRIM", .X_NULD(Satirx, "a_indirim"), "@GSISKO", .X_NULD(Satirx, "a_gsisko"), "@GSISKT", .X_NULD(Satirx, "a_gsiskt"),
-                "@ACK", .X_NULA(Satirx, "sack"), "@TEL", .X_NULA(Satirx, "stel"), "@ATAR", ATAR, "@DURUM", .X_NULA(Satirx, "a_durum"),
+                "@ACK", .X_NULA(Satirx, "sack"), "@TEL", .X_NULA(Satirx, "stel"), "@ATAR", Tarih_Prm(.X_NULA(Satirx, "a_atar")), "@DURUM", .X_NULN(Satirx, "a_durum"),
                 "@SBRM", .X_NULA(Satirx, "sabirim"), "@SBRMCRP", .X_NULD(Satirx, "sbrmcarp"), "@SBRMMIK", .X_NULD(Satirx, "sbrmmik"), "@SBRMFIY", .X_NULD(Satirx, "sbrmfiy"),
                 "@DID", .X_NULN(Satirx, "sdovtur"), "@DTUT", .X_NULD(Satirx, "sdovtut"), "@DKUR", .X_NULD(Satirx, "sdovkur"),
                 "@PERID", .X_NULN(Satirx, "perid"), "@RECETE", .X_NULN(Satirx, "rid"),
@@ -186,12 +184,6 @@ Partial Public Class SIPARIS
         FORM.XTUR = Val(FTUR.Tag)
         FORM.XID = Val(K_ID.Text)
         FORM.ShowDialog()
-    End Sub
-
-    ''' <summary>Leaves a message for user KIME on the message board (tbl_mpano, that A_MPANO reads).</summary>
-    Sub Mesaj_Gonder(ByVal KIME As Long, ByVal MESAJ As String)
-        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_mpano (a_tarih, a_gonderen, a_alici, a_mesaj, a_okundu) VALUES (@TARIH, @GONDEREN, @ALICI, @MESAJ, 0)",
-            "@TARIH", Now, "@GONDEREN", CLng(Val(KUL.KOD)), "@ALICI", KIME, "@MESAJ", MESAJ)
     End Sub
 
 End Class

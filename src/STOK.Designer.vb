@@ -1901,7 +1901,7 @@ Partial Class STOK
         'GroupBox7
         '
         Me.GroupBox7.Location = New System.Drawing.Point(294, 415)
-        Me.GroupBox7.Size = New System.Drawing.Size(282, 6)
+        Me.GroupBox7.Size = New System.Drawing.Size(10, 4)
         Me.GroupBox7.Name = "GroupBox7"
         Me.GroupBox7.TabIndex = 9
         Me.GroupBox7.Text = ""
@@ -2970,7 +2970,7 @@ Partial Class STOK
         Me.GroupBox14.Controls.Add(Me.ComboBox12)
         Me.GroupBox14.Controls.Add(Me.ComboBox13)
         Me.GroupBox14.Location = New System.Drawing.Point(6, 71)
-        Me.GroupBox14.Size = New System.Drawing.Size(822, 130)
+        Me.GroupBox14.Size = New System.Drawing.Size(552, 180)
         Me.GroupBox14.Name = "GroupBox14"
         Me.GroupBox14.TabIndex = 7
         Me.GroupBox14.Text = ""
@@ -2991,30 +2991,30 @@ Partial Class STOK
         '
         'L_OZ_FI_1
         '
-        Me.L_OZ_FI_1.Location = New System.Drawing.Point(546, 24)
+        Me.L_OZ_FI_1.Location = New System.Drawing.Point(6, 49)
         Me.L_OZ_FI_1.Size = New System.Drawing.Size(102, 13)
         Me.L_OZ_FI_1.AutoSize = True
         Me.L_OZ_FI_1.Name = "L_OZ_FI_1"
-        Me.L_OZ_FI_1.TabIndex = 3
+        Me.L_OZ_FI_1.TabIndex = 4
         Me.L_OZ_FI_1.Text = "Özel Fiyat 1"
         '
         'TextBox67
         '
-        Me.TextBox67.Location = New System.Drawing.Point(651, 20)
+        Me.TextBox67.Location = New System.Drawing.Point(111, 45)
         Me.TextBox67.Size = New System.Drawing.Size(155, 21)
         Me.TextBox67.Name = "TextBox67"
         Me.TextBox67.TabIndex = 2
         '
         'TextBox68
         '
-        Me.TextBox68.Location = New System.Drawing.Point(111, 45)
+        Me.TextBox68.Location = New System.Drawing.Point(381, 45)
         Me.TextBox68.Size = New System.Drawing.Size(155, 21)
         Me.TextBox68.Name = "TextBox68"
-        Me.TextBox68.TabIndex = 4
+        Me.TextBox68.TabIndex = 3
         '
         'L_OZ_FI_2
         '
-        Me.L_OZ_FI_2.Location = New System.Drawing.Point(276, 49)
+        Me.L_OZ_FI_2.Location = New System.Drawing.Point(6, 74)
         Me.L_OZ_FI_2.Size = New System.Drawing.Size(102, 13)
         Me.L_OZ_FI_2.AutoSize = True
         Me.L_OZ_FI_2.Name = "L_OZ_FI_2"
@@ -3023,7 +3023,7 @@ Partial Class STOK
         '
         'L_OZ_FI_3
         '
-        Me.L_OZ_FI_3.Location = New System.Drawing.Point(546, 49)
+        Me.L_OZ_FI_3.Location = New System.Drawing.Point(276, 74)
         Me.L_OZ_FI_3.Size = New System.Drawing.Size(102, 13)
         Me.L_OZ_FI_3.AutoSize = True
         Me.L_OZ_FI_3.Name = "L_OZ_FI_3"
@@ -3032,83 +3032,83 @@ Partial Class STOK
         '
         'L_OZ_FI_4
         '
-        Me.L_OZ_FI_4.Location = New System.Drawing.Point(6, 74)
+        Me.L_OZ_FI_4.Location = New System.Drawing.Point(6, 99)
         Me.L_OZ_FI_4.Size = New System.Drawing.Size(102, 13)
         Me.L_OZ_FI_4.AutoSize = True
         Me.L_OZ_FI_4.Name = "L_OZ_FI_4"
-        Me.L_OZ_FI_4.TabIndex = 12
+        Me.L_OZ_FI_4.TabIndex = 11
         Me.L_OZ_FI_4.Text = "Özel Fiyat 4"
         '
         'L_OZ_FI_5
         '
-        Me.L_OZ_FI_5.Location = New System.Drawing.Point(276, 74)
+        Me.L_OZ_FI_5.Location = New System.Drawing.Point(276, 99)
         Me.L_OZ_FI_5.Size = New System.Drawing.Size(102, 13)
         Me.L_OZ_FI_5.AutoSize = True
         Me.L_OZ_FI_5.Name = "L_OZ_FI_5"
-        Me.L_OZ_FI_5.TabIndex = 13
+        Me.L_OZ_FI_5.TabIndex = 12
         Me.L_OZ_FI_5.Text = "Özel Fiyat 5"
         '
         'L_OZ_FI_6
         '
-        Me.L_OZ_FI_6.Location = New System.Drawing.Point(546, 74)
+        Me.L_OZ_FI_6.Location = New System.Drawing.Point(6, 124)
         Me.L_OZ_FI_6.Size = New System.Drawing.Size(102, 13)
         Me.L_OZ_FI_6.AutoSize = True
         Me.L_OZ_FI_6.Name = "L_OZ_FI_6"
-        Me.L_OZ_FI_6.TabIndex = 14
+        Me.L_OZ_FI_6.TabIndex = 15
         Me.L_OZ_FI_6.Text = "Özel Fiyat 6"
         '
         'TextBox69
         '
-        Me.TextBox69.Location = New System.Drawing.Point(381, 45)
+        Me.TextBox69.Location = New System.Drawing.Point(111, 70)
         Me.TextBox69.Size = New System.Drawing.Size(155, 21)
         Me.TextBox69.Name = "TextBox69"
         Me.TextBox69.TabIndex = 5
         '
         'TextBox70
         '
-        Me.TextBox70.Location = New System.Drawing.Point(651, 45)
+        Me.TextBox70.Location = New System.Drawing.Point(381, 70)
         Me.TextBox70.Size = New System.Drawing.Size(155, 21)
         Me.TextBox70.Name = "TextBox70"
         Me.TextBox70.TabIndex = 6
         '
         'TextBox71
         '
-        Me.TextBox71.Location = New System.Drawing.Point(111, 70)
+        Me.TextBox71.Location = New System.Drawing.Point(111, 95)
         Me.TextBox71.Size = New System.Drawing.Size(155, 21)
         Me.TextBox71.Name = "TextBox71"
         Me.TextBox71.TabIndex = 9
         '
         'TextBox72
         '
-        Me.TextBox72.Location = New System.Drawing.Point(381, 70)
+        Me.TextBox72.Location = New System.Drawing.Point(381, 95)
         Me.TextBox72.Size = New System.Drawing.Size(155, 21)
         Me.TextBox72.Name = "TextBox72"
         Me.TextBox72.TabIndex = 10
         '
         'ComboBox10
         '
-        Me.ComboBox10.Location = New System.Drawing.Point(651, 70)
+        Me.ComboBox10.Location = New System.Drawing.Point(111, 120)
         Me.ComboBox10.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox10.Name = "ComboBox10"
-        Me.ComboBox10.TabIndex = 11
+        Me.ComboBox10.TabIndex = 13
         '
         'ComboBox11
         '
-        Me.ComboBox11.Location = New System.Drawing.Point(111, 95)
+        Me.ComboBox11.Location = New System.Drawing.Point(381, 120)
         Me.ComboBox11.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox11.Name = "ComboBox11"
-        Me.ComboBox11.TabIndex = 15
+        Me.ComboBox11.TabIndex = 14
         '
         'ComboBox12
         '
-        Me.ComboBox12.Location = New System.Drawing.Point(381, 95)
+        Me.ComboBox12.Location = New System.Drawing.Point(111, 145)
         Me.ComboBox12.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox12.Name = "ComboBox12"
         Me.ComboBox12.TabIndex = 16
         '
         'ComboBox13
         '
-        Me.ComboBox13.Location = New System.Drawing.Point(651, 95)
+        Me.ComboBox13.Location = New System.Drawing.Point(381, 145)
         Me.ComboBox13.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox13.Name = "ComboBox13"
         Me.ComboBox13.TabIndex = 17
@@ -3117,15 +3117,15 @@ Partial Class STOK
         '
         Me.TabControl2.Controls.Add(Me.TabPage10)
         Me.TabControl2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TabControl2.Location = New System.Drawing.Point(6, 207)
-        Me.TabControl2.Size = New System.Drawing.Size(980, 323)
+        Me.TabControl2.Location = New System.Drawing.Point(564, 71)
+        Me.TabControl2.Size = New System.Drawing.Size(422, 459)
         Me.TabControl2.Name = "TabControl2"
         Me.TabControl2.TabIndex = 8
         '
         'TabPage10
         '
         Me.TabPage10.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage10.Size = New System.Drawing.Size(972, 297)
+        Me.TabPage10.Size = New System.Drawing.Size(414, 433)
         Me.TabPage10.Name = "TabPage10"
         Me.TabPage10.Text = "Diğer"
         Me.TabPage10.UseVisualStyleBackColor = True
@@ -3474,35 +3474,39 @@ Partial Class STOK
         'Panel1
         '
         Me.Panel1.Location = New System.Drawing.Point(6, 221)
-        Me.Panel1.Size = New System.Drawing.Size(282, 6)
+        Me.Panel1.Size = New System.Drawing.Size(10, 4)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.TabIndex = 34
+        Me.Panel1.Text = ""
         '
         'Panel2
         '
-        Me.Panel2.Location = New System.Drawing.Point(294, 221)
-        Me.Panel2.Size = New System.Drawing.Size(282, 6)
+        Me.Panel2.Location = New System.Drawing.Point(22, 221)
+        Me.Panel2.Size = New System.Drawing.Size(10, 4)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.TabIndex = 35
+        Me.Panel2.Text = ""
         '
         'Panel3
         '
-        Me.Panel3.Location = New System.Drawing.Point(582, 221)
-        Me.Panel3.Size = New System.Drawing.Size(282, 6)
+        Me.Panel3.Location = New System.Drawing.Point(38, 221)
+        Me.Panel3.Size = New System.Drawing.Size(10, 4)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.TabIndex = 36
+        Me.Panel3.Text = ""
         '
         'Panel4
         '
-        Me.Panel4.Location = New System.Drawing.Point(6, 233)
-        Me.Panel4.Size = New System.Drawing.Size(282, 6)
+        Me.Panel4.Location = New System.Drawing.Point(54, 221)
+        Me.Panel4.Size = New System.Drawing.Size(10, 4)
         Me.Panel4.Name = "Panel4"
         Me.Panel4.TabIndex = 37
+        Me.Panel4.Text = ""
         '
         'GroupBox8
         '
-        Me.GroupBox8.Location = New System.Drawing.Point(294, 233)
-        Me.GroupBox8.Size = New System.Drawing.Size(282, 6)
+        Me.GroupBox8.Location = New System.Drawing.Point(70, 221)
+        Me.GroupBox8.Size = New System.Drawing.Size(10, 4)
         Me.GroupBox8.Name = "GroupBox8"
         Me.GroupBox8.TabIndex = 38
         Me.GroupBox8.Text = ""
@@ -4021,10 +4025,10 @@ Partial Class STOK
         '
         'PictureBox3
         '
-        Me.PictureBox3.Location = New System.Drawing.Point(132, 96)
+        Me.PictureBox3.Location = New System.Drawing.Point(6, 202)
         Me.PictureBox3.Size = New System.Drawing.Size(120, 100)
         Me.PictureBox3.Name = "PictureBox3"
-        Me.PictureBox3.TabIndex = 14
+        Me.PictureBox3.TabIndex = 15
         '
         'EKKON
         '
@@ -4033,7 +4037,7 @@ Partial Class STOK
         Me.EKKON.AutoSize = True
         Me.EKKON.Name = "EKKON"
         Me.EKKON.TabIndex = 8
-        Me.EKKON.Text = "Ekkon"
+        Me.EKKON.Text = ""
         '
         'ERESIM
         '
@@ -4042,7 +4046,7 @@ Partial Class STOK
         Me.ERESIM.AutoSize = True
         Me.ERESIM.Name = "ERESIM"
         Me.ERESIM.TabIndex = 9
-        Me.ERESIM.Text = "Eresim"
+        Me.ERESIM.Text = ""
         '
         'CheckBox5
         '
@@ -4080,10 +4084,10 @@ Partial Class STOK
         Me.GroupBox17.Controls.Add(Me.Tsayi1)
         Me.GroupBox17.Controls.Add(Me.Label57)
         Me.GroupBox17.Controls.Add(Me.Label58)
-        Me.GroupBox17.Location = New System.Drawing.Point(6, 202)
-        Me.GroupBox17.Size = New System.Drawing.Size(822, 191)
+        Me.GroupBox17.Location = New System.Drawing.Point(6, 308)
+        Me.GroupBox17.Size = New System.Drawing.Size(552, 241)
         Me.GroupBox17.Name = "GroupBox17"
-        Me.GroupBox17.TabIndex = 15
+        Me.GroupBox17.TabIndex = 16
         Me.GroupBox17.Text = ""
         '
         'CheckBox7
@@ -4104,7 +4108,7 @@ Partial Class STOK
         '
         'CheckBox8
         '
-        Me.CheckBox8.Location = New System.Drawing.Point(546, 56)
+        Me.CheckBox8.Location = New System.Drawing.Point(6, 81)
         Me.CheckBox8.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox8.Name = "CheckBox8"
         Me.CheckBox8.TabIndex = 4
@@ -4112,7 +4116,7 @@ Partial Class STOK
         '
         'CheckBox9
         '
-        Me.CheckBox9.Location = New System.Drawing.Point(6, 81)
+        Me.CheckBox9.Location = New System.Drawing.Point(276, 81)
         Me.CheckBox9.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox9.Name = "CheckBox9"
         Me.CheckBox9.TabIndex = 5
@@ -4120,7 +4124,7 @@ Partial Class STOK
         '
         'CheckBox10
         '
-        Me.CheckBox10.Location = New System.Drawing.Point(276, 81)
+        Me.CheckBox10.Location = New System.Drawing.Point(6, 106)
         Me.CheckBox10.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox10.Name = "CheckBox10"
         Me.CheckBox10.TabIndex = 6
@@ -4128,7 +4132,7 @@ Partial Class STOK
         '
         'CheckBox11
         '
-        Me.CheckBox11.Location = New System.Drawing.Point(546, 81)
+        Me.CheckBox11.Location = New System.Drawing.Point(276, 106)
         Me.CheckBox11.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox11.Name = "CheckBox11"
         Me.CheckBox11.TabIndex = 7
@@ -4152,14 +4156,14 @@ Partial Class STOK
         '
         'ComboBox26
         '
-        Me.ComboBox26.Location = New System.Drawing.Point(111, 106)
+        Me.ComboBox26.Location = New System.Drawing.Point(111, 131)
         Me.ComboBox26.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox26.Name = "ComboBox26"
         Me.ComboBox26.TabIndex = 8
         '
         'Label52
         '
-        Me.Label52.Location = New System.Drawing.Point(276, 110)
+        Me.Label52.Location = New System.Drawing.Point(276, 135)
         Me.Label52.Size = New System.Drawing.Size(102, 13)
         Me.Label52.AutoSize = True
         Me.Label52.Name = "Label52"
@@ -4168,32 +4172,32 @@ Partial Class STOK
         '
         'ComboBox27
         '
-        Me.ComboBox27.Location = New System.Drawing.Point(381, 106)
+        Me.ComboBox27.Location = New System.Drawing.Point(381, 131)
         Me.ComboBox27.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox27.Name = "ComboBox27"
         Me.ComboBox27.TabIndex = 9
         '
         'Label53
         '
-        Me.Label53.Location = New System.Drawing.Point(546, 110)
+        Me.Label53.Location = New System.Drawing.Point(6, 160)
         Me.Label53.Size = New System.Drawing.Size(260, 13)
         Me.Label53.AutoSize = True
         Me.Label53.Name = "Label53"
-        Me.Label53.TabIndex = 11
+        Me.Label53.TabIndex = 12
         Me.Label53.Text = ""
         '
         'Label55
         '
-        Me.Label55.Location = New System.Drawing.Point(6, 135)
+        Me.Label55.Location = New System.Drawing.Point(276, 160)
         Me.Label55.Size = New System.Drawing.Size(102, 13)
         Me.Label55.AutoSize = True
         Me.Label55.Name = "Label55"
-        Me.Label55.TabIndex = 14
+        Me.Label55.TabIndex = 13
         Me.Label55.Text = ""
         '
         'Label54
         '
-        Me.Label54.Location = New System.Drawing.Point(276, 135)
+        Me.Label54.Location = New System.Drawing.Point(6, 185)
         Me.Label54.Size = New System.Drawing.Size(102, 13)
         Me.Label54.AutoSize = True
         Me.Label54.Name = "Label54"
@@ -4202,23 +4206,23 @@ Partial Class STOK
         '
         'Tsayi2
         '
-        Me.Tsayi2.Location = New System.Drawing.Point(111, 131)
+        Me.Tsayi2.Location = New System.Drawing.Point(381, 156)
         Me.Tsayi2.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi2.BackColor = System.Drawing.Color.White
         Me.Tsayi2.Name = "Tsayi2"
-        Me.Tsayi2.TabIndex = 12
+        Me.Tsayi2.TabIndex = 11
         '
         'Tsayi1
         '
-        Me.Tsayi1.Location = New System.Drawing.Point(381, 131)
+        Me.Tsayi1.Location = New System.Drawing.Point(111, 181)
         Me.Tsayi1.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi1.BackColor = System.Drawing.Color.White
         Me.Tsayi1.Name = "Tsayi1"
-        Me.Tsayi1.TabIndex = 13
+        Me.Tsayi1.TabIndex = 14
         '
         'Label57
         '
-        Me.Label57.Location = New System.Drawing.Point(546, 135)
+        Me.Label57.Location = New System.Drawing.Point(276, 185)
         Me.Label57.Size = New System.Drawing.Size(260, 13)
         Me.Label57.AutoSize = True
         Me.Label57.Name = "Label57"
@@ -4227,7 +4231,7 @@ Partial Class STOK
         '
         'Label58
         '
-        Me.Label58.Location = New System.Drawing.Point(6, 160)
+        Me.Label58.Location = New System.Drawing.Point(6, 210)
         Me.Label58.Size = New System.Drawing.Size(260, 13)
         Me.Label58.AutoSize = True
         Me.Label58.Name = "Label58"
@@ -4252,12 +4256,12 @@ Partial Class STOK
         '
         'DG3
         '
-        Me.DG3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DG3.Location = New System.Drawing.Point(6, 399)
-        Me.DG3.Size = New System.Drawing.Size(980, 180)
+        Me.DG3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DG3.Location = New System.Drawing.Point(564, 96)
+        Me.DG3.Size = New System.Drawing.Size(422, 434)
         Me.DG3.BackColor = System.Drawing.Color.White
         Me.DG3.Name = "DG3"
-        Me.DG3.TabIndex = 16
+        Me.DG3.TabIndex = 14
         '
         'Label83
         '
@@ -4410,6 +4414,7 @@ Partial Class STOK
         Me.Panel5.Size = New System.Drawing.Size(282, 313)
         Me.Panel5.Name = "Panel5"
         Me.Panel5.TabIndex = 12
+        Me.Panel5.Text = ""
         '
         'Label62
         '
@@ -4458,9 +4463,10 @@ Partial Class STOK
         'Panel6
         '
         Me.Panel6.Location = New System.Drawing.Point(294, 121)
-        Me.Panel6.Size = New System.Drawing.Size(282, 6)
+        Me.Panel6.Size = New System.Drawing.Size(10, 4)
         Me.Panel6.Name = "Panel6"
         Me.Panel6.TabIndex = 13
+        Me.Panel6.Text = ""
         '
         'GroupBox19
         '
@@ -4468,7 +4474,7 @@ Partial Class STOK
         Me.GroupBox19.Controls.Add(Me.Label70)
         Me.GroupBox19.Controls.Add(Me.SimpleButton9)
         Me.GroupBox19.Controls.Add(Me.Label69)
-        Me.GroupBox19.Location = New System.Drawing.Point(582, 121)
+        Me.GroupBox19.Location = New System.Drawing.Point(310, 121)
         Me.GroupBox19.Size = New System.Drawing.Size(282, 141)
         Me.GroupBox19.Name = "GroupBox19"
         Me.GroupBox19.TabIndex = 14
@@ -4667,9 +4673,10 @@ Partial Class STOK
         'Panel7
         '
         Me.Panel7.Location = New System.Drawing.Point(564, 440)
-        Me.Panel7.Size = New System.Drawing.Size(282, 6)
+        Me.Panel7.Size = New System.Drawing.Size(10, 4)
         Me.Panel7.Name = "Panel7"
         Me.Panel7.TabIndex = 16
+        Me.Panel7.Text = ""
         '
         'Panel8
         '
@@ -4695,6 +4702,7 @@ Partial Class STOK
         Me.Panel8.Size = New System.Drawing.Size(822, 363)
         Me.Panel8.Name = "Panel8"
         Me.Panel8.TabIndex = 35
+        Me.Panel8.Text = ""
         '
         'Label85
         '
@@ -5234,6 +5242,7 @@ Partial Class STOK
         Me.PNL_YazarYayin.Size = New System.Drawing.Size(822, 166)
         Me.PNL_YazarYayin.Name = "PNL_YazarYayin"
         Me.PNL_YazarYayin.TabIndex = 17
+        Me.PNL_YazarYayin.Text = ""
         '
         'Label111
         '
@@ -5507,9 +5516,9 @@ Partial Class STOK
         '
         'XGrid5
         '
-        Me.XGrid5.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XGrid5.Location = New System.Drawing.Point(6, 454)
-        Me.XGrid5.Size = New System.Drawing.Size(980, 180)
+        Me.XGrid5.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.XGrid5.Location = New System.Drawing.Point(564, 85)
+        Me.XGrid5.Size = New System.Drawing.Size(422, 445)
         Me.XGrid5.BackColor = System.Drawing.Color.White
         Me.XGrid5.Name = "XGrid5"
         Me.XGrid5.TabIndex = 10
@@ -5535,9 +5544,10 @@ Partial Class STOK
         Me.Panel14.Controls.Add(Me.Txt_DipFiyat)
         Me.Panel14.Controls.Add(Me.Label21)
         Me.Panel14.Location = New System.Drawing.Point(6, 85)
-        Me.Panel14.Size = New System.Drawing.Size(822, 363)
+        Me.Panel14.Size = New System.Drawing.Size(552, 413)
         Me.Panel14.Name = "Panel14"
         Me.Panel14.TabIndex = 9
+        Me.Panel14.Text = ""
         '
         'SimpleButton18
         '
@@ -5558,8 +5568,8 @@ Partial Class STOK
         'XGrid4
         '
         Me.XGrid4.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XGrid4.Location = New System.Drawing.Point(6, 171)
-        Me.XGrid4.Size = New System.Drawing.Size(810, 180)
+        Me.XGrid4.Location = New System.Drawing.Point(6, 221)
+        Me.XGrid4.Size = New System.Drawing.Size(540, 180)
         Me.XGrid4.BackColor = System.Drawing.Color.White
         Me.XGrid4.Name = "XGrid4"
         Me.XGrid4.TabIndex = 17
@@ -5575,7 +5585,7 @@ Partial Class STOK
         '
         'LBL_GMik2Birim
         '
-        Me.LBL_GMik2Birim.Location = New System.Drawing.Point(546, 46)
+        Me.LBL_GMik2Birim.Location = New System.Drawing.Point(6, 71)
         Me.LBL_GMik2Birim.Size = New System.Drawing.Size(260, 13)
         Me.LBL_GMik2Birim.AutoSize = True
         Me.LBL_GMik2Birim.Name = "LBL_GMik2Birim"
@@ -5584,7 +5594,7 @@ Partial Class STOK
         '
         'LBL_KMik2Birim
         '
-        Me.LBL_KMik2Birim.Location = New System.Drawing.Point(6, 71)
+        Me.LBL_KMik2Birim.Location = New System.Drawing.Point(276, 71)
         Me.LBL_KMik2Birim.Size = New System.Drawing.Size(260, 13)
         Me.LBL_KMik2Birim.AutoSize = True
         Me.LBL_KMik2Birim.Name = "LBL_KMik2Birim"
@@ -5593,7 +5603,7 @@ Partial Class STOK
         '
         'LBL_CMik1Birim
         '
-        Me.LBL_CMik1Birim.Location = New System.Drawing.Point(276, 71)
+        Me.LBL_CMik1Birim.Location = New System.Drawing.Point(6, 96)
         Me.LBL_CMik1Birim.Size = New System.Drawing.Size(260, 13)
         Me.LBL_CMik1Birim.AutoSize = True
         Me.LBL_CMik1Birim.Name = "LBL_CMik1Birim"
@@ -5602,7 +5612,7 @@ Partial Class STOK
         '
         'LBL_GMik1Birim
         '
-        Me.LBL_GMik1Birim.Location = New System.Drawing.Point(546, 71)
+        Me.LBL_GMik1Birim.Location = New System.Drawing.Point(276, 96)
         Me.LBL_GMik1Birim.Size = New System.Drawing.Size(260, 13)
         Me.LBL_GMik1Birim.AutoSize = True
         Me.LBL_GMik1Birim.Name = "LBL_GMik1Birim"
@@ -5611,7 +5621,7 @@ Partial Class STOK
         '
         'LBL_KMik1Birim
         '
-        Me.LBL_KMik1Birim.Location = New System.Drawing.Point(6, 96)
+        Me.LBL_KMik1Birim.Location = New System.Drawing.Point(6, 121)
         Me.LBL_KMik1Birim.Size = New System.Drawing.Size(260, 13)
         Me.LBL_KMik1Birim.AutoSize = True
         Me.LBL_KMik1Birim.Name = "LBL_KMik1Birim"
@@ -5620,7 +5630,7 @@ Partial Class STOK
         '
         'LBL_2Brm
         '
-        Me.LBL_2Brm.Location = New System.Drawing.Point(276, 96)
+        Me.LBL_2Brm.Location = New System.Drawing.Point(276, 121)
         Me.LBL_2Brm.Size = New System.Drawing.Size(260, 13)
         Me.LBL_2Brm.AutoSize = True
         Me.LBL_2Brm.Name = "LBL_2Brm"
@@ -5629,7 +5639,7 @@ Partial Class STOK
         '
         'LBL_1Brm
         '
-        Me.LBL_1Brm.Location = New System.Drawing.Point(546, 96)
+        Me.LBL_1Brm.Location = New System.Drawing.Point(6, 146)
         Me.LBL_1Brm.Size = New System.Drawing.Size(260, 13)
         Me.LBL_1Brm.AutoSize = True
         Me.LBL_1Brm.Name = "LBL_1Brm"
@@ -5638,7 +5648,7 @@ Partial Class STOK
         '
         'LBL_AnaBrm
         '
-        Me.LBL_AnaBrm.Location = New System.Drawing.Point(6, 121)
+        Me.LBL_AnaBrm.Location = New System.Drawing.Point(276, 146)
         Me.LBL_AnaBrm.Size = New System.Drawing.Size(260, 13)
         Me.LBL_AnaBrm.AutoSize = True
         Me.LBL_AnaBrm.Name = "LBL_AnaBrm"
@@ -5655,7 +5665,7 @@ Partial Class STOK
         '
         'Lbl_YurOrtTar
         '
-        Me.Lbl_YurOrtTar.Location = New System.Drawing.Point(276, 121)
+        Me.Lbl_YurOrtTar.Location = New System.Drawing.Point(6, 171)
         Me.Lbl_YurOrtTar.Size = New System.Drawing.Size(260, 13)
         Me.Lbl_YurOrtTar.AutoSize = True
         Me.Lbl_YurOrtTar.Name = "Lbl_YurOrtTar"
@@ -5664,7 +5674,7 @@ Partial Class STOK
         '
         'Lbl_YurOrtalama
         '
-        Me.Lbl_YurOrtalama.Location = New System.Drawing.Point(546, 121)
+        Me.Lbl_YurOrtalama.Location = New System.Drawing.Point(276, 171)
         Me.Lbl_YurOrtalama.Size = New System.Drawing.Size(260, 13)
         Me.Lbl_YurOrtalama.AutoSize = True
         Me.Lbl_YurOrtalama.Name = "Lbl_YurOrtalama"
@@ -5673,7 +5683,7 @@ Partial Class STOK
         '
         'Label128
         '
-        Me.Label128.Location = New System.Drawing.Point(6, 146)
+        Me.Label128.Location = New System.Drawing.Point(6, 196)
         Me.Label128.Size = New System.Drawing.Size(102, 13)
         Me.Label128.AutoSize = True
         Me.Label128.Name = "Label128"
@@ -5682,14 +5692,14 @@ Partial Class STOK
         '
         'Txt_DipFiyat
         '
-        Me.Txt_DipFiyat.Location = New System.Drawing.Point(111, 142)
+        Me.Txt_DipFiyat.Location = New System.Drawing.Point(111, 192)
         Me.Txt_DipFiyat.Size = New System.Drawing.Size(155, 21)
         Me.Txt_DipFiyat.Name = "Txt_DipFiyat"
         Me.Txt_DipFiyat.TabIndex = 14
         '
         'Label21
         '
-        Me.Label21.Location = New System.Drawing.Point(276, 146)
+        Me.Label21.Location = New System.Drawing.Point(276, 196)
         Me.Label21.Size = New System.Drawing.Size(260, 13)
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
@@ -5772,11 +5782,11 @@ Partial Class STOK
         'XGrid6
         '
         Me.XGrid6.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XGrid6.Location = New System.Drawing.Point(6, 164)
-        Me.XGrid6.Size = New System.Drawing.Size(980, 366)
+        Me.XGrid6.Location = New System.Drawing.Point(564, 6)
+        Me.XGrid6.Size = New System.Drawing.Size(422, 524)
         Me.XGrid6.BackColor = System.Drawing.Color.White
         Me.XGrid6.Name = "XGrid6"
-        Me.XGrid6.TabIndex = 2
+        Me.XGrid6.TabIndex = 1
         '
         'Panel9
         '
@@ -5787,6 +5797,7 @@ Partial Class STOK
         Me.Panel9.Size = New System.Drawing.Size(282, 82)
         Me.Panel9.Name = "Panel9"
         Me.Panel9.TabIndex = 0
+        Me.Panel9.Text = ""
         '
         'SimpleButton21
         '
@@ -5828,10 +5839,11 @@ Partial Class STOK
         Me.Panel10.Controls.Add(Me.TextBox89)
         Me.Panel10.Controls.Add(Me.Label141)
         Me.Panel10.Controls.Add(Me.SimpleButton26)
-        Me.Panel10.Location = New System.Drawing.Point(294, 6)
+        Me.Panel10.Location = New System.Drawing.Point(6, 94)
         Me.Panel10.Size = New System.Drawing.Size(552, 152)
         Me.Panel10.Name = "Panel10"
-        Me.Panel10.TabIndex = 1
+        Me.Panel10.TabIndex = 2
+        Me.Panel10.Text = ""
         '
         'TbTarih2
         '
@@ -6085,6 +6097,7 @@ Partial Class STOK
         Me.PNL_Grup7.Size = New System.Drawing.Size(822, 127)
         Me.PNL_Grup7.Name = "PNL_Grup7"
         Me.PNL_Grup7.TabIndex = 4
+        Me.PNL_Grup7.Text = ""
         '
         'Btn_Grup7
         '
@@ -6254,6 +6267,7 @@ Partial Class STOK
         Me.Panel11.Size = New System.Drawing.Size(282, 6)
         Me.Panel11.Name = "Panel11"
         Me.Panel11.TabIndex = 5
+        Me.Panel11.Text = ""
         '
         'XGrid8
         '
@@ -6284,6 +6298,7 @@ Partial Class STOK
         Me.Panel12.Size = New System.Drawing.Size(552, 161)
         Me.Panel12.Name = "Panel12"
         Me.Panel12.TabIndex = 6
+        Me.Panel12.Text = ""
         '
         'Button41
         '
@@ -6400,10 +6415,11 @@ Partial Class STOK
         '
         'Panel15
         '
-        Me.Panel15.Location = New System.Drawing.Point(6, 335)
-        Me.Panel15.Size = New System.Drawing.Size(282, 6)
+        Me.Panel15.Location = New System.Drawing.Point(852, 168)
+        Me.Panel15.Size = New System.Drawing.Size(10, 4)
         Me.Panel15.Name = "Panel15"
         Me.Panel15.TabIndex = 7
+        Me.Panel15.Text = ""
         '
         'Panel13
         '
@@ -6429,6 +6445,7 @@ Partial Class STOK
         Me.Panel13.Size = New System.Drawing.Size(822, 152)
         Me.Panel13.Name = "Panel13"
         Me.Panel13.TabIndex = 8
+        Me.Panel13.Text = ""
         '
         'C_Bar_Depo
         '
@@ -6962,7 +6979,6 @@ Partial Class STOK
         Me.TabPage14.Controls.Add(Me.Label127)
         Me.TabPage14.Location = New System.Drawing.Point(4, 22)
         Me.TabPage14.Size = New System.Drawing.Size(992, 536)
-        Me.TabPage14.AutoScroll = True
         Me.TabPage14.Name = "TabPage14"
         Me.TabPage14.Text = "Miktarlar"
         '

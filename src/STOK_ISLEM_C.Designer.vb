@@ -157,7 +157,7 @@ Partial Class STOK_ISLEM_C
         Me.RB_Yeni.Size = New System.Drawing.Size(260, 21)
         Me.RB_Yeni.Name = "RB_Yeni"
         Me.RB_Yeni.TabIndex = 3
-        Me.RB_Yeni.Text = "Rb Yeni"
+        Me.RB_Yeni.Text = "Yeni"
         '
         'Button20
         '
@@ -190,10 +190,10 @@ Partial Class STOK_ISLEM_C
         Me.TabPage1.Controls.Add(Me.Panel3)
         Me.TabPage1.Controls.Add(Me.Panel6)
         Me.TabPage1.Controls.Add(Me.Panel5)
+        Me.TabPage1.Controls.Add(Me.DG2)
         Me.TabPage1.Controls.Add(Me.GroupBox5)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Size = New System.Drawing.Size(980, 537)
-        Me.TabPage1.AutoScroll = True
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Text = "Fiş"
         Me.TabPage1.UseVisualStyleBackColor = True
@@ -224,16 +224,16 @@ Partial Class STOK_ISLEM_C
         Me.Label2.Size = New System.Drawing.Size(260, 13)
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
-        Me.Label2.TabIndex = 6
+        Me.Label2.TabIndex = 7
         Me.Label2.Text = ""
         '
         'Label4
         '
         Me.Label4.Location = New System.Drawing.Point(276, 46)
-        Me.Label4.Size = New System.Drawing.Size(260, 13)
+        Me.Label4.Size = New System.Drawing.Size(102, 13)
         Me.Label4.AutoSize = True
         Me.Label4.Name = "Label4"
-        Me.Label4.TabIndex = 7
+        Me.Label4.TabIndex = 8
         Me.Label4.Text = ""
         '
         'Label3
@@ -242,12 +242,12 @@ Partial Class STOK_ISLEM_C
         Me.Label3.Size = New System.Drawing.Size(102, 13)
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
-        Me.Label3.TabIndex = 8
+        Me.Label3.TabIndex = 9
         Me.Label3.Text = ""
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(651, 42)
+        Me.TextBox1.Location = New System.Drawing.Point(381, 42)
         Me.TextBox1.Size = New System.Drawing.Size(155, 21)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.TabIndex = 5
@@ -262,10 +262,10 @@ Partial Class STOK_ISLEM_C
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(111, 67)
+        Me.TextBox2.Location = New System.Drawing.Point(651, 42)
         Me.TextBox2.Size = New System.Drawing.Size(155, 21)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.TabIndex = 9
+        Me.TextBox2.TabIndex = 6
         '
         'TabControl1
         '
@@ -279,7 +279,7 @@ Partial Class STOK_ISLEM_C
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(276, 71)
+        Me.Label7.Location = New System.Drawing.Point(6, 71)
         Me.Label7.Size = New System.Drawing.Size(102, 13)
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
@@ -288,7 +288,7 @@ Partial Class STOK_ISLEM_C
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(381, 67)
+        Me.TextBox4.Location = New System.Drawing.Point(111, 67)
         Me.TextBox4.Size = New System.Drawing.Size(155, 21)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.TabIndex = 10
@@ -357,10 +357,10 @@ Partial Class STOK_ISLEM_C
         'Label11
         '
         Me.Label11.Location = New System.Drawing.Point(276, 60)
-        Me.Label11.Size = New System.Drawing.Size(260, 13)
+        Me.Label11.Size = New System.Drawing.Size(102, 13)
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
-        Me.Label11.TabIndex = 3
+        Me.Label11.TabIndex = 4
         Me.Label11.Text = ""
         '
         'Button7
@@ -377,58 +377,58 @@ Partial Class STOK_ISLEM_C
         Me.Label13.Size = New System.Drawing.Size(102, 13)
         Me.Label13.AutoSize = True
         Me.Label13.Name = "Label13"
-        Me.Label13.TabIndex = 6
+        Me.Label13.TabIndex = 7
         Me.Label13.Text = ""
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox6.Location = New System.Drawing.Point(381, 56)
         Me.TextBox6.Size = New System.Drawing.Size(155, 21)
         Me.TextBox6.Name = "TextBox6"
-        Me.TextBox6.TabIndex = 4
+        Me.TextBox6.TabIndex = 3
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(381, 81)
+        Me.TextBox7.Location = New System.Drawing.Point(111, 81)
         Me.TextBox7.Size = New System.Drawing.Size(155, 21)
         Me.TextBox7.Name = "TextBox7"
         Me.TextBox7.TabIndex = 5
         '
         'Label14
         '
-        Me.Label14.Location = New System.Drawing.Point(6, 110)
+        Me.Label14.Location = New System.Drawing.Point(276, 85)
         Me.Label14.Size = New System.Drawing.Size(102, 13)
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
-        Me.Label14.TabIndex = 9
+        Me.Label14.TabIndex = 8
         Me.Label14.Text = ""
         '
         'TextBox8
         '
-        Me.TextBox8.Location = New System.Drawing.Point(111, 106)
+        Me.TextBox8.Location = New System.Drawing.Point(381, 81)
         Me.TextBox8.Size = New System.Drawing.Size(155, 21)
         Me.TextBox8.Name = "TextBox8"
-        Me.TextBox8.TabIndex = 7
+        Me.TextBox8.TabIndex = 6
         '
         'Label15
         '
-        Me.Label15.Location = New System.Drawing.Point(276, 110)
+        Me.Label15.Location = New System.Drawing.Point(6, 110)
         Me.Label15.Size = New System.Drawing.Size(102, 13)
         Me.Label15.AutoSize = True
         Me.Label15.Name = "Label15"
-        Me.Label15.TabIndex = 10
+        Me.Label15.TabIndex = 11
         Me.Label15.Text = ""
         '
         'TextBox9
         '
-        Me.TextBox9.Location = New System.Drawing.Point(381, 106)
+        Me.TextBox9.Location = New System.Drawing.Point(111, 106)
         Me.TextBox9.Size = New System.Drawing.Size(155, 21)
         Me.TextBox9.Name = "TextBox9"
-        Me.TextBox9.TabIndex = 8
+        Me.TextBox9.TabIndex = 9
         '
         'Label16
         '
-        Me.Label16.Location = New System.Drawing.Point(6, 135)
+        Me.Label16.Location = New System.Drawing.Point(276, 110)
         Me.Label16.Size = New System.Drawing.Size(102, 13)
         Me.Label16.AutoSize = True
         Me.Label16.Name = "Label16"
@@ -437,14 +437,14 @@ Partial Class STOK_ISLEM_C
         '
         'TextBox10
         '
-        Me.TextBox10.Location = New System.Drawing.Point(111, 131)
+        Me.TextBox10.Location = New System.Drawing.Point(381, 106)
         Me.TextBox10.Size = New System.Drawing.Size(155, 21)
         Me.TextBox10.Name = "TextBox10"
-        Me.TextBox10.TabIndex = 11
+        Me.TextBox10.TabIndex = 10
         '
         'Label17
         '
-        Me.Label17.Location = New System.Drawing.Point(276, 135)
+        Me.Label17.Location = New System.Drawing.Point(6, 135)
         Me.Label17.Size = New System.Drawing.Size(260, 13)
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
@@ -485,9 +485,9 @@ Partial Class STOK_ISLEM_C
         Me.GroupBox2.Controls.Add(Me.TextBox15)
         Me.GroupBox2.Controls.Add(Me.TextBox16)
         Me.GroupBox2.Location = New System.Drawing.Point(6, 178)
-        Me.GroupBox2.Size = New System.Drawing.Size(822, 166)
+        Me.GroupBox2.Size = New System.Drawing.Size(552, 216)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.TabIndex = 1
+        Me.GroupBox2.TabIndex = 2
         Me.GroupBox2.Text = ""
         '
         'KKON
@@ -496,8 +496,8 @@ Partial Class STOK_ISLEM_C
         Me.KKON.Size = New System.Drawing.Size(260, 13)
         Me.KKON.AutoSize = True
         Me.KKON.Name = "KKON"
-        Me.KKON.TabIndex = 6
-        Me.KKON.Text = "Kkon"
+        Me.KKON.TabIndex = 5
+        Me.KKON.Text = ""
         '
         'Button10
         '
@@ -513,8 +513,8 @@ Partial Class STOK_ISLEM_C
         Me.K_ID.Size = New System.Drawing.Size(260, 13)
         Me.K_ID.AutoSize = True
         Me.K_ID.Name = "K_ID"
-        Me.K_ID.TabIndex = 7
-        Me.K_ID.Text = "K Id"
+        Me.K_ID.TabIndex = 6
+        Me.K_ID.Text = ""
         '
         'Button11
         '
@@ -526,39 +526,39 @@ Partial Class STOK_ISLEM_C
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(546, 60)
+        Me.Label1.Location = New System.Drawing.Point(6, 85)
         Me.Label1.Size = New System.Drawing.Size(102, 13)
         Me.Label1.AutoSize = True
         Me.Label1.Name = "Label1"
-        Me.Label1.TabIndex = 8
+        Me.Label1.TabIndex = 9
         Me.Label1.Text = ""
         '
         'ComboBox1
         '
-        Me.ComboBox1.Location = New System.Drawing.Point(651, 56)
+        Me.ComboBox1.Location = New System.Drawing.Point(111, 81)
         Me.ComboBox1.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox1.Name = "ComboBox1"
-        Me.ComboBox1.TabIndex = 5
+        Me.ComboBox1.TabIndex = 7
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(6, 85)
+        Me.Label8.Location = New System.Drawing.Point(276, 85)
         Me.Label8.Size = New System.Drawing.Size(102, 13)
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
-        Me.Label8.TabIndex = 11
+        Me.Label8.TabIndex = 10
         Me.Label8.Text = ""
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox11.Location = New System.Drawing.Point(381, 81)
         Me.TextBox11.Size = New System.Drawing.Size(155, 21)
         Me.TextBox11.Name = "TextBox11"
-        Me.TextBox11.TabIndex = 9
+        Me.TextBox11.TabIndex = 8
         '
         'Label10
         '
-        Me.Label10.Location = New System.Drawing.Point(276, 85)
+        Me.Label10.Location = New System.Drawing.Point(6, 110)
         Me.Label10.Size = New System.Drawing.Size(102, 13)
         Me.Label10.AutoSize = True
         Me.Label10.Name = "Label10"
@@ -567,14 +567,14 @@ Partial Class STOK_ISLEM_C
         '
         'ComboBox2
         '
-        Me.ComboBox2.Location = New System.Drawing.Point(381, 81)
+        Me.ComboBox2.Location = New System.Drawing.Point(111, 106)
         Me.ComboBox2.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox2.Name = "ComboBox2"
-        Me.ComboBox2.TabIndex = 10
+        Me.ComboBox2.TabIndex = 11
         '
         'Label18
         '
-        Me.Label18.Location = New System.Drawing.Point(546, 85)
+        Me.Label18.Location = New System.Drawing.Point(276, 110)
         Me.Label18.Size = New System.Drawing.Size(260, 13)
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
@@ -583,7 +583,7 @@ Partial Class STOK_ISLEM_C
         '
         'Label19
         '
-        Me.Label19.Location = New System.Drawing.Point(6, 110)
+        Me.Label19.Location = New System.Drawing.Point(6, 135)
         Me.Label19.Size = New System.Drawing.Size(102, 13)
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
@@ -600,14 +600,14 @@ Partial Class STOK_ISLEM_C
         '
         'TextBox12
         '
-        Me.TextBox12.Location = New System.Drawing.Point(111, 106)
+        Me.TextBox12.Location = New System.Drawing.Point(111, 131)
         Me.TextBox12.Size = New System.Drawing.Size(155, 21)
         Me.TextBox12.Name = "TextBox12"
         Me.TextBox12.TabIndex = 14
         '
         'Label20
         '
-        Me.Label20.Location = New System.Drawing.Point(276, 110)
+        Me.Label20.Location = New System.Drawing.Point(276, 135)
         Me.Label20.Size = New System.Drawing.Size(260, 13)
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
@@ -616,28 +616,28 @@ Partial Class STOK_ISLEM_C
         '
         'Label21
         '
-        Me.Label21.Location = New System.Drawing.Point(546, 110)
+        Me.Label21.Location = New System.Drawing.Point(6, 160)
         Me.Label21.Size = New System.Drawing.Size(260, 13)
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
-        Me.Label21.TabIndex = 17
+        Me.Label21.TabIndex = 18
         Me.Label21.Text = ""
         '
         'Label22
         '
-        Me.Label22.Location = New System.Drawing.Point(6, 135)
+        Me.Label22.Location = New System.Drawing.Point(276, 160)
         Me.Label22.Size = New System.Drawing.Size(102, 13)
         Me.Label22.AutoSize = True
         Me.Label22.Name = "Label22"
-        Me.Label22.TabIndex = 21
+        Me.Label22.TabIndex = 19
         Me.Label22.Text = ""
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(111, 131)
+        Me.TextBox3.Location = New System.Drawing.Point(381, 156)
         Me.TextBox3.Size = New System.Drawing.Size(155, 21)
         Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.TabIndex = 18
+        Me.TextBox3.TabIndex = 17
         '
         'Button13
         '
@@ -657,7 +657,7 @@ Partial Class STOK_ISLEM_C
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(276, 135)
+        Me.Label5.Location = New System.Drawing.Point(6, 185)
         Me.Label5.Size = New System.Drawing.Size(102, 13)
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
@@ -666,41 +666,43 @@ Partial Class STOK_ISLEM_C
         '
         'TextBox15
         '
-        Me.TextBox15.Location = New System.Drawing.Point(381, 131)
+        Me.TextBox15.Location = New System.Drawing.Point(111, 181)
         Me.TextBox15.Size = New System.Drawing.Size(155, 21)
         Me.TextBox15.Name = "TextBox15"
-        Me.TextBox15.TabIndex = 19
+        Me.TextBox15.TabIndex = 20
         '
         'TextBox16
         '
-        Me.TextBox16.Location = New System.Drawing.Point(651, 131)
+        Me.TextBox16.Location = New System.Drawing.Point(381, 181)
         Me.TextBox16.Size = New System.Drawing.Size(155, 21)
         Me.TextBox16.Name = "TextBox16"
-        Me.TextBox16.TabIndex = 20
+        Me.TextBox16.TabIndex = 21
         '
         'Panel3
         '
-        Me.Panel3.Location = New System.Drawing.Point(6, 350)
-        Me.Panel3.Size = New System.Drawing.Size(282, 6)
+        Me.Panel3.Location = New System.Drawing.Point(6, 400)
+        Me.Panel3.Size = New System.Drawing.Size(10, 4)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.TabIndex = 2
+        Me.Panel3.TabIndex = 3
+        Me.Panel3.Text = ""
         '
         'Panel6
         '
-        Me.Panel6.Location = New System.Drawing.Point(294, 350)
-        Me.Panel6.Size = New System.Drawing.Size(282, 6)
+        Me.Panel6.Location = New System.Drawing.Point(6, 400)
+        Me.Panel6.Size = New System.Drawing.Size(10, 4)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.TabIndex = 3
+        Me.Panel6.TabIndex = 4
+        Me.Panel6.Text = ""
         '
         'Panel5
         '
         Me.Panel5.Controls.Add(Me.BIRIMLER)
         Me.Panel5.Controls.Add(Me.TextBox18)
-        Me.Panel5.Controls.Add(Me.DG2)
-        Me.Panel5.Location = New System.Drawing.Point(582, 350)
-        Me.Panel5.Size = New System.Drawing.Size(282, 252)
+        Me.Panel5.Location = New System.Drawing.Point(6, 400)
+        Me.Panel5.Size = New System.Drawing.Size(282, 66)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.TabIndex = 4
+        Me.Panel5.TabIndex = 5
+        Me.Panel5.Text = ""
         '
         'BIRIMLER
         '
@@ -708,6 +710,7 @@ Partial Class STOK_ISLEM_C
         Me.BIRIMLER.Size = New System.Drawing.Size(155, 21)
         Me.BIRIMLER.Name = "BIRIMLER"
         Me.BIRIMLER.TabIndex = 0
+        Me.BIRIMLER.Text = ""
         '
         'TextBox18
         '
@@ -718,20 +721,20 @@ Partial Class STOK_ISLEM_C
         '
         'DG2
         '
-        Me.DG2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DG2.Location = New System.Drawing.Point(6, 60)
-        Me.DG2.Size = New System.Drawing.Size(270, 180)
+        Me.DG2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DG2.Location = New System.Drawing.Point(564, 6)
+        Me.DG2.Size = New System.Drawing.Size(410, 525)
         Me.DG2.BackColor = System.Drawing.Color.White
         Me.DG2.Name = "DG2"
-        Me.DG2.TabIndex = 2
+        Me.DG2.TabIndex = 1
         '
         'GroupBox5
         '
         Me.GroupBox5.Controls.Add(Me.RB_Guncelle)
-        Me.GroupBox5.Location = New System.Drawing.Point(6, 608)
+        Me.GroupBox5.Location = New System.Drawing.Point(6, 472)
         Me.GroupBox5.Size = New System.Drawing.Size(282, 55)
         Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.TabIndex = 5
+        Me.GroupBox5.TabIndex = 6
         Me.GroupBox5.Text = ""
         '
         'RB_Guncelle
@@ -740,7 +743,7 @@ Partial Class STOK_ISLEM_C
         Me.RB_Guncelle.Size = New System.Drawing.Size(260, 21)
         Me.RB_Guncelle.Name = "RB_Guncelle"
         Me.RB_Guncelle.TabIndex = 0
-        Me.RB_Guncelle.Text = "Rb Guncelle"
+        Me.RB_Guncelle.Text = "Guncelle"
         '
         'STOK_ISLEM_C
         '

@@ -209,25 +209,28 @@ Partial Class STOK_ISLEM_G
         'Panel3
         '
         Me.Panel3.Location = New System.Drawing.Point(6, 6)
-        Me.Panel3.Size = New System.Drawing.Size(282, 6)
+        Me.Panel3.Size = New System.Drawing.Size(10, 4)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.TabIndex = 0
+        Me.Panel3.Text = ""
         '
         'Panel6
         '
-        Me.Panel6.Location = New System.Drawing.Point(294, 6)
-        Me.Panel6.Size = New System.Drawing.Size(282, 6)
+        Me.Panel6.Location = New System.Drawing.Point(6, 6)
+        Me.Panel6.Size = New System.Drawing.Size(10, 4)
         Me.Panel6.Name = "Panel6"
         Me.Panel6.TabIndex = 1
+        Me.Panel6.Text = ""
         '
         'Panel5
         '
         Me.Panel5.Controls.Add(Me.BIRIMLER)
         Me.Panel5.Controls.Add(Me.TextBox18)
-        Me.Panel5.Location = New System.Drawing.Point(582, 6)
+        Me.Panel5.Location = New System.Drawing.Point(6, 6)
         Me.Panel5.Size = New System.Drawing.Size(282, 66)
         Me.Panel5.Name = "Panel5"
         Me.Panel5.TabIndex = 2
+        Me.Panel5.Text = ""
         '
         'BIRIMLER
         '
@@ -235,6 +238,7 @@ Partial Class STOK_ISLEM_G
         Me.BIRIMLER.Size = New System.Drawing.Size(155, 21)
         Me.BIRIMLER.Name = "BIRIMLER"
         Me.BIRIMLER.TabIndex = 0
+        Me.BIRIMLER.Text = ""
         '
         'TextBox18
         '
@@ -250,7 +254,7 @@ Partial Class STOK_ISLEM_G
         Me.GroupBox5.Location = New System.Drawing.Point(6, 78)
         Me.GroupBox5.Size = New System.Drawing.Size(282, 80)
         Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.TabIndex = 3
+        Me.GroupBox5.TabIndex = 4
         Me.GroupBox5.Text = ""
         '
         'RB_Guncelle
@@ -259,7 +263,7 @@ Partial Class STOK_ISLEM_G
         Me.RB_Guncelle.Size = New System.Drawing.Size(260, 21)
         Me.RB_Guncelle.Name = "RB_Guncelle"
         Me.RB_Guncelle.TabIndex = 0
-        Me.RB_Guncelle.Text = "Rb Guncelle"
+        Me.RB_Guncelle.Text = "Guncelle"
         '
         'RB_Yeni
         '
@@ -267,7 +271,7 @@ Partial Class STOK_ISLEM_G
         Me.RB_Yeni.Size = New System.Drawing.Size(260, 21)
         Me.RB_Yeni.Name = "RB_Yeni"
         Me.RB_Yeni.TabIndex = 1
-        Me.RB_Yeni.Text = "Rb Yeni"
+        Me.RB_Yeni.Text = "Yeni"
         '
         'TabPage1
         '
@@ -278,6 +282,8 @@ Partial Class STOK_ISLEM_G
         Me.TabPage1.Controls.Add(Me.GroupBox1)
         Me.TabPage1.Controls.Add(Me.GroupBox2)
         Me.TabPage1.Controls.Add(Me.GB3)
+        Me.TabPage1.Controls.Add(Me.DGV1)
+        Me.TabPage1.Controls.Add(Me.DG2)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Size = New System.Drawing.Size(980, 537)
         Me.TabPage1.AutoScroll = True
@@ -311,16 +317,16 @@ Partial Class STOK_ISLEM_G
         Me.Label2.Size = New System.Drawing.Size(260, 13)
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
-        Me.Label2.TabIndex = 6
+        Me.Label2.TabIndex = 7
         Me.Label2.Text = ""
         '
         'Label4
         '
         Me.Label4.Location = New System.Drawing.Point(276, 46)
-        Me.Label4.Size = New System.Drawing.Size(260, 13)
+        Me.Label4.Size = New System.Drawing.Size(102, 13)
         Me.Label4.AutoSize = True
         Me.Label4.Name = "Label4"
-        Me.Label4.TabIndex = 7
+        Me.Label4.TabIndex = 8
         Me.Label4.Text = ""
         '
         'Label3
@@ -329,12 +335,12 @@ Partial Class STOK_ISLEM_G
         Me.Label3.Size = New System.Drawing.Size(102, 13)
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
-        Me.Label3.TabIndex = 8
+        Me.Label3.TabIndex = 9
         Me.Label3.Text = ""
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(651, 42)
+        Me.TextBox1.Location = New System.Drawing.Point(381, 42)
         Me.TextBox1.Size = New System.Drawing.Size(155, 21)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.TabIndex = 5
@@ -349,10 +355,10 @@ Partial Class STOK_ISLEM_G
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(111, 67)
+        Me.TextBox2.Location = New System.Drawing.Point(651, 42)
         Me.TextBox2.Size = New System.Drawing.Size(155, 21)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.TabIndex = 9
+        Me.TextBox2.TabIndex = 6
         '
         'TabControl1
         '
@@ -366,7 +372,7 @@ Partial Class STOK_ISLEM_G
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(276, 71)
+        Me.Label7.Location = New System.Drawing.Point(6, 71)
         Me.Label7.Size = New System.Drawing.Size(102, 13)
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
@@ -375,7 +381,7 @@ Partial Class STOK_ISLEM_G
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(381, 67)
+        Me.TextBox4.Location = New System.Drawing.Point(111, 67)
         Me.TextBox4.Size = New System.Drawing.Size(155, 21)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.TabIndex = 10
@@ -428,10 +434,10 @@ Partial Class STOK_ISLEM_G
         Me.GroupBox1.Controls.Add(Me.TextBox10)
         Me.GroupBox1.Controls.Add(Me.Label17)
         Me.GroupBox1.Controls.Add(Me.Button8)
-        Me.GroupBox1.Location = New System.Drawing.Point(294, 78)
+        Me.GroupBox1.Location = New System.Drawing.Point(6, 164)
         Me.GroupBox1.Size = New System.Drawing.Size(552, 166)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.TabIndex = 4
+        Me.GroupBox1.TabIndex = 5
         Me.GroupBox1.Text = ""
         '
         'TextBox5
@@ -444,10 +450,10 @@ Partial Class STOK_ISLEM_G
         'Label11
         '
         Me.Label11.Location = New System.Drawing.Point(276, 60)
-        Me.Label11.Size = New System.Drawing.Size(260, 13)
+        Me.Label11.Size = New System.Drawing.Size(102, 13)
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
-        Me.Label11.TabIndex = 3
+        Me.Label11.TabIndex = 4
         Me.Label11.Text = ""
         '
         'Button7
@@ -464,58 +470,58 @@ Partial Class STOK_ISLEM_G
         Me.Label13.Size = New System.Drawing.Size(102, 13)
         Me.Label13.AutoSize = True
         Me.Label13.Name = "Label13"
-        Me.Label13.TabIndex = 6
+        Me.Label13.TabIndex = 7
         Me.Label13.Text = ""
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox6.Location = New System.Drawing.Point(381, 56)
         Me.TextBox6.Size = New System.Drawing.Size(155, 21)
         Me.TextBox6.Name = "TextBox6"
-        Me.TextBox6.TabIndex = 4
+        Me.TextBox6.TabIndex = 3
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(381, 81)
+        Me.TextBox7.Location = New System.Drawing.Point(111, 81)
         Me.TextBox7.Size = New System.Drawing.Size(155, 21)
         Me.TextBox7.Name = "TextBox7"
         Me.TextBox7.TabIndex = 5
         '
         'Label14
         '
-        Me.Label14.Location = New System.Drawing.Point(6, 110)
+        Me.Label14.Location = New System.Drawing.Point(276, 85)
         Me.Label14.Size = New System.Drawing.Size(102, 13)
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
-        Me.Label14.TabIndex = 9
+        Me.Label14.TabIndex = 8
         Me.Label14.Text = ""
         '
         'TextBox8
         '
-        Me.TextBox8.Location = New System.Drawing.Point(111, 106)
+        Me.TextBox8.Location = New System.Drawing.Point(381, 81)
         Me.TextBox8.Size = New System.Drawing.Size(155, 21)
         Me.TextBox8.Name = "TextBox8"
-        Me.TextBox8.TabIndex = 7
+        Me.TextBox8.TabIndex = 6
         '
         'Label15
         '
-        Me.Label15.Location = New System.Drawing.Point(276, 110)
+        Me.Label15.Location = New System.Drawing.Point(6, 110)
         Me.Label15.Size = New System.Drawing.Size(102, 13)
         Me.Label15.AutoSize = True
         Me.Label15.Name = "Label15"
-        Me.Label15.TabIndex = 10
+        Me.Label15.TabIndex = 11
         Me.Label15.Text = ""
         '
         'TextBox9
         '
-        Me.TextBox9.Location = New System.Drawing.Point(381, 106)
+        Me.TextBox9.Location = New System.Drawing.Point(111, 106)
         Me.TextBox9.Size = New System.Drawing.Size(155, 21)
         Me.TextBox9.Name = "TextBox9"
-        Me.TextBox9.TabIndex = 8
+        Me.TextBox9.TabIndex = 9
         '
         'Label16
         '
-        Me.Label16.Location = New System.Drawing.Point(6, 135)
+        Me.Label16.Location = New System.Drawing.Point(276, 110)
         Me.Label16.Size = New System.Drawing.Size(102, 13)
         Me.Label16.AutoSize = True
         Me.Label16.Name = "Label16"
@@ -524,14 +530,14 @@ Partial Class STOK_ISLEM_G
         '
         'TextBox10
         '
-        Me.TextBox10.Location = New System.Drawing.Point(111, 131)
+        Me.TextBox10.Location = New System.Drawing.Point(381, 106)
         Me.TextBox10.Size = New System.Drawing.Size(155, 21)
         Me.TextBox10.Name = "TextBox10"
-        Me.TextBox10.TabIndex = 11
+        Me.TextBox10.TabIndex = 10
         '
         'Label17
         '
-        Me.Label17.Location = New System.Drawing.Point(276, 135)
+        Me.Label17.Location = New System.Drawing.Point(6, 135)
         Me.Label17.Size = New System.Drawing.Size(260, 13)
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
@@ -568,10 +574,10 @@ Partial Class STOK_ISLEM_G
         Me.GroupBox2.Controls.Add(Me.TextBox3)
         Me.GroupBox2.Controls.Add(Me.Button13)
         Me.GroupBox2.Controls.Add(Me.Label5)
-        Me.GroupBox2.Location = New System.Drawing.Point(6, 250)
-        Me.GroupBox2.Size = New System.Drawing.Size(822, 166)
+        Me.GroupBox2.Location = New System.Drawing.Point(6, 336)
+        Me.GroupBox2.Size = New System.Drawing.Size(552, 216)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.TabIndex = 5
+        Me.GroupBox2.TabIndex = 7
         Me.GroupBox2.Text = ""
         '
         'KKON
@@ -580,8 +586,8 @@ Partial Class STOK_ISLEM_G
         Me.KKON.Size = New System.Drawing.Size(260, 13)
         Me.KKON.AutoSize = True
         Me.KKON.Name = "KKON"
-        Me.KKON.TabIndex = 5
-        Me.KKON.Text = "Kkon"
+        Me.KKON.TabIndex = 4
+        Me.KKON.Text = ""
         '
         'Button10
         '
@@ -597,8 +603,8 @@ Partial Class STOK_ISLEM_G
         Me.K_ID.Size = New System.Drawing.Size(260, 13)
         Me.K_ID.AutoSize = True
         Me.K_ID.Name = "K_ID"
-        Me.K_ID.TabIndex = 6
-        Me.K_ID.Text = "K Id"
+        Me.K_ID.TabIndex = 5
+        Me.K_ID.Text = ""
         '
         'Button11
         '
@@ -610,39 +616,39 @@ Partial Class STOK_ISLEM_G
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(546, 60)
+        Me.Label1.Location = New System.Drawing.Point(6, 85)
         Me.Label1.Size = New System.Drawing.Size(102, 13)
         Me.Label1.AutoSize = True
         Me.Label1.Name = "Label1"
-        Me.Label1.TabIndex = 7
+        Me.Label1.TabIndex = 8
         Me.Label1.Text = ""
         '
         'ComboBox1
         '
-        Me.ComboBox1.Location = New System.Drawing.Point(651, 56)
+        Me.ComboBox1.Location = New System.Drawing.Point(111, 81)
         Me.ComboBox1.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox1.Name = "ComboBox1"
-        Me.ComboBox1.TabIndex = 4
+        Me.ComboBox1.TabIndex = 6
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(6, 85)
+        Me.Label8.Location = New System.Drawing.Point(276, 85)
         Me.Label8.Size = New System.Drawing.Size(102, 13)
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
-        Me.Label8.TabIndex = 10
+        Me.Label8.TabIndex = 9
         Me.Label8.Text = ""
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox11.Location = New System.Drawing.Point(381, 81)
         Me.TextBox11.Size = New System.Drawing.Size(155, 21)
         Me.TextBox11.Name = "TextBox11"
-        Me.TextBox11.TabIndex = 8
+        Me.TextBox11.TabIndex = 7
         '
         'Label10
         '
-        Me.Label10.Location = New System.Drawing.Point(276, 85)
+        Me.Label10.Location = New System.Drawing.Point(6, 110)
         Me.Label10.Size = New System.Drawing.Size(102, 13)
         Me.Label10.AutoSize = True
         Me.Label10.Name = "Label10"
@@ -651,14 +657,14 @@ Partial Class STOK_ISLEM_G
         '
         'ComboBox2
         '
-        Me.ComboBox2.Location = New System.Drawing.Point(381, 81)
+        Me.ComboBox2.Location = New System.Drawing.Point(111, 106)
         Me.ComboBox2.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox2.Name = "ComboBox2"
-        Me.ComboBox2.TabIndex = 9
+        Me.ComboBox2.TabIndex = 10
         '
         'Label18
         '
-        Me.Label18.Location = New System.Drawing.Point(546, 85)
+        Me.Label18.Location = New System.Drawing.Point(276, 110)
         Me.Label18.Size = New System.Drawing.Size(260, 13)
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
@@ -667,7 +673,7 @@ Partial Class STOK_ISLEM_G
         '
         'Label19
         '
-        Me.Label19.Location = New System.Drawing.Point(6, 110)
+        Me.Label19.Location = New System.Drawing.Point(6, 135)
         Me.Label19.Size = New System.Drawing.Size(102, 13)
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
@@ -684,14 +690,14 @@ Partial Class STOK_ISLEM_G
         '
         'TextBox12
         '
-        Me.TextBox12.Location = New System.Drawing.Point(111, 106)
+        Me.TextBox12.Location = New System.Drawing.Point(111, 131)
         Me.TextBox12.Size = New System.Drawing.Size(155, 21)
         Me.TextBox12.Name = "TextBox12"
         Me.TextBox12.TabIndex = 13
         '
         'Label20
         '
-        Me.Label20.Location = New System.Drawing.Point(276, 110)
+        Me.Label20.Location = New System.Drawing.Point(276, 135)
         Me.Label20.Size = New System.Drawing.Size(260, 13)
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
@@ -700,16 +706,16 @@ Partial Class STOK_ISLEM_G
         '
         'Label21
         '
-        Me.Label21.Location = New System.Drawing.Point(546, 110)
+        Me.Label21.Location = New System.Drawing.Point(6, 160)
         Me.Label21.Size = New System.Drawing.Size(260, 13)
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
-        Me.Label21.TabIndex = 16
+        Me.Label21.TabIndex = 17
         Me.Label21.Text = ""
         '
         'Label22
         '
-        Me.Label22.Location = New System.Drawing.Point(6, 135)
+        Me.Label22.Location = New System.Drawing.Point(276, 160)
         Me.Label22.Size = New System.Drawing.Size(102, 13)
         Me.Label22.AutoSize = True
         Me.Label22.Name = "Label22"
@@ -718,10 +724,10 @@ Partial Class STOK_ISLEM_G
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(111, 131)
+        Me.TextBox3.Location = New System.Drawing.Point(381, 156)
         Me.TextBox3.Size = New System.Drawing.Size(155, 21)
         Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.TabIndex = 17
+        Me.TextBox3.TabIndex = 16
         '
         'Button13
         '
@@ -733,7 +739,7 @@ Partial Class STOK_ISLEM_G
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(276, 135)
+        Me.Label5.Location = New System.Drawing.Point(6, 185)
         Me.Label5.Size = New System.Drawing.Size(260, 13)
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
@@ -745,18 +751,16 @@ Partial Class STOK_ISLEM_G
         Me.GB3.Controls.Add(Me.ComboBox13)
         Me.GB3.Controls.Add(Me.Label25)
         Me.GB3.Controls.Add(Me.ComboBox4)
-        Me.GB3.Controls.Add(Me.DGV1)
-        Me.GB3.Controls.Add(Me.DG2)
         Me.GB3.Controls.Add(Me.CbM_Sube)
         Me.GB3.Controls.Add(Me.CB_IS_SUBE)
         Me.GB3.Controls.Add(Me.ComboBox5)
         Me.GB3.Controls.Add(Me.ComboBox6)
         Me.GB3.Controls.Add(Me.ComboBox7)
-        Me.GB3.Location = New System.Drawing.Point(6, 422)
-        Me.GB3.Size = New System.Drawing.Size(552, 496)
+        Me.GB3.Location = New System.Drawing.Point(6, 558)
+        Me.GB3.Size = New System.Drawing.Size(552, 130)
         Me.GB3.Name = "GB3"
-        Me.GB3.TabIndex = 6
-        Me.GB3.Text = "Gb3"
+        Me.GB3.TabIndex = 8
+        Me.GB3.Text = ""
         '
         'ComboBox13
         '
@@ -784,20 +788,20 @@ Partial Class STOK_ISLEM_G
         'DGV1
         '
         Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DGV1.Location = New System.Drawing.Point(6, 124)
-        Me.DGV1.Size = New System.Drawing.Size(540, 177)
+        Me.DGV1.Location = New System.Drawing.Point(564, 6)
+        Me.DGV1.Size = New System.Drawing.Size(410, 259)
         Me.DGV1.BackColor = System.Drawing.Color.White
         Me.DGV1.Name = "DGV1"
-        Me.DGV1.TabIndex = 8
+        Me.DGV1.TabIndex = 3
         '
         'DG2
         '
-        Me.DG2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DG2.Location = New System.Drawing.Point(6, 307)
-        Me.DG2.Size = New System.Drawing.Size(540, 177)
+        Me.DG2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DG2.Location = New System.Drawing.Point(564, 271)
+        Me.DG2.Size = New System.Drawing.Size(410, 259)
         Me.DG2.BackColor = System.Drawing.Color.White
         Me.DG2.Name = "DG2"
-        Me.DG2.TabIndex = 9
+        Me.DG2.TabIndex = 6
         '
         'CbM_Sube
         '

@@ -185,7 +185,7 @@ Partial Class STOK_SORULAN
         Me.Button4.Size = New System.Drawing.Size(100, 30)
         Me.Button4.Name = "Button4"
         Me.Button4.TabIndex = 3
-        Me.Button4.Text = "Button1 Click"
+        Me.Button4.Text = "..."
         '
         'V_SQL
         '
@@ -207,9 +207,9 @@ Partial Class STOK_SORULAN
         '
         Me.TabControl1.Controls.Add(Me.TabPage1)
         Me.TabControl1.Controls.Add(Me.TabPage2)
-        Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TabControl1.Location = New System.Drawing.Point(6, 427)
-        Me.TabControl1.Size = New System.Drawing.Size(988, 207)
+        Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TabControl1.Location = New System.Drawing.Point(564, 71)
+        Me.TabControl1.Size = New System.Drawing.Size(430, 278)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.TabIndex = 10
         '
@@ -217,7 +217,7 @@ Partial Class STOK_SORULAN
         '
         Me.TabPage1.Controls.Add(Me.XGrid1)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage1.Size = New System.Drawing.Size(980, 181)
+        Me.TabPage1.Size = New System.Drawing.Size(422, 252)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Text = "Sorulan Ürünler"
         Me.TabPage1.UseVisualStyleBackColor = True
@@ -249,7 +249,7 @@ Partial Class STOK_SORULAN
         Me.TabPage2.Controls.Add(Me.ComboBox3)
         Me.TabPage2.Controls.Add(Me.XGrid2)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage2.Size = New System.Drawing.Size(980, 181)
+        Me.TabPage2.Size = New System.Drawing.Size(422, 252)
         Me.TabPage2.AutoScroll = True
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Text = "Liste"
@@ -257,7 +257,7 @@ Partial Class STOK_SORULAN
         '
         'Ttextbox1
         '
-        Me.Ttextbox1.Location = New System.Drawing.Point(111, 42)
+        Me.Ttextbox1.Location = New System.Drawing.Point(111, 76)
         Me.Ttextbox1.Size = New System.Drawing.Size(155, 21)
         Me.Ttextbox1.BackColor = System.Drawing.Color.White
         Me.Ttextbox1.Name = "Ttextbox1"
@@ -265,7 +265,7 @@ Partial Class STOK_SORULAN
         '
         'Ttextbox2
         '
-        Me.Ttextbox2.Location = New System.Drawing.Point(381, 42)
+        Me.Ttextbox2.Location = New System.Drawing.Point(111, 101)
         Me.Ttextbox2.Size = New System.Drawing.Size(155, 21)
         Me.Ttextbox2.BackColor = System.Drawing.Color.White
         Me.Ttextbox2.Name = "Ttextbox2"
@@ -281,23 +281,23 @@ Partial Class STOK_SORULAN
         '
         'TextBox5
         '
-        Me.TextBox5.Location = New System.Drawing.Point(651, 42)
+        Me.TextBox5.Location = New System.Drawing.Point(111, 126)
         Me.TextBox5.Size = New System.Drawing.Size(155, 21)
         Me.TextBox5.Name = "TextBox5"
         Me.TextBox5.TabIndex = 6
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(6, 71)
+        Me.Label6.Location = New System.Drawing.Point(6, 155)
         Me.Label6.Size = New System.Drawing.Size(102, 13)
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
-        Me.Label6.TabIndex = 9
+        Me.Label6.TabIndex = 8
         Me.Label6.Text = ""
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(276, 71)
+        Me.Label7.Location = New System.Drawing.Point(6, 180)
         Me.Label7.Size = New System.Drawing.Size(102, 13)
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
@@ -306,21 +306,21 @@ Partial Class STOK_SORULAN
         '
         'ara
         '
-        Me.ara.Location = New System.Drawing.Point(111, 67)
+        Me.ara.Location = New System.Drawing.Point(111, 151)
         Me.ara.Size = New System.Drawing.Size(155, 21)
         Me.ara.Name = "ara"
         Me.ara.TabIndex = 7
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(381, 67)
+        Me.TextBox6.Location = New System.Drawing.Point(111, 176)
         Me.TextBox6.Size = New System.Drawing.Size(155, 21)
         Me.TextBox6.Name = "TextBox6"
-        Me.TextBox6.TabIndex = 8
+        Me.TextBox6.TabIndex = 9
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(546, 71)
+        Me.Label8.Location = New System.Drawing.Point(6, 205)
         Me.Label8.Size = New System.Drawing.Size(260, 13)
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
@@ -329,32 +329,32 @@ Partial Class STOK_SORULAN
         '
         'Label9
         '
-        Me.Label9.Location = New System.Drawing.Point(6, 96)
+        Me.Label9.Location = New System.Drawing.Point(6, 230)
         Me.Label9.Size = New System.Drawing.Size(260, 13)
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
-        Me.Label9.TabIndex = 14
+        Me.Label9.TabIndex = 12
         Me.Label9.Text = ""
         '
         'Label10
         '
-        Me.Label10.Location = New System.Drawing.Point(276, 96)
+        Me.Label10.Location = New System.Drawing.Point(6, 255)
         Me.Label10.Size = New System.Drawing.Size(102, 13)
         Me.Label10.AutoSize = True
         Me.Label10.Name = "Label10"
-        Me.Label10.TabIndex = 15
+        Me.Label10.TabIndex = 14
         Me.Label10.Text = ""
         '
         'ComboBox1
         '
-        Me.ComboBox1.Location = New System.Drawing.Point(381, 92)
+        Me.ComboBox1.Location = New System.Drawing.Point(111, 251)
         Me.ComboBox1.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox1.Name = "ComboBox1"
-        Me.ComboBox1.TabIndex = 12
+        Me.ComboBox1.TabIndex = 13
         '
         'Label11
         '
-        Me.Label11.Location = New System.Drawing.Point(546, 96)
+        Me.Label11.Location = New System.Drawing.Point(6, 280)
         Me.Label11.Size = New System.Drawing.Size(102, 13)
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
@@ -363,15 +363,15 @@ Partial Class STOK_SORULAN
         '
         'TTel1
         '
-        Me.TTel1.Location = New System.Drawing.Point(651, 92)
+        Me.TTel1.Location = New System.Drawing.Point(111, 276)
         Me.TTel1.Size = New System.Drawing.Size(155, 21)
         Me.TTel1.BackColor = System.Drawing.Color.White
         Me.TTel1.Name = "TTel1"
-        Me.TTel1.TabIndex = 13
+        Me.TTel1.TabIndex = 15
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(111, 117)
+        Me.TextBox7.Location = New System.Drawing.Point(111, 301)
         Me.TextBox7.Size = New System.Drawing.Size(155, 21)
         Me.TextBox7.Name = "TextBox7"
         Me.TextBox7.TabIndex = 17
@@ -394,14 +394,14 @@ Partial Class STOK_SORULAN
         '
         'ComboBox2
         '
-        Me.ComboBox2.Location = New System.Drawing.Point(381, 117)
+        Me.ComboBox2.Location = New System.Drawing.Point(111, 326)
         Me.ComboBox2.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox2.Name = "ComboBox2"
         Me.ComboBox2.TabIndex = 18
         '
         'SU_Label1
         '
-        Me.SU_Label1.Location = New System.Drawing.Point(546, 121)
+        Me.SU_Label1.Location = New System.Drawing.Point(6, 355)
         Me.SU_Label1.Size = New System.Drawing.Size(102, 13)
         Me.SU_Label1.AutoSize = True
         Me.SU_Label1.Name = "SU_Label1"
@@ -410,14 +410,14 @@ Partial Class STOK_SORULAN
         '
         'SU_SEC
         '
-        Me.SU_SEC.Location = New System.Drawing.Point(651, 117)
+        Me.SU_SEC.Location = New System.Drawing.Point(111, 351)
         Me.SU_SEC.Size = New System.Drawing.Size(155, 21)
         Me.SU_SEC.Name = "SU_SEC"
         Me.SU_SEC.TabIndex = 19
         '
         'Button9
         '
-        Me.Button9.Location = New System.Drawing.Point(324, 6)
+        Me.Button9.Location = New System.Drawing.Point(6, 40)
         Me.Button9.Size = New System.Drawing.Size(100, 30)
         Me.Button9.Name = "Button9"
         Me.Button9.TabIndex = 3
@@ -425,7 +425,7 @@ Partial Class STOK_SORULAN
         '
         'Label12
         '
-        Me.Label12.Location = New System.Drawing.Point(6, 146)
+        Me.Label12.Location = New System.Drawing.Point(6, 380)
         Me.Label12.Size = New System.Drawing.Size(102, 13)
         Me.Label12.AutoSize = True
         Me.Label12.Name = "Label12"
@@ -434,7 +434,7 @@ Partial Class STOK_SORULAN
         '
         'ComboBox3
         '
-        Me.ComboBox3.Location = New System.Drawing.Point(111, 142)
+        Me.ComboBox3.Location = New System.Drawing.Point(111, 376)
         Me.ComboBox3.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox3.Name = "ComboBox3"
         Me.ComboBox3.TabIndex = 21
@@ -442,16 +442,18 @@ Partial Class STOK_SORULAN
         'Panel1
         '
         Me.Panel1.Location = New System.Drawing.Point(6, 71)
-        Me.Panel1.Size = New System.Drawing.Size(282, 6)
+        Me.Panel1.Size = New System.Drawing.Size(10, 4)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.TabIndex = 7
+        Me.Panel1.Text = ""
         '
         'Panel2
         '
-        Me.Panel2.Location = New System.Drawing.Point(294, 71)
-        Me.Panel2.Size = New System.Drawing.Size(282, 6)
+        Me.Panel2.Location = New System.Drawing.Point(6, 71)
+        Me.Panel2.Size = New System.Drawing.Size(10, 4)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.TabIndex = 8
+        Me.Panel2.Text = ""
         '
         'Panel3
         '
@@ -470,11 +472,11 @@ Partial Class STOK_SORULAN
         Me.Panel3.Controls.Add(Me.TextBox2)
         Me.Panel3.Controls.Add(Me.TextBox3)
         Me.Panel3.Controls.Add(Me.TNsayi1)
-        Me.Panel3.Controls.Add(Me.XGrid3)
-        Me.Panel3.Location = New System.Drawing.Point(6, 83)
-        Me.Panel3.Size = New System.Drawing.Size(552, 338)
+        Me.Panel3.Location = New System.Drawing.Point(6, 71)
+        Me.Panel3.Size = New System.Drawing.Size(552, 152)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.TabIndex = 9
+        Me.Panel3.Text = ""
         '
         'ContextMenu2
         '
@@ -515,7 +517,7 @@ Partial Class STOK_SORULAN
         '
         Me.XGrid1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.XGrid1.Location = New System.Drawing.Point(0, 0)
-        Me.XGrid1.Size = New System.Drawing.Size(980, 181)
+        Me.XGrid1.Size = New System.Drawing.Size(422, 252)
         Me.XGrid1.BackColor = System.Drawing.Color.White
         Me.XGrid1.Name = "XGrid1"
         Me.XGrid1.TabIndex = 0
@@ -524,8 +526,8 @@ Partial Class STOK_SORULAN
         'XGrid2
         '
         Me.XGrid2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XGrid2.Location = New System.Drawing.Point(6, 171)
-        Me.XGrid2.Size = New System.Drawing.Size(968, 180)
+        Me.XGrid2.Location = New System.Drawing.Point(6, 405)
+        Me.XGrid2.Size = New System.Drawing.Size(410, 180)
         Me.XGrid2.BackColor = System.Drawing.Color.White
         Me.XGrid2.Name = "XGrid2"
         Me.XGrid2.TabIndex = 23
@@ -660,12 +662,12 @@ Partial Class STOK_SORULAN
         '
         'XGrid3
         '
-        Me.XGrid3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XGrid3.Location = New System.Drawing.Point(6, 146)
-        Me.XGrid3.Size = New System.Drawing.Size(540, 180)
+        Me.XGrid3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.XGrid3.Location = New System.Drawing.Point(564, 355)
+        Me.XGrid3.Size = New System.Drawing.Size(430, 278)
         Me.XGrid3.BackColor = System.Drawing.Color.White
         Me.XGrid3.Name = "XGrid3"
-        Me.XGrid3.TabIndex = 15
+        Me.XGrid3.TabIndex = 11
         '
         'STOK_SORULAN
         '
@@ -673,6 +675,7 @@ Partial Class STOK_SORULAN
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
+        Me.Controls.Add(Me.XGrid3)
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel1)

@@ -228,10 +228,10 @@ Partial Class TAKSIT_ODE
         '
         Me.GroupBox4.Controls.Add(Me.Tsayi1)
         Me.GroupBox4.Controls.Add(Me.SimpleButton1)
-        Me.GroupBox4.Location = New System.Drawing.Point(294, 121)
+        Me.GroupBox4.Location = New System.Drawing.Point(6, 182)
         Me.GroupBox4.Size = New System.Drawing.Size(282, 91)
         Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.TabIndex = 11
+        Me.GroupBox4.TabIndex = 12
         Me.GroupBox4.Text = ""
         '
         'Tsayi1
@@ -283,12 +283,11 @@ Partial Class TAKSIT_ODE
         Me.GroupBox5.Controls.Add(Me.Label5)
         Me.GroupBox5.Controls.Add(Me.TextBox6)
         Me.GroupBox5.Controls.Add(Me.TextBox11)
-        Me.GroupBox5.Controls.Add(Me.DG1)
         Me.GroupBox5.Controls.Add(Me.TbTarih3)
-        Me.GroupBox5.Location = New System.Drawing.Point(6, 218)
-        Me.GroupBox5.Size = New System.Drawing.Size(822, 452)
+        Me.GroupBox5.Location = New System.Drawing.Point(6, 279)
+        Me.GroupBox5.Size = New System.Drawing.Size(552, 375)
         Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.TabIndex = 12
+        Me.GroupBox5.TabIndex = 13
         Me.GroupBox5.Text = ""
         '
         'SimpleButton3
@@ -309,7 +308,7 @@ Partial Class TAKSIT_ODE
         '
         'Tsayi2
         '
-        Me.Tsayi2.Location = New System.Drawing.Point(111, 56)
+        Me.Tsayi2.Location = New System.Drawing.Point(111, 90)
         Me.Tsayi2.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi2.BackColor = System.Drawing.Color.White
         Me.Tsayi2.Name = "Tsayi2"
@@ -317,16 +316,16 @@ Partial Class TAKSIT_ODE
         '
         'Label37
         '
-        Me.Label37.Location = New System.Drawing.Point(276, 60)
+        Me.Label37.Location = New System.Drawing.Point(276, 94)
         Me.Label37.Size = New System.Drawing.Size(102, 13)
         Me.Label37.AutoSize = True
         Me.Label37.Name = "Label37"
-        Me.Label37.TabIndex = 9
+        Me.Label37.TabIndex = 8
         Me.Label37.Text = ""
         '
         'TNsayi1
         '
-        Me.TNsayi1.Location = New System.Drawing.Point(381, 56)
+        Me.TNsayi1.Location = New System.Drawing.Point(381, 90)
         Me.TNsayi1.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi1.BackColor = System.Drawing.Color.White
         Me.TNsayi1.Name = "TNsayi1"
@@ -334,7 +333,7 @@ Partial Class TAKSIT_ODE
         '
         'Label36
         '
-        Me.Label36.Location = New System.Drawing.Point(546, 60)
+        Me.Label36.Location = New System.Drawing.Point(6, 119)
         Me.Label36.Size = New System.Drawing.Size(102, 13)
         Me.Label36.AutoSize = True
         Me.Label36.Name = "Label36"
@@ -343,15 +342,15 @@ Partial Class TAKSIT_ODE
         '
         'TbTarih4
         '
-        Me.TbTarih4.Location = New System.Drawing.Point(651, 56)
+        Me.TbTarih4.Location = New System.Drawing.Point(111, 115)
         Me.TbTarih4.Size = New System.Drawing.Size(155, 21)
         Me.TbTarih4.BackColor = System.Drawing.Color.White
         Me.TbTarih4.Name = "TbTarih4"
-        Me.TbTarih4.TabIndex = 8
+        Me.TbTarih4.TabIndex = 9
         '
         'Label35
         '
-        Me.Label35.Location = New System.Drawing.Point(6, 85)
+        Me.Label35.Location = New System.Drawing.Point(276, 119)
         Me.Label35.Size = New System.Drawing.Size(260, 13)
         Me.Label35.AutoSize = True
         Me.Label35.Name = "Label35"
@@ -360,7 +359,7 @@ Partial Class TAKSIT_ODE
         '
         'Label14
         '
-        Me.Label14.Location = New System.Drawing.Point(276, 85)
+        Me.Label14.Location = New System.Drawing.Point(6, 144)
         Me.Label14.Size = New System.Drawing.Size(260, 13)
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
@@ -369,7 +368,7 @@ Partial Class TAKSIT_ODE
         '
         'Label34
         '
-        Me.Label34.Location = New System.Drawing.Point(546, 85)
+        Me.Label34.Location = New System.Drawing.Point(276, 144)
         Me.Label34.Size = New System.Drawing.Size(260, 13)
         Me.Label34.AutoSize = True
         Me.Label34.Name = "Label34"
@@ -381,25 +380,25 @@ Partial Class TAKSIT_ODE
         Me.SplitContainer1.Panel1.Controls.Add(Me.XGrid1)
         Me.SplitContainer1.Panel2.Controls.Add(Me.SplitContainer2)
         Me.SplitContainer1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SplitContainer1.Location = New System.Drawing.Point(6, 676)
-        Me.SplitContainer1.Size = New System.Drawing.Size(988, 180)
+        Me.SplitContainer1.Location = New System.Drawing.Point(564, 121)
+        Me.SplitContainer1.Size = New System.Drawing.Size(430, 253)
         Me.SplitContainer1.Orientation = System.Windows.Forms.Orientation.Horizontal
         Me.SplitContainer1.SplitterDistance = 220
         Me.SplitContainer1.Name = "SplitContainer1"
-        Me.SplitContainer1.TabIndex = 13
+        Me.SplitContainer1.TabIndex = 11
         '
         'XGrid2
         '
         Me.XGrid2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.XGrid2.Location = New System.Drawing.Point(0, 0)
-        Me.XGrid2.Size = New System.Drawing.Size(480, -44)
+        Me.XGrid2.Size = New System.Drawing.Size(480, 29)
         Me.XGrid2.BackColor = System.Drawing.Color.White
         Me.XGrid2.Name = "XGrid2"
         Me.XGrid2.TabIndex = 0
         '
         'Label38
         '
-        Me.Label38.Location = New System.Drawing.Point(6, 110)
+        Me.Label38.Location = New System.Drawing.Point(6, 169)
         Me.Label38.Size = New System.Drawing.Size(260, 13)
         Me.Label38.AutoSize = True
         Me.Label38.Name = "Label38"
@@ -408,7 +407,7 @@ Partial Class TAKSIT_ODE
         '
         'Label39
         '
-        Me.Label39.Location = New System.Drawing.Point(276, 110)
+        Me.Label39.Location = New System.Drawing.Point(276, 169)
         Me.Label39.Size = New System.Drawing.Size(102, 13)
         Me.Label39.AutoSize = True
         Me.Label39.Name = "Label39"
@@ -447,21 +446,21 @@ Partial Class TAKSIT_ODE
         '
         Me.XGrid3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.XGrid3.Location = New System.Drawing.Point(6, 6)
-        Me.XGrid3.Size = New System.Drawing.Size(492, 177)
+        Me.XGrid3.Size = New System.Drawing.Size(-66, 177)
         Me.XGrid3.BackColor = System.Drawing.Color.White
         Me.XGrid3.Name = "XGrid3"
         Me.XGrid3.TabIndex = 0
         '
         'CB_IS_SUBE
         '
-        Me.CB_IS_SUBE.Location = New System.Drawing.Point(381, 106)
+        Me.CB_IS_SUBE.Location = New System.Drawing.Point(381, 165)
         Me.CB_IS_SUBE.Size = New System.Drawing.Size(155, 21)
         Me.CB_IS_SUBE.Name = "CB_IS_SUBE"
         Me.CB_IS_SUBE.TabIndex = 14
         '
         'Label30
         '
-        Me.Label30.Location = New System.Drawing.Point(546, 110)
+        Me.Label30.Location = New System.Drawing.Point(6, 194)
         Me.Label30.Size = New System.Drawing.Size(260, 13)
         Me.Label30.AutoSize = True
         Me.Label30.Name = "Label30"
@@ -472,7 +471,7 @@ Partial Class TAKSIT_ODE
         '
         Me.XGrid4.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.XGrid4.Location = New System.Drawing.Point(6, 189)
-        Me.XGrid4.Size = New System.Drawing.Size(492, 177)
+        Me.XGrid4.Size = New System.Drawing.Size(-66, 177)
         Me.XGrid4.BackColor = System.Drawing.Color.White
         Me.XGrid4.Name = "XGrid4"
         Me.XGrid4.TabIndex = 1
@@ -487,7 +486,7 @@ Partial Class TAKSIT_ODE
         '
         'Label41
         '
-        Me.Label41.Location = New System.Drawing.Point(6, 135)
+        Me.Label41.Location = New System.Drawing.Point(276, 194)
         Me.Label41.Size = New System.Drawing.Size(260, 13)
         Me.Label41.AutoSize = True
         Me.Label41.Name = "Label41"
@@ -496,7 +495,7 @@ Partial Class TAKSIT_ODE
         '
         'Label40
         '
-        Me.Label40.Location = New System.Drawing.Point(276, 135)
+        Me.Label40.Location = New System.Drawing.Point(6, 219)
         Me.Label40.Size = New System.Drawing.Size(260, 13)
         Me.Label40.AutoSize = True
         Me.Label40.Name = "Label40"
@@ -505,7 +504,7 @@ Partial Class TAKSIT_ODE
         '
         'Label17
         '
-        Me.Label17.Location = New System.Drawing.Point(546, 135)
+        Me.Label17.Location = New System.Drawing.Point(276, 219)
         Me.Label17.Size = New System.Drawing.Size(260, 13)
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
@@ -514,7 +513,7 @@ Partial Class TAKSIT_ODE
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(6, 160)
+        Me.Label8.Location = New System.Drawing.Point(6, 244)
         Me.Label8.Size = New System.Drawing.Size(260, 13)
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
@@ -523,7 +522,7 @@ Partial Class TAKSIT_ODE
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(276, 160)
+        Me.Label7.Location = New System.Drawing.Point(276, 244)
         Me.Label7.Size = New System.Drawing.Size(260, 13)
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
@@ -532,7 +531,7 @@ Partial Class TAKSIT_ODE
         '
         'Label22
         '
-        Me.Label22.Location = New System.Drawing.Point(546, 160)
+        Me.Label22.Location = New System.Drawing.Point(6, 269)
         Me.Label22.Size = New System.Drawing.Size(260, 13)
         Me.Label22.AutoSize = True
         Me.Label22.Name = "Label22"
@@ -541,24 +540,24 @@ Partial Class TAKSIT_ODE
         '
         'Label21
         '
-        Me.Label21.Location = New System.Drawing.Point(6, 185)
+        Me.Label21.Location = New System.Drawing.Point(276, 269)
         Me.Label21.Size = New System.Drawing.Size(260, 13)
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
-        Me.Label21.TabIndex = 26
+        Me.Label21.TabIndex = 24
         Me.Label21.Text = ""
         '
         'CheckBox1
         '
-        Me.CheckBox1.Location = New System.Drawing.Point(276, 181)
+        Me.CheckBox1.Location = New System.Drawing.Point(6, 290)
         Me.CheckBox1.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.TabIndex = 24
+        Me.CheckBox1.TabIndex = 25
         Me.CheckBox1.Text = ""
         '
         'SimpleButton6
         '
-        Me.SimpleButton6.Location = New System.Drawing.Point(536, 20)
+        Me.SimpleButton6.Location = New System.Drawing.Point(6, 54)
         Me.SimpleButton6.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton6.Name = "SimpleButton6"
         Me.SimpleButton6.TabIndex = 5
@@ -566,61 +565,61 @@ Partial Class TAKSIT_ODE
         '
         'Label16
         '
-        Me.Label16.Location = New System.Drawing.Point(651, 181)
+        Me.Label16.Location = New System.Drawing.Point(381, 290)
         Me.Label16.Size = New System.Drawing.Size(155, 21)
         Me.Label16.Name = "Label16"
-        Me.Label16.TabIndex = 25
+        Me.Label16.TabIndex = 26
         '
         'ComboBox1
         '
-        Me.ComboBox1.Location = New System.Drawing.Point(111, 206)
+        Me.ComboBox1.Location = New System.Drawing.Point(111, 315)
         Me.ComboBox1.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.TabIndex = 27
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(276, 210)
+        Me.Label5.Location = New System.Drawing.Point(276, 319)
         Me.Label5.Size = New System.Drawing.Size(102, 13)
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
-        Me.Label5.TabIndex = 30
+        Me.Label5.TabIndex = 29
         Me.Label5.Text = ""
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(381, 206)
+        Me.TextBox6.Location = New System.Drawing.Point(381, 315)
         Me.TextBox6.Size = New System.Drawing.Size(155, 21)
         Me.TextBox6.Name = "TextBox6"
         Me.TextBox6.TabIndex = 28
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New System.Drawing.Point(651, 206)
+        Me.TextBox11.Location = New System.Drawing.Point(111, 340)
         Me.TextBox11.Size = New System.Drawing.Size(155, 21)
         Me.TextBox11.Name = "TextBox11"
-        Me.TextBox11.TabIndex = 29
+        Me.TextBox11.TabIndex = 30
         '
         'DG1
         '
-        Me.DG1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DG1.Location = New System.Drawing.Point(6, 260)
-        Me.DG1.Size = New System.Drawing.Size(810, 180)
+        Me.DG1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DG1.Location = New System.Drawing.Point(564, 380)
+        Me.DG1.Size = New System.Drawing.Size(430, 253)
         Me.DG1.Name = "DG1"
-        Me.DG1.TabIndex = 32
+        Me.DG1.TabIndex = 14
         '
         'XGrid1
         '
         Me.XGrid1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.XGrid1.Location = New System.Drawing.Point(0, 0)
-        Me.XGrid1.Size = New System.Drawing.Size(988, 220)
+        Me.XGrid1.Size = New System.Drawing.Size(430, 220)
         Me.XGrid1.BackColor = System.Drawing.Color.White
         Me.XGrid1.Name = "XGrid1"
         Me.XGrid1.TabIndex = 0
         '
         'TbTarih3
         '
-        Me.TbTarih3.Location = New System.Drawing.Point(111, 231)
+        Me.TbTarih3.Location = New System.Drawing.Point(381, 340)
         Me.TbTarih3.Size = New System.Drawing.Size(155, 21)
         Me.TbTarih3.BackColor = System.Drawing.Color.White
         Me.TbTarih3.Name = "TbTarih3"
@@ -633,6 +632,7 @@ Partial Class TAKSIT_ODE
         Me.AutoScroll = True
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
+        Me.Controls.Add(Me.DG1)
         Me.Controls.Add(Me.SplitContainer1)
         Me.Controls.Add(Me.GroupBox5)
         Me.Controls.Add(Me.GroupBox4)

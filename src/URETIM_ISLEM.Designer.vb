@@ -141,7 +141,7 @@ Partial Class URETIM_ISLEM
         Me.KKON.AutoSize = True
         Me.KKON.Name = "KKON"
         Me.KKON.TabIndex = 16
-        Me.KKON.Text = "Kkon"
+        Me.KKON.Text = ""
         '
         'Button10
         '
@@ -158,7 +158,7 @@ Partial Class URETIM_ISLEM
         Me.K_ID.AutoSize = True
         Me.K_ID.Name = "K_ID"
         Me.K_ID.TabIndex = 19
-        Me.K_ID.Text = "K Id"
+        Me.K_ID.Text = ""
         '
         'CheckBox1
         '
@@ -170,20 +170,21 @@ Partial Class URETIM_ISLEM
         '
         'DGV1
         '
-        Me.DGV1.Location = New System.Drawing.Point(6, 411)
-        Me.DGV1.Size = New System.Drawing.Size(491, 177)
+        Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DGV1.Location = New System.Drawing.Point(564, 255)
+        Me.DGV1.Size = New System.Drawing.Size(430, 122)
         Me.DGV1.BackColor = System.Drawing.Color.White
         Me.DGV1.Name = "DGV1"
-        Me.DGV1.TabIndex = 42
+        Me.DGV1.TabIndex = 40
         '
         'XGrid1
         '
         Me.XGrid1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XGrid1.Location = New System.Drawing.Point(503, 411)
-        Me.XGrid1.Size = New System.Drawing.Size(491, 177)
+        Me.XGrid1.Location = New System.Drawing.Point(564, 383)
+        Me.XGrid1.Size = New System.Drawing.Size(430, 122)
         Me.XGrid1.BackColor = System.Drawing.Color.White
         Me.XGrid1.Name = "XGrid1"
-        Me.XGrid1.TabIndex = 43
+        Me.XGrid1.TabIndex = 42
         '
         'C_depo
         '
@@ -205,25 +206,25 @@ Partial Class URETIM_ISLEM
         Me.L_PLNID.Size = New System.Drawing.Size(260, 13)
         Me.L_PLNID.AutoSize = True
         Me.L_PLNID.Name = "L_PLNID"
-        Me.L_PLNID.TabIndex = 21
+        Me.L_PLNID.TabIndex = 22
         Me.L_PLNID.Text = "Plnid"
         '
         'Label21
         '
         Me.Label21.Location = New System.Drawing.Point(546, 155)
-        Me.Label21.Size = New System.Drawing.Size(260, 13)
+        Me.Label21.Size = New System.Drawing.Size(102, 13)
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
-        Me.Label21.TabIndex = 22
+        Me.Label21.TabIndex = 23
         Me.Label21.Text = ""
         '
         'Label23
         '
         Me.Label23.Location = New System.Drawing.Point(6, 180)
-        Me.Label23.Size = New System.Drawing.Size(260, 13)
+        Me.Label23.Size = New System.Drawing.Size(102, 13)
         Me.Label23.AutoSize = True
         Me.Label23.Name = "Label23"
-        Me.Label23.TabIndex = 25
+        Me.Label23.TabIndex = 26
         Me.Label23.Text = ""
         '
         'Label22
@@ -232,20 +233,20 @@ Partial Class URETIM_ISLEM
         Me.Label22.Size = New System.Drawing.Size(102, 13)
         Me.Label22.AutoSize = True
         Me.Label22.Name = "Label22"
-        Me.Label22.TabIndex = 26
+        Me.Label22.TabIndex = 27
         Me.Label22.Text = ""
         '
         'TNsayi10
         '
-        Me.TNsayi10.Location = New System.Drawing.Point(381, 176)
+        Me.TNsayi10.Location = New System.Drawing.Point(651, 151)
         Me.TNsayi10.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi10.BackColor = System.Drawing.Color.White
         Me.TNsayi10.Name = "TNsayi10"
-        Me.TNsayi10.TabIndex = 23
+        Me.TNsayi10.TabIndex = 21
         '
         'TNsayi11
         '
-        Me.TNsayi11.Location = New System.Drawing.Point(651, 176)
+        Me.TNsayi11.Location = New System.Drawing.Point(111, 176)
         Me.TNsayi11.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi11.BackColor = System.Drawing.Color.White
         Me.TNsayi11.Name = "TNsayi11"
@@ -253,14 +254,14 @@ Partial Class URETIM_ISLEM
         '
         'CB_Personel
         '
-        Me.CB_Personel.Location = New System.Drawing.Point(111, 201)
+        Me.CB_Personel.Location = New System.Drawing.Point(381, 176)
         Me.CB_Personel.Size = New System.Drawing.Size(155, 21)
         Me.CB_Personel.Name = "CB_Personel"
-        Me.CB_Personel.TabIndex = 27
+        Me.CB_Personel.TabIndex = 25
         '
         'Label24
         '
-        Me.Label24.Location = New System.Drawing.Point(276, 205)
+        Me.Label24.Location = New System.Drawing.Point(546, 180)
         Me.Label24.Size = New System.Drawing.Size(260, 13)
         Me.Label24.AutoSize = True
         Me.Label24.Name = "Label24"
@@ -293,11 +294,11 @@ Partial Class URETIM_ISLEM
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(546, 205)
-        Me.Label1.Size = New System.Drawing.Size(260, 13)
+        Me.Label1.Location = New System.Drawing.Point(6, 205)
+        Me.Label1.Size = New System.Drawing.Size(102, 13)
         Me.Label1.AutoSize = True
         Me.Label1.Name = "Label1"
-        Me.Label1.TabIndex = 29
+        Me.Label1.TabIndex = 32
         Me.Label1.Text = ""
         '
         'Button12
@@ -334,24 +335,24 @@ Partial Class URETIM_ISLEM
         '
         'Label20
         '
-        Me.Label20.Location = New System.Drawing.Point(6, 230)
-        Me.Label20.Size = New System.Drawing.Size(260, 13)
+        Me.Label20.Location = New System.Drawing.Point(276, 205)
+        Me.Label20.Size = New System.Drawing.Size(102, 13)
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
-        Me.Label20.TabIndex = 32
+        Me.Label20.TabIndex = 33
         Me.Label20.Text = ""
         '
         'LinkLabel1
         '
-        Me.LinkLabel1.Location = New System.Drawing.Point(276, 230)
+        Me.LinkLabel1.Location = New System.Drawing.Point(546, 205)
         Me.LinkLabel1.Size = New System.Drawing.Size(102, 13)
         Me.LinkLabel1.Name = "LinkLabel1"
-        Me.LinkLabel1.TabIndex = 33
+        Me.LinkLabel1.TabIndex = 34
         Me.LinkLabel1.Text = ""
         '
         'PictureBox1
         '
-        Me.PictureBox1.Location = New System.Drawing.Point(6, 305)
+        Me.PictureBox1.Location = New System.Drawing.Point(6, 255)
         Me.PictureBox1.Size = New System.Drawing.Size(120, 100)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.TabIndex = 39
@@ -366,63 +367,64 @@ Partial Class URETIM_ISLEM
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(381, 226)
+        Me.TextBox3.Location = New System.Drawing.Point(111, 201)
         Me.TextBox3.Size = New System.Drawing.Size(155, 21)
         Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.TabIndex = 30
+        Me.TextBox3.TabIndex = 29
         '
         'TextBox5
         '
-        Me.TextBox5.Location = New System.Drawing.Point(651, 226)
+        Me.TextBox5.Location = New System.Drawing.Point(381, 201)
         Me.TextBox5.Size = New System.Drawing.Size(155, 21)
         Me.TextBox5.Name = "TextBox5"
-        Me.TextBox5.TabIndex = 31
+        Me.TextBox5.TabIndex = 30
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(111, 251)
+        Me.TextBox6.Location = New System.Drawing.Point(651, 201)
         Me.TextBox6.Size = New System.Drawing.Size(155, 21)
         Me.TextBox6.Name = "TextBox6"
-        Me.TextBox6.TabIndex = 34
+        Me.TextBox6.TabIndex = 31
         '
         'Label18
         '
-        Me.Label18.Location = New System.Drawing.Point(276, 255)
-        Me.Label18.Size = New System.Drawing.Size(260, 13)
+        Me.Label18.Location = New System.Drawing.Point(6, 230)
+        Me.Label18.Size = New System.Drawing.Size(102, 13)
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
-        Me.Label18.TabIndex = 36
+        Me.Label18.TabIndex = 37
         Me.Label18.Text = ""
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(546, 255)
+        Me.Label6.Location = New System.Drawing.Point(276, 230)
         Me.Label6.Size = New System.Drawing.Size(102, 13)
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
-        Me.Label6.TabIndex = 37
+        Me.Label6.TabIndex = 38
         Me.Label6.Text = ""
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(651, 251)
+        Me.TextBox2.Location = New System.Drawing.Point(111, 226)
         Me.TextBox2.Size = New System.Drawing.Size(155, 21)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.TabIndex = 35
         '
         'TabControl1
         '
-        Me.TabControl1.Location = New System.Drawing.Point(6, 594)
-        Me.TabControl1.Size = New System.Drawing.Size(491, 177)
+        Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TabControl1.Location = New System.Drawing.Point(564, 511)
+        Me.TabControl1.Size = New System.Drawing.Size(430, 122)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.TabIndex = 44
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(111, 276)
+        Me.TextBox4.Location = New System.Drawing.Point(381, 226)
         Me.TextBox4.Size = New System.Drawing.Size(155, 21)
         Me.TextBox4.Name = "TextBox4"
-        Me.TextBox4.TabIndex = 38
+        Me.TextBox4.TabIndex = 36
         '
         'Button6
         '
@@ -437,10 +439,10 @@ Partial Class URETIM_ISLEM
         Me.GroupBox1.Controls.Add(Me.Button7)
         Me.GroupBox1.Controls.Add(Me.Button9)
         Me.GroupBox1.Controls.Add(Me.ComboBox3)
-        Me.GroupBox1.Location = New System.Drawing.Point(132, 305)
+        Me.GroupBox1.Location = New System.Drawing.Point(6, 361)
         Me.GroupBox1.Size = New System.Drawing.Size(282, 91)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.TabIndex = 40
+        Me.GroupBox1.TabIndex = 41
         Me.GroupBox1.Text = ""
         '
         'Button7
@@ -469,10 +471,10 @@ Partial Class URETIM_ISLEM
         'GroupBox2
         '
         Me.GroupBox2.Controls.Add(Me.Button11)
-        Me.GroupBox2.Location = New System.Drawing.Point(420, 305)
+        Me.GroupBox2.Location = New System.Drawing.Point(6, 458)
         Me.GroupBox2.Size = New System.Drawing.Size(282, 62)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.TabIndex = 41
+        Me.GroupBox2.TabIndex = 43
         Me.GroupBox2.Text = ""
         '
         'Button11
@@ -487,7 +489,6 @@ Partial Class URETIM_ISLEM
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.AutoScroll = True
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
         Me.Controls.Add(Me.GroupBox2)

@@ -239,19 +239,19 @@ Partial Class U_AGAC
         'Label40
         '
         Me.Label40.Location = New System.Drawing.Point(6, 121)
-        Me.Label40.Size = New System.Drawing.Size(260, 13)
+        Me.Label40.Size = New System.Drawing.Size(102, 13)
         Me.Label40.AutoSize = True
         Me.Label40.Name = "Label40"
-        Me.Label40.TabIndex = 17
+        Me.Label40.TabIndex = 19
         Me.Label40.Text = ""
         '
         'Label42
         '
         Me.Label42.Location = New System.Drawing.Point(276, 121)
-        Me.Label42.Size = New System.Drawing.Size(260, 13)
+        Me.Label42.Size = New System.Drawing.Size(102, 13)
         Me.Label42.AutoSize = True
         Me.Label42.Name = "Label42"
-        Me.Label42.TabIndex = 18
+        Me.Label42.TabIndex = 20
         Me.Label42.Text = ""
         '
         'Label43
@@ -260,34 +260,34 @@ Partial Class U_AGAC
         Me.Label43.Size = New System.Drawing.Size(102, 13)
         Me.Label43.AutoSize = True
         Me.Label43.Name = "Label43"
-        Me.Label43.TabIndex = 19
+        Me.Label43.TabIndex = 21
         Me.Label43.Text = ""
         '
         'ComboBox6
         '
-        Me.ComboBox6.Location = New System.Drawing.Point(651, 117)
+        Me.ComboBox6.Location = New System.Drawing.Point(111, 117)
         Me.ComboBox6.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox6.Name = "ComboBox6"
         Me.ComboBox6.TabIndex = 16
         '
         'TNsayi1
         '
-        Me.TNsayi1.Location = New System.Drawing.Point(111, 142)
+        Me.TNsayi1.Location = New System.Drawing.Point(381, 117)
         Me.TNsayi1.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi1.BackColor = System.Drawing.Color.White
         Me.TNsayi1.Name = "TNsayi1"
-        Me.TNsayi1.TabIndex = 20
+        Me.TNsayi1.TabIndex = 17
         '
         'ComboBox8
         '
-        Me.ComboBox8.Location = New System.Drawing.Point(381, 142)
+        Me.ComboBox8.Location = New System.Drawing.Point(651, 117)
         Me.ComboBox8.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox8.Name = "ComboBox8"
-        Me.ComboBox8.TabIndex = 21
+        Me.ComboBox8.TabIndex = 18
         '
         'Label44
         '
-        Me.Label44.Location = New System.Drawing.Point(546, 146)
+        Me.Label44.Location = New System.Drawing.Point(6, 146)
         Me.Label44.Size = New System.Drawing.Size(260, 13)
         Me.Label44.AutoSize = True
         Me.Label44.Name = "Label44"
@@ -315,7 +315,7 @@ Partial Class U_AGAC
         Me.TabPage1.Controls.Add(Me.GroupBox2)
         Me.TabPage1.Controls.Add(Me.Panel1)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage1.Size = New System.Drawing.Size(980, 331)
+        Me.TabPage1.Size = New System.Drawing.Size(422, 437)
         Me.TabPage1.AutoScroll = True
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Text = "Fiş"
@@ -335,23 +335,23 @@ Partial Class U_AGAC
         Me.TabPage2.Controls.Add(Me.Button6)
         Me.TabPage2.Controls.Add(Me.Button3)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage2.Size = New System.Drawing.Size(980, 331)
+        Me.TabPage2.Size = New System.Drawing.Size(422, 437)
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Text = "Liste"
         Me.TabPage2.UseVisualStyleBackColor = True
         '
         'Label2
         '
-        Me.Label2.Location = New System.Drawing.Point(6, 46)
-        Me.Label2.Size = New System.Drawing.Size(260, 13)
+        Me.Label2.Location = New System.Drawing.Point(6, 80)
+        Me.Label2.Size = New System.Drawing.Size(102, 13)
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
-        Me.Label2.TabIndex = 7
+        Me.Label2.TabIndex = 6
         Me.Label2.Text = ""
         '
         'Label3
         '
-        Me.Label3.Location = New System.Drawing.Point(276, 46)
+        Me.Label3.Location = New System.Drawing.Point(6, 105)
         Me.Label3.Size = New System.Drawing.Size(102, 13)
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
@@ -360,7 +360,7 @@ Partial Class U_AGAC
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(381, 42)
+        Me.TextBox1.Location = New System.Drawing.Point(111, 76)
         Me.TextBox1.Size = New System.Drawing.Size(155, 21)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.TabIndex = 5
@@ -375,24 +375,24 @@ Partial Class U_AGAC
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(651, 42)
+        Me.TextBox2.Location = New System.Drawing.Point(111, 101)
         Me.TextBox2.Size = New System.Drawing.Size(155, 21)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.TabIndex = 6
+        Me.TextBox2.TabIndex = 7
         '
         'TabControl1
         '
         Me.TabControl1.Controls.Add(Me.TabPage1)
         Me.TabControl1.Controls.Add(Me.TabPage2)
         Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TabControl1.Location = New System.Drawing.Point(6, 277)
-        Me.TabControl1.Size = New System.Drawing.Size(988, 357)
+        Me.TabControl1.Location = New System.Drawing.Point(564, 171)
+        Me.TabControl1.Size = New System.Drawing.Size(430, 463)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.TabIndex = 24
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(6, 71)
+        Me.Label7.Location = New System.Drawing.Point(6, 130)
         Me.Label7.Size = New System.Drawing.Size(102, 13)
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
@@ -401,7 +401,7 @@ Partial Class U_AGAC
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(111, 67)
+        Me.TextBox4.Location = New System.Drawing.Point(111, 126)
         Me.TextBox4.Size = New System.Drawing.Size(155, 21)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.TabIndex = 9
@@ -424,7 +424,7 @@ Partial Class U_AGAC
         '
         'Button6
         '
-        Me.Button6.Location = New System.Drawing.Point(324, 6)
+        Me.Button6.Location = New System.Drawing.Point(6, 40)
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 3
@@ -432,7 +432,7 @@ Partial Class U_AGAC
         '
         'Button3
         '
-        Me.Button3.Location = New System.Drawing.Point(430, 6)
+        Me.Button3.Location = New System.Drawing.Point(112, 40)
         Me.Button3.Size = New System.Drawing.Size(100, 30)
         Me.Button3.Name = "Button3"
         Me.Button3.TabIndex = 4
@@ -450,7 +450,7 @@ Partial Class U_AGAC
         Me.GroupBox1.Controls.Add(Me.Label16)
         Me.GroupBox1.Controls.Add(Me.Button8)
         Me.GroupBox1.Location = New System.Drawing.Point(6, 6)
-        Me.GroupBox1.Size = New System.Drawing.Size(552, 141)
+        Me.GroupBox1.Size = New System.Drawing.Size(410, 191)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.TabIndex = 0
         Me.GroupBox1.Text = ""
@@ -464,7 +464,7 @@ Partial Class U_AGAC
         '
         'Label11
         '
-        Me.Label11.Location = New System.Drawing.Point(276, 60)
+        Me.Label11.Location = New System.Drawing.Point(6, 85)
         Me.Label11.Size = New System.Drawing.Size(102, 13)
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
@@ -473,30 +473,30 @@ Partial Class U_AGAC
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(381, 56)
+        Me.TextBox7.Location = New System.Drawing.Point(111, 81)
         Me.TextBox7.Size = New System.Drawing.Size(155, 21)
         Me.TextBox7.Name = "TextBox7"
         Me.TextBox7.TabIndex = 2
         '
         'Label14
         '
-        Me.Label14.Location = New System.Drawing.Point(6, 85)
+        Me.Label14.Location = New System.Drawing.Point(6, 110)
         Me.Label14.Size = New System.Drawing.Size(102, 13)
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
-        Me.Label14.TabIndex = 6
+        Me.Label14.TabIndex = 5
         Me.Label14.Text = ""
         '
         'TextBox8
         '
-        Me.TextBox8.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox8.Location = New System.Drawing.Point(111, 106)
         Me.TextBox8.Size = New System.Drawing.Size(155, 21)
         Me.TextBox8.Name = "TextBox8"
         Me.TextBox8.TabIndex = 4
         '
         'Label15
         '
-        Me.Label15.Location = New System.Drawing.Point(276, 85)
+        Me.Label15.Location = New System.Drawing.Point(6, 135)
         Me.Label15.Size = New System.Drawing.Size(102, 13)
         Me.Label15.AutoSize = True
         Me.Label15.Name = "Label15"
@@ -505,14 +505,14 @@ Partial Class U_AGAC
         '
         'TextBox9
         '
-        Me.TextBox9.Location = New System.Drawing.Point(381, 81)
+        Me.TextBox9.Location = New System.Drawing.Point(111, 131)
         Me.TextBox9.Size = New System.Drawing.Size(155, 21)
         Me.TextBox9.Name = "TextBox9"
-        Me.TextBox9.TabIndex = 5
+        Me.TextBox9.TabIndex = 6
         '
         'Label16
         '
-        Me.Label16.Location = New System.Drawing.Point(6, 110)
+        Me.Label16.Location = New System.Drawing.Point(6, 160)
         Me.Label16.Size = New System.Drawing.Size(260, 13)
         Me.Label16.AutoSize = True
         Me.Label16.Name = "Label16"
@@ -536,8 +536,8 @@ Partial Class U_AGAC
         Me.GroupBox2.Controls.Add(Me.Label8)
         Me.GroupBox2.Controls.Add(Me.TextBox11)
         Me.GroupBox2.Controls.Add(Me.Button13)
-        Me.GroupBox2.Location = New System.Drawing.Point(6, 153)
-        Me.GroupBox2.Size = New System.Drawing.Size(552, 116)
+        Me.GroupBox2.Location = New System.Drawing.Point(6, 203)
+        Me.GroupBox2.Size = New System.Drawing.Size(410, 141)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.TabIndex = 1
         Me.GroupBox2.Text = ""
@@ -549,7 +549,7 @@ Partial Class U_AGAC
         Me.KKON.AutoSize = True
         Me.KKON.Name = "KKON"
         Me.KKON.TabIndex = 3
-        Me.KKON.Text = "Kkon"
+        Me.KKON.Text = ""
         '
         'Button10
         '
@@ -561,12 +561,12 @@ Partial Class U_AGAC
         '
         'K_ID
         '
-        Me.K_ID.Location = New System.Drawing.Point(276, 60)
+        Me.K_ID.Location = New System.Drawing.Point(6, 85)
         Me.K_ID.Size = New System.Drawing.Size(260, 13)
         Me.K_ID.AutoSize = True
         Me.K_ID.Name = "K_ID"
         Me.K_ID.TabIndex = 4
-        Me.K_ID.Text = "K Id"
+        Me.K_ID.Text = ""
         '
         'Button11
         '
@@ -578,7 +578,7 @@ Partial Class U_AGAC
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(6, 85)
+        Me.Label8.Location = New System.Drawing.Point(6, 110)
         Me.Label8.Size = New System.Drawing.Size(102, 13)
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
@@ -587,7 +587,7 @@ Partial Class U_AGAC
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox11.Location = New System.Drawing.Point(111, 106)
         Me.TextBox11.Size = New System.Drawing.Size(155, 21)
         Me.TextBox11.Name = "TextBox11"
         Me.TextBox11.TabIndex = 5
@@ -620,10 +620,11 @@ Partial Class U_AGAC
         Me.Panel1.Controls.Add(Me.Label13)
         Me.Panel1.Controls.Add(Me.Label17)
         Me.Panel1.Controls.Add(Me.Label18)
-        Me.Panel1.Location = New System.Drawing.Point(6, 275)
-        Me.Panel1.Size = New System.Drawing.Size(822, 152)
+        Me.Panel1.Location = New System.Drawing.Point(6, 350)
+        Me.Panel1.Size = New System.Drawing.Size(410, 336)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.TabIndex = 2
+        Me.Panel1.Text = ""
         '
         'BFis_Kaydet
         '
@@ -635,16 +636,16 @@ Partial Class U_AGAC
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(6, 46)
+        Me.Label6.Location = New System.Drawing.Point(6, 80)
         Me.Label6.Size = New System.Drawing.Size(102, 13)
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
-        Me.Label6.TabIndex = 7
+        Me.Label6.TabIndex = 6
         Me.Label6.Text = ""
         '
         'TextBox14
         '
-        Me.TextBox14.Location = New System.Drawing.Point(111, 42)
+        Me.TextBox14.Location = New System.Drawing.Point(111, 76)
         Me.TextBox14.Size = New System.Drawing.Size(155, 21)
         Me.TextBox14.Name = "TextBox14"
         Me.TextBox14.TabIndex = 5
@@ -659,7 +660,7 @@ Partial Class U_AGAC
         '
         'Label9
         '
-        Me.Label9.Location = New System.Drawing.Point(276, 46)
+        Me.Label9.Location = New System.Drawing.Point(6, 105)
         Me.Label9.Size = New System.Drawing.Size(102, 13)
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
@@ -668,14 +669,14 @@ Partial Class U_AGAC
         '
         'TextBox19
         '
-        Me.TextBox19.Location = New System.Drawing.Point(381, 42)
+        Me.TextBox19.Location = New System.Drawing.Point(111, 101)
         Me.TextBox19.Size = New System.Drawing.Size(155, 21)
         Me.TextBox19.Name = "TextBox19"
-        Me.TextBox19.TabIndex = 6
+        Me.TextBox19.TabIndex = 7
         '
         'Label29
         '
-        Me.Label29.Location = New System.Drawing.Point(546, 46)
+        Me.Label29.Location = New System.Drawing.Point(6, 130)
         Me.Label29.Size = New System.Drawing.Size(260, 13)
         Me.Label29.AutoSize = True
         Me.Label29.Name = "Label29"
@@ -692,7 +693,7 @@ Partial Class U_AGAC
         '
         'Button20
         '
-        Me.Button20.Location = New System.Drawing.Point(324, 6)
+        Me.Button20.Location = New System.Drawing.Point(6, 40)
         Me.Button20.Size = New System.Drawing.Size(100, 30)
         Me.Button20.Name = "Button20"
         Me.Button20.TabIndex = 3
@@ -700,16 +701,16 @@ Partial Class U_AGAC
         '
         'Label4
         '
-        Me.Label4.Location = New System.Drawing.Point(6, 71)
+        Me.Label4.Location = New System.Drawing.Point(6, 155)
         Me.Label4.Size = New System.Drawing.Size(260, 13)
         Me.Label4.AutoSize = True
         Me.Label4.Name = "Label4"
-        Me.Label4.TabIndex = 11
+        Me.Label4.TabIndex = 10
         Me.Label4.Text = ""
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(276, 71)
+        Me.Label5.Location = New System.Drawing.Point(6, 180)
         Me.Label5.Size = New System.Drawing.Size(102, 13)
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
@@ -718,14 +719,14 @@ Partial Class U_AGAC
         '
         'TextBox20
         '
-        Me.TextBox20.Location = New System.Drawing.Point(381, 67)
+        Me.TextBox20.Location = New System.Drawing.Point(111, 176)
         Me.TextBox20.Size = New System.Drawing.Size(155, 21)
         Me.TextBox20.Name = "TextBox20"
-        Me.TextBox20.TabIndex = 10
+        Me.TextBox20.TabIndex = 11
         '
         'Label30
         '
-        Me.Label30.Location = New System.Drawing.Point(546, 71)
+        Me.Label30.Location = New System.Drawing.Point(6, 205)
         Me.Label30.Size = New System.Drawing.Size(260, 13)
         Me.Label30.AutoSize = True
         Me.Label30.Name = "Label30"
@@ -734,7 +735,7 @@ Partial Class U_AGAC
         '
         'Button7
         '
-        Me.Button7.Location = New System.Drawing.Point(430, 6)
+        Me.Button7.Location = New System.Drawing.Point(112, 40)
         Me.Button7.Size = New System.Drawing.Size(100, 30)
         Me.Button7.Name = "Button7"
         Me.Button7.TabIndex = 4
@@ -742,7 +743,7 @@ Partial Class U_AGAC
         '
         'Label12
         '
-        Me.Label12.Location = New System.Drawing.Point(6, 96)
+        Me.Label12.Location = New System.Drawing.Point(6, 230)
         Me.Label12.Size = New System.Drawing.Size(260, 13)
         Me.Label12.AutoSize = True
         Me.Label12.Name = "Label12"
@@ -751,7 +752,7 @@ Partial Class U_AGAC
         '
         'Label13
         '
-        Me.Label13.Location = New System.Drawing.Point(276, 96)
+        Me.Label13.Location = New System.Drawing.Point(6, 255)
         Me.Label13.Size = New System.Drawing.Size(260, 13)
         Me.Label13.AutoSize = True
         Me.Label13.Name = "Label13"
@@ -760,7 +761,7 @@ Partial Class U_AGAC
         '
         'Label17
         '
-        Me.Label17.Location = New System.Drawing.Point(546, 96)
+        Me.Label17.Location = New System.Drawing.Point(6, 280)
         Me.Label17.Size = New System.Drawing.Size(260, 13)
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
@@ -769,7 +770,7 @@ Partial Class U_AGAC
         '
         'Label18
         '
-        Me.Label18.Location = New System.Drawing.Point(6, 121)
+        Me.Label18.Location = New System.Drawing.Point(6, 305)
         Me.Label18.Size = New System.Drawing.Size(260, 13)
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"

@@ -178,7 +178,6 @@ Partial Class rapor_tahliste
         Me.GroupBox1.Controls.Add(Me.Label22)
         Me.GroupBox1.Controls.Add(Me.Label23)
         Me.GroupBox1.Controls.Add(Me.CheckBox7)
-        Me.GroupBox1.Controls.Add(Me.DGV1)
         Me.GroupBox1.Controls.Add(Me.Label24)
         Me.GroupBox1.Controls.Add(Me.ORT_V_TAR)
         Me.GroupBox1.Controls.Add(Me.SimpleButton1)
@@ -188,7 +187,7 @@ Partial Class rapor_tahliste
         Me.GroupBox1.Controls.Add(Me.ORT_V_GUN)
         Me.GroupBox1.Controls.Add(Me.ComboBox2)
         Me.GroupBox1.Location = New System.Drawing.Point(6, 96)
-        Me.GroupBox1.Size = New System.Drawing.Size(822, 477)
+        Me.GroupBox1.Size = New System.Drawing.Size(552, 391)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.TabIndex = 5
         Me.GroupBox1.Text = ""
@@ -211,35 +210,35 @@ Partial Class rapor_tahliste
         '
         'Label12
         '
-        Me.Label12.Location = New System.Drawing.Point(546, 60)
+        Me.Label12.Location = New System.Drawing.Point(6, 85)
         Me.Label12.Size = New System.Drawing.Size(102, 13)
         Me.Label12.AutoSize = True
         Me.Label12.Name = "Label12"
-        Me.Label12.TabIndex = 7
+        Me.Label12.TabIndex = 8
         Me.Label12.Text = ""
         '
         'ComboBox3
         '
-        Me.ComboBox3.Location = New System.Drawing.Point(651, 56)
+        Me.ComboBox3.Location = New System.Drawing.Point(111, 81)
         Me.ComboBox3.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox3.Name = "ComboBox3"
         Me.ComboBox3.TabIndex = 6
         '
         'Label13
         '
-        Me.Label13.Location = New System.Drawing.Point(6, 85)
+        Me.Label13.Location = New System.Drawing.Point(276, 85)
         Me.Label13.Size = New System.Drawing.Size(102, 13)
         Me.Label13.AutoSize = True
         Me.Label13.Name = "Label13"
-        Me.Label13.TabIndex = 10
+        Me.Label13.TabIndex = 9
         Me.Label13.Text = ""
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(111, 81)
+        Me.TextBox1.Location = New System.Drawing.Point(381, 81)
         Me.TextBox1.Size = New System.Drawing.Size(155, 21)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.TabIndex = 8
+        Me.TextBox1.TabIndex = 7
         '
         'Button5
         '
@@ -251,7 +250,7 @@ Partial Class rapor_tahliste
         '
         'Label14
         '
-        Me.Label14.Location = New System.Drawing.Point(276, 85)
+        Me.Label14.Location = New System.Drawing.Point(6, 110)
         Me.Label14.Size = New System.Drawing.Size(260, 13)
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
@@ -260,7 +259,7 @@ Partial Class rapor_tahliste
         '
         'Label15
         '
-        Me.Label15.Location = New System.Drawing.Point(546, 85)
+        Me.Label15.Location = New System.Drawing.Point(276, 110)
         Me.Label15.Size = New System.Drawing.Size(102, 13)
         Me.Label15.AutoSize = True
         Me.Label15.Name = "Label15"
@@ -269,14 +268,14 @@ Partial Class rapor_tahliste
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(651, 81)
+        Me.TextBox3.Location = New System.Drawing.Point(381, 106)
         Me.TextBox3.Size = New System.Drawing.Size(155, 21)
         Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.TabIndex = 9
+        Me.TextBox3.TabIndex = 10
         '
         'CheckBox1
         '
-        Me.CheckBox1.Location = New System.Drawing.Point(6, 106)
+        Me.CheckBox1.Location = New System.Drawing.Point(6, 131)
         Me.CheckBox1.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox1.Name = "CheckBox1"
         Me.CheckBox1.TabIndex = 13
@@ -284,7 +283,7 @@ Partial Class rapor_tahliste
         '
         'CheckBox4
         '
-        Me.CheckBox4.Location = New System.Drawing.Point(276, 106)
+        Me.CheckBox4.Location = New System.Drawing.Point(276, 131)
         Me.CheckBox4.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox4.Name = "CheckBox4"
         Me.CheckBox4.TabIndex = 14
@@ -292,7 +291,7 @@ Partial Class rapor_tahliste
         '
         'CheckBox5
         '
-        Me.CheckBox5.Location = New System.Drawing.Point(546, 106)
+        Me.CheckBox5.Location = New System.Drawing.Point(6, 156)
         Me.CheckBox5.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox5.Name = "CheckBox5"
         Me.CheckBox5.TabIndex = 15
@@ -316,21 +315,21 @@ Partial Class rapor_tahliste
         '
         'TextBox20
         '
-        Me.TextBox20.Location = New System.Drawing.Point(111, 131)
+        Me.TextBox20.Location = New System.Drawing.Point(381, 156)
         Me.TextBox20.Size = New System.Drawing.Size(155, 21)
         Me.TextBox20.Name = "TextBox20"
         Me.TextBox20.TabIndex = 16
         '
         'TextBox21
         '
-        Me.TextBox21.Location = New System.Drawing.Point(381, 131)
+        Me.TextBox21.Location = New System.Drawing.Point(111, 181)
         Me.TextBox21.Size = New System.Drawing.Size(155, 21)
         Me.TextBox21.Name = "TextBox21"
         Me.TextBox21.TabIndex = 17
         '
         'Label17
         '
-        Me.Label17.Location = New System.Drawing.Point(546, 135)
+        Me.Label17.Location = New System.Drawing.Point(276, 185)
         Me.Label17.Size = New System.Drawing.Size(260, 13)
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
@@ -339,56 +338,56 @@ Partial Class rapor_tahliste
         '
         'Label18
         '
-        Me.Label18.Location = New System.Drawing.Point(6, 160)
+        Me.Label18.Location = New System.Drawing.Point(6, 210)
         Me.Label18.Size = New System.Drawing.Size(260, 13)
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
-        Me.Label18.TabIndex = 21
+        Me.Label18.TabIndex = 20
         Me.Label18.Text = ""
         '
         'Label16
         '
-        Me.Label16.Location = New System.Drawing.Point(276, 160)
+        Me.Label16.Location = New System.Drawing.Point(276, 210)
         Me.Label16.Size = New System.Drawing.Size(102, 13)
         Me.Label16.AutoSize = True
         Me.Label16.Name = "Label16"
-        Me.Label16.TabIndex = 22
+        Me.Label16.TabIndex = 21
         Me.Label16.Text = ""
         '
         'ComboBox4
         '
-        Me.ComboBox4.Location = New System.Drawing.Point(381, 156)
+        Me.ComboBox4.Location = New System.Drawing.Point(381, 206)
         Me.ComboBox4.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox4.Name = "ComboBox4"
         Me.ComboBox4.TabIndex = 19
         '
         'Label19
         '
-        Me.Label19.Location = New System.Drawing.Point(546, 160)
+        Me.Label19.Location = New System.Drawing.Point(6, 235)
         Me.Label19.Size = New System.Drawing.Size(102, 13)
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
-        Me.Label19.TabIndex = 23
+        Me.Label19.TabIndex = 24
         Me.Label19.Text = ""
         '
         'ComboBox5
         '
-        Me.ComboBox5.Location = New System.Drawing.Point(651, 156)
+        Me.ComboBox5.Location = New System.Drawing.Point(111, 231)
         Me.ComboBox5.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox5.Name = "ComboBox5"
-        Me.ComboBox5.TabIndex = 20
+        Me.ComboBox5.TabIndex = 22
         '
         'CheckBox6
         '
-        Me.CheckBox6.Location = New System.Drawing.Point(6, 181)
+        Me.CheckBox6.Location = New System.Drawing.Point(276, 231)
         Me.CheckBox6.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox6.Name = "CheckBox6"
-        Me.CheckBox6.TabIndex = 24
+        Me.CheckBox6.TabIndex = 23
         Me.CheckBox6.Text = ""
         '
         'Label20
         '
-        Me.Label20.Location = New System.Drawing.Point(276, 185)
+        Me.Label20.Location = New System.Drawing.Point(6, 260)
         Me.Label20.Size = New System.Drawing.Size(102, 13)
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
@@ -397,14 +396,14 @@ Partial Class rapor_tahliste
         '
         'ComboBox6
         '
-        Me.ComboBox6.Location = New System.Drawing.Point(381, 181)
+        Me.ComboBox6.Location = New System.Drawing.Point(111, 256)
         Me.ComboBox6.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox6.Name = "ComboBox6"
         Me.ComboBox6.TabIndex = 25
         '
         'Label21
         '
-        Me.Label21.Location = New System.Drawing.Point(546, 185)
+        Me.Label21.Location = New System.Drawing.Point(276, 260)
         Me.Label21.Size = New System.Drawing.Size(102, 13)
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
@@ -413,7 +412,7 @@ Partial Class rapor_tahliste
         '
         'Tsayi1
         '
-        Me.Tsayi1.Location = New System.Drawing.Point(651, 181)
+        Me.Tsayi1.Location = New System.Drawing.Point(381, 256)
         Me.Tsayi1.Size = New System.Drawing.Size(155, 21)
         Me.Tsayi1.BackColor = System.Drawing.Color.White
         Me.Tsayi1.Name = "Tsayi1"
@@ -421,56 +420,56 @@ Partial Class rapor_tahliste
         '
         'Label22
         '
-        Me.Label22.Location = New System.Drawing.Point(6, 210)
+        Me.Label22.Location = New System.Drawing.Point(6, 285)
         Me.Label22.Size = New System.Drawing.Size(260, 13)
         Me.Label22.AutoSize = True
         Me.Label22.Name = "Label22"
-        Me.Label22.TabIndex = 30
+        Me.Label22.TabIndex = 29
         Me.Label22.Text = ""
         '
         'Label23
         '
-        Me.Label23.Location = New System.Drawing.Point(276, 210)
+        Me.Label23.Location = New System.Drawing.Point(276, 285)
         Me.Label23.Size = New System.Drawing.Size(260, 13)
         Me.Label23.AutoSize = True
         Me.Label23.Name = "Label23"
-        Me.Label23.TabIndex = 31
+        Me.Label23.TabIndex = 30
         Me.Label23.Text = ""
         '
         'CheckBox7
         '
-        Me.CheckBox7.Location = New System.Drawing.Point(546, 206)
+        Me.CheckBox7.Location = New System.Drawing.Point(6, 306)
         Me.CheckBox7.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox7.Name = "CheckBox7"
-        Me.CheckBox7.TabIndex = 29
+        Me.CheckBox7.TabIndex = 31
         Me.CheckBox7.Text = ""
         '
         'DGV1
         '
-        Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DGV1.Location = New System.Drawing.Point(6, 285)
-        Me.DGV1.Size = New System.Drawing.Size(810, 180)
+        Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DGV1.Location = New System.Drawing.Point(564, 96)
+        Me.DGV1.Size = New System.Drawing.Size(430, 538)
         Me.DGV1.BackColor = System.Drawing.Color.White
         Me.DGV1.Name = "DGV1"
-        Me.DGV1.TabIndex = 39
+        Me.DGV1.TabIndex = 6
         '
         'Label24
         '
-        Me.Label24.Location = New System.Drawing.Point(6, 235)
+        Me.Label24.Location = New System.Drawing.Point(276, 310)
         Me.Label24.Size = New System.Drawing.Size(260, 13)
         Me.Label24.AutoSize = True
         Me.Label24.Name = "Label24"
-        Me.Label24.TabIndex = 34
+        Me.Label24.TabIndex = 32
         Me.Label24.Text = ""
         '
         'ORT_V_TAR
         '
-        Me.ORT_V_TAR.Location = New System.Drawing.Point(276, 235)
+        Me.ORT_V_TAR.Location = New System.Drawing.Point(6, 335)
         Me.ORT_V_TAR.Size = New System.Drawing.Size(102, 13)
         Me.ORT_V_TAR.AutoSize = True
         Me.ORT_V_TAR.Name = "ORT_V_TAR"
         Me.ORT_V_TAR.TabIndex = 35
-        Me.ORT_V_TAR.Text = "Ort V Tar"
+        Me.ORT_V_TAR.Text = "Ort. V Tar"
         '
         'SimpleButton1
         '
@@ -482,15 +481,15 @@ Partial Class rapor_tahliste
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(381, 231)
+        Me.TextBox4.Location = New System.Drawing.Point(111, 331)
         Me.TextBox4.Size = New System.Drawing.Size(155, 21)
         Me.TextBox4.BackColor = System.Drawing.Color.White
         Me.TextBox4.Name = "TextBox4"
-        Me.TextBox4.TabIndex = 32
+        Me.TextBox4.TabIndex = 33
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(546, 235)
+        Me.Label7.Location = New System.Drawing.Point(276, 335)
         Me.Label7.Size = New System.Drawing.Size(102, 13)
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
@@ -499,23 +498,23 @@ Partial Class rapor_tahliste
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(651, 231)
+        Me.TextBox2.Location = New System.Drawing.Point(381, 331)
         Me.TextBox2.Size = New System.Drawing.Size(155, 21)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.TabIndex = 33
+        Me.TextBox2.TabIndex = 34
         '
         'ORT_V_GUN
         '
-        Me.ORT_V_GUN.Location = New System.Drawing.Point(6, 260)
+        Me.ORT_V_GUN.Location = New System.Drawing.Point(6, 360)
         Me.ORT_V_GUN.Size = New System.Drawing.Size(102, 13)
         Me.ORT_V_GUN.AutoSize = True
         Me.ORT_V_GUN.Name = "ORT_V_GUN"
         Me.ORT_V_GUN.TabIndex = 38
-        Me.ORT_V_GUN.Text = "Ort V Gun"
+        Me.ORT_V_GUN.Text = "Ort. V Gun"
         '
         'ComboBox2
         '
-        Me.ComboBox2.Location = New System.Drawing.Point(111, 256)
+        Me.ComboBox2.Location = New System.Drawing.Point(111, 356)
         Me.ComboBox2.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox2.Name = "ComboBox2"
         Me.ComboBox2.TabIndex = 37
@@ -526,6 +525,7 @@ Partial Class rapor_tahliste
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
+        Me.Controls.Add(Me.DGV1)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Label11)
         Me.Controls.Add(Me.RadioButton2)

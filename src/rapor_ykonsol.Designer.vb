@@ -283,8 +283,9 @@ Partial Class rapor_ykonsol
         '
         'DG1
         '
-        Me.DG1.Location = New System.Drawing.Point(6, 376)
-        Me.DG1.Size = New System.Drawing.Size(491, 174)
+        Me.DG1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DG1.Location = New System.Drawing.Point(564, 296)
+        Me.DG1.Size = New System.Drawing.Size(430, 120)
         Me.DG1.BackColor = System.Drawing.Color.White
         Me.DG1.Name = "DG1"
         Me.DG1.TabIndex = 41
@@ -292,8 +293,8 @@ Partial Class rapor_ykonsol
         'DG2
         '
         Me.DG2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DG2.Location = New System.Drawing.Point(503, 376)
-        Me.DG2.Size = New System.Drawing.Size(491, 174)
+        Me.DG2.Location = New System.Drawing.Point(564, 422)
+        Me.DG2.Size = New System.Drawing.Size(430, 120)
         Me.DG2.BackColor = System.Drawing.Color.White
         Me.DG2.Name = "DG2"
         Me.DG2.TabIndex = 42
@@ -318,8 +319,9 @@ Partial Class rapor_ykonsol
         '
         'DG4
         '
-        Me.DG4.Location = New System.Drawing.Point(6, 556)
-        Me.DG4.Size = New System.Drawing.Size(491, 174)
+        Me.DG4.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DG4.Location = New System.Drawing.Point(564, 548)
+        Me.DG4.Size = New System.Drawing.Size(430, 120)
         Me.DG4.BackColor = System.Drawing.Color.White
         Me.DG4.Name = "DG4"
         Me.DG4.TabIndex = 43
@@ -345,16 +347,17 @@ Partial Class rapor_ykonsol
         'DG3
         '
         Me.DG3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DG3.Location = New System.Drawing.Point(503, 556)
-        Me.DG3.Size = New System.Drawing.Size(491, 174)
+        Me.DG3.Location = New System.Drawing.Point(564, 674)
+        Me.DG3.Size = New System.Drawing.Size(430, 120)
         Me.DG3.BackColor = System.Drawing.Color.White
         Me.DG3.Name = "DG3"
         Me.DG3.TabIndex = 44
         '
         'DG5
         '
-        Me.DG5.Location = New System.Drawing.Point(6, 736)
-        Me.DG5.Size = New System.Drawing.Size(491, 174)
+        Me.DG5.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DG5.Location = New System.Drawing.Point(564, 800)
+        Me.DG5.Size = New System.Drawing.Size(430, 120)
         Me.DG5.BackColor = System.Drawing.Color.White
         Me.DG5.Name = "DG5"
         Me.DG5.TabIndex = 45
@@ -371,8 +374,8 @@ Partial Class rapor_ykonsol
         'DG6
         '
         Me.DG6.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DG6.Location = New System.Drawing.Point(503, 736)
-        Me.DG6.Size = New System.Drawing.Size(491, 174)
+        Me.DG6.Location = New System.Drawing.Point(564, 926)
+        Me.DG6.Size = New System.Drawing.Size(430, 120)
         Me.DG6.BackColor = System.Drawing.Color.White
         Me.DG6.Name = "DG6"
         Me.DG6.TabIndex = 46
@@ -388,8 +391,9 @@ Partial Class rapor_ykonsol
         '
         'DG7
         '
-        Me.DG7.Location = New System.Drawing.Point(6, 916)
-        Me.DG7.Size = New System.Drawing.Size(491, 174)
+        Me.DG7.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DG7.Location = New System.Drawing.Point(564, 1052)
+        Me.DG7.Size = New System.Drawing.Size(430, 120)
         Me.DG7.BackColor = System.Drawing.Color.White
         Me.DG7.Name = "DG7"
         Me.DG7.TabIndex = 47
@@ -406,8 +410,8 @@ Partial Class rapor_ykonsol
         'DG9
         '
         Me.DG9.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DG9.Location = New System.Drawing.Point(503, 916)
-        Me.DG9.Size = New System.Drawing.Size(491, 174)
+        Me.DG9.Location = New System.Drawing.Point(564, 1178)
+        Me.DG9.Size = New System.Drawing.Size(430, 120)
         Me.DG9.BackColor = System.Drawing.Color.White
         Me.DG9.Name = "DG9"
         Me.DG9.TabIndex = 48
@@ -424,7 +428,7 @@ Partial Class rapor_ykonsol
         'Label8
         '
         Me.Label8.Location = New System.Drawing.Point(6, 146)
-        Me.Label8.Size = New System.Drawing.Size(260, 13)
+        Me.Label8.Size = New System.Drawing.Size(102, 13)
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
         Me.Label8.TabIndex = 19
@@ -441,8 +445,9 @@ Partial Class rapor_ykonsol
         '
         'DGV2
         '
-        Me.DGV2.Location = New System.Drawing.Point(6, 1096)
-        Me.DGV2.Size = New System.Drawing.Size(491, 174)
+        Me.DGV2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DGV2.Location = New System.Drawing.Point(564, 1304)
+        Me.DGV2.Size = New System.Drawing.Size(430, 120)
         Me.DGV2.BackColor = System.Drawing.Color.White
         Me.DGV2.Name = "DGV2"
         Me.DGV2.TabIndex = 49
@@ -450,15 +455,15 @@ Partial Class rapor_ykonsol
         'DGV1
         '
         Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DGV1.Location = New System.Drawing.Point(503, 1096)
-        Me.DGV1.Size = New System.Drawing.Size(491, 174)
+        Me.DGV1.Location = New System.Drawing.Point(564, 1430)
+        Me.DGV1.Size = New System.Drawing.Size(430, 120)
         Me.DGV1.BackColor = System.Drawing.Color.White
         Me.DGV1.Name = "DGV1"
         Me.DGV1.TabIndex = 50
         '
         'Ttextbox1
         '
-        Me.Ttextbox1.Location = New System.Drawing.Point(381, 142)
+        Me.Ttextbox1.Location = New System.Drawing.Point(111, 142)
         Me.Ttextbox1.Size = New System.Drawing.Size(155, 21)
         Me.Ttextbox1.BackColor = System.Drawing.Color.White
         Me.Ttextbox1.Name = "Ttextbox1"
@@ -466,7 +471,7 @@ Partial Class rapor_ykonsol
         '
         'Ttextbox2
         '
-        Me.Ttextbox2.Location = New System.Drawing.Point(651, 142)
+        Me.Ttextbox2.Location = New System.Drawing.Point(381, 142)
         Me.Ttextbox2.Size = New System.Drawing.Size(155, 21)
         Me.Ttextbox2.BackColor = System.Drawing.Color.White
         Me.Ttextbox2.Name = "Ttextbox2"
@@ -474,34 +479,36 @@ Partial Class rapor_ykonsol
         '
         'Chart1
         '
-        Me.Chart1.Location = New System.Drawing.Point(6, 1276)
-        Me.Chart1.Size = New System.Drawing.Size(491, 174)
+        Me.Chart1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Chart1.Location = New System.Drawing.Point(564, 1556)
+        Me.Chart1.Size = New System.Drawing.Size(430, 120)
         Me.Chart1.Name = "Chart1"
         Me.Chart1.TabIndex = 51
         Me.Chart1.Text = "Chart1"
         '
         'Label9
         '
-        Me.Label9.Location = New System.Drawing.Point(6, 171)
+        Me.Label9.Location = New System.Drawing.Point(546, 146)
         Me.Label9.Size = New System.Drawing.Size(260, 13)
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
-        Me.Label9.TabIndex = 22
+        Me.Label9.TabIndex = 21
         Me.Label9.Text = ""
         '
         'SplitContainer1
         '
         Me.SplitContainer1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SplitContainer1.Location = New System.Drawing.Point(503, 1276)
-        Me.SplitContainer1.Size = New System.Drawing.Size(491, 174)
-        Me.SplitContainer1.SplitterDistance = 163
+        Me.SplitContainer1.Location = New System.Drawing.Point(564, 1682)
+        Me.SplitContainer1.Size = New System.Drawing.Size(430, 120)
+        Me.SplitContainer1.SplitterDistance = 143
         Me.SplitContainer1.Name = "SplitContainer1"
         Me.SplitContainer1.TabIndex = 52
         '
         'DG8
         '
-        Me.DG8.Location = New System.Drawing.Point(6, 1456)
-        Me.DG8.Size = New System.Drawing.Size(491, 174)
+        Me.DG8.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DG8.Location = New System.Drawing.Point(564, 1808)
+        Me.DG8.Size = New System.Drawing.Size(430, 120)
         Me.DG8.BackColor = System.Drawing.Color.White
         Me.DG8.Name = "DG8"
         Me.DG8.TabIndex = 53
@@ -509,40 +516,40 @@ Partial Class rapor_ykonsol
         'DG10
         '
         Me.DG10.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DG10.Location = New System.Drawing.Point(503, 1456)
-        Me.DG10.Size = New System.Drawing.Size(491, 174)
+        Me.DG10.Location = New System.Drawing.Point(564, 1934)
+        Me.DG10.Size = New System.Drawing.Size(430, 120)
         Me.DG10.BackColor = System.Drawing.Color.White
         Me.DG10.Name = "DG10"
         Me.DG10.TabIndex = 54
         '
         'Label53
         '
-        Me.Label53.Location = New System.Drawing.Point(276, 171)
+        Me.Label53.Location = New System.Drawing.Point(6, 171)
         Me.Label53.Size = New System.Drawing.Size(260, 13)
         Me.Label53.AutoSize = True
         Me.Label53.Name = "Label53"
-        Me.Label53.TabIndex = 23
+        Me.Label53.TabIndex = 24
         Me.Label53.Text = ""
         '
         'CheckBox1
         '
-        Me.CheckBox1.Location = New System.Drawing.Point(546, 167)
+        Me.CheckBox1.Location = New System.Drawing.Point(276, 167)
         Me.CheckBox1.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.TabIndex = 21
+        Me.CheckBox1.TabIndex = 22
         Me.CheckBox1.Text = ""
         '
         'CheckBox2
         '
-        Me.CheckBox2.Location = New System.Drawing.Point(6, 192)
+        Me.CheckBox2.Location = New System.Drawing.Point(546, 167)
         Me.CheckBox2.Size = New System.Drawing.Size(260, 21)
         Me.CheckBox2.Name = "CheckBox2"
-        Me.CheckBox2.TabIndex = 24
+        Me.CheckBox2.TabIndex = 23
         Me.CheckBox2.Text = ""
         '
         'Label55
         '
-        Me.Label55.Location = New System.Drawing.Point(276, 196)
+        Me.Label55.Location = New System.Drawing.Point(6, 196)
         Me.Label55.Size = New System.Drawing.Size(260, 13)
         Me.Label55.AutoSize = True
         Me.Label55.Name = "Label55"
@@ -551,7 +558,7 @@ Partial Class rapor_ykonsol
         '
         'Label54
         '
-        Me.Label54.Location = New System.Drawing.Point(546, 196)
+        Me.Label54.Location = New System.Drawing.Point(276, 196)
         Me.Label54.Size = New System.Drawing.Size(260, 13)
         Me.Label54.AutoSize = True
         Me.Label54.Name = "Label54"
@@ -560,7 +567,7 @@ Partial Class rapor_ykonsol
         '
         'Label58
         '
-        Me.Label58.Location = New System.Drawing.Point(6, 221)
+        Me.Label58.Location = New System.Drawing.Point(546, 196)
         Me.Label58.Size = New System.Drawing.Size(260, 13)
         Me.Label58.AutoSize = True
         Me.Label58.Name = "Label58"
@@ -569,7 +576,7 @@ Partial Class rapor_ykonsol
         '
         'Label59
         '
-        Me.Label59.Location = New System.Drawing.Point(276, 221)
+        Me.Label59.Location = New System.Drawing.Point(6, 221)
         Me.Label59.Size = New System.Drawing.Size(260, 13)
         Me.Label59.AutoSize = True
         Me.Label59.Name = "Label59"
@@ -578,7 +585,7 @@ Partial Class rapor_ykonsol
         '
         'Label56
         '
-        Me.Label56.Location = New System.Drawing.Point(546, 221)
+        Me.Label56.Location = New System.Drawing.Point(276, 221)
         Me.Label56.Size = New System.Drawing.Size(260, 13)
         Me.Label56.AutoSize = True
         Me.Label56.Name = "Label56"
@@ -587,16 +594,16 @@ Partial Class rapor_ykonsol
         '
         'Label57
         '
-        Me.Label57.Location = New System.Drawing.Point(6, 246)
+        Me.Label57.Location = New System.Drawing.Point(546, 221)
         Me.Label57.Size = New System.Drawing.Size(260, 13)
         Me.Label57.AutoSize = True
         Me.Label57.Name = "Label57"
-        Me.Label57.TabIndex = 31
+        Me.Label57.TabIndex = 30
         Me.Label57.Text = ""
         '
         'Label60
         '
-        Me.Label60.Location = New System.Drawing.Point(276, 246)
+        Me.Label60.Location = New System.Drawing.Point(6, 246)
         Me.Label60.Size = New System.Drawing.Size(102, 13)
         Me.Label60.AutoSize = True
         Me.Label60.Name = "Label60"
@@ -605,11 +612,11 @@ Partial Class rapor_ykonsol
         '
         'TNsayi1
         '
-        Me.TNsayi1.Location = New System.Drawing.Point(381, 242)
+        Me.TNsayi1.Location = New System.Drawing.Point(111, 242)
         Me.TNsayi1.Size = New System.Drawing.Size(155, 21)
         Me.TNsayi1.BackColor = System.Drawing.Color.White
         Me.TNsayi1.Name = "TNsayi1"
-        Me.TNsayi1.TabIndex = 30
+        Me.TNsayi1.TabIndex = 31
         '
         'SimpleButton1
         '
@@ -629,7 +636,7 @@ Partial Class rapor_ykonsol
         '
         'Label71
         '
-        Me.Label71.Location = New System.Drawing.Point(546, 246)
+        Me.Label71.Location = New System.Drawing.Point(276, 246)
         Me.Label71.Size = New System.Drawing.Size(260, 13)
         Me.Label71.AutoSize = True
         Me.Label71.Name = "Label71"
@@ -638,7 +645,7 @@ Partial Class rapor_ykonsol
         '
         'Label68
         '
-        Me.Label68.Location = New System.Drawing.Point(6, 271)
+        Me.Label68.Location = New System.Drawing.Point(546, 246)
         Me.Label68.Size = New System.Drawing.Size(260, 13)
         Me.Label68.AutoSize = True
         Me.Label68.Name = "Label68"
@@ -647,7 +654,7 @@ Partial Class rapor_ykonsol
         '
         'Label67
         '
-        Me.Label67.Location = New System.Drawing.Point(276, 271)
+        Me.Label67.Location = New System.Drawing.Point(6, 271)
         Me.Label67.Size = New System.Drawing.Size(260, 13)
         Me.Label67.AutoSize = True
         Me.Label67.Name = "Label67"
@@ -656,7 +663,7 @@ Partial Class rapor_ykonsol
         '
         'Label70
         '
-        Me.Label70.Location = New System.Drawing.Point(546, 271)
+        Me.Label70.Location = New System.Drawing.Point(276, 271)
         Me.Label70.Size = New System.Drawing.Size(260, 13)
         Me.Label70.AutoSize = True
         Me.Label70.Name = "Label70"
@@ -669,7 +676,7 @@ Partial Class rapor_ykonsol
         Me.B_CIK.Size = New System.Drawing.Size(100, 30)
         Me.B_CIK.Name = "B_CIK"
         Me.B_CIK.TabIndex = 3
-        Me.B_CIK.Text = "Cik"
+        Me.B_CIK.Text = "Çıkan"
         '
         'Button2
         '
@@ -690,15 +697,16 @@ Partial Class rapor_ykonsol
         Me.TabControl1.Controls.Add(Me.TabPage7)
         Me.TabControl1.Controls.Add(Me.TabPage8)
         Me.TabControl1.Controls.Add(Me.TabPage9)
-        Me.TabControl1.Location = New System.Drawing.Point(6, 1636)
-        Me.TabControl1.Size = New System.Drawing.Size(491, 174)
+        Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TabControl1.Location = New System.Drawing.Point(564, 2060)
+        Me.TabControl1.Size = New System.Drawing.Size(430, 120)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.TabIndex = 55
         '
         'TabPage1
         '
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage1.Size = New System.Drawing.Size(483, 148)
+        Me.TabPage1.Size = New System.Drawing.Size(422, 94)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Text = ""
         Me.TabPage1.UseVisualStyleBackColor = True
@@ -706,7 +714,7 @@ Partial Class rapor_ykonsol
         'TabPage2
         '
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage2.Size = New System.Drawing.Size(483, 148)
+        Me.TabPage2.Size = New System.Drawing.Size(422, 94)
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Text = ""
         Me.TabPage2.UseVisualStyleBackColor = True
@@ -714,7 +722,7 @@ Partial Class rapor_ykonsol
         'TabPage3
         '
         Me.TabPage3.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage3.Size = New System.Drawing.Size(483, 148)
+        Me.TabPage3.Size = New System.Drawing.Size(422, 94)
         Me.TabPage3.Name = "TabPage3"
         Me.TabPage3.Text = ""
         Me.TabPage3.UseVisualStyleBackColor = True
@@ -722,7 +730,7 @@ Partial Class rapor_ykonsol
         'TabPage4
         '
         Me.TabPage4.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage4.Size = New System.Drawing.Size(483, 148)
+        Me.TabPage4.Size = New System.Drawing.Size(422, 94)
         Me.TabPage4.Name = "TabPage4"
         Me.TabPage4.Text = ""
         Me.TabPage4.UseVisualStyleBackColor = True
@@ -730,7 +738,7 @@ Partial Class rapor_ykonsol
         'TabPage5
         '
         Me.TabPage5.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage5.Size = New System.Drawing.Size(483, 148)
+        Me.TabPage5.Size = New System.Drawing.Size(422, 94)
         Me.TabPage5.Name = "TabPage5"
         Me.TabPage5.Text = ""
         Me.TabPage5.UseVisualStyleBackColor = True
@@ -738,7 +746,7 @@ Partial Class rapor_ykonsol
         'TabPage6
         '
         Me.TabPage6.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage6.Size = New System.Drawing.Size(483, 148)
+        Me.TabPage6.Size = New System.Drawing.Size(422, 94)
         Me.TabPage6.Name = "TabPage6"
         Me.TabPage6.Text = ""
         Me.TabPage6.UseVisualStyleBackColor = True
@@ -746,7 +754,7 @@ Partial Class rapor_ykonsol
         'TabPage7
         '
         Me.TabPage7.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage7.Size = New System.Drawing.Size(483, 148)
+        Me.TabPage7.Size = New System.Drawing.Size(422, 94)
         Me.TabPage7.Name = "TabPage7"
         Me.TabPage7.Text = ""
         Me.TabPage7.UseVisualStyleBackColor = True
@@ -811,7 +819,7 @@ Partial Class rapor_ykonsol
         Me.TabPage8.Controls.Add(Me.Label66)
         Me.TabPage8.Controls.Add(Me.Label69)
         Me.TabPage8.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage8.Size = New System.Drawing.Size(483, 148)
+        Me.TabPage8.Size = New System.Drawing.Size(422, 94)
         Me.TabPage8.AutoScroll = True
         Me.TabPage8.Name = "TabPage8"
         Me.TabPage8.Text = ""
@@ -1239,7 +1247,7 @@ Partial Class rapor_ykonsol
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(324, 6)
+        Me.Button1.Location = New System.Drawing.Point(6, 40)
         Me.Button1.Size = New System.Drawing.Size(100, 30)
         Me.Button1.Name = "Button1"
         Me.Button1.TabIndex = 3
@@ -1247,7 +1255,7 @@ Partial Class rapor_ykonsol
         '
         'Button6
         '
-        Me.Button6.Location = New System.Drawing.Point(6, 40)
+        Me.Button6.Location = New System.Drawing.Point(112, 40)
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 4
@@ -1255,7 +1263,7 @@ Partial Class rapor_ykonsol
         '
         'Button7
         '
-        Me.Button7.Location = New System.Drawing.Point(112, 40)
+        Me.Button7.Location = New System.Drawing.Point(218, 40)
         Me.Button7.Size = New System.Drawing.Size(100, 30)
         Me.Button7.Name = "Button7"
         Me.Button7.TabIndex = 5
@@ -1327,29 +1335,31 @@ Partial Class rapor_ykonsol
         'Panel2
         '
         Me.Panel2.Location = New System.Drawing.Point(6, 296)
-        Me.Panel2.Size = New System.Drawing.Size(282, 6)
+        Me.Panel2.Size = New System.Drawing.Size(10, 4)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.TabIndex = 37
+        Me.Panel2.Text = ""
         '
         'Panel3
         '
-        Me.Panel3.Location = New System.Drawing.Point(294, 296)
-        Me.Panel3.Size = New System.Drawing.Size(282, 6)
+        Me.Panel3.Location = New System.Drawing.Point(6, 296)
+        Me.Panel3.Size = New System.Drawing.Size(10, 4)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.TabIndex = 38
+        Me.Panel3.Text = ""
         '
         'TabPage9
         '
         Me.TabPage9.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage9.Size = New System.Drawing.Size(483, 148)
+        Me.TabPage9.Size = New System.Drawing.Size(422, 94)
         Me.TabPage9.Name = "TabPage9"
         Me.TabPage9.Text = ""
         Me.TabPage9.UseVisualStyleBackColor = True
         '
         'GroupBox1
         '
-        Me.GroupBox1.Location = New System.Drawing.Point(582, 296)
-        Me.GroupBox1.Size = New System.Drawing.Size(282, 6)
+        Me.GroupBox1.Location = New System.Drawing.Point(6, 296)
+        Me.GroupBox1.Size = New System.Drawing.Size(10, 4)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.TabIndex = 39
         Me.GroupBox1.Text = ""
@@ -1357,7 +1367,7 @@ Partial Class rapor_ykonsol
         'GroupBox2
         '
         Me.GroupBox2.Controls.Add(Me.Button9)
-        Me.GroupBox2.Location = New System.Drawing.Point(6, 308)
+        Me.GroupBox2.Location = New System.Drawing.Point(6, 296)
         Me.GroupBox2.Size = New System.Drawing.Size(282, 62)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.TabIndex = 40
@@ -1375,7 +1385,6 @@ Partial Class rapor_ykonsol
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.AutoScroll = True
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
         Me.Controls.Add(Me.GroupBox2)

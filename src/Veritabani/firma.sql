@@ -2317,7 +2317,7 @@ CREATE TABLE [dbo].[tbl_FFF_teklifdet] (
     [a_perid] [int] NULL,
     [a_pozno] [nvarchar](255) NULL,
     [a_refsira] [int] NULL,
-    [a_reftur] [float] NULL,
+    [a_reftur] [nvarchar](255) NULL,
     [a_sbrm] [nvarchar](255) NULL,
     [a_sbrmcrp] [float] NULL,
     [a_sbrmfiy] [float] NULL,

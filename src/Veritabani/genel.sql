@@ -888,13 +888,13 @@ GO
 CREATE TABLE [dbo].[tbl_kul_io] (
     [a_tur] [nvarchar](255) NULL,
     [a_bilgisayar] [nvarchar](255) NULL,
-    [a_csaat] [datetime] NULL,
+    [a_csaat] [nvarchar](10) NULL,
     [a_ctarih] [datetime] NULL,
     [a_firma] [int] NULL,
-    [a_gsaat] [datetime] NULL,
+    [a_gsaat] [nvarchar](10) NULL,
     [a_gtarih] [datetime] NULL,
     [a_ip] [nvarchar](255) NULL,
-    [a_pid] [int] NULL,
+    [a_pid] [nvarchar](50) NULL,
     [a_user] [int] NULL
 );
 GO
@@ -1125,10 +1125,10 @@ CREATE TABLE [dbo].[tbl_model] (
 GO
 
 CREATE TABLE [dbo].[tbl_mpano] (
-    [a_alici] [nvarchar](255) NULL,
-    [a_gonderen] [float] NULL,
+    [a_alici] [int] NULL,
+    [a_gonderen] [int] NULL,
     [a_mesaj] [nvarchar](max) NULL,
-    [a_okundu] [float] NULL,
+    [a_okundu] [int] NULL,
     [a_tarih] [datetime] NULL
 );
 GO
