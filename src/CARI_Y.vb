@@ -53,6 +53,8 @@ Public Class CARI_Y
         DGV1.X_Kolon_Ekle("T", 10, "Özel Kodu", "a_barkod", 90, 50, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Yzta9)
         DGV1.X_Kolon_Ekle("T", 11, "A/P", "a_akpas", 40, 10, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Yzta9)
         DGV1.X_Tasarim_Yukle()
+        ' Several accounts may be picked at once (AdresBaski reads every selected row of DGV1).
+        DGV1.GridView1.OptionsSelection.MultiSelect = True
 
         ' The texts must match the Case labels in Alan(); the column is never taken from the user.
         ComboBox1.Items.Clear()

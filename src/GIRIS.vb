@@ -21,7 +21,7 @@ Public Class GIRIS
     ''' <summary>
     ''' RegLisans is the key the licence library found for T-SET. Only a valid key loads the
     ''' licensed menu list (key.xad) and the package name; otherwise demo mode starts today and
-    ''' Lisans_Table stays empty, so Lisans_Yetki and menu_yetki grant nothing.
+    ''' Lisans_Table stays empty, so Lisans_Yetki grants nothing.
     ''' </summary>
     Private Sub Lisans_Kontrol()
         Lisans_Table = Lisans_Tablosu()

@@ -287,7 +287,7 @@ Partial Class IDEF_ISLEM
         Me.Button7.Size = New System.Drawing.Size(100, 30)
         Me.Button7.Name = "Button7"
         Me.Button7.TabIndex = 6
-        Me.Button7.Text = "A_YARDIM"
+        Me.Button7.Text = "..."
         '
         'Label13
         '
@@ -479,7 +479,7 @@ Partial Class IDEF_ISLEM
         Me.Button13.Size = New System.Drawing.Size(100, 30)
         Me.Button13.Name = "Button13"
         Me.Button13.TabIndex = 3
-        Me.Button13.Text = "Button2 Click"
+        Me.Button13.Text = "..."
         '
         'CheckBox1
         '

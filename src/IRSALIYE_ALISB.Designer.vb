@@ -166,7 +166,7 @@ Partial Class IRSALIYE_ALISB
         Me.Button19.Size = New System.Drawing.Size(100, 30)
         Me.Button19.Name = "Button19"
         Me.Button19.TabIndex = 6
-        Me.Button19.Text = "A_YARDIM"
+        Me.Button19.Text = "..."
         '
         'TextBox19
         '

@@ -24,6 +24,8 @@ Public Class SIPARIS_BIR
         DGV1.X_Kolon_Ekle("T", 5, "Toplam", "a_tuttop", 100, 20, "0", "##,##0.00", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Yzta9)
         DGV1.X_Kolon_Ekle("T", 6, "Açıklama", "a_ack", 200, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Yzta9)
         DGV1.X_Tasarim_Yukle()
+        ' The orders to merge are the selected rows.
+        DGV1.GridView1.OptionsSelection.MultiSelect = True
         TextBox1.Tag = 0
         Lisan_Yukle("T-SET", Me)
     End Sub

@@ -162,6 +162,7 @@ Partial Class STOK_SORULAN
         '
         'ContextMenu1
         '
+        Me.ContextMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem3, Me.MenuItem4, Me.MenuItem5})
         '
         'Button2
         '
@@ -207,9 +208,9 @@ Partial Class STOK_SORULAN
         '
         Me.TabControl1.Controls.Add(Me.TabPage1)
         Me.TabControl1.Controls.Add(Me.TabPage2)
-        Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.TabControl1.Location = New System.Drawing.Point(564, 71)
-        Me.TabControl1.Size = New System.Drawing.Size(430, 278)
+        Me.TabControl1.Size = New System.Drawing.Size(430, 563)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.TabIndex = 10
         '
@@ -217,7 +218,7 @@ Partial Class STOK_SORULAN
         '
         Me.TabPage1.Controls.Add(Me.XGrid1)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage1.Size = New System.Drawing.Size(422, 252)
+        Me.TabPage1.Size = New System.Drawing.Size(422, 537)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Text = "Sorulan Ürünler"
         Me.TabPage1.UseVisualStyleBackColor = True
@@ -248,8 +249,9 @@ Partial Class STOK_SORULAN
         Me.TabPage2.Controls.Add(Me.Label12)
         Me.TabPage2.Controls.Add(Me.ComboBox3)
         Me.TabPage2.Controls.Add(Me.XGrid2)
+        Me.TabPage2.Controls.Add(Me.XGrid3)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage2.Size = New System.Drawing.Size(422, 252)
+        Me.TabPage2.Size = New System.Drawing.Size(422, 537)
         Me.TabPage2.AutoScroll = True
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Text = "Liste"
@@ -480,22 +482,22 @@ Partial Class STOK_SORULAN
         '
         'ContextMenu2
         '
-        Me.ContextMenu2.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.SU_MenuItem7, Me.SU_MenuItem8, Me.SU_MenuItem9, Me.MenuItem1, Me.MenuItem2, Me.MenuItem3, Me.MenuItem4, Me.MenuItem5})
+        Me.ContextMenu2.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.SU_MenuItem7, Me.SU_MenuItem8, Me.SU_MenuItem9, Me.MenuItem1, Me.MenuItem2})
         '
         'SU_MenuItem7
         '
         Me.SU_MenuItem7.Index = 0
-        Me.SU_MenuItem7.Text = "Su Menuitem7"
+        Me.SU_MenuItem7.Text = "Bilgi Verilecek"
         '
         'SU_MenuItem8
         '
         Me.SU_MenuItem8.Index = 1
-        Me.SU_MenuItem8.Text = "Su Menuitem8"
+        Me.SU_MenuItem8.Text = "Bilgi İstemiyor"
         '
         'SU_MenuItem9
         '
         Me.SU_MenuItem9.Index = 2
-        Me.SU_MenuItem9.Text = "Su Menuitem9"
+        Me.SU_MenuItem9.Text = "Bilgi Verildi"
         '
         'Label13
         '
@@ -517,21 +519,20 @@ Partial Class STOK_SORULAN
         '
         Me.XGrid1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.XGrid1.Location = New System.Drawing.Point(0, 0)
-        Me.XGrid1.Size = New System.Drawing.Size(422, 252)
+        Me.XGrid1.Size = New System.Drawing.Size(422, 537)
         Me.XGrid1.BackColor = System.Drawing.Color.White
         Me.XGrid1.Name = "XGrid1"
         Me.XGrid1.TabIndex = 0
-        Me.XGrid1.ContextMenu = Me.ContextMenu1
+        Me.XGrid1.ContextMenu = Me.ContextMenu2
         '
         'XGrid2
         '
         Me.XGrid2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.XGrid2.Location = New System.Drawing.Point(6, 405)
-        Me.XGrid2.Size = New System.Drawing.Size(410, 180)
+        Me.XGrid2.Size = New System.Drawing.Size(410, 177)
         Me.XGrid2.BackColor = System.Drawing.Color.White
         Me.XGrid2.Name = "XGrid2"
         Me.XGrid2.TabIndex = 23
-        Me.XGrid2.ContextMenu = Me.ContextMenu2
         '
         'SimpleButton1
         '
@@ -606,22 +607,22 @@ Partial Class STOK_SORULAN
         'MenuItem2
         '
         Me.MenuItem2.Index = 4
-        Me.MenuItem2.Text = "Menuitem2"
+        Me.MenuItem2.Text = "Depo İstek Fişi Oluştur"
         '
         'MenuItem3
         '
-        Me.MenuItem3.Index = 5
-        Me.MenuItem3.Text = "Menuitem3"
+        Me.MenuItem3.Index = 0
+        Me.MenuItem3.Text = "Bilgi Verilecek"
         '
         'MenuItem4
         '
-        Me.MenuItem4.Index = 6
-        Me.MenuItem4.Text = "Menuitem4"
+        Me.MenuItem4.Index = 1
+        Me.MenuItem4.Text = "Bilgi İstemiyor"
         '
         'MenuItem5
         '
-        Me.MenuItem5.Index = 7
-        Me.MenuItem5.Text = "Menuitem5"
+        Me.MenuItem5.Index = 2
+        Me.MenuItem5.Text = "Bilgi Verildi"
         '
         'SimpleButton4
         '
@@ -662,12 +663,13 @@ Partial Class STOK_SORULAN
         '
         'XGrid3
         '
-        Me.XGrid3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XGrid3.Location = New System.Drawing.Point(564, 355)
-        Me.XGrid3.Size = New System.Drawing.Size(430, 278)
+        Me.XGrid3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.XGrid3.Location = New System.Drawing.Point(6, 588)
+        Me.XGrid3.Size = New System.Drawing.Size(410, 177)
         Me.XGrid3.BackColor = System.Drawing.Color.White
         Me.XGrid3.Name = "XGrid3"
-        Me.XGrid3.TabIndex = 11
+        Me.XGrid3.TabIndex = 24
+        Me.XGrid3.ContextMenu = Me.ContextMenu1
         '
         'STOK_SORULAN
         '
@@ -675,7 +677,6 @@ Partial Class STOK_SORULAN
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
-        Me.Controls.Add(Me.XGrid3)
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel1)

@@ -1,10 +1,10 @@
 Imports eyaz.eyazdll4
 
 ''' <summary>
-''' The menu items that the licence grants: one row a licensed item of Lisans_Table (the key's
-''' menu list), as a_name (the item's name in Ana's menu), a_menukod, a_menuadi, a_menutur and
-''' a_yetki "E". Ana.YETKILI_MI opens a menu only when it has a row here, so without a licence no
-''' menu item opens.
+''' The program's menu catalogue for a package: one row a menu item of the main window (a_name its
+''' name, a_menuadi its caption, a_menutur "M" for an item that opens a sub-menu) with a_yetki "E"
+''' where the package holds the item. Which items each package holds is not known here, so a
+''' package holds every item; the user's rights (tbl_yetki, Ana.YETKILI_MI) still decide.
 ''' </summary>
 Public Class menu_yetki
     Public tablo As New DataTable("menu_yetki")
@@ -15,9 +15,19 @@ Public Class menu_yetki
         tablo.Columns.Add("a_menuadi", GetType(String))
         tablo.Columns.Add("a_menutur", GetType(String))
         tablo.Columns.Add("a_yetki", GetType(String))
-        If genel.Lisans_Table Is Nothing OrElse Not genel.Lisans_Table.Columns.Contains("a_ogeadi") Then Exit Sub
-        For Each R As DataRow In genel.Lisans_Table.Rows
-            tablo.Rows.Add(Trim(R("a_ogeadi").ToString), Trim(R("a_menukod").ToString), Trim(R("a_menuadi").ToString), Trim(R("a_tur").ToString), "E")
+        ' While the main window itself is being built, genel.F_ANA is not set yet: Ana_Load builds the table again.
+        If genel.F_ANA Is Nothing OrElse genel.F_ANA.Ana_Menu Is Nothing Then Exit Sub
+        For Each M As ToolStripItem In genel.F_ANA.Ana_Menu.Items
+            Ekle(M)
+        Next
+    End Sub
+
+    Private Sub Ekle(ByVal M As ToolStripItem)
+        Dim MI As ToolStripMenuItem = TryCast(M, ToolStripMenuItem)
+        If MI Is Nothing Then Exit Sub
+        tablo.Rows.Add(MI.Name, MI.Name, MI.Text.Replace("&", ""), If(MI.DropDownItems.Count > 0, "M", ""), "E")
+        For Each A As ToolStripItem In MI.DropDownItems
+            Ekle(A)
         Next
     End Sub
 End Class

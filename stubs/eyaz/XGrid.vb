@@ -57,11 +57,16 @@ Namespace eyaz
         ''' <summary>A cell of the grid, as CurrentCell and Item give it.</summary>
         Public Class Yapi
             Private ReadOnly Izgara As XGrid
-            Public ReadOnly RowIndex As Integer
+            Private ReadOnly Satir As Integer
             Public ReadOnly ColumnName As String
             Friend Sub New(ByVal g As XGrid, ByVal satir As Integer, ByVal kolon As String)
-                Izgara = g : RowIndex = satir : ColumnName = kolon
+                Izgara = g : Me.Satir = satir : ColumnName = kolon
             End Sub
+            Public ReadOnly Property RowIndex As Integer
+                Get
+                    Return Satir
+                End Get
+            End Property
             ''' <summary>The column's place among the grid's columns.</summary>
             Public ReadOnly Property ColumnIndex As Integer
                 Get

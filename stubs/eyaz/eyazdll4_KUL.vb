@@ -378,8 +378,10 @@ Namespace eyaz
             Public Function MAX_FIS_SGIRS(ByVal tur As Object, ByVal n As Integer) As Long
                 Return Fis("SGIRS", tur, n)
             End Function
-            Public Function MAX_FIS_SIP(ByVal tur As Object, ByVal n As Integer) As Long
-                Return Fis("SIPFIS", tur, n)
+            ''' <summary>An order number; onek names another period's tables ("": the session's).</summary>
+            Public Function MAX_FIS_SIP(ByVal tur As Object, ByVal n As Integer, Optional ByVal onek As String = "") As Long
+                If onek Is Nothing OrElse onek = "" Then Return Fis("SIPFIS", tur, n)
+                Return Sayac(B_SQL, onek & "maxid", CLng(Val(tur)), "SIPFIS", n, onek & "sipmas", " WHERE a_tur = @ID")
             End Function
             Public Function MAX_FIS_BANKA(ByVal tur As Object, ByVal n As Integer) As Long
                 Return Fis("BANKA", tur, n)

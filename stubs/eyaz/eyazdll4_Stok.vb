@@ -81,6 +81,18 @@ Namespace eyaz
                 Return True
             End Function
 
+            ''' <summary>As BUL by the way the screen looks codes up: 1 barcodes only, 2 the stock code only, else both.</summary>
+            Public Function BUL_BARKOD(ByVal kod As Object, ByVal tur As Integer) As Boolean
+                Select Case tur
+                    Case 1 : Return BUL_BARKOD(kod)
+                    Case 2
+                        SKART = New STOK_KART
+                        Dim k As String = Metin(kod).Trim
+                        Return k <> "" AndAlso Ara("a_kod", k)
+                    Case Else : Return BUL(kod)
+                End Select
+            End Function
+
             Private Function Ara(ByVal kolon As String, ByVal deger As Object) As Boolean
                 Tablo = Sorgu("SELECT * FROM " & KUL.tfrm & "stok WHERE " & kolon & " = @KOD", "@KOD", deger)
                 If Tablo.Rows.Count = 0 Then Return False
