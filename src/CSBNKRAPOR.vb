@@ -2,7 +2,7 @@ Imports eyaz.eyazdll4
 
 ''' <summary>Bankaya Verilen Çek / Senet Raporu: the cheques and notes handed to banks on bank slips (bnkbordrodetay, pointing at the slip line of bordrodetay) that fall due in a date range, for one bank or all.</summary>
 Public Class CSBNKRAPOR
-    Inherits LISTE_RAPOR
+    Inherits SECIMLI_RAPOR
 
     Public Sub New()
         MyBase.New()
@@ -19,8 +19,8 @@ Public Class CSBNKRAPOR
         SQL &= " FROM " & KUL.tfrm & "bnkbordrodetay AS X INNER JOIN " & KUL.tfrm & "bnkbordro AS M ON X.a_tur = M.a_tur AND X.a_id = M.a_id"
         SQL &= " INNER JOIN " & KUL.tfrm & "bordrodetay AS D ON X.a_xtur = D.a_tur AND X.a_xmasterid = D.a_masterid AND X.a_xid = D.a_id"
         SQL &= " LEFT OUTER JOIN " & KUL.tfrm & "banka AS B ON M.a_bnkid = B.a_id"
-        SQL &= " WHERE (D.a_vadetar BETWEEN @BAS AND @BIT)"
-        Prm.AddRange({"@BAS", Bas(), "@BIT", Bit()})
+        SQL &= " WHERE (D.a_vadetar >= @BAS AND D.a_vadetar < @BIT)"
+        Prm.AddRange({"@BAS", Ilk_Tarih(), "@BIT", Son_Tarih()})
         If Secim() <> 0 Then SQL &= " AND (M.a_bnkid = @BANKA)" : Prm.AddRange({"@BANKA", Secim()})
         SQL &= " ORDER BY B.a_kod, D.a_vadetar"
         Return SQL

@@ -2,7 +2,7 @@ Imports eyaz.eyazdll4
 
 ''' <summary>Çek / Senet Durum Raporu: the cheque and note cards (cskart) that fall due in a date range, each with its present status (csdurum), for one status or all.</summary>
 Public Class Rapor_CekSenetDurum
-    Inherits LISTE_RAPOR
+    Inherits SECIMLI_RAPOR
 
     Public Sub New()
         MyBase.New()
@@ -18,8 +18,8 @@ Public Class Rapor_CekSenetDurum
         SQL &= " K.a_vadetar AS Vade_Tarihi, K.a_tutar AS Tutar, C.a_kod AS Cari_Kodu, C.a_adi AS Cari_Adi"
         SQL &= " FROM " & KUL.tper & "cskart AS K LEFT OUTER JOIN " & KUL.tper & "csdurum AS D ON K.a_durum = D.a_id"
         SQL &= " LEFT OUTER JOIN " & KUL.tfrm & "cari AS C ON K.a_cid = C.a_id"
-        SQL &= " WHERE (K.a_vadetar BETWEEN @BAS AND @BIT)"
-        Prm.AddRange({"@BAS", Bas(), "@BIT", Bit()})
+        SQL &= " WHERE (K.a_vadetar >= @BAS AND K.a_vadetar < @BIT)"
+        Prm.AddRange({"@BAS", Ilk_Tarih(), "@BIT", Son_Tarih()})
         If Secim() <> 0 Then SQL &= " AND (K.a_durum = @DURUM)" : Prm.AddRange({"@DURUM", Secim()})
         SQL &= " ORDER BY D.a_id, K.a_vadetar"
         Return SQL

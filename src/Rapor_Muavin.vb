@@ -7,30 +7,31 @@ Imports eyaz.eyazdll4
 ''' code in Txt_kod and Enter finds the account.
 ''' </summary>
 Public Class Rapor_Muavin
-    Inherits LISTE_RAPOR
+    Inherits SECIMLI_RAPOR
 
     Friend WithEvents Txt_kod As New System.Windows.Forms.TextBox
     Friend LBL_Ad As New System.Windows.Forms.Label
+    ''' <summary>False when the caller typed the dates before Show (the window keeps dates already typed).</summary>
+    Public Tarihleri_Yukle As Boolean = True
 
     Public Sub New()
         MyBase.New()
         BASLIK = "Muavin Defter"
         RAPOR_DOSYA = "r_muavin.frx"
-        Dim L As New System.Windows.Forms.Label With {.Location = New Point(210, 36), .Size = New Size(90, 20), .Text = "Hesap Kodu"}
-        Txt_kod.Location = New Point(300, 34) : Txt_kod.Size = New Size(120, 21)
-        LBL_Ad.Location = New Point(210, 68) : LBL_Ad.Size = New Size(310, 20)
-        Panel2.Controls.AddRange({L, Txt_kod, LBL_Ad})
+        Txt_kod.Location = New Point(300, 35) : Txt_kod.Size = New Size(100, 23)
+        LBL_Ad.Location = New Point(406, 38) : LBL_Ad.Size = New Size(176, 20)
+        Panel1.Controls.AddRange({Txt_kod, LBL_Ad})
     End Sub
 
     Public ReadOnly Property Ttextbox1 As eyaz.TbTarih
         Get
-            Return TB_BAS
+            Return TbTarih1
         End Get
     End Property
 
     Public ReadOnly Property Ttextbox2 As eyaz.TbTarih
         Get
-            Return TB_BIT
+            Return TbTarih2
         End Get
     End Property
 
@@ -51,9 +52,9 @@ Public Class Rapor_Muavin
         SQL = "SELECT F.a_tarih AS Tarih, F.a_yevmno AS Yevmiye_No, F.a_bno AS Fis_No, D.a_ack AS Aciklama, D.a_borc AS Borc, D.a_alacak AS Alacak,"
         SQL &= " SUM(COALESCE(D.a_borc, 0) - COALESCE(D.a_alacak, 0)) OVER (ORDER BY F.a_tarih, F.a_id, D.a_sira) AS Bakiye"
         SQL &= " FROM " & KUL.tper & "muhdet AS D INNER JOIN " & KUL.tper & "muhmas AS F ON D.a_tur = F.a_tur AND D.a_id = F.a_id"
-        SQL &= " WHERE (D.a_kod = @HESAP) AND (F.a_tarih BETWEEN @BAS AND @BIT)"
+        SQL &= " WHERE (D.a_kod = @HESAP) AND (F.a_tarih >= @BAS AND F.a_tarih < @BIT)"
         SQL &= " ORDER BY F.a_tarih, F.a_id, D.a_sira"
-        Prm.AddRange({"@HESAP", CLng(Val(Txt_kod.Tag)), "@BAS", Bas(), "@BIT", Bit()})
+        Prm.AddRange({"@HESAP", CLng(Val(Txt_kod.Tag)), "@BAS", Ilk_Tarih(), "@BIT", Son_Tarih()})
         Return SQL
     End Function
 

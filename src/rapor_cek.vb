@@ -2,7 +2,7 @@ Imports eyaz.eyazdll4
 
 ''' <summary>Çek / Senet Raporu: the cheques and notes of the slips (bordrodetay under bordro) that fall due in a date range, for one account or all.</summary>
 Public Class rapor_cek
-    Inherits LISTE_RAPOR
+    Inherits SECIMLI_RAPOR
 
     Public Sub New()
         MyBase.New()
@@ -18,8 +18,8 @@ Public Class rapor_cek
         SQL &= " D.a_portno AS Portfoy_No, D.a_serino AS Seri_No, D.a_borclu AS Borclu, D.a_banka AS Banka, D.a_vadetar AS Vade_Tarihi, D.a_tutar AS Tutar, D.a_durum AS Durum"
         SQL &= " FROM " & KUL.tfrm & "bordrodetay AS D INNER JOIN " & KUL.tfrm & "bordro AS B ON D.a_masterid = B.a_id AND D.a_tur = B.a_tur"
         SQL &= " LEFT OUTER JOIN " & KUL.tfrm & "cari AS C ON B.a_cariid = C.a_id"
-        SQL &= " WHERE (D.a_vadetar BETWEEN @BAS AND @BIT)"
-        Prm.AddRange({"@BAS", Bas(), "@BIT", Bit()})
+        SQL &= " WHERE (D.a_vadetar >= @BAS AND D.a_vadetar < @BIT)"
+        Prm.AddRange({"@BAS", Ilk_Tarih(), "@BIT", Son_Tarih()})
         If Secim() <> 0 Then SQL &= " AND (B.a_cariid = @CARI)" : Prm.AddRange({"@CARI", Secim()})
         SQL &= " ORDER BY D.a_vadetar, D.a_portno"
         Return SQL

@@ -2,7 +2,7 @@ Imports eyaz.eyazdll4
 
 ''' <summary>Kasa Raporu: the cash boxes' receipts and payments (nakitgc, types 29, 30, 114 and 115, as the cash card's extract reads them) in a date range, for one box or all.</summary>
 Public Class rapor_kasa
-    Inherits LISTE_RAPOR
+    Inherits SECIMLI_RAPOR
 
     Public Sub New()
         MyBase.New()
@@ -18,8 +18,8 @@ Public Class rapor_kasa
         SQL &= " CASE N.a_gc WHEN 'G' THEN N.a_mebla ELSE 0 END AS Giris, CASE N.a_gc WHEN 'C' THEN N.a_mebla ELSE 0 END AS Cikis"
         SQL &= " FROM " & KUL.tper & "nakitgc AS N INNER JOIN " & KUL.tfrm & "kasa AS K ON N.a_kasa_id = K.a_id"
         SQL &= " LEFT OUTER JOIN " & KUL.tper & "maxid AS M ON N.a_tur = M.a_id"
-        SQL &= " WHERE (N.a_tur IN (29, 30, 114, 115)) AND (N.a_tarih BETWEEN @BAS AND @BIT)"
-        Prm.AddRange({"@BAS", Bas(), "@BIT", Bit()})
+        SQL &= " WHERE (N.a_tur IN (29, 30, 114, 115)) AND (N.a_tarih >= @BAS AND N.a_tarih < @BIT)"
+        Prm.AddRange({"@BAS", Ilk_Tarih(), "@BIT", Son_Tarih()})
         If Secim() <> 0 Then SQL &= " AND (N.a_kasa_id = @KASA)" : Prm.AddRange({"@KASA", Secim()})
         SQL &= " ORDER BY K.a_kod, N.a_tarih, N.a_id"
         Return SQL

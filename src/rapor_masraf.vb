@@ -2,7 +2,7 @@ Imports eyaz.eyazdll4
 
 ''' <summary>Masraf Raporu: the cash and bank movements booked to a cost centre and cost place (nakitgc a_masmer / a_masyer) in a date range, for one centre or all.</summary>
 Public Class rapor_masraf
-    Inherits LISTE_RAPOR
+    Inherits SECIMLI_RAPOR
 
     Public Sub New()
         MyBase.New()
@@ -19,8 +19,8 @@ Public Class rapor_masraf
         SQL &= " FROM " & KUL.tper & "nakitgc AS N INNER JOIN " & KUL.tfrm & "masmer AS MM ON N.a_masmer = MM.a_id"
         SQL &= " LEFT OUTER JOIN " & KUL.tfrm & "masyer AS MY ON N.a_masmer = MY.a_merid AND N.a_masyer = MY.a_id"
         SQL &= " LEFT OUTER JOIN " & KUL.tper & "maxid AS M ON N.a_tur = M.a_id"
-        SQL &= " WHERE (N.a_tarih BETWEEN @BAS AND @BIT)"
-        Prm.AddRange({"@BAS", Bas(), "@BIT", Bit()})
+        SQL &= " WHERE (N.a_tarih >= @BAS AND N.a_tarih < @BIT)"
+        Prm.AddRange({"@BAS", Ilk_Tarih(), "@BIT", Son_Tarih()})
         If Secim() <> 0 Then SQL &= " AND (N.a_masmer = @MERKEZ)" : Prm.AddRange({"@MERKEZ", Secim()})
         SQL &= " ORDER BY MM.a_kod, MY.a_kod, N.a_tarih"
         Return SQL

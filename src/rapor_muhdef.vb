@@ -2,7 +2,7 @@ Imports eyaz.eyazdll4
 
 ''' <summary>Muhasebe Defteri (Yevmiye) Raporu: the lines of the accounting vouchers (muhdet under muhmas, on the muhpln account that a_kod holds) in a date range, in journal order, for one account or all.</summary>
 Public Class rapor_muhdef
-    Inherits LISTE_RAPOR
+    Inherits SECIMLI_RAPOR
 
     Public Sub New()
         MyBase.New()
@@ -18,8 +18,8 @@ Public Class rapor_muhdef
         SQL &= " D.a_borc AS Borc, D.a_alacak AS Alacak"
         SQL &= " FROM " & KUL.tper & "muhdet AS D INNER JOIN " & KUL.tper & "muhmas AS F ON D.a_tur = F.a_tur AND D.a_id = F.a_id"
         SQL &= " LEFT OUTER JOIN " & KUL.tfrm & "muhpln AS P ON D.a_kod = P.a_id"
-        SQL &= " WHERE (F.a_tarih BETWEEN @BAS AND @BIT)"
-        Prm.AddRange({"@BAS", Bas(), "@BIT", Bit()})
+        SQL &= " WHERE (F.a_tarih >= @BAS AND F.a_tarih < @BIT)"
+        Prm.AddRange({"@BAS", Ilk_Tarih(), "@BIT", Son_Tarih()})
         If Secim() <> 0 Then SQL &= " AND (D.a_kod = @HESAP)" : Prm.AddRange({"@HESAP", Secim()})
         SQL &= " ORDER BY F.a_yevmno, F.a_tarih, F.a_id, D.a_sira"
         Return SQL

@@ -440,7 +440,7 @@ GO
 
 CREATE TABLE [dbo].[tbl_FFF_PP_nots] (
     [a_tur] [int] NULL,
-    [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [a_id] [int] NULL,
     [a_not] [nvarchar](max) NULL,
     [a_uyar] [float] NULL
 );

@@ -977,6 +977,13 @@ CREATE TABLE [dbo].[tbl_FFF_kasa] (
 );
 GO
 
+CREATE TABLE [dbo].[tbl_FFF_kartoteks] (
+    [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [a_adi] [nvarchar](255) NULL,
+    [a_kod] [nvarchar](255) NULL
+);
+GO
+
 CREATE TABLE [dbo].[tbl_FFF_kaylog] (
     [a_tur] [int] NULL,
     [a_id] [int] NULL,
@@ -1630,6 +1637,7 @@ GO
 
 CREATE TABLE [dbo].[tbl_FFF_psablon] (
     [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [a_adi] [nvarchar](255) NULL,
     [a_kod] [nvarchar](255) NULL
 );
 GO
@@ -1683,7 +1691,7 @@ CREATE TABLE [dbo].[tbl_FFF_puantajvardiya] (
 GO
 
 CREATE TABLE [dbo].[tbl_FFF_stok] (
-    [a_tur] [int] NULL,
+    [a_tur] [nvarchar](255) NULL,
     [a_id] [int] NULL,
     [a_1birim] [nvarchar](255) NULL,
     [a_1brmbar] [nvarchar](255) NULL,
@@ -2625,4 +2633,44 @@ GO
 INSERT INTO [dbo].[tbl_FFF_ambar] ([a_id], [a_kod], [a_adi], [a_subeid], [a_cari_id]) VALUES (1, N'01', N'MERKEZ DEPO', 0, 0);
 GO
 INSERT INTO [dbo].[tbl_FFF_kasa] ([a_id], [a_kod], [a_adi], [a_bloke]) VALUES (1, N'01', N'MERKEZ KASA', 0);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_IS_AMBSEK] (
+    [a_adi] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_IS_NAKSEK] (
+    [a_adi] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_IS_ODESEKIL] (
+    [a_adi] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_IS_SEVTES] (
+    [a_adi] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_cari_grp1] (
+    [a_adi] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_cari_grp2] (
+    [a_adi] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_cari_grp3] (
+    [a_adi] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_cari_grp4] (
+    [a_adi] [nvarchar](255) NULL
+);
 GO

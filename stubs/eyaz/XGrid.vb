@@ -57,14 +57,14 @@ Namespace eyaz
         ''' <summary>A cell of the grid, as CurrentCell and Item give it.</summary>
         Public Class Yapi
             Private ReadOnly Izgara As XGrid
-            Private ReadOnly Satir As Integer
+            Private ReadOnly Sira As Integer
             Public ReadOnly ColumnName As String
             Friend Sub New(ByVal g As XGrid, ByVal satir As Integer, ByVal kolon As String)
-                Izgara = g : Me.Satir = satir : ColumnName = kolon
+                Izgara = g : Sira = satir : ColumnName = kolon
             End Sub
             Public ReadOnly Property RowIndex As Integer
                 Get
-                    Return Satir
+                    Return Sira
                 End Get
             End Property
             ''' <summary>The column's place among the grid's columns.</summary>

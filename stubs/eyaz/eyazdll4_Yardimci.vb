@@ -75,6 +75,17 @@ Namespace eyaz
             Next
         End Sub
 
+        Public Sub Menuleri_Cevir(ByVal menu As ToolStrip)
+            Menuleri_Cevir(menu.Items)
+        End Sub
+
+        Private Sub Menuleri_Cevir(ByVal ogeler As ToolStripItemCollection)
+            For Each m As ToolStripItem In ogeler
+                m.Text = Sozlukde_Bul(m.Text, L_LISAN)
+                If TypeOf m Is ToolStripDropDownItem Then Menuleri_Cevir(CType(m, ToolStripDropDownItem).DropDownItems)
+            Next
+        End Sub
+
         ''' <summary>A date (dd.MM.yyyy) moved by a number of months.</summary>
         Public Function AY_ARTTIR(ByVal tarih As Object, ByVal ay As Integer) As String
             Dim d As Date
