@@ -22,6 +22,9 @@ Partial Class LISTE_RAPOR
         Me.Label1 = New System.Windows.Forms.Label()
         Me.TbTarih1 = New eyaz.TbTarih()
         Me.TbTarih2 = New eyaz.TbTarih()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.B_YAZ = New DevExpress.XtraEditors.SimpleButton()
         Me.B_LISTE = New DevExpress.XtraEditors.SimpleButton()
         Me.B_CIK = New DevExpress.XtraEditors.SimpleButton()
         Me.DGV1 = New eyaz.XGrid()
@@ -34,6 +37,9 @@ Partial Class LISTE_RAPOR
         Me.Panel1.Controls.Add(Me.Label1)
         Me.Panel1.Controls.Add(Me.TbTarih1)
         Me.Panel1.Controls.Add(Me.TbTarih2)
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Controls.Add(Me.TextBox1)
+        Me.Panel1.Controls.Add(Me.B_YAZ)
         Me.Panel1.Controls.Add(Me.B_LISTE)
         Me.Panel1.Controls.Add(Me.B_CIK)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
@@ -73,6 +79,31 @@ Partial Class LISTE_RAPOR
         Me.TbTarih2.Name = "TbTarih2"
         Me.TbTarih2.Size = New System.Drawing.Size(90, 23)
         Me.TbTarih2.TabIndex = 3
+        '
+        'Label2
+        '
+        Me.Label2.ForeColor = System.Drawing.Color.Black
+        Me.Label2.Location = New System.Drawing.Point(296, 38)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(40, 20)
+        Me.Label2.TabIndex = 4
+        Me.Label2.Text = "Ara"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New System.Drawing.Point(338, 35)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(150, 23)
+        Me.TextBox1.TabIndex = 5
+        '
+        'B_YAZ
+        '
+        Me.B_YAZ.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.B_YAZ.Location = New System.Drawing.Point(492, 33)
+        Me.B_YAZ.Name = "B_YAZ"
+        Me.B_YAZ.Size = New System.Drawing.Size(90, 27)
+        Me.B_YAZ.TabIndex = 7
+        Me.B_YAZ.Text = "Yazdır"
         '
         'B_LISTE
         '
@@ -122,6 +153,9 @@ Partial Class LISTE_RAPOR
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents TbTarih1 As eyaz.TbTarih
     Friend WithEvents TbTarih2 As eyaz.TbTarih
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents B_YAZ As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents B_LISTE As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents B_CIK As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents DGV1 As eyaz.XGrid

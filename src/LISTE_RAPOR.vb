@@ -12,6 +12,10 @@ Public Class LISTE_RAPOR
     Protected TARIHLI As Boolean = True
     ''' <summary>True lists the rows as soon as the window opens.</summary>
     Protected ACILISTA_LISTELE As Boolean = False
+    ''' <summary>True shows the search box (Aranan) that the report's query reads.</summary>
+    Protected ARAMALI As Boolean = False
+    ''' <summary>The report file (.frx) that Yazdır hands the listed rows to; empty hides Yazdır.</summary>
+    Protected RAPOR_DOSYA As String = ""
 
     ''' <summary>The report's query; its values go into Prm as name/value pairs.</summary>
     Protected Overridable Function Sorgu(ByVal Prm As List(Of Object)) As String
@@ -23,9 +27,13 @@ Public Class LISTE_RAPOR
     End Sub
 
     Private Sub LISTE_RAPOR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Each report keeps its captions and grid layout under its own name.
+        Me.Name = Me.GetType.Name
         Me.Text = " " & BASLIK
         Label4.Text = BASLIK
         Label1.Visible = TARIHLI : TbTarih1.Visible = TARIHLI : TbTarih2.Visible = TARIHLI
+        Label2.Visible = ARAMALI : TextBox1.Visible = ARAMALI
+        B_YAZ.Visible = RAPOR_DOSYA <> ""
         If TbTarih1.TarihTr = "" Then TbTarih1.Deger_Ata(New Date(Now.Year, 1, 1))
         If TbTarih2.TarihTr = "" Then TbTarih2.Deger_Ata(Now.Date)
         Kolonlar()
@@ -68,6 +76,30 @@ Public Class LISTE_RAPOR
         DGV1.DataSource = DT
         Return DT
     End Function
+
+    ''' <summary>The text of the search box, trimmed.</summary>
+    Protected Function Aranan() As String
+        Return Trim(TextBox1.Text)
+    End Function
+
+    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
+        If Asc(e.KeyChar) = 13 Then
+            e.Handled = True
+            Listele()
+        End If
+    End Sub
+
+    ''' <summary>Hands the listed rows to the report (VERI of RAPOR_DOSYA).</summary>
+    Private Sub B_YAZ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_YAZ.Click
+        Dim FRM As New FR_Goster
+        FRM.R_TUR = "DATA"
+        FRM.R_DOSYA = RAPOR_DOSYA
+        FRM.R_VERI = TryCast(DGV1.DataSource, DataTable)
+        If FRM.R_VERI Is Nothing Then FRM.R_VERI = Listele()
+        FRM.R_SQL = ""
+        If Me.MdiParent IsNot Nothing Then FRM.MdiParent = Me.MdiParent
+        FRM.Show()
+    End Sub
 
     Private Sub B_LISTE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_LISTE.Click
         Listele()

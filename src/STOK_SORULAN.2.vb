@@ -87,7 +87,7 @@ Partial Public Class STOK_SORULAN
         STOK_ID = VT_BILGI(KUL.tfrm & "stok", "a_kod", "a_id", XGrid1.X_NULA(XGrid1.X_Secili_Satir, "a_kod"))
 
         F_STOKHRK.Stok_ID = STOK_ID
-        F_STOKHRK.Lbl_Stok.Text = XGrid1.X_NULN(XGrid1.X_Secili_Satir, "a_adi")
+        F_STOKHRK.Lbl_Stok.Text = XGrid1.X_NULA(XGrid1.X_Secili_Satir, "a_adi")
         F_STOKHRK.Cari_ID = 0
         F_STOKHRK.FTUR = 0
         F_STOKHRK.Tarih = TTAR.TARIH()

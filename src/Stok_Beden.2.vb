@@ -6,7 +6,7 @@ Partial Public Class Stok_Beden
     ''' The grid columns, the ALANLAR rows and the entry boxes all list the fields in the same
     ''' order: code, name, BED1 to BED20, then the audit fields for the first two.
     ''' </summary>
-    Public Sub Stok_Beden_Load(sender As Object, e As EventArgs)
+    Public Sub Stok_Beden_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' One bold 8-point Arial font is shared by every grid column.
         Dim FONT_XGRID As New Font("Arial", 8, FontStyle.Bold)
         ' Column indexes run 0 to 27 with no gaps. a_id and a_key have "@" headers and pass False

@@ -28,7 +28,7 @@ Partial Public Class Stok_Beden
     ''' True.
     ''' </summary>
     Public TAB_IZIN As Boolean
-    Private Sub Stok_Beden_Activated(sender As Object, e As EventArgs)
+    Private Sub Stok_Beden_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Runs on every activation, so returning to this window puts focus back in the search box.
         Tm_Arama.Metin.Focus()
     End Sub

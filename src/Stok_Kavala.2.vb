@@ -1,7 +1,7 @@
 Partial Public Class Stok_Kavala
     Inherits System.Windows.Forms.Form
 
-    Sub Stok_Kavala_Load(sender As Object, e As EventArgs)
+    Sub Stok_Kavala_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' One bold font object is shared by all 28 columns.
         Dim fnt As System.Drawing.Font = New System.Drawing.Font("Arial", 8, System.Drawing.FontStyle.Bold)
         ' Columns 0 and 1 differ from the rest only in the eleventh argument, False instead of

@@ -29,7 +29,7 @@ Partial Public Class Stok_Kavala
     ''' Public so code outside this form can unlock tab switching.
     ''' </summary>
     Public TAB_IZIN As Boolean
-    Private Sub Stok_Kavala_Activated(sender As Object, e As EventArgs)
+    Private Sub Stok_Kavala_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Activated fires each time the window becomes active again, so focus returns to the
         ' search box every time, not just on first show.
         Tm_Arama.Metin.Focus()

@@ -11,7 +11,7 @@ Public Class rapor_karzar_Y
     Public ID As String = ""
     Public ADI As String = ""
 
-    Friend WithEvents B_SEC As New DevExpress.XtraEditors.SimpleButton With {.Text = "Seç", .Location = New Point(492, 33), .Size = New Size(90, 27), .Anchor = AnchorStyles.Top Or AnchorStyles.Right}
+    Friend WithEvents B_SEC As New DevExpress.XtraEditors.SimpleButton With {.Text = "Seç", .Location = New Point(396, 33), .Size = New Size(90, 27), .Anchor = AnchorStyles.Top Or AnchorStyles.Right}
 
     Public Sub New()
         MyBase.New()

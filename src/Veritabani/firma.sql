@@ -512,6 +512,15 @@ CREATE TABLE [dbo].[tbl_FFF_cari_telgor] (
 );
 GO
 
+CREATE TABLE [dbo].[tbl_FFF_carigc] (
+    [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [a_cari_id] [int] NULL,
+    [a_gc] [nvarchar](1) NULL,
+    [a_tarih] [datetime] NULL,
+    [a_cuser] [int] NULL
+);
+GO
+
 CREATE TABLE [dbo].[tbl_FFF_carihg] (
     [a_adi] [nvarchar](255) NULL
 );
@@ -1450,6 +1459,11 @@ CREATE TABLE [dbo].[tbl_FFF_odepln] (
     [a_id] [int] NULL,
     [a_adi] [nvarchar](255) NULL,
     [a_kod] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_odeme_yeri] (
+    [a_adi] [nvarchar](255) NULL
 );
 GO
 

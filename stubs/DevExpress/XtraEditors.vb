@@ -267,6 +267,21 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemButtonEdit
     End Class
 
+    ''' <summary>A check box editor: a cell holding ValueChecked shows ticked, ValueUnchecked not (True/False stand for 1/0 on number fields).</summary>
+    Public Class RepositoryItemCheckEdit
+        Inherits RepositoryItem
+        Public Property ValueChecked As Object = True
+        Public Property ValueUnchecked As Object = False
+    End Class
+
+    ''' <summary>A drop-down editor: the cell holds the ValueMember of a row of DataSource and shows its DisplayMember.</summary>
+    Public Class RepositoryItemLookUpEdit
+        Inherits RepositoryItem
+        Public Property DataSource As Object
+        Public Property ValueMember As String = ""
+        Public Property DisplayMember As String = ""
+    End Class
+
     Public Class RepositoryItemCollection
         Inherits System.Collections.ObjectModel.Collection(Of RepositoryItem)
         Public Sub AddRange(ogeler As RepositoryItem())

@@ -266,13 +266,33 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>Makes (or remakes, when its kind of cell changes) the DataGridView column of a view column and sets it.</summary>
         Private Sub KolonUygula(gc As GridColumn)
             Dim tip = VeriTipi(gc)
-            Dim onay As Boolean = tip Is GetType(Boolean)
+            Dim onayEd = TryCast(gc.ColumnEdit, RepositoryItemCheckEdit)
+            Dim secimEd = TryCast(gc.ColumnEdit, RepositoryItemLookUpEdit)
+            Dim tur As Type = If(tip Is GetType(Boolean) OrElse onayEd IsNot Nothing, GetType(DataGridViewCheckBoxColumn),
+                                 If(secimEd IsNot Nothing AndAlso secimEd.DataSource IsNot Nothing, GetType(DataGridViewComboBoxColumn), GetType(DataGridViewTextBoxColumn)))
             Dim k = IzgaraKolonu(gc)
-            If k IsNot Nothing AndAlso (TypeOf k Is DataGridViewCheckBoxColumn) <> onay Then _izgara.Columns.Remove(k) : k = Nothing
+            If k IsNot Nothing AndAlso k.GetType IsNot tur Then _izgara.Columns.Remove(k) : k = Nothing
             If k Is Nothing Then
-                k = If(onay, CType(New DataGridViewCheckBoxColumn, DataGridViewColumn), New DataGridViewTextBoxColumn)
+                k = CType(Activator.CreateInstance(tur), DataGridViewColumn)
                 k.Tag = gc
                 _izgara.Columns.Add(k)
+            End If
+            If onayEd IsNot Nothing AndAlso tip IsNot Nothing AndAlso tip IsNot GetType(Boolean) Then
+                ' a check box on a number field: ticked is ValueChecked (True: 1), not ticked ValueUnchecked (False: 0)
+                Dim ck = DirectCast(k, DataGridViewCheckBoxColumn)
+                ck.TrueValue = OnayDegeri(onayEd.ValueChecked, tip)
+                ck.FalseValue = OnayDegeri(onayEd.ValueUnchecked, tip)
+            End If
+            If TypeOf k Is DataGridViewComboBoxColumn Then
+                Dim cb = DirectCast(k, DataGridViewComboBoxColumn)
+                If cb.DataSource IsNot secimEd.DataSource OrElse cb.ValueMember <> secimEd.ValueMember OrElse cb.DisplayMember <> secimEd.DisplayMember Then
+                    cb.DataSource = Nothing
+                    cb.ValueMember = secimEd.ValueMember
+                    cb.DisplayMember = secimEd.DisplayMember
+                    cb.DataSource = secimEd.DataSource
+                End If
+                cb.DisplayStyle = DataGridViewComboBoxDisplayStyle.DropDownButton
+                cb.DisplayStyleForCurrentCellOnly = True
             End If
             k.Name = If(gc.Name <> "", gc.Name, gc.FieldName)
             k.DataPropertyName = gc.FieldName
@@ -306,6 +326,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If ah.FontSet Then k.HeaderCell.Style.Font = ah.Font
             End If
         End Sub
+
+        Private Shared Function OnayDegeri(deger As Object, tip As Type) As Object
+            If TypeOf deger Is Boolean AndAlso tip IsNot GetType(String) Then deger = If(CBool(deger), 1, 0)
+            Try
+                Return Convert.ChangeType(deger, tip, Globalization.CultureInfo.InvariantCulture)
+            Catch ex As Exception
+                Return deger
+            End Try
+        End Function
 
         ''' <summary>Screen order: visible columns by VisibleIndex, the hidden ones after them.</summary>
         Private Sub SiraUygula()

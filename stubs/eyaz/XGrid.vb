@@ -137,6 +137,9 @@ Namespace eyaz
                 Return GridControl1.DataSource
             End Get
             Set(ByVal value As Object)
+                For Each c In GridView1.Columns
+                    Secim_Uyeleri(c, value)
+                Next
                 GridControl1.DataSource = value
             End Set
         End Property
@@ -347,11 +350,37 @@ Namespace eyaz
                                      Optional ByVal Yazi_Tipi As Font = Nothing) As GridColumn
             Dim c = X_Kolon_Ekle(Tur, Sira, Baslik, Alan, Genislik, Uzunluk, Varsayilan, Format, Hizasi, SaltOkunur, Gorunur, Arka, Yazi, Siralama, Yazi_Tipi)
             Secenekler(Alan) = Tablo
+            Dim secim = TryCast(c.ColumnEdit, RepositoryItemLookUpEdit)
+            If secim IsNot Nothing Then
+                secim.DataSource = Tablo
+                Secim_Uyeleri(c, DataSource)
+                c.ColumnEdit = secim
+            End If
             Return c
         End Function
 
         ''' <summary>The choice tables of the drop-down columns, by field.</summary>
-        Public ReadOnly Secenekler As New Dictionary(Of String, DataTable)
+        Private ReadOnly Secenekler As New Dictionary(Of String, DataTable)
+
+        ''' <summary>
+        ''' What a drop-down column keeps and shows. The choice table names its column of the field after the field: that column is
+        ''' kept when its kind (text or number) is the field's, else the table's first column (the id). A kept text is shown as it
+        ''' is; a kept id shows the field's text column of the table, or else its last text column.
+        ''' </summary>
+        Private Sub Secim_Uyeleri(ByVal c As GridColumn, ByVal veri As Object)
+            Dim secim = TryCast(c.ColumnEdit, RepositoryItemLookUpEdit)
+            Dim t = If(secim Is Nothing, Nothing, TryCast(secim.DataSource, DataTable))
+            If t Is Nothing OrElse t.Columns.Count = 0 Then Return
+            Dim vt = TryCast(veri, DataTable)
+            If vt Is Nothing AndAlso TypeOf veri Is DataView Then vt = CType(veri, DataView).Table
+            Dim metin = Function(k As DataColumn) k IsNot Nothing AndAlso k.DataType Is GetType(String)
+            Dim ayni As DataColumn = If(t.Columns.Contains(c.FieldName), t.Columns(c.FieldName), Nothing)
+            Dim alan As DataColumn = If(vt IsNot Nothing AndAlso vt.Columns.Contains(c.FieldName), vt.Columns(c.FieldName), Nothing)
+            Dim deger As DataColumn = If(ayni IsNot Nothing AndAlso (alan Is Nothing OrElse metin(ayni) = metin(alan)), ayni, t.Columns(0))
+            Dim goster As DataColumn = If(metin(deger), deger, If(metin(ayni), ayni, t.Columns.Cast(Of DataColumn)().LastOrDefault(Function(k) metin(k))))
+            secim.ValueMember = deger.ColumnName
+            secim.DisplayMember = If(goster, deger).ColumnName
+        End Sub
 
         Private Function Duzenleyici(ByVal Tur As String, ByVal Uzunluk As Integer) As RepositoryItem
             Dim r As RepositoryItem
@@ -361,6 +390,10 @@ Namespace eyaz
                 r = b
             ElseIf Tur = "HM" OrElse Tur = "HMZ" Then
                 r = New RepositoryItemCalcEdit
+            ElseIf Tur = "CH" OrElse Tur = "CHK" Then
+                r = New RepositoryItemCheckEdit
+            ElseIf Tur = "CB" OrElse Tur = "CBRO" OrElse Tur = "CBROO" Then
+                r = New RepositoryItemLookUpEdit
             Else
                 r = New RepositoryItemTextEdit
             End If
@@ -525,7 +558,7 @@ Namespace eyaz
             RaiseEvent XGrid_ColumnPositionChanged(sender, e)
         End Sub
 
-        ''' <summary>A drop-down column's editor offers the names of its choice table as the user types.</summary>
+        ''' <summary>A typed choice column's (XCB) editor offers the names of its choice table as the user types.</summary>
         Private Sub GridView1_ShownEditor(ByVal sender As Object, ByVal e As EventArgs) Handles GridView1.ShownEditor
             Dim t As DataTable = Nothing
             Dim kutu = TryCast(GridControl1.Izgara.EditingControl, TextBox)

@@ -92,6 +92,15 @@ Namespace eyaz
             Return Tablo_Al(baglanti, sql, ad, mesaj)
         End Function
 
+        ''' <summary>Runs several queries on B_SQL into one DataSet: sorgular(1) gives table T1, sorgular(2) T2, ...; empty entries are skipped.</summary>
+        Public Function SQL_TABLO(ByVal sorgular() As String, Optional ByVal mesaj As Boolean = False) As DataSet
+            Dim ds As New DataSet
+            For i As Integer = 0 To sorgular.Length - 1
+                If sorgular(i) IsNot Nothing AndAlso sorgular(i).Trim <> "" Then ds.Tables.Add(Tablo_Al(B_SQL, sorgular(i), "T" & i, mesaj))
+            Next
+            Return ds
+        End Function
+
         Public Function SQL_TABLO_2005(ByVal sql As String) As DataTable
             Return Tablo_Al(B_SQL, sql, "T", False)
         End Function

@@ -82,14 +82,14 @@ Namespace eyaz
                 Return Date.TryParse(s, CultureInfo.InvariantCulture, DateTimeStyles.AllowWhiteSpaces, sonuc)
             End Function
 
-            ''' <summary>Today, dd.MM.yyyy.</summary>
-            Public Shared Function TARIH() As String
+            ''' <summary>Today as the text dd.MM.yyyy, untyped: callers write it as text and hand it to DateAdd/DateDiff as a date.</summary>
+            Public Shared Function TARIH() As Object
                 Return Date.Today.ToString("dd.MM.yyyy", CultureInfo.InvariantCulture)
             End Function
 
             Public Shared ReadOnly Property TAR As String
                 Get
-                    Return TARIH()
+                    Return CStr(TARIH())
                 End Get
             End Property
 

@@ -181,23 +181,35 @@ Namespace eyaz
         ''' "G" in (a_giren), "C" out (a_cikan), a_kalan = in - out.
         ''' </summary>
         Public Class BG
-            Private Shared Function Bakiye(ByVal tablo As String, ByVal id As Object, ByVal tutar As Object, ByVal islem As String) As Boolean
+            Private Shared Function Bakiye(ByVal baglanti As String, ByVal onek As String, ByVal tablo As String, ByVal id As Object, ByVal tutar As Object, ByVal islem As String) As Boolean
                 If islem Is Nothing OrElse islem.Length < 2 Then Return False
                 Dim kolon As String = If(islem.Substring(0, 1).ToUpperInvariant = "A", "a_abakiye", "a_bbakiye")
                 Dim t As Double = Sayi(tutar) * If(islem.Substring(1, 1) = "-", -1, 1)
-                Return Kos("UPDATE " & KUL.tfrm & tablo & " SET " & kolon & " = COALESCE(" & kolon & ", 0) + @TUTAR WHERE a_id = @ID", "@TUTAR", t, "@ID", CLng(Sayi(id))) AndAlso
-                    Kos("UPDATE " & KUL.tfrm & tablo & " SET a_bakiye = ABS(COALESCE(a_bbakiye, 0) - COALESCE(a_abakiye, 0))," &
-                        " a_bakiyetur = CASE WHEN COALESCE(a_bbakiye, 0) > COALESCE(a_abakiye, 0) THEN 'B' WHEN COALESCE(a_bbakiye, 0) < COALESCE(a_abakiye, 0) THEN 'A' ELSE '' END WHERE a_id = @ID", "@ID", CLng(Sayi(id)))
+                Dim sql As String = "UPDATE " & onek & tablo & " SET " & kolon & " = COALESCE(" & kolon & ", 0) + @TUTAR WHERE a_id = @ID"
+                Try
+                    Veritabani.Calistir(baglanti, sql, "@TUTAR", t, "@ID", CLng(Sayi(id)))
+                    sql = "UPDATE " & onek & tablo & " SET a_bakiye = ABS(COALESCE(a_bbakiye, 0) - COALESCE(a_abakiye, 0))," &
+                        " a_bakiyetur = CASE WHEN COALESCE(a_bbakiye, 0) > COALESCE(a_abakiye, 0) THEN 'B' WHEN COALESCE(a_bbakiye, 0) < COALESCE(a_abakiye, 0) THEN 'A' ELSE '' END WHERE a_id = @ID"
+                    Veritabani.Calistir(baglanti, sql, "@ID", CLng(Sayi(id)))
+                    Return True
+                Catch ex As Exception
+                    Hata_Yaz(baglanti, sql, ex, False)
+                    Return False
+                End Try
             End Function
 
             Public Shared Function cari_guncelle(ByVal id As Object, ByVal tutar As Object, ByVal islem As String) As Boolean
-                Return Bakiye("cari", id, tutar, islem)
+                Return Bakiye(B_SQL, KUL.tfrm, "cari", id, tutar, islem)
+            End Function
+            ''' <summary>The same on another database (baglanti) and firm (onek, such as tbl_002_), as the transfer to a new period writes it.</summary>
+            Public Shared Function cari_guncelle(ByVal baglanti As String, ByVal onek As String, ByVal id As Object, ByVal tutar As Object, ByVal islem As String) As Boolean
+                Return Bakiye(baglanti, onek, "cari", id, tutar, islem)
             End Function
             Public Shared Function kasa_guncelle(ByVal id As Object, ByVal tutar As Object, ByVal islem As String) As Boolean
-                Return Bakiye("kasa", id, tutar, islem)
+                Return Bakiye(B_SQL, KUL.tfrm, "kasa", id, tutar, islem)
             End Function
             Public Shared Function banka_guncelle(ByVal id As Object, ByVal tutar As Object, ByVal islem As String) As Boolean
-                Return Bakiye("banka", id, tutar, islem)
+                Return Bakiye(B_SQL, KUL.tfrm, "banka", id, tutar, islem)
             End Function
 
             Private Shared Function Miktar_Yaz(ByVal tablo As String, ByVal sart As String, ByVal miktar As Object, ByVal islem As String, ByVal ParamArray prm() As Object) As Boolean

@@ -110,6 +110,42 @@ Namespace eyaz
             Return Text.Encoding.UTF8.GetString(b)
         End Function
 
+        ''' <summary>In an account code box the decimal key of the number pad gives a comma: it is turned into the dot that codes use.</summary>
+        Public Sub DOT_Key_Up(ByVal kutu As Control)
+            If kutu Is Nothing OrElse Not kutu.Text.Contains(",") Then Exit Sub
+            Dim t = TryCast(kutu, TextBoxBase)
+            Dim yer As Integer = If(t Is Nothing, 0, t.SelectionStart)
+            kutu.Text = kutu.Text.Replace(",", ".")
+            If t IsNot Nothing Then t.SelectionStart = Math.Min(yer, t.TextLength)
+        End Sub
+
+        ''' <summary>True when the text is made of digits only.</summary>
+        Public Function Numerik_mi(ByVal deger As Object) As Boolean
+            Dim s As String = Metin(deger)
+            Return s <> "" AndAlso s.All(Function(c) c >= "0"c AndAlso c <= "9"c)
+        End Function
+
+        ''' <summary>A byte (or number) as hexadecimal digits, two for each byte: 10 -> "0A".</summary>
+        Public Function Hexd(ByVal deger As Object) As String
+            Dim s As String = Hex(deger)
+            If s.Length Mod 2 = 1 Then s = "0" & s
+            Return s
+        End Function
+
+        ''' <summary>Checks a Turkish identity number: 11 digits, the first not 0, the 10th and 11th its check digits.</summary>
+        Public Function TCKimlikDogrulama(ByVal tckn As Object) As Boolean
+            Dim s As String = Metin(tckn).Trim
+            If s.Length <> 11 OrElse Not Numerik_mi(s) OrElse s(0) = "0"c Then Return False
+            Dim d(10) As Integer
+            For i As Integer = 0 To 10
+                d(i) = AscW(s(i)) - AscW("0"c)
+            Next
+            Dim tek As Integer = d(0) + d(2) + d(4) + d(6) + d(8)
+            Dim cift As Integer = d(1) + d(3) + d(5) + d(7)
+            If ((tek * 7 - cift) Mod 10 + 10) Mod 10 <> d(9) Then Return False
+            Return (tek + cift + d(9)) Mod 10 = d(10)
+        End Function
+
         ''' <summary>A random code of letters and digits.</summary>
         Public Function sifre_uret(ByVal uzunluk As Integer) As String
             Const harfler As String = "ABCDEFGHJKLMNPRSTUVYZ23456789"
@@ -122,8 +158,8 @@ Namespace eyaz
         End Function
 
         ''' <summary>Text for a dot-matrix printer without Turkish letters: 1 (or 0) writes them as their plain Latin letters.</summary>
-        Public Function TURK(ByVal metin As Object, Optional ByVal tur As Integer = 0) As String
-            Dim s As String = Metin(metin)
+        Public Function TURK(ByVal yazi As Object, Optional ByVal tur As Integer = 0) As String
+            Dim s As String = Metin(yazi)
             Dim a As String = "İıŞşĞğÜüÖöÇç", b As String = "IiSsGgUuOoCc"
             For i As Integer = 0 To a.Length - 1
                 s = s.Replace(a(i), b(i))

@@ -1,0 +1,14 @@
+''' <summary>
+''' FATURA_NIH: only Ana.x_Lisan_Cevrimi (Anasayfa.vb) builds this window, to collect its caption; no menu
+''' item or other form opens it or hands it any data, so it holds its caption only.
+''' </summary>
+Public Class FATURA_NIH
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        Me.Name = "FATURA_NIH"
+        Me.Text = "FATURA_NIH"
+        Me.BackColor = System.Drawing.Color.White
+        Me.Font = New System.Drawing.Font("Tahoma", 9.0!)
+    End Sub
+End Class
