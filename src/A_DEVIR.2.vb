@@ -1,4 +1,5 @@
 Imports eyaz.eyazdll4
+Imports Bilgi_D = GALBEREX.transfer.Bilgi_Deger
 
 Partial Public Class A_DEVIR
     Inherits System.Windows.Forms.Form
@@ -40,10 +41,10 @@ Partial Public Class A_DEVIR
             ' A fresh array is built per row, one entry per column, holding the name, the .NET
             ' type name and the value.
             Dim G(Ana_MA.Columns.Count - 1) As Bilgi_D
-            GTemizle(G)
+            transfer.Temizle(G)
             For z = 0 To Ana_MA.Columns.Count - 1
                 G(z).S_1Adi = Ana_MA.Columns(z).ColumnName
-                ' DataType.Name gives names such as Int32, String or DateTime, which GTip_Don
+                ' DataType.Name gives names such as Int32, String or DateTime, which transfer.Tip_Don
                 ' receives together with the value to turn it into SQL text.
                 G(z).S_2Tip = Ana_MA.Columns(z).DataType.Name
                 G(z).S_3Veri = NULA(Ana_MA, i&, Ana_MA.Columns(z).ColumnName)
@@ -56,10 +57,10 @@ Partial Public Class A_DEVIR
                 ' with the names.
                 If Virs$ = "" Then
                     Virs = G(z).S_1Adi
-                    Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 Else
                     Virs &= ", " & G(z).S_1Adi
-                    Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 End If
             Next
             Sorgu = ""
@@ -85,7 +86,7 @@ Partial Public Class A_DEVIR
         For i& = 0 To Ana_MA.Rows.Count - 1
             SetText2("Fatura Devir 2/12 :" & i & "/" & Ana_MA.Rows.Count)
             Dim G(Ana_MA.Columns.Count - 1) As Bilgi_D
-            GTemizle(G)
+            transfer.Temizle(G)
             For z = 0 To Ana_MA.Columns.Count - 1
                 G(z).S_1Adi = Ana_MA.Columns(z).ColumnName
                 G(z).S_2Tip = Ana_MA.Columns(z).DataType.Name
@@ -96,10 +97,10 @@ Partial Public Class A_DEVIR
             For z = 0 To Ana_MA.Columns.Count - 1
                 If Virs$ = "" Then
                     Virs = G(z).S_1Adi
-                    Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 Else
                     Virs &= ", " & G(z).S_1Adi
-                    Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 End If
             Next
             Sorgu = ""
@@ -123,7 +124,7 @@ Partial Public Class A_DEVIR
         For i& = 0 To Ana_MA.Rows.Count - 1
             SetText2("Fatura Devir 3/12 :" & i & "/" & Ana_MA.Rows.Count)
             Dim G(Ana_MA.Columns.Count - 1) As Bilgi_D
-            GTemizle(G)
+            transfer.Temizle(G)
             For z = 0 To Ana_MA.Columns.Count - 1
                 G(z).S_1Adi = Ana_MA.Columns(z).ColumnName
                 G(z).S_2Tip = Ana_MA.Columns(z).DataType.Name
@@ -134,10 +135,10 @@ Partial Public Class A_DEVIR
             For z = 0 To Ana_MA.Columns.Count - 1
                 If Virs$ = "" Then
                     Virs = G(z).S_1Adi
-                    Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 Else
                     Virs &= ", " & G(z).S_1Adi
-                    Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 End If
             Next
             Sorgu = ""
@@ -161,7 +162,7 @@ Partial Public Class A_DEVIR
         For i& = 0 To Ana_MA.Rows.Count - 1
             SetText2("Fatura Devir 4/12 :" & i & "/" & Ana_MA.Rows.Count)
             Dim G(Ana_MA.Columns.Count - 1) As Bilgi_D
-            GTemizle(G)
+            transfer.Temizle(G)
             For z = 0 To Ana_MA.Columns.Count - 1
                 G(z).S_1Adi = Ana_MA.Columns(z).ColumnName
                 G(z).S_2Tip = Ana_MA.Columns(z).DataType.Name
@@ -172,10 +173,10 @@ Partial Public Class A_DEVIR
             For z = 0 To Ana_MA.Columns.Count - 1
                 If Virs$ = "" Then
                     Virs = G(z).S_1Adi
-                    Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 Else
                     Virs &= ", " & G(z).S_1Adi
-                    Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 End If
             Next
             Sorgu = ""
@@ -202,7 +203,7 @@ Partial Public Class A_DEVIR
         For i& = 0 To Ana_MA.Rows.Count - 1
             SetText2("Fatura Devir 5/12 :" & i & "/" & Ana_MA.Rows.Count)
             Dim G(Ana_MA.Columns.Count - 1) As Bilgi_D
-            GTemizle(G)
+            transfer.Temizle(G)
             For z = 0 To Ana_MA.Columns.Count - 1
                 G(z).S_1Adi = Ana_MA.Columns(z).ColumnName
                 G(z).S_2Tip = Ana_MA.Columns(z).DataType.Name
@@ -213,10 +214,10 @@ Partial Public Class A_DEVIR
             For z = 0 To Ana_MA.Columns.Count - 1
                 If Virs$ = "" Then
                     Virs = G(z).S_1Adi
-                    Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 Else
                     Virs &= ", " & G(z).S_1Adi
-                    Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 End If
             Next
             Sorgu = ""
@@ -243,7 +244,7 @@ Partial Public Class A_DEVIR
         For i& = 0 To Ana_MA.Rows.Count - 1
             SetText2("Fatura Devir 6/12 :" & i & "/" & Ana_MA.Rows.Count)
             Dim G(Ana_MA.Columns.Count - 1) As Bilgi_D
-            GTemizle(G)
+            transfer.Temizle(G)
             For z = 0 To Ana_MA.Columns.Count - 1
                 G(z).S_1Adi = Ana_MA.Columns(z).ColumnName
                 G(z).S_2Tip = Ana_MA.Columns(z).DataType.Name
@@ -254,10 +255,10 @@ Partial Public Class A_DEVIR
             For z = 0 To Ana_MA.Columns.Count - 1
                 If Virs$ = "" Then
                     Virs = G(z).S_1Adi
-                    Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 Else
                     Virs &= ", " & G(z).S_1Adi
-                    Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 End If
             Next
             Sorgu = ""
@@ -287,7 +288,7 @@ Partial Public Class A_DEVIR
         For i& = 0 To Ana_MA.Rows.Count - 1
             SetText2("Fatura Devir 7/12 :" & i & "/" & Ana_MA.Rows.Count)
             Dim G(Ana_MA.Columns.Count - 1) As Bilgi_D
-            GTemizle(G)
+            transfer.Temizle(G)
             For z = 0 To Ana_MA.Columns.Count - 1
                 G(z).S_1Adi = Ana_MA.Columns(z).ColumnName
                 G(z).S_2Tip = Ana_MA.Columns(z).DataType.Name
@@ -298,10 +299,10 @@ Partial Public Class A_DEVIR
             For z = 0 To Ana_MA.Columns.Count - 1
                 If Virs$ = "" Then
                     Virs = G(z).S_1Adi
-                    Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 Else
                     Virs &= ", " & G(z).S_1Adi
-                    Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 End If
             Next
             Sorgu = ""
@@ -330,7 +331,7 @@ Partial Public Class A_DEVIR
         For i& = 0 To Ana_MA.Rows.Count - 1
             SetText2("Fatura Devir 8/12 :" & i & "/" & Ana_MA.Rows.Count)
             Dim G(Ana_MA.Columns.Count - 1) As Bilgi_D
-            GTemizle(G)
+            transfer.Temizle(G)
             For z = 0 To Ana_MA.Columns.Count - 1
                 G(z).S_1Adi = Ana_MA.Columns(z).ColumnName
                 G(z).S_2Tip = Ana_MA.Columns(z).DataType.Name
@@ -339,16 +340,16 @@ Partial Public Class A_DEVIR
             ' Types 5 and 9 are stored with a_id negated, e.g. a_id 37 is written as -37. Val
             ' reads the text value and the flipped number replaces it before the INSERT text is
             ' built. Any lookup of these rows in the new year must use the negative id.
-            G(GIndex_Bul(G, "a_id")).S_3Veri = (Val(G(GIndex_Bul(G, "a_id")).S_3Veri) * -1)
+            G(transfer.Index_Bul(G, "a_id")).S_3Veri = (Val(G(transfer.Index_Bul(G, "a_id")).S_3Veri) * -1)
             Virt = ""
             Virs = ""
             For z = 0 To Ana_MA.Columns.Count - 1
                 If Virs$ = "" Then
                     Virs = G(z).S_1Adi
-                    Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 Else
                     Virs &= ", " & G(z).S_1Adi
-                    Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 End If
             Next
             Sorgu = ""
@@ -374,7 +375,7 @@ Partial Public Class A_DEVIR
         For i& = 0 To Ana_MA.Rows.Count - 1
             SetText2("Fatura Devir 9/12 :" & i & "/" & Ana_MA.Rows.Count)
             Dim G(Ana_MA.Columns.Count - 1) As Bilgi_D
-            GTemizle(G)
+            transfer.Temizle(G)
             For z = 0 To Ana_MA.Columns.Count - 1
                 G(z).S_1Adi = Ana_MA.Columns(z).ColumnName
                 G(z).S_2Tip = Ana_MA.Columns(z).DataType.Name
@@ -382,16 +383,16 @@ Partial Public Class A_DEVIR
             Next
             ' Same negation as for the detail rows, so the header and lines of a type 5 or 9
             ' document still share an a_id in the new year; for example both become -37.
-            G(GIndex_Bul(G, "a_id")).S_3Veri = (Val(G(GIndex_Bul(G, "a_id")).S_3Veri) * -1)
+            G(transfer.Index_Bul(G, "a_id")).S_3Veri = (Val(G(transfer.Index_Bul(G, "a_id")).S_3Veri) * -1)
             Virt = ""
             Virs = ""
             For z = 0 To Ana_MA.Columns.Count - 1
                 If Virs$ = "" Then
                     Virs = G(z).S_1Adi
-                    Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 Else
                     Virs &= ", " & G(z).S_1Adi
-                    Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                    Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                 End If
             Next
             Sorgu = ""
@@ -424,7 +425,7 @@ Partial Public Class A_DEVIR
             Ana_TH = SQL_TABLO(EBAG, Sorgu, "s", False, False, False)
             For tf& = 0 To Ana_TH.Rows.Count - 1
                 Dim G(Ana_TH.Columns.Count - 1) As Bilgi_D
-                GTemizle(G)
+                transfer.Temizle(G)
                 For z = 0 To Ana_TH.Columns.Count - 1
                     G(z).S_1Adi = Ana_TH.Columns(z).ColumnName
                     G(z).S_2Tip = Ana_TH.Columns(z).DataType.Name
@@ -435,10 +436,10 @@ Partial Public Class A_DEVIR
                 For z = 0 To Ana_TH.Columns.Count - 1
                     If Virs$ = "" Then
                         Virs = G(z).S_1Adi
-                        Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     Else
                         Virs &= ", " & G(z).S_1Adi
-                        Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     End If
                 Next
                 Sorgu = ""
@@ -468,7 +469,7 @@ Partial Public Class A_DEVIR
             Ana_TH = SQL_TABLO(EBAG, Sorgu, "s", False, False, False)
             For tf& = 0 To Ana_TH.Rows.Count - 1
                 Dim G(Ana_TH.Columns.Count - 1) As Bilgi_D
-                GTemizle(G)
+                transfer.Temizle(G)
                 For z = 0 To Ana_TH.Columns.Count - 1
                     G(z).S_1Adi = Ana_TH.Columns(z).ColumnName
                     G(z).S_2Tip = Ana_TH.Columns(z).DataType.Name
@@ -479,10 +480,10 @@ Partial Public Class A_DEVIR
                 For z = 0 To Ana_TH.Columns.Count - 1
                     If Virs$ = "" Then
                         Virs = G(z).S_1Adi
-                        Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     Else
                         Virs &= ", " & G(z).S_1Adi
-                        Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     End If
                 Next
                 Sorgu = ""
@@ -527,7 +528,7 @@ Partial Public Class A_DEVIR
             Bnc_MA = SQL_TABLO(EBAG, Sorgu, "VERI", False, False, False)
             For i& = 0 To Bnc_MA.Rows.Count - 1
                 Dim G(Bnc_MA.Columns.Count - 1) As Bilgi_D
-                GTemizle(G)
+                transfer.Temizle(G)
                 For z = 0 To Bnc_MA.Columns.Count - 1
                     G(z).S_1Adi = Bnc_MA.Columns(z).ColumnName
                     G(z).S_2Tip = Bnc_MA.Columns(z).DataType.Name
@@ -538,10 +539,10 @@ Partial Public Class A_DEVIR
                 For z = 0 To Bnc_MA.Columns.Count - 1
                     If Virs$ = "" Then
                         Virs = G(z).S_1Adi
-                        Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     Else
                         Virs &= ", " & G(z).S_1Adi
-                        Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     End If
                 Next
                 Sorgu = ""
@@ -563,7 +564,7 @@ Partial Public Class A_DEVIR
             Bnc_MA = SQL_TABLO(EBAG, Sorgu, "VERI", False, False, False)
             For i& = 0 To Bnc_MA.Rows.Count - 1
                 Dim G(Bnc_MA.Columns.Count - 1) As Bilgi_D
-                GTemizle(G)
+                transfer.Temizle(G)
                 For z = 0 To Bnc_MA.Columns.Count - 1
                     G(z).S_1Adi = Bnc_MA.Columns(z).ColumnName
                     G(z).S_2Tip = Bnc_MA.Columns(z).DataType.Name
@@ -574,10 +575,10 @@ Partial Public Class A_DEVIR
                 For z = 0 To Bnc_MA.Columns.Count - 1
                     If Virs$ = "" Then
                         Virs = G(z).S_1Adi
-                        Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     Else
                         Virs &= ", " & G(z).S_1Adi
-                        Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     End If
                 Next
                 Sorgu = ""
@@ -599,7 +600,7 @@ Partial Public Class A_DEVIR
             Bnc_MA = SQL_TABLO(EBAG, Sorgu, "VERI", False, False, False)
             For i& = 0 To Bnc_MA.Rows.Count - 1
                 Dim G(Bnc_MA.Columns.Count - 1) As Bilgi_D
-                GTemizle(G)
+                transfer.Temizle(G)
                 For z = 0 To Bnc_MA.Columns.Count - 1
                     G(z).S_1Adi = Bnc_MA.Columns(z).ColumnName
                     G(z).S_2Tip = Bnc_MA.Columns(z).DataType.Name
@@ -610,10 +611,10 @@ Partial Public Class A_DEVIR
                 For z = 0 To Bnc_MA.Columns.Count - 1
                     If Virs$ = "" Then
                         Virs = G(z).S_1Adi
-                        Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     Else
                         Virs &= ", " & G(z).S_1Adi
-                        Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     End If
                 Next
                 Sorgu = ""
@@ -635,7 +636,7 @@ Partial Public Class A_DEVIR
             Bnc_MA = SQL_TABLO(EBAG, Sorgu, "VERI", False, False, False)
             For i& = 0 To Bnc_MA.Rows.Count - 1
                 Dim G(Bnc_MA.Columns.Count - 1) As Bilgi_D
-                GTemizle(G)
+                transfer.Temizle(G)
                 For z = 0 To Bnc_MA.Columns.Count - 1
                     G(z).S_1Adi = Bnc_MA.Columns(z).ColumnName
                     G(z).S_2Tip = Bnc_MA.Columns(z).DataType.Name
@@ -646,10 +647,10 @@ Partial Public Class A_DEVIR
                 For z = 0 To Bnc_MA.Columns.Count - 1
                     If Virs$ = "" Then
                         Virs = G(z).S_1Adi
-                        Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     Else
                         Virs &= ", " & G(z).S_1Adi
-                        Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     End If
                 Next
                 Sorgu = ""
@@ -671,7 +672,7 @@ Partial Public Class A_DEVIR
             Bnc_MA = SQL_TABLO(EBAG, Sorgu, "VERI", False, False, False)
             For i& = 0 To Bnc_MA.Rows.Count - 1
                 Dim G(Bnc_MA.Columns.Count - 1) As Bilgi_D
-                GTemizle(G)
+                transfer.Temizle(G)
                 For z = 0 To Bnc_MA.Columns.Count - 1
                     G(z).S_1Adi = Bnc_MA.Columns(z).ColumnName
                     G(z).S_2Tip = Bnc_MA.Columns(z).DataType.Name
@@ -682,10 +683,10 @@ Partial Public Class A_DEVIR
                 For z = 0 To Bnc_MA.Columns.Count - 1
                     If Virs$ = "" Then
                         Virs = G(z).S_1Adi
-                        Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     Else
                         Virs &= ", " & G(z).S_1Adi
-                        Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     End If
                 Next
                 Sorgu = ""
@@ -707,7 +708,7 @@ Partial Public Class A_DEVIR
             Bnc_MA = SQL_TABLO(EBAG, Sorgu, "VERI", False, False, False)
             For i& = 0 To Bnc_MA.Rows.Count - 1
                 Dim G(Bnc_MA.Columns.Count - 1) As Bilgi_D
-                GTemizle(G)
+                transfer.Temizle(G)
                 For z = 0 To Bnc_MA.Columns.Count - 1
                     G(z).S_1Adi = Bnc_MA.Columns(z).ColumnName
                     G(z).S_2Tip = Bnc_MA.Columns(z).DataType.Name
@@ -718,10 +719,10 @@ Partial Public Class A_DEVIR
                 For z = 0 To Bnc_MA.Columns.Count - 1
                     If Virs$ = "" Then
                         Virs = G(z).S_1Adi
-                        Virt = GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt = transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     Else
                         Virs &= ", " & G(z).S_1Adi
-                        Virt &= ", " & GTip_Don(G(z).S_3Veri, G(z).S_2Tip)
+                        Virt &= ", " & transfer.Tip_Don(G(z).S_3Veri, G(z).S_2Tip)
                     End If
                 Next
                 Sorgu = ""

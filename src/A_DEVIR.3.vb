@@ -1,4 +1,5 @@
 Imports eyaz
+Imports Bilgi_D = GALBEREX.transfer.Bilgi_Deger
 Imports eyaz.eyazdll4
 
 Partial Public Class A_DEVIR
@@ -324,7 +325,7 @@ Partial Public Class A_DEVIR
             Dim Veri(TABLO_NAKITGC.Columns.Count - 1) As Bilgi_D
 
             'KAYNAK TABLODAN ALANLARIN DEĞERLERİNİ BİLGİ DİZİSİNE AKTAR
-            GTemizle(Veri)
+            transfer.Temizle(Veri)
             For say1 = 0 To TABLO_NAKITGC.Columns.Count - 1
                 Veri(say1).S_1Adi = TABLO_NAKITGC.Columns.Item(say1).ColumnName
                 Veri(say1).S_2Tip = TABLO_NAKITGC.Columns.Item(say1).DataType.Name
@@ -338,10 +339,10 @@ Partial Public Class A_DEVIR
                 'KAYNAK  ALANLARI YERLİ YERİNE YAZDIR
                 If Alan_Adlari_Nakitgc = "" Then
                     Alan_Adlari_Nakitgc = Veri(say1).S_1Adi
-                    Deger_Adlari_Nakitgc = GTip_Don(Veri(say1).S_3Veri, Veri(say1).S_2Tip)
+                    Deger_Adlari_Nakitgc = transfer.Tip_Don(Veri(say1).S_3Veri, Veri(say1).S_2Tip)
                 Else
                     Alan_Adlari_Nakitgc &= ", " & Veri(say1).S_1Adi
-                    Deger_Adlari_Nakitgc &= ", " & GTip_Don(Veri(say1).S_3Veri, Veri(say1).S_2Tip)
+                    Deger_Adlari_Nakitgc &= ", " & transfer.Tip_Don(Veri(say1).S_3Veri, Veri(say1).S_2Tip)
                 End If
             Next
             'YENİ TABLOYA AKTARIM SORGUSU

@@ -1,4 +1,5 @@
 Imports eyaz.eyazdll4
+Imports Bilgi_D = GALBEREX.transfer.Bilgi_Deger
 Partial Public Class A_DEVIR
     Inherits System.Windows.Forms.Form
 
@@ -121,29 +122,29 @@ Partial Public Class A_DEVIR
 
                 SetText2("Cari Kredi Devir " & satir_no & "/" & TB_Cari.Rows.Count & " :: " & say4 & "/" & TB_Extre.Rows.Count)
 
-                GTemizle(OK)
+                transfer.Temizle(OK)
 
                 For alan_sayisi = 0 To TB_Extre.Columns.Count - 1
                     OK(alan_sayisi).S_1Adi = TB_Extre.Columns(alan_sayisi).ColumnName
                     OK(alan_sayisi).S_2Tip = TB_Extre.Columns(alan_sayisi).DataType.Name
                     OK(alan_sayisi).S_3Veri = NULA(TB_Extre, say4, TB_Extre.Columns(alan_sayisi).ColumnName)
                 Next alan_sayisi
-                OK(GIndex_Bul(OK, "a_tur")).S_3Veri = 24
-                OK(GIndex_Bul(OK, "a_id")).S_3Veri = yaz_id
-                OK(GIndex_Bul(OK, "a_sira")).S_3Veri = say4
+                OK(transfer.Index_Bul(OK, "a_tur")).S_3Veri = 24
+                OK(transfer.Index_Bul(OK, "a_id")).S_3Veri = yaz_id
+                OK(transfer.Index_Bul(OK, "a_sira")).S_3Veri = say4
 
-                OK(GIndex_Bul(OK, "a_pesinat")).S_3Veri = 0
-                OK(GIndex_Bul(OK, "a_tutar")).S_3Veri = Tutar
-                OK(GIndex_Bul(OK, "a_vadefark")).S_3Veri = 0
+                OK(transfer.Index_Bul(OK, "a_pesinat")).S_3Veri = 0
+                OK(transfer.Index_Bul(OK, "a_tutar")).S_3Veri = Tutar
+                OK(transfer.Index_Bul(OK, "a_vadefark")).S_3Veri = 0
                 alan_adlari = ""
                 deger_bilgileri = ""
                 For alan_sayisi = 0 To TB_Extre.Columns.Count - 1
                     If alan_adlari = "" Then
                         alan_adlari = OK(alan_sayisi).S_1Adi
-                        deger_bilgileri = GTip_Don(OK(alan_sayisi).S_3Veri, OK(alan_sayisi).S_2Tip)
+                        deger_bilgileri = transfer.Tip_Don(OK(alan_sayisi).S_3Veri, OK(alan_sayisi).S_2Tip)
                     Else
                         alan_adlari = alan_adlari & ", " & OK(alan_sayisi).S_1Adi
-                        deger_bilgileri = deger_bilgileri & ", " & GTip_Don(OK(alan_sayisi).S_3Veri, OK(alan_sayisi).S_2Tip)
+                        deger_bilgileri = deger_bilgileri & ", " & transfer.Tip_Don(OK(alan_sayisi).S_3Veri, OK(alan_sayisi).S_2Tip)
                     End If
                 Next alan_sayisi
                 sSQL = ""
@@ -200,7 +201,7 @@ Partial Public Class A_DEVIR
             SetText2("Virman Kayıtları : " & ix & " / " & TB_Master.Rows.Count)
 
             Dim OK(TB_Master.Columns.Count - 1) As Bilgi_D
-            GTemizle(OK)
+            transfer.Temizle(OK)
             For k = 0 To TB_Master.Columns.Count - 1
                 OK(k).S_1Adi = TB_Master.Columns(k).ColumnName
                 OK(k).S_2Tip = TB_Master.Columns(k).DataType.Name
@@ -212,10 +213,10 @@ Partial Public Class A_DEVIR
             For k = 0 To TB_Master.Columns.Count - 1
                 If al_ad = "" Then
                     al_ad = OK(k).S_1Adi
-                    al_de = GTip_Don(OK(k).S_3Veri, OK(k).S_2Tip)
+                    al_de = transfer.Tip_Don(OK(k).S_3Veri, OK(k).S_2Tip)
                 Else
                     al_ad = al_ad & ", " & OK(k).S_1Adi
-                    al_de = al_de & ", " & GTip_Don(OK(k).S_3Veri, OK(k).S_2Tip)
+                    al_de = al_de & ", " & transfer.Tip_Don(OK(k).S_3Veri, OK(k).S_2Tip)
                 End If
             Next k
 
@@ -245,7 +246,7 @@ Partial Public Class A_DEVIR
                     SetText2("Virman : " & ix & "/" & TB_Master.Rows.Count & " :::  " & i2 & "/" & TB_Detay.Rows.Count)
 
                     Dim OKn(TB_Detay.Columns.Count - 1) As Bilgi_D
-                    GTemizle(OKn)
+                    transfer.Temizle(OKn)
                     For k = 0 To TB_Detay.Columns.Count - 1
                         OKn(k).S_1Adi = TB_Detay.Columns(k).ColumnName
                         OKn(k).S_2Tip = TB_Detay.Columns(k).DataType.Name
@@ -257,10 +258,10 @@ Partial Public Class A_DEVIR
                     For k = 0 To TB_Detay.Columns.Count - 1
                         If al_ad = "" Then
                             al_ad = OKn(k).S_1Adi
-                            al_de = GTip_Don(OKn(k).S_3Veri, OKn(k).S_2Tip)
+                            al_de = transfer.Tip_Don(OKn(k).S_3Veri, OKn(k).S_2Tip)
                         Else
                             al_ad = al_ad & ", " & OKn(k).S_1Adi
-                            al_de = al_de & ", " & GTip_Don(OKn(k).S_3Veri, OKn(k).S_2Tip)
+                            al_de = al_de & ", " & transfer.Tip_Don(OKn(k).S_3Veri, OKn(k).S_2Tip)
                         End If
                     Next k
                     sSQL = ""
@@ -318,7 +319,7 @@ Partial Public Class A_DEVIR
             SetText2("Sipariş : " & ix & " / " & TB_Master.Rows.Count)
 
             Dim OK(TB_Master.Columns.Count - 1) As Bilgi_D
-            GTemizle(OK)
+            transfer.Temizle(OK)
             For k = 0 To TB_Master.Columns.Count - 1
                 OK(k).S_1Adi = TB_Master.Columns(k).ColumnName
                 OK(k).S_2Tip = TB_Master.Columns(k).DataType.Name
@@ -330,10 +331,10 @@ Partial Public Class A_DEVIR
             For k = 0 To TB_Master.Columns.Count - 1
                 If al_ad = "" Then
                     al_ad = OK(k).S_1Adi
-                    al_de = GTip_Don(OK(k).S_3Veri, OK(k).S_2Tip)
+                    al_de = transfer.Tip_Don(OK(k).S_3Veri, OK(k).S_2Tip)
                 Else
                     al_ad = al_ad & ", " & OK(k).S_1Adi
-                    al_de = al_de & ", " & GTip_Don(OK(k).S_3Veri, OK(k).S_2Tip)
+                    al_de = al_de & ", " & transfer.Tip_Don(OK(k).S_3Veri, OK(k).S_2Tip)
                 End If
             Next k
 
@@ -362,7 +363,7 @@ Partial Public Class A_DEVIR
                     SetText2("Sipariş : " & ix & "/" & TB_Master.Rows.Count & " :::  " & i2 & "/" & TB_Detay.Rows.Count)
 
                     Dim OKn(TB_Detay.Columns.Count - 1) As Bilgi_D
-                    GTemizle(OKn)
+                    transfer.Temizle(OKn)
                     For k = 0 To TB_Detay.Columns.Count - 1
                         OKn(k).S_1Adi = TB_Detay.Columns(k).ColumnName
                         OKn(k).S_2Tip = TB_Detay.Columns(k).DataType.Name
@@ -374,10 +375,10 @@ Partial Public Class A_DEVIR
                     For k = 0 To TB_Detay.Columns.Count - 1
                         If al_ad = "" Then
                             al_ad = OKn(k).S_1Adi
-                            al_de = GTip_Don(OKn(k).S_3Veri, OKn(k).S_2Tip)
+                            al_de = transfer.Tip_Don(OKn(k).S_3Veri, OKn(k).S_2Tip)
                         Else
                             al_ad = al_ad & ", " & OKn(k).S_1Adi
-                            al_de = al_de & ", " & GTip_Don(OKn(k).S_3Veri, OKn(k).S_2Tip)
+                            al_de = al_de & ", " & transfer.Tip_Don(OKn(k).S_3Veri, OKn(k).S_2Tip)
                         End If
                     Next k
                     sSQL = ""
@@ -407,7 +408,7 @@ Partial Public Class A_DEVIR
                     SetText2("Sipariş : " & ix & "/" & TB_Master.Rows.Count & " :::  " & i2 & "/" & TB_Detay.Rows.Count)
 
                     Dim OKn(TB_Detay.Columns.Count - 1) As Bilgi_D
-                    GTemizle(OKn)
+                    transfer.Temizle(OKn)
                     For k = 0 To TB_Detay.Columns.Count - 1
                         OKn(k).S_1Adi = TB_Detay.Columns(k).ColumnName
                         OKn(k).S_2Tip = TB_Detay.Columns(k).DataType.Name
@@ -419,10 +420,10 @@ Partial Public Class A_DEVIR
                     For k = 0 To TB_Detay.Columns.Count - 1
                         If al_ad = "" Then
                             al_ad = OKn(k).S_1Adi
-                            al_de = GTip_Don(OKn(k).S_3Veri, OKn(k).S_2Tip)
+                            al_de = transfer.Tip_Don(OKn(k).S_3Veri, OKn(k).S_2Tip)
                         Else
                             al_ad = al_ad & ", " & OKn(k).S_1Adi
-                            al_de = al_de & ", " & GTip_Don(OKn(k).S_3Veri, OKn(k).S_2Tip)
+                            al_de = al_de & ", " & transfer.Tip_Don(OKn(k).S_3Veri, OKn(k).S_2Tip)
                         End If
                     Next k
                     sSQL = ""

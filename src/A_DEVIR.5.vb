@@ -1,4 +1,5 @@
 Imports eyaz
+Imports Bilgi_D = GALBEREX.transfer.Bilgi_Deger
 
 Partial Public Class A_DEVIR
     Inherits System.Windows.Forms.Form
@@ -64,7 +65,7 @@ Partial Public Class A_DEVIR
         Tablo2 = SQL_TABLO(EBAG, sorgu, "VERI", False, False, False)
         For Dsay = 0 To Tablo2.Rows.Count - 1
             Dim DA_1(Tablo2.Columns.Count - 1) As Bilgi_D
-            GTemizle(DA_1)
+            transfer.Temizle(DA_1)
             '+++++++++++++++++++++++++++++++++++++++++++++++++
             For k2 = 0 To Tablo2.Columns.Count - 1
                 DA_1(k2).S_1Adi = Tablo2.Columns(k2).ColumnName
@@ -77,10 +78,10 @@ Partial Public Class A_DEVIR
             For k2 = 0 To Tablo2.Columns.Count - 1
                 If ComA = "" Then
                     ComA = DA_1(k2).S_1Adi
-                    DefAdi = GTip_Don(DA_1(k2).S_3Veri, DA_1(k2).S_2Tip)
+                    DefAdi = transfer.Tip_Don(DA_1(k2).S_3Veri, DA_1(k2).S_2Tip)
                 Else
                     ComA = ComA & ", " & DA_1(k2).S_1Adi
-                    DefAdi = DefAdi & ", " & GTip_Don(DA_1(k2).S_3Veri, DA_1(k2).S_2Tip)
+                    DefAdi = DefAdi & ", " & transfer.Tip_Don(DA_1(k2).S_3Veri, DA_1(k2).S_2Tip)
                 End If
             Next k2
             sorgu = ""
@@ -662,7 +663,7 @@ Partial Public Class A_DEVIR
             SetText2("E-Fatura Devir  :" & det_satsay & "/" & Tablo2.Rows.Count)
             '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
             Dim DA_1(Tablo2.Columns.Count - 1) As Bilgi_D
-            GTemizle(DA_1)
+            transfer.Temizle(DA_1)
             '+++++++++++++++++++++++++++++++++++++++++++++++++
             For k = 0 To Tablo2.Columns.Count - 1
                 DA_1(k).S_1Adi = Tablo2.Columns(k).ColumnName
@@ -675,10 +676,10 @@ Partial Public Class A_DEVIR
             For k = 0 To Tablo2.Columns.Count - 1
                 If I_EFATURA_KODU = "" Then
                     I_EFATURA_KODU = DA_1(k).S_1Adi
-                    DefAdi = GTip_Don(DA_1(k).S_3Veri, DA_1(k).S_2Tip)
+                    DefAdi = transfer.Tip_Don(DA_1(k).S_3Veri, DA_1(k).S_2Tip)
                 Else
                     I_EFATURA_KODU = I_EFATURA_KODU & ", " & DA_1(k).S_1Adi
-                    DefAdi = DefAdi & ", " & GTip_Don(DA_1(k).S_3Veri, DA_1(k).S_2Tip)
+                    DefAdi = DefAdi & ", " & transfer.Tip_Don(DA_1(k).S_3Veri, DA_1(k).S_2Tip)
                 End If
             Next k
             sorgu = ""

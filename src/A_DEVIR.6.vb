@@ -1,4 +1,5 @@
 Imports eyaz.eyazdll4
+Imports Bilgi_D = GALBEREX.transfer.Bilgi_Deger
 
 Partial Public Class A_DEVIR
     Inherits Form
@@ -137,7 +138,7 @@ Partial Public Class A_DEVIR
         For SSY = 0 To TBL.Rows.Count - 1
             SetText2("Cari Puan Devri 2/2 :" & SSY & "/" & TBL.Rows.Count)
             Dim GNLC(TBL.Columns.Count - 1) As Bilgi_D
-            GTemizle(GNLC)
+            transfer.Temizle(GNLC)
             For ST = 0 To TBL.Columns.Count - 1
                 GNLC(ST).S_1Adi = TBL.Columns(ST).ColumnName
                 GNLC(ST).S_2Tip = TBL.Columns(ST).DataType.Name
@@ -150,10 +151,10 @@ Partial Public Class A_DEVIR
             For ST = 0 To TBL.Columns.Count - 1
                 If ALNB = "" Then
                     ALNB = GNLC(ST).S_1Adi
-                    DEGB = GTip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
+                    DEGB = transfer.Tip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
                 Else
                     ALNB = ALNB & ", " & GNLC(ST).S_1Adi
-                    DEGB = DEGB & ", " & GTip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
+                    DEGB = DEGB & ", " & transfer.Tip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
                 End If
             Next
             SQL = ""
@@ -179,7 +180,7 @@ Partial Public Class A_DEVIR
 
         For SSY = 0 To TBL.Rows.Count - 1
             Dim GNLC(TBL.Columns.Count - 1) As Bilgi_D
-            GTemizle(GNLC)
+            transfer.Temizle(GNLC)
             For ST = 0 To TBL.Columns.Count - 1
                 GNLC(ST).S_1Adi = TBL.Columns(ST).ColumnName
                 GNLC(ST).S_2Tip = TBL.Columns(ST).DataType.Name
@@ -192,10 +193,10 @@ Partial Public Class A_DEVIR
             For ST = 0 To TBL.Columns.Count - 1
                 If ALNB = "" Then
                     ALNB = GNLC(ST).S_1Adi
-                    DEGB = GTip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
+                    DEGB = transfer.Tip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
                 Else
                     ALNB = ALNB & ", " & GNLC(ST).S_1Adi
-                    DEGB = DEGB & ", " & GTip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
+                    DEGB = DEGB & ", " & transfer.Tip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
                 End If
             Next
             SQL = ""
@@ -237,7 +238,7 @@ Partial Public Class A_DEVIR
         For SSY = 0 To TBL.Rows.Count - 1
             SetText2("Ek Notlar Devri 1/3 :" & SSY & "/" & TBL.Rows.Count)
             Dim GNLC(TBL.Columns.Count - 1) As Bilgi_D
-            GTemizle(GNLC)
+            transfer.Temizle(GNLC)
             For ST = 0 To TBL.Columns.Count - 1
                 GNLC(ST).S_1Adi = TBL.Columns(ST).ColumnName
                 GNLC(ST).S_2Tip = TBL.Columns(ST).DataType.Name
@@ -250,10 +251,10 @@ Partial Public Class A_DEVIR
             For ST = 0 To TBL.Columns.Count - 1
                 If ALNB = "" Then
                     ALNB = GNLC(ST).S_1Adi
-                    DEGB = GTip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
+                    DEGB = transfer.Tip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
                 Else
                     ALNB = ALNB & ", " & GNLC(ST).S_1Adi
-                    DEGB = DEGB & ", " & GTip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
+                    DEGB = DEGB & ", " & transfer.Tip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
                 End If
             Next
             SQL = ""
@@ -281,7 +282,7 @@ Partial Public Class A_DEVIR
         For SSY = 0 To TBL.Rows.Count - 1
             SetText2("Ek Notlar Devri 2/3 :" & SSY & "/" & TBL.Rows.Count)
             Dim GNLC(TBL.Columns.Count - 1) As Bilgi_D
-            GTemizle(GNLC)
+            transfer.Temizle(GNLC)
             For ST = 0 To TBL.Columns.Count - 1
                 GNLC(ST).S_1Adi = TBL.Columns(ST).ColumnName
                 GNLC(ST).S_2Tip = TBL.Columns(ST).DataType.Name
@@ -294,10 +295,10 @@ Partial Public Class A_DEVIR
             For ST = 0 To TBL.Columns.Count - 1
                 If ALNB = "" Then
                     ALNB = GNLC(ST).S_1Adi
-                    DEGB = GTip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
+                    DEGB = transfer.Tip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
                 Else
                     ALNB = ALNB & ", " & GNLC(ST).S_1Adi
-                    DEGB = DEGB & ", " & GTip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
+                    DEGB = DEGB & ", " & transfer.Tip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
                 End If
             Next
             SQL = ""
@@ -325,7 +326,7 @@ Partial Public Class A_DEVIR
         For SSY = 0 To TBL.Rows.Count - 1
             SetText2("Ek Notlar Devri 3/3 :" & SSY & "/" & TBL.Rows.Count)
             Dim GNLC(TBL.Columns.Count - 1) As Bilgi_D
-            GTemizle(GNLC)
+            transfer.Temizle(GNLC)
             For ST = 0 To TBL.Columns.Count - 1
                 GNLC(ST).S_1Adi = TBL.Columns(ST).ColumnName
                 GNLC(ST).S_2Tip = TBL.Columns(ST).DataType.Name
@@ -338,10 +339,10 @@ Partial Public Class A_DEVIR
             For ST = 0 To TBL.Columns.Count - 1
                 If ALNB = "" Then
                     ALNB = GNLC(ST).S_1Adi
-                    DEGB = GTip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
+                    DEGB = transfer.Tip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
                 Else
                     ALNB = ALNB & ", " & GNLC(ST).S_1Adi
-                    DEGB = DEGB & ", " & GTip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
+                    DEGB = DEGB & ", " & transfer.Tip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
                 End If
             Next
             SQL = ""
@@ -381,7 +382,7 @@ Partial Public Class A_DEVIR
         For SSY = 0 To TBL.Rows.Count - 1
             SetText2("Fatura Kapat Devri  :" & SSY & "/" & TBL.Rows.Count)
             Dim GNLC(TBL.Columns.Count - 1) As Bilgi_D
-            GTemizle(GNLC)
+            transfer.Temizle(GNLC)
             For ST = 0 To TBL.Columns.Count - 1
                 GNLC(ST).S_1Adi = TBL.Columns(ST).ColumnName
                 GNLC(ST).S_2Tip = TBL.Columns(ST).DataType.Name
@@ -394,10 +395,10 @@ Partial Public Class A_DEVIR
             For ST = 0 To TBL.Columns.Count - 1
                 If ALNB = "" Then
                     ALNB = GNLC(ST).S_1Adi
-                    DEGB = GTip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
+                    DEGB = transfer.Tip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
                 Else
                     ALNB = ALNB & ", " & GNLC(ST).S_1Adi
-                    DEGB = DEGB & ", " & GTip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
+                    DEGB = DEGB & ", " & transfer.Tip_Don(GNLC(ST).S_3Veri, GNLC(ST).S_2Tip)
                 End If
             Next
             SQL = ""

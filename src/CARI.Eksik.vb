@@ -636,10 +636,11 @@ Partial Public Class CARI
             " WHERE " & F & "dokuman.a_rtur = @TUR AND " & F & "dokuman.a_rid = @ID", "@TUR", Tur, "@ID", Id)
     End Sub
 
-    ''' <summary>Şehir listesini (tbl_sehir) ülke seçimine göre ComboBox1'e doldurur.</summary>
+    ''' <summary>Ülkenin (tbl_ulke a_id) şehirlerini (tbl_sehir) ComboBox1'e doldurur; ülkenin şehri yoksa tümünü.</summary>
     Sub sehir_yukle(ByVal Ulke As Long)
         Dim Metin As String = ComboBox1.Text
-        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_adi FROM tbl_sehir ORDER BY a_adi")
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_adi FROM tbl_sehir WHERE a_ulke = @ULKE ORDER BY a_adi", "@ULKE", Ulke)
+        If DT.Rows.Count = 0 Then DT = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_adi FROM tbl_sehir ORDER BY a_adi")
         ComboBox1.Items.Clear()
         For i As Integer = 0 To DT.Rows.Count - 1
             ComboBox1.Items.Add(NULA(DT, i, "a_adi"))
@@ -759,6 +760,81 @@ Partial Public Class CARI
 
     Private Sub Button46_Click_Hareket(sender As Object, e As EventArgs) Handles SimpleButton8.Click
         DOV_HAREKET_BUL(Val(K_ID.Text))
+    End Sub
+
+    ''' <summary>"&lt;" ve "&gt;": koda göre önceki ya da sonraki kartı yükler.</summary>
+    Private Sub Button64_Click(sender As Object, e As EventArgs) Handles Button64.Click, Button65.Click
+        Dim Ileri As Boolean = (sender Is Button65)
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT TOP 1 a_kod FROM " & TABLO & " WHERE a_kod " & If(Ileri, ">", "<") & " @KOD ORDER BY a_kod" & If(Ileri, "", " DESC"), "@KOD", Trim(TextBox1.Text))
+        If DT.Rows.Count = 0 Then Exit Sub
+        TextBox1.Text = NULA(DT, 0, "a_kod")
+        B_BUL_Click(sender, e)
+    End Sub
+
+    Private Sub Tanim_Sec(ByVal Anahtar As String, ByVal Kutu As TextBox)
+        Dim YAR As New A_YARDIM
+        YAR.YUKLE(Anahtar)
+        YAR.ShowDialog()
+        If YAR.KOD <> "" Then Kutu.Text = YAR.ADI
+        YAR.Dispose()
+        Kutu.Focus()
+    End Sub
+
+    ''' <summary>Hesap türü (cariht) ve hesap grubu (carihg) adları tanımlarından seçilir.</summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Tanim_Sec("CARIHT_Y", TextBox20)
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Tanim_Sec("CARIHG_Y", TextBox21)
+    End Sub
+
+    Private Sub TextBox20_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox20.KeyDown, TextBox21.KeyDown
+        If e.KeyCode = Keys.F3 Then Tanim_Sec(If(sender Is TextBox20, "CARIHT_Y", "CARIHG_Y"), CType(sender, TextBox))
+    End Sub
+
+    ''' <summary>Devir dövizi seçilince devir tarihindeki kuru getirilir.</summary>
+    Private Sub CB_DBorc_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CB_DBorc.SelectedIndexChanged
+        If CB_DBorc.SelectedIndex < 0 Then Exit Sub
+        TN_BKur.TextBox1.Text = doviz_kuru(Val(CB_DBorc.SelectedValue), TbTarih6.TextBox1.Text)
+    End Sub
+
+    Private Sub CB_DAlacak_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CB_DAlacak.SelectedIndexChanged
+        If CB_DAlacak.SelectedIndex < 0 Then Exit Sub
+        TN_AKur.TextBox1.Text = doviz_kuru(Val(CB_DAlacak.SelectedValue), TbTarih7.TextBox1.Text)
+    End Sub
+
+    Private Sub ComboBox11_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox11.SelectedIndexChanged
+        If ComboBox11.SelectedIndex < 0 Then Exit Sub
+        sehir_yukle(CLng(Val(ComboBox11.SelectedValue)))
+    End Sub
+
+    ''' <summary>Seçili sekmeyi bir öne (Yukarı) ya da bir arkaya (Aşağı) taşır.</summary>
+    Private Sub Sekme_Tasi(ByVal Yon As Integer)
+        Dim Sayfa As DevExpress.XtraTab.XtraTabPage = TabControl1.SelectedTabPage
+        If Sayfa Is Nothing Then Exit Sub
+        Dim Yer As Integer = TabControl1.TabPages.IndexOf(Sayfa)
+        If Yer + Yon < 0 Or Yer + Yon > TabControl1.TabPages.Count - 1 Then Exit Sub
+        TabControl1.TabPages.RemoveAt(Yer)
+        TabControl1.TabPages.Insert(Yer + Yon, Sayfa)
+        TabControl1.SelectedTabPage = Sayfa
+    End Sub
+
+    Private Sub YukarıToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles YukarıToolStripMenuItem.Click
+        Sekme_Tasi(-1)
+    End Sub
+
+    Private Sub AşagıToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AşagıToolStripMenuItem.Click
+        Sekme_Tasi(1)
+    End Sub
+
+    ''' <summary>Sekme sırasını kullanıcı için tbl_TabSira'ya yazar; form açılırken bu sıra kurulur.</summary>
+    Private Sub KaydetToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KaydetToolStripMenuItem.Click
+        SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_TabSira WHERE a_id = @ID AND a_form = @FORM", "@ID", Val(KUL.KOD), "@FORM", Name)
+        For i As Integer = 0 To TabControl1.TabPages.Count - 1
+            SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_TabSira (a_id, a_form, a_tabadi, a_yeni) VALUES (@ID, @FORM, @TAB, @SIRA)",
+                "@ID", Val(KUL.KOD), "@FORM", Name, "@TAB", TabControl1.TabPages(i).Name, "@SIRA", CStr(i))
+        Next
     End Sub
 
 End Class

@@ -340,7 +340,7 @@ Public Class PDKS_IO
                 SQL = ""
                 SQL = "SELECT a_vid"
                 SQL = SQL + " FROM " + KUL.tfrm & "PuantajPlan"
-                SQL = SQL + " WHERE a_gid=" & NULA(RTA, 0, "a_grup") & " AND a_tarih='" & TTAR.TR2UK(tTAr) & "'"
+                SQL = SQL + " WHERE a_gid=" & NULA(RTA, 0, "a_grup") & " AND a_tarih='" & eyaz.eyazdll4.TTAR.TR2UK(tTAr) & "'"
                 VRD = SQL_TABLO(SQL, "T", False, False, False)
                 If NULN(VRD, 0, "a_vid") = 0 Then
                     DTR.Rows.Add(xTarih, NULA(RTA, 0, "a_kod"), NULA(RTA, 0, "a_adi"), CDate("01.01.2000 00:00:00"), CDate("01.01.2000 00:00:00"), "00:00:00", "00:00:00", "00:00:00", 0, 0, 0, 0)
@@ -382,8 +382,8 @@ Public Class PDKS_IO
                     SQL = "SELECT a_saat   "
                     SQL = SQL + " FROM " + KUL.tfrm & "eyaz_gircik"
                     SQL = SQL + " WHERE a_user='" & NULA(RTA, 0, "a_pdks") & "'"
-                    SQL = SQL + " AND a_saat BETWEEN '" & TTAR.TR2UK(tTAr) & " " & GRS & "'"
-                    SQL = SQL + " AND '" & TTAR.TR2UK(sTAr) & " " & GRS & "'"
+                    SQL = SQL + " AND a_saat BETWEEN '" & eyaz.eyazdll4.TTAR.TR2UK(tTAr) & " " & GRS & "'"
+                    SQL = SQL + " AND '" & eyaz.eyazdll4.TTAR.TR2UK(sTAr) & " " & GRS & "'"
                     SQL = SQL + " ORDER BY a_saat"
                     GRI = SQL_TABLO(SQL, "T", False, False, False)
 

@@ -237,6 +237,8 @@ Partial Public Class STOK
             S.TextBox1.Text = "0"
         Next
         L_SAT_FIYAT.Tag = 0
+        ' B_KAYIT writes the print date of a new card; it starts on today.
+        TbTarih1.TextBox1.Text = TTAR.TARIH()
         For Each L As Label In New Label() {Label102, Label103, Label104, Label105, Label106, Label107, Label108, Label109,
                 Label122, Label123, Label144, Label145, Label152, L_Top_Gir, L_Top_Cik, L_Top_Kalan, Label61, Label62, Label80}
             L.Text = ""
@@ -258,6 +260,7 @@ Partial Public Class STOK
         ' The two price lists start on different entries, as Load sets them.
         If ComboBox5.Items.Count > 1 Then ComboBox5.SelectedIndex = 1
         If B_BOYGRUP.DataSource IsNot Nothing Then B_BOYGRUP.SelectedValue = 0
+        If CB_Uretim.DataSource IsNot Nothing Then CB_Uretim.SelectedIndex = 0
         DG3.DataSource = Nothing
         XGrid4.DataSource = Nothing
         XGrid5.DataSource = Nothing
@@ -757,6 +760,33 @@ Partial Public Class STOK
         End Select
         SQL &= " ORDER BY DET.a_tarih, DET.a_id"
         XGrid7.DataSource = Global.SqlServer.Veritabani.Tablo(B_SQL, SQL, PRM.ToArray)
+    End Sub
+    ''' <summary>
+    ''' The barcodes of the 1st and 2nd units get their type from their length, as the main barcode
+    ''' does (TextBox41_LostFocus); other lengths leave the type as it is.
+    ''' </summary>
+    Private Sub Birim_Barkod_LostFocus(sender As Object, e As EventArgs) Handles Tmetin1.xEYAZ_LostFocus, Tmetin2.xEYAZ_LostFocus
+        Dim M As eyaz.Tmetin = CType(sender, eyaz.Tmetin)
+        Dim CB As ComboBox = If(M Is Tmetin1, C_BARKOD1BRM, C_BARKOD2BRM)
+        M.Metin.Text = M.Metin.Text.Replace("'", "´")
+        Select Case Len(M.Metin.Text)
+            Case 4 : CB.Text = "PLU"
+            Case 5, 6 : CB.Text = "TERAZİ"
+            Case 8 : CB.Text = "EAN8"
+            Case 13 : CB.Text = "EAN13"
+            Case 14 : CB.Text = "EAN14"
+        End Select
+    End Sub
+
+    ''' <summary>The special consumption tax of the card: TextBox60 shows its code, its Tag keeps the id B_KAYIT writes.</summary>
+    Private Sub Button25_Click(sender As Object, e As EventArgs) Handles Button25.Click
+        Dim YAR As A_YARDIM = Yardim_Ac("OTV_Y")
+        If YAR.KOD <> "" Then
+            TextBox60.Text = YAR.KOD
+            TextBox60.Tag = YAR.ID
+        End If
+        YAR.Dispose()
+        TextBox60.Focus()
     End Sub
 
 #End Region

@@ -5,6 +5,11 @@ Imports eyaz.eyazdll4
 ' the "Bul" list of count documents (stsaymas).
 Partial Public Class STOK_SAYIM
 
+    ''' <summary>The form's controls are made by InitializeComponent (the designer piece), which nothing else calls.</summary>
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     Private Sub STOK_SAYIM_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim fnt As New Font("Arial", 9, FontStyle.Regular)
         DGV1.X_Kolon_Ekle("T", 0, "İşlem No", "a_id", 70, 10, "0", "", 0, True, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.Automatic, fnt)

@@ -3,6 +3,11 @@ Imports eyaz.eyazdll4
 ' Members of the length (kavala) set form that its other pieces call and that no piece held.
 Partial Public Class Stok_Kavala
 
+    ''' <summary>The form's controls are made by InitializeComponent (the designer piece), which nothing else calls.</summary>
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     ''' <summary>
     ''' True when the length in box TM was changed from the value loaded with the set (Metin.Tag) and
     ''' a stock card of this set (KKON.Tag) still carries the loaded length: such a length may not change.

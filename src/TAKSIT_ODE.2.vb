@@ -100,19 +100,19 @@ Partial Public Class TAKSIT_ODE
                     If Label8.Tag = "0" Then
                         ' Without a posting, days run from the due date to the date in Label8. A
                         ' not-yet-due installment gives a negative count, which is cut to 0 below.
-                        deg3.Item("a_ggun") = DateDiff(DateInterval.Day, Trim(NULA(TAKSIT_DET, sifir, "a_ttarih")), Label8.Text)
+                        deg3.Item("a_ggun") = DateDiff(DateInterval.Day, CDate(Trim(NULA(TAKSIT_DET, sifir, "a_ttarih"))), CDate(Label8.Text))
                     Else
                         ' When a posting exists and the due date falls before it, days are counted
                         ' only from the posting to today, because earlier days were already
                         ' charged. Example: due 10 days before a posting made 30 days ago gives 30
                         ' days, not 40.
-                        If DateDiff(DateInterval.Day, Trim(NULA(TAKSIT_DET, sifir, "a_ttarih")), Label8.Text) > 0 Then
-                            deg3.Item("a_ggun") = DateDiff(DateInterval.Day, Label8.Text, Now.Date)
+                        If DateDiff(DateInterval.Day, CDate(Trim(NULA(TAKSIT_DET, sifir, "a_ttarih"))), CDate(Label8.Text)) > 0 Then
+                            deg3.Item("a_ggun") = DateDiff(DateInterval.Day, CDate(Label8.Text), Now.Date)
                         Else
                             ' A due date after the posting counts from the due date to today. A
                             ' due date equal to the posting date gets 0 days.
-                            If DateDiff(DateInterval.Day, Trim(NULA(TAKSIT_DET, sifir, "a_ttarih")), Label8.Text) < 0 Then
-                                deg3.Item("a_ggun") = DateDiff(DateInterval.Day, Trim(NULA(TAKSIT_DET, sifir, "a_ttarih")), Now.Date)
+                            If DateDiff(DateInterval.Day, CDate(Trim(NULA(TAKSIT_DET, sifir, "a_ttarih"))), CDate(Label8.Text)) < 0 Then
+                                deg3.Item("a_ggun") = DateDiff(DateInterval.Day, CDate(Trim(NULA(TAKSIT_DET, sifir, "a_ttarih"))), Now.Date)
                                 If Val(deg3.Item("a_ggun")) < 0 Then
                                     deg3.Item("a_ggun") = 0
                                 End If
@@ -135,13 +135,13 @@ Partial Public Class TAKSIT_ODE
                     ' With a zero rate the overdue days are still worked out for display, but
                     ' interest always stays 0.
                     If Label8.Tag = "0" Then
-                        deg3.Item("a_ggun") = DateDiff(DateInterval.Day, Trim(NULA(TAKSIT_DET, sifir, "a_ttarih")), Label8.Text)
+                        deg3.Item("a_ggun") = DateDiff(DateInterval.Day, CDate(Trim(NULA(TAKSIT_DET, sifir, "a_ttarih"))), CDate(Label8.Text))
                     Else
-                        If DateDiff(DateInterval.Day, Trim(NULA(TAKSIT_DET, sifir, "a_ttarih")), Label8.Text) > 0 Then
-                            deg3.Item("a_ggun") = DateDiff(DateInterval.Day, Label8.Text, Now.Date)
+                        If DateDiff(DateInterval.Day, CDate(Trim(NULA(TAKSIT_DET, sifir, "a_ttarih"))), CDate(Label8.Text)) > 0 Then
+                            deg3.Item("a_ggun") = DateDiff(DateInterval.Day, CDate(Label8.Text), Now.Date)
                         Else
-                            If DateDiff(DateInterval.Day, Trim(NULA(TAKSIT_DET, sifir, "a_ttarih")), Label8.Text) < 0 Then
-                                deg3.Item("a_ggun") = DateDiff(DateInterval.Day, Trim(NULA(TAKSIT_DET, sifir, "a_ttarih")), Now.Date)
+                            If DateDiff(DateInterval.Day, CDate(Trim(NULA(TAKSIT_DET, sifir, "a_ttarih"))), CDate(Label8.Text)) < 0 Then
+                                deg3.Item("a_ggun") = DateDiff(DateInterval.Day, CDate(Trim(NULA(TAKSIT_DET, sifir, "a_ttarih"))), Now.Date)
                                 If Val(deg3.Item("a_ggun")) < 0 Then
                                     deg3.Item("a_ggun") = 0
                                 End If

@@ -97,7 +97,7 @@ Public Class TeklifBagla
         SQL_Kod = SQL_Kod & " " & tfrm & "Teklifdet.a_stok_id = " & tfrm & "stok.a_id  "
 
         FARE(Me, 1)
-        SQL_Tablo = SQL_TABLO(SQL_Kod, "T", True, True, True)
+        SQL_Tablo = eyaz.eyazdll4.SQL_TABLO(SQL_Kod, "T", True, True, True)
         Alt_No = A_ISLEMNO.Text
         Dos_No = A_BELGENO.Text
 
@@ -109,7 +109,7 @@ Public Class TeklifBagla
             SQL_Kod = "SELECT MAX(a_sira) as EB"
             SQL_Kod = SQL_Kod & " FROM " & tper & "stkgdet"
             SQL_Kod = SQL_Kod & " WHERE a_id=" & F_ID.Text & " and a_tur=" & TUR.Text
-            TBL = SQL_TABLO(SQL_Kod, "T", False, False, False)
+            TBL = eyaz.eyazdll4.SQL_TABLO(SQL_Kod, "T", False, False, False)
             ' Component lines are numbered after the highest a_sira present when this runs, and
             ' that already includes the parent line the caller has just written.
             Sira = NULN(TBL, 0, "EB") + 1
@@ -172,7 +172,7 @@ Public Class TeklifBagla
             SQL_Kod = "SELECT MAX(a_sira) as EB"
             SQL_Kod = SQL_Kod & " FROM " & tper & "stkcdet"
             SQL_Kod = SQL_Kod & " WHERE a_id=" & F_ID.Text & " and a_tur=" & TUR.Text
-            TBL = SQL_TABLO(SQL_Kod, "T", False, False, False)
+            TBL = eyaz.eyazdll4.SQL_TABLO(SQL_Kod, "T", False, False, False)
             Sira = NULN(TBL, 0, "EB") + 1
 
             For sat = 0 To SQL_Tablo.Rows.Count - 1
@@ -228,7 +228,7 @@ Public Class TeklifBagla
             SQL_Kod = "SELECT MAX(a_sira) as EB"
             SQL_Kod = SQL_Kod & " FROM " & tper & "sipdet"
             SQL_Kod = SQL_Kod & " WHERE a_id=" & F_ID.Text & " and a_tur=" & TUR.Text
-            TBL = SQL_TABLO(SQL_Kod, "T", False, False, False)
+            TBL = eyaz.eyazdll4.SQL_TABLO(SQL_Kod, "T", False, False, False)
             Sira = NULN(TBL, 0, "EB") + 1
 
             For sat = 0 To SQL_Tablo.Rows.Count - 1
@@ -292,7 +292,7 @@ Public Class TeklifBagla
             SQL_Kod = "SELECT MAX(a_sira) as EB"
             SQL_Kod = SQL_Kod & " FROM " & tper & "sipdet"
             SQL_Kod = SQL_Kod & " WHERE a_id=" & F_ID.Text & " and a_tur=" & TUR.Text
-            TBL = SQL_TABLO(SQL_Kod, "T", False, False, False)
+            TBL = eyaz.eyazdll4.SQL_TABLO(SQL_Kod, "T", False, False, False)
             Sira = NULN(TBL, 0, "EB") + 1
 
             For sat = 0 To SQL_Tablo.Rows.Count - 1
@@ -369,7 +369,7 @@ Public Class TeklifBagla
             SQL_Kod = "SELECT MAX(a_sira) as EB"
             SQL_Kod = SQL_Kod & " FROM " & tper & "stkgdet"
             SQL_Kod = SQL_Kod & " WHERE a_id=" & F_ID.Text & " and a_tur=" & TUR.Text
-            TBL = SQL_TABLO(SQL_Kod, "T", False, False, False)
+            TBL = eyaz.eyazdll4.SQL_TABLO(SQL_Kod, "T", False, False, False)
             Sira = NULN(TBL, 0, "EB") + 1
 
             For sat = 0 To XGrid1.Rows.Count - 1
@@ -469,7 +469,7 @@ Public Class TeklifBagla
                 SQL_Kod = "SELECT MAX(a_sira) as EB"
                 SQL_Kod = SQL_Kod & " FROM " & tper & "stkcdet"
                 SQL_Kod = SQL_Kod & " WHERE a_id=" & F_ID.Text & " and a_tur=" & TUR.Text
-                TBL = SQL_TABLO(SQL_Kod, "T", False, False, False)
+                TBL = eyaz.eyazdll4.SQL_TABLO(SQL_Kod, "T", False, False, False)
                 Sira = NULN(TBL, 0, "EB") + 1
 
                 For sat = 0 To XGrid1.Rows.Count - 1
@@ -538,7 +538,7 @@ Public Class TeklifBagla
                 SQL_Kod = "SELECT MAX(a_sira) as EB"
                 SQL_Kod = SQL_Kod & " FROM " & tper & "sipdet"
                 SQL_Kod = SQL_Kod & " WHERE a_id=" & F_ID.Text & " and a_tur=" & TUR.Text
-                TBL = SQL_TABLO(SQL_Kod, "T", False, False, False)
+                TBL = eyaz.eyazdll4.SQL_TABLO(SQL_Kod, "T", False, False, False)
                 Sira = NULN(TBL, 0, "EB") + 1
 
                 For sat = 0 To XGrid1.Rows.Count - 1
@@ -618,7 +618,7 @@ Public Class TeklifBagla
                 SQL_Kod = "SELECT MAX(a_sira) as EB"
                 SQL_Kod = SQL_Kod & " FROM " & tper & "sipdet"
                 SQL_Kod = SQL_Kod & " WHERE a_id=" & F_ID.Text & " and a_tur=" & TUR.Text
-                TBL = SQL_TABLO(SQL_Kod, "T", False, False, False)
+                TBL = eyaz.eyazdll4.SQL_TABLO(SQL_Kod, "T", False, False, False)
                 Sira = NULN(TBL, 0, "EB") + 1
 
                 For sat = 0 To XGrid1.Rows.Count - 1
@@ -849,7 +849,7 @@ Public Class TeklifBagla
         ' Rows come ordered by the quote's a_sirano, not by a_sira.
         SQL_Kod = SQL_Kod & " ORDER BY " & tfrm & "Teklifdet.a_sirano"
         FARE(Me, 1)
-        SQL_Tablo = SQL_TABLO(SQL_Kod, "T", True, True, True)
+        SQL_Tablo = eyaz.eyazdll4.SQL_TABLO(SQL_Kod, "T", True, True, True)
         XGrid1.DataSource = SQL_Tablo
         FARE(Me, 0)
     End Sub

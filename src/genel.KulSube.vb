@@ -13,4 +13,16 @@ Partial Module genel
         CB.ValueMember = "a_id"
         CB.DataSource = DT
     End Sub
+
+    ''' <summary>
+    ''' Account codes take "." between their levels: a "," typed in a plain text box (the keypad's
+    ''' decimal key) is turned into "." as the key is released, keeping the caret in place.
+    ''' </summary>
+    Public Sub DOT_Key_Up(ByVal Kutu As Control)
+        Dim T As TextBox = TryCast(Kutu, TextBox)
+        If T Is Nothing OrElse T.Text.IndexOf(",") < 0 Then Exit Sub
+        Dim Yer As Integer = T.SelectionStart
+        T.Text = T.Text.Replace(",", ".")
+        T.SelectionStart = Yer
+    End Sub
 End Module

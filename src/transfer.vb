@@ -1,4 +1,5 @@
 Imports eyaz.eyazdll4
+Imports Bilgi_D = GALBEREX.transfer.Bilgi_Deger
 
 Partial Public Class transfer
     ''' <summary>
@@ -190,7 +191,7 @@ Partial Public Class transfer
         For i = 0 To DT_VERI.Rows.Count - 1
             Dim SAHALAR(DT_VERI.Columns.Count - 1) As Bilgi_D
 
-            GTemizle(SAHALAR)
+            Temizle(SAHALAR)
 
             For Y = 0 To DT_VERI.Columns.Count - 1
                 SAHALAR(Y).S_1Adi = DT_VERI.Columns(Y).ColumnName
@@ -260,11 +261,11 @@ Partial Public Class transfer
                         SQL += " WHERE a_kod=N'" & Replace(NULA(DTP, 0, "a_kod"), "'", "''") & "'"
                         DTY = SQL_TABLO(KUL.Y_SQL, SQL, "T")
 
-                        Veri = GTip_Don(NULA(DTY, 0, "a_id"), SAHALAR(Y).S_2Tip)
+                        Veri = Tip_Don(NULA(DTY, 0, "a_id"), SAHALAR(Y).S_2Tip)
 
                     End If
                 Else
-                    Veri = GTip_Don(SAHALAR(Y).S_3Veri, SAHALAR(Y).S_2Tip)
+                    Veri = Tip_Don(SAHALAR(Y).S_3Veri, SAHALAR(Y).S_2Tip)
                 End If
 
 

@@ -52,6 +52,13 @@ CREATE TABLE [dbo].[tbl_FFF_ambar] (
 );
 GO
 
+CREATE TABLE [dbo].[tbl_FFF_avukat] (
+    [a_id] [int] NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_adi] [nvarchar](255) NULL
+);
+GO
+
 CREATE TABLE [dbo].[tbl_FFF_babsbey] (
     [a_tur] [int] NULL,
     [a_ay] [int] NULL,
@@ -258,8 +265,15 @@ CREATE TABLE [dbo].[tbl_FFF_bordrodetay] (
 GO
 
 CREATE TABLE [dbo].[tbl_FFF_bordroseyir] (
-    [a_tur] [int] NULL,
-    [a_masterid] [int] NULL
+    [a_tur] [nvarchar](255) NULL,
+    [a_masterid] [int] NULL,
+    [a_id] [int] NULL,
+    [a_durum] [nvarchar](255) NULL,
+    [a_tarih] [datetime] NULL,
+    [a_ack] [nvarchar](max) NULL,
+    [a_cuser] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_ctime] [nvarchar](50) NULL
 );
 GO
 

@@ -266,46 +266,26 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>Makes (or remakes, when its kind of cell changes) the DataGridView column of a view column and sets it.</summary>
         Private Sub KolonUygula(gc As GridColumn)
             Dim tip = VeriTipi(gc)
-            Dim onayEd = TryCast(gc.ColumnEdit, RepositoryItemCheckEdit)
-            Dim secimEd = TryCast(gc.ColumnEdit, RepositoryItemLookUpEdit)
-            Dim tur As Type = If(tip Is GetType(Boolean) OrElse onayEd IsNot Nothing, GetType(DataGridViewCheckBoxColumn),
-                                 If(secimEd IsNot Nothing AndAlso secimEd.DataSource IsNot Nothing, GetType(DataGridViewComboBoxColumn), GetType(DataGridViewTextBoxColumn)))
+            Dim onay As Boolean = tip Is GetType(Boolean)
             Dim k = IzgaraKolonu(gc)
-            If k IsNot Nothing AndAlso k.GetType IsNot tur Then _izgara.Columns.Remove(k) : k = Nothing
+            If k IsNot Nothing AndAlso (TypeOf k Is DataGridViewCheckBoxColumn) <> onay Then _izgara.Columns.Remove(k) : k = Nothing
             If k Is Nothing Then
-                k = CType(Activator.CreateInstance(tur), DataGridViewColumn)
+                k = If(onay, CType(New DataGridViewCheckBoxColumn, DataGridViewColumn), New DataGridViewTextBoxColumn)
                 k.Tag = gc
                 _izgara.Columns.Add(k)
-            End If
-            If onayEd IsNot Nothing AndAlso tip IsNot Nothing AndAlso tip IsNot GetType(Boolean) Then
-                ' a check box on a number field: ticked is ValueChecked (True: 1), not ticked ValueUnchecked (False: 0)
-                Dim ck = DirectCast(k, DataGridViewCheckBoxColumn)
-                ck.TrueValue = OnayDegeri(onayEd.ValueChecked, tip)
-                ck.FalseValue = OnayDegeri(onayEd.ValueUnchecked, tip)
-            End If
-            If TypeOf k Is DataGridViewComboBoxColumn Then
-                Dim cb = DirectCast(k, DataGridViewComboBoxColumn)
-                If cb.DataSource IsNot secimEd.DataSource OrElse cb.ValueMember <> secimEd.ValueMember OrElse cb.DisplayMember <> secimEd.DisplayMember Then
-                    cb.DataSource = Nothing
-                    cb.ValueMember = secimEd.ValueMember
-                    cb.DisplayMember = secimEd.DisplayMember
-                    cb.DataSource = secimEd.DataSource
-                End If
-                cb.DisplayStyle = DataGridViewComboBoxDisplayStyle.DropDownButton
-                cb.DisplayStyleForCurrentCellOnly = True
             End If
             k.Name = If(gc.Name <> "", gc.Name, gc.FieldName)
             k.DataPropertyName = gc.FieldName
             k.HeaderText = gc.GetCaption
             k.Visible = gc.Visible
             If gc.Width > 0 Then k.Width = gc.Width
-            k.ReadOnly = _izgara.ReadOnly OrElse Not gc.OptionsColumn.AllowEdit OrElse gc.OptionsColumn.ReadOnly OrElse
-                         (gc.ColumnEdit IsNot Nothing AndAlso gc.ColumnEdit.ReadOnly) OrElse gc.UnboundExpression <> ""
+            ' a check box on a field of another kind than Boolean (OnayKutusu) and a drop-down (Secim) are drawn and set by the view itself
+            k.ReadOnly = SaltOkunur(gc) OrElse OnayKutusu(gc) IsNot Nothing OrElse Secim(gc) IsNot Nothing
             k.SortMode = If(OptionsCustomization.AllowSort AndAlso gc.OptionsColumn.AllowSort <> DefaultBoolean.False,
                             DataGridViewColumnSortMode.Automatic, DataGridViewColumnSortMode.NotSortable)
             Dim st = k.DefaultCellStyle
             st.Format = gc.DisplayFormat.HucreBicimi
-            st.Padding = If(TypeOf gc.ColumnEdit Is RepositoryItemButtonEdit, New Padding(0, 0, DugmeGen + 2, 0), Padding.Empty)
+            st.Padding = If(TypeOf gc.ColumnEdit Is RepositoryItemButtonEdit OrElse Secim(gc) IsNot Nothing, New Padding(0, 0, DugmeGen + 2, 0), Padding.Empty)
             Dim ac = gc.AppearanceCell
             If ac.Options.UseBackColor Then st.BackColor = ac.BackColor
             If ac.Options.UseForeColor Then st.ForeColor = ac.ForeColor
@@ -315,7 +295,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Case HorzAlignment.Center : st.Alignment = DataGridViewContentAlignment.MiddleCenter
                 Case HorzAlignment.Far : st.Alignment = DataGridViewContentAlignment.MiddleRight
                 Case Else
-                    If tip IsNot Nothing AndAlso (tip Is GetType(Decimal) OrElse tip Is GetType(Double) OrElse tip Is GetType(Single) OrElse
+                    If tip IsNot Nothing AndAlso Secim(gc) Is Nothing AndAlso (tip Is GetType(Decimal) OrElse tip Is GetType(Double) OrElse tip Is GetType(Single) OrElse
                        tip Is GetType(Integer) OrElse tip Is GetType(Long) OrElse tip Is GetType(Short)) Then st.Alignment = DataGridViewContentAlignment.MiddleRight
             End Select
             Dim ah = gc.AppearanceHeader
@@ -327,13 +307,79 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End If
         End Sub
 
+        Private Function SaltOkunur(gc As GridColumn) As Boolean
+            Return _izgara.ReadOnly OrElse Not gc.OptionsColumn.AllowEdit OrElse gc.OptionsColumn.ReadOnly OrElse
+                   (gc.ColumnEdit IsNot Nothing AndAlso gc.ColumnEdit.ReadOnly) OrElse gc.UnboundExpression <> ""
+        End Function
+
+        ''' <summary>The check box editor of a column whose field is not Boolean (a number such as 0/1); Nothing for other columns.</summary>
+        Private Function OnayKutusu(gc As GridColumn) As RepositoryItemCheckEdit
+            If gc Is Nothing OrElse VeriTipi(gc) Is GetType(Boolean) Then Return Nothing
+            Return TryCast(gc.ColumnEdit, RepositoryItemCheckEdit)
+        End Function
+
+        ''' <summary>A check editor's value for a field of another kind: True and False stand for 1 and 0 on numbers.</summary>
         Private Shared Function OnayDegeri(deger As Object, tip As Type) As Object
+            If tip Is Nothing Then Return deger
             If TypeOf deger Is Boolean AndAlso tip IsNot GetType(String) Then deger = If(CBool(deger), 1, 0)
             Try
                 Return Convert.ChangeType(deger, tip, Globalization.CultureInfo.InvariantCulture)
             Catch ex As Exception
                 Return deger
             End Try
+        End Function
+
+        ''' <summary>The drop-down editor of a column that has its list; Nothing for other columns.</summary>
+        Private Function Secim(gc As GridColumn) As RepositoryItemLookUpEdit
+            Dim ed = If(gc Is Nothing, Nothing, TryCast(gc.ColumnEdit, RepositoryItemLookUpEdit))
+            If ed Is Nothing OrElse ed.ValueMember = "" Then Return Nothing
+            If TypeOf ed.DataSource Is DataTable OrElse TypeOf ed.DataSource Is DataView Then Return ed
+            Return Nothing
+        End Function
+
+        Private Shared Function SecimSatirlari(ed As RepositoryItemLookUpEdit) As IEnumerable(Of DataRow)
+            Dim dv = TryCast(ed.DataSource, DataView)
+            If dv IsNot Nothing Then Return dv.Cast(Of DataRowView)().Select(Function(r) r.Row)
+            Return DirectCast(ed.DataSource, DataTable).Rows.Cast(Of DataRow)()
+        End Function
+
+        ''' <summary>The text a drop-down shows for a value: the DisplayMember of the list's row whose ValueMember holds it.</summary>
+        Private Shared Function SecimMetni(ed As RepositoryItemLookUpEdit, deger As Object) As String
+            If deger Is Nothing OrElse IsDBNull(deger) Then Return ""
+            Dim aranan = Convert.ToString(deger, Globalization.CultureInfo.InvariantCulture)
+            Dim gosterilen = If(ed.DisplayMember = "", ed.ValueMember, ed.DisplayMember)
+            For Each r In SecimSatirlari(ed)
+                If r.Table.Columns.Contains(ed.ValueMember) AndAlso Convert.ToString(r(ed.ValueMember), Globalization.CultureInfo.InvariantCulture) = aranan Then
+                    Return If(r.Table.Columns.Contains(gosterilen), Convert.ToString(r(gosterilen)), aranan)
+                End If
+            Next
+            Return Convert.ToString(deger)
+        End Function
+
+        ''' <summary>Opens the list of a drop-down cell under it; the row picked sets the cell to its ValueMember.</summary>
+        Private Sub SecimAc(satir As Integer, gc As GridColumn)
+            Dim ed = Secim(gc)
+            Dim k = IzgaraKolonu(gc)
+            If ed Is Nothing OrElse k Is Nothing OrElse SaltOkunur(gc) OrElse Not SatirGecerli(satir) Then Return
+            Dim liste As New ContextMenuStrip
+            Dim gosterilen = If(ed.DisplayMember = "", ed.ValueMember, ed.DisplayMember)
+            For Each r In SecimSatirlari(ed)
+                Dim deger = r(ed.ValueMember)
+                Dim oge = liste.Items.Add(If(r.Table.Columns.Contains(gosterilen), Convert.ToString(r(gosterilen)), Convert.ToString(deger)))
+                AddHandler oge.Click, Sub()
+                                          RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(satir, gc, deger))
+                                          SetRowCellValue(satir, gc, deger)
+                                      End Sub
+            Next
+            AddHandler liste.Closed, Sub() liste.BeginInvoke(New Action(AddressOf liste.Dispose))
+            Dim alan = _izgara.GetCellDisplayRectangle(k.Index, satir, False)
+            liste.Show(_izgara, New Point(alan.Left, alan.Bottom))
+        End Sub
+
+        Private Function Isaretli(gc As GridColumn, deger As Object) As Boolean
+            Dim ed = OnayKutusu(gc)
+            If ed Is Nothing OrElse deger Is Nothing OrElse IsDBNull(deger) Then Return False
+            Return Object.Equals(OnayDegeri(ed.ValueChecked, deger.GetType), deger)
         End Function
 
         ''' <summary>Screen order: visible columns by VisibleIndex, the hidden ones after them.</summary>
@@ -826,6 +872,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim r = _izgara.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
             Dim m As New MouseEventArgs(e.Button, e.Clicks, r.X + e.X + _izgara.Left, r.Y + e.Y + _izgara.Top, e.Delta)
             RaiseEvent RowCellClick(Me, New RowCellClickEventArgs(m, e.RowIndex, gc, GetRowCellValue(e.RowIndex, gc)))
+            Dim onay = OnayKutusu(gc)
+            If onay IsNot Nothing AndAlso e.Button = MouseButtons.Left AndAlso Not SaltOkunur(gc) Then
+                Dim yeni = OnayDegeri(If(Isaretli(gc, GetRowCellValue(e.RowIndex, gc)), onay.ValueUnchecked, onay.ValueChecked), VeriTipi(gc))
+                RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(e.RowIndex, gc, yeni))
+                SetRowCellValue(e.RowIndex, gc, yeni)
+            End If
+            If e.Button = MouseButtons.Left AndAlso Secim(gc) IsNot Nothing Then SecimAc(e.RowIndex, gc)
             Dim be = If(gc Is Nothing, Nothing, TryCast(gc.ColumnEdit, RepositoryItemButtonEdit))
             If be IsNot Nothing AndAlso e.Button = MouseButtons.Left AndAlso DugmeAlani(e.ColumnIndex, e.RowIndex).Contains(r.X + e.X, r.Y + e.Y) Then
                 be.DugmeBas(Me)
@@ -844,6 +897,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Sub Izgara_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            Dim ed = Secim(GridKolonu(e.ColumnIndex))
+            If ed IsNot Nothing Then
+                e.Value = SecimMetni(ed, e.Value)
+                e.FormattingApplied = True
+            End If
             Dim a As New AppearanceObject
             RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(e.RowIndex, GridKolonu(e.ColumnIndex), e.Value, a))
             If a.Options.UseBackColor AndAlso Not a.BackColor.IsEmpty Then e.CellStyle.BackColor = a.BackColor
@@ -852,16 +910,24 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If f IsNot Nothing Then e.CellStyle.Font = f
         End Sub
 
-        ''' <summary>Draws the button of a button-editor column at the right of its cells.</summary>
+        ''' <summary>Draws the button of a button-editor or drop-down column at the right of its cells, and the check boxes of a check editor on a number field.</summary>
         Private Sub Izgara_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             Dim gc = GridKolonu(e.ColumnIndex)
+            If OnayKutusu(gc) IsNot Nothing Then
+                e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+                Dim boyut = CheckBoxRenderer.GetGlyphSize(e.Graphics, VisualStyles.CheckBoxState.UncheckedNormal)
+                Dim yer As New Point(e.CellBounds.X + (e.CellBounds.Width - boyut.Width) \ 2, e.CellBounds.Y + (e.CellBounds.Height - boyut.Height) \ 2)
+                CheckBoxRenderer.DrawCheckBox(e.Graphics, yer, If(Isaretli(gc, e.Value), VisualStyles.CheckBoxState.CheckedNormal, VisualStyles.CheckBoxState.UncheckedNormal))
+                e.Handled = True
+                Return
+            End If
             Dim be = If(gc Is Nothing, Nothing, TryCast(gc.ColumnEdit, RepositoryItemButtonEdit))
-            If be Is Nothing Then Return
+            If be Is Nothing AndAlso Secim(gc) Is Nothing Then Return
             e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
             Dim r As New Rectangle(e.CellBounds.Right - DugmeGen - 1, e.CellBounds.Top + 1, DugmeGen, e.CellBounds.Height - 3)
             ButtonRenderer.DrawButton(e.Graphics, r, VisualStyles.PushButtonState.Normal)
-            Dim yazi = If(be.Buttons.Count > 0, be.Buttons(0).Yazi, "...")
+            Dim yazi = If(be Is Nothing, "▼", If(be.Buttons.Count > 0, be.Buttons(0).Yazi, "..."))
             TextRenderer.DrawText(e.Graphics, yazi, _izgara.Font, r, SystemColors.ControlText, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
             e.Handled = True
         End Sub
@@ -925,8 +991,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Sub Izgara_KeyDown(sender As Object, e As KeyEventArgs)
             RaiseEvent KeyDown(Me, e)
-            If e.Handled OrElse e.KeyCode <> Keys.F4 Then Return
+            If e.Handled OrElse Not (e.KeyCode = Keys.F4 OrElse (e.Alt AndAlso e.KeyCode = Keys.Down)) Then Return
             Dim gc = EditorKolonu()
+            If Secim(gc) IsNot Nothing Then
+                SecimAc(_izgara.CurrentCell.RowIndex, gc)
+                e.Handled = True
+                Return
+            End If
             If gc IsNot Nothing AndAlso TypeOf gc.ColumnEdit Is RepositoryItemButtonEdit Then
                 DirectCast(gc.ColumnEdit, RepositoryItemButtonEdit).DugmeBas(Me)
                 e.Handled = True

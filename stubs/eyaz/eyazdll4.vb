@@ -1,4 +1,4 @@
-' Stands in for the maker's library eyaz (module eyazdll4): connection values, data functions and value readers,
+' Stands in for the maker's library eyaz (module eyazdll4): connection values, data functions and value readers (on a table too, eyaz.XVeritabani),
 ' written from the program's callers; the T-SQL runs on PostgreSQL through stubs/sqlserver (SqlServer.Veritabani).
 Imports System.Configuration
 Imports System.Globalization
@@ -181,7 +181,7 @@ Namespace eyaz
 
         '---------------------------------------------------------------- değer okuma
         ''' <summary>The cell of a DataTable, DataView, DataRow (satir ignored) or grid row; Nothing when it is missing.</summary>
-        Private Function Hucre(ByVal kaynak As Object, ByVal sira As Object, ByVal ad As Object) As Object
+        Friend Function Hucre(ByVal kaynak As Object, ByVal sira As Object, ByVal ad As Object) As Object
             Try
                 Dim satir As Integer = CInt(Sayi(sira))
                 Dim kolon As String = Metin(ad)
@@ -225,22 +225,6 @@ Namespace eyaz
 
         Public Function NULD(ByVal kaynak As Object, ByVal satir As Object, ByVal kolon As Object) As Double
             Return Sayi(Hucre(kaynak, satir, kolon))
-        End Function
-
-        ' the same readers called on a table (tablo.NULA(satir, kolon))
-        <Runtime.CompilerServices.Extension()>
-        Public Function NULA(ByVal tablo As DataTable, ByVal satir As Object, ByVal kolon As Object) As String
-            Return Metin(Hucre(tablo, satir, kolon))
-        End Function
-
-        <Runtime.CompilerServices.Extension()>
-        Public Function NULN(ByVal tablo As DataTable, ByVal satir As Object, ByVal kolon As Object) As Double
-            Return Sayi(Hucre(tablo, satir, kolon))
-        End Function
-
-        <Runtime.CompilerServices.Extension()>
-        Public Function NULD(ByVal tablo As DataTable, ByVal satir As Object, ByVal kolon As Object) As Double
-            Return Sayi(Hucre(tablo, satir, kolon))
         End Function
 
         Friend Function Metin(ByVal d As Object) As String
@@ -374,5 +358,21 @@ Namespace eyaz
             Return Math.Round(Sayi(tutar), basamak, MidpointRounding.AwayFromZero)
         End Function
 
+    End Module
+End Namespace
+
+Namespace eyaz.XVeritabani
+    ''' <summary>The value readers called on a table (tablo.NULA(satir, kolon)), for the files that import eyaz.XVeritabani.</summary>
+    Public Module Tablo_Okuma
+        ''' <summary>As eyazdll4.NULA, untyped: its callers hand the text to DateAdd/DateDiff as a date.</summary>
+        <Runtime.CompilerServices.Extension()>
+        Public Function NULA(ByVal tablo As DataTable, ByVal satir As Object, ByVal kolon As Object) As Object
+            Return eyazdll4.Metin(eyazdll4.Hucre(tablo, satir, kolon))
+        End Function
+
+        <Runtime.CompilerServices.Extension()>
+        Public Function NULN(ByVal tablo As DataTable, ByVal satir As Object, ByVal kolon As Object) As Double
+            Return eyazdll4.Sayi(eyazdll4.Hucre(tablo, satir, kolon))
+        End Function
     End Module
 End Namespace

@@ -1,5 +1,5 @@
 ' Stands in for the maker's library eyaz (module eyazdll4): small helpers the forms call without naming the library:
-' control setters safe from worker threads (N_*), number to words (SOKU), printer text (TURK), written from their callers.
+' control setters safe from worker threads (N_*), number to words (SOKU), printer text (TURK), checks and mail, written from their callers.
 Imports System.Globalization
 
 Namespace eyaz
@@ -144,6 +144,38 @@ Namespace eyaz
             Dim cift As Integer = d(1) + d(3) + d(5) + d(7)
             If ((tek * 7 - cift) Mod 10 + 10) Mod 10 <> d(9) Then Return False
             Return (tek + cift + d(9)) Mod 10 = d(10)
+        End Function
+
+        ''' <summary>
+        ''' Sends a mail from the user's account: tur 0 through the user's SMTP server with its user name and password, 1 straight
+        ''' to the server without signing in. ssl 1 opens the connection with SSL; ek names a file to attach ("": none).
+        ''' False when it could not be sent.
+        ''' </summary>
+        Public Function E_Posta_Yolla(ByVal tur As Integer, ByVal kimden As String, ByVal kime As String, ByVal konu As String, ByVal mesaj As String,
+                                      ByVal kullanici As String, ByVal sifre As String, ByVal gorunen_ad As String, ByVal sunucu As String, ByVal port As Integer,
+                                      ByVal ssl As Integer, ByVal ek As String) As Boolean
+            Try
+                Using posta As New Net.Mail.MailMessage
+                    posta.From = New Net.Mail.MailAddress(kimden, If(gorunen_ad, ""))
+                    For Each adres As String In kime.Split({";"c, ","c}, StringSplitOptions.RemoveEmptyEntries)
+                        posta.To.Add(adres.Trim)
+                    Next
+                    posta.Subject = konu
+                    posta.Body = mesaj
+                    posta.BodyEncoding = Text.Encoding.UTF8
+                    If ek IsNot Nothing AndAlso ek <> "" Then posta.Attachments.Add(New Net.Mail.Attachment(ek))
+                    Using smtp As New Net.Mail.SmtpClient(sunucu, If(port > 0, port, 25))
+                        smtp.EnableSsl = (ssl = 1)
+                        smtp.UseDefaultCredentials = False
+                        If tur = 0 Then smtp.Credentials = New Net.NetworkCredential(kullanici, sifre)
+                        smtp.Send(posta)
+                    End Using
+                End Using
+                Return True
+            Catch ex As Exception
+                Trace.WriteLine("E-POSTA HATA: " & ex.Message)
+                Return False
+            End Try
         End Function
 
         ''' <summary>A random code of letters and digits.</summary>
