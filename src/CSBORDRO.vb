@@ -112,10 +112,10 @@ Public Class CSBORDRO
                     SORU("Uyarı", "Satırı olan bordronun carisi değiştirilemez.", "T") : Exit Sub
                 End If
                 Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "bordro SET a_bordrono = @NO, a_bordrotar = @TARIH, a_cariid = @CARI, a_aciklama = @ACK WHERE a_tur = @TUR AND a_id = @ID",
-                    "@NO", Trim(TextBox2.Text), "@TARIH", CDate(TbTarih1.TarihTr), "@CARI", Cari_ID, "@ACK", TextBox4.Text, "@TUR", ISLTUR(), "@ID", M_ID())
+                    "@NO", Trim(TextBox2.Text), "@TARIH", Date.ParseExact(TbTarih1.TarihTr, "dd.MM.yyyy", Globalization.CultureInfo.InvariantCulture), "@CARI", Cari_ID, "@ACK", TextBox4.Text, "@TUR", ISLTUR(), "@ID", M_ID())
             Else
                 Dim DT As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "INSERT INTO " & KUL.tfrm & "bordro (a_tur, a_bordrono, a_bordrotar, a_cariid, a_aciklama, a_toplam) VALUES (@TUR, @NO, @TARIH, @CARI, @ACK, 0) SELECT SCOPE_IDENTITY() AS DEGER",
-                    "@TUR", ISLTUR(), "@NO", Trim(TextBox2.Text), "@TARIH", CDate(TbTarih1.TarihTr), "@CARI", Cari_ID, "@ACK", TextBox4.Text)
+                    "@TUR", ISLTUR(), "@NO", Trim(TextBox2.Text), "@TARIH", Date.ParseExact(TbTarih1.TarihTr, "dd.MM.yyyy", Globalization.CultureInfo.InvariantCulture), "@CARI", Cari_ID, "@ACK", TextBox4.Text)
                 TextBox1.Text = NULN(DT, 0, "DEGER").ToString
                 ComboBox1.Enabled = False
                 KKON.Text = X_ESKI_KAYIT : KKON.ForeColor = Color.Red

@@ -58,7 +58,7 @@ Public Class CSBORDRODET
                 " VALUES (@TUR, @MAS, @ID, @PNO, @SERI, @BORCLU, " & If(SENET, "@BANKA", "@BANKA, @SUBE, @HESAP") & ", @ODEYER, @VADE, @TANZIM, @TUTAR, N'Portföy', N'Portföyde', 0, @USER, @GUN, @SAAT)",
                 "@TUR", ISLTUR, "@MAS", M_ID, "@ID", Id, "@PNO", Trim(TextBox1.Text), "@SERI", Trim(TextBox2.Text), "@BORCLU", Trim(TextBox3.Text),
                 "@BANKA", Trim(TextBox4.Text), "@SUBE", Trim(TextBox5.Text), "@HESAP", Trim(TextBox6.Text), "@ODEYER", Trim(TextBox7.Text),
-                "@VADE", CDate(TbTarih1.TarihTr), "@TANZIM", If(TbTarih2.TarihTr = "", CObj(DBNull.Value), CDate(TbTarih2.TarihTr)), "@TUTAR", Tutar,
+                "@VADE", Date.ParseExact(TbTarih1.TarihTr, "dd.MM.yyyy", Globalization.CultureInfo.InvariantCulture), "@TANZIM", If(TbTarih2.TarihTr = "", CObj(DBNull.Value), Date.ParseExact(TbTarih2.TarihTr, "dd.MM.yyyy", Globalization.CultureInfo.InvariantCulture)), "@TUTAR", Tutar,
                 "@USER", CLng(Val(KUL.KOD)), "@GUN", Date.Today, "@SAAT", Now.ToShortTimeString)
         Catch ex As Exception
             MKUTU(ex.Message, "T", "Hata")

@@ -48,7 +48,7 @@ Public Class Kredi
         End If
         Taksitler.Rows.Clear()
         For I As Integer = 0 To Sayi - 1
-            Taksitler.Rows.Add(I, CDate(TbTarih1.TarihTr).AddMonths(I + 1), kurus(Taksit, 2))
+            Taksitler.Rows.Add(I, Date.ParseExact(TbTarih1.TarihTr, "dd.MM.yyyy", Globalization.CultureInfo.InvariantCulture).AddMonths(I + 1), kurus(Taksit, 2))
         Next
     End Sub
 
@@ -67,7 +67,7 @@ Public Class Kredi
             Id = CLng(Val(If(Global.SqlServer.Veritabani.Deger(B_SQL, "SELECT MAX(a_id) FROM " & KUL.tfrm & "bnk_kredimas"), 0).ToString)) + 1
             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "bnk_kredimas (a_id, a_bid, a_tarih, a_islno, a_belno, a_aciklama, a_kreditutari, a_tutar, a_faizorani, a_faiztutari, a_vadeay)" &
                 " VALUES (@ID, @BANKA, @TARIH, @ISLNO, @BELNO, @ACK, @KREDI, @TUTAR, @FAIZ, @FAIZTUT, @SONVADE)",
-                "@ID", Id, "@BANKA", Banka, "@TARIH", CDate(TbTarih1.TarihTr), "@ISLNO", Trim(TextBox1.Text), "@BELNO", Trim(TextBox2.Text), "@ACK", TextBox3.Text,
+                "@ID", Id, "@BANKA", Banka, "@TARIH", Date.ParseExact(TbTarih1.TarihTr, "dd.MM.yyyy", Globalization.CultureInfo.InvariantCulture), "@ISLNO", Trim(TextBox1.Text), "@BELNO", Trim(TextBox2.Text), "@ACK", TextBox3.Text,
                 "@KREDI", Ana, "@TUTAR", Toplam, "@FAIZ", Val(V_SIL(TextBox5.Text)), "@FAIZTUT", Toplam - Ana, "@SONVADE", Taksitler.Rows(Taksitler.Rows.Count - 1)("Vade Tarihi"))
             For Each R As DataRow In Taksitler.Rows
                 Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "bnk_kredidet (a_id, a_sira, a_ba, a_vtarih, a_aciklama, a_tutar) VALUES (@ID, @SIRA, N'B', @VADE, @ACK, @TUTAR)",

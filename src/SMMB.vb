@@ -74,7 +74,7 @@ Public Class SMMB
         Try
             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "smm (a_id, a_tur, a_islemno, a_belgeno, a_cid, a_tarih, a_ack, a_mebla, a_ykdv, a_ygvs, a_kdv, a_toplam, a_gvs, a_yekun, a_net, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime)" &
                 " VALUES (@ID, @TUR, @ISLNO, @BNO, @CARI, @TARIH, @ACK, @MEBLA, @YKDV, @YGVS, @KDV, @TOPLAM, @GVS, @YEKUN, @NET, @USER, @GUN, @SAAT, @USER, @GUN, @SAAT)",
-                "@ID", Id, "@TUR", SMM_TUR, "@ISLNO", IslemNo, "@BNO", Trim(TextBox1.Text), "@CARI", Cari_ID, "@TARIH", CDate(TbTarih1.TarihTr), "@ACK", TextBox5.Text,
+                "@ID", Id, "@TUR", SMM_TUR, "@ISLNO", IslemNo, "@BNO", Trim(TextBox1.Text), "@CARI", Cari_ID, "@TARIH", Date.ParseExact(TbTarih1.TarihTr, "dd.MM.yyyy", Globalization.CultureInfo.InvariantCulture), "@ACK", TextBox5.Text,
                 "@MEBLA", Mebla, "@YKDV", Val(TextBox3.Text), "@YGVS", Val(TextBox4.Text), "@KDV", Kdv, "@TOPLAM", Mebla + Kdv, "@GVS", Gvs, "@YEKUN", Yekun, "@NET", Mebla - Gvs,
                 "@USER", CLng(Val(KUL.KOD)), "@GUN", Date.Today, "@SAAT", Now.ToShortTimeString)
         Catch ex As Exception
