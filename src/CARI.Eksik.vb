@@ -148,7 +148,7 @@ Partial Public Class CARI
                 TN_AKur.TextBox1.Text = NULD(TBL2, i, "a_dkur")
             End If
         Next
-        calisan() : ozeltarih() : bankahesap()
+        calisan() : ozeltarih() : bankahesap() : portfoy_yukle() : Gorusme_Bul()
         Grup_Bul(Val(K_ID.Text))
         DOKUMAN_BUL("C", Val(K_ID.Text))
         HAREKET_BUL(Val(K_ID.Text))
@@ -835,6 +835,106 @@ Partial Public Class CARI
             SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_TabSira (a_id, a_form, a_tabadi, a_yeni) VALUES (@ID, @FORM, @TAB, @SIRA)",
                 "@ID", Val(KUL.KOD), "@FORM", Name, "@TAB", TabControl1.TabPages(i).Name, "@SIRA", CStr(i))
         Next
+    End Sub
+
+    Private Sub MUH_TEXT_KeyUp(sender As Object, e As KeyEventArgs) Handles MUH_TEXT.KeyUp, TextBox57.KeyUp
+        DOT_Key_Up(CType(sender, Control))
+    End Sub
+
+    ''' <summary>Posta kodu yardımından seçilen kod TextBox88'e yazılır.</summary>
+    Private Sub Button54_Click(sender As Object, e As EventArgs) Handles Button54.Click
+        Dim YAR As New A_YARDIM
+        YAR.YUKLE("POSTAKODU_Y")
+        YAR.ShowDialog()
+        If YAR.KOD <> "" Then TextBox88.Text = YAR.KOD
+        YAR.Dispose()
+        TextBox88.Focus()
+    End Sub
+
+    Private Sub TextBox88_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox88.KeyDown
+        If e.KeyCode = Keys.F3 Then Button54_Click(sender, e)
+    End Sub
+
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
+        Dim FR As New SEHIR
+        FR.ShowDialog()
+        FR.Dispose()
+        sehir_yukle(CLng(Val(ComboBox11.SelectedValue)))
+    End Sub
+
+    Private Sub Button59_Click(sender As Object, e As EventArgs) Handles Button59.Click
+        Dim FR As New ULKE
+        FR.ShowDialog()
+        FR.Dispose()
+        Dim Secili As Object = ComboBox11.SelectedValue
+        ComboBox11.DataSource = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM tbl_ULKE ORDER BY a_kod")
+        Try : ComboBox11.SelectedValue = Secili : Catch : End Try
+    End Sub
+
+    ''' <summary>Tanımlı (mahalle) adresi CARI_ADRES2'de seçilir; seçilen adresin id'si kaydedilmek üzere Tag'de tutulur.</summary>
+    Private Sub B_Tan_Adres_Click(sender As Object, e As EventArgs) Handles B_Tan_Adres.Click
+        Dim FR As New CARI_ADRES2
+        FR.Mah_Id = CLng(Val(B_Tan_Adres.Tag))
+        FR.Car_Id = CLng(Val(K_ID.Text))
+        FR.ShowDialog()
+        B_Tan_Adres.Tag = FR.Mah_Id
+        FR.Dispose()
+    End Sub
+
+    ''' <summary>Grup ağacı: cari_g1 basamakları ve her birinin altındaki (a_bid) g2, g3, g4 grupları.</summary>
+    Private Sub S_LBul_Click(sender As Object, e As EventArgs) Handles S_LBul.Click
+        TV1.Nodes.Clear()
+        Grup_Dugumleri(TV1.Nodes, 1, 0)
+    End Sub
+
+    Private Sub Grup_Dugumleri(ByVal Dugumler As TreeNodeCollection, ByVal Basamak As Integer, ByVal Ust As Long)
+        Dim SQL As String = "SELECT a_id, a_adi FROM " & KUL.tfrm & "cari_g" & Basamak & If(Basamak = 1, " WHERE a_id <> 0", " WHERE a_bid = @UST") & " ORDER BY a_adi"
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, SQL, "@UST", Ust)
+        For i As Integer = 0 To DT.Rows.Count - 1
+            Dim D As TreeNode = Dugumler.Add(NULA(DT, i, "a_adi"))
+            D.Tag = Basamak & ":" & NULN(DT, i, "a_id")
+            If Basamak < 4 Then Grup_Dugumleri(D.Nodes, Basamak + 1, NULN(DT, i, "a_id"))
+        Next
+    End Sub
+
+    ''' <summary>Ağaçta seçilen grubun üyesi olan carileri (cari_g0) listeler.</summary>
+    Private Sub TV1_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TV1.AfterSelect
+        If e.Node Is Nothing OrElse e.Node.Tag Is Nothing Then Exit Sub
+        Dim Parca() As String = CStr(e.Node.Tag).Split(":"c)
+        FARE(Me, 1)
+        XGrid1.DataSource = SqlServer.Veritabani.Tablo(B_SQL, "SELECT " & ALANLAR & ", a_tckimlik AS a_TCNO FROM " & KUL.tfrm & "cari WHERE a_id IN (SELECT a_cid FROM " & KUL.tfrm & "cari_g0 WHERE a_g" & Val(Parca(0)) & " = @ID) ORDER BY a_kod", "@ID", Val(Parca(1)))
+        FARE(Me, 0)
+    End Sub
+
+    ''' <summary>Carinin telefon görüşme notlarını (cari_telgor) kullanıcı adlarıyla XGrid2'ye yükler.</summary>
+    Sub Gorusme_Bul()
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT T.a_id, U.a_adi, T.a_tarih, T.a_not FROM " & KUL.tfrm & "cari_telgor T LEFT OUTER JOIN tbl_user U ON T.a_kul_id = U.a_id WHERE T.a_cari_id = @ID ORDER BY T.a_tarih", "@ID", Val(K_ID.Text))
+        tbl_gorusme.Clear()
+        For i As Integer = 0 To DT.Rows.Count - 1
+            tbl_gorusme.Rows.Add(NULN(DT, i, "a_id"), NULA(DT, i, "a_adi"), NULA(DT, i, "a_tarih"), NULA(DT, i, "a_not"), "")
+        Next
+        XGrid2.DataSource = tbl_gorusme
+    End Sub
+
+    ''' <summary>Insert yeni görüşme satırı açar (kullanıcı ve bugün); not yazılınca kaydedilir.</summary>
+    Private Sub XGrid2_XGrid_KeyDown(sender As Object, e As KeyEventArgs) Handles XGrid2.XGrid_KeyDown
+        If e.KeyCode <> Keys.Insert Or Val(K_ID.Text) = 0 Then Exit Sub
+        tbl_gorusme.Rows.Add(0, KUL.ADI, TTAR.TARIH, "", "")
+        XGrid2.DataSource = tbl_gorusme
+    End Sub
+
+    ''' <summary>Görüşme notu değişince satır cari_telgor'a eklenir ya da güncellenir.</summary>
+    Private Sub XGrid2_XGrid_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles XGrid2.XGrid_CellValueChanged
+        If e.Column.FieldName <> "a_not" Or Val(K_ID.Text) = 0 Then Exit Sub
+        Dim ID As Long = XGrid2.X_NULN(e.RowHandle, "a_id")
+        If ID = 0 Then
+            ID = NULN(SqlServer.Veritabani.Tablo(B_SQL, "SELECT MAX(a_id) AS MX FROM " & KUL.tfrm & "cari_telgor"), 0, "MX") + 1
+            SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "cari_telgor (a_id, a_cari_id, a_kul_id, a_not, a_tarih) VALUES (@ID, @CARI, @KUL, @NOT, @TARIH)",
+                "@ID", ID, "@CARI", Val(K_ID.Text), "@KUL", Val(KUL.KOD), "@NOT", CStr(If(e.Value, "")), "@TARIH", TTAR.TR2UK(XGrid2.X_NULA(e.RowHandle, "a_tarih")))
+            XGrid2.GridView1.SetRowCellValue(e.RowHandle, "a_id", ID)
+        Else
+            SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari_telgor SET a_not = @NOT WHERE a_id = @ID", "@NOT", CStr(If(e.Value, "")), "@ID", ID)
+        End If
     End Sub
 
 End Class

@@ -254,10 +254,6 @@ Partial Public Class KASA
         YARDIM_CAGIR("KASA.html")
     End Sub
 
-    Private Sub XGrid1_XGrid_DoubleClick(sender As Object, e As EventArgs) Handles XGrid1.XGrid_DoubleClick
-        HAREKET_BUL(Val(K_ID.Text))
-    End Sub
-
     ''' <summary>Kasanın seçilen dövizdeki (ComboBox10) hareketlerini döviz tutarlarıyla listeler.</summary>
     Private Sub Button46_Click(sender As Object, e As EventArgs) Handles Button46.Click
         Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_yer AS Islem_Yeri, a_tarih AS Tarih, a_belgeno AS Belge_No, a_ack AS Aciklama, a_dkur AS Kur," &

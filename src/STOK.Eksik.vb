@@ -369,7 +369,7 @@ Partial Public Class STOK
     End Sub
 
     ''' <summary>An apostrophe is swapped for ´ as the card's other text boxes do (STOK.8).</summary>
-    Private Sub Tirnak_LostFocus(sender As Object, e As EventArgs) Handles TextBox1.LostFocus, TextBox2.LostFocus
+    Private Sub Tirnak_LostFocus(sender As Object, e As EventArgs) Handles TextBox1.LostFocus, TextBox2.LostFocus, TextBox3.LostFocus, TextBox40.LostFocus
         Dim T As TextBox = CType(sender, TextBox)
         T.Text = T.Text.Replace("'", "´")
     End Sub
@@ -379,7 +379,7 @@ Partial Public Class STOK
             TextBox7.KeyPress, TextBox12.KeyPress, TextBox40.KeyPress, TextBox47.KeyPress, TextBox48.KeyPress, TextBox49.KeyPress,
             TextBox50.KeyPress, TextBox51.KeyPress, TextBox52.KeyPress, TextBox54.KeyPress, TextBox55.KeyPress, TextBox56.KeyPress,
             TextBox57.KeyPress, TextBox61.KeyPress, TextBox62.KeyPress, TextBox63.KeyPress, TextBox77.KeyPress, TextBox78.KeyPress,
-            TextBox79.KeyPress, TextBox80.KeyPress, TextBox93.KeyPress, ComboBox1.KeyPress, ComboBox2.KeyPress, ComboBox3.KeyPress,
+            TextBox79.KeyPress, TextBox80.KeyPress, TextBox93.KeyPress, TextBox41.KeyPress, ComboBox1.KeyPress, ComboBox2.KeyPress, ComboBox3.KeyPress,
             ComboBox16.KeyPress, ComboBox17.KeyPress, ComboBox20.KeyPress
         If e.KeyChar = Chr(13) Then
             e.Handled = True
@@ -787,6 +787,27 @@ Partial Public Class STOK
         End If
         YAR.Dispose()
         TextBox60.Focus()
+    End Sub
+    ''' <summary>
+    ''' F5 in a barcode box makes a new barcode of the box's type (EAN13 when none is chosen), as the
+    ''' price update form does for cards without one.
+    ''' </summary>
+    Private Sub Barkod_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox41.KeyDown, Tmetin1.xEYAZ_KeyDown, Tmetin2.xEYAZ_KeyDown
+        If e.KeyCode <> Keys.F5 Then Exit Sub
+        Dim CB As ComboBox = If(sender Is Tmetin1, C_BARKOD1BRM, If(sender Is Tmetin2, C_BARKOD2BRM, C_BARKOD))
+        If CB.Text = "" Then CB.Text = "EAN13"
+        Dim YENI As String = BARKOD_URET(CB.Text)
+        If sender Is TextBox41 Then TextBox41.Text = YENI Else CType(sender, eyaz.Tmetin).Metin.Text = YENI
+    End Sub
+
+    ''' <summary>The tax code typed into TextBox60 is looked up (F3 opens the list); an unknown code leaves no id.</summary>
+    Private Sub TextBox60_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox60.KeyDown
+        If e.KeyCode = Keys.F3 Then Button25_Click(sender, e)
+    End Sub
+
+    Private Sub TextBox60_LostFocus(sender As Object, e As EventArgs) Handles TextBox60.LostFocus
+        TextBox60.Tag = Val(VT_BILGI(KUL.tfrm & "otv", "a_kod", "a_id", TextBox60.Text))
+        If Val(TextBox60.Tag) = 0 Then TextBox60.Text = ""
     End Sub
 
 #End Region
