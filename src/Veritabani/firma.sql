@@ -94,7 +94,24 @@ CREATE TABLE [dbo].[tbl_FFF_banka] (
     [a_skod] [nvarchar](255) NULL,
     [a_sube_id] [int] NULL,
     [a_subid] [int] NULL,
-    [a_tel] [nvarchar](255) NULL
+    [a_tel] [nvarchar](255) NULL,
+    [a_tekor] [float] NULL,
+    [a_takor] [float] NULL,
+    [a_serkdv] [float] NULL,
+    [a_maxtaksay] [int] NULL,
+    [a_dbnkkor] [float] NULL,
+    [a_dborc] [float] NULL,
+    [a_dalacak] [float] NULL,
+    [a_secenek] [int] NULL,
+    [a_akpas] [int] NULL,
+    [a_hpidmas] [int] NULL,
+    [a_hpidhd] [int] NULL,
+    [a_cuser] [int] NULL,
+    [a_cdate] [datetime] NULL,
+    [a_ctime] [nvarchar](50) NULL,
+    [a_muser] [int] NULL,
+    [a_mdate] [datetime] NULL,
+    [a_mtime] [nvarchar](50) NULL
 );
 GO
 
@@ -996,7 +1013,8 @@ CREATE TABLE [dbo].[tbl_FFF_kasa] (
     [a_kod] [nvarchar](255) NULL,
     [a_mdate] [datetime] NULL,
     [a_mtime] [nvarchar](50) NULL,
-    [a_muser] [int] NULL
+    [a_muser] [int] NULL,
+    [a_sube_id] [int] NULL
 );
 GO
 

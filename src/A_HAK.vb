@@ -1,0 +1,14 @@
+''' <summary>
+''' A_HAK: only Ana.x_Lisan_Cevrimi (Anasayfa.vb) builds this window, to collect its caption; no menu
+''' item or other form opens it or hands it any data, so it holds its caption only.
+''' </summary>
+Public Class A_HAK
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        Me.Name = "A_HAK"
+        Me.Text = "A_HAK"
+        Me.BackColor = System.Drawing.Color.White
+        Me.Font = New System.Drawing.Font("Tahoma", 9.0!)
+    End Sub
+End Class

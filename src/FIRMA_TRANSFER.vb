@@ -1,0 +1,14 @@
+''' <summary>
+''' FIRMA_TRANSFER: only Ana.x_Lisan_Cevrimi (Anasayfa.vb) builds this window, to collect its caption; no menu
+''' item or other form opens it or hands it any data, so it holds its caption only.
+''' </summary>
+Public Class FIRMA_TRANSFER
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        Me.Name = "FIRMA_TRANSFER"
+        Me.Text = "FIRMA_TRANSFER"
+        Me.BackColor = System.Drawing.Color.White
+        Me.Font = New System.Drawing.Font("Tahoma", 9.0!)
+    End Sub
+End Class
