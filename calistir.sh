@@ -7,7 +7,6 @@ export MONO_IOMAP=all
 bash stubs/sqlserver/baslat.sh || exit 1
 dotnet build src/GALBEREX.vbproj -c Release -v q -clp:NoSummary -nologo || exit 1
 cd src/bin/Release/net48
-# The program reads and writes dates and numbers the Turkish way (dd.MM.yyyy, decimal comma), as on the machines it was made for.
-calistir=(env LANG=tr_TR.UTF-8 LC_ALL=tr_TR.UTF-8 mono GALBEREX.exe)
+calistir=(mono GALBEREX.exe)
 [ -n "${DISPLAY:-}" ] || calistir=(xvfb-run -a -s "-screen 0 1280x1024x24" "${calistir[@]}")
 exec "${calistir[@]}"

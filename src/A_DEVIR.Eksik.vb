@@ -59,11 +59,12 @@ Partial Public Class A_DEVIR
     End Function
 
     ''' <summary>
-    ''' Before the transfer: when the new firm already holds rows in YF &amp; tablo, the report says so
-    ''' and ANAHTAR stops the transfer.
+    ''' Before the transfer: when the new firm already holds cards in YF &amp; tablo, the report says so
+    ''' and ANAHTAR stops the transfer. As with the customer check beside it, card 1 (the default card
+    ''' that a new firm is given, such as its cash box 01) does not count.
     ''' </summary>
     Private Sub Kontrol(ByVal tablo As String, ByVal metin As String)
-        Dim RSec As DataTable = SQL_TABLO(YBAG, "SELECT COUNT(*) AS ADET FROM " & YF & tablo, "veri", False, False, False)
+        Dim RSec As DataTable = SQL_TABLO(YBAG, "SELECT COUNT(a_id) AS ADET FROM " & YF & tablo & " WHERE (a_id > 1)", "veri", False, False, False)
         If NULN(RSec, 0, "ADET") > 0 Then
             ANAHTAR = True
             SetText(SatNo() & " Devrin Yapılacağı Yeni Firmada Tanımlı " & metin & " Kayıtları Var")
@@ -167,9 +168,9 @@ Partial Public Class A_DEVIR
     End Sub
 
     ''' <summary>
-    ''' Personnel entitlements and payments (perhak): for each person and kind, the total before the
-    ''' transfer date becomes one carry-over row on the new period's first day; later rows go over
-    ''' as they are.
+    ''' Personnel entitlements (perhak): for each person and kind, the total before the transfer date
+    ''' becomes one carry-over row on the new period's first day; later rows, and later payment
+    ''' vouchers, go over as they are.
     ''' </summary>
     Private Sub Personel_HakOdeme_Devri()
         Dim Tarih As Date = Devir_Tarihi()
@@ -189,6 +190,9 @@ Partial Public Class A_DEVIR
                                                  "@TARIH", TTAR.TR2UK(KUL.btar), "@TUTAR", NULD(T, i, "TOPLAM"))
         Next
         Satir_Aktar(EF & "perhak", YF & "perhak", " WHERE a_tarih >= @TARIH", "Personel HakEdiş Devri 2/2", False, "@TARIH", Tarih)
+        ' The payment vouchers of the new period (31, 32, 81, as Personel_Islem_Toplu writes them); the
+        ' cash movements written with them go over with the cash box's own.
+        Satir_Aktar(EFd & "nakitgc", YFd & "nakitgc", " WHERE a_tur IN (31, 32, 81) AND a_tarih >= @TARIH", "Personel Ödeme Devri", False, "@TARIH", Tarih)
     End Sub
 
     ''' <summary>

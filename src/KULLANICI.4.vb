@@ -8,7 +8,7 @@ Partial Public Class KULLANICI
     ''' Per-tab load flags: slot 0 is TabPage5, 1 is TabPage6, 2 is TabPage7 and 3 is TabPage8. Once
     ''' a slot is set to 1, that tab's data is not read again.
     ''' </summary>
-    Private YukKontrol() As Integer
+    Private YukKontrol(5) As Integer
 
     Friend WithEvents K_ID As System.Windows.Forms.Label
     Friend WithEvents TabControl1 As DevExpress.XtraTab.XtraTabControl

@@ -123,7 +123,7 @@ Partial Public Class VIRMAN_GENEL
         If TAB_IZIN = False Then e.Cancel = True
     End Sub
 
-    Sub VIRMAN_GENEL_Load(sender As Object, e As EventArgs)
+    Sub VIRMAN_GENEL_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim FF As New Drawing.Font("Arial", 8, FontStyle.Bold)
 
         XGrid1.X_Kolon_Ekle("T", 0, "@a_id", "a_id", 20, 10, "", "", 00, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)

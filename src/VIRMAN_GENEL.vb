@@ -63,7 +63,7 @@ Partial Public Class VIRMAN_GENEL
     ''' returning from another window always moves the cursor back to the search box, even if the
     ''' user was last typing in another field.
     ''' </summary>
-    Private Sub VIRMAN_GENEL_Activated(sender As Object, e As EventArgs)
+    Private Sub VIRMAN_GENEL_Activated(sender As Object, e As EventArgs) Handles Me.Activated
 
         ' Focus goes to the inner Metin editor rather than to Tm_Arama itself, so that keystrokes
         ' reach the text box. Focus() does nothing if that editor is hidden or disabled at that

@@ -20,9 +20,10 @@ Public Module VT_Alanlar
     Private Function Alanlar(ByVal BAG As String, ByVal tablo As String) As List(Of String)
         Dim Liste As New List(Of String)
         Try
+            ' The name is lowered here, not by the server, whose Turkish rules would lower I to a dotless i.
             Dim T As DataTable = Global.SqlServer.Veritabani.Tablo(BAG,
                 "SELECT syscolumns.name FROM syscolumns INNER JOIN sysobjects ON syscolumns.id = sysobjects.id" &
-                " WHERE LOWER(sysobjects.name) = LOWER(@TABLO) ORDER BY syscolumns.colid", "@TABLO", tablo)
+                " WHERE LOWER(sysobjects.name) = @TABLO ORDER BY syscolumns.colid", "@TABLO", tablo.ToLowerInvariant)
             For Each R As DataRow In T.Rows
                 Liste.Add(R(0).ToString)
             Next

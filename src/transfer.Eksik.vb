@@ -129,6 +129,124 @@ Partial Public Class transfer
         End Function
     End Class
 
+    Partial Public Class XCSBordro_Kopyala
+        ''' <summary>As in the other copy classes: set KB_SQL and HB_SQL before calling Init.</summary>
+        Public Sub Init()
+            XKB_SQL = KB_SQL
+            XHB_SQL = HB_SQL
+        End Sub
+    End Class
+
+    Partial Public Class Personel_Islem_Kopyala
+        ''' <summary>
+        ''' Copies one personnel voucher (nakitgc, types 31, 32, 81, as Personel_Islem_Toplu writes them)
+        ''' into the backup period, as Cari_Islem_Kopyala does a customer voucher: the person is found
+        ''' there by code (or copied), the voucher gets the next personnel number there, and a cash box or
+        ''' bank movement written with it (a_yertur / a_yerid pointing at it) goes along, its box or
+        ''' account copied and its balance updated. zet_Sonuc: 0 copied, 2 failed, 99 refused.
+        ''' </summary>
+        Public Function Fisi_Yedekle(ByVal Tur As Long, ByVal Id As Long) As Boolean
+            Dim vFis As DataTable = Global.SqlServer.Veritabani.Tablo(KB_SQL, "SELECT * FROM " & KUL.tper & "nakitgc WHERE a_tur = @TUR AND a_id = @ID", "@TUR", Tur, "@ID", Id)
+            If vFis.Rows.Count = 0 Then
+                Yeni_ID = -1
+                zet_Islem = False
+                zet_Sonuc = 2
+                zet_Bilgi = "Yedeklenmek istenilen veri Bulunamadı." & vbNewLine & " Başka bir kullanıcı bu kaydı silmiş olabilir." & vbNewLine & " ID : " & Id
+                Return False
+            End If
+            Dim yFis As DataTable = Global.SqlServer.Veritabani.Tablo(HB_SQL, "SELECT a_id FROM " & KUL.yper & "nakitgc WHERE a_tur = @TUR AND a_islemno = @NO", "@TUR", Tur, "@NO", NULA(vFis, 0, "a_islemno"))
+            If yFis.Rows.Count <> 0 Then
+                If SORU("Uyarı", "Yedeklenmek istenilen işlem numarası tekrarlıyor. Yinede Yedeklemek İstiyor musunuz?", "HE") = XL_Hayir Then
+                    Yeni_ID = -1
+                    zet_Islem = False
+                    zet_Sonuc = 99
+                    zet_Bilgi = "İşlem No Tekrarı " & vbCrLf & "Kullanıcı Tarafından Yedekleme İptal Edildi."
+                    Return False
+                End If
+            End If
+
+            ' The person: the backup's card with the same code, else a copy of the card.
+            Dim Kart As DataTable = Global.SqlServer.Veritabani.Tablo(KB_SQL, "SELECT * FROM " & KUL.tfrm & "personel WHERE a_id = @ID", "@ID", NULN(vFis, 0, "a_personel_id"))
+            If Kart.Rows.Count = 0 Then
+                Yeni_ID = -1
+                zet_Islem = False
+                zet_Sonuc = 2
+                zet_Bilgi = "Personel kartı bulunamadı." & vbNewLine & " ID : " & NULN(vFis, 0, "a_personel_id")
+                Return False
+            End If
+            Dim PID As Long = NULN(Global.SqlServer.Veritabani.Tablo(HB_SQL, "SELECT a_id FROM " & KUL.yfrm & "personel WHERE a_kod = @KOD", "@KOD", NULA(Kart, 0, "a_kod")), 0, "a_id")
+            If PID = 0 Then
+                PID = NULN(Global.SqlServer.Veritabani.Tablo(HB_SQL, "SELECT MAX(a_id) AS MX FROM " & KUL.yfrm & "personel"), 0, "MX") + 1
+                If Satir_Yaz(HB_SQL, KUL.yfrm & "personel", Kart, 0, New Dictionary(Of String, Object) From {{"a_id", PID}}) = 0 Then
+                    Yeni_ID = -1
+                    zet_Islem = False
+                    zet_Sonuc = 2
+                    zet_Bilgi = "Personel kartı yedeklenemedi."
+                    Return False
+                End If
+            End If
+
+            ' The cash box or bank movement written with the voucher, and its card in the backup.
+            Dim Bagli As DataTable = Global.SqlServer.Veritabani.Tablo(KB_SQL, "SELECT * FROM " & KUL.tper & "nakitgc WHERE a_yertur = @TUR AND a_yerid = @ID AND NOT (a_tur = @TUR AND a_id = @ID)", "@TUR", Tur, "@ID", Id)
+            Dim Odyer As String = NULA(vFis, 0, "a_odyer")
+            Dim KBID As Long = 0
+            If Bagli.Rows.Count > 0 AndAlso (Odyer = "Kasa" OrElse Odyer = "Banka") Then
+                Dim Sonuc As Long, Bilgi As String = ""
+                If Odyer = "Kasa" Then
+                    Dim K As New Kasa_Kopyala
+                    K.KB_SQL = KB_SQL : K.HB_SQL = HB_SQL : K.Init()
+                    K.Kopyala_Kasa(NULN(Bagli, 0, "a_kasa_id"))
+                    KBID = K.Yeni_ID : Sonuc = If(K.zet_Islem, 0, K.zet_Sonuc) : Bilgi = K.zet_Bilgi
+                Else
+                    Dim B As New Banka_Kopyala
+                    B.KB_SQL = KB_SQL : B.HB_SQL = HB_SQL : B.Init()
+                    B.Kopyala_Banka(NULN(Bagli, 0, "a_banka_id"))
+                    KBID = B.Yeni_ID : Sonuc = If(B.zet_Islem, 0, B.zet_Sonuc) : Bilgi = B.zet_Bilgi
+                End If
+                If Sonuc <> 0 AndAlso Sonuc <> 1 Then
+                    Yeni_ID = -1
+                    zet_Islem = False
+                    zet_Sonuc = 2
+                    zet_Bilgi = Odyer & " " & vbCrLf & Bilgi
+                    Return False
+                End If
+            End If
+
+            ' Numbers are taken in the backup period, as the other copies take them.
+            Dim ESKI_B_SQL As String = B_SQL, ESKI_tfrm As String = KUL.tfrm, ESKI_tper As String = KUL.tper
+            B_SQL = HB_SQL : KUL.tfrm = KUL.yfrm : KUL.tper = KUL.yper
+            Try
+                Dim Yeni_No As Long = TSAY.MAX_FIS_PERSONEL(Tur, 1)
+                Dim Degisen As New Dictionary(Of String, Object) From {{"a_id", Yeni_No}, {"a_yerid", Yeni_No}, {"a_personel_id", PID}, {"a_ref_id", PID}, {"a_odid", KBID}}
+                If Satir_Yaz(HB_SQL, KUL.yper & "nakitgc", vFis, 0, Degisen) = 0 Then
+                    Yeni_ID = -1
+                    zet_Islem = False
+                    zet_Sonuc = 2
+                    zet_Bilgi = "SQL ekleme işlemi başarısız."
+                    Return False
+                End If
+                If KBID <> 0 Then
+                    For i As Integer = 0 To Bagli.Rows.Count - 1
+                        Dim BTur As Long = NULN(Bagli, i, "a_tur")
+                        Dim BNo As Long = If(Odyer = "Kasa", TSAY.MAX_FIS_KASA(BTur, 1), TSAY.MAX_FIS_BANKA(BTur, 1))
+                        Dim BDegisen As New Dictionary(Of String, Object) From {{"a_id", BNo}, {"a_yerid", Yeni_No}, {"a_ref_id", PID}, {"a_personel_id", PID}, {If(Odyer = "Kasa", "a_kasa_id", "a_banka_id"), KBID}}
+                        If Satir_Yaz(HB_SQL, KUL.yper & "nakitgc", Bagli, i, BDegisen) <> 0 Then
+                            Dim Yon As String = If(NULA(Bagli, i, "a_gc") = "G", "B+", "A+")
+                            If Odyer = "Kasa" Then BG.kasa_guncelle(KBID, NULD(Bagli, i, "a_mebla"), Yon) Else BG.banka_guncelle(KBID, NULD(Bagli, i, "a_mebla"), Yon)
+                        End If
+                    Next
+                End If
+                Yeni_ID = Yeni_No
+                zet_Islem = True
+                zet_Sonuc = 0
+                zet_Bilgi = "Kayıt Başarı İle Eklendi."
+                Return True
+            Finally
+                B_SQL = ESKI_B_SQL : KUL.tfrm = ESKI_tfrm : KUL.tper = ESKI_tper
+            End Try
+        End Function
+    End Class
+
     ''' <summary>
     ''' Copies one cheque/note card (cskart) of the current period into the backup period, for the
     ''' batch copy XCSBordro_Kopyala. A card with the same portfolio number there is taken as it is

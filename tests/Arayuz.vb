@@ -1,14 +1,15 @@
 Imports System.Threading
 
 ''' <summary>
-''' Runs a test's forms on a thread of their own, as the program runs its forms on its one UI thread,
-''' and answers the program's questions (SORU / MKUTU) the way a user would press OK.
+''' Runs a test's forms on a thread of their own, as the program runs its forms on its one UI thread
+''' with the culture its start sets, and answers the program's questions (SORU / MKUTU) the way a user would press OK.
 ''' </summary>
 Public Module Arayuz
     Public Sub Calistir(ByVal is_ As Action)
         Dim hata As Exception = Nothing
         Dim T As New Thread(Sub()
                                 Try
+                                    GALBEREX.My.MyApplication.Kultur_Ayarla()
                                     eyaz.eyazdll4.SORU_Cevaplayici = Function(baslik, metin, tur) If(tur = "T", eyaz.eyazdll4.XL_Tamam, eyaz.eyazdll4.XL_Evet)
                                     is_()
                                 Catch ex As Exception

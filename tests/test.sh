@@ -10,8 +10,7 @@ dotnet build GALBEREX.sln -c Release -v q -clp:NoSummary -nologo || { echo "0 pa
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net462/xunit.console.exe)
 cikti=tests/bin/Release/net48
 sonuc=$(mktemp -d)/sonuc.xml
-# The program reads and writes dates and numbers the Turkish way (dd.MM.yyyy, decimal comma).
-calistir=(env LANG=tr_TR.UTF-8 LC_ALL=tr_TR.UTF-8 mono "$runner" "$cikti/GALBEREX.Tests.dll" -xml "$sonuc" -parallel none -noshadow)
+calistir=(mono "$runner" "$cikti/GALBEREX.Tests.dll" -xml "$sonuc" -parallel none -noshadow)
 [ -n "${DISPLAY:-}" ] || calistir=(xvfb-run -a -s "-screen 0 1280x1024x24" "${calistir[@]}")
 timeout "${TEST_SURESI:-1800}" "${calistir[@]}"
 kod=$?

@@ -145,6 +145,35 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
+    ''' <summary>The editor of the grid cell being edited (GridView.ActiveEditor): its value is the cell's.</summary>
+    Public Class BaseEdit
+        Friend Oku As Func(Of Object)
+        Friend Yaz As Action(Of Object)
+        Public Property EditValue As Object
+            Get
+                Return Oku()
+            End Get
+            Set(value As Object)
+                Yaz(value)
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A cell's text editor: its value is the text typed so far.</summary>
+    Public Class TextEdit
+        Inherits BaseEdit
+    End Class
+
+    ''' <summary>A drop-down cell's editor while its list is open: Properties is this editor's own copy of the column's, so a
+    ''' ShownEditor handler may narrow the list (Properties.DataSource) without changing the column.</summary>
+    Public Class LookUpEdit
+        Inherits BaseEdit
+        Public ReadOnly Property Properties As Repository.RepositoryItemLookUpEdit
+        Public Sub New(properties As Repository.RepositoryItemLookUpEdit)
+            Me.Properties = properties
+        End Sub
+    End Class
+
 End Namespace
 
 Namespace DevExpress.XtraEditors.Controls

@@ -18,6 +18,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _oncekiKolon As GridColumn
         Private _rowHeight As Integer = -1
         Private _editor As Control
+        Private _aktifEditor As Global.DevExpress.XtraEditors.BaseEdit
         Private ReadOnly _fontlar As New Dictionary(Of Tuple(Of Font, FontStyle), Font)
         Private _suzmePanel As Panel
         Private ReadOnly _suzmeler As New Dictionary(Of GridColumn, String)
@@ -356,11 +357,19 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return Convert.ToString(deger)
         End Function
 
-        ''' <summary>Opens the list of a drop-down cell under it; the row picked sets the cell to its ValueMember.</summary>
+        ''' <summary>Opens the list of a drop-down cell under it; the row picked sets the cell to its ValueMember.
+        ''' Opening it raises ShownEditor with ActiveEditor a LookUpEdit over a copy of the column's list: a handler may narrow
+        ''' that list or close the editor (HideEditor) before it is shown.</summary>
         Private Sub SecimAc(satir As Integer, gc As GridColumn)
             Dim ed = Secim(gc)
             Dim k = IzgaraKolonu(gc)
             If ed Is Nothing OrElse k Is Nothing OrElse SaltOkunur(gc) OrElse Not SatirGecerli(satir) Then Return
+            Dim aktif As New Global.DevExpress.XtraEditors.LookUpEdit(New RepositoryItemLookUpEdit With {.DataSource = ed.DataSource, .ValueMember = ed.ValueMember, .DisplayMember = ed.DisplayMember}) With {
+                .Oku = Function() GetRowCellValue(satir, gc), .Yaz = Sub(d) SetRowCellValue(satir, gc, d)}
+            _aktifEditor = aktif
+            RaiseEvent ShownEditor(Me, EventArgs.Empty)
+            If _aktifEditor IsNot aktif Then Return
+            If TypeOf aktif.Properties.DataSource Is DataTable OrElse TypeOf aktif.Properties.DataSource Is DataView Then ed = aktif.Properties
             Dim liste As New ContextMenuStrip
             Dim gosterilen = If(ed.DisplayMember = "", ed.ValueMember, ed.DisplayMember)
             For Each r In SecimSatirlari(ed)
@@ -371,7 +380,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
                                           SetRowCellValue(satir, gc, deger)
                                       End Sub
             Next
-            AddHandler liste.Closed, Sub() liste.BeginInvoke(New Action(AddressOf liste.Dispose))
+            AddHandler liste.Closed, Sub()
+                                         If _aktifEditor Is aktif Then _aktifEditor = Nothing
+                                         liste.BeginInvoke(New Action(AddressOf liste.Dispose))
+                                     End Sub
             Dim alan = _izgara.GetCellDisplayRectangle(k.Index, satir, False)
             liste.Show(_izgara, New Point(alan.Left, alan.Bottom))
         End Sub
@@ -697,12 +709,24 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
 #Region "Düzenleyici"
 
+        ''' <summary>The editor of the cell being edited: a TextEdit while a cell's text is edited, a LookUpEdit while a drop-down's
+        ''' list is open; Nothing otherwise.</summary>
+        Public ReadOnly Property ActiveEditor As Global.DevExpress.XtraEditors.BaseEdit
+            Get
+                If _aktifEditor IsNot Nothing Then Return _aktifEditor
+                If _izgara Is Nothing OrElse Not _izgara.IsCurrentCellInEditMode OrElse _editor Is Nothing Then Return Nothing
+                Dim kutu = _editor
+                Return New Global.DevExpress.XtraEditors.TextEdit With {.Oku = Function() kutu.Text, .Yaz = Sub(d) kutu.Text = Convert.ToString(d)}
+            End Get
+        End Property
+
         Public Sub ShowEditor()
             If _izgara IsNot Nothing AndAlso _izgara.CurrentCell IsNot Nothing Then _izgara.BeginEdit(True)
         End Sub
 
         ''' <summary>Closes the editor, dropping what was typed.</summary>
         Public Sub HideEditor()
+            _aktifEditor = Nothing
             If _izgara Is Nothing OrElse Not _izgara.IsCurrentCellInEditMode Then Return
             _izgara.CancelEdit()
             _izgara.EndEdit()

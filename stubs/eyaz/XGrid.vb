@@ -35,7 +35,12 @@ Namespace eyaz
 
         Public WithEvents GridControl1 As New GridControl
         Public WithEvents GridView1 As New GridView
-        Private ReadOnly Menu As New ContextMenuStrip
+        ''' <summary>The grid's own menu (MenuItem28..32) on a right click.</summary>
+        Private WithEvents Menu As New ContextMenuStrip
+        Private _ustMenu As ContextMenuStrip
+        Private ReadOnly Ayrac As New ToolStripSeparator
+        ''' <summary>The right click fell on a cell that the form answers itself (XGrid_RowCellClick, showing its own menu).</summary>
+        Private _formMenusu As Boolean
         ''' <summary>The filter row on or off.</summary>
         Public WithEvents MenuItem28 As New ToolStripMenuItem("Filtre Satırı")
         Public WithEvents MenuItem29 As New ToolStripMenuItem("Excel'e Aktar")
@@ -200,11 +205,12 @@ Namespace eyaz
             End Set
         End Property
 
-        ''' <summary>The focused cell (Nothing when no row is focused); setting it moves the focus there.</summary>
+        ''' <summary>The focused cell; its RowIndex is -1 when no row is focused (an empty grid), as the callers test. Setting it moves the focus there.</summary>
         Public Property CurrentCell As Yapi
             Get
-                If GridView1.FocusedRowHandle < 0 OrElse GridView1.FocusedRowHandle >= GridView1.RowCount Then Return Nothing
-                Return New Yapi(Me, GridView1.FocusedRowHandle, X_Secili_Sutun)
+                Dim satir As Integer = GridView1.FocusedRowHandle
+                If satir < 0 OrElse satir >= GridView1.RowCount Then satir = -1
+                Return New Yapi(Me, satir, X_Secili_Sutun)
             End Get
             Set(ByVal value As Yapi)
                 If value Is Nothing Then Return
@@ -475,6 +481,64 @@ Namespace eyaz
             End Try
         End Sub
 
+        ''' <summary>
+        ''' The menu that the form attaches to the grid. The inner grid's own menu would hide it, so a right click on the grid
+        ''' shows this menu with the grid's own items after its own.
+        ''' </summary>
+        Public Overrides Property ContextMenuStrip As ContextMenuStrip
+            Get
+                Return _ustMenu
+            End Get
+            Set(ByVal value As ContextMenuStrip)
+                If _ustMenu Is value Then Return
+                If _ustMenu IsNot Nothing Then RemoveHandler _ustMenu.Closed, AddressOf UstMenu_Closed
+                _ustMenu = value
+                If value IsNot Nothing Then AddHandler value.Closed, AddressOf UstMenu_Closed
+            End Set
+        End Property
+
+        Private Sub Menu_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Menu.Opening
+            If _formMenusu Then
+                _formMenusu = False
+                e.Cancel = True
+            ElseIf _ustMenu IsNot Nothing Then
+                e.Cancel = True
+                Dim yer As Point = PointToClient(Cursor.Position)
+                BeginInvoke(New Action(Sub() Ust_Menu_Goster(yer)))
+            End If
+        End Sub
+
+        ''' <summary>Shows the form's menu with a copy of each of the grid's own items (clicking one clicks the item).</summary>
+        Private Sub Ust_Menu_Goster(ByVal yer As Point)
+            If _ustMenu Is Nothing Then Return
+            Ogeleri_Kaldir()
+            _ustMenu.Items.Add(Ayrac)
+            For Each o As ToolStripMenuItem In {MenuItem28, MenuItem29, MenuItem30, MenuItem31, MenuItem32}
+                If Not o.Available Then Continue For
+                Dim oge As ToolStripMenuItem = o
+                Dim kopya As New ToolStripMenuItem(o.Text) With {.Enabled = o.Enabled, .Checked = o.Checked}
+                AddHandler kopya.Click, Sub() oge.PerformClick()
+                Kopyalar.Add(kopya)
+                _ustMenu.Items.Add(kopya)
+            Next
+            _ustMenu.Show(Me, yer)
+        End Sub
+
+        Private ReadOnly Kopyalar As New List(Of ToolStripItem)
+
+        Private Sub Ogeleri_Kaldir()
+            If Ayrac.Owner IsNot Nothing Then Ayrac.Owner.Items.Remove(Ayrac)
+            For Each k In Kopyalar
+                If k.Owner IsNot Nothing Then k.Owner.Items.Remove(k)
+            Next
+            Kopyalar.Clear()
+        End Sub
+
+        ''' <summary>The copies leave the form's menu once it is closed (after the clicked item has run).</summary>
+        Private Sub UstMenu_Closed(ByVal sender As Object, ByVal e As ToolStripDropDownClosedEventArgs)
+            If IsHandleCreated Then BeginInvoke(New Action(AddressOf Ogeleri_Kaldir)) Else Ogeleri_Kaldir()
+        End Sub
+
         Private Sub MenuItem28_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem28.Click
             GridView1.OptionsView.ShowAutoFilterRow = Not GridView1.OptionsView.ShowAutoFilterRow
             If Not GridView1.OptionsView.ShowAutoFilterRow Then GridView1.ClearColumnsFilter()
@@ -519,6 +583,7 @@ Namespace eyaz
         End Sub
 
         Private Sub GridView1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles GridView1.MouseDown
+            _formMenusu = False
             RaiseEvent XGrid_MouseDown(sender, e)
         End Sub
 
@@ -532,6 +597,8 @@ Namespace eyaz
 
         Private Sub GridView1_RowCellClick(ByVal sender As Object, ByVal e As RowCellClickEventArgs) Handles GridView1.RowCellClick
             RaiseEvent XGrid_RowCellClick(sender, e)
+            ' the form answers a right click on a cell itself (its handlers show their own menu there)
+            If e.Button = MouseButtons.Right AndAlso XGrid_RowCellClickEvent IsNot Nothing Then _formMenusu = True
         End Sub
 
         Private Sub GridView1_RowCellStyle(ByVal sender As Object, ByVal e As RowCellStyleEventArgs) Handles GridView1.RowCellStyle

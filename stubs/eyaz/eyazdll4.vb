@@ -83,13 +83,36 @@ Namespace eyaz
         End Function
 
         '---------------------------------------------------------------- veri fonksiyonları
-        ''' <summary>Runs a query on B_SQL; the table is named ad. On an error the table is empty and X_SQL_HATASI tells why.</summary>
+        ''' <summary>Runs a query on B_SQL; the table is named ad. On an error the table is empty and X_SQL_HATASI tells why.
+        ''' Callers also pass (connection, sql) and (connection, sql, mesaj) here: a first text that is a connection string is taken as one.</summary>
         Public Function SQL_TABLO(ByVal sql As String, Optional ByVal ad As String = "T", Optional ByVal mesaj As Boolean = False, Optional ByVal b2 As Boolean = False, Optional ByVal b3 As Boolean = False) As DataTable
+            If Baglanti_Mi(sql) Then Return Tablo_Al(sql, ad, "T", mesaj)
             Return Tablo_Al(B_SQL, sql, ad, mesaj)
+        End Function
+
+        Public Function SQL_TABLO(ByVal baglanti As String, ByVal sql As String, ByVal ad As String) As DataTable
+            Return Tablo_Al(baglanti, sql, ad, False)
+        End Function
+
+        Public Function SQL_TABLO(ByVal baglanti As String, ByVal sql As String, ByVal ad As String, ByVal mesaj As Boolean) As DataTable
+            Return Tablo_Al(baglanti, sql, ad, mesaj)
         End Function
 
         Public Function SQL_TABLO(ByVal baglanti As String, ByVal sql As String, ByVal ad As String, ByVal mesaj As Boolean, ByVal b2 As Boolean, ByVal b3 As Boolean) As DataTable
             Return Tablo_Al(baglanti, sql, ad, mesaj)
+        End Function
+
+        ''' <summary>True when the text is a connection string (names a server or a database) rather than a statement.</summary>
+        Private Function Baglanti_Mi(ByVal metin As String) As Boolean
+            If metin Is Nothing OrElse metin.IndexOf("="c) < 0 Then Return False
+            For Each parca As String In metin.Split(";"c)
+                Dim e As Integer = parca.IndexOf("="c)
+                If e < 0 Then Continue For
+                Select Case parca.Substring(0, e).Trim.ToLowerInvariant
+                    Case "data source", "server", "initial catalog", "database" : Return True
+                End Select
+            Next
+            Return False
         End Function
 
         ''' <summary>Runs several queries on B_SQL into one DataSet: sorgular(1) gives table T1, sorgular(2) T2, ...; empty entries are skipped.</summary>
@@ -140,12 +163,14 @@ Namespace eyaz
             Return tablo
         End Function
 
-        ''' <summary>Runs a statement on B_SQL; False when it failed (X_SQL_HATASI tells why, a message when mesaj).</summary>
-        Public Function SQL_KOS(ByVal sql As String, Optional ByVal mesaj As Boolean = True) As Boolean
-            Return SQL_KOS_2005(B_SQL, sql, mesaj)
+        ''' <summary>Runs a statement on B_SQL; False when it failed (X_SQL_HATASI tells why, a message when mesaj).
+        ''' mesaj is taken as an Object because callers pass True/False and 1/0, which then do not also fit (connection, sql).</summary>
+        Public Function SQL_KOS(ByVal sql As String, Optional ByVal mesaj As Object = True) As Boolean
+            Return SQL_KOS_2005(B_SQL, sql, CBool(mesaj))
         End Function
 
-        Public Function SQL_KOS(ByVal baglanti As String, ByVal sql As String, ByVal mesaj As Boolean) As Boolean
+        ''' <summary>The same on the given connection; callers also pass (connection, sql) alone.</summary>
+        Public Function SQL_KOS(ByVal baglanti As String, ByVal sql As String, Optional ByVal mesaj As Boolean = True) As Boolean
             Return SQL_KOS_2005(baglanti, sql, mesaj)
         End Function
 

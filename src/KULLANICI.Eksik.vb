@@ -1,0 +1,140 @@
+Imports DevExpress.XtraTreeList.Nodes
+Imports eyaz.eyazdll4
+
+Partial Public Class KULLANICI
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>Yeni kullanıcı: ekran boşalır, kod olarak sıradaki numara önerilir.</summary>
+    Private Sub B_YENI_Click(sender As Object, e As EventArgs) Handles B_YENI.Click
+        KKON.Text = X_YENI_KAYIT
+        KKON.ForeColor = Color.Green
+        K_ID.Text = "" : K_ID.Tag = ""
+        TextBox1.Text = MAX_Kullanici()
+        TextBox2.Text = "" : TextBox3.Text = "" : TextBox7.Text = ""
+        TextBox19.Tag = 0 : TextBox19.Text = "" : Label45.Text = ""
+        T_Gs.Tag = 0 : T_Gs.Text = "" : L_Gs.Text = ""
+        For Each T As TextBox In {TextBox4, TextBox5, TextBox6, TextBox16, TextBox20}
+            T.Tag = 0 : T.Text = ""
+        Next
+        Label5.Text = "" : Label6.Text = "" : Label8.Text = "" : Label35.Text = "" : Label50.Text = ""
+        fyetki(-1)
+        For I As Integer = 0 To YukKontrol.Length - 1
+            YukKontrol(I) = 0
+        Next
+        TextBox2.Focus()
+    End Sub
+
+    ''' <summary>Kısayol kutularının sırası: K_ComboBox1 ana penceredeki 1. düğme ... K_ComboBox15 15. düğme.</summary>
+    Private Function Kisayol_Kutulari() As ComboBox()
+        Return {K_ComboBox1, K_ComboBox2, K_ComboBox3, K_ComboBox4, K_ComboBox5, K_ComboBox6, K_ComboBox7, K_ComboBox8,
+                K_ComboBox9, K_ComboBox10, K_ComboBox11, K_ComboBox12, K_ComboBox13, K_ComboBox14, K_ComboBox15}
+    End Function
+
+    ''' <summary>İş açan menü öğeleri (alt öğesi olmayan ve Tag'i olanlar; A_KISAYOL ile aynı liste).</summary>
+    Private Function Kisayol_Ogeleri() As List(Of ToolStripMenuItem)
+        Dim L As New List(Of ToolStripMenuItem)
+        If genel.F_ANA Is Nothing Then Return L
+        For Each M As ToolStripMenuItem In genel.F_ANA.Menu_Ogeleri(genel.F_ANA.Ana_Menu.Items)
+            If M.DropDownItems.Count = 0 AndAlso M.Tag IsNot Nothing Then L.Add(M)
+        Next
+        Return L
+    End Function
+
+    ''' <summary>Kullanıcının kısayol tuşları (tbl_kisayol): her kutu menü öğelerini listeler, kayıtlı olan seçilir.</summary>
+    Sub Kisayol_Getir(ByVal Kullanici As Long)
+        Dim Ogeler = Kisayol_Ogeleri()
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_sira, a_menuadi FROM tbl_kisayol WHERE a_user = @USER", "@USER", Kullanici)
+        Dim K() As ComboBox = Kisayol_Kutulari()
+        For I As Integer = 0 To K.Length - 1
+            K(I).Items.Clear()
+            K(I).Items.Add("")
+            For Each M As ToolStripMenuItem In Ogeler
+                K(I).Items.Add(M.Text.Replace("&", ""))
+            Next
+            K(I).SelectedIndex = 0
+        Next
+        For S As Integer = 0 To DT.Rows.Count - 1
+            Dim SIRA As Integer = NULN(DT, S, "a_sira")
+            If SIRA >= 1 And SIRA <= K.Length Then
+                Dim X As Integer = K(SIRA - 1).Items.IndexOf(NULA(DT, S, "a_menuadi"))
+                If X >= 0 Then K(SIRA - 1).SelectedIndex = X
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Kısayolları yeniden yazar: seçimi boş olmayan her kutu bir tbl_kisayol satırıdır (a_menuno öğenin Tag'i).</summary>
+    Sub Kisa_Yol_Kaydet(ByVal Kullanici As Long)
+        Dim Ogeler = Kisayol_Ogeleri()
+        Dim K() As ComboBox = Kisayol_Kutulari()
+        SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_kisayol WHERE a_user = @USER", "@USER", Kullanici)
+        For I As Integer = 0 To K.Length - 1
+            Dim X As Integer = K(I).SelectedIndex - 1
+            If X < 0 Or X >= Ogeler.Count Then Continue For
+            SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_kisayol (a_user, a_sira, a_menuno, a_menuadi) VALUES (@USER, @SIRA, @NO, @ADI)",
+                "@USER", Kullanici, "@SIRA", I + 1, "@NO", Ogeler(X).Tag.ToString, "@ADI", Ogeler(X).Text.Replace("&", ""))
+        Next
+        If Kullanici = Val(KUL.KOD) And genel.F_ANA IsNot Nothing Then genel.F_ANA.kisayol_getir(Kullanici)
+    End Sub
+
+    ''' <summary>
+    ''' Menü yetki ağacı (TV1): ana menünün her öğesi bir düğüm (Key "1.3.2" biçiminde yol, Name öğenin adı,
+    ''' Menu başlığı, Yetki Evet / Hayır); kullanıcının tbl_yetki satırı "H" olan öğe Hayır, diğerleri Evet.
+    ''' </summary>
+    Sub yetki_yukle(ByVal Kullanici As Long, ByVal Ust As String, ByVal Ad As String)
+        Dim DT As New DataTable
+        DT.Columns.Add("Key", GetType(String)) : DT.Columns.Add("Name", GetType(String))
+        DT.Columns.Add("Menu", GetType(String)) : DT.Columns.Add("Yetki", GetType(String))
+        Dim YT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_name, a_yetki FROM tbl_yetki WHERE a_userid = @USER", "@USER", Kullanici)
+        Dim Hayir As New HashSet(Of String)
+        For S As Integer = 0 To YT.Rows.Count - 1
+            If NULA(YT, S, "a_yetki") = "H" Then Hayir.Add(NULA(YT, S, "a_name"))
+        Next
+        If genel.F_ANA IsNot Nothing Then Yetki_Dugumleri(genel.F_ANA.Ana_Menu.Items, "", DT, Hayir)
+        InitTreeBySeparator("."c, "Key", DT)
+    End Sub
+
+    Private Sub Yetki_Dugumleri(ByVal Ogeler As ToolStripItemCollection, ByVal Yol As String, ByVal DT As DataTable, ByVal Hayir As HashSet(Of String))
+        Dim N As Integer = 0
+        For Each O As ToolStripItem In Ogeler
+            Dim M As ToolStripMenuItem = TryCast(O, ToolStripMenuItem)
+            If M Is Nothing Then Continue For
+            N += 1
+            Dim K As String = If(Yol = "", "", Yol & ".") & N
+            DT.Rows.Add(K, M.Name, M.Text.Replace("&", ""), Sozlukde_Bul(If(Hayir.Contains(M.Name), "Hayır", "Evet"), L_LISAN))
+            Yetki_Dugumleri(M.DropDownItems, K, DT, Hayir)
+        Next
+    End Sub
+
+    ''' <summary>Tablonun Alan sütununda Deger'i taşıyan ilk satırın sırası; yoksa -1.</summary>
+    Function Arama_Yap(ByVal Tablo As DataTable, ByVal Alan As String, ByVal Deger As Object) As Long
+        For S As Integer = 0 To Tablo.Rows.Count - 1
+            If NULA(Tablo, S, Alan) = (Deger & "") Then Return S
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>Ağaçtaki bütün yetkileri kullanıcının tbl_yetki satırları olarak yeniden yazar.</summary>
+    Sub Yetki_Kaydet(ByVal Kullanici As Long)
+        Dim YTablo As DataTable = New menu_yetki(Val(Trim(paket_mod))).tablo
+        Dim SQL As String = ""
+        For Each D As TreeListNode In TV1.Nodes
+            Dim X As Long = Arama_Yap(YTablo, "a_name", D.GetValue("Name"))
+            If X > -1 Then SQL &= SetDbToUserPerms(D.GetValue("Name").ToString(), D.GetValue("Yetki"), NULA(YTablo, X, "a_menukod"), NULA(YTablo, X, "a_menuadi"), Kullanici)
+            SQL &= SetUserPerms(D, YTablo, Kullanici)
+        Next
+        SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_yetki WHERE a_userid = @USER", "@USER", Kullanici)
+        For Each Komut As String In SQL.Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries)
+            If Trim(Komut) <> "" Then SQL_KOS(Komut, False)
+        Next
+    End Sub
+
+    ''' <summary>Kullanıcının e-posta ayarları (tbl_user_mail) TextBox21-26'ya.</summary>
+    Sub mail_yukle(ByVal Kullanici As Long)
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_eposta, a_username, a_userpass, a_smtpuri, a_smtpprt, a_caption FROM tbl_user_mail WHERE a_userid = @USER", "@USER", Kullanici)
+        Dim K() As TextBox = {TextBox21, TextBox22, TextBox23, TextBox24, TextBox25, TextBox26}
+        For I As Integer = 0 To K.Length - 1
+            K(I).Text = NULA(DT, 0, DT.Columns(I).ColumnName)
+        Next
+    End Sub
+
+End Class

@@ -1,0 +1,245 @@
+Imports eyaz.eyazdll4
+
+''' <summary>
+''' The handlers of the accounting integration: the document type (ComboBox6) and its tab go
+''' together; Bul lists the period's documents of the type in the date range, branch and posted
+''' filter into the tab's grid; + Seç / - Bırak tick the rows; Entegrasyona Başla checks the ticked
+''' rows and posts them (the type's _KONTROL and _MUHASEBELES), then lists them again. The rows are
+''' coloured by the legend that BILGI_BOYA sets: red posted, the other colours a missing account.
+''' </summary>
+Partial Public Class MUH_ENTEGRE
+
+    ''' <summary>The grid of tab n (XGrid n + 1), as EntegrasyonuİptelEt reads them.</summary>
+    Private Function Sekme_Grid() As eyaz.XGrid
+        Dim G() As eyaz.XGrid = {XGrid1, XGrid2, XGrid3, XGrid4, XGrid5, XGrid6, XGrid7, XGrid8, XGrid9, XGrid10, XGrid11, XGrid12, XGrid13, XGrid14}
+        If TabControl2.SelectedIndex < 0 OrElse TabControl2.SelectedIndex >= G.Length Then Return Nothing
+        Return G(TabControl2.SelectedIndex)
+    End Function
+
+    Private Sub ComboBox6_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox6.SelectedIndexChanged
+        If ComboBox6.SelectedIndex >= 0 AndAlso ComboBox6.SelectedIndex < TabControl2.TabPages.Count Then TabControl2.SelectedIndex = ComboBox6.SelectedIndex
+        BILGI_BOYA()
+    End Sub
+
+    Private Sub TabControl2_Selecting(sender As Object, e As TabControlCancelEventArgs) Handles TabControl2.Selecting
+        If e.TabPageIndex >= 0 AndAlso e.TabPageIndex < ComboBox6.Items.Count AndAlso ComboBox6.SelectedIndex <> e.TabPageIndex Then ComboBox6.SelectedIndex = e.TabPageIndex
+    End Sub
+
+    ''' <summary>The filter of the listing: dates, branch (0 all) and posted or not (CB_Entegre: all, yes, no).</summary>
+    Private Function Liste_Sart(ByVal Prm As List(Of Object), ByVal Tarih As String, ByVal Sube As String, ByVal MfTur As String) As String
+        Dim S As String = " AND " & Tarih & " BETWEEN @T1 AND @T2"
+        Prm.AddRange({"@T1", Tarih_Prm(TbTarih1.TextBox1.Text), "@T2", Tarih_Prm(TbTarih2.TextBox1.Text)})
+        If Sube <> "" AndAlso Val(If(ComboBox3.SelectedValue, 0).ToString) <> 0 Then
+            S &= " AND " & Sube & " = @SUBE" : Prm.AddRange({"@SUBE", Val(ComboBox3.SelectedValue.ToString)})
+        End If
+        If CB_Entegre.SelectedIndex = 1 Then S &= " AND ISNULL(" & MfTur & ", 0) <> 0"
+        If CB_Entegre.SelectedIndex = 2 Then S &= " AND ISNULL(" & MfTur & ", 0) = 0"
+        Return S
+    End Function
+
+    ''' <summary>Runs a listing and gives it the tick column and the error marker columns that the checks write "X" into.</summary>
+    Private Function Liste_Al(ByVal SQL As String, ByVal Prm As List(Of Object), ParamArray Hatalar() As String) As DataTable
+        Dim DT As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, SQL, Prm.ToArray)
+        DT.Columns.Add("a_sec", GetType(Boolean)).DefaultValue = False
+        For Each H As String In Hatalar
+            If Not DT.Columns.Contains(H) Then DT.Columns.Add(H, GetType(String)).DefaultValue = ""
+        Next
+        For Each R As DataRow In DT.Rows
+            R("a_sec") = False
+            For Each H As String In Hatalar
+                R(H) = ""
+            Next
+        Next
+        Return DT
+    End Function
+
+    ''' <summary>Cash collections, payments, transfers and cash in / out (29, 30, 72, 114, 115) with the cash box, customer and transfer box accounts.</summary>
+    Private Sub Kasa_Listele()
+        Dim F As String = KUL.tfrm, P As String = KUL.tper
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT N.a_tur, N.a_id, N.mf_tur, N.mf_id," &
+            " CASE N.a_tur WHEN 29 THEN N'Kasa Tahsilatı' WHEN 30 THEN N'Kasa Ödemesi' WHEN 72 THEN N'Kasa Virmanı' WHEN 114 THEN N'Kasa Nakit Girişi' ELSE N'Kasa Nakit Çıkışı' END AS a_adi," &
+            " N.a_islemno, N.a_belgeno, N.a_tarih, N.a_ack, N.a_kasa_id, K.a_kod AS kasa_kod, K.a_adi AS kasa_adi, HK.a_kod AS kasamkod, HK.a_adi AS kasamadi," &
+            " N.a_cari_id AS c_id, C.a_kod AS cari_kod, C.a_adi AS cari_adi, C.a_hpid, HA.a_kod AS aliskod, HA.a_adi AS alisadi, C.a_hpidsat, HB.a_kod AS satiskod, HB.a_adi AS satisadi," &
+            " N.a_ckasa_id AS vkasa_id, VK.a_kod AS vkasa_kod, VK.a_adi AS vkasa_adi, HV.a_kod AS vkasamkod, HV.a_adi AS vkasamadi," &
+            " N.a_mebla, N.a_did, N.a_dkur, N.a_vtarih" &
+            " FROM " & P & "nakitgc AS N" &
+            " LEFT OUTER JOIN " & F & "kasa AS K ON K.a_id = N.a_kasa_id LEFT OUTER JOIN " & F & "muhpln AS HK ON HK.a_id = K.a_hpid" &
+            " LEFT OUTER JOIN " & F & "cari AS C ON C.a_id = N.a_cari_id LEFT OUTER JOIN " & F & "muhpln AS HA ON HA.a_id = C.a_hpid LEFT OUTER JOIN " & F & "muhpln AS HB ON HB.a_id = C.a_hpidsat" &
+            " LEFT OUTER JOIN " & F & "kasa AS VK ON VK.a_id = N.a_ckasa_id LEFT OUTER JOIN " & F & "muhpln AS HV ON HV.a_id = VK.a_hpid" &
+            " WHERE N.a_tur IN (29, 30, 72, 114, 115) AND N.a_kasa_id <> 0" & Liste_Sart(Prm, "N.a_tarih", "N.a_sube_id", "N.mf_tur") &
+            " ORDER BY N.a_tarih, N.a_tur, N.a_id"
+        XGrid3.DataSource = Liste_Al(SQL, Prm, "hata", "hatak", "hatavk")
+    End Sub
+
+    ''' <summary>
+    ''' Bank transactions (25-28, 65-67, 74, 90, 91, 97) with the bank's accounts (a_hpid, its cash
+    ''' equivalents a_hpidhd, charges a_hpidmas), the row's own account (a_hplan_id, types 90 / 91), the
+    ''' customer's and the cash box's (25 / 26) accounts; BANKA_KONTROL fills the transfer's other bank (67).
+    ''' </summary>
+    Private Sub Banka_Listele()
+        Dim F As String = KUL.tfrm, P As String = KUL.tper
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT N.a_tur, N.a_id, N.mf_tur, N.mf_id," &
+            " CASE N.a_tur WHEN 25 THEN N'Bankadan Çekilen' WHEN 26 THEN N'Bankaya Yatırılan' WHEN 27 THEN N'Alınan Havale' WHEN 28 THEN N'Gönderilen Havale'" &
+            " WHEN 65 THEN N'Kredi Kartı Satış' WHEN 66 THEN N'Banka Komisyon Kesintisi' WHEN 67 THEN N'Banka Virman Fişi' WHEN 74 THEN N'Kredi Kartı Alış (Bankadan Ödeme)'" &
+            " WHEN 90 THEN N'Bankaya Para Girişi' WHEN 91 THEN N'Bankadan Para Çıkışı' ELSE N'Visa Tahsil Belgesi' END AS a_adi," &
+            " N.a_islemno, N.a_belgeno, N.a_tarih, N.a_ack," &
+            " N.a_banka_id, N.a_banka_id AS banka_id, B.a_kod AS banka_kod, B.a_adi AS banka_adi, HB0.a_kod AS bankamkod, HHD.a_kod AS bankahdmkod, HKOM.a_kod AS bankakomkod, HISL.a_kod AS bankaislkod," &
+            " N.a_cari_id AS c_id, N.a_cari_id AS cari_id, C.a_kod AS cari_kod, C.a_adi AS cari_adi, C.a_hpid, HA.a_kod AS aliskod, HA.a_adi AS alisadi, C.a_hpidsat, HS.a_kod AS satiskod, HS.a_adi AS satisadi," &
+            " N.a_kasa_id AS kasa_id, K.a_kod AS kasa_kod, K.a_adi AS kasa_adi, HK.a_kod AS kasamkod," &
+            " 0 AS a_vbanka_id, N'' AS vbanka_kod, N'' AS vbanka_adi, N'' AS vbankamkod, N'' AS vbankamadi," &
+            " N.a_mebla, N.a_did, N.a_dkur, N.a_vtarih" &
+            " FROM " & P & "nakitgc AS N" &
+            " LEFT OUTER JOIN " & F & "banka AS B ON B.a_id = N.a_banka_id LEFT OUTER JOIN " & F & "muhpln AS HB0 ON HB0.a_id = B.a_hpid" &
+            " LEFT OUTER JOIN " & F & "muhpln AS HHD ON HHD.a_id = B.a_hpidhd LEFT OUTER JOIN " & F & "muhpln AS HKOM ON HKOM.a_id = B.a_hpidmas" &
+            " LEFT OUTER JOIN " & F & "muhpln AS HISL ON HISL.a_id = N.a_hplan_id" &
+            " LEFT OUTER JOIN " & F & "cari AS C ON C.a_id = N.a_cari_id LEFT OUTER JOIN " & F & "muhpln AS HA ON HA.a_id = C.a_hpid LEFT OUTER JOIN " & F & "muhpln AS HS ON HS.a_id = C.a_hpidsat" &
+            " LEFT OUTER JOIN " & F & "kasa AS K ON K.a_id = N.a_kasa_id LEFT OUTER JOIN " & F & "muhpln AS HK ON HK.a_id = K.a_hpid" &
+            " WHERE N.a_tur IN (25, 26, 27, 28, 65, 66, 67, 74, 90, 91, 97) AND N.a_banka_id <> 0" & Liste_Sart(Prm, "N.a_tarih", "N.a_sube_id", "N.mf_tur") &
+            " ORDER BY N.a_tarih, N.a_tur, N.a_id"
+        XGrid4.DataSource = Liste_Al(SQL, Prm, "hata", "hatak", "hatakasa", "hatahd", "hatakom", "hataisl")
+    End Sub
+
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
+        FARE(Me, 1)
+        Try
+            Select Case ComboBox6.Text
+                Case Sozlukde_Bul("Kasa İşlemleri", L_LISAN) : Kasa_Listele()
+                Case Sozlukde_Bul("Banka İşlemleri", L_LISAN) : Banka_Listele()
+                Case Else
+                    SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü listelenemiyor.", L_LISAN), "T")
+            End Select
+        Catch ex As Exception
+            MKUTU(ex.Message, "T", "Hata")
+        End Try
+        FARE(Me, 0)
+    End Sub
+
+    ''' <summary>+ Seç (True) and - Bırak (False): every row of the shown tab.</summary>
+    Private Sub Hepsini_Sec(ByVal Deger As Boolean)
+        Dim G As eyaz.XGrid = Sekme_Grid()
+        If G Is Nothing Then Exit Sub
+        SW = True
+        For R As Integer = 0 To G.X_RowCount - 1
+            G.GridView1.SetRowCellValue(R, "a_sec", Deger)
+        Next
+        SW = False
+    End Sub
+
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        Hepsini_Sec(True)
+    End Sub
+
+    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
+        Hepsini_Sec(False)
+    End Sub
+
+    Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
+        Panel5.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Entegrasyona Başla: the ticked rows of the type are checked (the bank's and the cheques' checks
+    ''' mark what lacks an account and list it in DGV_Hata; then nothing is posted) and posted, and the
+    ''' listing is read again so the posted rows show red.
+    ''' </summary>
+    Private Sub B_KAYIT_Click(sender As Object, e As EventArgs) Handles B_KAYIT.Click
+        Dim G As eyaz.XGrid = Sekme_Grid()
+        If G Is Nothing OrElse TryCast(G.DataSource, DataTable) Is Nothing Then
+            SORU("Uyarı", "Önce evrakları listeleyiniz.", "T")
+            Exit Sub
+        End If
+        If CType(G.DataSource, DataTable).Select("a_sec = True").Length = 0 Then
+            SORU("Uyarı", "Entegre edilecek evrak seçilmedi.", "T")
+            Exit Sub
+        End If
+        If SORU("Soru ?", "Seçilen evraklar muhasebeleştirilsin mi ?", "EH") <> XL_Evet Then Exit Sub
+        DT_Hata.Rows.Clear()
+        Panel5.Visible = False
+        FARE(Me, 1)
+        Try
+            Select Case ComboBox6.Text
+                Case Sozlukde_Bul("Kasa İşlemleri", L_LISAN)
+                    KASA_MUHASEBELES()
+                Case Sozlukde_Bul("Banka İşlemleri", L_LISAN)
+                    BANKA_KONTROL()
+                    If DT_Hata.Rows.Count = 0 Then BANKA_MUHASEBELES()
+                Case Sozlukde_Bul("Çek / Senet İşlemleri", L_LISAN)
+                    CEK_SENET_KONTROL()
+                    If DT_Hata.Rows.Count = 0 Then CEK_SENET_MUHASEBELES()
+                Case Else
+                    FARE(Me, 0)
+                    SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü entegre edilemiyor.", L_LISAN), "T")
+                    Exit Sub
+            End Select
+        Catch ex As Exception
+            MKUTU(ex.Message, "T", "Hata")
+        End Try
+        FARE(Me, 0)
+        If DT_Hata.Rows.Count <> 0 Then
+            SORU("Uyarı", "Muhasebe karşılığı olmayan kayıtlar var. Entegrasyon yapılmadı.", "T")
+            Exit Sub
+        End If
+        SimpleButton1_Click(sender, e)
+        SORU("Bilgi", "Entegrasyon tamamlandı.", "T")
+    End Sub
+
+    Private Sub B_CIK_Click(sender As Object, e As EventArgs) Handles B_CIK.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>The rules of the legend, later ones winning: posted red, then each missing account in its colour.</summary>
+    Private Shared Sub Boya(ByVal G As eyaz.XGrid, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs, ParamArray Kurallar() As Object)
+        If G.X_NULN(e.RowHandle, "mf_tur") <> 0 Then e.Appearance.BackColor = Color.Red : e.Appearance.ForeColor = Color.Black
+        For I As Integer = 0 To Kurallar.Length - 2 Step 2
+            If G.X_NULA(e.RowHandle, CStr(Kurallar(I))) = "X" Then e.Appearance.BackColor = CType(Kurallar(I + 1), Color) : e.Appearance.ForeColor = Color.Black
+        Next
+    End Sub
+
+    Private Sub XGrid3_XGrid_RowCellStyle(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles XGrid3.XGrid_RowCellStyle
+        Boya(XGrid3, e, "hata", Color.Yellow, "hatak", Color.Magenta, "hatavk", Color.Magenta)
+    End Sub
+
+    Private Sub XGrid4_XGrid_RowCellStyle(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles XGrid4.XGrid_RowCellStyle
+        Boya(XGrid4, e, "hata", Color.Yellow, "hatak", Color.Magenta, "hatakasa", Color.Green, "hatahd", Color.Olive, "hatakom", Color.LawnGreen, "hataisl", Color.Turquoise)
+    End Sub
+
+    Private Sub XGrid5_XGrid_RowCellStyle(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles XGrid5.XGrid_RowCellStyle
+        Boya(XGrid5, e, "hata", Color.Yellow, "hatacek", Color.Magenta, "hatasen", Color.Green, "hatatahcek", Color.Olive, "hatatahsen", Color.LawnGreen,
+             "hatakasa", Color.Turquoise, "hatabanka", Color.SlateBlue, "hatakarsi", Color.HotPink)
+    End Sub
+
+    ''' <summary>A click on the tick cell flips it, as on the production tabs (XGrid13_XGrid_RowCellClick).</summary>
+    Private Sub Tik_Tikla(ByVal G As eyaz.XGrid, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs)
+        Dim Kolon_Adi As String = ""
+        Try : Kolon_Adi = G.GridView1.FocusedColumn.Name : Catch ex As Exception : End Try
+        If e.Button = MouseButtons.Right Then
+            ContextMenuStrip1.Show(G, New Point(e.X, e.Y))
+        ElseIf Kolon_Adi = "a_sec" Then
+            SW = True
+            G.GridView1.SetRowCellValue(e.RowHandle, "a_sec", Not (e.CellValue = True))
+            SW = False
+        End If
+    End Sub
+
+    Private Sub XGrid1_XGrid_RowCellClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles XGrid1.XGrid_RowCellClick
+        Tik_Tikla(XGrid1, e)
+    End Sub
+
+    Private Sub XGrid2_XGrid_RowCellClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles XGrid2.XGrid_RowCellClick
+        Tik_Tikla(XGrid2, e)
+    End Sub
+
+    Private Sub XGrid3_XGrid_RowCellClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles XGrid3.XGrid_RowCellClick
+        Tik_Tikla(XGrid3, e)
+    End Sub
+
+    Private Sub XGrid4_XGrid_RowCellClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles XGrid4.XGrid_RowCellClick
+        Tik_Tikla(XGrid4, e)
+    End Sub
+
+    Private Sub XGrid5_XGrid_RowCellClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles XGrid5.XGrid_RowCellClick
+        Tik_Tikla(XGrid5, e)
+    End Sub
+End Class

@@ -1,0 +1,87 @@
+Imports eyaz
+Imports eyaz.eyazdll4
+
+Partial Public Class VIRMAN_GENEL
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>Designer container for non-visual components.</summary>
+    Private components As System.ComponentModel.IContainer
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' Fiş satırlarının kolonları; alanlar DETAY_YUKLE sorgusunun adlarıdır. REFTUR, ref_yardim'in tanıdığı
+    ''' hesap türlerinden seçilir; KOD / ADI o türün yardım penceresinden (XGrid_But_Click) gelir.
+    ''' </summary>
+    Public Sub XGrid2_Yukle()
+        Dim FF As New Drawing.Font("Arial", 8, FontStyle.Bold)
+        Dim TUR As New DataTable
+        TUR.Columns.Add("a_id", GetType(Integer)) : TUR.Columns.Add("a_adi", GetType(String))
+        For Each R As Object() In New Object()() {New Object() {1, "Cari"}, New Object() {2, "Hizmet / Masraf"}, New Object() {4, "Banka"},
+                                                  New Object() {5, "Kasa"}, New Object() {9, "Muhasebe Hesabı"}, New Object() {13, "Personel"}}
+            TUR.Rows.Add(R(0), Sozlukde_Bul(CStr(R(1)), L_LISAN))
+        Next
+        XGrid2.X_Kolon_Ekle("T", 0, "@a_id", "a_id", 20, 10, "", "", 0, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("T", 1, "@a_key", "a_key", 20, 10, "", "", 0, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("T", 2, "@a_masid", "a_masid", 20, 10, "", "", 0, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("CB", TUR, 3, "Hesap Türü", "REFTUR", 110, 10, "", "", 0, False, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("T", 4, "@REFID", "REFID", 20, 10, "0", "", 0, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("BT", 5, "Kodu", "KOD", 110, 50, "", "", 0, False, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("T", 6, "Adı", "ADI", 200, 200, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("TAR", 7, "Vade", "VTARIH", 90, 15, "", "dd.MM.yyyy", 0, False, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("T", 8, "Açıklama", "ACK", 200, 200, "", "", 0, False, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("HMZ", 9, "Borç", "BTUTAR", 90, 15, "0", "##,###.#0", 4, False, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("HMZ", 10, "Alacak", "ATUTAR", 90, 15, "0", "##,###.#0", 4, False, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("T", 11, "@Mas_ID", "Mas_ID", 20, 10, "0", "", 0, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("T", 12, "Masraf Merkezi", "Mas_Adi", 120, 50, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("T", 13, "@MasYer_ID", "MasYer_ID", 20, 10, "0", "", 0, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Kolon_Ekle("T", 14, "Masraf Yeri", "MasYer_Adi", 120, 50, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid2.X_Tasarim_Yukle()
+        XGrid2.GridView1.OptionsBehavior.Editable = False
+    End Sub
+
+    ''' <summary>
+    ''' Satırı (SATIR) veritabanına yazar: a_id yoksa fişe (KKON.Tag) yeni satır ekler, varsa günceller;
+    ''' sonra fişin borç / alacak toplamlarını ve bakiyesini yeniler. Fiş kaydedilmeden satır yazılmaz.
+    ''' </summary>
+    Public Sub Detay_Guncelle(ByVal SATIR As Integer)
+        If SW Then Exit Sub
+        Dim MASID As Long = Val(KKON.Tag)
+        If MASID = 0 Then
+            MKUTU("Önce fişi kaydediniz.", "T", "Uyarı")
+            Exit Sub
+        End If
+        If SATIR < 0 OrElse SATIR >= XGrid2.RowCount Then Exit Sub
+        Dim VT As Object = DBNull.Value
+        If IsDate(XGrid2.GridView1.GetRowCellValue(SATIR, "VTARIH")) Then VT = CDate(XGrid2.GridView1.GetRowCellValue(SATIR, "VTARIH"))
+        Dim PRM As Object() = {"@MAS", MASID, "@TUR", CLng(XGrid2.X_NULN(SATIR, "REFTUR")), "@REF", CLng(XGrid2.X_NULN(SATIR, "REFID")),
+            "@KOD", XGrid2.X_NULA(SATIR, "KOD"), "@ADI", XGrid2.X_NULA(SATIR, "ADI"), "@VTAR", VT, "@ACK", XGrid2.X_NULA(SATIR, "ACK"),
+            "@BORC", XGrid2.X_NULD(SATIR, "BTUTAR"), "@ALACAK", XGrid2.X_NULD(SATIR, "ATUTAR"), "@MER", XGrid2.X_NULD(SATIR, "Mas_ID"),
+            "@YER", XGrid2.X_NULD(SATIR, "MasYer_ID"), "@TAR", CDate(TB_TAR.TextBox1.Text), "@ID", CLng(XGrid2.X_NULN(SATIR, "a_id"))}
+        If XGrid2.X_NULN(SATIR, "a_id") = 0 Then
+            Dim YENI As Object = SqlServer.Veritabani.Deger(B_SQL, "INSERT INTO " & KUL.tfrm & "cvirmandet (a_masid, a_ref_tur, a_ref_id, a_kod, a_adi, a_vtarih, a_aciklama," &
+                " a_borc, a_alacak, a_masmer, a_masyer, a_tarih, a_key) VALUES (@MAS, @TUR, @REF, @KOD, @ADI, @VTAR, @ACK, @BORC, @ALACAK, @MER, @YER, @TAR, N'')" &
+                " SELECT SCOPE_IDENTITY()", PRM)
+            SW = True
+            XGrid2.GridView1.SetRowCellValue(SATIR, "a_id", Val(YENI & ""))
+            XGrid2.GridView1.SetRowCellValue(SATIR, "a_masid", MASID)
+            SW = False
+        Else
+            SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cvirmandet SET a_ref_tur = @TUR, a_ref_id = @REF, a_kod = @KOD, a_adi = @ADI, a_vtarih = @VTAR," &
+                " a_aciklama = @ACK, a_borc = @BORC, a_alacak = @ALACAK, a_masmer = @MER, a_masyer = @YER, a_tarih = @TAR WHERE a_id = @ID AND a_masid = @MAS", PRM)
+        End If
+        Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT SUM(a_borc) AS B, SUM(a_alacak) AS A FROM " & KUL.tfrm & "cvirmandet WHERE a_masid = @MAS", "@MAS", MASID)
+        Dim BORC As Double = NULD(T, 0, "B"), ALACAK As Double = NULD(T, 0, "A")
+        SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cvirmanmas SET a_borc = @B, a_alacak = @A, a_dtut = @B, a_dtuta = @A WHERE a_id = @MAS",
+                                      "@B", BORC, "@A", ALACAK, "@MAS", MASID)
+        L_Borc.Text = Format(BORC, "##,###.#0")
+        L_Alacak.Text = Format(ALACAK, "##,###.#0")
+        Dim BAKIYE As Double = BORC - ALACAK
+        L_Bakiye.Text = Format(Math.Abs(BAKIYE), "##,###.#0")
+        L_BakiyeT.Text = If(BAKIYE > 0, "B", If(BAKIYE < 0, "A", ""))
+        If BAKIYE = 0 Then L_Bakiye.Text = "0"
+    End Sub
+
+End Class
