@@ -222,7 +222,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 End If
                 ' A choice between True and False makes a check box column.
                 Dim tip As Type = If(Text.RegularExpressions.Regex.IsMatch(ifade, ",\s*(True|False)\s*,\s*(True|False)\s*\)\s*$", Text.RegularExpressions.RegexOptions.IgnoreCase), GetType(Boolean), GetType(Object))
-                t.Columns.Add(c.FieldName, tip, ifade)
+                Try
+                    t.Columns.Add(c.FieldName, tip, ifade)
+                Catch ex As EvaluateException
+                    ' an expression naming a field the data lacks leaves the column empty, as the grid shows it
+                End Try
             Next
         End Sub
 
