@@ -101,12 +101,33 @@ Partial Public Class MUH_ENTEGRE
         XGrid4.DataSource = Liste_Al(SQL, Prm, "hata", "hatak", "hatakasa", "hatahd", "hatakom", "hataisl")
     End Sub
 
+    ''' <summary>
+    ''' Cheque and note slips (csbmas, posted when a_muhtur is set) with their customer's accounts; the
+    ''' bank, cash and earlier state columns start empty and CEK_SENET_KONTROL fills them from the slip's lines.
+    ''' </summary>
+    Private Sub CekSenet_Listele()
+        Dim F As String = KUL.tfrm, P As String = KUL.tper
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT M.a_tur, M.a_id, M.a_muhtur AS mf_tur, M.a_muhid AS mf_id, N'Çek / Senet Bordrosu' AS a_adi, M.a_kod, M.a_tarih, M.a_aciklama," &
+            " M.a_cid AS cari_id, C.a_kod AS cari_kod, C.a_adi AS cari_adi, HA.a_kod AS aliskod, HS.a_kod AS satiskod," &
+            " 0 AS a_kasa_id, N'' AS kasa_kod, N'' AS kasa_adi, N'' AS kasamkod, N'' AS kasamadi," &
+            " 0 AS a_banka_id, N'' AS banka_kod, N'' AS banka_adi, N'' AS bankamkod, N'' AS bankamadi," &
+            " N'' AS bankatahkod, N'' AS bankatahadi, N'' AS bankatahskod, N'' AS bankatahsadi, N'' AS bankatemkod, N'' AS bankatemadi, N'' AS bankatemskod, N'' AS bankatemsadi," &
+            " 0 AS oncekidrm, M.a_tutar" &
+            " FROM " & P & "csbmas AS M" &
+            " LEFT OUTER JOIN " & F & "cari AS C ON C.a_id = M.a_cid LEFT OUTER JOIN " & F & "muhpln AS HA ON HA.a_id = C.a_hpid LEFT OUTER JOIN " & F & "muhpln AS HS ON HS.a_id = C.a_hpidsat" &
+            " WHERE 1 = 1" & Liste_Sart(Prm, "M.a_tarih", "M.a_subeid", "M.a_muhtur") &
+            " ORDER BY M.a_tarih, M.a_tur, M.a_id"
+        XGrid5.DataSource = Liste_Al(SQL, Prm, "hata", "hatakasa", "hatabanka", "hatacek", "hatasen", "hatatahcek", "hatatahsen", "hatakarsi")
+    End Sub
+
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         FARE(Me, 1)
         Try
             Select Case ComboBox6.Text
                 Case Sozlukde_Bul("Kasa İşlemleri", L_LISAN) : Kasa_Listele()
                 Case Sozlukde_Bul("Banka İşlemleri", L_LISAN) : Banka_Listele()
+                Case Sozlukde_Bul("Çek / Senet İşlemleri", L_LISAN) : CekSenet_Listele()
                 Case Else
                     SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü listelenemiyor.", L_LISAN), "T")
             End Select

@@ -104,10 +104,12 @@ Namespace eyaz
             Next
         End Sub
 
+        ''' <summary>The focus left a cell of the grid (Bir_Onceki_Hucre, which the handlers read) for another: raised only when
+        ''' both are cells of the grid, not when the first cell takes the focus or the old cell's row is gone.</summary>
         Private Sub DGV_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DGV.CurrentCellChanged
             Dim o As DataGridViewCell = Onceki
             Onceki = DGV.CurrentCell
-            If DGV.CurrentCell IsNot Nothing Then RaiseEvent xEYAZ_Aktif_Hucre_Degisti(Me, e, o)
+            If DGV.CurrentCell IsNot Nothing AndAlso o IsNot Nothing AndAlso o.DataGridView Is DGV AndAlso o.RowIndex >= 0 Then RaiseEvent xEYAZ_Aktif_Hucre_Degisti(Me, e, o)
         End Sub
 
         Private Sub DGV_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles DGV.Scroll
