@@ -72,6 +72,8 @@ Partial Class A_FISMAX
         '
         'DGV1
         '
+        Me.DGV1.AllowUserToAddRows = False
+        Me.DGV1.AllowUserToDeleteRows = False
         Me.DGV1.Location = New System.Drawing.Point(8, 68)
         Me.DGV1.Name = "DGV1"
         Me.DGV1.Size = New System.Drawing.Size(540, 320)

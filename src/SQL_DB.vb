@@ -76,7 +76,10 @@ Public Class SQL_DB
         ProgressBar1.Maximum = Math.Max(DT.Rows.Count, 1)
         ProgressBar1.Value = 0
         Try
-            Using W As New IO.StreamWriter(TextBox1.Text, False, System.Text.Encoding.Default)
+            ' The encoding that SQL_DB_IC reads with (FileOpen), without a byte order mark before the table name.
+            Dim Kod As System.Text.Encoding = System.Text.Encoding.Default
+            If Kod.CodePage = 65001 Then Kod = New System.Text.UTF8Encoding(False)
+            Using W As New IO.StreamWriter(TextBox1.Text, False, Kod)
                 W.WriteLine(Tablo)
                 W.WriteLine(String.Join(vbTab, DT.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)))
                 W.WriteLine(String.Join(vbTab, DT.Columns.Cast(Of DataColumn).Select(Function(c) c.DataType.Name)))

@@ -9,7 +9,7 @@ Partial Public Class STOK_ISLEM_G
 
     ''' <summary>Stok giriş fişi türleri (maxid a_tur = SG).</summary>
     Public Sub tur_doldur(ByRef cb As ComboBox)
-        LCD_doldur(SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tper & "maxid WHERE a_tur = @TUR ORDER BY a_adi", "@TUR", "S" & GC), "a_id", "a_adi", cb)
+        LCD_doldur(SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tper & "maxid WHERE a_tur = @TUR ORDER BY a_adi", "@TUR", "S" & GC & "FIS"), "a_id", "a_adi", cb)
     End Sub
 
     ''' <summary>Fiş alanlarını yeni fiş için boşaltır; depo kullanıcının deposudur.</summary>
