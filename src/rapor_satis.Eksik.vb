@@ -48,14 +48,22 @@ Partial Public Class rapor_satis
     End Function
 
     Private Function Baslik(ByVal Prm As List(Of Object)) As String
-        Prm.AddRange({"@FIRMA", KUL.FIRAD, "@ITAR", TbTarih1.TextBox1.Text, "@SSTAR", TbTarih2.TextBox1.Text})
-        Return " , @FIRMA AS firma, @ITAR AS itar, @SSTAR AS star"
+        Return ""
     End Function
+
+    ' Raporun başlığı: firma adı ve tarih aralığı sütunları.
+    Private Sub Baslik_Ekle(ByVal VERI As DataTable)
+        VERI.Columns.Add("firma", GetType(String)) : VERI.Columns.Add("itar", GetType(String)) : VERI.Columns.Add("star", GetType(String))
+        For Each R As DataRow In VERI.Rows
+            R("firma") = KUL.FIRAD : R("itar") = TbTarih1.TextBox1.Text : R("star") = TbTarih2.TextBox1.Text
+        Next
+    End Sub
 
     Private Sub Rapor_Goster(ByVal SQL As String, ByVal Prm As List(Of Object), ByVal Dosya As String)
         FARE(Me, 1)
         Dim VERI As DataTable = SqlServer.Veritabani.Tablo(B_SQL, SQL, Prm.ToArray())
         VERI.TableName = "VERI"
+        Baslik_Ekle(VERI)
         Dim F As New FR_Goster
         F.R_TUR = "DATA" : F.R_DOSYA = Dosya : F.R_VERI = VERI : F.R_SQL = ""
         F.MdiParent = genel.F_ANA : F.Show()
@@ -112,6 +120,7 @@ Partial Public Class rapor_satis
             If K <= 0 Then VERI.Rows.RemoveAt(i) Else VERI.Rows(i)("kalan_mik") = K
         Next
         VERI.TableName = "VERI"
+        Baslik_Ekle(VERI)
         Dim F As New FR_Goster
         F.R_TUR = "DATA" : F.R_DOSYA = "r_iademal.frx" : F.R_VERI = VERI : F.R_SQL = ""
         F.MdiParent = genel.F_ANA : F.Show()

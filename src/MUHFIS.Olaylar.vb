@@ -1,0 +1,223 @@
+Imports eyaz.eyazdll4
+Imports DevExpress.XtraGrid.Views.Grid
+
+''' <summary>
+''' The handlers of the accounting voucher: the list's buttons and menu (new, edit, view, copy,
+''' check), the voucher's save, the group pickers, the VAT panel (GroupBox3) and the lines' menu
+''' (F6 to F9 as the grid's keys do).
+''' </summary>
+Partial Public Class MUHFIS
+
+    '---------------------------------------------------------------- the list
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
+        ' The group level picked here fills the group filter; nothing is ticked, so an empty pick lists every voucher.
+        If ComboBox1.SelectedIndex < 0 Then Exit Sub
+        CbM_Grup.X_Temizle()
+        CbM_Grup.Ekle_Data(SQL_TABLO("SELECT a_id, a_adi FROM " & KUL.tfrm & "muhfisgrup0" & (ComboBox1.SelectedIndex + 1) & " ORDER BY a_adi", "T", False, False, False), "a_id", "a_adi", False)
+    End Sub
+
+    Private Sub ComboBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ComboBox3.KeyPress
+        If e.KeyChar = Chr(13) Then
+            Button2.Focus()
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub DGV1_XGrid_DoubleClick(sender As Object, e As EventArgs) Handles DGV1.XGrid_DoubleClick
+        Button4_Click(sender, e)
+    End Sub
+
+    ''' <summary>Enter opens the chosen voucher, Insert starts a new one, Delete deletes the chosen ones.</summary>
+    Private Sub DGV1_XGrid_KeyDown(sender As Object, e As KeyEventArgs) Handles DGV1.XGrid_KeyDown
+        Select Case e.KeyCode
+            Case Keys.Enter
+                Button4_Click(sender, e)
+            Case Keys.Insert
+                Button3_Click(sender, e)
+            Case Keys.Delete
+                Button5_Click(sender, e)
+        End Select
+    End Sub
+
+    ''' <summary>A voucher that Fiş Kontrol found faulty shows in red.</summary>
+    Private Sub DGV1_XGrid_RowCellStyle(sender As Object, e As RowCellStyleEventArgs) Handles DGV1.XGrid_RowCellStyle
+        If Trim(NULA(DGV1, e.RowHandle, "a_kontrol")) <> "" AndAlso Trim(NULA(DGV1, e.RowHandle, "a_kontrol")) <> "Tamam" Then
+            e.Appearance.ForeColor = Color.Red
+        End If
+    End Sub
+
+    ''' <summary>İncele: the chosen voucher opens read only.</summary>
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click, MenuItem35.Click
+        belge_duzelt()
+        If KKON.Text <> X_ESKI_KAYIT Then Exit Sub
+        Button7.Enabled = False
+        BFis_Kaydet.Enabled = False
+        Button10.Enabled = False
+        TextBox7.ReadOnly = True
+        XGrid1.GridView1.OptionsBehavior.Editable = False
+    End Sub
+
+    ''' <summary>A voucher opened for viewing gives the approval button back when it is left or another is opened.</summary>
+    Private Sub Inceleme_Bitir(sender As Object, e As EventArgs) Handles Button3.Click, Button4.Click, Button8.Click
+        BFis_Kaydet.Enabled = True
+    End Sub
+
+    Private Sub MenuItem33_Click(sender As Object, e As EventArgs) Handles MenuItem33.Click
+        Button3.PerformClick()
+    End Sub
+
+    Private Sub MenuItem34_Click(sender As Object, e As EventArgs) Handles MenuItem34.Click
+        Button4.PerformClick()
+    End Sub
+
+    Private Sub MenuItem3_Click(sender As Object, e As EventArgs) Handles MenuItem3.Click
+        Button24_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Fiş Kontrol: each listed voucher's lines are read again; the Kontrol column tells whether
+    ''' debit and credit balance, whether a line has no account and whether the header totals match.
+    ''' </summary>
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
+        Dim i As Integer
+        Dim DT As DataTable
+        Dim SONUC As String
+        If DGV1.Rows.Count <= 0 Then Exit Sub
+        FARE(Me, 1)
+        For i = 0 To DGV1.Rows.Count - 1
+            DT = SqlServer.Veritabani.Tablo(B_SQL, "SELECT COUNT(*) AS adet, SUM(a_borc) AS borc, SUM(a_alacak) AS alacak," &
+                " SUM(CASE WHEN a_kod = 0 THEN 1 ELSE 0 END) AS bos FROM " & KUL.tper & "muhdet WHERE a_tur = @TUR AND a_id = @ID",
+                "@TUR", NULN(DGV1, i, "a_tur"), "@ID", NULN(DGV1, i, "a_id"))
+            SONUC = "Tamam"
+            If NULN(DT, 0, "adet") = 0 Then
+                SONUC = "Satırsız"
+            ElseIf NULN(DT, 0, "bos") <> 0 Then
+                SONUC = "Boş Satır"
+            ElseIf Math.Round(NULD(DT, 0, "borc"), 2) <> Math.Round(NULD(DT, 0, "alacak"), 2) Then
+                SONUC = "Dengesiz"
+            ElseIf Math.Round(NULD(DT, 0, "borc"), 2) <> Math.Round(NULD(DGV1, i, "a_borc"), 2) Or Math.Round(NULD(DT, 0, "alacak"), 2) <> Math.Round(NULD(DGV1, i, "a_alacak"), 2) Then
+                SONUC = "Toplam Farklı"
+            End If
+            DGV1.GridView1.SetRowCellValue(i, "a_kontrol", SONUC)
+        Next
+        FARE(Me, 0)
+    End Sub
+
+    '---------------------------------------------------------------- the voucher
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        belge_kaydet(0)
+        TextBox7.Focus()
+    End Sub
+
+    Private Sub TextBox5_LostFocus(sender As Object, e As EventArgs) Handles TextBox5.LostFocus
+        TextBox5.Text = tarih_mi(TextBox5)
+    End Sub
+
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
+        ' Notes are kept against K_ID, so an unsaved voucher cannot take them.
+        If KKON.Text = X_YENI_KAYIT Then
+            SORU("Uyarı", "Kaydedilmemiş belgeye Eknot girilemez. Önce belgeyi kaydedin.", "T")
+            Exit Sub
+        End If
+        Dim E_NOT As New EK_NOTLAR
+        E_NOT.TextBox7.Text = TextBox7.Text
+        E_NOT.TextBox7.Tag = K_ID.Text
+        E_NOT.FTUR.Text = FTUR.Text
+        E_NOT.FTUR.Tag = FTUR.Tag
+        E_NOT.not_oku()
+        E_NOT.ShowDialog()
+        TextBox9.Focus()
+    End Sub
+
+    Private Sub LinkLabel5_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel5.LinkClicked
+        INFO_GORSER(KUL.tper & "muhmas", "H", Val(FTUR.Tag), Val(K_ID.Text))
+    End Sub
+
+    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+        YARDIM_CAGIR("MUHFIS.html")
+    End Sub
+
+    ''' <summary>The group pickers beside Grup 1 to 4: the group definitions open (MUH_FIS_GRP) and the picked one is kept in the box's Tag.</summary>
+    Private Sub Grup_Sec(ByVal Sira As Integer, ByVal Kutu As TextBox)
+        If Button7.Enabled = False Then Exit Sub
+        Dim F As New MUH_FIS_GRP
+        F.GelenForm = KUL.tfrm & "muhfisgrup0" & Sira
+        F.ShowDialog()
+        If F.Tag = "1" AndAlso F.DGV1.Rows.Count > 0 Then
+            Kutu.Tag = F.DGV1.X_NULN(F.DGV1.Sec_Sat, "a_id")
+            Kutu.Text = F.DGV1.X_NULA(F.DGV1.Sec_Sat, "a_adi")
+        End If
+        F.Dispose()
+    End Sub
+
+    Private Sub SimpleButton6_Click(sender As Object, e As EventArgs) Handles SimpleButton6.Click
+        Grup_Sec(1, Txt_Grp1)
+    End Sub
+
+    Private Sub SimpleButton5_Click(sender As Object, e As EventArgs) Handles SimpleButton5.Click
+        Grup_Sec(2, Txt_Grp2)
+    End Sub
+
+    Private Sub SimpleButton8_Click(sender As Object, e As EventArgs) Handles SimpleButton8.Click
+        Grup_Sec(3, Txt_Grp3)
+    End Sub
+
+    Private Sub SimpleButton7_Click(sender As Object, e As EventArgs) Handles SimpleButton7.Click
+        Grup_Sec(4, Txt_Grp4)
+    End Sub
+
+    '---------------------------------------------------------------- the lines
+    Private Sub XGrid1_XGrid_RowCellClick(sender As Object, e As RowCellClickEventArgs) Handles XGrid1.XGrid_RowCellClick
+        If e.Button = MouseButtons.Right Then CMS_1.Show(XGrid1, New Point(e.X, e.Y))
+    End Sub
+
+    ''' <summary>The button in the account cell opens the chart of accounts, as F3 does.</summary>
+    Private Sub XGrid1_XGrid_But_Click(sender As Object, e As EventArgs) Handles XGrid1.XGrid_But_Click
+        XGrid1_XGrid_KeyDown(sender, New KeyEventArgs(Keys.F3))
+    End Sub
+
+    Private Sub F6BorçAlacakEşitleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles F6BorçAlacakEşitleToolStripMenuItem.Click
+        BA_ESITLE()
+    End Sub
+
+    Private Sub F8AçıklamaKopyalaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles F8AçıklamaKopyalaToolStripMenuItem.Click
+        ACK_KOPYALA()
+    End Sub
+
+    Private Sub F9AçıklamaYapıştırToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles F9AçıklamaYapıştırToolStripMenuItem.Click
+        ACK_YAPISTIR()
+    End Sub
+
+    ''' <summary>[F7] KDV: the VAT panel lists the VAT definitions; KDV Ayır / KDV Çıkar put the chosen one's line under the focused line.</summary>
+    Private Sub F7KDVToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles F7KDVToolStripMenuItem.Click
+        If Button7.Enabled = False Then Exit Sub
+        Dim DT As DataTable = SQL_TABLO("SELECT a_kod, a_kod + N' ' + a_adi AS a_adi FROM " & KUL.tfrm & "muhkdv WHERE a_gecerli = N'E' ORDER BY a_kod", "T", False, False, False)
+        ListBox1.DataSource = DT
+        ListBox1.DisplayMember = "a_adi"
+        ListBox1.ValueMember = "a_kod"
+        GroupBox3.Visible = True
+        GroupBox3.BringToFront()
+        ListBox1.Focus()
+    End Sub
+
+    Private Function Secili_Kdv() As String
+        If ListBox1.SelectedValue Is Nothing Then Return ""
+        Return ListBox1.SelectedValue.ToString
+    End Function
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        KDV_ISLE(Secili_Kdv(), "D")
+        GroupBox3.Visible = False
+    End Sub
+
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        KDV_ISLE(Secili_Kdv(), "H")
+        GroupBox3.Visible = False
+    End Sub
+
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
+        GroupBox3.Visible = False
+        XGrid1.Focus()
+    End Sub
+
+End Class
