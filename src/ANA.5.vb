@@ -488,7 +488,7 @@ Partial Public Class Ana
         yy.Show()
     End Sub
 
-    Private Sub MenuItem106_Click(sender As Object, e As EventArgs)
+    Private Sub MenuItem106_Click(sender As Object, e As EventArgs) Handles MenuItem132.Click
         U_YONET.EKLE("Defter Sınıf Tanımları")
         Dim yy As New IDSINIF()
         yy.MdiParent = Me
@@ -816,14 +816,14 @@ Partial Public Class Ana
         yy.Show()
     End Sub
 
-    Private Sub MenuItem155_Click(sender As Object, e As EventArgs)
+    Private Sub MenuItem155_Click(sender As Object, e As EventArgs) Handles MenuItem310.Click
         U_YONET.EKLE("Mesaj Tip Tanımları")
         Dim yy As New MESAJTIP
         yy.MdiParent = Me
         yy.Show()
     End Sub
 
-    Private Sub MenuItem156_Click(sender As Object, e As EventArgs)
+    Private Sub MenuItem156_Click(sender As Object, e As EventArgs) Handles MenuItem311.Click
         U_YONET.EKLE("Mesaj Şablon Tanımları")
         Dim yy As New MESAJSABLON
         yy.MdiParent = Me

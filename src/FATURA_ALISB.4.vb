@@ -301,7 +301,7 @@ Partial Public Class FATURA_ALISB
         Dispose()
     End Sub
 
-    Private Sub Button6_Click_3(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click_3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         U_YONET.CIKART("Hızlı Alış Faturası")
         Dispose()
     End Sub

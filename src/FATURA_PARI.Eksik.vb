@@ -76,4 +76,36 @@ Partial Public Class FATURA_PARI
         Label50.Text = Format(Val(V_SIL(Label49.Text)) * NULD(VTP, 0, "a_ytl") * NULD(VTP, 0, "a_puan"), "##,###.#0")
     End Sub
 
+    ''' <summary>Barkod / stok kodu kutusu: Enter okunan kodu (TextBox2 miktarıyla) belgeye ekler ve kutuyu boşaltır.</summary>
+    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBox1.KeyPress
+        If e.KeyChar <> ChrW(13) Then Exit Sub
+        e.Handled = True
+        If Trim(TextBox1.Text) = "" Then Exit Sub
+        If Button7.Enabled = False Then SORU("Uyarı", "Kesinleşmiş belge düzeltilemez.", "T") : Exit Sub
+        If Val(TextBox2.Text) = 0 Then TextBox2.Text = "1"
+        BARKOD_EKLE(Trim(TextBox1.Text))
+        TextBox1.Text = "" : TextBox2.Text = "1"
+        TextBox1.Focus()
+    End Sub
+
+    ''' <summary>Miktar kutusu: yalnız sayı; Enter barkod kutusuna döner.</summary>
+    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBox2.KeyPress
+        If e.KeyChar = ChrW(13) Then TextBox1.Focus() : e.Handled = True : Exit Sub
+        If filtre_s(TextBox2, e.KeyChar) = False Then e.Handled = True
+    End Sub
+
+    ''' <summary>Cari kodu: koddan cari bulunur (CARI, başlık); Enter barkoda geçer.</summary>
+    Private Sub TextBox14_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox14.LostFocus
+        Dim ID As Long = Val(VT_BILGI(KUL.tfrm & "cari", "a_kod", "a_id", TextBox14.Text))
+        If ID = 0 Then Exit Sub
+        CARI = ID
+        TextBox14.Tag = Trim(Str(CARI))
+        Label10.Text = VT_BILGI(KUL.tfrm & "cari", "a_id", "a_adi", CARI)
+        bilgi_yaz()
+    End Sub
+
+    Private Sub TextBox14_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBox14.KeyPress
+        If e.KeyChar = ChrW(13) Then TextBox1.Focus() : e.Handled = True
+    End Sub
+
 End Class

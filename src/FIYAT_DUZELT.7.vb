@@ -495,12 +495,12 @@ GECE:
 
     End Sub
 
-    Private Sub SimpleButton7_Click(sender As Object, e As EventArgs)
+    Private Sub SimpleButton7_Click(sender As Object, e As EventArgs) Handles SimpleButton25.Click
         T_Sec()
 
     End Sub
 
-    Private Sub SimpleButton6_Click(sender As Object, e As EventArgs)
+    Private Sub SimpleButton6_Click(sender As Object, e As EventArgs) Handles SimpleButton24.Click
         T_Secme()
 
     End Sub

@@ -72,4 +72,23 @@ Partial Public Class IDEF_ISLEM
         TextBox8.Focus()
     End Sub
 
+    ''' <summary>Liste süzgecinin tarih kutuları: tarih tuşları; Enter bir sonrakine geçer (TextBox5'teki gibi).</summary>
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox1.KeyDown
+        KeyDown_DATE(TextBox1, e)
+    End Sub
+
+    Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox2.KeyDown
+        KeyDown_DATE(TextBox2, e)
+    End Sub
+
+    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBox1.KeyPress
+        KeyPress_DATE(TextBox1, e)
+        If e.KeyChar = Chr(13) Then TextBox2.Focus() : e.Handled = True
+    End Sub
+
+    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBox2.KeyPress
+        KeyPress_DATE(TextBox2, e)
+        If e.KeyChar = Chr(13) Then TextBox3.Focus() : e.Handled = True
+    End Sub
+
 End Class

@@ -137,4 +137,84 @@ Partial Public Class KULLANICI
         Next
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        ' Menü yetki ağacının sağ tık menüsü (KMY_*).
+        TV1.ContextMenu = ContextMenu2
+    End Sub
+
+    ''' <summary>Şube seçimi (A_YARDIM "SUBE_Y"): kimlik Tag'e, kod kutuya, ad Label50'ye.</summary>
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        Dim A As New A_YARDIM
+        A.YUKLE("SUBE_Y")
+        A.ShowDialog()
+        If A.KOD <> "" Then
+            Me.TextBox20.Text = A.KOD
+            TextBox20_LostFocus(sender, e)
+        End If
+        A.Dispose()
+        TextBox20.Focus()
+    End Sub
+
+    Private Sub TextBox20_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox20.KeyDown
+        If e.KeyCode = Keys.F3 Then SimpleButton2_Click(sender, e)
+    End Sub
+
+    Private Sub TextBox20_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox20.KeyPress
+        If e.KeyChar = ChrW(Keys.Return) Then
+            e.Handled = True
+            Me.SelectNextControl(TextBox20, True, True, True, True)
+        End If
+    End Sub
+
+    ''' <summary>Yazılan şube kodundan kimlik ve ad (T_Gs_LostFocus gibi).</summary>
+    Private Sub TextBox20_LostFocus(sender As Object, e As EventArgs) Handles TextBox20.LostFocus
+        Me.TextBox20.Tag = Val(VT_BILGI(KUL.tfrm & "sube", "a_kod", "a_id", Me.TextBox20.Text))
+        Me.TextBox20.Text = VT_BILGI(KUL.tfrm & "sube", "a_kod", "a_kod", Me.TextBox20.Text)
+        Me.Label50.Text = VT_BILGI(KUL.tfrm & "sube", "a_kod", "a_adi", Me.TextBox20.Text)
+    End Sub
+
+    ''' <summary>Yetki ağacı sağ tık menüsü: seçili menü ve altındakiler Evet / Hayır.</summary>
+    Private Sub KMY_1_Click(sender As Object, e As EventArgs) Handles KMY_1.Click
+        Secili_Yetki(True)
+    End Sub
+
+    Private Sub KMY_2_Click(sender As Object, e As EventArgs) Handles KMY_2.Click
+        Secili_Yetki(False)
+    End Sub
+
+    ''' <summary>Bütün menüler Evet / Hayır.</summary>
+    Private Sub KMY_4_Click(sender As Object, e As EventArgs) Handles KMY_4.Click
+        Tum_Yetki(True)
+    End Sub
+
+    Private Sub KMY_5_Click(sender As Object, e As EventArgs) Handles KMY_5.Click
+        Tum_Yetki(False)
+    End Sub
+
+    Private Sub KMY_7_Click(sender As Object, e As EventArgs) Handles KMY_7.Click
+        TV1.ExpandAll()
+    End Sub
+
+    Private Sub KMY_8_Click(sender As Object, e As EventArgs) Handles KMY_8.Click
+        TV1.CollapseAll()
+    End Sub
+
+    Private Sub Secili_Yetki(ByVal onOff As Boolean)
+        If TV1.SelectedNode Is Nothing Then Exit Sub
+        Dim D As TreeListNode = TryCast(TV1.SelectedNode.Tag, TreeListNode)
+        If D Is Nothing Then Exit Sub
+        D("Yetki") = Sozlukde_Bul(IIf(onOff, "Evet", "Hayır"), L_LISAN)
+        ChangePermsColor(D, onOff)
+        TV1.Invalidate()
+    End Sub
+
+    Private Sub Tum_Yetki(ByVal onOff As Boolean)
+        For Each D As TreeListNode In TV1.Nodes
+            D("Yetki") = Sozlukde_Bul(IIf(onOff, "Evet", "Hayır"), L_LISAN)
+            ChangePermsColor(D, onOff)
+        Next
+        TV1.Invalidate()
+    End Sub
+
 End Class

@@ -51,7 +51,7 @@ Partial Public Class SIPARIS
     ''' </summary>
     Public Sub T_kalem_duzelt(ByVal Satirx As Integer, ByVal KOD As String)
         Dim XG = XGrid1.GridView1
-        ST_KART.BUL(XGrid1.X_NULN(Satirx, "sid"))
+        ST_KART.BUL(VT_BILGI(KUL.tfrm & "stok", "a_id", "a_kod", XGrid1.X_NULN(Satirx, "sid")))
         If KOD <> ST_KART.SKART.S01_kod Then
             Dim ESKI As String = ST_KART.SKART.S01_kod
             ' A partly delivered line keeps its item.

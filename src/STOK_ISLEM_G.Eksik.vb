@@ -7,7 +7,7 @@ Partial Public Class STOK_ISLEM_G
     ''' <summary>Fişin hareket yönü: stok giriş fişi (stkhmas / stkhdet a_gc).</summary>
     Private Const GC As String = "G"
 
-    ''' <summary>Stok giriş fişi türleri (maxid a_tur = SG).</summary>
+    ''' <summary>Stok giriş fişi türleri (maxid a_tur = SGFIS).</summary>
     Public Sub tur_doldur(ByRef cb As ComboBox)
         LCD_doldur(SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tper & "maxid WHERE a_tur = @TUR ORDER BY a_adi", "@TUR", "S" & GC & "FIS"), "a_id", "a_adi", cb)
     End Sub

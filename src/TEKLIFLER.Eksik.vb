@@ -59,7 +59,7 @@ Partial Public Class TEKLIFLER
     ''' </summary>
     Public Sub T_kalem_duzelt(ByVal Satirx As Integer, ByVal KOD As String)
         Dim XG = XGrid1.GridView1
-        ST_KART.BUL(XGrid1.X_NULN(Satirx, "sid"))
+        ST_KART.BUL(VT_BILGI(KUL.tfrm & "stok", "a_id", "a_kod", XGrid1.X_NULN(Satirx, "sid")))
         If KOD <> ST_KART.SKART.S01_kod Then
             Dim ESKI As String = ST_KART.SKART.S01_kod
             If XGrid1.X_NULD(Satirx, "skar") <> 0 OrElse Not ST_KART.BUL(KOD) Then

@@ -84,4 +84,42 @@ Partial Public Class VIRMAN_GENEL
         If BAKIYE = 0 Then L_Bakiye.Text = "0"
     End Sub
 
+    ''' <summary>Satırın hesap kodu düğmesi: satırın hesap türüne göre yardım listesi (ref_yardim).</summary>
+    Private Sub XGrid2_XGrid_But_Click(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles XGrid2.XGrid_But_Click
+        ref_yardim()
+    End Sub
+
+    ''' <summary>Satırda değişen her hücre satırı kaydeder (ref_yardim'in yazdıkları SW açıkken bir kez, sonunda).</summary>
+    Private Sub XGrid2_XGrid_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles XGrid2.XGrid_CellValueChanged
+        If SW Then Exit Sub
+        Detay_Guncelle(e.RowHandle)
+    End Sub
+
+    ''' <summary>F3 satırın hesap yardımını açar (ızgarada ve hücre düzenlerken).</summary>
+    Private Sub XGrid2_XGrid_KeyDown(sender As Object, e As KeyEventArgs) Handles XGrid2.XGrid_KeyDown, XGrid2.XGrid_Text_KeyDown
+        If e.KeyCode = Keys.F3 Then
+            e.Handled = True
+            ref_yardim()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Onayla / Onay İptal: onaylanacak fişin borç ve alacak toplamı eşit olmalıdır; onaylı fiş kilitlenir
+    ''' (başlık paneli ve satırlar), iptalde yeniden açılır.
+    ''' </summary>
+    Private Sub BFis_Kaydet_Click(sender As Object, e As EventArgs) Handles BFis_Kaydet.Click
+        Dim MASID As Long = Val(KKON.Tag)
+        If MASID = 0 Then MKUTU("Kaydedilmemiş fiş onaylanamaz.", "T", "Uyarı") : Exit Sub
+        Dim T As DataTable = Kayit_Oku(MASID)
+        Dim ONAYLI As Boolean = DOGRU_YANLIS_T(NULN(T, 0, "ONAY"))
+        If Not ONAYLI AndAlso Math.Round(NULD(T, 0, "BTUT") - NULD(T, 0, "ATUT"), 2) <> 0 Then
+            MKUTU("Borç ve alacak toplamları eşit olmayan fiş onaylanamaz.", "T", "Uyarı") : Exit Sub
+        End If
+        SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cvirmanmas SET a_onay = @ONAY, a_muser = @KUL, a_mdate = @TAR WHERE a_id = @ID",
+                                      "@ONAY", If(ONAYLI, 0, 1), "@KUL", Val(KUL.KOD), "@TAR", Now, "@ID", MASID)
+        BFis_Kaydet.Text = If(ONAYLI, "&Onayla", "&Onay İptal")
+        Panel7.Enabled = ONAYLI
+        XGrid2.GridView1.OptionsBehavior.Editable = ONAYLI
+    End Sub
+
 End Class

@@ -336,8 +336,17 @@ CREATE TABLE [dbo].[tbl_fiyattanim] (
 );
 GO
 
+CREATE TABLE [dbo].[TBL_FR_RAP] (
+    [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [a_sinif] [int] NOT NULL DEFAULT 0,
+    [a_adi] [nvarchar](100) NULL,
+    [a_dosya] [nvarchar](100) NULL,
+    [a_sql] [nvarchar](max) NULL
+);
+GO
+
 CREATE TABLE [dbo].[tbl_fr_rapkr] (
-    [a_tur] [int] NULL,
+    [a_tur] [nvarchar](50) NULL,
     [a_id] [int] NULL,
     [a_sira] [int] NULL,
     [a_adi] [nvarchar](255) NULL,

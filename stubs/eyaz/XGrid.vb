@@ -482,8 +482,8 @@ Namespace eyaz
         End Sub
 
         ''' <summary>
-        ''' The menu that the form attaches to the grid. The inner grid's own menu would hide it, so a right click on the grid
-        ''' shows this menu with the grid's own items after its own.
+        ''' The menu that the form attaches to the grid (or its ContextMenu). The inner grid's own menu would hide it, so a right
+        ''' click on the grid shows this menu with the grid's own items after its own.
         ''' </summary>
         Public Overrides Property ContextMenuStrip As ContextMenuStrip
             Get
@@ -501,11 +501,37 @@ Namespace eyaz
             If _formMenusu Then
                 _formMenusu = False
                 e.Cancel = True
-            ElseIf _ustMenu IsNot Nothing Then
+            ElseIf _ustMenu IsNot Nothing OrElse ContextMenu IsNot Nothing Then
                 e.Cancel = True
                 Dim yer As Point = PointToClient(Cursor.Position)
-                BeginInvoke(New Action(Sub() Ust_Menu_Goster(yer)))
+                If _ustMenu IsNot Nothing Then
+                    BeginInvoke(New Action(Sub() Ust_Menu_Goster(yer)))
+                Else
+                    BeginInvoke(New Action(Sub() Eski_Menu_Goster(yer)))
+                End If
             End If
+        End Sub
+
+        ''' <summary>The same for a menu of the older kind (ContextMenu) that the form attaches: it shows while it is open, then
+        ''' the copies go.</summary>
+        Private Sub Eski_Menu_Goster(ByVal yer As Point)
+            Dim m As ContextMenu = ContextMenu
+            If m Is Nothing Then Return
+            Dim eklenen As New List(Of MenuItem) From {m.MenuItems.Add("-")}
+            For Each o As ToolStripMenuItem In {MenuItem28, MenuItem29, MenuItem30, MenuItem31, MenuItem32}
+                If Not o.Available Then Continue For
+                Dim oge As ToolStripMenuItem = o
+                Dim kopya As MenuItem = m.MenuItems.Add(o.Text, Sub() oge.PerformClick())
+                kopya.Enabled = o.Enabled
+                kopya.Checked = o.Checked
+                eklenen.Add(kopya)
+            Next
+            m.Show(Me, yer)
+            BeginInvoke(New Action(Sub()
+                                       For Each k In eklenen
+                                           m.MenuItems.Remove(k)
+                                       Next
+                                   End Sub))
         End Sub
 
         ''' <summary>Shows the form's menu with a copy of each of the grid's own items (clicking one clicks the item).</summary>

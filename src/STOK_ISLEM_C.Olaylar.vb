@@ -1,0 +1,279 @@
+Imports eyaz
+Imports eyaz.eyazdll4
+
+Partial Public Class STOK_ISLEM_C
+
+    ''' <summary>Stok çıkış fişi türleri (maxid a_tur = SCFIS).</summary>
+    Public Sub tur_doldur(ByRef cb As ComboBox)
+        LCD_doldur(SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tper & "maxid WHERE a_tur = @TUR ORDER BY a_adi", "@TUR", "S" & GC & "FIS"), "a_id", "a_adi", cb)
+    End Sub
+
+    ''' <summary>Fiş alanlarını yeni fiş için boşaltır; depo kullanıcının deposudur.</summary>
+    Public Sub Yenile(ByVal Yer As String)
+        TextBox5.Text = TTAR.KTAR(Date.Now.ToShortDateString)
+        TextBox7.Text = "" : TextBox8.Text = "" : TextBox9.Text = "" : K_ID.Text = "" : Label22.Text = ""
+        TextBox12.Tag = KUL.ID_DEPO
+        TextBox12.Text = VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_kod", KUL.ID_DEPO)
+        Label21.Text = VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_adi", KUL.ID_DEPO)
+        Kalem_Temizle()
+    End Sub
+
+    ''' <summary>Açılış: tarih süzgeci, satır kolonları (stok_fisi'nin alanları), fiş türleri.</summary>
+    Private Sub STOK_ISLEM_C_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Me.Location = New Point(0, 0)
+        TextBox1.Text = TARIH_FILTE_OKU(1, Me.Name)
+        TextBox2.Text = TARIH_FILTE_OKU(2, Me.Name)
+        Dim ft As New Font("Arial", 8, FontStyle.Bold)
+        DG2.X_Kolon_Ekle("T", 0, " ", "bos", 0, 10, "", "", 0, True, False, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 1, "Seç", "sec", 0, 10, "", "", 0, True, False, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 2, "Sıra", "sira", 0, 10, "", "", 0, True, False, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 3, "Stok Id", "sid", 0, 10, "", "", 0, True, False, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 4, "Stk.Kodu", "skod", 100, 50, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 5, "Stk.Adi", "sadi", 200, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 6, "İ.Miktar", "sbrmmik", 60, 12, "0", "", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 7, "İ.Birim", "sabirim", 60, 12, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 8, "Çarpan", "sbrmcarp", 60, 12, "0", "", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 9, "İ.Fiyat", "sbrmfiy", 80, 12, "0", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 10, "Miktar", "smik", 60, 12, "0", "", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 11, "Açıklama", "sack", 100, 50, "", "", 0, False, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 12, "Fiyat", "sfiy", 80, 12, "0", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Kolon_Ekle("T", 14, "Tutar", "stut", 100, 12, "0", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DG2.X_Tasarim_Yukle()
+        tur_doldur(ComboBox1)
+        tur_doldur(ComboBox2)
+        Lisan_Yukle("T-SET", Me)
+    End Sub
+
+    ''' <summary>Tarih süzgeci: F3 tarih aralığı penceresi, tarih tuşları, Enter sonraki kutuya.</summary>
+    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown, TextBox2.KeyDown
+        If e.KeyCode = Keys.F3 Then
+            Dim FRM As New A_FTARIH
+            FRM.Form_Adi = Me.Name
+            FRM.ShowDialog()
+        End If
+        KeyDown_DATE(DirectCast(sender, TextBox), e)
+    End Sub
+
+    Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress
+        If e.KeyChar = ChrW(13) Then
+            If sender Is TextBox1 Then TextBox2.Focus() Else TextBox4.Focus()
+            e.Handled = True
+        End If
+        KeyPress_DATE(DirectCast(sender, TextBox), e)
+    End Sub
+
+    Private Sub Tarih_LostFocus(sender As Object, e As EventArgs) Handles TextBox1.LostFocus, TextBox2.LostFocus, TextBox5.LostFocus
+        Dim T As TextBox = DirectCast(sender, TextBox)
+        T.Text = tarih_mi(T)
+    End Sub
+
+    ''' <summary>Yeni fiş: fiş sekmesine geçer, alanlar boşalır, satır listesi boş açılır.</summary>
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        KKON.Text = X_YENI_KAYIT
+        KKON.ForeColor = Color.Green
+        TabControl1.SelectedTab = TabControl1.TabPages(0)
+        Yenile("Button3")
+        ComboBox2.Enabled = True : TextBox5.Enabled = True : TextBox7.Enabled = True : Button10.Enabled = True
+        TextBox12.Enabled = True : Button12.Enabled = True
+        ComboBox2.Focus()
+        stok_fisi(0, 0)
+    End Sub
+
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
+        Button3_Click(sender, e)
+    End Sub
+
+    ''' <summary>Fişten listeye dönüş; kaydedilmemiş yeni fişte sorar.</summary>
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        If KKON.Text = X_YENI_KAYIT Then
+            If SORU("Dikkat", "Yeni belgeyi kaydetmeden çıkmak istiyormusunuz ? ", "HE") = XL_Hayir Then Exit Sub
+        End If
+        TabControl1.SelectedTab = TabControl1.TabPages(1)
+        stok_fisi(-1, -1453)
+        TextBox1.Focus()
+    End Sub
+
+    ''' <summary>Kapat.</summary>
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        Button6.Tag = "1"
+        genel.U_YONET.CIKART("Stok Çıkış İşlemleri")
+        Me.Dispose()
+    End Sub
+
+    Private Sub STOK_ISLEM_C_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If Button6.Tag <> "1" Then genel.U_YONET.CIKART("Stok Çıkış İşlemleri")
+    End Sub
+
+    ''' <summary>Stok listesi (TextBox6, F3 de açar).</summary>
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        Dim FRM As New STOK_Y
+        FRM.ShowDialog()
+        If FRM.KOD <> "" Then TextBox6.Text = FRM.KOD : Label13.Text = FRM.ADI
+        FRM.Dispose()
+        TextBox6.Focus()
+    End Sub
+
+    ''' <summary>Sıradaki fiş numarası (türün sayacı, 10 haneye sıfırla doldurulur); TextBox7'de F3 de verir.</summary>
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+        TextBox7.Text = TSAY.MAX_FIS_SC(Val(ComboBox2.SelectedValue & ""), 0)
+        If TextBox7.Text.Length < 10 Then TextBox7.Text = New String("0"c, 10 - TextBox7.Text.Length) & TextBox7.Text
+        TextBox8.Focus()
+    End Sub
+
+    Private Sub TextBox7_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox7.KeyDown
+        If e.KeyCode = Keys.F3 Then Button10_Click(sender, e)
+    End Sub
+
+    ''' <summary>Depo listesi (TextBox12, F3 de açar).</summary>
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        Dim Y As New A_YARDIM
+        Y.YUKLE("AMBAR_Y")
+        Y.ShowDialog()
+        If Y.KOD <> "" Then TextBox12.Text = Y.KOD : TextBox12.Tag = Y.ID : Label21.Text = Y.ADI
+        Y.Dispose()
+        TextBox12.Focus()
+    End Sub
+
+    Private Sub TextBox12_LostFocus(sender As Object, e As EventArgs) Handles TextBox12.LostFocus
+        TextBox12.Tag = Val(VT_BILGI(KUL.tfrm & "ambar", "a_kod", "a_id", TextBox12.Text))
+        Label21.Text = VT_BILGI(KUL.tfrm & "ambar", "a_kod", "a_adi", TextBox12.Text)
+    End Sub
+
+    Private Sub TextBox12_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox12.KeyDown
+        If e.KeyCode = Keys.F3 Then Button12_Click(sender, e)
+    End Sub
+
+    ''' <summary>Başlık kutularında Enter sıradaki kutuya geçer (tür, tarih, fiş no, belge no, açıklama, depo, stok).</summary>
+    Private Sub Baslik_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ComboBox1.KeyPress, ComboBox2.KeyPress, TextBox7.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress, TextBox12.KeyPress
+        If e.KeyChar <> ChrW(13) Then Exit Sub
+        e.Handled = True
+        If sender Is ComboBox1 Then
+            TextBox1.Focus()
+        ElseIf sender Is ComboBox2 Then
+            TextBox5.Focus()
+        ElseIf sender Is TextBox7 Then
+            TextBox8.Focus()
+        ElseIf sender Is TextBox8 Then
+            TextBox9.Focus()
+        ElseIf sender Is TextBox9 Then
+            TextBox12.Focus()
+        Else
+            TextBox6.Focus()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Fişi kaydet: yeni fişin başlığı eklenir; kayıtlı fişte işlem no, belge no ve açıklama güncellenir
+    ''' (muhasebeye aktarılmış fiş değişmez).
+    ''' </summary>
+    Private Sub BFis_Kaydet_Click(sender As Object, e As EventArgs) Handles BFis_Kaydet.Click
+        If KKON.Text = X_YENI_KAYIT Then
+            If EVRAK_EKLE() Then SORU("Bilgi", "Fiş kaydedildi.", "T")
+            Exit Sub
+        End If
+        Dim TUR As Long = Val(ComboBox2.SelectedValue & ""), ID As Long = Val(K_ID.Text)
+        If ID = 0 Then Exit Sub
+        Dim ee As String = ""
+        If MuhasebeKontrol("stkhmas", TUR, ID, ee, Sozlukde_Bul("Evrak Değiştirilemez", L_LISAN)) Then MKUTU(ee, "T", "Uyarı") : Exit Sub
+        SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "stkhmas SET a_kod = @KOD, a_bno = @BNO, a_ack = @ACK, a_muser = @KUL, a_mdate = @BUGUN, a_mtime = @SAAT" &
+            " WHERE a_gc = @GC AND a_tur = @TUR AND a_id = @ID",
+            "@KOD", TextBox7.Text, "@BNO", TextBox8.Text, "@ACK", TextBox9.Text, "@KUL", Val(KUL.KOD), "@BUGUN", Now.Date, "@SAAT", Now.ToShortTimeString,
+            "@GC", GC, "@TUR", TUR, "@ID", ID)
+        Toplam_Hesapla()
+        SORU("Bilgi", "Fiş kaydedildi.", "T")
+    End Sub
+
+    ''' <summary>
+    ''' Seçili satırları fişten çıkarır: satırın miktarı stok ve depo çıkışından geri alınır, satır silinir
+    ''' (seri / lot seçilmiş satır silinmez).
+    ''' </summary>
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
+        If KKON.Text = X_YENI_KAYIT Or DG2.RowCount = 0 Then Exit Sub
+        If Kayit_Silebilirmi(Me) = False Then Exit Sub
+        Dim TUR As Long = Val(ComboBox2.SelectedValue & ""), ID As Long = Val(K_ID.Text)
+        Dim ee As String = ""
+        If MuhasebeKontrol("stkhmas", TUR, ID, ee, Sozlukde_Bul("Evrak Silinemez", L_LISAN)) Then MKUTU(ee, "T", "Uyarı") : Exit Sub
+        Dim SIRALAR As New List(Of Long)
+        For I As Integer = 0 To DG2.RowCount - 1
+            If DG2.Rows(I).Selected Then SIRALAR.Add(DG2.X_NULN(I, "sira"))
+        Next
+        If SIRALAR.Count = 0 Then SIRALAR.Add(DG2.X_NULN(DG2.X_Secili_Satir, "sira"))
+        If MKUTU("Seçilen " & SIRALAR.Count & " adet satır fişden çıkarılacaktır.", "HE", "Uyarı") = XL_Hayir Then Exit Sub
+        For Each SIRA As Long In SIRALAR
+            Dim PRM As Object() = {"@GC", GC, "@TUR", TUR, "@ID", ID, "@SIRA", SIRA}
+            If NULD(SqlServer.Veritabani.Tablo(B_SQL, "SELECT SUM(a_cikan) AS M FROM " & KUL.tfrm & "stokparti WHERE a_tur = @TUR AND a_id = @ID AND a_sira = @SIRA", PRM), 0, "M") <> 0 Then
+                MKUTU("Seri Lot Seçimi Yapılmış Stok Silinemez", "T", "Uyarı") : Continue For
+            End If
+            Dim D As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_stok_id, a_ambar_id, a_mik FROM " & KUL.tper & "stkhdet WHERE a_gc = @GC AND a_tur = @TUR AND a_id = @ID AND a_sira = @SIRA", PRM)
+            For S As Integer = 0 To D.Rows.Count - 1
+                BG.stok_miktar(NULN(D, S, "a_stok_id"), NULD(D, S, "a_mik"), GC & "-")
+                BG.depo_stok_miktar(NULN(D, S, "a_ambar_id"), NULN(D, S, "a_stok_id"), NULD(D, S, "a_mik"), GC & "-")
+            Next
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "stkhdet WHERE a_gc = @GC AND a_tur = @TUR AND a_id = @ID AND a_sira = @SIRA", PRM)
+        Next
+        stok_fisi(TUR, ID)
+        Toplam_Hesapla()
+    End Sub
+
+    ''' <summary>Stok kodu: bulunan stoğun kimliği, adı ve birimleri (BIRIMLER: ad 1-30, çarpan 31-40), fiyat satış fiyatı; F3 stok listesi, Enter miktara geçer.</summary>
+    Private Sub TextBox6_LostFocus(sender As Object, e As EventArgs) Handles TextBox6.LostFocus
+        Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi, a_birim, a_1birim, a_1brmcar, a_2birim, a_2brmcar, a_sfiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", Trim(TextBox6.Text))
+        TextBox6.Tag = NULN(T, 0, "a_id")
+        Label13.Text = NULA(T, 0, "a_adi")
+        BIRIMLER.Items.Clear()
+        If T.Rows.Count = 0 Then Exit Sub
+        BIRIMLER.Items.Add(Yasla(NULA(T, 0, "a_birim"), 30, "SOL") & "1")
+        For Each B As String In {"1", "2"}
+            If NULA(T, 0, "a_" & B & "birim") <> "" And NULD(T, 0, "a_" & B & "brmcar") <> 0 Then BIRIMLER.Items.Add(Yasla(NULA(T, 0, "a_" & B & "birim"), 30, "SOL") & NULD(T, 0, "a_" & B & "brmcar"))
+        Next
+        BIRIMLER.SelectedIndex = 0
+        TextBox15.Text = Format(NULD(T, 0, "a_sfiyat"), "0.00##")
+    End Sub
+
+    Private Sub TextBox6_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox6.KeyDown
+        If e.KeyCode = Keys.F3 Then Button7_Click(sender, e) : TextBox6_LostFocus(sender, e)
+    End Sub
+
+    Private Sub TextBox6_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox6.KeyPress
+        If e.KeyChar = ChrW(13) Then TextBox10.Focus() : e.Handled = True
+    End Sub
+
+    ''' <summary>Miktar: yalnız sayı; Enter satır ayrıntısını (birim, fiyat, tutar) açar, yeni satır olarak eklenecek.</summary>
+    Private Sub TextBox10_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox10.KeyPress
+        If e.KeyChar = ChrW(13) Then
+            e.Handled = True
+            If Val(TextBox6.Tag & "") = 0 Then SORU("Uyarı", "Stok seçilmemiş.", "T") : TextBox6.Focus() : Exit Sub
+            Satir_Hesapla()
+            RB_Yeni.Checked = True
+            Panel5.Enabled = False : Panel3.Enabled = False : Panel6.Enabled = False
+            GroupBox5.Visible = True
+            GroupBox5.BringToFront()
+            TextBox15.Focus()
+            Exit Sub
+        End If
+        If filtre_s(TextBox10, e.KeyChar) = False Then e.Handled = True
+    End Sub
+
+    Private Sub TextBox10_Degisti(sender As Object, e As EventArgs) Handles TextBox10.LostFocus, TextBox10.TextChanged
+        Satir_Hesapla()
+    End Sub
+
+    ''' <summary>Ana birim miktarı = işlem miktarı × birim çarpanı; tutar = işlem miktarı × birim fiyatı.</summary>
+    Private Sub Satir_Hesapla()
+        Dim IK As Double = Val(Trim(Mid(BIRIMLER.Text, 31, 10)))
+        If IK = 0 Then IK = 1
+        TextBox18.Text = Val(V_SIL(TextBox10.Text)) * IK
+        TextBox16.Text = Format(Val(V_SIL(TextBox10.Text)) * Val(V_SIL(TextBox15.Text)), "0.00")
+    End Sub
+
+    ''' <summary>Fiş tarihi: tarih tuşları, Enter fiş numarasına.</summary>
+    Private Sub TextBox5_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox5.KeyDown
+        KeyDown_DATE(TextBox5, e)
+    End Sub
+
+    Private Sub TextBox5_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox5.KeyPress
+        KeyPress_DATE(TextBox5, e)
+        If e.KeyChar = ChrW(13) Then TextBox7.Focus() : e.Handled = True
+    End Sub
+
+End Class

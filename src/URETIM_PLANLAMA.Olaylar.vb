@@ -1,0 +1,149 @@
+Imports eyaz
+Imports eyaz.eyazdll4
+
+Partial Public Class URETIM_PLANLAMA
+
+    Private Sub URETIM_PLANLAMA_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Dim FF As New Font("Arial", 8, FontStyle.Bold)
+        Dim K() As Object = {"a_id", "Id", 0, False, "KOD", "Plan Kodu", 100, True, "ADI", "Açıklama", 200, True, "TAR", "Tarih", 90, True,
+            "CARKOD", "Cari Kodu", 90, True, "CARADI", "Cari Adı", 150, True, "AGKOD", "Reçete", 100, True, "AGADI", "Reçete Adı", 150, True,
+            "MIKTAR", "Planlanan", 80, True, "GERCEK", "Gerçekleşen", 80, True, "KALAN", "Kalan", 80, True}
+        For I As Integer = 0 To K.Length - 1 Step 4
+            XGrid1.X_Kolon_Ekle(If(CStr(K(I)) = "TAR", "TAR", "T"), I \ 4, CStr(K(I + 1)), CStr(K(I)), CInt(K(I + 2)), 50, "", If(CStr(K(I)) = "TAR", "dd.MM.yyyy", ""),
+                                0, True, CBool(K(I + 3)), Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, FF)
+        Next
+        XGrid1.X_Tasarim_Yukle()
+        depo_doldur()
+        CB_UDURUM.Items.Clear()
+        CB_UDURUM.Items.AddRange({XL_Tumu, Sozlukde_Bul("Bekleyen", L_LISAN), Sozlukde_Bul("Tamamlanan", L_LISAN)})
+        CB_UDURUM.SelectedIndex = 0
+        TbTarih1.TextBox1.Text = "01.01." & Now.Year
+        TbTarih2.TextBox1.Text = "31.12." & Now.Year
+        DETAY_YUKLE(-1)
+        Lisan_Yukle("T-SET", Me)
+    End Sub
+
+    ''' <summary>Bul: TbTarih1 - TbTarih2 arasındaki planlar (reçete TM_RECETE, durum CB_UDURUM: bekleyen / tamamlanan süzer).</summary>
+    Private Sub B_BUL_Click(sender As Object, e As EventArgs) Handles B_BUL.Click
+        Dim PRM As New List(Of Object) From {"@T1", CDate(TbTarih1.TextBox1.Text), "@T2", CDate(TbTarih2.TextBox1.Text)}
+        Dim SQL As String = "SELECT P.a_id, P.a_kod AS KOD, P.a_adi AS ADI, P.a_tarih AS TAR, C.a_kod AS CARKOD, C.a_adi AS CARADI, A.a_kod AS AGKOD, A.a_ack AS AGADI," &
+            " P.a_miktar AS MIKTAR, P.a_gerceklesen AS GERCEK, P.a_kalan AS KALAN FROM " & KUL.tfrm & "urtplmas AS P LEFT OUTER JOIN " & KUL.tfrm & "cari AS C ON P.a_cid = C.a_id" &
+            " LEFT OUTER JOIN " & KUL.tper & "uagacmas AS A ON P.a_uaid = A.a_id WHERE P.a_tarih BETWEEN @T1 AND @T2"
+        If Trim(TM_RECETE.Metin.Text) <> "" Then SQL &= " AND A.a_kod = @REC" : PRM.AddRange({"@REC", Trim(TM_RECETE.Metin.Text)})
+        If CB_UDURUM.SelectedIndex = 1 Then SQL &= " AND ISNULL(P.a_kalan, 0) > 0"
+        If CB_UDURUM.SelectedIndex = 2 Then SQL &= " AND ISNULL(P.a_kalan, 0) <= 0"
+        FARE(Me, 1)
+        XGrid1.DataSource = SqlServer.Veritabani.Tablo(B_SQL, SQL & " ORDER BY P.a_tarih, P.a_id", PRM.ToArray())
+        FARE(Me, 0)
+        XGrid1.Focus()
+    End Sub
+
+    Private Sub B_EKLE_Click(sender As Object, e As EventArgs) Handles B_EKLE.Click
+        TAB_IZIN = True : TabControl1.SelectedTab = TabControl1.TabPages(1) : TAB_IZIN = False
+        Yenile("B_EKLE")
+    End Sub
+
+    Private Sub B_DUZELT_Click(sender As Object, e As EventArgs) Handles B_DUZELT.Click, XGrid1.XGrid_DoubleClick
+        Duzelt_Incele("D")
+    End Sub
+
+    Private Sub B_INCELE_Click(sender As Object, e As EventArgs) Handles B_INCELE.Click
+        Duzelt_Incele("I")
+    End Sub
+
+    ''' <summary>Listede seçili planı açar: "D" düzeltmek, "I" incelemek için (kaydet düğmesi gizli).</summary>
+    Private Sub Duzelt_Incele(ByVal DI As String)
+        Dim ID As Long = 0
+        Try
+            ID = XGrid1.X_NULN(XGrid1.X_Secili_Satir, "a_id")
+        Catch ex As Exception
+            ID = 0
+        End Try
+        If ID = 0 Then MKUTU("Düzeltilmek / İncelenmek istenilen kayıt seçilmemiş.", "T", "Uyarı") : Exit Sub
+        Dim T As DataTable = Kayit_Oku(ID)
+        If T.Rows.Count = 0 Then MKUTU("Düzeltilmek / İncelenmek istenilen kayıt bulunamıyor.", "T", "Uyarı") : Exit Sub
+        TAB_IZIN = True : TabControl1.SelectedTab = TabControl1.TabPages(1) : TAB_IZIN = False
+        B_KAYDET.Visible = (DI = "D")
+        KKON.Text = "ESKİ KAYIT" : KKON.ForeColor = Color.Red : KKON.Tag = ID
+        TM_KOD.Metin.Text = NULA(T, 0, "KOD")
+        TM_ADI.Metin.Text = NULA(T, 0, "ADI")
+        TB_TAR.TextBox1.Text = TTAR.KTAR(NULA(T, 0, "TAR"))
+        TB_CID.Metin.Tag = NULN(T, 0, "CID") : TB_CID.Metin.Text = NULA(T, 0, "CARKOD") : LB_CID.Text = NULA(T, 0, "CARADI")
+        TB_UAID.Metin.Tag = NULN(T, 0, "UAID") : TB_UAID.Metin.Text = NULA(T, 0, "AGKOD") : LB_UAID.Text = NULA(T, 0, "AGADI")
+        TN_MIKTAR.TextBox1.Text = NULD(T, 0, "MIKTAR")
+        G_depo.SelectedValue = NULN(T, 0, "a_ugdepoid")
+        C_depo.SelectedValue = NULN(T, 0, "a_ucdepoid")
+        Label6.Text = NULD(T, 0, "GERCEK")
+        Label7.Text = NULD(T, 0, "KALAN")
+        ' The recipe and the depots stay as they are once orders hang on the plan.
+        G_depo.Enabled = False : C_depo.Enabled = False : TB_UAID.Enabled = False : BT_UAID.Enabled = False
+        DETAY_YUKLE(ID)
+        XGrid2.GridView1.OptionsBehavior.ReadOnly = (DI <> "D")
+    End Sub
+
+    ''' <summary>Planı, satırlarını ve satırların üretim emirlerini (stok hareketleriyle) siler.</summary>
+    Private Sub B_SIL_Click(sender As Object, e As EventArgs) Handles B_SIL.Click
+        Dim ID As Long = 0
+        Try
+            ID = XGrid1.X_NULN(XGrid1.X_Secili_Satir, "a_id")
+        Catch ex As Exception
+            ID = 0
+        End Try
+        If ID = 0 Then MKUTU("Silinmek istenilen kayıt seçilmemiş.", "T", "Uyarı") : Exit Sub
+        If MKUTU("Kaydı Silmek İstiyor musunuz ?", "HE", "Uyarı") = XL_Hayir Then Exit Sub
+        Dim D As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_emir_id FROM " & KUL.tfrm & "urtpldet WHERE a_masid = @ID", "@ID", ID)
+        For S As Integer = 0 To D.Rows.Count - 1
+            Uretim_Emri_Sil(NULN(D, S, "a_emir_id"))
+        Next
+        SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "urtpldet WHERE a_masid = @ID", "@ID", ID)
+        SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "urtplmas WHERE a_id = @ID", "@ID", ID)
+        B_BUL.PerformClick()
+    End Sub
+
+    Private Sub B_CIKIS_Click(sender As Object, e As EventArgs) Handles B_CIKIS.Click
+        Tag = "0"
+        Dispose()
+    End Sub
+
+    ''' <summary>Kayıtlı bir satırda değişen hücre satırı "değişti" (a_rev) işaretler: kaydederken emri yeniden oluşturulur.</summary>
+    Private Sub XGrid2_XGrid_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles XGrid2.XGrid_CellValueChanged
+        If e.Column Is Nothing OrElse e.Column.FieldName = "a_rev" Then Exit Sub
+        If XGrid2.X_NULN(e.RowHandle, "a_id") <> 0 Then XGrid2.GridView1.SetRowCellValue(e.RowHandle, "a_rev", 1)
+    End Sub
+
+    ''' <summary>Cari ve reçete seçimi: liste düğmesi, F3, koddan bulma.</summary>
+    Private Sub BT_CID_Click(sender As Object, e As EventArgs) Handles BT_CID.Click
+        Dim CY As New CARI_Y
+        CY.ShowDialog()
+        If CY.ID <> 0 Then TB_CID.Metin.Tag = CY.ID : TB_CID.Metin.Text = CY.KOD : LB_CID.Text = CY.ADI
+        TB_CID.Focus()
+    End Sub
+
+    Private Sub BT_UAID_Click(sender As Object, e As EventArgs) Handles BT_UAID.Click
+        Dim Y As New A_YARDIM
+        Y.YUKLE("AGAC_Y")
+        Y.ShowDialog()
+        If Y.KOD <> "" Then TB_UAID.Metin.Tag = Y.ID : TB_UAID.Metin.Text = Y.KOD : LB_UAID.Text = Y.ADI
+        Y.Dispose()
+        TB_UAID.Focus()
+    End Sub
+
+    Private Sub TB_CID_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles TB_CID.xEYAZ_KeyDown
+        If e.KeyCode = Keys.F3 Then BT_CID_Click(sender, e)
+    End Sub
+
+    Private Sub TB_UAID_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles TB_UAID.xEYAZ_KeyDown
+        If e.KeyCode = Keys.F3 Then BT_UAID_Click(sender, e)
+    End Sub
+
+    Private Sub TB_CID_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles TB_CID.xEYAZ_LostFocus
+        Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_kod, a_adi FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Trim(TB_CID.Metin.Text))
+        TB_CID.Metin.Tag = NULN(T, 0, "a_id") : LB_CID.Text = NULA(T, 0, "a_adi")
+    End Sub
+
+    Private Sub TB_UAID_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles TB_UAID.xEYAZ_LostFocus
+        Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_kod, a_ack FROM " & KUL.tper & "uagacmas WHERE a_kod = @KOD", "@KOD", Trim(TB_UAID.Metin.Text))
+        TB_UAID.Metin.Tag = NULN(T, 0, "a_id") : LB_UAID.Text = NULA(T, 0, "a_ack")
+    End Sub
+
+End Class
