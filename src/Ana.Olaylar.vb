@@ -125,7 +125,7 @@ Partial Public Class Ana
     End Sub
 #End Region
 
-#Region "Ayarlar, Hizmetler, Yardım, Çıkış"
+#Region "Ayarlar, Hizmetler, Yardım, Firma"
     ''' <summary>Mali dönem tanımları; FIRMA'daki gibi diyalog olarak açılır.</summary>
     Private Sub MenuItem317_Click(sender As Object, e As EventArgs) Handles MenuItem317.Click
         Dim baglanti As New F_MDONEM
@@ -137,9 +137,10 @@ Partial Public Class Ana
         Yfison.MdiParent = Me : Yfison.Show()
     End Sub
 
-    ''' <summary>Çıkış: programdan çıkış MenuItem45_Click'ten geçer.</summary>
+    ''' <summary>Firma / dönem değiştirme: öğenin başlığı seçili firmayı gösterir (FIRMA_DEG.PRG_GIRIS yazar).</summary>
     Private Sub MenuItem266_Click(sender As Object, e As EventArgs) Handles MenuItem266.Click
-        MenuItem45_Click(sender, e)
+        Dim FRM As New FIRMA_DEG
+        FRM.ShowDialog()
     End Sub
 #End Region
 

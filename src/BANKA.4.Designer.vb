@@ -1,4 +1,4 @@
-Partial Class BANKA
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class BANKA
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer

@@ -215,7 +215,7 @@ Partial Public Class CEKSENKART
     ''' fetched for the issue date in TB_TANTAR, and the local amount is then recomputed from the
     ''' foreign amount.
     ''' </summary>
-    Private Sub CB_DOVID_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CB_DOVID_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_DOVID.SelectedIndexChanged
         If Val(CB_DOVID.SelectedValue) = 0 Then
             TN_DOVKUR.Enabled = False
             TN_DOVKUR.TextBox1.Text = "1"
@@ -255,11 +255,11 @@ Partial Public Class CEKSENKART
         End Select
     End Sub
 
-    Private Sub TN_DOVKUR_xEYAZ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TN_DOVKUR_xEYAZ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TN_DOVKUR.xEYAZ_LostFocus
         HESAPLA("KUR")
     End Sub
 
-    Private Sub TN_DOVTUT_xEYAZ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TN_DOVTUT_xEYAZ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TN_DOVTUT.xEYAZ_LostFocus
         HESAPLA("DOV")
     End Sub
 
@@ -271,7 +271,7 @@ Partial Public Class CEKSENKART
 
     End Sub
 
-    Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         ' KOD is cleared first, so an empty KOD after closing means nothing was picked, and the
         ' current payment place is kept.
         Dim FS As New ODEME_YERI
@@ -331,13 +331,13 @@ Partial Public Class CEKSENKART
         toplam_bul()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         XGrid1.GridView1.SelectAll()
         toplam_bul()
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         XGrid1.GridView1.ClearSelection()
         toplam_bul()
 
@@ -351,7 +351,7 @@ Partial Public Class CEKSENKART
         toplam_bul()
     End Sub
 
-    Private Sub B_F5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_F5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_F5.Click
         TM_PNOSU.Metin.Text = NULN(SQL_TABLO_2005(B_SQL, "SELECT MAX(a_id) AS EB  FROM  " & KUL.tper & "cskart"), 0, "EB") + 1
     End Sub
 
@@ -361,11 +361,11 @@ Partial Public Class CEKSENKART
         End If
     End Sub
 
-    Private Sub XGrid2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub XGrid2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XGrid2.Load
 
     End Sub
 
-    Private Sub B_BRDAC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_BRDAC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_BRDAC.Click
         Dim XBRDID As Long = 0
         ' Any failure reading the selected row, including no row, is treated as id 0.
         Try
@@ -383,7 +383,7 @@ Partial Public Class CEKSENKART
         FS.Duzelt_Incele("D", XBRDID)
     End Sub
 
-    Private Sub XGrid2_XGrid_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub XGrid2_XGrid_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles XGrid2.XGrid_DoubleClick
         B_BRDAC.PerformClick()
     End Sub
 
@@ -391,7 +391,7 @@ Partial Public Class CEKSENKART
     ''' Cash and bank lookups share L_KasBank: Tag holds the id and Text shows "KOD / ADI". With
     ''' neither option checked nothing happens.
     ''' </summary>
-    Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
         If RadioButton1.Checked = True Then
             Dim FRM As New A_YARDIM
             FRM.YUKLE("KASA_Y")
@@ -419,17 +419,17 @@ Partial Public Class CEKSENKART
     ''' Switching between cash and bank clears the selection, so a cash id is never kept under bank
     ''' mode.
     ''' </summary>
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
         L_KasBank.Tag = 0
         L_KasBank.Text = ""
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         L_KasBank.Tag = 0
         L_KasBank.Text = ""
     End Sub
 
-    Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
         GroupBox1.Visible = False
     End Sub
 
@@ -492,12 +492,12 @@ Partial Public Class CEKSENKART
     ''' <summary>
     ''' The box is shown before the search, so it stays visible even when nothing matches.
     ''' </summary>
-    Private Sub SimpleButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SimpleButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton4.Click
         GroupBox1.Visible = True
         Emniyet_Bul()
     End Sub
 
-    Private Sub B_PTAHSIL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_PTAHSIL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_PTAHSIL.Click
         Dim SQLSTR As String = ""
         Dim t As New DataTable
 
@@ -538,7 +538,7 @@ Partial Public Class CEKSENKART
 
     End Sub
 
-    Private Sub B_DEVIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_DEVIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_DEVIR.Click
         Dim p As New Point(0, 0)
         ' The menu opens at the button's top-left corner.
         ContextMenu1.Show(B_DEVIR, p)
@@ -548,7 +548,7 @@ Partial Public Class CEKSENKART
     ''' Opens a new own-cheque card. A KKON.Tag of "0" marks a new record. After the dialog closes
     ''' the list is searched again so the new card appears.
     ''' </summary>
-    Private Sub SU_MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SU_MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SU_MenuItem3.Click
         Dim FRM As New CEKSENKART_D
         FRM.FTUR.Text = "Kendi Çekimiz"
         FRM.FTUR.Tag = "3"
@@ -559,7 +559,7 @@ Partial Public Class CEKSENKART
         B_BUL.PerformClick()
     End Sub
 
-    Private Sub SU_MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SU_MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SU_MenuItem4.Click
         Dim FRM As New CEKSENKART_D
         FRM.FTUR.Text = "Borç Senedimiz"
         FRM.FTUR.Tag = "4"
@@ -570,7 +570,7 @@ Partial Public Class CEKSENKART
         B_BUL.PerformClick()
     End Sub
 
-    Private Sub SU_MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SU_MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SU_MenuItem1.Click
         Dim FRM As New CEKSENKART_D
         FRM.FTUR.Text = "Müşteri Çeki"
         FRM.FTUR.Tag = "1"
@@ -581,7 +581,7 @@ Partial Public Class CEKSENKART
         B_BUL.PerformClick()
     End Sub
 
-    Private Sub SU_MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SU_MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SU_MenuItem2.Click
         Dim FRM As New CEKSENKART_D
         FRM.FTUR.Text = "Müşteri Senedi"
         FRM.FTUR.Tag = "2"

@@ -7,7 +7,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class CEKSENKART
     Inherits System.Windows.Forms.Form
 
-    Private Sub B_EXT_YEDEKLE_Click(sender As Object, e As EventArgs)
+    Private Sub B_EXT_YEDEKLE_Click(sender As Object, e As EventArgs) Handles B_EXT_YEDEKLE.Click
         Dim sqlcumle = ""
         Dim sqltable As New DataTable
         Dim i As Long = 0, ii As Long = 0

@@ -60,4 +60,76 @@ Partial Public Class FATURA_SAT_BAR
         TextBox1.Focus()
     End Sub
 
+    '---------------------------------------------------------------- buttons
+
+    ''' <summary>Yeni: a fresh invoice; an open one that was saved but not confirmed is asked about first.</summary>
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
+        If KKON.Text <> X_YENI_KAYIT And Button7.Enabled = True Then
+            If SORU("Dikkat", "Belgeyi onaylamadınız. Ekranı temizlemek istiyormusunuz?", "HE") = XL_Hayir Then TextBox1.Focus() : Exit Sub
+        End If
+        yeni_belge()
+    End Sub
+
+    ''' <summary>F5 beside the process number: the next free number, when the box is empty.</summary>
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+        If Trim(TextBox7.Text) = "" Then IslemNoGetir(0)
+        TextBox1.Focus()
+    End Sub
+
+    ''' <summary>The "..." beside the customer code: the customer list, as F3 on the code box.</summary>
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
+        TextBox19.Focus()
+        TextBox19_KeyDown(TextBox19, New KeyEventArgs(Keys.F3))
+    End Sub
+
+    ''' <summary>Kapat: the form has no list behind it, so closing it ends the sale screen (FormClosing sends its close here).</summary>
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        If KKON.Text <> X_YENI_KAYIT And Button7.Enabled = True And Val(Parametre(-1, "088")) = 0 Then
+            If SORU("Dikkat", "Belgeyi onaylamadınız. Çıkmak istiyormusunuz?", "HE") = XL_Hayir Then TextBox1.Focus() : Exit Sub
+        End If
+        Belge_Ac("FATURA", Val(FTUR.Tag), Val(K_ID.Text), 0)
+        genel.U_YONET.CIKART("Satış Faturası")
+        Me.Dispose()
+    End Sub
+
+    '---------------------------------------------------------------- stock group update of the chosen lines
+
+    ''' <summary>"Seçilenlerin Gruplarını Güncelle": the group 5 and 6 lists (an empty first choice), as the depot transfer fills them.</summary>
+    Private Sub MenuItem43_Click(sender As Object, e As EventArgs) Handles MenuItem43.Click
+        For Each G As KeyValuePair(Of ComboBox, String) In {New KeyValuePair(Of ComboBox, String)(C_grup5, "stokgrup5"), New KeyValuePair(Of ComboBox, String)(C_grup6, "stokgrup6")}
+            Dim DT As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_adi FROM " & KUL.tfrm & G.Value & " ORDER BY a_adi")
+            G.Key.Items.Clear()
+            G.Key.Items.Add("")
+            For i As Integer = 0 To DT.Rows.Count - 1
+                G.Key.Items.Add(NULA(DT, i, "a_adi"))
+            Next
+            G.Key.SelectedIndex = 0
+        Next
+        S_GRP_GUN.Visible = True
+        S_GRP_GUN.BringToFront()
+    End Sub
+
+    Private Sub B_grup_Kapat_Click(sender As Object, e As EventArgs) Handles B_grup_Kapat.Click
+        S_GRP_GUN.Visible = False
+    End Sub
+
+    Private Sub B_grup5_Click(sender As Object, e As EventArgs) Handles B_grup5.Click
+        Grup_Guncelle("a_grup5", C_grup5)
+    End Sub
+
+    Private Sub B_grup6_Click(sender As Object, e As EventArgs) Handles B_grup6.Click
+        Grup_Guncelle("a_grup6", C_grup6)
+    End Sub
+
+    ''' <summary>Writes the chosen group into the stock cards of the selected lines.</summary>
+    Private Sub Grup_Guncelle(ByVal Alan As String, ByVal CB As ComboBox)
+        For Sat As Integer = 0 To XGrid1.RowCount - 1
+            If XGrid1.Rows(Sat).Selected AndAlso XGrid1.X_NULN(Sat, "sid") <> 0 Then
+                Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET " & Alan & " = @GRUP WHERE a_id = @ID", "@GRUP", CB.Text, "@ID", XGrid1.X_NULN(Sat, "sid"))
+            End If
+        Next
+        SORU("Bilgi", If(Alan = "a_grup5", "Grup 5", "Grup 6") & " Güncellemesi tamamlandı", "T")
+        CB.Focus()
+    End Sub
+
 End Class

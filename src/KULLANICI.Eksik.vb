@@ -97,7 +97,8 @@ Partial Public Class KULLANICI
         Dim N As Integer = 0
         For Each O As ToolStripItem In Ogeler
             Dim M As ToolStripMenuItem = TryCast(O, ToolStripMenuItem)
-            If M Is Nothing Then Continue For
+            ' Pencere listesinin (MdiWindowListItem) adsız öğeleri menü değildir.
+            If M Is Nothing OrElse M.Name = "" Then Continue For
             N += 1
             Dim K As String = If(Yol = "", "", Yol & ".") & N
             DT.Rows.Add(K, M.Name, M.Text.Replace("&", ""), Sozlukde_Bul(If(Hayir.Contains(M.Name), "Hayır", "Evet"), L_LISAN))
@@ -215,6 +216,24 @@ Partial Public Class KULLANICI
             ChangePermsColor(D, onOff)
         Next
         TV1.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Seçim kutularının listeleri: kullanıcı yetkileri Evet / Hayır (FIRMA_DEG bunları KUL.PRM_EHa_* olarak okur),
+    ''' satış fiyatı boş (0) ve fiyat türleri (sıra - 1 = FIYAT_BUL_X türü, STOK_Y'deki gibi).
+    ''' </summary>
+    Private Sub KULLANICI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        For Each C As ComboBox In {ComboBox2, ComboBox3, ComboBox4, ComboBox7, ComboBox8, ComboBox9, ComboBox10, ComboBox11, ComboBox12,
+                                   ComboBox13, ComboBox14, ComboBox15, ComboBox16, ComboBox17, ComboBox18, ComboBox19, ComboBox20, ComboBox21,
+                                   ComboBox22, ComboBox23, ComboBox24, ComboBox25, ComboBox26, ComboBox27, ComboBox28}
+            C.Items.Clear()
+            C.Items.Add(XL_Evet) : C.Items.Add(XL_Hayir)
+        Next
+        ComboBox5.Items.Clear()
+        ComboBox5.Items.Add("")
+        For I As Integer = 0 To 31
+            ComboBox5.Items.Add(Sozlukde_Bul("Fiyat", L_LISAN) & " " & I)
+        Next
     End Sub
 
 End Class

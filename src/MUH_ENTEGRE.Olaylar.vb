@@ -263,4 +263,43 @@ Partial Public Class MUH_ENTEGRE
     Private Sub XGrid5_XGrid_RowCellClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles XGrid5.XGrid_RowCellClick
         Tik_Tikla(XGrid5, e)
     End Sub
+
+    ''' <summary>The grid whose view raised an event (the grids hand on their view as the sender).</summary>
+    Private Function Gorunum_Grid(ByVal Gorunum As Object) As eyaz.XGrid
+        For Each G As eyaz.XGrid In {XGrid1, XGrid2, XGrid3, XGrid4, XGrid5, XGrid6, XGrid7, XGrid8, XGrid9, XGrid10, XGrid11, XGrid12, XGrid13, XGrid14}
+            If G Is Gorunum OrElse G.GridView1 Is Gorunum Then Return G
+        Next
+        Return Nothing
+    End Function
+
+    Private Sub Diger_RowCellClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles XGrid6.XGrid_RowCellClick, XGrid7.XGrid_RowCellClick, XGrid8.XGrid_RowCellClick, XGrid9.XGrid_RowCellClick, XGrid10.XGrid_RowCellClick, XGrid11.XGrid_RowCellClick, XGrid12.XGrid_RowCellClick
+        Tik_Tikla(Gorunum_Grid(sender), e)
+    End Sub
+
+    ''' <summary>The other tabs show posted documents in red and a row with a missing account (hata) in yellow.</summary>
+    Private Sub Diger_RowCellStyle(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles XGrid1.XGrid_RowCellStyle, XGrid2.XGrid_RowCellStyle, XGrid6.XGrid_RowCellStyle, XGrid7.XGrid_RowCellStyle, XGrid8.XGrid_RowCellStyle, XGrid9.XGrid_RowCellStyle, XGrid10.XGrid_RowCellStyle, XGrid11.XGrid_RowCellStyle, XGrid12.XGrid_RowCellStyle
+        Dim G As eyaz.XGrid = Gorunum_Grid(sender)
+        If G IsNot Nothing Then Boya(G, e, "hata", Color.Yellow)
+    End Sub
+
+    ''' <summary>Muhasebe Fişi (and a double click): the accounting voucher that the chosen document was posted to opens.</summary>
+    Private Sub TSM_Muhasebe_Click(sender As Object, e As EventArgs) Handles TSM_Muhasebe.Click, XGrid1.XGrid_DoubleClick, XGrid2.XGrid_DoubleClick, XGrid3.XGrid_DoubleClick, XGrid4.XGrid_DoubleClick, XGrid5.XGrid_DoubleClick, XGrid6.XGrid_DoubleClick, XGrid7.XGrid_DoubleClick, XGrid8.XGrid_DoubleClick
+        Dim G As eyaz.XGrid = Sekme_Grid()
+        If G Is Nothing OrElse G.Rows.Count = 0 Then Exit Sub
+        Dim MTUR As Long = G.X_NULN(G.X_Secili_Satir, "mf_tur")
+        Dim MID As Long = G.X_NULN(G.X_Secili_Satir, "mf_id")
+        If MTUR = 0 Or MID = 0 Then
+            SORU("Uyarı", "Seçilen evrak muhasebeleştirilmemiş.", "T")
+            Exit Sub
+        End If
+        U_YONET.EKLE("Muhasebe İşlemleri")
+        Dim F As New MUHFIS
+        F.MdiParent = Me.MdiParent
+        F.Show()
+        F.MuhFis_Hizli_Bul(MID, CInt(MTUR))
+    End Sub
+
+    Private Sub MUH_ENTEGRE_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        U_YONET.CIKART("Muhasebe Entegrasyonu")
+    End Sub
 End Class

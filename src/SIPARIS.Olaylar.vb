@@ -437,4 +437,100 @@ Partial Public Class SIPARIS
         F_MIK.ShowDialog()
     End Sub
 
+    '---------------------------------------------------------------- stock group update of the chosen lines
+
+    ''' <summary>"Seçilenlerin Gruplarını Güncelle": the group 5 and 6 lists (an empty first choice), as the depot transfer fills them.</summary>
+    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+        For Each G As KeyValuePair(Of ComboBox, String) In {New KeyValuePair(Of ComboBox, String)(C_grup5, "stokgrup5"), New KeyValuePair(Of ComboBox, String)(C_grup6, "stokgrup6")}
+            Dim DT As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_adi FROM " & KUL.tfrm & G.Value & " ORDER BY a_adi")
+            G.Key.Items.Clear()
+            G.Key.Items.Add("")
+            For i As Integer = 0 To DT.Rows.Count - 1
+                G.Key.Items.Add(NULA(DT, i, "a_adi"))
+            Next
+            G.Key.SelectedIndex = 0
+        Next
+        S_GRP_GUN.Visible = True
+        S_GRP_GUN.BringToFront()
+    End Sub
+
+    Private Sub B_grup_Kapat_Click(sender As Object, e As EventArgs) Handles B_grup_Kapat.Click
+        S_GRP_GUN.Visible = False
+    End Sub
+
+    Private Sub B_grup5_Click(sender As Object, e As EventArgs) Handles B_grup5.Click
+        Grup_Guncelle("a_grup5", C_grup5)
+    End Sub
+
+    Private Sub B_grup6_Click(sender As Object, e As EventArgs) Handles B_grup6.Click
+        Grup_Guncelle("a_grup6", C_grup6)
+    End Sub
+
+    ''' <summary>Writes the chosen group into the stock cards of the selected lines.</summary>
+    Private Sub Grup_Guncelle(ByVal Alan As String, ByVal CB As ComboBox)
+        For Sat As Integer = 0 To XGrid1.RowCount - 1
+            If XGrid1.Rows(Sat).Selected AndAlso XGrid1.X_NULN(Sat, "sid") <> 0 Then
+                Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET " & Alan & " = @GRUP WHERE a_id = @ID", "@GRUP", CB.Text, "@ID", XGrid1.X_NULN(Sat, "sid"))
+            End If
+        Next
+        SORU("Bilgi", If(Alan = "a_grup5", "Grup 5", "Grup 6") & " Güncellemesi tamamlandı", "T")
+        CB.Focus()
+    End Sub
+
+    '---------------------------------------------------------------- copying an order
+
+    ''' <summary>Kopyala (and "Fişi Kopyala" on the list): offers to copy the chosen order as a received or a placed order.</summary>
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        ContextMenu1.Show(SimpleButton2, New Point(0, SimpleButton2.Height))
+    End Sub
+
+    Private Sub FişiKopyalaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FişiKopyalaToolStripMenuItem.Click
+        ContextMenu1.Show(DGV1, DGV1.PointToClient(Cursor.Position))
+    End Sub
+
+    Private Sub SU_MenuItem7_Click(sender As Object, e As EventArgs) Handles SU_MenuItem7.Click
+        Siparis_Kopyala(33)
+    End Sub
+
+    Private Sub SU_MenuItem8_Click(sender As Object, e As EventArgs) Handles SU_MenuItem8.Click
+        Siparis_Kopyala(34)
+    End Sub
+
+    ''' <summary>
+    ''' Copies the order chosen in the list into a new, unconfirmed and open order of type YTUR with
+    ''' the next number of that type and today's date; its lines come along with nothing delivered.
+    ''' The list then shows the copy's type.
+    ''' </summary>
+    Private Sub Siparis_Kopyala(ByVal YTUR As Long)
+        If DGV1.Rows.Count = 0 Then SORU("Uyarı", "Kopyalanacak kayıt seçilmemiş", "T") : Exit Sub
+        Dim TUR As Long = DGV1.X_NULN(DGV1.X_Secili_Satir, "a_tur")
+        Dim ID As Long = DGV1.X_NULN(DGV1.X_Secili_Satir, "a_id")
+        If TUR = 0 Or ID = 0 Then Exit Sub
+        Dim MAS As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tper & "sipmas WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
+        If MAS.Rows.Count = 0 Then SORU("Uyarı", "Kopyalanacak belge bulunamıyor. Başka bir kullanıcı silmiş olabilir.", "T") : Exit Sub
+        If SORU("Dikkat", DGV1.X_NULA(DGV1.X_Secili_Satir, "a_kod") & " nolu sipariş " & VT_BILGI(KUL.tper & "maxid", "a_id", "a_adi", YTUR) & " olarak kopyalanacak.", "HE") = XL_Hayir Then Exit Sub
+        Dim YID As Long = TSAY.MAX_FIS_SIP(YTUR, 1, "")
+        Dim DET As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tper & "sipdet WHERE a_tur = @TUR AND a_id = @ID ORDER BY a_sira", "@TUR", TUR, "@ID", ID)
+        Dim R As DataRow = MAS.Rows(0)
+        R("a_tur") = YTUR : R("a_id") = YID : R("a_kod") = YID.ToString.PadLeft(10, "0"c)
+        R("a_tarih") = Date.Today : R("a_kesin") = 0 : R("a_kapat") = 0 : R("a_websipid") = 0
+        Satir_Ekle(KUL.tper & "sipmas", R)
+        For Each D As DataRow In DET.Rows
+            D("a_tur") = YTUR : D("a_id") = YID : D("a_kapamik") = 0 : D("a_kesin") = 0 : D("a_tarih") = Date.Today
+            Satir_Ekle(KUL.tper & "sipdet", D)
+        Next
+        SORU("Bilgi", "Sipariş " & R("a_kod") & " nolu olarak kopyalandı.", "T")
+        ComboBox1.SelectedValue = CInt(YTUR)
+        Button2_Click(Button2, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Inserts the row R, column by column, into table TABLO.</summary>
+    Private Sub Satir_Ekle(ByVal TABLO As String, ByVal R As DataRow)
+        Dim K As New List(Of String), P As New List(Of String), PRM As New List(Of Object)
+        For Each C As DataColumn In R.Table.Columns
+            K.Add(C.ColumnName) : P.Add("@P" & P.Count) : PRM.AddRange({P(P.Count - 1), R(C)})
+        Next
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & TABLO & " (" & String.Join(", ", K) & ") VALUES (" & String.Join(", ", P) & ")", PRM.ToArray())
+    End Sub
+
 End Class

@@ -1,4 +1,4 @@
-Partial Class SIPARIS_AV
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class SIPARIS_AV
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer

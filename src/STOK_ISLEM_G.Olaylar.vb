@@ -125,7 +125,7 @@ Partial Public Class STOK_ISLEM_G
         If filtre_s(TextBox10, e.KeyChar) = False Then e.Handled = True
     End Sub
 
-    Private Sub TextBox10_LostFocus(sender As Object, e As EventArgs) Handles TextBox10.LostFocus
+    Private Sub TextBox10_LostFocus(sender As Object, e As EventArgs) Handles TextBox10.LostFocus, TextBox10.TextChanged
         Satir_Hesapla()
     End Sub
 
@@ -155,6 +155,34 @@ Partial Public Class STOK_ISLEM_G
     ''' <summary>Pencere kapanırken açık pencereler listesinden çıkar (Button6 gibi).</summary>
     Private Sub STOK_ISLEM_G_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If Button6.Tag <> "1" Then genel.U_YONET.CIKART("Stok Giriş İşlemleri")
+    End Sub
+
+    Private Sub TextBox7_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox7.KeyDown
+        If e.KeyCode = Keys.F3 Then Button10_Click(sender, e)
+    End Sub
+
+    ''' <summary>Başlık kutularında Enter sıradaki kutuya geçer (tür, tarih, fiş no, belge no, açıklama, depo, stok).</summary>
+    Private Sub Baslik_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ComboBox1.KeyPress, ComboBox2.KeyPress, TextBox7.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress, TextBox12.KeyPress
+        If e.KeyChar <> ChrW(13) Then Exit Sub
+        e.Handled = True
+        If sender Is ComboBox1 Then
+            TextBox1.Focus()
+        ElseIf sender Is ComboBox2 Then
+            TextBox5.Focus()
+        ElseIf sender Is TextBox7 Then
+            TextBox8.Focus()
+        ElseIf sender Is TextBox8 Then
+            TextBox9.Focus()
+        ElseIf sender Is TextBox9 Then
+            TextBox12.Focus()
+        Else
+            TextBox6.Focus()
+        End If
+    End Sub
+
+    ''' <summary>İşlem no süzgecinde Enter listeler.</summary>
+    Private Sub TextBox4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox4.KeyPress
+        If e.KeyChar = ChrW(13) Then e.Handled = True : Button2_Click(sender, e)
     End Sub
 
 End Class

@@ -53,7 +53,8 @@ Partial Public Class Stok_Fiy_Prot
         TB_CID.Metin.Text = NULA(T, 0, "CKOD") : TB_CID.Metin.Tag = NULN(T, 0, "CID") : LB_CID.Text = NULA(T, 0, "CADI")
         TM_CGRUP.Text = NULA(T, 0, "CGRUP")
         TB_SID.Metin.Text = NULA(T, 0, "SKOD") : TB_SID.Metin.Tag = NULN(T, 0, "SID") : LB_SID.Text = NULA(T, 0, "SADI")
-        ComboBox4.Text = NULA(T, 0, "FPOL")
+        ' a_fiypol holds the price list's index in ComboBox4 (B_KAYDET writes SelectedIndex).
+        If NULN(T, 0, "FPOL") >= 0 And NULN(T, 0, "FPOL") < ComboBox4.Items.Count Then ComboBox4.SelectedIndex = NULN(T, 0, "FPOL")
         TN_SFIY.TextBox1.Text = NULD(T, 0, "SFIY")
         TextBox81.Text = NULA(T, 0, "SGRP5")
         CheckBox1.Checked = (NULN(T, 0, "a_tumcari") = 1)

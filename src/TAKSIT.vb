@@ -410,14 +410,14 @@ Partial Public Class TAKSIT
     Private Sub B_CIK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Dispose()
     End Sub
-    Private Sub TAKSIT_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TAKSIT_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         Try
             TbTarih1.Focus()
         Catch ex As Exception
 
         End Try
     End Sub
-    Private Sub TAKSIT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TAKSIT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim mevcut As String = ""
         Dim T1 As DataTable
 
@@ -513,26 +513,26 @@ Partial Public Class TAKSIT
         XGrid1.GridView1.DeleteSelectedRows()
         Toplam_Hesapla()
     End Sub
-    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
         If filtre_s(TextBox2, e.KeyChar) = False Then e.Handled = True : Exit Sub
     End Sub
     ''' <summary>
     ''' Enter moves focus RadioButton1 → ComboBox1 → RadioButton2 → TextBox2, and the key is not
     ''' passed on to the control.
     ''' </summary>
-    Private Sub RadioButton1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub RadioButton1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RadioButton1.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             ComboBox1.Focus()
             e.Handled = True
         End If
     End Sub
-    Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox1.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             RadioButton2.Focus()
             e.Handled = True
         End If
     End Sub
-    Private Sub RadioButton2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub RadioButton2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RadioButton2.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             TextBox2.Focus()
             e.Handled = True

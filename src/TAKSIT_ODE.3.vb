@@ -12,7 +12,7 @@ Partial Public Class TAKSIT_ODE
     ''' Cheque/note payments (100/101) are refused, and the amounts actually removed are taken off
     ''' the installment.
     ''' </summary>
-    Private Sub Button5_Click(sender As Object, e As EventArgs)
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         Dim mSQLCUM As String
         Dim mtablo As New DataTable
         Dim mmtablo As New DataTable

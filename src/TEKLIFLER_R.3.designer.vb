@@ -1,4 +1,4 @@
-Partial Class TEKLIFLER_R
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class TEKLIFLER_R
     Inherits System.Windows.Forms.Form
 
     'NOT: Aşağıdaki yordam Windows Form Tasarımcısı için gereklidir.

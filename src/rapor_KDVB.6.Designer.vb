@@ -1,4 +1,4 @@
-Partial Class rapor_KDVB
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class rapor_KDVB
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer

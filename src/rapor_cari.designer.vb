@@ -1,4 +1,4 @@
-Partial Class rapor_cari
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class rapor_cari
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer

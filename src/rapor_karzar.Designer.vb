@@ -1,4 +1,4 @@
-Partial Class rapor_karzar
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class rapor_karzar
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer

@@ -1,4 +1,4 @@
-Partial Class rapor_satis
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class rapor_satis
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents Label5 As System.Windows.Forms.Label

@@ -1,4 +1,4 @@
-Partial Class rapor_stok
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class rapor_stok
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer
