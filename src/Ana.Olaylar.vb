@@ -27,11 +27,7 @@ Partial Public Class Ana
         yy.Show()
     End Sub
 
-    Private Sub MenuItem27_Click(sender As Object, e As EventArgs) Handles MenuItem27.Click
-        MenuItem263_Click(sender, e)
-    End Sub
-
-    Private Sub MenuItem330_Click(sender As Object, e As EventArgs) Handles MenuItem330.Click
+    Private Sub MenuItem330_Click(sender As Object, e As EventArgs) Handles MenuItem330.Click, MenuItem27.Click
         MenuItem264_Click(sender, e)
     End Sub
 

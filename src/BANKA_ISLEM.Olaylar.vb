@@ -139,4 +139,55 @@ Partial Public Class BANKA_ISLEM
         ComboBox6.Visible = TAKSITLI And ComboBox5.Visible
     End Sub
 
+    '---------------------------------------------------------------- the account of types 90 / 91
+    ''' <summary>The accounting account of a bank money in / out slip: its id in TextBox12.Tag, its name in Label37.</summary>
+    Private Sub Hesap_Oku(ByVal KOD As String)
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_kod, a_adi FROM " & KUL.tfrm & "muhpln WHERE a_kod = @KOD", "@KOD", KOD)
+        TextBox12.Tag = NULN(DT, 0, "a_id")
+        Label37.Text = NULA(DT, 0, "a_adi")
+        If DT.Rows.Count > 0 Then TextBox12.Text = NULA(DT, 0, "a_kod")
+    End Sub
+
+    Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
+        Dim HPL As New A_YARDIM
+        HPL.YUKLE("HPLAN_Y")
+        HPL.ShowDialog()
+        If HPL.KOD <> "" Then Hesap_Oku(HPL.KOD)
+        HPL.Dispose()
+        TextBox12.Focus()
+    End Sub
+
+    Private Sub TextBox12_LostFocus(sender As Object, e As EventArgs) Handles TextBox12.LostFocus
+        Hesap_Oku(Trim(TextBox12.Text))
+    End Sub
+
+    '---------------------------------------------------------------- the list's menu: due date
+    Private Sub DGV1_XGrid_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles DGV1.XGrid_RowCellClick
+        If e.Button = MouseButtons.Right Then CMS3.Show(DGV1, New Point(e.X, e.Y))
+    End Sub
+
+    ''' <summary>Vade Tarihi Güncelle: the panel takes the new due date of the chosen movements (Güncelle writes it, Vazgeç closes).</summary>
+    Private Sub VadeTarihiGüncelleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VadeTarihiGüncelleToolStripMenuItem.Click
+        If DGV1.Rows.Count = 0 Then Exit Sub
+        TbTarih1.TextBox1.Text = TTAR.KTAR(NULA(DGV1, DGV1.X_Secili_Satir, "a_vtarih"))
+        Panel6.Visible = True
+        Panel6.BringToFront()
+        TbTarih1.Focus()
+    End Sub
+
+    Private Sub SimpleButton7_Click(sender As Object, e As EventArgs) Handles SimpleButton7.Click
+        For i As Integer = 0 To DGV1.Rows.Count - 1
+            If DGV1.GridView1.IsRowSelected(i) Then
+                SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "nakitgc SET a_vtarih = @VTAR WHERE a_tur = @TUR AND a_id = @ID",
+                                              "@VTAR", CDate(TbTarih1.TextBox1.Text), "@TUR", NULN(DGV1, i, "a_tur"), "@ID", NULN(DGV1, i, "a_id"))
+            End If
+        Next
+        Panel6.Visible = False
+        HIZLI_BUL(0, 0)
+    End Sub
+
+    Private Sub SimpleButton8_Click(sender As Object, e As EventArgs) Handles SimpleButton8.Click
+        Panel6.Visible = False
+    End Sub
+
 End Class

@@ -166,4 +166,10 @@ Partial Public Class CEKSENKART
         MKUTU("Kayıt Tamamlandı.", "T", "Bilgi")
     End Sub
 
+    ''' <summary>Yazdır: bulunan kartların listesi.</summary>
+    Public Sub B_YAZDIR_Click(sender As Object, e As EventArgs) Handles B_YAZDIR.Click
+        If XGrid1.GridControl1.IsPrintingAvailable = False Then MessageBox.Show("DevExpress.XtraPrinting Kütüpanesi Bulunamadı", "Hata") : Exit Sub
+        XGrid1.GridControl1.ShowPrintPreview()
+    End Sub
+
 End Class

@@ -4,18 +4,21 @@ Imports eyaz.eyazdll4
 Partial Public Class FListe
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>Bulunan fiyat listelerinin kolonları (DGV1); alanlar Button1 sorgusunun adlarıdır.</summary>
+    ''' <summary>
+    ''' Listenin satır ızgarası (XGrid1): stok (kod düğmesiyle seçilir), fiyat, altı iskonto ve döviz; alanlar
+    ''' flisted'in (fiyat bulma X_Fiyat_Getir'in okuduğu) alanlarıdır. Liste ızgarası DGV1'i Load kurar.
+    ''' </summary>
     Sub Grid1_Yukle()
         Dim FF As New Font("Arial", 8, FontStyle.Bold)
-        Dim K() As Object = {"bos", " ", 10, True, "S", "S", 0, False, "a_id", "Id", 0, False, "a_kod", "Liste Kodu", 100, True, "a_adi", "Liste Adı", 200, True,
-            "a_subeid", "Şube Id", 0, False, "Sube_Adi", "Şube", 120, True, "a_not", "Notlar", 150, True, "a_btarih", "Başlama", 110, True,
-            "a_starih", "Bitiş", 110, True, "a_durum", "Durum", 60, True, "a_hgrp", "Cari Grubu", 100, True, "a_ak", "Açık / Kapalı", 60, True,
-            "C_Kod", "Cari Kodu", 100, True, "C_Adi", "Cari Adı", 200, True}
-        For I As Integer = 0 To K.Length - 1 Step 4
-            DGV1.X_Kolon_Ekle("T", I \ 4, CStr(K(I + 1)), CStr(K(I)), CInt(K(I + 2)), 200, "", If(CStr(K(I)).EndsWith("tarih"), "dd.MM.yyyy HH:mm", ""), 0, True, CBool(K(I + 3)),
-                              Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid1.X_Kolon_Ekle("T", 0, "@a_stok_id", "a_stok_id", 20, 10, "0", "", 0, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid1.X_Kolon_Ekle("BT", 1, "Stok Kodu", "SKOD", 120, 50, "", "", 0, False, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid1.X_Kolon_Ekle("T", 2, "Stok Adı", "SADI", 220, 200, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid1.X_Kolon_Ekle("HMZ", 3, "Fiyat", "a_fiyat", 90, 15, "0", "##,###.#0##", 4, False, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        For I As Integer = 1 To 6
+            XGrid1.X_Kolon_Ekle("HMZ", 3 + I, "İsk." & I, "a_isk" & I, 60, 15, "0", "##0.##", 4, False, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
         Next
-        DGV1.X_Tasarim_Yukle()
+        XGrid1.X_Kolon_Ekle("T", 10, "@a_did", "a_did", 20, 10, "0", "", 0, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
+        XGrid1.X_Tasarim_Yukle()
     End Sub
 
     ''' <summary>Yeni liste için kart alanlarını boşaltır: tarihler bugün (günün başı / sonu), şube kullanıcının şubesi, liste aktif.</summary>
@@ -27,7 +30,8 @@ Partial Public Class FListe
         ComboBox5.SelectedIndex = 0
         ComboBox6.SelectedValue = KUL.ID_SUBE
         CARI.T_Kod.Text = "" : CARI.T_Kod.Tag = "" : CARI.T_Adi.Text = ""
-        XGrid1.DataSource = Nothing
+        XGrid1.DataSource = Satir_Tablosu()
+        XGrid1.GridView1.OptionsBehavior.Editable = True
     End Sub
 
 End Class

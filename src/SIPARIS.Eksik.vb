@@ -119,7 +119,7 @@ Partial Public Class SIPARIS
                 "@ISK", .X_NULD(Satirx, "sisko"), "@ISK1", .X_NULD(Satirx, "sisko1"), "@ISK2", .X_NULD(Satirx, "sisko2"), "@ISK3", .X_NULD(Satirx, "sisko3"),
                 "@ISK4", .X_NULD(Satirx, "sisko4"), "@ISK5", .X_NULD(Satirx, "sisko5"), "@ISKTUT", .X_NULD(Satirx, "tut_isk"), "@TUTAR", .X_NULD(Satirx, "tut_top"),
                 "@INDIRIM", .X_NULD(Satirx, "a_indirim"), "@GSISKO", .X_NULD(Satirx, "a_gsisko"), "@GSISKT", .X_NULD(Satirx, "a_gsiskt"),
-                "@ACK", .X_NULA(Satirx, "sack"), "@TEL", .X_NULA(Satirx, "stel"), "@ATAR", Tarih_Prm(.X_NULA(Satirx, "a_atar")), "@DURUM", .X_NULA(Satirx, "a_durum"),
+                "@ACK", .X_NULA(Satirx, "sack"), "@TEL", .X_NULA(Satirx, "stel"), "@ATAR", Tarih_Prm(.X_NULA(Satirx, "a_atar")), "@DURUM", .X_NULN(Satirx, "a_durum"),
                 "@SBRM", .X_NULA(Satirx, "sabirim"), "@SBRMCRP", .X_NULD(Satirx, "sbrmcarp"), "@SBRMMIK", .X_NULD(Satirx, "sbrmmik"), "@SBRMFIY", .X_NULD(Satirx, "sbrmfiy"),
                 "@DID", .X_NULN(Satirx, "sdovtur"), "@DTUT", .X_NULD(Satirx, "sdovtut"), "@DKUR", .X_NULD(Satirx, "sdovkur"),
                 "@PERID", .X_NULN(Satirx, "perid"), "@RECETE", .X_NULN(Satirx, "rid"),

@@ -1,0 +1,72 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The stock card (STOK): saved, found by its code, a second card with the same code refused, deleted.</summary>
+Public Class STOK_Testleri
+    Private Shared Function Kart_Kaydet(ByVal F As GALBEREX.STOK, ByVal KOD As String, ByVal AD As String) As DataTable
+        F.TextBox1.Text = KOD
+        F.TextBox2.Text = AD
+        F.ComboBox1.Text = XL_MALZEME
+        F.TextBox3.Text = "ADET"
+        F.B_KAYIT.PerformClick()
+        Return Oturum.Tablo("SELECT a_id, a_adi, a_birim FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", KOD)
+    End Function
+
+    <Fact>
+    Public Sub Kart_kaydedilir_ve_koduyla_bulunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("S")
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Dim T As DataTable = Kart_Kaydet(F, KOD, "Deneme Vida " & KOD)
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal("ADET", NULA(T, 0, "a_birim"))
+                            ' every warehouse gets its row for the new card
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_ambid FROM " & KUL.tfrm & "stokdeg WHERE a_id = @ID", "@ID", CLng(NULN(T, 0, "a_id"))).Rows.Count)
+                            F.Close()
+
+                            Dim B As New GALBEREX.STOK
+                            B.Show()
+                            B.TextBox1.Text = KOD
+                            B.B_BUL.PerformClick()
+                            Assert.Equal("Deneme Vida " & KOD, B.TextBox2.Text)
+                            Assert.Equal(X_ESKI_KAYIT, B.KKON.Text)
+                            Assert.Equal(CStr(NULN(T, 0, "a_id")), B.K_ID.Text)
+                            B.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Ayni_kodla_ikinci_kart_kaydedilmez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("S")
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Kart_Kaydet(F, KOD, "Birinci " & KOD)
+                            F.B_YENI.PerformClick()
+                            Dim T As DataTable = Kart_Kaydet(F, KOD, "Ikinci " & KOD)
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal("Birinci " & KOD, NULA(T, 0, "a_adi"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Bulunan_kart_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("S")
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Dim ID As Long = CLng(NULN(Kart_Kaydet(F, KOD, "Silinecek " & KOD), 0, "a_id"))
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.B_SIL.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", KOD).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stokdeg WHERE a_id = @ID", "@ID", ID).Rows.Count)
+                            Assert.Equal(X_YENI_KAYIT, F.KKON.Text)
+                            F.Close()
+                        End Sub)
+    End Sub
+End Class
