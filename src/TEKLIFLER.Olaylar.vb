@@ -527,4 +527,193 @@ Partial Public Class TEKLIFLER
         XGrid1.GridView1.FocusedColumn = XGrid1.GridView1.Columns("skod")
     End Sub
 
+    '---------------------------------------------------------------- panels and menus (after the order form's twins)
+
+    ''' <summary>"Faturaları Göster": the invoices panel, as Button19 opens it.</summary>
+    Private Sub FaturaGoster_Click(sender As Object, e As EventArgs) Handles FaturaGoster.Click
+        Button19_Click(sender, e)
+    End Sub
+
+    ''' <summary>"Sipariş Göster": the orders panel over the lines.</summary>
+    Private Sub SiparisGoster_Click(sender As Object, e As EventArgs) Handles SiparisGoster.Click
+        GroupBox3.Location = New Point(0, 0)
+        GroupBox3.Size = New Size(Panel6.Width, Panel6.Height)
+        GroupBox3.Visible = True
+        GroupBox3.BringToFront()
+        SIP_BUL()
+    End Sub
+
+    ''' <summary>"Teklif Cari": the offer's own customer details (name, addresses, tax numbers).</summary>
+    Private Sub SimpleButton5_Click(sender As Object, e As EventArgs) Handles SimpleButton5.Click
+        GroupBox6.BringToFront()
+        GroupBox6.Visible = True
+        TextBox25.Focus()
+    End Sub
+
+    Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
+        GroupBox6.Visible = False
+    End Sub
+
+    ''' <summary>"Aracı/Asıl Firma": the intermediary and principal company details.</summary>
+    Private Sub SimpleButton7_Click(sender As Object, e As EventArgs) Handles SimpleButton7.Click
+        GroupBox8.BringToFront()
+        GroupBox8.Visible = True
+        TextBox26.Focus()
+    End Sub
+
+    Private Sub SimpleButton11_Click(sender As Object, e As EventArgs) Handles SimpleButton11.Click
+        GroupBox8.Visible = False
+    End Sub
+
+    Private Sub SimpleButton9_Click(sender As Object, e As EventArgs) Handles SimpleButton9.Click
+        GroupBox9.Visible = False
+    End Sub
+
+    Private Sub SimpleButton6_Click(sender As Object, e As EventArgs) Handles SimpleButton6.Click
+        GroupBox7.Visible = False
+    End Sub
+
+    ''' <summary>"Tekliften Al": the offer customer details from the customer card of the offer.</summary>
+    Private Sub Button42_Click(sender As Object, e As EventArgs) Handles Button42.Click
+        Teklif_Cari_Doldur(TextBox19.Text)
+    End Sub
+
+    Private Sub Button40_Click(sender As Object, e As EventArgs) Handles Button40.Click
+        Dim CF As New CARI_Y
+        CF.ShowDialog()
+        If CF.KOD <> "" Then Teklif_Cari_Doldur(CF.KOD)
+        CF.Dispose()
+        TextBox25.Focus()
+    End Sub
+
+    Private Sub Button41_Click(sender As Object, e As EventArgs) Handles Button41.Click
+        TextBox25.Text = "" : TextBox24.Text = "" : TextBox23.Text = "" : TextBox22.Text = "" : TextBox13.Text = ""
+    End Sub
+
+    Private Sub Teklif_Cari_Doldur(ByVal KOD As String)
+        Dim T As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_adi, a_fadres1, a_fadres2, a_vd, a_vn FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD)
+        If T.Rows.Count = 0 Then Exit Sub
+        TextBox25.Text = Mid(NULA(T, 0, "a_adi"), 1, 100)
+        TextBox24.Text = Mid(NULA(T, 0, "a_fadres1"), 1, 100)
+        TextBox23.Text = Mid(NULA(T, 0, "a_fadres2"), 1, 100)
+        TextBox22.Text = Mid(NULA(T, 0, "a_vn"), 1, 50)
+        TextBox13.Text = Mid(NULA(T, 0, "a_vd"), 1, 50)
+    End Sub
+
+    Private Sub B_FLST_Click(sender As Object, e As EventArgs) Handles B_FLST.Click
+        If Val(TextBox19.Tag) = 0 Then MKUTU("Cari Hesap Seçilmeden Fiyat Listesi Seçilemez.", "T", "Uyarı") : Exit Sub
+        Dim FRM As New FListe_Y
+        FRM.Cari_Id = Val(TextBox19.Tag)
+        FRM.ShowDialog()
+        If FRM.Tag = "1" Then
+            L_FLISTE.Text = FRM.DGV1.X_NULA(FRM.DGV1.X_Secili_Satir, "a_adi")
+            L_FLISTE.Tag = FRM.DGV1.X_NULN(FRM.DGV1.X_Secili_Satir, "a_id")
+        End If
+        If FRM.Tag = "-1" Then L_FLISTE.Text = "" : L_FLISTE.Tag = 0
+        FRM.Dispose()
+    End Sub
+
+    ''' <summary>The rate of the chosen currency on the offer date: selling for a sales offer (39), buying for a purchase offer (38).</summary>
+    Private Sub ComboBox23_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox23.SelectedIndexChanged
+        Dim DOVIZ_ID As Long = CLng(Val(ComboBox23.SelectedValue & ""))
+        If DOVIZ_ID = 0 Then
+            Tsayi1.TextBox1.Text = "1"
+        Else
+            Tsayi1.TextBox1.Text = Kur_Getir(DOVIZ_ID, TextBox5.Text, If(Val(FTUR.Tag) = 38, "A", "S"))
+        End If
+        If Tsayi1.D_Deger = 0 Then Tsayi1.TextBox1.Text = "1"
+    End Sub
+
+    Private Sub Tsayi1_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles Tsayi1.xEYAZ_LostFocus
+        If Tsayi1.D_Deger = 0 Then Tsayi1.TextBox1.Text = 1
+    End Sub
+
+    '---------------------------------------------------------------- VAT withholding panel
+
+    Private Sub MenuItem2_Click(sender As Object, e As EventArgs) Handles MenuItem2.Click
+        GBKDVT.BringToFront()
+        GBKDVT.Visible = True
+        KDVT_OR.ReadOnly = Not Button7.Enabled
+        KDVT_OR.Focus()
+    End Sub
+
+    Private Sub B_KDVT1_Click(sender As Object, e As EventArgs) Handles B_KDVT1.Click
+        GBKDVT.Visible = False
+    End Sub
+
+    Private Sub KDVT_OR_KeyPress(sender As Object, e As KeyPressEventArgs) Handles KDVT_OR.KeyPress
+        If e.KeyChar = ChrW(Keys.Enter) Then e.Handled = True : B_KDVT1.Focus()
+        If Not filtre_s(KDVT_OR, e.KeyChar) Then e.Handled = True
+    End Sub
+
+    Private Sub KDVT_OR_LostFocus(sender As Object, e As EventArgs) Handles KDVT_OR.LostFocus
+        T_TOPLAM_HESAPLA()
+    End Sub
+
+    '---------------------------------------------------------------- spreading a line's value down the lines
+
+    Private Sub Miktar_Yay_Click(sender As Object, e As EventArgs) Handles Miktar_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULD(XGrid1.X_Secili_Satir, "sbrmmik"), "sbrmmik")
+    End Sub
+
+    Private Sub BrmFiyat_Yay_Click(sender As Object, e As EventArgs) Handles BrmFiyat_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULD(XGrid1.X_Secili_Satir, "sbrmfiy"), "sbrmfiy")
+    End Sub
+
+    Private Sub Kdv_Yay_Click(sender As Object, e As EventArgs) Handles Kdv_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULD(XGrid1.X_Secili_Satir, "skdvo"), "skdvo")
+    End Sub
+
+    Private Sub Isk_Yay_Click(sender As Object, e As EventArgs) Handles Isk_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULD(XGrid1.X_Secili_Satir, "sisko"), "sisko")
+    End Sub
+
+    Private Sub Ack_Yay_Click(sender As Object, e As EventArgs) Handles Ack_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULA(XGrid1.X_Secili_Satir, "sack"), "sack")
+    End Sub
+
+    Private Sub Personel_Yay_Click(sender As Object, e As EventArgs) Handles Personel_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULN(XGrid1.X_Secili_Satir, "perid"), "perid")
+    End Sub
+
+    ''' <summary>
+    ''' Copies the value of column SUTUN from line Satir to every line below it (package lines are
+    ''' skipped), each change going through the grid's change handler as a typed value would.
+    ''' </summary>
+    Private Sub Degeri_Yay(ByVal Satir As Integer, ByVal Deger As Object, ByVal SUTUN As String)
+        If BFis_Kaydet.Text = XL_ONAYIPTAL Then MKUTU("Onaylanmış Belge Değiştirilemez. ", "T", "Uyarı") : Exit Sub
+        Dim Paket_Uyari As Boolean = False
+        For satr As Integer = Satir To XGrid1.Rows.Count - 1
+            Dim R As String = XGrid1.X_NULA(satr, "a_reftur")
+            If R = "SPK" Or R = "DPK" Or R = "RBK" Then
+                Paket_Uyari = True
+            ElseIf XGrid1.X_NULN(satr, "sid") <> 0 Then
+                XGrid1.GridView1.SetRowCellValue(satr, SUTUN, Deger)
+            End If
+        Next
+        XGrid1.GridView1.FocusedRowHandle = Satir
+        XGrid1.GridView1.FocusedColumn = XGrid1.GridView1.Columns(SUTUN)
+        If Paket_Uyari Then MKUTU("Paket satırlarına değer aktarılmadı.", "T", "Uyarı")
+    End Sub
+
+    '---------------------------------------------------------------- dates and the quantities of a line's stock
+
+    Private Sub TextBox3_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox3.KeyDown
+        KeyDown_DATE(TextBox3, e)
+    End Sub
+
+    Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox3.KeyPress
+        KeyPress_DATE(TextBox3, e)
+        If e.KeyChar = Chr(13) Then TextBox19.Focus() : e.Handled = True
+    End Sub
+
+    Private Sub Label48_Click(sender As Object, e As EventArgs) Handles Label48.Click
+        If XGrid1.Rows.Count = 0 Then Exit Sub
+        Dim KOD As String = XGrid1.X_NULA(XGrid1.X_Secili_Satir, "skod")
+        If KOD = "" Then Exit Sub
+        Dim F_MIK As New STOK_MIKTAR
+        F_MIK.BUL_KOD(KOD)
+        F_MIK.ShowDialog()
+    End Sub
+
 End Class

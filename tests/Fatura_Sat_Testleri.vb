@@ -20,9 +20,9 @@ Public Class Fatura_Sat_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Eski = eyaz.eyazdll4.SORU_Cevaplayici
-                            eyaz.eyazdll4.SORU_Cevaplayici = Function(b, m, t)
-                                                                  Console.WriteLine("SORU: " & b & " | " & m)
-                                                                  Return Eski(b, m, t)
+                            eyaz.eyazdll4.SORU_Cevaplayici = Function(b, mt, t)
+                                                                  Console.WriteLine("SORU: " & b & " | " & mt)
+                                                                  Return Eski(b, mt, t)
                                                               End Function
                             Dim Cari As String = Cari_Ac()
                             Dim Stok As String = Stok_Ac(20, 100)

@@ -7,7 +7,17 @@ Imports eyaz.eyazdll4
 Public NotInheritable Class Oturum
     Private Shared Sayac As Integer = 0
 
+    ''' <summary>What the program said to the user (SORU / MKUTU texts) since Ac.</summary>
+    Public Shared Mesajlar As New List(Of String)
+
     Public Shared Sub Ac()
+        Mesajlar.Clear()
+        Dim Cevap = eyaz.eyazdll4.SORU_Cevaplayici
+        eyaz.eyazdll4.SORU_Cevaplayici = Function(baslik, metin, tur)
+                                             Mesajlar.Add(metin)
+                                             IO.File.AppendAllText("/tmp/test1_mesaj.log", metin & vbLf)
+                                             Return Cevap(baslik, metin, tur)
+                                         End Function
         KUL.KOD = "1"
         If GALBEREX.genel.F_ANA.IsDisposed Then GALBEREX.genel.F_ANA = New GALBEREX.Ana
         Dim F As New GALBEREX.FIRMA_DEG
