@@ -132,4 +132,112 @@ Partial Public Class FATURA_SAT_BAR
         CB.Focus()
     End Sub
 
+    '---------------------------------------------------------------- the lines grid (after the sales invoice's)
+
+    Private Sub XGrid1_Resize(sender As Object, e As EventArgs) Handles XGrid1.Resize
+        ' The unit combo sits over a cell, so it is hidden when the grid moves under it.
+        BIRIMLER.Visible = False
+    End Sub
+
+    Private Sub XGrid1_XGrid_LeftCoordChanged(sender As Object, e As EventArgs) Handles XGrid1.XGrid_LeftCoordChanged
+        BIRIMLER.Visible = False
+    End Sub
+
+    Private Sub XGrid1_XGrid_TopRowChanged(sender As Object, e As EventArgs) Handles XGrid1.XGrid_TopRowChanged
+        BIRIMLER.Visible = False
+    End Sub
+
+    Private Sub XGrid1_XGrid_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles XGrid1.XGrid_RowCellClick
+        XGrid1.GridView1.ShowEditor()
+    End Sub
+
+    ''' <summary>The stock list for the focused line: one pick sets the code (which adds the line), several are added as lines.</summary>
+    Private Sub XGrid1_XGrid_But_Click(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles XGrid1.XGrid_But_Click
+        If Button7.Enabled = False Then SORU("Uyarı", "Kesinleşmiş belge düzeltilemez.", "T") : Exit Sub
+        If XGrid1.GridView1.FocusedColumn.Name <> "skod" Then Exit Sub
+        If XGrid1.X_NULN(XGrid1.Sec_Sat, "sid") <> 0 Then Exit Sub
+        If KKON.Text = X_YENI_KAYIT Then
+            If EVRAK_EKLE() = False Then Exit Sub
+        End If
+        genel.F_STOK.ShowDialog()
+        If genel.F_STOK.Tag = "SEC" Then
+            If genel.F_STOK.DGV1.SelectedRowsCount > 1 Then
+                Secilenleri_Ekle(genel.F_STOK.DGV1)
+            Else
+                XGrid1.GridView1.SetRowCellValue(XGrid1.CurrentCell.RowIndex, "skod", genel.F_STOK.KOD)
+            End If
+        End If
+    End Sub
+
+    ''' <summary>A code typed on an empty line adds the item (saving a new invoice first); other edits recalculate and save the line.</summary>
+    Private Sub XGrid1_XGrid_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles XGrid1.XGrid_CellValueChanged
+        If SW Then Exit Sub
+        BIRIMLER.Visible = False
+        If Button7.Enabled = False Then SORU("Uyarı", "Kesinleşmiş belge düzeltilemez.", "T") : Exit Sub
+        Dim SATIR As Integer = Math.Max(e.RowHandle, 0)
+        Dim KOD As String = XGrid1.X_NULA(SATIR, "skod")
+        SW = True
+        If e.Column.Name = "sdovadi" Then
+            XGrid1.GridView1.SetRowCellValue(SATIR, "sdovtur", Val(VT_BILGI("tbl_doviz", "a_kod", "a_id", XGrid1.X_NULA(SATIR, "sdovadi"))))
+            XGrid1.GridView1.SetRowCellValue(SATIR, "sdovkur", doviz_kuru(XGrid1.X_NULN(SATIR, "sdovtur"), TextBox5.Text))
+        End If
+        If e.Column.Name = "skod" And XGrid1.X_NULN(SATIR, "sid") = 0 Then
+            If Trim(KOD) <> "" AndAlso (KKON.Text <> X_YENI_KAYIT OrElse EVRAK_EKLE()) Then T_kalem_ekle(SATIR, KOD, 1)
+        Else
+            T_kalem_duzelt(SATIR, e.Column.ColumnHandle, KOD)
+        End If
+        SW = False
+    End Sub
+
+    ''' <summary>Ins adds a line at the end of the grid, F7 shows the quantities of the line's stock.</summary>
+    Private Sub XGrid1_XGrid_KeyDown(sender As Object, e As KeyEventArgs) Handles XGrid1.XGrid_KeyDown
+        Grid_Tus(e)
+    End Sub
+
+    Private Sub XGrid1_XGrid_Text_KeyDown(sender As Object, e As KeyEventArgs) Handles XGrid1.XGrid_Text_KeyDown
+        Grid_Tus(e)
+    End Sub
+
+    Private Sub Grid_Tus(ByVal e As KeyEventArgs)
+        If e.KeyCode = Keys.Insert Then
+            e.Handled = True
+            If Button7.Enabled = False Then Exit Sub
+            If XGrid1.Rows.Count > 0 AndAlso XGrid1.X_NULN(XGrid1.Rows.Count - 1, "sid") = 0 Then Exit Sub
+            XGrid1.GridView1.AddNewRow()
+            XGrid1.Focus()
+            XGrid1.GridView1.FocusedRowHandle = XGrid1.Rows.Count - 1
+            XGrid1.GridView1.FocusedColumn = XGrid1.GridView1.Columns("skod")
+        ElseIf e.KeyCode = Keys.F7 Then
+            e.Handled = True
+            Dim KOD As String = XGrid1.X_NULA(XGrid1.X_Secili_Satir, "skod")
+            If KOD = "" Then Exit Sub
+            Dim F_MIK As New STOK_MIKTAR
+            F_MIK.BUL_KOD(KOD)
+            F_MIK.ShowDialog()
+        End If
+    End Sub
+
+    '---------------------------------------------------------------- VAT withholding panel
+
+    Private Sub B_KDVT1_Click(sender As Object, e As EventArgs) Handles B_KDVT1.Click
+        GBKDVT.Visible = False
+    End Sub
+
+    Private Sub KDVT_OR_KeyPress(sender As Object, e As KeyPressEventArgs) Handles KDVT_OR.KeyPress
+        If e.KeyChar = Chr(13) Then e.Handled = True : B_KDVT1.Focus()
+        If filtre_s(KDVT_OR, e.KeyChar) = False Then e.Handled = True
+    End Sub
+
+    Private Sub KDVT_OR_LostFocus(sender As Object, e As EventArgs) Handles KDVT_OR.LostFocus
+        T_TOPLAM_HESAPLA()
+    End Sub
+
+    Private Sub KDVT_YUV_KeyPress(sender As Object, e As KeyPressEventArgs) Handles KDVT_YUV.KeyPress
+        If filtre_s(KDVT_YUV, e.KeyChar) = False Then e.Handled = True
+    End Sub
+
+    Private Sub KDVT_YUV_LostFocus(sender As Object, e As EventArgs) Handles KDVT_YUV.LostFocus
+        T_TOPLAM_HESAPLA()
+    End Sub
+
 End Class

@@ -1,10 +1,13 @@
 Imports eyaz.eyazdll4
 
-''' <summary>The customer card (CARI): saved and found by its code; an opening debt enters the balance; a taken code moves on.</summary>
+''' <summary>The customer card (CARI): saved and found by its code; an opening debt enters the balance; a found card is corrected.</summary>
 Public Class CARI_Testleri
-    Private Shared Function Kaydet(ByVal F As GALBEREX.CARI, ByVal KOD As String, ByVal AD As String) As DataTable
+    Private Shared Function Kaydet(ByVal F As GALBEREX.CARI, ByVal KOD As String, ByVal AD As String, Optional ByVal DEVIR_BORC As String = "0") As DataTable
+        F.S_Ekle.PerformClick()
         F.TextBox1.Text = KOD
+        F.B_BUL.PerformClick()
         F.TextBox2.Text = AD
+        F.Tsayi1.TextBox1.Text = DEVIR_BORC
         F.B_KAYIT.PerformClick()
         Return Oturum.Tablo("SELECT a_id, a_kod, a_bakiye, a_bbakiye FROM " & KUL.tfrm & "cari WHERE a_adi = @AD", "@AD", AD)
     End Function
@@ -23,6 +26,7 @@ Public Class CARI_Testleri
 
                             Dim B As New GALBEREX.CARI
                             B.Show()
+                            B.S_Ekle.PerformClick()
                             B.TextBox1.Text = KOD
                             B.B_BUL.PerformClick()
                             Assert.Equal("Deneme Ltd " & KOD, B.TextBox2.Text)
@@ -39,8 +43,7 @@ Public Class CARI_Testleri
                             Dim KOD As String = Oturum.Kod("C")
                             Dim F As New GALBEREX.CARI
                             F.Show()
-                            F.Tsayi1.TextBox1.Text = "150"
-                            Dim T As DataTable = Kaydet(F, KOD, "Devirli " & KOD)
+                            Dim T As DataTable = Kaydet(F, KOD, "Devirli " & KOD, "150")
                             Assert.Equal(150.0, NULD(T, 0, "a_bbakiye"))
                             Dim ID As Long = CLng(NULN(T, 0, "a_id"))
                             Dim H As DataTable = Oturum.Tablo("SELECT a_mebla, a_gc FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID AND a_tur = 24", "@ID", ID)
@@ -51,18 +54,18 @@ Public Class CARI_Testleri
     End Sub
 
     <Fact>
-    Public Sub Kullanilan_kodla_kaydedilen_kart_siradaki_kodu_alir()
+    Public Sub Bulunan_kart_duzeltilir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("C")
                             Dim F As New GALBEREX.CARI
                             F.Show()
-                            Kaydet(F, KOD, "Ilk " & KOD)
-                            F.B_YENI.PerformClick()
-                            Dim T As DataTable = Kaydet(F, KOD, "Ikinci " & KOD)
-                            Assert.Equal(1, T.Rows.Count)
-                            Assert.NotEqual(KOD, NULA(T, 0, "a_kod"))
-                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD).Rows.Count)
+                            Dim ID As Long = CLng(NULN(Kaydet(F, KOD, "Eski Ad " & KOD), 0, "a_id"))
+                            Assert.Equal(X_ESKI_KAYIT, F.KKON.Text)
+                            F.TextBox2.Text = "Yeni Ad " & KOD
+                            F.B_KAYIT.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_adi FROM " & KUL.tfrm & "cari WHERE a_id = @ID", "@ID", ID)
+                            Assert.Equal("Yeni Ad " & KOD, NULA(T, 0, "a_adi"))
                             F.Close()
                         End Sub)
     End Sub

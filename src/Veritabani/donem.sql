@@ -86,7 +86,7 @@ CREATE TABLE [dbo].[tbl_FFF_PP_csistur] (
 GO
 
 CREATE TABLE [dbo].[tbl_FFF_PP_cskart] (
-    [a_tur] [int] NULL,
+    [a_tur] [nvarchar](255) NULL,
     [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [a_banka] [nvarchar](255) NULL,
     [a_bankaid] [int] NULL,

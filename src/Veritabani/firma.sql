@@ -1598,7 +1598,20 @@ CREATE TABLE [dbo].[tbl_FFF_personel] (
     [a_saathesapyontem] [nvarchar](255) NULL,
     [a_statu] [nvarchar](255) NULL,
     [a_tel] [nvarchar](255) NULL,
-    [a_userid] [int] NULL
+    [a_userid] [int] NULL,
+    [a_subeid] [int] NULL,
+    [a_gorevid] [int] NULL,
+    [a_meslekid] [int] NULL,
+    [a_bolumid] [int] NULL,
+    [a_eposta] [nvarchar](255) NULL,
+    [a_adres1] [nvarchar](255) NULL,
+    [a_adres2] [nvarchar](255) NULL,
+    [a_adres3] [nvarchar](255) NULL,
+    [a_cikistar] [datetime] NULL,
+    [a_ekucret] [float] NULL,
+    [a_saatucret] [float] NULL,
+    [a_gunlukmesaisaat] [float] NULL,
+    [a_fazlamesaiucret] [float] NULL
 );
 GO
 
@@ -2052,7 +2065,7 @@ CREATE TABLE [dbo].[tbl_FFF_stokdeg] (
 GO
 
 CREATE TABLE [dbo].[tbl_FFF_stokfiypro] (
-    [a_tur] [int] NULL,
+    [a_tur] [nvarchar](255) NULL,
     [a_id] [int] NULL,
     [a_adi] [nvarchar](255) NULL,
     [a_btarih] [datetime] NULL,
@@ -2088,7 +2101,8 @@ CREATE TABLE [dbo].[tbl_FFF_stokfiypro] (
 GO
 
 CREATE TABLE [dbo].[tbl_FFF_stokfiyprosube] (
-    [a_pro_id] [int] NULL
+    [a_pro_id] [int] NULL,
+    [a_sube_id] [int] NULL
 );
 GO
 
@@ -2718,5 +2732,19 @@ GO
 
 CREATE TABLE [dbo].[tbl_FFF_cari_grp4] (
     [a_adi] [nvarchar](255) NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_flisted] (
+    [a_mid] [int] NULL,
+    [a_stok_id] [int] NULL,
+    [a_fiyat] [float] NULL,
+    [a_isk1] [float] NULL,
+    [a_isk2] [float] NULL,
+    [a_isk3] [float] NULL,
+    [a_isk4] [float] NULL,
+    [a_isk5] [float] NULL,
+    [a_isk6] [float] NULL,
+    [a_did] [int] NULL
 );
 GO

@@ -249,7 +249,7 @@ Namespace eyaz
 
             ' the period's table that holds each group's documents
             Private Shared ReadOnly Fis_Tablolari As New Dictionary(Of String, String) From {
-                {"SC", "stkcmas"}, {"SCFAT", "stkcmas"}, {"SCIRS", "stkcmas"}, {"SG", "stkgmas"}, {"SGFAT", "stkgmas"}, {"SGIRS", "stkgmas"},
+                {"SC", "stkhmas"}, {"SCFAT", "stkcmas"}, {"SCIRS", "stkcmas"}, {"SG", "stkhmas"}, {"SGFAT", "stkgmas"}, {"SGIRS", "stkgmas"},
                 {"SIPFIS", "sipmas"}, {"BANKA", "nakitgc"}, {"KASA", "nakitgc"}, {"CH", "nakitgc"}, {"PERSONEL", "nakitgc"}, {"MUH", "muhmas"},
                 {"URETGC", "uretimgc"}, {"DEPO", "depistmas"}, {"VIR", "virmas"}, {"SMM", "smm"}, {"IDEF", "idefter"}}
 

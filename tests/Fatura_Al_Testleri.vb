@@ -1,0 +1,42 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The purchase invoice (FATURA_AL): a new invoice with a stock line, saved into stkgmas/stkgdet.</summary>
+Public Class Fatura_Al_Testleri
+
+    <Fact>
+    Public Sub Alis_faturasi_kalemi_ile_kaydedilir_ve_okunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 17
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Cari
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 4)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 50)
+                            Hucre_Yaz(F.XGrid1, 0, "sisko", 5)
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Close()
+
+                            ' 4 x 50 = 200, 5% off = 10, VAT 10% of 190 = 19, total 209.
+                            Dim M = Oturum.Tablo("SELECT m.a_tuttop, m.a_kdvtop, m.a_isktop, c.a_kod FROM " & KUL.tper & "stkgmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 17 AND m.a_id = @ID", "@ID", ID)
+                            Assert.Equal(1, M.Rows.Count)
+                            Assert.Equal(Cari, NULA(M, 0, "a_kod"))
+                            Assert.Equal(209.0, NULD(M, 0, "a_tuttop"), 2)
+                            Assert.Equal(19.0, NULD(M, 0, "a_kdvtop"), 2)
+                            Assert.Equal(10.0, NULD(M, 0, "a_isktop"), 2)
+                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_kdvtut, d.a_tutar, s.a_kod FROM " & KUL.tper & "stkgdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 17 AND d.a_id = @ID", "@ID", ID)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(Stok, NULA(D, 0, "a_kod"))
+                            Assert.Equal(4.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Equal(19.0, NULD(D, 0, "a_kdvtut"), 2)
+                            Assert.Equal(209.0, NULD(D, 0, "a_tutar"), 2)
+                        End Sub)
+    End Sub
+End Class
