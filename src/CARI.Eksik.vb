@@ -121,7 +121,7 @@ Partial Public Class CARI
         G3.Text = NULA(TBL, 0, "a_ogrup3") : G4.Text = NULA(TBL, 0, "a_ogrup4")
         TextBox88.Text = NULA(TBL, 0, "a_fpkod")
         Try : ComboBox11.SelectedValue = NULN(TBL, 0, "a_fulke") : Catch : End Try
-        Try : ComboBox15.SelectedValue = NULN(TBL, 0, "a_subeid") : Catch : End Try
+        Try : ComboBox15.SelectedValue = CInt(NULN(TBL, 0, "a_subeid")) : Catch : End Try
         B_Tan_Adres.Tag = NULN(TBL, 0, "a_mahid")
         TextBox45.Text = NULA(TBL, 0, "a_csifre")
         TextBox86.Tag = NULN(TBL, 0, "a_ref_cari_id")

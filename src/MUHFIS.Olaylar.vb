@@ -220,4 +220,43 @@ Partial Public Class MUHFIS
         XGrid1.Focus()
     End Sub
 
+    ''' <summary>
+    ''' Entegrasyonu İptal Et: the chosen vouchers that the integration made are taken back as the
+    ''' integration screen does (MUH_ENTEGRE): the trial balance rows and the account balances of a
+    ''' posted one, its lines, header and notes go, and its source documents are freed to be posted
+    ''' again. A voucher made by a multi-purpose transfer voucher stays.
+    ''' </summary>
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        Dim P As String = KUL.tper
+        If DGV1.Rows.Count <= 0 Then Exit Sub
+        If Kayit_Silebilirmi(Me) = False Then Exit Sub
+        If MKUTU("Seçilen Fişlerin Muhasebe Entegrasyonu İptal Edilecektir." & vbCrLf & "Devam Etmek İstiyormusunuz?", "HE", "Uyarı") = XL_Hayir Then Exit Sub
+        FARE(Me, 1)
+        For i As Integer = 0 To DGV1.Rows.Count - 1
+            If Not DGV1.GridView1.IsRowSelected(i) Then Continue For
+            Dim TUR As Long = NULN(DGV1, i, "a_tur"), ID As Long = NULN(DGV1, i, "a_id")
+            If SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id FROM " & KUL.tfrm & "cvirmanmas WHERE a_muhtur = @TUR AND a_muhid = @ID", "@TUR", TUR, "@ID", ID).Rows.Count <> 0 Then Continue For
+            If Belge_Kilitli_mi("MUHFIS", TUR, ID, 0) Then Continue For
+            Dim MAS As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_kesin FROM " & P & "muhmas WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
+            If MAS.Rows.Count = 0 Then Continue For
+            If NULN(MAS, 0, "a_kesin") <> 0 Then
+                Dim DET As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT h.a_kod AS skod, d.a_borc AS sborc, d.a_alacak AS salacak FROM " & P & "muhdet d" &
+                    " LEFT OUTER JOIN " & KUL.tfrm & "muhpln h ON d.a_kod = h.a_id WHERE d.a_tur = @TUR AND d.a_id = @ID", "@TUR", TUR, "@ID", ID)
+                For Each T As String In {"mizmas", "mizdet"}
+                    SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & P & T & " WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
+                Next
+                For k As Integer = 0 To DET.Rows.Count - 1
+                    HPS.F_HP_bakiye_sil(NULA(DET, k, "skod"), NULD(DET, k, "sborc"), NULD(DET, k, "salacak"))
+                Next
+            End If
+            For Each T As String In {"muhdet", "muhmas", "nots"}
+                SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & P & T & " WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
+            Next
+            EntegreEvrakDuzelt(CInt(TUR), ID)
+        Next
+        FARE(Me, 0)
+        MKUTU("Secilen Evrakların Muhasebe Entegrasyonu İptal Edildi", "T", "Bilgi")
+        Button2_Click(sender, e)
+    End Sub
+
 End Class

@@ -105,6 +105,11 @@ Partial Public Class PERSONEL
         TextBox2.Focus()
     End Sub
 
+    ''' <summary>Ücret kutusundaki sayı (virgül de ondalık ayırıcı).</summary>
+    Private Function Sayi_Oku(ByVal T As TextBox) As Double
+        Return Val(Replace(Trim(T.Text), ",", "."))
+    End Function
+
     Private Sub B_YENI_Click(sender As Object, e As EventArgs) Handles B_YENI.Click
         TextBox1.Text = ""
         B_BUL_Click(sender, e)
@@ -142,8 +147,8 @@ Partial Public Class PERSONEL
             "@MESLEK", CLng(Val(ComboBox4.SelectedValue)), "@BOLUM", CLng(Val(ComboBox3.SelectedValue)), "@TEL", TextBox9.Text,
             "@GSM", TextBox8.Text, "@EPOSTA", TextBox7.Text, "@ADR1", TextBox6.Text, "@ADR2", TextBox5.Text, "@ADR3", TextBox4.Text,
             "@STATU", If(ComboBox1.Text = XL_Pasif, XL_Pasif, XL_Aktif), "@YONTEM", If(RadioButton2.Checked, "2", "1"),
-            "@MAAS", TextBox30.Text, "@IGTAR", Igtar, "@CKTAR", Cktar, "@EKUCRET", Val(txtEkUcret.Text),
-            "@SAATUCRET", Val(txtSaatUcret.Text), "@GUNMESAI", Val(txtGunlukMesaiSaat.Text), "@FAZLAMESAI", Val(txtFazlaMesaiUcret.Text)}
+            "@MAAS", TextBox30.Text, "@IGTAR", Igtar, "@CKTAR", Cktar, "@EKUCRET", Sayi_Oku(txtEkUcret),
+            "@SAATUCRET", Sayi_Oku(txtSaatUcret), "@GUNMESAI", Sayi_Oku(txtGunlukMesaiSaat), "@FAZLAMESAI", Sayi_Oku(txtFazlaMesaiUcret)}
         Dim SQ As String
         If ID = 0 Then
             ID = NULN(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT ISNULL(MAX(a_id), 0) + 1 AS YENI FROM " & KUL.tfrm & "personel"), 0, "YENI")

@@ -47,6 +47,33 @@ Public Class Fatura_Sat_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Approving (BFis_Kaydet) posts the invoice: the customer owes its total, the stock goes out, the lines are locked.</summary>
+    <Fact>
+    Public Sub Onaylanan_fatura_cariye_ve_stoga_yansir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 50)
+                            Dim F = Yeni_Fatura(11, Cari, Stok)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 50)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Assert.False(F.Button7.Enabled)
+                            F.Close()
+
+                            ' 2 x 50 = 100, VAT 20, total 120 on the customer's debit side.
+                            Assert.Equal(1, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_id = @ID", "@ID", ID), 0, "a_kesin"))
+                            Dim C = Oturum.Tablo("SELECT a_bakiye, a_bakiyetur FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari)
+                            Assert.Equal(120.0, NULD(C, 0, "a_bakiye"), 2)
+                            Assert.Equal("B", NULA(C, 0, "a_bakiyetur"))
+                            Dim H = Oturum.Tablo("SELECT SUM(d.a_mik) AS mik FROM " & KUL.tper & "stkhdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE s.a_kod = @KOD", "@KOD", Stok)
+                            Assert.Equal(2.0, NULD(H, 0, "mik"), 2)
+                            Assert.Equal(2.0, NULD(Oturum.Tablo("SELECT a_cikan FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", Stok), 0, "a_cikan"), 2)
+                        End Sub)
+    End Sub
+
     ''' <summary>Perakende (10) prices include VAT: T_KALEM_HESAPLA takes the VAT out of the price before the discount.</summary>
     <Fact>
     Public Sub Perakende_faturada_fiyat_KDV_dahil_hesaplanir()
@@ -63,6 +90,97 @@ Public Class Fatura_Sat_Testleri
                             Assert.Equal(216.0, F.XGrid1.X_NULD(0, "tut_top"), 2)
                             Assert.Equal("216.00", F.Label5.Text)
                             F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Withdrawing the approval (the same button again) takes the posting back: no debt, no stock out, the invoice open.</summary>
+    <Fact>
+    Public Sub Onay_iptali_yansimalari_geri_alir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 50)
+                            Dim F = Yeni_Fatura(11, Cari, Stok)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Assert.False(F.Button7.Enabled)
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Assert.True(F.Button7.Enabled)
+                            F.Close()
+
+                            Assert.Equal(0, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_id = @ID", "@ID", ID), 0, "a_kesin"))
+                            Assert.Equal(0.0, NULD(Oturum.Tablo("SELECT a_bakiye FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_bakiye"), 2)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhdet WHERE a_tur = 11 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            Assert.Equal(0.0, NULD(Oturum.Tablo("SELECT a_cikan FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", Stok), 0, "a_cikan"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The credit room shown for the customer: limit less balance when the balance is a debt ("B"),
+    ''' limit plus balance when it is a credit ("A"), nothing when the customer has no risk limit.
+    ''' </summary>
+    <Fact>
+    Public Sub Cari_risk_limiti_bakiye_turune_gore_hesaplanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_SAT
+                            F.Show()
+                            For Each Durum In {New Object() {1, "B", 7000.0}, New Object() {1, "A", 13000.0}, New Object() {0, "B", 0.0}}
+                                Dim Cari As String = Cari_Ac()
+                                Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari SET a_risk = @RISK, a_risklim = 10000, a_bakiye = 3000, a_bakiyetur = @TUR WHERE a_kod = @KOD",
+                                    "@RISK", Durum(0), "@TUR", Durum(1), "@KOD", Cari)
+                                F.TextBox19.Text = Cari
+                                F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                                Assert.Equal(CDbl(Durum(2)), Val(V_SIL(F.Lbl_Limit.Text)), 2)
+                            Next
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>F6 on the general discount box gives every line that rate, on what is left after the line's own discount.</summary>
+    <Fact>
+    Public Sub Genel_iskonto_F6_ile_her_satira_uygulanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Yeni_Fatura(11, Cari_Ac(), Stok_Ac(20, 100))
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 100)
+                            Hucre_Yaz(F.XGrid1, 0, "sisko", 10)
+                            F.TextBox20.Text = "10"
+                            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TextBox20, New Object() {New KeyEventArgs(Keys.F6)})
+                            ' 100 less 10% = 90, less 10% general = 81, VAT 20% = 16.20, total 97.20.
+                            Assert.Equal(9.0, F.XGrid1.X_NULD(0, "a_gsiskt"), 2)
+                            Assert.Equal(19.0, F.XGrid1.X_NULD(0, "tut_isk"), 2)
+                            Assert.Equal(16.2, F.XGrid1.X_NULD(0, "tut_kdv"), 2)
+                            Assert.Equal("97.20", F.Label5.Text)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>A document number that another invoice holds is refused when the invoice is first saved.</summary>
+    <Fact>
+    Public Sub Baska_faturadaki_belge_no_ile_kaydedilmez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Sorular = Sorulari_Topla()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 10)
+                            Dim F = Yeni_Fatura(11, Cari, Stok)
+                            Dim BNO As String = F.TextBox8.Text
+                            F.Button7.PerformClick()
+                            F.Close()
+                            Dim G As New GALBEREX.FATURA_SAT
+                            G.Show()
+                            G.ComboBox2.SelectedValue = 11
+                            G.Button3.PerformClick()
+                            G.TextBox8.Text = BNO
+                            G.TextBox19.Text = Cari
+                            G.TextBox19_LostFocus(G.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(G.XGrid1, 0, "skod", Stok)
+                            Assert.Contains("Bu Belge nosu başka bir evrakta kullanılmış", Sorular)
+                            Assert.Equal(eyaz.eyazdll4.X_YENI_KAYIT, G.KKON.Text)
+                            G.Close()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkcmas WHERE a_bno = @BNO", "@BNO", BNO).Rows.Count)
                         End Sub)
     End Sub
 

@@ -22,7 +22,8 @@ Public Class STOK_Testleri
                             Assert.Equal(1, T.Rows.Count)
                             Assert.Equal("ADET", NULA(T, 0, "a_birim"))
                             ' every warehouse gets its row for the new card
-                            Assert.Equal(1, Oturum.Tablo("SELECT a_ambid FROM " & KUL.tfrm & "stokdeg WHERE a_id = @ID", "@ID", CLng(NULN(T, 0, "a_id"))).Rows.Count)
+                            Assert.Equal(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "ambar").Rows.Count,
+                                         Oturum.Tablo("SELECT a_ambid FROM " & KUL.tfrm & "stokdeg WHERE a_id = @ID", "@ID", CLng(NULN(T, 0, "a_id"))).Rows.Count)
                             F.Close()
 
                             Dim B As New GALBEREX.STOK

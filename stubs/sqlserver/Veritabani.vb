@@ -38,16 +38,18 @@ Namespace SqlServer
         End Function
         ''' <summary>A command on an open connection for T-SQL text; prm holds name/value pairs ("@AD", deger, ...).</summary>
         Public Shared Function Komut(ByVal baglanti As DbConnection, ByVal sql As String, ByVal ParamArray prm() As Object) As DbCommand
-            Dim k As New NpgsqlCommand(Cevir(sql), CType(baglanti, NpgsqlConnection))
+            Dim k As New NpgsqlCommand With {.Connection = CType(baglanti, NpgsqlConnection)}
+            Dim metinler As New HashSet(Of String)
             If prm IsNot Nothing Then
                 For i = 0 To prm.Length - 2 Step 2
                     Dim d = prm(i + 1)
                     Dim p As New NpgsqlParameter(CStr(prm(i)).TrimStart("@"c, ":"c), If(d Is Nothing, DBNull.Value, d))
-                    ' text goes untyped, so the server reads it as the column wants, as SQL Server converts it
-                    If TypeOf d Is String OrElse TypeOf d Is Char Then p.NpgsqlDbType = NpgsqlDbType.Unknown
+                    ' text goes untyped, so the server reads it as the comparison wants; written into a column it goes as text (see Ata)
+                    If TypeOf d Is String OrElse TypeOf d Is Char Then p.NpgsqlDbType = NpgsqlDbType.Unknown : metinler.Add("@" & p.ParameterName.ToLowerInvariant())
                     k.Parameters.Add(p)
                 Next
             End If
+            k.CommandText = Cevir(sql, metinler)
             Return k
         End Function
         Public Shared Function Tablo(ByVal baglantiMetni As String, ByVal sql As String, ByVal ParamArray prm() As Object) As DataTable
@@ -107,6 +109,10 @@ Namespace SqlServer
 
         ''' <summary>T-SQL text to PostgreSQL text.</summary>
         Public Shared Function Cevir(ByVal tsql As String) As String
+            Return Cevir(tsql, Nothing)
+        End Function
+        ' metinler: the parameters (@name, lower case) that carry text
+        Private Shared Function Cevir(ByVal tsql As String, ByVal metinler As ICollection(Of String)) As String
             If String.IsNullOrWhiteSpace(tsql) Then Return tsql
             Dim l = Parcala(tsql)
             Yerel(l)
@@ -114,6 +120,7 @@ Namespace SqlServer
             Ayir(l)
             Ust(l)
             Takma(l)
+            Ata(l, metinler)
             Dim sb As New StringBuilder
             For Each j In l
                 sb.Append(j.Once).Append(j.Metin)
@@ -393,6 +400,82 @@ Namespace SqlServer
                 End While
             Next
         End Sub
+
+        ' a quoted value (or a text parameter) written into a column goes as text, so that the casts of kurulum.sql convert it
+        ' as SQL Server does ('' to 0 or 1900-01-01, '10:20:30' to that time on 1900-01-01): the items of VALUES (..),
+        ' UPDATE .. SET a = '..' and the select list of INSERT .. SELECT '..' AS a; comparisons keep the untyped literal
+        Private Shared Sub Ata(ByVal l As List(Of Jeton), ByVal metinler As ICollection(Of String))
+            Dim Metin As Func(Of Jeton, Boolean) = Function(j) j.Metin.StartsWith("'") OrElse (metinler IsNot Nothing AndAlso metinler.Contains(j.Ad))
+            For i = 0 To l.Count - 2
+                Dim k = Sonraki(l, i)
+                Select Case l(i).Ad
+                    Case "values"
+                        While l(k).Metin = "("
+                            Dim s = Kapanis(l, k)
+                            Ogeler(l, k + 1, s, Metin, False)
+                            k = Sonraki(l, s)
+                            If l(k).Metin <> "," Then Exit While
+                            k = Sonraki(l, k)
+                        End While
+                    Case "update", "insert"
+                        ' the SET of this UPDATE, the SELECT of this INSERT (not one with UNION)
+                        Dim d = 0, aranan = If(l(i).Ad = "update", "set", "select")
+                        While k < l.Count - 1
+                            If l(k).Metin = "(" Then d += 1
+                            If l(k).Metin = ")" Then d -= 1
+                            If d < 0 OrElse (d = 0 AndAlso (l(k).Metin = ";" OrElse l(k).Ad = "values")) Then Exit While
+                            If d = 0 AndAlso l(k).Ad = aranan Then
+                                If aranan = "select" AndAlso BirlesimVar(l, k) Then Exit While
+                                Dim b = Sonraki(l, k)
+                                If l(b).Ad = "distinct" OrElse l(b).Ad = "all" Then b = Sonraki(l, b)
+                                Ogeler(l, b, l.Count - 1, Metin, aranan = "set")
+                                Exit While
+                            End If
+                            k = Sonraki(l, k)
+                        End While
+                End Select
+            Next
+        End Sub
+        ' the comma-separated items from bas up to son (or where the list ends): an item that is one text value alone
+        ' (after "name =" in a SET; before AS alias in a select list) gets ::text
+        Private Shared Sub Ogeler(ByVal l As List(Of Jeton), ByVal bas As Integer, ByVal son As Integer, ByVal metin As Func(Of Jeton, Boolean), ByVal atama As Boolean)
+            Dim d = 0, oge As New List(Of Integer), k = bas
+            Dim Bitir = Sub()
+                            Dim o = oge
+                            If atama Then
+                                Dim e = o.FindIndex(Function(t) l(t).Metin = "=")
+                                o = If(e < 0, New List(Of Integer), o.GetRange(e + 1, o.Count - e - 1))
+                            ElseIf o.Count = 3 AndAlso l(o(1)).Ad = "as" OrElse o.Count = 2 AndAlso (l(o(1)).Ad <> "" OrElse l(o(1)).Metin.StartsWith("AS ")) Then
+                                o = o.GetRange(0, 1)
+                            End If
+                            If o.Count = 1 AndAlso metin(l(o(0))) Then l(o(0)).Metin &= "::text"
+                            oge.Clear()
+                        End Sub
+            While k < son
+                Dim m = l(k).Metin
+                If m = "(" Then d += 1
+                If m = ")" Then d -= 1
+                If d < 0 OrElse (d = 0 AndAlso (m = ";" OrElse {"from", "where", "group", "order", "having", "union", "into", "returning", "limit"}.Contains(l(k).Ad))) Then Exit While
+                If d = 0 AndAlso m = "," Then
+                    Bitir()
+                ElseIf m <> "" Then
+                    oge.Add(k)
+                End If
+                k += 1
+            End While
+            Bitir()
+        End Sub
+        ' whether the SELECT at i is joined with another by UNION, EXCEPT or INTERSECT
+        Private Shared Function BirlesimVar(ByVal l As List(Of Jeton), ByVal i As Integer) As Boolean
+            Dim d = 0
+            For k = i To l.Count - 1
+                If l(k).Metin = "(" Then d += 1
+                If l(k).Metin = ")" Then d -= 1
+                If d < 0 OrElse (d = 0 AndAlso l(k).Metin = ";") Then Return False
+                If d = 0 AndAlso {"union", "except", "intersect"}.Contains(l(k).Ad) Then Return True
+            Next
+            Return False
+        End Function
 
         ' SELECT TOP n ... becomes SELECT ... LIMIT n at the end of that SELECT; TOP 100 PERCENT goes
         Private Shared Sub Ust(ByVal l As List(Of Jeton))

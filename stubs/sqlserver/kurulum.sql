@@ -24,8 +24,7 @@ CREATE OPERATOR = (LEFTARG = integer, RIGHTARG = boolean, FUNCTION = tsql_bit_es
 CREATE OPERATOR <> (LEFTARG = boolean, RIGHTARG = integer, FUNCTION = tsql_bit_farkli, COMMUTATOR = <>, NEGATOR = =);
 CREATE OPERATOR <> (LEFTARG = integer, RIGHTARG = boolean, FUNCTION = tsql_bit_farkli, COMMUTATOR = <>, NEGATOR = =);
 
--- text compared with a number is read as a number, and text is stored into number and date columns,
--- as SQL Server converts them
+-- text compared with a number is read as a number, as SQL Server converts it
 CREATE OR REPLACE FUNCTION tsql_metin_sayi_esit(text, numeric) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1::numeric = $2';
 CREATE OR REPLACE FUNCTION tsql_metin_sayi_esit(numeric, text) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1 = $2::numeric';
 CREATE OR REPLACE FUNCTION tsql_metin_sayi_farkli(text, numeric) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1::numeric <> $2';
@@ -38,14 +37,28 @@ CREATE OPERATOR = (LEFTARG = text, RIGHTARG = numeric, FUNCTION = tsql_metin_say
 CREATE OPERATOR = (LEFTARG = numeric, RIGHTARG = text, FUNCTION = tsql_metin_sayi_esit, COMMUTATOR = =, NEGATOR = <>);
 CREATE OPERATOR <> (LEFTARG = text, RIGHTARG = numeric, FUNCTION = tsql_metin_sayi_farkli, COMMUTATOR = <>, NEGATOR = =);
 CREATE OPERATOR <> (LEFTARG = numeric, RIGHTARG = text, FUNCTION = tsql_metin_sayi_farkli, COMMUTATOR = <>, NEGATOR = =);
+-- text into a number, date or bit column: '' is 0 (a date 1900-01-01), a time alone ('10:20:30') falls on 1900-01-01,
+-- the rest is read as the type reads it (dates day first); Cevir gives the quoted values written by INSERT and UPDATE the type text
+CREATE OR REPLACE FUNCTION tsql_metin_int(text) RETURNS integer LANGUAGE sql IMMUTABLE AS $$ SELECT CASE WHEN btrim($1) = '' THEN 0 ELSE int4in(textout($1)) END $$;
+CREATE OR REPLACE FUNCTION tsql_metin_bigint(text) RETURNS bigint LANGUAGE sql IMMUTABLE AS $$ SELECT CASE WHEN btrim($1) = '' THEN 0 ELSE int8in(textout($1)) END $$;
+CREATE OR REPLACE FUNCTION tsql_metin_smallint(text) RETURNS smallint LANGUAGE sql IMMUTABLE AS $$ SELECT CASE WHEN btrim($1) = '' THEN 0::smallint ELSE int2in(textout($1)) END $$;
+CREATE OR REPLACE FUNCTION tsql_metin_numeric(text) RETURNS numeric LANGUAGE sql IMMUTABLE AS $$ SELECT CASE WHEN btrim($1) = '' THEN 0 ELSE numeric_in(textout($1), 0, -1) END $$;
+CREATE OR REPLACE FUNCTION tsql_metin_float(text) RETURNS double precision LANGUAGE sql IMMUTABLE AS $$ SELECT CASE WHEN btrim($1) = '' THEN 0 ELSE float8in(textout($1)) END $$;
+CREATE OR REPLACE FUNCTION tsql_metin_bit(text) RETURNS boolean LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN btrim($1) = '' THEN false WHEN lower(btrim($1)) IN ('true', 'false') THEN lower(btrim($1)) = 'true'
+              ELSE numeric_in(textout($1), 0, -1) <> 0 END $$;
+CREATE OR REPLACE FUNCTION tsql_metin_tarih(text) RETURNS timestamp LANGUAGE sql STABLE AS $$
+  SELECT CASE WHEN btrim($1) = '' THEN timestamp '1900-01-01'
+              WHEN $1 ~ '^\s*\d{1,2}:\d{1,2}(:\d{1,2}([.,]\d*)?)?\s*([AaPp][Mm])?\s*$' THEN timestamp_in(textout('1900-01-01 ' || btrim($1)), 0, -1)
+              ELSE timestamp_in(textout($1), 0, -1) END $$;
 DO $$
-DECLARE k text; h text;
+DECLARE k text; h text[];
 BEGIN
   FOREACH k IN ARRAY ARRAY['text', 'varchar'] LOOP
-    FOREACH h IN ARRAY ARRAY['timestamp', 'integer', 'bigint', 'smallint', 'numeric', 'double precision'] LOOP
-      IF NOT EXISTS (SELECT 1 FROM pg_cast WHERE castsource = k::regtype AND casttarget = h::regtype) THEN
-        EXECUTE format('CREATE CAST (%s AS %s) WITH INOUT AS ASSIGNMENT', k, h);
-      END IF;
+    FOREACH h SLICE 1 IN ARRAY ARRAY[['integer', 'tsql_metin_int'], ['bigint', 'tsql_metin_bigint'], ['smallint', 'tsql_metin_smallint'],
+        ['numeric', 'tsql_metin_numeric'], ['double precision', 'tsql_metin_float'], ['boolean', 'tsql_metin_bit'], ['timestamp', 'tsql_metin_tarih']] LOOP
+      EXECUTE format('DROP CAST IF EXISTS (%s AS %s)', k, h[1]);
+      EXECUTE format('CREATE CAST (%s AS %s) WITH FUNCTION %s(text) AS ASSIGNMENT', k, h[1], h[2]);
     END LOOP;
   END LOOP;
 END $$;

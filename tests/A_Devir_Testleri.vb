@@ -1,0 +1,66 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The year-end carry-over (A_DEVIR): a firm's cards go into a new firm; a firm is not carried over onto itself.</summary>
+Public Class A_Devir_Testleri
+
+    <Fact>
+    Public Sub Firma_kendi_uzerine_devredilemez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Sorular = Sorulari_Topla()
+                            Dim F As New GALBEREX.A_DEVIR
+                            F.Show()
+                            F.ComboBox1.SelectedIndex = 0
+                            F.ComboBox2.SelectedIndex = 0
+                            F.Button1.PerformClick()
+                            Assert.Contains("Firma kendi üzerine devir yapılamaz.", Sorular)
+                            Assert.Equal(0, F.ListBox1.Items.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A new firm is opened on the firm card (FIRMA), then the carry-over copies firm 001 into it: a
+    ''' customer card of 001 stands in the new firm once the transfer reports that it is done.
+    ''' </summary>
+    <Fact>
+    Public Sub Kartlar_yeni_firmaya_devredilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Sorular = Sorulari_Topla()
+                            Dim Cari As String = Cari_Ac()
+                            Dim FKod As String = Oturum.Kod("F")
+                            Dim K As New GALBEREX.FIRMA
+                            K.Show()
+                            K.TextBox1.Text = FKod
+                            K.TextBox2.Text = "Devir Firması " & FKod
+                            K.B_KAYIT.PerformClick()
+                            K.Close()
+                            Dim YeniId As Long = NULN(Oturum.Tablo("SELECT a_id FROM tbl_firma WHERE a_kod = @KOD", "@KOD", FKod), 0, "a_id")
+                            Assert.NotEqual(0L, YeniId)
+
+                            Dim F As New GALBEREX.A_DEVIR
+                            F.Show()
+                            F.ComboBox1.SelectedIndex = Firma_Sirasi(F.ComboBox1, 1)
+                            F.ComboBox2.SelectedIndex = Firma_Sirasi(F.ComboBox2, YeniId)
+                            F.Button1.PerformClick()
+                            Dim Son As Date = Now.AddSeconds(150)
+                            While Not Sorular.Any(Function(S) S.StartsWith("Devir İşlemi Tamamlandı")) AndAlso Now < Son
+                                Application.DoEvents()
+                                Threading.Thread.Sleep(20)
+                            End While
+                            Assert.Contains(Sorular, Function(S) S.StartsWith("Devir İşlemi Tamamlandı"))
+                            F.Close()
+                            Dim YF As String = "tbl_" & YeniId.ToString("000") & "_"
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & YF & "cari WHERE a_kod = @KOD", "@KOD", Cari).Rows.Count)
+                        End Sub)
+    End Sub
+
+    ''' <summary>The item of a firm list (code, name, id padded to 10, 80 and 10 characters) that holds firm Id.</summary>
+    Private Function Firma_Sirasi(ByVal Liste As ComboBox, ByVal Id As Long) As Integer
+        For i As Integer = 0 To Liste.Items.Count - 1
+            If Val(Mid(CStr(Liste.Items(i)), 90, 10)) = Id Then Return i
+        Next
+        Return -1
+    End Function
+End Class

@@ -1,0 +1,64 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The cash voucher (KASA_ISLEM): a collection raises the cash box and the customer's credit; corrected and deleted vouchers take their amounts back.</summary>
+Public Class KASA_Testleri
+    Private Shared Function Bakiye(ByVal TABLO As String, ByVal KOLON As String, ByVal ID As Long) As Double
+        Return NULD(Oturum.Tablo("SELECT " & KOLON & " FROM " & KUL.tfrm & TABLO & " WHERE a_id = @ID", "@ID", ID), 0, KOLON)
+    End Function
+
+    Private Shared Sub Tahsilat_Gir(ByVal F As GALBEREX.KASA_ISLEM, ByVal CARI_KOD As String, ByVal TUTAR As String)
+        F.ComboBox4.SelectedValue = 29L
+        F.TextBox6.Text = CARI_KOD
+        F.Button10.PerformClick()
+        F.TextBox1.Text = TUTAR
+        F.Button9.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Tahsilat_kasayi_ve_cari_alacagini_artirir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("K")
+                            Dim CARI As Long = Oturum.Cari_Ac(KOD)
+                            Dim KASA_ONCE As Double = Bakiye("kasa", "a_bbakiye", 1)
+                            Dim F As New GALBEREX.KASA_ISLEM
+                            F.Show()
+                            Tahsilat_Gir(F, KOD, "125.50")
+                            Assert.Equal(125.5, Bakiye("cari", "a_abakiye", CARI))
+                            Assert.Equal("A", NULA(Oturum.Tablo("SELECT a_bakiyetur FROM " & KUL.tfrm & "cari WHERE a_id = @ID", "@ID", CARI), 0, "a_bakiyetur"))
+                            Assert.Equal(KASA_ONCE + 125.5, Bakiye("kasa", "a_bbakiye", 1), 2)
+                            Dim H As DataTable = Oturum.Tablo("SELECT a_mebla FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID AND a_tur = 29", "@ID", CARI)
+                            Assert.Equal(1, H.Rows.Count)
+                            Assert.Equal(125.5, NULD(H, 0, "a_mebla"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Duzeltilen_ve_silinen_fis_tutarini_geri_alir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("K")
+                            Dim CARI As Long = Oturum.Cari_Ac(KOD)
+                            Dim KASA_ONCE As Double = Bakiye("kasa", "a_bbakiye", 1)
+                            Dim F As New GALBEREX.KASA_ISLEM
+                            F.Show()
+                            Tahsilat_Gir(F, KOD, "100")
+                            Dim H As DataTable = Oturum.Tablo("SELECT a_id, a_islemno FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID AND a_tur = 29", "@ID", CARI)
+
+                            F.HIZLI_BUL(29, CLng(NULN(H, 0, "a_id")))
+                            Assert.Equal(X_ESKI_KAYIT, F.KKON.Text)
+                            F.TextBox1.Text = "40"
+                            F.Button9.PerformClick()
+                            Assert.Equal(40.0, Bakiye("cari", "a_abakiye", CARI))
+                            Assert.Equal(KASA_ONCE + 40, Bakiye("kasa", "a_bbakiye", 1), 2)
+
+                            F.HIZLI_BUL(29, CLng(NULN(H, 0, "a_id")))
+                            F.Button11.PerformClick()
+                            Assert.Equal(0.0, Bakiye("cari", "a_abakiye", CARI))
+                            Assert.Equal(KASA_ONCE, Bakiye("kasa", "a_bbakiye", 1), 2)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID AND a_tur = 29", "@ID", CARI).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+End Class

@@ -1,0 +1,57 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The user card (KULLANICI): a user added there logs in through GIRIS; a passive one is refused.</summary>
+Public Class KULLANICI_Testleri
+    Private Shared Function Ekle(ByVal KOD As String, ByVal SIFRE As String, ByVal PASIF As Boolean) As Long
+        Dim F As New GALBEREX.KULLANICI
+        F.Show()
+        F.TextBox1.Text = KOD
+        F.B_BUL.PerformClick()
+        F.TextBox2.Text = "Kullanıcı " & KOD
+        F.TextBox3.Text = SIFRE
+        F.ComboBox29.SelectedIndex = If(PASIF, 1, 0)
+        F.B_KAYIT.PerformClick()
+        F.Close()
+        Return CLng(NULN(Oturum.Tablo("SELECT a_id FROM tbl_user WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
+    End Function
+
+    Private Shared Function Gir(ByVal KOD As String, ByVal SIFRE As String) As Boolean
+        Dim Firma_Acildi As Boolean = False
+        KUL.KOD = ""
+        Dim G As New GALBEREX.GIRIS
+        G.Show()
+        G.TextBox1.Text = KOD
+        G.TextBox2.Text = SIFRE
+        Arayuz.Acilinca(Of GALBEREX.FIRMA_DEG)(Sub(F)
+                                                   Firma_Acildi = True
+                                                   F.Button3.PerformClick()
+                                               End Sub)
+        G.Button1.PerformClick()
+        G.Close()
+        Return Firma_Acildi
+    End Function
+
+    <Fact>
+    Public Sub Eklenen_kullanici_giris_yapar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("U")
+                            Dim ID As Long = Ekle(KOD, "s3cr", False)
+                            Assert.NotEqual(0L, ID)
+                            Assert.True(Gir(KOD, "s3cr"))
+                            Assert.Equal(CStr(ID), KUL.KOD)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Pasif_kullanici_giremez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("U")
+                            Assert.NotEqual(0L, Ekle(KOD, "s3cr", True))
+                            Assert.False(Gir(KOD, "s3cr"))
+                            Assert.Equal("", KUL.KOD)
+                            Assert.Contains("Kullanıcı hesabı pasif durumdadır.", Oturum.Mesajlar)
+                        End Sub)
+    End Sub
+End Class

@@ -1,0 +1,87 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The accounting voucher (MUHFIS): debit and credit lines on a journal voucher, saved into muhmas/muhdet; approval wants them equal.</summary>
+Public Class Muhfis_Testleri
+
+    ''' <summary>An account of the chart (muhpln), a sub-account so that vouchers take it.</summary>
+    Private Function Hesap_Ac() As String
+        Dim Kod As String = "T." & Oturum.Kod("")
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "muhpln (a_id, a_kod, a_adi, a_tur, a_calis) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @ADI, N'T', N'E' FROM " & KUL.tfrm & "muhpln",
+            "@KOD", Kod, "@ADI", "Test Hesap " & Kod)
+        Return Kod
+    End Function
+
+    ''' <summary>A new journal voucher (45) with a debit line and a credit line, saved; the form stays open.</summary>
+    Private Function Fis_Gir(ByVal Borc As Double, ByVal Alacak As Double) As GALBEREX.MUHFIS
+        Dim F As New GALBEREX.MUHFIS
+        F.Show()
+        F.ComboBox2.SelectedValue = 45
+        F.Button3.PerformClick()
+        F.Button10.PerformClick()
+        If F.XGrid1.Rows.Count = 0 Then F.XGrid1.GridView1.AddNewRow()
+        Hucre_Yaz(F.XGrid1, 0, "skod", Hesap_Ac())
+        Hucre_Yaz(F.XGrid1, 0, "sborc", Borc)
+        If F.XGrid1.Rows.Count < 2 Then F.XGrid1.GridView1.AddNewRow()
+        Hucre_Yaz(F.XGrid1, 1, "skod", Hesap_Ac())
+        Hucre_Yaz(F.XGrid1, 1, "salacak", Alacak)
+        F.Button7.PerformClick()
+        Return F
+    End Function
+
+    <Fact>
+    Public Sub Dengeli_fis_kaydedilir_ve_onaylanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Fis_Gir(250, 250)
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Close()
+                            Dim M = Oturum.Tablo("SELECT a_borc, a_alacak, a_kesin FROM " & KUL.tper & "muhmas WHERE a_tur = 45 AND a_id = @ID", "@ID", ID)
+                            Assert.Equal(1, M.Rows.Count)
+                            Assert.Equal(250.0, NULD(M, 0, "a_borc"), 2)
+                            Assert.Equal(250.0, NULD(M, 0, "a_alacak"), 2)
+                            Assert.Equal(1, NULN(M, 0, "a_kesin"))
+                            Dim D = Oturum.Tablo("SELECT SUM(a_borc) AS borc, SUM(a_alacak) AS alacak, COUNT(*) AS adet FROM " & KUL.tper & "muhdet WHERE a_tur = 45 AND a_id = @ID", "@ID", ID)
+                            Assert.Equal(2, NULN(D, 0, "adet"))
+                            Assert.Equal(250.0, NULD(D, 0, "borc"), 2)
+                            Assert.Equal(250.0, NULD(D, 0, "alacak"), 2)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Dengesiz_fis_onaylanmaz()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Sorular = Sorulari_Topla()
+                            Dim F = Fis_Gir(250, 200)
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Assert.Contains(Sorular, Function(S) S.Contains("Dengesiz fiş onaylanamaz"))
+                            Assert.True(F.Button7.Enabled)
+                            F.Close()
+                            Assert.Equal(0, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "muhmas WHERE a_tur = 45 AND a_id = @ID", "@ID", ID), 0, "a_kesin"))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Ana_hesap_fise_islenmez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Sorular = Sorulari_Topla()
+                            Dim Ana As String = Hesap_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "muhpln SET a_tur = N'A' WHERE a_kod = @KOD", "@KOD", Ana)
+                            Dim F As New GALBEREX.MUHFIS
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 45
+                            F.Button3.PerformClick()
+                            F.Button10.PerformClick()
+                            If F.XGrid1.Rows.Count = 0 Then F.XGrid1.GridView1.AddNewRow()
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Ana)
+                            Hucre_Yaz(F.XGrid1, 0, "sborc", 100)
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Assert.Contains("Ana hesaplar fişe işlenemez. Lütfen bir (Tali) hesap seçiniz.", Sorular)
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT d.a_sira FROM " & KUL.tper & "muhdet d JOIN " & KUL.tfrm & "muhpln p ON p.a_id = d.a_kod WHERE d.a_tur = 45 AND d.a_id = @ID AND p.a_kod = @KOD", "@ID", ID, "@KOD", Ana).Rows.Count)
+                        End Sub)
+    End Sub
+End Class
