@@ -21,7 +21,8 @@ Public Class A_Devir_Testleri
 
     ''' <summary>
     ''' A new firm is opened on the firm card (FIRMA), then the carry-over copies firm 001 into it: a
-    ''' customer card of 001 stands in the new firm once the transfer reports that it is done.
+    ''' customer card of 001 stands in the new firm, with what it owed before the carry-over date as
+    ''' its opening balance, once the transfer reports that it is done.
     ''' </summary>
     <Fact>
     Public Sub Kartlar_yeni_firmaya_devredilir()
@@ -29,6 +30,9 @@ Public Class A_Devir_Testleri
                             Oturum.Ac()
                             Dim Sorular = Sorulari_Topla()
                             Dim Cari As String = Cari_Ac()
+                            ' A debit note of 150 for the customer before the carry-over date becomes its opening balance.
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_cari_id, a_tarih, a_mebla) SELECT 24, (SELECT COALESCE(MAX(a_id), 0) + 1 FROM " & KUL.tper & "nakitgc), N'G', a_id, @TARIH, 150 FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD",
+                                "@TARIH", Date.Today, "@KOD", Cari)
                             Dim FKod As String = Oturum.Kod("F")
                             Dim K As New GALBEREX.FIRMA
                             K.Show()
@@ -43,6 +47,7 @@ Public Class A_Devir_Testleri
                             F.Show()
                             F.ComboBox1.SelectedIndex = Firma_Sirasi(F.ComboBox1, 1)
                             F.ComboBox2.SelectedIndex = Firma_Sirasi(F.ComboBox2, YeniId)
+                            F.Ttextbox1.TextBox1.Text = Date.Today.AddDays(1).ToString("dd.MM.yyyy")
                             F.Button1.PerformClick()
                             Dim Son As Date = Now.AddSeconds(150)
                             While Not Sorular.Any(Function(S) S.StartsWith("Devir İşlemi Tamamlandı")) AndAlso Now < Son
@@ -52,7 +57,10 @@ Public Class A_Devir_Testleri
                             Assert.Contains(Sorular, Function(S) S.StartsWith("Devir İşlemi Tamamlandı"))
                             F.Close()
                             Dim YF As String = "tbl_" & YeniId.ToString("000") & "_"
-                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & YF & "cari WHERE a_kod = @KOD", "@KOD", Cari).Rows.Count)
+                            Dim C = Oturum.Tablo("SELECT a_bakiye, a_bakiyetur FROM " & YF & "cari WHERE a_kod = @KOD", "@KOD", Cari)
+                            Assert.Equal(1, C.Rows.Count)
+                            Assert.Equal(150.0, NULD(C, 0, "a_bakiye"), 2)
+                            Assert.Equal("B", NULA(C, 0, "a_bakiyetur"))
                         End Sub)
     End Sub
 
