@@ -44,9 +44,8 @@ Partial Public Class CEKSENBOMAS
         L_TUTAR.Text = Format(NULD(DT, 0, "a_tutar"), "###,##0.00")
         If NULN(DT, 0, "a_kesin") <> 0 Then B_ONAY.Text = XL_ONAYIPTAL Else B_ONAY.Text = XL_ONAYLA
 
-        XGrid2.DataSource = SqlServer.Veritabani.Tablo(B_SQL, "SELECT d.a_id AS d_id, k.a_id AS a_kartid, k.a_portno, k.a_serino, k.a_borclu, k.a_vadetar, k.a_tutar, k.a_banka, k.a_sube, k.a_hesap, i.a_adi AS i_adi" &
-            " FROM " & KUL.tper & "csbdet d INNER JOIN " & KUL.tper & "cskart k ON d.a_kartid = k.a_id LEFT OUTER JOIN " & KUL.tper & "csistur i ON d.a_isturid = i.a_id" &
-            " WHERE d.a_masid = @ID ORDER BY d.a_id", "@ID", ID)
+        islemCS = If(NULN(DT, 0, "a_tur") Mod 2 = 0, "C", "S")
+        Satirlar_Yukle(ID)
     End Sub
 
     Private Sub TabControl1_Selecting(sender As Object, e As TabControlCancelEventArgs) Handles TabControl1.Selecting

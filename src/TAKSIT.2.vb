@@ -8,7 +8,7 @@ Partial Public Class TAKSIT
     ''' starts, each statement runs on its own, so an exception partway leaves the earlier writes in
     ''' place.
     ''' </summary>
-    Private Sub B_KAYIT_Click(sender As Object, e As EventArgs)
+    Private Sub B_KAYIT_Click(sender As Object, e As EventArgs) Handles B_KAYIT.Click
 
         Dim KOMUT As String = ""
         Dim TK As Integer = 0

@@ -130,6 +130,8 @@ Partial Class TAKSIT
         Me.RadioButton1 = New System.Windows.Forms.RadioButton()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
+        Me.B_KAYIT = New DevExpress.XtraEditors.SimpleButton()
+        Me.B_CIK = New DevExpress.XtraEditors.SimpleButton()
         Me.GroupBox1.SuspendLayout()
         Me.Panel1.SuspendLayout()
         Me.Panel2.SuspendLayout()
@@ -691,6 +693,22 @@ Partial Class TAKSIT
         Me.Label5.TabIndex = 27
         Me.Label5.Text = ""
         '
+        'B_KAYIT
+        '
+        Me.B_KAYIT.Location = New System.Drawing.Point(642, 6)
+        Me.B_KAYIT.Size = New System.Drawing.Size(100, 30)
+        Me.B_KAYIT.Name = "B_KAYIT"
+        Me.B_KAYIT.TabIndex = 6
+        Me.B_KAYIT.Text = "Kaydet"
+        '
+        'B_CIK
+        '
+        Me.B_CIK.Location = New System.Drawing.Point(748, 6)
+        Me.B_CIK.Size = New System.Drawing.Size(100, 30)
+        Me.B_CIK.Name = "B_CIK"
+        Me.B_CIK.TabIndex = 7
+        Me.B_CIK.Text = "Çıkış"
+        '
         'TAKSIT
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -698,6 +716,8 @@ Partial Class TAKSIT
         Me.AutoScroll = True
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(900, 600)
+        Me.Controls.Add(Me.B_CIK)
+        Me.Controls.Add(Me.B_KAYIT)
         Me.Controls.Add(Me.XGrid1)
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.Panel2)
@@ -732,4 +752,6 @@ Partial Class TAKSIT
     End Sub
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents B_KAYIT As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_CIK As DevExpress.XtraEditors.SimpleButton
 End Class

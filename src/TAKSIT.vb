@@ -407,7 +407,7 @@ Partial Public Class TAKSIT
 
         XGrid1.DataSource = data
     End Sub
-    Private Sub B_CIK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_CIK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_CIK.Click
         Me.Dispose()
     End Sub
     Private Sub TAKSIT_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated

@@ -192,7 +192,7 @@ Partial Public Class TAKSIT_ODE
     ''' Saves the form, reloads it, writes the customer's installment statement to OUT.TXT and hands
     ''' the file to yaz.bat.
     ''' </summary>
-    Private Sub Button7_Click(sender As Object, e As EventArgs)
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         Dim tablo As New DataTable
         Dim ptablo As New DataTable
         Dim mmSQLCUM, mDeger As String

@@ -14,7 +14,7 @@ Partial Public Class TAKSIT_ODE
     ''' Writes the note text onto the customer record. Single quotes are doubled so the text stays
     ''' inside the SQL literal. An empty TextBox6.Tag gives Val = 0, so no row is updated.
     ''' </summary>
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         GroupBox3.Visible = False
         Dim mstr As String
         mstr = ""
@@ -26,7 +26,7 @@ Partial Public Class TAKSIT_ODE
 
     End Sub
 
-    Private Sub Label4_LinkClicked(ByVal sender As System.Object, ByVal e As LinkLabelLinkClickedEventArgs)
+    Private Sub Label4_LinkClicked(ByVal sender As System.Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles Label4.LinkClicked
         Dim frm As CARI
         If TextBox6.Text = "" Then Exit Sub
 
@@ -46,7 +46,7 @@ Partial Public Class TAKSIT_ODE
 
     End Sub
 
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         Dim mname As String = ""
         Dim tur As Int64
         Dim id As Int64
@@ -152,7 +152,7 @@ Partial Public Class TAKSIT_ODE
 
     End Sub
 
-    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
 
         Dim frm As New TAKSIT_ISLEM
         ' The customer id goes in Label2.Tag and the display code in Label2.Text.
@@ -163,7 +163,7 @@ Partial Public Class TAKSIT_ODE
         frm.ShowDialog()
     End Sub
 
-    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         Dim mtab As New DataTable
         Dim mrec As String = ""
         ' Paid amounts are joined to their installment line on type, id and sequence, then summed
@@ -185,7 +185,7 @@ Partial Public Class TAKSIT_ODE
 
     End Sub
 
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         GroupBox4.Visible = False
 
     End Sub
@@ -203,11 +203,11 @@ Partial Public Class TAKSIT_ODE
 
     End Sub
 
-    Private Sub Label43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label43.Click
 
     End Sub
 
-    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         Dim oTur, oId, oSira, i As Int64
         Dim mst As String = ""
         Dim tab As New DataTable
@@ -394,7 +394,7 @@ Partial Public Class TAKSIT_ODE
 
     End Sub
 
-    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
         Dim mstrProc As String
         Dim mrec As String = ""
         Dim mtab As New DataTable

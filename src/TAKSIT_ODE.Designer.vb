@@ -108,6 +108,16 @@ Partial Class TAKSIT_ODE
         Me.DG1 = New System.Windows.Forms.DataGrid()
         Me.XGrid1 = New eyaz.XGrid()
         Me.TbTarih3 = New eyaz.TbTarih()
+        Me.Button7 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button14 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button15 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button16 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button18 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button19 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button11 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button17 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Label4 = New System.Windows.Forms.LinkLabel()
+        Me.Label43 = New System.Windows.Forms.Label()
         CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SplitContainer1.Panel1.SuspendLayout()
         Me.SplitContainer1.Panel2.SuspendLayout()
@@ -127,7 +137,7 @@ Partial Class TAKSIT_ODE
         Me.Button1.Size = New System.Drawing.Size(100, 30)
         Me.Button1.Name = "Button1"
         Me.Button1.TabIndex = 0
-        Me.Button1.Text = "..."
+        Me.Button1.Text = "Bul"
         '
         'Label9
         '
@@ -197,7 +207,7 @@ Partial Class TAKSIT_ODE
         Me.Button12.Size = New System.Drawing.Size(100, 30)
         Me.Button12.Name = "Button12"
         Me.Button12.TabIndex = 2
-        Me.Button12.Text = "..."
+        Me.Button12.Text = "Kasa/Banka"
         '
         'Label15
         '
@@ -210,6 +220,7 @@ Partial Class TAKSIT_ODE
         '
         'GroupBox3
         '
+        Me.GroupBox3.Controls.Add(Me.Button11)
         Me.GroupBox3.Controls.Add(Me.TextBox8)
         Me.GroupBox3.Location = New System.Drawing.Point(6, 121)
         Me.GroupBox3.Size = New System.Drawing.Size(282, 55)
@@ -228,6 +239,7 @@ Partial Class TAKSIT_ODE
         '
         Me.GroupBox4.Controls.Add(Me.Tsayi1)
         Me.GroupBox4.Controls.Add(Me.SimpleButton1)
+        Me.GroupBox4.Controls.Add(Me.Button17)
         Me.GroupBox4.Location = New System.Drawing.Point(6, 182)
         Me.GroupBox4.Size = New System.Drawing.Size(282, 91)
         Me.GroupBox4.Name = "GroupBox4"
@@ -296,7 +308,7 @@ Partial Class TAKSIT_ODE
         Me.SimpleButton3.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton3.Name = "SimpleButton3"
         Me.SimpleButton3.TabIndex = 0
-        Me.SimpleButton3.Text = "..."
+        Me.SimpleButton3.Text = "Kaydet"
         '
         'SimpleButton2
         '
@@ -304,7 +316,7 @@ Partial Class TAKSIT_ODE
         Me.SimpleButton2.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton2.Name = "SimpleButton2"
         Me.SimpleButton2.TabIndex = 1
-        Me.SimpleButton2.Text = "..."
+        Me.SimpleButton2.Text = "Çıkış"
         '
         'Tsayi2
         '
@@ -625,6 +637,89 @@ Partial Class TAKSIT_ODE
         Me.TbTarih3.Name = "TbTarih3"
         Me.TbTarih3.TabIndex = 31
         '
+        'Button7
+        '
+        Me.Button7.Location = New System.Drawing.Point(324, 6)
+        Me.Button7.Size = New System.Drawing.Size(100, 30)
+        Me.Button7.Name = "Button7"
+        Me.Button7.TabIndex = 40
+        Me.Button7.Text = "Yazdır"
+        '
+        'Button14
+        '
+        Me.Button14.Location = New System.Drawing.Point(430, 6)
+        Me.Button14.Size = New System.Drawing.Size(100, 30)
+        Me.Button14.Name = "Button14"
+        Me.Button14.TabIndex = 41
+        Me.Button14.Text = "Evrak"
+        '
+        'Button15
+        '
+        Me.Button15.Location = New System.Drawing.Point(536, 6)
+        Me.Button15.Size = New System.Drawing.Size(100, 30)
+        Me.Button15.Name = "Button15"
+        Me.Button15.TabIndex = 42
+        Me.Button15.Text = "İşlemler"
+        '
+        'Button16
+        '
+        Me.Button16.Location = New System.Drawing.Point(642, 6)
+        Me.Button16.Size = New System.Drawing.Size(100, 30)
+        Me.Button16.Name = "Button16"
+        Me.Button16.TabIndex = 43
+        Me.Button16.Text = "Tahsilatlar"
+        '
+        'Button18
+        '
+        Me.Button18.Location = New System.Drawing.Point(748, 6)
+        Me.Button18.Size = New System.Drawing.Size(100, 30)
+        Me.Button18.Name = "Button18"
+        Me.Button18.TabIndex = 44
+        Me.Button18.Text = "Tahsilat Fişi"
+        '
+        'Button19
+        '
+        Me.Button19.Location = New System.Drawing.Point(854, 6)
+        Me.Button19.Size = New System.Drawing.Size(100, 30)
+        Me.Button19.Name = "Button19"
+        Me.Button19.TabIndex = 45
+        Me.Button19.Text = "Satır Sil"
+        '
+        'Button11
+        '
+        Me.Button11.Location = New System.Drawing.Point(6, 18)
+        Me.Button11.Size = New System.Drawing.Size(100, 25)
+        Me.Button11.Name = "Button11"
+        Me.Button11.TabIndex = 1
+        Me.Button11.Text = "Not Kaydet"
+        '
+        'Button17
+        '
+        Me.Button17.Location = New System.Drawing.Point(112, 20)
+        Me.Button17.Size = New System.Drawing.Size(100, 30)
+        Me.Button17.Name = "Button17"
+        Me.Button17.TabIndex = 2
+        Me.Button17.Text = "Kapat"
+        '
+        'Label4
+        '
+        Me.Label4.Location = New System.Drawing.Point(860, 46)
+        Me.Label4.Size = New System.Drawing.Size(102, 13)
+        Me.Label4.AutoSize = True
+        Me.Label4.Name = "Label4"
+        Me.Label4.TabIndex = 46
+        Me.Label4.TabStop = True
+        Me.Label4.Text = "Cari Kart"
+        '
+        'Label43
+        '
+        Me.Label43.Location = New System.Drawing.Point(860, 71)
+        Me.Label43.Size = New System.Drawing.Size(102, 13)
+        Me.Label43.AutoSize = True
+        Me.Label43.Name = "Label43"
+        Me.Label43.TabIndex = 47
+        Me.Label43.Text = ""
+        '
         'TAKSIT_ODE
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -632,6 +727,14 @@ Partial Class TAKSIT_ODE
         Me.AutoScroll = True
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
+        Me.Controls.Add(Me.Label43)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Button19)
+        Me.Controls.Add(Me.Button18)
+        Me.Controls.Add(Me.Button16)
+        Me.Controls.Add(Me.Button15)
+        Me.Controls.Add(Me.Button14)
+        Me.Controls.Add(Me.Button7)
         Me.Controls.Add(Me.DG1)
         Me.Controls.Add(Me.SplitContainer1)
         Me.Controls.Add(Me.GroupBox5)
@@ -665,4 +768,14 @@ Partial Class TAKSIT_ODE
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents Button7 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button11 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button14 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button15 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button16 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button17 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button18 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button19 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label43 As System.Windows.Forms.Label
 End Class

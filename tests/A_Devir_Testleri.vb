@@ -33,7 +33,7 @@ Public Class A_Devir_Testleri
                             ' A debit note of 150 for the customer before the carry-over date becomes its opening balance.
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_cari_id, a_tarih, a_mebla) SELECT 24, (SELECT COALESCE(MAX(a_id), 0) + 1 FROM " & KUL.tper & "nakitgc), N'G', a_id, @TARIH, 150 FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD",
                                 "@TARIH", Date.Today, "@KOD", Cari)
-                            Dim FKod As String = Oturum.Kod("F")
+                            Dim FKod As String = "D" & Right(Oturum.Kod(""), 9)
                             Dim K As New GALBEREX.FIRMA
                             K.Show()
                             K.TextBox1.Text = FKod

@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-''' <summary>The purchase invoice (FATURA_AL): a new invoice with a stock line, saved into stkgmas/stkgdet.</summary>
+''' <summary>The purchase invoice (FATURA_AL): a new invoice with a stock line, saved into stkgmas/stkgdet, and its approval.</summary>
 Public Class Fatura_Al_Testleri
 
     <Fact>
@@ -37,6 +37,31 @@ Public Class Fatura_Al_Testleri
                             Assert.Equal(4.0, NULD(D, 0, "a_mik"), 2)
                             Assert.Equal(19.0, NULD(D, 0, "a_kdvtut"), 2)
                             Assert.Equal(209.0, NULD(D, 0, "a_tutar"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>Approving (BFis_Kaydet) finalizes the purchase invoice and posts its lines as stock coming in.</summary>
+    <Fact>
+    Public Sub Onaylanan_alis_faturasi_stoga_girer()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 17
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Cari_Ac()
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 4)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Assert.False(F.Button7.Enabled)
+                            F.Close()
+                            Assert.Equal(1, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "stkgmas WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "a_kesin"))
+                            Assert.Equal(4.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkhdet WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
                         End Sub)
     End Sub
 End Class

@@ -1,8 +1,8 @@
 Imports eyaz.eyazdll4
 
 ''' <summary>
-''' A stock report (rapor_stok): the stock sufficiency report of the chosen code range hands its rows to FR_Goster, which
-''' shows them. The form's Raporla button has no handler yet, so the test calls what it would: kriter, then the report.
+''' A stock report (rapor_stok): Raporla with "Stok Yeterlilik" chosen builds the criteria and hands the rows of the chosen
+''' code range to FR_Goster, which shows them.
 ''' </summary>
 Public Class Rapor_Stok_Testleri
     <Fact>
@@ -24,10 +24,10 @@ Public Class Rapor_Stok_Testleri
 
                             Dim F As New GALBEREX.rapor_stok
                             F.Show()
+                            F.ComboBox4.Text = Sozlukde_Bul("Stok Yeterlilik", L_LISAN)
                             F.TextBox2.Text = KOD & "A"
                             F.TextBox3.Text = KOD & "A"
-                            F.kriter()
-                            F.R_Stok_Yeterlilik()
+                            F.Button1.PerformClick()
                             Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
                             Assert.Equal(1, R.R_VERI.Rows.Count)
                             Dim Gosterilen As String = R.PreviewControl1.Pages.TabPages(0).Controls(0).Text

@@ -1,0 +1,226 @@
+Imports eyaz
+Imports eyaz.eyazdll4
+
+Partial Public Class rapor_stok
+    Inherits System.Windows.Forms.Form
+
+    Private Sub B_CIK_Click(sender As Object, e As EventArgs) Handles B_CIK.Click
+        Me.Dispose()
+    End Sub
+
+    ''' <summary>Raporla: kriter süzgeçleri kurar, ComboBox4'te seçilen raporun hazırlayıcısını çalıştırır.</summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        kriter()
+        Select Case ComboBox4.Text
+            Case Sozlukde_Bul("Stok Hareketleri", L_LISAN) : R_Stok_Hareketleri("r_stokhar.frx")
+            Case Sozlukde_Bul("Stok Detayları", L_LISAN) : R_Stok_Hareketleri("r_stokdetay.frx")
+            Case Sozlukde_Bul("Stok Toplamları", L_LISAN) : R_Stok_Toplamlari()
+            Case Sozlukde_Bul("Stok Toplamları Depolu", L_LISAN) : R_Stok_Toplamlari_Depolu("r_stoktopdep.frx")
+            Case Sozlukde_Bul("Stok Toplamları Depolu Geniş", L_LISAN) : R_Stok_Toplamlari_Depolu("r_stoktopdepg.frx")
+            Case Sozlukde_Bul("Stok Kart Listesi", L_LISAN) : R_Stok_Kart_Listesi()
+            Case Sozlukde_Bul("Stok Envanter", L_LISAN), Sozlukde_Bul("Stok Envanter Depolu Geniş", L_LISAN) : R_Stok_Envanter()
+            Case Sozlukde_Bul("Minimum  Altındaki Stoklar", L_LISAN) : R_Stok_Min_Max(True)
+            Case Sozlukde_Bul("Maksimum Üstündeki Stoklar", L_LISAN) : R_Stok_Min_Max(False)
+            Case Sozlukde_Bul("Stok Fiyat Listesi", L_LISAN) : R_Stok_Fiyat_Listesi()
+            Case Sozlukde_Bul("Stok Giriş/Çıkış Miktarları", L_LISAN) : R_Stok_Giris_Cikis(False)
+            Case Sozlukde_Bul("Stok Miktarları İki Tarih Arası", L_LISAN) : R_Stok_Giris_Cikis(True)
+            Case Sozlukde_Bul("Stok Maliyetlendirme Raporu", L_LISAN) : R_Maliyetlendirme()
+            Case Sozlukde_Bul("Stok Yeterlilik", L_LISAN) : R_Stok_Yeterlilik()
+            Case Sozlukde_Bul("Satış Kar/Zarar Raporu", L_LISAN) : Satis_Kar_Zarar_Hesapla()
+        End Select
+    End Sub
+
+    ''' <summary>Stok kartının süzgeçleri (kriter): kod, ad, tür, birim, durum, yazar kasa ismi, gruplar.</summary>
+    Private Function Kart_Suzgec() As String
+        Return stok & stokadi & stokaadi & sturu & sbirimi & durum & ykkisim & grup & grup2 & grup3 & grup4 & grup5 & grup6
+    End Function
+
+    ''' <summary>ComboBox3'te seçilen karşılaştırma: alan, TextBox4'teki miktarla (parametre @MIK) karşılaştırılır.</summary>
+    Private Function Miktar_Suzgec(ByVal Alan As String, ByVal Prm As List(Of Object)) As String
+        Dim Op As String = ""
+        Select Case ComboBox3.Text
+            Case Sozlukde_Bul("Eşit", L_LISAN) : Op = "="
+            Case Sozlukde_Bul("Küçük", L_LISAN) : Op = "<"
+            Case Sozlukde_Bul("Büyük", L_LISAN) : Op = ">"
+            Case Sozlukde_Bul("Küçük Eşit", L_LISAN) : Op = "<="
+            Case Sozlukde_Bul("Büyük Eşit", L_LISAN) : Op = ">="
+            Case Sozlukde_Bul("Eşit Değil", L_LISAN) : Op = "<>"
+        End Select
+        If Op = "" Then Return ""
+        Prm.AddRange({"@MIK", Val(TextBox4.Text)})
+        Return " AND (ISNULL(" & Alan & ", 0) " & Op & " @MIK)"
+    End Function
+
+    ''' <summary>Şube süzgeci (maliyetlendirme gibi): seçilen şubeler ya da şubesiz hareketler.</summary>
+    Private Function Sube_Suzgec(ByVal Alan As String, ByVal Prm As List(Of Object)) As String
+        Dim L As New List(Of String)
+        For Each P As String In CbM_Sube.X_Secilenler("ID").Split(","c)
+            If Trim(P) = "" Then Continue For
+            L.Add("@SUBE" & L.Count) : Prm.Add(L(L.Count - 1)) : Prm.Add(CLng(Val(P)))
+        Next
+        If L.Count = 0 Then Return " AND (" & Alan & " IS NULL)"
+        Return " AND (" & Alan & " IN (" & String.Join(", ", L) & ") OR " & Alan & " IS NULL)"
+    End Function
+
+    Private Function Siralama() As String
+        If ComboBox2.Text = Sozlukde_Bul("Stok Adına Göre", L_LISAN) Then Return KUL.tfrm & "stok.a_adi"
+        Return KUL.tfrm & "stok.a_kod"
+    End Function
+
+    ''' <summary>Sorgunun satırlarını rapor dosyasıyla FR_Goster'e verir; başlığa firma ve tarihler eklenir.</summary>
+    Private Sub Rapor_Goster(ByVal SQL As String, ByVal Prm As List(Of Object), ByVal Dosya As String, Optional ByVal VERI As DataTable = Nothing)
+        FARE(Me, 1)
+        If VERI Is Nothing Then VERI = SqlServer.Veritabani.Tablo(B_SQL, SQL, Prm.ToArray())
+        VERI.TableName = "VERI"
+        VERI.Columns.Add("firma", GetType(String)) : VERI.Columns.Add("itar", GetType(String)) : VERI.Columns.Add("star", GetType(String))
+        For Each R As DataRow In VERI.Rows
+            R("firma") = KUL.FIRAD : R("itar") = TbTarih1.TextBox1.Text : R("star") = TbTarih2.TextBox1.Text
+        Next
+        Dim F As New FR_Goster
+        F.R_TUR = "DATA" : F.R_DOSYA = Dosya : F.R_VERI = VERI : F.R_SQL = ""
+        F.MdiParent = genel.F_ANA : F.Show()
+        FARE(Me, 0)
+    End Sub
+
+    ''' <summary>Stok Hareketleri / Stok Detayları: tarih aralığındaki giriş çıkış satırları, depo, miktar, fiyat, kdv, iskonto, tutar.</summary>
+    Private Sub R_Stok_Hareketleri(ByVal Dosya As String)
+        Dim P As String = KUL.tper, F As String = KUL.tfrm
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT " & P & "stkhdet.a_tarih, " & P & "maxid.a_adi AS evrak_adi, " & P & "stkhmas.a_bno, " & P & "stkhdet.a_gc, " & F & "ambar.a_adi AS depo_adi," &
+            " " & F & "stok.a_kod, " & F & "stok.a_adi, " & F & "stok.a_birim," &
+            " CASE WHEN " & P & "stkhdet.a_gc = N'G' THEN " & P & "stkhdet.a_mik ELSE 0 END AS a_giren," &
+            " CASE WHEN " & P & "stkhdet.a_gc = N'G' THEN 0 ELSE " & P & "stkhdet.a_mik END AS a_cikan," &
+            " " & P & "stkhdet.a_brmfiy, " & P & "stkhdet.a_kdv, " & P & "stkhdet.a_isk, " & P & "stkhdet.a_tutar, " & P & "stkhdet.a_dtut, " & P & "stkhdet.a_dkur" &
+            " FROM " & P & "stkhdet INNER JOIN " & P & "stkhmas ON " & P & "stkhdet.a_tur = " & P & "stkhmas.a_tur AND " & P & "stkhdet.a_id = " & P & "stkhmas.a_id" &
+            " INNER JOIN " & F & "stok ON " & P & "stkhdet.a_stok_id = " & F & "stok.a_id" &
+            " LEFT JOIN " & P & "maxid ON " & P & "stkhdet.a_tur = " & P & "maxid.a_id AND " & P & "stkhdet.a_gc = " & P & "maxid.a_gc" &
+            " LEFT JOIN " & F & "ambar ON " & P & "stkhdet.a_ambar_id = " & F & "ambar.a_id" &
+            " WHERE (1 = 1)" & tar_stkhdet & depo_har & Kart_Suzgec() & hareket & Sube_Suzgec(P & "stkhdet.a_sube_id", Prm)
+        If Pnl_Doviz.Visible AndAlso CHB_Doviz.Checked Then
+            SQL &= " AND (" & P & "stkhdet.a_did = @DID)"
+            Prm.AddRange({"@DID", CLng(Val(CB_Doviz.SelectedValue))})
+        End If
+        If Dosya = "r_stokdetay.frx" Then
+            SQL &= " ORDER BY " & P & "stkhdet.a_gc DESC, " & F & "ambar.a_adi, " & Siralama() & ", " & P & "stkhdet.a_tarih"
+        Else
+            SQL &= " ORDER BY " & Siralama() & ", " & P & "stkhdet.a_tarih"
+        End If
+        Rapor_Goster(SQL, Prm, Dosya)
+    End Sub
+
+    ''' <summary>Stok Toplamları: kartların şu anki giren, çıkan, kalan miktarları.</summary>
+    Private Sub R_Stok_Toplamlari()
+        Dim F As String = KUL.tfrm
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT " & F & "stok.a_kod, " & F & "stok.a_adi, " & F & "stok.a_birim, " & F & "stok.a_grup1, " & F & "stok.a_grup2," &
+            " " & F & "stok.a_giren, " & F & "stok.a_cikan, " & F & "stok.a_kalan, " & F & "stok.a_yazar, " & F & "stok.a_yayinevi" &
+            " FROM " & F & "stok WHERE (1 = 1)" & Kart_Suzgec() & hareket & Miktar_Suzgec(F & "stok.a_kalan", Prm) &
+            " ORDER BY " & Siralama()
+        Rapor_Goster(SQL, Prm, "r_stoktop.frx")
+    End Sub
+
+    ''' <summary>Stok Toplamları Depolu (Geniş): depo bazında (stokdeg) giren, çıkan, kalan miktarlar.</summary>
+    Private Sub R_Stok_Toplamlari_Depolu(ByVal Dosya As String)
+        Dim F As String = KUL.tfrm
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT " & F & "ambar.a_adi AS depo_adi, " & F & "stok.a_kod, " & F & "stok.a_adi, " & F & "stok.a_birim," &
+            " " & F & "stok.a_grup1, " & F & "stok.a_grup2, " & F & "stok.a_grup3, " & F & "stok.a_grup4, " & F & "stok.a_yazar, " & F & "stok.a_yayinevi," &
+            " " & F & "stokdeg.a_giren, " & F & "stokdeg.a_cikan, " & F & "stokdeg.a_kalan" &
+            " FROM " & F & "stokdeg INNER JOIN " & F & "stok ON " & F & "stokdeg.a_id = " & F & "stok.a_id" &
+            " INNER JOIN " & F & "ambar ON " & F & "stokdeg.a_ambid = " & F & "ambar.a_id" &
+            " WHERE (1 = 1)" & depo1 & Kart_Suzgec() & hareketdepo & Miktar_Suzgec(F & "stokdeg.a_kalan", Prm) &
+            " ORDER BY " & F & "ambar.a_adi, " & Siralama()
+        Rapor_Goster(SQL, Prm, Dosya)
+    End Sub
+
+    ''' <summary>Stok Kart Listesi: seçilen kartların kimlik, grup, birim ve fiyat bilgileri.</summary>
+    Private Sub R_Stok_Kart_Listesi()
+        Dim F As String = KUL.tfrm
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT a_kod, a_adi, a_aadi, a_tur, a_birim, a_barkod, a_grup1, a_grup2, a_grup3, a_grup4, a_grup5, a_grup6," &
+            " a_afiyat, a_sfiyat, a_alkdvor, a_sakdvor, a_akpas, a_kalan" &
+            " FROM " & F & "stok WHERE (1 = 1)" & Kart_Suzgec() & hareket & " ORDER BY " & Siralama()
+        Rapor_Goster(SQL, Prm, "r_stokkart.frx")
+    End Sub
+
+    ''' <summary>Stok Envanter: elde kalan miktar, ComboBox10'da seçilen fiyatla değerlenir.</summary>
+    Private Sub R_Stok_Envanter()
+        Dim Alanlar() As String = {"a_afiyat", "a_sfiyat", "a_ofiyat1", "a_ofiyat2", "a_ofiyat3", "a_ofiyat4", "a_ofiyat5", "a_ofiyat6",
+                                   "a_mailkgilkc", "a_masongilkc", "a_maagort", "a_mauretim", "a_mayuragort"}
+        Dim Alan As String = Alanlar(Math.Max(0, ComboBox10.SelectedIndex))
+        Dim F As String = KUL.tfrm
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT a_kod, a_adi, a_birim, a_grup1, a_kalan, " & Alan & " AS a_fiyat" &
+            " FROM " & F & "stok WHERE (1 = 1)" & Kart_Suzgec() & hareket & Miktar_Suzgec(F & "stok.a_kalan", Prm) & " ORDER BY " & Siralama()
+        Dim VERI As DataTable = SqlServer.Veritabani.Tablo(B_SQL, SQL, Prm.ToArray())
+        VERI.Columns.Add("a_brmfiy", GetType(Double)) : VERI.Columns.Add("a_tutar", GetType(Double))
+        For i As Integer = 0 To VERI.Rows.Count - 1
+            VERI.Rows(i)("a_brmfiy") = Val(NULA(VERI, i, "a_fiyat"))
+            VERI.Rows(i)("a_tutar") = kurus(NULD(VERI, i, "a_kalan") * Val(NULA(VERI, i, "a_fiyat")), 2)
+        Next
+        VERI.Columns.Remove("a_fiyat")
+        Rapor_Goster("", Prm, "r_stokenv.frx", VERI)
+    End Sub
+
+    ''' <summary>Minimum altındaki / maksimum üstündeki stoklar: depo bazında kalanı sınırı aşan kartlar.</summary>
+    Private Sub R_Stok_Min_Max(ByVal Minimum As Boolean)
+        Dim F As String = KUL.tfrm
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT " & F & "ambar.a_adi AS depo_adi, " & F & "stok.a_kod, " & F & "stok.a_adi, " & F & "stok.a_birim," &
+            " " & F & "stokdeg.a_minstok, " & F & "stokdeg.a_maxstok, " & F & "stokdeg.a_kalan" &
+            " FROM " & F & "stokdeg INNER JOIN " & F & "stok ON " & F & "stokdeg.a_id = " & F & "stok.a_id" &
+            " INNER JOIN " & F & "ambar ON " & F & "stokdeg.a_ambid = " & F & "ambar.a_id WHERE (1 = 1)" & depo1 & stokadi & ykkisim
+        If Minimum Then
+            SQL &= " AND (ISNULL(" & F & "stokdeg.a_kalan, 0) < ISNULL(" & F & "stokdeg.a_minstok, 0))"
+        Else
+            SQL &= " AND (ISNULL(" & F & "stokdeg.a_maxstok, 0) > 0) AND (ISNULL(" & F & "stokdeg.a_kalan, 0) > " & F & "stokdeg.a_maxstok)"
+        End If
+        SQL &= " ORDER BY " & F & "ambar.a_adi, " & Siralama()
+        Rapor_Goster(SQL, Prm, If(Minimum, "r_stokmin.frx", "r_stokmax.frx"))
+    End Sub
+
+    ''' <summary>Stok Fiyat Listesi: kartların alış, satış ve özel fiyatları (STOK_FIYAT'ın listesiyle aynı sütunlar).</summary>
+    Private Sub R_Stok_Fiyat_Listesi()
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT a_kod, a_adi, a_birim, a_afiyat, a_sfiyat, a_ofiyat1, a_ofiyat2, a_ofiyat3" &
+            " FROM " & KUL.tfrm & "stok WHERE (1 = 1)" & Kart_Suzgec() & hareket & " ORDER BY " & Siralama()
+        Rapor_Goster(SQL, Prm, "r_stokfiyat.frx")
+    End Sub
+
+    ''' <summary>
+    ''' Stok Giriş/Çıkış Miktarları: tarih aralığında depo ve stok bazında toplam giriş, çıkış, kalan. Devirli
+    ''' (Stok Miktarları İki Tarih Arası) ilk tarihten önceki giriş - çıkışı devir olarak ekler.
+    ''' </summary>
+    Private Sub R_Stok_Giris_Cikis(ByVal Devirli As Boolean)
+        Dim P As String = KUL.tper, F As String = KUL.tfrm
+        Dim Prm As New List(Of Object)
+        Prm.AddRange({"@BTAR", CDate(TbTarih1.TextBox1.Text), "@STAR", CDate(TbTarih2.TextBox1.Text)})
+        Dim Mik As String = "CASE WHEN " & P & "stkhdet.a_gc = N'G' THEN " & P & "stkhdet.a_mik ELSE -" & P & "stkhdet.a_mik END"
+        Dim Aralik As String = P & "stkhdet.a_tarih >= @BTAR AND " & P & "stkhdet.a_tarih <= @STAR"
+        Dim SQL As String = "SELECT " & F & "ambar.a_adi AS depo_adi, " & F & "stok.a_kod, " & F & "stok.a_adi, " & F & "stok.a_birim," &
+            " SUM(CASE WHEN " & P & "stkhdet.a_tarih < @BTAR THEN " & Mik & " ELSE 0 END) AS a_devir," &
+            " SUM(CASE WHEN " & Aralik & " AND " & P & "stkhdet.a_gc = N'G' THEN " & P & "stkhdet.a_mik ELSE 0 END) AS a_giren," &
+            " SUM(CASE WHEN " & Aralik & " AND " & P & "stkhdet.a_gc <> N'G' THEN " & P & "stkhdet.a_mik ELSE 0 END) AS a_cikan," &
+            " SUM(" & Mik & ") AS a_kalan" &
+            " FROM " & P & "stkhdet INNER JOIN " & F & "stok ON " & P & "stkhdet.a_stok_id = " & F & "stok.a_id" &
+            " LEFT JOIN " & F & "ambar ON " & P & "stkhdet.a_ambar_id = " & F & "ambar.a_id" &
+            " WHERE (" & P & "stkhdet.a_tarih <= @STAR)" & depo_har & Kart_Suzgec() & hareket
+        If Not Devirli Then SQL &= " AND (" & P & "stkhdet.a_tarih >= @BTAR)"
+        SQL &= " GROUP BY " & F & "ambar.a_adi, " & F & "stok.a_kod, " & F & "stok.a_adi, " & F & "stok.a_birim" &
+            " ORDER BY " & F & "ambar.a_adi, " & Siralama()
+        Rapor_Goster(SQL, Prm, If(Devirli, "r_stokmik.frx", "r_stokgc.frx"))
+    End Sub
+
+    ''' <summary>Stok Maliyetlendirme Raporu: maliyetlendirme tbl_gmaliyet'i kullanıcı için doldurur, satırları gösterilir.</summary>
+    Private Sub R_Maliyetlendirme()
+        maliyetlendirme()
+        If ComboBox7.Text = "" Then Exit Sub
+        Dim Prm As New List(Of Object) From {"@KUL", CLng(Val(KUL.KOD))}
+        Dim SQL As String = "SELECT S.a_kod, S.a_adi, G.a_sira, G.a_girtar, G.a_girmik, G.a_girbrmfiy, G.a_girtutar, G.a_ciktar, G.a_cikmik," &
+            " G.a_cikbrmfiy, G.a_ciktutar, G.a_kalan, G.a_kalanbrmfiy, G.a_kalantutar" &
+            " FROM tbl_gmaliyet AS G INNER JOIN " & KUL.tfrm & "stok AS S ON G.a_stokid = S.a_id" &
+            " WHERE G.a_kulkod = @KUL ORDER BY S.a_kod, G.a_sira"
+        Rapor_Goster(SQL, Prm, "r_stokmaliyet.frx")
+    End Sub
+
+End Class
