@@ -326,4 +326,266 @@ Partial Public Class FATURA_AL
         XGrid1.GridView1.FocusedColumn = XGrid1.GridView1.Columns("skod")
     End Sub
 
+    '---------------------------------------------------------------- approval
+
+    ''' <summary>
+    ''' Approves the saved purchase invoice (as the sales invoice's BFis_Kaydet): the document becomes
+    ''' final, the supplier account is posted and the stock comes in. Button7 disabled marks an approved
+    ''' invoice: then the approval is withdrawn and the same postings are reversed.
+    ''' </summary>
+    Private Sub BFis_Kaydet_Click(sender As Object, e As EventArgs) Handles BFis_Kaydet.Click
+        Dim x As String
+        Dim dt As New DataTable
+        Dim i64 As Int64
+        Dim sbr64 As Int64 = 0
+        Dim mik64 As Int64 = 0
+        Dim sat As Int32 = 0
+        Dim dip_msaj As String = ""
+        Dim E_Msg As String = ""
+
+        If Trim(TextBox7.Text) = "" Then
+            SORU("Uyarı", "İşlem nosu boş olamaz.", "T")
+            TextBox7.Focus()
+            Exit Sub
+        End If
+
+        If KKON.Text = X_YENI_KAYIT Then
+            SORU("Uyarı", "Kaydedilmemiş belge onaylanamaz.", "T")
+            TextBox7.Focus()
+            Exit Sub
+        End If
+
+        If Val(Parametre(-1, "098")) = 1 Then
+            If CariIslemKontrol(Val(TextBox19.Tag), Val(FTUR.Tag)) = False Then Exit Sub
+        End If
+
+        For i64 = 0 To XGrid1.Rows.Count - 1
+            If NULD(XGrid1, i64, "smik") = 0 And NULA(XGrid1, i64, "skod") <> "" Then
+                SORU("Uyarı", Sozlukde_Bul("Evrakta miktarı olmayan ürünler var.", L_LISAN), "T")
+                TextBox7.Focus()
+                Exit Sub
+            End If
+            If NULD(XGrid1, i64, "sfiyat") < 0 And NULA(XGrid1, i64, "skod") <> "" Then sbr64 += 1
+            If NULD(XGrid1, i64, "smik") < 0 And NULA(XGrid1, i64, "skod") <> "" Then mik64 += 1
+        Next
+        If Val(Parametre(-1, "106")) = 1 And mik64 <> 0 Then
+            SORU("Uyarı", Sozlukde_Bul("Evrakta Negatif miktarı olan ", L_LISAN) & mik64 & Sozlukde_Bul(" adet ürün vardır. ", L_LISAN), "T")
+            TextBox7.Focus()
+            Exit Sub
+        End If
+        If Val(Parametre(-1, "105")) = 1 And sbr64 <> 0 Then
+            SORU("Uyarı", Sozlukde_Bul("Evrakta Negatif fiyatı olan ", L_LISAN) & sbr64 & Sozlukde_Bul(" adet ürün var. ", L_LISAN), "T")
+            TextBox7.Focus()
+            Exit Sub
+        End If
+
+        If Button7.Enabled = False Then
+            '>>>>>> ONAY IPTAL
+            If Onay_Silebilirmi(Me) = False Then TextBox7.Focus() : Exit Sub
+
+            If Val(Parametre(-1, "108")) <> 0 Then
+                If genel.MuhasebeEvrakSil("stkhmas", Val(FTUR.Tag), Val(K_ID.Text), E_Msg, Sozlukde_Bul("Evrak Onayı İptal Edilemez", L_LISAN)) = False Then
+                    MKUTU(E_Msg, "T", "Uyarı")
+                    Exit Sub
+                End If
+            End If
+            If genel.MuhasebeKontrol("stkhmas", Val(FTUR.Tag), Val(K_ID.Text), E_Msg, Sozlukde_Bul("Evrak Onayı İptal Edilemez", L_LISAN)) = True Then
+                MKUTU(E_Msg, "T", "Uyarı")
+                Exit Sub
+            End If
+
+            Dim alat As String = ""
+            alat &= "Tür Id        : " & Val(FTUR.Tag) & vbCrLf
+            alat &= "Tür Adı       : " & FTUR.Text & vbCrLf
+            alat &= "Kayıt Id      : " & K_ID.Text & vbCrLf
+            alat &= "İşlem No      : " & TextBox7.Text & vbCrLf
+            alat &= "Belge Nosu    : " & TextBox8.Text & vbCrLf
+            alat &= "İşlem Tarihi  : " & TextBox5.Text & vbCrLf
+            alat &= "İrsaliye No   : " & TextBox3.Text & vbCrLf
+            alat &= "İrsaliye Tar. : " & TextBox6.Text & vbCrLf
+            alat &= "Vade Tar.     : " & TextBox16.Text & vbCrLf
+            alat &= "Cari Kodu     : " & TextBox19.Text & vbCrLf
+            alat &= "Cari Adı      : " & Label27.Text & vbCrLf
+            alat &= "Depo Kodu     : " & TextBox12.Text & vbCrLf
+            alat &= "Depo Adı      : " & Label21.Text & vbCrLf
+            alat &= "Fatura Grubu  : " & ComboBox6.Text & vbCrLf
+            alat &= "Fatura Satır S: " & L_SATSAY.Text & vbCrLf
+            alat &= "Fatura Açıklam: " & TextBox9.Text & vbCrLf
+            alat &= " * Gen İskont : " & TextBox20.Text & vbCrLf
+            alat &= " * Ötv Toplam : " & Label51.Text & vbCrLf
+            alat &= " * Öiv Toplam : " & Label26.Text & vbCrLf
+            alat &= " * Kdv Toplam : " & Label12.Text & vbCrLf
+            alat &= " * İsk Toplam : " & Label17.Text & vbCrLf
+            alat &= " * Gen Toplam : " & Label5.Text & vbCrLf
+            Sil_Log("Alış Faturası", XL_ONAYIPTAL, CLng(Val(FTUR.Tag)), CLng(Val(K_ID.Text)), TextBox7.Text, TextBox8.Text, FTUR.Text, alat)
+
+            ' Reversed in the order they are posted below, passing 0 instead of 1.
+            Call belge_kaydet(0)
+            Call belge_yansit(0)
+            Call stok_yansit(0)
+
+            x = "SELECT a_ftur, a_fid FROM " & KUL.tper & "faturakapat WHERE a_ftur = @TUR AND a_fid = @ID"
+            dt = Global.SqlServer.Veritabani.Tablo(B_SQL, x, "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text))
+            If dt.Rows.Count <> 0 Then MKUTU("Belgeyi Bağlı Ödeme Hareketleri Vardır!!!" & vbCrLf & "Evraklar Silinemeyecektir.", "T", "Uyarı")
+            BFis_Kaydet.Text = XL_ONAYLA
+
+            TextBox12.Enabled = True
+            TextBox19.Enabled = True
+            TextBox8.Enabled = True
+            TextBox20.Enabled = True
+            Button7.Enabled = True
+            Button10.Enabled = True
+            Button12.Enabled = True
+            Button14.Enabled = True
+            CB_IS_SUBE.Enabled = True
+            TextBox7.ReadOnly = True
+            TextBox7.Focus()
+            XGrid1.GridView1.OptionsBehavior.Editable = True
+        Else
+            '>>>>>> ONAY
+            If KUL.PRM_BelgeOnay = XL_Hayir Then
+                SORU("Uyarı", "Kullanıcınızın Belge Onaylama Hakkı yok.", "T")
+                Exit Sub
+            End If
+
+            If Trim(TextBox8.Text) = "" Then
+                SORU("Uyarı", "Belge numarası boş olamaz.", "T")
+                TextBox8.Focus()
+                Exit Sub
+            End If
+
+            TextBox19.Tag = Val(VT_BILGI(KUL.tfrm & "cari", "a_kod", "a_id", TextBox19.Text))
+            If Val(TextBox19.Tag) = 0 Then
+                SORU("Bilgi", "Cari Hesap Kodu Hatalı", "T")
+                TextBox19.Focus() : Exit Sub
+            End If
+            TextBox12.Tag = Val(VT_BILGI(KUL.tfrm & "ambar", "a_kod", "a_id", TextBox12.Text))
+            If Val(TextBox12.Tag) = 0 Then
+                SORU("Bilgi", "Depo Kodu Hatalı", "T")
+                TextBox12.Focus() : Exit Sub
+            End If
+
+            If MaliDonemKontrolPrm = 1 Then
+                If MaliDonemKontrol(TextBox5.Text) = False Then Exit Sub
+            End If
+
+            If Val(V_SIL(Label5.Text)) = 0 Then
+                If SORU("Uyarı", "Tutarı Sıfır (0) olan belgeyi onaylamak istiyormusunuz ? ", "HE") = XL_Hayir Then
+                    TextBox9.Focus()
+                    Exit Sub
+                End If
+            End If
+
+            Call Depo_Guncelle()
+
+            ' Stock comes in, so the lines are checked against the maximum level (as the purchase
+            ' waybill does) and the lots entered must add up to each line's quantity.
+            For i64 = 0 To XGrid1.Rows.Count - 1
+                If Stok_Min_Max(NULN(XGrid1, i64, "a_ambar_id"), NULN(XGrid1, i64, "sid"), NULD(XGrid1, i64, "smik"), "Max") = True Then
+                    sat += 1
+                    XGrid1.GridView1.SetRowCellValue(i64, "MMSEV", 1)
+                Else
+                    XGrid1.GridView1.SetRowCellValue(i64, "MMSEV", 0)
+                End If
+                If NULN(XGrid1, i64, "a_selo") <> 0 Then
+                    x = "SELECT SUM(a_giren) AS GTOP, SUM(a_cikan) AS CTOP FROM " & KUL.tfrm & "stokparti"
+                    x &= " WHERE a_tur = @TUR AND a_id = @ID AND a_sira = @SIRA AND a_stok_id = @STOK"
+                    dt = Global.SqlServer.Veritabani.Tablo(B_SQL, x, "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text), "@SIRA", NULN(XGrid1, i64, "sira"), "@STOK", NULN(XGrid1, i64, "sid"))
+                    If NULD(dt, 0, "GTOP") <> NULD(XGrid1, i64, "smik") Then
+                        dip_msaj &= "Kod : " & NULA(XGrid1, i64, "skod") & " Lot Adet :" & NULD(dt, 0, "GTOP") & vbCrLf
+                        XGrid1.GridView1.SelectRow(i64)
+                    End If
+                End If
+            Next
+            If dip_msaj <> "" Then
+                MKUTU("Lot Uyumsuzluğu" & vbCrLf & dip_msaj, "T", "Uyarı")
+                Exit Sub
+            End If
+            If sat <> 0 Then
+                If SORU("Uyarı", "Maksimum Seviye Üzerine Çıkan Stoklar Var.  Devam Etmek İstiyor musunzuz?", "HE") = XL_Hayir Then
+                    TextBox8.Focus()
+                    Exit Sub
+                End If
+            End If
+
+            ' Posting order: document, supplier account, stock.
+            Call belge_kaydet(1)
+            Call belge_yansit(1)
+            Call stok_yansit(1)
+
+            BFis_Kaydet.Text = XL_ONAYIPTAL
+            Button7.Enabled = False
+            TextBox19.Enabled = False
+            TextBox8.Enabled = False
+            Button14.Enabled = False
+            TextBox12.Enabled = False
+            Button12.Enabled = False
+            TextBox7.ReadOnly = True
+            Button10.Enabled = False
+            TextBox20.Enabled = False
+            CB_IS_SUBE.Enabled = False
+
+            dt = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_otoyedek FROM tbl_user WHERE a_id = @ID", "@ID", Val(KUL.KOD))
+            If NULA(dt, 0, "a_otoyedek") = XL_Evet Then MenuItem17.PerformClick()
+
+            XGrid1.GridView1.OptionsBehavior.Editable = False
+            If sg1.Checked = True Then
+                Call yeni_belge("BFis_Kaydet")
+                XGrid1.GridView1.OptionsBehavior.Editable = True
+            End If
+            TextBox7.Focus()
+        End If
+        Call KULLANICI_DE_YETKI()
+    End Sub
+
+    ''' <summary>
+    ''' Posts the invoice's supplier-account entry when kesin is 1 and removes it when kesin is 0 (as
+    ''' the sales invoice's belge_yansit, with the purchase signs): a purchase credits the supplier
+    ''' (A), the purchase return (20) debits it (B), the proforma (19) posts nothing.
+    ''' </summary>
+    Public Sub belge_yansit(ByVal kesin As Int64)
+        Dim kay As New TERS_ISLEM
+        Dim yon As String = "A"
+        If Val(FTUR.Tag) = 19 Then Exit Sub
+        If Val(FTUR.Tag) = 20 Then yon = "B"
+
+        kay.T03_T_ID = Val(TextBox19.Tag)
+        kay.T04_ISLEM_NO = TextBox7.Text
+        kay.T05_BELGE_NO = TextBox8.Text
+        kay.T06_REF_ID = Val(TextBox19.Tag)
+        kay.T07_TARIH = TextBox5.Text
+        kay.T08_ACK = TextBox9.Text
+        kay.T09_MEBLA = Val(V_SIL(Label5.Text))
+        kay.T10_YER = "FATURA"
+        kay.T11_YER_ID = K_ID.Text
+        kay.T12_YER_TUR = Val(FTUR.Tag)
+        kay.T13_TIP = "FATURA"
+        kay.T14_VTARIH = TextBox16.Text
+        kay.T15_D_ID = Val(ComboBox17.SelectedValue)
+        kay.T16_D_TUT = Val(V_SIL(Label75.Text))
+        If kay.T16_D_TUT = 0 Then
+            kay.T15_D_ID = 0
+            kay.T16_D_TUT = kay.T09_MEBLA
+            kay.T17_D_KUR = 1
+        Else
+            kay.T17_D_KUR = kay.T09_MEBLA / kay.T16_D_TUT
+        End If
+        kay.T18_SUBE_ID = Val(CB_IS_SUBE.SelectedValue)
+
+        If kesin = 1 Then
+            If kay.EKLE(Val(FTUR.Tag)) = True Then
+                BG.cari_guncelle(Val(TextBox19.Tag), Val(V_SIL(Label5.Text)), yon & "+")
+            Else
+                SORU("Hata", "Faturanın Cari Hesap Dekont Hareketi Eklenemedi.", "T")
+            End If
+        End If
+        If kesin = 0 Then
+            If kay.ISLEM_SIL(Val(FTUR.Tag), Val(K_ID.Tag)) = True Then
+                BG.cari_guncelle(Val(TextBox19.Tag), Val(V_SIL(Label5.Text)), yon & "-")
+            Else
+                SORU("Hata", "Faturanın Cari Hesap Dekont Hareketi Silinemedi.", "T")
+            End If
+        End If
+    End Sub
+
 End Class

@@ -618,14 +618,28 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Set
         End Property
 
+        ''' <summary>The focused column, kept while the grid has no current cell (no rows).</summary>
+        Private _odakKolon As GridColumn
+
+        ''' <summary>The current cell's column; without rows the column focused last, or else the first visible one.</summary>
         Public Overrides Property FocusedColumn As GridColumn
             Get
                 If _izgara Is Nothing Then Return Nothing
-                Return GridKolonu(_izgara.CurrentCellAddress.X)
+                If _izgara.CurrentCellAddress.X >= 0 Then
+                    _odakKolon = GridKolonu(_izgara.CurrentCellAddress.X)
+                    Return _odakKolon
+                End If
+                Dim k = IzgaraKolonu(_odakKolon)
+                If k IsNot Nothing AndAlso k.Visible Then Return _odakKolon
+                Dim ilk = _izgara.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                If ilk Is Nothing Then Return Nothing
+                Return GridKolonu(ilk.Index)
             End Get
             Set(value As GridColumn)
                 Dim k = IzgaraKolonu(value)
-                If k Is Nothing OrElse Not k.Visible OrElse _izgara.Rows.Count = 0 Then Return
+                If k Is Nothing OrElse Not k.Visible Then Return
+                _odakKolon = value
+                If _izgara.Rows.Count = 0 Then Return
                 Dim s = Math.Max(0, _izgara.CurrentCellAddress.Y)
                 Try
                     _izgara.CurrentCell = _izgara(k.Index, s)
