@@ -206,7 +206,7 @@ stk_alma:
         tbl_stk1.Columns.Add("a_kod", GetType(String))
         tbl_stk1.Columns.Add("a_adi", GetType(String))
 
-        For i = 0 To tbl_dep.Rows.Count
+        For i = 0 To tbl_dep.Rows.Count - 1
             tbl_stk1.Columns.Add("a_depo_" & NULN(tbl_dep, i, "a_id"), GetType(Double))
             If son = "" Then son = "N'" & Replace(NULA(tbl_dep, i, "a_adi"), "'", "''") & "' As " & "a_depo_" & NULN(tbl_dep, i, "a_id") Else son = son & ", N'" & Replace(NULA(tbl_dep, i, "a_adi"), "'", "''") & "' As " & "a_depo_" & NULN(tbl_dep, i, "a_id")
         Next
