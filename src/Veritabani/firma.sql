@@ -2690,7 +2690,13 @@ CREATE TABLE [dbo].[tbl_FFF_zorunlualanlar] (
 GO
 
 -- seed ---------------------------------------------------------------------------------------
-INSERT INTO [dbo].[tbl_FFF_ambar] ([a_id], [a_kod], [a_adi], [a_subeid], [a_cari_id]) VALUES (1, N'01', N'MERKEZ DEPO', 0, 0);
+INSERT INTO [dbo].[tbl_FFF_sube] ([a_kod], [a_adi], [a_cari_id]) VALUES (N'01', N'MERKEZ', 0);
+GO
+INSERT INTO [dbo].[tbl_FFF_sube_kul] ([a_subeid], [a_userid]) VALUES (1, 1);
+GO
+INSERT INTO [dbo].[tbl_FFF_ambar] ([a_id], [a_kod], [a_adi], [a_subeid], [a_cari_id]) VALUES (1, N'01', N'MERKEZ DEPO', 1, 0);
+GO
+INSERT INTO [dbo].[tbl_FFF_sube_depo] ([a_depoid], [a_subeid]) VALUES (1, 1);
 GO
 INSERT INTO [dbo].[tbl_FFF_kasa] ([a_id], [a_kod], [a_adi], [a_bloke]) VALUES (1, N'01', N'MERKEZ KASA', 0);
 GO

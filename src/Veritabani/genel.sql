@@ -1536,7 +1536,7 @@ INSERT INTO [dbo].[tbl_user] ([a_id], [a_kod], [a_adi], [a_sifre], [a_depoid], [
     [a_perid], [a_sube_id], [a_firma_id], [a_sfiyon], [a_onay], [a_uyar], [a_silme], [a_iisk], [a_ikdv], [a_ifiyat],
     [a_fisk], [a_fkdv], [a_ffiyat], [a_sekler], [a_sduzelt], [a_ssiler], [a_cekler], [a_cduzelt], [a_csiler],
     [a_otoyedek], [a_yedekfiyat], [a_akpas])
-VALUES (1, N'ADMIN', N'Sistem Yöneticisi', N'1234', 1, 1, 0, 0, 0, 0, 1, 0, N'Evet', N'Evet', N'Evet', N'Evet', N'Evet',
+VALUES (1, N'ADMIN', N'Sistem Yöneticisi', N'1234', 1, 1, 0, 0, 0, 1, 1, 0, N'Evet', N'Evet', N'Evet', N'Evet', N'Evet',
     N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Hayır', N'Hayır', 1);
 GO
 INSERT INTO [dbo].[tbl_firma] ([a_id], [a_kod], [a_adi], [a_peryot], [a_bloke], [a_efatura])
@@ -1550,7 +1550,7 @@ GO
 INSERT INTO [dbo].[tbl_userfrm] ([a_userid], [a_firma], [a_depoid], [a_kasaid], [a_bankaid], [a_perid], [a_sube_id],
     [a_sfiyon], [a_onay], [a_onaylar], [a_uyar], [a_silme], [a_iisk], [a_ikdv], [a_ifiyat], [a_fisk], [a_fkdv],
     [a_ffiyat], [a_sekler], [a_sduzelt], [a_ssiler], [a_cekler], [a_cduzelt], [a_csiler], [a_otoyedek], [a_yedekfiyat])
-VALUES (1, 1, 1, 1, 0, 0, 0, 0, N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet',
+VALUES (1, 1, 1, 1, 0, 0, 1, 0, N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet',
     N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'Hayır', N'Hayır');
 GO
 INSERT INTO [dbo].[tbl_parametre] ([a_userid], [a_prmid], [a_prmadi], [a_deger]) VALUES (-1, N'121', N'Rapor Yolu', N'Raporlar\');

@@ -1,0 +1,38 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The bank slips (BANKA_ISLEM): money paid into a bank raises its balance.</summary>
+Public Class Banka_Islem_Testleri
+
+    ''' <summary>A bank card (the banka table's a_id is an identity).</summary>
+    Private Function Banka_Ac() As String
+        Dim Kod As String = Oturum.Kod("BN")
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_kod, a_adi, a_isldov, a_bakiye, a_bbakiye, a_abakiye) VALUES (@KOD, @ADI, N'0', 0, 0, 0)",
+            "@KOD", Kod, "@ADI", "Test Banka " & Kod)
+        Return Kod
+    End Function
+
+    <Fact>
+    Public Sub Bankaya_para_girisi_banka_bakiyesini_artirir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Banka As String = Banka_Ac()
+                            Dim F As New GALBEREX.BANKA_ISLEM
+                            F.Show()
+                            F.ComboBox4.SelectedValue = 90
+                            F.Button3.PerformClick()
+                            F.Button10.PerformClick()
+                            F.Txt_BnkKod.Text = Banka
+                            Birak(F.Txt_BnkKod)
+                            F.TNsayi1.TextBox1.Text = "250"
+                            F.Button9.PerformClick()
+                            F.Close()
+
+                            Dim B = Oturum.Tablo("SELECT a_id, a_bakiye, a_bakiyetur FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD", "@KOD", Banka)
+                            Assert.Equal(250.0, NULD(B, 0, "a_bakiye"), 2)
+                            Assert.Equal("B", NULA(B, 0, "a_bakiyetur"))
+                            Dim H = Oturum.Tablo("SELECT a_mebla FROM " & KUL.tper & "nakitgc WHERE a_tur = 90 AND a_banka_id = @ID", "@ID", NULN(B, 0, "a_id"))
+                            Assert.Equal(1, H.Rows.Count)
+                            Assert.Equal(250.0, NULD(H, 0, "a_mebla"), 2)
+                        End Sub)
+    End Sub
+End Class

@@ -1,0 +1,42 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The barcode sales invoice (FATURA_SAT_BAR): a code typed into the barcode box adds the line, the total follows, the invoice is saved.</summary>
+Public Class Fatura_Sat_Bar_Testleri
+
+    <Fact>
+    Public Sub Barkod_kutusundaki_stok_kodu_satir_ekler_ve_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 120)
+                            Dim F As New GALBEREX.FATURA_SAT_BAR
+                            F.Show()
+                            ' Ctrl+F3 on the customer box searches the typed code; the list's Seç takes it.
+                            F.TextBox19.Text = Cari
+                            Arayuz.Acilinca(Of GALBEREX.CARI_Y)(Sub(Y) Y.XSEC.PerformClick())
+                            Tus(F.TextBox19, Keys.F3 Or Keys.Control)
+                            Assert.Equal(Cari, F.TextBox19.Text)
+                            F.ComboBox1.SelectedIndex = 1
+                            F.TextBox2.Text = "3"
+                            F.TextBox1.Text = Stok
+                            Enter_Bas(F.TextBox1)
+                            Assert.Equal(Stok, F.XGrid1.X_NULA(0, "skod"))
+                            Assert.Equal(3.0, F.XGrid1.X_NULD(0, "sbrmmik"), 2)
+                            ' A retail invoice (10): the price includes VAT, 3 x 120 = 360.
+                            Assert.Equal(360.0, Val(V_SIL(F.Label5.Text)), 2)
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Close()
+
+                            Dim M = Oturum.Tablo("SELECT m.a_tuttop, c.a_kod FROM " & KUL.tper & "stkcmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 10 AND m.a_id = @ID", "@ID", ID)
+                            Assert.Equal(1, M.Rows.Count)
+                            Assert.Equal(Cari, NULA(M, 0, "a_kod"))
+                            Assert.Equal(360.0, NULD(M, 0, "a_tuttop"), 2)
+                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_tutar, s.a_kod FROM " & KUL.tper & "stkcdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 10 AND d.a_id = @ID", "@ID", ID)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(Stok, NULA(D, 0, "a_kod"))
+                            Assert.Equal(3.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Equal(360.0, NULD(D, 0, "a_tutar"), 2)
+                        End Sub)
+    End Sub
+End Class

@@ -1,0 +1,21 @@
+''' <summary>
+''' What a user's keyboard and focus do to a box, for the handlers the forms keep private:
+''' a key pressed (KeyDown), Enter typed (KeyPress) and the box left (LostFocus), raised through the control itself.
+''' </summary>
+Public Module Olay_Yardim
+    Private Sub Cagir(ByVal C As Control, ByVal Ad As String, ByVal E As EventArgs)
+        GetType(Control).GetMethod(Ad, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, New Object() {E})
+    End Sub
+
+    Public Sub Tus(ByVal C As Control, ByVal Tuslar As Keys)
+        Cagir(C, "OnKeyDown", New KeyEventArgs(Tuslar))
+    End Sub
+
+    Public Sub Enter_Bas(ByVal C As Control)
+        Cagir(C, "OnKeyPress", New KeyPressEventArgs(Chr(13)))
+    End Sub
+
+    Public Sub Birak(ByVal C As Control)
+        Cagir(C, "OnLostFocus", EventArgs.Empty)
+    End Sub
+End Module
