@@ -1,0 +1,68 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The depot transfer (DEPO_TRANS): a line moves its quantity out of one warehouse into another.</summary>
+Public Class Depo_Trans_Testleri
+
+    ''' <summary>A warehouse of its own (the ambar table's a_id is not an identity, so the next id is taken).</summary>
+    Private Function Depo_Ac() As Long
+        Dim Kod As String = Oturum.Kod("A")
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "ambar (a_id, a_kod, a_adi) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @ADI FROM " & KUL.tfrm & "ambar",
+            "@KOD", Kod, "@ADI", "Test Depo " & Kod)
+        Return NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "ambar WHERE a_kod = @KOD", "@KOD", Kod), 0, "a_id")
+    End Function
+
+    Private Function Depoda(ByVal Depo As Long, ByVal Stok As String, ByVal Alan As String) As Double
+        Return NULD(Oturum.Tablo("SELECT d." & Alan & " AS mik FROM " & KUL.tfrm & "stokdeg d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_id WHERE d.a_ambid = @DEPO AND s.a_kod = @KOD",
+            "@DEPO", Depo, "@KOD", Stok), 0, "mik")
+    End Function
+
+    ''' <summary>The warehouse picked in a list by its name, as a user picks it.</summary>
+    Private Sub Sec(ByVal CB As ComboBox, ByVal Depo As Long)
+        CB.SelectedIndex = CB.FindStringExact(VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_adi", Depo))
+        Assert.NotEqual(-1, CB.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub Transfer_satiri_miktari_depodan_depoya_tasir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cikis As Long = Depo_Ac()
+                            Dim Giris As Long = Depo_Ac()
+                            Dim Stok As String = Stok_Ac(20, 10)
+                            Dim F As New GALBEREX.DEPO_TRANS
+                            F.Show()
+                            F.Button3.PerformClick()
+                            Sec(F.CDEPO, Cikis)
+                            Sec(F.GDEPO, Giris)
+                            Hucre_Yaz(F.XDG2, 0, "skod", Stok)
+                            Hucre_Yaz(F.XDG2, 0, "sbrmmik", 4)
+                            F.BFis_Kaydet.PerformClick()
+                            F.Close()
+
+                            Assert.Equal(4.0, Depoda(Cikis, Stok, "a_cikan"), 2)
+                            Assert.Equal(4.0, Depoda(Giris, Stok, "a_giren"), 2)
+                            Assert.Equal(-4.0, Depoda(Cikis, Stok, "a_kalan"), 2)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Ayni_depoya_transfer_yapilmaz()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Sorular = Sorulari_Topla()
+                            Dim Depo As Long = Depo_Ac()
+                            Dim Stok As String = Stok_Ac(20, 10)
+                            Dim F As New GALBEREX.DEPO_TRANS
+                            F.Show()
+                            F.Button3.PerformClick()
+                            Sec(F.CDEPO, Depo)
+                            Sec(F.GDEPO, Depo)
+                            Hucre_Yaz(F.XDG2, 0, "skod", Stok)
+                            F.Close()
+
+                            Assert.Contains("Giriş Deposu ve Çıkış Deposu aynı depo olamaz.", Sorular)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhmas WHERE a_tur = 49 AND a_ambar_id = @DEPO", "@DEPO", Depo).Rows.Count)
+                            Assert.Equal(0.0, Depoda(Depo, Stok, "a_cikan"), 2)
+                        End Sub)
+    End Sub
+End Class
