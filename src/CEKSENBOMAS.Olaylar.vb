@@ -427,21 +427,17 @@ Partial Public Class CEKSENBOMAS
         B_ONAY.Text = If(onaylauyar, XL_ONAYIPTAL, XL_ONAYLA)
     End Sub
 
-    ''' <summary>Yedekle: the chosen slips with their cards are copied into the firm's backup period (as the card list does).</summary>
+    ''' <summary>Yedekle: the open slip with its cards is copied into the firm's backup period, as the card form copies its slips.</summary>
     Private Sub B_EXT_YEDEKLE_Click(sender As Object, e As EventArgs) Handles B_EXT_YEDEKLE.Click
-        Dim Adet As Long = 0
+        If Val(KKON.Tag & "") = 0 Then MKUTU("Önce bordroyu kaydediniz.", "T", "Uyarı") : Exit Sub
         If KUL.Y_SQL = "" Then SORU("Uyarı", "Bu şirket için yedekleme tanımlaması yapılmamış.", "T") : Exit Sub
-        For i As Integer = 0 To XGrid1.RowCount - 1
-            If XGrid1.Rows(i).Selected = False Then Continue For
-            Dim CSBORDRO As New transfer.XCSBordro_Kopyala()
-            CSBORDRO.KB_SQL = B_SQL
-            CSBORDRO.HB_SQL = KUL.Y_SQL
-            CSBORDRO.Init()
-            CSBORDRO.DEVIR = "H"
-            CSBORDRO.Kopyala_Bordro(XGrid1.X_NULN(i, "a_id"))
-            If CSBORDRO.zet_Islem = True Then Adet += 1
-        Next
-        SORU("Bilgi", "Toplam " & Adet & " Adet Bordro Yedeklendi.", "T")
+        Dim CSBORDRO As New transfer.XCSBordro_Kopyala()
+        CSBORDRO.KB_SQL = B_SQL
+        CSBORDRO.HB_SQL = KUL.Y_SQL
+        CSBORDRO.Init()
+        CSBORDRO.DEVIR = "H"
+        CSBORDRO.Kopyala_Bordro(Val(KKON.Tag & ""))
+        SORU("Bilgi", "Toplam " & If(CSBORDRO.zet_Islem, 1, 0) & " Adet Bordro Yedeklendi.", "T")
     End Sub
 
 End Class

@@ -1285,3 +1285,19 @@ INSERT INTO [dbo].[tbl_FFF_PP_maxid] ([a_tur], [a_id], [a_adi], [a_gc], [a_deger
 (N'KASA', 114, N'Kasa Giriş', N'G', 0, NULL, 0),
 (N'KASA', 115, N'Kasa Çıkış', N'C', 0, NULL, 0);
 GO
+
+-- Cheque and note slips: the slip types (maxid CSBRD; even numbers cheques, odd numbers notes), the card groups, the first
+-- operation and the portfolio state, so that a period can take its first slip.
+INSERT INTO [dbo].[tbl_FFF_PP_maxid] ([a_tur], [a_id], [a_adi], [a_gc], [a_deger], [a_kod], [a_max]) VALUES
+(N'CSBRD', 100, N'Çek Giriş Bordrosu', N'G', 0, N'', 0),
+(N'CSBRD', 101, N'Senet Giriş Bordrosu', N'G', 0, N'', 0),
+(N'CSBRD', 102, N'Çek Çıkış Bordrosu', N'C', 0, N'', 0),
+(N'CSBRD', 103, N'Senet Çıkış Bordrosu', N'C', 0, N'', 0);
+GO
+INSERT INTO [dbo].[tbl_FFF_PP_cskrtgrp] ([a_id], [a_adi], [a_cs]) VALUES
+(1, N'Müşteri Çeki', N'C'), (2, N'Müşteri Senedi', N'S'), (3, N'Kendi Çekimiz', N'C'), (4, N'Kendi Senedimiz', N'S');
+GO
+INSERT INTO [dbo].[tbl_FFF_PP_csdurum] ([a_id], [a_adi]) VALUES (1, N'Portföyde');
+GO
+INSERT INTO [dbo].[tbl_FFF_PP_csistur] ([a_id], [a_adi], [a_grp], [a_durumid], [a_cs], [a_bc]) VALUES (1, N'Çek Girişi', N'1', 1, N'1', N'B');
+GO
