@@ -250,7 +250,70 @@ Partial Public Class STOK_PAKET
     Private Sub DGV1_XGrid_DoubleClick(sender As Object, e As EventArgs) Handles DGV1.XGrid_DoubleClick
         Dim R As DataRow = DGV1.GridView1.GetFocusedDataRow
         If R Is Nothing Then Exit Sub
-        If Agac_Oku(R("a_kod").ToString) Then TabControl1.SelectedTab = TabPage2
+        If Agac_Oku(R("a_kod").ToString) Then Kayit_Goster()
+    End Sub
+
+    ''' <summary>The record page: its group is hidden in the designer until a tree is added or opened.</summary>
+    Private Sub Kayit_Goster()
+        GroupBox1.Visible = True
+        TabControl1.SelectedTab = TabPage2
+        TextBox7.Focus()
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        Yeni_Kayit()
+        Kayit_Goster()
+    End Sub
+
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click, Button9.Click
+        DGV1_XGrid_DoubleClick(sender, e)
+    End Sub
+
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        Dim R As DataRow = DGV1.GridView1.GetFocusedDataRow
+        If R Is Nothing Then SORU("Uyarı", "Silinecek kayıt seçilmemiş", "T") : Exit Sub
+        If SORU("Uyarı", R("a_kod").ToString & " silinsin mi?", "EH") <> XL_Evet Then Exit Sub
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "uagacdet WHERE a_tur = @TUR AND a_id = @ID", "@TUR", AGAC_TUR, "@ID", R("a_id"))
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "uagacmas WHERE a_tur = @TUR AND a_id = @ID", "@TUR", AGAC_TUR, "@ID", R("a_id"))
+        Listele()
+    End Sub
+
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        Close()
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        If Trim(TextBox14.Text) = "" Then TextBox14.Tag = 0
+        If Trim(TextBox23.Text) = "" Then TextBox23.Tag = 0
+        Listele()
+    End Sub
+
+    ''' <summary>The list's filters: output stock (TextBox14) and a material it holds (TextBox23).</summary>
+    Private Sub Filtre_Stok(ByVal Kutu As TextBox, ByVal Etiket As Label)
+        Dim S As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", Trim(Kutu.Text))
+        Kutu.Tag = If(S.Rows.Count = 0, 0, NULN(S, 0, "a_id"))
+        Etiket.Text = If(S.Rows.Count = 0, "", NULA(S, 0, "a_adi"))
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim F = Stok_Sec()
+        If F.KOD <> "" Then TextBox14.Text = F.KOD : Filtre_Stok(TextBox14, Label9)
+        F.Dispose()
+    End Sub
+
+    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
+        Dim F = Stok_Sec()
+        If F.KOD <> "" Then TextBox23.Text = F.KOD : Filtre_Stok(TextBox23, Label36)
+        F.Dispose()
+    End Sub
+
+    Private Sub TextBox23_LostFocus(sender As Object, e As EventArgs) Handles TextBox23.LostFocus
+        Filtre_Stok(TextBox23, Label36)
+    End Sub
+
+    Private Sub TextBox23_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox23.KeyDown
+        If e.KeyCode = Keys.F5 Then SimpleButton3_Click(sender, e)
+        If e.KeyCode = Keys.Enter Then Filtre_Stok(TextBox23, Label36) : Button2_Click(sender, e)
     End Sub
 
 End Class

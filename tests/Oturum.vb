@@ -21,6 +21,8 @@ Public NotInheritable Class Oturum
         KUL.KOD = "1"
         ' the main window of an earlier test belongs to its ended thread: this thread gets its own
         If Not GALBEREX.genel.F_ANA.IsDisposed Then GALBEREX.genel.F_ANA.Dispose()
+        ' Ends the old main window's SQL-error thread the way the program's own exit does.
+        If GALBEREX.genel.SQL_TH IsNot Nothing AndAlso GALBEREX.genel.SQL_TH.IsAlive Then GALBEREX.genel.SQL_TH.Abort()
         GALBEREX.genel.F_ANA = New GALBEREX.Ana
         Dim F As New GALBEREX.FIRMA_DEG
         F.PRG_GIRIS("001", 1, 1, "ÖRNEK FİRMA")
