@@ -120,6 +120,7 @@ Partial Class rapor_sip
         Me.TbTarih2 = New eyaz.TbTarih()
         Me.TbTarih1 = New eyaz.TbTarih()
         Me.CBM_Depo = New eyaz.CbMs()
+        Me.SGruplar1 = New GALBEREX.SGruplar()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.CbMs1 = New eyaz.CbMs()
         Me.Label22 = New System.Windows.Forms.Label()
@@ -407,6 +408,9 @@ Partial Class rapor_sip
         Me.TabPage1.Controls.Add(Me.TbTarih2)
         Me.TabPage1.Controls.Add(Me.TbTarih1)
         Me.TabPage1.Controls.Add(Me.CBM_Depo)
+        Me.SGruplar1.Location = New System.Drawing.Point(6, 110)
+        Me.SGruplar1.Name = "SGruplar1"
+        Me.TabPage1.Controls.Add(Me.SGruplar1)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Size = New System.Drawing.Size(422, 412)
         Me.TabPage1.Name = "TabPage1"

@@ -19,8 +19,8 @@ Partial Public Class rapor_ykonsol
         DG10_YAVRU = New eyaz.XGrid
         AddHandler DG8_YAVRU.GridView1.DoubleClick, AddressOf _YAVRUDoubleClickk
         AddHandler DG10_YAVRU.GridView1.DoubleClick, AddressOf _YAVRUDoubleClickk
-        If Ttextbox1.TextBox1.Text.Trim = "" Then Ttextbox1.TextBox1.Text = TTAR.TARIH()
-        If Ttextbox2.TextBox1.Text.Trim = "" Then Ttextbox2.TextBox1.Text = TTAR.TARIH()
+        If Not IsDate(Ttextbox1.TextBox1.Text) Then Ttextbox1.TextBox1.Text = TTAR.TARIH()
+        If Not IsDate(Ttextbox2.TextBox1.Text) Then Ttextbox2.TextBox1.Text = TTAR.TARIH()
     End Sub
 
     ''' <summary>Detaches and frees the detail grids that Load created.</summary>

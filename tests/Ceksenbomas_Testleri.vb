@@ -1,0 +1,59 @@
+Imports eyaz.eyazdll4
+
+''' <summary>
+''' The cheque / note slip (CEKSENBOMAS): a received-cheque slip (type 100) for a customer with one new cheque line
+''' saves the slip, the cheque card and the customer's account entry.
+''' </summary>
+Public Class Ceksenbomas_Testleri
+    ''' <summary>The box is left as a user leaves it (the slip reads the customer when its code box loses focus).</summary>
+    Private Shared Sub Kutudan_Cik(ByVal C As Control)
+        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, New Object() {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub Cek_giris_bordrosu_bordroyu_karti_ve_cari_hareketini_yazar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Belge_Yardim.Cari_Ac()
+                            Dim PNO As String = Oturum.Kod("PF")
+                            Dim F As New GALBEREX.CEKSENBOMAS
+                            F.Show()
+                            F.CMB_ETUR.SelectedValue = 100
+                            F.B_EKLE.PerformClick()
+                            Dim BNO As String = Oturum.Kod("B")
+                            F.TM_KOD.Metin.Text = BNO
+                            F.TB_CID.Metin.Text = Cari
+                            Kutudan_Cik(F.TB_CID.Metin)
+                            F.Cmb_Islem.SelectedValue = 1
+                            Arayuz.Acilinca(Of GALBEREX.CEKSENKART)(Sub(Kart)
+                                                                       Kart.TM_PNOSU.Metin.Text = PNO
+                                                                       Kart.TM_SERINO.Metin.Text = "SR" & PNO
+                                                                       Kart.TN_TUTAR.TextBox1.Text = "1500"
+                                                                       Kart.B_KAYDET.PerformClick()
+                                                                       Kart.B_KAPAT.PerformClick()
+                                                                   End Sub)
+                            F.Button2.PerformClick()
+                            Assert.Equal(1, F.XGrid2.RowCount)
+                            ' The card disposes itself inside its own ShowDialog; mono then leaves the slip disabled, where Windows
+                            ' enables it again for the user.
+                            F.Enabled = True
+                            F.B_KAYDET.PerformClick()
+                            F.Close()
+
+                            Dim M As DataTable = Oturum.Tablo("SELECT m.a_id, m.a_tur, m.a_tutar, c.a_kod FROM " & KUL.tper & "csbmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cid WHERE m.a_kod = @KOD", "@KOD", BNO)
+                            Assert.Equal(1, M.Rows.Count)
+                            Assert.Equal(100L, CLng(NULN(M, 0, "a_tur")))
+                            Assert.Equal(1500.0, NULD(M, 0, "a_tutar"), 2)
+                            Assert.Equal(Cari, NULA(M, 0, "a_kod"))
+                            Dim K As DataTable = Oturum.Tablo("SELECT k.a_tutar, k.a_cid, i.a_ngc_tur, i.a_ngc_id FROM " & KUL.tper & "csbdet d JOIN " & KUL.tper & "cskart k ON k.a_id = d.a_kartid" &
+                                " JOIN " & KUL.tper & "csislem i ON i.a_id = d.a_islemid WHERE d.a_masid = @ID", "@ID", NULN(M, 0, "a_id"))
+                            Assert.Equal(1, K.Rows.Count)
+                            Assert.Equal(23L, CLng(NULN(K, 0, "a_ngc_tur")))
+                            Dim H As DataTable = Oturum.Tablo("SELECT n.a_mebla, c.a_kod FROM " & KUL.tper & "nakitgc n JOIN " & KUL.tfrm & "cari c ON c.a_id = n.a_cari_id WHERE n.a_tur = 23 AND n.a_id = @ID",
+                                "@ID", NULN(K, 0, "a_ngc_id"))
+                            Assert.Equal(1, H.Rows.Count)
+                            Assert.Equal(1500.0, NULD(H, 0, "a_mebla"), 2)
+                            Assert.Equal(Cari, NULA(H, 0, "a_kod"))
+                        End Sub)
+    End Sub
+End Class
