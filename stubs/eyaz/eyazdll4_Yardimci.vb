@@ -86,11 +86,16 @@ Namespace eyaz
             Next
         End Sub
 
-        ''' <summary>A date (dd.MM.yyyy) moved by a number of months.</summary>
-        Public Function AY_ARTTIR(ByVal tarih As Object, ByVal ay As Integer) As String
+        ''' <summary>
+        ''' The date one month later (dd.MM.yyyy), on the given day of the month (TAKSIT's due day, 1-31; the month's
+        ''' last day where the month is shorter); a day of 0 keeps the date's own day.
+        ''' </summary>
+        Public Function AY_ARTTIR(ByVal tarih As Object, ByVal gun As Integer) As String
             Dim d As Date
             If Not TTAR.Coz(tarih, d) Then Return Metin(tarih)
-            Return d.AddMonths(ay).ToString("dd.MM.yyyy", CultureInfo.InvariantCulture)
+            d = d.AddMonths(1)
+            If gun > 0 Then d = New Date(d.Year, d.Month, Math.Min(gun, Date.DaysInMonth(d.Year, d.Month)))
+            Return d.ToString("dd.MM.yyyy", CultureInfo.InvariantCulture)
         End Function
 
         ''' <summary>A text as the hexadecimal digits of its UTF-8 bytes, the form in which the program keeps SQL texts in its tables.</summary>
