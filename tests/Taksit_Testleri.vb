@@ -1,0 +1,69 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The instalment plan (TAKSIT, opened as the customer debt voucher opens it) and its payment (TAKSIT_ODE).</summary>
+Public Class Taksit_Testleri
+    ''' <summary>A plan of 900 in 3 instalments on day 15 for a new customer, saved through TAKSIT; gives the voucher id.</summary>
+    Private Shared Function Plan_Kaydet(ByVal KOD As String, ByVal CARI As Long) As Long
+        Dim KID As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tper & "takdet WHERE a_tur = 10"), 0, "N"))
+        Dim T As New GALBEREX.TAKSIT
+        T.EV_TARIH = "15.12.2026"
+        T.TbTarih1.TextBox1.Text = "15.12.2026"
+        T.K_ID.Tag = KID : T.FTUR.Tag = 10
+        T.Label3.Text = KOD : T.Label3.Tag = CARI
+        T.L_BORC_TOPLAMI.Text = "900"
+        T.TbTarih2.TextBox1.Text = "15.12.2026"
+        T.Show()
+        T.TN_TakSay.TextBox1.Text = "3"
+        T.RadioButton1.Checked = True
+        T.ComboBox1.SelectedIndex = 14
+        T.Button1.PerformClick()
+        T.B_KAYIT.PerformClick()
+        T.Close()
+        Return KID
+    End Function
+
+    <Fact>
+    Public Sub Borc_uc_esit_taksitte_secilen_gune_bolunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("T")
+                            Dim KID As Long = Plan_Kaydet(KOD, Oturum.Cari_Ac(KOD))
+                            Dim D As DataTable = Oturum.Tablo("SELECT a_ttarih, a_borcu, a_kalan FROM " & KUL.tper & "takdet WHERE a_tur = 10 AND a_id = @ID ORDER BY a_sira", "@ID", KID)
+                            Assert.Equal(3, D.Rows.Count)
+                            Dim Onceki As Date = Nothing
+                            For i = 0 To 2
+                                Assert.Equal(300.0, NULD(D, i, "a_borcu"))
+                                Assert.Equal(300.0, NULD(D, i, "a_kalan"))
+                                Dim Vade As Date = CDate(D.Rows(i)("a_ttarih"))
+                                Assert.Equal(15, Vade.Day)
+                                If i > 0 Then Assert.Equal(Onceki.AddMonths(1), Vade)
+                                Onceki = Vade
+                            Next
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Ilk_taksite_odeme_kalani_dusurur_kasa_fisi_yazar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("T")
+                            Dim CARI As Long = Oturum.Cari_Ac(KOD)
+                            Dim KID As Long = Plan_Kaydet(KOD, CARI)
+                            Dim O As New GALBEREX.TAKSIT_ODE
+                            O.Show()
+                            O.TextBox6.Text = KOD
+                            O.Button1.PerformClick()
+                            O.XGrid1.GridView1.FocusedRowHandle = 0
+                            O.XGrid1.GridView1.SetRowCellValue(0, "a_sodenen", 100.0)
+                            O.SimpleButton3.PerformClick()
+                            Dim D As DataTable = Oturum.Tablo("SELECT a_odenen, a_kalan FROM " & KUL.tper & "takdet WHERE a_tur = 10 AND a_id = @ID ORDER BY a_sira", "@ID", KID)
+                            Assert.Equal(100.0, NULD(D, 0, "a_odenen"))
+                            Assert.Equal(200.0, NULD(D, 0, "a_kalan"))
+                            Assert.Equal(300.0, NULD(D, 1, "a_kalan"))
+                            Dim N As DataTable = Oturum.Tablo("SELECT a_mebla FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C", "@C", CARI)
+                            Assert.Equal(1, N.Rows.Count)
+                            Assert.Equal(100.0, NULD(N, 0, "a_mebla"))
+                            O.Close()
+                        End Sub)
+    End Sub
+End Class

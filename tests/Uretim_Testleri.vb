@@ -1,0 +1,69 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The production tree (STOK_PAKET) and the production slip (URETIM_ISLEM) made from it.</summary>
+Public Class Uretim_Testleri
+    Private Shared Function Stok_Id(ByVal KOD As String) As Long
+        Return CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", KOD), 0, "a_id"))
+    End Function
+
+    ''' <summary>A tree: 2 of material HAM for one product URUN, typed into STOK_PAKET and saved.</summary>
+    Private Shared Sub Agac_Kaydet(ByVal AGAC As String, ByVal URUN As String, ByVal HAM As String)
+        Dim P As New GALBEREX.STOK_PAKET
+        P.Show()
+        P.Button3.PerformClick()
+        P.TextBox7.Text = AGAC
+        P.TextBox19.Text = URUN
+        Olay_Yardim.Birak(P.TextBox19)
+        P.DGV3.GridView1.AddNewRow()
+        Belge_Yardim.Hucre_Yaz(P.DGV3, 0, "a_skod", HAM)
+        Belge_Yardim.Hucre_Yaz(P.DGV3, 0, "a_mik", 2.0)
+        P.Button7.PerformClick()
+        P.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Urun_agaci_malzemesiyle_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim HAM As String = Belge_Yardim.Stok_Ac(18, 10), URUN As String = Belge_Yardim.Stok_Ac(18, 0)
+                            Dim AGAC As String = Oturum.Kod("A")
+                            Agac_Kaydet(AGAC, URUN, HAM)
+                            Dim D As DataTable = Oturum.Tablo("SELECT D.a_stok_id, D.a_mik FROM " & KUL.tper & "uagacdet D INNER JOIN " & KUL.tper & "uagacmas M ON D.a_tur = M.a_tur AND D.a_id = M.a_id WHERE M.a_kod = @K", "@K", AGAC)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(Stok_Id(HAM), CLng(NULN(D, 0, "a_stok_id")))
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Uretim_onayi_malzemeyi_cikarir_urunu_girer_iptali_geri_alir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim HAM As String = Belge_Yardim.Stok_Ac(18, 10), URUN As String = Belge_Yardim.Stok_Ac(18, 0)
+                            Dim AGAC As String = Oturum.Kod("A")
+                            Agac_Kaydet(AGAC, URUN, HAM)
+                            Dim U As New GALBEREX.URETIM_ISLEM
+                            U.Show()
+                            U.TextBox6.Text = AGAC
+                            Olay_Yardim.Birak(U.TextBox6)
+                            U.TextBox7.Text = Oturum.Kod("U")
+                            U.TNsayi10.TextBox1.Text = "5"
+                            U.SimpleButton1.PerformClick()
+                            U.SimpleButton3.PerformClick()
+                            U.Button9.PerformClick()
+                            Dim SQL As String = "SELECT a_tur, a_mik FROM " & KUL.tper & "stkhdet WHERE a_stok_id = @S"
+                            Dim C As DataTable = Oturum.Tablo(SQL, "@S", Stok_Id(HAM))
+                            Assert.Equal(1, C.Rows.Count)
+                            Assert.Equal(52.0, NULD(C, 0, "a_tur"))
+                            Assert.Equal(10.0, NULD(C, 0, "a_mik"))
+                            Dim G As DataTable = Oturum.Tablo(SQL, "@S", Stok_Id(URUN))
+                            Assert.Equal(1, G.Rows.Count)
+                            Assert.Equal(51.0, NULD(G, 0, "a_tur"))
+                            Assert.Equal(5.0, NULD(G, 0, "a_mik"))
+                            U.Button9.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo(SQL, "@S", Stok_Id(HAM)).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo(SQL, "@S", Stok_Id(URUN)).Rows.Count)
+                            U.Close()
+                        End Sub)
+    End Sub
+End Class
