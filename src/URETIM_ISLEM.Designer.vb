@@ -21,6 +21,10 @@ Partial Class URETIM_ISLEM
     Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -77,6 +81,10 @@ Partial Class URETIM_ISLEM
         Me.Label6 = New System.Windows.Forms.Label()
         Me.TextBox2 = New System.Windows.Forms.TextBox()
         Me.TabControl1 = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.TabPage2 = New System.Windows.Forms.TabPage()
+        Me.Button1 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button3 = New DevExpress.XtraEditors.SimpleButton()
         Me.TextBox4 = New System.Windows.Forms.TextBox()
         Me.Button6 = New DevExpress.XtraEditors.SimpleButton()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
@@ -86,13 +94,15 @@ Partial Class URETIM_ISLEM
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.Button11 = New DevExpress.XtraEditors.SimpleButton()
         Me.TabControl1.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        Me.TabPage2.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         Me.GroupBox2.SuspendLayout()
         Me.SuspendLayout()
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(111, 76)
+        Me.TextBox1.Location = New System.Drawing.Point(381, 20)
         Me.TextBox1.Size = New System.Drawing.Size(155, 21)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.TabIndex = 10
@@ -145,8 +155,8 @@ Partial Class URETIM_ISLEM
         '
         'Button10
         '
-        Me.Button10.Location = New System.Drawing.Point(6, 6)
-        Me.Button10.Size = New System.Drawing.Size(100, 30)
+        Me.Button10.Location = New System.Drawing.Point(811, 75)
+        Me.Button10.Size = New System.Drawing.Size(150, 23)
         Me.Button10.Name = "Button10"
         Me.Button10.TabIndex = 0
         Me.Button10.Text = "..."
@@ -170,18 +180,18 @@ Partial Class URETIM_ISLEM
         '
         'DGV1
         '
-        Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DGV1.Location = New System.Drawing.Point(564, 255)
-        Me.DGV1.Size = New System.Drawing.Size(430, 122)
+        Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DGV1.Location = New System.Drawing.Point(6, 76)
+        Me.DGV1.Size = New System.Drawing.Size(964, 440)
         Me.DGV1.BackColor = System.Drawing.Color.White
         Me.DGV1.Name = "DGV1"
         Me.DGV1.TabIndex = 40
         '
         'XGrid1
         '
-        Me.XGrid1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XGrid1.Location = New System.Drawing.Point(564, 383)
-        Me.XGrid1.Size = New System.Drawing.Size(430, 122)
+        Me.XGrid1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.XGrid1.Location = New System.Drawing.Point(6, 255)
+        Me.XGrid1.Size = New System.Drawing.Size(964, 261)
         Me.XGrid1.BackColor = System.Drawing.Color.White
         Me.XGrid1.Name = "XGrid1"
         Me.XGrid1.TabIndex = 42
@@ -270,7 +280,7 @@ Partial Class URETIM_ISLEM
         '
         'SimpleButton2
         '
-        Me.SimpleButton2.Location = New System.Drawing.Point(112, 6)
+        Me.SimpleButton2.Location = New System.Drawing.Point(324, 522)
         Me.SimpleButton2.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton2.Name = "SimpleButton2"
         Me.SimpleButton2.TabIndex = 1
@@ -278,7 +288,7 @@ Partial Class URETIM_ISLEM
         '
         'SimpleButton3
         '
-        Me.SimpleButton3.Location = New System.Drawing.Point(218, 6)
+        Me.SimpleButton3.Location = New System.Drawing.Point(430, 522)
         Me.SimpleButton3.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton3.Name = "SimpleButton3"
         Me.SimpleButton3.TabIndex = 2
@@ -286,7 +296,7 @@ Partial Class URETIM_ISLEM
         '
         'Button13
         '
-        Me.Button13.Location = New System.Drawing.Point(324, 6)
+        Me.Button13.Location = New System.Drawing.Point(536, 522)
         Me.Button13.Size = New System.Drawing.Size(100, 30)
         Me.Button13.Name = "Button13"
         Me.Button13.TabIndex = 3
@@ -303,7 +313,7 @@ Partial Class URETIM_ISLEM
         '
         'Button12
         '
-        Me.Button12.Location = New System.Drawing.Point(430, 6)
+        Me.Button12.Location = New System.Drawing.Point(218, 522)
         Me.Button12.Size = New System.Drawing.Size(100, 30)
         Me.Button12.Name = "Button12"
         Me.Button12.TabIndex = 4
@@ -311,23 +321,23 @@ Partial Class URETIM_ISLEM
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(536, 6)
-        Me.Button2.Size = New System.Drawing.Size(100, 30)
+        Me.Button2.Location = New System.Drawing.Point(820, 20)
+        Me.Button2.Size = New System.Drawing.Size(100, 48)
         Me.Button2.Name = "Button2"
         Me.Button2.TabIndex = 5
-        Me.Button2.Text = "..."
+        Me.Button2.Text = "&Bul"
         '
         'Button4
         '
-        Me.Button4.Location = New System.Drawing.Point(642, 6)
+        Me.Button4.Location = New System.Drawing.Point(112, 522)
         Me.Button4.Size = New System.Drawing.Size(100, 30)
         Me.Button4.Name = "Button4"
         Me.Button4.TabIndex = 6
-        Me.Button4.Text = "..."
+        Me.Button4.Text = "&İncele"
         '
         'Button5
         '
-        Me.Button5.Location = New System.Drawing.Point(748, 6)
+        Me.Button5.Location = New System.Drawing.Point(642, 522)
         Me.Button5.Size = New System.Drawing.Size(100, 30)
         Me.Button5.Name = "Button5"
         Me.Button5.TabIndex = 7
@@ -352,23 +362,23 @@ Partial Class URETIM_ISLEM
         '
         'PictureBox1
         '
-        Me.PictureBox1.Location = New System.Drawing.Point(6, 255)
-        Me.PictureBox1.Size = New System.Drawing.Size(120, 100)
+        Me.PictureBox1.Location = New System.Drawing.Point(950, 16)
+        Me.PictureBox1.Size = New System.Drawing.Size(20, 20)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.TabIndex = 39
         '
         'SimpleButton1
         '
-        Me.SimpleButton1.Location = New System.Drawing.Point(854, 6)
-        Me.SimpleButton1.Size = New System.Drawing.Size(100, 30)
+        Me.SimpleButton1.Location = New System.Drawing.Point(811, 100)
+        Me.SimpleButton1.Size = New System.Drawing.Size(150, 23)
         Me.SimpleButton1.Name = "SimpleButton1"
         Me.SimpleButton1.TabIndex = 8
         Me.SimpleButton1.Text = "..."
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(111, 201)
-        Me.TextBox3.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox3.Location = New System.Drawing.Point(111, 47)
+        Me.TextBox3.Size = New System.Drawing.Size(130, 21)
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.TabIndex = 29
         '
@@ -397,8 +407,8 @@ Partial Class URETIM_ISLEM
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(276, 230)
-        Me.Label6.Size = New System.Drawing.Size(102, 13)
+        Me.Label6.Location = New System.Drawing.Point(276, 51)
+        Me.Label6.Size = New System.Drawing.Size(260, 13)
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
         Me.Label6.TabIndex = 38
@@ -406,56 +416,126 @@ Partial Class URETIM_ISLEM
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(111, 226)
+        Me.TextBox2.Location = New System.Drawing.Point(651, 20)
         Me.TextBox2.Size = New System.Drawing.Size(155, 21)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.TabIndex = 35
         '
         'TabControl1
         '
-        Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TabControl1.Location = New System.Drawing.Point(564, 511)
-        Me.TabControl1.Size = New System.Drawing.Size(430, 122)
+        Me.TabControl1.Controls.Add(Me.TabPage1)
+        Me.TabControl1.Controls.Add(Me.TabPage2)
+        Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControl1.Location = New System.Drawing.Point(0, 0)
+        Me.TabControl1.Size = New System.Drawing.Size(1000, 640)
         Me.TabControl1.Name = "TabControl1"
-        Me.TabControl1.TabIndex = 44
+        Me.TabControl1.SelectedIndex = 1
+        Me.TabControl1.TabIndex = 0
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = System.Drawing.Color.White
+        Me.TabPage1.Controls.Add(Me.GroupBox2)
+        Me.TabPage1.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage1.Size = New System.Drawing.Size(992, 614)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "Bulunan İşlemler Listesi"
+        '
+        'TabPage2
+        '
+        Me.TabPage2.BackColor = System.Drawing.Color.White
+        Me.TabPage2.Controls.Add(Me.GroupBox1)
+        Me.TabPage2.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage2.Size = New System.Drawing.Size(992, 614)
+        Me.TabPage2.Name = "TabPage2"
+        Me.TabPage2.TabIndex = 1
+        Me.TabPage2.Text = "İşlem"
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(241, 46)
+        Me.Button1.Size = New System.Drawing.Size(25, 23)
+        Me.Button1.Name = "Button1"
+        Me.Button1.TabIndex = 4
+        Me.Button1.Text = "..."
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(6, 522)
+        Me.Button3.Size = New System.Drawing.Size(100, 30)
+        Me.Button3.Name = "Button3"
+        Me.Button3.TabIndex = 8
+        Me.Button3.Text = "&Ekle"
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(381, 226)
+        Me.TextBox4.Location = New System.Drawing.Point(651, 47)
         Me.TextBox4.Size = New System.Drawing.Size(155, 21)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.TabIndex = 36
         '
         'Button6
         '
-        Me.Button6.Location = New System.Drawing.Point(6, 40)
+        Me.Button6.Location = New System.Drawing.Point(870, 522)
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 9
-        Me.Button6.Text = "..."
+        Me.Button6.Text = "&Çıkış"
         '
         'GroupBox1
         '
+        Me.GroupBox1.Controls.Add(Me.Label18)
+        Me.GroupBox1.Controls.Add(Me.TextBox6)
+        Me.GroupBox1.Controls.Add(Me.TextBox5)
+        Me.GroupBox1.Controls.Add(Me.SimpleButton1)
+        Me.GroupBox1.Controls.Add(Me.PictureBox1)
+        Me.GroupBox1.Controls.Add(Me.LinkLabel1)
+        Me.GroupBox1.Controls.Add(Me.Label20)
+        Me.GroupBox1.Controls.Add(Me.Button5)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.Button13)
+        Me.GroupBox1.Controls.Add(Me.SimpleButton3)
+        Me.GroupBox1.Controls.Add(Me.SimpleButton2)
+        Me.GroupBox1.Controls.Add(Me.Label24)
+        Me.GroupBox1.Controls.Add(Me.CB_Personel)
+        Me.GroupBox1.Controls.Add(Me.TNsayi11)
+        Me.GroupBox1.Controls.Add(Me.TNsayi10)
+        Me.GroupBox1.Controls.Add(Me.Label22)
+        Me.GroupBox1.Controls.Add(Me.Label23)
+        Me.GroupBox1.Controls.Add(Me.Label21)
+        Me.GroupBox1.Controls.Add(Me.L_PLNID)
+        Me.GroupBox1.Controls.Add(Me.G_depo)
+        Me.GroupBox1.Controls.Add(Me.C_depo)
+        Me.GroupBox1.Controls.Add(Me.XGrid1)
+        Me.GroupBox1.Controls.Add(Me.CheckBox1)
+        Me.GroupBox1.Controls.Add(Me.K_ID)
+        Me.GroupBox1.Controls.Add(Me.Button10)
+        Me.GroupBox1.Controls.Add(Me.KKON)
+        Me.GroupBox1.Controls.Add(Me.ComboBox4)
+        Me.GroupBox1.Controls.Add(Me.TextBox9)
+        Me.GroupBox1.Controls.Add(Me.TextBox8)
+        Me.GroupBox1.Controls.Add(Me.TextBox7)
+        Me.GroupBox1.Controls.Add(Me.Label13)
         Me.GroupBox1.Controls.Add(Me.Button7)
         Me.GroupBox1.Controls.Add(Me.Button9)
-        Me.GroupBox1.Controls.Add(Me.ComboBox3)
-        Me.GroupBox1.Location = New System.Drawing.Point(6, 361)
-        Me.GroupBox1.Size = New System.Drawing.Size(282, 91)
+        Me.GroupBox1.Controls.Add(Me.Button11)
+        Me.GroupBox1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.TabIndex = 41
-        Me.GroupBox1.Text = ""
+        Me.GroupBox1.Text = "İşlem"
         '
         'Button7
         '
-        Me.Button7.Location = New System.Drawing.Point(6, 20)
-        Me.Button7.Size = New System.Drawing.Size(100, 30)
+        Me.Button7.Location = New System.Drawing.Point(811, 200)
+        Me.Button7.Size = New System.Drawing.Size(25, 23)
         Me.Button7.Name = "Button7"
         Me.Button7.TabIndex = 0
         Me.Button7.Text = "..."
         '
         'Button9
         '
-        Me.Button9.Location = New System.Drawing.Point(112, 20)
+        Me.Button9.Location = New System.Drawing.Point(218, 522)
         Me.Button9.Size = New System.Drawing.Size(100, 30)
         Me.Button9.Name = "Button9"
         Me.Button9.TabIndex = 1
@@ -463,27 +543,38 @@ Partial Class URETIM_ISLEM
         '
         'ComboBox3
         '
-        Me.ComboBox3.Location = New System.Drawing.Point(111, 56)
+        Me.ComboBox3.Location = New System.Drawing.Point(111, 20)
         Me.ComboBox3.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox3.Name = "ComboBox3"
         Me.ComboBox3.TabIndex = 2
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.Button11)
-        Me.GroupBox2.Location = New System.Drawing.Point(6, 458)
-        Me.GroupBox2.Size = New System.Drawing.Size(282, 62)
+        Me.GroupBox2.Controls.Add(Me.DGV1)
+        Me.GroupBox2.Controls.Add(Me.Button6)
+        Me.GroupBox2.Controls.Add(Me.Button12)
+        Me.GroupBox2.Controls.Add(Me.Button4)
+        Me.GroupBox2.Controls.Add(Me.Button3)
+        Me.GroupBox2.Controls.Add(Me.Button2)
+        Me.GroupBox2.Controls.Add(Me.TextBox4)
+        Me.GroupBox2.Controls.Add(Me.Label6)
+        Me.GroupBox2.Controls.Add(Me.Button1)
+        Me.GroupBox2.Controls.Add(Me.TextBox3)
+        Me.GroupBox2.Controls.Add(Me.TextBox2)
+        Me.GroupBox2.Controls.Add(Me.TextBox1)
+        Me.GroupBox2.Controls.Add(Me.ComboBox3)
+        Me.GroupBox2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.TabIndex = 43
-        Me.GroupBox2.Text = ""
+        Me.GroupBox2.Text = "İşlem Listesi"
         '
         'Button11
         '
-        Me.Button11.Location = New System.Drawing.Point(6, 20)
+        Me.Button11.Location = New System.Drawing.Point(6, 522)
         Me.Button11.Size = New System.Drawing.Size(100, 30)
         Me.Button11.Name = "Button11"
         Me.Button11.TabIndex = 0
-        Me.Button11.Text = "Yenile"
+        Me.Button11.Text = "&Yeni"
         '
         'URETIM_ISLEM
         '
@@ -491,55 +582,13 @@ Partial Class URETIM_ISLEM
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
-        Me.Controls.Add(Me.GroupBox2)
-        Me.Controls.Add(Me.GroupBox1)
-        Me.Controls.Add(Me.Button6)
-        Me.Controls.Add(Me.TextBox4)
         Me.Controls.Add(Me.TabControl1)
-        Me.Controls.Add(Me.TextBox2)
-        Me.Controls.Add(Me.Label6)
-        Me.Controls.Add(Me.Label18)
-        Me.Controls.Add(Me.TextBox6)
-        Me.Controls.Add(Me.TextBox5)
-        Me.Controls.Add(Me.TextBox3)
-        Me.Controls.Add(Me.SimpleButton1)
-        Me.Controls.Add(Me.PictureBox1)
-        Me.Controls.Add(Me.LinkLabel1)
-        Me.Controls.Add(Me.Label20)
-        Me.Controls.Add(Me.Button5)
-        Me.Controls.Add(Me.Button4)
-        Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.Button12)
-        Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.Button13)
-        Me.Controls.Add(Me.SimpleButton3)
-        Me.Controls.Add(Me.SimpleButton2)
-        Me.Controls.Add(Me.Label24)
-        Me.Controls.Add(Me.CB_Personel)
-        Me.Controls.Add(Me.TNsayi11)
-        Me.Controls.Add(Me.TNsayi10)
-        Me.Controls.Add(Me.Label22)
-        Me.Controls.Add(Me.Label23)
-        Me.Controls.Add(Me.Label21)
-        Me.Controls.Add(Me.L_PLNID)
-        Me.Controls.Add(Me.G_depo)
-        Me.Controls.Add(Me.C_depo)
-        Me.Controls.Add(Me.XGrid1)
-        Me.Controls.Add(Me.DGV1)
-        Me.Controls.Add(Me.CheckBox1)
-        Me.Controls.Add(Me.K_ID)
-        Me.Controls.Add(Me.Button10)
-        Me.Controls.Add(Me.KKON)
-        Me.Controls.Add(Me.ComboBox4)
-        Me.Controls.Add(Me.TextBox9)
-        Me.Controls.Add(Me.TextBox8)
-        Me.Controls.Add(Me.TextBox7)
-        Me.Controls.Add(Me.Label13)
-        Me.Controls.Add(Me.TextBox1)
         Me.Name = "URETIM_ISLEM"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Üretim İşlemleri"
         Me.TabControl1.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage2.ResumeLayout(False)
         Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox2.ResumeLayout(False)
         Me.ResumeLayout(False)

@@ -5,7 +5,7 @@ Partial Public Class URETIM_ISLEM
     Inherits System.Windows.Forms.Form
 
     ''' <summary>Liste süzgecinin ürün ağacı kodu (TextBox3) için ürün ağaçları listesi (URETIM_ISLEM_KARKAS gibi; F3 de açar).</summary>
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
         Dim cb As New A_YARDIM
         cb.YUKLE("AGAC_Y")
         cb.ShowDialog()
@@ -40,7 +40,7 @@ Partial Public Class URETIM_ISLEM
     End Sub
 
     ''' <summary>Yeni üretim fişi: fiş sekmesi boş olarak açılır.</summary>
-    Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
         KKON.Text = X_YENI_KAYIT
         KKON.ForeColor = Color.Green
         TabControl1.SelectedTab = TabControl1.TabPages(1)

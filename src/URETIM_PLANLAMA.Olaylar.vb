@@ -23,13 +23,15 @@ Partial Public Class URETIM_PLANLAMA
         Lisan_Yukle("T-SET", Me)
     End Sub
 
-    ''' <summary>Bul: TbTarih1 - TbTarih2 arasındaki planlar (reçete TM_RECETE, durum CB_UDURUM: bekleyen / tamamlanan süzer).</summary>
+    ''' <summary>Bul: TbTarih1 - TbTarih2 arasındaki planlar (reçete TM_RECETE, giriş / sarfiyat deposu TM_GDEPO / TM_CDEPO, durum CB_UDURUM: bekleyen / tamamlanan süzer).</summary>
     Private Sub B_BUL_Click(sender As Object, e As EventArgs) Handles B_BUL.Click
         Dim PRM As New List(Of Object) From {"@T1", CDate(TbTarih1.TextBox1.Text), "@T2", CDate(TbTarih2.TextBox1.Text)}
         Dim SQL As String = "SELECT P.a_id, P.a_kod AS KOD, P.a_adi AS ADI, P.a_tarih AS TAR, C.a_kod AS CARKOD, C.a_adi AS CARADI, A.a_kod AS AGKOD, A.a_ack AS AGADI," &
             " P.a_miktar AS MIKTAR, P.a_gerceklesen AS GERCEK, P.a_kalan AS KALAN FROM " & KUL.tfrm & "urtplmas AS P LEFT OUTER JOIN " & KUL.tfrm & "cari AS C ON P.a_cid = C.a_id" &
             " LEFT OUTER JOIN " & KUL.tper & "uagacmas AS A ON P.a_uaid = A.a_id WHERE P.a_tarih BETWEEN @T1 AND @T2"
         If Trim(TM_RECETE.Metin.Text) <> "" Then SQL &= " AND A.a_kod = @REC" : PRM.AddRange({"@REC", Trim(TM_RECETE.Metin.Text)})
+        If Val(TM_GDEPO.Metin.Tag & "") <> 0 Then SQL &= " AND P.a_ugdepoid = @GD" : PRM.AddRange({"@GD", Val(TM_GDEPO.Metin.Tag & "")})
+        If Val(TM_CDEPO.Metin.Tag & "") <> 0 Then SQL &= " AND P.a_ucdepoid = @CD" : PRM.AddRange({"@CD", Val(TM_CDEPO.Metin.Tag & "")})
         If CB_UDURUM.SelectedIndex = 1 Then SQL &= " AND ISNULL(P.a_kalan, 0) > 0"
         If CB_UDURUM.SelectedIndex = 2 Then SQL &= " AND ISNULL(P.a_kalan, 0) <= 0"
         FARE(Me, 1)
@@ -144,6 +146,104 @@ Partial Public Class URETIM_PLANLAMA
     Private Sub TB_UAID_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles TB_UAID.xEYAZ_LostFocus
         Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_kod, a_ack FROM " & KUL.tper & "uagacmas WHERE a_kod = @KOD", "@KOD", Trim(TB_UAID.Metin.Text))
         TB_UAID.Metin.Tag = NULN(T, 0, "a_id") : LB_UAID.Text = NULA(T, 0, "a_ack")
+    End Sub
+
+    ''' <summary>Listenin süzgeci: reçete ve depolar (liste düğmesi, F3, koddan bulma; Tag seçilenin id'si).</summary>
+    Private Sub BTN_RECETE_Click(sender As Object, e As EventArgs) Handles BTN_RECETE.Click
+        Dim Y As New A_YARDIM
+        Y.YUKLE("AGAC_Y")
+        Y.ShowDialog()
+        If Y.KOD <> "" Then TM_RECETE.Metin.Tag = Y.ID : TM_RECETE.Metin.Text = Y.KOD : LBL_RECETE.Text = Y.ADI
+        Y.Dispose()
+        TM_RECETE.Focus()
+    End Sub
+
+    Private Sub TM_RECETE_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles TM_RECETE.xEYAZ_KeyDown
+        If e.KeyCode = Keys.F3 Then BTN_RECETE_Click(sender, e)
+    End Sub
+
+    Private Sub TM_RECETE_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles TM_RECETE.xEYAZ_LostFocus
+        Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_ack FROM " & KUL.tper & "uagacmas WHERE a_kod = @KOD", "@KOD", Trim(TM_RECETE.Metin.Text))
+        TM_RECETE.Metin.Tag = NULN(T, 0, "a_id") : LBL_RECETE.Text = NULA(T, 0, "a_ack")
+    End Sub
+
+    Private Sub Depo_Sec(ByVal TM As Tmetin, ByVal LBL As Label)
+        Dim Y As New A_YARDIM
+        Y.YUKLE("AMBAR_Y")
+        Y.ShowDialog()
+        If Y.KOD <> "" Then TM.Metin.Text = Y.KOD : Depo_Bul(TM, LBL)
+        Y.Dispose()
+        TM.Focus()
+    End Sub
+
+    Private Sub Depo_Bul(ByVal TM As Tmetin, ByVal LBL As Label)
+        Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tfrm & "ambar WHERE a_kod = @KOD", "@KOD", Trim(TM.Metin.Text))
+        TM.Metin.Tag = NULN(T, 0, "a_id") : LBL.Text = NULA(T, 0, "a_adi")
+    End Sub
+
+    Private Sub BTN_GDEPO_Click(sender As Object, e As EventArgs) Handles BTN_GDEPO.Click
+        Depo_Sec(TM_GDEPO, LBL_GDEPO)
+    End Sub
+
+    Private Sub BTN_CDEPO_Click(sender As Object, e As EventArgs) Handles BTN_CDEPO.Click
+        Depo_Sec(TM_CDEPO, LBL_CDEPO)
+    End Sub
+
+    Private Sub TM_GDEPO_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles TM_GDEPO.xEYAZ_KeyDown
+        If e.KeyCode = Keys.F3 Then Depo_Sec(TM_GDEPO, LBL_GDEPO)
+    End Sub
+
+    Private Sub TM_CDEPO_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles TM_CDEPO.xEYAZ_KeyDown
+        If e.KeyCode = Keys.F3 Then Depo_Sec(TM_CDEPO, LBL_CDEPO)
+    End Sub
+
+    Private Sub TM_GDEPO_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles TM_GDEPO.xEYAZ_LostFocus
+        Depo_Bul(TM_GDEPO, LBL_GDEPO)
+    End Sub
+
+    Private Sub TM_CDEPO_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles TM_CDEPO.xEYAZ_LostFocus
+        Depo_Bul(TM_CDEPO, LBL_CDEPO)
+    End Sub
+
+    ''' <summary>İhtiyaç listesinin "Geri Dön"ü: listeyi kapatır, plan yeniden görünür.</summary>
+    Private Sub BTN_Gizle_Click(sender As Object, e As EventArgs) Handles BTN_Gizle.Click
+        GroupBox1.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' İhtiyaç Listesi: planın reçetesindeki (TB_UAID) her malzemenin plan miktarı (TN_MIKTAR) için ihtiyacı, genel ve
+    ''' sarfiyat deposundaki (C_depo) stoku ve eksiği, URETIM_ISLEM'in malzeme listesi gibi; liste planın üstünde açılır.
+    ''' </summary>
+    Private Sub BTN_IHTIYAC_Click(sender As Object, e As EventArgs) Handles BTN_IHTIYAC.Click
+        If Val(TB_UAID.Metin.Tag & "") = 0 Then MKUTU("Üretim Reçetesi hatalı.", "T", "Uyarı") : TB_UAID.Focus() : Exit Sub
+        If TN_MIKTAR.D_Deger = 0 Then MKUTU("Miktar sıfır olamaz.", "T", "Uyarı") : TN_MIKTAR.Focus() : Exit Sub
+        If DGV1.ColumnCount = 0 Then
+            Dim FF As New Font("Arial", 8, FontStyle.Bold)
+            DGV1.X_Kolon_Ekle("T", 0, "Stok Adı", "a_adi", 200, 10, , , , True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, FF)
+            DGV1.X_Kolon_Ekle("HM", 1, "Ağaç Miktarı", "agacmik", 100, 10, , "##,##0.#0####", 4, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, FF)
+            DGV1.X_Kolon_Ekle("HM", 2, "İhtiyaç", "ihtiyacmik", 100, 10, , "##,##0.#0####", 4, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, FF)
+            DGV1.X_Kolon_Ekle("HM", 3, "Genel Stok", "genelmik", 100, 10, , "##,##0.#0####", 4, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, FF)
+            DGV1.X_Kolon_Ekle("HM", 4, "Depo Stok", "depomik", 100, 10, , "##,##0.#0####", 4, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, FF)
+            DGV1.X_Kolon_Ekle("HM", 5, "Depo Eksik", "depoeksik", 100, 10, , "##,##0.#0####", 4, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, FF)
+        End If
+        Dim SQL As String = "SELECT S.a_adi, DET.a_mik / MAS.a_adet AS agacmik, DET.a_mik * MAS.a_adet * @MIK AS ihtiyacmik, S.a_kalan AS genelmik," &
+            " ISNULL(SD.a_kalan, 0) AS depomik, DET.a_mik * MAS.a_adet * @MIK - ISNULL(SD.a_kalan, 0) AS depoeksik" &
+            " FROM " & KUL.tper & "uagacdet AS DET INNER JOIN " & KUL.tper & "uagacmas AS MAS ON DET.a_tur = MAS.a_tur AND DET.a_id = MAS.a_id" &
+            " INNER JOIN " & KUL.tfrm & "stok AS S ON DET.a_stok_id = S.a_id" &
+            " LEFT OUTER JOIN " & KUL.tfrm & "stokdeg AS SD ON DET.a_stok_id = SD.a_id AND SD.a_ambid = @DEPO" &
+            " WHERE MAS.a_id = @UAID ORDER BY DET.a_sira"
+        DGV1.DataSource = SqlServer.Veritabani.Tablo(B_SQL, SQL, "@MIK", TN_MIKTAR.D_Deger, "@DEPO", Val(C_depo.SelectedValue & ""), "@UAID", Val(TB_UAID.Metin.Tag & ""))
+        GroupBox1.Visible = True
+        GroupBox1.BringToFront()
+    End Sub
+
+    ''' <summary>Depoda eksiği olan malzeme kırmızı (URETIM_ISLEM.XGrid1 gibi).</summary>
+    Private Sub DGV1_XGrid_RowCellStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles DGV1.XGrid_RowCellStyle
+        If DGV1.X_NULD(e.RowHandle, "depoeksik") > 0 Then
+            e.Appearance.BackColor = Color.Red
+        Else
+            e.Appearance.ForeColor = Color.DimGray
+        End If
     End Sub
 
 End Class

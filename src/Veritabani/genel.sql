@@ -1555,6 +1555,8 @@ VALUES (1, 1, 1, 1, 0, 0, 1, 0, N'Evet', N'Evet', N'Evet', N'Evet', N'Evet', N'E
 GO
 INSERT INTO [dbo].[tbl_parametre] ([a_userid], [a_prmid], [a_prmadi], [a_deger]) VALUES (-1, N'121', N'Rapor Yolu', N'Raporlar\');
 GO
+INSERT INTO [dbo].[tbl_sevk_statu] ([a_id], [a_adi]) VALUES (0, N'Bekliyor');
+GO
 INSERT INTO [dbo].[tbl_doviz] ([a_tur], [a_kod], [a_adi], [a_bloke]) VALUES (0, N'TL', N'Türk Lirası', 0), (0, N'USD', N'Amerikan Doları', 0), (0, N'EUR', N'Euro', 0);
 GO
 INSERT INTO [dbo].[tbl_yetki] ([a_userid], [a_name], [a_yetki]) VALUES
