@@ -7,7 +7,7 @@ Public Class A_Devir_Testleri
     Public Sub Firma_kendi_uzerine_devredilemez()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim Sorular = Sorulari_Topla()
+                            Dim Sorular = Oturum.Mesajlar
                             Dim F As New GALBEREX.A_DEVIR
                             F.Show()
                             F.ComboBox1.SelectedIndex = 0
@@ -28,7 +28,7 @@ Public Class A_Devir_Testleri
     Public Sub Kartlar_yeni_firmaya_devredilir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim Sorular = Sorulari_Topla()
+                            Dim Sorular = Oturum.Mesajlar
                             Dim Cari As String = Cari_Ac()
                             ' A debit note of 150 for the customer before the carry-over date becomes its opening balance.
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_cari_id, a_tarih, a_mebla) SELECT 24, (SELECT COALESCE(MAX(a_id), 0) + 1 FROM " & KUL.tper & "nakitgc), N'G', a_id, @TARIH, 150 FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD",

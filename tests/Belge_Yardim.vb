@@ -26,15 +26,4 @@ Public Module Belge_Yardim
         G.GridView1.FocusedColumn = G.GridView1.Columns(Sutun)
         G.GridView1.SetRowCellValue(Satir, Sutun, Deger)
     End Sub
-
-    ''' <summary>From now on the program's messages (SORU / MKUTU) are collected, and answered as before.</summary>
-    Public Function Sorulari_Topla() As List(Of String)
-        Dim Liste As New List(Of String)
-        Dim Onceki = SORU_Cevaplayici
-        SORU_Cevaplayici = Function(Baslik, Metin, Tur)
-                               Liste.Add(Metin)
-                               Return Onceki(Baslik, Metin, Tur)
-                           End Function
-        Return Liste
-    End Function
 End Module

@@ -49,7 +49,7 @@ Public Class Depo_Trans_Testleri
     Public Sub Ayni_depoya_transfer_yapilmaz()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim Sorular = Sorulari_Topla()
+                            Dim Sorular = Oturum.Mesajlar
                             Dim Depo As Long = Depo_Ac()
                             Dim Stok As String = Stok_Ac(20, 10)
                             Dim F As New GALBEREX.DEPO_TRANS

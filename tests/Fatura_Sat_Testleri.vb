@@ -162,7 +162,7 @@ Public Class Fatura_Sat_Testleri
     Public Sub Baska_faturadaki_belge_no_ile_kaydedilmez()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim Sorular = Sorulari_Topla()
+                            Dim Sorular = Oturum.Mesajlar
                             Dim Cari As String = Cari_Ac()
                             Dim Stok As String = Stok_Ac(20, 10)
                             Dim F = Yeni_Fatura(11, Cari, Stok)
@@ -188,7 +188,7 @@ Public Class Fatura_Sat_Testleri
     Public Sub Cari_hesabi_olmayan_fatura_kaydedilmez()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim Sorular = Sorulari_Topla()
+                            Dim Sorular = Oturum.Mesajlar
                             Dim F As New GALBEREX.FATURA_SAT
                             F.Show()
                             F.ComboBox2.SelectedValue = 11

@@ -52,7 +52,7 @@ Public Class Muhfis_Testleri
     Public Sub Dengesiz_fis_onaylanmaz()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim Sorular = Sorulari_Topla()
+                            Dim Sorular = Oturum.Mesajlar
                             Dim F = Fis_Gir(250, 200)
                             F.BFis_Kaydet.PerformClick()
                             Dim ID As Long = Val(F.K_ID.Text)
@@ -67,7 +67,7 @@ Public Class Muhfis_Testleri
     Public Sub Ana_hesap_fise_islenmez()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim Sorular = Sorulari_Topla()
+                            Dim Sorular = Oturum.Mesajlar
                             Dim Ana As String = Hesap_Ac()
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "muhpln SET a_tur = N'A' WHERE a_kod = @KOD", "@KOD", Ana)
                             Dim F As New GALBEREX.MUHFIS

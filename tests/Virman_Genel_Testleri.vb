@@ -43,7 +43,7 @@ Public Class Virman_Genel_Testleri
     Public Sub Borc_alacak_esit_olmayan_fis_onaylanmaz()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim Sorular = Sorulari_Topla()
+                            Dim Sorular = Oturum.Mesajlar
                             Dim F = Fis_Ac({New Object() {1, 100, 0}, New Object() {5, 0, 60}})
                             F.BFis_Kaydet.PerformClick()
                             Dim ID As Long = Val(F.KKON.Tag)
