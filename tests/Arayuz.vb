@@ -10,6 +10,7 @@ Public Module Arayuz
         Dim T As New Thread(Sub()
                                 Try
                                     GALBEREX.My.MyApplication.Kultur_Ayarla()
+                                    GALBEREX.My.MyApplication.Pencereleri_Geri_Ver()
                                     eyaz.eyazdll4.SORU_Cevaplayici = Function(baslik, metin, tur) If(tur = "T", eyaz.eyazdll4.XL_Tamam, eyaz.eyazdll4.XL_Evet)
                                     is_()
                                 Catch ex As Exception

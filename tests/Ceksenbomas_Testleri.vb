@@ -34,9 +34,8 @@ Public Class Ceksenbomas_Testleri
                                                                    End Sub)
                             F.Button2.PerformClick()
                             Assert.Equal(1, F.XGrid2.RowCount)
-                            ' The card disposes itself inside its own ShowDialog; mono then leaves the slip disabled, where Windows
-                            ' enables it again for the user.
-                            F.Enabled = True
+                            Application.DoEvents()
+                            Assert.True(F.Enabled)
                             F.B_KAYDET.PerformClick()
                             F.Close()
 

@@ -23,6 +23,7 @@ Namespace My
 
         Protected Overrides Function OnInitialize(ByVal commandLineArgs As Global.System.Collections.ObjectModel.ReadOnlyCollection(Of String)) As Boolean
             Kultur_Ayarla()
+            Pencereleri_Geri_Ver()
             Return MyBase.OnInitialize(commandLineArgs)
         End Function
 
@@ -40,6 +41,37 @@ Namespace My
             Global.System.Threading.Thread.CurrentThread.CurrentCulture = K
             Global.System.Threading.Thread.CurrentThread.CurrentUICulture = K
         End Sub
+
+        Private Shared Izleyici As Modal_Izleyici
+
+        ''' <summary>
+        ''' Under Mono a dialog whose ShowDialog ends because it hides or disposes itself (instead of closing or
+        ''' setting its DialogResult) leaves the windows behind it disabled; on .NET they come back. Once for the
+        ''' program: before each message of its loops, the windows that no open dialog holds are enabled again.
+        ''' </summary>
+        Friend Shared Sub Pencereleri_Geri_Ver()
+            If Izleyici IsNot Nothing Then Return
+            Izleyici = New Modal_Izleyici
+            Global.System.Windows.Forms.Application.AddMessageFilter(Izleyici)
+        End Sub
+
+        Private NotInheritable Class Modal_Izleyici
+            Implements Global.System.Windows.Forms.IMessageFilter
+
+            Public Function PreFilterMessage(ByRef m As Global.System.Windows.Forms.Message) As Boolean Implements Global.System.Windows.Forms.IMessageFilter.PreFilterMessage
+                Dim Acik As New Global.System.Collections.Generic.List(Of Global.System.Windows.Forms.Form)
+                Dim Diyalog As Global.System.Windows.Forms.Form = Nothing
+                For Each F As Global.System.Windows.Forms.Form In Global.System.Windows.Forms.Application.OpenForms
+                    Acik.Add(F)
+                    If F.Modal AndAlso F.Visible Then Diyalog = F
+                Next
+                ' with a dialog open, only the last one shown takes the input; with none, every window does
+                For Each F In Acik
+                    If Not F.Enabled AndAlso Not F.InvokeRequired AndAlso (Diyalog Is Nothing OrElse F Is Diyalog) Then F.Enabled = True
+                Next
+                Return False
+            End Function
+        End Class
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>
         Protected Overrides Sub OnCreateMainForm()
