@@ -11,9 +11,15 @@ Namespace SqlServer
     Public NotInheritable Class Veritabani
         ''' <summary>Opens a connection for a SQL Server connection string (Data Source=host,port;Initial Catalog=db;User ID=..;Password=..).</summary>
         Public Shared Function Ac(ByVal baglantiMetni As String) As DbConnection
-            Dim b As New NpgsqlConnection(PgBaglanti(baglantiMetni))
+            Dim b As New NpgsqlConnection(PgArka(PgBaglanti(baglantiMetni)))
             b.Open()
             Return b
+        End Function
+        ''' <summary>PostgreSQL listens 1000 ports above the port that the connection string names, where the TDS front (Cephe/) answers SqlClient; baslat.sh starts both.</summary>
+        Public Shared Function PgArka(ByVal pgBaglantiMetni As String) As String
+            Dim s As New NpgsqlConnectionStringBuilder(pgBaglantiMetni)
+            s.Port += 1000
+            Return s.ConnectionString
         End Function
         ''' <summary>The Npgsql connection string for a SQL Server one: host,port, the catalog and the user folded to lower case; Provider, Integrated Security and the rest are ignored.</summary>
         Public Shared Function PgBaglanti(ByVal baglantiMetni As String) As String

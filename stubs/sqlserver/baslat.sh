@@ -1,15 +1,17 @@
 #!/bin/bash
-# Stands in for SQL Server: starts PostgreSQL 15 on 127.0.0.1:5433 from nothing (data folder, role
-# galberex, database galberex, setup file kurulum.sql, the schema of src/Veritabani through the T-SQL
-# translator). Running it again while the server answers does nothing.
+# Stands in for SQL Server: starts PostgreSQL 15 from nothing (data folder, role galberex, database
+# galberex, setup file kurulum.sql, the schema of src/Veritabani through the T-SQL translator) on
+# 127.0.0.1 at $PGPORT + 1000, and in front of it, at $PGPORT (the port that B_SQL names), the TDS front
+# Cephe/ that answers System.Data.SqlClient. Running it again while both answer does nothing.
 #   PGVERI    data folder (default: <repo>/.pg)
-#   PGPORT    port (default 5433)
+#   PGPORT    port of B_SQL, where the TDS front listens (default 5433); PostgreSQL listens at PGPORT + 1000
 #   baslat.sh sifirla   stops the server and starts over from an empty data folder
 set -e
 BURA="$(cd "$(dirname "$0")" && pwd)"
 KOK="$(cd "$BURA/../.." && pwd)"
 PGVERI="${PGVERI:-$KOK/.pg}"
 PGPORT="${PGPORT:-5433}"
+PGARKA=$((PGPORT + 1000))
 PGBIN=/usr/lib/postgresql/15/bin
 BAGLANTI="Data Source=127.0.0.1,$PGPORT;Initial Catalog=GALBEREX;User ID=galberex;Password=galberex"
 
@@ -28,14 +30,37 @@ fi
 # postgres must reach the data folder: a repo under /root is closed to it
 if [ "$(id -u)" = 0 ] && ! kos test -x "$(dirname "$PGVERI")"; then PGVERI=/tmp/galberex_pg; fi
 
+# the TDS front: its process id is kept beside the data folder
+CEPHE="$PGVERI.cephe"
+cephe_calisiyor() { [ -f "$CEPHE.pid" ] && grep -qa Cephe.exe "/proc/$(cat "$CEPHE.pid")/cmdline" 2>/dev/null; }
+
+# PostgreSQL of this data folder at the front's port (before the front was there) moves behind it
+if [ -S "$PGVERI/.s.PGSQL.$PGPORT" ]; then kos "$PGBIN/pg_ctl" -D "$PGVERI" -m fast -w stop >/dev/null; fi
+
 if [ "$1" = sifirla ]; then
+    if cephe_calisiyor; then
+        kill "$(cat "$CEPHE.pid")"
+        while cephe_calisiyor; do sleep 0.1; done
+    fi
     [ -f "$PGVERI/PG_VERSION" ] && kos "$PGBIN/pg_ctl" -D "$PGVERI" -m fast -w stop >/dev/null 2>&1 || true
     rm -rf "$PGVERI"
 fi
 
-if "$PGBIN/pg_isready" -q -h 127.0.0.1 -p "$PGPORT"; then
+if ! cephe_calisiyor; then
+    CIKTI=/tmp/galberex_cephe_$PGPORT
+    dotnet build "$BURA/Cephe/Cephe.vbproj" --artifacts-path "$CIKTI" -v q -clp:NoSummary >"$CIKTI.log" 2>&1 || { cat "$CIKTI.log"; exit 1; }
+    setsid mono "$CIKTI/bin/Cephe/debug/Cephe.exe" "$PGPORT" >"$CEPHE.log" 2>&1 </dev/null &
+    echo $! >"$CEPHE.pid"
+    for _ in $(seq 150); do
+        cephe_calisiyor && (exec 3<>"/dev/tcp/127.0.0.1/$PGPORT") 2>/dev/null && break
+        sleep 0.2
+    done
+    cephe_calisiyor || { cat "$CEPHE.log"; exit 1; }
+fi
+
+if "$PGBIN/pg_isready" -q -h 127.0.0.1 -p "$PGARKA"; then
     # up already; a server of another data folder is left alone
-    [ -S "$PGVERI/.s.PGSQL.$PGPORT" ] || exit 0
+    [ -S "$PGVERI/.s.PGSQL.$PGARKA" ] || exit 0
 else
     if [ ! -f "$PGVERI/PG_VERSION" ]; then
         mkdir -p "$PGVERI"
@@ -45,10 +70,10 @@ else
             --auth-local=trust --auth-host=scram-sha-256 >"$PGVERI.initdb.log" 2>&1 || { cat "$PGVERI.initdb.log"; exit 1; }
     fi
     kos "$PGBIN/pg_ctl" -D "$PGVERI" -l "$PGVERI/sunucu.log" -w -t 60 \
-        -o "-p $PGPORT -k $PGVERI -c listen_addresses=127.0.0.1" start >/dev/null
+        -o "-p $PGARKA -k $PGVERI -c listen_addresses=127.0.0.1" start >/dev/null
 fi
 
-psql_() { kos psql -X -q -v ON_ERROR_STOP=1 -h "$PGVERI" -p "$PGPORT" -U postgres "$@"; }
+psql_() { kos psql -X -q -v ON_ERROR_STOP=1 -h "$PGVERI" -p "$PGARKA" -U postgres "$@"; }
 if [ "$(psql_ -d postgres -tAc "SELECT 1 FROM pg_database WHERE datname='galberex'")" != 1 ]; then
     psql_ -d postgres -c "DO \$\$ BEGIN IF NOT EXISTS (SELECT 1 FROM pg_roles WHERE rolname='galberex') THEN CREATE ROLE galberex LOGIN PASSWORD 'galberex'; END IF; END \$\$;"
     # Turkish rules for case (LIKE, ILIKE, ORDER BY) as SQL Server's Turkish collation has them
