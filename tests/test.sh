@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Builds everything and runs the tests: starts the SQL Server stand-in (PostgreSQL on 127.0.0.1:5433),
+# Builds everything and runs the tests: starts the SQL Server stand-in (its front on 127.0.0.1:5433),
 # builds GALBEREX.sln, runs the xunit tests under mono (headless under Xvfb when there is no display)
 # and ends with a line "N passed, N failed".
 set -u
