@@ -8,7 +8,7 @@ Imports Npgsql
 Imports NpgsqlTypes
 
 Namespace SqlServer
-    Public NotInheritable Class Veritabani
+    Partial Public NotInheritable Class Veritabani
         ''' <summary>Opens a connection for a SQL Server connection string (Data Source=host,port;Initial Catalog=db;User ID=..;Password=..).</summary>
         Public Shared Function Ac(ByVal baglantiMetni As String) As DbConnection
             Dim b As New NpgsqlConnection(PgBaglanti(baglantiMetni))
@@ -53,28 +53,27 @@ Namespace SqlServer
             Return k
         End Function
         Public Shared Function Tablo(ByVal baglantiMetni As String, ByVal sql As String, ByVal ParamArray prm() As Object) As DataTable
+            If TopluMu(sql) Then Return If(TopluCalistir(baglantiMetni, sql, prm, 0), New DataTable)
             Using b = Ac(baglantiMetni), k = Komut(b, sql, prm), a As New NpgsqlDataAdapter(CType(k, NpgsqlCommand))
                 Dim t As New DataTable
                 a.Fill(t)
                 ' PostgreSQL folds the names to lower case: give the columns back the spelling that the query used
-                Dim adlar As New Dictionary(Of String, String)
-                For Each m As Match In Regex.Matches(sql, "\[([^\]]+)\]|[\p{L}_][\p{L}\d_]*")
-                    Dim ad = If(m.Groups(1).Success, m.Groups(1).Value, m.Value)
-                    adlar(ad.ToLowerInvariant()) = ad
-                Next
-                For Each c As DataColumn In t.Columns
-                    Dim ad As String = Nothing
-                    If adlar.TryGetValue(c.ColumnName, ad) Then c.ColumnName = ad
-                Next
+                Adlandir(t, sql)
                 Return t
             End Using
         End Function
         Public Shared Function Calistir(ByVal baglantiMetni As String, ByVal sql As String, ByVal ParamArray prm() As Object) As Integer
+            Dim n As Integer
+            If TopluMu(sql) Then TopluCalistir(baglantiMetni, sql, prm, n) : Return n
             Using b = Ac(baglantiMetni), k = Komut(b, sql, prm)
                 Return k.ExecuteNonQuery()
             End Using
         End Function
         Public Shared Function Deger(ByVal baglantiMetni As String, ByVal sql As String, ByVal ParamArray prm() As Object) As Object
+            If TopluMu(sql) Then
+                Dim t = TopluCalistir(baglantiMetni, sql, prm, 0)
+                Return If(t Is Nothing OrElse t.Rows.Count = 0 OrElse t.Columns.Count = 0, Nothing, t.Rows(0)(0))
+            End If
             Using b = Ac(baglantiMetni), k = Komut(b, sql, prm)
                 Return k.ExecuteScalar()
             End Using

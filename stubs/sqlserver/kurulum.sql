@@ -152,3 +152,7 @@ CREATE OR REPLACE VIEW syscolumns AS
     FROM pg_attribute a JOIN pg_class c ON c.oid = a.attrelid
    WHERE c.relnamespace = 'public'::regnamespace AND a.attnum > 0 AND NOT a.attisdropped;
 GRANT SELECT ON syscolumns TO PUBLIC;
+
+-- stored procedures: CREATE PROCEDURE keeps the T-SQL text here, EXEC runs it (Toplu.vb)
+CREATE TABLE IF NOT EXISTS tsql_yordam (ad varchar(128) PRIMARY KEY, metin text NOT NULL);
+GRANT ALL ON tsql_yordam TO PUBLIC;
