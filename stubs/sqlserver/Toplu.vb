@@ -534,7 +534,7 @@ Namespace SqlServer
         ' the result columns get back the spelling that the T-SQL text used
         Private Shared Sub Adlandir(ByVal t As DataTable, ByVal sql As String)
             Dim adlar As New Dictionary(Of String, String)
-            For Each m As Match In Regex.Matches(sql, "\[([^\]]+)\]|[\p{L}_][\p{L}\d_]*")
+            For Each m As Match In Regex.Matches(sql, "\[([^\]]+)\]|[\p{L}_][\p{L}\d_]*(?!['\p{L}\d_])")
                 Dim ad = If(m.Groups(1).Success, m.Groups(1).Value, m.Value)
                 adlar(ad.ToLowerInvariant()) = ad
             Next

@@ -54,7 +54,7 @@ Namespace SqlServer
         End Function
         Public Shared Function Tablo(ByVal baglantiMetni As String, ByVal sql As String, ByVal ParamArray prm() As Object) As DataTable
             If TopluMu(sql) Then Return If(TopluCalistir(baglantiMetni, sql, prm, 0), New DataTable)
-            Using b = Ac(baglantiMetni), k = Komut(b, sql, prm), a As New NpgsqlDataAdapter(CType(k, NpgsqlCommand))
+            Using b = Ac(baglantiMetni), k = Komut(b, KumeSirasi(b, sql), prm), a As New NpgsqlDataAdapter(CType(k, NpgsqlCommand))
                 Dim t As New DataTable
                 a.Fill(t)
                 ' PostgreSQL folds the names to lower case: give the columns back the spelling that the query used
@@ -114,8 +114,11 @@ Namespace SqlServer
         Private Shared Function Cevir(ByVal tsql As String, ByVal metinler As ICollection(Of String)) As String
             If String.IsNullOrWhiteSpace(tsql) Then Return tsql
             Dim l = Parcala(tsql)
+            Hedef(l)
             Yerel(l)
             Donustur(l)
+            Xml(l)
+            Karsilastir(l)
             Ayir(l)
             Ust(l)
             Takma(l)
@@ -235,9 +238,21 @@ Namespace SqlServer
                     Case "@@identity" : j.Metin = "scope_identity()"
                     Case "@@version" : j.Metin = "version()"
                     Case "@@spid" : j.Metin = "pg_backend_pid()"
+                    Case "@@connections", "@@max_connections", "@@cpu_busy", "@@idle", "@@io_busy", "@@timeticks", "@@pack_received", "@@pack_sent",
+                         "@@packet_errors", "@@total_read", "@@total_write", "@@total_errors", "@@error", "@@rowcount", "@@trancount", "@@langid",
+                         "@@language", "@@maxcharlen", "@@textsize", "@@servername", "@@servicename", "@@dbts", "@@options", "@@lock_timeout", "@@nestlevel"
+                        ' the server's counters, from PostgreSQL's own statistics (kurulum.sql)
+                        j.Metin = If({"@@language", "@@servername", "@@servicename"}.Contains(j.Ad), "tsql_sunucu_metin('", "tsql_sunucu('") & j.Ad.Substring(2) & "')"
                     Case "on", "textimage_on"
                         If l(n).Ad = "primary" AndAlso l(Sonraki(l, n)).Ad <> "key" Then Sil(l, i, n)
-                    Case "clustered", "nonclustered" : Sil(l, i)
+                    Case "clustered", "nonclustered"
+                        ' CREATE CLUSTERED INDEX name ON t (..): the table is marked to keep that order (KumeSirasi reads it)
+                        k = Sonraki(l, n)
+                        If j.Ad = "clustered" AndAlso OncekiAd(l, i) <> "key" AndAlso l(n).Ad = "index" AndAlso l(Sonraki(l, k)).Ad = "on" Then
+                            Dim t = Sonraki(l, Sonraki(l, k)), s = Kapanis(l, Sonraki(l, t))
+                            l(s).Metin &= "; ALTER TABLE " & l(t).Metin & " CLUSTER ON " & l(k).Metin
+                        End If
+                        Sil(l, i)
                     Case "key", "unique"
                         ' PRIMARY KEY (a_id ASC): PostgreSQL takes no order in a key
                         If l(n).Ad = "clustered" OrElse l(n).Ad = "nonclustered" Then n = Sonraki(l, n)
@@ -324,14 +339,14 @@ Namespace SqlServer
         ' OUTPUT inserted.x (without INTO) becomes RETURNING x at the end of the statement
         Private Shared Sub Ayir(ByVal l As List(Of Jeton))
             Dim d = 0, tur = "", degerler = False, setVar = False, secVar = False, i = 0
-            Dim cikti = -1
+            Dim cikti = -1, bas = 0
             While i < l.Count
                 Dim j = l(i)
                 If j.Metin = "(" Then d += 1
                 If j.Metin = ")" Then d -= 1
                 If d = 0 AndAlso j.Ad = "go" Then j.Metin = ";" : j.Ad = ""
                 If d = 0 AndAlso (j.Metin = ";" OrElse i = l.Count - 1) Then
-                    If cikti >= 0 Then i = CiktiTasi(l, cikti, i)
+                    If cikti >= 0 Then i = CiktiTasi(l, bas, cikti, i)
                     tur = "" : cikti = -1
                 ElseIf d = 0 AndAlso j.Ad <> "" Then
                     Dim o = OncekiAd(l, i), yeni = False
@@ -346,10 +361,10 @@ Namespace SqlServer
                                            Not (j.Ad = "if" AndAlso {"table", "view", "index", "procedure", "function", "trigger"}.Contains(o))
                     End Select
                     If yeni AndAlso tur <> "" Then
-                        If cikti >= 0 Then i = CiktiTasi(l, cikti, i)
+                        If cikti >= 0 Then i = CiktiTasi(l, bas, cikti, i)
                         l.Insert(i, New Jeton("", ";")) : i += 1 : tur = "" : cikti = -1
                     End If
-                    If tur = "" Then tur = j.Ad : degerler = False : setVar = False : secVar = False
+                    If tur = "" Then tur = j.Ad : degerler = False : setVar = False : secVar = False : bas = i
                     If j.Ad = "values" Then degerler = True
                     If j.Ad = "set" Then setVar = True
                     If j.Ad = "select" Then secVar = True
@@ -357,8 +372,9 @@ Namespace SqlServer
                 i += 1
             End While
         End Sub
-        ' moves the OUTPUT clause at c to the statement's end before token son; returns son's new index
-        Private Shared Function CiktiTasi(ByVal l As List(Of Jeton), ByVal c As Integer, ByVal son As Integer) As Integer
+        ' moves the OUTPUT clause at c to the statement's end before token son; returns son's new index. OUTPUT .. INTO t
+        ' makes the statement (from bas) a WITH whose RETURNING rows go into t
+        Private Shared Function CiktiTasi(ByVal l As List(Of Jeton), ByVal bas As Integer, ByVal c As Integer, ByVal son As Integer) As Integer
             Dim k = c + 1, d = 0
             While k < son AndAlso Not (d = 0 AndAlso {"values", "select", "where", "from", "default"}.Contains(l(k).Ad))
                 If l(k).Metin = "(" Then d += 1
@@ -366,13 +382,22 @@ Namespace SqlServer
                 k += 1
             End While
             Dim yan = l.GetRange(c + 1, k - c - 1)
-            If yan.Any(Function(t) t.Ad = "into") Then Return son
+            Dim hedef As New List(Of Jeton), into = yan.FindIndex(Function(t) t.Ad = "into")
+            If into >= 0 Then
+                hedef = yan.GetRange(into + 1, yan.Count - into - 1)
+                yan = yan.GetRange(0, into)
+            End If
             For t = 0 To yan.Count - 2
                 If (yan(t).Ad = "inserted" OrElse yan(t).Ad = "deleted") AndAlso yan(t + 1).Metin = "." Then yan(t).Metin = "" : yan(t + 1).Metin = ""
             Next
             l.Insert(son, New Jeton(" ", "RETURNING"))
             l.InsertRange(son + 1, yan)
+            If into >= 0 Then
+                l.Insert(son + 1 + yan.Count, New Jeton(" ", ") INSERT INTO " & String.Concat(hedef.Select(Function(t) t.Once & t.Metin)) & " SELECT * FROM tsql_cikti"))
+                son += 1
+            End If
             l.RemoveRange(c, k - c)
+            If into >= 0 Then l.Insert(bas, New Jeton(l(bas).Once, "WITH tsql_cikti AS (")) : l(bas + 1).Once = " " : son += 1
             Return son + 1 - (k - c) + yan.Count
         End Function
 
@@ -481,7 +506,8 @@ Namespace SqlServer
             Dim i = 0
             While i < l.Count - 1
                 If l(i).Ad = "top" AndAlso {"select", "distinct", "all"}.Contains(OncekiAd(l, i)) Then
-                    Dim n = Sonraki(l, i), c = n, miktar As String
+                    Dim n = Sonraki(l, i), c = n, miktar As String, sec = Onceki(l, i)
+                    If l(sec).Ad <> "select" Then sec = Onceki(l, sec)
                     If l(n).Metin = "(" Then
                         c = Kapanis(l, n)
                         miktar = String.Concat(l.GetRange(n + 1, c - n - 1).Select(Function(t) t.Once & t.Metin)).Trim()
@@ -489,18 +515,31 @@ Namespace SqlServer
                         miktar = l(n).Metin
                     End If
                     Sil(l, i, c)
-                    Dim p = Sonraki(l, c)
-                    If l(p).Ad = "percent" Then
-                        Sil(l, p)
-                    Else
-                        Dim d = 0, k = c + 1
+                    ' TOP n PERCENT, TOP n WITH TIES
+                    Dim p = Sonraki(l, c), yuzde = l(p).Ad = "percent"
+                    If yuzde Then Sil(l, p) : p = Sonraki(l, p)
+                    Dim bag = l(p).Ad = "with" AndAlso l(Sonraki(l, p)).Ad = "ties"
+                    If bag Then Sil(l, p, Sonraki(l, p))
+                    If Not (yuzde AndAlso Val(miktar) >= 100) Then
+                        ' this SELECT ends at ")", ";" or the UNION that joins it to another: a branch of a UNION takes its LIMIT in parentheses
+                        Dim d = 0, k = c + 1, kimden = -1, sira = -1
                         While k < l.Count - 1
                             If l(k).Metin = "(" Then d += 1
                             If l(k).Metin = ")" Then d -= 1
-                            If d < 0 OrElse (d = 0 AndAlso l(k).Metin = ";") Then Exit While
+                            If d < 0 OrElse (d = 0 AndAlso (l(k).Metin = ";" OrElse {"union", "except", "intersect"}.Contains(l(k).Ad))) Then Exit While
+                            If d = 0 AndAlso l(k).Ad = "from" AndAlso kimden < 0 Then kimden = k
+                            If d = 0 AndAlso l(k).Ad = "order" Then sira = k
                             k += 1
                         End While
-                        l.Insert(k, New Jeton(" ", "LIMIT " & miktar))
+                        Dim dal = {"union", "except", "intersect"}.Contains(l(k).Ad) OrElse {"union", "all", "except", "intersect"}.Contains(OncekiAd(l, sec))
+                        Dim sinir = "LIMIT " & miktar
+                        If bag Then sinir = "FETCH FIRST (" & miktar & ") ROWS WITH TIES"
+                        If yuzde Then
+                            Dim govde = If(kimden < 0, "", String.Concat(l.GetRange(kimden, If(sira < 0, k, sira) - kimden).Select(Function(t) t.Once & t.Metin)))
+                            sinir = "LIMIT (SELECT ceil(count(*) * (" & miktar & ") / 100.0)::bigint FROM (SELECT 1" & govde & ") tsql_yuzde)"
+                        End If
+                        l.Insert(k, New Jeton(" ", sinir & If(dal, ")", "")))
+                        If dal Then l.Insert(sec, New Jeton(l(sec).Once, "(")) : l(sec + 1).Once = "" : i += 1
                     End If
                 End If
                 i += 1

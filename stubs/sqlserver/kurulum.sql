@@ -140,9 +140,12 @@ BEGIN
   END LOOP;
 END $$;
 
--- the table list that SQL Server keeps in sysobjects (xtype U: tables, V: views)
+-- the table list that SQL Server keeps in sysobjects (xtype and type U: tables, V: views), compared ignoring case as there
+-- (names are folded to lower case here, so the rules are not Turkish: VIEW1 is view1)
+CREATE COLLATION IF NOT EXISTS tsql_ci (provider = icu, locale = 'und-u-ks-level2', deterministic = false);
 CREATE OR REPLACE VIEW sysobjects AS
-  SELECT c.relname::varchar AS name, c.oid::integer AS id, CASE c.relkind WHEN 'v' THEN 'V' ELSE 'U' END::varchar AS xtype
+  SELECT c.relname::varchar COLLATE tsql_ci AS name, c.oid::integer AS id, CASE c.relkind WHEN 'v' THEN 'V' ELSE 'U' END::varchar COLLATE tsql_ci AS xtype,
+         CASE c.relkind WHEN 'v' THEN 'V' ELSE 'U' END::varchar COLLATE tsql_ci AS type
     FROM pg_class c WHERE c.relnamespace = 'public'::regnamespace AND c.relkind IN ('r', 'v', 'p');
 GRANT SELECT ON sysobjects TO PUBLIC;
 -- and their columns (status 8: takes NULL)
@@ -156,3 +159,68 @@ GRANT SELECT ON syscolumns TO PUBLIC;
 -- stored procedures: CREATE PROCEDURE keeps the T-SQL text here, EXEC runs it (Toplu.vb)
 CREATE TABLE IF NOT EXISTS tsql_yordam (ad varchar(128) PRIMARY KEY, metin text NOT NULL);
 GRANT ALL ON tsql_yordam TO PUBLIC;
+
+-- STUFF(text, start, length, new): NULL where start lies outside the text, as SQL Server gives it
+CREATE OR REPLACE FUNCTION stuff(text, integer, integer, text) RETURNS text LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN $2 < 1 OR $2 > length($1) OR $3 < 0 THEN NULL ELSE overlay($1 PLACING coalesce($4, '') FROM $2 FOR $3) END $$;
+
+-- { fn HOUR(x) }, MINUTE, SECOND of a date and time
+CREATE OR REPLACE FUNCTION hour(timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT extract(hour FROM $1)::integer';
+CREATE OR REPLACE FUNCTION minute(timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT extract(minute FROM $1)::integer';
+CREATE OR REPLACE FUNCTION second(timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT floor(extract(second FROM $1))::integer';
+
+-- a date plus a text (a_tarih + a_ctime, a_cdate + ' ' + a_ctime): the text is read as a date and time and added as SQL Server adds
+-- two datetimes (its time of day, or its days since 1900-01-01)
+CREATE OR REPLACE FUNCTION tsql_tarih_ekle(timestamp, text) RETURNS timestamp LANGUAGE sql STABLE AS $$ SELECT $1 + (tsql_metin_tarih($2) - timestamp '1900-01-01') $$;
+DROP OPERATOR IF EXISTS + (timestamp, text);
+CREATE OPERATOR + (LEFTARG = timestamp, RIGHTARG = text, FUNCTION = tsql_tarih_ekle);
+
+-- text compared with a date: '' is 1900-01-01, a time alone falls on 1900-01-01 (Cevir gives such literals the type text)
+DO $$
+DECLARE o text[];
+BEGIN
+  FOREACH o SLICE 1 IN ARRAY ARRAY[['=', 'esit', '=', '<>'], ['<>', 'farkli', '<>', '='], ['<', 'kucuk', '>', '>='], ['>', 'buyuk', '<', '<='],
+                                   ['<=', 'kucukesit', '>=', '>'], ['>=', 'buyukesit', '<=', '<']] LOOP
+    EXECUTE format('CREATE OR REPLACE FUNCTION tsql_tarih_%s(timestamp, text) RETURNS boolean LANGUAGE sql STABLE AS ''SELECT $1 %s tsql_metin_tarih($2)''', o[2], o[1]);
+    EXECUTE format('DROP OPERATOR IF EXISTS %s (timestamp, text)', o[1]);
+    EXECUTE format('CREATE OPERATOR %s (LEFTARG = timestamp, RIGHTARG = text, FUNCTION = tsql_tarih_%s)', o[1], o[2]);
+  END LOOP;
+END $$;
+
+-- a number written into a date column is that many days after 1900-01-01
+CREATE OR REPLACE FUNCTION tsql_sayi_tarih(numeric) RETURNS timestamp LANGUAGE sql IMMUTABLE AS $$ SELECT timestamp '1900-01-01' + $1 * interval '1 day' $$;
+CREATE OR REPLACE FUNCTION tsql_sayi_tarih(integer) RETURNS timestamp LANGUAGE sql IMMUTABLE AS $$ SELECT timestamp '1900-01-01' + $1 * interval '1 day' $$;
+CREATE OR REPLACE FUNCTION tsql_sayi_tarih(double precision) RETURNS timestamp LANGUAGE sql IMMUTABLE AS $$ SELECT timestamp '1900-01-01' + $1 * interval '1 day' $$;
+DROP CAST IF EXISTS (integer AS timestamp);
+DROP CAST IF EXISTS (numeric AS timestamp);
+DROP CAST IF EXISTS (double precision AS timestamp);
+CREATE CAST (integer AS timestamp) WITH FUNCTION tsql_sayi_tarih(integer) AS ASSIGNMENT;
+CREATE CAST (numeric AS timestamp) WITH FUNCTION tsql_sayi_tarih(numeric) AS ASSIGNMENT;
+CREATE CAST (double precision AS timestamp) WITH FUNCTION tsql_sayi_tarih(double precision) AS ASSIGNMENT;
+
+-- the server's counters (@@CONNECTIONS, @@TOTAL_READ, ...), from PostgreSQL's statistics; ticks are @@TIMETICKS microseconds
+CREATE OR REPLACE FUNCTION tsql_sunucu(text) RETURNS bigint LANGUAGE sql STABLE AS $$
+  SELECT (CASE lower($1)
+    WHEN 'connections' THEN (SELECT sum(sessions) FROM pg_stat_database)
+    WHEN 'max_connections' THEN current_setting('max_connections')::numeric
+    WHEN 'cpu_busy' THEN (SELECT sum(active_time) FROM pg_stat_database) * 1000 / 31250
+    WHEN 'idle' THEN greatest(0, extract(epoch FROM now() - pg_postmaster_start_time()) * 1000 - (SELECT sum(active_time) FROM pg_stat_database)) * 1000 / 31250
+    WHEN 'io_busy' THEN (SELECT sum(blk_read_time + blk_write_time) FROM pg_stat_database) * 1000 / 31250
+    WHEN 'timeticks' THEN 31250
+    WHEN 'pack_received' THEN (SELECT sum(xact_commit + xact_rollback) FROM pg_stat_database)
+    WHEN 'pack_sent' THEN (SELECT sum(tup_returned) FROM pg_stat_database)
+    WHEN 'packet_errors' THEN (SELECT sum(sessions_abandoned) FROM pg_stat_database)
+    WHEN 'total_read' THEN (SELECT sum(blks_read) FROM pg_stat_database)
+    WHEN 'total_write' THEN (SELECT buffers_checkpoint + buffers_clean + buffers_backend FROM pg_stat_bgwriter)
+    WHEN 'total_errors' THEN (SELECT sum(coalesce(checksum_failures, 0)) FROM pg_stat_database)
+    WHEN 'trancount' THEN CASE WHEN pg_current_xact_id_if_assigned() IS NULL THEN 0 ELSE 1 END
+    WHEN 'maxcharlen' THEN pg_encoding_max_length(pg_char_to_encoding(current_setting('server_encoding')))
+    WHEN 'textsize' THEN 1073741823
+    WHEN 'lock_timeout' THEN coalesce(nullif(pg_size_bytes(current_setting('lock_timeout')), 0), -1)
+    WHEN 'dbts' THEN pg_snapshot_xmax(pg_current_snapshot())::text::numeric
+    ELSE 0 END)::bigint $$;
+CREATE OR REPLACE FUNCTION tsql_sunucu_metin(text) RETURNS text LANGUAGE sql STABLE AS $$
+  SELECT CASE lower($1)
+    WHEN 'language' THEN current_setting('lc_messages')
+    WHEN 'servername' THEN coalesce(nullif(current_setting('cluster_name'), ''), host(inet_server_addr()), 'localhost')
+    ELSE 'postgresql' END $$;
