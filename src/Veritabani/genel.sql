@@ -1874,3 +1874,97 @@ INSERT INTO [dbo].[tbl_yetki] ([a_userid], [a_name], [a_yetki]) VALUES
 (1, N'MenuItem368', N'E'),
 (1, N'MenuItem369', N'E');
 GO
+
+-- ===== Stored procedures =====
+
+-- KalemDegerGuncelle: works one document line's values out again after its quantity or unit price was set, by the rules the
+-- document forms apply to a line (Belge_Ortak.Fatura_Kalem_Hesapla, prices without VAT): gross = quantity x unit price
+-- (a_indirim, a fixed discount, becomes the a_isk percentage), line discounts a_isk then a_isk1..a_isk5 each on what is left,
+-- the general discount a_gsisko on the rest, ÖTV and ÖİV (slip lines only) on the discounted net, VAT on the net with ÖTV and
+-- ÖİV, a_tutar = gross + ÖTV + ÖİV + VAT - discounts, each amount rounded to 2 places. The line is @BSIRA of document
+-- (@BTUR, @BID) of firm @TFRM (tbl_001_): an order's line in sipdet, a waybill's or an invoice's in stkcdet, of the firm's
+-- periods (tbl_peryot).
+-- @a_brmfiy, when given, is the new unit price.
+CREATE PROCEDURE KalemDegerGuncelle
+    @TFRM nvarchar(50),
+    @BTUR int,
+    @BID int,
+    @BSIRA int,
+    @a_brmfiy float = NULL
+AS
+DECLARE @TABLOLAR TABLE (sira int, ad nvarchar(128))
+INSERT INTO @TABLOLAR (sira, ad)
+SELECT ROW_NUMBER() OVER (ORDER BY name), name FROM sysobjects
+ WHERE xtype = 'U' AND name IN (SELECT @TFRM + RIGHT('0' + CAST(a_sira AS varchar(10)), 2) + x.t
+                                   FROM tbl_peryot, (SELECT '_sipdet' AS t UNION ALL SELECT '_stkcdet') x
+                                  WHERE a_id = CAST(SUBSTRING(@TFRM, 5, 3) AS int))
+DECLARE @X int = 1, @N int = (SELECT COUNT(*) FROM @TABLOLAR)
+DECLARE @TABLO nvarchar(128), @SART nvarchar(400), @SIP bit, @VAR int
+DECLARE @MIK float, @FIY float, @CRP float, @KUR float, @INDIRIM float, @KDVOR float, @OTVOR float, @OIVOR float, @GISKOR float
+DECLARE @ISKOR float, @ISK1 float, @ISK2 float, @ISK3 float, @ISK4 float, @ISK5 float
+DECLARE @TOPTUT float, @ARATOP float, @ISKTUT float, @ARA float, @GISKTUT float, @OTVTUT float, @OIVTUT float, @KDVTUT float, @MALTUT float
+WHILE @X <= @N
+BEGIN
+    SELECT @TABLO = ad FROM @TABLOLAR WHERE sira = @X
+    SET @SIP = CASE WHEN @TABLO LIKE '%sipdet' THEN 1 ELSE 0 END
+    SET @SART = ' WHERE a_sira = @S AND ' + CASE WHEN @SIP = 1 THEN 'a_tur = @T AND a_id = @I'
+                                               ELSE '((a_fattur = @T AND a_fatid = @I) OR (a_tur = @T AND a_id = @I))' END
+    SET @VAR = 0
+    EXEC sp_executesql N'SELECT @V = COUNT(*) FROM ' + @TABLO + @SART, N'@V int OUTPUT, @T int, @I int, @S int',
+         @V = @VAR OUTPUT, @T = @BTUR, @I = @BID, @S = @BSIRA
+    IF @VAR > 0
+    BEGIN
+        IF @a_brmfiy IS NOT NULL
+            EXEC sp_executesql N'UPDATE ' + @TABLO + ' SET a_brmfiy = @F' + @SART, N'@F float, @T int, @I int, @S int',
+                 @F = @a_brmfiy, @T = @BTUR, @I = @BID, @S = @BSIRA
+        EXEC sp_executesql N'SELECT @MIK = ISNULL(a_mik, 0), @FIY = ISNULL(a_brmfiy, 0), @CRP = ISNULL(NULLIF(a_sbrmcrp, 0), 1),
+                 @KUR = ISNULL(NULLIF(a_dkur, 0), 1), @INDIRIM = ISNULL(a_indirim, 0), @KDVOR = ISNULL(a_kdv, 0), @GISKOR = ISNULL(a_gsisko, 0),
+                 @ISKOR = ISNULL(a_isk, 0), @ISK1 = ISNULL(a_isk1, 0), @ISK2 = ISNULL(a_isk2, 0), @ISK3 = ISNULL(a_isk3, 0),
+                 @ISK4 = ISNULL(a_isk4, 0), @ISK5 = ISNULL(a_isk5, 0)' +
+                 CASE WHEN @SIP = 1 THEN ', @OTVOR = 0, @OIVOR = 0' ELSE ', @OTVOR = ISNULL(a_otv, 0), @OIVOR = ISNULL(a_oivy, 0)' END +
+                 ' FROM ' + @TABLO + @SART,
+             N'@MIK float OUTPUT, @FIY float OUTPUT, @CRP float OUTPUT, @KUR float OUTPUT, @INDIRIM float OUTPUT, @KDVOR float OUTPUT,
+               @GISKOR float OUTPUT, @ISKOR float OUTPUT, @ISK1 float OUTPUT, @ISK2 float OUTPUT, @ISK3 float OUTPUT, @ISK4 float OUTPUT,
+               @ISK5 float OUTPUT, @OTVOR float OUTPUT, @OIVOR float OUTPUT, @T int, @I int, @S int',
+             @MIK = @MIK OUTPUT, @FIY = @FIY OUTPUT, @CRP = @CRP OUTPUT, @KUR = @KUR OUTPUT, @INDIRIM = @INDIRIM OUTPUT,
+             @KDVOR = @KDVOR OUTPUT, @GISKOR = @GISKOR OUTPUT, @ISKOR = @ISKOR OUTPUT, @ISK1 = @ISK1 OUTPUT, @ISK2 = @ISK2 OUTPUT,
+             @ISK3 = @ISK3 OUTPUT, @ISK4 = @ISK4 OUTPUT, @ISK5 = @ISK5 OUTPUT, @OTVOR = @OTVOR OUTPUT, @OIVOR = @OIVOR OUTPUT,
+             @T = @BTUR, @I = @BID, @S = @BSIRA
+        SET @ARATOP = @MIK * @FIY
+        SET @TOPTUT = ROUND(@ARATOP, 2)
+        IF @INDIRIM <> 0 AND @TOPTUT <> 0
+        BEGIN
+            SET @ISKOR = @INDIRIM / (@TOPTUT / 100.0)
+            SET @INDIRIM = 0
+        END
+        SET @ISKTUT = ROUND(@TOPTUT / 100.0 * @ISKOR, 2)
+        SET @ARA = @TOPTUT - @ISKTUT
+        SET @ISKTUT = ROUND(@ISKTUT + @ARA / 100.0 * @ISK1, 2)
+        SET @ARA = @TOPTUT - @ISKTUT
+        SET @ISKTUT = ROUND(@ISKTUT + @ARA / 100.0 * @ISK2, 2)
+        SET @ARA = @TOPTUT - @ISKTUT
+        SET @ISKTUT = ROUND(@ISKTUT + @ARA / 100.0 * @ISK3, 2)
+        SET @ARA = @TOPTUT - @ISKTUT
+        SET @ISKTUT = ROUND(@ISKTUT + @ARA / 100.0 * @ISK4, 2)
+        SET @ARA = @TOPTUT - @ISKTUT
+        SET @ISKTUT = ROUND(@ISKTUT + @ARA / 100.0 * @ISK5, 2)
+        SET @ARA = @TOPTUT - @ISKTUT
+        SET @GISKTUT = ROUND(@ARA / 100.0 * @GISKOR, 2)
+        SET @ARA = @TOPTUT - (@ISKTUT + @GISKTUT)
+        SET @OTVTUT = ROUND(@ARA / 100.0 * @OTVOR, 2)
+        SET @OIVTUT = ROUND(@ARA / 100.0 * @OIVOR, 2)
+        SET @TOPTUT = @TOPTUT + @OTVTUT
+        SET @ARATOP = @ARATOP + @OTVTUT + @OIVTUT
+        SET @KDVTUT = ROUND((@ARATOP - (@ISKTUT + @GISKTUT)) / 100.0 * @KDVOR, 2)
+        SET @MALTUT = @TOPTUT + @OIVTUT + @KDVTUT - (@ISKTUT + @GISKTUT)
+        EXEC sp_executesql N'UPDATE ' + @TABLO + ' SET a_indirim = @INDIRIM, a_isk = @ISKOR, a_isktut = @ISKTUT, a_gsiskt = @GISKTUT,
+                 a_kdvtut = @KDVTUT, a_tutar = @MALTUT, a_dtut = @MALTUT / @KUR, a_sbrmmik = a_mik / @CRP, a_sbrmfiy = a_brmfiy * @CRP' +
+                 CASE WHEN @SIP = 1 THEN '' ELSE ', a_otvtut = @OTVTUT, a_oivt = @OIVTUT' END + @SART,
+             N'@INDIRIM float, @ISKOR float, @ISKTUT float, @GISKTUT float, @KDVTUT float, @MALTUT float, @KUR float, @CRP float,
+               @OTVTUT float, @OIVTUT float, @T int, @I int, @S int',
+             @INDIRIM = @INDIRIM, @ISKOR = @ISKOR, @ISKTUT = @ISKTUT, @GISKTUT = @GISKTUT, @KDVTUT = @KDVTUT, @MALTUT = @MALTUT,
+             @KUR = @KUR, @CRP = @CRP, @OTVTUT = @OTVTUT, @OIVTUT = @OIVTUT, @T = @BTUR, @I = @BID, @S = @BSIRA
+    END
+    SET @X = @X + 1
+END
+GO

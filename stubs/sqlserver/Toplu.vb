@@ -60,7 +60,7 @@ Namespace SqlServer
             If TypeOf d Is Decimal Then Return "decimal"
             If TypeOf d Is Boolean Then Return "bit"
             If TypeOf d Is Date Then Return "datetime"
-            Return "nvarchar(max)"
+            Return "sql_variant"
         End Function
 
         Private Class Degisken
@@ -266,7 +266,7 @@ Namespace SqlServer
                     If Not Degiskenler.TryGetValue(j.Ad, v) OrElse k.Parameters.Contains(j.Ad.Substring(1)) Then Continue For
                     Dim p As New NpgsqlParameter(j.Ad.Substring(1), v.Deger)
                     Dim tip = PgTipi(v.Tip)
-                    If tip = NpgsqlDbType.Unknown Then metinler.Add(j.Ad)
+                    If tip = NpgsqlDbType.Unknown OrElse tip = NpgsqlDbType.Text Then metinler.Add(j.Ad)
                     p.NpgsqlDbType = tip
                     k.Parameters.Add(p)
                 Next
@@ -286,6 +286,7 @@ Namespace SqlServer
                     Case "date" : Return NpgsqlDbType.Date
                     Case "datetime", "smalldatetime", "datetime2" : Return NpgsqlDbType.Timestamp
                     Case "time" : Return NpgsqlDbType.Time
+                    Case "char", "nchar", "varchar", "nvarchar", "text", "ntext", "sysname" : Return NpgsqlDbType.Text
                     Case Else : Return NpgsqlDbType.Unknown
                 End Select
             End Function
@@ -385,11 +386,24 @@ Namespace SqlServer
             Private Sub Cagir(ByVal bas As Integer, ByVal son As Integer)
                 Dim k = bas, donusDeg As String = Nothing
                 If l(k).Ad.StartsWith("@") AndAlso l(Sonraki(l, k)).Metin = "=" Then donusDeg = l(k).Ad : k = Sonraki(l, Sonraki(l, k))
-                Dim ad = AdOku(k)
-                Dim metin As Object
-                Using c = Hazirla("SELECT metin FROM tsql_yordam WHERE ad = '" & ad.Replace("'", "''") & "'")
-                    metin = c.ExecuteScalar()
-                End Using
+                Dim metin As Object, ad As String, argumanlar As List(Of Integer())
+                If l(k).Metin = "(" Then
+                    ' EXEC (@sql): the text runs as a batch of its own
+                    ad = "" : metin = "AS " & CStr(Deger(Parca(k, son), "nvarchar(max)")) : argumanlar = New List(Of Integer())
+                Else
+                    ad = AdOku(k)
+                    argumanlar = Virgulle(k, son)
+                    If ad = "sp_executesql" Then
+                        ' sp_executesql @statement, @params, @p1 = .., ...: the statement with its parameters, as a procedure of its own
+                        metin = If(argumanlar.Count > 1, CStr(Deger(Parca(argumanlar(1)(0), argumanlar(1)(1)), "nvarchar(max)")), "") & " AS " &
+                                CStr(Deger(Parca(argumanlar(0)(0), argumanlar(0)(1)), "nvarchar(max)"))
+                        argumanlar.RemoveRange(0, Math.Min(2, argumanlar.Count))
+                    Else
+                        Using c = Hazirla("SELECT metin FROM tsql_yordam WHERE ad = '" & ad.Replace("'", "''") & "'")
+                            metin = c.ExecuteScalar()
+                        End Using
+                    End If
+                End If
                 If metin Is Nothing Then Throw New InvalidOperationException("Could not find stored procedure '" & ad & "'.")
                 Dim y = Parcala(CStr(metin))
                 Dim govde As Integer
@@ -397,7 +411,7 @@ Namespace SqlServer
                 Dim alt As New Toplu With {.Baglanti = Baglanti, .Islem = Islem, .BaglantiMetni = BaglantiMetni, .Sonuc = Sonuc}
                 Dim ciktilar As New List(Of String())
                 Dim sira = 0
-                For Each p In Virgulle(k, son)
+                For Each p In argumanlar
                     Dim a = p(0), b = p(1), hedef As Parametre
                     If l(a).Ad.StartsWith("@") AndAlso l(Sonraki(l, a)).Metin = "=" Then
                         hedef = prmler.FirstOrDefault(Function(x) x.Ad = l(a).Ad)
