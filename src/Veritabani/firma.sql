@@ -2754,3 +2754,93 @@ CREATE TABLE [dbo].[tbl_FFF_flisted] (
     [a_did] [int] NULL
 );
 GO
+
+-- ===== Stored procedures =====
+
+-- MAASHESABItbl_FFF_: a person's pay for the days @ILKTAR..@SONTAR from the attendance rows (personelgiriscikis: time worked a
+-- day, a_ciksaat - a_girsaat), the shift plan (personelvardiyamas/det: a day marked a_tatil is a holiday, a_mesaikatsayi its
+-- multiplier) and the leave (personelizinleri), by the card's rates (personel): hours up to the daily hours (a_gunlukmesaisaat,
+-- 8 when none) are normal hours at the hourly wage (a_saatucret), the rest overtime at the overtime rate (a_fazlamesaiucret);
+-- hours worked on a Sunday (weekly holiday) or a holiday of the plan are paid at those rates times the day's multiplier, as the
+-- program pays hours x rate + overtime hours x overtime rate. Monthly pay (@AYLIK 1) is the salary (a_maas) less the hours
+-- missing on a working day at the hourly wage; hourly pay is the hours worked plus a leave day's hours. The columns are those
+-- p_hakedis lists; Prim and Kesinti start at 0, EkUcret is the card's a_ekucret.
+CREATE PROCEDURE MAASHESABItbl_FFF_
+    @PERID int,
+    @ILKTAR datetime,
+    @SONTAR datetime,
+    @AYLIK bit = 0
+AS
+DECLARE @MAAS float = 0, @SAATUCRET float = 0, @MESAIUCRET float = 0, @GUNSAAT float = 8, @EKUCRET float = 0
+SELECT @MAAS = ISNULL(CAST(NULLIF(LTRIM(RTRIM(a_maas)), '') AS float), 0), @SAATUCRET = ISNULL(a_saatucret, 0),
+       @MESAIUCRET = ISNULL(a_fazlamesaiucret, 0), @GUNSAAT = ISNULL(NULLIF(a_gunlukmesaisaat, 0), 8), @EKUCRET = ISNULL(a_ekucret, 0)
+  FROM tbl_FFF_personel WHERE a_id = @PERID
+DECLARE @NS float = 0, @NM float = 0, @HS float = 0, @HM float = 0, @RS float = 0, @RM float = 0
+DECLARE @HU float = 0, @HMU float = 0, @RU float = 0, @RMU float = 0, @IZIN float = 0, @EKSIK float = 0
+DECLARE @GUN datetime = @ILKTAR, @DK float, @SAAT float, @FAZLA float, @TATIL int, @KAT float, @IZINLI int
+WHILE @GUN <= @SONTAR
+BEGIN
+    SELECT @DK = ISNULL(SUM(DATEDIFF(minute, a_girsaat, a_ciksaat)), 0) FROM tbl_FFF_personelgiriscikis
+     WHERE a_userid = @PERID AND a_tarih >= @GUN AND a_tarih < DATEADD(day, 1, @GUN)
+    SET @FAZLA = CASE WHEN @DK / 60.0 > @GUNSAAT THEN @DK / 60.0 - @GUNSAAT ELSE 0 END
+    SET @SAAT = @DK / 60.0 - @FAZLA
+    SET @TATIL = NULL
+    SET @KAT = NULL
+    SELECT @TATIL = ISNULL(D.a_tatil, 0), @KAT = D.a_mesaikatsayi
+      FROM tbl_FFF_personelvardiyadet D INNER JOIN tbl_FFF_personelvardiyamas M ON M.a_id = D.a_vardiyaid
+     WHERE M.a_personelid = @PERID AND D.a_tarih >= @GUN AND D.a_tarih < DATEADD(day, 1, @GUN)
+    SET @KAT = ISNULL(NULLIF(@KAT, 0), 1)
+    SELECT @IZINLI = COUNT(*) FROM tbl_FFF_personelizinleri WHERE a_perid = @PERID AND a_bastar < DATEADD(day, 1, @GUN) AND a_bittar >= @GUN
+    IF DATEPART(dw, @GUN) = 7
+    BEGIN
+        SET @HS = @HS + @SAAT
+        SET @HM = @HM + @FAZLA
+        SET @HU = @HU + @SAAT * @SAATUCRET * @KAT
+        SET @HMU = @HMU + @FAZLA * @MESAIUCRET * @KAT
+    END
+    ELSE IF @TATIL = 1
+    BEGIN
+        SET @RS = @RS + @SAAT
+        SET @RM = @RM + @FAZLA
+        SET @RU = @RU + @SAAT * @SAATUCRET * @KAT
+        SET @RMU = @RMU + @FAZLA * @MESAIUCRET * @KAT
+    END
+    ELSE
+    BEGIN
+        SET @NS = @NS + @SAAT
+        SET @NM = @NM + @FAZLA
+        IF @IZINLI > 0 AND @SAAT = 0
+            SET @IZIN = @IZIN + 1
+        ELSE IF @SAAT < @GUNSAAT AND (@SAAT > 0 OR @TATIL IS NOT NULL)
+            SET @EKSIK = @EKSIK + @GUNSAAT - @SAAT
+    END
+    SET @GUN = DATEADD(day, 1, @GUN)
+END
+DECLARE @NU float = CASE WHEN @AYLIK = 1 THEN @MAAS ELSE @NS * @SAATUCRET END
+DECLARE @IU float = CASE WHEN @AYLIK = 1 THEN 0 ELSE @IZIN * @GUNSAAT * @SAATUCRET END
+DECLARE @TOPLAM float = @NU + @NM * @MESAIUCRET + @HU + @HMU + @RU + @RMU + @IU - CASE WHEN @AYLIK = 1 THEN @EKSIK * @SAATUCRET ELSE 0 END
+SELECT a_id AS PID, a_kod AS PKOD, a_adi AS PADI, @TOPLAM AS TOPLAMUCRET, CAST(0 AS float) AS Prim, CAST(0 AS float) AS Kesinti,
+       @EKUCRET AS EkUcret, @TOPLAM + @EKUCRET AS Hakedis, @NS AS NORMALCALISMASAAT, @NU AS NORMALUCRET,
+       @NM AS NORMALMESAILICALISMASAAT, @NM * @MESAIUCRET AS MESAICALISMAUCRET, @HS AS HTATILCALISMASAAT, @HU AS HTATILUCRET,
+       @HM AS HTATILMESAILICALISMASAAT, @HMU AS HTATILMESAICALISMAUCRET, @RS AS RTATILCALISMASAAT, @RU AS RTATILUCRET,
+       @RM AS RTATILMESAILICALISMASAAT, @RMU AS RTATILMESAICALISMAUCRET, @IU AS IZINUCRETI, @EKSIK AS KESINTISAAT
+  FROM tbl_FFF_personel WHERE a_id = @PERID
+GO
+
+-- MAASHESABIAYLIKtbl_FFF_: a person's monthly pay for @ILKTAR..@SONTAR (p_hakedis, pay method 1)
+CREATE PROCEDURE MAASHESABIAYLIKtbl_FFF_
+    @PERID int,
+    @ILKTAR datetime,
+    @SONTAR datetime
+AS
+EXEC MAASHESABItbl_FFF_ @PERID = @PERID, @ILKTAR = @ILKTAR, @SONTAR = @SONTAR, @AYLIK = 1
+GO
+
+-- MAASHESABISAATLIKtbl_FFF_: a person's hourly pay for @ILKTAR..@SONTAR (p_hakedis, pay method 2 and the rest)
+CREATE PROCEDURE MAASHESABISAATLIKtbl_FFF_
+    @PERID int,
+    @ILKTAR datetime,
+    @SONTAR datetime
+AS
+EXEC MAASHESABItbl_FFF_ @PERID = @PERID, @ILKTAR = @ILKTAR, @SONTAR = @SONTAR, @AYLIK = 0
+GO

@@ -545,10 +545,10 @@ Namespace SqlServer
             End Sub
         End Class
 
-        ' the result columns get back the spelling that the T-SQL text used
+        ' the result columns get back the spelling that the T-SQL text used (not that of a variable, nor the N of N'..')
         Private Shared Sub Adlandir(ByVal t As DataTable, ByVal sql As String)
             Dim adlar As New Dictionary(Of String, String)
-            For Each m As Match In Regex.Matches(sql, "\[([^\]]+)\]|[\p{L}_][\p{L}\d_]*(?!['\p{L}\d_])")
+            For Each m As Match In Regex.Matches(sql, "\[([^\]]+)\]|(?<![@\p{L}\d_])[\p{L}_][\p{L}\d_]*(?!['\p{L}\d_])")
                 Dim ad = If(m.Groups(1).Success, m.Groups(1).Value, m.Value)
                 adlar(ad.ToLowerInvariant()) = ad
             Next
