@@ -2757,6 +2757,11 @@ GO
 
 -- ===== Stored procedures =====
 
+-- the print designs are kept in the order of their key a_kid, as FIS_DIZ lists them (without ORDER BY) and finds one again by
+-- its place in the list
+CREATE CLUSTERED INDEX IX_tbl_FFF_fisdizmas ON [dbo].[tbl_FFF_fisdizmas] ([a_kid])
+GO
+
 -- MAASHESABItbl_FFF_: a person's pay for the days @ILKTAR..@SONTAR from the attendance rows (personelgiriscikis: time worked a
 -- day, a_ciksaat - a_girsaat), the shift plan (personelvardiyamas/det: a day marked a_tatil is a holiday, a_mesaikatsayi its
 -- multiplier) and the leave (personelizinleri), by the card's rates (personel): hours up to the daily hours (a_gunlukmesaisaat,
