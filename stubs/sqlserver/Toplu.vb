@@ -514,9 +514,11 @@ Namespace SqlServer
                 End Using
             End Sub
 
-            ' BACKUP DATABASE name TO DISK = 'file' [WITH ...]: pg_dump writes the whole database into the file
+            ' BACKUP DATABASE name TO DISK = 'file' [WITH ...]: pg_dump writes the whole database (the connection's, by that name) into the file
             Private Sub Yedekle(ByVal bas As Integer, ByVal son As Integer)
-                Dim k = bas
+                Dim b As New NpgsqlConnectionStringBuilder(PgBaglanti(BaglantiMetni))
+                Dim k = Sonraki(l, bas)
+                If l(k).Ad <> b.Database.ToLowerInvariant() Then Throw New InvalidOperationException("Database '" & l(k).Ad & "' does not exist. Make sure that the name is entered correctly.")
                 While k < son AndAlso l(k).Ad <> "disk"
                     k = Sonraki(l, k)
                 End While
@@ -531,7 +533,6 @@ Namespace SqlServer
                 dosya = dosya.Replace("\"c, IO.Path.DirectorySeparatorChar)
                 Dim klasor = IO.Path.GetDirectoryName(IO.Path.GetFullPath(dosya))
                 If Not IO.Directory.Exists(klasor) Then IO.Directory.CreateDirectory(klasor)
-                Dim b As New NpgsqlConnectionStringBuilder(PgBaglanti(BaglantiMetni))
                 Dim pgDump = "/usr/lib/postgresql/15/bin/pg_dump"
                 If Not IO.File.Exists(pgDump) Then pgDump = "pg_dump"
                 Dim bilgi As New ProcessStartInfo(pgDump, String.Format("-Fc -h {0} -p {1} -U {2} -f ""{3}"" {4}", b.Host, b.Port, b.Username, IO.Path.GetFullPath(dosya), b.Database)) With {
