@@ -1968,3 +1968,67 @@ BEGIN
     SET @X = @X + 1
 END
 GO
+
+-- Maliyet: a stock's unit cost on @Tarih by costing method @MTur, from the stock movements (stkhdet; the depot moves 49 and 50
+-- left out as the stock totals leave them out) of the period that holds that day (tbl_peryot; the first firm's where several
+-- do, as the call names no firm), an entry's unit cost being its net amount over its quantity ((a_tutar - a_kdvtut) / a_mik,
+-- as rapor_stok reads the amounts): 1 FIFO, the cost of the oldest entry that the exits up to that day have not used up (the
+-- last entry's when all are used); 3 weighted average of the entries up to that day; 4 moving weighted average, worked out
+-- entry by entry as the stock goes in and out; any other method 0. @Guncelle is taken and, the stock card having no cost
+-- column, changes nothing.
+CREATE PROCEDURE Maliyet
+    @StokID int,
+    @Tarih datetime,
+    @MTur int = 0,
+    @Guncelle int = 0,
+    @MaliyetTutar float OUTPUT
+AS
+DECLARE @TABLO nvarchar(128) = (SELECT TOP 1 'tbl_' + RIGHT('00' + CAST(a_id AS varchar(10)), 3) + '_' + RIGHT('0' + CAST(a_sira AS varchar(10)), 2) + '_stkhdet'
+                                   FROM tbl_peryot WHERE a_myilbas <= @Tarih AND a_myilson >= @Tarih ORDER BY a_id, a_sira)
+SET @MaliyetTutar = 0
+IF @TABLO IS NULL RETURN
+DECLARE @SQL nvarchar(max) = REPLACE(N'DECLARE @HAR TABLE (sira int, gc nvarchar(1), mik float, fiyat float)
+INSERT INTO @HAR (sira, gc, mik, fiyat)
+SELECT ROW_NUMBER() OVER (ORDER BY a_tarih, CASE WHEN a_gc = @GIRIS THEN 0 ELSE 1 END, a_tur, a_id, a_sira), a_gc, ISNULL(a_mik, 0),
+       CASE WHEN ISNULL(a_mik, 0) = 0 THEN 0 ELSE (ISNULL(a_tutar, 0) - ISNULL(a_kdvtut, 0)) / a_mik END
+  FROM {STKHDET}
+ WHERE a_stok_id = @StokID AND a_tur <> 49 AND a_tur <> 50 AND a_gc IN (@GIRIS, @CIKIS) AND a_tarih < DATEADD(day, 1, @Tarih)
+SET @MaliyetTutar = 0
+IF @MTur = 3
+    SELECT @MaliyetTutar = ISNULL(SUM(mik * fiyat) / NULLIF(SUM(mik), 0), 0) FROM @HAR WHERE gc = @GIRIS
+ELSE IF @MTur = 1
+BEGIN
+    DECLARE @CIKAN float = (SELECT ISNULL(SUM(mik), 0) FROM @HAR WHERE gc = @CIKIS), @BIRIKEN float = 0
+    DECLARE @X int = 1, @N int = (SELECT COUNT(*) FROM @HAR), @GC nvarchar(1), @MIK float, @FIYAT float, @BULDU bit = 0
+    WHILE @X <= @N AND @BULDU = 0
+    BEGIN
+        SELECT @GC = gc, @MIK = mik, @FIYAT = fiyat FROM @HAR WHERE sira = @X
+        IF @GC = @GIRIS
+        BEGIN
+            SET @MaliyetTutar = @FIYAT
+            SET @BIRIKEN = @BIRIKEN + @MIK
+            IF @BIRIKEN > @CIKAN SET @BULDU = 1
+        END
+        SET @X = @X + 1
+    END
+END
+ELSE IF @MTur = 4
+BEGIN
+    DECLARE @I int = 1, @SAY int = (SELECT COUNT(*) FROM @HAR), @STOK float = 0, @ORT float = 0, @HGC nvarchar(1), @HMIK float, @HFIY float
+    WHILE @I <= @SAY
+    BEGIN
+        SELECT @HGC = gc, @HMIK = mik, @HFIY = fiyat FROM @HAR WHERE sira = @I
+        IF @HGC = @GIRIS
+        BEGIN
+            SET @ORT = CASE WHEN @STOK + @HMIK > 0 THEN (CASE WHEN @STOK > 0 THEN @STOK * @ORT ELSE 0 END + @HMIK * @HFIY) / (CASE WHEN @STOK > 0 THEN @STOK ELSE 0 END + @HMIK) ELSE @HFIY END
+            SET @STOK = @STOK + @HMIK
+        END
+        ELSE
+            SET @STOK = @STOK - @HMIK
+        SET @I = @I + 1
+    END
+    SET @MaliyetTutar = @ORT
+END', N'{STKHDET}', @TABLO)
+EXEC sp_executesql @SQL, N'@StokID int, @Tarih datetime, @MTur int, @GIRIS nvarchar(1), @CIKIS nvarchar(1), @MaliyetTutar float OUTPUT',
+     @StokID = @StokID, @Tarih = @Tarih, @MTur = @MTur, @GIRIS = N'G', @CIKIS = N'C', @MaliyetTutar = @MaliyetTutar OUTPUT
+GO
