@@ -216,7 +216,10 @@ Namespace SqlServer
                     ' [db].dbo.name and dbo.name become name
                     Sil(l, i, n)
                     Dim o = Onceki(l, i), p = If(o > 0, Onceki(l, o), -1)
-                    If p >= 0 AndAlso l(o).Metin = "." AndAlso l(p).Ad <> "" Then Sil(l, p, o)
+                    If o >= 0 AndAlso l(o).Metin = "." Then
+                        ' [db].dbo.name, or .dbo.name with the database left empty
+                        If p >= 0 AndAlso l(p).Ad <> "" AndAlso Not Ayrilmis.Contains(l(p).Ad) Then Sil(l, p, o) Else Sil(l, o)
+                    End If
                 ElseIf Turler.ContainsKey(j.Ad) AndAlso OncekiAd(l, i) <> "." AndAlso l(n).Metin <> "." Then
                     j.Metin = Turler(j.Ad)
                     If l(n).Metin = "(" AndAlso (j.Metin = "bytea" OrElse j.Metin = "timestamp" OrElse l(Sonraki(l, n)).Ad = "max") Then
