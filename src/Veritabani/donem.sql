@@ -1301,3 +1301,4 @@ INSERT INTO [dbo].[tbl_FFF_PP_csdurum] ([a_id], [a_adi]) VALUES (1, N'Portföyde
 GO
 INSERT INTO [dbo].[tbl_FFF_PP_csistur] ([a_id], [a_adi], [a_grp], [a_durumid], [a_cs], [a_bc]) VALUES (1, N'Çek Girişi', N'1', 1, N'1', N'B');
 GO
+

@@ -1874,3 +1874,161 @@ INSERT INTO [dbo].[tbl_yetki] ([a_userid], [a_name], [a_yetki]) VALUES
 (1, N'MenuItem368', N'E'),
 (1, N'MenuItem369', N'E');
 GO
+
+-- ===== Stored procedures =====
+
+-- KalemDegerGuncelle: works one document line's values out again after its quantity or unit price was set, by the rules the
+-- document forms apply to a line (Belge_Ortak.Fatura_Kalem_Hesapla, prices without VAT): gross = quantity x unit price
+-- (a_indirim, a fixed discount, becomes the a_isk percentage), line discounts a_isk then a_isk1..a_isk5 each on what is left,
+-- the general discount a_gsisko on the rest, ÖTV and ÖİV (slip lines only) on the discounted net, VAT on the net with ÖTV and
+-- ÖİV, a_tutar = gross + ÖTV + ÖİV + VAT - discounts, each amount rounded to 2 places. The line is @BSIRA of document
+-- (@BTUR, @BID) of firm @TFRM (tbl_001_): an order's line in sipdet, a waybill's or an invoice's in stkcdet, of the firm's
+-- periods (tbl_peryot).
+-- @a_brmfiy, when given, is the new unit price.
+CREATE PROCEDURE KalemDegerGuncelle
+    @TFRM nvarchar(50),
+    @BTUR int,
+    @BID int,
+    @BSIRA int,
+    @a_brmfiy float = NULL
+AS
+DECLARE @TABLOLAR TABLE (sira int, ad nvarchar(128))
+INSERT INTO @TABLOLAR (sira, ad)
+SELECT ROW_NUMBER() OVER (ORDER BY name), name FROM sysobjects
+ WHERE xtype = 'U' AND name IN (SELECT @TFRM + RIGHT('0' + CAST(a_sira AS varchar(10)), 2) + x.t
+                                   FROM tbl_peryot, (SELECT '_sipdet' AS t UNION ALL SELECT '_stkcdet') x
+                                  WHERE a_id = CAST(SUBSTRING(@TFRM, 5, 3) AS int))
+DECLARE @X int = 1, @N int = (SELECT COUNT(*) FROM @TABLOLAR)
+DECLARE @TABLO nvarchar(128), @SART nvarchar(400), @SIP bit, @VAR int
+DECLARE @MIK float, @FIY float, @CRP float, @KUR float, @INDIRIM float, @KDVOR float, @OTVOR float, @OIVOR float, @GISKOR float
+DECLARE @ISKOR float, @ISK1 float, @ISK2 float, @ISK3 float, @ISK4 float, @ISK5 float
+DECLARE @TOPTUT float, @ARATOP float, @ISKTUT float, @ARA float, @GISKTUT float, @OTVTUT float, @OIVTUT float, @KDVTUT float, @MALTUT float
+WHILE @X <= @N
+BEGIN
+    SELECT @TABLO = ad FROM @TABLOLAR WHERE sira = @X
+    SET @SIP = CASE WHEN @TABLO LIKE '%sipdet' THEN 1 ELSE 0 END
+    SET @SART = ' WHERE a_sira = @S AND ' + CASE WHEN @SIP = 1 THEN 'a_tur = @T AND a_id = @I'
+                                               ELSE '((a_fattur = @T AND a_fatid = @I) OR (a_tur = @T AND a_id = @I))' END
+    SET @VAR = 0
+    EXEC sp_executesql N'SELECT @V = COUNT(*) FROM ' + @TABLO + @SART, N'@V int OUTPUT, @T int, @I int, @S int',
+         @V = @VAR OUTPUT, @T = @BTUR, @I = @BID, @S = @BSIRA
+    IF @VAR > 0
+    BEGIN
+        IF @a_brmfiy IS NOT NULL
+            EXEC sp_executesql N'UPDATE ' + @TABLO + ' SET a_brmfiy = @F' + @SART, N'@F float, @T int, @I int, @S int',
+                 @F = @a_brmfiy, @T = @BTUR, @I = @BID, @S = @BSIRA
+        EXEC sp_executesql N'SELECT @MIK = ISNULL(a_mik, 0), @FIY = ISNULL(a_brmfiy, 0), @CRP = ISNULL(NULLIF(a_sbrmcrp, 0), 1),
+                 @KUR = ISNULL(NULLIF(a_dkur, 0), 1), @INDIRIM = ISNULL(a_indirim, 0), @KDVOR = ISNULL(a_kdv, 0), @GISKOR = ISNULL(a_gsisko, 0),
+                 @ISKOR = ISNULL(a_isk, 0), @ISK1 = ISNULL(a_isk1, 0), @ISK2 = ISNULL(a_isk2, 0), @ISK3 = ISNULL(a_isk3, 0),
+                 @ISK4 = ISNULL(a_isk4, 0), @ISK5 = ISNULL(a_isk5, 0)' +
+                 CASE WHEN @SIP = 1 THEN ', @OTVOR = 0, @OIVOR = 0' ELSE ', @OTVOR = ISNULL(a_otv, 0), @OIVOR = ISNULL(a_oivy, 0)' END +
+                 ' FROM ' + @TABLO + @SART,
+             N'@MIK float OUTPUT, @FIY float OUTPUT, @CRP float OUTPUT, @KUR float OUTPUT, @INDIRIM float OUTPUT, @KDVOR float OUTPUT,
+               @GISKOR float OUTPUT, @ISKOR float OUTPUT, @ISK1 float OUTPUT, @ISK2 float OUTPUT, @ISK3 float OUTPUT, @ISK4 float OUTPUT,
+               @ISK5 float OUTPUT, @OTVOR float OUTPUT, @OIVOR float OUTPUT, @T int, @I int, @S int',
+             @MIK = @MIK OUTPUT, @FIY = @FIY OUTPUT, @CRP = @CRP OUTPUT, @KUR = @KUR OUTPUT, @INDIRIM = @INDIRIM OUTPUT,
+             @KDVOR = @KDVOR OUTPUT, @GISKOR = @GISKOR OUTPUT, @ISKOR = @ISKOR OUTPUT, @ISK1 = @ISK1 OUTPUT, @ISK2 = @ISK2 OUTPUT,
+             @ISK3 = @ISK3 OUTPUT, @ISK4 = @ISK4 OUTPUT, @ISK5 = @ISK5 OUTPUT, @OTVOR = @OTVOR OUTPUT, @OIVOR = @OIVOR OUTPUT,
+             @T = @BTUR, @I = @BID, @S = @BSIRA
+        SET @ARATOP = @MIK * @FIY
+        SET @TOPTUT = ROUND(@ARATOP, 2)
+        IF @INDIRIM <> 0 AND @TOPTUT <> 0
+        BEGIN
+            SET @ISKOR = @INDIRIM / (@TOPTUT / 100.0)
+            SET @INDIRIM = 0
+        END
+        SET @ISKTUT = ROUND(@TOPTUT / 100.0 * @ISKOR, 2)
+        SET @ARA = @TOPTUT - @ISKTUT
+        SET @ISKTUT = ROUND(@ISKTUT + @ARA / 100.0 * @ISK1, 2)
+        SET @ARA = @TOPTUT - @ISKTUT
+        SET @ISKTUT = ROUND(@ISKTUT + @ARA / 100.0 * @ISK2, 2)
+        SET @ARA = @TOPTUT - @ISKTUT
+        SET @ISKTUT = ROUND(@ISKTUT + @ARA / 100.0 * @ISK3, 2)
+        SET @ARA = @TOPTUT - @ISKTUT
+        SET @ISKTUT = ROUND(@ISKTUT + @ARA / 100.0 * @ISK4, 2)
+        SET @ARA = @TOPTUT - @ISKTUT
+        SET @ISKTUT = ROUND(@ISKTUT + @ARA / 100.0 * @ISK5, 2)
+        SET @ARA = @TOPTUT - @ISKTUT
+        SET @GISKTUT = ROUND(@ARA / 100.0 * @GISKOR, 2)
+        SET @ARA = @TOPTUT - (@ISKTUT + @GISKTUT)
+        SET @OTVTUT = ROUND(@ARA / 100.0 * @OTVOR, 2)
+        SET @OIVTUT = ROUND(@ARA / 100.0 * @OIVOR, 2)
+        SET @TOPTUT = @TOPTUT + @OTVTUT
+        SET @ARATOP = @ARATOP + @OTVTUT + @OIVTUT
+        SET @KDVTUT = ROUND((@ARATOP - (@ISKTUT + @GISKTUT)) / 100.0 * @KDVOR, 2)
+        SET @MALTUT = @TOPTUT + @OIVTUT + @KDVTUT - (@ISKTUT + @GISKTUT)
+        EXEC sp_executesql N'UPDATE ' + @TABLO + ' SET a_indirim = @INDIRIM, a_isk = @ISKOR, a_isktut = @ISKTUT, a_gsiskt = @GISKTUT,
+                 a_kdvtut = @KDVTUT, a_tutar = @MALTUT, a_dtut = @MALTUT / @KUR, a_sbrmmik = a_mik / @CRP, a_sbrmfiy = a_brmfiy * @CRP' +
+                 CASE WHEN @SIP = 1 THEN '' ELSE ', a_otvtut = @OTVTUT, a_oivt = @OIVTUT' END + @SART,
+             N'@INDIRIM float, @ISKOR float, @ISKTUT float, @GISKTUT float, @KDVTUT float, @MALTUT float, @KUR float, @CRP float,
+               @OTVTUT float, @OIVTUT float, @T int, @I int, @S int',
+             @INDIRIM = @INDIRIM, @ISKOR = @ISKOR, @ISKTUT = @ISKTUT, @GISKTUT = @GISKTUT, @KDVTUT = @KDVTUT, @MALTUT = @MALTUT,
+             @KUR = @KUR, @CRP = @CRP, @OTVTUT = @OTVTUT, @OIVTUT = @OIVTUT, @T = @BTUR, @I = @BID, @S = @BSIRA
+    END
+    SET @X = @X + 1
+END
+GO
+
+-- Maliyet: a stock's unit cost on @Tarih by costing method @MTur, from the stock movements (stkhdet; the depot moves 49 and 50
+-- left out as the stock totals leave them out) of the period that holds that day (tbl_peryot; the first firm's where several
+-- do, as the call names no firm), an entry's unit cost being its net amount over its quantity ((a_tutar - a_kdvtut) / a_mik,
+-- as rapor_stok reads the amounts): 1 FIFO, the cost of the oldest entry that the exits up to that day have not used up (the
+-- last entry's when all are used); 3 weighted average of the entries up to that day; 4 moving weighted average, worked out
+-- entry by entry as the stock goes in and out; any other method 0. @Guncelle is taken and, the stock card having no cost
+-- column, changes nothing.
+CREATE PROCEDURE Maliyet
+    @StokID int,
+    @Tarih datetime,
+    @MTur int = 0,
+    @Guncelle int = 0,
+    @MaliyetTutar float OUTPUT
+AS
+DECLARE @TABLO nvarchar(128) = (SELECT TOP 1 'tbl_' + RIGHT('00' + CAST(a_id AS varchar(10)), 3) + '_' + RIGHT('0' + CAST(a_sira AS varchar(10)), 2) + '_stkhdet'
+                                   FROM tbl_peryot WHERE a_myilbas <= @Tarih AND a_myilson >= @Tarih ORDER BY a_id, a_sira)
+SET @MaliyetTutar = 0
+IF @TABLO IS NULL RETURN
+DECLARE @SQL nvarchar(max) = REPLACE(N'DECLARE @HAR TABLE (sira int, gc nvarchar(1), mik float, fiyat float)
+INSERT INTO @HAR (sira, gc, mik, fiyat)
+SELECT ROW_NUMBER() OVER (ORDER BY a_tarih, CASE WHEN a_gc = @GIRIS THEN 0 ELSE 1 END, a_tur, a_id, a_sira), a_gc, ISNULL(a_mik, 0),
+       CASE WHEN ISNULL(a_mik, 0) = 0 THEN 0 ELSE (ISNULL(a_tutar, 0) - ISNULL(a_kdvtut, 0)) / a_mik END
+  FROM {STKHDET}
+ WHERE a_stok_id = @StokID AND a_tur <> 49 AND a_tur <> 50 AND a_gc IN (@GIRIS, @CIKIS) AND a_tarih < DATEADD(day, 1, @Tarih)
+SET @MaliyetTutar = 0
+IF @MTur = 3
+    SELECT @MaliyetTutar = ISNULL(SUM(mik * fiyat) / NULLIF(SUM(mik), 0), 0) FROM @HAR WHERE gc = @GIRIS
+ELSE IF @MTur = 1
+BEGIN
+    DECLARE @CIKAN float = (SELECT ISNULL(SUM(mik), 0) FROM @HAR WHERE gc = @CIKIS), @BIRIKEN float = 0
+    DECLARE @X int = 1, @N int = (SELECT COUNT(*) FROM @HAR), @GC nvarchar(1), @MIK float, @FIYAT float, @BULDU bit = 0
+    WHILE @X <= @N AND @BULDU = 0
+    BEGIN
+        SELECT @GC = gc, @MIK = mik, @FIYAT = fiyat FROM @HAR WHERE sira = @X
+        IF @GC = @GIRIS
+        BEGIN
+            SET @MaliyetTutar = @FIYAT
+            SET @BIRIKEN = @BIRIKEN + @MIK
+            IF @BIRIKEN > @CIKAN SET @BULDU = 1
+        END
+        SET @X = @X + 1
+    END
+END
+ELSE IF @MTur = 4
+BEGIN
+    DECLARE @I int = 1, @SAY int = (SELECT COUNT(*) FROM @HAR), @STOK float = 0, @ORT float = 0, @HGC nvarchar(1), @HMIK float, @HFIY float
+    WHILE @I <= @SAY
+    BEGIN
+        SELECT @HGC = gc, @HMIK = mik, @HFIY = fiyat FROM @HAR WHERE sira = @I
+        IF @HGC = @GIRIS
+        BEGIN
+            SET @ORT = CASE WHEN @STOK + @HMIK > 0 THEN (CASE WHEN @STOK > 0 THEN @STOK * @ORT ELSE 0 END + @HMIK * @HFIY) / (CASE WHEN @STOK > 0 THEN @STOK ELSE 0 END + @HMIK) ELSE @HFIY END
+            SET @STOK = @STOK + @HMIK
+        END
+        ELSE
+            SET @STOK = @STOK - @HMIK
+        SET @I = @I + 1
+    END
+    SET @MaliyetTutar = @ORT
+END', N'{STKHDET}', @TABLO)
+EXEC sp_executesql @SQL, N'@StokID int, @Tarih datetime, @MTur int, @GIRIS nvarchar(1), @CIKIS nvarchar(1), @MaliyetTutar float OUTPUT',
+     @StokID = @StokID, @Tarih = @Tarih, @MTur = @MTur, @GIRIS = N'G', @CIKIS = N'C', @MaliyetTutar = @MaliyetTutar OUTPUT
+GO
