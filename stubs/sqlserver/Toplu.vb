@@ -516,7 +516,7 @@ Namespace SqlServer
 
             ' BACKUP DATABASE name TO DISK = 'file' [WITH ...]: pg_dump writes the whole database (the connection's, by that name) into the file
             Private Sub Yedekle(ByVal bas As Integer, ByVal son As Integer)
-                Dim b As New NpgsqlConnectionStringBuilder(PgBaglanti(BaglantiMetni))
+                Dim b As New NpgsqlConnectionStringBuilder(PgArka(PgBaglanti(BaglantiMetni)))
                 Dim k = Sonraki(l, bas)
                 If l(k).Ad <> b.Database.ToLowerInvariant() Then Throw New InvalidOperationException("Database '" & l(k).Ad & "' does not exist. Make sure that the name is entered correctly.")
                 While k < son AndAlso l(k).Ad <> "disk"
