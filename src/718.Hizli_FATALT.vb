@@ -285,7 +285,7 @@ Partial Public Class IRSALIYE_ALISB
         ' Characters that filtre_s rejects are dropped.
         If filtre_s(TextBox20, e.KeyChar) = False Then e.Handled = True
     End Sub
-    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
         ' Extra notes attach to the saved document id, so a document that has never been saved is
         ' refused.
         If KKON.Text = X_YENI_KAYIT Then

@@ -5,6 +5,7 @@ Partial Class IRSALIYE_ALISB
     Friend WithEvents Button11 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents Button13 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents Button19 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button20 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents TextBox19 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
     'Form overrides dispose to clean up the component list.
@@ -36,6 +37,7 @@ Partial Class IRSALIYE_ALISB
         Me.Button11 = New DevExpress.XtraEditors.SimpleButton()
         Me.Button13 = New DevExpress.XtraEditors.SimpleButton()
         Me.Button19 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button20 = New DevExpress.XtraEditors.SimpleButton()
         Me.TextBox19 = New System.Windows.Forms.TextBox()
         Me.TextBox8 = New System.Windows.Forms.TextBox()
         Me.TextBox5 = New System.Windows.Forms.TextBox()
@@ -167,6 +169,14 @@ Partial Class IRSALIYE_ALISB
         Me.Button19.Name = "Button19"
         Me.Button19.TabIndex = 6
         Me.Button19.Text = "..."
+        '
+        'Button20
+        '
+        Me.Button20.Location = New System.Drawing.Point(748, 6)
+        Me.Button20.Size = New System.Drawing.Size(100, 30)
+        Me.Button20.Name = "Button20"
+        Me.Button20.TabIndex = 7
+        Me.Button20.Text = "Ek Notlar"
         '
         'TextBox19
         '
@@ -343,6 +353,7 @@ Partial Class IRSALIYE_ALISB
         Me.Controls.Add(Me.TextBox8)
         Me.Controls.Add(Me.TextBox19)
         Me.Controls.Add(Me.Button19)
+        Me.Controls.Add(Me.Button20)
         Me.Controls.Add(Me.Button13)
         Me.Controls.Add(Me.Button11)
         Me.Controls.Add(Me.ComboBox1)

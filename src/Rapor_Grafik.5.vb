@@ -94,14 +94,14 @@ Partial Public Class Rapor_Grafik
     Private Sub CbMs1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CbMs1.Load
 
     End Sub
-    Private Sub XGrid14_XGrid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub XGrid14_XGrid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XGrid14.XGrid_Click
         tediye_detay_1()
     End Sub
 
-    Private Sub XGrid15_XGrid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub XGrid15_XGrid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XGrid15.XGrid_Click
         tediye_detay_2()
     End Sub
-    Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
         Dim SQLKmt$ = ""
         Dim SKmt As String = ""
         Dim i As Int64

@@ -1337,7 +1337,7 @@ Public Class rapor_muhasebe
             e.Handled = True
         End If
     End Sub
-    Private Sub ComboBox5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox5.KeyPress
         If e.KeyChar = vbCr Then
             HL_LISTE1.Focus()
             e.Handled = True

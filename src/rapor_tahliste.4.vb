@@ -278,7 +278,7 @@ Partial Public Class rapor_tahliste
 
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
 
         FARE(Me, 1)
 
@@ -314,7 +314,7 @@ Partial Public Class rapor_tahliste
 
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton2.CheckedChanged
         ' The account range fields and their lookup buttons can be used only while this option
         ' is checked.
         TextBox20.Enabled = RadioButton2.Checked

@@ -30,6 +30,14 @@ Partial Public Class rapor_tahliste
         F.Show()
     End Sub
 
+    ''' <summary>Rapor türleri (ComboBox5), Button3'ün karşılaştırdığı sözlük metinleriyle.</summary>
+    Private Sub rapor_tahliste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        For Each T As String In {"Detaylı", "Gruplu", "Haftalık", "Aylık", "Adat", "Vade Farkı"}
+            ComboBox5.Items.Add(Sozlukde_Bul(T, L_LISAN))
+        Next
+        ComboBox5.SelectedIndex = 0
+    End Sub
+
     ''' <summary>Detaylı: her belge satırı, tutar, ödenen, kalan ve gecikme günüyle.</summary>
     Sub detay()
         Rapor_Ac(Liste_Satirlari(), "r_tahliste.frx")

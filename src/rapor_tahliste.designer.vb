@@ -40,6 +40,7 @@ Partial Class rapor_tahliste
     Friend WithEvents ORT_V_TAR As Label
     Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents TextBox4 As eyaz.Tsayi
+    Friend WithEvents Button3 As DevExpress.XtraEditors.SimpleButton
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -58,6 +59,7 @@ Partial Class rapor_tahliste
         Me.Ttextbox1 = New eyaz.TbTarih()
         Me.Ttextbox2 = New eyaz.TbTarih()
         Me.Button1 = New DevExpress.XtraEditors.SimpleButton()
+        Me.Button3 = New DevExpress.XtraEditors.SimpleButton()
         Me.RadioButton2 = New System.Windows.Forms.RadioButton()
         Me.Label11 = New System.Windows.Forms.Label()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
@@ -127,6 +129,14 @@ Partial Class rapor_tahliste
         Me.Button1.Name = "Button1"
         Me.Button1.TabIndex = 0
         Me.Button1.Text = "..."
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(112, 6)
+        Me.Button3.Size = New System.Drawing.Size(100, 30)
+        Me.Button3.Name = "Button3"
+        Me.Button3.TabIndex = 5
+        Me.Button3.Text = "Rapor"
         '
         'RadioButton2
         '
@@ -529,6 +539,7 @@ Partial Class rapor_tahliste
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Label11)
         Me.Controls.Add(Me.RadioButton2)
+        Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Ttextbox2)
         Me.Controls.Add(Me.Ttextbox1)
