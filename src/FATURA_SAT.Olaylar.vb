@@ -24,10 +24,12 @@ Partial Public Class FATURA_SAT
 
     ''' <summary>The customer's id, name, shipping addresses and credit room follow the typed code.</summary>
     Public Sub TextBox19_LostFocus(sender As Object, e As EventArgs) Handles TextBox19.LostFocus
+        Dim Onceki As Long = Val(TextBox19.Tag)
         TextBox19.Tag = Val(VT_BILGI(KUL.tfrm & "cari", "a_kod", "a_id", TextBox19.Text))
         Label27.Text = VT_BILGI(KUL.tfrm & "cari", "a_kod", "a_adi", TextBox19.Text)
         Cari_Adres(Val(TextBox19.Tag))
         Lbl_Limit.Text = Format(Risk_Limiti_Hesapla(Val(TextBox19.Tag)), "##,###.#0")
+        If Val(TextBox19.Tag) <> Onceki AndAlso Val(TextBox19.Tag) <> 0 Then Cari_Ack_Kontrol(Val(TextBox19.Tag)) : UYARI_KONTROL(Val(TextBox19.Tag))
     End Sub
 
     Private Sub TextBox19_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox19.KeyDown
