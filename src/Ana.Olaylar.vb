@@ -217,4 +217,121 @@ Partial Public Class Ana
     End Sub
 #End Region
 
+#Region "Başka yerden açılmayan formlar"
+    ' Kartlar
+    ''' <summary>Paket Stok Tanımları: Kartlar'da Üretim Ağacı Tanımları'nın yanında; üretim ağacı tablolarını (uagacmas / uagacdet) düzenler.</summary>
+    Private Sub MenuItem271_Click(sender As Object, e As EventArgs) Handles MenuItem271.Click
+        Dim yy As New STOK_PAKET()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>Stok Boyut / Özellik Tanımları: Stok Tanımları altında.</summary>
+    Private Sub MenuItem321_Click(sender As Object, e As EventArgs) Handles MenuItem321.Click
+        Dim yy As New Stokboyoz()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>Kurum Ağacı: Tanımlar altında, Şube Tanımları'nın yanında: firma, şube, departman ve birim ağacı.</summary>
+    Private Sub MenuItem322_Click(sender As Object, e As EventArgs) Handles MenuItem322.Click
+        Dim yy As New Agac()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>Çalışma Süre Tanımlamaları: Personel kartları altında.</summary>
+    Private Sub MenuItem268_Click(sender As Object, e As EventArgs) Handles MenuItem268.Click
+        Dim yy As New PuantajVardiya()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>PDKS Tanımları: Personel kartları altında.</summary>
+    Private Sub MenuItem269_Click(sender As Object, e As EventArgs) Handles MenuItem269.Click
+        Dim yy As New PDKStanim()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>Departmanda Çalışan Personeller: Personel kartları altında.</summary>
+    Private Sub MenuItem270_Click(sender As Object, e As EventArgs) Handles MenuItem270.Click
+        Dim yy As New Depar_Personel()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ' İşlemler
+    ''' <summary>Cari Kalan Borc Yapılandırması: Cari Hesap işlemleri altında.</summary>
+    Private Sub MenuItem229_Click(sender As Object, e As EventArgs) Handles MenuItem229.Click
+        Dim yy As New Cari_Borc_Taksit()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>Cari Hesap Birleştirme İşlemi: Cari Hesap işlemleri altında (Stok Birleştirme İşlemi gibi).</summary>
+    Private Sub MenuItem325_Click(sender As Object, e As EventArgs) Handles MenuItem325.Click
+        Dim yy As New CARI_BIRLES()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ' Raporlar
+    ''' <summary>Banka Raporu: Banka Raporları altında.</summary>
+    Private Sub MenuItem338_Click(sender As Object, e As EventArgs) Handles MenuItem338.Click
+        Dim yy As New rapor_banka()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>Banka Kredi Raporları: Banka Raporları altında.</summary>
+    Private Sub MenuItem339_Click(sender As Object, e As EventArgs) Handles MenuItem339.Click
+        Dim yy As New rapor_bankaKrd()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>Toplu Cari Hareket Sorgulama: Cari Hesap raporları altında.</summary>
+    Private Sub MenuItem350_Click(sender As Object, e As EventArgs) Handles MenuItem350.Click
+        Dim yy As New Rapor_Cari_Stok()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>Müşteri Görüşmeleri Sorgulama: Cari Hesap raporları altında.</summary>
+    Private Sub MenuItem360_Click(sender As Object, e As EventArgs) Handles MenuItem360.Click
+        Dim yy As New rapor_cari_gorusme()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>Sipariş Sorgulama: Raporlar'da Sipariş ve Teklif Raporları'nın ardından.</summary>
+    Private Sub MenuItem352_Click(sender As Object, e As EventArgs) Handles MenuItem352.Click
+        Dim yy As New SIPARIS_BUL()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>BA - BS  Beyanı: Fatura raporları altında, Ba / Bs Formları'nın yanında.</summary>
+    Private Sub MenuItem356_Click(sender As Object, e As EventArgs) Handles MenuItem356.Click
+        Dim yy As New BaBsBey()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>Grafiksel Satış Raporları: Fatura raporları altında.</summary>
+    Private Sub MenuItem364_Click(sender As Object, e As EventArgs) Handles MenuItem364.Click
+        Dim yy As New Rapor_Grafik()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>Puan Raporları: Raporlar'ın sonunda.</summary>
+    Private Sub MenuItem308_Click(sender As Object, e As EventArgs) Handles MenuItem308.Click
+        Dim yy As New rapor_puan()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+#End Region
+
 End Class
