@@ -262,13 +262,6 @@ Partial Public Class Ana
     End Sub
 
     ' İşlemler
-    ''' <summary>Cari Kalan Borc Yapılandırması: Cari Hesap işlemleri altında.</summary>
-    Private Sub MenuItem229_Click(sender As Object, e As EventArgs) Handles MenuItem229.Click
-        Dim yy As New Cari_Borc_Taksit()
-        yy.MdiParent = Me
-        yy.Show()
-    End Sub
-
     ''' <summary>Cari Hesap Birleştirme İşlemi: Cari Hesap işlemleri altında (Stok Birleştirme İşlemi gibi).</summary>
     Private Sub MenuItem325_Click(sender As Object, e As EventArgs) Handles MenuItem325.Click
         Dim yy As New CARI_BIRLES()

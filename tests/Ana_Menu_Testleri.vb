@@ -1,0 +1,76 @@
+Imports eyaz.eyazdll4
+
+''' <summary>
+''' Jobs that nothing opened before: each form is opened from the main window's menu item, as a user clicks it,
+''' and does its work; and the report and document buttons whose handlers were joined.
+''' </summary>
+Public Class Ana_Menu_Testleri
+    ''' <summary>Clicks the main menu item as the user does; gives the form it opened inside the main window.</summary>
+    Private Shared Function Menuden_Ac(Of T As Form)(ByVal Oge As String) As T
+        Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+        Dim M As ToolStripMenuItem = A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = Oge)
+        Assert.True(M.Enabled)
+        M.PerformClick()
+        Return A.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    Private Shared Function Cari_Id(ByVal KOD As String) As Long
+        Return CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
+    End Function
+
+    <Fact>
+    Public Sub Cari_birlestirme_hareketleri_ve_bakiyeyi_hedef_cariye_tasir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KAYNAK As String = Belge_Yardim.Cari_Ac(), HEDEF As String = Belge_Yardim.Cari_Ac()
+                            Dim KID As Long = Cari_Id(KAYNAK), HID As Long = Cari_Id(HEDEF)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_cari_id, a_mebla, a_gc, a_yer) VALUES (24, 1, @C, 250, N'G', N'CARI')", "@C", KID)
+                            Dim F As GALBEREX.CARI_BIRLES = Menuden_Ac(Of GALBEREX.CARI_BIRLES)("MenuItem325")
+                            Assert.Equal("Cari Hesap Birleştirme İşlemi", F.Text)
+                            F.TextBox1.Text = KAYNAK : Olay_Yardim.Birak(F.TextBox1)
+                            F.TextBox3.Text = HEDEF : Olay_Yardim.Birak(F.TextBox3)
+                            F.Button3.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C", "@C", KID).Rows.Count)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C", "@C", HID).Rows.Count)
+                            Assert.Equal(250.0, NULD(Oturum.Tablo("SELECT a_bbakiye FROM " & KUL.tfrm & "cari WHERE a_id = @C", "@C", HID), 0, "a_bbakiye"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Banka_raporu_secilen_bankanin_hareketini_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("B")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_kod, a_adi) VALUES (@KOD, @KOD)", "@KOD", KOD)
+                            Dim BID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_banka_id, a_mebla, a_gc, a_tarih, a_belgeno) VALUES (25, 1, @B, 75, N'G', @T, @KOD)", "@B", BID, "@T", Date.Today, "@KOD", KOD)
+                            Dim F As GALBEREX.rapor_banka = Menuden_Ac(Of GALBEREX.rapor_banka)("MenuItem338")
+                            Dim DT As DataTable = F.Listele()
+                            Dim Satir As DataRow = DT.Rows.Cast(Of DataRow)().Single(Function(r) r("Belge_No").ToString = KOD)
+                            Assert.Equal(75.0, CDbl(Satir("Giris")))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Tahsilat_listesi_rapor_turu_secilince_listeyi_rapora_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Cari_Ac()
+                            ' a customer's open sale, as the list's preparation (bizimodeme) writes it for the user
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_gtahsilatliste (a_user, a_gc, a_tur, a_id, a_bno, a_tarih, a_vadetarihi, a_cari_id, a_tuttop, a_odenetop, a_kalantop) VALUES (1, N'G', 1, 1, N'T1', @T, @T, @C, 300, 180, 120)",
+                                "@T", Date.Today.AddDays(-10), "@C", Cari_Id(KOD))
+                            Dim F As GALBEREX.rapor_tahliste = Menuden_Ac(Of GALBEREX.rapor_tahliste)("MenuItem186")
+                            Assert.Equal(6, F.ComboBox5.Items.Count)
+                            F.ComboBox5.Text = Sozlukde_Bul("Detaylı", L_LISAN)
+                            F.Button3.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Dim Satir As DataRow = R.R_VERI.Rows.Cast(Of DataRow)().Single(Function(x) x("cari_kod").ToString = KOD)
+                            Assert.Equal(120.0, CDbl(Satir("a_kalantop")))
+                            Assert.Equal(10.0, CDbl(Satir("gecgun")))
+                            R.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
+End Class
