@@ -73,4 +73,55 @@ Public Class Ana_Menu_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Grafik_raporunda_bul_stoklari_depo_miktarlariyla_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim SID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_tur = @TUR WHERE a_id = @ID", "@TUR", XL_MALZEME, "@ID", SID)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stokdeg (a_id, a_ambid, a_kalan) VALUES (@ID, 1, 7)", "@ID", SID)
+                            Dim F As GALBEREX.Rapor_Grafik = Menuden_Ac(Of GALBEREX.Rapor_Grafik)("MenuItem364")
+                            F.TabControl1.SelectedTab = F.TabPage11
+                            F.SimpleButton6.PerformClick()
+                            Dim DT As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            Dim Satir As DataRow = DT.Rows.Cast(Of DataRow)().Single(Function(r) r("a_kod").ToString = KOD)
+                            Dim Depo As DataColumn = DT.Columns.Cast(Of DataColumn)().Single(Function(c) c.ColumnName.StartsWith("depo") AndAlso F.DGV1.GridView1.Columns(c.ColumnName).Caption.StartsWith("1 "))
+                            Assert.Equal(7.0, CDbl(Satir(Depo)))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>A customer's notes show once when the customer is chosen on a sales invoice, not again when the box is left unchanged.</summary>
+    <Fact>
+    Public Sub Belgede_cari_secilince_notlari_bir_kez_gosterilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Cari_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari SET a_ack = N'Vadesi geçmiş borcu var' WHERE a_kod = @KOD", "@KOD", KOD)
+                            Dim Gosterilen As New List(Of String)
+                            Dim F As GALBEREX.FATURA_SAT = Menuden_Ac(Of GALBEREX.FATURA_SAT)("MenuItem17")
+                            F.TextBox19.Text = KOD
+                            Arayuz.Acilinca(Of GALBEREX.Cari_Ack)(Sub(N)
+                                                                      Gosterilen.Add(N.TextBox1.Text)
+                                                                      N.B_CIK.PerformClick()
+                                                                  End Sub)
+                            Olay_Yardim.Birak(F.TextBox19)
+                            Olay_Yardim.Birak(F.TextBox19)
+                            Assert.Equal({"Vadesi geçmiş borcu var"}, Gosterilen.ToArray)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Hizli_alis_irsaliyesinde_ek_not_kaydedilmemis_belgeye_girilemez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As GALBEREX.IRSALIYE_ALISB = Menuden_Ac(Of GALBEREX.IRSALIYE_ALISB)("MenuItem256")
+                            F.Button20.PerformClick()
+                            Assert.Contains("Kaydedilmemiş belgeye Eknot girilemez. Önce belgeyi kaydedin.", Oturum.Mesajlar)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
