@@ -124,4 +124,37 @@ Public Class Ana_Menu_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Musteri_gorusmeleri_bugunku_gorusmeyi_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Cari_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "cari_telgor (a_id, a_cari_id, a_kul_id, a_not, a_tarih) VALUES (1, @C, 1, @NOT, @T)",
+                                "@C", Cari_Id(KOD), "@NOT", "Fiyat soruldu " & KOD, "@T", Date.Now)
+                            Dim F As GALBEREX.rapor_cari_gorusme = Menuden_Ac(Of GALBEREX.rapor_cari_gorusme)("MenuItem360")
+                            F.Button2.PerformClick()
+                            Dim DT As DataTable = CType(F.XGrid2.DataSource, DataTable)
+                            Assert.Equal(1, DT.Rows.Cast(Of DataRow)().Count(Function(r) r("NOTU").ToString = "Fiyat soruldu " & KOD))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Banka_kredi_raporu_kredinin_bilgilerini_rapora_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("K")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_kod, a_adi) VALUES (@KOD, @KOD)", "@KOD", KOD)
+                            Dim BID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "bnk_kredimas (a_id, a_bid, a_tarih, a_kreditutari) VALUES (@ID, @B, @T, 12000)", "@ID", BID, "@B", BID, "@T", Date.Today)
+                            Dim F As GALBEREX.rapor_bankaKrd = Menuden_Ac(Of GALBEREX.rapor_bankaKrd)("MenuItem339")
+                            F.BTN_Yazdir.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Dim Satir As DataRow = R.R_VERI.Rows.Cast(Of DataRow)().Single(Function(x) x("a_kod").ToString = KOD)
+                            Assert.Equal(12000.0, CDbl(Satir("a_kreditutari")))
+                            R.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
