@@ -157,4 +157,38 @@ Public Class Ana_Menu_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Stok_boyut_tanimi_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim AD As String = Oturum.Kod("Boy")
+                            Dim F As GALBEREX.Stokboyoz = Menuden_Ac(Of GALBEREX.Stokboyoz)("MenuItem321")
+                            F.TextBox1.Text = AD
+                            F.Button1.PerformClick()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stokboyut WHERE a_adi = @AD", "@AD", AD).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Siparis_sorgulama_stogun_acik_alinan_siparisini_kalaniyla_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim SKOD As String = Belge_Yardim.Stok_Ac(18, 10), CKOD As String = Belge_Yardim.Cari_Ac()
+                            Dim SID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", SKOD), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipdet (a_tur, a_id, a_sira, a_stok_id, a_cari_id, a_mik, a_kapamik, a_tarih) VALUES (33, 1, 1, @S, @C, 5, 2, @T)",
+                                "@S", SID, "@C", Cari_Id(CKOD), "@T", Date.Today)
+                            Dim F As GALBEREX.SIPARIS_BUL = Menuden_Ac(Of GALBEREX.SIPARIS_BUL)("MenuItem352")
+                            F.HL_LISTE3.T_Kod.Text = SKOD
+                            Olay_Yardim.Birak(F.HL_LISTE3.T_Kod)
+                            F.Button2.PerformClick()
+                            Dim DT As DataTable = CType(F.DG2.DataSource, DataTable)
+                            Assert.Equal(1, DT.Rows.Count)
+                            Assert.Equal(CKOD, DT.Rows(0)("ckod").ToString)
+                            Assert.Equal(3.0, CDbl(DT.Rows(0)("kalan")))
+                            Assert.Equal(0, CType(F.DG1.DataSource, DataTable).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
