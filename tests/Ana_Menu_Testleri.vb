@@ -191,4 +191,23 @@ Public Class Ana_Menu_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Puan_raporu_carinin_kalan_puanini_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Cari_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "puancari (a_cid, a_kpuan, a_hpuan, a_fattar) VALUES (@C, 50, 20, @T)", "@C", Cari_Id(KOD), "@T", Date.Today)
+                            Dim F As GALBEREX.rapor_puan = Menuden_Ac(Of GALBEREX.rapor_puan)("MenuItem308")
+                            F.C_RAPORLAR.Text = "Cari Puan Durumu"
+                            F.ALTAR1.TextBox1.Text = TTAR.TARIH
+                            F.ALTAR2.TextBox1.Text = TTAR.TARIH
+                            F.Button1.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Dim Satir As DataRow = R.R_VERI.Rows.Cast(Of DataRow)().Single(Function(x) x("a_adi").ToString = "Test Cari " & KOD)
+                            Assert.Equal(30.0, CDbl(Satir("Gpuan")))
+                            R.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
