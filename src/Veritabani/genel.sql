@@ -1874,3 +1874,5 @@ INSERT INTO [dbo].[tbl_yetki] ([a_userid], [a_name], [a_yetki]) VALUES
 (1, N'MenuItem368', N'E'),
 (1, N'MenuItem369', N'E');
 GO
+INSERT INTO [dbo].[tbl_gay] ([a_id], [a_ad]) VALUES (1, N'Ocak'), (2, N'Şubat'), (3, N'Mart'), (4, N'Nisan'), (5, N'Mayıs'), (6, N'Haziran'), (7, N'Temmuz'), (8, N'Ağustos'), (9, N'Eylül'), (10, N'Ekim'), (11, N'Kasım'), (12, N'Aralık');
+GO
