@@ -210,4 +210,25 @@ Public Class Ana_Menu_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Toplu_cari_hareket_sorgusu_carinin_aldigi_stogu_miktariyla_bulur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim SKOD As String = Belge_Yardim.Stok_Ac(18, 10), CKOD As String = Belge_Yardim.Cari_Ac()
+                            Dim SID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", SKOD), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "stkhdet (a_tur, a_id, a_sira, a_stok_id, a_cari_id, a_ambar_id, a_mik, a_tarih) VALUES (10, 1, 1, @S, @C, 1, 4, @T)",
+                                "@S", SID, "@C", Cari_Id(CKOD), "@T", Date.Today)
+                            Dim F As GALBEREX.Rapor_Cari_Stok = Menuden_Ac(Of GALBEREX.Rapor_Cari_Stok)("MenuItem350")
+                            F.TabControl1.SelectedTab = F.TabPage2
+                            F.HL_LISTE1.T_Kod.Text = CKOD
+                            Olay_Yardim.Birak(F.HL_LISTE1.T_Kod)
+                            F.SimpleButton1.PerformClick()
+                            Dim DT As DataTable = CType(F.XGrid2.DataSource, DataTable)
+                            Assert.Equal(1, DT.Rows.Count)
+                            Assert.Equal(SKOD, DT.Rows(0)("a_kod").ToString)
+                            Assert.Equal(4.0, CDbl(DT.Rows(0)("Miktar")))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
