@@ -233,13 +233,6 @@ Partial Public Class Ana
         yy.Show()
     End Sub
 
-    ''' <summary>Kurum Ağacı: Tanımlar altında, Şube Tanımları'nın yanında: firma, şube, departman ve birim ağacı.</summary>
-    Private Sub MenuItem322_Click(sender As Object, e As EventArgs) Handles MenuItem322.Click
-        Dim yy As New Agac()
-        yy.MdiParent = Me
-        yy.Show()
-    End Sub
-
     ''' <summary>Çalışma Süre Tanımlamaları: Personel kartları altında.</summary>
     Private Sub MenuItem268_Click(sender As Object, e As EventArgs) Handles MenuItem268.Click
         Dim yy As New PuantajVardiya()

@@ -231,4 +231,23 @@ Public Class Ana_Menu_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Departman_personeli_secilen_departmanin_personelini_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Dim DID As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tfrm & "departman"), 0, "N"))
+                            Dim PID As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tfrm & "personel"), 0, "N"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "departman (a_id, a_adi, a_subeid) VALUES (@ID, @AD, 1)", "@ID", DID, "@AD", "Departman " & KOD)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi) VALUES (@ID, @KOD, @KOD)", "@ID", PID, "@KOD", KOD)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "dep_per (a_depid, a_perid) VALUES (@D, @P)", "@D", DID, "@P", PID)
+                            Dim F As GALBEREX.Depar_Personel = Menuden_Ac(Of GALBEREX.Depar_Personel)("MenuItem270")
+                            F.ComboBox1.SelectedValue = 1
+                            F.ComboBox2.SelectedValue = CInt(DID)
+                            Dim DT As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            Assert.Equal({KOD}, DT.Rows.Cast(Of DataRow)().Select(Function(r) r("a_kod").ToString).ToArray)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
