@@ -307,8 +307,8 @@ Public Class PuantajVardiya
             KOMUT &= "           ," & IIf(MesaiUygulaComb.SelectedIndex = 0, 1, 0).ToString.Trim
             ' At most one of group id and person id is written, and the other becomes NULL. For
             ' the whole company both are NULL.
-            KOMUT = KOMUT & "           ," & IIf(turSecComb.SelectedIndex = 1, GrupCombo.SelectedValue.ToString, "NULL")
-            KOMUT = KOMUT & "           ," & IIf(turSecComb.SelectedIndex = 0, PersonelComb.SelectedValue.ToString, "NULL") & ")"
+            KOMUT = KOMUT & "           ," & If(turSecComb.SelectedIndex = 1, GrupCombo.SelectedValue.ToString, "NULL")
+            KOMUT = KOMUT & "           ," & If(turSecComb.SelectedIndex = 0, PersonelComb.SelectedValue.ToString, "NULL") & ")"
         Else
             KOMUT = "            Update [" & eyaz.eyazdll4.KUL.tfrm & "personelvardiyamas]"
             KOMUT &= "   SET [a_kod] = '" & TmKod.TText.Trim.Replace("'", "''") & "'"
@@ -319,8 +319,8 @@ Public Class PuantajVardiya
             KOMUT &= "      ,[a_erkencikdk] = " & TnErkenCikPay.TextBox1.Text.Trim
             KOMUT &= "      ,[a_mesaibasdk] = " & TnMesaiBasPay.TextBox1.Text.Trim
             KOMUT &= "      ,[a_mesaimumkun] = " & IIf(MesaiUygulaComb.SelectedIndex = 0, 1, 0).ToString.Trim
-            KOMUT = KOMUT & "      ,[a_grupid] = " & IIf(turSecComb.SelectedIndex = 1, GrupCombo.SelectedValue.ToString, "NULL")
-            KOMUT = KOMUT & "      ,[a_personelid] = " & IIf(turSecComb.SelectedIndex = 0, PersonelComb.SelectedValue.ToString, "NULL")
+            KOMUT = KOMUT & "      ,[a_grupid] = " & If(turSecComb.SelectedIndex = 1, GrupCombo.SelectedValue.ToString, "NULL")
+            KOMUT = KOMUT & "      ,[a_personelid] = " & If(turSecComb.SelectedIndex = 0, PersonelComb.SelectedValue.ToString, "NULL")
             ' OUTPUT on an UPDATE returns the id of the updated row. If no row has this id, the
             ' result is empty and the save is reported as failed.
             KOMUT &= " OUTPUT inserted.a_id WHERE a_id=" & vardiyaid.ToString

@@ -250,4 +250,23 @@ Public Class Ana_Menu_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Calisma_suresi_plani_personel_icin_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("V")
+                            Dim PID As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tfrm & "personel"), 0, "N"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi, a_statu) VALUES (@ID, @KOD, @KOD, N'Aktif')", "@ID", PID, "@KOD", KOD)
+                            Dim F As GALBEREX.PuantajVardiya = Menuden_Ac(Of GALBEREX.PuantajVardiya)("MenuItem268")
+                            F.B_EKLE.PerformClick()
+                            F.TmKod.Metin.Text = KOD
+                            F.TmAdi.Metin.Text = "Plan " & KOD
+                            F.PersonelComb.SelectedValue = CInt(PID)
+                            F.btnBaslikKaydet.PerformClick()
+                            Dim DT As DataTable = Oturum.Tablo("SELECT a_personelid FROM " & KUL.tfrm & "personelvardiyamas WHERE a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal(PID, CLng(NULN(DT, 0, "a_personelid")))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
