@@ -5,6 +5,9 @@ Imports eyaz.eyazdll4
 ''' and does its work; and the report and document buttons whose handlers were joined.
 ''' </summary>
 Public Class Ana_Menu_Testleri
+    ' Rows a test writes straight into a document table take a_id -1 (or one far above the rest), apart from the
+    ' documents that the forms number in other tests.
+
     ''' <summary>Clicks the main menu item as the user does; gives the form it opened inside the main window.</summary>
     Private Shared Function Menuden_Ac(Of T As Form)(ByVal Oge As String) As T
         Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
@@ -24,7 +27,7 @@ Public Class Ana_Menu_Testleri
                             Oturum.Ac()
                             Dim KAYNAK As String = Belge_Yardim.Cari_Ac(), HEDEF As String = Belge_Yardim.Cari_Ac()
                             Dim KID As Long = Cari_Id(KAYNAK), HID As Long = Cari_Id(HEDEF)
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_cari_id, a_mebla, a_gc, a_yer) VALUES (24, 1, @C, 250, N'G', N'CARI')", "@C", KID)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_cari_id, a_mebla, a_gc, a_yer) SELECT 24, COALESCE(MAX(a_id), 0) + 100000, @C, 250, N'G', N'CARI' FROM " & KUL.tper & "nakitgc WHERE a_tur = 24", "@C", KID)
                             Dim F As GALBEREX.CARI_BIRLES = Menuden_Ac(Of GALBEREX.CARI_BIRLES)("MenuItem325")
                             Assert.Equal("Cari Hesap Birleştirme İşlemi", F.Text)
                             F.TextBox1.Text = KAYNAK : Olay_Yardim.Birak(F.TextBox1)
@@ -44,7 +47,7 @@ Public Class Ana_Menu_Testleri
                             Dim KOD As String = Oturum.Kod("B")
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_kod, a_adi) VALUES (@KOD, @KOD)", "@KOD", KOD)
                             Dim BID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_banka_id, a_mebla, a_gc, a_tarih, a_belgeno) VALUES (25, 1, @B, 75, N'G', @T, @KOD)", "@B", BID, "@T", Date.Today, "@KOD", KOD)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_banka_id, a_mebla, a_gc, a_tarih, a_belgeno) VALUES (25, -1, @B, 75, N'G', @T, @KOD)", "@B", BID, "@T", Date.Today, "@KOD", KOD)
                             Dim F As GALBEREX.rapor_banka = Menuden_Ac(Of GALBEREX.rapor_banka)("MenuItem338")
                             Dim DT As DataTable = F.Listele()
                             Dim Satir As DataRow = DT.Rows.Cast(Of DataRow)().Single(Function(r) r("Belge_No").ToString = KOD)
@@ -59,7 +62,7 @@ Public Class Ana_Menu_Testleri
                             Oturum.Ac()
                             Dim KOD As String = Belge_Yardim.Cari_Ac()
                             ' a customer's open sale, as the list's preparation (bizimodeme) writes it for the user
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_gtahsilatliste (a_user, a_gc, a_tur, a_id, a_bno, a_tarih, a_vadetarihi, a_cari_id, a_tuttop, a_odenetop, a_kalantop) VALUES (1, N'G', 1, 1, N'T1', @T, @T, @C, 300, 180, 120)",
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_gtahsilatliste (a_user, a_gc, a_tur, a_id, a_bno, a_tarih, a_vadetarihi, a_cari_id, a_tuttop, a_odenetop, a_kalantop) VALUES (1, N'G', 1, -1, N'T1', @T, @T, @C, 300, 180, 120)",
                                 "@T", Date.Today.AddDays(-10), "@C", Cari_Id(KOD))
                             Dim F As GALBEREX.rapor_tahliste = Menuden_Ac(Of GALBEREX.rapor_tahliste)("MenuItem186")
                             Assert.Equal(6, F.ComboBox5.Items.Count)
@@ -177,7 +180,7 @@ Public Class Ana_Menu_Testleri
                             Oturum.Ac()
                             Dim SKOD As String = Belge_Yardim.Stok_Ac(18, 10), CKOD As String = Belge_Yardim.Cari_Ac()
                             Dim SID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", SKOD), 0, "a_id"))
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipdet (a_tur, a_id, a_sira, a_stok_id, a_cari_id, a_mik, a_kapamik, a_tarih) VALUES (33, 1, 1, @S, @C, 5, 2, @T)",
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipdet (a_tur, a_id, a_sira, a_stok_id, a_cari_id, a_mik, a_kapamik, a_tarih) VALUES (33, -1, 1, @S, @C, 5, 2, @T)",
                                 "@S", SID, "@C", Cari_Id(CKOD), "@T", Date.Today)
                             Dim F As GALBEREX.SIPARIS_BUL = Menuden_Ac(Of GALBEREX.SIPARIS_BUL)("MenuItem352")
                             F.HL_LISTE3.T_Kod.Text = SKOD
@@ -217,7 +220,7 @@ Public Class Ana_Menu_Testleri
                             Oturum.Ac()
                             Dim SKOD As String = Belge_Yardim.Stok_Ac(18, 10), CKOD As String = Belge_Yardim.Cari_Ac()
                             Dim SID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", SKOD), 0, "a_id"))
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "stkhdet (a_tur, a_id, a_sira, a_stok_id, a_cari_id, a_ambar_id, a_mik, a_tarih) VALUES (10, 1, 1, @S, @C, 1, 4, @T)",
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "stkhdet (a_tur, a_id, a_sira, a_stok_id, a_cari_id, a_ambar_id, a_mik, a_tarih) VALUES (10, -1, 1, @S, @C, 1, 4, @T)",
                                 "@S", SID, "@C", Cari_Id(CKOD), "@T", Date.Today)
                             Dim F As GALBEREX.Rapor_Cari_Stok = Menuden_Ac(Of GALBEREX.Rapor_Cari_Stok)("MenuItem350")
                             F.TabControl1.SelectedTab = F.TabPage2
