@@ -1,0 +1,275 @@
+Imports eyaz.eyazdll4
+
+''' <summary>
+''' Jobs that nothing opened before: each form is opened from the main window's menu item, as a user clicks it,
+''' and does its work; and the report and document buttons whose handlers were joined.
+''' </summary>
+Public Class Ana_Menu_Testleri
+    ' Rows a test writes straight into a document table take a_id -1 (or one far above the rest), apart from the
+    ' documents that the forms number in other tests.
+
+    ''' <summary>Clicks the main menu item as the user does; gives the form it opened inside the main window.</summary>
+    Private Shared Function Menuden_Ac(Of T As Form)(ByVal Oge As String) As T
+        Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+        Dim M As ToolStripMenuItem = A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = Oge)
+        Assert.True(M.Enabled)
+        M.PerformClick()
+        Return A.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    Private Shared Function Cari_Id(ByVal KOD As String) As Long
+        Return CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
+    End Function
+
+    <Fact>
+    Public Sub Cari_birlestirme_hareketleri_ve_bakiyeyi_hedef_cariye_tasir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KAYNAK As String = Belge_Yardim.Cari_Ac(), HEDEF As String = Belge_Yardim.Cari_Ac()
+                            Dim KID As Long = Cari_Id(KAYNAK), HID As Long = Cari_Id(HEDEF)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_cari_id, a_mebla, a_gc, a_yer) SELECT 24, COALESCE(MAX(a_id), 0) + 100000, @C, 250, N'G', N'CARI' FROM " & KUL.tper & "nakitgc WHERE a_tur = 24", "@C", KID)
+                            Dim F As GALBEREX.CARI_BIRLES = Menuden_Ac(Of GALBEREX.CARI_BIRLES)("MenuItem325")
+                            Assert.Equal("Cari Hesap Birleştirme İşlemi", F.Text)
+                            F.TextBox1.Text = KAYNAK : Olay_Yardim.Birak(F.TextBox1)
+                            F.TextBox3.Text = HEDEF : Olay_Yardim.Birak(F.TextBox3)
+                            F.Button3.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C", "@C", KID).Rows.Count)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C", "@C", HID).Rows.Count)
+                            Assert.Equal(250.0, NULD(Oturum.Tablo("SELECT a_bbakiye FROM " & KUL.tfrm & "cari WHERE a_id = @C", "@C", HID), 0, "a_bbakiye"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Banka_raporu_secilen_bankanin_hareketini_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("B")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_kod, a_adi) VALUES (@KOD, @KOD)", "@KOD", KOD)
+                            Dim BID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_banka_id, a_mebla, a_gc, a_tarih, a_belgeno) VALUES (25, -1, @B, 75, N'G', @T, @KOD)", "@B", BID, "@T", Date.Today, "@KOD", KOD)
+                            Dim F As GALBEREX.rapor_banka = Menuden_Ac(Of GALBEREX.rapor_banka)("MenuItem338")
+                            Dim DT As DataTable = F.Listele()
+                            Dim Satir As DataRow = DT.Rows.Cast(Of DataRow)().Single(Function(r) r("Belge_No").ToString = KOD)
+                            Assert.Equal(75.0, CDbl(Satir("Giris")))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Tahsilat_listesi_rapor_turu_secilince_listeyi_rapora_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Cari_Ac()
+                            ' a customer's open sale, as the list's preparation (bizimodeme) writes it for the user
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_gtahsilatliste (a_user, a_gc, a_tur, a_id, a_bno, a_tarih, a_vadetarihi, a_cari_id, a_tuttop, a_odenetop, a_kalantop) VALUES (1, N'G', 1, -1, N'T1', @T, @T, @C, 300, 180, 120)",
+                                "@T", Date.Today.AddDays(-10), "@C", Cari_Id(KOD))
+                            Dim F As GALBEREX.rapor_tahliste = Menuden_Ac(Of GALBEREX.rapor_tahliste)("MenuItem186")
+                            Assert.Equal(6, F.ComboBox5.Items.Count)
+                            F.ComboBox5.Text = Sozlukde_Bul("Detaylı", L_LISAN)
+                            F.Button3.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Dim Satir As DataRow = R.R_VERI.Rows.Cast(Of DataRow)().Single(Function(x) x("cari_kod").ToString = KOD)
+                            Assert.Equal(120.0, CDbl(Satir("a_kalantop")))
+                            Assert.Equal(10.0, CDbl(Satir("gecgun")))
+                            R.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Grafik_raporunda_bul_stoklari_depo_miktarlariyla_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim SID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_tur = @TUR WHERE a_id = @ID", "@TUR", XL_MALZEME, "@ID", SID)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stokdeg (a_id, a_ambid, a_kalan) VALUES (@ID, 1, 7)", "@ID", SID)
+                            Dim F As GALBEREX.Rapor_Grafik = Menuden_Ac(Of GALBEREX.Rapor_Grafik)("MenuItem364")
+                            F.TabControl1.SelectedTab = F.TabPage11
+                            F.SimpleButton6.PerformClick()
+                            Dim DT As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            Dim Satir As DataRow = DT.Rows.Cast(Of DataRow)().Single(Function(r) r("a_kod").ToString = KOD)
+                            Dim Depo As DataColumn = DT.Columns.Cast(Of DataColumn)().Single(Function(c) c.ColumnName.StartsWith("depo") AndAlso F.DGV1.GridView1.Columns(c.ColumnName).Caption.StartsWith("1 "))
+                            Assert.Equal(7.0, CDbl(Satir(Depo)))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>A customer's notes show once when the customer is chosen on a sales invoice, not again when the box is left unchanged.</summary>
+    <Fact>
+    Public Sub Belgede_cari_secilince_notlari_bir_kez_gosterilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Cari_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari SET a_ack = N'Vadesi geçmiş borcu var' WHERE a_kod = @KOD", "@KOD", KOD)
+                            Dim Gosterilen As New List(Of String)
+                            Dim F As GALBEREX.FATURA_SAT = Menuden_Ac(Of GALBEREX.FATURA_SAT)("MenuItem17")
+                            F.TextBox19.Text = KOD
+                            Arayuz.Acilinca(Of GALBEREX.Cari_Ack)(Sub(N)
+                                                                      Gosterilen.Add(N.TextBox1.Text)
+                                                                      N.B_CIK.PerformClick()
+                                                                  End Sub)
+                            Olay_Yardim.Birak(F.TextBox19)
+                            Olay_Yardim.Birak(F.TextBox19)
+                            Assert.Equal({"Vadesi geçmiş borcu var"}, Gosterilen.ToArray)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Hizli_alis_irsaliyesinde_ek_not_kaydedilmemis_belgeye_girilemez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As GALBEREX.IRSALIYE_ALISB = Menuden_Ac(Of GALBEREX.IRSALIYE_ALISB)("MenuItem256")
+                            F.Button20.PerformClick()
+                            Assert.Contains("Kaydedilmemiş belgeye Eknot girilemez. Önce belgeyi kaydedin.", Oturum.Mesajlar)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Musteri_gorusmeleri_bugunku_gorusmeyi_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Cari_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "cari_telgor (a_id, a_cari_id, a_kul_id, a_not, a_tarih) VALUES (1, @C, 1, @NOT, @T)",
+                                "@C", Cari_Id(KOD), "@NOT", "Fiyat soruldu " & KOD, "@T", Date.Now)
+                            Dim F As GALBEREX.rapor_cari_gorusme = Menuden_Ac(Of GALBEREX.rapor_cari_gorusme)("MenuItem360")
+                            F.Button2.PerformClick()
+                            Dim DT As DataTable = CType(F.XGrid2.DataSource, DataTable)
+                            Assert.Equal(1, DT.Rows.Cast(Of DataRow)().Count(Function(r) r("NOTU").ToString = "Fiyat soruldu " & KOD))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Banka_kredi_raporu_kredinin_bilgilerini_rapora_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("K")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_kod, a_adi) VALUES (@KOD, @KOD)", "@KOD", KOD)
+                            Dim BID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "bnk_kredimas (a_id, a_bid, a_tarih, a_kreditutari) VALUES (@ID, @B, @T, 12000)", "@ID", BID, "@B", BID, "@T", Date.Today)
+                            Dim F As GALBEREX.rapor_bankaKrd = Menuden_Ac(Of GALBEREX.rapor_bankaKrd)("MenuItem339")
+                            F.BTN_Yazdir.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Dim Satir As DataRow = R.R_VERI.Rows.Cast(Of DataRow)().Single(Function(x) x("a_kod").ToString = KOD)
+                            Assert.Equal(12000.0, CDbl(Satir("a_kreditutari")))
+                            R.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Stok_boyut_tanimi_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim AD As String = Oturum.Kod("Boy")
+                            Dim F As GALBEREX.Stokboyoz = Menuden_Ac(Of GALBEREX.Stokboyoz)("MenuItem321")
+                            F.TextBox1.Text = AD
+                            F.Button1.PerformClick()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stokboyut WHERE a_adi = @AD", "@AD", AD).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Siparis_sorgulama_stogun_acik_alinan_siparisini_kalaniyla_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim SKOD As String = Belge_Yardim.Stok_Ac(18, 10), CKOD As String = Belge_Yardim.Cari_Ac()
+                            Dim SID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", SKOD), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipdet (a_tur, a_id, a_sira, a_stok_id, a_cari_id, a_mik, a_kapamik, a_tarih) VALUES (33, -1, 1, @S, @C, 5, 2, @T)",
+                                "@S", SID, "@C", Cari_Id(CKOD), "@T", Date.Today)
+                            Dim F As GALBEREX.SIPARIS_BUL = Menuden_Ac(Of GALBEREX.SIPARIS_BUL)("MenuItem352")
+                            F.HL_LISTE3.T_Kod.Text = SKOD
+                            Olay_Yardim.Birak(F.HL_LISTE3.T_Kod)
+                            F.Button2.PerformClick()
+                            Dim DT As DataTable = CType(F.DG2.DataSource, DataTable)
+                            Assert.Equal(1, DT.Rows.Count)
+                            Assert.Equal(CKOD, DT.Rows(0)("ckod").ToString)
+                            Assert.Equal(3.0, CDbl(DT.Rows(0)("kalan")))
+                            Assert.Equal(0, CType(F.DG1.DataSource, DataTable).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Puan_raporu_carinin_kalan_puanini_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Cari_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "puancari (a_cid, a_kpuan, a_hpuan, a_fattar) VALUES (@C, 50, 20, @T)", "@C", Cari_Id(KOD), "@T", Date.Today)
+                            Dim F As GALBEREX.rapor_puan = Menuden_Ac(Of GALBEREX.rapor_puan)("MenuItem308")
+                            F.C_RAPORLAR.Text = "Cari Puan Durumu"
+                            F.ALTAR1.TextBox1.Text = TTAR.TARIH
+                            F.ALTAR2.TextBox1.Text = TTAR.TARIH
+                            F.Button1.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Dim Satir As DataRow = R.R_VERI.Rows.Cast(Of DataRow)().Single(Function(x) x("a_adi").ToString = "Test Cari " & KOD)
+                            Assert.Equal(30.0, CDbl(Satir("Gpuan")))
+                            R.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Toplu_cari_hareket_sorgusu_carinin_aldigi_stogu_miktariyla_bulur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim SKOD As String = Belge_Yardim.Stok_Ac(18, 10), CKOD As String = Belge_Yardim.Cari_Ac()
+                            Dim SID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", SKOD), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "stkhdet (a_tur, a_id, a_sira, a_stok_id, a_cari_id, a_ambar_id, a_mik, a_tarih) VALUES (10, -1, 1, @S, @C, 1, 4, @T)",
+                                "@S", SID, "@C", Cari_Id(CKOD), "@T", Date.Today)
+                            Dim F As GALBEREX.Rapor_Cari_Stok = Menuden_Ac(Of GALBEREX.Rapor_Cari_Stok)("MenuItem350")
+                            F.TabControl1.SelectedTab = F.TabPage2
+                            F.HL_LISTE1.T_Kod.Text = CKOD
+                            Olay_Yardim.Birak(F.HL_LISTE1.T_Kod)
+                            F.SimpleButton1.PerformClick()
+                            Dim DT As DataTable = CType(F.XGrid2.DataSource, DataTable)
+                            Assert.Equal(1, DT.Rows.Count)
+                            Assert.Equal(SKOD, DT.Rows(0)("a_kod").ToString)
+                            Assert.Equal(4.0, CDbl(DT.Rows(0)("Miktar")))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Departman_personeli_secilen_departmanin_personelini_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Dim DID As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tfrm & "departman"), 0, "N"))
+                            Dim PID As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tfrm & "personel"), 0, "N"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "departman (a_id, a_adi, a_subeid) VALUES (@ID, @AD, 1)", "@ID", DID, "@AD", "Departman " & KOD)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi) VALUES (@ID, @KOD, @KOD)", "@ID", PID, "@KOD", KOD)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "dep_per (a_depid, a_perid) VALUES (@D, @P)", "@D", DID, "@P", PID)
+                            Dim F As GALBEREX.Depar_Personel = Menuden_Ac(Of GALBEREX.Depar_Personel)("MenuItem270")
+                            F.ComboBox1.SelectedValue = 1
+                            F.ComboBox2.SelectedValue = CInt(DID)
+                            Dim DT As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            Assert.Equal({KOD}, DT.Rows.Cast(Of DataRow)().Select(Function(r) r("a_kod").ToString).ToArray)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Calisma_suresi_plani_personel_icin_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("V")
+                            Dim PID As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tfrm & "personel"), 0, "N"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi, a_statu) VALUES (@ID, @KOD, @KOD, N'Aktif')", "@ID", PID, "@KOD", KOD)
+                            Dim F As GALBEREX.PuantajVardiya = Menuden_Ac(Of GALBEREX.PuantajVardiya)("MenuItem268")
+                            F.B_EKLE.PerformClick()
+                            F.TmKod.Metin.Text = KOD
+                            F.TmAdi.Metin.Text = "Plan " & KOD
+                            F.PersonelComb.SelectedValue = CInt(PID)
+                            F.btnBaslikKaydet.PerformClick()
+                            Dim DT As DataTable = Oturum.Tablo("SELECT a_personelid FROM " & KUL.tfrm & "personelvardiyamas WHERE a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal(PID, CLng(NULN(DT, 0, "a_personelid")))
+                            F.Close()
+                        End Sub)
+    End Sub
+End Class
