@@ -254,7 +254,7 @@ Partial Public Class STOK_ISLEM_C
         If filtre_s(TextBox10, e.KeyChar) = False Then e.Handled = True
     End Sub
 
-    Private Sub TextBox10_Degisti(sender As Object, e As EventArgs) Handles TextBox10.LostFocus, TextBox10.TextChanged
+    Private Sub TextBox10_Degisti(sender As Object, e As EventArgs) Handles TextBox10.LostFocus, TextBox10.TextChanged, TextBox15.TextChanged
         Satir_Hesapla()
     End Sub
 

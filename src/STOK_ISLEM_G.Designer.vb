@@ -280,9 +280,7 @@ Partial Class STOK_ISLEM_G
         Me.TabPage1.Controls.Add(Me.Panel5)
         Me.TabPage1.Controls.Add(Me.GroupBox5)
         Me.TabPage1.Controls.Add(Me.GroupBox1)
-        Me.TabPage1.Controls.Add(Me.GroupBox2)
         Me.TabPage1.Controls.Add(Me.GB3)
-        Me.TabPage1.Controls.Add(Me.DGV1)
         Me.TabPage1.Controls.Add(Me.DG2)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Size = New System.Drawing.Size(980, 537)
@@ -305,6 +303,8 @@ Partial Class STOK_ISLEM_G
         Me.TabPage2.Controls.Add(Me.Button5)
         Me.TabPage2.Controls.Add(Me.Button6)
         Me.TabPage2.Controls.Add(Me.Button3)
+        Me.TabPage2.Controls.Add(Me.GroupBox2)
+        Me.TabPage2.Controls.Add(Me.DGV1)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Size = New System.Drawing.Size(980, 537)
         Me.TabPage2.Name = "TabPage2"
@@ -362,8 +362,8 @@ Partial Class STOK_ISLEM_G
         '
         'TabControl1
         '
-        Me.TabControl1.Controls.Add(Me.TabPage1)
         Me.TabControl1.Controls.Add(Me.TabPage2)
+        Me.TabControl1.Controls.Add(Me.TabPage1)
         Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.TabControl1.Location = New System.Drawing.Point(6, 71)
         Me.TabControl1.Size = New System.Drawing.Size(988, 563)
@@ -434,8 +434,24 @@ Partial Class STOK_ISLEM_G
         Me.GroupBox1.Controls.Add(Me.TextBox10)
         Me.GroupBox1.Controls.Add(Me.Label17)
         Me.GroupBox1.Controls.Add(Me.Button8)
+        Me.GroupBox1.Controls.Add(Me.KKON)
+        Me.GroupBox1.Controls.Add(Me.Button10)
+        Me.GroupBox1.Controls.Add(Me.K_ID)
+        Me.GroupBox1.Controls.Add(Me.Button11)
+        Me.GroupBox1.Controls.Add(Me.Label10)
+        Me.GroupBox1.Controls.Add(Me.ComboBox2)
+        Me.GroupBox1.Controls.Add(Me.Label18)
+        Me.GroupBox1.Controls.Add(Me.Label19)
+        Me.GroupBox1.Controls.Add(Me.Button12)
+        Me.GroupBox1.Controls.Add(Me.TextBox12)
+        Me.GroupBox1.Controls.Add(Me.Label20)
+        Me.GroupBox1.Controls.Add(Me.Label21)
+        Me.GroupBox1.Controls.Add(Me.Label22)
+        Me.GroupBox1.Controls.Add(Me.TextBox3)
+        Me.GroupBox1.Controls.Add(Me.Button13)
+        Me.GroupBox1.Controls.Add(Me.Label5)
         Me.GroupBox1.Location = New System.Drawing.Point(6, 164)
-        Me.GroupBox1.Size = New System.Drawing.Size(552, 166)
+        Me.GroupBox1.Size = New System.Drawing.Size(552, 382)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.TabIndex = 5
         Me.GroupBox1.Text = ""
@@ -554,35 +570,19 @@ Partial Class STOK_ISLEM_G
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.KKON)
-        Me.GroupBox2.Controls.Add(Me.Button10)
-        Me.GroupBox2.Controls.Add(Me.K_ID)
-        Me.GroupBox2.Controls.Add(Me.Button11)
         Me.GroupBox2.Controls.Add(Me.Label1)
         Me.GroupBox2.Controls.Add(Me.ComboBox1)
         Me.GroupBox2.Controls.Add(Me.Label8)
         Me.GroupBox2.Controls.Add(Me.TextBox11)
-        Me.GroupBox2.Controls.Add(Me.Label10)
-        Me.GroupBox2.Controls.Add(Me.ComboBox2)
-        Me.GroupBox2.Controls.Add(Me.Label18)
-        Me.GroupBox2.Controls.Add(Me.Label19)
-        Me.GroupBox2.Controls.Add(Me.Button12)
-        Me.GroupBox2.Controls.Add(Me.TextBox12)
-        Me.GroupBox2.Controls.Add(Me.Label20)
-        Me.GroupBox2.Controls.Add(Me.Label21)
-        Me.GroupBox2.Controls.Add(Me.Label22)
-        Me.GroupBox2.Controls.Add(Me.TextBox3)
-        Me.GroupBox2.Controls.Add(Me.Button13)
-        Me.GroupBox2.Controls.Add(Me.Label5)
-        Me.GroupBox2.Location = New System.Drawing.Point(6, 336)
-        Me.GroupBox2.Size = New System.Drawing.Size(552, 216)
+        Me.GroupBox2.Location = New System.Drawing.Point(564, 0)
+        Me.GroupBox2.Size = New System.Drawing.Size(410, 94)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.TabIndex = 7
         Me.GroupBox2.Text = ""
         '
         'KKON
         '
-        Me.KKON.Location = New System.Drawing.Point(6, 60)
+        Me.KKON.Location = New System.Drawing.Point(6, 206)
         Me.KKON.Size = New System.Drawing.Size(260, 13)
         Me.KKON.AutoSize = True
         Me.KKON.Name = "KKON"
@@ -591,7 +591,7 @@ Partial Class STOK_ISLEM_G
         '
         'Button10
         '
-        Me.Button10.Location = New System.Drawing.Point(6, 20)
+        Me.Button10.Location = New System.Drawing.Point(6, 166)
         Me.Button10.Size = New System.Drawing.Size(100, 30)
         Me.Button10.Name = "Button10"
         Me.Button10.TabIndex = 0
@@ -599,7 +599,7 @@ Partial Class STOK_ISLEM_G
         '
         'K_ID
         '
-        Me.K_ID.Location = New System.Drawing.Point(276, 60)
+        Me.K_ID.Location = New System.Drawing.Point(276, 206)
         Me.K_ID.Size = New System.Drawing.Size(260, 13)
         Me.K_ID.AutoSize = True
         Me.K_ID.Name = "K_ID"
@@ -608,7 +608,7 @@ Partial Class STOK_ISLEM_G
         '
         'Button11
         '
-        Me.Button11.Location = New System.Drawing.Point(112, 20)
+        Me.Button11.Location = New System.Drawing.Point(112, 166)
         Me.Button11.Size = New System.Drawing.Size(100, 30)
         Me.Button11.Name = "Button11"
         Me.Button11.TabIndex = 1
@@ -616,7 +616,7 @@ Partial Class STOK_ISLEM_G
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(6, 85)
+        Me.Label1.Location = New System.Drawing.Point(6, 20)
         Me.Label1.Size = New System.Drawing.Size(102, 13)
         Me.Label1.AutoSize = True
         Me.Label1.Name = "Label1"
@@ -625,14 +625,14 @@ Partial Class STOK_ISLEM_G
         '
         'ComboBox1
         '
-        Me.ComboBox1.Location = New System.Drawing.Point(111, 81)
+        Me.ComboBox1.Location = New System.Drawing.Point(111, 16)
         Me.ComboBox1.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.TabIndex = 6
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(276, 85)
+        Me.Label8.Location = New System.Drawing.Point(276, 50)
         Me.Label8.Size = New System.Drawing.Size(102, 13)
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
@@ -641,14 +641,14 @@ Partial Class STOK_ISLEM_G
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New System.Drawing.Point(381, 81)
+        Me.TextBox11.Location = New System.Drawing.Point(381, 46)
         Me.TextBox11.Size = New System.Drawing.Size(155, 21)
         Me.TextBox11.Name = "TextBox11"
         Me.TextBox11.TabIndex = 7
         '
         'Label10
         '
-        Me.Label10.Location = New System.Drawing.Point(6, 110)
+        Me.Label10.Location = New System.Drawing.Point(6, 256)
         Me.Label10.Size = New System.Drawing.Size(102, 13)
         Me.Label10.AutoSize = True
         Me.Label10.Name = "Label10"
@@ -657,14 +657,14 @@ Partial Class STOK_ISLEM_G
         '
         'ComboBox2
         '
-        Me.ComboBox2.Location = New System.Drawing.Point(111, 106)
+        Me.ComboBox2.Location = New System.Drawing.Point(111, 252)
         Me.ComboBox2.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox2.Name = "ComboBox2"
         Me.ComboBox2.TabIndex = 10
         '
         'Label18
         '
-        Me.Label18.Location = New System.Drawing.Point(276, 110)
+        Me.Label18.Location = New System.Drawing.Point(276, 256)
         Me.Label18.Size = New System.Drawing.Size(260, 13)
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
@@ -673,7 +673,7 @@ Partial Class STOK_ISLEM_G
         '
         'Label19
         '
-        Me.Label19.Location = New System.Drawing.Point(6, 135)
+        Me.Label19.Location = New System.Drawing.Point(6, 281)
         Me.Label19.Size = New System.Drawing.Size(102, 13)
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
@@ -682,7 +682,7 @@ Partial Class STOK_ISLEM_G
         '
         'Button12
         '
-        Me.Button12.Location = New System.Drawing.Point(218, 20)
+        Me.Button12.Location = New System.Drawing.Point(218, 166)
         Me.Button12.Size = New System.Drawing.Size(100, 30)
         Me.Button12.Name = "Button12"
         Me.Button12.TabIndex = 2
@@ -690,14 +690,14 @@ Partial Class STOK_ISLEM_G
         '
         'TextBox12
         '
-        Me.TextBox12.Location = New System.Drawing.Point(111, 131)
+        Me.TextBox12.Location = New System.Drawing.Point(111, 277)
         Me.TextBox12.Size = New System.Drawing.Size(155, 21)
         Me.TextBox12.Name = "TextBox12"
         Me.TextBox12.TabIndex = 13
         '
         'Label20
         '
-        Me.Label20.Location = New System.Drawing.Point(276, 135)
+        Me.Label20.Location = New System.Drawing.Point(276, 281)
         Me.Label20.Size = New System.Drawing.Size(260, 13)
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
@@ -706,7 +706,7 @@ Partial Class STOK_ISLEM_G
         '
         'Label21
         '
-        Me.Label21.Location = New System.Drawing.Point(6, 160)
+        Me.Label21.Location = New System.Drawing.Point(6, 306)
         Me.Label21.Size = New System.Drawing.Size(260, 13)
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
@@ -715,7 +715,7 @@ Partial Class STOK_ISLEM_G
         '
         'Label22
         '
-        Me.Label22.Location = New System.Drawing.Point(276, 160)
+        Me.Label22.Location = New System.Drawing.Point(276, 306)
         Me.Label22.Size = New System.Drawing.Size(102, 13)
         Me.Label22.AutoSize = True
         Me.Label22.Name = "Label22"
@@ -724,22 +724,22 @@ Partial Class STOK_ISLEM_G
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(381, 156)
+        Me.TextBox3.Location = New System.Drawing.Point(381, 302)
         Me.TextBox3.Size = New System.Drawing.Size(155, 21)
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.TabIndex = 16
         '
         'Button13
         '
-        Me.Button13.Location = New System.Drawing.Point(324, 20)
+        Me.Button13.Location = New System.Drawing.Point(324, 166)
         Me.Button13.Size = New System.Drawing.Size(100, 30)
         Me.Button13.Name = "Button13"
         Me.Button13.TabIndex = 3
-        Me.Button13.Text = "..."
+        Me.Button13.Text = "Satır Sil"
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(6, 185)
+        Me.Label5.Location = New System.Drawing.Point(6, 331)
         Me.Label5.Size = New System.Drawing.Size(260, 13)
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
@@ -788,8 +788,8 @@ Partial Class STOK_ISLEM_G
         'DGV1
         '
         Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DGV1.Location = New System.Drawing.Point(564, 6)
-        Me.DGV1.Size = New System.Drawing.Size(410, 259)
+        Me.DGV1.Location = New System.Drawing.Point(6, 100)
+        Me.DGV1.Size = New System.Drawing.Size(968, 430)
         Me.DGV1.BackColor = System.Drawing.Color.White
         Me.DGV1.Name = "DGV1"
         Me.DGV1.TabIndex = 3

@@ -45,6 +45,8 @@ Partial Public Class STOK_SAYIM
         DGV5.X_Tasarim_Yukle()
 
         depo_doldur(ComboBox1)
+        ' The depot box looks up warehouses (HL_LISTE reads the kind from T_BASLIK.Tag).
+        HL_LISTE1.T_BASLIK.Tag = "AMBAR_Y"
         Ttextbox1.TextBox1.Text = "01.01." & TTAR.SENE(TTAR.TARIH)
         Ttextbox2.TextBox1.Text = TTAR.TARIH()
 

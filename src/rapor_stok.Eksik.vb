@@ -18,6 +18,8 @@ Partial Public Class rapor_stok
             Case Sozlukde_Bul("Stok Toplamları Depolu", L_LISAN) : R_Stok_Toplamlari_Depolu("r_stoktopdep.frx")
             Case Sozlukde_Bul("Stok Toplamları Depolu Geniş", L_LISAN) : R_Stok_Toplamlari_Depolu("r_stoktopdepg.frx")
             Case Sozlukde_Bul("Stok Kart Listesi", L_LISAN) : R_Stok_Kart_Listesi()
+            Case Sozlukde_Bul("Stok Kart Listesi Özel", L_LISAN) : R_Stok_Kart_Listesi(True)
+            Case Sozlukde_Bul("Stok Sayım Raporu", L_LISAN) : R_Stok_Sayim()
             Case Sozlukde_Bul("Stok Envanter", L_LISAN), Sozlukde_Bul("Stok Envanter Depolu Geniş", L_LISAN) : R_Stok_Envanter(False)
             Case Sozlukde_Bul("Stok Envanter İki Tarih Arası", L_LISAN) : R_Stok_Envanter(True)
             Case Sozlukde_Bul("Minimum  Altındaki Stoklar", L_LISAN) : R_Stok_Min_Max(True)
@@ -109,7 +111,9 @@ Partial Public Class rapor_stok
             " LEFT JOIN " & P & "maxid ON " & P & "stkhdet.a_tur = " & P & "maxid.a_id AND " & P & "stkhdet.a_gc = " & P & "maxid.a_gc" &
             " LEFT JOIN " & F & "ambar ON " & P & "stkhdet.a_ambar_id = " & F & "ambar.a_id" &
             " WHERE (1 = 1)" & tar_stkhdet & depo_har & Kart_Suzgec() & hareket & Sube_Suzgec(P & "stkhdet.a_sube_id", Prm)
-        If CbMs2.Enabled Then
+        ' The type list offers invoice, waybill and transfer kinds only: with all of them chosen, no kind is left out
+        ' (stock slips too), as with no choice.
+        If CbMs2.Enabled AndAlso CbMs2.X_Secilen_Adet < CbMs2.X_Toplam_Adet Then
             Dim L As New List(Of String)
             For Each T As String In CbMs2.X_Secilenler("ID").Split(","c)
                 If Trim(T) = "" Then Continue For
@@ -155,12 +159,12 @@ Partial Public Class rapor_stok
     End Sub
 
     ''' <summary>Stok Kart Listesi: seçilen kartların kimlik, grup, birim ve fiyat bilgileri.</summary>
-    Private Sub R_Stok_Kart_Listesi()
+    Private Sub R_Stok_Kart_Listesi(Optional ByVal Ozel As Boolean = False)
         Dim F As String = KUL.tfrm
         Dim Prm As New List(Of Object)
         Dim SQL As String = "SELECT a_kod, a_adi, a_aadi, a_tur, a_birim, a_barkod, a_grup1, a_grup2, a_grup3, a_grup4, a_grup5, a_grup6," &
             " a_afiyat, a_sfiyat, a_alkdvor, a_sakdvor, a_akpas, a_kalan" &
-            " FROM " & F & "stok WHERE (1 = 1)" & Kart_Suzgec() & hareket & " ORDER BY " & Siralama()
+            " FROM " & F & "stok WHERE (1 = 1)" & Kart_Suzgec() & hareket & If(Ozel, Miktar_Suzgec(F & "stok.a_kalan", Prm), "") & " ORDER BY " & Siralama()
         Rapor_Goster(SQL, Prm, "r_stokkart.frx")
     End Sub
 
@@ -200,7 +204,7 @@ Partial Public Class rapor_stok
         Dim SQL As String = "SELECT " & F & "ambar.a_adi AS depo_adi, " & F & "stok.a_kod, " & F & "stok.a_adi, " & F & "stok.a_birim," &
             " " & F & "stokdeg.a_minstok, " & F & "stokdeg.a_maxstok, " & F & "stokdeg.a_kalan" &
             " FROM " & F & "stokdeg INNER JOIN " & F & "stok ON " & F & "stokdeg.a_id = " & F & "stok.a_id" &
-            " INNER JOIN " & F & "ambar ON " & F & "stokdeg.a_ambid = " & F & "ambar.a_id WHERE (1 = 1)" & depo1 & stokadi & ykkisim
+            " INNER JOIN " & F & "ambar ON " & F & "stokdeg.a_ambid = " & F & "ambar.a_id WHERE (1 = 1)" & depo1 & stok & stokadi & ykkisim
         If Minimum Then
             SQL &= " AND (ISNULL(" & F & "stokdeg.a_kalan, 0) < ISNULL(" & F & "stokdeg.a_minstok, 0))"
         Else
@@ -208,6 +212,20 @@ Partial Public Class rapor_stok
         End If
         SQL &= " ORDER BY " & F & "ambar.a_adi, " & Siralama()
         Rapor_Goster(SQL, Prm, If(Minimum, "r_stokmin.frx", "r_stokmax.frx"))
+    End Sub
+
+    ''' <summary>Stok Sayım Raporu: tarih aralığındaki sayım fişlerinin satırları (depo, mevcut, sayılan, fark), seçilen depolar ve gruplar.</summary>
+    Private Sub R_Stok_Sayim()
+        Dim P As String = KUL.tper, F As String = KUL.tfrm
+        Dim Prm As New List(Of Object) From {"@BTAR", CDate(TbTarih1.TextBox1.Text), "@STAR", CDate(TbTarih2.TextBox1.Text)}
+        Dim SQL As String = "SELECT " & P & "stsaymas.a_tarih, " & P & "stsaymas.a_id, " & P & "stsaymas.a_bno, " & F & "ambar.a_adi AS depo_adi, " & F & "stok.a_kod, " & F & "stok.a_adi, " & F & "stok.a_birim," &
+            " " & P & "stsaydet.a_mevcut, " & P & "stsaydet.a_sayilan, " & P & "stsaydet.a_miktar, " & P & "stsaydet.a_fiyat, " & P & "stsaydet.a_tutar" &
+            " FROM " & P & "stsaydet INNER JOIN " & P & "stsaymas ON " & P & "stsaydet.a_id = " & P & "stsaymas.a_id" &
+            " INNER JOIN " & F & "stok ON " & P & "stsaydet.a_stok_id = " & F & "stok.a_id" &
+            " LEFT JOIN " & F & "ambar ON " & P & "stsaymas.a_depo_id = " & F & "ambar.a_id" &
+            " WHERE (" & P & "stsaymas.a_tarih >= @BTAR AND " & P & "stsaymas.a_tarih <= @STAR)" & depo1 & grup & grup2 & grup3 & grup4 & grup5 & grup6 &
+            " ORDER BY " & P & "stsaymas.a_tarih, " & P & "stsaymas.a_id, " & P & "stsaydet.a_sira"
+        Rapor_Goster(SQL, Prm, "r_stok_say.frx")
     End Sub
 
     ''' <summary>Stok Fiyat Listesi: kartların alış, satış ve özel fiyatları (STOK_FIYAT'ın listesiyle aynı sütunlar).</summary>
