@@ -138,6 +138,7 @@ Partial Class STOK_ISLEM_C
         Me.BIRIMLER = New System.Windows.Forms.ComboBox()
         Me.TextBox18 = New System.Windows.Forms.TextBox()
         Me.DG2 = New eyaz.XGrid()
+        Me.DGV1 = New eyaz.XGrid()
         Me.GroupBox5 = New System.Windows.Forms.GroupBox()
         Me.RB_Guncelle = New System.Windows.Forms.RadioButton()
         Me.TabPage1.SuspendLayout()
@@ -212,6 +213,7 @@ Partial Class STOK_ISLEM_C
         Me.TabPage2.Controls.Add(Me.Button5)
         Me.TabPage2.Controls.Add(Me.Button6)
         Me.TabPage2.Controls.Add(Me.Button3)
+        Me.TabPage2.Controls.Add(Me.DGV1)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Size = New System.Drawing.Size(980, 537)
         Me.TabPage2.Name = "TabPage2"
@@ -718,6 +720,15 @@ Partial Class STOK_ISLEM_C
         Me.TextBox18.Size = New System.Drawing.Size(155, 21)
         Me.TextBox18.Name = "TextBox18"
         Me.TextBox18.TabIndex = 1
+        '
+        'DGV1
+        '
+        Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DGV1.Location = New System.Drawing.Point(6, 100)
+        Me.DGV1.Size = New System.Drawing.Size(968, 430)
+        Me.DGV1.BackColor = System.Drawing.Color.White
+        Me.DGV1.Name = "DGV1"
+        Me.DGV1.TabIndex = 13
         '
         'DG2
         '

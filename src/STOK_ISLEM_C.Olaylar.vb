@@ -3,6 +3,8 @@ Imports eyaz.eyazdll4
 
 Partial Public Class STOK_ISLEM_C
 
+    Friend WithEvents DGV1 As eyaz.XGrid
+
     ''' <summary>Stok çıkış fişi türleri (maxid a_tur = SCFIS).</summary>
     Public Sub tur_doldur(ByRef cb As ComboBox)
         LCD_doldur(SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tper & "maxid WHERE a_tur = @TUR ORDER BY a_adi", "@TUR", "S" & GC & "FIS"), "a_id", "a_adi", cb)
@@ -39,6 +41,15 @@ Partial Public Class STOK_ISLEM_C
         DG2.X_Kolon_Ekle("T", 12, "Fiyat", "sfiy", 80, 12, "0", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
         DG2.X_Kolon_Ekle("T", 14, "Tutar", "stut", 100, 12, "0", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
         DG2.X_Tasarim_Yukle()
+        ' The list of slips (Button2), as STOK_ISLEM_G's: Button4 and Button5 read a_tur and a_id from it.
+        DGV1.X_Kolon_Ekle("T", 0, "Evrak Türü", "a_tur", 0, 10, "", "", 0, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, ft)
+        DGV1.X_Kolon_Ekle("T", 1, "Evrak Id", "a_id", 0, 10, "", "", 0, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, ft)
+        DGV1.X_Kolon_Ekle("T", 2, "Tarih", "a_tarih", 100, 20, "", "dd.MM.yyyy", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DGV1.X_Kolon_Ekle("T", 3, "İşlem No", "a_kod", 100, 20, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DGV1.X_Kolon_Ekle("T", 4, "Belge No", "a_bno", 100, 20, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DGV1.X_Kolon_Ekle("T", 5, "Evrak Açıklaması", "a_ack", 20, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DGV1.X_Kolon_Ekle("T", 6, "Tutar", "a_tuttop", 100, 20, "0", "##,##0.#0######", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
+        DGV1.X_Tasarim_Yukle()
         tur_doldur(ComboBox1)
         tur_doldur(ComboBox2)
         Lisan_Yukle("T-SET", Me)
@@ -274,6 +285,80 @@ Partial Public Class STOK_ISLEM_C
     Private Sub TextBox5_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox5.KeyPress
         KeyPress_DATE(TextBox5, e)
         If e.KeyChar = ChrW(13) Then TextBox7.Focus() : e.Handled = True
+    End Sub
+
+    ''' <summary>Listele: ComboBox1'deki türün TextBox1 - TextBox2 arasındaki çıkış fişleri (işlem no TextBox4 süzer) DGV1'e.</summary>
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        If Not IsDate(TextBox1.Text) Or Not IsDate(TextBox2.Text) Then SORU("Uyarı", "Tarih hatalı.", "T") : TextBox1.Focus() : Exit Sub
+        Dim PRM As New List(Of Object) From {"@GC", GC, "@TUR", Val(ComboBox1.SelectedValue & ""), "@T1", CDate(TextBox1.Text), "@T2", CDate(TextBox2.Text)}
+        Dim SQL As String = "SELECT a_tur, a_id, a_tarih, a_kod, a_bno, a_ack, a_tuttop FROM " & KUL.tper & "stkhmas WHERE a_gc = @GC AND a_tur = @TUR AND a_tarih BETWEEN @T1 AND @T2"
+        If Trim(TextBox4.Text) <> "" Then SQL &= " AND a_kod = @KOD" : PRM.AddRange({"@KOD", Trim(TextBox4.Text)})
+        DGV1.DataSource = SqlServer.Veritabani.Tablo(B_SQL, SQL & " ORDER BY a_tarih, a_id", PRM.ToArray())
+        DGV1.Focus()
+    End Sub
+
+    Private Sub TextBox4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox4.KeyPress
+        If e.KeyChar = ChrW(13) Then e.Handled = True : Button2_Click(sender, e)
+    End Sub
+
+    ''' <summary>Düzelt: listede seçili fiş, başlığı ve satırlarıyla fiş sekmesinde açılır (tür, tarih ve depo değişmez).</summary>
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        If DGV1.CurrentCell Is Nothing Then SORU("Uyarı", "Düzeltilmek istenilen kayıt seçilmemiş", "T") : TextBox1.Focus() : Exit Sub
+        Dim R As Integer = DGV1.CurrentCell.RowIndex
+        Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_tur, a_id, a_kod, a_bno, a_ack, a_tarih, a_ambar_id FROM " & KUL.tper & "stkhmas WHERE a_gc = @GC AND a_tur = @TUR AND a_id = @ID",
+                                                        "@GC", GC, "@TUR", DGV1.X_NULN(R, "a_tur"), "@ID", DGV1.X_NULN(R, "a_id"))
+        If T.Rows.Count = 0 Then SORU("Uyarı", "Düzeltilmek istenilen kayıt bulunamadı. (Başka bir kullanıcı silmiş olabilir.)", "T") : TextBox1.Focus() : Exit Sub
+        ComboBox2.SelectedValue = T.Rows(0)("a_tur")
+        TextBox5.Text = TTAR.KTAR(NULA(T, 0, "a_tarih"))
+        TextBox7.Text = NULA(T, 0, "a_kod") : TextBox8.Text = NULA(T, 0, "a_bno") : TextBox9.Text = NULA(T, 0, "a_ack")
+        TextBox12.Tag = NULN(T, 0, "a_ambar_id")
+        TextBox12.Text = VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_kod", NULN(T, 0, "a_ambar_id"))
+        Label21.Text = VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_adi", NULN(T, 0, "a_ambar_id"))
+        K_ID.Text = NULN(T, 0, "a_id")
+        KKON.Text = X_ESKI_KAYIT
+        KKON.ForeColor = Color.Red
+        TabControl1.SelectedTab = TabControl1.TabPages(0)
+        ComboBox2.Enabled = False : TextBox5.Enabled = False : TextBox12.Enabled = False : Button12.Enabled = False
+        Kalem_Temizle()
+        stok_fisi(NULN(T, 0, "a_tur"), NULN(T, 0, "a_id"))
+        Toplam_Hesapla()
+        TextBox8.Focus()
+    End Sub
+
+    ''' <summary>Sil: listede seçili fiş silinir; satırlarının miktarı stoktan ve depodan geri alınır (seri / lot girilmiş fiş silinmez).</summary>
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        If DGV1.CurrentCell Is Nothing Then SORU("Uyarı", "Silinmek istenilen kayıt seçilmemiş", "T") : Exit Sub
+        If Kayit_Silebilirmi(Me) = False Then Exit Sub
+        Dim TUR As Long = DGV1.X_NULN(DGV1.CurrentCell.RowIndex, "a_tur"), ID As Long = DGV1.X_NULN(DGV1.CurrentCell.RowIndex, "a_id")
+        Dim ee As String = ""
+        If genel.MuhasebeKontrol("stkhmas", TUR, ID, ee, Sozlukde_Bul("Evrak Silinemez", L_LISAN)) Then MKUTU(ee, "T", "Uyarı") : Exit Sub
+        Dim PRM As Object() = {"@GC", GC, "@TUR", TUR, "@ID", ID}
+        If NULD(SqlServer.Veritabani.Tablo(B_SQL, "SELECT SUM(a_cikan) AS M FROM " & KUL.tfrm & "stokparti WHERE a_tur = @TUR AND a_id = @ID", PRM), 0, "M") <> 0 Then
+            MKUTU("Seri Lot Girilmiş Stok Silinemez", "T", "Uyarı") : Exit Sub
+        End If
+        If MKUTU("Seçilen fiş silinecektir.", "HE", "Uyarı") = XL_Hayir Then Exit Sub
+        Dim D As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_stok_id, a_ambar_id, a_mik FROM " & KUL.tper & "stkhdet WHERE a_gc = @GC AND a_tur = @TUR AND a_id = @ID", PRM)
+        For S As Integer = 0 To D.Rows.Count - 1
+            BG.stok_miktar(NULN(D, S, "a_stok_id"), NULD(D, S, "a_mik"), GC & "-")
+            BG.depo_stok_miktar(NULN(D, S, "a_ambar_id"), NULN(D, S, "a_stok_id"), NULD(D, S, "a_mik"), GC & "-")
+        Next
+        For Each TB As String In {"stkhdet", "stkhmas"}
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & TB & " WHERE a_gc = @GC AND a_tur = @TUR AND a_id = @ID", PRM)
+        Next
+        Button2_Click(sender, e)
+    End Sub
+
+    ''' <summary>Ek notlar: kayıtlı fişin notları (EK_NOTLAR, işlem no ve kayıt no ile), irsaliyelerdeki gibi.</summary>
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belgeye Eknot girilemez. Önce belgeyi kaydedin.", "T") : Exit Sub
+        Dim EKN As New EK_NOTLAR()
+        EKN.TextBox7.Text = TextBox7.Text
+        EKN.TextBox7.Tag = K_ID.Text
+        EKN.FTUR.Text = ComboBox2.Text
+        EKN.FTUR.Tag = ComboBox2.SelectedValue & ""
+        EKN.not_oku()
+        EKN.ShowDialog()
+        TextBox7.Focus()
     End Sub
 
 End Class

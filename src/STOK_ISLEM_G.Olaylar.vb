@@ -185,4 +185,45 @@ Partial Public Class STOK_ISLEM_G
         If e.KeyChar = ChrW(13) Then e.Handled = True : Button2_Click(sender, e)
     End Sub
 
+    ''' <summary>Sil: listede seçili fiş silinir; satırlarının miktarı stoktan ve depodan geri alınır (seri / lot girilmiş fiş silinmez).</summary>
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        If DGV1.CurrentCell Is Nothing Then SORU("Uyarı", "Silinmek istenilen kayıt seçilmemiş", "T") : Exit Sub
+        If Kayit_Silebilirmi(Me) = False Then Exit Sub
+        Dim TUR As Long = DGV1.X_NULN(DGV1.CurrentCell.RowIndex, "a_tur"), ID As Long = DGV1.X_NULN(DGV1.CurrentCell.RowIndex, "a_id")
+        Dim ee As String = ""
+        If genel.MuhasebeKontrol("stkhmas", TUR, ID, ee, Sozlukde_Bul("Evrak Silinemez", L_LISAN)) Then MKUTU(ee, "T", "Uyarı") : Exit Sub
+        Dim PRM As Object() = {"@GC", GC, "@TUR", TUR, "@ID", ID}
+        If NULD(SqlServer.Veritabani.Tablo(B_SQL, "SELECT SUM(a_giren) AS M FROM " & KUL.tfrm & "stokparti WHERE a_tur = @TUR AND a_id = @ID", PRM), 0, "M") <> 0 Then
+            MKUTU("Seri Lot Girilmiş Stok Silinemez", "T", "Uyarı") : Exit Sub
+        End If
+        If MKUTU("Seçilen fiş silinecektir.", "HE", "Uyarı") = XL_Hayir Then Exit Sub
+        Dim D As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_stok_id, a_ambar_id, a_mik FROM " & KUL.tper & "stkhdet WHERE a_gc = @GC AND a_tur = @TUR AND a_id = @ID", PRM)
+        For S As Integer = 0 To D.Rows.Count - 1
+            BG.stok_miktar(NULN(D, S, "a_stok_id"), NULD(D, S, "a_mik"), GC & "-")
+            BG.depo_stok_miktar(NULN(D, S, "a_ambar_id"), NULN(D, S, "a_stok_id"), NULD(D, S, "a_mik"), GC & "-")
+        Next
+        For Each TB As String In {"stkhdet", "stkhmas"}
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & TB & " WHERE a_gc = @GC AND a_tur = @TUR AND a_id = @ID", PRM)
+        Next
+        Button2_Click(sender, e)
+    End Sub
+
+    ''' <summary>Ek notlar: kayıtlı fişin notları (EK_NOTLAR, işlem no ve kayıt no ile), irsaliyelerdeki gibi.</summary>
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belgeye Eknot girilemez. Önce belgeyi kaydedin.", "T") : Exit Sub
+        Dim EKN As New EK_NOTLAR()
+        EKN.TextBox7.Text = TextBox7.Text
+        EKN.TextBox7.Tag = K_ID.Text
+        EKN.FTUR.Text = ComboBox2.Text
+        EKN.FTUR.Tag = ComboBox2.SelectedValue & ""
+        EKN.not_oku()
+        EKN.ShowDialog()
+        TextBox7.Focus()
+    End Sub
+
+    ''' <summary>Satır açıklamasında Enter satırı ekleme / güncelleme düğmesine geçer.</summary>
+    Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox3.KeyPress
+        If e.KeyChar = ChrW(13) Then e.Handled = True : SimpleButton6.Focus()
+    End Sub
+
 End Class

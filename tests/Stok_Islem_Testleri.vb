@@ -64,6 +64,22 @@ Public Class Stok_Islem_Testleri
         Return G
     End Function
 
+    ''' <summary>The same line typed into a new stock out slip.</summary>
+    Private Shared Function Cikis_Fisi(ByVal KOD As String) As GALBEREX.STOK_ISLEM_C
+        Dim C As New GALBEREX.STOK_ISLEM_C
+        C.Show()
+        C.TabControl1.SelectedIndex = 1
+        C.Button3.PerformClick()
+        C.ComboBox2.SelectedValue = 1
+        C.TextBox6.Text = KOD
+        Olay_Yardim.Birak(C.TextBox6)
+        C.TextBox10.Text = "3"
+        Olay_Yardim.Enter_Bas(C.TextBox10)
+        C.TextBox15.Text = "7.5"
+        C.SimpleButton5.PerformClick()
+        Return C
+    End Function
+
     <Fact>
     Public Sub Giris_fisi_satiri_yazilan_fiyatla_tutarlanir()
         Arayuz.Calistir(Sub()
@@ -82,17 +98,7 @@ Public Class Stok_Islem_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
-                            Dim C As New GALBEREX.STOK_ISLEM_C
-                            C.Show()
-                            C.TabControl1.SelectedIndex = 1
-                            C.Button3.PerformClick()
-                            C.ComboBox2.SelectedValue = 1
-                            C.TextBox6.Text = KOD
-                            Olay_Yardim.Birak(C.TextBox6)
-                            C.TextBox10.Text = "3"
-                            Olay_Yardim.Enter_Bas(C.TextBox10)
-                            C.TextBox15.Text = "7.5"
-                            C.SimpleButton5.PerformClick()
+                            Dim C As GALBEREX.STOK_ISLEM_C = Cikis_Fisi(KOD)
                             C.Close()
                             Dim D As DataTable = Oturum.Tablo("SELECT a_gc, a_tutar FROM " & KUL.tper & "stkhdet WHERE a_stok_id = @S", "@S", Stok_Id(KOD))
                             Assert.Equal(1, D.Rows.Count)
@@ -119,6 +125,45 @@ Public Class Stok_Islem_Testleri
                             G.Button13.PerformClick()
                             G.Close()
                             Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhdet WHERE a_stok_id = @S", "@S", Stok_Id(KOD)).Rows.Count)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Listeden_acilan_cikis_fisi_satirlariyla_gelir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim C As GALBEREX.STOK_ISLEM_C = Cikis_Fisi(Belge_Yardim.Stok_Ac(18, 10))
+                            Dim ISLEM As String = C.TextBox7.Text, ID As String = C.K_ID.Text
+                            C.Button8.PerformClick()
+                            C.ComboBox1.SelectedValue = 1
+                            C.TextBox4.Text = ISLEM
+                            C.Button2.PerformClick()
+                            Assert.Equal(1, C.DGV1.RowCount)
+                            C.DGV1.CurrentCell = C.DGV1.Rows(0).Cells("a_kod")
+                            C.Button4.PerformClick()
+                            Assert.Equal(ID, C.K_ID.Text)
+                            Assert.Equal(1, C.DG2.RowCount)
+                            Assert.Equal(22.5, C.DG2.X_NULD(0, "stut"), 2)
+                            C.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Listeden_secilen_giris_fisi_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim G As GALBEREX.STOK_ISLEM_G = Giris_Fisi(KOD)
+                            Dim ISLEM As String = G.TextBox7.Text, ID As Long = Val(G.K_ID.Text)
+                            G.Button8.PerformClick()
+                            G.ComboBox1.SelectedValue = 6
+                            G.TextBox4.Text = ISLEM
+                            G.Button2.PerformClick()
+                            G.DGV1.CurrentCell = G.DGV1.Rows(0).Cells("a_kod")
+                            G.Button5.PerformClick()
+                            G.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhdet WHERE a_stok_id = @S", "@S", Stok_Id(KOD)).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhmas WHERE a_gc = 'G' AND a_tur = 6 AND a_id = @ID", "@ID", ID).Rows.Count)
                         End Sub)
     End Sub
 
