@@ -81,4 +81,14 @@ Partial Public Class FIYAT_DUZELT
         Oznitelik_Isle(False)
     End Sub
 
+    ''' <summary>Yazar Kasa Fiyat Değişimi (E / H, ComboBox17) to the ticked stock cards.</summary>
+    Private Sub SimpleButton26_Click(sender As Object, e As EventArgs) Handles SimpleButton26.Click
+        Secili_Stok_Guncelle("a_ykfiydeg = @DEGER", "@DEGER", ComboBox17.Text)
+    End Sub
+
+    ''' <summary>A click on a cell opens its editor, so one click ticks the selection (a_sec).</summary>
+    Private Sub XGrid1_XGrid_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles XGrid1.XGrid_RowCellClick
+        XGrid1.GridView1.ShowEditor()
+    End Sub
+
 End Class

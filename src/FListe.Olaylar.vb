@@ -248,4 +248,33 @@ Partial Public Class FListe
         If T.Rows.Count = 0 Then MKUTU("Stok bulunamadı.", "T", "Uyarı")
     End Sub
 
+    ''' <summary>The label rows (genel.Barkod_Bas) of the list's selected lines, or of all its lines when none is selected.</summary>
+    Private Function Etiketler() As genel.Barkod_Bas
+        Dim B As New genel.Barkod_Bas
+        Dim SEC As New List(Of Integer)(XGrid1.GridView1.GetSelectedRows())
+        If SEC.Count = 0 Then SEC.AddRange(Enumerable.Range(0, XGrid1.RowCount))
+        For Each S As Integer In SEC
+            If XGrid1.X_NULN(S, "a_stok_id") <> 0 Then B.Ekle(XGrid1.X_NULN(S, "a_stok_id"), 1, 0, Val(L_KKON.Tag & ""), S + 1, 0)
+        Next
+        Return B
+    End Function
+
+    ''' <summary>Barkod Bas: the lines' labels on the program's label report (stok_bar_1.frx).</summary>
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
+        Etiketler().Yazdir()
+    End Sub
+
+    ''' <summary>Barkod Bas Grafik: the same labels on the label design chosen with Button13 (TextBox42, in the report folder).</summary>
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        If Trim(TextBox42.Text) = "" Then MKUTU("Etiket tasarımı seçilmemiş.", "T", "Uyarı") : Button13.Focus() : Exit Sub
+        Dim F As New FR_Goster
+        F.R_TUR = "DATA1"
+        F.R_DOSYA = IO.Path.GetFileName(Trim(TextBox42.Text))
+        F.R_VERI = Etiketler().DT
+        F.R_VERI1 = F.R_VERI
+        F.R_SQL = ""
+        F.MdiParent = genel.F_ANA
+        F.Show()
+    End Sub
+
 End Class

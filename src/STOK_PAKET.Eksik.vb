@@ -316,4 +316,67 @@ Partial Public Class STOK_PAKET
         If e.KeyCode = Keys.Enter Then Filtre_Stok(TextBox23, Label36) : Button2_Click(sender, e)
     End Sub
 
+    ''' <summary>Ek Notlar: the saved tree's notes (nots, under its type 63 and id), as the production slip reads them.</summary>
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
+        If AGAC_ID = 0 Then SORU("Uyarı", "Kaydedilmemiş belgeye Eknot girilemez. Önce belgeyi kaydedin.", "T") : Exit Sub
+        Dim EKN As New EK_NOTLAR()
+        EKN.TextBox7.Text = TextBox7.Text
+        EKN.TextBox7.Tag = AGAC_ID
+        EKN.FTUR.Text = Label29.Text & " " & Label27.Text
+        EKN.FTUR.Tag = AGAC_TUR
+        EKN.not_oku()
+        EKN.ShowDialog()
+        TextBox7.Focus()
+    End Sub
+
+    ''' <summary>Yazdır: the tree on screen, its head and material lines, on the tree report.</summary>
+    Private Sub Button23_Click(sender As Object, e As EventArgs) Handles Button23.Click
+        Dim VERI As DataTable = tablo.Copy()
+        For Each A As String In {"a_kod", "a_sipadi", "a_cikti_kod", "a_cikti_adi"}
+            VERI.Columns.Add(A, GetType(String))
+        Next
+        For Each R As DataRow In VERI.Rows
+            R("a_kod") = TextBox7.Text : R("a_sipadi") = TextBox3.Text : R("a_cikti_kod") = TextBox19.Text : R("a_cikti_adi") = Label27.Text
+        Next
+        Dim F As New FR_Goster
+        F.R_TUR = "DATA" : F.R_DOSYA = "r_uretger01.frx" : F.R_VERI = VERI : F.R_SQL = ""
+        F.MdiParent = genel.F_ANA
+        F.Show()
+    End Sub
+
+    ''' <summary>Del takes the focused material line out (SimpleButton2), Ins adds one from the stock list (SimpleButton1).</summary>
+    Private Sub DGV3_XGrid_KeyDown(sender As Object, e As KeyEventArgs) Handles DGV3.XGrid_KeyDown
+        If e.KeyCode = Keys.Delete Then e.Handled = True : SimpleButton2_Click(sender, e)
+        If e.KeyCode = Keys.Insert Then e.Handled = True : SimpleButton1_Click(sender, e)
+    End Sub
+
+    ''' <summary>F5 in a line's code cell opens the stock list, as the cell's button does.</summary>
+    Private Sub DGV3_XGrid_Text_KeyDown(sender As Object, e As KeyEventArgs) Handles DGV3.XGrid_Text_KeyDown
+        If e.KeyCode = Keys.F5 Then DGV3_XGrid_But_Click(sender, Nothing)
+    End Sub
+
+    ''' <summary>Enter moves on through the output stock's name and the three features to the discount.</summary>
+    Private Sub Ozellik_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Label27.KeyPress, TextBox18.KeyPress, TextBox21.KeyPress, TextBox22.KeyPress
+        If e.KeyChar <> ChrW(13) Then Exit Sub
+        e.Handled = True
+        If sender Is Label27 Then
+            TextBox9.Focus()
+        ElseIf sender Is TextBox18 Then
+            TextBox21.Focus()
+        ElseIf sender Is TextBox21 Then
+            TextBox22.Focus()
+        Else
+            TextBox20.Focus()
+        End If
+    End Sub
+
+    Private Sub TextBox20_GotFocus(sender As Object, e As EventArgs) Handles TextBox20.GotFocus
+        TextBox20.SelectAll()
+    End Sub
+
+    ''' <summary>Kayıt Bilgisi: who made and last changed the tree, and when.</summary>
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        INFO_GORSER(KUL.tper & "uagacmas", "H", AGAC_TUR, AGAC_ID)
+    End Sub
+
 End Class

@@ -20,10 +20,10 @@ Partial Public Class Stok_Beden
     End Function
 
     ''' <summary>A used size typed over is given back its loaded value as the box is left.</summary>
-    Private Sub TM_BED_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles TM_BED1.xEYAZ_LostFocus, TM_BED2.xEYAZ_LostFocus,
-            TM_BED3.xEYAZ_LostFocus, TM_BED4.xEYAZ_LostFocus, TM_BED5.xEYAZ_LostFocus, TM_BED6.xEYAZ_LostFocus, TM_BED7.xEYAZ_LostFocus,
-            TM_BED8.xEYAZ_LostFocus, TM_BED9.xEYAZ_LostFocus, TM_BED10.xEYAZ_LostFocus, TM_BED11.xEYAZ_LostFocus, TM_BED12.xEYAZ_LostFocus,
-            TM_BED13.xEYAZ_LostFocus, TM_BED14.xEYAZ_LostFocus, TM_BED15.xEYAZ_LostFocus, TM_BED16.xEYAZ_LostFocus, TM_BED17.xEYAZ_LostFocus,
+    Private Sub TM_BED_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles TM_BED1.xEYAZ_LostFocus, TM_BED2.xEYAZ_LostFocus, _
+            TM_BED3.xEYAZ_LostFocus, TM_BED4.xEYAZ_LostFocus, TM_BED5.xEYAZ_LostFocus, TM_BED6.xEYAZ_LostFocus, TM_BED7.xEYAZ_LostFocus, _
+            TM_BED8.xEYAZ_LostFocus, TM_BED9.xEYAZ_LostFocus, TM_BED10.xEYAZ_LostFocus, TM_BED11.xEYAZ_LostFocus, TM_BED12.xEYAZ_LostFocus, _
+            TM_BED13.xEYAZ_LostFocus, TM_BED14.xEYAZ_LostFocus, TM_BED15.xEYAZ_LostFocus, TM_BED16.xEYAZ_LostFocus, TM_BED17.xEYAZ_LostFocus, _
             TM_BED18.xEYAZ_LostFocus, TM_BED19.xEYAZ_LostFocus, TM_BED20.xEYAZ_LostFocus
         Dim TM As eyaz.Tmetin = CType(sender, eyaz.Tmetin)
         If KKON.Text = X_ESKI_KAYIT AndAlso KULLANIM_KONTROL(TM) Then

@@ -20,10 +20,10 @@ Partial Public Class Stok_Kavala
     End Function
 
     ''' <summary>A used length typed over is given back its loaded value as the box is left.</summary>
-    Private Sub TM_KAV_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles TM_KAV1.xEYAZ_LostFocus, TM_KAV2.xEYAZ_LostFocus,
-            TM_KAV3.xEYAZ_LostFocus, TM_KAV4.xEYAZ_LostFocus, TM_KAV5.xEYAZ_LostFocus, TM_KAV6.xEYAZ_LostFocus, TM_KAV7.xEYAZ_LostFocus,
-            TM_KAV8.xEYAZ_LostFocus, TM_KAV9.xEYAZ_LostFocus, TM_KAV10.xEYAZ_LostFocus, TM_KAV11.xEYAZ_LostFocus, TM_KAV12.xEYAZ_LostFocus,
-            TM_KAV13.xEYAZ_LostFocus, TM_KAV14.xEYAZ_LostFocus, TM_KAV15.xEYAZ_LostFocus, TM_KAV16.xEYAZ_LostFocus, TM_KAV17.xEYAZ_LostFocus,
+    Private Sub TM_KAV_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles TM_KAV1.xEYAZ_LostFocus, TM_KAV2.xEYAZ_LostFocus, _
+            TM_KAV3.xEYAZ_LostFocus, TM_KAV4.xEYAZ_LostFocus, TM_KAV5.xEYAZ_LostFocus, TM_KAV6.xEYAZ_LostFocus, TM_KAV7.xEYAZ_LostFocus, _
+            TM_KAV8.xEYAZ_LostFocus, TM_KAV9.xEYAZ_LostFocus, TM_KAV10.xEYAZ_LostFocus, TM_KAV11.xEYAZ_LostFocus, TM_KAV12.xEYAZ_LostFocus, _
+            TM_KAV13.xEYAZ_LostFocus, TM_KAV14.xEYAZ_LostFocus, TM_KAV15.xEYAZ_LostFocus, TM_KAV16.xEYAZ_LostFocus, TM_KAV17.xEYAZ_LostFocus, _
             TM_KAV18.xEYAZ_LostFocus, TM_KAV19.xEYAZ_LostFocus, TM_KAV20.xEYAZ_LostFocus
         Dim TM As eyaz.Tmetin = CType(sender, eyaz.Tmetin)
         If KKON.Text = X_ESKI_KAYIT AndAlso KULLANIM_KONTROL(TM) Then
