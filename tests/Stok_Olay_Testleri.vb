@@ -99,4 +99,29 @@ Public Class Stok_Olay_Testleri
                             Assert.Equal("H", NULA(T, 0, "a_ykfiydeg"))
                         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Uretim_plani_tamamlandi_isaretlenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim AGAC As String = Oturum.Kod("A")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "uagacmas (a_tur, a_id, a_kod, a_ack) SELECT 63, COALESCE(MAX(a_id), 0) + 1, @K, @K FROM " & KUL.tper & "uagacmas", "@K", AGAC)
+                            Dim U As New GALBEREX.URETIM_PLANLAMA
+                            U.Show()
+                            U.B_EKLE.PerformClick()
+                            U.TM_KOD.Metin.Text = Oturum.Kod("P")
+                            U.TB_UAID.Metin.Text = AGAC
+                            ' the box is left: the entry box tells its form through its text box's Leave
+                            GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(U.TB_UAID.Metin, New Object() {EventArgs.Empty})
+                            U.TN_MIKTAR.TextBox1.Text = "10"
+                            U.B_KAYDET.PerformClick()
+                            Dim ID As Long = Val(U.KKON.Tag & "")
+                            Assert.NotEqual(0L, ID)
+                            U.B_TAMAM.PerformClick()
+                            U.Close()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_kesin, a_kalan FROM " & KUL.tfrm & "urtplmas WHERE a_id = @ID", "@ID", ID)
+                            Assert.Equal(1L, NULN(T, 0, "a_kesin"))
+                            Assert.Equal(10.0, NULD(T, 0, "a_kalan"), 2)
+                        End Sub)
+    End Sub
 End Class

@@ -2629,7 +2629,7 @@ CREATE TABLE [dbo].[tbl_FFF_urtplmas] (
     [a_cid] [int] NULL,
     [a_cuser] [int] NULL,
     [a_gerceklesen] [float] NULL,
-    [a_kalan] [datetime] NULL,
+    [a_kalan] [float] NULL,
     [a_kesin] [int] NULL,
     [a_key] [nvarchar](255) NULL,
     [a_kod] [nvarchar](255) NULL,
