@@ -65,7 +65,7 @@ Public Class Stok_Islem_Testleri
     End Function
 
     ''' <summary>The same line typed into a new stock out slip.</summary>
-    Private Shared Function Cikis_Fisi(ByVal KOD As String) As GALBEREX.STOK_ISLEM_C
+    Friend Shared Function Cikis_Fisi(ByVal KOD As String) As GALBEREX.STOK_ISLEM_C
         Dim C As New GALBEREX.STOK_ISLEM_C
         C.Show()
         C.TabControl1.SelectedIndex = 1
