@@ -111,4 +111,206 @@ Partial Public Class DEPISTEK_ONAY
         End If
     End Sub
 
+    ''' <summary>Which quantities Button1 (Hesapla) suggests from: "SAT" sales, "CIK" every outflow of the requesting depot.</summary>
+    Private ONERI_TUR As String = ""
+
+    ''' <summary>
+    ''' Önerilen Miktar (a_oneri) of every line for the requesting depot (GG_Combo), as the request form
+    ''' suggests it: "MIN" what it lacks to its minimum level, "SAT" / "CIK" what it sold / let out between
+    ''' TbTarih5 and TbTarih6.
+    ''' </summary>
+    Private Sub Oneri_Yaz(ByVal Kaynak As String)
+        Dim DEPO As Long = Val(GG_Combo.SelectedValue & "")
+        For R As Integer = 0 To TGrid1.DGV.Rows.Count - 1
+            Dim SID As Long = NULN(TGrid1.DGV, R, "a_stok_id")
+            If SID = 0 Then Continue For
+            Dim DEGER As Double
+            If Kaynak = "MIN" Then
+                Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_minstok, a_kalan FROM " & KUL.tfrm & "stokdeg WHERE a_id = @S AND a_ambid = @D", "@S", SID, "@D", DEPO)
+                DEGER = Math.Max(0, NULD(T, 0, "a_minstok") - NULD(T, 0, "a_kalan"))
+            Else
+                Dim SQL As String = "SELECT SUM(a_mik) AS M FROM " & KUL.tper & "stkhdet WHERE a_gc = N'C' AND a_stok_id = @S AND a_ambar_id = @D AND a_tarih >= @T1 AND a_tarih <= @T2"
+                If Kaynak = "SAT" Then SQL &= " AND a_tur IN (SELECT a_id FROM " & KUL.tper & "maxid WHERE a_tur = N'SCFAT' AND a_gc = N'C')"
+                DEGER = NULD(SqlServer.Veritabani.Tablo(B_SQL, SQL, "@S", SID, "@D", DEPO, "@T1", CDate(TbTarih5.TextBox1.Text), "@T2", CDate(TbTarih6.TextBox1.Text)), 0, "M")
+            End If
+            TGrid1.DGV.Item("a_oneri", R).Value = DEGER
+        Next
+    End Sub
+
+    Private Sub MinimumStokSeviyesineGöreÖneriOluşturToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MinimumStokSeviyesineGöreÖneriOluşturToolStripMenuItem.Click
+        Oneri_Yaz("MIN")
+    End Sub
+
+    ''' <summary>Satış / Çıkış Miktarına Göre Öneri: the date range panel (GroupBox3) asks for the period first.</summary>
+    Private Sub Oneri_Araligi(sender As Object, e As EventArgs) Handles SatışToolStripMenuItem.Click, ÇıkışMiktarlarınaGöreÖneriOluşturToolStripMenuItem.Click
+        ONERI_TUR = If(sender Is SatışToolStripMenuItem, "SAT", "CIK")
+        Label17.Text = Sozlukde_Bul(If(ONERI_TUR = "SAT", "Satışlar", "Çıkışlar"), L_LISAN)
+        If TbTarih5.TextBox1.Text = eyaz.TbTarih.BOS Then TbTarih5.TextBox1.Text = "01.01." & Now.Year
+        If TbTarih6.TextBox1.Text = eyaz.TbTarih.BOS Then TbTarih6.TextBox1.Text = TTAR.TARIH
+        GroupBox3.Visible = True
+        GroupBox3.BringToFront()
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If Not IsDate(TbTarih5.TextBox1.Text) Or Not IsDate(TbTarih6.TextBox1.Text) Then SORU("Uyarı", "Tarih hatalı.", "T") : TbTarih5.Focus() : Exit Sub
+        Oneri_Yaz(ONERI_TUR)
+        GroupBox3.Visible = False
+    End Sub
+
+    ''' <summary>Seçilenleri Stok Miktar Listesinde Göster: the current line's stock in each warehouse.</summary>
+    Private Sub StokMiktarListesiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StokMiktarListesiToolStripMenuItem.Click
+        If TGrid1.DGV.CurrentCell Is Nothing Then Exit Sub
+        Dim KOD As String = NULA(TGrid1.DGV, TGrid1.DGV.CurrentCell.RowIndex, "a_kod")
+        If KOD = "" Then Exit Sub
+        Dim F As New STOK_MIKTAR
+        F.BUL_KOD(KOD)
+        F.ShowDialog()
+        F.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' PDA Sevkleri Aktar: the hand terminal's shipment file (stock code and quantity a line, split by space,
+    ''' tab, comma or semicolon) into the lines' PDA Sevk column (a_pdasevk), summed by stock code.
+    ''' </summary>
+    Private Sub PDASevkleriAktarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PDASevkleriAktarToolStripMenuItem.Click
+        Dim DOSYA As String = ""
+        Using D As New OpenFileDialog With {.Filter = "Text Dosyaları (*.txt)|*.txt|Tüm Dosyalar (*.*)|*.*"}
+            If D.ShowDialog() = DialogResult.OK Then DOSYA = D.FileName
+        End Using
+        If DOSYA <> "" Then PDA_Sevk_Oku(DOSYA)
+    End Sub
+
+    Private Sub PDA_Sevk_Oku(ByVal DOSYA As String)
+        Dim SEVK As New Dictionary(Of String, Double)(StringComparer.OrdinalIgnoreCase)
+        For Each SATIR As String In IO.File.ReadAllLines(DOSYA, System.Text.Encoding.Default)
+            Dim A() As String = SATIR.Split(New Char() {" "c, ChrW(9), ","c, ";"c}, StringSplitOptions.RemoveEmptyEntries)
+            If A.Length = 0 Then Continue For
+            Dim MIK As Double = If(A.Length > 1, Val(A(1)), 1)
+            SEVK(A(0)) = If(SEVK.ContainsKey(A(0)), SEVK(A(0)), 0) + MIK
+        Next
+        For R As Integer = 0 To TGrid1.DGV.Rows.Count - 1
+            Dim KOD As String = NULA(TGrid1.DGV, R, "a_kod")
+            If KOD <> "" AndAlso SEVK.ContainsKey(KOD) Then TGrid1.DGV.Item("a_pdasevk", R).Value = SEVK(KOD)
+        Next
+    End Sub
+
+    ''' <summary>The lines' keys: the menu key opens their menu (Kisa_Menu), F7 the current stock's quantities.</summary>
+    Private Sub TGrid1_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles TGrid1.xEYAZ_KeyDown
+        If e.KeyCode = Keys.Apps OrElse (e.Shift AndAlso e.KeyCode = Keys.F10) Then
+            e.Handled = True
+            Dim H As Rectangle = If(TGrid1.DGV.CurrentCell Is Nothing, Rectangle.Empty, TGrid1.DGV.GetCellDisplayRectangle(TGrid1.DGV.CurrentCell.ColumnIndex, TGrid1.DGV.CurrentCell.RowIndex, False))
+            Kisa_Menu.Show(TGrid1.DGV, New Point(H.X, H.Bottom))
+        ElseIf e.KeyCode = Keys.F7 Then
+            e.Handled = True
+            StokMiktarListesiToolStripMenuItem_Click(sender, e)
+        End If
+    End Sub
+
+    ''' <summary>Stok Bul's "...": the stock list; the code picked is looked for among the lines (TextBox1).</summary>
+    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
+        Dim F As New STOK_Y
+        F.ShowDialog()
+        If F.KOD <> "" Then TextBox1.Text = F.KOD
+        F.Dispose()
+        TextBox1.Focus()
+    End Sub
+
+    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
+        If e.KeyCode = Keys.F3 Then e.Handled = True : SimpleButton3_Click(sender, e)
+    End Sub
+
+    ''' <summary>The request on screen, printed as the transfer it asks for: lines with the exit and entry depots.</summary>
+    Private Sub Button23_Click(sender As Object, e As EventArgs) Handles Button23.Click
+        If Val(K_ID.Text) = 0 Then SORU("Uyarı", "Kaydedilmeyen belge yazdrılamaz.", "T") : Exit Sub
+        Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT D.a_sira, D.a_stok_id AS sid, D.a_miktar AS smik, D.a_sack AS sack, D.a_fiyat AS sfiy, D.a_tutar AS stut," &
+            " S.a_kod AS skod, S.a_adi AS sadi, D.a_sbrm AS sbirim, M.a_kod AS Islem_No, M.a_bno AS Belge_No, M.a_tarih AS Islem_Tarihi, C.a_kod AS CD_Kod, C.a_adi AS CD_Adi," &
+            " G.a_kod AS GD_Kod, G.a_adi AS GD_Adi, M.a_ack AS Aciklama FROM " & KUL.tper & "depistdet AS D INNER JOIN " & KUL.tper & "depistmas AS M ON D.a_id = M.a_id" &
+            " INNER JOIN " & KUL.tfrm & "stok AS S ON D.a_stok_id = S.a_id LEFT OUTER JOIN " & KUL.tfrm & "ambar AS C ON M.a_cdepo_id = C.a_id" &
+            " LEFT OUTER JOIN " & KUL.tfrm & "ambar AS G ON M.a_gdepo_id = G.a_id WHERE D.a_id = @ID ORDER BY D.a_sira", "@ID", Val(K_ID.Text))
+        Rapor_Ac(T, "r_depotrans.frx")
+    End Sub
+
+    Private Sub Rapor_Ac(ByVal T As DataTable, ByVal Dosya As String)
+        T.TableName = "VERI"
+        T.Columns.Add("Firma_Adi", GetType(String))
+        For Each R As DataRow In T.Rows
+            R("Firma_Adi") = KUL.FIRAD
+        Next
+        Dim F As New FR_Goster
+        F.R_TUR = "DATA" : F.R_DOSYA = Dosya : F.R_VERI = T : F.R_SQL = ""
+        F.MdiParent = genel.F_ANA
+        F.Show()
+    End Sub
+
+    ''' <summary>The transfer slip chosen in the request's slips (DGV2): its exit lines under its head, on the given report.</summary>
+    Private Sub Transfer_Yazdir(ByVal Dosya As String)
+        If DGV2.CurrentCell Is Nothing Then SORU("Uyarı", "Yazdırılacak fiş seçilmemiş.", "T") : Exit Sub
+        Dim S As Integer = DGV2.CurrentCell.RowIndex
+        Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT D.a_tur, D.a_id, D.a_sira, D.a_stok_id AS sid, D.a_sbrmmik AS smik, D.a_ack AS sack, D.a_sbrmfiy AS sfiy, D.a_isk AS sisko," &
+            " D.a_tutar AS stut, D.a_isktut AS sist, S.a_kod AS skod, S.a_adi AS sadi, D.a_sbrm AS sbirim, M.a_kod AS Islem_No, M.a_bno AS Belge_No, M.a_tarih AS Islem_Tarihi," &
+            " C.a_kod AS CD_Kod, C.a_adi AS CD_Adi, G.a_kod AS GD_Kod, G.a_adi AS GD_Adi, M.a_ack AS Aciklama" &
+            " FROM " & KUL.tper & "stkhdet AS D INNER JOIN " & KUL.tfrm & "stok AS S ON D.a_stok_id = S.a_id" &
+            " INNER JOIN " & KUL.tper & "stkhmas AS M ON M.a_gc = N'C' AND M.a_tur = D.a_fattur AND M.a_id = D.a_fatid" &
+            " LEFT OUTER JOIN " & KUL.tfrm & "ambar AS C ON M.a_ambar_id = C.a_id LEFT OUTER JOIN " & KUL.tfrm & "ambar AS G ON M.a_oplan_id = G.a_id" &
+            " WHERE D.a_gc = N'C' AND D.a_fattur = @TUR AND D.a_fatid = @ID ORDER BY D.a_sira",
+            "@TUR", Val(NULA(DGV2, S, "a_tur")), "@ID", Val(NULA(DGV2, S, "a_id")))
+        Rapor_Ac(T, Dosya)
+    End Sub
+
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
+        Transfer_Yazdir("r_depotrans.frx")
+    End Sub
+
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
+        Transfer_Yazdir("r_depotransg.frx")
+    End Sub
+
+    ''' <summary>
+    ''' Fişi Sil: the chosen transfer slip of the request is undone: its exit and entry lines leave the depots'
+    ''' quantities, the request's lines are open again by what it sent, and the slip and its link are deleted.
+    ''' </summary>
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        If DGV2.CurrentCell Is Nothing Then SORU("Uyarı", "Silinmek istenilen kayıt seçilmemiş", "T") : Exit Sub
+        If Kayit_Silebilirmi(Me) = False Then Exit Sub
+        Dim S As Integer = DGV2.CurrentCell.RowIndex
+        Dim TUR As Long = Val(NULA(DGV2, S, "a_tur")), ID As Long = Val(NULA(DGV2, S, "a_id")), IST_ID As Long = Val(K_ID.Text)
+        If MKUTU("Seçilen transfer fişi silinecektir.", "HE", "Uyarı") = XL_Hayir Then Exit Sub
+        ' Button3 writes the exit lines under the slip's type and the entry lines under type 50, both on the slip's id.
+        Dim SATIRLAR As String = " FROM " & KUL.tper & "stkhdet WHERE a_fatid = @ID AND ((a_gc = N'C' AND a_fattur = @TUR) OR (a_gc = N'G' AND a_fattur = 50))"
+        Dim D As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_gc, a_sira, a_stok_id, a_ambar_id, a_mik" & SATIRLAR, "@TUR", TUR, "@ID", ID)
+        For R As Integer = 0 To D.Rows.Count - 1
+            BG.depo_stok_miktar(NULN(D, R, "a_ambar_id"), NULN(D, R, "a_stok_id"), NULD(D, R, "a_mik"), NULA(D, R, "a_gc") & "-")
+            If NULA(D, R, "a_gc") = "C" Then
+                SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "depistdet SET a_hesmik = COALESCE(a_hesmik,0) - @MIK, a_kapamik = COALESCE(a_kapamik,0) - @MIK WHERE a_id = @IST AND a_sira = @SIRA",
+                    "@MIK", NULD(D, R, "a_mik"), "@IST", IST_ID, "@SIRA", NULN(D, R, "a_sira"))
+            End If
+        Next
+        SqlServer.Veritabani.Calistir(B_SQL, "DELETE" & SATIRLAR, "@TUR", TUR, "@ID", ID)
+        SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "stkhmas WHERE a_gc = N'C' AND a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
+        SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "depistbag WHERE a_dif_tur = 89 AND a_dif_id = @IST AND a_dtf_tur = @TUR AND a_dtf_id = @ID", "@IST", IST_ID, "@TUR", TUR, "@ID", ID)
+        stok_fisi(89, IST_ID)
+        BFis_Kaydet_Click(sender, e)
+    End Sub
+
+    ''' <summary>Fişleri Analiz Et: the requests of a period summed by stock (DEPISTEK_ANALIZ).</summary>
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
+        Dim F As New DEPISTEK_ANALIZ
+        F.MdiParent = genel.F_ANA
+        F.Show()
+    End Sub
+
+    ''' <summary>Toplu Fiş Yönetimi: the manager's approval (a_yononay) to every request selected in the list that its user approved.</summary>
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        Dim IDLER As New List(Of Long)
+        For Each R As DataGridViewRow In DGV1.SelectedRows
+            If Val(NULA(DGV1, R.Index, "a_kulonay")) = 1 And Val(NULA(DGV1, R.Index, "a_yononay")) = 0 Then IDLER.Add(Val(NULA(DGV1, R.Index, "a_id")))
+        Next
+        If IDLER.Count = 0 Then SORU("Uyarı", "Onaylanacak belge seçilmemiş.", "T") : Exit Sub
+        If MKUTU("Seçilen " & IDLER.Count & " adet istek onaylanacaktır.", "HE", "Uyarı") = XL_Hayir Then Exit Sub
+        For Each ID As Long In IDLER
+            SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "depistmas SET a_yononay = 1, a_muser = @MUSER, a_mdate = @MDATE WHERE a_id = @ID", "@MUSER", Val(KUL.KOD), "@MDATE", Now.Date, "@ID", ID)
+        Next
+        Button2_Click(sender, e)
+    End Sub
+
 End Class

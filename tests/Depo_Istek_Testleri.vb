@@ -73,4 +73,79 @@ Public Class Depo_Istek_Testleri
                             Assert.Equal(3.0, NULD(T, 0, "a_mik"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>
+    ''' A request of 3 of KOD that its user approved, opened in the manager's approval form (DEPISTEK_ONAY),
+    ''' approved there and turned into a transfer slip, whose list (DGV2) stays open.
+    ''' </summary>
+    Private Shared Function Transferli_Onay(ByVal KOD As String) As GALBEREX.DEPISTEK_ONAY
+        Dim D As GALBEREX.DEPISTEK = Istek(KOD)
+        Dim ISLEM As String = D.TextBox7.Text
+        D.BFis_Kaydet.PerformClick()
+        D.Close()
+        Dim O As New GALBEREX.DEPISTEK_ONAY
+        O.Show()
+        O.TextBox4.Text = ISLEM
+        O.Button2.PerformClick()
+        O.DGV1.CurrentCell = O.DGV1.Item("a_kod", 0)
+        O.Button4.PerformClick()
+        O.Button11.PerformClick()
+        O.Button3.PerformClick()
+        Return O
+    End Function
+
+    <Fact>
+    Public Sub Istegin_transfer_fisi_yazdirilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim O As GALBEREX.DEPISTEK_ONAY = Transferli_Onay(KOD)
+                            Assert.Equal(1, O.DGV2.Rows.Count)
+                            O.DGV2.CurrentCell = O.DGV2.Item("a_kod", 0)
+                            O.Button13.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal("r_depotrans.frx", R.R_DOSYA)
+                            Assert.Equal(1, R.R_VERI.Rows.Count)
+                            Assert.Equal(KOD, NULA(R.R_VERI, 0, "skod"))
+                            Assert.Equal(3.0, NULD(R.R_VERI, 0, "smik"), 2)
+                            R.Close()
+                            O.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Istegin_transfer_fisi_silinir_istek_yeniden_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim O As GALBEREX.DEPISTEK_ONAY = Transferli_Onay(KOD)
+                            Dim IST As Long = Val(O.K_ID.Text)
+                            O.DGV2.CurrentCell = O.DGV2.Item("a_kod", 0)
+                            Dim FIS As Long = Val(NULA(O.DGV2, 0, "a_id"))
+                            O.Button5.PerformClick()
+                            Assert.Equal(0, O.DGV2.Rows.Count)
+                            O.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhdet WHERE a_fatid = @ID AND a_stok_id = (SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @K)", "@ID", FIS, "@K", KOD).Rows.Count)
+                            Assert.Equal(0.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tper & "depistdet WHERE a_id = @ID", "@ID", IST), 0, "a_kapamik"), 2)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Toplu_fis_yonetimi_secilen_istekleri_onaylar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim D As GALBEREX.DEPISTEK = Istek(Belge_Yardim.Stok_Ac(18, 10))
+                            Dim ISLEM As String = D.TextBox7.Text
+                            D.BFis_Kaydet.PerformClick()
+                            D.Close()
+                            Dim O As New GALBEREX.DEPISTEK_ONAY
+                            O.Show()
+                            O.TextBox4.Text = ISLEM
+                            O.Button2.PerformClick()
+                            O.DGV1.Rows(0).Selected = True
+                            O.SimpleButton2.PerformClick()
+                            O.Close()
+                            Assert.Equal(1L, NULN(Oturum.Tablo("SELECT a_yononay FROM " & KUL.tper & "depistmas WHERE a_kod = @K", "@K", ISLEM), 0, "a_yononay"))
+                        End Sub)
+    End Sub
 End Class
