@@ -226,4 +226,9 @@ Partial Public Class STOK_ISLEM_G
         If e.KeyChar = ChrW(13) Then e.Handled = True : SimpleButton6.Focus()
     End Sub
 
+    ''' <summary>A click on the stock code's label opens the stock list, as the button beside the box does.</summary>
+    Private Sub Label11_Click(sender As Object, e As EventArgs) Handles Label11.Click
+        Button7_Click(sender, e)
+    End Sub
+
 End Class

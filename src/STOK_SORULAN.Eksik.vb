@@ -67,4 +67,27 @@ Partial Public Class STOK_SORULAN
         F_STOKHRK.HareketBulGetir()
     End Sub
 
+    ''' <summary>Yeni: the entry boxes of an asked product are emptied for the next one.</summary>
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        TextBox2.Text = "" : TextBox5.Text = "" : TNsayi1.TextBox1.Text = "" : TextBox4.Text = ""
+        TextBox7.Text = "" : TextBox7.Tag = "" : TextBox3.Text = "" : TTel1.TextBox1.Text = ""
+        TextBox2.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Kaydet (Enter on the customer code comes here): the asked product is written to stoksoru, dated today
+    ''' in the user's depot: stock code TextBox2, name TextBox5, quantity TNsayi1, note TextBox4, the customer
+    ''' (TextBox7, its name TextBox3 as the person who asked) and the phone; the list is read again.
+    ''' </summary>
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If Trim(TextBox2.Text) = "" And Trim(TextBox5.Text) = "" Then SORU("Uyarı", "Sorulan ürün girilmemiş.", "T") : TextBox2.Focus() : Exit Sub
+        Dim ID As Long = Val(NULA(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT MAX(a_id) AS a_id FROM " & KUL.tfrm & "stoksoru"), 0, "a_id")) + 1
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stoksoru (a_id, a_tarih, a_kod, a_adi, a_adet, a_not, a_cid, a_kisi, a_telefon, a_depo_id, a_durum)" &
+            " VALUES (@ID, @TAR, @KOD, @ADI, @ADET, @NOT, @CID, @KISI, @TEL, @DEPO, N'')",
+            "@ID", ID, "@TAR", Date.Today, "@KOD", Trim(TextBox2.Text), "@ADI", Trim(TextBox5.Text), "@ADET", TNsayi1.D_Deger, "@NOT", TextBox4.Text,
+            "@CID", CLng(Val(TextBox7.Tag & "")), "@KISI", TextBox3.Text, "@TEL", TTel1.TextBox1.Text, "@DEPO", CLng(Val(KUL.ID_DEPO)))
+        Button1_Click(sender, e)
+        Button2_Click(sender, e)
+    End Sub
+
 End Class
