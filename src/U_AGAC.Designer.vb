@@ -106,6 +106,8 @@ Partial Class U_AGAC
         Me.Label13 = New System.Windows.Forms.Label()
         Me.Label17 = New System.Windows.Forms.Label()
         Me.Label18 = New System.Windows.Forms.Label()
+        Me.DGV1 = New eyaz.XGrid()
+        Me.DGV3 = New eyaz.XGrid()
         Me.TabPage1.SuspendLayout()
         Me.TabPage2.SuspendLayout()
         Me.TabControl1.SuspendLayout()
@@ -153,7 +155,7 @@ Partial Class U_AGAC
         Me.Label36.AutoSize = True
         Me.Label36.Name = "Label36"
         Me.Label36.TabIndex = 8
-        Me.Label36.Text = ""
+        Me.Label36.Text = "İçerdiği Stok"
         '
         'SimpleButton3
         '
@@ -296,15 +298,15 @@ Partial Class U_AGAC
         '
         'SimpleButton4
         '
-        Me.SimpleButton4.Location = New System.Drawing.Point(112, 6)
+        Me.SimpleButton4.Location = New System.Drawing.Point(6, 350)
         Me.SimpleButton4.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton4.Name = "SimpleButton4"
         Me.SimpleButton4.TabIndex = 1
-        Me.SimpleButton4.Text = "..."
+        Me.SimpleButton4.Text = "Sa&tır Ekle"
         '
         'PictureBox1
         '
-        Me.PictureBox1.Location = New System.Drawing.Point(6, 171)
+        Me.PictureBox1.Location = New System.Drawing.Point(874, 6)
         Me.PictureBox1.Size = New System.Drawing.Size(120, 100)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.TabIndex = 23
@@ -314,6 +316,8 @@ Partial Class U_AGAC
         Me.TabPage1.Controls.Add(Me.GroupBox1)
         Me.TabPage1.Controls.Add(Me.GroupBox2)
         Me.TabPage1.Controls.Add(Me.Panel1)
+        Me.TabPage1.Controls.Add(Me.DGV3)
+        Me.TabPage1.Controls.Add(Me.SimpleButton4)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Size = New System.Drawing.Size(422, 437)
         Me.TabPage1.AutoScroll = True
@@ -334,6 +338,10 @@ Partial Class U_AGAC
         Me.TabPage2.Controls.Add(Me.Button5)
         Me.TabPage2.Controls.Add(Me.Button6)
         Me.TabPage2.Controls.Add(Me.Button3)
+        Me.TabPage2.Controls.Add(Me.Label6)
+        Me.TabPage2.Controls.Add(Me.TextBox14)
+        Me.TabPage2.Controls.Add(Me.Button1)
+        Me.TabPage2.Controls.Add(Me.DGV1)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Size = New System.Drawing.Size(422, 437)
         Me.TabPage2.Name = "TabPage2"
@@ -347,7 +355,7 @@ Partial Class U_AGAC
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
         Me.Label2.TabIndex = 6
-        Me.Label2.Text = ""
+        Me.Label2.Text = "Başlangıç Tarihi"
         '
         'Label3
         '
@@ -356,7 +364,7 @@ Partial Class U_AGAC
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
         Me.Label3.TabIndex = 8
-        Me.Label3.Text = ""
+        Me.Label3.Text = "Bitiş Tarihi"
         '
         'TextBox1
         '
@@ -371,7 +379,7 @@ Partial Class U_AGAC
         Me.Button2.Size = New System.Drawing.Size(100, 30)
         Me.Button2.Name = "Button2"
         Me.Button2.TabIndex = 0
-        Me.Button2.Text = "..."
+        Me.Button2.Text = "&Bul"
         '
         'TextBox2
         '
@@ -382,11 +390,11 @@ Partial Class U_AGAC
         '
         'TabControl1
         '
-        Me.TabControl1.Controls.Add(Me.TabPage1)
         Me.TabControl1.Controls.Add(Me.TabPage2)
+        Me.TabControl1.Controls.Add(Me.TabPage1)
         Me.TabControl1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TabControl1.Location = New System.Drawing.Point(564, 171)
-        Me.TabControl1.Size = New System.Drawing.Size(430, 463)
+        Me.TabControl1.Location = New System.Drawing.Point(6, 200)
+        Me.TabControl1.Size = New System.Drawing.Size(988, 634)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.TabIndex = 24
         '
@@ -397,7 +405,7 @@ Partial Class U_AGAC
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
         Me.Label7.TabIndex = 10
-        Me.Label7.Text = ""
+        Me.Label7.Text = "Ağaç Kodu"
         '
         'TextBox4
         '
@@ -412,7 +420,7 @@ Partial Class U_AGAC
         Me.Button4.Size = New System.Drawing.Size(100, 30)
         Me.Button4.Name = "Button4"
         Me.Button4.TabIndex = 1
-        Me.Button4.Text = "..."
+        Me.Button4.Text = "&Düzelt"
         '
         'Button5
         '
@@ -420,7 +428,7 @@ Partial Class U_AGAC
         Me.Button5.Size = New System.Drawing.Size(100, 30)
         Me.Button5.Name = "Button5"
         Me.Button5.TabIndex = 2
-        Me.Button5.Text = "..."
+        Me.Button5.Text = "Sil"
         '
         'Button6
         '
@@ -428,7 +436,7 @@ Partial Class U_AGAC
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 3
-        Me.Button6.Text = "..."
+        Me.Button6.Text = "&Çıkış"
         '
         'Button3
         '
@@ -436,7 +444,7 @@ Partial Class U_AGAC
         Me.Button3.Size = New System.Drawing.Size(100, 30)
         Me.Button3.Name = "Button3"
         Me.Button3.TabIndex = 4
-        Me.Button3.Text = "..."
+        Me.Button3.Text = "&Ekle"
         '
         'GroupBox1
         '
@@ -453,7 +461,7 @@ Partial Class U_AGAC
         Me.GroupBox1.Size = New System.Drawing.Size(410, 191)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.TabIndex = 0
-        Me.GroupBox1.Text = ""
+        Me.GroupBox1.Text = "Tarih"
         '
         'TextBox5
         '
@@ -469,7 +477,7 @@ Partial Class U_AGAC
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
         Me.Label11.TabIndex = 3
-        Me.Label11.Text = ""
+        Me.Label11.Text = "Ağaç Kodu"
         '
         'TextBox7
         '
@@ -485,7 +493,7 @@ Partial Class U_AGAC
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
         Me.Label14.TabIndex = 5
-        Me.Label14.Text = ""
+        Me.Label14.Text = "Belge No"
         '
         'TextBox8
         '
@@ -501,7 +509,7 @@ Partial Class U_AGAC
         Me.Label15.AutoSize = True
         Me.Label15.Name = "Label15"
         Me.Label15.TabIndex = 7
-        Me.Label15.Text = ""
+        Me.Label15.Text = "Açıklama"
         '
         'TextBox9
         '
@@ -525,7 +533,7 @@ Partial Class U_AGAC
         Me.Button8.Size = New System.Drawing.Size(100, 30)
         Me.Button8.Name = "Button8"
         Me.Button8.TabIndex = 0
-        Me.Button8.Text = "..."
+        Me.Button8.Text = "&Kapat"
         '
         'GroupBox2
         '
@@ -557,7 +565,7 @@ Partial Class U_AGAC
         Me.Button10.Size = New System.Drawing.Size(100, 30)
         Me.Button10.Name = "Button10"
         Me.Button10.TabIndex = 0
-        Me.Button10.Text = "..."
+        Me.Button10.Text = "F5"
         '
         'K_ID
         '
@@ -574,7 +582,7 @@ Partial Class U_AGAC
         Me.Button11.Size = New System.Drawing.Size(100, 30)
         Me.Button11.Name = "Button11"
         Me.Button11.TabIndex = 1
-        Me.Button11.Text = "..."
+        Me.Button11.Text = "&Yeni"
         '
         'Label8
         '
@@ -583,7 +591,7 @@ Partial Class U_AGAC
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
         Me.Label8.TabIndex = 6
-        Me.Label8.Text = ""
+        Me.Label8.Text = "Üretimin Adı"
         '
         'TextBox11
         '
@@ -598,14 +606,11 @@ Partial Class U_AGAC
         Me.Button13.Size = New System.Drawing.Size(100, 30)
         Me.Button13.Name = "Button13"
         Me.Button13.TabIndex = 2
-        Me.Button13.Text = "..."
+        Me.Button13.Text = "&Seçilen Satırları  Sil"
         '
         'Panel1
         '
         Me.Panel1.Controls.Add(Me.BFis_Kaydet)
-        Me.Panel1.Controls.Add(Me.Label6)
-        Me.Panel1.Controls.Add(Me.TextBox14)
-        Me.Panel1.Controls.Add(Me.Button1)
         Me.Panel1.Controls.Add(Me.Label9)
         Me.Panel1.Controls.Add(Me.TextBox19)
         Me.Panel1.Controls.Add(Me.Label29)
@@ -620,7 +625,7 @@ Partial Class U_AGAC
         Me.Panel1.Controls.Add(Me.Label13)
         Me.Panel1.Controls.Add(Me.Label17)
         Me.Panel1.Controls.Add(Me.Label18)
-        Me.Panel1.Location = New System.Drawing.Point(6, 350)
+        Me.Panel1.Location = New System.Drawing.Point(422, 6)
         Me.Panel1.Size = New System.Drawing.Size(410, 336)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.TabIndex = 2
@@ -632,28 +637,28 @@ Partial Class U_AGAC
         Me.BFis_Kaydet.Size = New System.Drawing.Size(100, 30)
         Me.BFis_Kaydet.Name = "BFis_Kaydet"
         Me.BFis_Kaydet.TabIndex = 0
-        Me.BFis_Kaydet.Text = "Bfis Kaydet"
+        Me.BFis_Kaydet.Text = "&Onayla"
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(6, 80)
+        Me.Label6.Location = New System.Drawing.Point(6, 160)
         Me.Label6.Size = New System.Drawing.Size(102, 13)
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
         Me.Label6.TabIndex = 6
-        Me.Label6.Text = ""
+        Me.Label6.Text = "Çıktı Stok"
         '
         'TextBox14
         '
-        Me.TextBox14.Location = New System.Drawing.Point(111, 76)
-        Me.TextBox14.Size = New System.Drawing.Size(155, 21)
+        Me.TextBox14.Location = New System.Drawing.Point(111, 156)
+        Me.TextBox14.Size = New System.Drawing.Size(130, 21)
         Me.TextBox14.Name = "TextBox14"
         Me.TextBox14.TabIndex = 5
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(112, 6)
-        Me.Button1.Size = New System.Drawing.Size(100, 30)
+        Me.Button1.Location = New System.Drawing.Point(245, 153)
+        Me.Button1.Size = New System.Drawing.Size(30, 25)
         Me.Button1.Name = "Button1"
         Me.Button1.TabIndex = 1
         Me.Button1.Text = "..."
@@ -665,7 +670,7 @@ Partial Class U_AGAC
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
         Me.Label9.TabIndex = 8
-        Me.Label9.Text = ""
+        Me.Label9.Text = "Çıktı Stok"
         '
         'TextBox19
         '
@@ -685,8 +690,8 @@ Partial Class U_AGAC
         '
         'Button14
         '
-        Me.Button14.Location = New System.Drawing.Point(218, 6)
-        Me.Button14.Size = New System.Drawing.Size(100, 30)
+        Me.Button14.Location = New System.Drawing.Point(270, 99)
+        Me.Button14.Size = New System.Drawing.Size(30, 25)
         Me.Button14.Name = "Button14"
         Me.Button14.TabIndex = 2
         Me.Button14.Text = "..."
@@ -697,7 +702,7 @@ Partial Class U_AGAC
         Me.Button20.Size = New System.Drawing.Size(100, 30)
         Me.Button20.Name = "Button20"
         Me.Button20.TabIndex = 3
-        Me.Button20.Text = "..."
+        Me.Button20.Text = "Ek Notlar"
         '
         'Label4
         '
@@ -715,7 +720,7 @@ Partial Class U_AGAC
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
         Me.Label5.TabIndex = 12
-        Me.Label5.Text = ""
+        Me.Label5.Text = "Genel İskonto %"
         '
         'TextBox20
         '
@@ -739,7 +744,7 @@ Partial Class U_AGAC
         Me.Button7.Size = New System.Drawing.Size(100, 30)
         Me.Button7.Name = "Button7"
         Me.Button7.TabIndex = 4
-        Me.Button7.Text = "..."
+        Me.Button7.Text = "&Kaydet"
         '
         'Label12
         '
@@ -768,6 +773,22 @@ Partial Class U_AGAC
         Me.Label17.TabIndex = 16
         Me.Label17.Text = ""
         '
+        'DGV1
+        '
+        Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DGV1.Location = New System.Drawing.Point(290, 6)
+        Me.DGV1.Size = New System.Drawing.Size(680, 595)
+        Me.DGV1.Name = "DGV1"
+        Me.DGV1.TabIndex = 20
+        '
+        'DGV3
+        '
+        Me.DGV3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DGV3.Location = New System.Drawing.Point(6, 386)
+        Me.DGV3.Size = New System.Drawing.Size(964, 215)
+        Me.DGV3.Name = "DGV3"
+        Me.DGV3.TabIndex = 20
+        '
         'Label18
         '
         Me.Label18.Location = New System.Drawing.Point(6, 305)
@@ -782,10 +803,9 @@ Partial Class U_AGAC
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(1000, 640)
+        Me.ClientSize = New System.Drawing.Size(1000, 840)
         Me.Controls.Add(Me.TabControl1)
         Me.Controls.Add(Me.PictureBox1)
-        Me.Controls.Add(Me.SimpleButton4)
         Me.Controls.Add(Me.Label44)
         Me.Controls.Add(Me.ComboBox8)
         Me.Controls.Add(Me.TNsayi1)
