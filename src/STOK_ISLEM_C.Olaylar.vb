@@ -297,7 +297,7 @@ Partial Public Class STOK_ISLEM_C
         DGV1.Focus()
     End Sub
 
-    Private Sub TextBox4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox4.KeyPress
+    Private Sub TextBox4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox4.KeyPress, TextBox11.KeyPress
         If e.KeyChar = ChrW(13) Then e.Handled = True : Button2_Click(sender, e)
     End Sub
 

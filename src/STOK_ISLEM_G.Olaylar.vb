@@ -180,8 +180,8 @@ Partial Public Class STOK_ISLEM_G
         End If
     End Sub
 
-    ''' <summary>İşlem no süzgecinde Enter listeler.</summary>
-    Private Sub TextBox4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox4.KeyPress
+    ''' <summary>İşlem no süzgecinde (ve liste grubunun kutusunda) Enter listeler.</summary>
+    Private Sub TextBox4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox4.KeyPress, TextBox11.KeyPress
         If e.KeyChar = ChrW(13) Then e.Handled = True : Button2_Click(sender, e)
     End Sub
 

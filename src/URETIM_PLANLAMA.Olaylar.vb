@@ -284,8 +284,8 @@ Partial Public Class URETIM_PLANLAMA
         End If
     End Sub
 
-    ''' <summary>Ins adds a realisation line dated today to a saved plan that is open for correction.</summary>
-    Private Sub XGrid2_XGrid_KeyDown(sender As Object, e As KeyEventArgs) Handles XGrid2.XGrid_KeyDown
+    ''' <summary>Ins (on the grid or in a cell) adds a realisation line dated today to a saved plan that is open for correction.</summary>
+    Private Sub XGrid2_XGrid_KeyDown(sender As Object, e As KeyEventArgs) Handles XGrid2.XGrid_KeyDown, XGrid2.XGrid_Text_KeyDown
         If e.KeyCode <> Keys.Insert OrElse XGrid2.GridView1.OptionsBehavior.ReadOnly Then Exit Sub
         e.Handled = True
         XGrid2.GridView1.AddNewRow()
