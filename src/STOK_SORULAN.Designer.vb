@@ -158,7 +158,7 @@ Partial Class STOK_SORULAN
         Me.Button1.Size = New System.Drawing.Size(100, 30)
         Me.Button1.Name = "Button1"
         Me.Button1.TabIndex = 0
-        Me.Button1.Text = "..."
+        Me.Button1.Text = "&Bul"
         '
         'ContextMenu1
         '
@@ -170,7 +170,7 @@ Partial Class STOK_SORULAN
         Me.Button2.Size = New System.Drawing.Size(100, 30)
         Me.Button2.Name = "Button2"
         Me.Button2.TabIndex = 1
-        Me.Button2.Text = "..."
+        Me.Button2.Text = "&Yeni"
         '
         'Button3
         '
@@ -178,7 +178,7 @@ Partial Class STOK_SORULAN
         Me.Button3.Size = New System.Drawing.Size(100, 30)
         Me.Button3.Name = "Button3"
         Me.Button3.TabIndex = 2
-        Me.Button3.Text = "..."
+        Me.Button3.Text = "&Kaydet"
         '
         'Button4
         '
@@ -186,7 +186,7 @@ Partial Class STOK_SORULAN
         Me.Button4.Size = New System.Drawing.Size(100, 30)
         Me.Button4.Name = "Button4"
         Me.Button4.TabIndex = 3
-        Me.Button4.Text = "..."
+        Me.Button4.Text = "Sil"
         '
         'V_SQL
         '
@@ -202,7 +202,7 @@ Partial Class STOK_SORULAN
         Me.Button5.Size = New System.Drawing.Size(100, 30)
         Me.Button5.Name = "Button5"
         Me.Button5.TabIndex = 4
-        Me.Button5.Text = "..."
+        Me.Button5.Text = "&Güncelle"
         '
         'TabControl1
         '
