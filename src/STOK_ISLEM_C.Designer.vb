@@ -166,7 +166,7 @@ Partial Class STOK_ISLEM_C
         Me.Button20.Size = New System.Drawing.Size(100, 30)
         Me.Button20.Name = "Button20"
         Me.Button20.TabIndex = 0
-        Me.Button20.Text = "..."
+        Me.Button20.Text = "Ek Notlar"
         '
         'SimpleButton2
         '
@@ -174,7 +174,7 @@ Partial Class STOK_ISLEM_C
         Me.SimpleButton2.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton2.Name = "SimpleButton2"
         Me.SimpleButton2.TabIndex = 1
-        Me.SimpleButton2.Text = "..."
+        Me.SimpleButton2.Text = "Vazgeç"
         '
         'SimpleButton5
         '
@@ -182,7 +182,7 @@ Partial Class STOK_ISLEM_C
         Me.SimpleButton5.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton5.Name = "SimpleButton5"
         Me.SimpleButton5.TabIndex = 2
-        Me.SimpleButton5.Text = "..."
+        Me.SimpleButton5.Text = "Tamam"
         '
         'TabPage1
         '
@@ -260,7 +260,7 @@ Partial Class STOK_ISLEM_C
         Me.Button2.Size = New System.Drawing.Size(100, 30)
         Me.Button2.Name = "Button2"
         Me.Button2.TabIndex = 0
-        Me.Button2.Text = "..."
+        Me.Button2.Text = "&Listele"
         '
         'TextBox2
         '
@@ -301,7 +301,7 @@ Partial Class STOK_ISLEM_C
         Me.Button4.Size = New System.Drawing.Size(100, 30)
         Me.Button4.Name = "Button4"
         Me.Button4.TabIndex = 1
-        Me.Button4.Text = "..."
+        Me.Button4.Text = "&Düzelt"
         '
         'Button5
         '
@@ -309,7 +309,7 @@ Partial Class STOK_ISLEM_C
         Me.Button5.Size = New System.Drawing.Size(100, 30)
         Me.Button5.Name = "Button5"
         Me.Button5.TabIndex = 2
-        Me.Button5.Text = "..."
+        Me.Button5.Text = "Sil"
         '
         'Button6
         '
@@ -317,7 +317,7 @@ Partial Class STOK_ISLEM_C
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 3
-        Me.Button6.Text = "..."
+        Me.Button6.Text = "&Çıkış"
         '
         'Button3
         '
@@ -325,7 +325,7 @@ Partial Class STOK_ISLEM_C
         Me.Button3.Size = New System.Drawing.Size(100, 30)
         Me.Button3.Name = "Button3"
         Me.Button3.TabIndex = 4
-        Me.Button3.Text = "..."
+        Me.Button3.Text = "&Yeni Fiş"
         '
         'GroupBox1
         '
@@ -371,7 +371,7 @@ Partial Class STOK_ISLEM_C
         Me.Button7.Size = New System.Drawing.Size(100, 30)
         Me.Button7.Name = "Button7"
         Me.Button7.TabIndex = 0
-        Me.Button7.Text = "..."
+        Me.Button7.Text = "Stok Listesi"
         '
         'Label13
         '
@@ -459,7 +459,7 @@ Partial Class STOK_ISLEM_C
         Me.Button8.Size = New System.Drawing.Size(100, 30)
         Me.Button8.Name = "Button8"
         Me.Button8.TabIndex = 1
-        Me.Button8.Text = "..."
+        Me.Button8.Text = "Listeye Dön"
         '
         'GroupBox2
         '
@@ -507,7 +507,7 @@ Partial Class STOK_ISLEM_C
         Me.Button10.Size = New System.Drawing.Size(100, 30)
         Me.Button10.Name = "Button10"
         Me.Button10.TabIndex = 0
-        Me.Button10.Text = "..."
+        Me.Button10.Text = "Sıradaki No"
         '
         'K_ID
         '
@@ -524,7 +524,7 @@ Partial Class STOK_ISLEM_C
         Me.Button11.Size = New System.Drawing.Size(100, 30)
         Me.Button11.Name = "Button11"
         Me.Button11.TabIndex = 1
-        Me.Button11.Text = "..."
+        Me.Button11.Text = "Yeni"
         '
         'Label1
         '
@@ -598,7 +598,7 @@ Partial Class STOK_ISLEM_C
         Me.Button12.Size = New System.Drawing.Size(100, 30)
         Me.Button12.Name = "Button12"
         Me.Button12.TabIndex = 2
-        Me.Button12.Text = "..."
+        Me.Button12.Text = "Depo Listesi"
         '
         'TextBox12
         '
@@ -647,7 +647,7 @@ Partial Class STOK_ISLEM_C
         Me.Button13.Size = New System.Drawing.Size(100, 30)
         Me.Button13.Name = "Button13"
         Me.Button13.TabIndex = 3
-        Me.Button13.Text = "..."
+        Me.Button13.Text = "Satır Sil"
         '
         'BFis_Kaydet
         '
@@ -655,7 +655,7 @@ Partial Class STOK_ISLEM_C
         Me.BFis_Kaydet.Size = New System.Drawing.Size(100, 30)
         Me.BFis_Kaydet.Name = "BFis_Kaydet"
         Me.BFis_Kaydet.TabIndex = 4
-        Me.BFis_Kaydet.Text = "Bfis Kaydet"
+        Me.BFis_Kaydet.Text = "Fişi Kaydet"
         '
         'Label5
         '

@@ -166,7 +166,7 @@ Partial Class STOK_ISLEM_G
         Me.SimpleButton5.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton5.Name = "SimpleButton5"
         Me.SimpleButton5.TabIndex = 0
-        Me.SimpleButton5.Text = "..."
+        Me.SimpleButton5.Text = "Vazgeç"
         '
         'SimpleButton6
         '
@@ -182,7 +182,7 @@ Partial Class STOK_ISLEM_G
         Me.Button20.Size = New System.Drawing.Size(100, 30)
         Me.Button20.Name = "Button20"
         Me.Button20.TabIndex = 2
-        Me.Button20.Text = "..."
+        Me.Button20.Text = "Ek Notlar"
         '
         'SimpleButton2
         '
@@ -351,7 +351,7 @@ Partial Class STOK_ISLEM_G
         Me.Button2.Size = New System.Drawing.Size(100, 30)
         Me.Button2.Name = "Button2"
         Me.Button2.TabIndex = 0
-        Me.Button2.Text = "..."
+        Me.Button2.Text = "&Listele"
         '
         'TextBox2
         '
@@ -392,7 +392,7 @@ Partial Class STOK_ISLEM_G
         Me.Button4.Size = New System.Drawing.Size(100, 30)
         Me.Button4.Name = "Button4"
         Me.Button4.TabIndex = 1
-        Me.Button4.Text = "Stok Fisi"
+        Me.Button4.Text = "&Düzelt"
         '
         'Button5
         '
@@ -400,7 +400,7 @@ Partial Class STOK_ISLEM_G
         Me.Button5.Size = New System.Drawing.Size(100, 30)
         Me.Button5.Name = "Button5"
         Me.Button5.TabIndex = 2
-        Me.Button5.Text = "..."
+        Me.Button5.Text = "Sil"
         '
         'Button6
         '
@@ -408,7 +408,7 @@ Partial Class STOK_ISLEM_G
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 3
-        Me.Button6.Text = "..."
+        Me.Button6.Text = "&Çıkış"
         '
         'Button3
         '
@@ -416,7 +416,7 @@ Partial Class STOK_ISLEM_G
         Me.Button3.Size = New System.Drawing.Size(100, 30)
         Me.Button3.Name = "Button3"
         Me.Button3.TabIndex = 4
-        Me.Button3.Text = "Yenile"
+        Me.Button3.Text = "&Yeni Fiş"
         '
         'GroupBox1
         '
@@ -566,7 +566,7 @@ Partial Class STOK_ISLEM_G
         Me.Button8.Size = New System.Drawing.Size(100, 30)
         Me.Button8.Name = "Button8"
         Me.Button8.TabIndex = 1
-        Me.Button8.Text = "Stok Fisi"
+        Me.Button8.Text = "Listeye Dön"
         '
         'GroupBox2
         '
@@ -595,7 +595,7 @@ Partial Class STOK_ISLEM_G
         Me.Button10.Size = New System.Drawing.Size(100, 30)
         Me.Button10.Name = "Button10"
         Me.Button10.TabIndex = 0
-        Me.Button10.Text = "..."
+        Me.Button10.Text = "Sıradaki No"
         '
         'K_ID
         '
@@ -612,7 +612,7 @@ Partial Class STOK_ISLEM_G
         Me.Button11.Size = New System.Drawing.Size(100, 30)
         Me.Button11.Name = "Button11"
         Me.Button11.TabIndex = 1
-        Me.Button11.Text = "..."
+        Me.Button11.Text = "Yeni"
         '
         'Label1
         '
@@ -686,7 +686,7 @@ Partial Class STOK_ISLEM_G
         Me.Button12.Size = New System.Drawing.Size(100, 30)
         Me.Button12.Name = "Button12"
         Me.Button12.TabIndex = 2
-        Me.Button12.Text = "..."
+        Me.Button12.Text = "Depo Listesi"
         '
         'TextBox12
         '
