@@ -138,6 +138,7 @@ Partial Class STOK_ISLEM_C
         Me.BIRIMLER = New System.Windows.Forms.ComboBox()
         Me.TextBox18 = New System.Windows.Forms.TextBox()
         Me.DG2 = New eyaz.XGrid()
+        Me.DGV1 = New eyaz.XGrid()
         Me.GroupBox5 = New System.Windows.Forms.GroupBox()
         Me.RB_Guncelle = New System.Windows.Forms.RadioButton()
         Me.TabPage1.SuspendLayout()
@@ -165,7 +166,7 @@ Partial Class STOK_ISLEM_C
         Me.Button20.Size = New System.Drawing.Size(100, 30)
         Me.Button20.Name = "Button20"
         Me.Button20.TabIndex = 0
-        Me.Button20.Text = "..."
+        Me.Button20.Text = "Ek Notlar"
         '
         'SimpleButton2
         '
@@ -173,7 +174,7 @@ Partial Class STOK_ISLEM_C
         Me.SimpleButton2.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton2.Name = "SimpleButton2"
         Me.SimpleButton2.TabIndex = 1
-        Me.SimpleButton2.Text = "..."
+        Me.SimpleButton2.Text = "Vazgeç"
         '
         'SimpleButton5
         '
@@ -181,7 +182,7 @@ Partial Class STOK_ISLEM_C
         Me.SimpleButton5.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton5.Name = "SimpleButton5"
         Me.SimpleButton5.TabIndex = 2
-        Me.SimpleButton5.Text = "..."
+        Me.SimpleButton5.Text = "Tamam"
         '
         'TabPage1
         '
@@ -212,6 +213,7 @@ Partial Class STOK_ISLEM_C
         Me.TabPage2.Controls.Add(Me.Button5)
         Me.TabPage2.Controls.Add(Me.Button6)
         Me.TabPage2.Controls.Add(Me.Button3)
+        Me.TabPage2.Controls.Add(Me.DGV1)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Size = New System.Drawing.Size(980, 537)
         Me.TabPage2.Name = "TabPage2"
@@ -258,7 +260,7 @@ Partial Class STOK_ISLEM_C
         Me.Button2.Size = New System.Drawing.Size(100, 30)
         Me.Button2.Name = "Button2"
         Me.Button2.TabIndex = 0
-        Me.Button2.Text = "..."
+        Me.Button2.Text = "&Listele"
         '
         'TextBox2
         '
@@ -299,7 +301,7 @@ Partial Class STOK_ISLEM_C
         Me.Button4.Size = New System.Drawing.Size(100, 30)
         Me.Button4.Name = "Button4"
         Me.Button4.TabIndex = 1
-        Me.Button4.Text = "..."
+        Me.Button4.Text = "&Düzelt"
         '
         'Button5
         '
@@ -307,7 +309,7 @@ Partial Class STOK_ISLEM_C
         Me.Button5.Size = New System.Drawing.Size(100, 30)
         Me.Button5.Name = "Button5"
         Me.Button5.TabIndex = 2
-        Me.Button5.Text = "..."
+        Me.Button5.Text = "Sil"
         '
         'Button6
         '
@@ -315,7 +317,7 @@ Partial Class STOK_ISLEM_C
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 3
-        Me.Button6.Text = "..."
+        Me.Button6.Text = "&Çıkış"
         '
         'Button3
         '
@@ -323,7 +325,7 @@ Partial Class STOK_ISLEM_C
         Me.Button3.Size = New System.Drawing.Size(100, 30)
         Me.Button3.Name = "Button3"
         Me.Button3.TabIndex = 4
-        Me.Button3.Text = "..."
+        Me.Button3.Text = "&Yeni Fiş"
         '
         'GroupBox1
         '
@@ -369,7 +371,7 @@ Partial Class STOK_ISLEM_C
         Me.Button7.Size = New System.Drawing.Size(100, 30)
         Me.Button7.Name = "Button7"
         Me.Button7.TabIndex = 0
-        Me.Button7.Text = "..."
+        Me.Button7.Text = "Stok Listesi"
         '
         'Label13
         '
@@ -457,7 +459,7 @@ Partial Class STOK_ISLEM_C
         Me.Button8.Size = New System.Drawing.Size(100, 30)
         Me.Button8.Name = "Button8"
         Me.Button8.TabIndex = 1
-        Me.Button8.Text = "..."
+        Me.Button8.Text = "Listeye Dön"
         '
         'GroupBox2
         '
@@ -505,7 +507,7 @@ Partial Class STOK_ISLEM_C
         Me.Button10.Size = New System.Drawing.Size(100, 30)
         Me.Button10.Name = "Button10"
         Me.Button10.TabIndex = 0
-        Me.Button10.Text = "..."
+        Me.Button10.Text = "Sıradaki No"
         '
         'K_ID
         '
@@ -522,7 +524,7 @@ Partial Class STOK_ISLEM_C
         Me.Button11.Size = New System.Drawing.Size(100, 30)
         Me.Button11.Name = "Button11"
         Me.Button11.TabIndex = 1
-        Me.Button11.Text = "..."
+        Me.Button11.Text = "Yeni"
         '
         'Label1
         '
@@ -596,7 +598,7 @@ Partial Class STOK_ISLEM_C
         Me.Button12.Size = New System.Drawing.Size(100, 30)
         Me.Button12.Name = "Button12"
         Me.Button12.TabIndex = 2
-        Me.Button12.Text = "..."
+        Me.Button12.Text = "Depo Listesi"
         '
         'TextBox12
         '
@@ -645,7 +647,7 @@ Partial Class STOK_ISLEM_C
         Me.Button13.Size = New System.Drawing.Size(100, 30)
         Me.Button13.Name = "Button13"
         Me.Button13.TabIndex = 3
-        Me.Button13.Text = "..."
+        Me.Button13.Text = "Satır Sil"
         '
         'BFis_Kaydet
         '
@@ -653,7 +655,7 @@ Partial Class STOK_ISLEM_C
         Me.BFis_Kaydet.Size = New System.Drawing.Size(100, 30)
         Me.BFis_Kaydet.Name = "BFis_Kaydet"
         Me.BFis_Kaydet.TabIndex = 4
-        Me.BFis_Kaydet.Text = "Bfis Kaydet"
+        Me.BFis_Kaydet.Text = "Fişi Kaydet"
         '
         'Label5
         '
@@ -718,6 +720,15 @@ Partial Class STOK_ISLEM_C
         Me.TextBox18.Size = New System.Drawing.Size(155, 21)
         Me.TextBox18.Name = "TextBox18"
         Me.TextBox18.TabIndex = 1
+        '
+        'DGV1
+        '
+        Me.DGV1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DGV1.Location = New System.Drawing.Point(6, 100)
+        Me.DGV1.Size = New System.Drawing.Size(968, 430)
+        Me.DGV1.BackColor = System.Drawing.Color.White
+        Me.DGV1.Name = "DGV1"
+        Me.DGV1.TabIndex = 13
         '
         'DG2
         '
