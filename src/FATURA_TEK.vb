@@ -4,14 +4,13 @@ Imports eyaz.eyazdll4
 ''' Tek Ürün Satış Faturası: a sales invoice of one stock. The invoice type (maxid entries of
 ''' BELGE_GRUBU), the date, the account, the warehouse, the stock (code or barcode) with its
 ''' amount, unit price and VAT are filled in; Kaydet writes the invoice with its line
-''' (X_Fatura, stkhmas/stkhdet), books it to the account (Fatura_Onayla) and takes the amount out
-''' of the stock and of the warehouse. IRSALIYE_TEK is the same window for a sales waybill.
+''' (X_Fatura, stkcmas/stkcdet) and approves it (Fatura_Onayla): the amount goes out of the stock
+''' and of the warehouse, and an invoice is booked to the account. IRSALIYE_TEK is the same window
+''' for a sales waybill.
 ''' </summary>
 Public Class FATURA_TEK
     ''' <summary>The maxid group of the document types offered: SCFAT sales invoices, SCIRS sales waybills.</summary>
     Protected BELGE_GRUBU As String = "SCFAT"
-    ''' <summary>True books the document to the account; a waybill does not.</summary>
-    Protected CARIYE_ISLE As Boolean = True
     Protected BASLIK As String = "Tek Ürün Satış Faturası"
 
     Private Sub FATURA_TEK_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -111,8 +110,8 @@ Public Class FATURA_TEK
     End Sub
 
     ''' <summary>
-    ''' Writes the document of the filled fields: its header and one line, booked to the account
-    ''' when CARIYE_ISLE, and the amount taken out of the stock and the warehouse. Returns its id,
+    ''' Writes the document of the filled fields: its header and one line, approved: the amount
+    ''' taken out of the stock and the warehouse, an invoice booked to the account. Returns its id,
     ''' or 0 with the reason shown.
     ''' </summary>
     Public Function Kaydet() As Long
@@ -145,9 +144,7 @@ Public Class FATURA_TEK
         FAT.Fatura_Satir_Ekle(Satir)
         Dim ID As Long = FAT.Fatura_Ekle()
         If ID = 0 Then MKUTU(FAT.Hata_text, "T", "Hata") : Return 0
-        If CARIYE_ISLE AndAlso Not FAT.Fatura_Onayla() Then MKUTU(FAT.Hata_text, "T", "Hata")
-        BG.stok_miktar(Stok, Miktar, "C+")
-        If Depo <> 0 Then BG.depo_stok_miktar(Depo, Stok, Miktar, "C+")
+        If Not FAT.Fatura_Onayla() Then MKUTU(FAT.Hata_text, "T", "Hata")
         Return ID
     End Function
 

@@ -130,6 +130,8 @@ Namespace eyaz
             Public Hata_text As String = ""
             ''' <summary>The id of the document last written or found.</summary>
             Public Belge_Id As Long
+            ''' <summary>The tables of the document: "stkh" (stkhmas/stkhdet, with a_gc), or "stkc"/"stkg" where the program's document forms keep their type.</summary>
+            Protected Kok As String = "stkh"
 
             Protected MustOverride ReadOnly Property Tur As Long
 
@@ -179,31 +181,41 @@ Namespace eyaz
                     {"a_ack", s.Satir_Aciklamasi}, {"a_durum", s.Satir_Durumu}, {"a_atar", Kayit.Tarih(s.Satir_Durum_Tarihi)}, {"a_perid", s.Satir_Personel_Id},
                     {"a_did", s.Satir_Doviz_Id}, {"a_dkur", s.Satir_Doviz_Kuru}, {"a_dtut", If(s.Satir_Doviz_Kuru = 0, 0, Math.Round(s.Satir_Tutari / s.Satir_Doviz_Kuru, 2))},
                     {"a_masmer", s.Masref_Merkezi}, {"a_masyer", s.Masref_Yeri}, {"a_fatfiyat", s.Fatura_Fiyat}, {"a_fateh", s.Fatura_Cikti},
-                    {"a_reftur", s.Siparis_Turu}, {"a_refsira", s.Siparis_Sira}, {"a_bloke", 0}, {"a_kesin", 0}}
+                    {"a_reftur", s.Siparis_Turu}, {"a_refsira", s.Siparis_Sira}, {"a_bloke", 0}, {"a_kesin", 0},
+                    {"a_fattur", Tur}, {"a_fatid", id}, {"a_sirano", If(s.Satir_Sira_No = 0, sira, s.Satir_Sira_No)}}
                 Return a
             End Function
 
             ''' <summary>Writes the header and lines of one side (G or C) of the document.</summary>
-            Protected Sub Taraf_Yaz(ByVal gc As String, ByVal id As Long, ByVal depo As Long, ByVal yeni As Boolean)
+            Protected Sub Taraf_Yaz(ByVal gc As String, ByVal id As Long, ByVal depo As Long, ByVal yeni As Boolean, Optional ByVal kok As String = Nothing, Optional ByVal kesin As Integer = 0)
+                If kok Is Nothing Then kok = Me.Kok
+                Dim mas As String = eyazdll4.KUL.tper & kok & "mas", det As String = eyazdll4.KUL.tper & kok & "det"
+                ' stkhmas/stkhdet hold both sides of a document under a_gc; the document tables have no a_gc
+                Dim sart As String = If(kok = "stkh", "a_gc = @G AND ", "") & "a_tur = @T AND a_id = @I"
                 If yeni Then
-                    Kayit.Ekle(eyazdll4.KUL.tper & "stkhmas", Mas_Alanlari(gc, id, depo, True))
+                    Dim a = Mas_Alanlari(gc, id, depo, True)
+                    a("a_kesin") = kesin
+                    If kok <> "stkh" Then a("a_ka") = Baslik.Acik_Kapali
+                    Kayit.Ekle(mas, a)
                 Else
                     Dim a = Mas_Alanlari(gc, id, depo, False)
                     a.Remove("a_kesin")
-                    Kayit.Guncelle(eyazdll4.KUL.tper & "stkhmas", a, "a_gc = @G AND a_tur = @T AND a_id = @I", "@G", gc, "@T", Tur, "@I", id)
-                    Kayit.Sil(eyazdll4.KUL.tper & "stkhdet", "a_gc = @G AND a_tur = @T AND a_id = @I", "@G", gc, "@T", Tur, "@I", id)
+                    Kayit.Guncelle(mas, a, sart, "@G", gc, "@T", Tur, "@I", id)
+                    Kayit.Sil(det, sart, "@G", gc, "@T", Tur, "@I", id)
                 End If
                 Dim sira As Integer = 0
                 For Each s In Satirlar
                     sira += 1
                     If s.Satir_Sirasi = 0 Then s.Satir_Sirasi = sira
-                    Kayit.Ekle(eyazdll4.KUL.tper & "stkhdet", Det_Alanlari(s, gc, id, CInt(s.Satir_Sirasi), depo))
+                    Dim a = Det_Alanlari(s, gc, id, CInt(s.Satir_Sirasi), depo)
+                    a("a_kesin") = kesin
+                    Kayit.Ekle(det, a)
                 Next
             End Sub
 
             ''' <summary>Reads document (tur, id) back: header into the header fields, lines into the line list.</summary>
             Protected Function Oku(ByVal tur As Long, ByVal id As Long) As Boolean
-                Dim m = Kayit.Oku("SELECT * FROM " & eyazdll4.KUL.tper & "stkhmas WHERE a_tur = @T AND a_id = @I ORDER BY a_gc", "@T", tur, "@I", id)
+                Dim m = Kayit.Oku("SELECT * FROM " & eyazdll4.KUL.tper & Kok & "mas WHERE a_tur = @T AND a_id = @I" & If(Kok = "stkh", " ORDER BY a_gc", ""), "@T", tur, "@I", id)
                 If m.Rows.Count = 0 Then Return False
                 Baslik = New Belge_Basligi With {
                     .Fatura_Turu = tur, .Evrak_Turu = tur, .Islem_Nosu = eyazdll4.NULA(m, 0, "a_kod"), .Belge_Nosu = eyazdll4.NULA(m, 0, "a_bno"),
@@ -211,8 +223,8 @@ Namespace eyaz
                     .Vade_Tarihi = eyazdll4.TTAR.KTAR(Kayit.Hucre(m, "a_vadetarihi")), .Cari_Id = CLng(eyazdll4.NULN(m, 0, "a_cari_id")),
                     .Depo_Id = CLng(eyazdll4.NULN(m, 0, "a_ambar_id")), .Sube_Id = CLng(eyazdll4.NULN(m, 0, "a_sube_id")),
                     .Genel_Iskontosu = eyazdll4.NULD(m, 0, "a_giskonto"), .Kdv_Tevkifat_Orani = eyazdll4.NULD(m, 0, "a_kdvtevora")}
-                Dim gc As String = eyazdll4.NULA(m, 0, "a_gc")
-                Dim d = Kayit.Oku("SELECT * FROM " & eyazdll4.KUL.tper & "stkhdet WHERE a_gc = @G AND a_tur = @T AND a_id = @I ORDER BY a_sira", "@G", gc, "@T", tur, "@I", id)
+                Dim gc As String = If(Kok = "stkh", eyazdll4.NULA(m, 0, "a_gc"), "")
+                Dim d = Kayit.Oku("SELECT * FROM " & eyazdll4.KUL.tper & Kok & "det WHERE " & If(Kok = "stkh", "a_gc = @G AND ", "") & "a_tur = @T AND a_id = @I ORDER BY a_sira", "@G", gc, "@T", tur, "@I", id)
                 Satirlar.Clear()
                 For i0 As Integer = 0 To d.Rows.Count - 1
                     Dim i As Integer = i0
@@ -227,7 +239,7 @@ Namespace eyaz
                         .Satir_Genel_İskonto_Orani = n("a_gsisko"), .Satir_Aciklamasi = eyazdll4.NULA(d, i, "a_ack"), .Satir_Durumu = eyazdll4.NULA(d, i, "a_durum"),
                         .Satir_Personel_Id = CLng(n("a_perid")), .Satir_Doviz_Id = CLng(n("a_did")), .Satir_Doviz_Kuru = If(n("a_dkur") = 0, 1, n("a_dkur")),
                         .Masref_Merkezi = CLng(n("a_masmer")), .Masref_Yeri = CLng(n("a_masyer")), .Fatura_Fiyat = n("a_fatfiyat"),
-                        .Siparis_Turu = CLng(n("a_reftur")), .Siparis_Sira = CLng(n("a_refsira"))}
+                        .Siparis_Turu = CLng(n("a_reftur")), .Siparis_Sira = CLng(n("a_refsira")), .Satir_Sira_No = CLng(n("a_sirano"))}
                     s.Hesapla()
                     Satirlar.Add(s)
                 Next
@@ -237,8 +249,8 @@ Namespace eyaz
 
             Protected Function Belge_Sil_(ByVal id As Long) As Boolean
                 Try
-                    Kayit.Sil(eyazdll4.KUL.tper & "stkhdet", "a_tur = @T AND a_id = @I", "@T", Tur, "@I", id)
-                    Kayit.Sil(eyazdll4.KUL.tper & "stkhmas", "a_tur = @T AND a_id = @I", "@T", Tur, "@I", id)
+                    Kayit.Sil(eyazdll4.KUL.tper & Kok & "det", "a_tur = @T AND a_id = @I", "@T", Tur, "@I", id)
+                    Kayit.Sil(eyazdll4.KUL.tper & Kok & "mas", "a_tur = @T AND a_id = @I", "@T", Tur, "@I", id)
                     Return True
                 Catch ex As Exception
                     Hata_text = ex.Message
@@ -247,7 +259,11 @@ Namespace eyaz
             End Function
         End Class
 
-        ''' <summary>An invoice: Fatura_Baslik and Fatura_Satirlari, written to the period's stkhmas/stkhdet under Fatura_Turu.</summary>
+        ''' <summary>
+        ''' An invoice, waybill or slip: Fatura_Baslik and Fatura_Satirlari, written under Fatura_Turu where the program's
+        ''' document forms keep that type (the maxid group: SCFAT/SCIRS in stkcmas/stkcdet, SGFAT/SGIRS in stkgmas/stkgdet,
+        ''' others in stkhmas/stkhdet); approving it writes the stock movement and, for an invoice, the customer's entry.
+        ''' </summary>
         Public Class X_Fatura
             Inherits X_Stok_Belgesi(Of X_Fatura.Veri_Detay)
 
@@ -273,6 +289,29 @@ Namespace eyaz
                 End Get
             End Property
 
+            ''' <summary>The maxid group of the type (SCFAT, SCIRS, SGFAT, SGIRS or "") and its stock direction (G/C).</summary>
+            Private Grup As String = ""
+            Private Yon As String = ""
+
+            ''' <summary>Finds the group, direction and tables of type tur.</summary>
+            Private Sub Tur_Oku(ByVal tur As Long)
+                Dim m = Kayit.Oku("SELECT a_tur, a_gc FROM " & eyazdll4.KUL.tper & "maxid WHERE a_id = @T AND a_tur IN ('SCFAT', 'SCIRS', 'SGFAT', 'SGIRS')", "@T", tur)
+                Grup = eyazdll4.NULA(m, 0, "a_tur")
+                Yon = If(eyazdll4.NULA(m, 0, "a_gc") = "", GC_Bul(tur), eyazdll4.NULA(m, 0, "a_gc"))
+                Kok = If(Grup = "", "stkh", If(Grup.StartsWith("SG"), "stkg", "stkc"))
+            End Sub
+
+            ''' <summary>Lines taken from an order: the link in sipbag and the quantity closed on the order's line, as the program's forms write them.</summary>
+            Private Sub Siparis_Bagla(ByVal id As Long)
+                For Each s In Satirlar
+                    If s.Siparis_Id = 0 Then Continue For
+                    Kayit.Ekle(eyazdll4.KUL.tper & "sipbag", New Dictionary(Of String, Object) From {
+                        {"a_siptur", s.Siparis_Turu}, {"a_sipid", s.Siparis_Id}, {"a_sipsira", s.Siparis_Sira}, {"a_fistur", Tur}, {"a_fisid", id}, {"a_fissira", s.Satir_Sirasi}})
+                    Global.SqlServer.Veritabani.Calistir(eyazdll4.B_SQL, "UPDATE " & eyazdll4.KUL.tper & "sipdet SET a_kapamik = COALESCE(a_kapamik, 0) + @MIK WHERE a_tur = @T AND a_id = @I AND a_sira = @S",
+                        "@MIK", s.Satir_Islem_Birim_Miktari * If(s.Satir_Birim_Carpani = 0, 1, s.Satir_Birim_Carpani), "@T", s.Siparis_Turu, "@I", s.Siparis_Id, "@S", s.Siparis_Sira)
+                Next
+            End Sub
+
             Public Sub Fatura_Satir_Ekle(ByVal Satir As Veri_Detay)
                 Satirlar.Add(Satir)
             End Sub
@@ -287,9 +326,11 @@ Namespace eyaz
                 Hata_text = ""
                 Try
                     If Tur = 0 Then Hata_text = "Fatura türü verilmedi." : Return 0
+                    Tur_Oku(Tur)
                     Dim id As Long = Kayit.Yeni_No(Tur)
                     If id = 0 Then Hata_text = "Fatura numarası alınamadı." : Return 0
-                    Taraf_Yaz(GC_Bul(Tur), id, Baslik.Depo_Id, True)
+                    Taraf_Yaz(Yon, id, Baslik.Depo_Id, True)
+                    Siparis_Bagla(id)
                     Belge_Id = id
                     Return id
                 Catch ex As Exception
@@ -301,7 +342,8 @@ Namespace eyaz
             ''' <summary>Rewrites the invoice last written or found with its header and lines as they are now.</summary>
             Public Function Fatura_Guncelle() As Boolean
                 Try
-                    Taraf_Yaz(GC_Bul(Tur), Belge_Id, Baslik.Depo_Id, False)
+                    Tur_Oku(Tur)
+                    Taraf_Yaz(Yon, Belge_Id, Baslik.Depo_Id, False)
                     Return True
                 Catch ex As Exception
                     Hata_text = ex.Message
@@ -309,17 +351,33 @@ Namespace eyaz
                 End Try
             End Function
 
-            ''' <summary>Marks the invoice final (a_kesin 1), with its customer movement in nakitgc.</summary>
+            ''' <summary>
+            ''' Marks the document final (a_kesin 1); a document of the stkc/stkg tables is copied into the stock movement
+            ''' (stkhmas/stkhdet) with its quantities added to the stock and depot, as the program's forms approve theirs;
+            ''' an invoice (not a waybill) gets its customer movement in nakitgc and the customer's balance.
+            ''' </summary>
             Public Function Fatura_Onayla() As Boolean
                 Try
-                    eyazdll4.SQL_KOS("UPDATE " & eyazdll4.KUL.tper & "stkhmas SET a_kesin = 1 WHERE a_tur = " & Tur & " AND a_id = " & Belge_Id, False)
-                    eyazdll4.SQL_KOS("UPDATE " & eyazdll4.KUL.tper & "stkhdet SET a_kesin = 1 WHERE a_tur = " & Tur & " AND a_id = " & Belge_Id, False)
-                    Dim toplam = Kayit.Oku("SELECT a_tuttop FROM " & eyazdll4.KUL.tper & "stkhmas WHERE a_tur = @T AND a_id = @I", "@T", Tur, "@I", Belge_Id)
+                    Tur_Oku(Tur)
+                    Global.SqlServer.Veritabani.Calistir(eyazdll4.B_SQL, "UPDATE " & eyazdll4.KUL.tper & Kok & "mas SET a_kesin = 1 WHERE a_tur = @T AND a_id = @I", "@T", Tur, "@I", Belge_Id)
+                    Global.SqlServer.Veritabani.Calistir(eyazdll4.B_SQL, "UPDATE " & eyazdll4.KUL.tper & Kok & "det SET a_kesin = 1 WHERE a_tur = @T AND a_id = @I", "@T", Tur, "@I", Belge_Id)
+                    If Kok <> "stkh" Then
+                        Taraf_Yaz(Yon, Belge_Id, Baslik.Depo_Id, True, "stkh", 1)
+                        For Each s In Satirlar
+                            Dim mik As Double = s.Satir_Islem_Birim_Miktari * If(s.Satir_Birim_Carpani = 0, 1, s.Satir_Birim_Carpani)
+                            eyazdll4.BG.stok_miktar(s.Stok_Id, mik, Yon & "+")
+                            eyazdll4.BG.depo_stok_miktar(If(s.Depo_Id = 0, Baslik.Depo_Id, s.Depo_Id), s.Stok_Id, mik, Yon & "+")
+                        Next
+                        If Not Grup.EndsWith("FAT") Then Return True
+                    End If
+                    Dim toplam = Kayit.Oku("SELECT a_tuttop FROM " & eyazdll4.KUL.tper & Kok & "mas WHERE a_tur = @T AND a_id = @I", "@T", Tur, "@I", Belge_Id)
                     Dim t As New eyazdll4.TERS_ISLEM With {.T03_T_ID = Baslik.Cari_Id, .T04_ISLEM_NO = Baslik.Islem_Nosu, .T05_BELGE_NO = Baslik.Belge_Nosu,
                         .T06_REF_ID = Baslik.Cari_Id, .T07_TARIH = Baslik.Tarihi, .T08_ACK = Baslik.Aciklaması, .T09_MEBLA = eyazdll4.NULD(toplam, 0, "a_tuttop"),
                         .T10_YER = "FATURA", .T11_YER_ID = Belge_Id, .T12_YER_TUR = Tur, .T13_TIP = "FATURA", .T14_VTARIH = Baslik.Vade_Tarihi,
                         .T15_D_ID = Baslik.Doviz_Id, .T17_D_KUR = Baslik.Doviz_Kuru, .T18_SUBE_ID = Baslik.Sube_Id}
-                    If Baslik.Cari_Id <> 0 Then t.EKLE(Tur)
+                    If Baslik.Cari_Id <> 0 AndAlso t.EKLE(Tur) AndAlso Kok <> "stkh" Then
+                        eyazdll4.BG.cari_guncelle(Baslik.Cari_Id, t.T09_MEBLA, If(Yon = "C", "B+", "A+"))
+                    End If
                     Return True
                 Catch ex As Exception
                     Hata_text = ex.Message
@@ -329,6 +387,7 @@ Namespace eyaz
 
             Public Function Fatura_Bul(ByVal Tur As Long, ByVal Id As Long) As Boolean
                 Try
+                    Tur_Oku(Tur)
                     Return Oku(Tur, Id)
                 Catch ex As Exception
                     Hata_text = ex.Message
@@ -337,6 +396,7 @@ Namespace eyaz
             End Function
 
             Public Function Fatura_Sil(ByVal Id As Long) As Boolean
+                Tur_Oku(Tur)
                 Return Belge_Sil_(Id)
             End Function
         End Class

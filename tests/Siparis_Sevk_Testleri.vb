@@ -1,0 +1,56 @@
+Imports eyaz.eyazdll4
+
+''' <summary>Shipping received orders (SIPARIS_SEVK): part of an approved order's line goes to an invoice.</summary>
+Public Class Siparis_Sevk_Testleri
+
+    <Fact>
+    Public Sub Siparisin_bir_kismi_faturaya_sevk_edilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(10, 30)
+                            Dim S As New GALBEREX.SIPARIS
+                            S.Show()
+                            S.ComboBox2.SelectedValue = 33
+                            S.Button3.PerformClick()
+                            S.Button10.PerformClick()
+                            S.TextBox8.Text = Oturum.Kod("B")
+                            S.TextBox19.Text = Cari
+                            S.TextBox19_LostFocus(S.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(S.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(S.XGrid1, 0, "sbrmmik", 5)
+                            Hucre_Yaz(S.XGrid1, 0, "sbrmfiy", 30)
+                            S.Button7.PerformClick()
+                            S.BFis_Kaydet.PerformClick()
+                            Dim SID As Long = Val(S.K_ID.Text)
+                            S.Close()
+                            ' a_kapat has no default in the schema yet: an order is open until it is closed
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipmas SET a_kapat = 0 WHERE a_tur = 33 AND a_id = @ID AND a_kapat IS NULL", "@ID", SID)
+                            Assert.Equal(1, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "sipmas WHERE a_tur = 33 AND a_id = @ID", "@ID", SID), 0, "a_kesin"))
+
+                            Dim F As New GALBEREX.SIPARIS_SEVK With {.XTUR = 33}
+                            F.Show()
+                            F.TbTarih1.TextBox1.Text = Date.Today.AddDays(-1).ToString("dd.MM.yyyy")
+                            F.B_BUL.PerformClick()
+                            Dim Satir As Integer = -1
+                            For i As Integer = 0 To F.XGrid1.RowCount - 1
+                                If F.XGrid1.X_NULA(i, "s_kod") = Stok Then Satir = i
+                            Next
+                            Assert.NotEqual(-1, Satir)
+                            Hucre_Yaz(F.XGrid1, Satir, "a_sevk", 2)
+                            F.ComboBox2.SelectedIndex = 0
+                            F.Button7.PerformClick()
+                            F.Close()
+
+                            ' 2 of 5 at 30: 60, VAT 10% = 6, total 66 on an invoice (11) of the customer.
+                            Assert.Equal(2.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @ID", "@ID", SID), 0, "a_kapamik"), 2)
+                            Dim B = Oturum.Tablo("SELECT a_fistur, a_fisid FROM " & KUL.tper & "sipbag WHERE a_siptur = 33 AND a_sipid = @ID", "@ID", SID)
+                            Assert.Equal(1, B.Rows.Count)
+                            Assert.Equal(11, NULN(B, 0, "a_fistur"))
+                            Dim D = Oturum.Tablo("SELECT d.a_mik, m.a_tuttop, m.a_kesin FROM " & KUL.tper & "stkcdet d JOIN " & KUL.tper & "stkcmas m ON m.a_tur = d.a_tur AND m.a_id = d.a_id WHERE d.a_tur = 11 AND d.a_id = @ID", "@ID", NULN(B, 0, "a_fisid"))
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Equal(66.0, NULD(D, 0, "a_tuttop"), 2)
+                            Assert.Equal(1, NULN(D, 0, "a_kesin"))
+                        End Sub)
+    End Sub
+End Class

@@ -1,0 +1,57 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The one-line invoice and waybill (FATURA_TEK, IRSALIYE_TEK): the document rows as the document forms keep them.</summary>
+Public Class Tek_Belge_Testleri
+
+    Private Function Kaydet(ByVal F As GALBEREX.FATURA_TEK, ByVal Tur As Integer, ByVal Cari As String, ByVal Stok As String, ByVal Miktar As Integer) As Long
+        F.Show()
+        F.ComboBox1.SelectedValue = Tur
+        F.TextBox2.Text = Cari
+        F.Cari_Bul()
+        F.TextBox3.Text = Stok
+        F.Stok_Bul()
+        F.TextBox4.Text = Miktar.ToString
+        Dim ID As Long = F.Kaydet()
+        F.Close()
+        Return ID
+    End Function
+
+    ''' <summary>The invoice: header and line in stkcmas/stkcdet, approved: the customer owes its total, the stock goes out.</summary>
+    <Fact>
+    Public Sub Tek_urun_faturasi_belge_olarak_yazilir_ve_cariye_islenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 50)
+                            Dim ID As Long = Kaydet(New GALBEREX.FATURA_TEK, 11, Cari, Stok, 2)
+                            Assert.NotEqual(0L, ID)
+                            ' 2 x 50 = 100, VAT 20, total 120.
+                            Dim M = Oturum.Tablo("SELECT a_tuttop, a_kesin FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_id = @ID", "@ID", ID)
+                            Assert.Equal(120.0, NULD(M, 0, "a_tuttop"), 2)
+                            Assert.Equal(1, NULN(M, 0, "a_kesin"))
+                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_tutar FROM " & KUL.tper & "stkcdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 11 AND d.a_id = @ID AND s.a_kod = @KOD", "@ID", ID, "@KOD", Stok)
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                            Dim C = Oturum.Tablo("SELECT a_bakiye, a_bakiyetur FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari)
+                            Assert.Equal(120.0, NULD(C, 0, "a_bakiye"), 2)
+                            Assert.Equal("B", NULA(C, 0, "a_bakiyetur"))
+                            Assert.Equal(2.0, NULD(Oturum.Tablo("SELECT a_cikan FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", Stok), 0, "a_cikan"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>The waybill: kept in stkcmas, not booked to the customer, its movement line still to be invoiced (a_fattur its own type), so FATURA_TOP offers it.</summary>
+    <Fact>
+    Public Sub Tek_urun_irsaliyesi_faturalanmak_uzere_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 50)
+                            Dim ID As Long = Kaydet(New GALBEREX.IRSALIYE_TEK, 41, Cari, Stok, 3)
+                            Assert.NotEqual(0L, ID)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkcmas WHERE a_tur = 41 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            Dim H = Oturum.Tablo("SELECT a_mik, a_fattur, a_fatid FROM " & KUL.tper & "stkhdet WHERE a_gc = 'C' AND a_tur = 41 AND a_id = @ID", "@ID", ID)
+                            Assert.Equal(3.0, NULD(H, 0, "a_mik"), 2)
+                            Assert.Equal(41, NULN(H, 0, "a_fattur"))
+                            Assert.Equal(0.0, NULD(Oturum.Tablo("SELECT a_bakiye FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_bakiye"), 2)
+                        End Sub)
+    End Sub
+End Class
