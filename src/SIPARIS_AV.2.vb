@@ -141,14 +141,14 @@ Partial Public Class SIPARIS_AV
             sql &= " " & 0 & " as a_kapamik,"
             sql &= " " & XDG2.X_NULD(i, "sfiyat") & " as a_brmfiy,"
             sql &= " " & XDG2.X_NULD(i, "skdvo") & " as a_kdv,"
-            sql &= " " & XDG2.X_NULD(i, "skdvtut") & " as a_kdvtut,"
+            sql &= " " & XDG2.X_NULD(i, "tut_kdv") & " as a_kdvtut,"
             sql &= " " & XDG2.X_NULD(i, "sisko") & " as a_isk,"
             sql &= " " & XDG2.X_NULD(i, "sisko1") & " as a_isk1,"
             sql &= " " & XDG2.X_NULD(i, "sisko2") & " as a_isk2,"
             sql &= " " & XDG2.X_NULD(i, "sisko3") & " as a_isk3,"
             sql &= " " & XDG2.X_NULD(i, "sisko4") & " as a_isk4,"
             sql &= " " & XDG2.X_NULD(i, "sisko5") & " as a_isk5,"
-            sql &= " " & XDG2.X_NULD(i, "sisktut") & " as a_isktut,"
+            sql &= " " & XDG2.X_NULD(i, "tut_isk") & " as a_isktut,"
             sql &= " " & XDG2.X_NULD(i, "stutar") & " as a_tutar,"
             ' Single quotes are doubled so the text stays inside its N'...' literal. Numeric
             ' values are joined in as they are.
@@ -171,8 +171,8 @@ Partial Public Class SIPARIS_AV
             ' The header total adds up the "tut_top" column, while each line's a_tutar comes from
             ' "stutar".
             TOPLAM += XDG2.X_NULD(i, "tut_top")
-            KDVTOP += XDG2.X_NULD(i, "skdvtut")
-            ISKTOP += XDG2.X_NULD(i, "sisktut")
+            KDVTOP += XDG2.X_NULD(i, "tut_kdv")
+            ISKTOP += XDG2.X_NULD(i, "tut_isk")
             ' This marks the source order line the grid row came from, found by that row's own
             ' a_tur and a_id, with the chosen customer. It runs once per grid row, so rows from
             ' the same source repeat it.

@@ -218,8 +218,6 @@ Partial Public Class SIPARIS_AV
         LTAR.Columns.Add("sisko4", GetType(Double))
         LTAR.Columns.Add("sisko5", GetType(Double))
         LTAR.Columns.Add("stutar", GetType(Double))
-        ' sisktut and skdvtut are not written by KALEM_HESAPLA. It fills tut_isk and tut_kdv
-        ' instead.
         LTAR.Columns.Add("sisktut", GetType(Double))
         LTAR.Columns.Add("skdvtut", GetType(Double))
 

@@ -5,6 +5,40 @@ Imports eyaz.eyazdll4
 ' after the offer and order forms (TEKLIFLER, SIPARIS).
 Partial Public Class TEKLIFLER_R
 
+    ''' <summary>Fills the list's filters as the offer form's Load does: dates, offer types, states, currencies, warehouses and branches.</summary>
+    Private Sub TEKLIFLER_R_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        TextBox1.Text = TARIH_FILTE_OKU(1, Me.Name)
+        TextBox2.Text = TARIH_FILTE_OKU(2, Me.Name)
+        TextBox3.Text = TTAR.TARIH()
+        Grid1_Yukle()
+        ComboBox3.Items.Clear()
+        ComboBox3.Items.Add(XL_Tumu) : ComboBox3.Items.Add(XL_ONAYLI) : ComboBox3.Items.Add(XL_ONAYSIZ)
+        ComboBox3.SelectedIndex = 0
+        ComboBox8.Items.Clear()
+        ComboBox8.Items.Add(Sozlukde_Bul("Ekrana", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Grafik", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Kullanıcı Tanımlı", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Dot Matrix", L_LISAN))
+        ComboBox8.SelectedIndex = 0
+
+        tur_doldur(ComboBox1)
+        durum_doldur(ComboBox6, True)
+        durum_doldur(ComboBox7, False)
+        DOVIZ_DOLDUR(ComboBox23)
+
+        Dim DT As DataTable = SQL_TABLO("SELECT a_id, a_adi FROM " & KUL.tfrm & "ambar ORDER BY a_adi", "T", False, False)
+        DT.Rows.Add("0", Sozlukde_Bul("Tüm Depolarda", L_LISAN))
+        D_Combo.ValueMember = "a_id"
+        D_Combo.DisplayMember = "a_adi"
+        D_Combo.DataSource = DT
+        D_Combo.SelectedIndex = D_Combo.Items.Count - 1
+
+        CbM_Sube_Doldur(CbM_Sube, Val(KUL.KOD), True, CB_IS_SUBE, True)
+        TAB_IZIN = False
+        KULLANICI_DE_YETKI()
+        Lisan_Yukle("T-SET", Me)
+    End Sub
+
     ''' <summary>The warehouse may be changed only with the user's warehouse-change right (as on the offer and order forms).</summary>
     Public Sub KULLANICI_DE_YETKI()
         Dim Degisir As Boolean = (KUL.PRM_EHa_degdepo = XL_Evet)

@@ -1,0 +1,44 @@
+Imports eyaz.eyazdll4
+
+''' <summary>An invoice-type definition (FATURATUR) and the offer revisions list (TEKLIFLER_R).</summary>
+Public Class Tanim_Teklif_R_Testleri
+
+    ''' <summary>A new invoice type is saved and the form is cleared for the next one.</summary>
+    <Fact>
+    Public Sub Fatura_turu_kaydedilir_ve_form_temizlenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("F")
+                            Dim F As New GALBEREX.FATURATUR
+                            F.Show()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Tür " & KOD
+                            F.B_KAYIT.PerformClick()
+                            Assert.Equal("", F.TextBox1.Text)
+                            F.Close()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "faturatur WHERE a_kod = @KOD", "@KOD", KOD).Rows.Count)
+                        End Sub)
+    End Sub
+
+    ''' <summary>The revisions of an offer are listed by its type and number.</summary>
+    <Fact>
+    Public Sub Teklif_revizyonlari_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim ID As Integer = CInt(Date.Now.ToString("HHmmssf"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "tekdur (a_id, a_adi, a_kod) SELECT 1, N'Açık', N'A' WHERE NOT EXISTS (SELECT 1 FROM " & KUL.tfrm & "tekdur WHERE a_id = 1)")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "teklifrmas (a_tur, a_id, a_ref_id, a_rev_no, a_kod, a_tarih, a_cari_id, a_tuttop, a_kesin, a_durum) SELECT 39, @ID, 1, N'1', N'R1', @TAR, a_id, 250, 0, 1 FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD",
+                                "@ID", ID, "@TAR", Date.Today, "@KOD", Cari)
+                            Dim F As New GALBEREX.TEKLIFLER_R
+                            F.Show()
+                            F.ComboBox1.SelectedValue = 39
+                            F.TextBox38.Text = ID.ToString
+                            F.Button2.PerformClick()
+                            Assert.Equal(1, F.DGV1.RowCount)
+                            Assert.Equal(250.0, F.DGV1.X_NULD(0, "a_tuttop"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
+End Class
