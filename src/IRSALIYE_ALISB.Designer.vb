@@ -228,7 +228,8 @@ Partial Class IRSALIYE_ALISB
         Me.FTUR.AutoSize = True
         Me.FTUR.Name = "FTUR"
         Me.FTUR.TabIndex = 22
-        Me.FTUR.Text = ""
+        Me.FTUR.Tag = "43"
+        Me.FTUR.Text = "Mal Alım İrsaliyesi"
         '
         'Label5
         '
