@@ -1,0 +1,163 @@
+Imports eyaz
+Imports eyaz.eyazdll4
+
+' Buttons, menu items and boxes of the sales invoice that no piece joined, written after the
+' same controls of its twin, the sales waybill (IRSALIYE_SAT), on the invoice's own fields.
+Partial Public Class FATURA_SAT
+
+    ''' <summary>
+    ''' Copies Deger into one column of row Satir and of every row below it (IRSALIYE_SAT.Degeri_Yay):
+    ''' Yer 1 to 5 selects quantity, unit price, VAT, discount or description; package lines are skipped.
+    ''' </summary>
+    Private Sub Degeri_Yay(ByVal Satir As Integer, ByVal Deger As Object, ByVal Yer As Integer)
+        If BFis_Kaydet.Text = XL_ONAYIPTAL Then MKUTU("Onaylanmış Belge Değiştirilemez. ", "T", "Uyarı") : Exit Sub
+        Dim Sutun As String = Choose(Yer, "sbrmmik", "sbrmfiy", "skdvo", "sisko", "sack")
+        If Sutun = "" Then Exit Sub
+        Dim Sor As Boolean = False
+        For X As Integer = Satir To XGrid1.Rows.Count - 1
+            If XGrid1.X_NULA(X, "a_reftur") = "SPK" Or XGrid1.X_NULA(X, "a_reftur") = "DPK" Or XGrid1.X_NULA(X, "a_reftur") = "RBK" Then
+                Sor = True
+                Continue For
+            End If
+            If Yer = 5 Then
+                XGrid1.GridView1.SetRowCellValue(X, Sutun, CStr(Deger))
+            Else
+                XGrid1.GridView1.SetRowCellValue(X, Sutun, CDbl(Deger))
+            End If
+        Next X
+        XGrid1.GridView1.FocusedRowHandle = Satir
+        XGrid1.GridView1.FocusedColumn = XGrid1.GridView1.Columns(Sutun)
+        If Sor = True Then MKUTU("Paket stok kalemlerinde işlem yapılmadı.", "T", "Uyarı")
+    End Sub
+
+    Private Sub Miktar_Yay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Miktar_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULD(XGrid1.X_Secili_Satir, "sbrmmik"), Val(Miktar_Yay.Tag))
+    End Sub
+
+    Private Sub BrmFiyat_Yay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BrmFiyat_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULD(XGrid1.X_Secili_Satir, "sbrmfiy"), Val(BrmFiyat_Yay.Tag))
+    End Sub
+
+    Private Sub Kdv_Yay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Kdv_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULD(XGrid1.X_Secili_Satir, "skdvo"), Val(Kdv_Yay.Tag))
+    End Sub
+
+    Private Sub Iskonto_Yay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Iskonto_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULD(XGrid1.X_Secili_Satir, "sisko"), Val(Iskonto_Yay.Tag))
+    End Sub
+
+    Private Sub Aciklama_Yay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Aciklama_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULA(XGrid1.X_Secili_Satir, "sack"), Val(Aciklama_Yay.Tag))
+    End Sub
+
+    ''' <summary>The list's menu items do what the list's buttons do: Ekle, Düzelt, İncele.</summary>
+    Private Sub MenuItem33_Click(sender As Object, e As EventArgs) Handles MenuItem33.Click
+        Button3.PerformClick()
+    End Sub
+
+    Private Sub MenuItem34_Click(sender As Object, e As EventArgs) Handles MenuItem34.Click
+        Button4.PerformClick()
+    End Sub
+
+    Private Sub MenuItem35_Click(sender As Object, e As EventArgs) Handles MenuItem35.Click
+        Button9.PerformClick()
+    End Sub
+
+    ''' <summary>Belgeyi Yedekle: the invoice shown is copied to the backup period, as the list's Belgeleri Yedekle does for the selected ones.</summary>
+    Private Sub MenuItem17_Click(sender As Object, e As EventArgs) Handles MenuItem17.Click
+        If KUL.Y_SQL = "" Then
+            SORU("Uyarı", "Bu şirket için yedekleme tanımlaması yapılmamış.", "T")
+            TextBox9.Focus()
+            Exit Sub
+        End If
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belge yedeklenemez.", "T") : Exit Sub
+        SORU("Bilgi", XBelgeYedekle.X_SATFAT_Belge_Yedekle(Val(K_ID.Text), Val(FTUR.Tag)), "T")
+    End Sub
+
+    ''' <summary>The VAT total opens the VAT withholding panel (KDV Tevkifatı Uygula).</summary>
+    Private Sub Label12_Click(sender As Object, e As EventArgs) Handles Label12.Click
+        MenuItem15.PerformClick()
+    End Sub
+
+    ''' <summary>Price list of the customer: FListe_Y picks one (Tag "1") or clears it (Tag "-1").</summary>
+    Private Sub B_FLST_Click(sender As Object, e As EventArgs) Handles B_FLST.Click
+        If Val(TextBox19.Tag) = 0 Then MKUTU("Cari Hesap Seçilmeden Fiyat Listesi Seçilemez.", "T", "Uyarı") : Exit Sub
+        Dim F_B As New FListe_Y
+        F_B.Cari_Id = Val(TextBox19.Tag)
+        F_B.ShowDialog()
+        If F_B.Tag = "1" Then L_FLISTE.Text = F_B.DGV1.X_NULA(F_B.DGV1.X_Secili_Satir(), "a_adi") : L_FLISTE.Tag = F_B.DGV1.X_NULN(F_B.DGV1.X_Secili_Satir(), "a_id")
+        If F_B.Tag = "-1" Then L_FLISTE.Text = "" : L_FLISTE.Tag = 0
+        F_B.Dispose()
+    End Sub
+
+    ''' <summary>The "..." beside the shipping address: a new address of the customer, then chosen.</summary>
+    Private Sub Button44_Click(sender As Object, e As EventArgs) Handles Button44.Click
+        If Val(TextBox19.Tag) = 0 Then Exit Sub
+        Dim YENIK As New CARI_ADRES_Y
+        YENIK.Label1.Text = TextBox19.Text
+        YENIK.Label1.Tag = TextBox19.Tag
+        YENIK.Label2.Text = Label27.Text
+        YENIK.ShowDialog()
+        If YENIK.ID <> 0 Then
+            ADRES_SEVK.Tag = YENIK.ID
+            Cari_Adres(Val(TextBox19.Tag))
+            Try
+                ADRES_SEVK.SelectedValue = Val(ADRES_SEVK.Tag)
+            Catch ex As Exception
+            End Try
+        End If
+        YENIK.Dispose()
+    End Sub
+
+    Private Sub ADRES_SEVK_KeyDown(sender As Object, e As KeyEventArgs) Handles ADRES_SEVK.KeyDown
+        If e.KeyCode = Keys.F3 Then Button44.PerformClick()
+    End Sub
+
+    ''' <summary>The list's address filter: one of the filter customer's addresses (Label87), or none.</summary>
+    Private Sub Button45_Click(sender As Object, e As EventArgs) Handles Button45.Click
+        Label87.Tag = 0 : Label87.Text = ""
+        If Val(TextBox14.Tag) <> 0 Then
+            Dim F As New CARI_ADRES_Y
+            F.Label1.Text = TextBox14.Text
+            F.Label1.Tag = TextBox14.Tag
+            F.Label2.Text = Label9.Text
+            F.ShowDialog()
+            If F.ID <> 0 Then Label87.Tag = F.ID : Label87.Text = F.ADI
+            F.Dispose()
+        End If
+        TextBox14.Focus()
+    End Sub
+
+    ''' <summary>The invoice's customer fields (name, address lines, tax number and office) from a customer card.</summary>
+    Private Sub Fatura_Cari_Yaz(ByVal KOD As String)
+        Dim TT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_adi, a_fadres1, a_fadres2, a_vd, a_vn FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD)
+        If TT.Rows.Count = 0 Then Exit Sub
+        TextBox15.Text = Mid(NULA(TT, 0, "a_adi"), 1, 100)
+        TextBox16.Text = Mid(NULA(TT, 0, "a_fadres1"), 1, 100)
+        TextBox17.Text = Mid(NULA(TT, 0, "a_fadres2"), 1, 100)
+        TextBox18.Text = Mid(NULA(TT, 0, "a_vn"), 1, 50)
+        TextBox21.Text = Mid(NULA(TT, 0, "a_vd"), 1, 50)
+    End Sub
+
+    Private Sub Button40_Click(sender As Object, e As EventArgs) Handles Button40.Click
+        Dim F As New CARI_Y
+        F.ShowDialog()
+        If F.KOD <> "" Then Fatura_Cari_Yaz(F.KOD)
+        F.Dispose()
+    End Sub
+
+    Private Sub Button41_Click(sender As Object, e As EventArgs) Handles Button41.Click
+        TextBox15.Text = "" : TextBox16.Text = "" : TextBox17.Text = "" : TextBox18.Text = "" : TextBox21.Text = ""
+    End Sub
+
+    ''' <summary>Faturadan Al: the fields from the invoice's own customer.</summary>
+    Private Sub Button42_Click(sender As Object, e As EventArgs) Handles Button42.Click
+        Fatura_Cari_Yaz(TextBox19.Text)
+    End Sub
+
+    ''' <summary>Enter on the list's find button goes to the list.</summary>
+    Private Sub Button2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Button2.KeyPress
+        If e.KeyChar = ChrW(13) Then DGV1.Focus() : e.Handled = True
+    End Sub
+
+End Class
