@@ -155,6 +155,129 @@ Partial Public Class FATURA_SAT
         Fatura_Cari_Yaz(TextBox19.Text)
     End Sub
 
+    ''' <summary>Kopyala: the invoice chosen in the list is copied into a new document (Evrak_Kopyala).</summary>
+    Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
+        If DGV1.X_RowCount = 0 Then SORU("Uyarı", "Kopyalanmak istenilen kayıt seçilmemiş", "T") : Exit Sub
+        Dim frm As New Evrak_Kopyala
+        frm.XTUR = NULN(DGV1, DGV1.X_Secili_Satir, "a_tur")
+        frm.XID = NULN(DGV1, DGV1.X_Secili_Satir, "a_id")
+        frm.WindowState = FormWindowState.Normal
+        frm.StartPosition = FormStartPosition.CenterScreen
+        frm.ShowDialog()
+    End Sub
+
+    ''' <summary>Stok Hareketleri: the movements of the line's stock for this customer.</summary>
+    Private Sub MenuItem12_Click(sender As Object, e As EventArgs) Handles MenuItem12.Click
+        genel.F_STOKHRK.Stok_ID = NULN(XGrid1, XGrid1.X_Secili_Satir, "sid")
+        genel.F_STOKHRK.Lbl_Stok.Text = NULA(XGrid1, XGrid1.X_Secili_Satir, "sadi") & " Hareket Kayıtları"
+        genel.F_STOKHRK.Cari_ID = Val(TextBox19.Tag)
+        genel.F_STOKHRK.FTUR = Val(FTUR.Tag)
+        genel.F_STOKHRK.Tarih = TextBox5.Text
+        genel.F_STOKHRK.Visible = True
+        genel.F_STOKHRK.HareketBulGetir()
+    End Sub
+
+    ''' <summary>Sorulan Ürünler: the enquiries about the line's stock.</summary>
+    Private Sub MenuItem27_Click(sender As Object, e As EventArgs) Handles MenuItem27.Click
+        genel.F_STOKSORULAN.Stok_ID = NULN(XGrid1, XGrid1.X_Secili_Satir, "sid")
+        genel.F_STOKSORULAN.Stok_Kodu = NULA(XGrid1, XGrid1.X_Secili_Satir, "skod")
+        genel.F_STOKSORULAN.Lbl_Stok.Text = NULA(XGrid1, XGrid1.X_Secili_Satir, "sadi") & " Hareket Kayıtları"
+        genel.F_STOKSORULAN.Cari_ID = Val(TextBox19.Tag)
+        genel.F_STOKSORULAN.FTUR = Val(FTUR.Tag)
+        genel.F_STOKSORULAN.Tarih = TextBox5.Text
+        genel.F_STOKSORULAN.Visible = True
+        genel.F_STOKSORULAN.HareketBulGetir()
+    End Sub
+
+    ''' <summary>Seçilenlere Personel Ata: the person in ComboBox14 goes on every selected line, each line saved.</summary>
+    Private Sub MenuItem26_Click(sender As Object, e As EventArgs) Handles MenuItem26.Click
+        If Button7.Enabled = False Then SORU("Uyarı", "Kesinleşmiş belge düzeltilemez.", "T") : Exit Sub
+        For X As Integer = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.Rows(X).Selected = False OrElse NULA(XGrid1, X, "skod") = "" Then Continue For
+            SW = True
+            XGrid1.GridView1.SetRowCellValue(X, "per_id", Val(Trim(Mid(ComboBox14.Text, 201, Len(ComboBox14.Text)))))
+            XGrid1.GridView1.SetRowCellValue(X, "per_ad", Trim(Mid(ComboBox14.Text, 1, 200)))
+            T_kalem_duzelt(X, 0, NULA(XGrid1, X, "skod"))
+            SW = False
+        Next
+    End Sub
+
+    ''' <summary>Fiyatları % Arttır / Eksilt: the selected lines' unit prices up or down by the rate asked, as MenuItem30 takes an increase back.</summary>
+    Private Sub Fiyat_Yuzde(ByVal Yon As Integer)
+        If Trim(TextBox7.Text) = "" Then SORU("Uyarı", "İşlem nosu boş olamaz.", "T") : TextBox7.Focus() : Exit Sub
+        If Button7.Enabled = False Then SORU("Uyarı", "Kesinleşmiş belge düzeltilemez.", "T") : TextBox9.Focus() : Exit Sub
+        Dim FT_ As Double = Val(InputBox("Fiyatlar % kaç " & If(Yon > 0, "ARTIRILSIN", "EKSİLTİLSİN"), "Fiyat %"))
+        If FT_ = 0 Then Exit Sub
+        For X As Integer = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.Rows(X).Selected = False OrElse NULA(XGrid1, X, "skod") = "" Then Continue For
+            SW = True : XGrid1.GridView1.SetRowCellValue(X, "sbrmfiy", NULD(XGrid1, X, "sbrmfiy") * (1 + Yon * FT_ / 100)) : SW = False
+            SW = True : T_kalem_duzelt(X, 0, NULA(XGrid1, X, "skod")) : SW = False
+        Next
+        T_TOPLAM_HESAPLA()
+    End Sub
+
+    Private Sub MenuItem28_Click(sender As Object, e As EventArgs) Handles MenuItem28.Click
+        Fiyat_Yuzde(1)
+    End Sub
+
+    Private Sub MenuItem29_Click(sender As Object, e As EventArgs) Handles MenuItem29.Click
+        Fiyat_Yuzde(-1)
+    End Sub
+
+    ''' <summary>Currency of the invoice: its rate of the invoice date (1 for the local currency).</summary>
+    Private Sub ComboBox23_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox23.SelectedIndexChanged
+        Dim DOVIZ_ID As Long = CLng(Val(ComboBox23.SelectedValue & ""))
+        If DOVIZ_ID = 0 Then
+            Tsayi1.TextBox1.Text = "1"
+        Else
+            Tsayi1.TextBox1.Text = Kur_Getir(DOVIZ_ID, TextBox5.Text, "S")
+        End If
+        If Tsayi1.D_Deger = 0 Then Tsayi1.TextBox1.Text = "1"
+    End Sub
+
+    ''' <summary>The offers panel lists again when its kind (received/given) or its basis (stock/customer) changes.</summary>
+    Private Sub Teklif_Secimi_Degisti(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged, ComboBox24.SelectedIndexChanged
+        If GroupBox9.Visible AndAlso XGrid1.CurrentCell IsNot Nothing Then TEKLIF_BUL()
+    End Sub
+
+    ''' <summary>The orders panel lists again when its kind changes, or on Enter in its barcode box.</summary>
+    Private Sub ComboBox21_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox21.SelectedIndexChanged
+        If GroupBox4.Visible AndAlso XGrid1.CurrentCell IsNot Nothing Then SIP_BUL()
+    End Sub
+
+    Private Sub TextBox31_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox31.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso XGrid1.CurrentCell IsNot Nothing Then SIP_BUL()
+    End Sub
+
+    ''' <summary>F3 on the list's dates opens the saved date filter of this form.</summary>
+    Private Sub TbTarih_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles TbTarih1.xEYAZ_KeyDown, TbTarih2.xEYAZ_KeyDown
+        If e.KeyCode <> Keys.F3 Then Exit Sub
+        Dim D As New A_FTARIH
+        D.Form_Adi = Me.Name
+        D.ShowDialog()
+    End Sub
+
+    ''' <summary>The customer code's link opens the customer's card.</summary>
+    Private Sub Label29_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Label29.LinkClicked
+        If TextBox19.Text = "" Then Exit Sub
+        Dim C As New CARI
+        C.CARI_Load(sender, e)
+        C.S_Ekle_Click(sender, e)
+        C.TextBox1.Text = TextBox19.Text
+        C.B_BUL_Click(sender, e)
+        C.Tag = "YAPMA"
+        C.ShowDialog()
+        TextBox9.Focus()
+    End Sub
+
+    Private Sub Button33_Click(sender As Object, e As EventArgs) Handles Button33.Click
+        GroupBox7.Visible = False
+    End Sub
+
+    Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
+        GRP_DOku.Visible = False
+    End Sub
+
     ''' <summary>Enter on the list's find button goes to the list.</summary>
     Private Sub Button2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Button2.KeyPress
         If e.KeyChar = ChrW(13) Then DGV1.Focus() : e.Handled = True
