@@ -1,0 +1,135 @@
+Imports eyaz
+Imports eyaz.eyazdll4
+
+' Menu items, buttons and boxes of the offer form that no piece joined, written after the same
+' controls of the order and invoice forms (SIPARIS, FATURA_SAT, IRSALIYE_AL) on the offer's tables.
+Partial Public Class TEKLIFLER
+
+    ''' <summary>Ek Notlar: the extra notes of the saved offer.</summary>
+    Private Sub EkNotGetir_Click(sender As Object, e As EventArgs) Handles EkNotGetir.Click
+        If KKON.Text = X_YENI_KAYIT Then
+            SORU("Uyarı", "Kaydedilmemiş belgeye Eknot girilemez. Önce belgeyi kaydedin.", "T")
+            Exit Sub
+        End If
+        Dim EKN As New EK_NOTLAR()
+        EKN.TextBox7.Text = TextBox7.Text
+        EKN.TextBox7.Tag = K_ID.Text
+        EKN.FTUR.Text = FTUR.Text
+        EKN.FTUR.Tag = FTUR.Tag
+        EKN.not_oku()
+        EKN.ShowDialog()
+        TextBox7.Focus()
+    End Sub
+
+    ''' <summary>Grup Bilgisi: the line's offer group goes to it and every line below.</summary>
+    Private Sub Grup_Yay_Click(sender As Object, e As EventArgs) Handles Grup_Yay.Click
+        Dim S As Integer = XGrid1.X_Secili_Satir
+        Dim Ad As String = XGrid1.X_NULA(S, "tekgrupadi")
+        Degeri_Yay(S, XGrid1.X_NULN(S, "tekgrupid"), "tekgrupid")
+        Degeri_Yay(S, Ad, "tekgrupadi")
+    End Sub
+
+    ''' <summary>The VAT total opens the VAT withholding panel (KDV Tevkifatı Uygula).</summary>
+    Private Sub Label18_Click(sender As Object, e As EventArgs) Handles Label18.Click
+        MenuItem2.PerformClick()
+    End Sub
+
+    Private Sub MenuItem7_Click(sender As Object, e As EventArgs) Handles MenuItem7.Click
+        Dim F As New Kdv_Matrah_Goster
+        F.IDD = Val(K_ID.Text)
+        F.TUR = Val(FTUR.Tag)
+        F.Frm = "TEKLIF"
+        F.ShowDialog()
+    End Sub
+
+    ''' <summary>Kopyala: the copy menu (as received or as given offer) under the button.</summary>
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        ContextMenu1.Show(SimpleButton2, New Point(0, SimpleButton2.Height))
+    End Sub
+
+    Private Sub SU_MenuItem7_Click(sender As Object, e As EventArgs) Handles SU_MenuItem7.Click
+        Teklif_Kopyala(38)
+    End Sub
+
+    Private Sub SU_MenuItem8_Click(sender As Object, e As EventArgs) Handles SU_MenuItem8.Click
+        Teklif_Kopyala(39)
+    End Sub
+
+    ''' <summary>
+    ''' Copies the offer chosen in the list into a new, unapproved offer of type YTUR with the next
+    ''' number of that type and today's date, its lines with it (SIPARIS.Siparis_Kopyala on Teklifmas/Teklifdet).
+    ''' </summary>
+    Private Sub Teklif_Kopyala(ByVal YTUR As Long)
+        If DGV1.Rows.Count = 0 Then SORU("Uyarı", "Kopyalanacak kayıt seçilmemiş", "T") : Exit Sub
+        Dim TUR As Long = DGV1.X_NULN(DGV1.X_Secili_Satir, "a_tur")
+        Dim ID As Long = DGV1.X_NULN(DGV1.X_Secili_Satir, "a_id")
+        If TUR = 0 Or ID = 0 Then Exit Sub
+        Dim MAS As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tfrm & "Teklifmas WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
+        If MAS.Rows.Count = 0 Then SORU("Uyarı", "Kopyalanacak belge bulunamıyor. Başka bir kullanıcı silmiş olabilir.", "T") : Exit Sub
+        If SORU("Dikkat", DGV1.X_NULA(DGV1.X_Secili_Satir, "a_kod") & " nolu teklif " & VT_BILGI(KUL.tper & "maxid", "a_id", "a_adi", YTUR) & " olarak kopyalanacak.", "HE") = XL_Hayir Then Exit Sub
+        Dim YID As Long = CLng(Val(NULA(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT ISNULL(MAX(a_id), 0) + 1 AS YID FROM " & KUL.tfrm & "Teklifmas WHERE a_tur = @TUR", "@TUR", YTUR), 0, "YID")))
+        Dim DET As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tfrm & "Teklifdet WHERE a_tur = @TUR AND a_id = @ID ORDER BY a_sira", "@TUR", TUR, "@ID", ID)
+        Dim R As DataRow = MAS.Rows(0)
+        R("a_tur") = YTUR : R("a_id") = YID : R("a_kod") = YID.ToString.PadLeft(10, "0"c)
+        R("a_tarih") = Date.Today : R("a_kesin") = 0
+        Satir_Ekle(KUL.tfrm & "Teklifmas", R)
+        For Each D As DataRow In DET.Rows
+            D("a_tur") = YTUR : D("a_id") = YID : D("a_kesin") = 0 : D("a_tarih") = Date.Today
+            Satir_Ekle(KUL.tfrm & "Teklifdet", D)
+        Next
+        SORU("Bilgi", "Teklif " & R("a_kod") & " nolu olarak kopyalandı.", "T")
+        ComboBox1.SelectedValue = CInt(YTUR)
+        Button2_Click(Button2, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Inserts the row R, column by column, into table TABLO.</summary>
+    Private Sub Satir_Ekle(ByVal TABLO As String, ByVal R As DataRow)
+        Dim K As New List(Of String), P As New List(Of String), PRM As New List(Of Object)
+        For Each C As DataColumn In R.Table.Columns
+            K.Add(C.ColumnName) : P.Add("@P" & P.Count) : PRM.AddRange({P(P.Count - 1), R(C)})
+        Next
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & TABLO & " (" & String.Join(", ", K) & ") VALUES (" & String.Join(", ", P) & ")", PRM.ToArray())
+    End Sub
+
+    '---------------------------------------------------------------- the general discount box, as on the sales invoice
+
+    Private Sub TextBox20_GotFocus(sender As Object, e As EventArgs) Handles TextBox20.GotFocus
+        TextBox20.Text = V_SIL(TextBox20.Text)
+    End Sub
+
+    ''' <summary>F6 gives every line the typed rate as its general discount; F5 turns the typed amount into that rate (Shift: on the amount without VAT).</summary>
+    Private Sub TextBox20_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox20.KeyDown
+        If e.KeyCode <> Keys.F5 And e.KeyCode <> Keys.F6 Then Exit Sub
+        If Button7.Enabled = False Then Exit Sub
+        Dim ORAN As Double = 0
+        Dim EB As Double = Val(V_SIL(TextBox20.Text))
+        If EB = 0 Then
+            If MKUTU("Genel İskontoyu Kaldıralım mı ? ", "HE", "Uyarı") <> XL_Evet Then Exit Sub
+        ElseIf e.KeyCode = Keys.F6 Then
+            ORAN = EB
+        Else
+            Dim fttu, fktu, fiktu As Double
+            For I As Integer = 0 To XGrid1.Rows.Count - 1
+                fttu += XGrid1.X_NULD(I, "stutar")
+                fktu += XGrid1.X_NULD(I, "tut_kdv")
+                fiktu += XGrid1.X_NULD(I, "tut_isk")
+            Next
+            If fttu <= 0 Then Exit Sub
+            ORAN = EB * 100 / If(e.Shift, fttu - fiktu, fttu + fktu - fiktu)
+        End If
+        For I As Integer = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.X_NULA(I, "skod") = "" Then Continue For
+            XGrid1.GridView1.SetRowCellValue(I, "a_gsisko", ORAN)
+            T_kalem_duzelt(I, XGrid1.X_NULA(I, "skod"))
+        Next
+        TextBox20.Text = 0
+        T_TOPLAM_HESAPLA()
+        belge_toplam()
+        TextBox20.Focus()
+    End Sub
+
+    Private Sub TextBox20_LostFocus(sender As Object, e As EventArgs) Handles TextBox20.LostFocus
+        TextBox20.Text = Format(Val(V_SIL(TextBox20.Text)), "##,##0.#0######")
+    End Sub
+
+End Class

@@ -1,0 +1,34 @@
+Imports eyaz.eyazdll4
+
+''' <summary>Offer (TEKLIFLER) menu items joined since: copying an offer from the list.</summary>
+Public Class Teklif_Olay_Testleri
+
+    ''' <summary>"Alınan Teklif Olarak Kopyala" writes a received offer (38) with the chosen offer's customer and lines.</summary>
+    <Fact>
+    Public Sub Teklif_alinan_teklif_olarak_kopyalanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim F As New GALBEREX.TEKLIFLER
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 39
+                            F.Button3.PerformClick()
+                            F.TextBox19.Text = Cari
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(20, 40))
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 5)
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Button8.PerformClick()
+                            F.ComboBox1.SelectedValue = 39
+                            F.TextBox38.Text = ID.ToString
+                            F.Button2.PerformClick()
+                            F.SU_MenuItem7.PerformClick()
+                            F.Close()
+
+                            Dim C = Oturum.Tablo("SELECT m.a_id, d.a_mik FROM " & KUL.tfrm & "Teklifmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cari_id JOIN " & KUL.tfrm & "Teklifdet d ON d.a_tur = m.a_tur AND d.a_id = m.a_id WHERE m.a_tur = 38 AND c.a_kod = @KOD", "@KOD", Cari)
+                            Assert.Equal(1, C.Rows.Count)
+                            Assert.Equal(5.0, NULD(C, 0, "a_mik"), 2)
+                        End Sub)
+    End Sub
+End Class
