@@ -91,6 +91,21 @@ Partial Public Class TEKLIFLER
         Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & TABLO & " (" & String.Join(", ", K) & ") VALUES (" & String.Join(", ", P) & ")", PRM.ToArray())
     End Sub
 
+    ''' <summary>Moving the splitter lays the panels out again, as resizing the form does.</summary>
+    Private Sub Splitter2_SplitterMoved(sender As Object, e As SplitterEventArgs) Handles Splitter2.SplitterMoved
+        Size_Degisti()
+    End Sub
+
+    ''' <summary>The unit combo sits over a cell, so it is hidden when the grid moves under it (as on the order and invoice forms).</summary>
+    Private Sub XGrid1_Kaydi(sender As Object, e As EventArgs) Handles XGrid1.Resize, XGrid1.XGrid_LeftCoordChanged, XGrid1.XGrid_TopRowChanged
+        BIRIMLER.Visible = False
+    End Sub
+
+    ''' <summary>On another line of the quantity column the line's quantity is kept as the old one, as a column change does.</summary>
+    Private Sub XGrid1_XGrid_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles XGrid1.XGrid_FocusedRowChanged
+        If XGrid1.X_Secili_Sutun = "sbrmmik" Then eskiMik = XGrid1.X_NULD(XGrid1.Sec_Sat, "sbrmmik")
+    End Sub
+
     '---------------------------------------------------------------- the general discount box, as on the sales invoice
 
     Private Sub TextBox20_GotFocus(sender As Object, e As EventArgs) Handles TextBox20.GotFocus
