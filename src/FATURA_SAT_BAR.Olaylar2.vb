@@ -1,0 +1,658 @@
+Imports eyaz
+Imports eyaz.eyazdll4
+
+' Handlers of the barcode sales invoice that no piece joined: the same controls of its twin, the
+' sales invoice (FATURA_SAT), do these jobs; they are written here after the twin's handlers.
+Partial Public Class FATURA_SAT_BAR
+
+    ''' <summary>The invoice is copied to the backup period by this object (Belgeyi Yedekle).</summary>
+    Private XBelgeYedekle As New Belge_Yedekle
+
+    ''' <summary>The customer code typed is looked up on leaving the box, as its Enter takes it.</summary>
+    Private Sub TextBox19_LostFocus(sender As Object, e As EventArgs) Handles TextBox19.LostFocus
+        Dim ID As Long = Val(VT_BILGI(KUL.tfrm & "cari", "a_kod", "a_id", TextBox19.Text))
+        If ID = 0 Then Exit Sub
+        CARI = ID
+        TextBox19.Tag = Trim(Str(CARI))
+        Label27.Text = VT_BILGI(KUL.tfrm & "cari", "a_id", "a_adi", CARI)
+    End Sub
+
+    Private Sub Stok_Miktarlari()
+        If XGrid1.Rows.Count = 0 Then Exit Sub
+        Dim KOD As String = XGrid1.X_NULA(XGrid1.CurrentCell.RowIndex, "skod")
+        If KOD = "" Then Exit Sub
+        Dim F_MIK As New STOK_MIKTAR
+        F_MIK.BUL_KOD(KOD)
+        F_MIK.ShowDialog()
+    End Sub
+
+    Public Sub LStok_Yeterlilik()
+        If KKON.Text = X_YENI_KAYIT Then
+            SORU("Uyarı", "Kaydedilmemiş belgede Stok Yeterliliği Sorgulanamaz.", "T")
+            Exit Sub
+        End If
+        Dim FORM As New Stok_Yeterlilik
+        FORM.MODUL = "CIKIS"
+        FORM.XTUR = Val(FTUR.Tag)
+        FORM.XID = Val(K_ID.Text)
+        FORM.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Copies Deger into one column of row Satir and of every row below it (IRSALIYE_SAT.Degeri_Yay):
+    ''' Yer 1 to 5 selects quantity, unit price, VAT, discount or description; package lines are skipped.
+    ''' </summary>
+    Private Sub Degeri_Yay(ByVal Satir As Integer, ByVal Deger As Object, ByVal Yer As Integer)
+        If BFis_Kaydet.Text = XL_ONAYIPTAL Then MKUTU("Onaylanmış Belge Değiştirilemez. ", "T", "Uyarı") : Exit Sub
+        Dim Sutun As String = Choose(Yer, "sbrmmik", "sbrmfiy", "skdvo", "sisko", "sack")
+        If Sutun = "" Then Exit Sub
+        Dim Sor As Boolean = False
+        For X As Integer = Satir To XGrid1.Rows.Count - 1
+            If XGrid1.X_NULA(X, "a_reftur") = "SPK" Or XGrid1.X_NULA(X, "a_reftur") = "DPK" Or XGrid1.X_NULA(X, "a_reftur") = "RBK" Then
+                Sor = True
+                Continue For
+            End If
+            If Yer = 5 Then
+                XGrid1.GridView1.SetRowCellValue(X, Sutun, CStr(Deger))
+            Else
+                XGrid1.GridView1.SetRowCellValue(X, Sutun, CDbl(Deger))
+            End If
+        Next X
+        XGrid1.GridView1.FocusedRowHandle = Satir
+        XGrid1.GridView1.FocusedColumn = XGrid1.GridView1.Columns(Sutun)
+        If Sor = True Then MKUTU("Paket stok kalemlerinde işlem yapılmadı.", "T", "Uyarı")
+    End Sub
+
+    ''' <summary>The invoice's customer fields (name, address lines, tax number and office) from a customer card.</summary>
+    Private Sub Fatura_Cari_Yaz(ByVal KOD As String)
+        Dim TT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_adi, a_fadres1, a_fadres2, a_vd, a_vn FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD)
+        If TT.Rows.Count = 0 Then Exit Sub
+        TextBox15.Text = Mid(NULA(TT, 0, "a_adi"), 1, 100)
+        TextBox16.Text = Mid(NULA(TT, 0, "a_fadres1"), 1, 100)
+        TextBox17.Text = Mid(NULA(TT, 0, "a_fadres2"), 1, 100)
+        TextBox18.Text = Mid(NULA(TT, 0, "a_vn"), 1, 50)
+        TextBox21.Text = Mid(NULA(TT, 0, "a_vd"), 1, 50)
+    End Sub
+
+    ''' <summary>Fiyatları % Arttır / Eksilt: the selected lines' unit prices up or down by the rate asked, as MenuItem30 takes an increase back.</summary>
+    Private Sub Fiyat_Yuzde(ByVal Yon As Integer)
+        If Trim(TextBox7.Text) = "" Then SORU("Uyarı", "İşlem nosu boş olamaz.", "T") : TextBox7.Focus() : Exit Sub
+        If Button7.Enabled = False Then SORU("Uyarı", "Kesinleşmiş belge düzeltilemez.", "T") : TextBox9.Focus() : Exit Sub
+        Dim FT_ As Double = Val(InputBox("Fiyatlar % kaç " & If(Yon > 0, "ARTIRILSIN", "EKSİLTİLSİN"), "Fiyat %"))
+        If FT_ = 0 Then Exit Sub
+        For X As Integer = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.Rows(X).Selected = False OrElse NULA(XGrid1, X, "skod") = "" Then Continue For
+            SW = True : XGrid1.GridView1.SetRowCellValue(X, "sbrmfiy", NULD(XGrid1, X, "sbrmfiy") * (1 + Yon * FT_ / 100)) : SW = False
+            SW = True : T_kalem_duzelt(X, 0, NULA(XGrid1, X, "skod")) : SW = False
+        Next
+        T_TOPLAM_HESAPLA()
+    End Sub
+
+    Private Sub Aciklama_Yay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Aciklama_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULA(XGrid1.X_Secili_Satir, "sack"), Val(Aciklama_Yay.Tag))
+    End Sub
+
+    Private Sub BIRIMLER_SelectedIndexChanged(sender As Object, e As EventArgs) Handles BIRIMLER.SelectedIndexChanged
+        If Trim(Mid(BIRIMLER.Text, 1, 30)) = "" Then Exit Sub
+        ' CSW set means the list is being filled in code, not chosen by the user.
+        If CSW = True Then Exit Sub
+        Dim SATIR As Integer = XGrid1.CurrentCell.RowIndex
+        Dim CARPAN As Double = Val(Trim(Mid(BIRIMLER.Text, 30, Len(BIRIMLER.Text))))
+        Dim ESKI_FIY As Double = XGrid1.X_NULD(SATIR, "sfiyat")
+
+        SW = True
+        XGrid1.GridView1.SetRowCellValue(SATIR, "sabirim", Trim(Mid(BIRIMLER.Text, 1, 30)))
+        ' The unit price is the base price times the multiplier; a multiplier that is not positive
+        ' falls back to the base unit.
+        If CARPAN <= 0 Then
+            XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmfiy", ESKI_FIY)
+            XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmcarp", 1)
+        Else
+            XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmfiy", ESKI_FIY * CARPAN)
+            XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmcarp", CARPAN)
+        End If
+        ' Only lines bound to a stock record are recalculated and saved.
+        If XGrid1.X_NULN(SATIR, "sid") <> 0 Then T_kalem_duzelt(SATIR, 0, XGrid1.X_NULA(SATIR, "skod"))
+        SW = False
+    End Sub
+
+    Private Sub BrmFiyat_Yay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BrmFiyat_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULD(XGrid1.X_Secili_Satir, "sbrmfiy"), Val(BrmFiyat_Yay.Tag))
+    End Sub
+
+    Private Sub Button16_Click(sender As Object, e As System.EventArgs) Handles Button16.Click
+        GroupBox3.Visible = False
+        TextBox9.Focus()
+    End Sub
+
+    Private Sub Button17_Click(sender As Object, e As System.EventArgs) Handles Button17.Click
+        GroupBox3.Size = New Size(441, 169)
+        ' Places the 441-wide search panel 10 pixels inside Panel7's right edge: 441 + 10 = 451.
+        GroupBox3.Location = New Point(Panel7.Width - 451, 20)
+        GroupBox3.BringToFront()
+        GroupBox3.Visible = True
+        TextBox15.Focus()
+    End Sub
+
+    Private Sub Button26_Click(sender As Object, e As System.EventArgs) Handles Button26.Click
+        GroupBox4.Visible = False
+        TextBox9.Focus()
+    End Sub
+
+    Private Sub Button40_Click(sender As Object, e As EventArgs) Handles Button40.Click
+        Dim F As New CARI_Y
+        F.ShowDialog()
+        If F.KOD <> "" Then Fatura_Cari_Yaz(F.KOD)
+        F.Dispose()
+    End Sub
+
+    Private Sub Button41_Click(sender As Object, e As EventArgs) Handles Button41.Click
+        TextBox15.Text = "" : TextBox16.Text = "" : TextBox17.Text = "" : TextBox18.Text = "" : TextBox21.Text = ""
+    End Sub
+
+    Private Sub Button42_Click(sender As Object, e As EventArgs) Handles Button42.Click
+        Fatura_Cari_Yaz(TextBox19.Text)
+    End Sub
+
+    Private Sub ComboBox21_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox21.SelectedIndexChanged
+        If GroupBox4.Visible AndAlso XGrid1.CurrentCell IsNot Nothing Then SIP_BUL()
+    End Sub
+
+    Private Sub ComboBox23_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox23.SelectedIndexChanged
+        Dim DOVIZ_ID As Long = CLng(Val(ComboBox23.SelectedValue & ""))
+        If DOVIZ_ID = 0 Then
+            Tsayi1.TextBox1.Text = "1"
+        Else
+            Tsayi1.TextBox1.Text = Kur_Getir(DOVIZ_ID, TextBox5.Text, "S")
+        End If
+        If Tsayi1.D_Deger = 0 Then Tsayi1.TextBox1.Text = "1"
+    End Sub
+
+
+    Private Sub Iskonto_Yay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Iskonto_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULD(XGrid1.X_Secili_Satir, "sisko"), Val(Iskonto_Yay.Tag))
+    End Sub
+
+    Private Sub Kdv_Yay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Kdv_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULD(XGrid1.X_Secili_Satir, "skdvo"), Val(Kdv_Yay.Tag))
+    End Sub
+
+    Private Sub Label12_Click(sender As Object, e As EventArgs) Handles Label12.Click
+        MenuItem15.PerformClick()
+    End Sub
+
+    Private Sub Label27_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Label27.KeyPress
+        If e.KeyChar <> Chr(13) Then Exit Sub
+        e.Handled = True
+        ' Enter on the customer name looks up the customer by name. TextBox19 gets the id in Tag
+        ' and the code in Text, the same pair the customer check above compares.
+        TextBox19.Tag = eyazdll4.VT_BILGI(eyazdll4.KUL.tfrm + "cari", "a_adi", "a_id", Label27.Text)
+        TextBox19.Text = eyazdll4.VT_BILGI(eyazdll4.KUL.tfrm + "cari", "a_adi", "a_kod", Label27.Text)
+        TextBox19.Focus()
+    End Sub
+
+    Private Sub Label29_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Label29.LinkClicked
+        If TextBox19.Text = "" Then Exit Sub
+        Dim C As New CARI
+        C.CARI_Load(sender, e)
+        C.S_Ekle_Click(sender, e)
+        C.TextBox1.Text = TextBox19.Text
+        C.B_BUL_Click(sender, e)
+        C.Tag = "YAPMA"
+        C.ShowDialog()
+        TextBox9.Focus()
+    End Sub
+
+    Private Sub Label50_Click(sender As Object, e As EventArgs) Handles Label50.Click
+        Stok_Miktarlari()
+    End Sub
+
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        ' Val turns non-numeric text into 0, so an empty type or id is passed as 0 rather than
+        ' raising an error.
+        eyazdll4.INFO_GORSER(eyazdll4.KUL.tper + "stkcmas", "H", CLng(Val(FTUR.Tag)), CLng(Val(K_ID.Text)))
+    End Sub
+
+    Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
+        ' Movement codes are tied to the saved record id, so a new record is refused.
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belgeye Hareket Kodu girilemez. Önce belgeyi kaydedin.", "T") : Exit Sub
+        Dim X As New A_HOK
+        X.Label9.Text = TextBox7.Text
+        X.Label9.Tag = K_ID.Text
+        X.FTUR.Text = FTUR.Text
+        X.FTUR.Tag = FTUR.Tag
+        X.C_KOD.Text = TextBox19.Text
+        X.C_KOD.Tag = TextBox19.Tag
+        X.C_ADI.Text = Label27.Text
+        ' The notes are loaded after all keys are set and before the dialog opens, so it shows the
+        ' existing entries.
+        X.not_oku()
+        X.ShowDialog()
+        TextBox9.Focus()
+    End Sub
+
+    Private Sub FATURA_SAT_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        Try
+            ' GroupBox4 is resized to fill Panel6 only while it is visible. Errors during resizing
+            ' are ignored.
+            If GroupBox4.Visible Then
+                GroupBox4.Size = New System.Drawing.Size(Panel6.Width, Panel6.Height)
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub MenuItem10_Click(sender As Object, e As EventArgs) Handles MenuItem10.Click
+        For i As Integer = 0 To XGrid1.Rows.Count - 1
+            XGrid1.GridView1.UnselectRow(i)
+        Next
+    End Sub
+
+    Private Sub MenuItem12_Click(sender As Object, e As EventArgs) Handles MenuItem12.Click
+        genel.F_STOKHRK.Stok_ID = NULN(XGrid1, XGrid1.X_Secili_Satir, "sid")
+        genel.F_STOKHRK.Lbl_Stok.Text = NULA(XGrid1, XGrid1.X_Secili_Satir, "sadi") & " Hareket Kayıtları"
+        genel.F_STOKHRK.Cari_ID = Val(TextBox19.Tag)
+        genel.F_STOKHRK.FTUR = Val(FTUR.Tag)
+        genel.F_STOKHRK.Tarih = TextBox5.Text
+        genel.F_STOKHRK.Visible = True
+        genel.F_STOKHRK.HareketBulGetir()
+    End Sub
+
+    Private Sub MenuItem15_Click(sender As Object, e As EventArgs) Handles MenuItem15.Click
+        GBKDVT.Size = New Size(285, 107)
+        GBKDVT.Location = New Point(Panel7.Width - 295, Panel7.Height - 127)
+        GBKDVT.Visible = True
+        GBKDVT.BringToFront()
+        KDVT_OR.ReadOnly = Not Button7.Enabled
+        KDVT_YUV.ReadOnly = Not Button7.Enabled
+        KDVT_OR.Focus()
+    End Sub
+
+    Private Sub MenuItem17_Click(sender As Object, e As EventArgs) Handles MenuItem17.Click
+        If KUL.Y_SQL = "" Then
+            SORU("Uyarı", "Bu şirket için yedekleme tanımlaması yapılmamış.", "T")
+            TextBox9.Focus()
+            Exit Sub
+        End If
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belge yedeklenemez.", "T") : Exit Sub
+        SORU("Bilgi", XBelgeYedekle.X_SATFAT_Belge_Yedekle(Val(K_ID.Text), Val(FTUR.Tag)), "T")
+    End Sub
+
+    Private Sub MenuItem26_Click(sender As Object, e As EventArgs) Handles MenuItem26.Click
+        If Button7.Enabled = False Then SORU("Uyarı", "Kesinleşmiş belge düzeltilemez.", "T") : Exit Sub
+        For X As Integer = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.Rows(X).Selected = False OrElse NULA(XGrid1, X, "skod") = "" Then Continue For
+            SW = True
+            XGrid1.GridView1.SetRowCellValue(X, "per_id", Val(Trim(Mid(ComboBox14.Text, 201, Len(ComboBox14.Text)))))
+            XGrid1.GridView1.SetRowCellValue(X, "per_ad", Trim(Mid(ComboBox14.Text, 1, 200)))
+            T_kalem_duzelt(X, 0, NULA(XGrid1, X, "skod"))
+            SW = False
+        Next
+    End Sub
+
+    Private Sub MenuItem27_Click(sender As Object, e As EventArgs) Handles MenuItem27.Click
+        genel.F_STOKSORULAN.Stok_ID = NULN(XGrid1, XGrid1.X_Secili_Satir, "sid")
+        genel.F_STOKSORULAN.Stok_Kodu = NULA(XGrid1, XGrid1.X_Secili_Satir, "skod")
+        genel.F_STOKSORULAN.Lbl_Stok.Text = NULA(XGrid1, XGrid1.X_Secili_Satir, "sadi") & " Hareket Kayıtları"
+        genel.F_STOKSORULAN.Cari_ID = Val(TextBox19.Tag)
+        genel.F_STOKSORULAN.FTUR = Val(FTUR.Tag)
+        genel.F_STOKSORULAN.Tarih = TextBox5.Text
+        genel.F_STOKSORULAN.Visible = True
+        genel.F_STOKSORULAN.HareketBulGetir()
+    End Sub
+
+    Private Sub MenuItem28_Click(sender As Object, e As EventArgs) Handles MenuItem28.Click
+        Fiyat_Yuzde(1)
+    End Sub
+
+    Private Sub MenuItem29_Click(sender As Object, e As EventArgs) Handles MenuItem29.Click
+        Fiyat_Yuzde(-1)
+    End Sub
+
+    Private Sub MenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem30.Click
+        Dim X, Z As Integer
+        Dim YMIK, FT_ As Double
+        YMIK = 0
+        FT_ = 0
+        Dim FS As String = ""
+
+        Dim CNT As Long = 0
+        If Trim(TextBox7.Text) = "" Then SORU("Uyarı", "İşlem nosu boş olamaz.", "T") : TextBox7.Focus() : Exit Sub
+        ' A disabled Button7 marks a finalized document, which must not be edited.
+        If Button7.Enabled = False Then SORU("Uyarı", "Kesinleşmiş belge düzeltilemez.", "T") : TextBox9.Focus() : Exit Sub
+
+        FS = InputBox("Fiyatlar % kaç ARTIŞI GERİ ALINSIN", "Fiyat % ARTIŞI GERİAL")
+        FT_ = Val(FS)
+        ' A cancelled or non-numeric InputBox gives Val 0, so nothing is changed.
+        If FT_ = 0 Then Exit Sub
+        Z = XGrid1.Rows.Count - 1
+        Try
+            For X = 0 To Z
+                If XGrid1.Rows(X).Selected = True Then
+                    YMIK = 0
+                    YMIK = NULD(XGrid1, X, "sbrmfiy")
+                    If YMIK > 0 Then
+                        If Len(Trim(Str(FT_))) = 1 Then
+                            ' Zero-padding makes one-digit percentages work: 5 gives 1.05, 15
+                            ' gives 1.15. A price of 105 with 5 becomes 100.
+                            YMIK = YMIK / Val("1.0" & FT_)
+                        Else
+                            YMIK = YMIK / Val("1." & FT_)
+                        End If
+                        ' SW is True only while the code itself writes to the grid, and it is
+                        ' cleared right after each write.
+                        SW = True : XGrid1.GridView1.SetRowCellValue(X, "sbrmfiy", YMIK) : SW = False
+                    End If
+                    ' Every selected line is recalculated and counted, even when its price is zero
+                    ' and was left unchanged.
+                    SW = True : Call T_kalem_duzelt(X, 0, NULA(XGrid1, X, "skod")) : SW = False
+
+
+                    CNT += 1
+                End If
+            Next X
+        Catch ex As Exception
+
+        End Try
+        ' Line totals are computed first, then the document total, and only once after every
+        ' selected line is done.
+        Call T_TOPLAM_HESAPLA()
+        Call belge_toplam()
+        TextBox7.Focus()
+        SORU("Uyarı", CNT & Sozlukde_Bul(" Adet Ürünün Fiyatı % ", L_LISAN) & FT_ & Sozlukde_Bul(" oranında ARTIŞLARI GERİ ALINDI", L_LISAN), "T")
+        TextBox7.Focus()
+    End Sub
+
+    Private Sub MenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
+        Dim TXX As String = ""
+        ' Only a saved invoice has the K_ID and FTUR.Tag values the agenda record needs.
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belge Ajandaya Aktarılamaz.", "T") : TextBox7.Focus() : Exit Sub
+
+        TXX = "Tahsil Edilecek Fatura" & vbCrLf
+        TXX += "Cari Hesap : " & Label27.Text & vbCrLf
+        TXX += "Tarih      : " & TextBox24.Text & vbCrLf
+        TXX += "Belge No   : " & TextBox7.Text & vbCrLf
+        TXX += "Açıklama   : " & TextBox9.Text & vbCrLf
+        TXX += "Tutar      : " & Label5.Text & vbCrLf
+
+        ' The reminder is filed under the invoice date, with type 1.
+        Ajanda_Kayit(TextBox24.Text, 1, TXX, CInt(Val(FTUR.Tag)), CInt(K_ID.Text))  'tür 1 olsun valu adı olacak
+        SORU("Bilgi", TXX, "T")
+
+    End Sub
+
+    Private Sub MenuItem32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem32.Click
+        Dim XYZ As New FAT_KAR
+        ' The profit view receives this form and reads the invoice lines from the period stkcdet
+        ' table by id and type.
+        XYZ.FATX = Me
+        XYZ.F_ID = CLng(K_ID.Text)
+        XYZ.F_TUR = CLng(FTUR.Tag)
+        XYZ.TABLO = KUL.tper & "stkcdet"
+        XYZ.TUR = "FATURA"
+        XYZ.ShowDialog()
+    End Sub
+
+    Private Sub MenuItem40_Click(sender As Object, e As EventArgs) Handles MenuItem40.Click
+        LStok_Yeterlilik()
+    End Sub
+
+
+
+    Private Sub MenuItem48_Click(sender As Object, e As EventArgs) Handles MenuItem48.Click
+        Dim acıklama As String = ""
+        Dim barkod_miktar As Long = 0
+        Dim dongu_l As Long = 0
+        Dim dongu_j As Long = 0
+        Dim secrow As Long = 0
+
+        Dim Br_Bas As New Barkod_Bas
+        Dim SQL_Str As String = ""
+        Dim DtStok_X1 As New DataTable
+        Dim dongu_k As Integer = 0
+        acıklama = InputBox("Kaç Adet Barkod Basılsın?", "Barkod Basımı", "1")
+        barkod_miktar = Val(Trim(acıklama))
+
+        If barkod_miktar > 0 Then
+
+            ' For a card of reference type A, labels go to each component row whose a_refsira
+            ' matches the selected row's sira, not to the row itself.
+            For dongu_l = 0 To XGrid1.Rows.Count - 1
+                If XGrid1.Rows(dongu_l).Selected Then
+                    If VT_BILGI(KUL.tfrm & "stok", "a_id", "a_reftip", CDbl(NULN(XGrid1, dongu_l, "sid"))) = "A" Then
+                        SQL_Str = ""
+                        SQL_Str = "SELECT a_stok_id"
+                        SQL_Str += " FROM " & KUL.tper & "stkcdet"
+                        SQL_Str += " WHERE (a_refsira = " & NULN(XGrid1, dongu_l, "sira") & ")"
+                        SQL_Str += " AND a_tur=" & Val(FTUR.Tag) & " AND a_id=" & Val(K_ID.Text)
+                        DtStok_X1 = eyaz.eyazdll4.SQL_TABLO(SQL_Str, "T", False, False, False)
+
+                        For dongu_k = 0 To DtStok_X1.Rows.Count - 1
+                            Br_Bas.Ekle(NULN(DtStok_X1, dongu_k, "a_stok_id"), barkod_miktar, Val(FTUR.Tag), Val(K_ID.Text), XGrid1.X_NULN(dongu_l, "sira"), XGrid1.X_NULN(dongu_l, "a_ambar_id"))
+                        Next
+                    Else
+                        Br_Bas.Ekle(XGrid1.X_NULN(dongu_l, "sid"), barkod_miktar, Val(FTUR.Tag), Val(K_ID.Text), XGrid1.X_NULN(dongu_l, "sira"), XGrid1.X_NULN(dongu_l, "a_ambar_id"))
+                    End If
+                End If
+            Next
+        End If
+
+
+        Br_Bas.Yazdir()
+    End Sub
+
+    Private Sub MenuItem49_Click(sender As Object, e As EventArgs) Handles MenuItem49.Click
+        Dim acıklama As String = ""
+        Dim barkod_miktar As Long = 0
+        Dim dongu_l As Long = 0
+        Dim dongu_j As Long = 0
+        Dim secrow As Long = 0
+
+        Dim Br_Bas As New Barkod_Bas
+        Dim SQL_Str As String = ""
+        Dim DtStok_X1 As New DataTable
+        Dim dongu_k As Integer = 0
+
+        For dongu_l = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.Rows(dongu_l).Selected Then
+                If VT_BILGI(KUL.tfrm & "stok", "a_id", "a_reftip", CDbl(NULN(XGrid1, dongu_l, "sid"))) = "A" Then
+                    SQL_Str = ""
+                    SQL_Str = "SELECT   a_sbrmmik,     a_stok_id"
+                    SQL_Str += " FROM " & KUL.tper & "stkcdet"
+                    SQL_Str += " WHERE (a_refsira = " & NULN(XGrid1, dongu_l, "sira") & ")"
+                    SQL_Str += " AND a_tur=" & Val(FTUR.Tag) & " AND a_id=" & Val(K_ID.Text)
+                    DtStok_X1 = eyaz.eyazdll4.SQL_TABLO(SQL_Str, "T", False, False, False)
+
+                    For dongu_k = 0 To DtStok_X1.Rows.Count - 1
+                        Br_Bas.Ekle(NULN(DtStok_X1, dongu_k, "a_stok_id"), NULD(DtStok_X1, dongu_k, "a_sbrmmik"), Val(FTUR.Tag), Val(K_ID.Text), XGrid1.X_NULN(dongu_l, "sira"), XGrid1.X_NULN(dongu_l, "a_ambar_id"))
+                    Next
+                Else
+                    Br_Bas.Ekle(XGrid1.X_NULN(dongu_l, "sid"), NULD(XGrid1, dongu_l, "sbrmmik"), Val(FTUR.Tag), Val(K_ID.Text), XGrid1.X_NULN(dongu_l, "sira"), XGrid1.X_NULN(dongu_l, "a_ambar_id"))
+                End If
+            End If
+        Next
+
+        Br_Bas.Yazdir()
+    End Sub
+
+    Private Sub MenuItem50_Click(sender As Object, e As EventArgs) Handles MenuItem50.Click
+        Dim ekle_sira_no As Long = 0
+        Dim secrow As Integer = 0
+        If XGrid1.Rows.Count <= 1 Then Exit Sub
+        If KKON.Text = eyaz.eyazdll4.X_YENI_KAYIT Then Exit Sub
+        If Button7.Enabled = False Then Exit Sub
+
+        ekle_sira_no = NULN(XGrid1, XGrid1.X_Secili_Satir, "sirano")
+        Araya_Satir_Ekle(KUL.tper & "stkcdet", ekle_sira_no, Val(FTUR.Tag), Val(K_ID.Text))
+
+        ' The selected row index is kept across the reload so the same position can be selected
+        ' again. Failures while restoring the selection are ignored.
+        Try
+            secrow = XGrid1.X_Secili_Satir
+        Catch ex As Exception
+            secrow = 0
+        End Try
+
+        stok_fisi(Val(FTUR.Tag), Val(K_ID.Text))
+        Try
+            XGrid1.GridView1.ClearSelection()
+
+            XGrid1.X_Secili_Satir = secrow
+            XGrid1.Focus()
+            XGrid1.GridView1.SelectRow(secrow)
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Private Sub MenuItem7_Click(sender As Object, e As EventArgs) Handles MenuItem7.Click
+        HIZ_EKNOTLAR()
+    End Sub
+
+    Private Sub MenuItem9_Click(sender As Object, e As EventArgs) Handles MenuItem9.Click
+        XGrid1.GridView1.SelectAll()
+    End Sub
+
+    Private Sub Miktar_Yay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Miktar_Yay.Click
+        Degeri_Yay(XGrid1.X_Secili_Satir, XGrid1.X_NULD(XGrid1.X_Secili_Satir, "sbrmmik"), Val(Miktar_Yay.Tag))
+    End Sub
+
+    Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
+        GRP_DOku.Visible = False
+    End Sub
+
+    Private Sub TextBox15_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox15.KeyDown
+        ' F3 starts the search from the first search field.
+        If e.KeyCode = Keys.F3 Then Button40.PerformClick() : e.Handled = True
+    End Sub
+
+    Private Sub TextBox15_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox15.KeyPress
+        If e.KeyChar <> Chr(13) Then Exit Sub
+        e.Handled = True
+        TextBox16.Focus()
+    End Sub
+
+    Private Sub TextBox15_TextChanged(sender As Object, e As System.EventArgs) Handles TextBox15.TextChanged
+    End Sub
+
+    Private Sub TextBox16_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox16.KeyPress
+        If e.KeyChar <> Chr(13) Then Exit Sub
+        e.Handled = True
+        TextBox17.Focus()
+    End Sub
+
+    Private Sub TextBox17_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox17.KeyPress
+        If e.KeyChar <> Chr(13) Then Exit Sub
+        e.Handled = True
+        TextBox18.Focus()
+    End Sub
+
+    Private Sub TextBox18_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox18.KeyPress
+        If e.KeyChar <> Chr(13) Then Exit Sub
+        e.Handled = True
+        TextBox21.Focus()
+    End Sub
+
+
+    Private Sub TextBox20_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox20.KeyDown
+        If e.KeyCode <> Keys.F5 And e.KeyCode <> Keys.F6 Then Exit Sub
+        If Button7.Enabled = False Then Exit Sub
+        Dim I As Integer
+        Dim ORAN As Double = 0
+        Dim EB As Double = Val(V_SIL(TextBox20.Text))
+        If EB = 0 Then
+            If MKUTU("Genel İskontoyu Kaldıralım mı ? ", "HE", "Uyarı") <> XL_Evet Then Exit Sub
+        ElseIf e.KeyCode = Keys.F6 Then
+            ORAN = EB
+        Else
+            Dim fttu, fktu, fiktu As Double
+            For I = 0 To XGrid1.Rows.Count - 1
+                fttu += XGrid1.X_NULD(I, "stutar")
+                fktu += XGrid1.X_NULD(I, "tut_kdv")
+                fiktu += XGrid1.X_NULD(I, "tut_isk")
+            Next
+            If fttu <= 0 Then Exit Sub
+            If e.Shift = False Then
+                ORAN = EB * 100 / (fttu + fktu - fiktu)
+            Else
+                ORAN = EB * 100 / (fttu - fiktu)
+            End If
+        End If
+        For I = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.X_NULA(I, "skod") <> "" Then
+                SW = True
+                XGrid1.GridView1.SetRowCellValue(I, "a_gsisko", ORAN)
+                T_kalem_duzelt(I, 0, XGrid1.X_NULA(I, "skod"))
+                SW = False
+            End If
+        Next
+        TextBox20.Text = 0
+        T_TOPLAM_HESAPLA()
+        belge_toplam()
+        TextBox20.Focus()
+    End Sub
+
+    Private Sub TextBox31_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox31.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso XGrid1.CurrentCell IsNot Nothing Then SIP_BUL()
+    End Sub
+
+    Private Sub TextBox5_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox5.KeyDown
+        eyazdll4.KeyDown_DATE(TextBox5, e)
+    End Sub
+
+    Private Sub TextBox5_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox5.KeyPress
+        eyazdll4.KeyPress_DATE(TextBox5, e)
+    End Sub
+
+    Private Sub TextBox7_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox7.KeyDown
+        If e.KeyCode = Keys.F5 Then
+            e.Handled = True
+            Button10_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub TextBox9_LostFocus(sender As Object, e As System.EventArgs) Handles TextBox9.LostFocus
+        ' Apostrophes are swapped for backticks, which keeps the note the same length.
+        TextBox9.Text = TextBox9.Text.Replace("'", "`")
+    End Sub
+
+    Private Sub XGrid1_XGrid_CellValueChanging(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles XGrid1.XGrid_CellValueChanging
+        Dim str As String = e.Column.Name
+        Dim SelIrs As Integer = XGrid1.Sec_Sat
+        ' Assortment main lines and package lines keep their code and unit; lines that came from an
+        ' order are locked.
+        If XGrid1.X_NULA(SelIrs, "a_reftip") = "A" Or XGrid1.X_NULA(SelIrs, "a_reftur") = "DPK" Then
+            If (str = "skod") Or (str = "sbrmmik") Or (str = "sabirim") Then XGrid1.GridView1.HideEditor()
+            If Val(XGrid1.X_NULA(SelIrs, "a_sipdur")) = 1 Then
+                MKUTU("Siparişten Gelen Bir Paket Stok Miktarı Değiştirilemez", "T", "Uyarı")
+                XGrid1.GridView1.HideEditor()
+            End If
+        End If
+        If XGrid1.X_NULA(SelIrs, "a_reftur") = "SPK" Then
+            If (str = "skod") Or (str = "sabirim") Then
+                XGrid1.GridView1.HideEditor()
+                Exit Sub
+            End If
+            If Val(XGrid1.X_NULA(SelIrs, "a_sipdur")) = 1 Then
+                MKUTU("Siparişten Gelen Bir Paket Stok Miktarı Değiştirilemez", "T", "Uyarı")
+                XGrid1.GridView1.HideEditor()
+            End If
+        End If
+    End Sub
+
+    Private Sub XGrid1_XGrid_DoubleClick(sender As Object, e As EventArgs) Handles XGrid1.XGrid_DoubleClick
+        ' Negative handles are group or new-item rows, not data rows.
+        If XGrid1.GridView1.FocusedRowHandle < 0 Then Exit Sub
+        Dim D As Integer = XGrid1.GridView1.FocusedRowHandle
+        ' Only free-package lines (a_reftur "SPK") open a detail dialog.
+        If XGrid1.X_NULA(D, "a_reftur") = "SPK" Then
+            Dim FRM As New eyaz.PAKET_SERBEST("FAT", CInt(FTUR.Tag), CLng(K_ID.Text), XGrid1.X_NULN(D, "sira"), CLng(XGrid1.X_NULN(D, "sid")), XGrid1.X_NULA(D, "sadi"), True)
+            FRM.ShowDialog()
+        End If
+    End Sub
+
+
+
+End Class
