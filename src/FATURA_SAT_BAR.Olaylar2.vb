@@ -17,6 +17,61 @@ Partial Public Class FATURA_SAT_BAR
         Label27.Text = VT_BILGI(KUL.tfrm & "cari", "a_id", "a_adi", CARI)
     End Sub
 
+    ''' <summary>
+    ''' Onayla / Onay İptal, as on the sales invoice: approving saves the invoice final, books it to the
+    ''' customer (belge_yansit) and writes its stock movement (stok_yansit); the same button again takes
+    ''' all three back and opens the invoice.
+    ''' </summary>
+    Private Sub BFis_Kaydet_Click(sender As Object, e As EventArgs) Handles BFis_Kaydet.Click
+        If Trim(TextBox7.Text) = "" Then SORU("Uyarı", "İşlem nosu boş olamaz.", "T") : TextBox7.Focus() : Exit Sub
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belge onaylanamaz.", "T") : TextBox7.Focus() : Exit Sub
+        If Val(Parametre(-1, "098")) = 1 AndAlso CariIslemKontrol(Val(TextBox19.Tag), Val(FTUR.Tag)) = False Then Exit Sub
+        If Button7.Enabled = False Then
+            If Onay_Silebilirmi(Me) = False Then TextBox7.Focus() : Exit Sub
+            belge_kaydet(0)
+            belge_yansit(0)
+            stok_yansit(0)
+            BFis_Kaydet.Text = XL_ONAYLA
+            Button7.Enabled = True
+        Else
+            If KUL.PRM_BelgeOnay = XL_Hayir Then SORU("Uyarı", "Kullanıcınızın Belge Onaylama Hakkı yok.", "T") : Exit Sub
+            If MaliDonemKontrolPrm = 1 AndAlso MaliDonemKontrol(TextBox5.Text) = False Then Exit Sub
+            belge_kaydet(1)
+            belge_yansit(1)
+            stok_yansit(1)
+            BFis_Kaydet.Text = XL_ONAYIPTAL
+            Button7.Enabled = False
+        End If
+        TextBox7.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' kesin = 1 copies the invoice (stkcmas/stkcdet) into the stock movement (stkhmas/stkhdet) and adds
+    ''' its quantities to the stock and depot; kesin = 0 deletes that copy and takes them back
+    ''' (FATURA_SAT.stok_yansit): sales go out (C), returns (12, 13) come in (G).
+    ''' </summary>
+    Public Sub stok_yansit(ByVal kesin As Long)
+        Dim TUR As Long = Val(FTUR.Tag), ID As Long = Val(K_ID.Text)
+        Dim GC As String = If(TUR = 12 Or TUR = 13, "G", "C")
+        If kesin = 1 Then
+            Dim M As String = "a_tur, a_id, a_kod, a_bno, a_ack, a_tarih, a_cari_id, a_ambar_id, a_giskonto, a_isktop, a_kdvtop, a_tuttop, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime, a_bloke, a_kesin, a_fcari, a_fadres1, a_fadres2, a_fvno, a_fvda, a_ka, a_vadetarihi, a_fattur, a_kdvtevora, a_kdvtevtut, a_otvtop, a_sube_id, a_did, a_dkur, a_dtut"
+            SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "stkhmas (a_gc, " & M & ") SELECT @GC, " & M & " FROM " & KUL.tper & "stkcmas WHERE a_tur = @TUR AND a_id = @ID", "@GC", GC, "@TUR", TUR, "@ID", ID)
+            Dim D As String = "a_tur, a_id, a_sira, a_sirano, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isk1, a_isk2, a_isktut, a_tutar, a_ack, a_bloke, a_kesin, a_perid, a_fattur, a_fatid, a_sbrm, a_sbrmcrp, a_sbrmmik, a_sbrmfiy, a_gsisko, a_gsiskt, a_sube_id, a_did, a_dkur, a_dtut"
+            SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "stkhdet (a_gc, " & D & ") SELECT @GC, " & D & " FROM " & KUL.tper & "stkcdet WHERE a_tur = @TUR AND a_id = @ID", "@GC", GC, "@TUR", TUR, "@ID", ID)
+        ElseIf kesin = 0 Then
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "stkhmas WHERE a_gc = @GC AND a_tur = @TUR AND a_id = @ID", "@GC", GC, "@TUR", TUR, "@ID", ID)
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "stkhdet WHERE a_gc = @GC AND a_tur = @TUR AND a_id = @ID", "@GC", GC, "@TUR", TUR, "@ID", ID)
+        Else
+            Exit Sub
+        End If
+        Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_stok_id, a_ambar_id, a_mik FROM " & KUL.tper & "stkcdet WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
+        Dim ISLEM As String = GC & If(kesin = 1, "+", "-")
+        For S As Integer = 0 To T.Rows.Count - 1
+            BG.stok_miktar(NULD(T, S, "a_stok_id"), NULD(T, S, "a_mik"), ISLEM)
+            BG.depo_stok_miktar(NULD(T, S, "a_ambar_id"), NULD(T, S, "a_stok_id"), NULD(T, S, "a_mik"), ISLEM)
+        Next
+    End Sub
+
     Private Sub Stok_Miktarlari()
         If XGrid1.Rows.Count = 0 Then Exit Sub
         Dim KOD As String = XGrid1.X_NULA(XGrid1.CurrentCell.RowIndex, "skod")

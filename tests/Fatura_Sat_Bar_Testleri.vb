@@ -39,4 +39,35 @@ Public Class Fatura_Sat_Bar_Testleri
                             Assert.Equal(360.0, NULD(D, 0, "a_tutar"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>Onayla posts the saved barcode invoice: the customer owes its total, the stock goes out; the same button again takes it back.</summary>
+    <Fact>
+    Public Sub Onay_cariye_ve_stoga_yansir_iptali_geri_alir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 120)
+                            Dim F As New GALBEREX.FATURA_SAT_BAR
+                            F.Show()
+                            F.TextBox19.Text = Cari
+                            GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TextBox19, New Object() {EventArgs.Empty})
+                            F.ComboBox1.SelectedIndex = 1
+                            F.TextBox2.Text = "2"
+                            F.TextBox1.Text = Stok
+                            Enter_Bas(F.TextBox1)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Assert.False(F.Button7.Enabled)
+                            ' 2 x 120 with VAT = 240 owed, 2 out of the stock.
+                            Assert.Equal(240.0, NULD(Oturum.Tablo("SELECT a_bakiye FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_bakiye"), 2)
+                            Assert.Equal(2.0, NULD(Oturum.Tablo("SELECT a_cikan FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", Stok), 0, "a_cikan"), 2)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhdet WHERE a_gc = 'C' AND a_tur = 10 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            F.BFis_Kaydet.PerformClick()
+                            Assert.True(F.Button7.Enabled)
+                            F.Close()
+                            Assert.Equal(0.0, NULD(Oturum.Tablo("SELECT a_bakiye FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_bakiye"), 2)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhdet WHERE a_tur = 10 AND a_id = @ID", "@ID", ID).Rows.Count)
+                        End Sub)
+    End Sub
 End Class
