@@ -72,6 +72,53 @@ Partial Public Class FATURA_SAT_BAR
         Next
     End Sub
 
+    ''' <summary>The VAT total's caption opens the VAT withholding panel, as the total itself does.</summary>
+    Private Sub Label13_Click(sender As Object, e As EventArgs) Handles Label13.Click
+        MenuItem15.PerformClick()
+    End Sub
+
+    Private Sub MenuItem41_Click(sender As Object, e As EventArgs) Handles MenuItem41.Click
+        Stok_Miktarlari()
+    End Sub
+
+    ''' <summary>Detay Bilgi: the invoice's detail information (FATURA_DETBIL), as the sales invoice opens it.</summary>
+    Private Sub MenuItem3_Click(sender As Object, e As EventArgs) Handles MenuItem3.Click
+        Dim F_B_Giris As New FATURA_DETBIL
+        F_B_Giris.K_ID.Text = K_ID.Text
+        F_B_Giris.FTUR.Text = FTUR.Text
+        F_B_Giris.FTUR.Tag = FTUR.Tag
+        F_B_Giris.K_TAR.Text = TextBox5.Text
+        F_B_Giris.K_GC.Text = "C"
+        F_B_Giris.ShowDialog()
+        TextBox9.Focus()
+    End Sub
+
+    ''' <summary>Sipariş Bağlantıları: the orders and offers the invoice's lines came from.</summary>
+    Private Sub MenuItem5_Click(sender As Object, e As EventArgs) Handles MenuItem5.Click
+        Dim F As New SipTek_Baglanti
+        F.GelenYer = "IRSALIYE"
+        F.GelenIDD = Val(K_ID.Text)
+        F.GelenTUR = Val(FTUR.Tag)
+        F.Lbl_BelgeNo.Text = TextBox7.Text
+        F.Lbl_Cari.Text = Label27.Text
+        F.Lbl_IslemNo.Text = TextBox7.Text
+        F.ShowDialog()
+    End Sub
+
+    ''' <summary>The orders panel lists again when its basis or its state (waiting, closed, all) changes.</summary>
+    Private Sub Siparis_Secimi_Degisti(sender As Object, e As EventArgs) Handles ComboBox5.SelectedIndexChanged, RadioButton1.Click, RadioButton2.Click, RadioButton3.Click
+        If GroupBox4.Visible AndAlso XGrid1.CurrentCell IsNot Nothing Then SIP_BUL()
+    End Sub
+
+    ''' <summary>Enter in the number box goes on to the date, in the description to the barcode box.</summary>
+    Private Sub TextBox7_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox7.KeyPress
+        If e.KeyChar = ChrW(13) Then TextBox5.Focus() : e.Handled = True
+    End Sub
+
+    Private Sub TextBox9_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox9.KeyPress
+        If e.KeyChar = ChrW(13) Then TextBox1.Focus() : e.Handled = True
+    End Sub
+
     Private Sub Stok_Miktarlari()
         If XGrid1.Rows.Count = 0 Then Exit Sub
         Dim KOD As String = XGrid1.X_NULA(XGrid1.CurrentCell.RowIndex, "skod")
