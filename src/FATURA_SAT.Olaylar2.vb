@@ -278,6 +278,28 @@ Partial Public Class FATURA_SAT
         GRP_DOku.Visible = False
     End Sub
 
+    ''' <summary>Seri Lot Çıkışı: the lots the saved line's quantity goes out of (STOK_LOT_CIK), as on the sales waybill.</summary>
+    Private Sub Button32_Click(sender As Object, e As EventArgs) Handles Button32.Click
+        If KKON.Text = X_YENI_KAYIT Then Exit Sub
+        If BFis_Kaydet.Text = XL_ONAYIPTAL Then Exit Sub
+        If NULN(XGrid1, XGrid1.Sec_Sat, "sid") = 0 Then Exit Sub
+        Dim F_Lot_Giris As New STOK_LOT_CIK
+        F_Lot_Giris.WindowState = FormWindowState.Normal
+        F_Lot_Giris.StartPosition = FormStartPosition.CenterScreen
+        F_Lot_Giris.L_Depo.Text = XGrid1.X_NULA(XGrid1.Sec_Sat, "a_ambar_adi")
+        F_Lot_Giris.LOT_Depo_Cik = XGrid1.X_NULN(XGrid1.Sec_Sat, "a_ambar_id")
+        F_Lot_Giris.LOT_Fis_Tur = Val(FTUR.Tag)
+        F_Lot_Giris.LOT_Fis_Id = Val(K_ID.Text)
+        F_Lot_Giris.LOT_Fis_Sira = XGrid1.X_NULN(XGrid1.Sec_Sat, "sira")
+        F_Lot_Giris.LOT_Stok_Id = XGrid1.X_NULN(XGrid1.Sec_Sat, "sid")
+        F_Lot_Giris.LOT_Stok_Kodu = XGrid1.X_NULA(XGrid1.Sec_Sat, "skod")
+        F_Lot_Giris.LOT_Stok_Adi = XGrid1.X_NULA(XGrid1.Sec_Sat, "sadi")
+        F_Lot_Giris.LOT_Stok_Miktar = XGrid1.X_NULD(XGrid1.Sec_Sat, "smik")
+        F_Lot_Giris.DGV2.Focus()
+        F_Lot_Giris.ShowDialog()
+        XGrid1.Focus()
+    End Sub
+
     ''' <summary>Enter on the list's find button goes to the list.</summary>
     Private Sub Button2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Button2.KeyPress
         If e.KeyChar = ChrW(13) Then DGV1.Focus() : e.Handled = True
