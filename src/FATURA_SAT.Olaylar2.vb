@@ -300,6 +300,37 @@ Partial Public Class FATURA_SAT
         XGrid1.Focus()
     End Sub
 
+    ''' <summary>Fatura Kapat: the payments that close the saved invoice (FATURA_KAPAT), as the order's Tahsilat İşlemleri opens them.</summary>
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belge kapatılamaz.", "T") : TextBox7.Focus() : Exit Sub
+        Dim K As New FATURA_KAPAT
+        K.Fatura_Turu = Val(FTUR.Tag)
+        K.Fatura_ID = Val(K_ID.Text)
+        K.Fatura_CariId = Val(TextBox19.Tag)
+        K.Fatura_SubeId = Val(CB_IS_SUBE.SelectedValue)
+        K.Fatura_Tarihi = TextBox5.Text
+        K.Fatura_Tutari = Val(V_SIL(Label5.Text))
+        K.Yukle()
+        K.ShowDialog()
+    End Sub
+
+    ''' <summary>Fiş İçerisinde Arama: the next line whose stock code or name holds the text asked is focused.</summary>
+    Private Sub MenuItem16_Click(sender As Object, e As EventArgs) Handles MenuItem16.Click
+        Dim TR As New Globalization.CultureInfo("tr-TR")
+        Dim ARA As String = Trim(InputBox(Sozlukde_Bul("Aranacak stok kodu veya adı", L_LISAN), Sozlukde_Bul("Fiş İçerisinde Arama", L_LISAN))).ToUpper(TR)
+        If ARA = "" OrElse XGrid1.Rows.Count = 0 Then Exit Sub
+        Dim N As Integer = XGrid1.Rows.Count
+        For K As Integer = 1 To N
+            Dim X As Integer = (XGrid1.X_Secili_Satir + K) Mod N
+            If (XGrid1.X_NULA(X, "skod") & " " & XGrid1.X_NULA(X, "sadi")).ToUpper(TR).Contains(ARA) Then
+                XGrid1.GridView1.FocusedRowHandle = X
+                XGrid1.Focus()
+                Exit Sub
+            End If
+        Next
+        SORU("Bilgi", Sozlukde_Bul("Aranan stok belgede yok.", L_LISAN), "T")
+    End Sub
+
     ''' <summary>Enter on the list's find button goes to the list.</summary>
     Private Sub Button2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Button2.KeyPress
         If e.KeyChar = ChrW(13) Then DGV1.Focus() : e.Handled = True

@@ -31,6 +31,27 @@ Public Class Fatura_Sat_Olay_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>"Fatura Kapat" opens the payments of the saved invoice, for its number and total.</summary>
+    <Fact>
+    Public Sub Fatura_kapat_faturanin_tahsilatlarini_acar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Yeni_Fatura(Cari_Ac())
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(20, 10))
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 50)
+                            F.Button7.PerformClick()
+                            Dim ID As Long = 0, Tutar As Double = 0
+                            Acilinca(Of GALBEREX.FATURA_KAPAT)(Sub(K)
+                                                                   ID = K.Fatura_ID : Tutar = K.Fatura_Tutari
+                                                                   K.Close()
+                                                               End Sub)
+                            F.SimpleButton2.PerformClick()
+                            Assert.Equal(CLng(Val(F.K_ID.Text)), ID)
+                            Assert.Equal(60.0, Tutar, 2)
+                            F.Close()
+                        End Sub)
+    End Sub
+
     ''' <summary>"Faturadan Al" fills the invoice's customer fields from its customer, and the save writes them.</summary>
     <Fact>
     Public Sub Fatura_cari_bilgileri_cariden_alinir_ve_kaydedilir()
