@@ -172,6 +172,29 @@ Partial Public Class FATURA_SAT_BAR
         SORU("Bilgi", Sozlukde_Bul("Aranan stok belgede yok.", L_LISAN), "T")
     End Sub
 
+    ''' <summary>
+    ''' Seçilenleri Sil: the selected lines leave the invoice (their saved rows with the lines that
+    ''' refer to them and their lots, as the sales invoice's T_kalem_sil removes them) and the totals follow.
+    ''' </summary>
+    Private Sub MenuItem1_Click(sender As Object, e As EventArgs) Handles MenuItem1.Click
+        If Button7.Enabled = False Then SORU("Uyarı", "Kesinleşmiş belge düzeltilemez.", "T") : TextBox7.Focus() : Exit Sub
+        If Trim(TextBox7.Text) = "" Then SORU("Uyarı", "İşlem numarası boş olamaz.", "T") : TextBox7.Focus() : Exit Sub
+        If SORU("Dikkat", "Seçilen satırlar faturadan çıkartılacaktır", "HE") = XL_Hayir Then TextBox7.Focus() : Exit Sub
+        For i As Integer = 0 To XGrid1.RowCount - 1
+            If XGrid1.Rows(i).Selected = False OrElse XGrid1.X_NULN(i, "sid") = 0 Then Continue For
+            Dim SIRA As Long = XGrid1.X_NULN(i, "sira")
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "stkcdet WHERE a_tur = @TUR AND a_id = @ID AND (a_sira = @SIRA OR a_refsira = @SIRA)",
+                "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text), "@SIRA", SIRA)
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "stokparti WHERE a_tur = @TUR AND a_id = @ID AND a_sira = @SIRA AND a_stok_id = @STOK",
+                "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text), "@SIRA", SIRA, "@STOK", XGrid1.X_NULN(i, "sid"))
+        Next
+        XGrid1.GridView1.DeleteSelectedRows()
+        If XGrid1.Rows.Count <= 0 Then XGrid1.GridView1.AddNewRow()
+        T_TOPLAM_HESAPLA()
+        belge_toplam()
+        XGrid1.Focus()
+    End Sub
+
     Private Sub Stok_Miktarlari()
         If XGrid1.Rows.Count = 0 Then Exit Sub
         Dim KOD As String = XGrid1.X_NULA(XGrid1.CurrentCell.RowIndex, "skod")

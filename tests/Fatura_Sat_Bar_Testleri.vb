@@ -40,6 +40,28 @@ Public Class Fatura_Sat_Bar_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>"Seçilenleri Sil" takes a saved line out of the invoice and its total.</summary>
+    <Fact>
+    Public Sub Secilen_satir_faturadan_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_SAT_BAR
+                            F.Show()
+                            F.TextBox19.Text = Cari_Ac()
+                            GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TextBox19, New Object() {EventArgs.Empty})
+                            F.ComboBox1.SelectedIndex = 1
+                            F.TextBox1.Text = Stok_Ac(20, 120)
+                            Enter_Bas(F.TextBox1)
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.XGrid1.GridView1.SelectRow(0)
+                            F.MenuItem1.PerformClick()
+                            Assert.Equal(0.0, Val(V_SIL(F.Label5.Text)), 2)
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkcdet WHERE a_tur = 10 AND a_id = @ID", "@ID", ID).Rows.Count)
+                        End Sub)
+    End Sub
+
     ''' <summary>Onayla posts the saved barcode invoice: the customer owes its total, the stock goes out; the same button again takes it back.</summary>
     <Fact>
     Public Sub Onay_cariye_ve_stoga_yansir_iptali_geri_alir()
