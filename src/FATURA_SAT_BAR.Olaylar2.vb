@@ -195,6 +195,11 @@ Partial Public Class FATURA_SAT_BAR
         XGrid1.Focus()
     End Sub
 
+    ''' <summary>Taksitli Satış: the instalment plan of the approved invoice (HIZ_TAKSITLISATIS).</summary>
+    Private Sub MenuItem6_Click(sender As Object, e As EventArgs) Handles MenuItem6.Click
+        HIZ_TAKSITLISATIS()
+    End Sub
+
     Private Sub Stok_Miktarlari()
         If XGrid1.Rows.Count = 0 Then Exit Sub
         Dim KOD As String = XGrid1.X_NULA(XGrid1.CurrentCell.RowIndex, "skod")

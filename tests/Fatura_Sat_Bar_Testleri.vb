@@ -40,6 +40,31 @@ Public Class Fatura_Sat_Bar_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>"Taksitli Satış" opens the instalment plan of the approved invoice for its open amount.</summary>
+    <Fact>
+    Public Sub Onayli_fatura_taksit_planina_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_SAT_BAR
+                            F.Show()
+                            F.TextBox19.Text = Cari_Ac()
+                            GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TextBox19, New Object() {EventArgs.Empty})
+                            F.ComboBox1.SelectedIndex = 1
+                            F.TextBox1.Text = Stok_Ac(20, 120)
+                            Enter_Bas(F.TextBox1)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Dim Borc As String = ""
+                            Acilinca(Of GALBEREX.TAKSIT)(Sub(T)
+                                                             Borc = T.L_BORC_TOPLAMI.Text
+                                                             T.Close()
+                                                         End Sub)
+                            F.MenuItem6.PerformClick()
+                            F.Close()
+                            Assert.Equal(120.0, Val(V_SIL(Borc)), 2)
+                        End Sub)
+    End Sub
+
     ''' <summary>"Seçilenleri Sil" takes a saved line out of the invoice and its total.</summary>
     <Fact>
     Public Sub Secilen_satir_faturadan_silinir()
