@@ -19,8 +19,8 @@ Partial Public Class FATURA_SAT_BAR
 
     ''' <summary>
     ''' Onayla / Onay İptal, as on the sales invoice: approving saves the invoice final, books it to the
-    ''' customer (belge_yansit) and writes its stock movement (stok_yansit); the same button again takes
-    ''' all three back and opens the invoice.
+    ''' customer (belge_yansit), writes its stock movement (stok_yansit) and its cut-to-size slips
+    ''' (Boyut_Yansit); the same button again takes them back and opens the invoice.
     ''' </summary>
     Private Sub BFis_Kaydet_Click(sender As Object, e As EventArgs) Handles BFis_Kaydet.Click
         If Trim(TextBox7.Text) = "" Then SORU("Uyarı", "İşlem nosu boş olamaz.", "T") : TextBox7.Focus() : Exit Sub
@@ -31,6 +31,7 @@ Partial Public Class FATURA_SAT_BAR
             belge_kaydet(0)
             belge_yansit(0)
             stok_yansit(0)
+            Boyut_Yansit(0, Val(FTUR.Tag), Val(K_ID.Text))
             BFis_Kaydet.Text = XL_ONAYLA
             Button7.Enabled = True
         Else
@@ -39,6 +40,7 @@ Partial Public Class FATURA_SAT_BAR
             belge_kaydet(1)
             belge_yansit(1)
             stok_yansit(1)
+            Boyut_Yansit(1, Val(FTUR.Tag), Val(K_ID.Text))
             BFis_Kaydet.Text = XL_ONAYIPTAL
             Button7.Enabled = False
         End If
