@@ -375,11 +375,11 @@ Partial Public Class STOK
     End Sub
 
     ''' <summary>Enter moves on to the next field, as TextBox2 and TextBox3 do.</summary>
-    Private Sub Metin_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox4.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress,
-            TextBox7.KeyPress, TextBox12.KeyPress, TextBox40.KeyPress, TextBox47.KeyPress, TextBox48.KeyPress, TextBox49.KeyPress,
-            TextBox50.KeyPress, TextBox51.KeyPress, TextBox52.KeyPress, TextBox54.KeyPress, TextBox55.KeyPress, TextBox56.KeyPress,
-            TextBox57.KeyPress, TextBox61.KeyPress, TextBox62.KeyPress, TextBox63.KeyPress, TextBox77.KeyPress, TextBox78.KeyPress,
-            TextBox79.KeyPress, TextBox80.KeyPress, TextBox93.KeyPress, TextBox41.KeyPress, ComboBox1.KeyPress, ComboBox2.KeyPress, ComboBox3.KeyPress,
+    Private Sub Metin_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox4.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, _
+            TextBox7.KeyPress, TextBox12.KeyPress, TextBox40.KeyPress, TextBox47.KeyPress, TextBox48.KeyPress, TextBox49.KeyPress, _
+            TextBox50.KeyPress, TextBox51.KeyPress, TextBox52.KeyPress, TextBox54.KeyPress, TextBox55.KeyPress, TextBox56.KeyPress, _
+            TextBox57.KeyPress, TextBox61.KeyPress, TextBox62.KeyPress, TextBox63.KeyPress, TextBox77.KeyPress, TextBox78.KeyPress, _
+            TextBox79.KeyPress, TextBox80.KeyPress, TextBox93.KeyPress, TextBox41.KeyPress, ComboBox1.KeyPress, ComboBox2.KeyPress, ComboBox3.KeyPress, _
             ComboBox16.KeyPress, ComboBox17.KeyPress, ComboBox20.KeyPress
         If e.KeyChar = Chr(13) Then
             e.Handled = True
@@ -388,9 +388,9 @@ Partial Public Class STOK
     End Sub
 
     ''' <summary>Number fields take digits, the decimal marks and the sign only (filtre_s); Enter moves on.</summary>
-    Private Sub Sayi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox8.KeyPress, TextBox9.KeyPress, TextBox10.KeyPress,
-            TextBox11.KeyPress, TextBox14.KeyPress, TextBox15.KeyPress, TextBox16.KeyPress, TextBox17.KeyPress, TextBox38.KeyPress,
-            TextBox39.KeyPress, TextBox43.KeyPress, TextBox44.KeyPress, TextBox59.KeyPress, TextBox67.KeyPress, TextBox68.KeyPress,
+    Private Sub Sayi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox8.KeyPress, TextBox9.KeyPress, TextBox10.KeyPress, _
+            TextBox11.KeyPress, TextBox14.KeyPress, TextBox15.KeyPress, TextBox16.KeyPress, TextBox17.KeyPress, TextBox38.KeyPress, _
+            TextBox39.KeyPress, TextBox43.KeyPress, TextBox44.KeyPress, TextBox59.KeyPress, TextBox67.KeyPress, TextBox68.KeyPress, _
             TextBox69.KeyPress, TextBox70.KeyPress, TextBox71.KeyPress, TextBox72.KeyPress, Txt_DipFiyat.KeyPress
         If e.KeyChar = Chr(13) Then
             e.Handled = True
@@ -400,7 +400,7 @@ Partial Public Class STOK
         End If
     End Sub
 
-    Private Sub Fiyat_GotFocus(sender As Object, e As EventArgs) Handles TextBox16.GotFocus, TextBox17.GotFocus, TextBox43.GotFocus,
+    Private Sub Fiyat_GotFocus(sender As Object, e As EventArgs) Handles TextBox16.GotFocus, TextBox17.GotFocus, TextBox43.GotFocus, _
             TextBox44.GotFocus, TextBox67.GotFocus, TextBox68.GotFocus, TextBox69.GotFocus, TextBox70.GotFocus, TextBox71.GotFocus, TextBox72.GotFocus
         CType(sender, TextBox).SelectAll()
     End Sub
@@ -409,7 +409,7 @@ Partial Public Class STOK
     ''' Prices are shown with a comma between thousands and a point before the decimals, the form
     ''' that B_KAYIT reads back through V_SIL.
     ''' </summary>
-    Private Sub Fiyat_LostFocus(sender As Object, e As EventArgs) Handles TextBox16.LostFocus, TextBox17.LostFocus, TextBox43.LostFocus,
+    Private Sub Fiyat_LostFocus(sender As Object, e As EventArgs) Handles TextBox16.LostFocus, TextBox17.LostFocus, TextBox43.LostFocus, _
             TextBox44.LostFocus, TextBox67.LostFocus, TextBox68.LostFocus, TextBox69.LostFocus, TextBox70.LostFocus, TextBox71.LostFocus, TextBox72.LostFocus
         Dim T As TextBox = CType(sender, TextBox)
         T.Text = Val(V_SIL(T.Text)).ToString("#,##0.00###", Globalization.CultureInfo.InvariantCulture)
@@ -420,20 +420,20 @@ Partial Public Class STOK
         Return New TextBox() {TextBox49, TextBox50, TextBox51, TextBox52, TextBox54, TextBox55, TextBox56, TextBox57, TextBox80, TextBox78, TextBox91, TextBox90, TextBox93}
     End Function
 
-    Private Sub Hesap_LostFocus(sender As Object, e As EventArgs) Handles TextBox49.LostFocus, TextBox50.LostFocus, TextBox51.LostFocus,
-            TextBox52.LostFocus, TextBox54.LostFocus, TextBox55.LostFocus, TextBox56.LostFocus, TextBox57.LostFocus, TextBox80.LostFocus,
+    Private Sub Hesap_LostFocus(sender As Object, e As EventArgs) Handles TextBox49.LostFocus, TextBox50.LostFocus, TextBox51.LostFocus, _
+            TextBox52.LostFocus, TextBox54.LostFocus, TextBox55.LostFocus, TextBox56.LostFocus, TextBox57.LostFocus, TextBox80.LostFocus, _
             TextBox78.LostFocus, TextBox91.LostFocus, TextBox90.LostFocus, TextBox93.LostFocus
         HesapPlaniBul(Array.IndexOf(Hesap_Kutulari(), sender) + 1)
     End Sub
 
-    Private Sub Hesap_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox49.KeyDown, TextBox50.KeyDown, TextBox51.KeyDown,
-            TextBox52.KeyDown, TextBox54.KeyDown, TextBox55.KeyDown, TextBox56.KeyDown, TextBox57.KeyDown, TextBox80.KeyDown,
+    Private Sub Hesap_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox49.KeyDown, TextBox50.KeyDown, TextBox51.KeyDown, _
+            TextBox52.KeyDown, TextBox54.KeyDown, TextBox55.KeyDown, TextBox56.KeyDown, TextBox57.KeyDown, TextBox80.KeyDown, _
             TextBox78.KeyDown, TextBox91.KeyDown, TextBox90.KeyDown, TextBox93.KeyDown
         If e.KeyCode = Keys.F3 Then Hesap_Sec(CType(sender, TextBox))
     End Sub
 
     ''' <summary>The buttons beside the ledger accounts, declared in the order of the boxes TextBox50 to TextBox57.</summary>
-    Private Sub Hesap_Button_Click(sender As Object, e As EventArgs) Handles Button14.Click, Button15.Click, Button16.Click, Button17.Click,
+    Private Sub Hesap_Button_Click(sender As Object, e As EventArgs) Handles Button14.Click, Button15.Click, Button16.Click, Button17.Click, _
             Button19.Click, Button20.Click, Button21.Click, Button22.Click
         Dim BUTONLAR As Object() = {Button14, Button15, Button16, Button17, Button19, Button20, Button21, Button22}
         Dim KUTULAR As TextBox() = {TextBox50, TextBox49, TextBox51, TextBox52, TextBox54, TextBox55, TextBox56, TextBox57}
