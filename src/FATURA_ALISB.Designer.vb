@@ -905,7 +905,8 @@ Partial Class FATURA_ALISB
         Me.FTUR.AutoSize = True
         Me.FTUR.Name = "FTUR"
         Me.FTUR.TabIndex = 19
-        Me.FTUR.Text = ""
+        Me.FTUR.Text = "Mal Alım Faturası"
+        Me.FTUR.Tag = "17"
         '
         'Label5
         '
@@ -987,6 +988,17 @@ Partial Class FATURA_ALISB
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
+        '
+        'DG2: the lines grid that Grid2_Olustur styles and the line code fills
+        '
+        Me.DG2 = New System.Windows.Forms.DataGrid()
+        Me.DG2.DataMember = ""
+        Me.DG2.Location = New System.Drawing.Point(6, 734)
+        Me.DG2.Size = New System.Drawing.Size(822, 250)
+        Me.DG2.Name = "DG2"
+        Me.DG2.ContextMenu = Me.ContextMenu1
+        Me.AutoScroll = True
+        Me.Controls.Add(Me.DG2)
         Me.Controls.Add(Me.GroupBox3)
         Me.Controls.Add(Me.Panel5)
         Me.Controls.Add(Me.Panel4)

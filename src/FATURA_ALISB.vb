@@ -7,7 +7,7 @@ Imports eyaz
 Partial Public Class FATURA_ALISB
     Inherits System.Windows.Forms.Form
 
-    Public tablo As DataTable
+    Public tablo As New DataTable
     Public eb_sira As Int64
     Public DEPO As Int64
     Public KASA As Int64 = 0, BANKA As Int64 = 0

@@ -704,7 +704,8 @@ Partial Class FATURA_PARI
         Me.FTUR.AutoSize = True
         Me.FTUR.Name = "FTUR"
         Me.FTUR.TabIndex = 16
-        Me.FTUR.Text = ""
+        Me.FTUR.Text = "Perakende Satış İade Faturası"
+        Me.FTUR.Tag = "12"
         '
         'Label5
         '
@@ -786,6 +787,40 @@ Partial Class FATURA_PARI
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(1000, 640)
+        '
+        'ContextMenu1: the lines grid's menu, as on the quick purchase invoice
+        '
+        Me.ContextMenu1 = New System.Windows.Forms.ContextMenu()
+        Me.MenuItem1 = New System.Windows.Forms.MenuItem()
+        Me.MenuItem18 = New System.Windows.Forms.MenuItem()
+        Me.MenuItem2 = New System.Windows.Forms.MenuItem()
+        Me.MenuItem3 = New System.Windows.Forms.MenuItem()
+        Me.MenuItem4 = New System.Windows.Forms.MenuItem()
+        Me.MenuItem5 = New System.Windows.Forms.MenuItem()
+        Me.ContextMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem1, Me.MenuItem18, Me.MenuItem2, Me.MenuItem3, Me.MenuItem4, Me.MenuItem5})
+        Me.MenuItem1.Index = 0
+        Me.MenuItem1.Text = "Menuitem1"
+        Me.MenuItem18.Index = 1
+        Me.MenuItem18.Text = "Menuitem18"
+        Me.MenuItem2.Index = 2
+        Me.MenuItem2.Text = "Menuitem2"
+        Me.MenuItem3.Index = 3
+        Me.MenuItem3.Text = "Menuitem3"
+        Me.MenuItem4.Index = 4
+        Me.MenuItem4.Text = "Menuitem4"
+        Me.MenuItem5.Index = 5
+        Me.MenuItem5.Text = "Menuitem5"
+        '
+        'DG2: the lines grid that Grid2_Olustur styles and the line code fills
+        '
+        Me.DG2 = New System.Windows.Forms.DataGrid()
+        Me.DG2.DataMember = ""
+        Me.DG2.Location = New System.Drawing.Point(6, 551)
+        Me.DG2.Size = New System.Drawing.Size(822, 250)
+        Me.DG2.Name = "DG2"
+        Me.DG2.ContextMenu = Me.ContextMenu1
+        Me.AutoScroll = True
+        Me.Controls.Add(Me.DG2)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.Panel4)

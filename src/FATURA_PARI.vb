@@ -10,7 +10,7 @@ Partial Public Class FATURA_PARI
     ''' Grid data. BARKOD_EKLE and KALEM_HESAPLA address its columns by position, so the column
     ''' order is fixed.
     ''' </summary>
-    Public tablo As DataTable
+    Public tablo As New DataTable
     Public eb_sira As Long
 
     Public DEPO As Long

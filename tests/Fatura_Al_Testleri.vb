@@ -1,4 +1,4 @@
-Imports eyaz.eyazdll4
+﻿Imports eyaz.eyazdll4
 
 ''' <summary>The purchase invoice (FATURA_AL): a new invoice with a stock line, saved into stkgmas/stkgdet, and its approval.</summary>
 Public Class Fatura_Al_Testleri
@@ -62,6 +62,30 @@ Public Class Fatura_Al_Testleri
                             F.Close()
                             Assert.Equal(1, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "stkgmas WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "a_kesin"))
                             Assert.Equal(4.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkhdet WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>The quick purchase invoice (FATURA_ALISB) opens, takes a stock line by its code, saves and approves it into stock.</summary>
+    <Fact>
+    Public Sub Hizli_alis_faturasi_acilir_kaydedilir_ve_onaylanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Dim F As New GALBEREX.FATURA_ALISB
+                            F.DEPO = 1
+                            F.Show()
+                            F.ComboBox1.Text = Sozlukde_Bul("Stok Kodu", L_LISAN)
+                            F.TextBox1.Text = Stok
+                            F.TextBox2.Text = "3"
+                            Enter_Bas(F.TextBox1)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Assert.False(F.Button7.Enabled)
+                            F.Close()
+                            Assert.Equal(1, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "stkgmas WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "a_kesin"))
+                            Assert.Equal(3.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkgdet WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
+                            Assert.Equal(3.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkhdet WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
                         End Sub)
     End Sub
 End Class
