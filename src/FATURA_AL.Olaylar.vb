@@ -1,4 +1,4 @@
-Imports eyaz
+﻿Imports eyaz
 Imports eyaz.eyazdll4
 
 ' Event handlers of the purchase invoice that no piece held: written after the sales invoice
@@ -51,6 +51,8 @@ Partial Public Class FATURA_AL
         tur_doldur(ComboBox2)
         CbMs1.Ekle_Data(SQL_TABLO("SELECT a_id, a_adi FROM " & KUL.tper & "maxid WHERE a_tur = N'SGFAT' ORDER BY a_adi", "T", False, False, False), "a_id", "a_adi", True)
         faturatur_doldur()
+        ' The invoice's currency (a_did), as the sales invoice fills its own.
+        dov_doldur(ComboBox17)
         ' Warehouses and users of the list filters, each with an "all" entry of id 0.
         Dim DT As DataTable = SQL_TABLO("SELECT a_id, a_adi FROM " & KUL.tfrm & "ambar ORDER BY a_adi", "T", True, True, True)
         DT.Rows.InsertAt(DT.NewRow(), 0) : DT.Rows(0)("a_id") = 0 : DT.Rows(0)("a_adi") = XL_Tumu

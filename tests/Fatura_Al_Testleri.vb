@@ -88,4 +88,34 @@ Public Class Fatura_Al_Testleri
                             Assert.Equal(3.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkhdet WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>An approved purchase invoice prints (Button23: its lines into the print table, the print counted) and Kapat (Button8) goes back to the list that shows it.</summary>
+    <Fact>
+    Public Sub Onaylanan_alis_faturasi_yazdirilir_ve_listeye_donulur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 17
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Cari_Ac()
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.ComboBox13.Text = Sozlukde_Bul("Yazıcı", L_LISAN)
+                            F.Button23.PerformClick()
+                            Assert.Equal(2.0, NULD(Oturum.Tablo("SELECT a_mik FROM tbl_fatklm WHERE a_tur = 17 AND a_id = @ID AND a_user = @U", "@ID", ID, "@U", CLng(KUL.KOD)), 0, "a_mik"), 2)
+                            Assert.Equal(1, NULN(Oturum.Tablo("SELECT a_yazsay FROM " & KUL.tper & "stkhmas WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "a_yazsay"))
+
+                            F.Button8.PerformClick()
+                            Assert.True(F.GroupBox2.Visible)
+                            Assert.False(F.GroupBox1.Visible)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
