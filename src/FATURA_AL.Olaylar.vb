@@ -53,6 +53,7 @@ Partial Public Class FATURA_AL
         faturatur_doldur()
         ' The invoice's currency (a_did), as the sales invoice fills its own.
         dov_doldur(ComboBox17)
+        H_Combo_Doldur()
         ' Warehouses and users of the list filters, each with an "all" entry of id 0.
         Dim DT As DataTable = SQL_TABLO("SELECT a_id, a_adi FROM " & KUL.tfrm & "ambar ORDER BY a_adi", "T", True, True, True)
         DT.Rows.InsertAt(DT.NewRow(), 0) : DT.Rows(0)("a_id") = 0 : DT.Rows(0)("a_adi") = XL_Tumu
@@ -100,7 +101,10 @@ Partial Public Class FATURA_AL
         FTUR.Tag = Trim(ComboBox2.SelectedValue.ToString)
         Button7.Enabled = True
         BFis_Kaydet.Enabled = True
+        ' The tabs switch only while TAB_IZIN allows it (TabControl1_Selecting), as belge_duzelt does.
+        TAB_IZIN = True
         TabControl1.SelectedTab = TabControl1.TabPages(1)
+        TAB_IZIN = False
         CB_IS_SUBE.SelectedValue = KUL.ID_SUBE
         stok_fisi(-1, -1)
         KULLANICI_DE_YETKI()

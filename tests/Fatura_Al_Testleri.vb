@@ -118,4 +118,64 @@ Public Class Fatura_Al_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>A new purchase invoice of type 17 with one line per stock code, each of quantity 2 at price 40; gives its id.</summary>
+    Private Shared Function Fatura_Ac(ByVal F As GALBEREX.FATURA_AL, ByVal ParamArray Stoklar() As String) As Long
+        F.ComboBox2.SelectedValue = 17
+        F.Button3.PerformClick()
+        F.TextBox8.Text = Oturum.Kod("B")
+        F.TextBox19.Text = Cari_Ac()
+        F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+        For i As Integer = 0 To Stoklar.Length - 1
+            If i > 0 Then F.XGrid1.GridView1.AddNewRow()
+            Hucre_Yaz(F.XGrid1, i, "skod", Stoklar(i))
+            Hucre_Yaz(F.XGrid1, i, "sbrmmik", 2)
+            Hucre_Yaz(F.XGrid1, i, "sbrmfiy", 40)
+        Next
+        F.Button7.PerformClick()
+        Return CLng(Val(F.K_ID.Text))
+    End Function
+
+    ''' <summary>"Seçilenleri Sil" takes the selected line off the invoice; "Stok Kart Fiyatlarını Güncelle" makes a line's price its card's purchase price.</summary>
+    <Fact>
+    Public Sub Secilen_satir_silinir_ve_kart_fiyati_guncellenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim S1 As String = Stok_Ac(10, 50), S2 As String = Stok_Ac(10, 50)
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            Dim ID As Long = Fatura_Ac(F, S1, S2)
+                            F.MenuItem10.PerformClick()
+                            F.XGrid1.Rows(0).Selected = True
+                            F.MenuItem2.PerformClick()
+                            Assert.Equal(40.0, NULD(Oturum.Tablo("SELECT a_afiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", S1), 0, "a_afiyat"), 2)
+                            Assert.Equal(50.0, NULD(Oturum.Tablo("SELECT a_afiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", S2), 0, "a_afiyat"), 2)
+                            F.MenuItem1.PerformClick()
+                            Dim D = Oturum.Tablo("SELECT s.a_kod FROM " & KUL.tper & "stkgdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 17 AND d.a_id = @ID", "@ID", ID)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(S2, NULA(D, 0, "a_kod"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Sil" on the list deletes the chosen unapproved purchase invoice with its lines.</summary>
+    <Fact>
+    Public Sub Listeden_secilen_fatura_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            Dim ID As Long = Fatura_Ac(F, Stok_Ac(10, 50))
+                            F.Button8.PerformClick()
+                            For i As Integer = 0 To F.DGV1.Rows.Count - 1
+                                If F.DGV1.X_NULN(i, "a_tur") = 17 AndAlso F.DGV1.X_NULN(i, "a_id") = ID Then F.DGV1.X_Secili_Satir = i
+                            Next
+                            Assert.Equal(ID, CLng(F.DGV1.X_NULN(F.DGV1.X_Secili_Satir, "a_id")))
+                            F.Button5.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkgmas WHERE a_tur = 17 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkgdet WHERE a_tur = 17 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+
 End Class
