@@ -1,4 +1,4 @@
-Imports eyaz.eyazdll4
+﻿Imports eyaz.eyazdll4
 
 ''' <summary>The stock card (STOK): saved, found by its code, a second card with the same code refused, deleted.</summary>
 Public Class STOK_Testleri
@@ -70,4 +70,52 @@ Public Class STOK_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>"Rapor" shows the found card in the card report; "Barkod Basım" hands its labels (the count typed) to the label report.</summary>
+    <Fact>
+    Public Sub Bulunan_kart_raporlanir_ve_barkodu_basilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("S")
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Kart_Kaydet(F, KOD, "Raporlanan " & KOD)
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.B_RAPOR.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal("r_stokkart.frx", R.R_DOSYA)
+                            Assert.Equal(KOD, NULA(R.R_VERI, 0, "a_kod"))
+                            R.Close()
+                            F.TabControl1.SelectedTabPage = F.TabPage1
+                            F.TextBox45.Text = "3"
+                            F.B_BARKOD_BAS.PerformClick()
+                            R = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal("stok_bar_1.frx", R.R_DOSYA)
+                            Assert.Equal(3, R.R_VERI.Select("a_kod = '" & KOD & "'").Length)
+                            R.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Liste" on the special prices tab lists the card's prices (STOK_FIYAT).</summary>
+    <Fact>
+    Public Sub Fiyat_listesi_karti_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("S")
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Kart_Kaydet(F, KOD, "Fiyatli " & KOD)
+                            F.TabControl1.SelectedTabPage = F.TabPage3
+                            F.B_LISTE.PerformClick()
+                            Dim L As GALBEREX.STOK_FIYAT = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.STOK_FIYAT)().Last()
+                            Dim DT As DataTable = CType(L.DGV1.DataSource, DataTable)
+                            Assert.Equal(1, DT.Rows.Count)
+                            Assert.Equal(KOD, NULA(DT, 0, "a_kod"))
+                            L.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
+
 End Class

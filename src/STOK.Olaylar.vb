@@ -1,0 +1,114 @@
+Imports eyaz
+Imports eyaz.eyazdll4
+
+' The stock card's buttons and boxes that no piece joined, written after the forms that already do
+' the same job: the stock report's card list (rapor_stok, r_stokkart.frx), the price list
+' (STOK_FIYAT), the label print (Barkod_Bas), the group lists (STOK_GRUP6) and the card's own
+' handlers in STOK.Eksik.
+Partial Public Class STOK
+
+    ''' <summary>"Rapor": the card on screen as the stock report's card list shows it (r_stokkart.frx).</summary>
+    Private Sub B_RAPOR_Click(sender As Object, e As EventArgs) Handles B_RAPOR.Click
+        If Val(K_ID.Text) = 0 Then SORU("Uyarı", "Önce stok kartını kaydediniz.", "T") : Exit Sub
+        Dim VERI As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_kod, a_adi, a_aadi, a_tur, a_birim, a_barkod, a_grup1, a_grup2, a_grup3, a_grup4, a_grup5, a_grup6," &
+            " a_afiyat, a_sfiyat, a_alkdvor, a_sakdvor, a_akpas, a_kalan FROM " & KUL.tfrm & "stok WHERE a_id = @ID", "@ID", CLng(Val(K_ID.Text)))
+        VERI.TableName = "VERI"
+        Dim F As New FR_Goster
+        F.R_TUR = "DATA" : F.R_DOSYA = "r_stokkart.frx" : F.R_VERI = VERI : F.R_SQL = ""
+        F.MdiParent = genel.F_ANA
+        F.Show()
+    End Sub
+
+    ''' <summary>"Liste": the price list (STOK_FIYAT) of the card on screen.</summary>
+    Private Sub B_LISTE_Click(sender As Object, e As EventArgs) Handles B_LISTE.Click
+        Dim F As New STOK_FIYAT
+        F.MdiParent = genel.F_ANA
+        F.Show()
+        F.TextBox1.Text = TextBox1.Text
+        F.Listele()
+    End Sub
+
+    ''' <summary>"Barkod Basım": TextBox45 labels of the card (Barkod_Bas), of the user's warehouse.</summary>
+    Private Sub B_BARKOD_BAS_Click(sender As Object, e As EventArgs) Handles B_BARKOD_BAS.Click
+        If Val(K_ID.Text) = 0 Then SORU("Uyarı", "Önce stok kartını kaydediniz.", "T") : Exit Sub
+        If Val(TextBox45.Text) <= 0 Then SORU("Uyarı", "Barkod basım adedi giriniz.", "T") : TextBox45.Focus() : Exit Sub
+        Dim Br_Bas As New Barkod_Bas
+        Br_Bas.Ekle(CLng(Val(K_ID.Text)), CLng(Val(TextBox45.Text)), 0, 0, 0, CInt(KUL.ID_DEPO))
+        Br_Bas.Yazdir()
+    End Sub
+
+    ''' <summary>"Grup7": a name from the group 7 list (stokgrup7) into Txt_Grup7, as the price update picks groups 5 and 6.</summary>
+    Private Sub Btn_Grup7_Click(sender As Object, e As EventArgs) Handles Btn_Grup7.Click
+        Dim frm As New STOK_GRUP6
+        frm.HangiForm = "StokGrup7"
+        frm.KOD = ""
+        frm.ShowDialog()
+        If frm.KOD <> "" Then Txt_Grup7.Text = frm.KOD
+        frm.Dispose()
+        Txt_Grup7.Focus()
+    End Sub
+
+    '---------------------------------------------------------------- additional barcodes
+
+    ''' <summary>A double click on an additional barcode removes it, as Button32 does (it asks first).</summary>
+    Private Sub DG3_XGrid_DoubleClick(sender As Object, e As EventArgs) Handles DG3.XGrid_DoubleClick
+        Button32_Click(sender, e)
+    End Sub
+
+    ''' <summary>F5 in the additional barcode box makes a new barcode of the card's barcode type, as the card's other barcode boxes do.</summary>
+    Private Sub TextBox64_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox64.KeyDown
+        If e.KeyCode <> Keys.F5 Then Exit Sub
+        TextBox64.Text = BARKOD_URET(If(C_BARKOD.Text = "", "EAN13", C_BARKOD.Text))
+    End Sub
+
+    Private Sub TextBox64_GotFocus(sender As Object, e As EventArgs) Handles TextBox64.GotFocus, TextBox64.Click
+        TextBox64.SelectAll()
+    End Sub
+
+    Private Sub TextBox64_LostFocus(sender As Object, e As EventArgs) Handles TextBox64.LostFocus
+        TextBox64.Text = TextBox64.Text.Replace("'", "´")
+    End Sub
+
+    '---------------------------------------------------------------- boxes
+
+    ''' <summary>The quantities panel names its units after the card's main, 1st and 2nd units.</summary>
+    Private Sub Birim_TextChanged(sender As Object, e As EventArgs) Handles TextBox3.TextChanged, TextBox6.TextChanged, TextBox7.TextChanged
+        LBL_AnaBrm.Text = TextBox3.Text
+        LBL_1Brm.Text = TextBox6.Text
+        LBL_2Brm.Text = TextBox7.Text
+    End Sub
+
+    ''' <summary>The movement dates: date keys (F5 today), and a typed date is made whole when left.</summary>
+    Private Sub Hareket_Tarih_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox61.KeyDown, TextBox62.KeyDown
+        KeyDown_DATE(CType(sender, TextBox), e)
+    End Sub
+
+    Private Sub Hareket_Tarih_LostFocus(sender As Object, e As EventArgs) Handles TextBox61.LostFocus, TextBox62.LostFocus
+        Dim T As TextBox = CType(sender, TextBox)
+        T.Text = tarih_mi(T)
+    End Sub
+
+    ''' <summary>A customer code typed over is no longer the one looked up: its id (and the order list's name) clear until it is left.</summary>
+    Private Sub Cari_TextChanged(sender As Object, e As EventArgs) Handles TextBox63.TextChanged, Txt_SipCari.TextChanged
+        Dim T As TextBox = CType(sender, TextBox)
+        If Not T.Focused Then Exit Sub
+        T.Tag = 0
+        If T Is Txt_SipCari Then Lbl_SipCari.Text = ""
+    End Sub
+
+    ''' <summary>The number boxes of the extra prices take what their sibling number boxes take; Enter moves on.</summary>
+    Private Sub Tsayi_xEYAZ_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Tsayi9.xEYAZ_KeyPress, Tsayi10.xEYAZ_KeyPress
+        If e.KeyChar = Chr(13) Then
+            e.Handled = True
+            SelectNextControl(CType(sender, Control), True, True, True, True)
+        End If
+    End Sub
+
+    Private Sub TNsayi_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles TNsayi8.xEYAZ_KeyDown, TNsayi9.xEYAZ_KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            SelectNextControl(CType(sender, Control), True, True, True, True)
+        End If
+    End Sub
+
+End Class
