@@ -178,4 +178,27 @@ Public Class Fatura_Al_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>The quick sales return (FATURA_PARI) opens, takes a stock line by its code, saves and approves it: the stock comes back in.</summary>
+    <Fact>
+    Public Sub Hizli_satis_iade_faturasi_kaydedilir_ve_onaylanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Dim F As New GALBEREX.FATURA_PARI
+                            F.DEPO = 1
+                            F.Show()
+                            F.ComboBox1.Text = Sozlukde_Bul("Stok Kodu", L_LISAN)
+                            F.TextBox1.Text = Stok
+                            F.TextBox2.Text = "2"
+                            Enter_Bas(F.TextBox1)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Assert.False(F.Button7.Enabled)
+                            F.Close()
+                            Assert.Equal(1, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "stkcmas WHERE a_tur = 12 AND a_id = @ID", "@ID", ID), 0, "a_kesin"))
+                            Assert.Equal(2.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkhdet WHERE a_tur = 12 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
+                        End Sub)
+    End Sub
+
 End Class

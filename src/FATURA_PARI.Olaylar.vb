@@ -1,0 +1,115 @@
+Imports eyaz
+Imports eyaz.eyazdll4
+
+' The quick sales return invoice's load, numbering, save and approval, which no piece held: written
+' after its twin the quick purchase invoice (FATURA_ALISB: STOK_ISLEM_Load, Button10, Button7,
+' BFis_Kaydet) on this form's stkcmas/stkcdet pieces and its type 12 (FTUR.Tag).
+Partial Public Class FATURA_PARI
+
+    Private Sub FATURA_PARI_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        TextBox5.Text = TTAR.KTAR(Now.Date.ToShortDateString)
+        Grid2_Olustur()
+        ComboBox1.Items.Add(Sozlukde_Bul("Stok Kodu", L_LISAN))
+        ComboBox1.Items.Add(Sozlukde_Bul("Barkod", L_LISAN))
+        ComboBox1.Text = Sozlukde_Bul("Barkod", L_LISAN)
+        CARI = 1
+        bilgi_yaz()
+        tablo.Clear()
+        eb_sira = 1
+        SATIR_EKLE(1)
+        yeni_belge()
+        Button10_Click(sender, e)
+        Personel_doldur()
+        TextBox1.Focus()
+        Me.Location = New Point(0, 0)
+        ' The date can be changed only with the date-change permission.
+        TextBox5.ReadOnly = KUL.PRM_EHa_degtari <> XL_Evet
+        Lisan_Yukle("T-SET", Me)
+    End Sub
+
+    Private Sub FATURA_PARI_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        U_YONET.CIKART("Hızlı Satış İade Faturası")
+    End Sub
+
+    ''' <summary>A blank number takes the next one of the type; a typed one reads that document.</summary>
+    Private Sub Button10_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button10.Click
+        If Trim(TextBox7.Text) = "" Then
+            GIZLE(True)
+            TextBox7.Text = TSAY.MAX_FIS_SCFAT(Val(FTUR.Tag), 0)
+            K_ID.Text = TextBox7.Text
+            K_ID.Tag = K_ID.Text
+            TextBox7.Text = KUL.KOD & "-" & TextBox7.Text
+            TextBox13.Visible = False
+            TextBox14.Focus()
+        Else
+            belge_oku()
+            TextBox13.Visible = False
+            TextBox14.Focus()
+        End If
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button7.Click
+        belge_kaydet(0)
+        TextBox7.Focus()
+    End Sub
+
+    ''' <summary>Approves the saved return (the customer is credited, the stock comes back) or withdraws the approval.</summary>
+    Private Sub BFis_Kaydet_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BFis_Kaydet.Click
+        If Trim(TextBox7.Text) = "" Then SORU("Uyarı", "İşlem nosu boş olamaz.", "T") : TextBox7.Focus() : Exit Sub
+        If tablo.Rows.Count = 0 OrElse (tablo.Rows.Count = 1 AndAlso Val(tablo.Rows(0)("sid") & "") = 0) Then
+            SORU("Uyarı", "Boş belge kaydedilemez ve onaylanamaz.", "T")
+            Exit Sub
+        End If
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belge onaylanamaz.", "T") : Exit Sub
+        If Button7.Enabled = False Then
+            If Onay_Silebilirmi(Me) = False Then Exit Sub
+            belge_kaydet(0)
+            belge_yansit(0)
+            stok_yansit(0)
+            BFis_Kaydet.Text = XL_ONAYLA
+            Button7.Enabled = True
+            GIZLE(True)
+        Else
+            If KUL.PRM_BelgeOnay = XL_Hayir Then SORU("Uyarı", "Kullanıcınızın Belge Onaylama Hakkı yok.", "T") : Exit Sub
+            If MaliDonemKontrolPrm = 1 AndAlso MaliDonemKontrol(TextBox5.Text) = False Then Exit Sub
+            belge_kaydet(1)
+            belge_yansit(1)
+            stok_yansit(1)
+            Button7.Enabled = False
+            BFis_Kaydet.Text = XL_ONAYIPTAL
+            GIZLE(False)
+        End If
+        TextBox1.Focus()
+    End Sub
+
+    ''' <summary>The "..." beside the customer code, which GIZLE enables with it: the customer picker.</summary>
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
+        Dim CAR As New CARI_Y
+        CAR.ShowDialog()
+        If CAR.KOD <> "" Then
+            TextBox14.Text = CAR.KOD
+            TextBox14_LostFocus(sender, e)
+        End If
+        CAR.Dispose()
+        TextBox1.Focus()
+    End Sub
+
+    Private Sub TextBox14_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox14.KeyDown
+        If e.KeyCode = Keys.F3 Then Button2_Click(sender, e)
+    End Sub
+
+    Private Sub Kutu_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox14.GotFocus, TextBox14.Click, TextBox1.GotFocus
+        CType(sender, TextBox).SelectAll()
+    End Sub
+
+    ''' <summary>F3 in the barcode box picks a stock from the stock list and adds it by its code.</summary>
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox1.KeyDown
+        If e.KeyCode <> Keys.F3 Then Exit Sub
+        F_STOK.ShowDialog()
+        If F_STOK.KOD = "" Then Exit Sub
+        ComboBox1.Text = Sozlukde_Bul("Stok Kodu", L_LISAN)
+        TextBox1.Text = F_STOK.KOD
+        TextBox1_KeyPress(sender, New KeyPressEventArgs(ChrW(13)))
+    End Sub
+
+End Class
