@@ -1003,4 +1003,47 @@ Partial Public Class FATURA_AL
         If Val(XGrid1.X_NULA(e.RowHandle, "a_sipdur")) = 1 Then e.Appearance.BackColor = Color.LightYellow
     End Sub
 
+    '---------------------------------------------------------------- orders from the invoice
+
+    Private Sub MenuItem40_Click(sender As Object, e As EventArgs) Handles MenuItem40.Click
+        Siparis_Olustur(34)
+    End Sub
+
+    Private Sub MenuItem20_Click(sender As Object, e As EventArgs) Handles MenuItem20.Click
+        Siparis_Olustur(33)
+    End Sub
+
+    ''' <summary>
+    ''' "Verilen / Alınan Sipariş Oluştur": an order of type TUR (34 given, 33 received) of the
+    ''' invoice's account, with all its lines at their quantities, prices, VAT and discounts,
+    ''' written as the min-stock order (SIPARIS_MS) writes one.
+    ''' </summary>
+    Private Sub Siparis_Olustur(ByVal TUR As Integer)
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belgeden sipariş oluşturulamaz.", "T") : Exit Sub
+        Dim ID As Long = TSAY.MAX_FIS_SIP(TUR, 1, "")
+        Dim Bugun As Date = Now.Date
+        Dim ACK As String = FTUR.Text & " " & TextBox7.Text
+        Dim T_Tutar, T_Kdv As Double
+        Dim SIRA As Integer = 0
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipmas (a_tur, a_id, a_kod, a_bno, a_ack, a_tarih, a_teslim, a_cari_id, a_ambar_id, a_giskonto, a_isktop, a_kdvtop, a_tuttop, a_kapat, a_cuser, a_cdate, a_ctime, a_bloke, a_kesin)" &
+            " VALUES (@TUR, @ID, @KOD, @KOD, @ACK, @TARIH, @TARIH, @CARI, @DEPO, 0, 0, 0, 0, 0, @USER, @TARIH, @SAAT, 0, 0)",
+            "@TUR", TUR, "@ID", ID, "@KOD", CStr(ID), "@ACK", ACK, "@TARIH", Bugun, "@CARI", CLng(Val(TextBox19.Tag)), "@DEPO", CLng(Val(TextBox12.Tag)),
+            "@USER", CLng(Val(KUL.KOD)), "@SAAT", Now.ToString("HH:mm"))
+        For i As Integer = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.X_NULN(i, "sid") = 0 Then Continue For
+            SIRA += 1
+            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipdet (a_tur, a_id, a_sira, a_sirano, a_tarih, a_teslim, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_kapamik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isktut, a_tutar, a_ack, a_bloke, a_kesin, a_sbrm, a_sbrmcrp, a_sbrmmik, a_sbrmfiy)" &
+                " VALUES (@TUR, @ID, @SIRA, @SIRA, @TARIH, @TARIH, @CARI, @STOK, @DEPO, @MIK, 0, @FIY, @KDV, @KDVTUT, @ISK, @ISKTUT, @TUTAR, @ACK, 0, 0, @BRM, @CRP, @BMIK, @BFIY)",
+                "@TUR", TUR, "@ID", ID, "@SIRA", SIRA, "@TARIH", Bugun, "@CARI", CLng(Val(TextBox19.Tag)), "@STOK", XGrid1.X_NULN(i, "sid"),
+                "@DEPO", XGrid1.X_NULN(i, "a_ambar_id"), "@MIK", XGrid1.X_NULD(i, "smik"), "@FIY", XGrid1.X_NULD(i, "sfiyat"), "@KDV", XGrid1.X_NULD(i, "skdvo"),
+                "@KDVTUT", XGrid1.X_NULD(i, "tut_kdv"), "@ISK", XGrid1.X_NULD(i, "sisko"), "@ISKTUT", XGrid1.X_NULD(i, "tut_isk"), "@TUTAR", XGrid1.X_NULD(i, "tut_top"),
+                "@ACK", XGrid1.X_NULA(i, "sack"), "@BRM", XGrid1.X_NULA(i, "sabirim"), "@CRP", XGrid1.X_NULD(i, "sbrmcarp"), "@BMIK", XGrid1.X_NULD(i, "sbrmmik"), "@BFIY", XGrid1.X_NULD(i, "sbrmfiy"))
+            T_Tutar += XGrid1.X_NULD(i, "tut_top")
+            T_Kdv += XGrid1.X_NULD(i, "tut_kdv")
+        Next
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipmas SET a_kdvtop = @KDV, a_tuttop = @TUTAR WHERE a_tur = @TUR AND a_id = @ID",
+            "@KDV", T_Kdv, "@TUTAR", T_Tutar, "@TUR", TUR, "@ID", ID)
+        SORU("Bilgi", Sozlukde_Bul("Sipariş oluşturuldu. Sipariş No: ", L_LISAN) & ID, "T")
+    End Sub
+
 End Class

@@ -4,6 +4,7 @@ Imports eyaz.eyazdll4
 ' The purchase invoice's print (Button23) and its back-to-the-list button (Button8), joined as
 ' their twins on the sales invoice (FATURA_SAT.21 and FATURA_SAT.17) do the job: that print
 ' already names the purchase types 17 to 22 and their report files r_fat_sat_17..22.frx.
+' The text label print (HIZ_BARKODBAS, MenuItem31/32) follows the sales invoice's the same way.
 Partial Public Class FATURA_AL
 
     ''' <summary>
@@ -875,6 +876,257 @@ Partial Public Class FATURA_AL
         DGV1.Focus()
 
 
+    End Sub
+
+    ''' <summary>"Girilecek Miktar Kadar Bas": the count typed, for each selected line, through the text label template (HIZ_BARKODBAS).</summary>
+    Private Sub MenuItem32_Click(sender As Object, e As EventArgs) Handles MenuItem32.Click
+        Dim ADET As Long = CLng(Val(Trim(InputBox("Kaç Adet Barkod Basılsın?", "Barkod Basımı", "1"))))
+        If ADET > 0 Then HIZ_BARKODBAS(ADET)
+    End Sub
+
+    ''' <summary>"Faturadaki Miktar Kadar Bas": each selected line's own quantity of labels.</summary>
+    Private Sub MenuItem31_Click(sender As Object, e As EventArgs) Handles MenuItem31.Click
+        HIZ_BARKODBAS(0)
+    End Sub
+
+    ''' <summary>
+    ''' The labels of the selected lines through a text template (.LDF) into out.txt and yaz.bat, as
+    ''' the sales invoice prints them (FATURA_SAT.HIZ_BARKODBAS), on this invoice's lines (stkgdet).
+    ''' </summary>
+    Sub HIZ_BARKODBAS(ByVal Adet As Long)
+        Dim SS As String
+        Dim dsx As New DataTable
+        Dim dsxl As New DataTable
+        Dim P1, P2, LS, OneLine As String
+        Dim J, K As Integer
+        Dim SS1 As Integer = 0
+        Dim ProdPath As String = ""
+        Dim MK As Long = 0
+        Dim TXM2 As String = ""
+        Dim TXM As String = ""
+        Dim SORA As New DataTable
+        Dim J_ As Integer = 0
+        Dim I As Integer = 0
+        Dim dst As New DataTable
+        Dim dirs As String
+        Dim dgBarkod As New OpenFileDialog
+
+        If XGrid1.GridView1.SelectedRowsCount = 0 Then SORU("Uyarı", "Barkodlanacak Fatura Satırları Seçilmemiştir.", "T") : XGrid1.Focus() : Exit Sub
+        ' The file dialog can change the current directory. It is restored because "out.txt" and
+        ' "yaz.bat" are opened by relative path.
+        dirs = CurDir()
+        dgBarkod.Filter = "E-Yaz Barkod Tasarımı (*.LDF)|*.LDF|Tüm Dosyalar (*.*)|*.*"
+        dgBarkod.FilterIndex = 1
+        If dgBarkod.ShowDialog() = Windows.Forms.DialogResult.OK Then ProdPath = dgBarkod.FileName.ToString()
+        ChDir(dirs)
+        If ProdPath = "" Then Exit Sub
+        'Varsayılan barkod tasarım veri dosyasına okunuyor.
+        Try
+            ' File number 1 is reused for the output below, so the template must be read whole and
+            ' closed first.
+            FileOpen(1, ProdPath, OpenMode.Input)
+            LS = InputString(1, CInt(LOF(1)))
+            FileClose(1)
+        Catch ex As Exception
+            SORU("Hata : ", Sozlukde_Bul("barkod tasarım dosyası açılamadı  ", L_LISAN) & ProdPath, "T")
+            Exit Sub
+        End Try
+
+        Try
+            ' The output file is overwritten on every run.
+            FileOpen(1, "out.txt", OpenMode.Output)
+        Catch ex As Exception
+            SORU("Hata : ", Sozlukde_Bul("barkod dosyası oluşturulamıyor  ", L_LISAN) & "out.txt", "T")
+            Exit Sub
+        End Try
+
+
+        FARE(Me, 1)
+        For K = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.Rows(K).Selected Then
+                SS = ""
+                SS = "SELECT Stok.a_id, Stok.a_kod, Stok.a_adi, Stok.a_aadi, Stok.a_birim, Stok.a_tur, Stok.a_ekod, Stok.a_eadi, Stok.a_okod, Stok.a_barkod, Stok.a_1birim, Stok.a_1brmcar, Stok.a_2birim, Stok.a_2brmcar, Stok.a_alkdvor, Stok.a_sakdvor, "
+                SS = SS & " Stok.a_aisk, Stok.a_sisk, Stok.a_acik, Stok.a_giren, Stok.a_cikan, Stok.a_kalan, Stok.a_afiyat, Stok.a_sfiyat, Stok.a_flkul, Stok.a_afliste, Stok.a_sfliste, Stok.a_cuser, Stok.a_cdate, Stok.a_ctime, Stok.a_muser, Stok.a_mdate, "
+                SS = SS & " Stok.a_mtime, Stok.a_bloke, Stok.a_grup1, Stok.a_grup2, Stok.a_grup3, Stok.a_aon, Stok.a_son, Stok.a_afkurid, Stok.a_sfkurid, Stok.a_fcarp, Stok.a_yazar, Stok.a_yayinevi, Stok.a_malim, Stok.a_muretim_giris, "
+                SS = SS & " Stok.a_malim_iade, Stok.a_mdiger_giris, Stok.a_malim_indirim, Stok.a_msatis, Stok.a_msarf, Stok.a_mfire, Stok.a_msatis_iade, Stok.a_msatis_indirim, Stok.a_mdiger_cikis, Stok.a_otvid, Stok.a_kresim, Stok.a_bresim, "
+                SS = SS & " Stok.a_ofiyat1, Stok.a_ofiyat2, Stok.a_ofiyat3, Stok.a_ofiyat4, Stok.a_ofiyat5, Stok.a_ofiyat6, Stok.a_ofkurid1, Stok.a_ofkurid2, Stok.a_ofkurid3, Stok.a_ofkurid4, Stok.a_ofkurid5, Stok.a_ofkurid6, Stok.a_puan, Stok.a_tplu, "
+                SS = SS & " Stok.a_ykasa, Stok.a_bartip, Stok.a_marka, Stok.a_model, Stok.a_raf, Stok.a_grup4, Stok.a_grup5, Stok.a_grup6, Stok.a_intpfiyat, Stok.a_intvfiyat, Stok.a_akpas, Stok.a_pesfkurid, Stok.a_vadfkurid, Stok.a_mailkgilkc, "
+                SS = SS & " Stok.a_mailkgilkctar, Stok.a_masongilkc, Stok.a_masongilkctar, Stok.a_mayuragort, Stok.a_mayuragorttar, Stok.a_1brmbar, Stok.a_1brmfiy, Stok.a_1brmkurid, Stok.a_2brmbar, Stok.a_2brmfiy, Stok.a_2brmkurid, Stok.a_bilgi1, "
+                SS = SS & " Stok.a_bilgi2, Stok.a_bilgi3, Stok.a_bilgi4, Stok.a_bilgi5, Stok.a_bilgi6, Stok.a_bilgi7, Stok.a_bilgi8, Stok.a_bilgi9, Stok.a_bilgi10, Stok.a_bilgi11, Stok.a_bilgi12, Stok.a_bilgi13, Stok.a_bilgi14, Stok.a_bilgi15, Stok.a_bilgi16, "
+                SS = SS & " Stok.a_bilgi17, Stok.a_bilgi18, Stok.a_bilgi19, Stok.a_bilgi20, Depo.a_Raf AS a_deporaf"
+                SS = SS & " FROM " & KUL.tfrm & "stok  AS Stok INNER JOIN"
+                SS = SS & " " & KUL.tfrm & "stokdeg AS Depo ON Stok.a_id = Depo.a_id"
+                SS = SS & " WHERE  (Depo.a_ambid = " & NULN(XGrid1, K, "a_ambar_id") & ")"
+                ' For reftip "A", labels are printed for the stock ids recorded against this
+                ' invoice line (matched on a_refsira), not for the line's own sid.
+                If VT_BILGI(KUL.tfrm & "stok", "a_id", "a_reftip", CDbl(NULN(XGrid1, K, "sid"))) = "A" Then          'Alt Birim Faturadan Geldiyse alt birimde yazdır
+                    TXM = ""
+                    TXM = "SELECT    a_stok_id"
+                    TXM += " FROM " & KUL.tper & "stkgdet"
+                    TXM += " WHERE (a_refsira = " & NULN(XGrid1, K, "sira") & ")"           'faturadan geliyorsan siparişe aktarılmamış olması gerekiyor
+                    TXM = TXM + " AND a_tur=" & Val(FTUR.Tag) & " AND a_id=" & Val(K_ID.Text)
+                    SORA = SQL_TABLO(TXM, "T", False, False, False)
+                    TXM2 = ""
+                    For J_ = 0 To SORA.Rows.Count - 1
+                        TXM2 += " " & NULN(SORA, J_, "a_stok_id")
+                        ' The ids are joined with commas and no trailing comma, for example " 12,
+                        ' 15".
+                        If J_ <> SORA.Rows.Count - 1 Then TXM2 += ","
+                    Next
+                    SS = SS & " AND Stok.a_id IN( " & TXM2 & ") "
+                Else                                                                       'Müşteri Fiyat Listesinden Gelenin reftipi "F"
+                    SS = SS & " AND Stok.a_id = " & NULN(XGrid1, K, "sid") & " "
+                End If
+                dsx = SQL_TABLO(SS)
+
+                ' The query can return several stock rows for one line. Each one gets its own set
+                ' of labels.
+                For I = 0 To dsx.Rows.Count - 1             'aynı üründen onlarcası varsa
+
+                    ' Adet 0 means one label per invoiced unit. CLng rounds to even, so 2.5 gives
+                    ' 2 labels and 3.5 gives 4. A quantity of zero prints nothing.
+                    If Adet = 0 Then
+                        SS = ""
+                        SS = "SELECT a_sbrmmik"
+                        SS = SS & " FROM " & KUL.tper & "stkgdet"
+                        SS = SS & " WHERE a_tur=" & Val(FTUR.Tag) & " AND a_id=" & Val(K_ID.Text)
+                        SS = SS & " AND a_stok_id=" & NULN(dsx, I, "a_id")
+                        dst = SQL_TABLO(SS, "T", False, False, False)
+                        MK = CLng(NULD(dst, 0, "a_sbrmmik"))
+                    Else
+                        MK = Adet
+                    End If
+
+
+                    For J = 1 To CInt(MK)                             'istenen bar.miktarı
+                        P1 = LS
+                        ' @a_tl carries the sale price scaled by 1,000,000. Commas from the format
+                        ' become spaces, so 1.5 prints as "1 500 000.00".
+                        P2 = Format(NULD(dsx, 0, "a_sfiyat") * 1000000, "###,##0.00")
+                        OneLine = Format(NULD(dsx, 0, "a_sfiyat"), "###,##0.00")
+
+                        P2 = P2.Replace(",", " ")
+                        OneLine = OneLine.Replace(",", " ")
+
+                        ' Each copy starts from the untouched template in LS. Placeholders are
+                        ' plain text replacements applied in this order.
+                        P1 = P1.Replace("@a_id", NULA(dsx, I, "a_id"))
+                        P1 = P1.Replace("@a_kod", NULA(dsx, I, "a_kod"))
+                        P1 = P1.Replace("@a_adi", NULA(dsx, I, "a_adi"))
+                        P1 = P1.Replace("@a_aadi", NULA(dsx, I, "a_aadi"))
+                        P1 = P1.Replace("@a_birim", NULA(dsx, I, "a_birim"))
+                        P1 = P1.Replace("@a_tur", NULA(dsx, I, "a_tur"))
+                        P1 = P1.Replace("@a_ekod", NULA(dsx, I, "a_ekod"))
+                        P1 = P1.Replace("@a_eadi", NULA(dsx, I, "a_eadi"))
+                        P1 = P1.Replace("@a_okod", NULA(dsx, I, "a_okod"))
+                        P1 = P1.Replace("@a_barkod", NULA(dsx, I, "a_barkod"))
+                        P1 = P1.Replace("@a_1birim", NULA(dsx, I, "a_1birim"))
+                        P1 = P1.Replace("@a_1brmcar", NULA(dsx, I, "a_1brmcar"))
+                        P1 = P1.Replace("@a_2birim", NULA(dsx, I, "a_2birim"))
+                        P1 = P1.Replace("@a_2brmcar", NULA(dsx, I, "a_2brmcar"))
+                        P1 = P1.Replace("@a_alkdvor", NULA(dsx, I, "a_alkdvor"))
+                        P1 = P1.Replace("@a_sakdvor", NULA(dsx, I, "a_sakdvor"))
+                        P1 = P1.Replace("@a_aisk", NULA(dsx, I, "a_aisk"))
+                        P1 = P1.Replace("@a_sisk", NULA(dsx, I, "a_sisk"))
+                        P1 = P1.Replace("@a_acik", NULA(dsx, I, "a_acik"))
+                        P1 = P1.Replace("@a_giren", NULA(dsx, I, "a_giren"))
+                        P1 = P1.Replace("@a_cikan", NULA(dsx, I, "a_cikan"))
+                        P1 = P1.Replace("@a_kalan", NULA(dsx, I, "a_kalan"))
+                        P1 = P1.Replace("@a_afiyat", Format(NULD(dsx, I, "a_afiyat"), "###,##0.00"))
+                        P1 = P1.Replace("@a_sfiyat", Format(NULD(dsx, I, "a_sfiyat"), "###,##0.00"))
+                        P1 = P1.Replace("@a_tl", P2.ToString)
+                        P1 = P1.Replace("@a_ytl", OneLine.ToString)
+                        P1 = P1.Replace("@a_grup1", NULA(dsx, I, "a_grup1"))
+                        P1 = P1.Replace("@a_grup2", NULA(dsx, I, "a_grup2"))
+                        P1 = P1.Replace("@a_grup3", NULA(dsx, I, "a_grup3"))
+                        P1 = P1.Replace("@a_kresim", NULA(dsx, I, "a_kresim"))
+                        P1 = P1.Replace("@a_bresim", NULA(dsx, I, "a_bresim"))
+                        P1 = P1.Replace("@a_tarih", TTAR.TARIH)
+                        P1 = P1.Replace("@a_saat", TTAR.SAAT)
+                        ' @a_kadet is the invoice line quantity from the grid, not the stock
+                        ' record.
+                        P1 = P1.Replace("@a_kadet", NULN(XGrid1, K, "smik"))
+
+                        P1 = P1.Replace("@a_ofiyat1", Format(NULD(dsx, I, "a_ofiyat1"), "###,##0.00"))
+                        P1 = P1.Replace("@a_ofiyat2", Format(NULD(dsx, I, "a_ofiyat2"), "###,##0.00"))
+                        P1 = P1.Replace("@a_ofiyat3", Format(NULD(dsx, I, "a_ofiyat3"), "###,##0.00"))
+                        P1 = P1.Replace("@a_ofiyat4", Format(NULD(dsx, I, "a_ofiyat4"), "###,##0.00"))
+                        P1 = P1.Replace("@a_ofiyat5", Format(NULD(dsx, I, "a_ofiyat5"), "###,##0.00"))
+                        P1 = P1.Replace("@a_ofiyat6", Format(NULD(dsx, I, "a_ofiyat6"), "###,##0.00"))
+
+                        P1 = P1.Replace("@a_ofkurid1", NULA(dsx, I, "a_ofkurid1"))
+                        P1 = P1.Replace("@a_ofkurid2", NULA(dsx, I, "a_ofkurid2"))
+                        P1 = P1.Replace("@a_ofkurid3", NULA(dsx, I, "a_ofkurid3"))
+                        P1 = P1.Replace("@a_ofkurid4", NULA(dsx, I, "a_ofkurid4"))
+                        P1 = P1.Replace("@a_ofkurid5", NULA(dsx, I, "a_ofkurid5"))
+                        P1 = P1.Replace("@a_ofkurid6", NULA(dsx, I, "a_ofkurid6"))
+
+                        P1 = P1.Replace("@a_puan", NULA(dsx, I, "a_puan"))
+                        P1 = P1.Replace("@a_tplu", NULA(dsx, I, "a_tplu"))
+                        P1 = P1.Replace("@a_ykasa", NULA(dsx, I, "a_ykasa"))
+                        P1 = P1.Replace("@a_bartip", NULA(dsx, I, "a_bartip"))
+                        P1 = P1.Replace("@a_marka", NULA(dsx, I, "a_marka"))
+                        P1 = P1.Replace("@a_model", NULA(dsx, I, "a_model"))
+                        P1 = P1.Replace("@a_raf", NULA(dsx, I, "a_raf"))
+                        P1 = P1.Replace("@a_deporaf", NULA(dsx, I, "a_deporaf"))
+
+                        P1 = P1.Replace("@a_grup4", NULA(dsx, I, "a_grup4"))
+                        P1 = P1.Replace("@a_grup5", NULA(dsx, I, "a_grup5"))
+                        P1 = P1.Replace("@a_grup6", NULA(dsx, I, "a_grup6"))
+                        P1 = P1.Replace("@a_intpfiyat", NULA(dsx, I, "a_intpfiyat"))
+                        P1 = P1.Replace("@a_intvfiyat", NULA(dsx, I, "a_intvfiyat"))
+                        P1 = P1.Replace("@a_akpas", NULA(dsx, I, "a_akpas"))
+                        P1 = P1.Replace("@a_pesfkurid", NULA(dsx, I, "a_pesfkurid"))
+                        P1 = P1.Replace("@a_vadfkurid", NULA(dsx, I, "a_vadfkurid"))
+                        ' The "tar" placeholders must be replaced before their shorter prefixes.
+                        ' Otherwise "@a_mailkgilkc" would overwrite the start of
+                        ' "@a_mailkgilkctar".
+                        P1 = P1.Replace("@a_mailkgilkctar", NULA(dsx, I, "a_mailkgilkctar"))
+                        P1 = P1.Replace("@a_mailkgilkc", NULA(dsx, I, "a_mailkgilkc"))
+                        P1 = P1.Replace("@a_masongilkctar", NULA(dsx, I, "a_masongilkctar"))
+                        P1 = P1.Replace("@a_masongilkc", NULA(dsx, I, "a_masongilkc"))
+                        P1 = P1.Replace("@a_mayuragorttar", NULA(dsx, I, "a_mayuragorttar"))
+                        P1 = P1.Replace("@a_mayuragort", NULA(dsx, I, "a_mayuragort"))
+                        P1 = P1.Replace("@a_1brmbar", NULA(dsx, I, "a_1brmbar"))
+                        P1 = P1.Replace("@a_1brmfiy", NULA(dsx, I, "a_1brmfiy"))
+                        P1 = P1.Replace("@a_1brmkurid", NULA(dsx, I, "a_1brmkurid"))
+                        P1 = P1.Replace("@a_2brmbar", NULA(dsx, I, "a_2brmbar"))
+                        P1 = P1.Replace("@a_2brmfiy", NULA(dsx, I, "a_2brmfiy"))
+                        P1 = P1.Replace("@a_2brmkurid", NULA(dsx, I, "a_2brmkurid"))
+
+                        ' Lots are looked up by the invoice line key (itur, ino, sira, sid). The
+                        ' placeholders are numbered from 1 in query order: @lot1, @lotgir1,
+                        ' @lotcik1, and so on.
+                        SS = ""
+                        SS = "SELECT a_lotno, a_sonkultar, a_giren, a_cikan"
+                        SS = SS & " FROM " & KUL.tfrm & "stokparti"
+                        SS += " WHERE "
+                        SS = SS & " (a_tur = " & NULN(XGrid1, K, "itur") & ") AND "
+                        SS = SS & " (a_id = " & NULN(XGrid1, K, "ino") & ") AND "
+                        SS = SS & " (a_sira = " & NULN(XGrid1, K, "sira") & ") AND "
+                        SS = SS & " (a_stok_id = " & NULN(XGrid1, K, "sid") & ")"
+                        dsxl = SQL_TABLO(SS, "T", False, False, False)
+                        For SS1 = 0 To dsxl.Rows.Count - 1
+                            P1 = P1.Replace("@lot" & (SS1 + 1), NULA(dsxl, SS1, "a_lotno"))
+                            P1 = P1.Replace("@lotgir" & (SS1 + 1), NULA(dsxl, SS1, "a_giren"))
+                            P1 = P1.Replace("@lotcik" & (SS1 + 1), NULA(dsxl, SS1, "a_cikan"))
+                        Next SS1
+                        P1 = TURK(P1, 0)
+                        ' Every label is written followed by CRLF, one after another, into the
+                        ' same file.
+                        Print(1, P1 & vbCrLf)
+                    Next J
+                Next I
+
+            End If
+        Next K
+        ' The file must be closed before the batch runs so that it sees every label.
+        FileClose(1)
+        ' Shell does not wait for the batch, so the message below appears while printing may still
+        ' be running.
+        Shell("yaz.bat out.txt", AppWinStyle.Hide, False)
+        FARE(Me, 0)
+        SORU("Bilgi", "Barkodlar yazdırılıyor. ", "T")
     End Sub
 
 End Class

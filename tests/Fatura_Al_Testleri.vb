@@ -201,4 +201,25 @@ Public Class Fatura_Al_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>"Verilen Sipariş Oluştur" writes a given order of the invoice's supplier with the invoice's lines.</summary>
+    <Fact>
+    Public Sub Faturadan_verilen_siparis_olusturulur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Fatura_Ac(F, Stok)
+                            Dim CARI As Long = CLng(Val(F.TextBox19.Tag))
+                            F.MenuItem40.PerformClick()
+                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_brmfiy, s.a_kod FROM " & KUL.tper & "sipmas m JOIN " & KUL.tper & "sipdet d ON d.a_tur = m.a_tur AND d.a_id = m.a_id" &
+                                                 " JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE m.a_tur = 34 AND m.a_cari_id = @C", "@C", CARI)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(Stok, NULA(D, 0, "a_kod"))
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Equal(40.0, NULD(D, 0, "a_brmfiy"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
+
 End Class
