@@ -883,7 +883,7 @@ Partial Public Class FATURA_AL
     Public Sub H_Combo_Doldur()
         H_Combo.Items.Clear()
         For Each S As String In New String() {"01 Detay Bilgileri", "02 Stok Hareketi", "03 Sipariş Göster Aktar", "13 Teklif Göster", "04 İrsaliye Bağla",
-                "05 Seçilen Satırları Sil", "07 Ek Notlar", "08 Tablo", "09 Kolon Ayarlarını Sıfırla", "10 Barkod Basımı", "15 Stok Yeterlilik Durumu", "17 KDV Oran Matrah Bilgisi"}
+                "05 Seçilen Satırları Sil", "07 Ek Notlar", "08 Tablo", "09 Kolon Ayarlarını Sıfırla", "10 Barkod Basımı", "15 Stok Yeterlilik Durumu", "16 Dosyadan Oku", "17 KDV Oran Matrah Bilgisi"}
             H_Combo.Items.Add(Mid(S, 1, 3) & Sozlukde_Bul(Mid(S, 4), L_LISAN))
         Next
     End Sub
@@ -904,6 +904,10 @@ Partial Public Class FATURA_AL
             Case 10 : ContextMenu3.Show(CType(H_Islem, Control), New Point(0, 0))
             Case 13 : HIZ_TEKLIFLER()
             Case 15 : MenuItem42_Click(sender, e)
+            Case 16
+                GRP_DOku.Location = H_Combo.Location
+                GRP_DOku.BringToFront()
+                GRP_DOku.Visible = True
             Case 17
                 Dim frm As New Kdv_Matrah_Goster
                 frm.IDD = Val(K_ID.Text)
@@ -1044,6 +1048,44 @@ Partial Public Class FATURA_AL
         Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipmas SET a_kdvtop = @KDV, a_tuttop = @TUTAR WHERE a_tur = @TUR AND a_id = @ID",
             "@KDV", T_Kdv, "@TUTAR", T_Tutar, "@TUR", TUR, "@ID", ID)
         SORU("Bilgi", Sozlukde_Bul("Sipariş oluşturuldu. Sipariş No: ", L_LISAN) & ID, "T")
+    End Sub
+
+    '---------------------------------------------------------------- reading lines from a file
+
+    ''' <summary>
+    ''' "Dosya Ara": a text file of "barcode, quantity" lines (the separator chosen: comma, tab or
+    ''' space) becomes lines of the invoice, each added as a typed code is (the grid's change
+    ''' handler prices and saves it); barcodes not found are listed at the end.
+    ''' </summary>
+    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
+        GRP_DOku.Visible = False
+        If BFis_Kaydet.Text = XL_ONAYIPTAL Then Exit Sub
+        Dim Dialog1 As New OpenFileDialog With {.Filter = "Text Dosyaları (*.txt)|*.txt|Tüm Dosyalar (*.*)|*.*"}
+        Dim YOL As String = CurDir()
+        Dim DOSYA As String = If(Dialog1.ShowDialog() = DialogResult.OK, Dialog1.FileName, "")
+        ChDir(YOL)
+        If DOSYA <> "" Then Dosyadan_Oku(DOSYA)
+    End Sub
+
+    Public Sub Dosyadan_Oku(ByVal DOSYA As String)
+        Dim AYRAC As Char = ","c
+        If RadioButton5.Checked Then AYRAC = ControlChars.Tab
+        If RadioButton6.Checked Then AYRAC = " "c
+        Dim BULUNAMAYAN As New List(Of String)
+        For Each SATIR As String In System.IO.File.ReadAllLines(DOSYA, System.Text.Encoding.Default)
+            Dim P() As String = SATIR.Split(AYRAC)
+            If Trim(P(0)) = "" Then Continue For
+            If Not ST_KART.BUL(Trim(P(0))) Then BULUNAMAYAN.Add(Trim(P(0))) : Continue For
+            If XGrid1.Rows.Count = 0 OrElse XGrid1.X_NULN(XGrid1.Rows.Count - 1, "sid") <> 0 Then XGrid1.GridView1.AddNewRow()
+            Dim S As Integer = XGrid1.Rows.Count - 1
+            XGrid1.GridView1.SetRowCellValue(S, "skod", ST_KART.SKART.S01_kod)
+            If P.Length > 1 AndAlso Val(Trim(P(1))) <> 0 Then XGrid1.GridView1.SetRowCellValue(S, "sbrmmik", Val(Trim(P(1))))
+        Next
+        If BULUNAMAYAN.Count > 0 Then
+            MKUTU(Sozlukde_Bul("Bulunamayan barkodlar : ", L_LISAN) & String.Join(", ", BULUNAMAYAN), "T", "Uyarı")
+        Else
+            MKUTU("Dışarıdan Dosya Okuma İşlemi Tamamlandı.", "T", "Bilgi")
+        End If
     End Sub
 
 End Class

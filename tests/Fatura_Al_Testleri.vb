@@ -222,4 +222,26 @@ Public Class Fatura_Al_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>"Dosyadan Oku" adds a line for each "barcode, quantity" line of the file chosen; the unknown barcode is listed.</summary>
+    <Fact>
+    Public Sub Dosyadan_okunan_satirlar_faturaya_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            Dim S1 As String = Stok_Ac(10, 50)
+                            Dim ID As Long = Fatura_Ac(F, S1)
+                            Dim S2 As String = Stok_Ac(10, 50)
+                            Dim DOSYA As String = IO.Path.GetTempFileName()
+                            IO.File.WriteAllLines(DOSYA, {S2 & ",5", "YOK" & S2 & ",1"})
+                            F.RadioButton4.Checked = True
+                            F.Dosyadan_Oku(DOSYA)
+                            IO.File.Delete(DOSYA)
+                            Dim D = Oturum.Tablo("SELECT d.a_mik FROM " & KUL.tper & "stkgdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 17 AND d.a_id = @ID AND s.a_kod = @K", "@ID", ID, "@K", S2)
+                            Assert.Equal(5.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Contains(Oturum.Mesajlar, Function(m) m.Contains("YOK" & S2))
+                            F.Close()
+                        End Sub)
+    End Sub
+
 End Class
