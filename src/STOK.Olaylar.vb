@@ -111,4 +111,9 @@ Partial Public Class STOK
         End If
     End Sub
 
+    ''' <summary>A card that uses colours (a_kulrenk) has its colour list (Panel5, XGrid1) open for editing; the others do not.</summary>
+    Private Sub CheckBox13_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox13.CheckedChanged
+        Panel5.Enabled = CheckBox13.Checked
+    End Sub
+
 End Class
