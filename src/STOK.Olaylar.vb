@@ -116,4 +116,62 @@ Partial Public Class STOK
         Panel5.Enabled = CheckBox13.Checked
     End Sub
 
+    '---------------------------------------------------------------- more ledger accounts
+
+    ''' <summary>
+    ''' The "..." buttons of the ledger accounts that sit outside the accounting tab, each in the
+    ''' panel of its box: TabPage13 (TextBox78, TextBox80), the group 7 panel (TextBox90,
+    ''' TextBox91) and Panel12 (TextBox93); each opens the chart of accounts as the box's F3 does.
+    ''' </summary>
+    Private Sub Hesap_Button2_Click(sender As Object, e As EventArgs) Handles SimpleButton15.Click, SimpleButton16.Click, SimpleButton27.Click, SimpleButton28.Click, Button41.Click
+        Dim BUTONLAR As Object() = {SimpleButton15, SimpleButton16, SimpleButton27, SimpleButton28, Button41}
+        Dim KUTULAR As TextBox() = {TextBox78, TextBox80, TextBox90, TextBox91, TextBox93}
+        Hesap_Sec(KUTULAR(Array.IndexOf(BUTONLAR, sender)))
+    End Sub
+
+    '---------------------------------------------------------------- picture and alternatives
+
+    ''' <summary>A double click on the card's picture chooses its file (a_bresim, TextBox66).</summary>
+    Private Sub PictureBox2_DoubleClick(sender As Object, e As EventArgs) Handles PictureBox2.DoubleClick
+        Dim DLG As New OpenFileDialog With {.Filter = "Resim Dosyaları (*.jpg;*.jpeg;*.png;*.bmp;*.gif)|*.jpg;*.jpeg;*.png;*.bmp;*.gif|Tüm Dosyalar (*.*)|*.*"}
+        Dim YOL As String = CurDir()
+        If DLG.ShowDialog() = DialogResult.OK Then TextBox66.Text = DLG.FileName
+        ChDir(YOL)
+    End Sub
+
+    ''' <summary>The picture shows the file named in TextBox66, when there is one.</summary>
+    Private Sub TextBox66_TextChanged(sender As Object, e As EventArgs) Handles TextBox66.TextChanged
+        If TextBox66.Text <> "" AndAlso IO.File.Exists(TextBox66.Text) Then
+            PictureBox2.ImageLocation = TextBox66.Text
+        Else
+            PictureBox2.Image = Nothing
+            PictureBox2.ImageLocation = Nothing
+        End If
+    End Sub
+
+    ''' <summary>The alternatives of the card (Alternatifstok, DGV5): Button24 adds a stock chosen from the list, Button23 removes the chosen one, LinkLabel2 lists them again.</summary>
+    Private Sub Button24_Click(sender As Object, e As EventArgs) Handles Button24.Click
+        If Val(K_ID.Text) = 0 Then SORU("Uyarı", "Önce stok kartını kaydediniz.", "T") : Exit Sub
+        F_STOK.ShowDialog()
+        If F_STOK.KOD = "" Then Exit Sub
+        Dim AL As Long = CLng(Val(VT_BILGI(KUL.tfrm & "stok", "a_kod", "a_id", F_STOK.KOD)))
+        If AL = 0 OrElse AL = CLng(Val(K_ID.Text)) Then Exit Sub
+        If Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_stokid FROM " & KUL.tfrm & "Alternatifstok WHERE a_stokid = @SID AND a_stokal = @AL", "@SID", CLng(Val(K_ID.Text)), "@AL", AL).Rows.Count = 0 Then
+            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "Alternatifstok (a_stokid, a_stokal) VALUES (@SID, @AL)", "@SID", CLng(Val(K_ID.Text)), "@AL", AL)
+        End If
+        DGV5_Yukle()
+    End Sub
+
+    Private Sub Button23_Click(sender As Object, e As EventArgs) Handles Button23.Click
+        If DGV5.RowCount = 0 Then Exit Sub
+        Dim S As Integer = DGV5.X_Secili_Satir
+        If SORU("Uyarı", DGV5.X_NULA(S, "a_kod") & " alternatiflerden çıkarılsın mı?", "HE") = XL_Hayir Then Exit Sub
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "Alternatifstok WHERE a_stokid = @SID AND a_stokal = @AL", "@SID", CLng(Val(K_ID.Text)), "@AL", CLng(DGV5.X_NULN(S, "a_stokal")))
+        DGV5_Yukle()
+    End Sub
+
+    Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+        DGV5_Yukle()
+    End Sub
+
 End Class
