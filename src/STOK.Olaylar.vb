@@ -174,4 +174,15 @@ Partial Public Class STOK
         DGV5_Yukle()
     End Sub
 
+    ''' <summary>The e-commerce picture that Button29 sends with the card (ERESIM): the "..." before it chooses the file and PictureBox4 shows it.</summary>
+    Private Sub Button28_Click(sender As Object, e As EventArgs) Handles Button28.Click
+        Dim DLG As New OpenFileDialog With {.Filter = "Resim Dosyaları (*.jpg;*.jpeg;*.png;*.bmp;*.gif)|*.jpg;*.jpeg;*.png;*.bmp;*.gif|Tüm Dosyalar (*.*)|*.*"}
+        Dim YOL As String = CurDir()
+        If DLG.ShowDialog() = DialogResult.OK Then
+            ERESIM.Text = DLG.FileName
+            PictureBox4.ImageLocation = DLG.FileName
+        End If
+        ChDir(YOL)
+    End Sub
+
 End Class
