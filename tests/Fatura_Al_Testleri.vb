@@ -1,4 +1,4 @@
-Imports eyaz.eyazdll4
+﻿Imports eyaz.eyazdll4
 
 ''' <summary>The purchase invoice (FATURA_AL): a new invoice with a stock line, saved into stkgmas/stkgdet, and its approval.</summary>
 Public Class Fatura_Al_Testleri
@@ -64,4 +64,184 @@ Public Class Fatura_Al_Testleri
                             Assert.Equal(4.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkhdet WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>The quick purchase invoice (FATURA_ALISB) opens, takes a stock line by its code, saves and approves it into stock.</summary>
+    <Fact>
+    Public Sub Hizli_alis_faturasi_acilir_kaydedilir_ve_onaylanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Dim F As New GALBEREX.FATURA_ALISB
+                            F.DEPO = 1
+                            F.Show()
+                            F.ComboBox1.Text = Sozlukde_Bul("Stok Kodu", L_LISAN)
+                            F.TextBox1.Text = Stok
+                            F.TextBox2.Text = "3"
+                            Enter_Bas(F.TextBox1)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Assert.False(F.Button7.Enabled)
+                            F.Close()
+                            Assert.Equal(1, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "stkgmas WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "a_kesin"))
+                            Assert.Equal(3.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkgdet WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
+                            Assert.Equal(3.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkhdet WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>An approved purchase invoice prints (Button23: its lines into the print table, the print counted) and Kapat (Button8) goes back to the list that shows it.</summary>
+    <Fact>
+    Public Sub Onaylanan_alis_faturasi_yazdirilir_ve_listeye_donulur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 17
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Cari_Ac()
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.ComboBox13.Text = Sozlukde_Bul("Yazıcı", L_LISAN)
+                            F.Button23.PerformClick()
+                            Assert.Equal(2.0, NULD(Oturum.Tablo("SELECT a_mik FROM tbl_fatklm WHERE a_tur = 17 AND a_id = @ID AND a_user = @U", "@ID", ID, "@U", CLng(KUL.KOD)), 0, "a_mik"), 2)
+                            Assert.Equal(1, NULN(Oturum.Tablo("SELECT a_yazsay FROM " & KUL.tper & "stkhmas WHERE a_tur = 17 AND a_id = @ID", "@ID", ID), 0, "a_yazsay"))
+
+                            F.Button8.PerformClick()
+                            Assert.True(F.GroupBox2.Visible)
+                            Assert.False(F.GroupBox1.Visible)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>A new purchase invoice of type 17 with one line per stock code, each of quantity 2 at price 40; gives its id.</summary>
+    Private Shared Function Fatura_Ac(ByVal F As GALBEREX.FATURA_AL, ByVal ParamArray Stoklar() As String) As Long
+        F.ComboBox2.SelectedValue = 17
+        F.Button3.PerformClick()
+        F.TextBox8.Text = Oturum.Kod("B")
+        F.TextBox19.Text = Cari_Ac()
+        F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+        For i As Integer = 0 To Stoklar.Length - 1
+            If i > 0 Then F.XGrid1.GridView1.AddNewRow()
+            Hucre_Yaz(F.XGrid1, i, "skod", Stoklar(i))
+            Hucre_Yaz(F.XGrid1, i, "sbrmmik", 2)
+            Hucre_Yaz(F.XGrid1, i, "sbrmfiy", 40)
+        Next
+        F.Button7.PerformClick()
+        Return CLng(Val(F.K_ID.Text))
+    End Function
+
+    ''' <summary>"Seçilenleri Sil" takes the selected line off the invoice; "Stok Kart Fiyatlarını Güncelle" makes a line's price its card's purchase price.</summary>
+    <Fact>
+    Public Sub Secilen_satir_silinir_ve_kart_fiyati_guncellenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim S1 As String = Stok_Ac(10, 50), S2 As String = Stok_Ac(10, 50)
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            Dim ID As Long = Fatura_Ac(F, S1, S2)
+                            F.MenuItem10.PerformClick()
+                            F.XGrid1.Rows(0).Selected = True
+                            F.MenuItem2.PerformClick()
+                            Assert.Equal(40.0, NULD(Oturum.Tablo("SELECT a_afiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", S1), 0, "a_afiyat"), 2)
+                            Assert.Equal(50.0, NULD(Oturum.Tablo("SELECT a_afiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", S2), 0, "a_afiyat"), 2)
+                            F.MenuItem1.PerformClick()
+                            Dim D = Oturum.Tablo("SELECT s.a_kod FROM " & KUL.tper & "stkgdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 17 AND d.a_id = @ID", "@ID", ID)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(S2, NULA(D, 0, "a_kod"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Sil" on the list deletes the chosen unapproved purchase invoice with its lines.</summary>
+    <Fact>
+    Public Sub Listeden_secilen_fatura_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            Dim ID As Long = Fatura_Ac(F, Stok_Ac(10, 50))
+                            F.Button8.PerformClick()
+                            For i As Integer = 0 To F.DGV1.Rows.Count - 1
+                                If F.DGV1.X_NULN(i, "a_tur") = 17 AndAlso F.DGV1.X_NULN(i, "a_id") = ID Then F.DGV1.X_Secili_Satir = i
+                            Next
+                            Assert.Equal(ID, CLng(F.DGV1.X_NULN(F.DGV1.X_Secili_Satir, "a_id")))
+                            F.Button5.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkgmas WHERE a_tur = 17 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkgdet WHERE a_tur = 17 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>The quick sales return (FATURA_PARI) opens, takes a stock line by its code, saves and approves it: the stock comes back in.</summary>
+    <Fact>
+    Public Sub Hizli_satis_iade_faturasi_kaydedilir_ve_onaylanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Dim F As New GALBEREX.FATURA_PARI
+                            F.DEPO = 1
+                            F.Show()
+                            F.ComboBox1.Text = Sozlukde_Bul("Stok Kodu", L_LISAN)
+                            F.TextBox1.Text = Stok
+                            F.TextBox2.Text = "2"
+                            Enter_Bas(F.TextBox1)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Assert.False(F.Button7.Enabled)
+                            F.Close()
+                            Assert.Equal(1, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "stkcmas WHERE a_tur = 12 AND a_id = @ID", "@ID", ID), 0, "a_kesin"))
+                            Assert.Equal(2.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkhdet WHERE a_tur = 12 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Verilen Sipariş Oluştur" writes a given order of the invoice's supplier with the invoice's lines.</summary>
+    <Fact>
+    Public Sub Faturadan_verilen_siparis_olusturulur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Fatura_Ac(F, Stok)
+                            Dim CARI As Long = CLng(Val(F.TextBox19.Tag))
+                            F.MenuItem40.PerformClick()
+                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_brmfiy, s.a_kod FROM " & KUL.tper & "sipmas m JOIN " & KUL.tper & "sipdet d ON d.a_tur = m.a_tur AND d.a_id = m.a_id" &
+                                                 " JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE m.a_tur = 34 AND m.a_cari_id = @C", "@C", CARI)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(Stok, NULA(D, 0, "a_kod"))
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Equal(40.0, NULD(D, 0, "a_brmfiy"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Dosyadan Oku" adds a line for each "barcode, quantity" line of the file chosen; the unknown barcode is listed.</summary>
+    <Fact>
+    Public Sub Dosyadan_okunan_satirlar_faturaya_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            Dim S1 As String = Stok_Ac(10, 50)
+                            Dim ID As Long = Fatura_Ac(F, S1)
+                            Dim S2 As String = Stok_Ac(10, 50)
+                            Dim DOSYA As String = IO.Path.GetTempFileName()
+                            IO.File.WriteAllLines(DOSYA, {S2 & ",5", "YOK" & S2 & ",1"})
+                            F.RadioButton4.Checked = True
+                            F.Dosyadan_Oku(DOSYA)
+                            IO.File.Delete(DOSYA)
+                            Dim D = Oturum.Tablo("SELECT d.a_mik FROM " & KUL.tper & "stkgdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 17 AND d.a_id = @ID AND s.a_kod = @K", "@ID", ID, "@K", S2)
+                            Assert.Equal(5.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Contains(Oturum.Mesajlar, Function(m) m.Contains("YOK" & S2))
+                            F.Close()
+                        End Sub)
+    End Sub
+
 End Class
