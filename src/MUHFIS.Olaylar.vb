@@ -259,4 +259,92 @@ Partial Public Class MUHFIS
         Button2_Click(sender, e)
     End Sub
 
+    '---------------------------------------------------------------- printing and reports
+    ''' <summary>The chosen vouchers of the list (a_tur, a_id), in the list's order.</summary>
+    Private Function Secili_Fisler() As List(Of Long())
+        Dim L As New List(Of Long())
+        For i As Integer = 0 To DGV1.Rows.Count - 1
+            If DGV1.GridView1.IsRowSelected(i) Then L.Add({NULN(DGV1, i, "a_tur"), NULN(DGV1, i, "a_id")})
+        Next
+        Return L
+    End Function
+
+    ''' <summary>Fişleri Yazdır: each chosen voucher goes to its printed form (sinifmatbu), as the documents print their vouchers.</summary>
+    Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
+        Dim MT As New sinifmatbu
+        For Each F As Long() In Secili_Fisler()
+            MT.YAZDIR(F(0), F(1), "yaz.bat")
+        Next
+    End Sub
+
+    ''' <summary>Yazdır: the open voucher goes to its printed form.</summary>
+    Private Sub Button23_Click(sender As Object, e As EventArgs) Handles Button23.Click
+        If Val(K_ID.Text) = 0 Then Exit Sub
+        Dim MT As New sinifmatbu
+        MT.YAZDIR(Val(FTUR.Tag), Val(K_ID.Text), "yaz.bat")
+    End Sub
+
+    ''' <summary>The lines of the given vouchers with their accounts, for the report viewer.</summary>
+    Private Function Fis_Satirlari(ByVal Fisler As List(Of Long())) As DataTable
+        Dim DT As New DataTable("VERI")
+        For Each F As Long() In Fisler
+            DT.Merge(SqlServer.Veritabani.Tablo(B_SQL, "SELECT m.a_tur, m.a_id, m.a_kod AS a_islemno, m.a_tarih, m.a_ack AS a_fisack, d.a_sirano AS sirano, h.a_kod AS skod, h.a_adi AS sadi," &
+                " d.a_ack AS sack, d.a_bno AS sbno, d.a_btarih AS starih, d.a_borc AS sborc, d.a_alacak AS salacak FROM " & KUL.tper & "muhmas m INNER JOIN " & KUL.tper & "muhdet d ON d.a_tur = m.a_tur AND d.a_id = m.a_id" &
+                " LEFT OUTER JOIN " & KUL.tfrm & "muhpln h ON d.a_kod = h.a_id WHERE m.a_tur = @TUR AND m.a_id = @ID ORDER BY d.a_sirano", "@TUR", F(0), "@ID", F(1)))
+        Next
+        Return DT
+    End Function
+
+    Private Sub Rapor_Goster(ByVal DOSYA As String, ByVal VERI As DataTable)
+        VERI.TableName = "VERI"
+        Dim FR As New FR_Goster
+        FR.R_TUR = "DATA"
+        FR.R_DOSYA = DOSYA
+        FR.R_VERI = VERI
+        FR.R_SQL = ""
+        FR.MdiParent = genel.F_ANA
+        FR.Show()
+    End Sub
+
+    ''' <summary>Grafik Yazdır: the open voucher's lines through the report viewer.</summary>
+    Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
+        If Val(K_ID.Text) = 0 Then Exit Sub
+        Rapor_Goster("r_muhfis.frx", Fis_Satirlari(New List(Of Long()) From {New Long() {Val(FTUR.Tag), Val(K_ID.Text)}}))
+    End Sub
+
+    ''' <summary>Grafik Yazdır (list menu): the focused voucher; Grafik Toplu Yazdır and Detaylı Rapor: every chosen one with its lines.</summary>
+    Private Sub MenuItem2_Click(sender As Object, e As EventArgs) Handles MenuItem2.Click
+        If DGV1.Rows.Count <= 0 Then Exit Sub
+        Dim S As Integer = DGV1.X_Secili_Satir
+        Rapor_Goster("r_muhfis.frx", Fis_Satirlari(New List(Of Long()) From {New Long() {NULN(DGV1, S, "a_tur"), NULN(DGV1, S, "a_id")}}))
+    End Sub
+
+    Private Sub MenuItem4_Click(sender As Object, e As EventArgs) Handles MenuItem4.Click, MenuItem5.Click, ToolStripMenuItem2.Click
+        Dim L As List(Of Long()) = Secili_Fisler()
+        If L.Count = 0 Then Exit Sub
+        Rapor_Goster("r_muhfis.frx", Fis_Satirlari(L))
+    End Sub
+
+    ''' <summary>Rapor: the listed vouchers as the list shows them.</summary>
+    Private Sub MenuItem36_Click(sender As Object, e As EventArgs) Handles MenuItem36.Click, ToolStripMenuItem1.Click
+        Dim DT As DataTable = TryCast(DGV1.DataSource, DataTable)
+        If DT Is Nothing Then Exit Sub
+        Rapor_Goster("r_muhfisliste.frx", DT.Copy())
+    End Sub
+
+    ''' <summary>Rapor button: its menu (Rapor / Detaylı Rapor) under it.</summary>
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
+        CMS1.Show(Button15, New Point(0, Button15.Height))
+    End Sub
+
+    ''' <summary>Muavin Raporu: the ledger of the line's account, as the account summary opens it.</summary>
+    Private Sub MavinRaporuToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MavinRaporuToolStripMenuItem.Click
+        Dim HID As Long = NULN(XGrid1, XGrid1.X_Secili_Satir, "sid")
+        If HID = 0 Then Exit Sub
+        Dim fnew As New Rapor_Muavin
+        fnew.Txt_kod.Text = VT_BILGI(KUL.tfrm + "muhpln", "a_id", "a_kod", HID)
+        fnew.Txt_kod.Tag = HID
+        fnew.LBL_Ad.Text = VT_BILGI(KUL.tfrm + "muhpln", "a_id", "a_adi", HID)
+        fnew.ShowDialog()
+    End Sub
 End Class

@@ -79,4 +79,55 @@ Partial Public Class rapor_KDVB
         Me.Dispose()
     End Sub
 
+    ''' <summary>The return of the year, type and period on the screen (kdvbeyan), or an empty table.</summary>
+    Private Function Beyanname() As DataTable
+        Return SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tfrm & "kdvbeyan WHERE a_yil = @YIL AND a_tur = @TUR AND a_donem = @DONEM",
+            "@YIL", CLng(Val(TextBox3.Text)), "@TUR", ComboBox1.Text, "@DONEM", CLng(Val(ComboBox2.SelectedValue & "")))
+    End Function
+
+    ''' <summary>
+    ''' Bul: the saved return of the year, type and period on the screen comes back into its boxes, as Kaydet
+    ''' wrote them (T1-T5 text, T6-T91 amounts, the rate and number boxes of the lines), for correcting or deleting.
+    ''' </summary>
+    Private Sub B_BUL_Click(sender As Object, e As EventArgs) Handles B_BUL.Click
+        Dim DT As DataTable = Beyanname()
+        If DT.Rows.Count = 0 Then MKUTU("Beyanname Bulunamadı.", "T", "Uyarı") : Exit Sub
+        temizle()
+        For I As Integer = 1 To 91
+            Dim K() As Control = Me.Controls.Find("T" & I, True)
+            If K.Length = 0 Then Continue For
+            K(0).Text = If(I <= 5, NULA(DT, 0, "a_a" & I), Format(NULD(DT, 0, "a_a" & I), "###,###.00"))
+        Next
+        Dim ALANLAR As New Dictionary(Of String, String) From {{"a_verda", "TextBox1"}, {"a_ililca", "TextBox2"},
+            {"a_a84ko", "T84_2"}, {"a_a84b", "T84_1"}, {"a_a86ko", "T86_2"}, {"a_a86b", "T86_1"}, {"a_a88ko", "T88_2"}, {"a_a88b", "T88_1"}}
+        For Each N As Integer In {6, 8, 10, 12, 14, 16, 18, 20}
+            ALANLAR.Add("a_a" & N & "ko", "T" & N & "_1")
+            If N >= 14 Then ALANLAR.Add("a_a" & N & "to", "T" & N & "_2")
+        Next
+        For Each N As Integer In {46, 48, 50, 52, 54, 58, 60, 62, 64, 66, 70, 72, 74, 76, 78}
+            ALANLAR.Add("a_a" & N & "kno", "T" & N & "_1")
+            ALANLAR.Add("a_a" & N & "kdvkno", "T" & N & "_2")
+        Next
+        For Each A As KeyValuePair(Of String, String) In ALANLAR
+            Dim K() As Control = Me.Controls.Find(A.Value, True)
+            If K.Length <> 0 Then K(0).Text = NULA(DT, 0, A.Key)
+        Next
+        CheckBox1.Checked = (NULA(DT, 0, "a_beyanyok") = "E")
+        KKON.Text = X_ESKI_KAYIT
+        KKON.ForeColor = Color.Red
+    End Sub
+
+    ''' <summary>Raporla: the saved return of the period on the screen through the report viewer.</summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim DT As DataTable = Beyanname()
+        If DT.Rows.Count = 0 Then MKUTU("Beyanname Bulunamadı.", "T", "Uyarı") : Exit Sub
+        DT.TableName = "VERI"
+        Dim FR As New FR_Goster
+        FR.R_TUR = "DATA"
+        FR.R_DOSYA = "r_kdvbeyan.frx"
+        FR.R_VERI = DT
+        FR.R_SQL = ""
+        FR.MdiParent = genel.F_ANA
+        FR.Show()
+    End Sub
 End Class

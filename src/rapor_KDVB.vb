@@ -411,7 +411,7 @@ Partial Public Class rapor_KDVB
     ''' grossed up by the rate minus the base. It is recalculated on every entry, so a value typed
     ''' by hand is overwritten the next time the box gains focus.
     ''' </summary>
-    Private Sub T7_GotFocus(sender As Object, e As EventArgs)
+    Private Sub T7_GotFocus(sender As Object, e As EventArgs) Handles T7.GotFocus
         ' Val reads only up to the first character it cannot parse, so "1,234.50" gives 1. The
         ' text written by LostFocus has to pass through V_SIL before any Val. The base box is
         ' stripped here too because LostFocus below formats it again.
@@ -425,38 +425,38 @@ Partial Public Class rapor_KDVB
     ''' Both boxes are reformatted because GotFocus stripped both. With "###,###.00", 1234.5 shows
     ''' as "1,234.50", while 0 shows as ".00" and 0.5 as ".50". The "#" places give no leading zero.
     ''' </summary>
-    Private Sub T7_LostFocus(sender As Object, e As EventArgs)
+    Private Sub T7_LostFocus(sender As Object, e As EventArgs) Handles T7.LostFocus
         T7.Text = Format(Val(T7.Text), "###,###.00")
         T6.Text = Format(Val(T6.Text), "###,###.00")
     End Sub
-    Private Sub T9_GotFocus(sender As Object, e As EventArgs)
+    Private Sub T9_GotFocus(sender As Object, e As EventArgs) Handles T9.GotFocus
         T8.Text = V_SIL(T8.Text)
         T9.Text = V_SIL(T9.Text)
         T9.Text = kurus(kurus(Val(T8.Text), 2) * (1 + (Val(T8_1.Text) / 100)) - Val(T8.Text), 2)
     End Sub
-    Private Sub T9_LostFocus(sender As Object, e As EventArgs)
+    Private Sub T9_LostFocus(sender As Object, e As EventArgs) Handles T9.LostFocus
         T9.Text = Format(Val(T9.Text), "###,###.00")
         T8.Text = Format(Val(T8.Text), "###,###.00")
     End Sub
-    Private Sub T11_GotFocus(sender As Object, e As EventArgs)
+    Private Sub T11_GotFocus(sender As Object, e As EventArgs) Handles T11.GotFocus
         T10.Text = V_SIL(T10.Text)
         T11.Text = V_SIL(T11.Text)
         T11.Text = kurus(kurus(Val(T10.Text), 2) * (1 + (Val(T10_1.Text) / 100)) - Val(T10.Text), 2)
     End Sub
-    Private Sub T11_LostFocus(sender As Object, e As EventArgs)
+    Private Sub T11_LostFocus(sender As Object, e As EventArgs) Handles T11.LostFocus
         T11.Text = Format(Val(T11.Text), "###,###.00")
         T10.Text = Format(Val(T10.Text), "###,###.00")
     End Sub
-    Private Sub T13_GotFocus(sender As Object, e As EventArgs)
+    Private Sub T13_GotFocus(sender As Object, e As EventArgs) Handles T13.GotFocus
         T12.Text = V_SIL(T12.Text)
         T13.Text = V_SIL(T13.Text)
         T13.Text = kurus(kurus(Val(T12.Text), 2) * (1 + (Val(T12_1.Text) / 100)) - Val(T12.Text), 2)
     End Sub
-    Private Sub T13_LostFocus(sender As Object, e As EventArgs)
+    Private Sub T13_LostFocus(sender As Object, e As EventArgs) Handles T13.LostFocus
         T13.Text = Format(Val(T13.Text), "###,###.00")
         T12.Text = Format(Val(T12.Text), "###,###.00")
     End Sub
-    Private Sub T15_GotFocus(sender As Object, e As EventArgs)
+    Private Sub T15_GotFocus(sender As Object, e As EventArgs) Handles T15.GotFocus
         T14.Text = V_SIL(T14.Text)
         T15.Text = V_SIL(T15.Text)
         ' Lines T15 to T21 use the difference of two rate boxes as the rate. Example: base 1000,
@@ -464,34 +464,34 @@ Partial Public Class rapor_KDVB
         T15.Text = kurus(kurus(Val(T14.Text), 2) * (1 + (Val(Val(T14_1.Text) - Val(T14_2.Text)) / 100)) - Val(T14.Text), 2)
     End Sub
 
-    Private Sub T15_LostFocus(sender As Object, e As EventArgs)
+    Private Sub T15_LostFocus(sender As Object, e As EventArgs) Handles T15.LostFocus
         T15.Text = Format(Val(T15.Text), "###,###.00")
         T14.Text = Format(Val(T14.Text), "###,###.00")
     End Sub
-    Private Sub T17_GotFocus(sender As Object, e As EventArgs)
+    Private Sub T17_GotFocus(sender As Object, e As EventArgs) Handles T17.GotFocus
         T16.Text = V_SIL(T16.Text)
         T17.Text = V_SIL(T17.Text)
         T17.Text = kurus(kurus(Val(T16.Text), 2) * (1 + (Val(Val(T16_1.Text) - Val(T16_2.Text)) / 100)) - Val(T16.Text), 2)
     End Sub
-    Private Sub T17_LostFocus(sender As Object, e As EventArgs)
+    Private Sub T17_LostFocus(sender As Object, e As EventArgs) Handles T17.LostFocus
         T17.Text = Format(Val(T17.Text), "###,###.00")
         T16.Text = Format(Val(T16.Text), "###,###.00")
     End Sub
-    Private Sub T19_GotFocus(sender As Object, e As EventArgs)
+    Private Sub T19_GotFocus(sender As Object, e As EventArgs) Handles T19.GotFocus
         T18.Text = V_SIL(T18.Text)
         T19.Text = V_SIL(T19.Text)
         T19.Text = kurus(kurus(Val(T18.Text), 2) * (1 + (Val(Val(T18_1.Text) - Val(T18_2.Text)) / 100)) - Val(T18.Text), 2)
     End Sub
-    Private Sub T19_LostFocus(sender As Object, e As EventArgs)
+    Private Sub T19_LostFocus(sender As Object, e As EventArgs) Handles T19.LostFocus
         T19.Text = Format(Val(T19.Text), "###,###.00")
         T18.Text = Format(Val(T18.Text), "###,###.00")
     End Sub
-    Private Sub T21_GotFocus(sender As Object, e As EventArgs)
+    Private Sub T21_GotFocus(sender As Object, e As EventArgs) Handles T21.GotFocus
         T20.Text = V_SIL(T20.Text)
         T21.Text = V_SIL(T21.Text)
         T21.Text = kurus(kurus(Val(T20.Text), 2) * (1 + (Val(Val(T20_1.Text) - Val(T20_2.Text)) / 100)) - Val(T20.Text), 2)
     End Sub
-    Private Sub T21_LostFocus(sender As Object, e As EventArgs)
+    Private Sub T21_LostFocus(sender As Object, e As EventArgs) Handles T21.LostFocus
         T21.Text = Format(Val(T21.Text), "###,###.00")
         T20.Text = Format(Val(T20.Text), "###,###.00")
     End Sub

@@ -234,4 +234,58 @@ Partial Public Class rapor_karzar2
         SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "maliformul WHERE a_sira = @SIRA", "@SIRA", SIRA)
         formul_goster(Val(LBL_TUR.Text), Val(K_ID.Text))
     End Sub
+
+    ''' <summary>Sağ tık: satır menüsü (Ekle / Düzelt / Sil / Yazdır), CEKSENBOMAS'ın ızgarası gibi.</summary>
+    Private Sub XGrid2_XGrid_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles XGrid2.XGrid_RowCellClick
+        If e.Button = MouseButtons.Right Then CMS_Detay.Show(XGrid2, New Point(e.X, e.Y))
+    End Sub
+
+    ''' <summary>
+    ''' Hesapla: tablonun tarih aralığında (TbTarih1 - TbTarih2) hesap satırları mizandan (mizdet, kodu a_hesid ile
+    ''' başlayan hesaplar) hesap tipine göre, grup satırları alt hesap satırlarının toplamı, formül satırları terimlerinin
+    ''' (maliformul) artı/eksi toplamı olarak a_caridon'a yazılır (rapor_karzar'ın Hesapla'sı gibi).
+    ''' </summary>
+    Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
+        Dim MID As Long = Val(KKON.Tag)
+        If MID = 0 Then Exit Sub
+        Dim T As String = KUL.tfrm & "malitablo", P As String = KUL.tper
+        If SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id FROM " & T & " WHERE a_mid = @MID AND a_tur = 1 AND a_hesap = 1", "@MID", MID).Rows.Count <> 0 Then
+            If SORU("Dikkat!!", "Hesaplama İşlemi Daha Önce Yapılmış!!Tekrar Hesaplamak İstiyormusunuz?", "HE") = XL_Hayir Then Exit Sub
+        End If
+        FARE(Me, 1)
+        Dim BT As String = TTAR.TR2UK(TbTarih1.TextBox1.Text), ST As String = TTAR.TR2UK(TbTarih2.TextBox1.Text)
+        Dim HES As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_hesid, a_hestip FROM " & T & " WHERE a_mid = @MID AND a_tur = 1 AND a_hestur = N'Hesap'", "@MID", MID)
+        For i As Integer = 0 To HES.Rows.Count - 1
+            Dim M As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT SUM(d.a_borc) AS a_borc, SUM(d.a_alacak) AS a_alacak FROM " & P & "mizdet d INNER JOIN " & KUL.tfrm & "muhpln h ON d.a_kod = h.a_id" &
+                " WHERE d.a_tarih BETWEEN @BT AND @ST AND h.a_kod LIKE @KOD", "@BT", BT, "@ST", ST, "@KOD", NULN(HES, i, "a_hesid") & "%")
+            Dim B As Double = NULD(M, 0, "a_borc"), A As Double = NULD(M, 0, "a_alacak"), S As Double
+            Select Case NULA(HES, i, "a_hestip")
+                Case "Borç" : S = B
+                Case "Alacak" : S = A
+                Case "Borç Bakiyesi" : S = B - A
+                Case "Alacak Bakiyesi" : S = A - B
+                Case Else : S = Math.Abs(B - A)
+            End Select
+            SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & T & " SET a_caridon = @S, a_hesap = 1 WHERE a_mid = @MID AND a_tur = 1 AND a_id = @ID", "@S", kurus(S, 2), "@MID", MID, "@ID", NULN(HES, i, "a_id"))
+        Next
+        Dim GRP As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_kod FROM " & T & " WHERE a_mid = @MID AND a_tur = 1 AND a_hestur = N'Grup'", "@MID", MID)
+        For i As Integer = 0 To GRP.Rows.Count - 1
+            Dim TOP As Double = NULD(SqlServer.Veritabani.Tablo(B_SQL, "SELECT SUM(a_caridon) AS toplam FROM " & T & " WHERE a_mid = @MID AND a_tur = 1 AND a_hestur = N'Hesap' AND a_kod LIKE @KOD",
+                "@MID", MID, "@KOD", Trim(NULA(GRP, i, "a_kod")) & ".%"), 0, "toplam")
+            SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & T & " SET a_caridon = @S WHERE a_mid = @MID AND a_tur = 1 AND a_id = @ID", "@S", kurus(TOP, 2), "@MID", MID, "@ID", NULN(GRP, i, "a_id"))
+        Next
+        Dim FRM As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id FROM " & T & " WHERE a_mid = @MID AND a_tur = 1 AND a_hestur = N'Formül' ORDER BY a_kod", "@MID", MID)
+        For i As Integer = 0 To FRM.Rows.Count - 1
+            Dim TER As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT F.a_isltur, T.a_caridon FROM " & KUL.tfrm & "maliformul AS F INNER JOIN " & T & " AS T ON F.a_tur = T.a_tur AND F.a_islid = T.a_kod AND F.a_mid = T.a_mid" &
+                " WHERE F.a_tur = 1 AND F.a_id = @ID AND F.a_mid = @MID", "@ID", NULN(FRM, i, "a_id"), "@MID", MID)
+            Dim S As Double = 0
+            For k As Integer = 0 To TER.Rows.Count - 1
+                S += If(Trim(NULA(TER, k, "a_isltur")) = "-", -1, 1) * NULD(TER, k, "a_caridon")
+            Next
+            SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & T & " SET a_caridon = @S WHERE a_mid = @MID AND a_tur = 1 AND a_id = @ID", "@S", kurus(S, 2), "@MID", MID, "@ID", NULN(FRM, i, "a_id"))
+        Next
+        FARE(Me, 0)
+        goster()
+        SORU("Dikkat!!!", "Hesaplama İşlemi Tamamlandı!!!!", "T")
+    End Sub
 End Class

@@ -84,4 +84,19 @@ Public Class Muhfis_Testleri
                             Assert.Equal(0, Oturum.Tablo("SELECT d.a_sira FROM " & KUL.tper & "muhdet d JOIN " & KUL.tfrm & "muhpln p ON p.a_id = d.a_kod WHERE d.a_tur = 45 AND d.a_id = @ID AND p.a_kod = @KOD", "@ID", ID, "@KOD", Ana).Rows.Count)
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Grafik_yazdir_fisin_satirlarini_rapora_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Fis_Gir(300, 300)
+                            F.BFis_Kaydet.PerformClick()
+                            F.Button21.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal("r_muhfis.frx", R.R_DOSYA)
+                            Assert.Equal(2, R.R_VERI.Rows.Count)
+                            Assert.Equal(300.0, CDbl(R.R_VERI.Compute("SUM(sborc)", "")), 2)
+                            Assert.Equal(300.0, CDbl(R.R_VERI.Compute("SUM(salacak)", "")), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
