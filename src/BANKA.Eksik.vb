@@ -104,7 +104,7 @@ Partial Public Class BANKA
         Dim P As String = KUL.tper & "nakitgc"
         Dim PRM As New List(Of Object) From {"@ID", Banka_Id}
         Dim SQL As String = "SELECT " & P & ".a_yer AS Islem_Yeri, " & KUL.tper & "maxid.a_adi AS Islem_Turu, " & P & ".a_tarih AS Tarih, " & P & ".a_belgeno AS Belge_No, " & P & ".a_ack AS Aciklama," &
-            " CASE WHEN " & P & ".a_gc = 'G' THEN " & P & ".a_mebla ELSE 0 END AS Borc, CASE WHEN " & P & ".a_gc = 'C' THEN " & P & ".a_mebla ELSE 0 END AS Alacak, 0.00 AS Bakiye, N'' AS Tur" &
+            " CASE WHEN " & P & ".a_gc = 'G' THEN " & P & ".a_mebla ELSE 0 END AS Borc, CASE WHEN " & P & ".a_gc = 'C' THEN " & P & ".a_mebla ELSE 0 END AS Alacak, 0.00 AS Bakiye, N'' AS Tur, " & P & ".a_tur, " & P & ".a_id" &
             " FROM " & P & " LEFT OUTER JOIN " & KUL.tper & "maxid ON " & P & ".a_yertur = " & KUL.tper & "maxid.a_id WHERE " & P & ".a_banka_id = @ID"
         If CheckBox11.Checked Then
             SQL &= " AND " & P & ".a_tarih BETWEEN @T1 AND @T2"
@@ -121,6 +121,7 @@ Partial Public Class BANKA
             DT.Rows(t)("Tur") = If(B < 0, "(A)", "(B)")
         Next
         XGrid1.DataSource = DT
+        DB_EXT_TL = DT
         H_BORC.Text = Format(TB, "###,##0.00")
         H_ALACAK.Text = Format(TA, "###,##0.00")
         H_BAKIYE.Text = Format(Math.Abs(TB - TA), "###,##0.00")
@@ -249,13 +250,13 @@ Partial Public Class BANKA
     End Sub
 
     ''' <summary>Muhasebe hesap kutusunda F3 hesap planı yardımını açar.</summary>
-    Private Sub Hesap_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox17.KeyDown, TextBox18.KeyDown, TextBox19.KeyDown, TextBox20.KeyDown,
+    Private Sub Hesap_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox17.KeyDown, TextBox18.KeyDown, TextBox19.KeyDown, TextBox20.KeyDown, _
             TextBox21.KeyDown, TextBox22.KeyDown, TextBox23.KeyDown, TextBox24.KeyDown
         If e.KeyCode = Keys.F3 Then Hesap_Sec(Array.IndexOf(New TextBox() {TextBox17, TextBox18, TextBox19, TextBox20, TextBox21, TextBox22, TextBox23, TextBox24}, sender) + 1)
     End Sub
 
     ''' <summary>Yazılan hesap kodunun id'si Tag'e, adı etikete gelir.</summary>
-    Private Sub Hesap_LostFocus(sender As Object, e As EventArgs) Handles TextBox17.LostFocus, TextBox18.LostFocus, TextBox19.LostFocus, TextBox20.LostFocus,
+    Private Sub Hesap_LostFocus(sender As Object, e As EventArgs) Handles TextBox17.LostFocus, TextBox18.LostFocus, TextBox19.LostFocus, TextBox20.LostFocus, _
             TextBox21.LostFocus, TextBox22.LostFocus, TextBox23.LostFocus, TextBox24.LostFocus
         Dim Yer As Integer = Array.IndexOf(New TextBox() {TextBox17, TextBox18, TextBox19, TextBox20, TextBox21, TextBox22, TextBox23, TextBox24}, sender) + 1
         Dim T As TextBox = Hesap_Kutusu(Yer)
@@ -280,13 +281,13 @@ Partial Public Class BANKA
         Hesap_Kutusu(Yer).Focus()
     End Sub
 
-    Private Sub SimpleButton_Hesap_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click, SimpleButton5.Click, SimpleButton6.Click, SimpleButton7.Click,
+    Private Sub SimpleButton_Hesap_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click, SimpleButton5.Click, SimpleButton6.Click, SimpleButton7.Click, _
             SimpleButton8.Click, SimpleButton9.Click, SimpleButton10.Click, SimpleButton11.Click
         Hesap_Sec(Array.IndexOf(New Object() {SimpleButton4, SimpleButton5, SimpleButton6, SimpleButton7, SimpleButton8, SimpleButton9, SimpleButton10, SimpleButton11}, sender) + 1)
     End Sub
 
     ''' <summary>Oran ve tutar kutuları: yalnız rakam, virgül, nokta ve silme; Enter sonraki kutuya geçer.</summary>
-    Private Sub Sayi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox5.KeyPress, TextBox6.KeyPress, TextBox7.KeyPress, TextBox8.KeyPress,
+    Private Sub Sayi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox5.KeyPress, TextBox6.KeyPress, TextBox7.KeyPress, TextBox8.KeyPress, _
             TextBox9.KeyPress, TextBox16.KeyPress
         If e.KeyChar = Chr(13) Then
             e.Handled = True
@@ -365,4 +366,82 @@ Partial Public Class BANKA
         Next
     End Sub
 
+    ''' <summary>Hareketler sekmesinde tarih aralığının yanındaki düğme: hareketler listelenir (Button14 gibi).</summary>
+    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
+        HAREKET_BUL(Val(K_ID.Text), "Tahsil Edilmiş")
+    End Sub
+
+    ''' <summary>İşlem Detayı Göster / çift tık: seçili hareketin banka fişi (BANKA_ISLEM) açılır.</summary>
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click, XGrid1.XGrid_DoubleClick
+        If XGrid1.Rows.Count = 0 Then Exit Sub
+        Dim TUR As Long = NULN(XGrid1, XGrid1.X_Secili_Satir, "a_tur"), ID As Long = NULN(XGrid1, XGrid1.X_Secili_Satir, "a_id")
+        If ID = 0 Then Exit Sub
+        Dim F As New BANKA_ISLEM
+        F.MdiParent = genel.F_ANA
+        F.Show()
+        F.HIZLI_BUL(TUR, ID)
+    End Sub
+
+    ''' <summary>Hareketleri Yazdır: listelenen hareketler bakiyeleriyle rapora.</summary>
+    Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
+        If DB_EXT_TL Is Nothing OrElse DB_EXT_TL.Rows.Count = 0 Then Exit Sub
+        Dim f As New FR_Goster
+        f.R_TUR = "DATA"
+        f.R_DOSYA = "r_bankaek.frx"
+        f.R_VERI = DB_EXT_TL.Copy()
+        f.R_VERI.TableName = "VERI"
+        f.R_SQL = ""
+        f.MdiParent = genel.F_ANA
+        f.Show()
+    End Sub
+
+    ''' <summary>Dövizli Ekstre: seçili dövizin ekstresi (CARI'nin Button47'si gibi).</summary>
+    Private Sub Button47_Click(sender As Object, e As EventArgs) Handles Button47.Click
+        If TextBox1.Text = "" Or K_ID.Text = "" Then Exit Sub
+        Dim FR As New rapor_ekstre
+        FR.K_ID = K_ID.Text
+        FR.TUR = "banka_nakli_dov"
+        FR.DOVIZ_ID = Val(ComboBox10.SelectedValue)
+        FR.ShowDialog()
+        TextBox1.Focus()
+    End Sub
+
+    ''' <summary>Döviz, kur ve tarih kutularında Enter sıradaki kutuya geçer (Sayi_KeyPress gibi).</summary>
+    Private Sub Enter_KeyDown(sender As Object, e As KeyEventArgs) Handles ComboBox2.KeyDown, ComboBox6.KeyDown, ComboBox7.KeyDown, _
+            TNsayi1.xEYAZ_KeyDown, Ttextbox3.xEYAZ_KeyDown, Ttextbox4.xEYAZ_KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            Dim C As Control = If(TypeOf sender Is Control, DirectCast(sender, Control), ComboBox6)
+            If sender Is TNsayi1 OrElse sender Is TNsayi1.TextBox1 Then C = TNsayi1
+            If sender Is Ttextbox3 OrElse sender Is Ttextbox3.TextBox1 Then C = Ttextbox3
+            If sender Is Ttextbox4 OrElse sender Is Ttextbox4.TextBox1 Then C = Ttextbox4
+            Me.SelectNextControl(C, True, True, True, True)
+        End If
+    End Sub
+
+    ''' <summary>Geri ödeme (DG2) ve taksit oranı (DG3) ızgaraları: taksit sayısı, oran, kesinti, puan, gün.</summary>
+    Private Sub DG3_Load(sender As Object, e As EventArgs) Handles DG3.Load
+        Dim F As New Font("Arial", 8, FontStyle.Regular)
+        For Each G As XGrid In New XGrid() {DG2, DG3}
+            G.X_Kolon_Ekle("T", 0, "Taksit Sayısı", "a_taksay", 80, 10, "0", "", 4, False, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, F)
+            G.X_Kolon_Ekle("T", 1, "Oran", "a_oran", 80, 10, "0", "##,###.#0", 4, False, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, F)
+            G.X_Kolon_Ekle("T", 2, "Kesinti", "a_kes", 80, 10, "0", "##,###.#0", 4, False, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, F)
+            G.X_Kolon_Ekle("T", 3, "Puan", "a_puan", 80, 10, "0", "##,###.#0", 4, False, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, F)
+            G.X_Kolon_Ekle("T", 4, "Gün", "a_gun", 80, 10, "0", "", 4, False, True, Color.WhiteSmoke, Color.Black, DataGridViewColumnSortMode.NotSortable, F)
+            G.X_Tasarim_Yukle()
+        Next
+    End Sub
+
+    ''' <summary>Izgarada Insert (ya da son satırda Enter) yeni satır, Delete seçili satırı siler.</summary>
+    Private Sub DG_KeyDown(sender As Object, e As KeyEventArgs) Handles DG2.XGrid_KeyDown, DG3.XGrid_KeyDown, DG2.XGrid_Text_KeyDown, DG3.XGrid_Text_KeyDown
+        Dim G As XGrid = If(sender Is DG2 OrElse sender Is DG2.GridView1, DG2, DG3)
+        If Not (sender Is DG2 OrElse sender Is DG3 OrElse sender Is DG2.GridView1 OrElse sender Is DG3.GridView1) Then G = If(DG2.ContainsFocus, DG2, DG3)
+        If e.KeyCode = Keys.Insert OrElse (e.KeyCode = Keys.Enter AndAlso G.X_Secili_Satir = G.Rows.Count - 1 AndAlso G.GridView1.FocusedColumn IsNot Nothing AndAlso G.GridView1.FocusedColumn.FieldName = "a_gun") Then
+            G.GridView1.AddNewRow()
+            e.Handled = True
+        ElseIf e.KeyCode = Keys.Delete AndAlso G.Rows.Count > 0 Then
+            G.GridView1.DeleteRow(G.X_Secili_Satir)
+            e.Handled = True
+        End If
+    End Sub
 End Class

@@ -223,12 +223,12 @@ Partial Public Class CARI
     End Sub
 
     ''' <summary>Metin kutularında Enter bir sonraki kutuya geçer.</summary>
-    Private Sub Metin_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox2.KeyPress, TextBox3.KeyPress, TextBox4.KeyPress, TextBox5.KeyPress,
-            TextBox6.KeyPress, TextBox7.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress, TextBox10.KeyPress, TextBox11.KeyPress, TextBox18.KeyPress,
-            TextBox19.KeyPress, TextBox20.KeyPress, TextBox21.KeyPress, TextBox28.KeyPress, TextBox29.KeyPress, TextBox31.KeyPress, TextBox32.KeyPress,
-            TextBox33.KeyPress, TextBox34.KeyPress, TextBox35.KeyPress, TextBox36.KeyPress, TextBox37.KeyPress, TextBox38.KeyPress, TextBox39.KeyPress,
-            TextBox40.KeyPress, TextBox41.KeyPress, TextBox42.KeyPress, TextBox43.KeyPress, TextBox44.KeyPress, TextBox46.KeyPress, TextBox47.KeyPress,
-            TextBox48.KeyPress, TextBox49.KeyPress, TextBox50.KeyPress, TextBox53.KeyPress, TextBox54.KeyPress, TextBox55.KeyPress, TextBox57.KeyPress,
+    Private Sub Metin_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox2.KeyPress, TextBox3.KeyPress, TextBox4.KeyPress, TextBox5.KeyPress, _
+            TextBox6.KeyPress, TextBox7.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress, TextBox10.KeyPress, TextBox11.KeyPress, TextBox18.KeyPress, _
+            TextBox19.KeyPress, TextBox20.KeyPress, TextBox21.KeyPress, TextBox28.KeyPress, TextBox29.KeyPress, TextBox31.KeyPress, TextBox32.KeyPress, _
+            TextBox33.KeyPress, TextBox34.KeyPress, TextBox35.KeyPress, TextBox36.KeyPress, TextBox37.KeyPress, TextBox38.KeyPress, TextBox39.KeyPress, _
+            TextBox40.KeyPress, TextBox41.KeyPress, TextBox42.KeyPress, TextBox43.KeyPress, TextBox44.KeyPress, TextBox46.KeyPress, TextBox47.KeyPress, _
+            TextBox48.KeyPress, TextBox49.KeyPress, TextBox50.KeyPress, TextBox53.KeyPress, TextBox54.KeyPress, TextBox55.KeyPress, TextBox57.KeyPress, _
             TextBox60.KeyPress, TextBox61.KeyPress, TextBox62.KeyPress, TextBox88.KeyPress, MUH_TEXT.KeyPress, ComboBox1.KeyPress
         If e.KeyChar = Chr(13) Then
             e.Handled = True
@@ -237,7 +237,7 @@ Partial Public Class CARI
     End Sub
 
     ''' <summary>Sayı alanları: yalnız rakam, virgül, nokta ve silme; Enter sonraki kutuya geçer.</summary>
-    Private Sub Sayi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox22.KeyPress, TextBox23.KeyPress, TextBox24.KeyPress,
+    Private Sub Sayi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox22.KeyPress, TextBox23.KeyPress, TextBox24.KeyPress, _
             TextBox58.KeyPress, TextBox59.KeyPress, TextBox65.KeyPress
         If e.KeyChar = Chr(13) Then
             e.Handled = True
@@ -332,7 +332,7 @@ Partial Public Class CARI
         FARE(Me, 0)
     End Sub
 
-    Private Sub Tmetin_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles Tmetin1.xEYAZ_KeyDown, Tmetin2.xEYAZ_KeyDown, Tmetin3.xEYAZ_KeyDown,
+    Private Sub Tmetin_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles Tmetin1.xEYAZ_KeyDown, Tmetin2.xEYAZ_KeyDown, Tmetin3.xEYAZ_KeyDown, _
             Tmetin4.xEYAZ_KeyDown, Tmetin5.xEYAZ_KeyDown, Tmetin6.xEYAZ_KeyDown, Tmetin7.xEYAZ_KeyDown, Tmetin8.xEYAZ_KeyDown, Tmetin9.xEYAZ_KeyDown
         If e.KeyCode = Keys.Enter Then S_Bul_Click(sender, e)
     End Sub

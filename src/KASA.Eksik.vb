@@ -273,4 +273,54 @@ Partial Public Class KASA
         H_DBTUR.Text = If(TB - TA > 0, "B", If(TB - TA < 0, "A", ""))
     End Sub
 
+    ''' <summary>Kart açılınca imleç kasa kodunda.</summary>
+    Private Sub KASA_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If TabControl1.SelectedIndex = 0 Then TextBox1.Focus()
+    End Sub
+
+    ''' <summary>Kapanan kartın hareket ızgaralarının düzeni saklanır (X_Tasarim_Yukle ile geri gelir).</summary>
+    Private Sub KASA_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        XGrid1.X_Tasarim_Kaydet()
+        XGrid2.X_Tasarim_Kaydet()
+    End Sub
+
+    ''' <summary>Tarih aralığının yanındaki düğme: hareketler o aralıkla listelenir (Button14 gibi).</summary>
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
+        HAREKET_BUL(Val(K_ID.Text))
+    End Sub
+
+    ''' <summary>İşlem Detayı Göster / çift tık: seçili hareketin kasa fişi (KASA_ISLEM) açılır.</summary>
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click, XGrid1.XGrid_DoubleClick
+        If XGrid1.Rows.Count = 0 Then Exit Sub
+        Dim TUR As Long = NULN(XGrid1, XGrid1.X_Secili_Satir, "a_tur"), ID As Long = NULN(XGrid1, XGrid1.X_Secili_Satir, "a_id")
+        If ID = 0 Then Exit Sub
+        Dim F As New KASA_ISLEM
+        F.MdiParent = genel.F_ANA
+        F.Show()
+        F.HIZLI_BUL(TUR, ID)
+    End Sub
+
+    ''' <summary>Hareketleri Yazdır: listelenen hareketler bakiyeleriyle rapora.</summary>
+    Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
+        If DB_EXT_TL Is Nothing OrElse DB_EXT_TL.Rows.Count = 0 Then Exit Sub
+        Dim f As New FR_Goster
+        f.R_TUR = "DATA"
+        f.R_DOSYA = "r_kasaek.frx"
+        f.R_VERI = DB_EXT_TL.Copy()
+        f.R_VERI.TableName = "VERI"
+        f.R_SQL = ""
+        f.MdiParent = genel.F_ANA
+        f.Show()
+    End Sub
+
+    ''' <summary>Dövizli Ekstre: seçili dövizin ekstresi (CARI'nin Button47'si gibi).</summary>
+    Private Sub Button47_Click(sender As Object, e As EventArgs) Handles Button47.Click
+        If TextBox1.Text = "" Or K_ID.Text = "" Then Exit Sub
+        Dim FR As New rapor_ekstre
+        FR.K_ID = K_ID.Text
+        FR.TUR = "kasa_nakli_dov"
+        FR.DOVIZ_ID = Val(ComboBox10.SelectedValue)
+        FR.ShowDialog()
+        TextBox1.Focus()
+    End Sub
 End Class

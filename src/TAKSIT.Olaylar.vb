@@ -31,4 +31,31 @@ Partial Public Class TAKSIT
         Toplam_Hesapla()
     End Sub
 
+    ''' <summary>Peşinat, tarihi ya da vade farkı değişince toplamlar ve ortalama vade yeniden hesaplanır.</summary>
+    Private Sub Pesin_LostFocus(sender As Object, e As EventArgs) Handles TN_Pesin.xEYAZ_LostFocus, TbTarih2.xEYAZ_LostFocus, L_Vade_Farki.LostFocus
+        If sender Is L_Vade_Farki Then L_Vade_Farki.Text = Format(Val(V_SIL(L_Vade_Farki.Text)), "###,###.00")
+        If XGrid1.RowCount > 0 Then Toplam_Hesapla()
+    End Sub
+
+    ''' <summary>Peşinat tutarı: yalnız sayı (TextBox2 gibi); Enter taksit tutarına geçer.</summary>
+    Private Sub TN_Pesin_xEYAZ_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TN_Pesin.xEYAZ_KeyPress
+        If e.KeyChar = ChrW(Keys.Enter) Then Exit Sub
+        If filtre_s(TN_Pesin.TextBox1, e.KeyChar) = False Then e.Handled = True
+    End Sub
+
+    ''' <summary>Taksit ızgarası: Insert satır ekler, Delete seçili taksidi siler (ödenmiş taksit silinmez); toplamlar yenilenir.</summary>
+    Private Sub XGrid1_XGrid_KeyDown(sender As Object, e As KeyEventArgs) Handles XGrid1.XGrid_KeyDown
+        If e.KeyCode = Keys.Insert Then
+            SATIR_EKLE(1)
+            e.Handled = True
+        ElseIf e.KeyCode = Keys.Delete AndAlso XGrid1.RowCount > 0 Then
+            e.Handled = True
+            Dim S As Integer = XGrid1.X_Secili_Satir
+            If NULD(XGrid1, S, "a_odenen") <> 0 Then SORU("Uyarı", "Ödeme yapılmış taksit silinemez. Önce ödemeleri iptal edin.", "T") : Exit Sub
+            SW = True
+            XGrid1.GridView1.DeleteRow(S)
+            SW = False
+            Toplam_Hesapla()
+        End If
+    End Sub
 End Class

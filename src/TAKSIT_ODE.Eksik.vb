@@ -137,4 +137,9 @@ Partial Public Class TAKSIT_ODE
         If Val(TextBox6.Tag) <> 0 Then TAKSIT_ODE_oku()
     End Sub
 
+    ''' <summary>Çift tık: seçili planın belgesi açılır (Button14 gibi).</summary>
+    Private Sub XGrid2_XGrid_DoubleClick(sender As Object, e As EventArgs) Handles XGrid2.XGrid_DoubleClick
+        If XGrid2.RowCount = 0 Then Exit Sub
+        Button14_Click(sender, e)
+    End Sub
 End Class

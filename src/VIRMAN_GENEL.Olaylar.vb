@@ -29,4 +29,31 @@ Partial Public Class VIRMAN_GENEL
         B_BUL.PerformClick()
     End Sub
 
+    ''' <summary>Sağ tık: satır menüsü (Muhasebe Fişi / Muhasebe Fişini Yazdır), CEKSENBOMAS'ın ızgarası gibi.</summary>
+    Private Sub XGrid2_XGrid_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles XGrid2.XGrid_RowCellClick
+        If e.Button = MouseButtons.Right Then ContextMenuStrip1.Show(XGrid2, New Point(e.X, e.Y))
+    End Sub
+
+    ''' <summary>Fişin muhasebe fişi (a_muhtur / a_muhid); entegre edilmemişse boş tablo.</summary>
+    Private Function Muhasebe_Fisi() As DataTable
+        Return SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_muhtur, a_muhid FROM " & KUL.tfrm & "cvirmanmas WHERE a_id = @ID AND a_muhtur <> 0 AND a_muhid <> 0", "@ID", Val(KKON.Tag))
+    End Function
+
+    ''' <summary>Muhasebe Fişi: fişin entegrasyonla yazılan muhasebe fişi açılır (FATURA_SAT'ın MenuItem19'u gibi).</summary>
+    Private Sub MuhasebeFişiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MuhasebeFişiToolStripMenuItem.Click
+        Dim DT As DataTable = Muhasebe_Fisi()
+        If DT.Rows.Count = 0 Then MKUTU("Entegrasyon İşlemi Yapılmamış Belgenin Muhasebe Evrakı Yazdırılamaz", "T", "Uyarı") : Exit Sub
+        Dim MHF As New MUHFIS
+        MHF.MdiParent = F_ANA
+        MHF.Show()
+        MHF.MuhFis_Hizli_Bul(NULN(DT, 0, "a_muhid"), CInt(NULN(DT, 0, "a_muhtur")))
+    End Sub
+
+    ''' <summary>Muhasebe Fişini Yazdır: o muhasebe fişi matbu formuyla yazdırılır.</summary>
+    Private Sub MuhasebeFişiniYazdırToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MuhasebeFişiniYazdırToolStripMenuItem.Click
+        Dim DT As DataTable = Muhasebe_Fisi()
+        If DT.Rows.Count = 0 Then MKUTU("Entegrasyon İşlemi Yapılmamış Belgenin Muhasebe Evrakı Yazdırılamaz", "T", "Uyarı") : Exit Sub
+        Dim MT As New sinifmatbu
+        MT.YAZDIR(NULN(DT, 0, "a_muhtur"), NULN(DT, 0, "a_muhid"), "yaz.bat")
+    End Sub
 End Class

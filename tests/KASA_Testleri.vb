@@ -61,4 +61,36 @@ Public Class KASA_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Kasa_kartinin_hareketi_yazdirilir_ve_fisi_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("K")
+                            Oturum.Cari_Ac(KOD)
+                            Dim F As New GALBEREX.KASA_ISLEM
+                            F.Show()
+                            Tahsilat_Gir(F, KOD, "77")
+                            F.Close()
+                            Dim K As New GALBEREX.KASA
+                            K.Show()
+                            K.TextBox1.Text = NULA(Oturum.Tablo("SELECT a_kod FROM " & KUL.tfrm & "kasa WHERE a_id = 1"), 0, "a_kod")
+                            K.B_BUL.PerformClick()
+                            K.TabControl1.SelectedTab = K.TabPage2
+                            K.CheckBox11.Checked = False
+                            K.Button14.PerformClick()
+                            Dim ADET As Integer = K.XGrid1.Rows.Count
+                            Assert.True(ADET > 0)
+                            K.Button17.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal("r_kasaek.frx", R.R_DOSYA)
+                            Assert.Equal(ADET, R.R_VERI.Rows.Count)
+                            K.XGrid1.X_Secili_Satir = ADET - 1
+                            K.XGrid1.GridView1.FocusedRowHandle = ADET - 1
+                            K.Button15.PerformClick()
+                            Dim A As GALBEREX.KASA_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.KASA_ISLEM)().Last()
+                            Assert.Equal(X_ESKI_KAYIT, A.KKON.Text)
+                            Assert.Equal(KOD, A.TextBox6.Text)
+                            K.Close()
+                        End Sub)
+    End Sub
 End Class
