@@ -190,4 +190,172 @@ Partial Public Class BANKA_ISLEM
         Panel6.Visible = False
     End Sub
 
+    '---------------------------------------------------------------- list, prints and integration
+    ''' <summary>Filtre Genişlet, + ve -: liste süzgeci paneli hareket özel kodlarını (CB_OHK1-6) da gösterecek kadar açılır ya da kapanır.</summary>
+    Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox3.CheckedChanged
+        Panel2.Height = If(CheckBox3.Checked, CB_OHK3.Bottom + 6, 153)
+    End Sub
+
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
+        CheckBox3.Checked = True
+    End Sub
+
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        CheckBox3.Checked = False
+    End Sub
+
+    ''' <summary>Kullanıcı bir özel kod süzgecini değiştirince liste yenilenir (Bul gibi).</summary>
+    Private Sub CB_OHK_Degisti(sender As Object, e As EventArgs) Handles CB_OHK1.SelectedValueChanged, CB_OHK2.SelectedIndexChanged, CB_OHK3.SelectedIndexChanged, _
+            CB_OHK4.SelectedIndexChanged, CB_OHK5.SelectedIndexChanged, CB_OHK6.SelectedIndexChanged
+        If DirectCast(sender, ComboBox).Focused Then HIZLI_BUL(0, 0)
+    End Sub
+
+    ''' <summary>Listede seçili satırlar (a_tur, a_id).</summary>
+    Private Function Secili_Hareketler() As List(Of Long())
+        Dim L As New List(Of Long())
+        For i As Integer = 0 To DGV1.X_RowCount - 1
+            If DGV1.GridView1.IsRowSelected(i) Then L.Add({NULN(DGV1, i, "a_tur"), NULN(DGV1, i, "a_id")})
+        Next
+        Return L
+    End Function
+
+    ''' <summary>Seçilenlerin Tahsil Durumunu Değiştir: tahsil edilmiş hareket tahsil edilmemişe, edilmemiş edilmişe döner (a_bloke).</summary>
+    Private Sub B_BLOKE_Click(sender As Object, e As EventArgs) Handles B_BLOKE.Click
+        Dim L As List(Of Long()) = Secili_Hareketler()
+        If L.Count = 0 Then Exit Sub
+        If MKUTU("Seçilen Hareketlerin Tahsil Durumu Değiştirilecektir. Devam Etmek İstiyor musunuz?", "HE", "Uyarı") = XL_Hayir Then Exit Sub
+        For Each H As Long() In L
+            SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "nakitgc SET a_bloke = CASE WHEN ISNULL(a_bloke, 0) = 0 THEN 1 ELSE 0 END WHERE a_tur = @TUR AND a_id = @ID", "@TUR", H(0), "@ID", H(1))
+        Next
+        HIZLI_BUL(0, 0)
+    End Sub
+
+    ''' <summary>Yedekle: seçili hareketler yedek veritabanına kopyalanır (Fisi_Yedekle); her birinin sonucu bildirilir.</summary>
+    Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
+        Dim L As List(Of Long()) = Secili_Hareketler()
+        If L.Count = 0 Then Exit Sub
+        Dim SONUC As New List(Of String)
+        For Each H As Long() In L
+            SONUC.Add(H(0) & "/" & H(1) & " : " & Fisi_Yedekle(H(0), H(1)))
+        Next
+        MKUTU(String.Join(vbCrLf, SONUC), "T", "Bilgi")
+        HIZLI_BUL(0, 0)
+    End Sub
+
+    ''' <summary>Makbuz ve Muhasebe Fişi Yazdır: yazdırma şekli menüsü (nokta vuruşlu / grafik) düğmenin altında.</summary>
+    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
+        CMS1.Show(SimpleButton3, New Point(0, SimpleButton3.Height))
+    End Sub
+
+    Private Sub SimpleButton6_Click(sender As Object, e As EventArgs) Handles SimpleButton6.Click
+        CMS2.Show(SimpleButton6, New Point(0, SimpleButton6.Height))
+    End Sub
+
+    ''' <summary>Açık banka fişinin türü ve numarası; kaydedilmemişse 0.</summary>
+    Private Function Fis_Tur() As Long
+        Return Val(ComboBox4.SelectedValue & "")
+    End Function
+
+    ''' <summary>Makbuz, nokta vuruşlu: fişin matbu formu.</summary>
+    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+        If KKON.Text <> X_ESKI_KAYIT Then MKUTU("Henüz Kaydedilmemiş Kayıt Yazdırılamaz.", "T", "Uyarı") : Exit Sub
+        Dim MT As New sinifmatbu
+        MT.YAZDIR(Fis_Tur(), Val(K_ID.Text), "yaz.bat")
+    End Sub
+
+    ''' <summary>Makbuz, grafik: fişin satırı rapor görüntüleyicide.</summary>
+    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+        If KKON.Text <> X_ESKI_KAYIT Then MKUTU("Henüz Kaydedilmemiş Kayıt Yazdırılamaz.", "T", "Uyarı") : Exit Sub
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT N.a_tur, N.a_id, N.a_islemno, N.a_belgeno, N.a_tarih, N.a_vtarih, N.a_ack, N.a_gc, N.a_mebla, B.a_kod AS banka_kod, B.a_adi AS banka_adi," &
+            " C.a_kod AS cari_kod, C.a_adi AS cari_adi FROM " & KUL.tper & "nakitgc AS N LEFT OUTER JOIN " & KUL.tfrm & "banka AS B ON N.a_banka_id = B.a_id" &
+            " LEFT OUTER JOIN " & KUL.tfrm & "cari AS C ON N.a_cari_id = C.a_id WHERE N.a_tur = @TUR AND N.a_id = @ID", "@TUR", Fis_Tur(), "@ID", Val(K_ID.Text))
+        Rapor_Goster("r_bankamakbuz.frx", DT)
+    End Sub
+
+    Private Sub Rapor_Goster(ByVal DOSYA As String, ByVal VERI As DataTable)
+        VERI.TableName = "VERI"
+        Dim FR As New FR_Goster
+        FR.R_TUR = "DATA"
+        FR.R_DOSYA = DOSYA
+        FR.R_VERI = VERI
+        FR.R_SQL = ""
+        FR.MdiParent = genel.F_ANA
+        FR.Show()
+    End Sub
+
+    ''' <summary>Fişin entegrasyonla yazılan muhasebe fişi (mf_tur / mf_id); yoksa uyarılır ve boş tablo döner.</summary>
+    Private Function Muhasebe_Fisi() As DataTable
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT mf_tur, mf_id FROM " & KUL.tper & "nakitgc WHERE a_tur = @TUR AND a_id = @ID AND mf_tur <> 0 AND mf_id <> 0", "@TUR", Fis_Tur(), "@ID", Val(K_ID.Text))
+        If DT.Rows.Count = 0 Then MKUTU("Entegrasyon İşlemi Yapılmamış Belgenin Muhasebe Evrakı Yazdırılamaz", "T", "Uyarı")
+        Return DT
+    End Function
+
+    ''' <summary>Muhasebe fişi, nokta vuruşlu.</summary>
+    Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem4.Click
+        Dim DT As DataTable = Muhasebe_Fisi()
+        If DT.Rows.Count = 0 Then Exit Sub
+        Dim MT As New sinifmatbu
+        MT.YAZDIR(NULN(DT, 0, "mf_tur"), NULN(DT, 0, "mf_id"), "yaz.bat")
+    End Sub
+
+    ''' <summary>Muhasebe fişi, grafik: fişin satırları hesaplarıyla rapor görüntüleyicide (MUHFIS'in Grafik Yazdır'ı gibi).</summary>
+    Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem5.Click
+        Dim DT As DataTable = Muhasebe_Fisi()
+        If DT.Rows.Count = 0 Then Exit Sub
+        Rapor_Goster("r_muhfis.frx", SqlServer.Veritabani.Tablo(B_SQL, "SELECT d.a_tur, d.a_id, d.a_sirano AS sirano, h.a_kod AS skod, h.a_adi AS sadi, d.a_ack AS sack, d.a_bno AS sbno," &
+            " d.a_btarih AS starih, d.a_borc AS sborc, d.a_alacak AS salacak FROM " & KUL.tper & "muhdet d LEFT OUTER JOIN " & KUL.tfrm & "muhpln h ON d.a_kod = h.a_id" &
+            " WHERE d.a_tur = @TUR AND d.a_id = @ID ORDER BY d.a_sirano", "@TUR", NULN(DT, 0, "mf_tur"), "@ID", NULN(DT, 0, "mf_id")))
+    End Sub
+
+    ''' <summary>Muhasebeleştir: entegrasyon ekranı banka işlemleri listelenmiş olarak açılır (CEKSENBOMAS'ın Muhasebeleştir'i gibi).</summary>
+    Private Sub SimpleButton5_Click(sender As Object, e As EventArgs) Handles SimpleButton5.Click
+        If KKON.Text <> X_ESKI_KAYIT Then MKUTU("Henüz Kaydedilmemiş Kayıt Muhasebeleştirilemez.", "T", "Uyarı") : Exit Sub
+        If SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_tur = @TUR AND a_id = @ID AND mf_id <> 0", "@TUR", Fis_Tur(), "@ID", Val(K_ID.Text)).Rows.Count <> 0 Then
+            MKUTU("Evrak Zaten Muhasebeleştirilmiştir..", "T", "Uyarı") : Exit Sub
+        End If
+        Dim FRMN As New MUH_ENTEGRE
+        FRMN.GELEN_YER = "BANKA"
+        FRMN.GELEN_TUR = CInt(Fis_Tur())
+        FRMN.GELEN_IDD = CLng(Val(K_ID.Text))
+        FRMN.MdiParent = F_ANA
+        FRMN.Show()
+        FRMN.ComboBox6.Text = Sozlukde_Bul("Banka İşlemleri", L_LISAN)
+        FRMN.SimpleButton1.PerformClick()
+    End Sub
+
+    ''' <summary>Link: hareket özel kodlarının tanımları.</summary>
+    Private Sub LinkLabel3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
+        Dim F As New A_HKODLARI
+        F.MdiParent = F_ANA
+        F.Show()
+    End Sub
+
+    '---------------------------------------------------------------- the voucher's boxes
+    ''' <summary>Taksit seçeneği ya da tutar değişince kart komisyonu (tutar × oran) gösterilir.</summary>
+    Private Sub Komisyon_Goster(sender As Object, e As EventArgs) Handles ComboBox6.SelectedIndexChanged, TNsayi1.xEYAZ_LostFocus
+        If Not ComboBox6.Visible OrElse ComboBox6.SelectedIndex < 0 Then Exit Sub
+        a_kkt_mas.Text = Format(kurus(TNsayi1.D_Deger * Val(ComboBox6.SelectedValue & "") / 100, 2), "###,##0.00")
+    End Sub
+
+    ''' <summary>Tutar ve işlem tarihi: Enter sıradaki kutuya geçer; tutar yalnız sayı alır.</summary>
+    Private Sub TNsayi1_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles TNsayi1.xEYAZ_KeyDown, TbTarih5.xEYAZ_KeyDown
+        If e.KeyCode = Keys.Enter Then e.Handled = True : Me.SelectNextControl(DirectCast(sender, Control), True, True, True, True)
+    End Sub
+
+    Private Sub TNsayi1_xEYAZ_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TNsayi1.xEYAZ_KeyPress
+        If e.KeyChar = ChrW(Keys.Enter) Then Exit Sub
+        If filtre_s(TNsayi1.TextBox1, e.KeyChar) = False Then e.Handled = True
+    End Sub
+
+    ''' <summary>Kart tahsilatında işlem tarihi değişince tahsil tarihi bankanın hesaba geçirme gününe göre denetlenir.</summary>
+    Private Sub TbTarih5_xEYAZ_LostFocus(sender As Object, e As EventArgs) Handles TbTarih5.xEYAZ_LostFocus
+        If TbTarih2.Visible Then TbTarih2.TextBox1.Text = Vade_Tahsil_TarihiKontrol(TbTarih2.TextBox1.Text)
+    End Sub
+
+    ''' <summary>Banka kodu elle değişince önceki bankanın kimliği ve adı bırakılır; kutudan çıkınca yeniden okunur.</summary>
+    Private Sub Txt_BnkKod_TextChanged(sender As Object, e As EventArgs) Handles Txt_BnkKod.TextChanged
+        If Not Txt_BnkKod.Focused Then Exit Sub
+        Txt_BnkKod.Tag = ""
+        Lbl_BnkAdi.Text = ""
+    End Sub
 End Class

@@ -35,4 +35,29 @@ Public Class Banka_Islem_Testleri
                             Assert.Equal(250.0, NULD(H, 0, "a_mebla"), 2)
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Secilen_hareketin_tahsil_durumu_degisir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Banka As String = Banka_Ac()
+                            Dim F As New GALBEREX.BANKA_ISLEM
+                            F.Show()
+                            F.ComboBox4.SelectedValue = 90
+                            F.Button3.PerformClick()
+                            F.Button10.PerformClick()
+                            F.Txt_BnkKod.Text = Banka
+                            Birak(F.Txt_BnkKod)
+                            F.TNsayi1.TextBox1.Text = "40"
+                            F.Button9.PerformClick()
+                            Dim BID As Long = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD", "@KOD", Banka), 0, "a_id")
+                            Dim H = Oturum.Tablo("SELECT a_id, a_bloke FROM " & KUL.tper & "nakitgc WHERE a_tur = 90 AND a_banka_id = @ID", "@ID", BID)
+                            Assert.Equal(0L, NULN(H, 0, "a_bloke"))
+                            F.Button8.PerformClick()
+                            F.HIZLI_BUL(90, NULN(H, 0, "a_id"))
+                            F.DGV1.GridView1.SelectAll()
+                            F.B_BLOKE.PerformClick()
+                            F.Close()
+                            Assert.Equal(1L, NULN(Oturum.Tablo("SELECT a_bloke FROM " & KUL.tper & "nakitgc WHERE a_tur = 90 AND a_banka_id = @ID", "@ID", BID), 0, "a_bloke"))
+                        End Sub)
+    End Sub
 End Class
