@@ -567,7 +567,7 @@ Partial Public Class CARI
     Sub DOV_HAREKET_BUL(ByVal Cari_Id As Long)
         Dim P As String = KUL.tper & "nakitgc"
         Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_yer AS Islem_Yeri, a_tarih AS Tarih, a_belgeno AS Belge_No, a_ack AS Aciklama, a_dkur AS Kur," &
-            " CASE WHEN a_gc = 'G' THEN a_dtut ELSE 0 END AS Borc, CASE WHEN a_gc = 'C' THEN a_dtut ELSE 0 END AS Alacak, 0.00 AS Bakiye, N'' AS Tur" &
+            " CASE WHEN a_gc = 'G' THEN a_dtut ELSE 0 END AS Borc, CASE WHEN a_gc = 'C' THEN a_dtut ELSE 0 END AS Alacak, 0.00 AS Bakiye, N'' AS Tur, a_tur, a_id" &
             " FROM " & P & " WHERE a_cari_id = @ID AND a_did = @DID ORDER BY a_tarih, a_gc DESC", "@ID", Cari_Id, "@DID", Val(ComboBox10.SelectedValue))
         Dim B As Double = 0, TB As Double = 0, TA As Double = 0
         For t As Integer = 0 To DT.Rows.Count - 1
@@ -937,4 +937,182 @@ Partial Public Class CARI
         End If
     End Sub
 
+    '==============================
+    ' HAREKETLER, RAPORLAR, SİPARİŞLER
+    '==============================
+
+    Private Sub Rapor_Ac(ByVal DOSYA As String, ByVal VERI As DataTable)
+        If VERI Is Nothing Then Exit Sub
+        VERI.TableName = "VERI"
+        Dim FR As New FR_Goster
+        FR.R_TUR = "DATA"
+        FR.R_DOSYA = DOSYA
+        FR.R_VERI = VERI
+        FR.R_CariID = CLng(Val(K_ID.Text))
+        FR.R_SQL = ""
+        FR.MdiParent = genel.F_ANA
+        FR.Show()
+    End Sub
+
+    ''' <summary>İşlem Detayı Göster / çift tık: seçili hareketin fişi, yerine göre kasa, banka ya da cari fişinde açılır.</summary>
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click, DGV1.XGrid_DoubleClick
+        Hareket_Ac(DGV1)
+    End Sub
+
+    ''' <summary>Dövizli hareketlerde çift tık: hareketin fişi (Button15 gibi).</summary>
+    Private Sub DGV5_XGrid_DoubleClick(sender As Object, e As EventArgs) Handles DGV5.XGrid_DoubleClick
+        Hareket_Ac(DGV5)
+    End Sub
+
+    Private Sub Hareket_Ac(ByVal G As XGrid)
+        If G.RowCount = 0 Then Exit Sub
+        Dim S As Integer = G.X_Secili_Satir
+        Dim TUR As Long = NULN(G, S, "a_tur"), ID As Long = NULN(G, S, "a_id")
+        If TUR <= 0 Then Exit Sub
+        Select Case Trim(NULA(G, S, "Islem_Yeri"))
+            Case "KASA", "VKASA"
+                Dim F As New KASA_ISLEM
+                F.MdiParent = genel.F_ANA : F.Show() : F.HIZLI_BUL(TUR, ID)
+            Case "BANKA"
+                Dim F As New BANKA_ISLEM
+                F.MdiParent = genel.F_ANA : F.Show() : F.HIZLI_BUL(TUR, ID)
+            Case Else
+                Dim F As New CARI_ISLEM
+                F.MdiParent = genel.F_ANA : F.Show() : F.HIZLI_BUL(TUR, ID)
+        End Select
+    End Sub
+
+    ''' <summary>Hareketleri Yazdır: listelenen hareketler bakiyeleriyle ekstre raporunda.</summary>
+    Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
+        Dim DT As DataTable = TryCast(DGV1.DataSource, DataTable)
+        If DT Is Nothing OrElse DT.Rows.Count = 0 Then Exit Sub
+        Rapor_Ac("r_cariek.frx", DT.Copy())
+    End Sub
+
+    ''' <summary>Kartın tek satırı (Rapor ve Etiket için).</summary>
+    Private Function Kart_Satiri() As DataTable
+        Return SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tfrm & "cari WHERE a_id = @ID", "@ID", Val(K_ID.Text))
+    End Function
+
+    ''' <summary>Rapor: kayıtlı kartın bilgileri (CARI_BILGI'nin raporu gibi r_caribil.frx).</summary>
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If Val(K_ID.Text) = 0 Then MKUTU("Henüz Kaydedilmemiş Kayıt Yazdırılamaz.", "T", "Uyarı") : TextBox1.Focus() : Exit Sub
+        Rapor_Ac("r_caribil.frx", Kart_Satiri())
+    End Sub
+
+    ''' <summary>Etiket: kartın adres etiketi.</summary>
+    Private Sub Button66_Click(sender As Object, e As EventArgs) Handles Button66.Click
+        If Val(K_ID.Text) = 0 Then MKUTU("Henüz Kaydedilmemiş Kayıt Yazdırılamaz.", "T", "Uyarı") : TextBox1.Focus() : Exit Sub
+        Rapor_Ac("r_cari_adres.frx", Kart_Satiri())
+    End Sub
+
+    ''' <summary>Arama listesinin Rapor'u: bulunan kartlar liste raporunda.</summary>
+    Private Sub S_Rapor_Click(sender As Object, e As EventArgs) Handles S_Rapor.Click
+        Dim DT As DataTable = TryCast(XGrid1.DataSource, DataTable)
+        If DT Is Nothing OrElse DT.Rows.Count = 0 Then Exit Sub
+        Rapor_Ac("r_carilis.frx", DT.Copy())
+    End Sub
+
+    ''' <summary>Diğer Sevk Adresleri: carinin sevk adresleri penceresi (irsaliyenin sevk adresi gibi).</summary>
+    Private Sub Button63_Click(sender As Object, e As EventArgs) Handles Button63.Click
+        If Val(K_ID.Text) = 0 Then SORU("Uyarı", "Kayıt Tamamlanmadan Sevk Adresi Eklenemez. ", "T") : Exit Sub
+        Dim F As New CARI_ADRES_Y
+        F.Label1.Text = TextBox1.Text
+        F.Label1.Tag = K_ID.Text
+        F.Label2.Text = TextBox2.Text
+        F.ShowDialog()
+        F.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Satılan / Alınan Bul: tarih aralığında (TbTarih9 - TbTarih8) carinin faturalarındaki stoklar; satış, satış iadesi,
+    ''' alış ve alış iadesi miktarları ve son tarihleri (fatura türünün grubu ve giriş / çıkışı).
+    ''' </summary>
+    Private Sub SimpleButton7_Click(sender As Object, e As EventArgs) Handles SimpleButton7.Click
+        If Val(K_ID.Text) = 0 Then Exit Sub
+        Dim K As String = "", SQL As String = "SELECT S.a_kod, S.a_adi"
+        For Each A As String() In {New String() {"a_satis", "SCFAT", "C"}, New String() {"a_isatis", "SCFAT", "G"}, New String() {"a_alis", "SGFAT", "G"}, New String() {"a_ialis", "SGFAT", "C"}}
+            K = "X.a_tur = N'" & A(1) & "' AND X.a_gc = N'" & A(2) & "'"
+            SQL &= ", SUM(CASE WHEN " & K & " THEN D.a_mik ELSE 0 END) AS " & A(0) & ", MAX(CASE WHEN " & K & " THEN D.a_tarih END) AS " & A(0) & "tar"
+        Next
+        SQL &= " FROM " & KUL.tper & "stkhdet D INNER JOIN " & KUL.tper & "maxid X ON D.a_tur = X.a_id INNER JOIN " & KUL.tfrm & "stok S ON D.a_stok_id = S.a_id" &
+            " WHERE D.a_cari_id = @ID AND D.a_tarih BETWEEN @T1 AND @T2 AND X.a_tur IN (N'SCFAT', N'SGFAT') GROUP BY S.a_kod, S.a_adi ORDER BY S.a_kod"
+        FARE(Me, 1)
+        XGrid5.DataSource = SqlServer.Veritabani.Tablo(B_SQL, SQL, "@ID", Val(K_ID.Text), "@T1", TbTarih9.TarihUk, "@T2", TbTarih8.TarihUk)
+        FARE(Me, 0)
+    End Sub
+
+    Private Sub SimpleButton6_Click(sender As Object, e As EventArgs) Handles SimpleButton6.Click
+        Dim DT As DataTable = TryCast(XGrid5.DataSource, DataTable)
+        If DT Is Nothing OrElse DT.Rows.Count = 0 Then Exit Sub
+        Rapor_Ac("r_caristok.frx", DT.Copy())
+    End Sub
+
+    ''' <summary>Sipariş hareketleri sekmesinin stok kodu: ... ve F3 stok listesini açar, çıkınca kod okunur, elle değişince kimlik bırakılır.</summary>
+    Private Sub SimpleButton24_Click(sender As Object, e As EventArgs) Handles SimpleButton24.Click
+        Dim SS As New STOK_Y
+        SS.STU = ""
+        SS.ShowDialog()
+        If Trim(SS.KOD) <> "" Then Txt_SipStok.Text = SS.KOD : Txt_SipStok_LostFocus(Txt_SipStok, EventArgs.Empty)
+        SS.Dispose()
+        Txt_SipStok.Focus()
+    End Sub
+
+    Private Sub Txt_SipStok_KeyDown(sender As Object, e As KeyEventArgs) Handles Txt_SipStok.KeyDown
+        If e.KeyCode = Keys.F3 Then SimpleButton24_Click(sender, e)
+        If e.KeyCode = Keys.Enter Then SimpleButton25.Focus()
+    End Sub
+
+    Private Sub Txt_SipStok_LostFocus(sender As Object, e As EventArgs) Handles Txt_SipStok.LostFocus
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", Trim(Txt_SipStok.Text))
+        Txt_SipStok.Tag = NULN(DT, 0, "a_id")
+        Lbl_SipStok.Text = NULA(DT, 0, "a_adi")
+    End Sub
+
+    Private Sub Txt_SipStok_TextChanged(sender As Object, e As EventArgs) Handles Txt_SipStok.TextChanged
+        If Not Txt_SipStok.Focused Then Exit Sub
+        Txt_SipStok.Tag = 0
+        Lbl_SipStok.Text = ""
+    End Sub
+
+    ''' <summary>Sipariş Hareket Listesi: carinin tarih aralığındaki sipariş satırları (stok seçildiyse yalnız o stok).</summary>
+    Private Sub SimpleButton25_Click(sender As Object, e As EventArgs) Handles SimpleButton25.Click
+        If Val(K_ID.Text) = 0 Then Exit Sub
+        Dim PRM As New List(Of Object) From {"@ID", Val(K_ID.Text), "@T1", Tb_SipTar1.TarihUk, "@T2", Tb_SipTar2.TarihUk}
+        Dim SQL As String = "SELECT D.a_tarih, S.a_kod, S.a_adi, D.a_ack, D.a_tel, A.a_adi AS a_depo, D.a_mik, D.a_kapamik FROM " & KUL.tper & "sipdet D" &
+            " LEFT OUTER JOIN " & KUL.tfrm & "stok S ON D.a_stok_id = S.a_id LEFT OUTER JOIN " & KUL.tfrm & "ambar A ON D.a_ambar_id = A.a_id" &
+            " WHERE D.a_cari_id = @ID AND D.a_tarih BETWEEN @T1 AND @T2"
+        If Val(Txt_SipStok.Tag & "") <> 0 Then SQL &= " AND D.a_stok_id = @STK" : PRM.AddRange(New Object() {"@STK", Val(Txt_SipStok.Tag & "")})
+        FARE(Me, 1)
+        XGrid7.DataSource = SqlServer.Veritabani.Tablo(B_SQL, SQL & " ORDER BY D.a_tarih", PRM.ToArray)
+        FARE(Me, 0)
+    End Sub
+
+    ''' <summary>Kart açılınca imleç cari kodunda; kapanınca listelerin düzeni saklanır.</summary>
+    Private Sub CARI_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If TabControl2.SelectedIndex = 0 AndAlso TabControl1.SelectedTabPageIndex = 0 Then TextBox1.Focus()
+    End Sub
+
+    Private Sub CARI_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        DGV1.X_Tasarim_Kaydet()
+        XGrid1.X_Tasarim_Kaydet()
+    End Sub
+
+    ''' <summary>Yedekle: kayıtlı kart yedek veritabanına kopyalanır (kasa kartının Yedekle'si gibi).</summary>
+    Private Sub Button32_Click(sender As Object, e As EventArgs) Handles Button32.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Yeni kayıtlar kaydedilmeden yedeklenemz..", "T") : TextBox2.Focus() : Exit Sub
+        If KUL.Y_SQL = "" Then SORU("Uyarı", "Bu şirket için yedekleme tanımlaması yapılmamış.", "T") : TextBox2.Focus() : Exit Sub
+        If Val(K_ID.Text) = 0 Then SORU("Uyarı", "Yedeklenmek istenilen kayıt belirtilmemiş.", "T") : TextBox2.Focus() : Exit Sub
+        Dim c_kopyala = New transfer.Cari_Kopyala()
+        c_kopyala.KB_SQL = B_SQL
+        c_kopyala.HB_SQL = KUL.Y_SQL
+        c_kopyala.Init()
+        c_kopyala.Kopyala_Cari(Val(K_ID.Text))
+        If c_kopyala.zet_Islem = False Then
+            If c_kopyala.zet_Sonuc = 1 Or c_kopyala.zet_Sonuc = 2 Then SORU("Uyarı", c_kopyala.zet_Bilgi, "T")
+        Else
+            SORU("Bilgi", Sozlukde_Bul("Kayıt Yedeklendi. Yeni Id Numarası :  ", L_LISAN) & c_kopyala.Yeni_ID, "T")
+        End If
+        TextBox2.Focus()
+    End Sub
 End Class

@@ -440,4 +440,19 @@ Partial Public Class CEKSENBOMAS
         SORU("Bilgi", "Toplam " & If(CSBORDRO.zet_Islem, 1, 0) & " Adet Bordro Yedeklendi.", "T")
     End Sub
 
+    ''' <summary>Sıralı Yazdır: açık bordronun satırları vade sırasıyla bordro türünün raporunda (r_ceksenbrd_TÜR.frx).</summary>
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        If Val(KKON.Tag & "") = 0 Then MKUTU("Henüz Kaydedilmemiş Kayıt Yazdırılamaz.", "T", "Uyarı") : Exit Sub
+        Dim VERI As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT m.a_kod, m.a_istar, m.a_aciklama, c.a_kod AS c_kod, c.a_adi AS c_adi, k.a_portno, k.a_serino, k.a_borclu, k.a_vadetar," &
+            " k.a_banka, k.a_tutar FROM " & KUL.tper & "csbdet d INNER JOIN " & KUL.tper & "csbmas m ON d.a_masid = m.a_id INNER JOIN " & KUL.tper & "cskart k ON d.a_kartid = k.a_id" &
+            " LEFT OUTER JOIN " & KUL.tfrm & "cari c ON m.a_cid = c.a_id WHERE d.a_masid = @ID ORDER BY k.a_vadetar, k.a_portno", "@ID", Val(KKON.Tag & ""))
+        VERI.TableName = "VERI"
+        Dim FR As New FR_Goster
+        FR.R_TUR = "DATA"
+        FR.R_DOSYA = "r_ceksenbrd_" & Val(FTUR.Tag & "") & ".frx"
+        FR.R_VERI = VERI
+        FR.R_SQL = ""
+        FR.MdiParent = F_ANA
+        FR.Show()
+    End Sub
 End Class

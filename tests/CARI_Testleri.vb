@@ -69,4 +69,26 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Kartin_hareketi_yazdirilir_ve_fisi_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Kaydet(F, KOD, "Hareketli " & KOD, "80")
+                            F.TabControl1.SelectedTabPage = F.TabPage9
+                            F.CheckBox11.Checked = False
+                            F.Button14.PerformClick()
+                            Assert.Equal(1, F.DGV1.RowCount)
+                            F.Button17.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal("r_cariek.frx", R.R_DOSYA)
+                            Assert.Equal(80.0, NULD(R.R_VERI, 0, "Borc"), 2)
+                            F.Button15.PerformClick()
+                            Dim D As GALBEREX.CARI_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.CARI_ISLEM)().Last()
+                            Assert.Equal(X_ESKI_KAYIT, D.KKON.Text)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
