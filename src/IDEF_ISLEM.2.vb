@@ -177,7 +177,7 @@ Partial Public Class IDEF_ISLEM
 
     End Sub
 
-    Private Sub ComboBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox2.KeyPress
         If e.KeyChar = ChrW(13) Then
             TextBox7.Focus()
             e.Handled = True

@@ -302,4 +302,58 @@ Partial Public Class MUH_ENTEGRE
     Private Sub MUH_ENTEGRE_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         U_YONET.CIKART("Muhasebe Entegrasyonu")
     End Sub
+
+    ''' <summary>Kaynak Belgeyi Göster: seçili satırın belgesi kendi ekranında açılır (kasa, banka ve çek / senet bordrosu).</summary>
+    Private Sub TSM_Kaynak_Click(sender As Object, e As EventArgs) Handles TSM_Kaynak.Click
+        Dim G As eyaz.XGrid = Sekme_Grid()
+        If G Is Nothing OrElse G.Rows.Count = 0 Then Exit Sub
+        Dim TUR As Long = G.X_NULN(G.X_Secili_Satir, "a_tur"), ID As Long = G.X_NULN(G.X_Secili_Satir, "a_id")
+        Select Case ComboBox6.Text
+            Case Sozlukde_Bul("Kasa İşlemleri", L_LISAN)
+                Dim F As New KASA_ISLEM
+                F.MdiParent = Me.MdiParent : F.Show() : F.HIZLI_BUL(TUR, ID)
+            Case Sozlukde_Bul("Banka İşlemleri", L_LISAN)
+                Dim F As New BANKA_ISLEM
+                F.MdiParent = Me.MdiParent : F.Show() : F.HIZLI_BUL(TUR, ID)
+            Case Sozlukde_Bul("Çek / Senet İşlemleri", L_LISAN)
+                Dim F As New CEKSENBOMAS
+                F.MdiParent = Me.MdiParent : F.Show() : F.Duzelt_Incele("I", ID)
+            Case Else
+                SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü listelenemiyor.", L_LISAN), "T")
+        End Select
+    End Sub
+
+    ''' <summary>Hata listesinde çift tık: muhasebe hesabı eksik olan kasa, banka ya da cari kartı açılır.</summary>
+    Private Sub DGV_Hata_XGrid_DoubleClick(sender As Object, e As EventArgs) Handles DGV_Hata.XGrid_DoubleClick
+        If DGV_Hata.Rows.Count = 0 Then Exit Sub
+        Dim KOD As String = DGV_Hata.X_NULA(DGV_Hata.X_Secili_Satir, "a_kod")
+        Select Case DGV_Hata.X_NULA(DGV_Hata.X_Secili_Satir, "a_tur")
+            Case "Kasa"
+                Dim F As New KASA
+                F.MdiParent = Me.MdiParent : F.Show() : F.TextBox1.Text = KOD : F.B_BUL.PerformClick()
+            Case "Banka"
+                Dim F As New BANKA
+                F.MdiParent = Me.MdiParent : F.Show() : F.TextBox1.Text = KOD : F.B_BUL.PerformClick()
+            Case "Cari"
+                Dim F As New CARI
+                F.MdiParent = Me.MdiParent : F.Show() : F.S_Ekle_Click(sender, e) : F.TextBox1.Text = KOD : F.B_BUL_Click(sender, e)
+        End Select
+    End Sub
+
+    ''' <summary>Diğer sekmelerin ızgaralarında boşluk tuşu seçili satırın seçim kutusunu çevirir (tıklama gibi).</summary>
+    Private Sub Diger_KeyDown(sender As Object, e As KeyEventArgs) Handles XGrid6.XGrid_KeyDown, XGrid7.XGrid_KeyDown, XGrid8.XGrid_KeyDown, XGrid9.XGrid_KeyDown, _
+            XGrid10.XGrid_KeyDown, XGrid11.XGrid_KeyDown, XGrid12.XGrid_KeyDown
+        If e.KeyCode <> Keys.Space Then Exit Sub
+        Dim G As eyaz.XGrid = If(Gorunum_Grid(sender), Sekme_Grid())
+        If G Is Nothing OrElse G.Rows.Count = 0 OrElse TryCast(G.DataSource, DataTable) Is Nothing OrElse Not CType(G.DataSource, DataTable).Columns.Contains("a_sec") Then Exit Sub
+        SW = True
+        G.GridView1.SetRowCellValue(G.X_Secili_Satir, "a_sec", Not CBool(If(IsDBNull(G.GridView1.GetRowCellValue(G.X_Secili_Satir, "a_sec")), False, G.GridView1.GetRowCellValue(G.X_Secili_Satir, "a_sec"))))
+        SW = False
+        e.Handled = True
+    End Sub
+
+    ''' <summary>Tarih kutularında Enter sıradaki kutuya geçer.</summary>
+    Private Sub TbTarih_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles TbTarih1.xEYAZ_KeyDown, TbTarih2.xEYAZ_KeyDown
+        If e.KeyCode = Keys.Enter Then e.Handled = True : Me.SelectNextControl(DirectCast(sender, Control), True, True, True, True)
+    End Sub
 End Class
