@@ -1115,4 +1115,41 @@ Partial Public Class CARI
         End If
         TextBox2.Focus()
     End Sub
+
+    ''' <summary>Çalışanlar (DG1), özel günler (DG2) ve banka hesapları (DG4): Insert boş satır ekler, Delete seçili satırı siler (kayıtta tablo yeniden yazılır).</summary>
+    Private Sub Liste_KeyDown(sender As Object, e As KeyEventArgs) Handles DG1.XGrid_KeyDown, DG2.XGrid_KeyDown, DG4.XGrid_KeyDown
+        Dim G As XGrid = If(DG2.ContainsFocus, DG2, If(DG4.ContainsFocus, DG4, DG1))
+        For Each X As XGrid In New XGrid() {DG1, DG2, DG4}
+            If sender Is X OrElse sender Is X.GridView1 Then G = X
+        Next
+        Dim T As DataTable = If(G Is DG1, tbl_eleman, If(G Is DG2, tbl_ozelgun, tbl_banka))
+        If e.KeyCode = Keys.Insert Then
+            Dim R As DataRow = T.NewRow()
+            For Each C As DataColumn In T.Columns
+                If C.DataType Is GetType(String) Then R(C) = ""
+            Next
+            If G Is DG2 Then R("a_tarih") = TTAR.TARIH
+            T.Rows.Add(R)
+            e.Handled = True
+        ElseIf e.KeyCode = Keys.Delete AndAlso G.X_Secili_Satir >= 0 AndAlso G.X_Secili_Satir < T.Rows.Count Then
+            T.Rows.RemoveAt(G.X_Secili_Satir)
+            e.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>Cari listesi: "Risk Limit Renkli" parametresi (041) Evet ise borç bakiyesi risk limitini aşan kartın kodu ve adı kırmızı (STOK_Y'nin eksi stoğu gibi).</summary>
+    Private Sub XGrid1_XGrid_RowCellStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles XGrid1.XGrid_RowCellStyle
+        If RENKLENDIR <> XL_Evet Then Exit Sub
+        If e.Column.FieldName <> "a_kod" And e.Column.FieldName <> "a_adi" Then Exit Sub
+        Dim LIMIT As Double = XGrid1.X_NULD(e.RowHandle, "a_risklim")
+        If LIMIT > 0 AndAlso XGrid1.X_NULA(e.RowHandle, "a_bakiyetur") = "B" AndAlso XGrid1.X_NULD(e.RowHandle, "a_bakiye") > LIMIT Then
+            e.Appearance.ForeColor = Color.White : e.Appearance.BackColor = Color.Red
+        End If
+    End Sub
+
+    ''' <summary>Veriliş ve iş sicil tarihi kutuları: çıkınca yazılan tarih gün.ay.yıl biçimine getirilir.</summary>
+    Private Sub Tarih_LostFocus(sender As Object, e As EventArgs) Handles TextBox33.LostFocus, TextBox55.LostFocus
+        Dim T As TextBox = DirectCast(sender, TextBox)
+        If IsDate(T.Text) Then T.Text = TTAR.KTAR(T.Text)
+    End Sub
 End Class
