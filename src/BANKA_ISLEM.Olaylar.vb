@@ -204,8 +204,8 @@ Partial Public Class BANKA_ISLEM
         CheckBox3.Checked = False
     End Sub
 
-    ''' <summary>Kullanıcı bir özel kod süzgecini değiştirince liste yenilenir (Bul gibi).</summary>
-    Private Sub CB_OHK_Degisti(sender As Object, e As EventArgs) Handles CB_OHK1.SelectedValueChanged, CB_OHK2.SelectedIndexChanged, CB_OHK3.SelectedIndexChanged, _
+    ''' <summary>Kullanıcı bir özel kod ya da masraf merkezi süzgecini değiştirince liste yenilenir (Bul gibi).</summary>
+    Private Sub CB_OHK_Degisti(sender As Object, e As EventArgs) Handles CB_OHK1.SelectedValueChanged, CB_OHK2.SelectedIndexChanged, CB_OHK3.SelectedIndexChanged, ComboBox8.SelectedIndexChanged, _
             CB_OHK4.SelectedIndexChanged, CB_OHK5.SelectedIndexChanged, CB_OHK6.SelectedIndexChanged
         If DirectCast(sender, ComboBox).Focused Then HIZLI_BUL(0, 0)
     End Sub

@@ -1088,14 +1088,9 @@ Partial Public Class CARI
         FARE(Me, 0)
     End Sub
 
-    ''' <summary>Kart açılınca imleç cari kodunda; kapanınca listelerin düzeni saklanır.</summary>
+    ''' <summary>Kart açılınca imleç cari kodunda.</summary>
     Private Sub CARI_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If TabControl2.SelectedIndex = 0 AndAlso TabControl1.SelectedTabPageIndex = 0 Then TextBox1.Focus()
-    End Sub
-
-    Private Sub CARI_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-        DGV1.X_Tasarim_Kaydet()
-        XGrid1.X_Tasarim_Kaydet()
     End Sub
 
     ''' <summary>Yedekle: kayıtlı kart yedek veritabanına kopyalanır (kasa kartının Yedekle'si gibi).</summary>

@@ -278,12 +278,6 @@ Partial Public Class KASA
         If TabControl1.SelectedIndex = 0 Then TextBox1.Focus()
     End Sub
 
-    ''' <summary>Kapanan kartın hareket ızgaralarının düzeni saklanır (X_Tasarim_Yukle ile geri gelir).</summary>
-    Private Sub KASA_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-        XGrid1.X_Tasarim_Kaydet()
-        XGrid2.X_Tasarim_Kaydet()
-    End Sub
-
     ''' <summary>Tarih aralığının yanındaki düğme: hareketler o aralıkla listelenir (Button14 gibi).</summary>
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         HAREKET_BUL(Val(K_ID.Text))
