@@ -379,7 +379,7 @@ Partial Public Class BANKA
         Dim F As New BANKA_ISLEM
         F.MdiParent = genel.F_ANA
         F.Show()
-        F.HIZLI_BUL(TUR, ID)
+        F.HIZLI_BUL(TUR, ID) : F.Button4.PerformClick()
     End Sub
 
     ''' <summary>Hareketleri Yazdır: listelenen hareketler bakiyeleriyle rapora.</summary>

@@ -975,7 +975,7 @@ Partial Public Class CARI
                 F.MdiParent = genel.F_ANA : F.Show() : F.HIZLI_BUL(TUR, ID)
             Case "BANKA"
                 Dim F As New BANKA_ISLEM
-                F.MdiParent = genel.F_ANA : F.Show() : F.HIZLI_BUL(TUR, ID)
+                F.MdiParent = genel.F_ANA : F.Show() : F.HIZLI_BUL(TUR, ID) : F.Button4.PerformClick()
             Case Else
                 Dim F As New CARI_ISLEM
                 F.MdiParent = genel.F_ANA : F.Show() : F.HIZLI_BUL(TUR, ID)

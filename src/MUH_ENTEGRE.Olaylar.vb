@@ -314,7 +314,7 @@ Partial Public Class MUH_ENTEGRE
                 F.MdiParent = Me.MdiParent : F.Show() : F.HIZLI_BUL(TUR, ID)
             Case Sozlukde_Bul("Banka İşlemleri", L_LISAN)
                 Dim F As New BANKA_ISLEM
-                F.MdiParent = Me.MdiParent : F.Show() : F.HIZLI_BUL(TUR, ID)
+                F.MdiParent = Me.MdiParent : F.Show() : F.HIZLI_BUL(TUR, ID) : F.Button4.PerformClick()
             Case Sozlukde_Bul("Çek / Senet İşlemleri", L_LISAN)
                 Dim F As New CEKSENBOMAS
                 F.MdiParent = Me.MdiParent : F.Show() : F.Duzelt_Incele("I", ID)

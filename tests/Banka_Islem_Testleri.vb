@@ -60,4 +60,38 @@ Public Class Banka_Islem_Testleri
                             Assert.Equal(1L, NULN(Oturum.Tablo("SELECT a_bloke FROM " & KUL.tper & "nakitgc WHERE a_tur = 90 AND a_banka_id = @ID", "@ID", BID), 0, "a_bloke"))
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Banka_kartinin_hareketi_yazdirilir_ve_fisi_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Banka As String = Banka_Ac()
+                            Dim F As New GALBEREX.BANKA_ISLEM
+                            F.Show()
+                            F.ComboBox4.SelectedValue = 90
+                            F.Button3.PerformClick()
+                            F.Button10.PerformClick()
+                            F.Txt_BnkKod.Text = Banka
+                            Birak(F.Txt_BnkKod)
+                            F.TNsayi1.TextBox1.Text = "60"
+                            F.Button9.PerformClick()
+                            F.Close()
+                            Dim K As New GALBEREX.BANKA
+                            K.MdiParent = GALBEREX.genel.F_ANA
+                            K.Show()
+                            K.TextBox1.Text = Banka
+                            K.B_BUL.PerformClick()
+                            K.TabControl1.SelectedTab = K.TabPage3
+                            K.CheckBox11.Checked = False
+                            K.Button14.PerformClick()
+                            Assert.Equal(1, K.XGrid1.Rows.Count)
+                            K.Button17.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal("r_bankaek.frx", R.R_DOSYA)
+                            Assert.Equal(60.0, NULD(R.R_VERI, 0, "Borc"), 2)
+                            K.Button15.PerformClick()
+                            Dim A As GALBEREX.BANKA_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.BANKA_ISLEM)().Last()
+                            Assert.Equal(X_ESKI_KAYIT, A.KKON.Text)
+                            K.Close()
+                        End Sub)
+    End Sub
 End Class

@@ -91,4 +91,39 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Satilan_stok_miktari_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 100)
+                            Dim S As New GALBEREX.FATURA_SAT
+                            S.Show()
+                            S.ComboBox2.SelectedValue = 11
+                            S.Button3.PerformClick()
+                            S.TextBox8.Text = Oturum.Kod("B")
+                            S.TextBox19.Text = Cari
+                            S.TextBox19_LostFocus(S.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(S.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(S.XGrid1, 0, "sbrmmik", 3)
+                            Hucre_Yaz(S.XGrid1, 0, "sbrmfiy", 100)
+                            S.Button7.PerformClick()
+                            S.BFis_Kaydet.PerformClick()
+                            S.Close()
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = Cari
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage12
+                            F.TbTarih9.TextBox1.Text = "01.01.2000" : F.TbTarih8.TextBox1.Text = "31.12.2099"
+                            F.SimpleButton7.PerformClick()
+                            Dim T As DataTable = F.XGrid5.DataSource
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(Stok, NULA(T, 0, "a_kod"))
+                            Assert.Equal(3.0, NULD(T, 0, "a_satis"), 2)
+                            Assert.Equal(0.0, NULD(T, 0, "a_alis"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
