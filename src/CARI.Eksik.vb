@@ -1147,4 +1147,71 @@ Partial Public Class CARI
         Dim T As TextBox = DirectCast(sender, TextBox)
         If IsDate(T.Text) Then T.Text = TTAR.KTAR(T.Text)
     End Sub
+
+    ''' <summary>
+    ''' İşlemi Gerçekleştir: Hızlı İşlem listesinde (ComboBox4) seçilen iş, kartın carisiyle açılır: faturalar, irsaliyeler ve
+    ''' siparişler türü seçili yeni belge olarak, kasa / banka / cari fişleri türü seçili yeni fiş olarak, ekstreler ve taksitler
+    ''' bu cari için.
+    ''' </summary>
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        If Val(K_ID.Text) = 0 Or Trim(TextBox1.Text) = "" Then SORU("Uyarı", "Önce cari kartı bulunuz.", "T") : Exit Sub
+        Select Case ComboBox4.Text
+            Case XL_COMBO4_ITEM01 : Belge_Ac(New FATURA_SAT, 10)
+            Case XL_COMBO4_ITEM02 : Belge_Ac(New FATURA_SAT, 11)
+            Case XL_COMBO4_ITEM16 : Belge_Ac(New FATURA_SAT, 14)
+            Case XL_COMBO4_ITEM14 : Belge_Ac(New FATURA_SAT, 16)
+            Case XL_COMBO4_ITEM03 : Belge_Ac(New FATURA_AL, 17)
+            Case XL_COMBO4_ITEM17 : Belge_Ac(New FATURA_AL, 18)
+            Case XL_COMBO4_ITEM15 : Belge_Ac(New FATURA_AL, 21)
+            Case XL_COMBO4_ITEM18 : Belge_Ac(New FATURA_AL, 22)
+            Case XL_COMBO4_ITEM21 : Belge_Ac(New IRSALIYE_SAT, 40)
+            Case XL_COMBO4_ITEM22 : Belge_Ac(New IRSALIYE_SAT, 41)
+            Case XL_COMBO4_ITEM20 : Belge_Ac(New IRSALIYE_AL, 43)
+            Case XL_COMBO4_ITEM26 : Belge_Ac(New SIPARIS, 33)
+            Case XL_COMBO4_ITEM27 : Belge_Ac(New SIPARIS, 34)
+            Case XL_COMBO4_ITEM05 : Button8_Click(sender, e)
+            Case XL_COMBO4_ITEM06
+                Dim rap As New rapor_ekstre
+                rap.K_ID = K_ID.Text
+                rap.TUR = "cari"
+                rap.ShowDialog()
+            Case XL_COMBO4_ITEM07
+                Dim T As New TAKSIT_ODE
+                T.MdiParent = genel.F_ANA : T.Show()
+                T.TextBox6.Text = Trim(TextBox1.Text)
+                T.Button1.PerformClick()
+            Case XL_COMBO4_ITEM08 : Fis_Ac(New CARI_ISLEM, 23)
+            Case XL_COMBO4_ITEM09 : Fis_Ac(New CARI_ISLEM, 24)
+            Case XL_COMBO4_ITEM12 : Fis_Ac(New KASA_ISLEM, 29)
+            Case XL_COMBO4_ITEM13 : Fis_Ac(New KASA_ISLEM, 30)
+            Case XL_COMBO4_ITEM10, XL_COMBO4_ITEM11
+                Dim B As New BANKA_ISLEM
+                B.MdiParent = genel.F_ANA : B.Show()
+                B.ComboBox4.SelectedValue = If(ComboBox4.Text = XL_COMBO4_ITEM10, 27, 28)
+                B.Button3.PerformClick()
+                B.Button10.PerformClick()
+                B.TextBox6.Text = Trim(TextBox1.Text)
+            Case Else
+                If ComboBox4.Text <> "" Then SORU("Bilgi", ComboBox4.Text & " : " & Sozlukde_Bul("bu iş buradan açılamıyor; ana menüden açınız.", L_LISAN), "T")
+        End Select
+    End Sub
+
+    ''' <summary>Fatura, irsaliye ya da sipariş formu: türü seçilir, yeni belge açılır ve cari kodu yazılıp okunur (kullanıcının yaptığı gibi).</summary>
+    Private Sub Belge_Ac(ByVal F As Object, ByVal TUR As Integer)
+        F.MdiParent = genel.F_ANA
+        F.Show()
+        F.ComboBox2.SelectedValue = TUR
+        F.Button3.PerformClick()
+        F.TextBox19.Text = Trim(TextBox1.Text)
+        F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Kasa ya da cari fişi: türü seçilir, sıradaki numarası alınır ve cari kodu yazılır.</summary>
+    Private Sub Fis_Ac(ByVal F As DEKONT_ISLEM, ByVal TUR As Long)
+        F.MdiParent = genel.F_ANA
+        F.Show()
+        F.ComboBox4.SelectedValue = TUR
+        F.Button10.PerformClick()
+        F.TextBox6.Text = Trim(TextBox1.Text)
+    End Sub
 End Class

@@ -126,4 +126,23 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Hizli_islem_kasa_tahsilatini_carisiyle_acar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Kaydet(F, KOD, "Hızlı " & KOD)
+                            F.ComboBox4.Text = F.XL_COMBO4_ITEM12
+                            F.Button12.PerformClick()
+                            Dim K As GALBEREX.KASA_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.KASA_ISLEM)().Last()
+                            Assert.Equal(29L, CLng(K.ComboBox4.SelectedValue))
+                            Assert.Equal(KOD, K.TextBox6.Text)
+                            K.TextBox1.Text = "15"
+                            K.Button9.PerformClick()
+                            Assert.Equal(15.0, NULD(Oturum.Tablo("SELECT N.a_mebla FROM " & KUL.tper & "nakitgc N INNER JOIN " & KUL.tfrm & "cari C ON N.a_cari_id = C.a_id WHERE C.a_kod = @KOD AND N.a_tur = 29", "@KOD", KOD), 0, "a_mebla"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
