@@ -236,4 +236,18 @@ Partial Public Class KULLANICI
         Next
     End Sub
 
+    ''' <summary>
+    ''' Kısayol satırlarının düğmeleri: K_Button4 - K_Button18 sırasıyla K_ComboBox1 - K_ComboBox15'in kısayolunu boşaltır
+    ''' (A_KISAYOL'un Sil'i gibi); Kaydet (SimpleButton4) boş kutunun satırını yazmaz.
+    ''' </summary>
+    Private Sub K_Button_Click(sender As Object, e As EventArgs) Handles K_Button4.Click, K_Button5.Click, K_Button6.Click, K_Button7.Click, K_Button8.Click, _
+            K_Button9.Click, K_Button10.Click, K_Button11.Click, K_Button12.Click, K_Button13.Click, K_Button14.Click, K_Button15.Click, K_Button16.Click, _
+            K_Button17.Click, K_Button18.Click
+        Dim B() As Control = {K_Button4, K_Button5, K_Button6, K_Button7, K_Button8, K_Button9, K_Button10, K_Button11, K_Button12, K_Button13, K_Button14,
+                              K_Button15, K_Button16, K_Button17, K_Button18}
+        Dim I As Integer = Array.IndexOf(B, sender)
+        If I < 0 Then Exit Sub
+        Dim K As ComboBox = Kisayol_Kutulari()(I)
+        If K.Items.Count > 0 Then K.SelectedIndex = 0
+    End Sub
 End Class

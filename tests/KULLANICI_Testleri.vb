@@ -54,4 +54,27 @@ Public Class KULLANICI_Testleri
                             Assert.Contains("Kullanıcı hesabı pasif durumdadır.", Oturum.Mesajlar)
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Kisayol_satiri_bosaltilip_kaydedilince_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("U")
+                            Dim ID As Long = Ekle(KOD, "k1", False)
+                            Dim F As New GALBEREX.KULLANICI
+                            F.Show()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage6
+                            F.K_ComboBox1.SelectedIndex = 1
+                            F.K_ComboBox2.SelectedIndex = 2
+                            F.SimpleButton4.PerformClick()
+                            Assert.Equal(2, Oturum.Tablo("SELECT a_sira FROM tbl_kisayol WHERE a_user = @ID", "@ID", ID).Rows.Count)
+                            F.K_Button4.PerformClick()
+                            F.SimpleButton4.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_sira FROM tbl_kisayol WHERE a_user = @ID", "@ID", ID)
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(2L, CLng(NULN(T, 0, "a_sira")))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
