@@ -1214,4 +1214,13 @@ Partial Public Class CARI
         F.Button10.PerformClick()
         F.TextBox6.Text = Trim(TextBox1.Text)
     End Sub
+
+    ''' <summary>Arama panelinde Türü ve Grubu kutularının yanındaki ...: hesap türü ve grubu tanımlarından seçilir (kartın Button1 / Button2'si gibi).</summary>
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
+        Tanim_Sec("CARIHT_Y", Tmetin5.Metin)
+    End Sub
+
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        Tanim_Sec("CARIHG_Y", Tmetin6.Metin)
+    End Sub
 End Class
