@@ -223,12 +223,12 @@ Partial Public Class CARI
     End Sub
 
     ''' <summary>Metin kutularında Enter bir sonraki kutuya geçer.</summary>
-    Private Sub Metin_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox2.KeyPress, TextBox3.KeyPress, TextBox4.KeyPress, TextBox5.KeyPress,
-            TextBox6.KeyPress, TextBox7.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress, TextBox10.KeyPress, TextBox11.KeyPress, TextBox18.KeyPress,
-            TextBox19.KeyPress, TextBox20.KeyPress, TextBox21.KeyPress, TextBox28.KeyPress, TextBox29.KeyPress, TextBox31.KeyPress, TextBox32.KeyPress,
-            TextBox33.KeyPress, TextBox34.KeyPress, TextBox35.KeyPress, TextBox36.KeyPress, TextBox37.KeyPress, TextBox38.KeyPress, TextBox39.KeyPress,
-            TextBox40.KeyPress, TextBox41.KeyPress, TextBox42.KeyPress, TextBox43.KeyPress, TextBox44.KeyPress, TextBox46.KeyPress, TextBox47.KeyPress,
-            TextBox48.KeyPress, TextBox49.KeyPress, TextBox50.KeyPress, TextBox53.KeyPress, TextBox54.KeyPress, TextBox55.KeyPress, TextBox57.KeyPress,
+    Private Sub Metin_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox2.KeyPress, TextBox3.KeyPress, TextBox4.KeyPress, TextBox5.KeyPress, _
+            TextBox6.KeyPress, TextBox7.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress, TextBox10.KeyPress, TextBox11.KeyPress, TextBox18.KeyPress, _
+            TextBox19.KeyPress, TextBox20.KeyPress, TextBox21.KeyPress, TextBox28.KeyPress, TextBox29.KeyPress, TextBox31.KeyPress, TextBox32.KeyPress, _
+            TextBox33.KeyPress, TextBox34.KeyPress, TextBox35.KeyPress, TextBox36.KeyPress, TextBox37.KeyPress, TextBox38.KeyPress, TextBox39.KeyPress, _
+            TextBox40.KeyPress, TextBox41.KeyPress, TextBox42.KeyPress, TextBox43.KeyPress, TextBox44.KeyPress, TextBox46.KeyPress, TextBox47.KeyPress, _
+            TextBox48.KeyPress, TextBox49.KeyPress, TextBox50.KeyPress, TextBox53.KeyPress, TextBox54.KeyPress, TextBox55.KeyPress, TextBox57.KeyPress, _
             TextBox60.KeyPress, TextBox61.KeyPress, TextBox62.KeyPress, TextBox88.KeyPress, MUH_TEXT.KeyPress, ComboBox1.KeyPress
         If e.KeyChar = Chr(13) Then
             e.Handled = True
@@ -237,7 +237,7 @@ Partial Public Class CARI
     End Sub
 
     ''' <summary>Sayı alanları: yalnız rakam, virgül, nokta ve silme; Enter sonraki kutuya geçer.</summary>
-    Private Sub Sayi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox22.KeyPress, TextBox23.KeyPress, TextBox24.KeyPress,
+    Private Sub Sayi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox22.KeyPress, TextBox23.KeyPress, TextBox24.KeyPress, _
             TextBox58.KeyPress, TextBox59.KeyPress, TextBox65.KeyPress
         If e.KeyChar = Chr(13) Then
             e.Handled = True
@@ -332,7 +332,7 @@ Partial Public Class CARI
         FARE(Me, 0)
     End Sub
 
-    Private Sub Tmetin_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles Tmetin1.xEYAZ_KeyDown, Tmetin2.xEYAZ_KeyDown, Tmetin3.xEYAZ_KeyDown,
+    Private Sub Tmetin_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles Tmetin1.xEYAZ_KeyDown, Tmetin2.xEYAZ_KeyDown, Tmetin3.xEYAZ_KeyDown, _
             Tmetin4.xEYAZ_KeyDown, Tmetin5.xEYAZ_KeyDown, Tmetin6.xEYAZ_KeyDown, Tmetin7.xEYAZ_KeyDown, Tmetin8.xEYAZ_KeyDown, Tmetin9.xEYAZ_KeyDown
         If e.KeyCode = Keys.Enter Then S_Bul_Click(sender, e)
     End Sub
@@ -567,7 +567,7 @@ Partial Public Class CARI
     Sub DOV_HAREKET_BUL(ByVal Cari_Id As Long)
         Dim P As String = KUL.tper & "nakitgc"
         Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_yer AS Islem_Yeri, a_tarih AS Tarih, a_belgeno AS Belge_No, a_ack AS Aciklama, a_dkur AS Kur," &
-            " CASE WHEN a_gc = 'G' THEN a_dtut ELSE 0 END AS Borc, CASE WHEN a_gc = 'C' THEN a_dtut ELSE 0 END AS Alacak, 0.00 AS Bakiye, N'' AS Tur" &
+            " CASE WHEN a_gc = 'G' THEN a_dtut ELSE 0 END AS Borc, CASE WHEN a_gc = 'C' THEN a_dtut ELSE 0 END AS Alacak, 0.00 AS Bakiye, N'' AS Tur, a_tur, a_id" &
             " FROM " & P & " WHERE a_cari_id = @ID AND a_did = @DID ORDER BY a_tarih, a_gc DESC", "@ID", Cari_Id, "@DID", Val(ComboBox10.SelectedValue))
         Dim B As Double = 0, TB As Double = 0, TA As Double = 0
         For t As Integer = 0 To DT.Rows.Count - 1
@@ -937,4 +937,290 @@ Partial Public Class CARI
         End If
     End Sub
 
+    '==============================
+    ' HAREKETLER, RAPORLAR, SİPARİŞLER
+    '==============================
+
+    Private Sub Rapor_Ac(ByVal DOSYA As String, ByVal VERI As DataTable)
+        If VERI Is Nothing Then Exit Sub
+        VERI.TableName = "VERI"
+        Dim FR As New FR_Goster
+        FR.R_TUR = "DATA"
+        FR.R_DOSYA = DOSYA
+        FR.R_VERI = VERI
+        FR.R_CariID = CLng(Val(K_ID.Text))
+        FR.R_SQL = ""
+        FR.MdiParent = genel.F_ANA
+        FR.Show()
+    End Sub
+
+    ''' <summary>İşlem Detayı Göster / çift tık: seçili hareketin fişi, yerine göre kasa, banka ya da cari fişinde açılır.</summary>
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click, DGV1.XGrid_DoubleClick
+        Hareket_Ac(DGV1)
+    End Sub
+
+    ''' <summary>Dövizli hareketlerde çift tık: hareketin fişi (Button15 gibi).</summary>
+    Private Sub DGV5_XGrid_DoubleClick(sender As Object, e As EventArgs) Handles DGV5.XGrid_DoubleClick
+        Hareket_Ac(DGV5)
+    End Sub
+
+    Private Sub Hareket_Ac(ByVal G As XGrid)
+        If G.RowCount = 0 Then Exit Sub
+        Dim S As Integer = G.X_Secili_Satir
+        Dim TUR As Long = NULN(G, S, "a_tur"), ID As Long = NULN(G, S, "a_id")
+        If TUR <= 0 Then Exit Sub
+        Select Case Trim(NULA(G, S, "Islem_Yeri"))
+            Case "KASA", "VKASA"
+                Dim F As New KASA_ISLEM
+                F.MdiParent = genel.F_ANA : F.Show() : F.HIZLI_BUL(TUR, ID)
+            Case "BANKA"
+                Dim F As New BANKA_ISLEM
+                F.MdiParent = genel.F_ANA : F.Show() : F.HIZLI_BUL(TUR, ID) : F.Button4.PerformClick()
+            Case Else
+                Dim F As New CARI_ISLEM
+                F.MdiParent = genel.F_ANA : F.Show() : F.HIZLI_BUL(TUR, ID)
+        End Select
+    End Sub
+
+    ''' <summary>Hareketleri Yazdır: listelenen hareketler bakiyeleriyle ekstre raporunda.</summary>
+    Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
+        Dim DT As DataTable = TryCast(DGV1.DataSource, DataTable)
+        If DT Is Nothing OrElse DT.Rows.Count = 0 Then Exit Sub
+        Rapor_Ac("r_cariek.frx", DT.Copy())
+    End Sub
+
+    ''' <summary>Kartın tek satırı (Rapor ve Etiket için).</summary>
+    Private Function Kart_Satiri() As DataTable
+        Return SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tfrm & "cari WHERE a_id = @ID", "@ID", Val(K_ID.Text))
+    End Function
+
+    ''' <summary>Rapor: kayıtlı kartın bilgileri (CARI_BILGI'nin raporu gibi r_caribil.frx).</summary>
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If Val(K_ID.Text) = 0 Then MKUTU("Henüz Kaydedilmemiş Kayıt Yazdırılamaz.", "T", "Uyarı") : TextBox1.Focus() : Exit Sub
+        Rapor_Ac("r_caribil.frx", Kart_Satiri())
+    End Sub
+
+    ''' <summary>Etiket: kartın adres etiketi.</summary>
+    Private Sub Button66_Click(sender As Object, e As EventArgs) Handles Button66.Click
+        If Val(K_ID.Text) = 0 Then MKUTU("Henüz Kaydedilmemiş Kayıt Yazdırılamaz.", "T", "Uyarı") : TextBox1.Focus() : Exit Sub
+        Rapor_Ac("r_cari_adres.frx", Kart_Satiri())
+    End Sub
+
+    ''' <summary>Arama listesinin Rapor'u: bulunan kartlar liste raporunda.</summary>
+    Private Sub S_Rapor_Click(sender As Object, e As EventArgs) Handles S_Rapor.Click
+        Dim DT As DataTable = TryCast(XGrid1.DataSource, DataTable)
+        If DT Is Nothing OrElse DT.Rows.Count = 0 Then Exit Sub
+        Rapor_Ac("r_carilis.frx", DT.Copy())
+    End Sub
+
+    ''' <summary>Diğer Sevk Adresleri: carinin sevk adresleri penceresi (irsaliyenin sevk adresi gibi).</summary>
+    Private Sub Button63_Click(sender As Object, e As EventArgs) Handles Button63.Click
+        If Val(K_ID.Text) = 0 Then SORU("Uyarı", "Kayıt Tamamlanmadan Sevk Adresi Eklenemez. ", "T") : Exit Sub
+        Dim F As New CARI_ADRES_Y
+        F.Label1.Text = TextBox1.Text
+        F.Label1.Tag = K_ID.Text
+        F.Label2.Text = TextBox2.Text
+        F.ShowDialog()
+        F.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Satılan / Alınan Bul: tarih aralığında (TbTarih9 - TbTarih8) carinin faturalarındaki stoklar; satış, satış iadesi,
+    ''' alış ve alış iadesi miktarları ve son tarihleri (fatura türünün grubu ve giriş / çıkışı).
+    ''' </summary>
+    Private Sub SimpleButton7_Click(sender As Object, e As EventArgs) Handles SimpleButton7.Click
+        If Val(K_ID.Text) = 0 Then Exit Sub
+        Dim K As String = "", SQL As String = "SELECT S.a_kod, S.a_adi"
+        For Each A As String() In {New String() {"a_satis", "SCFAT", "C"}, New String() {"a_isatis", "SCFAT", "G"}, New String() {"a_alis", "SGFAT", "G"}, New String() {"a_ialis", "SGFAT", "C"}}
+            K = "X.a_tur = N'" & A(1) & "' AND X.a_gc = N'" & A(2) & "'"
+            SQL &= ", SUM(CASE WHEN " & K & " THEN D.a_mik ELSE 0 END) AS " & A(0) & ", MAX(CASE WHEN " & K & " THEN D.a_tarih END) AS " & A(0) & "tar"
+        Next
+        SQL &= " FROM " & KUL.tper & "stkhdet D INNER JOIN " & KUL.tper & "maxid X ON D.a_tur = X.a_id INNER JOIN " & KUL.tfrm & "stok S ON D.a_stok_id = S.a_id" &
+            " WHERE D.a_cari_id = @ID AND D.a_tarih BETWEEN @T1 AND @T2 AND X.a_tur IN (N'SCFAT', N'SGFAT') GROUP BY S.a_kod, S.a_adi ORDER BY S.a_kod"
+        FARE(Me, 1)
+        XGrid5.DataSource = SqlServer.Veritabani.Tablo(B_SQL, SQL, "@ID", Val(K_ID.Text), "@T1", TbTarih9.TarihUk, "@T2", TbTarih8.TarihUk)
+        FARE(Me, 0)
+    End Sub
+
+    Private Sub SimpleButton6_Click(sender As Object, e As EventArgs) Handles SimpleButton6.Click
+        Dim DT As DataTable = TryCast(XGrid5.DataSource, DataTable)
+        If DT Is Nothing OrElse DT.Rows.Count = 0 Then Exit Sub
+        Rapor_Ac("r_caristok.frx", DT.Copy())
+    End Sub
+
+    ''' <summary>Sipariş hareketleri sekmesinin stok kodu: ... ve F3 stok listesini açar, çıkınca kod okunur, elle değişince kimlik bırakılır.</summary>
+    Private Sub SimpleButton24_Click(sender As Object, e As EventArgs) Handles SimpleButton24.Click
+        Dim SS As New STOK_Y
+        SS.STU = ""
+        SS.ShowDialog()
+        If Trim(SS.KOD) <> "" Then Txt_SipStok.Text = SS.KOD : Txt_SipStok_LostFocus(Txt_SipStok, EventArgs.Empty)
+        SS.Dispose()
+        Txt_SipStok.Focus()
+    End Sub
+
+    Private Sub Txt_SipStok_KeyDown(sender As Object, e As KeyEventArgs) Handles Txt_SipStok.KeyDown
+        If e.KeyCode = Keys.F3 Then SimpleButton24_Click(sender, e)
+        If e.KeyCode = Keys.Enter Then SimpleButton25.Focus()
+    End Sub
+
+    Private Sub Txt_SipStok_LostFocus(sender As Object, e As EventArgs) Handles Txt_SipStok.LostFocus
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", Trim(Txt_SipStok.Text))
+        Txt_SipStok.Tag = NULN(DT, 0, "a_id")
+        Lbl_SipStok.Text = NULA(DT, 0, "a_adi")
+    End Sub
+
+    Private Sub Txt_SipStok_TextChanged(sender As Object, e As EventArgs) Handles Txt_SipStok.TextChanged
+        If Not Txt_SipStok.Focused Then Exit Sub
+        Txt_SipStok.Tag = 0
+        Lbl_SipStok.Text = ""
+    End Sub
+
+    ''' <summary>Sipariş Hareket Listesi: carinin tarih aralığındaki sipariş satırları (stok seçildiyse yalnız o stok).</summary>
+    Private Sub SimpleButton25_Click(sender As Object, e As EventArgs) Handles SimpleButton25.Click
+        If Val(K_ID.Text) = 0 Then Exit Sub
+        Dim PRM As New List(Of Object) From {"@ID", Val(K_ID.Text), "@T1", Tb_SipTar1.TarihUk, "@T2", Tb_SipTar2.TarihUk}
+        Dim SQL As String = "SELECT D.a_tarih, S.a_kod, S.a_adi, D.a_ack, D.a_tel, A.a_adi AS a_depo, D.a_mik, D.a_kapamik FROM " & KUL.tper & "sipdet D" &
+            " LEFT OUTER JOIN " & KUL.tfrm & "stok S ON D.a_stok_id = S.a_id LEFT OUTER JOIN " & KUL.tfrm & "ambar A ON D.a_ambar_id = A.a_id" &
+            " WHERE D.a_cari_id = @ID AND D.a_tarih BETWEEN @T1 AND @T2"
+        If Val(Txt_SipStok.Tag & "") <> 0 Then SQL &= " AND D.a_stok_id = @STK" : PRM.AddRange(New Object() {"@STK", Val(Txt_SipStok.Tag & "")})
+        FARE(Me, 1)
+        XGrid7.DataSource = SqlServer.Veritabani.Tablo(B_SQL, SQL & " ORDER BY D.a_tarih", PRM.ToArray)
+        FARE(Me, 0)
+    End Sub
+
+    ''' <summary>Kart açılınca imleç cari kodunda.</summary>
+    Private Sub CARI_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If TabControl2.SelectedIndex = 0 AndAlso TabControl1.SelectedTabPageIndex = 0 Then TextBox1.Focus()
+    End Sub
+
+    ''' <summary>Yedekle: kayıtlı kart yedek veritabanına kopyalanır (kasa kartının Yedekle'si gibi).</summary>
+    Private Sub Button32_Click(sender As Object, e As EventArgs) Handles Button32.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Yeni kayıtlar kaydedilmeden yedeklenemz..", "T") : TextBox2.Focus() : Exit Sub
+        If KUL.Y_SQL = "" Then SORU("Uyarı", "Bu şirket için yedekleme tanımlaması yapılmamış.", "T") : TextBox2.Focus() : Exit Sub
+        If Val(K_ID.Text) = 0 Then SORU("Uyarı", "Yedeklenmek istenilen kayıt belirtilmemiş.", "T") : TextBox2.Focus() : Exit Sub
+        Dim c_kopyala = New transfer.Cari_Kopyala()
+        c_kopyala.KB_SQL = B_SQL
+        c_kopyala.HB_SQL = KUL.Y_SQL
+        c_kopyala.Init()
+        c_kopyala.Kopyala_Cari(Val(K_ID.Text))
+        If c_kopyala.zet_Islem = False Then
+            If c_kopyala.zet_Sonuc = 1 Or c_kopyala.zet_Sonuc = 2 Then SORU("Uyarı", c_kopyala.zet_Bilgi, "T")
+        Else
+            SORU("Bilgi", Sozlukde_Bul("Kayıt Yedeklendi. Yeni Id Numarası :  ", L_LISAN) & c_kopyala.Yeni_ID, "T")
+        End If
+        TextBox2.Focus()
+    End Sub
+
+    ''' <summary>Çalışanlar (DG1), özel günler (DG2) ve banka hesapları (DG4): Insert boş satır ekler, Delete seçili satırı siler (kayıtta tablo yeniden yazılır).</summary>
+    Private Sub Liste_KeyDown(sender As Object, e As KeyEventArgs) Handles DG1.XGrid_KeyDown, DG2.XGrid_KeyDown, DG4.XGrid_KeyDown
+        Dim G As XGrid = If(DG2.ContainsFocus, DG2, If(DG4.ContainsFocus, DG4, DG1))
+        For Each X As XGrid In New XGrid() {DG1, DG2, DG4}
+            If sender Is X OrElse sender Is X.GridView1 Then G = X
+        Next
+        Dim T As DataTable = If(G Is DG1, tbl_eleman, If(G Is DG2, tbl_ozelgun, tbl_banka))
+        If e.KeyCode = Keys.Insert Then
+            Dim R As DataRow = T.NewRow()
+            For Each C As DataColumn In T.Columns
+                If C.DataType Is GetType(String) Then R(C) = ""
+            Next
+            If G Is DG2 Then R("a_tarih") = TTAR.TARIH
+            T.Rows.Add(R)
+            e.Handled = True
+        ElseIf e.KeyCode = Keys.Delete AndAlso G.X_Secili_Satir >= 0 AndAlso G.X_Secili_Satir < T.Rows.Count Then
+            T.Rows.RemoveAt(G.X_Secili_Satir)
+            e.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>Cari listesi: "Risk Limit Renkli" parametresi (041) Evet ise borç bakiyesi risk limitini aşan kartın kodu ve adı kırmızı (STOK_Y'nin eksi stoğu gibi).</summary>
+    Private Sub XGrid1_XGrid_RowCellStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles XGrid1.XGrid_RowCellStyle
+        If RENKLENDIR <> XL_Evet Then Exit Sub
+        If e.Column.FieldName <> "a_kod" And e.Column.FieldName <> "a_adi" Then Exit Sub
+        Dim LIMIT As Double = XGrid1.X_NULD(e.RowHandle, "a_risklim")
+        If LIMIT > 0 AndAlso XGrid1.X_NULA(e.RowHandle, "a_bakiyetur") = "B" AndAlso XGrid1.X_NULD(e.RowHandle, "a_bakiye") > LIMIT Then
+            e.Appearance.ForeColor = Color.White : e.Appearance.BackColor = Color.Red
+        End If
+    End Sub
+
+    ''' <summary>Veriliş ve iş sicil tarihi kutuları: çıkınca yazılan tarih gün.ay.yıl biçimine getirilir.</summary>
+    Private Sub Tarih_LostFocus(sender As Object, e As EventArgs) Handles TextBox33.LostFocus, TextBox55.LostFocus
+        Dim T As TextBox = DirectCast(sender, TextBox)
+        If IsDate(T.Text) Then T.Text = TTAR.KTAR(T.Text)
+    End Sub
+
+    ''' <summary>
+    ''' İşlemi Gerçekleştir: Hızlı İşlem listesinde (ComboBox4) seçilen iş, kartın carisiyle açılır: faturalar, irsaliyeler ve
+    ''' siparişler türü seçili yeni belge olarak, kasa / banka / cari fişleri türü seçili yeni fiş olarak, ekstreler ve taksitler
+    ''' bu cari için.
+    ''' </summary>
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        If Val(K_ID.Text) = 0 Or Trim(TextBox1.Text) = "" Then SORU("Uyarı", "Önce cari kartı bulunuz.", "T") : Exit Sub
+        Select Case ComboBox4.Text
+            Case XL_COMBO4_ITEM01 : Belge_Ac(New FATURA_SAT, 10)
+            Case XL_COMBO4_ITEM02 : Belge_Ac(New FATURA_SAT, 11)
+            Case XL_COMBO4_ITEM16 : Belge_Ac(New FATURA_SAT, 14)
+            Case XL_COMBO4_ITEM14 : Belge_Ac(New FATURA_SAT, 16)
+            Case XL_COMBO4_ITEM03 : Belge_Ac(New FATURA_AL, 17)
+            Case XL_COMBO4_ITEM17 : Belge_Ac(New FATURA_AL, 18)
+            Case XL_COMBO4_ITEM15 : Belge_Ac(New FATURA_AL, 21)
+            Case XL_COMBO4_ITEM18 : Belge_Ac(New FATURA_AL, 22)
+            Case XL_COMBO4_ITEM21 : Belge_Ac(New IRSALIYE_SAT, 40)
+            Case XL_COMBO4_ITEM22 : Belge_Ac(New IRSALIYE_SAT, 41)
+            Case XL_COMBO4_ITEM20 : Belge_Ac(New IRSALIYE_AL, 43)
+            Case XL_COMBO4_ITEM26 : Belge_Ac(New SIPARIS, 33)
+            Case XL_COMBO4_ITEM27 : Belge_Ac(New SIPARIS, 34)
+            Case XL_COMBO4_ITEM05 : Button8_Click(sender, e)
+            Case XL_COMBO4_ITEM06
+                Dim rap As New rapor_ekstre
+                rap.K_ID = K_ID.Text
+                rap.TUR = "cari"
+                rap.ShowDialog()
+            Case XL_COMBO4_ITEM07
+                Dim T As New TAKSIT_ODE
+                T.MdiParent = genel.F_ANA : T.Show()
+                T.TextBox6.Text = Trim(TextBox1.Text)
+                T.Button1.PerformClick()
+            Case XL_COMBO4_ITEM08 : Fis_Ac(New CARI_ISLEM, 23)
+            Case XL_COMBO4_ITEM09 : Fis_Ac(New CARI_ISLEM, 24)
+            Case XL_COMBO4_ITEM12 : Fis_Ac(New KASA_ISLEM, 29)
+            Case XL_COMBO4_ITEM13 : Fis_Ac(New KASA_ISLEM, 30)
+            Case XL_COMBO4_ITEM10, XL_COMBO4_ITEM11
+                Dim B As New BANKA_ISLEM
+                B.MdiParent = genel.F_ANA : B.Show()
+                B.ComboBox4.SelectedValue = If(ComboBox4.Text = XL_COMBO4_ITEM10, 27, 28)
+                B.Button3.PerformClick()
+                B.Button10.PerformClick()
+                B.TextBox6.Text = Trim(TextBox1.Text)
+            Case Else
+                If ComboBox4.Text <> "" Then SORU("Bilgi", ComboBox4.Text & " : " & Sozlukde_Bul("bu iş buradan açılamıyor; ana menüden açınız.", L_LISAN), "T")
+        End Select
+    End Sub
+
+    ''' <summary>Fatura, irsaliye ya da sipariş formu: türü seçilir, yeni belge açılır ve cari kodu yazılıp okunur (kullanıcının yaptığı gibi).</summary>
+    Private Sub Belge_Ac(ByVal F As Object, ByVal TUR As Integer)
+        F.MdiParent = genel.F_ANA
+        F.Show()
+        F.ComboBox2.SelectedValue = TUR
+        F.Button3.PerformClick()
+        F.TextBox19.Text = Trim(TextBox1.Text)
+        F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Kasa ya da cari fişi: türü seçilir, sıradaki numarası alınır ve cari kodu yazılır.</summary>
+    Private Sub Fis_Ac(ByVal F As DEKONT_ISLEM, ByVal TUR As Long)
+        F.MdiParent = genel.F_ANA
+        F.Show()
+        F.ComboBox4.SelectedValue = TUR
+        F.Button10.PerformClick()
+        F.TextBox6.Text = Trim(TextBox1.Text)
+    End Sub
+
+    ''' <summary>Arama panelinde Türü ve Grubu kutularının yanındaki ...: hesap türü ve grubu tanımlarından seçilir (kartın Button1 / Button2'si gibi).</summary>
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
+        Tanim_Sec("CARIHT_Y", Tmetin5.Metin)
+    End Sub
+
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        Tanim_Sec("CARIHG_Y", Tmetin6.Metin)
+    End Sub
 End Class

@@ -69,4 +69,80 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Kartin_hareketi_yazdirilir_ve_fisi_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Kaydet(F, KOD, "Hareketli " & KOD, "80")
+                            F.TabControl1.SelectedTabPage = F.TabPage9
+                            F.CheckBox11.Checked = False
+                            F.Button14.PerformClick()
+                            Assert.Equal(1, F.DGV1.RowCount)
+                            F.Button17.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal("r_cariek.frx", R.R_DOSYA)
+                            Assert.Equal(80.0, NULD(R.R_VERI, 0, "Borc"), 2)
+                            F.Button15.PerformClick()
+                            Dim D As GALBEREX.CARI_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.CARI_ISLEM)().Last()
+                            Assert.Equal(X_ESKI_KAYIT, D.KKON.Text)
+                            F.Close()
+                        End Sub)
+    End Sub
+    <Fact>
+    Public Sub Satilan_stok_miktari_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 100)
+                            Dim S As New GALBEREX.FATURA_SAT
+                            S.Show()
+                            S.ComboBox2.SelectedValue = 11
+                            S.Button3.PerformClick()
+                            S.TextBox8.Text = Oturum.Kod("B")
+                            S.TextBox19.Text = Cari
+                            S.TextBox19_LostFocus(S.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(S.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(S.XGrid1, 0, "sbrmmik", 3)
+                            Hucre_Yaz(S.XGrid1, 0, "sbrmfiy", 100)
+                            S.Button7.PerformClick()
+                            S.BFis_Kaydet.PerformClick()
+                            S.Close()
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = Cari
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage12
+                            F.TbTarih9.TextBox1.Text = "01.01.2000" : F.TbTarih8.TextBox1.Text = "31.12.2099"
+                            F.SimpleButton7.PerformClick()
+                            Dim T As DataTable = F.XGrid5.DataSource
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(Stok, NULA(T, 0, "a_kod"))
+                            Assert.Equal(3.0, NULD(T, 0, "a_satis"), 2)
+                            Assert.Equal(0.0, NULD(T, 0, "a_alis"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
+    <Fact>
+    Public Sub Hizli_islem_kasa_tahsilatini_carisiyle_acar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Kaydet(F, KOD, "Hızlı " & KOD)
+                            F.ComboBox4.Text = F.XL_COMBO4_ITEM12
+                            F.Button12.PerformClick()
+                            Dim K As GALBEREX.KASA_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.KASA_ISLEM)().Last()
+                            Assert.Equal(29L, CLng(K.ComboBox4.SelectedValue))
+                            Assert.Equal(KOD, K.TextBox6.Text)
+                            K.TextBox1.Text = "15"
+                            K.Button9.PerformClick()
+                            Assert.Equal(15.0, NULD(Oturum.Tablo("SELECT N.a_mebla FROM " & KUL.tper & "nakitgc N INNER JOIN " & KUL.tfrm & "cari C ON N.a_cari_id = C.a_id WHERE C.a_kod = @KOD AND N.a_tur = 29", "@KOD", KOD), 0, "a_mebla"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
