@@ -36,6 +36,31 @@ Partial Public Class rapor_tahliste
             ComboBox5.Items.Add(Sozlukde_Bul(T, L_LISAN))
         Next
         ComboBox5.SelectedIndex = 0
+        ComboBox2.Items.AddRange({Sozlukde_Bul("Gün", L_LISAN), Sozlukde_Bul("Tarih", L_LISAN)})
+        ComboBox2.SelectedIndex = 0
+        ComboBox3.Items.AddRange({">=", ">", "<=", "<", "="})
+        ComboBox3.SelectedIndex = 0
+        ComboBox6.Items.AddRange({"", ">=", ">", "<=", "<", "="})
+    End Sub
+
+    ''' <summary>
+    ''' Listele: kullanıcının önceki listesini siler, seçili cariyi (TextBox1) ya da RadioButton2 ile
+    ''' hesap türü (TextBox20) / grubu (TextBox21) tutan carileri, yoksa tüm carileri bizimodeme ile
+    ''' tbl_gtahsilatliste'ye yazar ve bizimodeme_goster ile gösterir.
+    ''' </summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        FARE(Me, 1)
+        SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_gtahsilatliste WHERE a_user = @KUL", "@KUL", Val(KUL.KOD))
+        Dim SQL As String = "SELECT a_id FROM " & KUL.tfrm & "cari WHERE 1 = 1"
+        If TextBox1.Text <> "" Then SQL &= " AND a_kod = @KOD"
+        If RadioButton2.Checked And TextBox20.Text <> "" Then SQL &= " AND a_htur = @HT"
+        If RadioButton2.Checked And TextBox21.Text <> "" Then SQL &= " AND a_hgrp = @HG"
+        For Each R As DataRow In SqlServer.Veritabani.Tablo(B_SQL, SQL & " ORDER BY a_kod", "@KOD", TextBox1.Text, "@HT", TextBox20.Text, "@HG", TextBox21.Text).Rows
+            bizimodeme(CLng(R("a_id")))
+        Next
+        Label7.Text = "0"
+        bizimodeme_goster()
+        FARE(Me, 0)
     End Sub
 
     ''' <summary>Detaylı: her belge satırı, tutar, ödenen, kalan ve gecikme günüyle.</summary>

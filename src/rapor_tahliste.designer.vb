@@ -128,7 +128,7 @@ Partial Class rapor_tahliste
         Me.Button1.Size = New System.Drawing.Size(100, 30)
         Me.Button1.Name = "Button1"
         Me.Button1.TabIndex = 0
-        Me.Button1.Text = "..."
+        Me.Button1.Text = "Listele"
         '
         'Button3
         '

@@ -57,14 +57,22 @@ Public Class Ana_Menu_Testleri
     End Sub
 
     <Fact>
-    Public Sub Tahsilat_listesi_rapor_turu_secilince_listeyi_rapora_verir()
+    Public Sub Tahsilat_listesi_carinin_odenmemis_borcunu_listeler_ve_rapora_verir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Belge_Yardim.Cari_Ac()
-                            ' a customer's open sale, as the list's preparation (bizimodeme) writes it for the user
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_gtahsilatliste (a_user, a_gc, a_tur, a_id, a_bno, a_tarih, a_vadetarihi, a_cari_id, a_tuttop, a_odenetop, a_kalantop) VALUES (1, N'G', 1, -1, N'T1', @T, @T, @C, 300, 180, 120)",
-                                "@T", Date.Today.AddDays(-10), "@C", Cari_Id(KOD))
+                            ' the customer's credit note of 300 due ten days ago, and a debit note of 180 that pays part of it
+                            For Each V As Object() In {New Object() {23, "C", 300}, New Object() {24, "G", 180}}
+                                Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_cari_id, a_mebla, a_gc, a_yer, a_belgeno, a_tarih, a_vtarih) SELECT @TUR, COALESCE(MAX(a_id), 0) + 100000, @C, @M, @GC, N'CARI', N'T1', @T, @T FROM " & KUL.tper & "nakitgc WHERE a_tur = @TUR",
+                                    "@TUR", V(0), "@C", Cari_Id(KOD), "@M", V(2), "@GC", V(1), "@T", Date.Today.AddDays(-10))
+                            Next
                             Dim F As GALBEREX.rapor_tahliste = Menuden_Ac(Of GALBEREX.rapor_tahliste)("MenuItem186")
+                            F.TextBox1.Text = KOD
+                            F.Button1.PerformClick()
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            Assert.Equal(1, L.Rows.Count)
+                            Assert.Equal(120.0, NULD(L, 0, "a_kalantop"))
+                            Assert.Equal(180.0, NULD(L, 0, "a_odenetop"))
                             Assert.Equal(6, F.ComboBox5.Items.Count)
                             F.ComboBox5.Text = Sozlukde_Bul("Detaylı", L_LISAN)
                             F.Button3.PerformClick()

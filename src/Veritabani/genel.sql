@@ -693,10 +693,10 @@ CREATE TABLE [dbo].[tbl_gtahsilatliste] (
     [a_ambar_id] [int] NULL,
     [a_bno] [nvarchar](255) NULL,
     [a_cari_id] [int] NULL,
-    [a_farkgun] [datetime] NULL,
+    [a_farkgun] [int] NULL,
     [a_fattur] [float] NULL,
     [a_gc] [nvarchar](255) NULL,
-    [a_gecgun] [datetime] NULL,
+    [a_gecgun] [int] NULL,
     [a_ka] [nvarchar](255) NULL,
     [a_kalantop] [float] NULL,
     [a_odegun] [nvarchar](255) NULL,
@@ -705,7 +705,7 @@ CREATE TABLE [dbo].[tbl_gtahsilatliste] (
     [a_tarih] [datetime] NULL,
     [a_tuttop] [float] NULL,
     [a_user] [int] NULL,
-    [a_vadegun] [datetime] NULL,
+    [a_vadegun] [int] NULL,
     [a_vadetarihi] [datetime] NULL
 );
 GO
