@@ -495,14 +495,14 @@ Partial Public Class Ana
         yy.Show()
     End Sub
 
-    Private Sub MenuItem107_Click(sender As Object, e As EventArgs)
+    Private Sub MenuItem107_Click(sender As Object, e As EventArgs) Handles MenuItem107.Click
         U_YONET.EKLE("Defter Departman Tanımları")
         Dim yy As New ID_DEPAR()
         yy.MdiParent = Me
         yy.Show()
     End Sub
 
-    Private Sub MenuItem110_Click(sender As Object, e As EventArgs)
+    Private Sub MenuItem110_Click(sender As Object, e As EventArgs) Handles MenuItem110.Click
         U_YONET.EKLE("Defter Gelir/Gider Kaydı")
         Dim yy As New IDEF_ISLEM()
         yy.MdiParent = Me
@@ -620,7 +620,7 @@ Partial Public Class Ana
         End If
     End Sub
 
-    Private Sub MenuItem120_Click(sender As Object, e As EventArgs)
+    Private Sub MenuItem120_Click(sender As Object, e As EventArgs) Handles MenuItem120.Click
         Dim yy As New ID_SIRAVER()
         yy.MdiParent = Me
         yy.Show()

@@ -301,6 +301,9 @@ Partial Class Ana
         Me.MenuItem368 = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuItem121 = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuItem122 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MenuItem107 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MenuItem110 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MenuItem120 = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuItem111 = New System.Windows.Forms.ToolStripSeparator()
         Me.MenuItem52 = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuItem127 = New System.Windows.Forms.ToolStripMenuItem()
@@ -1211,7 +1214,7 @@ Partial Class Ana
         '
         'MenuItem320
         '
-        Me.MenuItem320.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem128, Me.MenuItem143, Me.MenuItem150, Me.MenuItem132})
+        Me.MenuItem320.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem128, Me.MenuItem143, Me.MenuItem150, Me.MenuItem132, Me.MenuItem107})
         Me.MenuItem320.Name = "MenuItem320"
         resources.ApplyResources(Me.MenuItem320, "MenuItem320")
         Me.MenuItem320.Tag = "MenuItem320"
@@ -2344,7 +2347,7 @@ Partial Class Ana
         '
         'MenuItem121
         '
-        Me.MenuItem121.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem122})
+        Me.MenuItem121.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem110, Me.MenuItem120, Me.MenuItem122})
         Me.MenuItem121.Name = "MenuItem121"
         resources.ApplyResources(Me.MenuItem121, "MenuItem121")
         Me.MenuItem121.Tag = "MenuItem121"
@@ -2354,6 +2357,24 @@ Partial Class Ana
         Me.MenuItem122.Name = "MenuItem122"
         resources.ApplyResources(Me.MenuItem122, "MenuItem122")
         Me.MenuItem122.Tag = "MenuItem122"
+        '
+        'MenuItem107
+        '
+        Me.MenuItem107.Name = "MenuItem107"
+        resources.ApplyResources(Me.MenuItem107, "MenuItem107")
+        Me.MenuItem107.Tag = "MenuItem107"
+        '
+        'MenuItem110
+        '
+        Me.MenuItem110.Name = "MenuItem110"
+        resources.ApplyResources(Me.MenuItem110, "MenuItem110")
+        Me.MenuItem110.Tag = "MenuItem110"
+        '
+        'MenuItem120
+        '
+        Me.MenuItem120.Name = "MenuItem120"
+        resources.ApplyResources(Me.MenuItem120, "MenuItem120")
+        Me.MenuItem120.Tag = "MenuItem120"
         '
         'MenuItem111
         '

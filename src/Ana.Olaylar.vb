@@ -218,6 +218,11 @@ Partial Public Class Ana
 #End Region
 
 #Region "Başka yerden açılmayan formlar"
+    ' ANA.5'in İşletme Defteri öğeleri (MenuItem106 = MenuItem132 Defter Sınıf Tanımları'nın yanında; rapor_idefter'i açan MenuItem122 ile)
+    Friend WithEvents MenuItem107 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem110 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem120 As System.Windows.Forms.ToolStripMenuItem
+
     ' Kartlar
     ''' <summary>Paket Stok Tanımları: Kartlar'da Üretim Ağacı Tanımları'nın yanında; üretim ağacı tablolarını (uagacmas / uagacdet) düzenler.</summary>
     Private Sub MenuItem271_Click(sender As Object, e As EventArgs) Handles MenuItem271.Click

@@ -556,6 +556,7 @@ Partial Class IDEF_ISLEM
         Me.ComboBox1.Location = New System.Drawing.Point(111, 56)
         Me.ComboBox1.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.Items.AddRange(New Object() {"Gelir", "Gider"})
         Me.ComboBox1.TabIndex = 1
         '
         'Button15
@@ -624,6 +625,7 @@ Partial Class IDEF_ISLEM
         Me.ComboBox2.Location = New System.Drawing.Point(381, 106)
         Me.ComboBox2.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox2.Name = "ComboBox2"
+        Me.ComboBox2.Items.AddRange(New Object() {"0 - İstisna Yok", "1 - KDV İstisnası"})
         Me.ComboBox2.TabIndex = 9
         '
         'ComboBox5
@@ -631,6 +633,7 @@ Partial Class IDEF_ISLEM
         Me.ComboBox5.Location = New System.Drawing.Point(111, 131)
         Me.ComboBox5.Size = New System.Drawing.Size(155, 21)
         Me.ComboBox5.Name = "ComboBox5"
+        Me.ComboBox5.Items.AddRange(New Object() {"Dahil", "Hariç"})
         Me.ComboBox5.TabIndex = 10
         '
         'TextBox16

@@ -57,6 +57,36 @@ Public Class Ana_Menu_Testleri
     End Sub
 
     <Fact>
+    Public Sub Isletme_defteri_departmani_kaydi_ve_sira_numarasi_ana_menuden()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("D")
+                            Dim D As GALBEREX.ID_DEPAR = Menuden_Ac(Of GALBEREX.ID_DEPAR)("MenuItem107")
+                            D.TextBox1.Text = KOD : D.TextBox2.Text = "Departman " & KOD
+                            D.B_KAYIT.PerformClick()
+                            D.Close()
+                            Dim F As GALBEREX.IDEF_ISLEM = Menuden_Ac(Of GALBEREX.IDEF_ISLEM)("MenuItem110")
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = KOD
+                            F.TextBox5.Text = Date.Today.ToString("dd.MM.yyyy")
+                            F.TextBox6.Text = KOD
+                            Birak(F.TextBox6)
+                            F.TextBox16.Text = "100"
+                            F.Button9.PerformClick()
+                            Dim I As DataTable = Oturum.Tablo("SELECT a_id, a_tutar FROM " & KUL.tper & "idefter WHERE a_belge = @B", "@B", KOD)
+                            Assert.Equal(1, I.Rows.Count)
+                            Assert.Equal(100.0, NULD(I, 0, "a_tutar"))
+                            F.Close()
+                            Dim S As GALBEREX.ID_SIRAVER = Menuden_Ac(Of GALBEREX.ID_SIRAVER)("MenuItem120")
+                            S.B_SIRA.PerformClick()
+                            Dim Sira As String = NULA(Oturum.Tablo("SELECT a_kod FROM " & KUL.tper & "idefter WHERE a_belge = @B", "@B", KOD), 0, "a_kod")
+                            ' saved under the form's ten-digit number, renumbered without it
+                            Assert.Equal(CStr(Val(Sira)), Sira)
+                            S.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Tahsilat_listesi_carinin_odenmemis_borcunu_listeler_ve_rapora_verir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
