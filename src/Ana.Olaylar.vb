@@ -259,6 +259,20 @@ Partial Public Class Ana
         yy.Show()
     End Sub
 
+    ''' <summary>Muhasebe Fiş Türleri (MUHFIS_TUR): Kartlar › Muhasebe altında, Muhasebe Entegrasyon Tanımları'nın yanında.</summary>
+    Private Sub MenuItem314_Click(sender As Object, e As EventArgs) Handles MenuItem314.Click
+        Dim yy As New MUHFIS_TUR()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>KDV Beyannameleri (KDVB_YRD, kaydedilen beyannamelerin listesi): Raporlar › KDV altında, KDV Beyannamesi'nin yanında.</summary>
+    Private Sub MenuItem368_Click(sender As Object, e As EventArgs) Handles MenuItem368.Click
+        Dim yy As New KDVB_YRD()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
     ' İşlemler
     ''' <summary>Cari Hesap Birleştirme İşlemi: Cari Hesap işlemleri altında (Stok Birleştirme İşlemi gibi).</summary>
     Private Sub MenuItem325_Click(sender As Object, e As EventArgs) Handles MenuItem325.Click

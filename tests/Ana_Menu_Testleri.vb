@@ -87,6 +87,33 @@ Public Class Ana_Menu_Testleri
     End Sub
 
     <Fact>
+    Public Sub Muhasebe_fis_turu_ana_menuden_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("M")
+                            Dim F As GALBEREX.MUHFIS_TUR = Menuden_Ac(Of GALBEREX.MUHFIS_TUR)("MenuItem314")
+                            F.TextBox1.Text = KOD : F.TextBox2.Text = "Virman Fişi " & KOD
+                            F.B_KAYIT.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_tur, a_adi FROM " & KUL.tper & "maxid WHERE a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal("MUHFIS", NULA(T, 0, "a_tur"))
+                            Assert.Equal("Virman Fişi " & KOD, NULA(T, 0, "a_adi"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Kdv_beyannameleri_listesi_kayitli_beyannameyi_gosterir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "kdvbeyan (a_yil, a_donem, a_tur) VALUES (1999, 7, N'KDV 1')")
+                            Dim F As GALBEREX.KDVB_YRD = Menuden_Ac(Of GALBEREX.KDVB_YRD)("MenuItem368")
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            Assert.Contains(L.Rows.Cast(Of DataRow)(), Function(R) Val(R("a_yil") & "") = 1999 And Val(R("a_donem") & "") = 7)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Tahsilat_listesi_carinin_odenmemis_borcunu_listeler_ve_rapora_verir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
