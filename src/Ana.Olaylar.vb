@@ -274,6 +274,16 @@ Partial Public Class Ana
     End Sub
 
     ' İşlemler
+    ''' <summary>
+    ''' Cari Hesap Hızlı Bilgi Değişikliği (CARI_BILGI): Cari Hesap işlemleri altında, stokların
+    ''' Hızlı Fiyat-Bilgi Değişikliği'nin (MenuItem124) Stok İşlemleri altındaki yeri gibi.
+    ''' </summary>
+    Private Sub MenuItem229_Click(sender As Object, e As EventArgs) Handles MenuItem229.Click
+        Dim yy As New CARI_BILGI()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
     ''' <summary>Cari Hesap Birleştirme İşlemi: Cari Hesap işlemleri altında (Stok Birleştirme İşlemi gibi).</summary>
     Private Sub MenuItem325_Click(sender As Object, e As EventArgs) Handles MenuItem325.Click
         Dim yy As New CARI_BIRLES()

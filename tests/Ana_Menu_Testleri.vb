@@ -114,6 +114,26 @@ Public Class Ana_Menu_Testleri
     End Sub
 
     <Fact>
+    Public Sub Cari_hizli_bilgi_degisikligi_secilen_carinin_turunu_toplu_degistirir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Cari_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "cariht (a_adi) VALUES (@K)", "@K", "T" & KOD)
+                            Dim F As GALBEREX.CARI_BILGI = Menuden_Ac(Of GALBEREX.CARI_BILGI)("MenuItem229")
+                            F.CB_Cari.SelectedIndex = 0
+                            F.HL_Cari1.T_Kod.Text = KOD : F.HL_Cari2.T_Kod.Text = KOD
+                            F.Button1.PerformClick()
+                            Assert.Equal(1, F.XGrid1.Rows.Count)
+                            F.XGrid1.Rows(0).Selected = True
+                            F.TabControl1.SelectedTab = F.TabPage2
+                            F.ComboBox3.SelectedItem = "T" & KOD
+                            F.Button4.PerformClick()
+                            Assert.Equal("T" & KOD, NULA(Oturum.Tablo("SELECT a_htur FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_htur"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Tahsilat_listesi_carinin_odenmemis_borcunu_listeler_ve_rapora_verir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
