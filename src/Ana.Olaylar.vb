@@ -273,6 +273,16 @@ Partial Public Class Ana
         yy.Show()
     End Sub
 
+    ''' <summary>
+    ''' Cari Hesap Hiyerarşi Grupları (Cari_Gruplari): Tanımlar altında; cari kartının grup ağacının
+    ''' (cari_g0 - cari_g4) basamaklarını yalnız bu form tanımlar.
+    ''' </summary>
+    Private Sub MenuItem322_Click(sender As Object, e As EventArgs) Handles MenuItem322.Click
+        Dim yy As New Cari_Gruplari()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
     ' İşlemler
     ''' <summary>
     ''' Cari Hesap Hızlı Bilgi Değişikliği (CARI_BILGI): Cari Hesap işlemleri altında, stokların

@@ -134,6 +134,21 @@ Public Class Ana_Menu_Testleri
     End Sub
 
     <Fact>
+    Public Sub Cari_hiyerarsi_grubu_ana_menuden_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim ADI As String = Oturum.Kod("G")
+                            Dim F As GALBEREX.Cari_Gruplari = Menuden_Ac(Of GALBEREX.Cari_Gruplari)("MenuItem322")
+                            F.TextBox1.Text = ADI
+                            F.Button1.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_id, a_bid FROM " & KUL.tfrm & "cari_g1 WHERE a_adi = @A", "@A", ADI)
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(NULN(T, 0, "a_id"), NULN(T, 0, "a_bid"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Tahsilat_listesi_carinin_odenmemis_borcunu_listeler_ve_rapora_verir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
