@@ -27,6 +27,7 @@ Partial Class FR_Goster
         Me.B_YAZDIR = New DevExpress.XtraEditors.SimpleButton()
         Me.B_AKTAR = New DevExpress.XtraEditors.SimpleButton()
         Me.B_CIK = New DevExpress.XtraEditors.SimpleButton()
+        Me.B_TABLO = New DevExpress.XtraEditors.SimpleButton()
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -43,6 +44,7 @@ Partial Class FR_Goster
         Me.Panel1.Controls.Add(Me.B_YAZDIR)
         Me.Panel1.Controls.Add(Me.B_AKTAR)
         Me.Panel1.Controls.Add(Me.B_CIK)
+        Me.Panel1.Controls.Add(Me.B_TABLO)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.Panel1.Location = New System.Drawing.Point(0, 512)
         Me.Panel1.Name = "Panel1"
@@ -64,6 +66,14 @@ Partial Class FR_Goster
         Me.B_AKTAR.Size = New System.Drawing.Size(96, 40)
         Me.B_AKTAR.TabIndex = 1
         Me.B_AKTAR.Text = "&Dışa Aktar"
+        '
+        'B_TABLO
+        '
+        Me.B_TABLO.Location = New System.Drawing.Point(209, 5)
+        Me.B_TABLO.Name = "B_TABLO"
+        Me.B_TABLO.Size = New System.Drawing.Size(120, 40)
+        Me.B_TABLO.TabIndex = 3
+        Me.B_TABLO.Text = "&Tablo Görünümü"
         '
         'B_CIK
         '
@@ -93,4 +103,5 @@ Partial Class FR_Goster
     Friend WithEvents B_YAZDIR As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents B_AKTAR As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents B_CIK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents B_TABLO As DevExpress.XtraEditors.SimpleButton
 End Class

@@ -98,6 +98,16 @@ Public Class FR_Goster
         End Using
     End Sub
 
+    ''' <summary>Tablo Görünümü: raporun ilk altı verisi (VERI, VERI1 - VERI5) FR_VeriTablo'da, raporun kolon düzeniyle.</summary>
+    Private Sub B_TABLO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_TABLO.Click
+        Dim T As New FR_VeriTablo
+        T.R_DOSYA = R_DOSYA
+        T.R_VERI = R_VERI : T.R_VERI1 = R_VERI1 : T.R_VERI2 = R_VERI2 : T.R_VERI3 = R_VERI3 : T.R_VERI4 = R_VERI4 : T.R_VERI5 = R_VERI5
+        T.MdiParent = Me.MdiParent
+        T.YUKLE()
+        T.Show()
+    End Sub
+
     Private Sub B_CIK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_CIK.Click
         Me.Close()
     End Sub

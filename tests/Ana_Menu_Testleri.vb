@@ -149,6 +149,23 @@ Public Class Ana_Menu_Testleri
     End Sub
 
     <Fact>
+    Public Sub Rapor_verisi_tablo_gorunumunde_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim VERI As New DataTable("VERI")
+                            VERI.Columns.Add("cari_kod", GetType(String)) : VERI.Columns.Add("a_kalantop", GetType(Double))
+                            VERI.Rows.Add("C1", 120.0) : VERI.Rows.Add("C2", 80.0)
+                            Dim R As New GALBEREX.FR_Goster With {.R_TUR = "DATA", .R_DOSYA = "r_tahliste.frx", .R_VERI = VERI, .MdiParent = GALBEREX.genel.F_ANA}
+                            R.Show()
+                            R.B_TABLO.PerformClick()
+                            Dim T As GALBEREX.FR_VeriTablo = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_VeriTablo)().Last()
+                            Assert.Equal(2, T.XGrid1.RowCount)
+                            Assert.Equal(80.0, T.XGrid1.X_NULD(1, "a_kalantop"))
+                            T.Close() : R.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Tahsilat_listesi_carinin_odenmemis_borcunu_listeler_ve_rapora_verir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
