@@ -218,6 +218,11 @@ Partial Public Class Ana
 #End Region
 
 #Region "Başka yerden açılmayan formlar"
+    ' ANA.5'in İşletme Defteri öğeleri (MenuItem106 = MenuItem132 Defter Sınıf Tanımları'nın yanında; rapor_idefter'i açan MenuItem122 ile)
+    Friend WithEvents MenuItem107 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem110 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem120 As System.Windows.Forms.ToolStripMenuItem
+
     ' Kartlar
     ''' <summary>Paket Stok Tanımları: Kartlar'da Üretim Ağacı Tanımları'nın yanında; üretim ağacı tablolarını (uagacmas / uagacdet) düzenler.</summary>
     Private Sub MenuItem271_Click(sender As Object, e As EventArgs) Handles MenuItem271.Click
@@ -254,7 +259,41 @@ Partial Public Class Ana
         yy.Show()
     End Sub
 
+    ''' <summary>Muhasebe Fiş Türleri (MUHFIS_TUR): Kartlar › Muhasebe altında, Muhasebe Entegrasyon Tanımları'nın yanında.</summary>
+    Private Sub MenuItem314_Click(sender As Object, e As EventArgs) Handles MenuItem314.Click
+        Dim yy As New MUHFIS_TUR()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>KDV Beyannameleri (KDVB_YRD, kaydedilen beyannamelerin listesi): Raporlar › KDV altında, KDV Beyannamesi'nin yanında.</summary>
+    Private Sub MenuItem368_Click(sender As Object, e As EventArgs) Handles MenuItem368.Click
+        Dim yy As New KDVB_YRD()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Cari Hesap Hiyerarşi Grupları (Cari_Gruplari): Tanımlar altında; cari kartının grup ağacının
+    ''' (cari_g0 - cari_g4) basamaklarını yalnız bu form tanımlar.
+    ''' </summary>
+    Private Sub MenuItem322_Click(sender As Object, e As EventArgs) Handles MenuItem322.Click
+        Dim yy As New Cari_Gruplari()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
     ' İşlemler
+    ''' <summary>
+    ''' Cari Hesap Hızlı Bilgi Değişikliği (CARI_BILGI): Cari Hesap işlemleri altında, stokların
+    ''' Hızlı Fiyat-Bilgi Değişikliği'nin (MenuItem124) Stok İşlemleri altındaki yeri gibi.
+    ''' </summary>
+    Private Sub MenuItem229_Click(sender As Object, e As EventArgs) Handles MenuItem229.Click
+        Dim yy As New CARI_BILGI()
+        yy.MdiParent = Me
+        yy.Show()
+    End Sub
+
     ''' <summary>Cari Hesap Birleştirme İşlemi: Cari Hesap işlemleri altında (Stok Birleştirme İşlemi gibi).</summary>
     Private Sub MenuItem325_Click(sender As Object, e As EventArgs) Handles MenuItem325.Click
         Dim yy As New CARI_BIRLES()

@@ -57,14 +57,131 @@ Public Class Ana_Menu_Testleri
     End Sub
 
     <Fact>
-    Public Sub Tahsilat_listesi_rapor_turu_secilince_listeyi_rapora_verir()
+    Public Sub Isletme_defteri_departmani_kaydi_ve_sira_numarasi_ana_menuden()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("D")
+                            Dim D As GALBEREX.ID_DEPAR = Menuden_Ac(Of GALBEREX.ID_DEPAR)("MenuItem107")
+                            D.TextBox1.Text = KOD : D.TextBox2.Text = "Departman " & KOD
+                            D.B_KAYIT.PerformClick()
+                            D.Close()
+                            Dim F As GALBEREX.IDEF_ISLEM = Menuden_Ac(Of GALBEREX.IDEF_ISLEM)("MenuItem110")
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = KOD
+                            F.TextBox5.Text = Date.Today.ToString("dd.MM.yyyy")
+                            F.TextBox6.Text = KOD
+                            Birak(F.TextBox6)
+                            F.TextBox16.Text = "100"
+                            F.Button9.PerformClick()
+                            Dim I As DataTable = Oturum.Tablo("SELECT a_id, a_tutar FROM " & KUL.tper & "idefter WHERE a_belge = @B", "@B", KOD)
+                            Assert.Equal(1, I.Rows.Count)
+                            Assert.Equal(100.0, NULD(I, 0, "a_tutar"))
+                            F.Close()
+                            Dim S As GALBEREX.ID_SIRAVER = Menuden_Ac(Of GALBEREX.ID_SIRAVER)("MenuItem120")
+                            S.B_SIRA.PerformClick()
+                            Dim Sira As String = NULA(Oturum.Tablo("SELECT a_kod FROM " & KUL.tper & "idefter WHERE a_belge = @B", "@B", KOD), 0, "a_kod")
+                            ' saved under the form's ten-digit number, renumbered without it
+                            Assert.Equal(CStr(Val(Sira)), Sira)
+                            S.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Muhasebe_fis_turu_ana_menuden_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("M")
+                            Dim F As GALBEREX.MUHFIS_TUR = Menuden_Ac(Of GALBEREX.MUHFIS_TUR)("MenuItem314")
+                            F.TextBox1.Text = KOD : F.TextBox2.Text = "Virman Fişi " & KOD
+                            F.B_KAYIT.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_tur, a_adi FROM " & KUL.tper & "maxid WHERE a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal("MUHFIS", NULA(T, 0, "a_tur"))
+                            Assert.Equal("Virman Fişi " & KOD, NULA(T, 0, "a_adi"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Kdv_beyannameleri_listesi_kayitli_beyannameyi_gosterir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "kdvbeyan (a_yil, a_donem, a_tur) VALUES (1999, 7, N'KDV 1')")
+                            Dim F As GALBEREX.KDVB_YRD = Menuden_Ac(Of GALBEREX.KDVB_YRD)("MenuItem368")
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            Assert.Contains(L.Rows.Cast(Of DataRow)(), Function(R) Val(R("a_yil") & "") = 1999 And Val(R("a_donem") & "") = 7)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Cari_hizli_bilgi_degisikligi_secilen_carinin_turunu_toplu_degistirir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Belge_Yardim.Cari_Ac()
-                            ' a customer's open sale, as the list's preparation (bizimodeme) writes it for the user
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_gtahsilatliste (a_user, a_gc, a_tur, a_id, a_bno, a_tarih, a_vadetarihi, a_cari_id, a_tuttop, a_odenetop, a_kalantop) VALUES (1, N'G', 1, -1, N'T1', @T, @T, @C, 300, 180, 120)",
-                                "@T", Date.Today.AddDays(-10), "@C", Cari_Id(KOD))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "cariht (a_adi) VALUES (@K)", "@K", "T" & KOD)
+                            Dim F As GALBEREX.CARI_BILGI = Menuden_Ac(Of GALBEREX.CARI_BILGI)("MenuItem229")
+                            F.CB_Cari.SelectedIndex = 0
+                            F.HL_Cari1.T_Kod.Text = KOD : F.HL_Cari2.T_Kod.Text = KOD
+                            F.Button1.PerformClick()
+                            Assert.Equal(1, F.XGrid1.Rows.Count)
+                            F.XGrid1.Rows(0).Selected = True
+                            F.TabControl1.SelectedTab = F.TabPage2
+                            F.ComboBox3.SelectedItem = "T" & KOD
+                            F.Button4.PerformClick()
+                            Assert.Equal("T" & KOD, NULA(Oturum.Tablo("SELECT a_htur FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_htur"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Cari_hiyerarsi_grubu_ana_menuden_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim ADI As String = Oturum.Kod("G")
+                            Dim F As GALBEREX.Cari_Gruplari = Menuden_Ac(Of GALBEREX.Cari_Gruplari)("MenuItem322")
+                            F.TextBox1.Text = ADI
+                            F.Button1.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_id, a_bid FROM " & KUL.tfrm & "cari_g1 WHERE a_adi = @A", "@A", ADI)
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(NULN(T, 0, "a_id"), NULN(T, 0, "a_bid"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Rapor_verisi_tablo_gorunumunde_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim VERI As New DataTable("VERI")
+                            VERI.Columns.Add("cari_kod", GetType(String)) : VERI.Columns.Add("a_kalantop", GetType(Double))
+                            VERI.Rows.Add("C1", 120.0) : VERI.Rows.Add("C2", 80.0)
+                            Dim R As New GALBEREX.FR_Goster With {.R_TUR = "DATA", .R_DOSYA = "r_tahliste.frx", .R_VERI = VERI, .MdiParent = GALBEREX.genel.F_ANA}
+                            R.Show()
+                            R.B_TABLO.PerformClick()
+                            Dim T As GALBEREX.FR_VeriTablo = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_VeriTablo)().Last()
+                            Assert.Equal(2, T.XGrid1.RowCount)
+                            Assert.Equal(80.0, T.XGrid1.X_NULD(1, "a_kalantop"))
+                            T.Close() : R.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Tahsilat_listesi_carinin_odenmemis_borcunu_listeler_ve_rapora_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Cari_Ac()
+                            ' the customer's credit note of 300 due ten days ago, and a debit note of 180 that pays part of it
+                            For Each V As Object() In {New Object() {23, "C", 300}, New Object() {24, "G", 180}}
+                                Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_cari_id, a_mebla, a_gc, a_yer, a_belgeno, a_tarih, a_vtarih) SELECT @TUR, COALESCE(MAX(a_id), 0) + 100000, @C, @M, @GC, N'CARI', N'T1', @T, @T FROM " & KUL.tper & "nakitgc WHERE a_tur = @TUR",
+                                    "@TUR", V(0), "@C", Cari_Id(KOD), "@M", V(2), "@GC", V(1), "@T", Date.Today.AddDays(-10))
+                            Next
                             Dim F As GALBEREX.rapor_tahliste = Menuden_Ac(Of GALBEREX.rapor_tahliste)("MenuItem186")
+                            F.TextBox1.Text = KOD
+                            F.Button1.PerformClick()
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            Assert.Equal(1, L.Rows.Count)
+                            Assert.Equal(120.0, NULD(L, 0, "a_kalantop"))
+                            Assert.Equal(180.0, NULD(L, 0, "a_odenetop"))
                             Assert.Equal(6, F.ComboBox5.Items.Count)
                             F.ComboBox5.Text = Sozlukde_Bul("Detaylı", L_LISAN)
                             F.Button3.PerformClick()
