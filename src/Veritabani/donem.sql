@@ -484,7 +484,7 @@ CREATE TABLE [dbo].[tbl_FFF_PP_sipdet] (
     [a_did] [int] NULL,
     [a_dkur] [float] NULL,
     [a_dtut] [float] NULL,
-    [a_durum] [int] NULL,
+    [a_durum] [nvarchar](255) NULL,
     [a_gsisko] [float] NULL,
     [a_gsiskt] [float] NULL,
     [a_indirim] [float] NULL,
@@ -549,7 +549,7 @@ CREATE TABLE [dbo].[tbl_FFF_PP_sipmas] (
     [a_is_sevsek] [nvarchar](255) NULL,
     [a_isktop] [float] NULL,
     [a_kalisktop] [float] NULL,
-    [a_kapat] [float] NULL,
+    [a_kapat] [float] NULL DEFAULT 0,
     [a_kdvtevora] [float] NULL,
     [a_kdvtevtut] [float] NULL,
     [a_kdvtop] [float] NULL,
@@ -624,7 +624,7 @@ CREATE TABLE [dbo].[tbl_FFF_PP_stkcdet] (
     [a_did] [int] NULL,
     [a_dkur] [float] NULL,
     [a_dtut] [float] NULL,
-    [a_durum] [int] NULL,
+    [a_durum] [nvarchar](255) NULL,
     [a_fateh] [nvarchar](255) NULL,
     [a_fatfiyat] [float] NULL,
     [a_fatid] [int] NULL,
@@ -750,7 +750,7 @@ CREATE TABLE [dbo].[tbl_FFF_PP_stkgdet] (
     [a_did] [int] NULL,
     [a_dkur] [float] NULL,
     [a_dtut] [float] NULL,
-    [a_durum] [int] NULL,
+    [a_durum] [nvarchar](255) NULL,
     [a_fateh] [nvarchar](255) NULL,
     [a_fatfiyat] [float] NULL,
     [a_fatid] [int] NULL,
@@ -876,7 +876,7 @@ CREATE TABLE [dbo].[tbl_FFF_PP_stkhdet] (
     [a_did] [int] NULL,
     [a_dkur] [float] NULL,
     [a_dtut] [float] NULL,
-    [a_durum] [int] NULL,
+    [a_durum] [nvarchar](255) NULL,
     [a_fateh] [nvarchar](255) NULL,
     [a_fatfiyat] [float] NULL,
     [a_fatid] [int] NULL,
@@ -1284,6 +1284,13 @@ INSERT INTO [dbo].[tbl_FFF_PP_maxid] ([a_tur], [a_id], [a_adi], [a_gc], [a_deger
 (N'SGIRS', 98, N'Mal Alım İrsaliyesi (KDV Dahil)', N'G', 1, NULL, 0),
 (N'KASA', 114, N'Kasa Giriş', N'G', 0, NULL, 0),
 (N'KASA', 115, N'Kasa Çıkış', N'C', 0, NULL, 0);
+GO
+
+-- The personnel payment slips that PERSONEL_ISLEM lists (maxid PIFIS): 31 and 32 pay the personnel, 81 takes money back.
+INSERT INTO [dbo].[tbl_FFF_PP_maxid] ([a_tur], [a_id], [a_adi], [a_gc], [a_deger], [a_kod], [a_max]) VALUES
+(N'PIFIS', 31, N'Personel Maaş Ödemesi', N'G', 0, NULL, 0),
+(N'PIFIS', 32, N'Personel Avans Ödemesi', N'G', 0, NULL, 0),
+(N'PIFIS', 81, N'Personel Tahsilatı', N'C', 0, NULL, 0);
 GO
 
 -- Cheque and note slips: the slip types (maxid CSBRD; even numbers cheques, odd numbers notes), the card groups, the first

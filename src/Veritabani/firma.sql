@@ -46,7 +46,7 @@ CREATE TABLE [dbo].[tbl_FFF_ambar] (
     [a_muser] [int] NULL,
     [a_subeid] [int] NULL,
     [a_telefon] [nvarchar](255) NULL,
-    [a_tip] [int] NULL,
+    [a_tip] [nvarchar](255) NULL,
     [a_vda] [nvarchar](255) NULL,
     [a_vno] [nvarchar](255) NULL
 );
@@ -68,7 +68,7 @@ CREATE TABLE [dbo].[tbl_FFF_babsbey] (
 GO
 
 CREATE TABLE [dbo].[tbl_FFF_banka] (
-    [a_tur] [int] NULL,
+    [a_tur] [nvarchar](255) NULL,
     [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [a_abakiye] [float] NULL,
     [a_adi] [nvarchar](255) NULL,
@@ -198,7 +198,7 @@ CREATE TABLE [dbo].[tbl_FFF_bnk_kredimas] (
     [a_sigorta] [nvarchar](255) NULL,
     [a_tarih] [datetime] NULL,
     [a_tutar] [float] NULL,
-    [a_vadeay] [datetime] NULL
+    [a_vadeay] [int] NULL
 );
 GO
 
@@ -689,7 +689,7 @@ CREATE TABLE [dbo].[tbl_FFF_emnt_stkhmas] (
 GO
 
 CREATE TABLE [dbo].[tbl_FFF_evrak_kesin] (
-    [a_id] [int] NULL,
+    [a_id] [int] NOT NULL PRIMARY KEY,
     [a_adi] [nvarchar](255) NULL,
     [a_cdate] [datetime] NULL,
     [a_cuser] [int] NULL,
@@ -704,12 +704,12 @@ CREATE TABLE [dbo].[tbl_FFF_eyaz_gircik] (
     [a_saat] [datetime] NULL,
     [a_tarih] [datetime] NULL,
     [a_user] [nvarchar](50) NULL,
-    [a_xay] [datetime] NULL,
+    [a_xay] [int] NULL,
     [a_xdakika] [float] NULL,
-    [a_xgun] [datetime] NULL,
+    [a_xgun] [int] NULL,
     [a_xsaat] [float] NULL,
     [a_xsaniye] [nvarchar](255) NULL,
-    [a_xyil] [datetime] NULL,
+    [a_xyil] [int] NULL,
     [a_yon] [nvarchar](255) NULL
 );
 GO
@@ -1494,6 +1494,14 @@ CREATE TABLE [dbo].[tbl_FFF_odepln] (
 );
 GO
 
+CREATE TABLE [dbo].[tbl_FFF_odeplnsat] (
+    [a_id] [int] NULL,
+    [a_sira] [int] NULL,
+    [a_gun] [int] NULL,
+    [a_oran] [float] NULL
+);
+GO
+
 CREATE TABLE [dbo].[tbl_FFF_odeme_yeri] (
     [a_adi] [nvarchar](255) NULL
 );
@@ -1525,7 +1533,7 @@ CREATE TABLE [dbo].[tbl_FFF_otl_hizmas] (
 GO
 
 CREATE TABLE [dbo].[tbl_FFF_otv] (
-    [a_tur] [int] NULL,
+    [a_tur] [nvarchar](255) NULL,
     [a_id] [int] NULL,
     [a_adi] [nvarchar](255) NULL,
     [a_cdate] [datetime] NULL,
@@ -1549,7 +1557,7 @@ CREATE TABLE [dbo].[tbl_FFF_ozelgun] (
     [a_mus_id] [int] NULL,
     [a_not] [nvarchar](max) NULL,
     [a_tarih] [datetime] NULL,
-    [a_tip] [int] NULL,
+    [a_tip] [nvarchar](255) NULL,
     [a_uyari] [nvarchar](255) NULL,
     [a_yil] [int] NULL
 );
@@ -2195,6 +2203,12 @@ CREATE TABLE [dbo].[tbl_FFF_stokrenk] (
 );
 GO
 
+CREATE TABLE [dbo].[tbl_FFF_stokrenkler] (
+    [a_stok_id] [int] NULL,
+    [a_renk_id] [int] NULL
+);
+GO
+
 CREATE TABLE [dbo].[tbl_FFF_stoksoru] (
     [a_id] [int] NULL,
     [a_adet] [float] NULL,
@@ -2325,9 +2339,33 @@ CREATE TABLE [dbo].[tbl_FFF_sube_depo] (
 );
 GO
 
+CREATE TABLE [dbo].[tbl_FFF_sube_kasa] (
+    [a_kasaid] [int] NULL,
+    [a_subeid] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_sube_banka] (
+    [a_bankaid] [int] NULL,
+    [a_subeid] [int] NULL
+);
+GO
+
 CREATE TABLE [dbo].[tbl_FFF_sube_kul] (
     [a_subeid] [int] NULL,
     [a_userid] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_sube_per] (
+    [a_perid] [int] NULL,
+    [a_subeid] [int] NULL
+);
+GO
+
+CREATE TABLE [dbo].[tbl_FFF_subeozel] (
+    [a_subeid] [int] NULL,
+    [a_adi] [nvarchar](255) NULL
 );
 GO
 
@@ -2605,6 +2643,13 @@ CREATE TABLE [dbo].[tbl_FFF_uagacmas] (
 );
 GO
 
+CREATE TABLE [dbo].[tbl_FFF_urdal] (
+    [a_id] [int] NULL,
+    [a_kod] [nvarchar](255) NULL,
+    [a_adi] [nvarchar](255) NULL
+);
+GO
+
 CREATE TABLE [dbo].[tbl_FFF_urtpldet] (
     [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [a_aciklama] [nvarchar](max) NULL,
@@ -2699,6 +2744,46 @@ GO
 INSERT INTO [dbo].[tbl_FFF_sube_depo] ([a_depoid], [a_subeid]) VALUES (1, 1);
 GO
 INSERT INTO [dbo].[tbl_FFF_kasa] ([a_id], [a_kod], [a_adi], [a_bloke]) VALUES (1, N'01', N'MERKEZ KASA', 0);
+GO
+-- The system payment types that ODETUR keeps from being changed (1, 2, 3 and 99), named as FIRMA and the sales forms name them.
+INSERT INTO [dbo].[tbl_FFF_odetur] ([a_id], [a_kod], [a_adi]) VALUES (1, N'1', N'NAKİT'), (2, N'2', N'KREDİ KARTI TEK'), (3, N'3', N'KREDİ KARTI TAKSİT'), (99, N'99', N'PUAN İLE ÖDEME');
+GO
+-- The cheque and note slip types (the card counters of CekGirBord ... SenetCikBord), whose a_kod is the slip code that CSBORDRO writes.
+INSERT INTO [dbo].[tbl_FFF_maxid] ([a_tur], [a_id], [a_adi], [a_kod], [a_max]) VALUES
+(N'KART', 30, N'Çek Girişi', N'ÇG', 0), (N'KART', 31, N'Çek Çıkışı (Cari Hesaba)', N'ÇÇC', 0),
+(N'KART', 32, N'Senet Girişi', N'SG', 0), (N'KART', 33, N'Senet Çıkışı (Cari Hesaba)', N'SÇC', 0);
+GO
+-- The first offer state, which a new offer takes.
+INSERT INTO [dbo].[tbl_FFF_tekdur] ([a_id], [a_kod], [a_adi]) VALUES (1, N'01', N'Beklemede');
+GO
+-- The classes and groups of the uniform chart of accounts: an account's class is its code's first digit, its group the first two.
+INSERT INTO [dbo].[tbl_FFF_muhsinif] ([a_kod], [a_adi]) VALUES
+(1, N'DÖNEN VARLIKLAR'),
+(2, N'DURAN VARLIKLAR'),
+(3, N'KISA VADELİ YABANCI KAYNAKLAR'),
+(4, N'UZUN VADELİ YABANCI KAYNAKLAR'),
+(5, N'ÖZKAYNAKLAR'),
+(6, N'GELİR TABLOSU HESAPLARI'),
+(7, N'MALİYET HESAPLARI'),
+(8, N'SERBEST HESAPLAR'),
+(9, N'NAZIM HESAPLAR');
+GO
+INSERT INTO [dbo].[tbl_FFF_muhgrup] ([a_kod], [a_adi]) VALUES
+(10, N'Hazır Değerler'), (11, N'Menkul Kıymetler'), (12, N'Ticari Alacaklar'), (13, N'Diğer Alacaklar'),
+(15, N'Stoklar'), (17, N'Yıllara Yaygın İnşaat ve Onarım Maliyetleri'), (18, N'Gelecek Aylara Ait Giderler ve Gelir Tahakkukları'), (19, N'Diğer Dönen Varlıklar'),
+(22, N'Ticari Alacaklar'), (23, N'Diğer Alacaklar'), (24, N'Mali Duran Varlıklar'), (25, N'Maddi Duran Varlıklar'),
+(26, N'Maddi Olmayan Duran Varlıklar'), (27, N'Özel Tükenmeye Tabi Varlıklar'), (28, N'Gelecek Yıllara Ait Giderler ve Gelir Tahakkukları'), (29, N'Diğer Duran Varlıklar'),
+(30, N'Mali Borçlar'), (32, N'Ticari Borçlar'), (33, N'Diğer Borçlar'), (34, N'Alınan Avanslar'),
+(35, N'Yıllara Yaygın İnşaat ve Onarım Hakedişleri'), (36, N'Ödenecek Vergi ve Diğer Yükümlülükler'), (37, N'Borç ve Gider Karşılıkları'), (38, N'Gelecek Aylara Ait Gelirler ve Gider Tahakkukları'),
+(39, N'Diğer Kısa Vadeli Yabancı Kaynaklar'), (40, N'Mali Borçlar'), (42, N'Ticari Borçlar'), (43, N'Diğer Borçlar'),
+(44, N'Alınan Avanslar'), (47, N'Borç ve Gider Karşılıkları'), (48, N'Gelecek Yıllara Ait Gelirler ve Gider Tahakkukları'), (49, N'Diğer Uzun Vadeli Yabancı Kaynaklar'),
+(50, N'Ödenmiş Sermaye'), (52, N'Sermaye Yedekleri'), (54, N'Kâr Yedekleri'), (57, N'Geçmiş Yıllar Kârları'),
+(58, N'Geçmiş Yıllar Zararları'), (59, N'Dönem Net Kârı (Zararı)'), (60, N'Brüt Satışlar'), (61, N'Satış İndirimleri'),
+(62, N'Satışların Maliyeti'), (63, N'Faaliyet Giderleri'), (64, N'Diğer Faaliyetlerden Olağan Gelir ve Kârlar'), (65, N'Diğer Faaliyetlerden Olağan Gider ve Zararlar'),
+(66, N'Finansman Giderleri'), (67, N'Olağan Dışı Gelir ve Kârlar'), (68, N'Olağan Dışı Gider ve Zararlar'), (69, N'Dönem Net Kârı veya Zararı'),
+(70, N'Maliyet Muhasebesi Bağlantı Hesapları'), (71, N'Direkt İlk Madde ve Malzeme Giderleri'), (72, N'Direkt İşçilik Giderleri'), (73, N'Genel Üretim Giderleri'),
+(74, N'Hizmet Üretim Maliyeti'), (75, N'Araştırma ve Geliştirme Giderleri'), (76, N'Pazarlama, Satış ve Dağıtım Giderleri'), (77, N'Genel Yönetim Giderleri'),
+(78, N'Finansman Giderleri'), (90, N'Nazım Hesaplar');
 GO
 
 CREATE TABLE [dbo].[tbl_FFF_IS_AMBSEK] (
