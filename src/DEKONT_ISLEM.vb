@@ -18,7 +18,7 @@ Public Class DEKONT_ISLEM
 
     Private Cari_ID As Long = 0
     ''' <summary>The saved voucher's customer, cash box and amount, taken back from the balances when it changes.</summary>
-    Private Eski_Cari As Long = 0, Eski_Kasa As Long = 0, Eski_Tutar As Double = 0, Eski_Tur As Long = 0
+    Private Eski_Cari As Long = 0, Eski_Kasa As Long = 0, Eski_Tutar As Double = 0, Eski_Tur As Long = 0, Eski_Sube As Long = 0
 
     Public Sub New()
         InitializeComponent()
@@ -133,7 +133,7 @@ Public Class DEKONT_ISLEM
         If KASALI Then ComboBox1.SelectedValue = CInt(D.V01_Kasa_Id)
         TextBox1.Text = Format(D.V07_Tutar, "0.00")
         TextBox9.Text = D.V06_Aciklama
-        Eski_Tur = Tur_No : Eski_Cari = Cari_ID : Eski_Kasa = D.V01_Kasa_Id : Eski_Tutar = D.V07_Tutar
+        Eski_Tur = Tur_No : Eski_Cari = Cari_ID : Eski_Kasa = D.V01_Kasa_Id : Eski_Tutar = D.V07_Tutar : Eski_Sube = D.V15_SubeId
         KKON.Text = X_ESKI_KAYIT : KKON.ForeColor = Color.Red
     End Sub
 
@@ -158,6 +158,8 @@ Public Class DEKONT_ISLEM
         D.V06_Aciklama = TextBox9.Text
         D.V07_Tutar = Tutar
         D.V08_IslemYeri = YER
+        ' the branch of the user, as the bank slips take it (a corrected voucher keeps its own)
+        D.V15_SubeId = If(KKON.Text = X_ESKI_KAYIT, Eski_Sube, KUL.ID_SUBE)
         If KKON.Text = X_ESKI_KAYIT Then
             If Not D.Dekont_Duzelt(Eski_Tur, CLng(Val(K_ID.Text))) Then MKUTU(D.Hata_text, "T", "Hata") : Exit Sub
             Bakiye_Isle(Eski_Tur, Eski_Cari, Eski_Kasa, Eski_Tutar, "-")
