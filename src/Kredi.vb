@@ -66,9 +66,9 @@ Public Class Kredi
         Try
             Id = CLng(Val(If(Global.SqlServer.Veritabani.Deger(B_SQL, "SELECT MAX(a_id) FROM " & KUL.tfrm & "bnk_kredimas"), 0).ToString)) + 1
             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "bnk_kredimas (a_id, a_bid, a_tarih, a_islno, a_belno, a_aciklama, a_kreditutari, a_tutar, a_faizorani, a_faiztutari, a_vadeay)" &
-                " VALUES (@ID, @BANKA, @TARIH, @ISLNO, @BELNO, @ACK, @KREDI, @TUTAR, @FAIZ, @FAIZTUT, @SONVADE)",
+                " VALUES (@ID, @BANKA, @TARIH, @ISLNO, @BELNO, @ACK, @KREDI, @TUTAR, @FAIZ, @FAIZTUT, @VADEAY)",
                 "@ID", Id, "@BANKA", Banka, "@TARIH", Date.ParseExact(TbTarih1.TarihTr, "dd.MM.yyyy", Globalization.CultureInfo.InvariantCulture), "@ISLNO", Trim(TextBox1.Text), "@BELNO", Trim(TextBox2.Text), "@ACK", TextBox3.Text,
-                "@KREDI", Ana, "@TUTAR", Toplam, "@FAIZ", Val(V_SIL(TextBox5.Text)), "@FAIZTUT", Toplam - Ana, "@SONVADE", Taksitler.Rows(Taksitler.Rows.Count - 1)("Vade Tarihi"))
+                "@KREDI", Ana, "@TUTAR", Toplam, "@FAIZ", Val(V_SIL(TextBox5.Text)), "@FAIZTUT", Toplam - Ana, "@VADEAY", Taksitler.Rows.Count)
             For Each R As DataRow In Taksitler.Rows
                 Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "bnk_kredidet (a_id, a_sira, a_ba, a_vtarih, a_aciklama, a_tutar) VALUES (@ID, @SIRA, N'B', @VADE, @ACK, @TUTAR)",
                     "@ID", Id, "@SIRA", R("Sıra"), "@VADE", R("Vade Tarihi"), "@ACK", (CInt(R("Sıra")) + 1) & ". Taksit", "@TUTAR", R("Tutar"))
