@@ -529,6 +529,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim dc = drv.Row.Table.Columns(alan)
                 If dc.Expression <> "" Then Return
                 drv(alan) = Donustur(value, dc.DataType)
+                ' the value is kept at once, as the grid keeps a set cell: DataTable.Select sees it
+                drv.EndEdit()
             ElseIf drv Is Nothing AndAlso oge IsNot Nothing AndAlso TypeDescriptor.GetProperties(oge).Find(alan, True) IsNot Nothing Then
                 Dim p = TypeDescriptor.GetProperties(oge).Find(alan, True)
                 p.SetValue(oge, If(value Is DBNull.Value, Nothing, Donustur(value, p.PropertyType)))
