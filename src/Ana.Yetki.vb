@@ -6,7 +6,8 @@ Partial Public Class Ana
         Dim Liste As New List(Of ToolStripMenuItem)
         For Each O As ToolStripItem In Ogeler
             Dim M As ToolStripMenuItem = TryCast(O, ToolStripMenuItem)
-            If M IsNot Nothing Then
+            ' a maximized child's caption-less window items (Mono puts them into the menu bar) are no job
+            If M IsNot Nothing AndAlso M.Text IsNot Nothing Then
                 Liste.Add(M)
                 Liste.AddRange(Menu_Ogeleri(M.DropDownItems))
             End If

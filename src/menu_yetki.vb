@@ -24,7 +24,7 @@ Public Class menu_yetki
 
     Private Sub Ekle(ByVal M As ToolStripItem)
         Dim MI As ToolStripMenuItem = TryCast(M, ToolStripMenuItem)
-        If MI Is Nothing Then Exit Sub
+        If MI Is Nothing OrElse MI.Text Is Nothing Then Exit Sub
         tablo.Rows.Add(MI.Name, MI.Name, MI.Text.Replace("&", ""), If(MI.DropDownItems.Count > 0, "M", ""), "E")
         For Each A As ToolStripItem In MI.DropDownItems
             Ekle(A)
