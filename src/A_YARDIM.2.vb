@@ -24,8 +24,8 @@ Partial Public Class A_YARDIM
 
         ' GetItemText returns an empty string when nothing is selected. An unselected field or
         ' comparison therefore skips the search clause, and only the KEY filters apply.
-        If ComboBox1.GetItemText(ComboBox1.SelectedItem).ToString <> "" Then
-            If ComboBox4.GetItemText(ComboBox4.SelectedItem).ToString <> "" Then
+        If ComboBox1.GetItemText(If(ComboBox1.SelectedItem, "")).ToString <> "" Then
+            If ComboBox4.GetItemText(If(ComboBox4.SelectedItem, "")).ToString <> "" Then
                 ' The test trims the text, but the query below uses TextBox1.Text untrimmed, so
                 ' leading and trailing spaces are part of the search value.
                 If Trim(TextBox1.Text) <> "" Then

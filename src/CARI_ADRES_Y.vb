@@ -99,8 +99,8 @@ Public Class CARI_ADRES_Y
 
         ' If the field, the operator or the trimmed text is blank, Sart stays empty and only the
         ' account filter below applies.
-        If ComboBox1.GetItemText(ComboBox1.SelectedItem).ToString() <> "" Then
-            If ComboBox4.GetItemText(ComboBox4.SelectedItem).ToString() <> "" Then
+        If ComboBox1.GetItemText(If(ComboBox1.SelectedItem, "")).ToString() <> "" Then
+            If ComboBox4.GetItemText(If(ComboBox4.SelectedItem, "")).ToString() <> "" Then
                 If Trim(TextBox1.Text) <> "" Then
                     ' caa only ever comes from this fixed list, so the user never supplies a
                     ' column name.

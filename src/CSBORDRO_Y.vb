@@ -47,8 +47,8 @@ Public Class CSBORDRO_Y
         Dim ifTXT2 As String = ""
         Dim TBL1 As New DataTable
 
-        If ComboBox1.GetItemText(ComboBox1.SelectedItem).ToString <> "" Then
-            If ComboBox4.GetItemText(ComboBox4.SelectedItem).ToString <> "" Then
+        If ComboBox1.GetItemText(If(ComboBox1.SelectedItem, "")).ToString <> "" Then
+            If ComboBox4.GetItemText(If(ComboBox4.SelectedItem, "")).ToString <> "" Then
                 If Trim(TextBox1.Text) <> "" Then
                     ' The labels must match the ComboBox1 items. The empty item never gets here
                     ' because of the checks above.

@@ -88,14 +88,14 @@ Public Class PuantajVardiya
 
         Dim ARANAN_ALAN As String = "" : Dim KRITER As String = "" : Dim ARANAN_DEGER As String = "" : Dim ARANAN_DEGER2 As String = ""
 
-        Dim secim As String = ComboBox1.GetItemText(ComboBox1.SelectedItem).ToString
+        Dim secim As String = ComboBox1.GetItemText(If(ComboBox1.SelectedItem, "")).ToString
         If secim = eyaz.eyazdll4.Sozlukde_Bul("Kodu", eyaz.eyazdll4.L_LISAN) Then
             ARANAN_ALAN = "VM.a_kod"
         ElseIf secim = eyaz.eyazdll4.Sozlukde_Bul("Adı", eyaz.eyazdll4.L_LISAN) Then
             ARANAN_ALAN = "VM.a_adi"
         End If
 
-        Dim sec As String = ComboBox4.GetItemText(ComboBox4.SelectedItem).ToString
+        Dim sec As String = ComboBox4.GetItemText(If(ComboBox4.SelectedItem, "")).ToString
         If sec = eyaz.eyazdll4.Sozlukde_Bul("Eşit", eyaz.eyazdll4.L_LISAN) Then
             KRITER = "="
             ARANAN_DEGER2 = ""

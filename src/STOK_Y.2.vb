@@ -71,8 +71,8 @@ Partial Public Class STOK_Y
 
         ' A criterion counts only when its field, its operator and its trimmed text are all
         ' filled. Otherwise it adds nothing, and the next criterion may start the WHERE itself.
-        If ComboBox1.GetItemText(ComboBox1.SelectedItem).ToString <> "" Then
-            If ComboBox4.GetItemText(ComboBox4.SelectedItem).ToString <> "" Then
+        If ComboBox1.GetItemText(If(ComboBox1.SelectedItem, "")).ToString <> "" Then
+            If ComboBox4.GetItemText(If(ComboBox4.SelectedItem, "")).ToString <> "" Then
                 If Trim(TextBox1.Text) <> "" Then
                     ' The cases compare against Sozlukde_Bul translations, so the combo items must
                     ' hold the same translated labels. Kombine, Barkod, Akıllı Arama and Açıklama
@@ -185,8 +185,8 @@ Partial Public Class STOK_Y
             End If
         End If
 
-        If ComboBox2.GetItemText(ComboBox2.SelectedItem).ToString <> "" Then
-            If ComboBox3.GetItemText(ComboBox3.SelectedItem).ToString <> "" Then
+        If ComboBox2.GetItemText(If(ComboBox2.SelectedItem, "")).ToString <> "" Then
+            If ComboBox3.GetItemText(If(ComboBox3.SelectedItem, "")).ToString <> "" Then
                 If Trim(TextBox2.Text) <> "" Then
                     Select Case ComboBox2.GetItemText(ComboBox2.SelectedItem).ToString
                         Case Sozlukde_Bul("Kodu", L_LISAN)
@@ -278,8 +278,8 @@ Partial Public Class STOK_Y
             End If
         End If
 
-        If ComboBox5.GetItemText(ComboBox5.SelectedItem).ToString <> "" Then
-            If ComboBox6.GetItemText(ComboBox6.SelectedItem).ToString <> "" Then
+        If ComboBox5.GetItemText(If(ComboBox5.SelectedItem, "")).ToString <> "" Then
+            If ComboBox6.GetItemText(If(ComboBox6.SelectedItem, "")).ToString <> "" Then
                 If Trim(TextBox3.Text) <> "" Then
                     Select Case ComboBox5.GetItemText(ComboBox5.SelectedItem).ToString
                         Case Sozlukde_Bul("Kodu", L_LISAN)

@@ -66,8 +66,8 @@ Public Class rapor_bilanco_Y
         Dim yildiz As String = ""
         Dim dt As New DataTable
 
-        If ComboBox1.GetItemText(ComboBox1.SelectedItem).ToString <> "" Then                                      ' Alan
-            If ComboBox4.GetItemText(ComboBox4.SelectedItem).ToString <> "" Then                                  ' Tip
+        If ComboBox1.GetItemText(If(ComboBox1.SelectedItem, "")).ToString <> "" Then                                      ' Alan
+            If ComboBox4.GetItemText(If(ComboBox4.SelectedItem, "")).ToString <> "" Then                                  ' Tip
                 If Trim(TextBox1.Text) <> "" Then
 
                     Select Case ComboBox1.GetItemText(ComboBox1.SelectedItem).ToString
