@@ -205,9 +205,10 @@ Namespace eyaz
             End Set
         End Property
 
-        ''' <summary>The focused cell; its RowIndex is -1 when no row is focused (an empty grid), as the callers test. Setting it moves the focus there.</summary>
+        ''' <summary>The focused cell: none (Nothing) when the grid has no row, as the callers that read it in a Try expect; its RowIndex is -1 when rows are there but none is focused. Setting it moves the focus there.</summary>
         Public Property CurrentCell As Yapi
             Get
+                If GridView1.RowCount = 0 Then Return Nothing
                 Dim satir As Integer = GridView1.FocusedRowHandle
                 If satir < 0 OrElse satir >= GridView1.RowCount Then satir = -1
                 Return New Yapi(Me, satir, X_Secili_Sutun)
