@@ -127,9 +127,8 @@ Partial Class FIRMA_DEG
         '
         'FIRMA_DEG
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 16)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(536, 287)
         Me.ControlBox = False
         Me.Controls.Add(Me.Panel2)
         Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
@@ -140,6 +139,8 @@ Partial Class FIRMA_DEG
         Me.Name = "FIRMA_DEG"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = " Firma Değiştir"
+        ' set after the caption: a window without ControlBox and text has none, and Mono keeps the outer size when it comes
+        Me.ClientSize = New System.Drawing.Size(536, 287)
         Me.Panel2.ResumeLayout(False)
         Me.ResumeLayout(False)
 

@@ -146,9 +146,8 @@ Partial Class GIRIS
         '
         'GIRIS
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 16)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(384, 224)
         Me.ControlBox = False
         Me.Controls.Add(Me.Panel2)
         Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
@@ -159,6 +158,8 @@ Partial Class GIRIS
         Me.Name = "GIRIS"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = " Ticari Set"
+        ' set after the caption: a window without ControlBox and text has none, and Mono keeps the outer size when it comes
+        Me.ClientSize = New System.Drawing.Size(384, 224)
         Me.Panel2.ResumeLayout(False)
         Me.Panel2.PerformLayout()
         Me.ResumeLayout(False)
