@@ -1,0 +1,96 @@
+Imports eyaz.eyazdll4
+
+''' <summary>
+''' Finance jobs across forms: the bank slip list (BANKA_ISLEM), the cash voucher's branch as the accounting
+''' integration (MUH_ENTEGRE) lists and ticks it, and a loan's instalment on the repayment screen (Kredi, Krediode).
+''' </summary>
+Public Class Finans_Testleri
+
+    Private Function Banka_Ac() As Long
+        Dim Kod As String = Oturum.Kod("BN")
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_kod, a_adi, a_isldov, a_bakiye, a_bbakiye, a_abakiye) VALUES (@KOD, @ADI, N'0', 0, 0, 0)",
+            "@KOD", Kod, "@ADI", "Test Banka " & Kod)
+        Return CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD", "@KOD", Kod), 0, "a_id"))
+    End Function
+
+    <Fact>
+    Public Sub Kaydedilen_banka_fisi_listede_gorunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Banka As Long = Banka_Ac()
+                            Dim F As New GALBEREX.BANKA_ISLEM
+                            F.Show()
+                            F.ComboBox4.SelectedValue = 90
+                            F.Button3.PerformClick()
+                            F.Button10.PerformClick()
+                            F.Txt_BnkKod.Text = VT_BILGI(KUL.tfrm & "banka", "a_id", "a_kod", Banka)
+                            Birak(F.Txt_BnkKod)
+                            F.TNsayi1.TextBox1.Text = "75"
+                            F.Button9.PerformClick()
+                            F.Button8.PerformClick()
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            F.Close()
+                            Assert.Equal(1, L.Select("a_banka_id = " & Banka).Length)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Kasa_fisi_kullanicinin_subesinde_listelenir_ve_secilerek_entegre_edilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            ' the user's branch, as the login (GIRIS) takes it from tbl_user
+                            KUL.ID_SUBE = CLng(NULN(Oturum.Tablo("SELECT a_sube_id FROM tbl_user WHERE a_id = 1"), 0, "a_sube_id"))
+                            Dim KOD As String = Oturum.Kod("K")
+                            Oturum.Cari_Ac(KOD)
+                            Dim K As New GALBEREX.KASA_ISLEM
+                            K.Show()
+                            K.ComboBox4.SelectedValue = 29L
+                            K.TextBox6.Text = KOD
+                            K.Button10.PerformClick()
+                            K.TextBox1.Text = "40"
+                            K.Button9.PerformClick()
+                            K.Close()
+
+                            Dim F As New GALBEREX.MUH_ENTEGRE
+                            F.Show()
+                            F.ComboBox6.SelectedIndex = F.ComboBox6.FindStringExact("Kasa İşlemleri")
+                            F.ComboBox3.SelectedValue = CInt(KUL.ID_SUBE)
+                            F.SimpleButton1.PerformClick()
+                            Dim L As DataTable = CType(F.XGrid3.DataSource, DataTable)
+                            Assert.Equal(1, L.Select("cari_kod = '" & KOD & "'").Length)
+                            F.SimpleButton2.PerformClick()
+                            Assert.Equal(L.Rows.Count, L.Select("a_sec = True").Length)
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Assert.DoesNotContain("Entegre edilecek evrak seçilmedi.", Oturum.Mesajlar)
+                            KUL.ID_SUBE = 0
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Kredi_odemesi_taksit_tutarini_onerir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Banka As Long = Banka_Ac()
+                            Dim K As New GALBEREX.Kredi
+                            K.Show()
+                            K.ComboBox1.SelectedValue = CInt(Banka)
+                            K.TextBox4.Text = "1200"
+                            K.TextBox5.Text = "0"
+                            K.TextBox6.Text = "12"
+                            K.B_HESAPLA.PerformClick()
+                            K.B_KAYIT.PerformClick()
+                            K.Close()
+                            Dim ID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "bnk_kredimas WHERE a_bid = @B", "@B", Banka), 0, "a_id"))
+
+                            Dim F As New GALBEREX.Krediode
+                            F.Show()
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            F.DGV1.X_Secili_Satir = L.Rows.IndexOf(L.Select("a_id = " & ID)(0))
+                            F.Button3.PerformClick()
+                            Assert.Equal("12", F.Label12.Text)
+                            Assert.Equal(100.0, Val(V_SIL(F.Label16.Text)), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
+End Class
