@@ -170,8 +170,8 @@ Public Class p_puantaj
         ' Must run before data is bound, because it adds the "hpuan" table style that the loaded
         ' table is shown with.
         Grid2_Olustur()
-        ' the grid gets its (empty) table at once: Mono's DataGrid ends an edit on leaving, which needs one
-        DG2.DataSource = tablo
+        ' the window's activation does not put the empty grid in edit: Mono's DataGrid edits on entering and ends it on leaving, which needs rows
+        DG2.TabStop = False
 
 
         ComboBox1.Items.Clear()
