@@ -48,15 +48,15 @@ Partial Public Class STOK_Y
         '***************************************************************************************** Barkod_Search 
         SORGU = "SELECT a_sid"
         SORGU &= " FROM " + KUL.tfrm + "stoklot"
-        If ComboBox1.GetItemText(ComboBox1.SelectedItem).ToString = Sozlukde_Bul("Barkod", L_LISAN) Then
+        If ComboBox1.GetItemText(If(ComboBox1.SelectedItem, "")).ToString = Sozlukde_Bul("Barkod", L_LISAN) Then
             SORGU &= " WHERE a_lotadi =N'" + SQL_Guvenli(TextBox1.Text) + "'"
             DT = SQL_TABLO(SORGU, "T", False, False, False)
         End If
-        If ComboBox2.GetItemText(ComboBox2.SelectedItem).ToString = Sozlukde_Bul("Barkod", L_LISAN) Then
+        If ComboBox2.GetItemText(If(ComboBox2.SelectedItem, "")).ToString = Sozlukde_Bul("Barkod", L_LISAN) Then
             SORGU &= " WHERE a_lotadi =N'" + SQL_Guvenli(TextBox2.Text) + "'"
             DT = SQL_TABLO(SORGU, "T", False, False, False)
         End If
-        If ComboBox5.GetItemText(ComboBox5.SelectedItem).ToString = Sozlukde_Bul("Barkod", L_LISAN) Then
+        If ComboBox5.GetItemText(If(ComboBox5.SelectedItem, "")).ToString = Sozlukde_Bul("Barkod", L_LISAN) Then
             SORGU &= " WHERE a_lotadi =N'" + SQL_Guvenli(TextBox3.Text) + "'"
             DT = SQL_TABLO(SORGU, "T", False, False, False)
         End If
