@@ -1559,6 +1559,17 @@ INSERT INTO [dbo].[tbl_sevk_statu] ([a_id], [a_adi]) VALUES (0, N'Bekliyor');
 GO
 INSERT INTO [dbo].[tbl_doviz] ([a_tur], [a_kod], [a_adi], [a_bloke]) VALUES (0, N'TL', N'Türk Lirası', 0), (0, N'USD', N'Amerikan Doları', 0), (0, N'EUR', N'Euro', 0);
 GO
+-- The search fields of the stock and customer look-ups, as the default buttons of A_STOK_BUL and A_CARI_BUL write them.
+INSERT INTO [dbo].[tbl_arasira] ([a_modul], [a_baslik], [a_sira]) VALUES
+(N'STOK', N'Adı', 1), (N'STOK', N'Kodu', 2), (N'STOK', N'Yazar', 3), (N'STOK', N'Yayın Evi', 4),
+(N'STOK', N'Alternatif Adı', 5), (N'STOK', N'Türü', 6), (N'STOK', N'Barkod', 7), (N'STOK', N'Özel Kod', 8),
+(N'STOK', N'Grup1', 9), (N'STOK', N'Grup2', 10), (N'STOK', N'Grup3', 11), (N'STOK', N'Grup4', 12),
+(N'STOK', N'Grup5', 13), (N'STOK', N'Grup6', 14), (N'STOK', N'Raf Yeri', 15), (N'STOK', N'Kombine', 16),
+(N'CARI', N'Kodu', 1), (N'CARI', N'Adı', 2), (N'CARI', N'Barkodu', 3), (N'CARI', N'Cep Telefonu', 4),
+(N'CARI', N'Alternatif Adı', 5), (N'CARI', N'Şehir', 6), (N'CARI', N'İlgili', 7), (N'CARI', N'Ünvan(1)', 8),
+(N'CARI', N'Ünvan(2)', 9), (N'CARI', N'Vergi Nosu', 10), (N'CARI', N'Vergi Dairesi', 11), (N'CARI', N'Özel Grup (1)', 12),
+(N'CARI', N'Özel Grup (2)', 13), (N'CARI', N'Özel Grup (3)', 14), (N'CARI', N'Özel Grup (4)', 15);
+GO
 INSERT INTO [dbo].[tbl_yetki] ([a_userid], [a_name], [a_yetki]) VALUES
 (1, N'MenuItem1', N'E'),
 (1, N'MenuItem2', N'E'),
