@@ -1,0 +1,113 @@
+Imports eyaz.eyazdll4
+
+''' <summary>
+''' Windows of the main menu that failed to open or to do their job under Mono: the rights screen (A_YETKI) and
+''' the quick menu (A_MENU) beside a maximized child, the attendance sheet (PUANTAJ), report windows whose
+''' file the program names (rapor_cek, rapor_muhdef, rapor_idefter, rapor_masraf, Rapor_CekSenetDurum), the
+''' stock look-up (STOK_Y) with a criteria box left empty and the price form's movement button (FIYAT_DUZELT)
+''' with no stock listed.
+''' </summary>
+Public Class Sistem_Testleri
+
+    <Fact>
+    Public Sub Yetki_ve_hizli_menu_buyutulmus_pencere_yaninda_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim U As New GALBEREX.ULKE
+                            U.MdiParent = GALBEREX.genel.F_ANA
+                            U.Show()
+                            U.WindowState = FormWindowState.Maximized
+                            Application.DoEvents()
+                            Dim Y As New GALBEREX.A_YETKI
+                            Y.MdiParent = GALBEREX.genel.F_ANA
+                            Y.Show()
+                            Assert.True(Y.CheckedListBox1.Items.Count > 0)
+                            Y.Close()
+                            Dim M As New GALBEREX.A_MENU
+                            M.MdiParent = GALBEREX.genel.F_ANA
+                            M.Show()
+                            Assert.True(M.ComboBox1.Items.Count > 0)
+                            M.Close()
+                            U.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Puantaj_penceresi_hatasiz_acilir()
+        Arayuz.Calistir(Sub()
+                            ' what the window's own events throw while it shows and is activated
+                            Dim Hatalar As New List(Of Exception)
+                            Dim Kaydet As Threading.ThreadExceptionEventHandler = Sub(o, ev) Hatalar.Add(ev.Exception)
+                            AddHandler Application.ThreadException, Kaydet
+                            Try
+                                Oturum.Ac()
+                                Dim U As New GALBEREX.ULKE
+                                U.MdiParent = GALBEREX.genel.F_ANA
+                                U.Show()
+                                Dim P As New GALBEREX.PUANTAJ
+                                P.MdiParent = GALBEREX.genel.F_ANA
+                                P.Show()
+                                U.Activate()
+                                P.Activate()
+                                Application.DoEvents()
+                                P.Close()
+                                U.Close()
+                            Finally
+                                RemoveHandler Application.ThreadException, Kaydet
+                            End Try
+                            Assert.Empty(Hatalar)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Rapor_pencereleri_rapor_dosyasini_acar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            For Each F As GALBEREX.SECIMLI_RAPOR In New GALBEREX.SECIMLI_RAPOR() {New GALBEREX.rapor_cek, New GALBEREX.rapor_muhdef,
+                                                                                                 New GALBEREX.rapor_idefter, New GALBEREX.rapor_masraf, New GALBEREX.Rapor_CekSenetDurum}
+                                F.MdiParent = GALBEREX.genel.F_ANA
+                                F.Show()
+                                ' Yazdır, the button the report forms share
+                                CType(GetType(GALBEREX.SECIMLI_RAPOR).GetProperty("B_YAZDIR", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                                F.Close()
+                            Next
+                            For Each F As Form In Application.OpenForms.OfType(Of GALBEREX.FR_Goster).ToList
+                                F.Close()
+                            Next
+                            Assert.DoesNotContain(Oturum.Mesajlar, Function(M) M.Contains("Rapor dosyası açılamadı"))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Stok_arama_bos_kriter_kutusuyla_calisir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(20, 10)
+                            Dim F As New GALBEREX.STOK_Y
+                            F.Show()
+                            F.ComboBox1.SelectedIndex = F.ComboBox1.FindStringExact("Kodu")
+                            F.ComboBox4.SelectedIndex = F.ComboBox4.FindStringExact("Eşit")
+                            F.ComboBox2.SelectedIndex = -1
+                            F.TextBox1.Text = Stok
+                            F.XBUL.PerformClick()
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            F.Close()
+                            Assert.NotEmpty(L.Rows)
+                            Assert.All(L.Rows.Cast(Of DataRow), Sub(R) Assert.Equal(Stok, NULA(R, 0, "a_kod")))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Fiyat_duzeltmede_stok_secilmeden_hareket_istenince_uyarir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FIYAT_DUZELT
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            Assert.Equal(0, F.XGrid1.X_RowCount)
+                            F.Button49.PerformClick()
+                            F.Close()
+                            Assert.Contains("Hareketleri Gösterilecek Stok Seçilmemiş", Oturum.Mesajlar)
+                        End Sub)
+    End Sub
+End Class
