@@ -8,7 +8,7 @@ Public Class Finans_Testleri
 
     Private Function Banka_Ac() As Long
         Dim Kod As String = Oturum.Kod("BN")
-        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_kod, a_adi, a_isldov, a_bakiye, a_bbakiye, a_abakiye) VALUES (@KOD, @ADI, N'0', 0, 0, 0)",
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi, a_isldov, a_bakiye, a_bbakiye, a_abakiye) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @ADI, N'0', 0, 0, 0 FROM " & KUL.tfrm & "banka",
             "@KOD", Kod, "@ADI", "Test Banka " & Kod)
         Return CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD", "@KOD", Kod), 0, "a_id"))
     End Function

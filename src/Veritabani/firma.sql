@@ -69,7 +69,7 @@ GO
 
 CREATE TABLE [dbo].[tbl_FFF_banka] (
     [a_tur] [nvarchar](255) NULL,
-    [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [a_id] [int] NOT NULL PRIMARY KEY,
     [a_abakiye] [float] NULL,
     [a_adi] [nvarchar](255) NULL,
     [a_adres] [nvarchar](max) NULL,
