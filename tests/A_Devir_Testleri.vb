@@ -55,6 +55,8 @@ Public Class A_Devir_Testleri
                                 Threading.Thread.Sleep(20)
                             End While
                             Assert.Contains(Sorular, Function(S) S.StartsWith("Devir İşlemi Tamamlandı"))
+                            ' every table the carry-over copies is in the new firm's schema
+                            Assert.DoesNotContain(F.ListBox1.Items.Cast(Of String), Function(S) S.Contains("bulunamıyor"))
                             F.Close()
                             Dim YF As String = "tbl_" & YeniId.ToString("000") & "_"
                             Dim C = Oturum.Tablo("SELECT a_bakiye, a_bakiyetur FROM " & YF & "cari WHERE a_kod = @KOD", "@KOD", Cari)

@@ -2,7 +2,7 @@ Imports eyaz.eyazdll4
 
 ''' <summary>
 ''' Cards and documents whose columns and seed rows the schema (src/Veritabani) must hold as the program writes and
-''' reads them: depot, bank and OTV types stored by name, movement states in use, payment types beside the system's
+''' reads them: depot, bank, OTV and special day types stored by name, movement states in use, payment types beside the system's
 ''' own, the personnel payment slip types, the trial balance by account class, the cheque slip search and the
 ''' document locks.
 ''' </summary>
@@ -44,6 +44,26 @@ Public Class Sema_Testleri
                             O.B_KAYIT.PerformClick()
                             O.Close()
                             Assert.Equal("Oran", NULA(Oturum.Tablo("SELECT a_tur FROM " & KUL.tfrm & "otv WHERE a_kod = @KOD", "@KOD", Kod), 0, "a_tur"))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Carinin_ozel_gunu_tipinin_adiyla_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Kod As String = Oturum.Kod("G")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = Kod
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Cari " & Kod
+                            F.tbl_ozelgun.Rows.Add(Date.Today, "Doğum", "", "Doğum Günü")
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Dim G As DataTable = Oturum.Tablo("SELECT g.a_tip FROM " & KUL.tfrm & "ozelgun g JOIN " & KUL.tfrm & "cari c ON c.a_id = g.a_mus_id WHERE c.a_kod = @KOD", "@KOD", Kod)
+                            Assert.Equal(1, G.Rows.Count)
+                            Assert.Equal("Doğum Günü", NULA(G, 0, "a_tip"))
                         End Sub)
     End Sub
 
