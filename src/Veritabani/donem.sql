@@ -394,7 +394,7 @@ CREATE TABLE [dbo].[tbl_FFF_PP_nakitgc] (
     [a_ack] [nvarchar](max) NULL,
     [a_banka_id] [int] NULL,
     [a_belgeno] [nvarchar](255) NULL,
-    [a_bloke] [int] NULL,
+    [a_bloke] [int] NULL DEFAULT 0,
     [a_cari_id] [int] NULL,
     [a_cdate] [datetime] NULL,
     [a_cka] [nvarchar](255) NULL,
