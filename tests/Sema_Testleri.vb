@@ -2,7 +2,7 @@ Imports eyaz.eyazdll4
 
 ''' <summary>
 ''' Cards and documents whose columns and seed rows the schema (src/Veritabani) must hold as the program writes and
-''' reads them: depot, bank, OTV and special day types stored by name, movement states in use, payment types beside the system's
+''' reads them: the definition cards' first save, depot, bank, OTV and special day types stored by name, movement states in use, payment types beside the system's
 ''' own, the personnel payment slip types, the trial balance by account class, the cheque slip search and the
 ''' document locks.
 ''' </summary>
@@ -64,6 +64,21 @@ Public Class Sema_Testleri
                             Dim G As DataTable = Oturum.Tablo("SELECT g.a_tip FROM " & KUL.tfrm & "ozelgun g JOIN " & KUL.tfrm & "cari c ON c.a_id = g.a_mus_id WHERE c.a_kod = @KOD", "@KOD", Kod)
                             Assert.Equal(1, G.Rows.Count)
                             Assert.Equal("Doğum Günü", NULA(G, 0, "a_tip"))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Tanim_kartlari_yeni_veritabaninda_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Kod As String = Oturum.Kod("N")
+                            Dim F1 As New GALBEREX.FATURATUR : F1.Show() : F1.TextBox1.Text = Kod : F1.B_BUL.PerformClick() : F1.TextBox2.Text = "Tür " & Kod : F1.B_KAYIT.PerformClick() : F1.Close()
+                            Dim F2 As New GALBEREX.MESAJTIP : F2.Show() : F2.TextBox1.Text = Kod : F2.B_BUL.PerformClick() : F2.TextBox2.Text = "Tür " & Kod : F2.B_KAYIT.PerformClick() : F2.Close()
+                            Dim F3 As New GALBEREX.MESAJSABLON : F3.Show() : F3.TextBox1.Text = Kod : F3.B_BUL.PerformClick() : F3.TextBox2.Text = "Tür " & Kod : F3.B_KAYIT.PerformClick() : F3.Close()
+                            Dim F4 As New GALBEREX.OZELGUN : F4.Show() : F4.TextBox1.Text = Kod : F4.B_BUL.PerformClick() : F4.TextBox2.Text = "Tür " & Kod : F4.B_KAYIT.PerformClick() : F4.Close()
+                            For Each T As String In {"faturatur", "mesajtip", "mesajsablon", "ozelguntan"}
+                                Assert.Equal(1, Oturum.Tablo("SELECT a_adi FROM " & KUL.tfrm & T & " WHERE a_kod = @KOD", "@KOD", Kod).Rows.Count)
+                            Next
                         End Sub)
     End Sub
 
