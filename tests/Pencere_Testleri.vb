@@ -9,8 +9,7 @@ Public Class Pencere_Testleri
                             F.MdiParent = GALBEREX.genel.F_ANA
                             F.Show()
                             Arayuz.Acilinca(Of GALBEREX.STOK_Y)(Sub(S)
-                                                                    S.TextBox1.Text = KOD
-                                                                    S.ComboBox2.SelectedIndex = 0 : S.ComboBox5.SelectedIndex = 0
+                                                                    S.TextBox1.Text = "Test Stok " & KOD
                                                                     S.XBUL.PerformClick()
                                                                     S.XSEC.PerformClick()
                                                                 End Sub)

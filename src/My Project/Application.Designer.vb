@@ -62,12 +62,13 @@ Namespace My
                 Dim Acik As New Global.System.Collections.Generic.List(Of Global.System.Windows.Forms.Form)
                 Dim Diyalog As Global.System.Windows.Forms.Form = Nothing
                 For Each F As Global.System.Windows.Forms.Form In Global.System.Windows.Forms.Application.OpenForms
+                    If F.InvokeRequired Then Continue For
                     Acik.Add(F)
                     If F.Modal AndAlso F.Visible Then Diyalog = F
                 Next
                 ' with a dialog open, only the last one shown takes the input; with none, every window does
                 For Each F In Acik
-                    If Not F.Enabled AndAlso Not F.InvokeRequired AndAlso (Diyalog Is Nothing OrElse F Is Diyalog) Then F.Enabled = True
+                    If Not F.Enabled AndAlso (Diyalog Is Nothing OrElse F Is Diyalog) Then F.Enabled = True
                 Next
                 Return False
             End Function
