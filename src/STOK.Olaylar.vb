@@ -185,4 +185,68 @@ Partial Public Class STOK
         ChDir(YOL)
     End Sub
 
+    '---------------------------------------------------------------- sizes, shapes, attributes, files
+
+    ''' <summary>
+    ''' The size set (Stok_Beden) and the shape set (Stok_Kavala) of a card that uses them (CheckBox14
+    ''' a_kulbeden, CheckBox15 a_kulkavala): SimpleButton8 and SimpleButton7 beside their ids (Label74,
+    ''' Label75) pick one from the definition list opened for picking (B_SEC), which saving writes.
+    ''' </summary>
+    Private Sub SimpleButton8_Click(sender As Object, e As EventArgs) Handles SimpleButton8.Click
+        Dim F As New Stok_Beden
+        F.B_SEC.Enabled = True
+        F.ShowDialog()
+        If F.Tag & "" = "1" AndAlso F.XGrid1.RowCount > 0 Then
+            Label74.Tag = F.XGrid1.X_NULN(F.XGrid1.X_Secili_Satir, "a_id")
+            Label61.Text = F.XGrid1.X_NULA(F.XGrid1.X_Secili_Satir, "ADI")
+        End If
+        F.Dispose()
+    End Sub
+
+    Private Sub SimpleButton7_Click(sender As Object, e As EventArgs) Handles SimpleButton7.Click
+        Dim F As New Stok_Kavala
+        F.B_SEC.Enabled = True
+        F.ShowDialog()
+        If F.Tag & "" = "1" AndAlso F.XGrid1.RowCount > 0 Then
+            Label75.Tag = F.XGrid1.X_NULN(F.XGrid1.X_Secili_Satir, "a_id")
+            Label62.Text = F.XGrid1.X_NULA(F.XGrid1.X_Secili_Satir, "ADI")
+        End If
+        F.Dispose()
+    End Sub
+
+    Private Sub CheckBox14_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox14.CheckedChanged
+        SimpleButton8.Enabled = CheckBox14.Checked
+    End Sub
+
+    Private Sub CheckBox15_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox15.CheckedChanged
+        SimpleButton7.Enabled = CheckBox15.Checked
+    End Sub
+
+    ''' <summary>SimpleButton30 beside "Öz Nitelik" (Label149, TextBox92): the card's attributes (STOK_Oznitelik, handed the card's id in L_STOK.Tag).</summary>
+    Private Sub SimpleButton30_Click(sender As Object, e As EventArgs) Handles SimpleButton30.Click
+        If Val(K_ID.Text) = 0 Then SORU("Uyarı", "Önce stok kartını kaydediniz.", "T") : Exit Sub
+        Dim F As New STOK_Oznitelik
+        F.L_STOK.Tag = Val(K_ID.Text)
+        F.L_STOK.Text = TextBox1.Text & " - " & TextBox2.Text
+        F.ShowDialog()
+        F.Dispose()
+    End Sub
+
+    ''' <summary>The "..." beside the label design file (TextBox42), the small and the big picture (TextBox65, TextBox66) choose their file.</summary>
+    Private Sub Dosya_Button_Click(sender As Object, e As EventArgs) Handles Button10.Click, Button33.Click, Button34.Click
+        Dim T As TextBox = If(sender Is Button10, TextBox42, If(sender Is Button33, TextBox65, TextBox66))
+        Dim DLG As New OpenFileDialog
+        DLG.Filter = If(sender Is Button10, "Rapor Dosyaları (*.frx)|*.frx|Tüm Dosyalar (*.*)|*.*",
+                        "Resim Dosyaları (*.jpg;*.jpeg;*.png;*.bmp;*.gif)|*.jpg;*.jpeg;*.png;*.bmp;*.gif|Tüm Dosyalar (*.*)|*.*")
+        Dim YOL As String = CurDir()
+        If DLG.ShowDialog() = DialogResult.OK Then T.Text = DLG.FileName
+        ChDir(YOL)
+        T.Focus()
+    End Sub
+
+    ''' <summary>Back on the card's first page the code box has the focus, as on the customer and cash cards.</summary>
+    Private Sub STOK_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If TabControl1.SelectedTabPageIndex = 0 Then TextBox1.Focus()
+    End Sub
+
 End Class

@@ -118,4 +118,60 @@ Public Class STOK_Testleri
                         End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Beden_seti_secilir_ve_kartla_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("S")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stokbeden (a_kod, a_adi, a_key) VALUES (@KOD, @ADI, @KOD)", "@KOD", "B" & KOD, "@ADI", "Beden " & KOD)
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Kart_Kaydet(F, KOD, "Bedenli " & KOD)
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.CheckBox14.Checked = True
+                            Arayuz.Acilinca(Of GALBEREX.Stok_Beden)(Sub(B)
+                                                                      B.CB_Alanlar.SelectedIndex = 0
+                                                                      B.Tm_Arama.Metin.Text = "B" & KOD
+                                                                      B.B_BUL.PerformClick()
+                                                                      B.B_SEC.PerformClick()
+                                                                  End Sub)
+                            F.TabControl1.SelectedTabPage = F.TabPage9
+                            F.SimpleButton8.PerformClick()
+                            Assert.Equal("Beden " & KOD, F.Label61.Text)
+                            F.B_KAYIT.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT s.a_beden, s.a_kulbeden FROM " & KUL.tfrm & "stok s INNER JOIN " & KUL.tfrm & "stokbeden b ON b.a_id = s.a_bedenid WHERE s.a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal("Beden " & KOD, NULA(T, 0, "a_beden"))
+                            Assert.Equal(1.0, NULD(T, 0, "a_kulbeden"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Oznitelik_karta_baglanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("S")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stok_oznitelik (a_adi) VALUES (@ADI)", "@ADI", "Nitelik " & KOD)
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Kart_Kaydet(F, KOD, "Nitelikli " & KOD)
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            Arayuz.Acilinca(Of GALBEREX.STOK_Oznitelik)(Sub(O)
+                                                                          For i As Integer = 0 To O.DGV1.RowCount - 1
+                                                                              O.DGV1.Rows(i).Selected = (O.DGV1.X_NULA(i, "a_adi") = "Nitelik " & KOD)
+                                                                          Next
+                                                                          O.SimpleButton1.PerformClick()
+                                                                          O.Button3.PerformClick()
+                                                                      End Sub)
+                            F.TabControl1.SelectedTabPage = F.TabPage18
+                            F.SimpleButton30.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT n.a_adi FROM " & KUL.tfrm & "stok_oznitelikveri v INNER JOIN " & KUL.tfrm & "stok_oznitelik n ON n.a_id = v.a_nit_id WHERE v.a_stok_id = @ID", "@ID", CLng(Val(F.K_ID.Text)))
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal("Nitelik " & KOD, NULA(T, 0, "a_adi"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
 End Class
