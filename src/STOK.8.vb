@@ -49,7 +49,7 @@ Partial Public Class STOK
         End If
     End Sub
 
-    Private Sub Label9_Click(sender As System.Object, e As System.EventArgs) Handles L_Top_Kalan.Click
+    Private Sub Label9_Click(sender As System.Object, e As System.EventArgs) Handles L_Top_Kalan.Click, Label9.Click
 
         ' Val gives 0 for empty or non-numeric text, so without a usable ID no recount runs and no
         ' message appears.

@@ -462,9 +462,13 @@ Partial Public Class STOK
         Return YAR
     End Function
 
-    ''' <summary>The units: the main unit (F3 in TextBox3) and the 1st and 2nd units (Button3, Button4, F3).</summary>
+    ''' <summary>The units: the main unit (Button1, F3 in TextBox3) and the 1st and 2nd units (Button3, Button4, F3).</summary>
     Private Sub Birim_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox3.KeyDown, TextBox6.KeyDown, TextBox7.KeyDown
         If e.KeyCode = Keys.F3 Then Birim_Sec(CType(sender, TextBox))
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Birim_Sec(TextBox3)
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
@@ -475,10 +479,12 @@ Partial Public Class STOK
         Birim_Sec(TextBox7)
     End Sub
 
+    ''' <summary>A unit from the stock unit list (STOKBRM, stokbrm) opened as a dialog.</summary>
     Private Sub Birim_Sec(ByVal T As TextBox)
-        Dim YAR As A_YARDIM = Yardim_Ac("Birim_Y")
-        If YAR.KOD <> "" Then T.Text = YAR.KOD
-        YAR.Dispose()
+        Dim F As New STOKBRM
+        F.ShowDialog()
+        If F.KOD <> "" Then T.Text = F.KOD
+        F.Dispose()
         T.Focus()
     End Sub
 

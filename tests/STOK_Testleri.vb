@@ -174,4 +174,22 @@ Public Class STOK_Testleri
                         End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Ana_birim_stok_birimlerinden_secilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim BIRIM As String = "B" & Oturum.Kod("S")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stokbrm (a_adi) VALUES (@ADI)", "@ADI", BIRIM)
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Arayuz.Acilinca(Of GALBEREX.STOKBRM)(Sub(B)
+                                                                   B.ListBox1.SelectedItem = BIRIM
+                                                                   B.B_SEC.PerformClick()
+                                                               End Sub)
+                            F.Button1.PerformClick()
+                            Assert.Equal(BIRIM, F.TextBox3.Text)
+                            F.Close()
+                        End Sub)
+    End Sub
+
 End Class
