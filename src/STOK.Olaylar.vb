@@ -249,4 +249,15 @@ Partial Public Class STOK
         If TabControl1.SelectedTabPageIndex = 0 Then TextBox1.Focus()
     End Sub
 
+    ''' <summary>A click on the code's caption (L_Kod): the card's names in the other languages (Stok_adlari, handed the card's code, name and id in TextBox1.Tag).</summary>
+    Private Sub L_Kod_Click(sender As Object, e As EventArgs) Handles L_Kod.Click
+        If Val(K_ID.Text) = 0 Then SORU("Uyarı", "Önce stok kartını kaydediniz.", "T") : Exit Sub
+        Dim F As New Stok_adlari
+        F.TextBox1.Text = TextBox1.Text
+        F.TextBox1.Tag = Val(K_ID.Text)
+        F.TextBox2.Text = TextBox2.Text
+        F.ShowDialog()
+        F.Dispose()
+    End Sub
+
 End Class

@@ -192,4 +192,29 @@ Public Class STOK_Testleri
                         End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Diger_dildeki_adi_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("S")
+                            If Oturum.Tablo("SELECT a_id FROM tbl_diller").Rows.Count = 0 Then
+                                Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_diller (a_id, a_adi) VALUES (1, N'English')")
+                            End If
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Kart_Kaydet(F, KOD, "Dilli " & KOD)
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            Arayuz.Acilinca(Of GALBEREX.Stok_adlari)(Sub(A)
+                                                                       A.XGrid1.GridView1.SetRowCellValue(0, "a_stok", "Screw " & KOD)
+                                                                       A.B_KAYIT.PerformClick()
+                                                                       A.B_CIK.PerformClick()
+                                                                   End Sub)
+                            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.L_Kod, New Object() {EventArgs.Empty})
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_adi FROM " & KUL.tfrm & "stok_adlari WHERE a_stk_id = @ID", "@ID", CLng(Val(F.K_ID.Text)))
+                            Assert.Equal("Screw " & KOD, NULA(T, 0, "a_adi"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
 End Class
