@@ -4413,6 +4413,7 @@ Partial Class STOK
         Me.Panel5.Location = New System.Drawing.Point(6, 121)
         Me.Panel5.Size = New System.Drawing.Size(282, 313)
         Me.Panel5.Name = "Panel5"
+        Me.Panel5.Enabled = False
         Me.Panel5.TabIndex = 12
         Me.Panel5.Text = ""
         '
@@ -4572,6 +4573,7 @@ Partial Class STOK
         Me.SimpleButton8.Name = "SimpleButton8"
         Me.SimpleButton8.TabIndex = 0
         Me.SimpleButton8.Text = "..."
+        Me.SimpleButton8.Enabled = False
         '
         'SimpleButton7
         '
@@ -4580,6 +4582,7 @@ Partial Class STOK
         Me.SimpleButton7.Name = "SimpleButton7"
         Me.SimpleButton7.TabIndex = 1
         Me.SimpleButton7.Text = "..."
+        Me.SimpleButton7.Enabled = False
         '
         'Label77
         '
