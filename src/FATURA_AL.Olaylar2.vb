@@ -1088,4 +1088,34 @@ Partial Public Class FATURA_AL
         End If
     End Sub
 
+    '---------------------------------------------------------------- document backup
+
+    ''' <summary>Seçili faturaları ve gösterileni yedek döneme kopyalayan nesne (Belgeyi / Belgeleri Yedekle).</summary>
+    Private XBelgeYedekle As New Belge_Yedekle
+
+    ''' <summary>"Belgeyi Yedekle": the invoice shown is copied to the backup period, as the sales invoice's item does.</summary>
+    Private Sub MenuItem18_Click(sender As Object, e As EventArgs) Handles MenuItem18.Click
+        If KUL.Y_SQL = "" Then
+            SORU("Uyarı", "Bu şirket için yedekleme tanımlaması yapılmamış.", "T")
+            TextBox9.Focus()
+            Exit Sub
+        End If
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belge yedeklenemez.", "T") : Exit Sub
+        SORU("Bilgi", XBelgeYedekle.X_ALFAT_Belge_Yedekle(Val(K_ID.Text), Val(FTUR.Tag)), "T")
+    End Sub
+
+    ''' <summary>"Belgeleri Yedekle": the invoices selected on the list are copied to the backup period; those that fail are listed.</summary>
+    Private Sub MenuItem43_Click(sender As Object, e As EventArgs) Handles MenuItem43.Click
+        If KUL.Y_SQL = "" Then SORU("Uyarı", "Bu şirket için yedekleme tanımlaması yapılmamış.", "T") : Exit Sub
+        If MKUTU("Dikkat. Seçmiş olduğunuz faturalar Yedeklenecetir.", "HE", "Uyarı") = XL_Hayir Then Exit Sub
+        Dim uyari_msj As String = ""
+        For i As Integer = 0 To DGV1.X_RowCount - 1
+            If DGV1.X_IsRowSelected(i) Then
+                Dim XSonuc As String = XBelgeYedekle.X_ALFAT_Belge_Yedekle(NULN(DGV1, i, "a_id"), NULN(DGV1, i, "a_tur"))
+                If XSonuc <> Sozlukde_Bul("Yedekleme Başarılı", L_LISAN) Then uyari_msj &= NULA(DGV1, i, "a_tarih") & " " & NULA(DGV1, i, "a_bno") & XSonuc & vbNewLine
+            End If
+        Next
+        If uyari_msj = "" Then MKUTU("Tüm Evraklar Yedeklendi", "T", "Bilgi") Else SORU("Uyarı", uyari_msj, "T")
+    End Sub
+
 End Class

@@ -403,7 +403,7 @@ Partial Class FATURA_ALISB
         Me.Button17.Size = New System.Drawing.Size(100, 30)
         Me.Button17.Name = "Button17"
         Me.Button17.TabIndex = 4
-        Me.Button17.Text = "..."
+        Me.Button17.Text = "Fatura Cari"
         '
         'Label31
         '
@@ -663,32 +663,32 @@ Partial Class FATURA_ALISB
         'MenuItem1
         '
         Me.MenuItem1.Index = 0
-        Me.MenuItem1.Text = "Menuitem1"
+        Me.MenuItem1.Text = "Seçilenleri Sil"
         '
         'MenuItem18
         '
         Me.MenuItem18.Index = 1
-        Me.MenuItem18.Text = "Menuitem18"
+        Me.MenuItem18.Text = "Belgeyi Yedekle"
         '
         'MenuItem2
         '
         Me.MenuItem2.Index = 2
-        Me.MenuItem2.Text = "Menuitem2"
+        Me.MenuItem2.Text = "Stok Kart  Fiyatlarını Güncelle"
         '
         'MenuItem3
         '
         Me.MenuItem3.Index = 3
-        Me.MenuItem3.Text = "Menuitem3"
+        Me.MenuItem3.Text = "Detay Bilgi"
         '
         'MenuItem4
         '
         Me.MenuItem4.Index = 4
-        Me.MenuItem4.Text = "Menuitem4"
+        Me.MenuItem4.Text = "İrsaliye Bağlantıları"
         '
         'MenuItem5
         '
         Me.MenuItem5.Index = 5
-        Me.MenuItem5.Text = "Menuitem5"
+        Me.MenuItem5.Text = "Sipariş Bağlantıları"
         '
         'Panel2
         '
@@ -772,7 +772,7 @@ Partial Class FATURA_ALISB
         Me.Button16.Size = New System.Drawing.Size(100, 30)
         Me.Button16.Name = "Button16"
         Me.Button16.TabIndex = 0
-        Me.Button16.Text = "..."
+        Me.Button16.Text = "&Kapat"
         '
         'TextBox21
         '

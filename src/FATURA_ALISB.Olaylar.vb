@@ -116,4 +116,101 @@ Partial Public Class FATURA_ALISB
         If ID = 0 Then TextBox22.Text = "" Else KASA = ID
     End Sub
 
+    '---------------------------------------------------------------- the lines grid's menu and the boxes beside the barcode
+
+    ''' <summary>"Seçilenleri Sil": the selected lines leave the invoice, as Button13 deletes them.</summary>
+    Private Sub MenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem1.Click
+        Button13_Click(sender, e)
+    End Sub
+
+    ''' <summary>"Belgeyi Yedekle": the invoice shown is copied to the backup period, as the purchase invoice's item does.</summary>
+    Private Sub MenuItem18_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem18.Click
+        If KUL.Y_SQL = "" Then SORU("Uyarı", "Bu şirket için yedekleme tanımlaması yapılmamış.", "T") : Exit Sub
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belge yedeklenemez.", "T") : Exit Sub
+        SORU("Bilgi", New Belge_Yedekle().X_ALFAT_Belge_Yedekle(Val(K_ID.Text), Val(FTUR.Tag)), "T")
+    End Sub
+
+    ''' <summary>"Stok Kart Fiyatlarını Güncelle": the selected lines' unit price becomes their stock card's purchase price.</summary>
+    Private Sub MenuItem2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem2.Click
+        Dim SAYI As Integer = 0
+        For i As Integer = 0 To tablo.Rows.Count - 1
+            If DG2.IsSelected(i) AndAlso Val(tablo.Rows(i)("sid") & "") <> 0 Then
+                SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_afiyat = @FIY WHERE a_id = @ID", "@FIY", Val(tablo.Rows(i)("sfiyat") & ""), "@ID", CLng(Val(tablo.Rows(i)("sid") & "")))
+                SAYI += 1
+            End If
+        Next
+        SORU("Bilgi", SAYI & " stok kartının alış fiyatı güncellendi.", "T")
+    End Sub
+
+    ''' <summary>"Detay Bilgi": the invoice's detail information (FATURA_DETBIL), an incoming document.</summary>
+    Private Sub MenuItem3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem3.Click
+        Dim F As New FATURA_DETBIL
+        F.K_ID.Text = K_ID.Text
+        F.FTUR.Text = FTUR.Text
+        F.FTUR.Tag = FTUR.Tag
+        F.K_TAR.Text = TextBox5.Text
+        F.K_GC.Text = "G"
+        F.ShowDialog()
+        TextBox1.Focus()
+    End Sub
+
+    ''' <summary>"İrsaliye Bağlantıları": the waybills linked to the invoice (FATURA_IRS), as the purchase invoice lists them.</summary>
+    Private Sub MenuItem4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem4.Click
+        Dim F As New FATURA_IRS
+        F.A_ISLEMNO.Text = TextBox7.Text
+        F.A_ISLEMNO.Tag = K_ID.Text
+        F.A_BELGENO.Text = TextBox8.Text
+        F.A_TARIH.Text = TextBox5.Text
+        F.A_CARIKOD.Text = TextBox14.Text
+        F.A_CARIKOD.Tag = TextBox14.Tag
+        F.A_CARIADI.Text = Label10.Text
+        F.FTUR.Tag = FTUR.Tag
+        F.FTUR.Text = FTUR.Text
+        F.ShowDialog()
+        TextBox1.Focus()
+    End Sub
+
+    ''' <summary>"Sipariş Bağlantıları": the orders and offers the invoice's lines came from.</summary>
+    Private Sub MenuItem5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem5.Click
+        Dim F As New SipTek_Baglanti
+        F.GelenYer = "IRSALIYE"
+        F.GelenIDD = Val(K_ID.Text)
+        F.GelenTUR = Val(FTUR.Tag)
+        F.Lbl_BelgeNo.Text = TextBox8.Text
+        F.Lbl_Cari.Text = Label10.Text
+        F.Lbl_IslemNo.Text = TextBox7.Text
+        F.ShowDialog()
+    End Sub
+
+    ''' <summary>The "..." beside the barcode box: the stock picker that F3 in the box opens.</summary>
+    Private Sub Button5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button5.Click
+        TextBox1_KeyDown(TextBox1, New KeyEventArgs(Keys.F3))
+    End Sub
+
+    ''' <summary>"Fatura Cari": the invoice's name and address panel (GroupBox3); its Button16 closes it.</summary>
+    Private Sub Button17_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button17.Click
+        GroupBox3.BringToFront()
+        GroupBox3.Visible = True
+        TextBox15.Focus()
+    End Sub
+
+    Private Sub Button16_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button16.Click
+        GroupBox3.Visible = False
+        TextBox1.Focus()
+    End Sub
+
+    ''' <summary>The amount handed over: Enter shows in TextBox11 what it exceeds the total by (never below 0), as on the barcode sales invoice.</summary>
+    Private Sub TextBox4_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox4.GotFocus
+        TextBox4.Text = Val(V_SIL(TextBox4.Text))
+    End Sub
+
+    Private Sub TextBox4_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBox4.KeyPress
+        If e.KeyChar = ChrW(13) Then
+            e.Handled = True
+            TextBox11.Text = Val(V_SIL(TextBox4.Text)) - Val(V_SIL(Label5.Text))
+            If Val(TextBox11.Text) <= 0 Then TextBox11.Text = "0"
+        End If
+        If filtre_s(TextBox4, e.KeyChar) = False Then e.Handled = True
+    End Sub
+
 End Class

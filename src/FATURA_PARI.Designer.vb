@@ -303,7 +303,7 @@ Partial Class FATURA_PARI
         Me.Button16.Size = New System.Drawing.Size(100, 30)
         Me.Button16.Name = "Button16"
         Me.Button16.TabIndex = 0
-        Me.Button16.Text = "..."
+        Me.Button16.Text = "&Kapat"
         '
         'TextBox21
         '
@@ -391,7 +391,7 @@ Partial Class FATURA_PARI
         Me.Button17.Size = New System.Drawing.Size(100, 30)
         Me.Button17.Name = "Button17"
         Me.Button17.TabIndex = 1
-        Me.Button17.Text = "..."
+        Me.Button17.Text = "Fatura Cari"
         '
         'Label31
         '
@@ -799,17 +799,17 @@ Partial Class FATURA_PARI
         Me.MenuItem5 = New System.Windows.Forms.MenuItem()
         Me.ContextMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem1, Me.MenuItem18, Me.MenuItem2, Me.MenuItem3, Me.MenuItem4, Me.MenuItem5})
         Me.MenuItem1.Index = 0
-        Me.MenuItem1.Text = "Menuitem1"
+        Me.MenuItem1.Text = "Seçilenleri Sil"
         Me.MenuItem18.Index = 1
-        Me.MenuItem18.Text = "Menuitem18"
+        Me.MenuItem18.Text = "Belgeyi Yedekle"
         Me.MenuItem2.Index = 2
-        Me.MenuItem2.Text = "Menuitem2"
+        Me.MenuItem2.Text = "Stok Kart  Fiyatlarını Güncelle"
         Me.MenuItem3.Index = 3
-        Me.MenuItem3.Text = "Menuitem3"
+        Me.MenuItem3.Text = "Detay Bilgi"
         Me.MenuItem4.Index = 4
-        Me.MenuItem4.Text = "Menuitem4"
+        Me.MenuItem4.Text = "İrsaliye Bağlantıları"
         Me.MenuItem5.Index = 5
-        Me.MenuItem5.Text = "Menuitem5"
+        Me.MenuItem5.Text = "Sipariş Bağlantıları"
         '
         'DG2: the lines grid that Grid2_Olustur styles and the line code fills
         '

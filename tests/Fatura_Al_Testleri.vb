@@ -244,4 +244,48 @@ Public Class Fatura_Al_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Quick purchase invoice's line menu: "Stok Kart Fiyatlarını Güncelle" gives the selected line's price back to its card, "Seçilenleri Sil" removes the line.</summary>
+    <Fact>
+    Public Sub Hizli_alis_faturasinda_secilen_satirin_karti_guncellenir_ve_satir_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_ALISB With {.DEPO = 1}
+                            F.Show()
+                            Hizli_Satir_Menusu(F, F.ComboBox1, F.TextBox1, F.Button7, F.K_ID, F.FTUR, F.DG2, F.MenuItem2, F.MenuItem1, "stkgdet", "a_afiyat")
+                        End Sub)
+    End Sub
+
+    ''' <summary>The same menu on the quick sales return, whose lines are sales lines: the card's sales price.</summary>
+    <Fact>
+    Public Sub Hizli_satis_iadesinde_secilen_satirin_karti_guncellenir_ve_satir_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_PARI With {.DEPO = 1}
+                            F.Show()
+                            Hizli_Satir_Menusu(F, F.ComboBox1, F.TextBox1, F.Button7, F.K_ID, F.FTUR, F.DG2, F.MenuItem2, F.MenuItem1, "stkcdet", "a_sfiyat")
+                        End Sub)
+    End Sub
+
+    Private Shared Sub Hizli_Satir_Menusu(ByVal F As Form, ByVal ARAMA As ComboBox, ByVal BARKOD As TextBox, ByVal KAYDET As Button, ByVal K_ID As Label, ByVal FTUR As Label,
+                                          ByVal DG2 As DataGrid, ByVal FIYAT As MenuItem, ByVal SIL As MenuItem, ByVal DET As String, ByVal FIY As String)
+        Dim S1 As String = Stok_Ac(10, 50), S2 As String = Stok_Ac(10, 50)
+        ARAMA.Text = Sozlukde_Bul("Stok Kodu", L_LISAN)
+        For Each S As String In {S1, S2}
+            BARKOD.Text = S
+            Enter_Bas(BARKOD)
+        Next
+        KAYDET.PerformClick()
+        Dim ID As Long = Val(K_ID.Text), TUR As Long = Val(FTUR.Tag)
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET " & FIY & " = 99 WHERE a_kod IN (@S1, @S2)", "@S1", S1, "@S2", S2)
+        DG2.Select(0)
+        FIYAT.PerformClick()
+        Assert.Equal(50.0, NULD(Oturum.Tablo("SELECT " & FIY & " AS f FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", S1), 0, "f"), 2)
+        Assert.Equal(99.0, NULD(Oturum.Tablo("SELECT " & FIY & " AS f FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", S2), 0, "f"), 2)
+        SIL.PerformClick()
+        Dim D = Oturum.Tablo("SELECT s.a_kod FROM " & KUL.tper & DET & " d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = @TUR AND d.a_id = @ID", "@TUR", TUR, "@ID", ID)
+        Assert.Equal(1, D.Rows.Count)
+        Assert.Equal(S2, NULA(D, 0, "a_kod"))
+        F.Close()
+    End Sub
+
 End Class
