@@ -1118,4 +1118,31 @@ Partial Public Class FATURA_AL
         If uyari_msj = "" Then MKUTU("Tüm Evraklar Yedeklendi", "T", "Bilgi") Else SORU("Uyarı", uyari_msj, "T")
     End Sub
 
+    '---------------------------------------------------------------- SFatura.ttx
+
+    ''' <summary>
+    ''' "SFatura.ttx Olarak Dışarıya Yaz": the invoice's lines, one "stock code, quantity" line each (the
+    ''' separator chosen for reading files), into SFatura.ttx in the program's folder, the form that the
+    ''' invoices' file readers (Dosya Ara, "SFatura.ttx Text Olarak Dışarıdan Oku") take in.
+    ''' </summary>
+    Private Sub MenuItem29_Click(sender As Object, e As EventArgs) Handles MenuItem29.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belge dışarıya yazılamaz.", "T") : Exit Sub
+        Dim AYRAC As String = ","
+        If RadioButton5.Checked Then AYRAC = ControlChars.Tab
+        If RadioButton6.Checked Then AYRAC = " "
+        Dim SATIRLAR As New List(Of String)
+        For i As Integer = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.X_NULN(i, "sid") <> 0 Then SATIRLAR.Add(XGrid1.X_NULA(i, "skod") & AYRAC & Str(XGrid1.X_NULD(i, "sbrmmik")).Trim)
+        Next
+        System.IO.File.WriteAllLines(genel.X_EXE_Yolu() & "SFatura.ttx", SATIRLAR, System.Text.Encoding.Default)
+        SORU("Bilgi", SATIRLAR.Count & Sozlukde_Bul(" satır SFatura.ttx dosyasına yazıldı.", L_LISAN), "T")
+    End Sub
+
+    ''' <summary>"SFatura.ttx Text Olarak Dışarıdan Oku": the lines of SFatura.ttx in the program's folder join the invoice, as Dosya Ara reads a file.</summary>
+    Private Sub MenuItem30_Click(sender As Object, e As EventArgs) Handles MenuItem30.Click
+        If BFis_Kaydet.Text = XL_ONAYIPTAL Then SORU("Uyarı", "Kesinleşmiş belge düzeltilemez.", "T") : Exit Sub
+        If Not System.IO.File.Exists(genel.X_EXE_Yolu() & "SFatura.ttx") Then SORU("Uyarı", "SFatura.ttx dosyası bulunamadı.", "T") : Exit Sub
+        Dosyadan_Oku(genel.X_EXE_Yolu() & "SFatura.ttx")
+    End Sub
+
 End Class

@@ -280,6 +280,26 @@ Public Class Fatura_Al_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>"SFatura.ttx Olarak Dışarıya Yaz" writes the invoice's lines to SFatura.ttx; "SFatura.ttx Text Olarak Dışarıdan Oku" adds them to another invoice.</summary>
+    <Fact>
+    Public Sub SFatura_dosyasina_yazilan_satirlar_baska_faturaya_okunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Fatura_Ac(F, Stok)
+                            F.MenuItem29.PerformClick()
+                            F.Button8.PerformClick()
+                            Dim ID As Long = Fatura_Ac(F)
+                            F.MenuItem30.PerformClick()
+                            Dim D = Oturum.Tablo("SELECT d.a_mik FROM " & KUL.tper & "stkgdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 17 AND d.a_id = @ID AND s.a_kod = @K", "@ID", ID, "@K", Stok)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
+
     ''' <summary>Quick purchase invoice's line menu: "Stok Kart Fiyatlarını Güncelle" gives the selected line's price back to its card, "Seçilenleri Sil" removes the line.</summary>
     <Fact>
     Public Sub Hizli_alis_faturasinda_secilen_satirin_karti_guncellenir_ve_satir_silinir()
