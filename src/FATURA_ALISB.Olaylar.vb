@@ -213,4 +213,32 @@ Partial Public Class FATURA_ALISB
         If filtre_s(TextBox4, e.KeyChar) = False Then e.Handled = True
     End Sub
 
+    ''' <summary>
+    ''' The bank of the payment (BANKA), the second code box of the payment group beside the cash box:
+    ''' Button28 picks it from the bank list, a typed code is looked up when left, as the cash box's are.
+    ''' </summary>
+    Private Sub Button28_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button28.Click
+        Dim YAR As New A_YARDIM
+        YAR.YUKLE("BANKA_Y")
+        YAR.ShowDialog()
+        If YAR.KOD <> "" Then
+            TextBox23.Text = YAR.KOD
+            BANKA = CLng(Val(YAR.ID))
+        End If
+        YAR.Dispose()
+        TextBox23.Focus()
+    End Sub
+
+    Private Sub TextBox23_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox23.LostFocus
+        If Trim(TextBox23.Text) = "" Then BANKA = 0 : Exit Sub
+        Dim ID As Long = CLng(Val(VT_BILGI(KUL.tfrm & "banka", "a_kod", "a_id", TextBox23.Text)))
+        If ID = 0 Then TextBox23.Text = "" Else BANKA = ID
+    End Sub
+
+    ''' <summary>An amount box: lets through what the quantity and amount boxes let through; Enter goes back to the barcode.</summary>
+    Private Sub TextBox24_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBox24.KeyPress
+        If e.KeyChar = ChrW(13) Then TextBox1.Focus() : e.Handled = True : Exit Sub
+        If filtre_s(TextBox24, e.KeyChar) = False Then e.Handled = True
+    End Sub
+
 End Class

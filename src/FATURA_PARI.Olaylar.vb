@@ -217,4 +217,10 @@ Partial Public Class FATURA_PARI
         If filtre_s(TextBox4, e.KeyChar) = False Then e.Handled = True
     End Sub
 
+    ''' <summary>Button6 closes the form, as its twin's Button6 closes the quick purchase invoice.</summary>
+    Private Sub Button6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button6.Click
+        U_YONET.CIKART("Hızlı Satış İade Faturası")
+        Dispose()
+    End Sub
+
 End Class
