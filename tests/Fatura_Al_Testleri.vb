@@ -244,4 +244,104 @@ Public Class Fatura_Al_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>"Belgeyi Yedekle" copies the approved purchase invoice, with its supplier and stock, into the backup firm's period.</summary>
+    <Fact>
+    Public Sub Onaylanan_alis_faturasi_yedek_doneme_kopyalanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim YID As Integer = CInt(NULN(Oturum.Tablo("SELECT MAX(a_id) AS m FROM tbl_firma"), 0, "m")) + 1
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_firma (a_id, a_kod, a_adi, a_peryot, a_bloke, a_efatura) VALUES (@ID, @KOD, @AD, 0, 0, 0)",
+                                                                 "@ID", YID, "@KOD", YID.ToString("000"), "@AD", "Yedek Firma " & YID)
+                            Dim P As New GALBEREX.F_MDONEM
+                            P.Show()
+                            P.ComboBox1.SelectedValue = YID
+                            P.Button1.PerformClick()
+                            P.TextBox5.Text = "Yedek Dönem"
+                            P.Button6.PerformClick()
+                            P.Close()
+                            Dim ESKI() As String = {KUL.Y_SQL, KUL.yfrm, KUL.yper}
+                            KUL.Y_SQL = B_SQL : KUL.yfrm = "tbl_" & YID.ToString("000") & "_" : KUL.yper = KUL.yfrm & "01_"
+                            Try
+                                Dim F As New GALBEREX.FATURA_AL
+                                F.Show()
+                                Dim Stok As String = Stok_Ac(10, 50)
+                                Fatura_Ac(F, Stok)
+                                F.BFis_Kaydet.PerformClick()
+                                F.MenuItem18.PerformClick()
+                                F.Close()
+                                Assert.Contains(Sozlukde_Bul("Yedekleme Başarılı", L_LISAN), Oturum.Mesajlar)
+                                Dim D = Oturum.Tablo("SELECT d.a_mik FROM " & KUL.yper & "stkgmas m JOIN " & KUL.yper & "stkgdet d ON d.a_tur = m.a_tur AND d.a_id = m.a_id" &
+                                                     " JOIN " & KUL.yfrm & "stok s ON s.a_id = d.a_stok_id JOIN " & KUL.yfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 17 AND s.a_kod = @K", "@K", Stok)
+                                Assert.Equal(1, D.Rows.Count)
+                                Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                            Finally
+                                KUL.Y_SQL = ESKI(0) : KUL.yfrm = ESKI(1) : KUL.yper = ESKI(2)
+                            End Try
+                        End Sub)
+    End Sub
+
+    ''' <summary>"SFatura.ttx Olarak Dışarıya Yaz" writes the invoice's lines to SFatura.ttx; "SFatura.ttx Text Olarak Dışarıdan Oku" adds them to another invoice.</summary>
+    <Fact>
+    Public Sub SFatura_dosyasina_yazilan_satirlar_baska_faturaya_okunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Fatura_Ac(F, Stok)
+                            F.MenuItem29.PerformClick()
+                            F.Button8.PerformClick()
+                            Dim ID As Long = Fatura_Ac(F)
+                            F.MenuItem30.PerformClick()
+                            Dim D = Oturum.Tablo("SELECT d.a_mik FROM " & KUL.tper & "stkgdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 17 AND d.a_id = @ID AND s.a_kod = @K", "@ID", ID, "@K", Stok)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Quick purchase invoice's line menu: "Stok Kart Fiyatlarını Güncelle" gives the selected line's price back to its card, "Seçilenleri Sil" removes the line.</summary>
+    <Fact>
+    Public Sub Hizli_alis_faturasinda_secilen_satirin_karti_guncellenir_ve_satir_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_ALISB With {.DEPO = 1}
+                            F.Show()
+                            Hizli_Satir_Menusu(F, F.ComboBox1, F.TextBox1, F.Button7, F.K_ID, F.FTUR, F.DG2, F.MenuItem2, F.MenuItem1, "stkgdet", "a_afiyat")
+                        End Sub)
+    End Sub
+
+    ''' <summary>The same menu on the quick sales return, whose lines are sales lines: the card's sales price.</summary>
+    <Fact>
+    Public Sub Hizli_satis_iadesinde_secilen_satirin_karti_guncellenir_ve_satir_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_PARI With {.DEPO = 1}
+                            F.Show()
+                            Hizli_Satir_Menusu(F, F.ComboBox1, F.TextBox1, F.Button7, F.K_ID, F.FTUR, F.DG2, F.MenuItem2, F.MenuItem1, "stkcdet", "a_sfiyat")
+                        End Sub)
+    End Sub
+
+    Private Shared Sub Hizli_Satir_Menusu(ByVal F As Form, ByVal ARAMA As ComboBox, ByVal BARKOD As TextBox, ByVal KAYDET As Button, ByVal K_ID As Label, ByVal FTUR As Label,
+                                          ByVal DG2 As DataGrid, ByVal FIYAT As MenuItem, ByVal SIL As MenuItem, ByVal DET As String, ByVal FIY As String)
+        Dim S1 As String = Stok_Ac(10, 50), S2 As String = Stok_Ac(10, 50)
+        ARAMA.Text = Sozlukde_Bul("Stok Kodu", L_LISAN)
+        For Each S As String In {S1, S2}
+            BARKOD.Text = S
+            Enter_Bas(BARKOD)
+        Next
+        KAYDET.PerformClick()
+        Dim ID As Long = Val(K_ID.Text), TUR As Long = Val(FTUR.Tag)
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET " & FIY & " = 99 WHERE a_kod IN (@S1, @S2)", "@S1", S1, "@S2", S2)
+        DG2.Select(0)
+        FIYAT.PerformClick()
+        Assert.Equal(50.0, NULD(Oturum.Tablo("SELECT " & FIY & " AS f FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", S1), 0, "f"), 2)
+        Assert.Equal(99.0, NULD(Oturum.Tablo("SELECT " & FIY & " AS f FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", S2), 0, "f"), 2)
+        SIL.PerformClick()
+        Dim D = Oturum.Tablo("SELECT s.a_kod FROM " & KUL.tper & DET & " d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = @TUR AND d.a_id = @ID", "@TUR", TUR, "@ID", ID)
+        Assert.Equal(1, D.Rows.Count)
+        Assert.Equal(S2, NULA(D, 0, "a_kod"))
+        F.Close()
+    End Sub
+
 End Class
