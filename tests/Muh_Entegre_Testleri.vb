@@ -23,7 +23,7 @@ Public Class Muh_Entegre_Testleri
                             F.Show()
                             F.ComboBox6.SelectedIndex = 2
                             F.TbTarih1.TextBox1.Text = "01.01.2000" : F.TbTarih2.TextBox1.Text = "31.12.2099"
-                            F.ComboBox3.SelectedIndex = -1
+                            F.ComboBox3.SelectedValue = 0
                             F.SimpleButton1.PerformClick()
                             Dim T As DataTable = F.XGrid3.DataSource
                             Dim S As Integer = T.Rows.IndexOf(T.Select("a_tur = 29 AND a_id = " & ID)(0))

@@ -234,10 +234,39 @@ Namespace eyaz
                 r(metin) = ilk_metin
                 tablo.Rows.InsertAt(r, 0)
             End If
+            Secim_Cevirisi_Kur()
             kutu.DataSource = Nothing
             kutu.DisplayMember = metin
             kutu.ValueMember = deger
             kutu.DataSource = tablo
+        End Sub
+
+        '---------------------------------------------------------------- seçili değer (Mono)
+        ' The program sets the boxes that LCD_doldur binds through SelectedValue with Int32, Int64, Double and String
+        ' values. .NET finds the row through the bound list, which turns the value into the column's type; Mono's
+        ' ListControl compares value.Equals(item) with no conversion, so a "70" or a Long finds no Int32 row and the box
+        ' is left with no selection. Under Mono the setter gets a prefix (Harmony, a runtime patch library) that turns
+        ' the value into the bound column's type first, as .NET does.
+        Private Secim_Cevirisi_Kuruldu As Boolean
+
+        Private Sub Secim_Cevirisi_Kur()
+            If Secim_Cevirisi_Kuruldu OrElse Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+            Secim_Cevirisi_Kuruldu = True
+            Dim h As New HarmonyLib.Harmony("eyaz.LCD_doldur")
+            h.Patch(GetType(ListControl).GetProperty("SelectedValue").GetSetMethod(),
+                    prefix:=New HarmonyLib.HarmonyMethod(GetType(eyazdll4).GetMethod("Secim_Degeri_Cevir",
+                        Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)))
+        End Sub
+
+        Private Sub Secim_Degeri_Cevir(ByVal __instance As ListControl, ByRef value As Object)
+            If value Is Nothing OrElse TypeOf value IsNot IConvertible OrElse __instance.DataSource Is Nothing OrElse
+               __instance.BindingContext Is Nothing OrElse __instance.ValueMember = "" Then Exit Sub
+            Dim ozellik = __instance.BindingContext(__instance.DataSource).GetItemProperties().Find(__instance.ValueMember, True)
+            If ozellik Is Nothing OrElse ozellik.PropertyType Is value.GetType OrElse ozellik.PropertyType Is GetType(Object) Then Exit Sub
+            Try
+                value = Convert.ChangeType(value, ozellik.PropertyType, CultureInfo.InvariantCulture)
+            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+            End Try
         End Sub
 
         ''' <summary>Pads or cuts a text to a width: "SOL" left, "SAG" right, "ORT" centred.</summary>
