@@ -336,4 +336,115 @@ Partial Public Class FATURA_SAT
         If e.KeyChar = ChrW(13) Then DGV1.Focus() : e.Handled = True
     End Sub
 
+    '---------------------------------------------------------------- the list's report, linked waybills, lines to cards and orders
+
+    ''' <summary>"Rapor" of the list's menu: the report options (GroupBox8) over the list.</summary>
+    Private Sub MenuItem36_Click(sender As Object, e As EventArgs) Handles MenuItem36.Click
+        If ComboBox17.SelectedIndex < 0 Then ComboBox17.SelectedIndex = 0
+        GroupBox8.BringToFront()
+        GroupBox8.Visible = True
+        ComboBox17.Focus()
+    End Sub
+
+    Private Sub Button36_Click(sender As Object, e As EventArgs) Handles Button36.Click
+        GroupBox8.Visible = False
+        DGV1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' "Rapor": the invoices listed (DGV1) as a report, in the order chosen in ComboBox17; CheckBox3 leaves the retail
+    ''' invoices (10) out; "Sadece Cari Miktar ve Tutarları" gives one line a customer: its invoice count and totals.
+    ''' </summary>
+    Private Sub Button35_Click(sender As Object, e As EventArgs) Handles Button35.Click
+        Dim DT As DataTable = TryCast(DGV1.DataSource, DataTable)
+        If DT Is Nothing OrElse DT.Rows.Count = 0 Then SORU("Uyarı", "Raporlanacak fatura listelenmemiş.", "T") : Exit Sub
+        Dim DV As New DataView(DT)
+        If CheckBox3.Checked Then DV.RowFilter = "a_tur <> 10"
+        DV.Sort = Choose(Math.Max(ComboBox17.SelectedIndex, 0) + 1, "a_tuttop DESC", "a_tuttop ASC", "a_bno ASC", "a_bno DESC", "c_kod ASC")
+        Dim VERI As DataTable = DV.ToTable
+        If ComboBox17.SelectedIndex = 4 Then
+            VERI = New DataTable
+            VERI.Columns.Add("c_kod", GetType(String)) : VERI.Columns.Add("c_adi", GetType(String))
+            VERI.Columns.Add("adet", GetType(Integer)) : VERI.Columns.Add("a_kdvtop", GetType(Double)) : VERI.Columns.Add("a_tuttop", GetType(Double))
+            For Each R As DataRowView In DV
+                Dim S() As DataRow = VERI.Select("c_kod = '" & Replace(R("c_kod").ToString, "'", "''") & "'")
+                Dim Y As DataRow = If(S.Length = 0, VERI.Rows.Add(R("c_kod").ToString, R("c_adi").ToString, 0, 0, 0), S(0))
+                Y("adet") = CInt(Y("adet")) + 1
+                Y("a_kdvtop") = CDbl(Y("a_kdvtop")) + Val(R("a_kdvtop").ToString)
+                Y("a_tuttop") = CDbl(Y("a_tuttop")) + Val(R("a_tuttop").ToString)
+            Next
+        End If
+        Dim F As New FR_Goster
+        F.R_TUR = "DATA"
+        F.R_DOSYA = "r_faturaliste.frx"
+        F.R_VERI = VERI
+        F.R_SQL = ""
+        F.MdiParent = F_ANA
+        F.Show()
+        GroupBox8.Visible = False
+    End Sub
+
+    ''' <summary>"Bağlı İrsaliyeler": the waybills billed by the invoice chosen in the list (FATURA_IRS), as the invoice's own link shows them.</summary>
+    Private Sub MenuItem37_Click(sender As Object, e As EventArgs) Handles MenuItem37.Click
+        If DGV1.RowCount = 0 Then Exit Sub
+        Dim S As Integer = DGV1.X_Secili_Satir
+        Dim IRS As New FATURA_IRS
+        IRS.A_ISLEMNO.Text = DGV1.X_NULA(S, "a_kod")
+        IRS.A_ISLEMNO.Tag = DGV1.X_NULN(S, "a_id")
+        IRS.A_BELGENO.Text = DGV1.X_NULA(S, "a_bno")
+        IRS.A_TARIH.Text = DGV1.X_NULA(S, "a_tarih")
+        IRS.A_CARIKOD.Text = DGV1.X_NULA(S, "c_kod")
+        IRS.A_CARIKOD.Tag = DGV1.X_NULN(S, "c_id")
+        IRS.A_CARIADI.Text = DGV1.X_NULA(S, "c_adi")
+        IRS.FTUR.Tag = DGV1.X_NULN(S, "a_tur")
+        IRS.FTUR.Text = DGV1.X_NULA(S, "Belge_Tur")
+        IRS.ShowDialog()
+    End Sub
+
+    ''' <summary>"Stok Kart Fiyatlarını Güncelle": the selected lines' unit price becomes their stock card's sales price (the purchase invoice's twin sets the purchase price).</summary>
+    Private Sub MenuItem2_Click(sender As Object, e As EventArgs) Handles MenuItem2.Click
+        If XGrid1.GridView1.SelectedRowsCount = 0 Then SORU("Uyarı", "Güncellenecek satırlar seçilmemiş.", "T") : Exit Sub
+        If SORU("Dikkat", "Seçilen satırların fiyatları stok kartlarının satış fiyatı olacaktır. Devam edilsin mi?", "HE") = XL_Hayir Then Exit Sub
+        Dim SAYI As Integer = 0
+        For i As Integer = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.Rows(i).Selected AndAlso XGrid1.X_NULN(i, "sid") <> 0 Then
+                Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_sfiyat = @FIY WHERE a_id = @ID", "@FIY", XGrid1.X_NULD(i, "sfiyat"), "@ID", XGrid1.X_NULN(i, "sid"))
+                SAYI += 1
+            End If
+        Next
+        SORU("Bilgi", SAYI & " stok kartının satış fiyatı güncellendi.", "T")
+    End Sub
+
+    ''' <summary>
+    ''' "Verilen Sipariş Oluştur": a given order (34) of the invoice's account with all its lines at their quantities,
+    ''' prices, VAT and discounts, written as the purchase invoice's "Verilen Sipariş Oluştur" writes one.
+    ''' </summary>
+    Private Sub MenuItem42_Click(sender As Object, e As EventArgs) Handles MenuItem42.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belgeden sipariş oluşturulamaz.", "T") : Exit Sub
+        Dim TUR As Integer = 34
+        Dim ID As Long = TSAY.MAX_FIS_SIP(TUR, 1, "")
+        Dim Bugun As Date = Now.Date
+        Dim T_Tutar, T_Kdv As Double
+        Dim SIRA As Integer = 0
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipmas (a_tur, a_id, a_kod, a_bno, a_ack, a_tarih, a_teslim, a_cari_id, a_ambar_id, a_giskonto, a_isktop, a_kdvtop, a_tuttop, a_kapat, a_cuser, a_cdate, a_ctime, a_bloke, a_kesin)" &
+            " VALUES (@TUR, @ID, @KOD, @KOD, @ACK, @TARIH, @TARIH, @CARI, @DEPO, 0, 0, 0, 0, 0, @USER, @TARIH, @SAAT, 0, 0)",
+            "@TUR", TUR, "@ID", ID, "@KOD", CStr(ID), "@ACK", FTUR.Text & " " & TextBox7.Text, "@TARIH", Bugun, "@CARI", CLng(Val(TextBox19.Tag)), "@DEPO", CLng(Val(TextBox12.Tag)),
+            "@USER", CLng(Val(KUL.KOD)), "@SAAT", Now.ToString("HH:mm"))
+        For i As Integer = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.X_NULN(i, "sid") = 0 Then Continue For
+            SIRA += 1
+            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipdet (a_tur, a_id, a_sira, a_sirano, a_tarih, a_teslim, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_kapamik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isktut, a_tutar, a_ack, a_bloke, a_kesin, a_sbrm, a_sbrmcrp, a_sbrmmik, a_sbrmfiy)" &
+                " VALUES (@TUR, @ID, @SIRA, @SIRA, @TARIH, @TARIH, @CARI, @STOK, @DEPO, @MIK, 0, @FIY, @KDV, @KDVTUT, @ISK, @ISKTUT, @TUTAR, @ACK, 0, 0, @BRM, @CRP, @BMIK, @BFIY)",
+                "@TUR", TUR, "@ID", ID, "@SIRA", SIRA, "@TARIH", Bugun, "@CARI", CLng(Val(TextBox19.Tag)), "@STOK", XGrid1.X_NULN(i, "sid"),
+                "@DEPO", XGrid1.X_NULN(i, "a_ambar_id"), "@MIK", XGrid1.X_NULD(i, "smik"), "@FIY", XGrid1.X_NULD(i, "sfiyat"), "@KDV", XGrid1.X_NULD(i, "skdvo"),
+                "@KDVTUT", XGrid1.X_NULD(i, "tut_kdv"), "@ISK", XGrid1.X_NULD(i, "sisko"), "@ISKTUT", XGrid1.X_NULD(i, "tut_isk"), "@TUTAR", XGrid1.X_NULD(i, "tut_top"),
+                "@ACK", XGrid1.X_NULA(i, "sack"), "@BRM", XGrid1.X_NULA(i, "sabirim"), "@CRP", XGrid1.X_NULD(i, "sbrmcarp"), "@BMIK", XGrid1.X_NULD(i, "sbrmmik"), "@BFIY", XGrid1.X_NULD(i, "sbrmfiy"))
+            T_Tutar += XGrid1.X_NULD(i, "tut_top")
+            T_Kdv += XGrid1.X_NULD(i, "tut_kdv")
+        Next
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipmas SET a_kdvtop = @KDV, a_tuttop = @TUTAR WHERE a_tur = @TUR AND a_id = @ID",
+            "@KDV", T_Kdv, "@TUTAR", T_Tutar, "@TUR", TUR, "@ID", ID)
+        SORU("Bilgi", Sozlukde_Bul("Sipariş oluşturuldu. Sipariş No: ", L_LISAN) & ID, "T")
+    End Sub
+
 End Class

@@ -68,4 +68,99 @@ Public Class Fatura_Sat_Olay_Testleri
                             Assert.Equal("Test Cari " & Cari, NULA(Oturum.Tablo("SELECT a_fcari FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_id = @ID", "@ID", ID), 0, "a_fcari"))
                         End Sub)
     End Sub
+
+    ''' <summary>A saved wholesale invoice of a customer with one line (2 x 50).</summary>
+    Private Function Kayitli_Fatura(ByVal Cari As String, ByVal Stok As String) As GALBEREX.FATURA_SAT
+        Dim F = Yeni_Fatura(Cari)
+        Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+        Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+        Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 50)
+        F.Button7.PerformClick()
+        Return F
+    End Function
+
+    ''' <summary>Back to the list (Button8) and today's invoices listed.</summary>
+    Private Sub Listele(ByVal F As GALBEREX.FATURA_SAT)
+        F.Button8.PerformClick()
+        F.TbTarih1.Deger_Ata(Date.Today)
+        F.TbTarih2.Deger_Ata(Date.Today)
+        F.TbSaat1.TextBox1.Text = "00:00"
+        F.TbSaat2.TextBox1.Text = "23:59"
+        F.Button2_Click(F.Button2, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>The list's "Rapor" with "Sadece Cari Miktar ve Tutarları" reports one line a customer: its invoices and total.</summary>
+    <Fact>
+    Public Sub Liste_raporu_cari_toplamlarini_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim F = Kayitli_Fatura(Cari, Stok_Ac(20, 50))
+                            Listele(F)
+                            F.MenuItem36.PerformClick()
+                            Assert.True(F.GroupBox8.Visible)
+                            F.ComboBox17.SelectedIndex = 4
+                            F.Button35.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Dim Satir As DataRow = R.R_VERI.Rows.Cast(Of DataRow)().Single(Function(x) x("c_kod").ToString = Cari)
+                            Assert.Equal(1, CInt(Satir("adet")))
+                            Assert.Equal(120.0, CDbl(Satir("a_tuttop")), 2)
+                            Assert.False(F.GroupBox8.Visible)
+                            R.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Bağlı İrsaliyeler" of the list opens the linked waybills of the invoice chosen.</summary>
+    <Fact>
+    Public Sub Listeden_bagli_irsaliyeler_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Fatura(Cari_Ac(), Stok_Ac(20, 50))
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Listele(F)
+                            Dim T As DataTable = F.DGV1.GridView1.DataSource.Table
+                            F.DGV1.X_Secili_Satir = T.Rows.IndexOf(T.Select("a_tur = 11 AND a_id = " & ID)(0))
+                            Dim Acilan As String = ""
+                            Acilinca(Of GALBEREX.FATURA_IRS)(Sub(I)
+                                                                 Acilan = I.A_ISLEMNO.Tag.ToString & "/" & I.FTUR.Tag.ToString
+                                                                 I.Close()
+                                                             End Sub)
+                            F.MenuItem37.PerformClick()
+                            Assert.Equal(ID & "/11", Acilan)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Stok Kart Fiyatlarını Güncelle" writes the selected line's price onto its stock card's sales price.</summary>
+    <Fact>
+    Public Sub Secilen_satirin_fiyati_stok_kartina_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(20, 10)
+                            Dim F = Yeni_Fatura(Cari_Ac())
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 75)
+                            F.XGrid1.Rows(0).Selected = True
+                            F.MenuItem2.PerformClick()
+                            F.Close()
+                            Assert.Equal(75.0, NULD(Oturum.Tablo("SELECT a_sfiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", Stok), 0, "a_sfiyat"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Verilen Sipariş Oluştur" writes a given order (34) of the invoice's customer with its lines.</summary>
+    <Fact>
+    Public Sub Faturadan_verilen_siparis_olusur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim F = Kayitli_Fatura(Cari, Stok_Ac(20, 50))
+                            F.MenuItem42.PerformClick()
+                            F.Close()
+                            Dim S = Oturum.Tablo("SELECT m.a_tuttop, d.a_mik FROM " & KUL.tper & "sipmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cari_id JOIN " & KUL.tper & "sipdet d ON d.a_tur = m.a_tur AND d.a_id = m.a_id WHERE m.a_tur = 34 AND c.a_kod = @KOD", "@KOD", Cari)
+                            Assert.Equal(1, S.Rows.Count)
+                            Assert.Equal(2.0, NULD(S, 0, "a_mik"), 2)
+                            Assert.Equal(120.0, NULD(S, 0, "a_tuttop"), 2)
+                        End Sub)
+    End Sub
 End Class
