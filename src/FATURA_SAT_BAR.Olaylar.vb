@@ -20,6 +20,7 @@ Partial Public Class FATURA_SAT_BAR
         FTUR.Tag = 10
         FTUR.Text = VT_BILGI(KUL.tper & "maxid", "a_id", "a_adi", 10)
         Lisan_Yukle("T-SET", Me)
+        Hizli_Islemler_Doldur()
         yeni_belge()
     End Sub
 

@@ -838,6 +838,247 @@ Partial Public Class FATURA_SAT_BAR
         End If
     End Sub
 
+    '---------------------------------------------------------------- quick actions, orders, the lines' menu (after the sales invoice's)
 
+    ''' <summary>The quick actions this invoice has subs for, numbered as on the sales invoice (FATURA_SAT's H_Combo), and the order panel's lists; the form's Load fills them.</summary>
+    Private Sub Hizli_Islemler_Doldur()
+        H_Combo.Items.Clear()
+        H_Combo.Items.Add("02 " & Sozlukde_Bul("Stok Hareketi", L_LISAN))
+        H_Combo.Items.Add("03 " & Sozlukde_Bul("Sipariş Göster Aktar", L_LISAN))
+        H_Combo.Items.Add("06 " & Sozlukde_Bul("Taksitli Satış", L_LISAN))
+        H_Combo.Items.Add("07 " & Sozlukde_Bul("Ek Notlar", L_LISAN))
+        H_Combo.Items.Add("08 " & Sozlukde_Bul("Tablo", L_LISAN))
+        H_Combo.Items.Add("09 " & Sozlukde_Bul("Kolon Ayarlarını Sıfırla", L_LISAN))
+        H_Combo.Items.Add("10 " & Sozlukde_Bul("Barkod Basımı", L_LISAN))
+        H_Combo.Items.Add("12 " & Sozlukde_Bul("Taksitleri Yazdır", L_LISAN))
+        H_Combo.Items.Add("15 " & Sozlukde_Bul("Stok Yeterlilik Durumu", L_LISAN))
+        H_Combo.Items.Add("16 " & Sozlukde_Bul("Dosyadan Oku", L_LISAN))
+        H_Combo.SelectedIndex = 0
+        ' The order panel's lists (SIP_BUL reads them), filled as the sales invoice fills them: the basis, and the
+        ' order directions the user is allowed.
+        ComboBox5.Items.Clear()
+        ComboBox5.Items.Add(Sozlukde_Bul("Stok bazında", L_LISAN))
+        ComboBox5.Items.Add(Sozlukde_Bul("Cari bazında", L_LISAN))
+        ComboBox5.Items.Add(Sozlukde_Bul("Stok + Cari bazında", L_LISAN))
+        ComboBox5.SelectedIndex = 0
+        ComboBox21.Items.Clear()
+        If Menuye_Yetkili_mi("MenuItem12", Val(KUL.KOD)) Then ComboBox21.Items.Add(Sozlukde_Bul("Alınan", L_LISAN))
+        If Menuye_Yetkili_mi("MenuItem361", Val(KUL.KOD)) Then ComboBox21.Items.Add(Sozlukde_Bul("Verilen", L_LISAN))
+        If ComboBox21.Items.Count > 0 Then ComboBox21.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>"İşlemi Gerçekleştir": the quick action chosen in H_Combo, by its number, as the sales invoice's H_Islem.</summary>
+    Private Sub H_Islem_Click(sender As Object, e As EventArgs) Handles H_Islem.Click
+        Select Case Val(H_Combo.Text)
+            Case 2
+                MenuItem12.PerformClick()
+            Case 3
+                If Val(FTUR.Tag) <> 10 AndAlso Val(FTUR.Tag) <> 11 AndAlso Val(FTUR.Tag) <> 70 AndAlso Val(FTUR.Tag) <> 75 Then
+                    MKUTU("Toptan Satış , Perakende Satış veya Ön Satış Farturasına Sipariş Bağlantısı Yapılabilir", "T", "Uyarı") : Exit Sub
+                End If
+                If genel.Siparis_Yetki = "" Then MKUTU("Alınan / Verilen Siparişe Yetkiniz Yoktur", "T", "Uyarı") : Exit Sub
+                GroupBox4.BringToFront()
+                GroupBox4.Visible = True
+                DGV2.Focus()
+                SIP_BUL()
+            Case 6
+                HIZ_TAKSITLISATIS()
+            Case 7
+                HIZ_EKNOTLAR()
+            Case 8
+                XGrid1.X_Tasarim_Kaydet()
+                SORU("Bilgi", "Tablo Kolon Ayarları Kaydedildi", "T")
+            Case 9
+                If SORU("Uyarı", "Tablo Kolon Ayarları Silinsin mi", "EH") = XL_Evet Then XGrid1.X_Tasarim_Sil()
+            Case 10
+                ContextMenu4.Show(CType(H_Islem, Control), New Point(0, 0))
+            Case 12
+                Taksit_Yazdir()
+            Case 15
+                LStok_Yeterlilik()
+            Case 16
+                GRP_DOku.Location = H_Combo.Location
+                GRP_DOku.BringToFront()
+                GRP_DOku.Visible = True
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' "A" (Aktar): the selected open order lines of this customer become lines of the invoice, each value typed into its
+    ''' cell as a user does (the grid's change handler prices and saves it), and the orders close by what was taken (sipbag).
+    ''' The panel is hidden meanwhile, as the waybill's Aktar hides it, so that moving through the cells does not list it again.
+    ''' </summary>
+    Private Sub Button25_Click(sender As Object, e As EventArgs) Handles Button25.Click
+        If BFis_Kaydet.Text = XL_ONAYIPTAL Then SORU("Uyarı", "Onaylanmış Bir Belgeye Sipariş Aktarılamaz.", "T") : Exit Sub
+        If KKON.Text = X_YENI_KAYIT Then
+            If EVRAK_EKLE() = False Then Exit Sub
+        End If
+        Dim SECILEN As New List(Of DataGridViewRow)
+        For Each R As DataGridViewRow In DGV2.Rows
+            If R.Selected AndAlso NULA(DGV2, R.Index, "ckod") = TextBox19.Text AndAlso NULD(DGV2, R.Index, "kalan") > 0 Then SECILEN.Add(R)
+        Next
+        GroupBox4.Visible = False
+        For Each R As DataGridViewRow In SECILEN
+            Dim i As Integer = R.Index
+            If XGrid1.Rows.Count = 0 OrElse XGrid1.X_NULN(XGrid1.Rows.Count - 1, "sid") <> 0 Then XGrid1.GridView1.AddNewRow()
+            Dim S As Integer = XGrid1.Rows.Count - 1
+            Hucreye_Yaz(S, "skod", NULA(DGV2, i, "skod"))
+            If XGrid1.X_NULN(S, "sid") = 0 Then Continue For
+            Hucreye_Yaz(S, "skdvo", NULD(DGV2, i, "a_kdv"))
+            Hucreye_Yaz(S, "sisko", NULD(DGV2, i, "a_isk"))
+            Hucreye_Yaz(S, "sbrmfiy", NULD(DGV2, i, "a_brmfiy"))
+            Hucreye_Yaz(S, "sbrmmik", NULD(DGV2, i, "kalan"))
+            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipbag (a_siptur, a_sipid, a_sipsira, a_fistur, a_fisid, a_fissira) VALUES (@ST, @SI, @SS, @FT, @FI, @FS)",
+                "@ST", NULN(DGV2, i, "a_tur"), "@SI", NULN(DGV2, i, "a_id"), "@SS", NULN(DGV2, i, "a_sira"), "@FT", Val(FTUR.Tag), "@FI", Val(K_ID.Text), "@FS", XGrid1.X_NULN(S, "sira"))
+            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipdet SET a_kapamik = a_kapamik + @MIK WHERE a_tur = @T AND a_id = @I AND a_sira = @S",
+                "@MIK", NULD(DGV2, i, "kalan"), "@T", NULN(DGV2, i, "a_tur"), "@I", NULN(DGV2, i, "a_id"), "@S", NULN(DGV2, i, "a_sira"))
+            SW = True
+            XGrid1.GridView1.SetRowCellValue(S, "a_sipdur", "1")
+            SW = False
+        Next
+        GroupBox4.Visible = True
+        SIP_BUL()
+        XGrid1.Focus()
+    End Sub
+
+    Private Sub Hucreye_Yaz(ByVal Satir As Integer, ByVal Sutun As String, ByVal Deger As Object)
+        XGrid1.GridView1.FocusedRowHandle = Satir
+        XGrid1.GridView1.FocusedColumn = XGrid1.GridView1.Columns(Sutun)
+        XGrid1.GridView1.SetRowCellValue(Satir, Sutun, Deger)
+    End Sub
+
+    ''' <summary>"T" (Tümü): every order line listed is selected, for "A" to take.</summary>
+    Private Sub Button43_Click(sender As Object, e As EventArgs) Handles Button43.Click
+        DGV2.SelectAll()
+        DGV2.Focus()
+    End Sub
+
+    ''' <summary>"Dosya Ara": a text file of "barcode, quantity" lines (the separator chosen: comma, tab or space) becomes lines of the invoice; barcodes not found are listed at the end.</summary>
+    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
+        GRP_DOku.Visible = False
+        If BFis_Kaydet.Text = XL_ONAYIPTAL Then Exit Sub
+        Dim Dialog1 As New OpenFileDialog With {.Filter = "Text Dosyaları (*.txt)|*.txt|Tüm Dosyalar (*.*)|*.*"}
+        Dim YOL As String = CurDir()
+        Dim DOSYA As String = If(Dialog1.ShowDialog() = DialogResult.OK, Dialog1.FileName, "")
+        ChDir(YOL)
+        If DOSYA <> "" Then Dosyadan_Oku(DOSYA)
+    End Sub
+
+    Public Sub Dosyadan_Oku(ByVal DOSYA As String)
+        If KKON.Text = X_YENI_KAYIT Then
+            If EVRAK_EKLE() = False Then Exit Sub
+        End If
+        Dim AYRAC As Char = ","c
+        If RadioButton5.Checked Then AYRAC = ControlChars.Tab
+        If RadioButton6.Checked Then AYRAC = " "c
+        Dim BULUNAMAYAN As New List(Of String)
+        For Each SATIR As String In System.IO.File.ReadAllLines(DOSYA, System.Text.Encoding.Default)
+            Dim P() As String = SATIR.Split(AYRAC)
+            If Trim(P(0)) = "" Then Continue For
+            If Not ST_KART.BUL(Trim(P(0))) Then BULUNAMAYAN.Add(Trim(P(0))) : Continue For
+            If XGrid1.Rows.Count = 0 OrElse XGrid1.X_NULN(XGrid1.Rows.Count - 1, "sid") <> 0 Then XGrid1.GridView1.AddNewRow()
+            Dim S As Integer = XGrid1.Rows.Count - 1
+            Hucreye_Yaz(S, "skod", ST_KART.SKART.S01_kod)
+            If P.Length > 1 AndAlso Val(Trim(P(1))) <> 0 Then Hucreye_Yaz(S, "sbrmmik", Val(Trim(P(1))))
+        Next
+        If BULUNAMAYAN.Count > 0 Then
+            MKUTU(Sozlukde_Bul("Bulunamayan barkodlar : ", L_LISAN) & String.Join(", ", BULUNAMAYAN), "T", "Uyarı")
+        Else
+            MKUTU("Dışarıdan Dosya Okuma İşlemi Tamamlandı.", "T", "Bilgi")
+        End If
+    End Sub
+
+    ''' <summary>After the focused cell moves: the unit picker closes, and the order and movement panels follow the line (as on the sales invoice).</summary>
+    Private Sub XGrid1_Odak_Degisti(sender As Object, e As EventArgs) Handles XGrid1.XGrid_FocusedColumnChanged, XGrid1.XGrid_FocusedRowChanged
+        BIRIMLER.Visible = False
+        If GroupBox4.Visible Then SIP_BUL()
+        If genel.F_STOKHRK.Visible Then
+            genel.F_STOKHRK.Stok_ID = XGrid1.X_NULN(XGrid1.X_Secili_Satir, "sid")
+            genel.F_STOKHRK.Lbl_Stok.Text = XGrid1.X_NULA(XGrid1.X_Secili_Satir, "sadi") & " Hareket Kayıtları"
+            genel.F_STOKHRK.HareketBulGetir()
+        End If
+    End Sub
+
+    ''' <summary>The right button opens the lines' menu (ContextMenu1) where it is pressed.</summary>
+    Private Sub XGrid1_XGrid_MouseDown(sender As Object, e As MouseEventArgs) Handles XGrid1.XGrid_MouseDown
+        If e.Button = MouseButtons.Right Then ContextMenu1.Show(CType(XGrid1, Control), New Point(e.X, e.Y))
+    End Sub
+
+    ''' <summary>Lines taken from an order (a_sipdur 1) are shown in their own colour.</summary>
+    Private Sub XGrid1_XGrid_RowCellStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles XGrid1.XGrid_RowCellStyle
+        If Val(XGrid1.X_NULA(e.RowHandle, "a_sipdur")) = 1 Then e.Appearance.BackColor = Color.LightYellow
+    End Sub
+
+    ''' <summary>"İrsaliye Bağlantıları": the waybills billed by this invoice (FATURA_IRS).</summary>
+    Private Sub MenuItem4_Click(sender As Object, e As EventArgs) Handles MenuItem4.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belgenin irsaliye bağlantısı yoktur.", "T") : Exit Sub
+        Dim IRS As New FATURA_IRS
+        IRS.A_ISLEMNO.Text = TextBox7.Text
+        IRS.A_ISLEMNO.Tag = K_ID.Text
+        IRS.A_BELGENO.Text = TextBox7.Text
+        IRS.A_TARIH.Text = TextBox5.Text
+        IRS.A_CARIKOD.Text = TextBox19.Text
+        IRS.A_CARIKOD.Tag = TextBox19.Tag
+        IRS.A_CARIADI.Text = Label27.Text
+        IRS.FTUR.Tag = FTUR.Tag
+        IRS.FTUR.Text = FTUR.Text
+        IRS.ShowDialog()
+    End Sub
+
+    ''' <summary>"Stok Kart Fiyatlarını Güncelle": the selected lines' unit price becomes their stock card's sales price.</summary>
+    Private Sub MenuItem2_Click(sender As Object, e As EventArgs) Handles MenuItem2.Click
+        If XGrid1.GridView1.SelectedRowsCount = 0 Then SORU("Uyarı", "Güncellenecek satırlar seçilmemiş.", "T") : Exit Sub
+        If SORU("Dikkat", "Seçilen satırların fiyatları stok kartlarının satış fiyatı olacaktır. Devam edilsin mi?", "HE") = XL_Hayir Then Exit Sub
+        Dim SAYI As Integer = 0
+        For i As Integer = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.Rows(i).Selected AndAlso XGrid1.X_NULN(i, "sid") <> 0 Then
+                Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_sfiyat = @FIY WHERE a_id = @ID", "@FIY", XGrid1.X_NULD(i, "sfiyat"), "@ID", XGrid1.X_NULN(i, "sid"))
+                SAYI += 1
+            End If
+        Next
+        SORU("Bilgi", SAYI & " stok kartının satış fiyatı güncellendi.", "T")
+    End Sub
+
+    ''' <summary>"Seçilenleri Duyuru Listesine Ekle": the selected lines' stocks go on the user's campaign list (tbl_fatklm, a_gc X) with their price and discount.</summary>
+    Private Sub MenuItem11_Click(sender As Object, e As EventArgs) Handles MenuItem11.Click
+        Dim SNO As Long = NULN(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT MAX(a_sira) AS EB FROM tbl_fatklm WHERE a_gc = N'X' AND a_user = @U", "@U", CLng(Val(KUL.KOD))), 0, "EB") + 1
+        For i As Integer = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.Rows(i).Selected AndAlso XGrid1.X_NULN(i, "sid") <> 0 Then
+                Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_fatklm (a_gc, a_tur, a_id, a_sira, a_user, a_stok_id, a_brmfiy, a_isk) VALUES (N'X', 0, 0, @SIRA, @U, @SID, @FIY, @ISK)",
+                    "@SIRA", SNO, "@U", CLng(Val(KUL.KOD)), "@SID", XGrid1.X_NULN(i, "sid"), "@FIY", XGrid1.X_NULD(i, "sfiyat"), "@ISK", XGrid1.X_NULD(i, "sisko"))
+                SNO += 1
+            End If
+        Next
+        SORU("Bilgi", "Seçilen Stoklar Kampanya Duyuru Listesine Aktarıldı", "T")
+    End Sub
+
+    ''' <summary>"Verilen Sipariş Oluştur": a given order (34) of the invoice's account with all its lines, as the sales invoice's.</summary>
+    Private Sub MenuItem42_Click(sender As Object, e As EventArgs) Handles MenuItem42.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belgeden sipariş oluşturulamaz.", "T") : Exit Sub
+        Dim TUR As Integer = 34
+        Dim ID As Long = TSAY.MAX_FIS_SIP(TUR, 1, "")
+        Dim Bugun As Date = Now.Date
+        Dim T_Tutar, T_Kdv As Double
+        Dim SIRA As Integer = 0
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipmas (a_tur, a_id, a_kod, a_bno, a_ack, a_tarih, a_teslim, a_cari_id, a_ambar_id, a_giskonto, a_isktop, a_kdvtop, a_tuttop, a_kapat, a_cuser, a_cdate, a_ctime, a_bloke, a_kesin)" &
+            " VALUES (@TUR, @ID, @KOD, @KOD, @ACK, @TARIH, @TARIH, @CARI, @DEPO, 0, 0, 0, 0, 0, @USER, @TARIH, @SAAT, 0, 0)",
+            "@TUR", TUR, "@ID", ID, "@KOD", CStr(ID), "@ACK", FTUR.Text & " " & TextBox7.Text, "@TARIH", Bugun, "@CARI", CLng(Val(TextBox19.Tag)), "@DEPO", CLng(Val(KUL.ID_DEPO)),
+            "@USER", CLng(Val(KUL.KOD)), "@SAAT", Now.ToString("HH:mm"))
+        For i As Integer = 0 To XGrid1.Rows.Count - 1
+            If XGrid1.X_NULN(i, "sid") = 0 Then Continue For
+            SIRA += 1
+            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipdet (a_tur, a_id, a_sira, a_sirano, a_tarih, a_teslim, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_kapamik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isktut, a_tutar, a_ack, a_bloke, a_kesin, a_sbrm, a_sbrmcrp, a_sbrmmik, a_sbrmfiy)" &
+                " VALUES (@TUR, @ID, @SIRA, @SIRA, @TARIH, @TARIH, @CARI, @STOK, @DEPO, @MIK, 0, @FIY, @KDV, @KDVTUT, @ISK, @ISKTUT, @TUTAR, @ACK, 0, 0, @BRM, @CRP, @BMIK, @BFIY)",
+                "@TUR", TUR, "@ID", ID, "@SIRA", SIRA, "@TARIH", Bugun, "@CARI", CLng(Val(TextBox19.Tag)), "@STOK", XGrid1.X_NULN(i, "sid"),
+                "@DEPO", XGrid1.X_NULN(i, "a_ambar_id"), "@MIK", XGrid1.X_NULD(i, "smik"), "@FIY", XGrid1.X_NULD(i, "sfiyat"), "@KDV", XGrid1.X_NULD(i, "skdvo"),
+                "@KDVTUT", XGrid1.X_NULD(i, "tut_kdv"), "@ISK", XGrid1.X_NULD(i, "sisko"), "@ISKTUT", XGrid1.X_NULD(i, "tut_isk"), "@TUTAR", XGrid1.X_NULD(i, "tut_top"),
+                "@ACK", XGrid1.X_NULA(i, "sack"), "@BRM", XGrid1.X_NULA(i, "sabirim"), "@CRP", XGrid1.X_NULD(i, "sbrmcarp"), "@BMIK", XGrid1.X_NULD(i, "sbrmmik"), "@BFIY", XGrid1.X_NULD(i, "sbrmfiy"))
+            T_Tutar += XGrid1.X_NULD(i, "tut_top")
+            T_Kdv += XGrid1.X_NULD(i, "tut_kdv")
+        Next
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipmas SET a_kdvtop = @KDV, a_tuttop = @TUTAR WHERE a_tur = @TUR AND a_id = @ID",
+            "@KDV", T_Kdv, "@TUTAR", T_Tutar, "@TUR", TUR, "@ID", ID)
+        SORU("Bilgi", Sozlukde_Bul("Sipariş oluşturuldu. Sipariş No: ", L_LISAN) & ID, "T")
+    End Sub
 
 End Class

@@ -117,4 +117,80 @@ Public Class Fatura_Sat_Bar_Testleri
                             Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhdet WHERE a_tur = 10 AND a_id = @ID", "@ID", ID).Rows.Count)
                         End Sub)
     End Sub
+
+    ''' <summary>"Sipariş Göster Aktar" lists the customer's open received order; "A" takes its line onto the invoice and closes the order by it.</summary>
+    <Fact>
+    Public Sub Siparis_satiri_faturaya_aktarilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 120)
+                            Dim CID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id"))
+                            Dim SID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", Stok), 0, "a_id"))
+                            Dim SIP As Long = TSAY.MAX_FIS_SIP(33, 1, "")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipmas (a_tur, a_id, a_kod, a_tarih, a_teslim, a_cari_id, a_ambar_id, a_kesin, a_kapat) VALUES (33, @ID, @KOD, @T, @T, @C, 1, 1, 0)",
+                                "@ID", SIP, "@KOD", CStr(SIP), "@T", Date.Today, "@C", CID)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipdet (a_tur, a_id, a_sira, a_sirano, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_kapamik, a_brmfiy, a_kdv, a_isk) VALUES (33, @ID, 1, 1, @T, @C, @S, 1, 5, 0, 100, 20, 0)",
+                                "@ID", SIP, "@T", Date.Today, "@C", CID, "@S", SID)
+                            Dim F As New GALBEREX.FATURA_SAT_BAR
+                            F.Show()
+                            F.TextBox19.Text = Cari
+                            Birak(F.TextBox19)
+                            F.ComboBox5.SelectedIndex = 1
+                            F.H_Combo.SelectedIndex = F.H_Combo.FindString("03")
+                            F.H_Islem.PerformClick()
+                            Assert.Equal(1, F.DGV2.Rows.Count)
+                            F.DGV2.Rows(0).Selected = True
+                            F.Button25.PerformClick()
+                            Assert.Equal(Stok, F.XGrid1.X_NULA(0, "skod"))
+                            Assert.Equal(5.0, F.XGrid1.X_NULD(0, "sbrmmik"), 2)
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Close()
+                            Assert.Equal(5.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @ID", "@ID", SIP), 0, "a_kapamik"), 2)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_fisid FROM " & KUL.tper & "sipbag WHERE a_siptur = 33 AND a_sipid = @S AND a_fistur = 10 AND a_fisid = @ID", "@S", SIP, "@ID", ID).Rows.Count)
+                            Assert.Equal(5.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkcdet WHERE a_tur = 10 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Dosyadan Oku": a file of "code,quantity" lines becomes lines of the invoice.</summary>
+    <Fact>
+    Public Sub Dosyadaki_stoklar_faturaya_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(20, 120)
+                            Dim DOSYA As String = IO.Path.GetTempFileName()
+                            IO.File.WriteAllLines(DOSYA, {Stok & ",4"})
+                            Dim F As New GALBEREX.FATURA_SAT_BAR
+                            F.Show()
+                            F.TextBox19.Text = Cari_Ac()
+                            Birak(F.TextBox19)
+                            F.RadioButton4.Checked = True
+                            F.Dosyadan_Oku(DOSYA)
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Close()
+                            IO.File.Delete(DOSYA)
+                            Assert.Equal(4.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkcdet WHERE a_tur = 10 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Seçilenleri Duyuru Listesine Ekle" puts the selected line's stock on the user's campaign list with its price.</summary>
+    <Fact>
+    Public Sub Secilen_stok_duyuru_listesine_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(20, 120)
+                            Dim F As New GALBEREX.FATURA_SAT_BAR
+                            F.Show()
+                            F.TextBox19.Text = Cari_Ac()
+                            Birak(F.TextBox19)
+                            F.ComboBox1.SelectedIndex = 1
+                            F.TextBox1.Text = Stok
+                            Enter_Bas(F.TextBox1)
+                            F.XGrid1.GridView1.SelectRow(0)
+                            F.MenuItem11.PerformClick()
+                            F.Close()
+                            Dim D = Oturum.Tablo("SELECT k.a_brmfiy FROM tbl_fatklm k JOIN " & KUL.tfrm & "stok s ON s.a_id = k.a_stok_id WHERE k.a_gc = N'X' AND s.a_kod = @KOD", "@KOD", Stok)
+                            Assert.Equal(1, D.Rows.Count)
+                        End Sub)
+    End Sub
 End Class
