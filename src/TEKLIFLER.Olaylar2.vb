@@ -147,4 +147,74 @@ Partial Public Class TEKLIFLER
         TextBox20.Text = Format(Val(V_SIL(TextBox20.Text)), "##,##0.#0######")
     End Sub
 
+    '---------------------------------------------------------------- confirming an offer and taking the confirmation back
+
+    ''' <summary>The offer's screen as confirmed (KESIN 1) or open for change (0), as belge_duzelt sets it.</summary>
+    Private Sub Onay_Durumu(ByVal KESIN As Long)
+        BFis_Kaydet.Text = If(KESIN <> 0, XL_ONAYIPTAL, XL_ONAYLA)
+        Button7.Enabled = (KESIN = 0)
+        For Each C As Control In {TextBox20, TextBox7, TextBox19, TextBox12, ComboBox7, Button10, Button14, Button12}
+            C.Enabled = (KESIN = 0)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' "Onayla": the saved offer is written and confirmed (belge_kaydet with a_kesin 1). On a confirmed offer the button reads
+    ''' "Onay İptal": the revision panel (GroupBox9) shows the user, the date and the next revision number and asks why.
+    ''' </summary>
+    Private Sub BFis_Kaydet_Click(sender As Object, e As EventArgs) Handles BFis_Kaydet.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belge onaylanamaz.", "T") : TextBox7.Focus() : Exit Sub
+        If BFis_Kaydet.Text = XL_ONAYIPTAL Then
+            If Not Onay_Silebilirmi(Me) Then TextBox9.Focus() : Exit Sub
+            Label72.Text = KUL.ADI
+            Label74.Text = TTAR.TARIH
+            Label76.Text = (NULN(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT COUNT(*) AS SAY FROM " & KUL.tfrm & "TeklifRmas WHERE a_tur = @TUR AND a_id = @ID",
+                "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text)), 0, "SAY") + 1).ToString
+            TextBox38.Text = ""
+            GroupBox9.BringToFront()
+            GroupBox9.Visible = True
+            TextBox38.Focus()
+            Exit Sub
+        End If
+        belge_kaydet(1)
+        Onay_Durumu(NULN(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_kesin FROM " & KUL.tfrm & "Teklifmas WHERE a_tur = @TUR AND a_id = @ID",
+            "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text)), 0, "a_kesin"))
+    End Sub
+
+    ''' <summary>
+    ''' "Onay İptal" of the revision panel: the confirmed offer is kept as a revision that the revision screen (TEKLIFLER_R)
+    ''' lists, its header in TeklifRmas under a new a_ref_id with the number, user, date and reason, its lines in TeklifRdet
+    ''' under that a_ref_mas; then the offer is open for change again.
+    ''' </summary>
+    Private Sub SimpleButton8_Click(sender As Object, e As EventArgs) Handles SimpleButton8.Click
+        If Trim(TextBox38.Text) = "" Then SORU("Uyarı", "Revizyon sebebi girilmelidir.", "T") : TextBox38.Focus() : Exit Sub
+        Dim TUR As Long = CLng(Val(FTUR.Tag)), ID As Long = CLng(Val(K_ID.Text))
+        Dim REV As Long = CLng(NULN(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT ISNULL(MAX(a_ref_id), 0) + 1 AS YID FROM " & KUL.tfrm & "TeklifRmas"), 0, "YID"))
+        Revizyona_Yaz("Teklifmas", "TeklifRmas", TUR, ID, {"a_ref_id", "a_rev_no", "a_rev_user", "a_rev_date", "a_rev_ack"},
+            {"@P1", REV, "@P2", Label76.Text, "@P3", CStr(Val(KUL.KOD)), "@P4", Now, "@P5", Trim(TextBox38.Text)})
+        Revizyona_Yaz("Teklifdet", "TeklifRdet", TUR, ID, {"a_ref_mas"}, {"@P1", REV})
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "Teklifmas SET a_kesin = 0 WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
+        Onay_Durumu(0)
+        GroupBox9.Visible = False
+        TextBox9.Focus()
+    End Sub
+
+    ''' <summary>Copies the offer's rows of KAYNAK into HEDEF: the columns both tables have, and the revision's own columns (EK) with their values (PRM, @P1 on).</summary>
+    Private Sub Revizyona_Yaz(ByVal KAYNAK As String, ByVal HEDEF As String, ByVal TUR As Long, ByVal ID As Long, ByVal EK() As String, ByVal PRM() As Object)
+        Dim K As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tfrm & KAYNAK & " WHERE 1 = 0")
+        Dim H As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tfrm & HEDEF & " WHERE 1 = 0")
+        Dim ORTAK As New List(Of String)
+        For Each C As DataColumn In H.Columns
+            If K.Columns.Contains(C.ColumnName) AndAlso Array.IndexOf(EK, C.ColumnName.ToLower) < 0 Then ORTAK.Add(C.ColumnName)
+        Next
+        Dim DEGER As New List(Of String)
+        For i As Integer = 1 To EK.Length
+            DEGER.Add("@P" & i)
+        Next
+        Dim P As New List(Of Object)(PRM)
+        P.AddRange({"@TUR", TUR, "@ID", ID})
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & HEDEF & " (" & String.Join(", ", ORTAK.Concat(EK)) & ") SELECT " &
+            String.Join(", ", ORTAK.Concat(DEGER)) & " FROM " & KUL.tfrm & KAYNAK & " WHERE a_tur = @TUR AND a_id = @ID", P.ToArray)
+    End Sub
+
 End Class

@@ -31,4 +31,39 @@ Public Class Teklif_Olay_Testleri
                             Assert.Equal(5.0, NULD(C, 0, "a_mik"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>"Onayla" confirms the saved offer; "Onay İptal" with a reason keeps it as revision 1 (header and lines) and opens it again.</summary>
+    <Fact>
+    Public Sub Teklif_onaylanir_ve_onay_iptali_revizyon_yazar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.TEKLIFLER
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 39
+                            F.Button3.PerformClick()
+                            F.TextBox19.Text = Cari_Ac()
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(20, 40))
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.BFis_Kaydet.PerformClick()
+                            Assert.False(F.Button7.Enabled)
+                            Dim Kesin = Function() NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tfrm & "Teklifmas WHERE a_tur = 39 AND a_id = @ID", "@ID", ID), 0, "a_kesin")
+                            Assert.Equal(1.0, Kesin())
+                            F.BFis_Kaydet.PerformClick()
+                            Assert.Equal("1", F.Label76.Text)
+                            F.TextBox38.Text = "Fiyat değişti"
+                            F.SimpleButton8.PerformClick()
+                            Assert.True(F.Button7.Enabled)
+                            F.Close()
+                            Assert.Equal(0.0, Kesin())
+                            Dim R = Oturum.Tablo("SELECT a_ref_id, a_rev_no, a_rev_ack FROM " & KUL.tfrm & "TeklifRmas WHERE a_tur = 39 AND a_id = @ID", "@ID", ID)
+                            Assert.Equal(1, R.Rows.Count)
+                            Assert.Equal("Fiyat değişti", NULA(R, 0, "a_rev_ack"))
+                            Dim D = Oturum.Tablo("SELECT a_mik FROM " & KUL.tfrm & "TeklifRdet WHERE a_tur = 39 AND a_id = @ID AND a_ref_mas = @REF", "@ID", ID, "@REF", NULN(R, 0, "a_ref_id"))
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                        End Sub)
+    End Sub
 End Class
