@@ -217,4 +217,35 @@ Partial Public Class TEKLIFLER
             String.Join(", ", ORTAK.Concat(DEGER)) & " FROM " & KUL.tfrm & KAYNAK & " WHERE a_tur = @TUR AND a_id = @ID", P.ToArray)
     End Sub
 
+    '---------------------------------------------------------------- the lines' menu
+
+    ''' <summary>The right button opens the lines' menu (ContextMenu2) where it is pressed.</summary>
+    Private Sub XGrid1_XGrid_MouseDown(sender As Object, e As MouseEventArgs) Handles XGrid1.XGrid_MouseDown
+        If e.Button = MouseButtons.Right Then ContextMenu2.Show(CType(XGrid1, Control), New Point(e.X, e.Y))
+    End Sub
+
+    ''' <summary>"Teklif Detayı": the focused line's properties (Teklifdetoz) in the details panel (TEKDET), where Profil Ekle and Kaydet work on them.</summary>
+    Private Sub TeklifDetay_Click(sender As Object, e As EventArgs) Handles TeklifDetay.Click
+        If KKON.Text = X_YENI_KAYIT OrElse XGrid1.CurrentCell Is Nothing Then Exit Sub
+        If XGrid1.X_NULN(XGrid1.CurrentCell.RowIndex, "sid") = 0 Then Exit Sub
+        TEKDET.Size = New Size(420, 250)
+        DG5.DataSource = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_ozellik, a_izahat FROM " & KUL.tfrm & "Teklifdetoz WHERE a_tur = @TUR AND a_id = @ID AND a_sira = @SIRA ORDER BY a_no",
+            "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text), "@SIRA", XGrid1.X_NULN(XGrid1.CurrentCell.RowIndex, "sira"))
+        DG5.CaptionText = "[" & XGrid1.X_NULA(XGrid1.CurrentCell.RowIndex, "sadi") & "] Özellikleri"
+        DG5.ReadOnly = Not Button7.Enabled
+        Label34.Text = ""
+        TEKDET.BringToFront()
+        TEKDET.Visible = True
+    End Sub
+
+    ''' <summary>"Döküman Bağla": the documents kept for this offer (Dokuman_Takip, owner the offer's type and id).</summary>
+    Private Sub MenuItem6_Click(sender As Object, e As EventArgs) Handles MenuItem6.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belgeye döküman bağlanamaz.", "T") : TextBox7.Focus() : Exit Sub
+        Dim D As New Dokuman_Takip
+        D.DOK_TUR.Text = CStr(Val(FTUR.Tag))
+        D.K_ID.Text = K_ID.Text
+        D.MdiParent = F_ANA
+        D.Show()
+    End Sub
+
 End Class

@@ -66,4 +66,52 @@ Public Class Teklif_Olay_Testleri
                             Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>A saved offer (39) with one line.</summary>
+    Private Function Kayitli_Teklif() As GALBEREX.TEKLIFLER
+        Dim F As New GALBEREX.TEKLIFLER
+        F.MdiParent = GALBEREX.genel.F_ANA
+        F.Show()
+        F.ComboBox2.SelectedValue = 39
+        F.Button3.PerformClick()
+        F.TextBox19.Text = Cari_Ac()
+        F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+        Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(20, 40))
+        F.Button7.PerformClick()
+        Return F
+    End Function
+
+    ''' <summary>"Teklif Detayı" opens the focused line's properties; what is added there is saved for the line.</summary>
+    <Fact>
+    Public Sub Teklif_satirinin_ozellikleri_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Teklif()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.XGrid1.GridView1.FocusedRowHandle = 0
+                            F.TeklifDetay.PerformClick()
+                            Assert.True(F.TEKDET.Visible)
+                            CType(F.DG5.DataSource, DataTable).Rows.Add("Renk", "Mavi")
+                            F.Button25.PerformClick()
+                            F.Close()
+                            Dim D = Oturum.Tablo("SELECT a_ozellik, a_izahat FROM " & KUL.tfrm & "Teklifdetoz WHERE a_tur = 39 AND a_id = @ID", "@ID", ID)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal("Mavi", NULA(D, 0, "a_izahat"))
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Döküman Bağla" opens the document list of the saved offer.</summary>
+    <Fact>
+    Public Sub Teklifin_dokumanlari_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Teklif()
+                            F.MenuItem6.PerformClick()
+                            Dim D As GALBEREX.Dokuman_Takip = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.Dokuman_Takip)().Last()
+                            Assert.Equal("39", D.DOK_TUR.Text)
+                            Assert.Equal(F.K_ID.Text, D.K_ID.Text)
+                            D.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
