@@ -248,4 +248,51 @@ Partial Public Class TEKLIFLER
         D.Show()
     End Sub
 
+    '---------------------------------------------------------------- the offers panel (GroupBox7, after the sales invoice's)
+
+    ''' <summary>"Teklifleri Göster": the confirmed offer lines of the focused line's stock, the customer or both (ComboBox15), received or given (ComboBox16), over the lines.</summary>
+    Private Sub MenuItem4_Click(sender As Object, e As EventArgs) Handles MenuItem4.Click
+        If XGrid2.GridView1.Columns.Count = 0 Then
+            Dim YZ As New Font("Arial", 8, FontStyle.Bold)
+            Dim KOLON() As String = {"tarih", "Tarih", "skod", "Stok Kodu", "sadi", "Stok Adı", "miktar", "Miktar", "a_brmfiy", "Fiyat", "a_kdv", "Kdv%", "a_isk", "İsk%",
+                                     "ckod", "Cari Kodu", "cadi", "Cari Adı", "a_ack", "Açıklama", "a_kod", "İşlem Nosu", "a_bno", "Belge Nosu"}
+            For i As Integer = 0 To KOLON.Length - 1 Step 2
+                XGrid2.X_Kolon_Ekle("T", i \ 2, KOLON(i + 1), KOLON(i), 100, 200, If(i >= 6 AndAlso i <= 12, "0", ""), If(i = 0, "dd.MM.yyyy", ""), 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, YZ)
+            Next
+            ComboBox16.Items.AddRange({Sozlukde_Bul("Alınan", L_LISAN), Sozlukde_Bul("Verilen", L_LISAN)})
+            ComboBox16.SelectedIndex = If(Val(FTUR.Tag) = 38, 0, 1)
+            ComboBox15.Items.AddRange({Sozlukde_Bul("Stok bazında", L_LISAN), Sozlukde_Bul("Cari bazında", L_LISAN), Sozlukde_Bul("Stok + Cari bazında", L_LISAN)})
+            ComboBox15.SelectedIndex = 0
+        End If
+        GroupBox7.Location = New Point(0, 0)
+        GroupBox7.Size = New Size(Panel6.Width, Panel6.Height)
+        XGrid2.Size = New Size(GroupBox7.Width - 170, GroupBox7.Height - 30)
+        For Each C As Control In {ComboBox16, ComboBox15, ComboBox13, SimpleButton6}
+            C.Left = GroupBox7.Width - 160
+        Next
+        GroupBox7.BringToFront()
+        GroupBox7.Visible = True
+        TEKLIF_BUL()
+    End Sub
+
+    Private Sub Teklif_Filtresi_Degisti(sender As Object, e As EventArgs) Handles ComboBox15.SelectedIndexChanged, ComboBox16.SelectedIndexChanged
+        TEKLIF_BUL()
+    End Sub
+
+    ''' <summary>Lists the panel's offer lines, as the sales invoice's TEKLIF_BUL does, into XGrid2.</summary>
+    Public Sub TEKLIF_BUL()
+        If GroupBox7.Visible = False Then Exit Sub
+        Dim F As String = KUL.tfrm
+        Dim S As String = "SELECT D.a_tur, D.a_id, D.a_sira, D.a_tarih AS tarih, K.a_kod AS skod, K.a_adi AS sadi, D.a_mik AS miktar, C.a_kod AS ckod, C.a_adi AS cadi," &
+            " D.a_ack, D.a_brmfiy, D.a_kdv, D.a_isk, M.a_kod, M.a_bno" &
+            " FROM " & F & "Teklifdet AS D INNER JOIN " & F & "Teklifmas AS M ON D.a_tur = M.a_tur AND D.a_id = M.a_id" &
+            " INNER JOIN " & F & "stok AS K ON D.a_stok_id = K.a_id INNER JOIN " & F & "cari AS C ON D.a_cari_id = C.a_id" &
+            " WHERE D.a_tur = @TUR AND M.a_kesin = 1"
+        Dim Satir As Integer = If(XGrid1.CurrentCell Is Nothing, 0, XGrid1.CurrentCell.RowIndex)
+        If ComboBox15.SelectedIndex <> 1 Then S &= " AND D.a_stok_id = @STOK"
+        If ComboBox15.SelectedIndex <> 0 Then S &= " AND D.a_cari_id = @CARI"
+        S &= " ORDER BY D.a_tarih"
+        XGrid2.DataSource = Global.SqlServer.Veritabani.Tablo(B_SQL, S, "@TUR", If(ComboBox16.SelectedIndex = 0, 38, 39), "@STOK", XGrid1.X_NULN(Satir, "sid"), "@CARI", Val(TextBox19.Tag))
+    End Sub
+
 End Class

@@ -114,4 +114,20 @@ Public Class Teklif_Olay_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>"Teklifleri Göster" lists the confirmed offers of the focused line's stock.</summary>
+    <Fact>
+    Public Sub Satirin_stogunun_teklifleri_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Teklif()
+                            F.BFis_Kaydet.PerformClick()
+                            F.XGrid1.GridView1.FocusedRowHandle = 0
+                            F.MenuItem4.PerformClick()
+                            Dim T As DataTable = F.XGrid2.DataSource
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(F.TextBox19.Text, T.Rows(0)("ckod").ToString)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
