@@ -295,4 +295,60 @@ Partial Public Class TEKLIFLER
         XGrid2.DataSource = Global.SqlServer.Veritabani.Tablo(B_SQL, S, "@TUR", If(ComboBox16.SelectedIndex = 0, 38, 39), "@STOK", XGrid1.X_NULN(Satir, "sid"), "@CARI", Val(TextBox19.Tag))
     End Sub
 
+    '---------------------------------------------------------------- the unit picker over the grid (as on the sales invoice)
+
+    Private Birim_Dolduruluyor As Boolean = False
+
+    ''' <summary>On the unit column of an open offer's stock line the unit picker opens over the cell with the card's three units.</summary>
+    Private Sub Birim_Secici_Ac(sender As Object, e As EventArgs) Handles XGrid1.XGrid_FocusedColumnChanged, XGrid1.XGrid_FocusedRowChanged
+        BIRIMLER.Visible = False
+        If Button7.Enabled = False OrElse XGrid1.GridView1.FocusedColumn Is Nothing Then Exit Sub
+        If XGrid1.GridView1.FocusedColumn.Name <> "sabirim" OrElse XGrid1.X_NULN(XGrid1.X_Secili_Satir, "sid") = 0 Then Exit Sub
+        Dim reftur As String = XGrid1.X_NULA(XGrid1.X_Secili_Satir, "a_reftur")
+        If reftur = "SPK" Or reftur = "DPK" Or reftur = "RBK" Then Exit Sub
+        Dim Kordinat As Rectangle = XGrid1.X_Koordinat(XGrid1.GridView1.FocusedRowHandle, XGrid1.GridView1.FocusedColumn.AbsoluteIndex)
+        Dim rTablo As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_birim, a_1birim, a_1brmcar, a_2birim, a_2brmcar FROM " & KUL.tfrm & "stok WHERE a_id = @ID", "@ID", XGrid1.X_NULN(XGrid1.X_Secili_Satir, "sid"))
+        Birim_Dolduruluyor = True
+        BIRIMLER.Items.Clear()
+        ' Each item is the unit name padded to 30 characters, a space, then its multiplier.
+        BIRIMLER.Items.Add(Yasla(NULA(rTablo, 0, "a_birim"), 30, "SOL") & " " & "1")
+        BIRIMLER.Items.Add(Yasla(NULA(rTablo, 0, "a_1birim"), 30, "SOL") & " " & NULD(rTablo, 0, "a_1brmcar"))
+        BIRIMLER.Items.Add(Yasla(NULA(rTablo, 0, "a_2birim"), 30, "SOL") & " " & NULD(rTablo, 0, "a_2brmcar"))
+        BIRIMLER.Location = New Point(Kordinat.X + 1 + XGrid1.Location.X, Kordinat.Y + XGrid1.Location.Y)
+        BIRIMLER.Size = New Size(Kordinat.Width, Kordinat.Height)
+        BIRIMLER.Visible = True
+        BIRIMLER.BringToFront()
+        BIRIMLER.Text = Yasla(XGrid1.X_NULA(XGrid1.X_Secili_Satir, "sabirim"), 30, "SOL") & " " & XGrid1.X_NULD(XGrid1.X_Secili_Satir, "sbrmcarp")
+        Birim_Dolduruluyor = False
+        BIRIMLER.Focus()
+    End Sub
+
+    ''' <summary>Left goes back to the quantity cell of the same line, Enter or Right on to the unit price.</summary>
+    Private Sub BIRIMLER_KeyDown(sender As Object, e As KeyEventArgs) Handles BIRIMLER.KeyDown
+        Dim Sutun As String = ""
+        If e.KeyCode = Keys.Left Then Sutun = "sbrmmik"
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Right Then Sutun = "sbrmfiy"
+        If Sutun = "" Then Exit Sub
+        e.Handled = True
+        XGrid1.Focus()
+        XGrid1.GridView1.FocusedRowHandle = XGrid1.X_Secili_Satir
+        XGrid1.GridView1.FocusedColumn = XGrid1.GridView1.Columns(Sutun)
+        XGrid1.GridView1.ShowEditor()
+    End Sub
+
+    ''' <summary>The unit chosen goes on the line with its multiplier; the unit price is the base price times the multiplier; the line is recalculated and saved.</summary>
+    Private Sub BIRIMLER_SelectedIndexChanged(sender As Object, e As EventArgs) Handles BIRIMLER.SelectedIndexChanged
+        If Trim(Mid(BIRIMLER.Text, 1, 30)) = "" OrElse Birim_Dolduruluyor Then Exit Sub
+        Dim SATIR As Integer = XGrid1.X_Secili_Satir
+        Dim CARPAN As Double = Val(Trim(Mid(BIRIMLER.Text, 30, Len(BIRIMLER.Text))))
+        Dim ESKI_FIY As Double = XGrid1.X_NULD(SATIR, "sfiyat")
+        If CARPAN <= 0 Then CARPAN = 1
+        SW = True
+        XGrid1.GridView1.SetRowCellValue(SATIR, "sabirim", Trim(Mid(BIRIMLER.Text, 1, 30)))
+        XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmfiy", ESKI_FIY * CARPAN)
+        XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmcarp", CARPAN)
+        If XGrid1.X_NULN(SATIR, "sid") <> 0 Then T_kalem_duzelt(SATIR, XGrid1.X_NULA(SATIR, "skod"))
+        SW = False
+    End Sub
+
 End Class
