@@ -195,6 +195,8 @@ Partial Public Class TEKLIFLER
         Revizyona_Yaz("Teklifdet", "TeklifRdet", TUR, ID, {"a_ref_mas"}, {"@P1", REV})
         Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "Teklifmas SET a_kesin = 0 WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
         Onay_Durumu(0)
+        ' The reason box is also read by the list's search (Button2) as an offer number: it is emptied once written.
+        TextBox38.Text = ""
         GroupBox9.Visible = False
         TextBox9.Focus()
     End Sub
