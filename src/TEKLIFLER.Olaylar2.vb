@@ -147,4 +147,210 @@ Partial Public Class TEKLIFLER
         TextBox20.Text = Format(Val(V_SIL(TextBox20.Text)), "##,##0.#0######")
     End Sub
 
+    '---------------------------------------------------------------- confirming an offer and taking the confirmation back
+
+    ''' <summary>The offer's screen as confirmed (KESIN 1) or open for change (0), as belge_duzelt sets it.</summary>
+    Private Sub Onay_Durumu(ByVal KESIN As Long)
+        BFis_Kaydet.Text = If(KESIN <> 0, XL_ONAYIPTAL, XL_ONAYLA)
+        Button7.Enabled = (KESIN = 0)
+        For Each C As Control In {TextBox20, TextBox7, TextBox19, TextBox12, ComboBox7, Button10, Button14, Button12}
+            C.Enabled = (KESIN = 0)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' "Onayla": the saved offer is written and confirmed (belge_kaydet with a_kesin 1). On a confirmed offer the button reads
+    ''' "Onay İptal": the revision panel (GroupBox9) shows the user, the date and the next revision number and asks why.
+    ''' </summary>
+    Private Sub BFis_Kaydet_Click(sender As Object, e As EventArgs) Handles BFis_Kaydet.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belge onaylanamaz.", "T") : TextBox7.Focus() : Exit Sub
+        If BFis_Kaydet.Text = XL_ONAYIPTAL Then
+            If Not Onay_Silebilirmi(Me) Then TextBox9.Focus() : Exit Sub
+            Label72.Text = KUL.ADI
+            Label74.Text = TTAR.TARIH
+            Label76.Text = (NULN(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT COUNT(*) AS SAY FROM " & KUL.tfrm & "TeklifRmas WHERE a_tur = @TUR AND a_id = @ID",
+                "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text)), 0, "SAY") + 1).ToString
+            TextBox38.Text = ""
+            GroupBox9.BringToFront()
+            GroupBox9.Visible = True
+            TextBox38.Focus()
+            Exit Sub
+        End If
+        belge_kaydet(1)
+        Onay_Durumu(NULN(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_kesin FROM " & KUL.tfrm & "Teklifmas WHERE a_tur = @TUR AND a_id = @ID",
+            "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text)), 0, "a_kesin"))
+    End Sub
+
+    ''' <summary>
+    ''' "Onay İptal" of the revision panel: the confirmed offer is kept as a revision that the revision screen (TEKLIFLER_R)
+    ''' lists, its header in TeklifRmas under a new a_ref_id with the number, user, date and reason, its lines in TeklifRdet
+    ''' under that a_ref_mas; then the offer is open for change again.
+    ''' </summary>
+    Private Sub SimpleButton8_Click(sender As Object, e As EventArgs) Handles SimpleButton8.Click
+        If Trim(TextBox38.Text) = "" Then SORU("Uyarı", "Revizyon sebebi girilmelidir.", "T") : TextBox38.Focus() : Exit Sub
+        Dim TUR As Long = CLng(Val(FTUR.Tag)), ID As Long = CLng(Val(K_ID.Text))
+        Dim REV As Long = CLng(NULN(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT ISNULL(MAX(a_ref_id), 0) + 1 AS YID FROM " & KUL.tfrm & "TeklifRmas"), 0, "YID"))
+        Revizyona_Yaz("Teklifmas", "TeklifRmas", TUR, ID, {"a_ref_id", "a_rev_no", "a_rev_user", "a_rev_date", "a_rev_ack"},
+            {"@P1", REV, "@P2", Label76.Text, "@P3", CStr(Val(KUL.KOD)), "@P4", Now, "@P5", Trim(TextBox38.Text)})
+        Revizyona_Yaz("Teklifdet", "TeklifRdet", TUR, ID, {"a_ref_mas"}, {"@P1", REV})
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "Teklifmas SET a_kesin = 0 WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
+        Onay_Durumu(0)
+        ' The reason box is also read by the list's search (Button2) as an offer number: it is emptied once written.
+        TextBox38.Text = ""
+        GroupBox9.Visible = False
+        TextBox9.Focus()
+    End Sub
+
+    ''' <summary>Copies the offer's rows of KAYNAK into HEDEF: the columns both tables have, and the revision's own columns (EK) with their values (PRM, @P1 on).</summary>
+    Private Sub Revizyona_Yaz(ByVal KAYNAK As String, ByVal HEDEF As String, ByVal TUR As Long, ByVal ID As Long, ByVal EK() As String, ByVal PRM() As Object)
+        Dim K As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tfrm & KAYNAK & " WHERE 1 = 0")
+        Dim H As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tfrm & HEDEF & " WHERE 1 = 0")
+        Dim ORTAK As New List(Of String)
+        For Each C As DataColumn In H.Columns
+            If K.Columns.Contains(C.ColumnName) AndAlso Array.IndexOf(EK, C.ColumnName.ToLower) < 0 Then ORTAK.Add(C.ColumnName)
+        Next
+        Dim DEGER As New List(Of String)
+        For i As Integer = 1 To EK.Length
+            DEGER.Add("@P" & i)
+        Next
+        Dim P As New List(Of Object)(PRM)
+        P.AddRange({"@TUR", TUR, "@ID", ID})
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & HEDEF & " (" & String.Join(", ", ORTAK.Concat(EK)) & ") SELECT " &
+            String.Join(", ", ORTAK.Concat(DEGER)) & " FROM " & KUL.tfrm & KAYNAK & " WHERE a_tur = @TUR AND a_id = @ID", P.ToArray)
+    End Sub
+
+    '---------------------------------------------------------------- the lines' menu
+
+    ''' <summary>The right button opens the lines' menu (ContextMenu2) where it is pressed.</summary>
+    Private Sub XGrid1_XGrid_MouseDown(sender As Object, e As MouseEventArgs) Handles XGrid1.XGrid_MouseDown
+        If e.Button = MouseButtons.Right Then ContextMenu2.Show(CType(XGrid1, Control), New Point(e.X, e.Y))
+    End Sub
+
+    ''' <summary>"Teklif Detayı": the focused line's properties (Teklifdetoz) in the details panel (TEKDET), where Profil Ekle and Kaydet work on them.</summary>
+    Private Sub TeklifDetay_Click(sender As Object, e As EventArgs) Handles TeklifDetay.Click
+        If KKON.Text = X_YENI_KAYIT OrElse XGrid1.CurrentCell Is Nothing Then Exit Sub
+        If XGrid1.X_NULN(XGrid1.CurrentCell.RowIndex, "sid") = 0 Then Exit Sub
+        TEKDET.Size = New Size(420, 250)
+        DG5.DataSource = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_ozellik, a_izahat FROM " & KUL.tfrm & "Teklifdetoz WHERE a_tur = @TUR AND a_id = @ID AND a_sira = @SIRA ORDER BY a_no",
+            "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text), "@SIRA", XGrid1.X_NULN(XGrid1.CurrentCell.RowIndex, "sira"))
+        DG5.CaptionText = "[" & XGrid1.X_NULA(XGrid1.CurrentCell.RowIndex, "sadi") & "] Özellikleri"
+        DG5.ReadOnly = Not Button7.Enabled
+        Label34.Text = ""
+        TEKDET.BringToFront()
+        TEKDET.Visible = True
+    End Sub
+
+    ''' <summary>"Döküman Bağla": the documents kept for this offer (Dokuman_Takip, owner the offer's type and id).</summary>
+    Private Sub MenuItem6_Click(sender As Object, e As EventArgs) Handles MenuItem6.Click
+        If KKON.Text = X_YENI_KAYIT Then SORU("Uyarı", "Kaydedilmemiş belgeye döküman bağlanamaz.", "T") : TextBox7.Focus() : Exit Sub
+        Dim D As New Dokuman_Takip
+        D.DOK_TUR.Text = CStr(Val(FTUR.Tag))
+        D.K_ID.Text = K_ID.Text
+        D.MdiParent = F_ANA
+        D.Show()
+    End Sub
+
+    '---------------------------------------------------------------- the offers panel (GroupBox7, after the sales invoice's)
+
+    ''' <summary>"Teklifleri Göster": the confirmed offer lines of the focused line's stock, the customer or both (ComboBox15), received or given (ComboBox16), over the lines.</summary>
+    Private Sub MenuItem4_Click(sender As Object, e As EventArgs) Handles MenuItem4.Click
+        If XGrid2.GridView1.Columns.Count = 0 Then
+            Dim YZ As New Font("Arial", 8, FontStyle.Bold)
+            Dim KOLON() As String = {"tarih", "Tarih", "skod", "Stok Kodu", "sadi", "Stok Adı", "miktar", "Miktar", "a_brmfiy", "Fiyat", "a_kdv", "Kdv%", "a_isk", "İsk%",
+                                     "ckod", "Cari Kodu", "cadi", "Cari Adı", "a_ack", "Açıklama", "a_kod", "İşlem Nosu", "a_bno", "Belge Nosu"}
+            For i As Integer = 0 To KOLON.Length - 1 Step 2
+                XGrid2.X_Kolon_Ekle("T", i \ 2, KOLON(i + 1), KOLON(i), 100, 200, If(i >= 6 AndAlso i <= 12, "0", ""), If(i = 0, "dd.MM.yyyy", ""), 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, YZ)
+            Next
+            ComboBox16.Items.AddRange({Sozlukde_Bul("Alınan", L_LISAN), Sozlukde_Bul("Verilen", L_LISAN)})
+            ComboBox16.SelectedIndex = If(Val(FTUR.Tag) = 38, 0, 1)
+            ComboBox15.Items.AddRange({Sozlukde_Bul("Stok bazında", L_LISAN), Sozlukde_Bul("Cari bazında", L_LISAN), Sozlukde_Bul("Stok + Cari bazında", L_LISAN)})
+            ComboBox15.SelectedIndex = 0
+        End If
+        GroupBox7.Location = New Point(0, 0)
+        GroupBox7.Size = New Size(Panel6.Width, Panel6.Height)
+        XGrid2.Size = New Size(GroupBox7.Width - 170, GroupBox7.Height - 30)
+        For Each C As Control In {ComboBox16, ComboBox15, ComboBox13, SimpleButton6}
+            C.Left = GroupBox7.Width - 160
+        Next
+        GroupBox7.BringToFront()
+        GroupBox7.Visible = True
+        TEKLIF_BUL()
+    End Sub
+
+    Private Sub Teklif_Filtresi_Degisti(sender As Object, e As EventArgs) Handles ComboBox15.SelectedIndexChanged, ComboBox16.SelectedIndexChanged
+        TEKLIF_BUL()
+    End Sub
+
+    ''' <summary>Lists the panel's offer lines, as the sales invoice's TEKLIF_BUL does, into XGrid2.</summary>
+    Public Sub TEKLIF_BUL()
+        If GroupBox7.Visible = False Then Exit Sub
+        Dim F As String = KUL.tfrm
+        Dim S As String = "SELECT D.a_tur, D.a_id, D.a_sira, D.a_tarih AS tarih, K.a_kod AS skod, K.a_adi AS sadi, D.a_mik AS miktar, C.a_kod AS ckod, C.a_adi AS cadi," &
+            " D.a_ack, D.a_brmfiy, D.a_kdv, D.a_isk, M.a_kod, M.a_bno" &
+            " FROM " & F & "Teklifdet AS D INNER JOIN " & F & "Teklifmas AS M ON D.a_tur = M.a_tur AND D.a_id = M.a_id" &
+            " INNER JOIN " & F & "stok AS K ON D.a_stok_id = K.a_id INNER JOIN " & F & "cari AS C ON D.a_cari_id = C.a_id" &
+            " WHERE D.a_tur = @TUR AND M.a_kesin = 1"
+        Dim Satir As Integer = If(XGrid1.CurrentCell Is Nothing, 0, XGrid1.CurrentCell.RowIndex)
+        If ComboBox15.SelectedIndex <> 1 Then S &= " AND D.a_stok_id = @STOK"
+        If ComboBox15.SelectedIndex <> 0 Then S &= " AND D.a_cari_id = @CARI"
+        S &= " ORDER BY D.a_tarih"
+        XGrid2.DataSource = Global.SqlServer.Veritabani.Tablo(B_SQL, S, "@TUR", If(ComboBox16.SelectedIndex = 0, 38, 39), "@STOK", XGrid1.X_NULN(Satir, "sid"), "@CARI", Val(TextBox19.Tag))
+    End Sub
+
+    '---------------------------------------------------------------- the unit picker over the grid (as on the sales invoice)
+
+    Private Birim_Dolduruluyor As Boolean = False
+
+    ''' <summary>On the unit column of an open offer's stock line the unit picker opens over the cell with the card's three units.</summary>
+    Private Sub Birim_Secici_Ac(sender As Object, e As EventArgs) Handles XGrid1.XGrid_FocusedColumnChanged, XGrid1.XGrid_FocusedRowChanged
+        BIRIMLER.Visible = False
+        If Button7.Enabled = False OrElse XGrid1.GridView1.FocusedColumn Is Nothing Then Exit Sub
+        If XGrid1.GridView1.FocusedColumn.Name <> "sabirim" OrElse XGrid1.X_NULN(XGrid1.X_Secili_Satir, "sid") = 0 Then Exit Sub
+        Dim reftur As String = XGrid1.X_NULA(XGrid1.X_Secili_Satir, "a_reftur")
+        If reftur = "SPK" Or reftur = "DPK" Or reftur = "RBK" Then Exit Sub
+        Dim Kordinat As Rectangle = XGrid1.X_Koordinat(XGrid1.GridView1.FocusedRowHandle, XGrid1.GridView1.FocusedColumn.AbsoluteIndex)
+        Dim rTablo As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_birim, a_1birim, a_1brmcar, a_2birim, a_2brmcar FROM " & KUL.tfrm & "stok WHERE a_id = @ID", "@ID", XGrid1.X_NULN(XGrid1.X_Secili_Satir, "sid"))
+        Birim_Dolduruluyor = True
+        BIRIMLER.Items.Clear()
+        ' Each item is the unit name padded to 30 characters, a space, then its multiplier.
+        BIRIMLER.Items.Add(Yasla(NULA(rTablo, 0, "a_birim"), 30, "SOL") & " " & "1")
+        BIRIMLER.Items.Add(Yasla(NULA(rTablo, 0, "a_1birim"), 30, "SOL") & " " & NULD(rTablo, 0, "a_1brmcar"))
+        BIRIMLER.Items.Add(Yasla(NULA(rTablo, 0, "a_2birim"), 30, "SOL") & " " & NULD(rTablo, 0, "a_2brmcar"))
+        BIRIMLER.Location = New Point(Kordinat.X + 1 + XGrid1.Location.X, Kordinat.Y + XGrid1.Location.Y)
+        BIRIMLER.Size = New Size(Kordinat.Width, Kordinat.Height)
+        BIRIMLER.Visible = True
+        BIRIMLER.BringToFront()
+        BIRIMLER.Text = Yasla(XGrid1.X_NULA(XGrid1.X_Secili_Satir, "sabirim"), 30, "SOL") & " " & XGrid1.X_NULD(XGrid1.X_Secili_Satir, "sbrmcarp")
+        Birim_Dolduruluyor = False
+        BIRIMLER.Focus()
+    End Sub
+
+    ''' <summary>Left goes back to the quantity cell of the same line, Enter or Right on to the unit price.</summary>
+    Private Sub BIRIMLER_KeyDown(sender As Object, e As KeyEventArgs) Handles BIRIMLER.KeyDown
+        Dim Sutun As String = ""
+        If e.KeyCode = Keys.Left Then Sutun = "sbrmmik"
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Right Then Sutun = "sbrmfiy"
+        If Sutun = "" Then Exit Sub
+        e.Handled = True
+        XGrid1.Focus()
+        XGrid1.GridView1.FocusedRowHandle = XGrid1.X_Secili_Satir
+        XGrid1.GridView1.FocusedColumn = XGrid1.GridView1.Columns(Sutun)
+        XGrid1.GridView1.ShowEditor()
+    End Sub
+
+    ''' <summary>The unit chosen goes on the line with its multiplier; the unit price is the base price times the multiplier; the line is recalculated and saved.</summary>
+    Private Sub BIRIMLER_SelectedIndexChanged(sender As Object, e As EventArgs) Handles BIRIMLER.SelectedIndexChanged
+        If Trim(Mid(BIRIMLER.Text, 1, 30)) = "" OrElse Birim_Dolduruluyor Then Exit Sub
+        Dim SATIR As Integer = XGrid1.X_Secili_Satir
+        Dim CARPAN As Double = Val(Trim(Mid(BIRIMLER.Text, 30, Len(BIRIMLER.Text))))
+        Dim ESKI_FIY As Double = XGrid1.X_NULD(SATIR, "sfiyat")
+        If CARPAN <= 0 Then CARPAN = 1
+        SW = True
+        XGrid1.GridView1.SetRowCellValue(SATIR, "sabirim", Trim(Mid(BIRIMLER.Text, 1, 30)))
+        XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmfiy", ESKI_FIY * CARPAN)
+        XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmcarp", CARPAN)
+        If XGrid1.X_NULN(SATIR, "sid") <> 0 Then T_kalem_duzelt(SATIR, XGrid1.X_NULA(SATIR, "skod"))
+        SW = False
+    End Sub
+
 End Class

@@ -31,4 +31,103 @@ Public Class Teklif_Olay_Testleri
                             Assert.Equal(5.0, NULD(C, 0, "a_mik"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>"Onayla" confirms the saved offer; "Onay İptal" with a reason keeps it as revision 1 (header and lines) and opens it again.</summary>
+    <Fact>
+    Public Sub Teklif_onaylanir_ve_onay_iptali_revizyon_yazar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.TEKLIFLER
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 39
+                            F.Button3.PerformClick()
+                            F.TextBox19.Text = Cari_Ac()
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(20, 40))
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.BFis_Kaydet.PerformClick()
+                            Assert.False(F.Button7.Enabled)
+                            Dim Kesin = Function() NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tfrm & "Teklifmas WHERE a_tur = 39 AND a_id = @ID", "@ID", ID), 0, "a_kesin")
+                            Assert.Equal(1.0, Kesin())
+                            F.BFis_Kaydet.PerformClick()
+                            Assert.Equal("1", F.Label76.Text)
+                            F.TextBox38.Text = "Fiyat değişti"
+                            F.SimpleButton8.PerformClick()
+                            Assert.True(F.Button7.Enabled)
+                            F.Close()
+                            Assert.Equal(0.0, Kesin())
+                            Dim R = Oturum.Tablo("SELECT a_ref_id, a_rev_no, a_rev_ack FROM " & KUL.tfrm & "TeklifRmas WHERE a_tur = 39 AND a_id = @ID", "@ID", ID)
+                            Assert.Equal(1, R.Rows.Count)
+                            Assert.Equal("Fiyat değişti", NULA(R, 0, "a_rev_ack"))
+                            Dim D = Oturum.Tablo("SELECT a_mik FROM " & KUL.tfrm & "TeklifRdet WHERE a_tur = 39 AND a_id = @ID AND a_ref_mas = @REF", "@ID", ID, "@REF", NULN(R, 0, "a_ref_id"))
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>A saved offer (39) with one line.</summary>
+    Private Function Kayitli_Teklif() As GALBEREX.TEKLIFLER
+        Dim F As New GALBEREX.TEKLIFLER
+        F.MdiParent = GALBEREX.genel.F_ANA
+        F.Show()
+        F.ComboBox2.SelectedValue = 39
+        F.Button3.PerformClick()
+        F.TextBox19.Text = Cari_Ac()
+        F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+        Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(20, 40))
+        F.Button7.PerformClick()
+        Return F
+    End Function
+
+    ''' <summary>"Teklif Detayı" opens the focused line's properties; what is added there is saved for the line.</summary>
+    <Fact>
+    Public Sub Teklif_satirinin_ozellikleri_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Teklif()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.XGrid1.GridView1.FocusedRowHandle = 0
+                            F.TeklifDetay.PerformClick()
+                            Assert.True(F.TEKDET.Visible)
+                            CType(F.DG5.DataSource, DataTable).Rows.Add("Renk", "Mavi")
+                            F.Button25.PerformClick()
+                            F.Close()
+                            Dim D = Oturum.Tablo("SELECT a_ozellik, a_izahat FROM " & KUL.tfrm & "Teklifdetoz WHERE a_tur = 39 AND a_id = @ID", "@ID", ID)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal("Mavi", NULA(D, 0, "a_izahat"))
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Döküman Bağla" opens the document list of the saved offer.</summary>
+    <Fact>
+    Public Sub Teklifin_dokumanlari_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Teklif()
+                            F.MenuItem6.PerformClick()
+                            Dim D As GALBEREX.Dokuman_Takip = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.Dokuman_Takip)().Last()
+                            Assert.Equal("39", D.DOK_TUR.Text)
+                            Assert.Equal(F.K_ID.Text, D.K_ID.Text)
+                            D.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Teklifleri Göster" lists the confirmed offers of the focused line's stock.</summary>
+    <Fact>
+    Public Sub Satirin_stogunun_teklifleri_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Teklif()
+                            F.BFis_Kaydet.PerformClick()
+                            F.XGrid1.GridView1.FocusedRowHandle = 0
+                            F.MenuItem4.PerformClick()
+                            Dim T As DataTable = F.XGrid2.DataSource
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(F.TextBox19.Text, T.Rows(0)("ckod").ToString)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
