@@ -145,4 +145,53 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Ozel_grup_listeden_secilip_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim GRUP As String = "Grup " & KOD
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Gruplu " & KOD
+                            Arayuz.Acilinca(Of GALBEREX.CARIGRP)(Sub(G)
+                                                                     G.TextBox1.Text = GRUP
+                                                                     G.B_KAYIT.PerformClick()
+                                                                     G.ListBox1.SelectedItem = GRUP
+                                                                     G.B_SEC.PerformClick()
+                                                                 End Sub)
+                            F.TabControl1.SelectedTabPage = F.TabPage4
+                            F.Button52.PerformClick()
+                            Assert.Equal(GRUP, F.G3.Text)
+                            F.B_KAYIT.PerformClick()
+                            Assert.Equal(GRUP, NULA(Oturum.Tablo("SELECT a_ogrup3 FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_ogrup3"))
+                            F.Close()
+                        End Sub)
+    End Sub
+    <Fact>
+    Public Sub Muhasebe_hesabi_karttan_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim ANA As String = "7" & KOD.Substring(1)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "muhpln (a_id, a_kod, a_adi, a_tur, a_calis) VALUES (@ID, @KOD, N'Ana', N'A', N'E')", "@ID", TSAY.MAX_HPLAN(1), "@KOD", ANA)
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Muhasebeli " & KOD
+                            F.TabControl1.SelectedTabPage = F.TabPage4
+                            F.MUH_TEXT.Text = ANA & ".01"
+                            F.SimpleButton9.PerformClick()
+                            F.B_KAYIT.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT P.a_adi, P.a_tur FROM " & KUL.tfrm & "cari C INNER JOIN " & KUL.tfrm & "muhpln P ON C.a_hpid = P.a_id WHERE C.a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal("Muhasebeli " & KOD, NULA(T, 0, "a_adi"))
+                            Assert.Equal("T", NULA(T, 0, "a_tur"))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
