@@ -1180,6 +1180,11 @@ Partial Public Class CARI
                 T.MdiParent = genel.F_ANA : T.Show()
                 T.TextBox6.Text = Trim(TextBox1.Text)
                 T.Button1.PerformClick()
+            Case XL_COMBO4_ITEM25
+                Dim T As New Cari_Borc_Taksit
+                T.CariIDD = Val(K_ID.Text) : T.CariKOD = Trim(TextBox1.Text) : T.CariAdi = Trim(TextBox2.Text)
+                T.CariBorc = Val(V_SIL(Label20.Text))
+                T.MdiParent = genel.F_ANA : T.Show()
             Case XL_COMBO4_ITEM08 : Fis_Ac(New CARI_ISLEM, 23)
             Case XL_COMBO4_ITEM09 : Fis_Ac(New CARI_ISLEM, 24)
             Case XL_COMBO4_ITEM12 : Fis_Ac(New KASA_ISLEM, 29)

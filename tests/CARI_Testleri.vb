@@ -194,4 +194,22 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Kalan_borc_taksit_yapilandirmasi_carisiyle_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Dim ID As Long = CLng(NULN(Kaydet(F, KOD, "Borçlu " & KOD, "150"), 0, "a_id"))
+                            F.B_BUL.PerformClick()
+                            F.ComboBox4.Text = F.XL_COMBO4_ITEM25
+                            F.Button12.PerformClick()
+                            Dim T As GALBEREX.Cari_Borc_Taksit = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.Cari_Borc_Taksit)().Last()
+                            Assert.Equal(ID, T.CariIDD)
+                            Assert.Equal(150.0, T.CariBorc, 2)
+                            T.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
