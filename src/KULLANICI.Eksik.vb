@@ -201,6 +201,15 @@ Partial Public Class KULLANICI
         TV1.CollapseAll()
     End Sub
 
+    ''' <summary>Yetki sekmesinde Kaydet'in (SimpleButton7) yanındaki iki düğme: bütün menüler Evet / Hayır (KMY_4 / KMY_5 gibi).</summary>
+    Private Sub SimpleButton5_Click(sender As Object, e As EventArgs) Handles SimpleButton5.Click
+        Tum_Yetki(True)
+    End Sub
+
+    Private Sub SimpleButton6_Click(sender As Object, e As EventArgs) Handles SimpleButton6.Click
+        Tum_Yetki(False)
+    End Sub
+
     Private Sub Secili_Yetki(ByVal onOff As Boolean)
         If TV1.SelectedNode Is Nothing Then Exit Sub
         Dim D As TreeListNode = TryCast(TV1.SelectedNode.Tag, TreeListNode)

@@ -77,4 +77,26 @@ Public Class KULLANICI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Butun_menu_yetkileri_kapatilip_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("U")
+                            Dim ID As Long = Ekle(KOD, "y1", False)
+                            Dim F As New GALBEREX.KULLANICI
+                            F.Show()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage7
+                            F.SimpleButton6.PerformClick()
+                            F.SimpleButton7.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_yetki FROM tbl_yetki WHERE a_userid = @ID", "@ID", ID)
+                            Assert.NotEqual(0, T.Rows.Count)
+                            Assert.All(T.Rows.Cast(Of DataRow)(), Sub(R) Assert.Equal("H", R("a_yetki").ToString))
+                            F.SimpleButton5.PerformClick()
+                            F.SimpleButton7.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_yetki FROM tbl_yetki WHERE a_userid = @ID AND a_yetki = N'H'", "@ID", ID).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
