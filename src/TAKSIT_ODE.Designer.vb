@@ -440,7 +440,7 @@ Partial Class TAKSIT_ODE
         Me.SimpleButton4.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton4.Name = "SimpleButton4"
         Me.SimpleButton4.TabIndex = 3
-        Me.SimpleButton4.Text = "..."
+        Me.SimpleButton4.Text = "Faiz"
         '
         'SplitContainer2
         '
@@ -494,7 +494,7 @@ Partial Class TAKSIT_ODE
         Me.SimpleButton5.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton5.Name = "SimpleButton5"
         Me.SimpleButton5.TabIndex = 4
-        Me.SimpleButton5.Text = "..."
+        Me.SimpleButton5.Text = "Çek / Senet"
         '
         'Label41
         '

@@ -142,4 +142,33 @@ Partial Public Class TAKSIT_ODE
         If XGrid2.RowCount = 0 Then Exit Sub
         Button14_Click(sender, e)
     End Sub
+
+    ''' <summary>
+    ''' Faiz: the overdue interest of the list (Label22) through TAKSIT_ODE_FAIZ, as an instalment or an invoice collected into the
+    ''' cash box or bank of the payment (ComboBox1, TextBox11); the list is read again afterwards.
+    ''' </summary>
+    Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
+        If Val(TextBox6.Tag) = 0 Or Val(Label22.Tag) = 0 Then Exit Sub
+        Dim KASA As Boolean = (ComboBox1.Text = Sozlukde_Bul("Kasa", L_LISAN))
+        Dim F As New TAKSIT_ODE_FAIZ
+        F.Cari_ID = Val(TextBox6.Tag)
+        F.Faiz_Tutar = Val(Label22.Tag)
+        F.Sube_ID = Val(CB_IS_SUBE.SelectedValue & "")
+        F.Ode_Tur = If(KASA, 29, 65)
+        If KASA Then F.Kasa_ID = Val(TextBox11.Tag) Else F.Banka_ID = Val(TextBox11.Tag)
+        F.ShowDialog()
+        If Val(F.Tag & "") <> 0 Then TAKSIT_ODE_oku()
+        F.Dispose()
+    End Sub
+
+    ''' <summary>Çek / Senet: the customer's cheques and notes in the portfolio are applied to its open instalments (TAKSIT_ODE_CEKSEN); the list is read again.</summary>
+    Private Sub SimpleButton5_Click(sender As Object, e As EventArgs) Handles SimpleButton5.Click
+        If Val(TextBox6.Tag) = 0 Then Exit Sub
+        Dim F As New TAKSIT_ODE_CEKSEN
+        F.C_ID = Val(TextBox6.Tag)
+        F.Tutar = Val(V_SIL(Label11.Text))
+        F.Yer = "TAKSIT"
+        F.ShowDialog()
+        TAKSIT_ODE_oku()
+    End Sub
 End Class

@@ -3,16 +3,16 @@ Imports eyaz.eyazdll4
 ''' <summary>The instalment plan (TAKSIT, opened as the customer debt voucher opens it) and its payment (TAKSIT_ODE).</summary>
 Public Class Taksit_Testleri
     ''' <summary>A plan of 900 in 3 instalments on day 15 for a new customer, saved through TAKSIT; gives the voucher id.</summary>
-    Private Shared Function Plan_Kaydet(ByVal KOD As String, ByVal CARI As Long) As Long
+    Private Shared Function Plan_Kaydet(ByVal KOD As String, ByVal CARI As Long, Optional ByVal TARIH As String = "15.12.2026") As Long
         Dim KID As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tper & "takdet WHERE a_tur = 10"), 0, "N"))
         Dim T As New GALBEREX.TAKSIT
-        T.EV_TARIH = "15.12.2026"
-        T.TbTarih1.TextBox1.Text = "15.12.2026"
+        T.EV_TARIH = TARIH
         T.K_ID.Tag = KID : T.FTUR.Tag = 10
         T.Label3.Text = KOD : T.Label3.Tag = CARI
         T.L_BORC_TOPLAMI.Text = "900"
-        T.TbTarih2.TextBox1.Text = "15.12.2026"
+        T.TbTarih2.TextBox1.Text = TARIH
         T.Show()
+        T.TbTarih1.TextBox1.Text = TARIH
         T.TN_TakSay.TextBox1.Text = "3"
         T.RadioButton1.Checked = True
         T.ComboBox1.SelectedIndex = 14
@@ -63,6 +63,31 @@ Public Class Taksit_Testleri
                             Dim N As DataTable = Oturum.Tablo("SELECT a_mebla FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C", "@C", CARI)
                             Assert.Equal(1, N.Rows.Count)
                             Assert.Equal(100.0, NULD(N, 0, "a_mebla"))
+                            O.Close()
+                        End Sub)
+    End Sub
+    <Fact>
+    Public Sub Gecikme_faizi_taksit_olarak_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("T")
+                            Dim CARI As Long = Oturum.Cari_Ac(KOD)
+                            Plan_Kaydet(KOD, CARI, "15.01.2020")
+                            Dim O As New GALBEREX.TAKSIT_ODE
+                            O.Show()
+                            O.Label16.Text = "3"
+                            O.TextBox6.Text = KOD
+                            O.Button1.PerformClick()
+                            Dim FAIZ As Double = Val(O.Label22.Tag)
+                            Assert.True(FAIZ > 0)
+                            Arayuz.Acilinca(Of GALBEREX.TAKSIT_ODE_FAIZ)(Sub(F)
+                                                                             F.RB_Taksit.Checked = True
+                                                                             F.B_KAYIT.PerformClick()
+                                                                         End Sub)
+                            O.SimpleButton4.PerformClick()
+                            Dim D As DataTable = Oturum.Tablo("SELECT a_borcu FROM " & KUL.tper & "takdet WHERE a_tur = 24 AND a_cari = @C", "@C", CARI)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(FAIZ, NULD(D, 0, "a_borcu"), 2)
                             O.Close()
                         End Sub)
     End Sub
