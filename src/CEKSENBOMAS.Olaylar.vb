@@ -284,6 +284,40 @@ Partial Public Class CEKSENBOMAS
         Kart_Ac("I")
     End Sub
 
+    ''' <summary>
+    ''' Sıralı Evrak Kopyala: the chosen line's new card is copied TN_ADET times, each due TN_PERYOT months (Ay) or days (Gün)
+    ''' after the one before, with the next portfolio and serial numbers; the copies join the lines and Kaydet writes them.
+    ''' </summary>
+    Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
+        If Satirlar Is Nothing OrElse XGrid2.X_Secili_Satir < 0 OrElse XGrid2.X_Secili_Satir >= Satirlar.Rows.Count Then Exit Sub
+        If B_ONAY.Text = XL_ONAYIPTAL Then MKUTU("Onaylı bordro değiştirilemez.", "T", "Uyarı") : Exit Sub
+        Dim R As DataRow = Satirlar.Rows(XGrid2.X_Secili_Satir)
+        Dim ISTUR As Long = Deg(R, "a_isturid")
+        If Array.IndexOf(New Long() {1, 2, 3, 4, 37, 38, 39, 40}, ISTUR) < 0 Then MKUTU("Yalnız yeni girilen evrak kopyalanır.", "T", "Uyarı") : Exit Sub
+        If TN_ADET.L_Deger <= 0 Or TN_PERYOT.L_Deger <= 0 Then MKUTU("Adet ve peryot girilmemiş.", "T", "Uyarı") : Exit Sub
+        Dim KID As Long = Deg(R, "KID")
+        Dim K As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tper & "cskart WHERE a_id = @ID", "@ID", KID)
+        If K.Rows.Count = 0 OrElse IsDBNull(K.Rows(0)("a_vadetar")) Then Exit Sub
+        Dim Vade As Date = CDate(K.Rows(0)("a_vadetar"))
+        Dim PNO As String = NULA(K, 0, "a_portno"), SERI As String = NULA(K, 0, "a_serino")
+        Dim Kolonlar As New List(Of String)
+        For Each C As DataColumn In K.Columns
+            If C.ColumnName <> "a_id" Then Kolonlar.Add(C.ColumnName)
+        Next
+        For i As Integer = 1 To TN_ADET.L_Deger
+            Vade = If(RadioButton1.Checked, Vade.AddDays(TN_PERYOT.L_Deger), Vade.AddMonths(TN_PERYOT.L_Deger))
+            PNO = Kod_URET_2005(B_SQL, PNO, KUL.tper & "cskart", "a_portno")
+            If SERI <> "" Then SERI = Kod_URET_2005(B_SQL, SERI, KUL.tper & "cskart", "a_serino")
+            Dim YID As Long = NULN(SqlServer.Veritabani.Tablo(B_SQL, "INSERT INTO " & KUL.tper & "cskart (" & String.Join(", ", Kolonlar) & ") SELECT " & String.Join(", ", Kolonlar) &
+                " FROM " & KUL.tper & "cskart WHERE a_id = @ID SELECT SCOPE_IDENTITY() AS DEGER", "@ID", KID), 0, "DEGER")
+            If YID = 0 Then MKUTU("Kayıt Açılamadı.", "T", "Hata") : Exit For
+            SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "cskart SET a_portno = @PNO, a_serino = @SERI, a_vadetar = @VADE WHERE a_id = @ID",
+                "@PNO", PNO, "@SERI", SERI, "@VADE", Vade, "@ID", YID)
+            Satirlar.Rows.Add(0, YID, Val(KKON.Tag & ""), ISTUR, 0, R("a_ack"), PNO, SERI, R("BORCLU"), Vade, R("BANKA"), Deg(R, "TUTAR"))
+        Next
+        Toplam_Bul()
+    End Sub
+
     ''' <summary>Sil: the chosen line; a saved line is taken off the slip with its records at once.</summary>
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         If Satirlar Is Nothing OrElse XGrid2.X_Secili_Satir < 0 OrElse XGrid2.X_Secili_Satir >= Satirlar.Rows.Count Then Exit Sub

@@ -55,4 +55,42 @@ Public Class Ceksenbomas_Testleri
                             Assert.Equal(Cari, NULA(H, 0, "a_kod"))
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Sirali_evrak_kopyasi_aylik_vadelerle_bordroya_girer()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Belge_Yardim.Cari_Ac()
+                            Dim PNO As String = Oturum.Kod("PS")
+                            Dim F As New GALBEREX.CEKSENBOMAS
+                            F.Show()
+                            F.CMB_ETUR.SelectedValue = 100
+                            F.B_EKLE.PerformClick()
+                            Dim BNO As String = Oturum.Kod("B")
+                            F.TM_KOD.Metin.Text = BNO
+                            F.TB_CID.Metin.Text = Cari
+                            Kutudan_Cik(F.TB_CID.Metin)
+                            F.Cmb_Islem.SelectedValue = 1
+                            Arayuz.Acilinca(Of GALBEREX.CEKSENKART)(Sub(Kart)
+                                                                       Kart.TM_PNOSU.Metin.Text = PNO
+                                                                       Kart.TN_TUTAR.TextBox1.Text = "400"
+                                                                       Kart.B_KAYDET.PerformClick()
+                                                                       Kart.B_KAPAT.PerformClick()
+                                                                   End Sub)
+                            F.Button2.PerformClick()
+                            Application.DoEvents()
+                            F.TN_ADET.TextBox1.Text = "2"
+                            F.TN_PERYOT.TextBox1.Text = "1"
+                            F.RadioButton2.Checked = True
+                            F.Button16.PerformClick()
+                            Assert.Equal(3, F.XGrid2.RowCount)
+                            F.B_KAYDET.PerformClick()
+                            F.Close()
+                            Dim K As DataTable = Oturum.Tablo("SELECT k.a_portno, k.a_vadetar, k.a_tutar FROM " & KUL.tper & "csbmas m JOIN " & KUL.tper & "csbdet d ON d.a_masid = m.a_id" &
+                                " JOIN " & KUL.tper & "cskart k ON k.a_id = d.a_kartid WHERE m.a_kod = @KOD ORDER BY k.a_vadetar", "@KOD", BNO)
+                            Assert.Equal(3, K.Rows.Count)
+                            Assert.Equal(1200.0, K.Rows.Cast(Of DataRow)().Sum(Function(R) CDbl(R("a_tutar"))), 2)
+                            Assert.Equal(CDate(K.Rows(0)("a_vadetar")).AddMonths(2), CDate(K.Rows(2)("a_vadetar")))
+                            Assert.Equal(3, K.Rows.Cast(Of DataRow)().Select(Function(R) R("a_portno").ToString).Distinct().Count())
+                        End Sub)
+    End Sub
 End Class
