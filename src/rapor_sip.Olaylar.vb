@@ -67,4 +67,20 @@ Partial Public Class rapor_sip
     Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox3.CheckedChanged
         ComboBox10.Enabled = CheckBox3.Checked
     End Sub
+    ''' <summary>Cari kodu (TextBox5): F3 cari listesi açar; kutu bırakılınca carinin adı TextBox4'e, id'si TextBox4.Tag'e gelir (Button1'in D.a_cari_id süzgeci).</summary>
+    Private Sub TextBox5_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox5.KeyDown
+        If e.KeyCode <> Keys.F3 Then Exit Sub
+        Dim YAR As New A_YARDIM
+        YAR.YUKLE("CARI_Y")
+        YAR.ShowDialog()
+        If YAR.KOD <> "" Then TextBox5.Text = YAR.KOD : TextBox5_LostFocus(sender, e)
+        YAR.Dispose()
+        TextBox5.Focus()
+    End Sub
+
+    Private Sub TextBox5_LostFocus(sender As Object, e As EventArgs) Handles TextBox5.LostFocus
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Trim(TextBox5.Text))
+        TextBox4.Tag = NULN(DT, 0, "a_id")
+        TextBox4.Text = NULA(DT, 0, "a_adi")
+    End Sub
 End Class
