@@ -29,4 +29,27 @@ Partial Public Class CARI
         MUH_TEXT.Tag = ID
         MUH_L2.Text = Trim(TextBox2.Text)
     End Sub
+    ''' <summary>
+    ''' 1. / 2. kefil: "..." cari listesini açar; seçilen carinin kimlik no, adı, telefonları, adresi ve nüfus bilgileri
+    ''' o kefilin kutularına yazılır (kart kaydında a_kef1_* / a_kef2_* olur).
+    ''' </summary>
+    Private Sub Kefil_Click(sender As Object, e As EventArgs) Handles SimpleButton11.Click, SimpleButton12.Click
+        Dim YAR As New CARI_Y
+        YAR.ShowDialog()
+        Dim KOD As String = YAR.KOD
+        YAR.Dispose()
+        If KOD = "" Then Exit Sub
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_tckimlik, a_adi, a_ftel, a_fgsm, a_fadres1, a_fadres2, a_fadres3, a_baba, a_ana, a_dogyer, a_dogtar FROM " &
+            KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD)
+        If DT.Rows.Count = 0 Then Exit Sub
+        Dim Birinci As Boolean = (sender Is SimpleButton11)
+        Dim Kutular() As TextBox = If(Birinci, {TextBox66, TextBox67, TextBox68, TextBox69, TextBox70, TextBox71, TextBox72, TextBox80, TextBox81, TextBox82},
+                                     {TextBox73, TextBox74, TextBox75, TextBox76, TextBox77, TextBox78, TextBox79, TextBox83, TextBox84, TextBox85})
+        Dim Alanlar() As String = {"a_tckimlik", "a_adi", "a_ftel", "a_fgsm", "a_fadres1", "a_fadres2", "a_fadres3", "a_baba", "a_ana", "a_dogyer"}
+        For i As Integer = 0 To Alanlar.Length - 1
+            Kutular(i).Text = NULA(DT, 0, Alanlar(i))
+        Next
+        Dim Tarih As eyaz.TbTarih = If(Birinci, TbTarih3, TbTarih4)
+        If Not IsDBNull(DT.Rows(0)("a_dogtar")) Then Tarih.TextBox1.Text = CDate(DT.Rows(0)("a_dogtar")).ToString("dd.MM.yyyy")
+    End Sub
 End Class

@@ -70,8 +70,7 @@ Partial Public Class rapor_sip
     ''' <summary>Cari kodu (TextBox5): F3 cari listesi açar; kutu bırakılınca carinin adı TextBox4'e, id'si TextBox4.Tag'e gelir (Button1'in D.a_cari_id süzgeci).</summary>
     Private Sub TextBox5_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox5.KeyDown
         If e.KeyCode <> Keys.F3 Then Exit Sub
-        Dim YAR As New A_YARDIM
-        YAR.YUKLE("CARI_Y")
+        Dim YAR As New CARI_Y
         YAR.ShowDialog()
         If YAR.KOD <> "" Then TextBox5.Text = YAR.KOD : TextBox5_LostFocus(sender, e)
         YAR.Dispose()

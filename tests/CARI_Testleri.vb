@@ -212,4 +212,36 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Kefil_cari_listesinden_secilip_karta_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KEFIL As String = Oturum.Kod("K")
+                            Oturum.Cari_Ac(KEFIL)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari SET a_tckimlik = N'12345678901', a_baba = N'Ali', a_fgsm = N'5551112233' WHERE a_kod = @KOD", "@KOD", KEFIL)
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Kefilli " & KOD
+                            F.TabControl1.SelectedTabPage = F.TabPage11
+                            Arayuz.Acilinca(Of GALBEREX.CARI_Y)(Sub(Y)
+                                                                   Y.ComboBox1.SelectedIndex = 0
+                                                                   Y.ComboBox4.SelectedIndex = 1
+                                                                   Y.TextBox1.Text = KEFIL
+                                                                   Y.XBUL.PerformClick()
+                                                                   Y.XSEC.PerformClick()
+                                                               End Sub)
+                            F.SimpleButton11.PerformClick()
+                            F.B_KAYIT.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_kef1_tck, a_kef1_adi, a_kef1_gsm, a_kef1_baba FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal("12345678901", NULA(T, 0, "a_kef1_tck"))
+                            Assert.Equal("Cari " & KEFIL, NULA(T, 0, "a_kef1_adi"))
+                            Assert.Equal("5551112233", NULA(T, 0, "a_kef1_gsm"))
+                            Assert.Equal("Ali", NULA(T, 0, "a_kef1_baba"))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
