@@ -32,8 +32,7 @@ Partial Public Class TAKSIT
     End Sub
 
     ''' <summary>Peşinat, tarihi, vade farkı, taksit sayısı ya da tutarı değişince toplamlar ve ortalama vade yeniden hesaplanır.</summary>
-    Private Sub Pesin_LostFocus(sender As Object, e As EventArgs) Handles TN_Pesin.xEYAZ_LostFocus, TbTarih2.xEYAZ_LostFocus, L_Vade_Farki.LostFocus,
-            TN_TakSay.xEYAZ_LostFocus, TN_TakTut.xEYAZ_LostFocus
+    Private Sub Pesin_LostFocus(sender As Object, e As EventArgs) Handles TN_Pesin.xEYAZ_LostFocus, TbTarih2.xEYAZ_LostFocus, L_Vade_Farki.LostFocus, TN_TakSay.xEYAZ_LostFocus, TN_TakTut.xEYAZ_LostFocus
         If sender Is L_Vade_Farki Then L_Vade_Farki.Text = Format(Val(V_SIL(L_Vade_Farki.Text)), "###,###.00")
         If XGrid1.RowCount > 0 Then Toplam_Hesapla()
     End Sub
