@@ -312,6 +312,45 @@ Partial Public Class MUHFIS
         Rapor_Goster("r_muhfis.frx", Fis_Satirlari(New List(Of Long()) From {New Long() {Val(FTUR.Tag), Val(K_ID.Text)}}))
     End Sub
 
+    ''' <summary>
+    ''' Fişleri Birleştir (list menu): the chosen vouchers of one type, none approved or in use, become the first of them: the
+    ''' others' lines follow its lines, numbered on; the documents integrated into them (EntegreEvrakDuzelt's tables that the schema
+    ''' holds) point at it; the emptied vouchers go as Sil removes them, and the first one's totals are summed again.
+    ''' </summary>
+    Private Sub MenuItem37_Click(sender As Object, e As EventArgs) Handles MenuItem37.Click
+        Dim L As New List(Of Long())
+        For Each F As Long() In Secili_Fisler()
+            If Not L.Exists(Function(X) X(0) = F(0) AndAlso X(1) = F(1)) Then L.Add(F)
+        Next
+        If L.Count < 2 Then MKUTU("Birleştirilecek en az iki fiş seçiniz.", "T", "Uyarı") : Exit Sub
+        Dim TUR As Long = L(0)(0), HEDEF As Long = L(0)(1)
+        For Each F As Long() In L
+            If F(0) <> TUR Then MKUTU("Yalnız aynı türdeki fişler birleştirilir.", "T", "Uyarı") : Exit Sub
+            If NULN(SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_kesin FROM " & KUL.tper & "muhmas WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", F(1)), 0, "a_kesin") = 1 Then
+                MKUTU("Onaylı fiş birleştirilemez.", "T", "Uyarı") : Exit Sub
+            End If
+            If Belge_Kilitli_mi("MUHFIS", TUR, F(1), 0) Then MKUTU("Başkası Tarafından Kullanılan Fiş Birleştirilemez.", "T", "Uyarı") : Exit Sub
+        Next
+        If MKUTU("Seçilen Fişler Birleştirilecektir." & vbCrLf & "Devam Etmek İstiyormusunuz?", "HE", "Uyarı") = XL_Hayir Then Exit Sub
+        Dim Baglar As New List(Of String()) From {New String() {KUL.tper & "stkhmas", "mf_tur", "mf_id"}, New String() {KUL.tper & "nakitgc", "mf_tur", "mf_id"},
+            New String() {KUL.tper & "csbmas", "a_muhtur", "a_muhid"}, New String() {KUL.tper & "smm", "mf_tur", "mf_id"}, New String() {KUL.tper & "virmas", "mf_tur", "mf_id"},
+            New String() {KUL.tper & "giderpus", "mf_tur", "mf_id"}}
+        For i As Integer = 1 To L.Count - 1
+            Dim ID As Long = L(i)(1)
+            Dim SON As Long = NULN(SqlServer.Veritabani.Tablo(B_SQL, "SELECT COALESCE(MAX(a_sira), 0) AS son FROM " & KUL.tper & "muhdet WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", HEDEF), 0, "son")
+            SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "muhdet SET a_id = @HEDEF, a_sira = a_sira + @SON, a_sirano = a_sirano + @SON WHERE a_tur = @TUR AND a_id = @ID",
+                "@HEDEF", HEDEF, "@SON", SON, "@TUR", TUR, "@ID", ID)
+            For Each B As String() In Baglar
+                SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & B(0) & " SET " & B(2) & " = @HEDEF WHERE " & B(1) & " = @TUR AND " & B(2) & " = @ID", "@HEDEF", HEDEF, "@TUR", TUR, "@ID", ID)
+            Next
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "muhmas WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "nots WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
+        Next
+        SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "muhmas SET a_borc = (SELECT COALESCE(SUM(a_borc), 0) FROM " & KUL.tper & "muhdet WHERE a_tur = @TUR AND a_id = @ID)," &
+            " a_alacak = (SELECT COALESCE(SUM(a_alacak), 0) FROM " & KUL.tper & "muhdet WHERE a_tur = @TUR AND a_id = @ID) WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", HEDEF)
+        Button2_Click(sender, e)
+    End Sub
+
     ''' <summary>Grafik Yazdır (list menu): the focused voucher; Grafik Toplu Yazdır and Detaylı Rapor: every chosen one with its lines.</summary>
     Private Sub MenuItem2_Click(sender As Object, e As EventArgs) Handles MenuItem2.Click
         If DGV1.Rows.Count <= 0 Then Exit Sub

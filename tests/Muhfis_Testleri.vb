@@ -99,4 +99,33 @@ Public Class Muhfis_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Secilen_fisler_ilkinde_birlestirilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim A = Fis_Gir(100, 100)
+                            Dim IDA As Long = Val(A.K_ID.Text)
+                            A.Close()
+                            Dim B = Fis_Gir(40, 40)
+                            Dim IDB As Long = Val(B.K_ID.Text)
+                            B.Close()
+                            Dim F As New GALBEREX.MUHFIS
+                            F.Show()
+                            F.TbTarih1.TextBox1.Text = "01.01.2000" : F.TbTarih2.TextBox1.Text = "31.12.2099"
+                            F.Button2.PerformClick()
+                            F.DGV1.GridView1.ClearSelection()
+                            For i As Integer = 0 To F.DGV1.Rows.Count - 1
+                                If NULN(F.DGV1, i, "a_tur") = 45 AndAlso (NULN(F.DGV1, i, "a_id") = IDA OrElse NULN(F.DGV1, i, "a_id") = IDB) Then F.DGV1.GridView1.SelectRow(i)
+                            Next
+                            F.MenuItem37.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "muhmas WHERE a_tur = 45 AND a_id = @ID", "@ID", IDB).Rows.Count)
+                            Dim M = Oturum.Tablo("SELECT a_borc, a_alacak FROM " & KUL.tper & "muhmas WHERE a_tur = 45 AND a_id = @ID", "@ID", IDA)
+                            Assert.Equal(140.0, NULD(M, 0, "a_borc"), 2)
+                            Assert.Equal(140.0, NULD(M, 0, "a_alacak"), 2)
+                            Dim D = Oturum.Tablo("SELECT a_sira FROM " & KUL.tper & "muhdet WHERE a_tur = 45 AND a_id = @ID ORDER BY a_sira", "@ID", IDA)
+                            Assert.Equal(4, D.Rows.Count)
+                            Assert.Equal(4, D.Rows.Cast(Of DataRow)().Select(Function(R) CInt(R("a_sira"))).Distinct().Count())
+                        End Sub)
+    End Sub
 End Class
