@@ -194,7 +194,7 @@ Namespace eyaz
             ' the firm's table whose ids a card counter gives ("": none known)
             Private Shared ReadOnly Kart_Tablolari As String() = {"", "stok", "cari", "ambar", "banka", "", "meslek", "bolum", "gorev", "ozelgun",
                 "otv", "faturatur", "harekettur", "stoktur", "mesajtip", "mesajsablon", "psablon", "idsinif", "tekozmas", "tekdur", "sube",
-                "", "odetur", "yazar", "yayinevi", "malitablo", "maliformul", "", "", "",
+                "muhpln", "odetur", "yazar", "yayinevi", "malitablo", "maliformul", "", "", "",
                 "", "", "", ""}
 
             Private Shared Function Kart(ByVal ad As String, ByVal n As Integer) As Long
