@@ -41,7 +41,7 @@ Partial Public Class A_YARDIM
             Case "TEK_DURUM_Y" : TABLO = KUL.tfrm & "Tekdur" : Baslik = "Teklif Durumları"
             Case "SUBE_Y" : TABLO = KUL.tfrm & "sube" : Baslik = "Şubeler"
             Case "STOKTUR_Y", "STOKTUR1_Y", "STOKTUR2_Y", "STOKTUR3_Y"
-                TABLO = KUL.tfrm & LCase(Replace(KEY, "_Y", "")) : Baslik = "Stok Grupları"
+                TABLO = KUL.tfrm & Replace(KEY, "_Y", "").ToLowerInvariant : Baslik = "Stok Grupları"
                 Durumlar = {XL_Tumu, XL_Aktif, XL_Pasif}
             Case "ODETUR_Y" : TABLO = KUL.tfrm & "odetur" : Baslik = "Ödeme Türleri"
             Case "ODEMEPL_Y" : TABLO = KUL.tfrm & "odepln" : Baslik = "Ödeme Planları"
@@ -69,7 +69,7 @@ Partial Public Class A_YARDIM
             Case "PuantajGrup_Y" : TABLO = KUL.tfrm & "PuantajGrup" : Baslik = "Puantaj Grupları"
             Case "FLISTE_Y" : TABLO = KUL.tfrm & "flistem" : Baslik = "Fiyat Listeleri"
             Case Else
-                TABLO = KUL.tfrm & LCase(Replace(KEY, "_Y", ""))
+                TABLO = KUL.tfrm & Replace(KEY, "_Y", "").ToLowerInvariant
         End Select
         If Ek_Alan <> "" Then ALANS &= ", " & Ek_Alan
         Me.Text = Sozlukde_Bul(Baslik, L_LISAN)

@@ -244,4 +244,25 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Ara_cari_listesinden_secilen_karti_bulur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Oturum.Cari_Ac(KOD)
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            Arayuz.Acilinca(Of GALBEREX.A_YARDIM)(Sub(Y)
+                                                                      Y.ComboBox1.SelectedIndex = 0
+                                                                      Y.ComboBox4.SelectedIndex = 1
+                                                                      Y.TextBox1.Text = KOD
+                                                                      Y.XBUL.PerformClick()
+                                                                      Y.XSEC.PerformClick()
+                                                                  End Sub)
+                            F.B_ARA.PerformClick()
+                            Assert.Equal("Cari " & KOD, F.TextBox2.Text)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class

@@ -119,7 +119,7 @@ Public Class Muhfis_Testleri
                             Next
                             F.MenuItem37.PerformClick()
                             F.Close()
-                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "muhmas WHERE a_tur = 45 AND a_id = @ID", "@ID", IDB).Rows.Count)
+                            Assert.True(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "muhmas WHERE a_tur = 45 AND a_id = @ID", "@ID", IDB).Rows.Count = 0, String.Join("|", Oturum.Mesajlar))
                             Dim M = Oturum.Tablo("SELECT a_borc, a_alacak FROM " & KUL.tper & "muhmas WHERE a_tur = 45 AND a_id = @ID", "@ID", IDA)
                             Assert.Equal(140.0, NULD(M, 0, "a_borc"), 2)
                             Assert.Equal(140.0, NULD(M, 0, "a_alacak"), 2)
