@@ -145,4 +145,124 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Ozel_grup_listeden_secilip_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim GRUP As String = "Grup " & KOD
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Gruplu " & KOD
+                            Arayuz.Acilinca(Of GALBEREX.CARIGRP)(Sub(G)
+                                                                     G.TextBox1.Text = GRUP
+                                                                     G.B_KAYIT.PerformClick()
+                                                                     G.ListBox1.SelectedItem = GRUP
+                                                                     G.B_SEC.PerformClick()
+                                                                 End Sub)
+                            F.TabControl1.SelectedTabPage = F.TabPage4
+                            F.Button52.PerformClick()
+                            Assert.Equal(GRUP, F.G3.Text)
+                            F.B_KAYIT.PerformClick()
+                            Assert.Equal(GRUP, NULA(Oturum.Tablo("SELECT a_ogrup3 FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_ogrup3"))
+                            F.Close()
+                        End Sub)
+    End Sub
+    <Fact>
+    Public Sub Muhasebe_hesabi_karttan_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim ANA As String = "7" & KOD.Substring(1)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "muhpln (a_id, a_kod, a_adi, a_tur, a_calis) VALUES (@ID, @KOD, N'Ana', N'A', N'E')", "@ID", TSAY.MAX_HPLAN(1), "@KOD", ANA)
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Muhasebeli " & KOD
+                            F.TabControl1.SelectedTabPage = F.TabPage4
+                            F.MUH_TEXT.Text = ANA & ".01"
+                            F.SimpleButton9.PerformClick()
+                            F.B_KAYIT.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT P.a_adi, P.a_tur FROM " & KUL.tfrm & "cari C INNER JOIN " & KUL.tfrm & "muhpln P ON C.a_hpid = P.a_id WHERE C.a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal("Muhasebeli " & KOD, NULA(T, 0, "a_adi"))
+                            Assert.Equal("T", NULA(T, 0, "a_tur"))
+                            F.Close()
+                        End Sub)
+    End Sub
+    <Fact>
+    Public Sub Kalan_borc_taksit_yapilandirmasi_carisiyle_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Dim ID As Long = CLng(NULN(Kaydet(F, KOD, "Borçlu " & KOD, "150"), 0, "a_id"))
+                            F.B_BUL.PerformClick()
+                            F.ComboBox4.Text = F.XL_COMBO4_ITEM25
+                            F.Button12.PerformClick()
+                            Dim T As GALBEREX.Cari_Borc_Taksit = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.Cari_Borc_Taksit)().Last()
+                            Assert.Equal(ID, T.CariIDD)
+                            Assert.Equal(150.0, T.CariBorc, 2)
+                            T.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
+    <Fact>
+    Public Sub Kefil_cari_listesinden_secilip_karta_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KEFIL As String = Oturum.Kod("K")
+                            Oturum.Cari_Ac(KEFIL)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari SET a_tckimlik = N'12345678901', a_baba = N'Ali', a_fgsm = N'5551112233' WHERE a_kod = @KOD", "@KOD", KEFIL)
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Kefilli " & KOD
+                            F.TabControl1.SelectedTabPage = F.TabPage11
+                            Arayuz.Acilinca(Of GALBEREX.CARI_Y)(Sub(Y)
+                                                                   Y.ComboBox1.SelectedIndex = 0
+                                                                   Y.ComboBox4.SelectedIndex = 1
+                                                                   Y.TextBox1.Text = KEFIL
+                                                                   Y.XBUL.PerformClick()
+                                                                   Y.XSEC.PerformClick()
+                                                               End Sub)
+                            F.SimpleButton11.PerformClick()
+                            F.B_KAYIT.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_kef1_tck, a_kef1_adi, a_kef1_gsm, a_kef1_baba FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal("12345678901", NULA(T, 0, "a_kef1_tck"))
+                            Assert.Equal("Cari " & KEFIL, NULA(T, 0, "a_kef1_adi"))
+                            Assert.Equal("5551112233", NULA(T, 0, "a_kef1_gsm"))
+                            Assert.Equal("Ali", NULA(T, 0, "a_kef1_baba"))
+                            F.Close()
+                        End Sub)
+    End Sub
+    <Fact>
+    Public Sub Ara_cari_listesinden_secilen_karti_bulur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Oturum.Cari_Ac(KOD)
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            Arayuz.Acilinca(Of GALBEREX.A_YARDIM)(Sub(Y)
+                                                                      Y.ComboBox1.SelectedIndex = 0
+                                                                      Y.ComboBox4.SelectedIndex = 1
+                                                                      Y.TextBox1.Text = KOD
+                                                                      Y.XBUL.PerformClick()
+                                                                      Y.XSEC.PerformClick()
+                                                                  End Sub)
+                            F.B_ARA.PerformClick()
+                            Assert.Equal("Cari " & KOD, F.TextBox2.Text)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
