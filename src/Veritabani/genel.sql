@@ -121,8 +121,8 @@ GO
 
 CREATE TABLE [dbo].[tbl_dovkur] (
     [a_did] [int] NULL,
-    [a_spsatis] [nvarchar](255) NULL,
-    [a_spalis] [nvarchar](255) NULL,
+    [a_spsatis] [float] NULL,
+    [a_spalis] [float] NULL,
     [a_tarih] [datetime] NULL
 );
 GO
