@@ -1,4 +1,4 @@
-﻿Imports eyaz
+Imports eyaz
 Imports eyaz.eyazdll4
 
 ' Event handlers of the purchase invoice that no piece held: written after the sales invoice
