@@ -305,7 +305,7 @@ Partial Public Class FATURA_AL
         End If
 
         ' Parameter 026 picks which grid rows reach tbl_fatklm. With 0, every row with a stock id
-        ' is written. With 1, only rows whose stkcdet a_fateh is E or e are written. Any other
+        ' is written. With 1, only rows whose stkgdet a_fateh is E or e are written. Any other
         ' value writes no rows, yet printing still goes ahead.
         Uzunluk = Val(Parametre(-1, "026"))
 
@@ -325,7 +325,7 @@ Partial Public Class FATURA_AL
                 ' This is the source line for the grid row, found by itur, ino and sira. Only its
                 ' first row is used.
                 sql_cumle += " SELECT a_durum, a_atar, a_ack, a_fateh, a_fatfiyat, a_asorti_id , a_asorti_mik"
-                sql_cumle += " FROM " & KUL.tper & "stkcdet "
+                sql_cumle += " FROM " & KUL.tper & "stkgdet "
                 sql_cumle += " WHERE (a_tur = " & NULN(XGrid1, x, "itur") & ") AND (a_id = " & NULN(XGrid1, x, "ino") & ") AND (a_sira = " & NULN(XGrid1, x, "sira") & ")"
                 veri_tablo2 = SQL_TABLO(sql_cumle)
                 ' For assortment rows, the detail lines pointing back through a_refsira become a
@@ -448,7 +448,7 @@ Partial Public Class FATURA_AL
                 End If
 
                 If Uzunluk = 1 Then
-                    ' In mode 1 the unit price is replaced by stkcdet a_fatfiyat, and the amount
+                    ' In mode 1 the unit price is replaced by stkgdet a_fatfiyat, and the amount
                     ' is recomputed as that price times smik (12.5 × 4 = 50). The discount and VAT
                     ' columns still come from the grid and are not recalculated.
                     If NULA(veri_tablo2, 0, "a_fateh") = "E" Or NULA(veri_tablo2, 0, "a_fateh") = "e" Then
