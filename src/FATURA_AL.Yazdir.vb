@@ -16,7 +16,7 @@ Partial Public Class FATURA_AL
     Private Sub Button23_Click(sender As Object, e As EventArgs) Handles Button23.Click
         Dim Uzunluk As Long = 0.0
         Dim Sinif As New sinifmatbu
-        Dim sql_cumle As String = ""
+        Dim sql_cumle As String = "", P As New List(Of Object)
         Dim Veri_Tablo As New DataTable
         Dim Veri_Tablo1 As New DataTable
         Dim veri_tablo2 As New DataTable
@@ -56,10 +56,10 @@ Partial Public Class FATURA_AL
         ' The currency name and unit on Sinif are set only when a currency is selected.
         If Val(ComboBox17.SelectedValue) <> 0 Then
             sql_cumle = ""
-            sql_cumle = "SELECT a_id, a_kod, a_adi, a_abrm, a_bsay, a_tur, a_sd, a_cuser, a_muser, a_bloke "
+            P.Clear() : sql_cumle = "SELECT a_id, a_kod, a_adi, a_abrm, a_bsay, a_tur, a_sd, a_cuser, a_muser, a_bloke "
             sql_cumle += " FROM tbl_doviz"
-            sql_cumle += " WHERE a_id = " & Val(ComboBox17.SelectedValue)
-            Veri_Tablo = SQL_TABLO(sql_cumle, "T", False, False, False)
+            sql_cumle += " WHERE a_id = " & Prm(P, Val(ComboBox17.SelectedValue))
+            Veri_Tablo = Global.SqlServer.Veritabani.Tablo(B_SQL, sql_cumle, P.ToArray())
             Sinif.Dov_Adi = NULA(Veri_Tablo, 0, "a_kod")
             Sinif.Dov_Krs = NULA(Veri_Tablo, 0, "a_abrm")
         End If
@@ -139,10 +139,10 @@ Partial Public Class FATURA_AL
 
             '*****************BELGE SATIRLARI*****************
             sql_cumle = ""
-            sql_cumle = "SELECT a_id, a_kod, a_adi, a_yetkili, a_fadres1, a_fadres2, a_fadres3, a_ftel, a_ffax, a_fvd, a_fvn"
+            P.Clear() : sql_cumle = "SELECT a_id, a_kod, a_adi, a_yetkili, a_fadres1, a_fadres2, a_fadres3, a_ftel, a_ffax, a_fvd, a_fvn"
             sql_cumle += " FROM tbl_firma"
-            sql_cumle += " WHERE(a_id = " & Val(KUL.FIRMA) & ")"
-            Veri_Tablo = SQL_TABLO(sql_cumle, "T", False, False, False)
+            sql_cumle += " WHERE(a_id = " & Prm(P, Val(KUL.FIRMA)) & ")"
+            Veri_Tablo = Global.SqlServer.Veritabani.Tablo(B_SQL, sql_cumle, P.ToArray())
 
             Dim Frm As New FR_Goster
             Frm.R_TUR = "DATA1"
@@ -162,10 +162,10 @@ Partial Public Class FATURA_AL
 
         '************************YAZDIRILMA SAYISI TESPIT EDIYORUM*********************
         sql_cumle = ""
-        sql_cumle = "SELECT a_tur, a_id, a_yazsay"
+        P.Clear() : sql_cumle = "SELECT a_tur, a_id, a_yazsay"
         sql_cumle += " FROM " & KUL.tper & "stkhmas"
-        sql_cumle += " WHERE (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ")"
-        Veri_Tablo = SQL_TABLO(sql_cumle, "T", False, False, False)
+        sql_cumle += " WHERE (a_tur = " & Prm(P, Val(FTUR.Tag)) & ") AND (a_id = " & Prm(P, Val(K_ID.Text)) & ")"
+        Veri_Tablo = Global.SqlServer.Veritabani.Tablo(B_SQL, sql_cumle, P.ToArray())
 
         ' A No answer to the reprint question leaves before the counter update, so the count stays
         ' as it was.
@@ -178,10 +178,10 @@ Partial Public Class FATURA_AL
         ' The counter is raised before any output is produced, so it counts the attempt even when
         ' the Uzunluk check below aborts or no output choice matches. An UPDATE that matches no
         ' header row changes nothing.
-        sql_cumle = "Update " & KUL.tper & "stkhmas"
-        sql_cumle += " SET a_yazsay = " & NULN(Veri_Tablo, 0, "a_yazsay") + 1
-        sql_cumle += " WHERE (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ")"
-        SQL_KOS(sql_cumle, False)
+        P.Clear() : sql_cumle = "Update " & KUL.tper & "stkhmas"
+        sql_cumle += " SET a_yazsay = " & Prm(P, NULN(Veri_Tablo, 0, "a_yazsay") + 1)
+        sql_cumle += " WHERE (a_tur = " & Prm(P, Val(FTUR.Tag)) & ") AND (a_id = " & Prm(P, Val(K_ID.Text)) & ")"
+        Global.SqlServer.Veritabani.Calistir(B_SQL, sql_cumle, P.ToArray())
 
 
         '****************************************************************************
@@ -193,10 +193,10 @@ Partial Public Class FATURA_AL
 
         ' These are the lot rows recorded against this document. They are packed into five
         ' comma-separated lines below.
-        sql_cumle = "SELECT a_tur, a_id, a_sira, a_stok_id, a_lotno, a_giren, a_cikan, a_sonkultar, a_cari_id, a_depo_id, a_tarih, a_b1, a_b2, a_b3, a_b4, a_b5"
+        P.Clear() : sql_cumle = "SELECT a_tur, a_id, a_sira, a_stok_id, a_lotno, a_giren, a_cikan, a_sonkultar, a_cari_id, a_depo_id, a_tarih, a_b1, a_b2, a_b3, a_b4, a_b5"
         sql_cumle += " FROM " & KUL.tfrm & "stokparti"
-        sql_cumle += " WHERE (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ")"
-        stkcparti = SQL_TABLO(sql_cumle, "T", False, False, False)
+        sql_cumle += " WHERE (a_tur = " & Prm(P, Val(FTUR.Tag)) & ") AND (a_id = " & Prm(P, Val(K_ID.Text)) & ")"
+        stkcparti = Global.SqlServer.Veritabani.Tablo(B_SQL, sql_cumle, P.ToArray())
 
 
         For x = 0 To stkcparti.Rows.Count - 1
@@ -248,16 +248,16 @@ Partial Public Class FATURA_AL
         ' These are the other documents, with a different a_tur, whose detail lines are billed
         ' into this invoice through a_fattur and a_fatid. GROUP BY keeps one row per document even
         ' when it has many lines.
-        sql_cumle = "SELECT stkhmas.a_kod, stkhmas.a_bno, stkhmas.a_tarih"
+        P.Clear() : sql_cumle = "SELECT stkhmas.a_kod, stkhmas.a_bno, stkhmas.a_tarih"
         sql_cumle += " FROM "
         sql_cumle += " " & KUL.tper & "stkhdet AS stkhdet INNER JOIN"
         sql_cumle += " " & KUL.tper & "stkhmas AS stkhmas ON stkhdet.a_tur = stkhmas.a_tur AND stkhdet.a_id = stkhmas.a_id"
         sql_cumle += " WHERE "
-        sql_cumle += " (stkhdet.a_tur <> " & Val(FTUR.Tag) & ") "
-        sql_cumle += " AND (stkhdet.a_fattur = " & Val(FTUR.Tag) & ") "
-        sql_cumle += " AND (stkhdet.a_fatid = " & Val(K_ID.Text) & ")"
+        sql_cumle += " (stkhdet.a_tur <> " & Prm(P, Val(FTUR.Tag)) & ") "
+        sql_cumle += " AND (stkhdet.a_fattur = " & Prm(P, Val(FTUR.Tag)) & ") "
+        sql_cumle += " AND (stkhdet.a_fatid = " & Prm(P, Val(K_ID.Text)) & ")"
         sql_cumle += " GROUP BY  stkhmas.a_kod, stkhmas.a_bno, stkhmas.a_tarih"
-        asorti = SQL_TABLO(sql_cumle, "T", False, False, False)
+        asorti = Global.SqlServer.Veritabani.Tablo(B_SQL, sql_cumle, P.ToArray())
 
 
         For x = 0 To asorti.Rows.Count - 1
@@ -314,31 +314,31 @@ Partial Public Class FATURA_AL
         sql_cumle = ""
         ' tbl_fatklm is shared and separated only by a_user. This user's old rows must go before
         ' the inserts, or rows from earlier prints would show up on this invoice.
-        sql_cumle = "DELETE FROM tbl_fatklm"
-        sql_cumle += " WHERE (a_user = " & KUL.KOD & ")"
-        SQL_KOS(sql_cumle, False)
+        P.Clear() : sql_cumle = "DELETE FROM tbl_fatklm"
+        sql_cumle += " WHERE (a_user = " & Prm(P, CLng(Val(KUL.KOD))) & ")"
+        Global.SqlServer.Veritabani.Calistir(B_SQL, sql_cumle, P.ToArray())
         '****************ÜRÜNLERİ NORMAL STOKTAN TOPLUYORUM VE GRIDE EKL*********************************
         For x = 0 To XGrid1.Rows.Count - 1
             ' Grid rows without a stock id are left out of the print table.
             If NULN(XGrid1, x, "sid") <> 0 Then
-                sql_cumle = ""
+                P.Clear() : sql_cumle = ""
                 ' This is the source line for the grid row, found by itur, ino and sira. Only its
                 ' first row is used.
                 sql_cumle += " SELECT a_durum, a_atar, a_ack, a_fateh, a_fatfiyat, a_asorti_id , a_asorti_mik"
                 sql_cumle += " FROM " & KUL.tper & "stkgdet "
-                sql_cumle += " WHERE (a_tur = " & NULN(XGrid1, x, "itur") & ") AND (a_id = " & NULN(XGrid1, x, "ino") & ") AND (a_sira = " & NULN(XGrid1, x, "sira") & ")"
-                veri_tablo2 = SQL_TABLO(sql_cumle)
+                sql_cumle += " WHERE (a_tur = " & Prm(P, NULN(XGrid1, x, "itur")) & ") AND (a_id = " & Prm(P, NULN(XGrid1, x, "ino")) & ") AND (a_sira = " & Prm(P, NULN(XGrid1, x, "sira")) & ")"
+                veri_tablo2 = Global.SqlServer.Veritabani.Tablo(B_SQL, sql_cumle, P.ToArray())
                 ' For assortment rows, the detail lines pointing back through a_refsira become a
                 ' fixed-width text block. Its columns are 25, 25, 25, 15 and 10 characters: color,
                 ' size, kavala, quantity and unit, one line each.
                 If XGrid1.X_NULA(x, "a_reftip") = "A" Then
                     sql_cumle = ""
-                    sql_cumle = "SELECT  Det.a_stok_id, stok.a_adi, Det.a_mik, stok.a_kavala, stok.a_beden, Det.a_asorti_id, Det.a_refsira, stok.a_birim, Renk.a_adi AS a_renk"
+                    P.Clear() : sql_cumle = "SELECT  Det.a_stok_id, stok.a_adi, Det.a_mik, stok.a_kavala, stok.a_beden, Det.a_asorti_id, Det.a_refsira, stok.a_birim, Renk.a_adi AS a_renk"
                     sql_cumle += "  FROM   " & KUL.tper & "stkhdet AS Det INNER JOIN"
                     sql_cumle += "  " & KUL.tfrm & "stok AS stok ON Det.a_stok_id = stok.a_id LEFT OUTER JOIN"
                     sql_cumle += "  " & KUL.tfrm & "stokrenk AS Renk ON stok.a_renkid = Renk.a_id"
-                    sql_cumle += "  WHERE  (Det.a_tur = " & Val(FTUR.Tag) & ") AND (Det.a_id = " & Val(K_ID.Text) & ") AND (Det.a_refsira = " & NULN(XGrid1, x, "sira") & ")"
-                    Tok_Tablo = SQL_TABLO(sql_cumle, "T", False, False, False)
+                    sql_cumle += "  WHERE  (Det.a_tur = " & Prm(P, Val(FTUR.Tag)) & ") AND (Det.a_id = " & Prm(P, Val(K_ID.Text)) & ") AND (Det.a_refsira = " & Prm(P, NULN(XGrid1, x, "sira")) & ")"
+                    Tok_Tablo = Global.SqlServer.Veritabani.Tablo(B_SQL, sql_cumle, P.ToArray())
                     If Tok_Tablo.Rows.Count <> 0 Then
                         Dim Y As Integer = 0
                         aciklamas = Yasla(Sozlukde_Bul("Renk", L_LISAN), 25, "SOL")
@@ -366,85 +366,83 @@ Partial Public Class FATURA_AL
                 If Uzunluk = 0 Then
                     'kendi tablosuna alma
                     sql_cumle = ""
-                    sql_cumle = "INSERT INTO tbl_fatklm "
+                    P.Clear() : sql_cumle = "INSERT INTO tbl_fatklm "
                     sql_cumle += " (a_gc, a_tur, a_id, a_sira, a_sirano, a_user, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isk1, a_isk2,a_isk3,a_isk4,a_isk5, a_isktut, a_tutar, a_ack, a_bloke, "
                     sql_cumle += "  a_kesin, a_did, a_dtut, a_dkur, a_irsaliyeler, a_irsaliyeler1, a_irsaliyeler2,a_irsaliyeler3,a_irsaliyeler4, a_durum, a_atar, a_itur, a_ino, a_kdvyuv,"
                     sql_cumle += "  a_sbrm, a_sbrmcrp, a_sbrmmik, a_sbrmfiy , a_otvy, a_otvt, a_oivy, a_oivt, a_fatfiyat, a_slot1, a_slot2, a_slot3, a_slot4, a_slot5, a_xtur, a_xid, a_xsira,"
                     sql_cumle += "  a_asorti_id , a_asorti_mik , a_asorti_ack )"
                     sql_cumle += " VALUES ("
-                    sql_cumle = sql_cumle & "'" & gctur & "', "
-                    sql_cumle = sql_cumle & Val(FTUR.Tag) & ", "
-                    sql_cumle = sql_cumle & Val(K_ID.Text) & ", "
-                    sql_cumle = sql_cumle & x & ", "
-                    sql_cumle = sql_cumle & NULN(XGrid1, x, "sirano") & ", "
-                    sql_cumle = sql_cumle & KUL.KOD & ", "
-                    sql_cumle = sql_cumle & "'" & Replace(TTAR.TR2UK(TextBox5.Text), "'", "''") & "', "
-                    sql_cumle = sql_cumle & Val(TextBox19.Tag) & ", "
-                    sql_cumle = sql_cumle & NULN(XGrid1, x, "sid") & ", "
-                    sql_cumle = sql_cumle & NULN(XGrid1, x, "a_ambar_id") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "smik") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "sfiyat") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "skdvo") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "tut_kdv") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "sisko") & ", "
+                    sql_cumle = sql_cumle & Prm(P, gctur) & ", "
+                    sql_cumle = sql_cumle & Prm(P, Val(FTUR.Tag)) & ", "
+                    sql_cumle = sql_cumle & Prm(P, Val(K_ID.Text)) & ", "
+                    sql_cumle = sql_cumle & Prm(P, x) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "sirano")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, CLng(Val(KUL.KOD))) & ", "
+                    sql_cumle = sql_cumle & Prm(P, TTAR.TR2UK(TextBox5.Text)) & ", "
+                    sql_cumle = sql_cumle & Prm(P, Val(TextBox19.Tag)) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "sid")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "a_ambar_id")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "smik")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sfiyat")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "skdvo")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "tut_kdv")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sisko")) & ", "
 
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "sisko1") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "sisko2") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "sisko3") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "sisko4") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "sisko5") & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sisko1")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sisko2")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sisko3")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sisko4")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sisko5")) & ", "
 
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "tut_isk") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "stutar") & ", "
-                    ' In a_ack and a_durum an apostrophe becomes an acute accent, while the other
-                    ' text fields double it. Both keep the SQL literal closed.
-                    sql_cumle = sql_cumle & "'" & NULA(veri_tablo2, 0, "a_ack").Replace("'", "´") & "', "
-                    sql_cumle = sql_cumle & x & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "tut_isk")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "stutar")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULA(veri_tablo2, 0, "a_ack")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, x) & ", "
                     sql_cumle += "1, "
                     sql_cumle += "0, "
                     sql_cumle += "0, "
                     sql_cumle += "0, "
-                    sql_cumle = sql_cumle & "'" & sbelge_lot1.Replace("'", "''") & "',"
-                    sql_cumle = sql_cumle & "'" & sbelge_lot2.Replace("'", "''") & "',"
-                    sql_cumle = sql_cumle & "'" & sbelge_lot3.Replace("'", "''") & "',"
-                    sql_cumle = sql_cumle & "'" & sbelge_lot4.Replace("'", "''") & "',"
-                    sql_cumle = sql_cumle & "'" & sbelge_lot5.Replace("'", "''") & "',"
-                    sql_cumle = sql_cumle & "'" & NULA(veri_tablo2, 0, "a_durum").Replace("'", "´") & "',"
+                    sql_cumle = sql_cumle & Prm(P, sbelge_lot1) & ","
+                    sql_cumle = sql_cumle & Prm(P, sbelge_lot2) & ","
+                    sql_cumle = sql_cumle & Prm(P, sbelge_lot3) & ","
+                    sql_cumle = sql_cumle & Prm(P, sbelge_lot4) & ","
+                    sql_cumle = sql_cumle & Prm(P, sbelge_lot5) & ","
+                    sql_cumle = sql_cumle & Prm(P, NULA(veri_tablo2, 0, "a_durum")) & ","
                     ' When the stored a_atar is not a valid date, the document date from TextBox5
                     ' is used instead.
                     If IsDate(NULA(veri_tablo2, 0, "a_atar")) Then
-                        sql_cumle = sql_cumle & "'" & TTAR.TR2UK(NULA(veri_tablo2, 0, "a_atar")) & "', "
+                        sql_cumle = sql_cumle & Prm(P, TTAR.TR2UK(NULA(veri_tablo2, 0, "a_atar"))) & ", "
                     Else
-                        sql_cumle = sql_cumle & "'" & Replace(TTAR.TR2UK(TextBox5.Text), "'", "''") & "',"
+                        sql_cumle = sql_cumle & Prm(P, TTAR.TR2UK(TextBox5.Text)) & ","
                     End If
-                    sql_cumle = sql_cumle & NULN(XGrid1, x, "itur") & ", "
-                    sql_cumle = sql_cumle & NULN(XGrid1, x, "ino") & ", "
-                    sql_cumle = sql_cumle & Val(KDVT_YUV.Text) & ", "
-                    sql_cumle = sql_cumle & "'" & NULA(XGrid1, x, "sabirim").Replace("'", "''") & "', "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "sbrmcarp") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "sbrmmik") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "sbrmfiy") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "otvy") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "otvt") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "oivy") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "oivt") & ", "
-                    sql_cumle = sql_cumle & NULD(XGrid1, x, "a_fatfiyat") & ", "
-                    sql_cumle = sql_cumle & "'" & lot1.Replace("'", "''") & "',"
-                    sql_cumle = sql_cumle & "'" & lot2.Replace("'", "''") & "',"
-                    sql_cumle = sql_cumle & "'" & lot3.Replace("'", "''") & "',"
-                    sql_cumle = sql_cumle & "'" & lot4.Replace("'", "''") & "',"
-                    sql_cumle = sql_cumle & "'" & lot5.Replace("'", "''") & "', "
+                    sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "itur")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "ino")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, Val(KDVT_YUV.Text)) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULA(XGrid1, x, "sabirim")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sbrmcarp")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sbrmmik")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sbrmfiy")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "otvy")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "otvt")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "oivy")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "oivt")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "a_fatfiyat")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, lot1) & ","
+                    sql_cumle = sql_cumle & Prm(P, lot2) & ","
+                    sql_cumle = sql_cumle & Prm(P, lot3) & ","
+                    sql_cumle = sql_cumle & Prm(P, lot4) & ","
+                    sql_cumle = sql_cumle & Prm(P, lot5) & ", "
 
 
-                    sql_cumle = sql_cumle & NULN(XGrid1, x, "a_tur") & ", "
-                    sql_cumle = sql_cumle & NULN(XGrid1, x, "a_id") & ", "
-                    sql_cumle = sql_cumle & NULN(XGrid1, x, "sira") & " ,"
-                    sql_cumle = sql_cumle & NULN(veri_tablo2, 0, "a_asorti_id") & " ,"
-                    sql_cumle = sql_cumle & NULN(veri_tablo2, 0, "a_asorti_mik") & " ,"
-                    sql_cumle = sql_cumle & "'" & aciklamas.Replace("'", "''") & "'"
+                    sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "a_tur")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "a_id")) & ", "
+                    sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "sira")) & " ,"
+                    sql_cumle = sql_cumle & Prm(P, NULN(veri_tablo2, 0, "a_asorti_id")) & " ,"
+                    sql_cumle = sql_cumle & Prm(P, NULN(veri_tablo2, 0, "a_asorti_mik")) & " ,"
+                    sql_cumle = sql_cumle & Prm(P, aciklamas)
                     sql_cumle += " ) "
 
-                    SQL_KOS(sql_cumle, False)
+                    Global.SqlServer.Veritabani.Calistir(B_SQL, sql_cumle, P.ToArray())
                 End If
 
                 If Uzunluk = 1 Then
@@ -454,83 +452,83 @@ Partial Public Class FATURA_AL
                     If NULA(veri_tablo2, 0, "a_fateh") = "E" Or NULA(veri_tablo2, 0, "a_fateh") = "e" Then
                         'kendi tablosuna alma
                         sql_cumle = ""
-                        sql_cumle = "INSERT INTO tbl_fatklm "
+                        P.Clear() : sql_cumle = "INSERT INTO tbl_fatklm "
                         sql_cumle += " (a_gc, a_tur, a_id, a_sira, a_sirano, a_user, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isk1, a_isk2  ,a_isk3 , a_isk4 , a_isk5, a_isktut, a_tutar, a_ack, a_bloke, "
                         sql_cumle += "  a_kesin, a_did, a_dtut, a_dkur, a_irsaliyeler, a_irsaliyeler1, a_irsaliyeler2,a_irsaliyeler3,a_irsaliyeler4, a_durum, a_atar, a_itur, a_ino, a_kdvyuv,"
                         sql_cumle += "  a_sbrm, a_sbrmcrp, a_sbrmmik, a_sbrmfiy, a_otvy, a_otvt, a_oivy, a_oivt, a_fatfiyat, a_slot1, a_slot2, a_slot3, a_slot4, a_slot5, a_xtur, a_xid, a_xsira,"
                         sql_cumle += "  a_asorti_id , a_asorti_mik, a_asorti_ack )"
                         sql_cumle += " VALUES ("
-                        sql_cumle = sql_cumle & "'" & gctur & "', "
-                        sql_cumle = sql_cumle & Val(FTUR.Tag) & ", "
-                        sql_cumle = sql_cumle & Val(K_ID.Text) & ", "
-                        sql_cumle = sql_cumle & x & ", "
-                        sql_cumle = sql_cumle & NULN(XGrid1, x, "sirano") & ", "
-                        sql_cumle = sql_cumle & KUL.KOD & ", "
+                        sql_cumle = sql_cumle & Prm(P, gctur) & ", "
+                        sql_cumle = sql_cumle & Prm(P, Val(FTUR.Tag)) & ", "
+                        sql_cumle = sql_cumle & Prm(P, Val(K_ID.Text)) & ", "
+                        sql_cumle = sql_cumle & Prm(P, x) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "sirano")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, CLng(Val(KUL.KOD))) & ", "
 
-                        sql_cumle = sql_cumle & "'" & Replace(TTAR.TR2UK(TextBox5.Text), "'", "''") & "', "
-                        sql_cumle = sql_cumle & Val(TextBox19.Tag) & ", "
-                        sql_cumle = sql_cumle & NULN(XGrid1, x, "sid") & ", "
-                        sql_cumle = sql_cumle & NULN(XGrid1, x, "a_ambar_id") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "smik") & ", "
-                        sql_cumle = sql_cumle & NULD(veri_tablo2, 0, "a_fatfiyat") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "skdvo") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "tut_kdv") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "sisko") & ", "
+                        sql_cumle = sql_cumle & Prm(P, TTAR.TR2UK(TextBox5.Text)) & ", "
+                        sql_cumle = sql_cumle & Prm(P, Val(TextBox19.Tag)) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "sid")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "a_ambar_id")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "smik")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(veri_tablo2, 0, "a_fatfiyat")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "skdvo")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "tut_kdv")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sisko")) & ", "
 
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "sisko1") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "sisko2") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "sisko3") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "sisko4") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "sisko5") & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sisko1")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sisko2")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sisko3")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sisko4")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sisko5")) & ", "
 
 
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "tut_isk") & ", "
-                        sql_cumle = sql_cumle & NULD(veri_tablo2, 0, "a_fatfiyat") * NULD(XGrid1, x, "smik") & ", "
-                        sql_cumle = sql_cumle & "'" & NULA(veri_tablo2, 0, "a_ack").Replace("'", "´") & "', "
-                        sql_cumle = sql_cumle & x & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "tut_isk")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(veri_tablo2, 0, "a_fatfiyat") * NULD(XGrid1, x, "smik")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULA(veri_tablo2, 0, "a_ack")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, x) & ", "
                         sql_cumle += "1, "
                         sql_cumle += "0, "
                         sql_cumle += "0, "
                         sql_cumle += "0, "
-                        sql_cumle = sql_cumle & "'" & sbelge_lot1.Replace("'", "''") & "',"
-                        sql_cumle = sql_cumle & "'" & sbelge_lot2.Replace("'", "''") & "',"
-                        sql_cumle = sql_cumle & "'" & sbelge_lot3.Replace("'", "''") & "',"
-                        sql_cumle = sql_cumle & "'" & sbelge_lot4.Replace("'", "''") & "',"
-                        sql_cumle = sql_cumle & "'" & sbelge_lot5.Replace("'", "''") & "',"
-                        sql_cumle = sql_cumle & "'" & NULA(veri_tablo2, 0, "a_durum").Replace("'", "´") & "',"
+                        sql_cumle = sql_cumle & Prm(P, sbelge_lot1) & ","
+                        sql_cumle = sql_cumle & Prm(P, sbelge_lot2) & ","
+                        sql_cumle = sql_cumle & Prm(P, sbelge_lot3) & ","
+                        sql_cumle = sql_cumle & Prm(P, sbelge_lot4) & ","
+                        sql_cumle = sql_cumle & Prm(P, sbelge_lot5) & ","
+                        sql_cumle = sql_cumle & Prm(P, NULA(veri_tablo2, 0, "a_durum")) & ","
                         If IsDate(NULA(veri_tablo2, 0, "a_atar")) Then
-                            sql_cumle = sql_cumle & "'" & TTAR.TR2UK(NULA(veri_tablo2, 0, "a_atar")) & "', "
+                            sql_cumle = sql_cumle & Prm(P, TTAR.TR2UK(NULA(veri_tablo2, 0, "a_atar"))) & ", "
                         Else
-                            sql_cumle = sql_cumle & "'" & Replace(TTAR.TR2UK(TextBox5.Text), "'", "''") & "', "
+                            sql_cumle = sql_cumle & Prm(P, TTAR.TR2UK(TextBox5.Text)) & ", "
                         End If
-                        sql_cumle = sql_cumle & NULN(XGrid1, x, "itur") & ", "
-                        sql_cumle = sql_cumle & NULN(XGrid1, x, "ino") & ", "
-                        sql_cumle = sql_cumle & Val(KDVT_YUV.Text) & ", "
-                        sql_cumle = sql_cumle & "'" & NULA(XGrid1, x, "sabirim").Replace("'", "''") & "', "
+                        sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "itur")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "ino")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, Val(KDVT_YUV.Text)) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULA(XGrid1, x, "sabirim")) & ", "
 
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "sbrmcarp") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "sbrmmik") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "sbrmfiy") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "otvy") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "otvt") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "oivy") & ", "
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "oivt") & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sbrmcarp")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sbrmmik")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "sbrmfiy")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "otvy")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "otvt")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "oivy")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "oivt")) & ", "
 
-                        sql_cumle = sql_cumle & NULD(XGrid1, x, "a_fatfiyat") & ", "
-                        sql_cumle = sql_cumle & "'" & lot1.Replace("'", "''") & "',"
-                        sql_cumle = sql_cumle & "'" & lot2.Replace("'", "''") & "',"
-                        sql_cumle = sql_cumle & "'" & lot3.Replace("'", "''") & "',"
-                        sql_cumle = sql_cumle & "'" & lot4.Replace("'", "''") & "',"
-                        sql_cumle = sql_cumle & "'" & lot5.Replace("'", "''") & "',"
+                        sql_cumle = sql_cumle & Prm(P, NULD(XGrid1, x, "a_fatfiyat")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, lot1) & ","
+                        sql_cumle = sql_cumle & Prm(P, lot2) & ","
+                        sql_cumle = sql_cumle & Prm(P, lot3) & ","
+                        sql_cumle = sql_cumle & Prm(P, lot4) & ","
+                        sql_cumle = sql_cumle & Prm(P, lot5) & ","
 
-                        sql_cumle = sql_cumle & NULN(XGrid1, x, "a_tur") & ", "
-                        sql_cumle = sql_cumle & NULN(XGrid1, x, "a_id") & ", "
-                        sql_cumle = sql_cumle & NULN(XGrid1, x, "sira") & " ,"
-                        sql_cumle = sql_cumle & NULN(veri_tablo2, 0, "a_asorti_id") & " ,"
-                        sql_cumle = sql_cumle & NULN(veri_tablo2, 0, "a_asorti_mik") & " ,"
-                        sql_cumle = sql_cumle & "'" & aciklamas.Replace("'", "''") & "'"
+                        sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "a_tur")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "a_id")) & ", "
+                        sql_cumle = sql_cumle & Prm(P, NULN(XGrid1, x, "sira")) & " ,"
+                        sql_cumle = sql_cumle & Prm(P, NULN(veri_tablo2, 0, "a_asorti_id")) & " ,"
+                        sql_cumle = sql_cumle & Prm(P, NULN(veri_tablo2, 0, "a_asorti_mik")) & " ,"
+                        sql_cumle = sql_cumle & Prm(P, aciklamas)
                         sql_cumle += " ) "
-                        SQL_KOS(sql_cumle, False)
+                        Global.SqlServer.Veritabani.Calistir(B_SQL, sql_cumle, P.ToArray())
 
                         ' This counts the rows written in mode 1 so the check after the loop can
                         ' tell that none were chosen.
@@ -551,32 +549,32 @@ Partial Public Class FATURA_AL
 
         '*********************ADRES EKLE GÜNCELLE
         ' A purchase has no delivery address: the supplier's invoice address is printed.
-        sql_cumle = "SELECT a_id, a_fadres1, a_fadres2, a_fadres3, a_ftel, a_ffax, a_fgsm, a_fsehir, a_femail, a_fweb, a_fpkod, a_fulke, a_vn, a_vd"
+        P.Clear() : sql_cumle = "SELECT a_id, a_fadres1, a_fadres2, a_fadres3, a_ftel, a_ffax, a_fgsm, a_fsehir, a_femail, a_fweb, a_fpkod, a_fulke, a_vn, a_vd"
         sql_cumle += " FROM " & KUL.tfrm & "cari"
-        sql_cumle += " WHERE(a_id = " & Val(TextBox19.Tag) & ")"
-        Veri_Tablo = SQL_TABLO(sql_cumle, "c", False, False, False)
+        sql_cumle += " WHERE(a_id = " & Prm(P, Val(TextBox19.Tag)) & ")"
+        Veri_Tablo = Global.SqlServer.Veritabani.Tablo(B_SQL, sql_cumle, P.ToArray())
 
         sql_cumle = ""
-        sql_cumle = "UPDATE tbl_fatklm "
+        P.Clear() : sql_cumle = "UPDATE tbl_fatklm "
         sql_cumle += " SET "
         sql_cumle += " a_adr_adi    = N'Geçerli Adres', "
-        sql_cumle += " a_adr_adres1 = N'" & NULA(Veri_Tablo, 0, "a_fadres1").Replace("'", "''") & "', "
-        sql_cumle += " a_adr_adres2 = N'" & NULA(Veri_Tablo, 0, "a_fadres2").Replace("'", "''") & "', "
-        sql_cumle += " a_adr_adres3 = N'" & NULA(Veri_Tablo, 0, "a_fadres3").Replace("'", "''") & "', "
-        sql_cumle += " a_adr_tel    = N'" & NULA(Veri_Tablo, 0, "a_ftel").Replace("'", "''") & "', "
-        sql_cumle += " a_adr_fax    = N'" & NULA(Veri_Tablo, 0, "a_ffax").Replace("'", "''") & "', "
-        sql_cumle += " a_adr_gsm    = N'" & NULA(Veri_Tablo, 0, "a_fgsm").Replace("'", "''") & "', "
-        sql_cumle += " a_adr_pkod   = N'" & NULA(Veri_Tablo, 0, "a_fpkod").Replace("'", "''") & "', "
-        sql_cumle += " a_adr_ulke   = " & NULN(Veri_Tablo, 0, "a_fulke") & " , "
+        sql_cumle += " a_adr_adres1 = " & Prm(P, NULA(Veri_Tablo, 0, "a_fadres1")) & ", "
+        sql_cumle += " a_adr_adres2 = " & Prm(P, NULA(Veri_Tablo, 0, "a_fadres2")) & ", "
+        sql_cumle += " a_adr_adres3 = " & Prm(P, NULA(Veri_Tablo, 0, "a_fadres3")) & ", "
+        sql_cumle += " a_adr_tel    = " & Prm(P, NULA(Veri_Tablo, 0, "a_ftel")) & ", "
+        sql_cumle += " a_adr_fax    = " & Prm(P, NULA(Veri_Tablo, 0, "a_ffax")) & ", "
+        sql_cumle += " a_adr_gsm    = " & Prm(P, NULA(Veri_Tablo, 0, "a_fgsm")) & ", "
+        sql_cumle += " a_adr_pkod   = " & Prm(P, NULA(Veri_Tablo, 0, "a_fpkod")) & ", "
+        sql_cumle += " a_adr_ulke   = " & Prm(P, NULN(Veri_Tablo, 0, "a_fulke")) & " , "
         ' The country is stored as an id, so its name is looked up separately.
-        sql_cumle += " a_adr_ulkes  = N'" & Replace(VT_BILGI("tbl_ULKE", "a_id", "a_adi", NULN(Veri_Tablo, 0, "a_fulke")), "'", "''") & "', "
-        sql_cumle += " a_adr_sehir  = N'" & NULA(Veri_Tablo, 0, "a_fsehir").Replace("'", "''") & "', "
-        sql_cumle += " a_adr_email  = N'" & NULA(Veri_Tablo, 0, "a_femail").Replace("'", "''") & "', "
-        sql_cumle += " a_adr_web    = N'" & NULA(Veri_Tablo, 0, "a_fweb").Replace("'", "''") & "', "
-        sql_cumle += " a_adr_vdaire = N'" & NULA(Veri_Tablo, 0, "a_vd").Replace("'", "''") & "', "
-        sql_cumle += " a_adr_vnosu  = N'" & NULA(Veri_Tablo, 0, "a_vn").Replace("'", "''") & "' "
-        sql_cumle += " WHERE (a_user = " & KUL.KOD & ")"
-        SQL_KOS(sql_cumle, False)
+        sql_cumle += " a_adr_ulkes  = " & Prm(P, VT_BILGI("tbl_ULKE", "a_id", "a_adi", NULN(Veri_Tablo, 0, "a_fulke"))) & ", "
+        sql_cumle += " a_adr_sehir  = " & Prm(P, NULA(Veri_Tablo, 0, "a_fsehir")) & ", "
+        sql_cumle += " a_adr_email  = " & Prm(P, NULA(Veri_Tablo, 0, "a_femail")) & ", "
+        sql_cumle += " a_adr_web    = " & Prm(P, NULA(Veri_Tablo, 0, "a_fweb")) & ", "
+        sql_cumle += " a_adr_vdaire = " & Prm(P, NULA(Veri_Tablo, 0, "a_vd")) & ", "
+        sql_cumle += " a_adr_vnosu  = " & Prm(P, NULA(Veri_Tablo, 0, "a_vn")) & " "
+        sql_cumle += " WHERE (a_user = " & Prm(P, CLng(Val(KUL.KOD))) & ")"
+        Global.SqlServer.Veritabani.Calistir(B_SQL, sql_cumle, P.ToArray())
 
         ' satir_birlestir is only ever set to True here. An unchecked box leaves it unset.
         If CheckBox1.Checked = True Then
@@ -749,10 +747,10 @@ Partial Public Class FATURA_AL
             sql_cumle += " " & vbCrLf
             sql_cumle += " " & vbCrLf
 
-            sql_cumle += " WHERE     (SM.a_tur = " & Val(FTUR.Tag) & ") AND (SM.a_id = " & Val(K_ID.Text) & ") " & vbCrLf
+            sql_cumle += " WHERE     (SM.a_tur = " & Prm(P, Val(FTUR.Tag)) & ") AND (SM.a_id = " & Prm(P, Val(K_ID.Text)) & ") " & vbCrLf
 
-            Veri_Tablo = SQL_TABLO(sql_cumle, "VERI", True, True, True)
-            Veri_Tablo1 = SQL_TABLO(sql_cumle, "VERI", True, True, True)
+            Veri_Tablo = Global.SqlServer.Veritabani.Tablo(B_SQL, sql_cumle, P.ToArray())
+            Veri_Tablo1 = Global.SqlServer.Veritabani.Tablo(B_SQL, sql_cumle, P.ToArray())
 
             Dim Frm As New FR_Goster
             Frm.R_TUR = "DATA1"
@@ -796,7 +794,7 @@ Partial Public Class FATURA_AL
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
-        Dim Str As String = ""
+        Dim Str As String = "", PR As New List(Of Object)
         Dim Table As New DataTable
         ' Button7 enabled on an existing record means it is open for editing and not yet approved.
         ' The prompt is shown only when parameter 088 is 0.
@@ -821,10 +819,10 @@ Partial Public Class FATURA_AL
         If KKON.Text <> eyazdll4.X_YENI_KAYIT And Button7.Enabled = False Then
             Str = ""
 
-            Str = "SELECT a_tur, a_id, a_yazsay"
+            PR.Clear() : Str = "SELECT a_tur, a_id, a_yazsay"
             Str += " FROM " & eyazdll4.KUL.tper & "stkhmas"
-            Str += " WHERE (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ")"
-            Table = eyazdll4.SQL_TABLO(Str, "T", False, False, False)
+            Str += " WHERE (a_tur = " & Prm(PR, Val(FTUR.Tag)) & ") AND (a_id = " & Prm(PR, Val(K_ID.Text)) & ")"
+            Table = Global.SqlServer.Veritabani.Tablo(B_SQL, Str, PR.ToArray())
 
             If eyazdll4.NULN(Table, 0, "a_yazsay") = 0 Then
                 If eyazdll4.Parametre(-1, "004") = eyazdll4.XL_Evet Then
@@ -849,11 +847,11 @@ Partial Public Class FATURA_AL
 
         Str = ""
 
-        Str = "DELETE FROM tbl_fatklm"
+        PR.Clear() : Str = "DELETE FROM tbl_fatklm"
         ' Only the current user's rows for this invoice type and id are deleted, so rows held by
         ' other users stay in place.
-        Str += " WHERE (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ") AND (a_user = " & eyazdll4.KUL.KOD & ")"
-        eyazdll4.SQL_KOS(Str, False)
+        Str += " WHERE (a_tur = " & Prm(PR, Val(FTUR.Tag)) & ") AND (a_id = " & Prm(PR, Val(K_ID.Text)) & ") AND (a_user = " & Prm(PR, CLng(Val(eyazdll4.KUL.KOD))) & ")"
+        Global.SqlServer.Veritabani.Calistir(B_SQL, Str, PR.ToArray())
         ' The selected row is read before Button2_Click refreshes the list and then reselected
         ' afterwards. If the read fails, row 0 is used, and a failed reselect is ignored.
         Dim yyr As Integer = 0
@@ -894,7 +892,7 @@ Partial Public Class FATURA_AL
     ''' the sales invoice prints them (FATURA_SAT.HIZ_BARKODBAS), on this invoice's lines (stkgdet).
     ''' </summary>
     Sub HIZ_BARKODBAS(ByVal Adet As Long)
-        Dim SS As String
+        Dim SS As String, PR As New List(Of Object), PT As New List(Of Object)
         Dim dsx As New DataTable
         Dim dsxl As New DataTable
         Dim P1, P2, LS, OneLine As String
@@ -945,7 +943,7 @@ Partial Public Class FATURA_AL
         For K = 0 To XGrid1.Rows.Count - 1
             If XGrid1.Rows(K).Selected Then
                 SS = ""
-                SS = "SELECT Stok.a_id, Stok.a_kod, Stok.a_adi, Stok.a_aadi, Stok.a_birim, Stok.a_tur, Stok.a_ekod, Stok.a_eadi, Stok.a_okod, Stok.a_barkod, Stok.a_1birim, Stok.a_1brmcar, Stok.a_2birim, Stok.a_2brmcar, Stok.a_alkdvor, Stok.a_sakdvor, "
+                PR.Clear() : SS = "SELECT Stok.a_id, Stok.a_kod, Stok.a_adi, Stok.a_aadi, Stok.a_birim, Stok.a_tur, Stok.a_ekod, Stok.a_eadi, Stok.a_okod, Stok.a_barkod, Stok.a_1birim, Stok.a_1brmcar, Stok.a_2birim, Stok.a_2brmcar, Stok.a_alkdvor, Stok.a_sakdvor, "
                 SS = SS & " Stok.a_aisk, Stok.a_sisk, Stok.a_acik, Stok.a_giren, Stok.a_cikan, Stok.a_kalan, Stok.a_afiyat, Stok.a_sfiyat, Stok.a_flkul, Stok.a_afliste, Stok.a_sfliste, Stok.a_cuser, Stok.a_cdate, Stok.a_ctime, Stok.a_muser, Stok.a_mdate, "
                 SS = SS & " Stok.a_mtime, Stok.a_bloke, Stok.a_grup1, Stok.a_grup2, Stok.a_grup3, Stok.a_aon, Stok.a_son, Stok.a_afkurid, Stok.a_sfkurid, Stok.a_fcarp, Stok.a_yazar, Stok.a_yayinevi, Stok.a_malim, Stok.a_muretim_giris, "
                 SS = SS & " Stok.a_malim_iade, Stok.a_mdiger_giris, Stok.a_malim_indirim, Stok.a_msatis, Stok.a_msarf, Stok.a_mfire, Stok.a_msatis_iade, Stok.a_msatis_indirim, Stok.a_mdiger_cikis, Stok.a_otvid, Stok.a_kresim, Stok.a_bresim, "
@@ -956,28 +954,28 @@ Partial Public Class FATURA_AL
                 SS = SS & " Stok.a_bilgi17, Stok.a_bilgi18, Stok.a_bilgi19, Stok.a_bilgi20, Depo.a_Raf AS a_deporaf"
                 SS = SS & " FROM " & KUL.tfrm & "stok  AS Stok INNER JOIN"
                 SS = SS & " " & KUL.tfrm & "stokdeg AS Depo ON Stok.a_id = Depo.a_id"
-                SS = SS & " WHERE  (Depo.a_ambid = " & NULN(XGrid1, K, "a_ambar_id") & ")"
+                SS = SS & " WHERE  (Depo.a_ambid = " & Prm(PR, NULN(XGrid1, K, "a_ambar_id")) & ")"
                 ' For reftip "A", labels are printed for the stock ids recorded against this
                 ' invoice line (matched on a_refsira), not for the line's own sid.
                 If VT_BILGI(KUL.tfrm & "stok", "a_id", "a_reftip", CDbl(NULN(XGrid1, K, "sid"))) = "A" Then          'Alt Birim Faturadan Geldiyse alt birimde yazdır
                     TXM = ""
-                    TXM = "SELECT    a_stok_id"
+                    PT.Clear() : TXM = "SELECT    a_stok_id"
                     TXM += " FROM " & KUL.tper & "stkgdet"
-                    TXM += " WHERE (a_refsira = " & NULN(XGrid1, K, "sira") & ")"           'faturadan geliyorsan siparişe aktarılmamış olması gerekiyor
-                    TXM = TXM + " AND a_tur=" & Val(FTUR.Tag) & " AND a_id=" & Val(K_ID.Text)
-                    SORA = SQL_TABLO(TXM, "T", False, False, False)
+                    TXM += " WHERE (a_refsira = " & Prm(PT, NULN(XGrid1, K, "sira")) & ")"           'faturadan geliyorsan siparişe aktarılmamış olması gerekiyor
+                    TXM = TXM + " AND a_tur=" & Prm(PT, Val(FTUR.Tag)) & " AND a_id=" & Prm(PT, Val(K_ID.Text))
+                    SORA = Global.SqlServer.Veritabani.Tablo(B_SQL, TXM, PT.ToArray())
                     TXM2 = ""
                     For J_ = 0 To SORA.Rows.Count - 1
-                        TXM2 += " " & NULN(SORA, J_, "a_stok_id")
+                        TXM2 += " " & Prm(PR, NULN(SORA, J_, "a_stok_id"))
                         ' The ids are joined with commas and no trailing comma, for example " 12,
                         ' 15".
                         If J_ <> SORA.Rows.Count - 1 Then TXM2 += ","
                     Next
                     SS = SS & " AND Stok.a_id IN( " & TXM2 & ") "
                 Else                                                                       'Müşteri Fiyat Listesinden Gelenin reftipi "F"
-                    SS = SS & " AND Stok.a_id = " & NULN(XGrid1, K, "sid") & " "
+                    SS = SS & " AND Stok.a_id = " & Prm(PR, NULN(XGrid1, K, "sid")) & " "
                 End If
-                dsx = SQL_TABLO(SS)
+                dsx = Global.SqlServer.Veritabani.Tablo(B_SQL, SS, PR.ToArray())
 
                 ' The query can return several stock rows for one line. Each one gets its own set
                 ' of labels.
@@ -987,11 +985,11 @@ Partial Public Class FATURA_AL
                     ' 2 labels and 3.5 gives 4. A quantity of zero prints nothing.
                     If Adet = 0 Then
                         SS = ""
-                        SS = "SELECT a_sbrmmik"
+                        PR.Clear() : SS = "SELECT a_sbrmmik"
                         SS = SS & " FROM " & KUL.tper & "stkgdet"
-                        SS = SS & " WHERE a_tur=" & Val(FTUR.Tag) & " AND a_id=" & Val(K_ID.Text)
-                        SS = SS & " AND a_stok_id=" & NULN(dsx, I, "a_id")
-                        dst = SQL_TABLO(SS, "T", False, False, False)
+                        SS = SS & " WHERE a_tur=" & Prm(PR, Val(FTUR.Tag)) & " AND a_id=" & Prm(PR, Val(K_ID.Text))
+                        SS = SS & " AND a_stok_id=" & Prm(PR, NULN(dsx, I, "a_id"))
+                        dst = Global.SqlServer.Veritabani.Tablo(B_SQL, SS, PR.ToArray())
                         MK = CLng(NULD(dst, 0, "a_sbrmmik"))
                     Else
                         MK = Adet
@@ -1098,14 +1096,14 @@ Partial Public Class FATURA_AL
                         ' placeholders are numbered from 1 in query order: @lot1, @lotgir1,
                         ' @lotcik1, and so on.
                         SS = ""
-                        SS = "SELECT a_lotno, a_sonkultar, a_giren, a_cikan"
+                        PR.Clear() : SS = "SELECT a_lotno, a_sonkultar, a_giren, a_cikan"
                         SS = SS & " FROM " & KUL.tfrm & "stokparti"
                         SS += " WHERE "
-                        SS = SS & " (a_tur = " & NULN(XGrid1, K, "itur") & ") AND "
-                        SS = SS & " (a_id = " & NULN(XGrid1, K, "ino") & ") AND "
-                        SS = SS & " (a_sira = " & NULN(XGrid1, K, "sira") & ") AND "
-                        SS = SS & " (a_stok_id = " & NULN(XGrid1, K, "sid") & ")"
-                        dsxl = SQL_TABLO(SS, "T", False, False, False)
+                        SS = SS & " (a_tur = " & Prm(PR, NULN(XGrid1, K, "itur")) & ") AND "
+                        SS = SS & " (a_id = " & Prm(PR, NULN(XGrid1, K, "ino")) & ") AND "
+                        SS = SS & " (a_sira = " & Prm(PR, NULN(XGrid1, K, "sira")) & ") AND "
+                        SS = SS & " (a_stok_id = " & Prm(PR, NULN(XGrid1, K, "sid")) & ")"
+                        dsxl = Global.SqlServer.Veritabani.Tablo(B_SQL, SS, PR.ToArray())
                         For SS1 = 0 To dsxl.Rows.Count - 1
                             P1 = P1.Replace("@lot" & (SS1 + 1), NULA(dsxl, SS1, "a_lotno"))
                             P1 = P1.Replace("@lotgir" & (SS1 + 1), NULA(dsxl, SS1, "a_giren"))
@@ -1129,4 +1127,10 @@ Partial Public Class FATURA_AL
         SORU("Bilgi", "Barkodlar yazdırılıyor. ", "T")
     End Sub
 
+    ''' <summary>Adds a value to a statement's parameters (name, value, ...) and gives its name: @P0, @P1, ...</summary>
+    Private Shared Function Prm(ByVal Liste As List(Of Object), ByVal Deger As Object) As String
+        Dim Ad As String = "@P" & (Liste.Count \ 2)
+        Liste.Add(Ad) : Liste.Add(Deger)
+        Return Ad
+    End Function
 End Class
