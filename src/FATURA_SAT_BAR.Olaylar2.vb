@@ -608,9 +608,9 @@ Partial Public Class FATURA_SAT_BAR
                         SQL_Str = ""
                         SQL_Str = "SELECT a_stok_id"
                         SQL_Str += " FROM " & KUL.tper & "stkcdet"
-                        SQL_Str += " WHERE (a_refsira = " & NULN(XGrid1, dongu_l, "sira") & ")"
-                        SQL_Str += " AND a_tur=" & Val(FTUR.Tag) & " AND a_id=" & Val(K_ID.Text)
-                        DtStok_X1 = eyaz.eyazdll4.SQL_TABLO(SQL_Str, "T", False, False, False)
+                        SQL_Str += " WHERE (a_refsira = @SIRA)"
+                        SQL_Str += " AND a_tur = @TUR AND a_id = @ID"
+                        DtStok_X1 = Global.SqlServer.Veritabani.Tablo(B_SQL, SQL_Str, "@SIRA", NULN(XGrid1, dongu_l, "sira"), "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text))
 
                         For dongu_k = 0 To DtStok_X1.Rows.Count - 1
                             Br_Bas.Ekle(NULN(DtStok_X1, dongu_k, "a_stok_id"), barkod_miktar, Val(FTUR.Tag), Val(K_ID.Text), XGrid1.X_NULN(dongu_l, "sira"), XGrid1.X_NULN(dongu_l, "a_ambar_id"))
@@ -644,9 +644,9 @@ Partial Public Class FATURA_SAT_BAR
                     SQL_Str = ""
                     SQL_Str = "SELECT   a_sbrmmik,     a_stok_id"
                     SQL_Str += " FROM " & KUL.tper & "stkcdet"
-                    SQL_Str += " WHERE (a_refsira = " & NULN(XGrid1, dongu_l, "sira") & ")"
-                    SQL_Str += " AND a_tur=" & Val(FTUR.Tag) & " AND a_id=" & Val(K_ID.Text)
-                    DtStok_X1 = eyaz.eyazdll4.SQL_TABLO(SQL_Str, "T", False, False, False)
+                    SQL_Str += " WHERE (a_refsira = @SIRA)"
+                    SQL_Str += " AND a_tur = @TUR AND a_id = @ID"
+                    DtStok_X1 = Global.SqlServer.Veritabani.Tablo(B_SQL, SQL_Str, "@SIRA", NULN(XGrid1, dongu_l, "sira"), "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text))
 
                     For dongu_k = 0 To DtStok_X1.Rows.Count - 1
                         Br_Bas.Ekle(NULN(DtStok_X1, dongu_k, "a_stok_id"), NULD(DtStok_X1, dongu_k, "a_sbrmmik"), Val(FTUR.Tag), Val(K_ID.Text), XGrid1.X_NULN(dongu_l, "sira"), XGrid1.X_NULN(dongu_l, "a_ambar_id"))
