@@ -34,7 +34,7 @@ Partial Public Class BANKA_ISLEM
             PRM.AddRange({"@BTAR", CDate(TextBox1.Text), "@STAR", CDate(TextBox2.Text)})
             SQL &= IN_Suzgec("N.a_banka_id", CbMs1.X_Secilenler("ID"), "BNK", PRM)
             SQL &= IN_Suzgec("N.a_tur", CbMs2.X_Secilenler("ID"), "TR", PRM)
-            ' slips saved with no branch (a_sube_id NULL) are listed under every branch, as the help lists do
+            ' şubesiz kaydedilen fişler (a_sube_id NULL) yardım listelerindeki gibi her şubede listelenir
             Dim Sube As String = IN_Suzgec("N.a_sube_id", CbM_Sube.X_Secilenler("ID"), "SB", PRM)
             If Sube <> "" Then SQL &= " AND (" & Sube.Substring(5) & " OR N.a_sube_id IS NULL)"
             If ComboBox9.SelectedIndex = 0 Then SQL &= " AND ISNULL(N.a_bloke, 0) = 0"

@@ -248,7 +248,7 @@ Partial Public Class FListe
         If T.Rows.Count = 0 Then MKUTU("Stok bulunamadı.", "T", "Uyarı")
     End Sub
 
-    ''' <summary>The label rows (genel.Barkod_Bas) of the list's selected lines, or of all its lines when none is selected.</summary>
+    ''' <summary>Listenin seçili satırlarının, seçili satır yoksa bütün satırlarının etiket satırları (genel.Barkod_Bas).</summary>
     Private Function Etiketler() As genel.Barkod_Bas
         Dim B As New genel.Barkod_Bas
         Dim SEC As New List(Of Integer)(XGrid1.GridView1.GetSelectedRows())
@@ -259,12 +259,12 @@ Partial Public Class FListe
         Return B
     End Function
 
-    ''' <summary>Barkod Bas: the lines' labels on the program's label report (stok_bar_1.frx).</summary>
+    ''' <summary>Barkod Bas: satırların etiketleri programın etiket raporunda (stok_bar_1.frx).</summary>
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         Etiketler().Yazdir()
     End Sub
 
-    ''' <summary>Barkod Bas Grafik: the same labels on the label design chosen with Button13 (TextBox42, in the report folder).</summary>
+    ''' <summary>Barkod Bas Grafik: aynı etiketler Button13 ile seçilen etiket tasarımında (TextBox42, rapor klasöründe).</summary>
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         If Trim(TextBox42.Text) = "" Then MKUTU("Etiket tasarımı seçilmemiş.", "T", "Uyarı") : Button13.Focus() : Exit Sub
         Dim F As New FR_Goster

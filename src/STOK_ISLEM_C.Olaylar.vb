@@ -41,7 +41,7 @@ Partial Public Class STOK_ISLEM_C
         DG2.X_Kolon_Ekle("T", 12, "Fiyat", "sfiy", 80, 12, "0", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
         DG2.X_Kolon_Ekle("T", 14, "Tutar", "stut", 100, 12, "0", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
         DG2.X_Tasarim_Yukle()
-        ' The list of slips (Button2), as STOK_ISLEM_G's: Button4 and Button5 read a_tur and a_id from it.
+        ' Fiş listesi (Button2), STOK_ISLEM_G'ninki gibi: Button4 ve Button5 a_tur ile a_id'yi buradan okur.
         DGV1.X_Kolon_Ekle("T", 0, "Evrak Türü", "a_tur", 0, 10, "", "", 0, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, ft)
         DGV1.X_Kolon_Ekle("T", 1, "Evrak Id", "a_id", 0, 10, "", "", 0, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, ft)
         DGV1.X_Kolon_Ekle("T", 2, "Tarih", "a_tarih", 100, 20, "", "dd.MM.yyyy", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, ft)
@@ -361,7 +361,7 @@ Partial Public Class STOK_ISLEM_C
         TextBox7.Focus()
     End Sub
 
-    ''' <summary>A click on the stock code's label opens the stock list, as the button beside the box does.</summary>
+    ''' <summary>Stok kodunun etiketine tıklanınca, kutunun yanındaki düğme gibi stok listesi açılır.</summary>
     Private Sub Label11_Click(sender As Object, e As EventArgs) Handles Label11.Click
         Button7_Click(sender, e)
     End Sub

@@ -226,7 +226,7 @@ Partial Public Class STOK_ISLEM_G
         If e.KeyChar = ChrW(13) Then e.Handled = True : SimpleButton6.Focus()
     End Sub
 
-    ''' <summary>A click on the stock code's label opens the stock list, as the button beside the box does.</summary>
+    ''' <summary>Stok kodunun etiketine tıklanınca, kutunun yanındaki düğme gibi stok listesi açılır.</summary>
     Private Sub Label11_Click(sender As Object, e As EventArgs) Handles Label11.Click
         Button7_Click(sender, e)
     End Sub

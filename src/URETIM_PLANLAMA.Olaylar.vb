@@ -246,23 +246,23 @@ Partial Public Class URETIM_PLANLAMA
         End If
     End Sub
 
-    ''' <summary>Yazdır (list page, and the list's menu): the plans found, as the list shows them.</summary>
+    ''' <summary>Yazdır (liste sayfası ve listenin menüsü): bulunan planlar, listede göründükleri gibi.</summary>
     Private Sub BTN_ListeYazdir_Click(sender As Object, e As EventArgs) Handles BTN_ListeYazdir.Click, ToolStripMenuItem1.Click
         XGrid1.GridControl1.ShowPrintPreview()
     End Sub
 
-    ''' <summary>Yazdır (plan page): the open plan's realisation lines.</summary>
+    ''' <summary>Yazdır (plan sayfası): açık planın gerçekleşme satırları.</summary>
     Private Sub B_YAZDIR_Click(sender As Object, e As EventArgs) Handles B_YAZDIR.Click
         XGrid2.GridControl1.ShowPrintPreview()
     End Sub
 
-    ''' <summary>Detay Yazdır: the plan selected in the list is opened to look at, and its lines printed.</summary>
+    ''' <summary>Detay Yazdır: listede seçili plan incelenmek üzere açılır ve satırları yazdırılır.</summary>
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
         Duzelt_Incele("I")
         If Val(KKON.Tag & "") <> 0 Then B_YAZDIR_Click(sender, e)
     End Sub
 
-    ''' <summary>Üretim Tamamlandı: the saved plan is marked finished (a_kesin 1; saving it again opens it, as Guncelle writes 0).</summary>
+    ''' <summary>Üretim Tamamlandı: kayıtlı plan bitmiş olarak işaretlenir (a_kesin 1; Guncelle 0 yazdığından yeniden kaydedilince açılır).</summary>
     Private Sub B_TAMAM_Click(sender As Object, e As EventArgs) Handles B_TAMAM.Click
         If Val(KKON.Tag & "") = 0 Then MKUTU("Kaydedilmemiş plan tamamlanamaz.", "T", "Uyarı") : Exit Sub
         If MKUTU("Üretim tamamlandı olarak işaretlensin mi?", "HE", "Uyarı") = XL_Hayir Then Exit Sub
@@ -271,7 +271,7 @@ Partial Public Class URETIM_PLANLAMA
         MKUTU("Kayıt Güncellendi.", "T", "Bilgi")
     End Sub
 
-    ''' <summary>Enter moves on: plan code to its name, the list's first date to the second, the second to Bul.</summary>
+    ''' <summary>Enter ilerletir: plan kodundan adına, listenin ilk tarihinden ikincisine, ikincisinden Bul'a.</summary>
     Private Sub Kutu_KeyDown(sender As Object, e As KeyEventArgs) Handles TM_KOD.xEYAZ_KeyDown, TbTarih1.xEYAZ_KeyDown, TbTarih2.xEYAZ_KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.Handled = True
@@ -284,7 +284,7 @@ Partial Public Class URETIM_PLANLAMA
         End If
     End Sub
 
-    ''' <summary>Ins (on the grid or in a cell) adds a realisation line dated today to a saved plan that is open for correction.</summary>
+    ''' <summary>Ins (ızgarada ya da hücrede) düzeltmeye açık kayıtlı plana bugün tarihli bir gerçekleşme satırı ekler.</summary>
     Private Sub XGrid2_XGrid_KeyDown(sender As Object, e As KeyEventArgs) Handles XGrid2.XGrid_KeyDown, XGrid2.XGrid_Text_KeyDown
         If e.KeyCode <> Keys.Insert OrElse XGrid2.GridView1.OptionsBehavior.ReadOnly Then Exit Sub
         e.Handled = True

@@ -79,15 +79,15 @@ Partial Public Class rapor_KDVB
         Me.Dispose()
     End Sub
 
-    ''' <summary>The return of the year, type and period on the screen (kdvbeyan), or an empty table.</summary>
+    ''' <summary>Ekrandaki yıl, tür ve dönemin beyannamesi (kdvbeyan), yoksa boş tablo.</summary>
     Private Function Beyanname() As DataTable
         Return SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM " & KUL.tfrm & "kdvbeyan WHERE a_yil = @YIL AND a_tur = @TUR AND a_donem = @DONEM",
             "@YIL", CLng(Val(TextBox3.Text)), "@TUR", ComboBox1.Text, "@DONEM", CLng(Val(ComboBox2.SelectedValue & "")))
     End Function
 
     ''' <summary>
-    ''' Bul: the saved return of the year, type and period on the screen comes back into its boxes, as Kaydet
-    ''' wrote them (T1-T5 text, T6-T91 amounts, the rate and number boxes of the lines), for correcting or deleting.
+    ''' Bul: ekrandaki yıl, tür ve dönemin kayıtlı beyannamesi, Kaydet'in yazdığı gibi kutularına geri gelir
+    ''' (T1-T5 metin, T6-T91 tutarlar, satırların oran ve sayı kutuları); düzeltmek ya da silmek için.
     ''' </summary>
     Private Sub B_BUL_Click(sender As Object, e As EventArgs) Handles B_BUL.Click
         Dim DT As DataTable = Beyanname()
@@ -117,7 +117,7 @@ Partial Public Class rapor_KDVB
         KKON.ForeColor = Color.Red
     End Sub
 
-    ''' <summary>Raporla: the saved return of the period on the screen through the report viewer.</summary>
+    ''' <summary>Raporla: ekrandaki dönemin kayıtlı beyannamesi rapor görüntüleyicide.</summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim DT As DataTable = Beyanname()
         If DT.Rows.Count = 0 Then MKUTU("Beyanname Bulunamadı.", "T", "Uyarı") : Exit Sub

@@ -111,8 +111,8 @@ Partial Public Class rapor_stok
             " LEFT JOIN " & P & "maxid ON " & P & "stkhdet.a_tur = " & P & "maxid.a_id AND " & P & "stkhdet.a_gc = " & P & "maxid.a_gc" &
             " LEFT JOIN " & F & "ambar ON " & P & "stkhdet.a_ambar_id = " & F & "ambar.a_id" &
             " WHERE (1 = 1)" & tar_stkhdet & depo_har & Kart_Suzgec() & hareket & Sube_Suzgec(P & "stkhdet.a_sube_id", Prm)
-        ' The type list offers invoice, waybill and transfer kinds only: with all of them chosen, no kind is left out
-        ' (stock slips too), as with no choice.
+        ' Tür listesinde yalnız fatura, irsaliye ve transfer türleri var: hepsi seçilince, hiç seçilmemiş gibi hiçbir tür
+        ' (stok fişleri de) dışarıda kalmaz.
         If CbMs2.Enabled AndAlso CbMs2.X_Secilen_Adet < CbMs2.X_Toplam_Adet Then
             Dim L As New List(Of String)
             For Each T As String In CbMs2.X_Secilenler("ID").Split(","c)
