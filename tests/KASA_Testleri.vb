@@ -66,11 +66,12 @@ Public Class KASA_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("K")
-                            Oturum.Cari_Ac(KOD)
+                            Dim CARI As Long = Oturum.Cari_Ac(KOD)
                             Dim F As New GALBEREX.KASA_ISLEM
                             F.Show()
                             Tahsilat_Gir(F, KOD, "77")
                             F.Close()
+                            Dim FIS_ID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID AND a_tur = 29", "@ID", CARI), 0, "a_id"))
                             Dim K As New GALBEREX.KASA
                             K.Show()
                             K.TextBox1.Text = NULA(Oturum.Tablo("SELECT a_kod FROM " & KUL.tfrm & "kasa WHERE a_id = 1"), 0, "a_kod")
@@ -84,8 +85,10 @@ Public Class KASA_Testleri
                             Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
                             Assert.Equal("r_kasaek.frx", R.R_DOSYA)
                             Assert.Equal(ADET, R.R_VERI.Rows.Count)
-                            K.XGrid1.X_Secili_Satir = ADET - 1
-                            K.XGrid1.GridView1.FocusedRowHandle = ADET - 1
+                            ' the row of the voucher just written (other tests' movements of the cash box are listed too)
+                            Dim SATIR As Integer = Enumerable.Range(0, ADET).First(Function(i) NULN(K.XGrid1, i, "a_tur") = 29 AndAlso NULN(K.XGrid1, i, "a_id") = FIS_ID)
+                            K.XGrid1.X_Secili_Satir = SATIR
+                            K.XGrid1.GridView1.FocusedRowHandle = SATIR
                             K.Button15.PerformClick()
                             Dim A As GALBEREX.KASA_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.KASA_ISLEM)().Last()
                             Assert.Equal(X_ESKI_KAYIT, A.KKON.Text)
