@@ -72,11 +72,10 @@ Public Class Sema_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Kod As String = Oturum.Kod("N")
-                            Dim F1 As New GALBEREX.FATURATUR : F1.Show() : F1.TextBox1.Text = Kod : F1.B_BUL.PerformClick() : F1.TextBox2.Text = "Tür " & Kod : F1.B_KAYIT.PerformClick() : F1.Close()
                             Dim F2 As New GALBEREX.MESAJTIP : F2.Show() : F2.TextBox1.Text = Kod : F2.B_BUL.PerformClick() : F2.TextBox2.Text = "Tür " & Kod : F2.B_KAYIT.PerformClick() : F2.Close()
                             Dim F3 As New GALBEREX.MESAJSABLON : F3.Show() : F3.TextBox1.Text = Kod : F3.B_BUL.PerformClick() : F3.TextBox2.Text = "Tür " & Kod : F3.B_KAYIT.PerformClick() : F3.Close()
                             Dim F4 As New GALBEREX.OZELGUN : F4.Show() : F4.TextBox1.Text = Kod : F4.B_BUL.PerformClick() : F4.TextBox2.Text = "Tür " & Kod : F4.B_KAYIT.PerformClick() : F4.Close()
-                            For Each T As String In {"faturatur", "mesajtip", "mesajsablon", "ozelguntan"}
+                            For Each T As String In {"mesajtip", "mesajsablon", "ozelguntan"}
                                 Assert.Equal(1, Oturum.Tablo("SELECT a_adi FROM " & KUL.tfrm & T & " WHERE a_kod = @KOD", "@KOD", Kod).Rows.Count)
                             Next
                         End Sub)

@@ -27,10 +27,11 @@ Public Class Tanim_Teklif_R_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Cari As String = Cari_Ac()
-                            Dim ID As Integer = CInt(Date.Now.ToString("HHmmssf"))
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "tekdur (a_id, a_adi, a_kod) SELECT 1, N'Açık', N'A' WHERE NOT EXISTS (SELECT 1 FROM " & KUL.tfrm & "tekdur WHERE a_id = 1)")
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "teklifrmas (a_tur, a_id, a_ref_id, a_rev_no, a_kod, a_tarih, a_cari_id, a_tuttop, a_kesin, a_durum) SELECT 39, @ID, 1, N'1', N'R1', @TAR, a_id, 250, 0, 1 FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD",
-                                "@ID", ID, "@TAR", Date.Today, "@KOD", Cari)
+                            ' a number no revision of type 39 has yet, in a state made on its definition screen
+                            Dim ID As Integer = CInt(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tfrm & "teklifrmas WHERE a_tur = 39"), 0, "N"))
+                            Dim DURUM As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "tekdur WHERE a_kod = @KOD", "@KOD", Teklif_Testleri.Durum_Ac()), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "teklifrmas (a_tur, a_id, a_ref_id, a_rev_no, a_kod, a_tarih, a_cari_id, a_tuttop, a_kesin, a_durum) SELECT 39, @ID, 1, N'1', N'R1', @TAR, a_id, 250, 0, @DURUM FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD",
+                                "@ID", ID, "@TAR", Date.Today, "@KOD", Cari, "@DURUM", DURUM)
                             Dim F As New GALBEREX.TEKLIFLER_R
                             F.Show()
                             F.ComboBox1.SelectedValue = 39

@@ -9,6 +9,7 @@ Public Class Teklif_Olay_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Cari As String = Cari_Ac()
+                            Teklif_Testleri.Durum_Ac()
                             Dim F As New GALBEREX.TEKLIFLER
                             F.Show()
                             F.ComboBox2.SelectedValue = 39
@@ -37,6 +38,7 @@ Public Class Teklif_Olay_Testleri
     Public Sub Teklif_onaylanir_ve_onay_iptali_revizyon_yazar()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
+                            Teklif_Testleri.Durum_Ac()
                             Dim F As New GALBEREX.TEKLIFLER
                             F.Show()
                             F.ComboBox2.SelectedValue = 39
@@ -69,6 +71,7 @@ Public Class Teklif_Olay_Testleri
 
     ''' <summary>A saved offer (39) with one line.</summary>
     Private Function Kayitli_Teklif() As GALBEREX.TEKLIFLER
+        Teklif_Testleri.Durum_Ac()
         Dim F As New GALBEREX.TEKLIFLER
         F.MdiParent = GALBEREX.genel.F_ANA
         F.Show()

@@ -4,7 +4,7 @@ Imports eyaz.eyazdll4
 Public Class Teklif_Testleri
 
     ''' <summary>An offer state made on its definition screen (TEK_DURUM) as a user does: a new code, Bul, a name, Kaydet.</summary>
-    Private Function Durum_Ac() As String
+    Friend Shared Function Durum_Ac() As String
         Dim Kod As String = Oturum.Kod("D")
         Dim D As New GALBEREX.TEK_DURUM
         D.Show()

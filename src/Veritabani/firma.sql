@@ -2750,8 +2750,8 @@ INSERT INTO [dbo].[tbl_FFF_odetur] ([a_id], [a_kod], [a_adi]) VALUES (1, N'1', N
 GO
 -- The cheque and note slip types (the card counters of CekGirBord ... SenetCikBord), whose a_kod is the slip code that CSBORDRO writes.
 INSERT INTO [dbo].[tbl_FFF_maxid] ([a_tur], [a_id], [a_adi], [a_kod], [a_max]) VALUES
-(N'KART', 30, N'Çek Girişi', N'ÇG', 0), (N'KART', 31, N'Çek Çıkışı (Cari Hesaba)', N'ÇÇC', 0),
-(N'KART', 32, N'Senet Girişi', N'SG', 0), (N'KART', 33, N'Senet Çıkışı (Cari Hesaba)', N'SÇC', 0);
+(N'KART', 30, N'Çek Girişi', N'ÇG', 0), (N'KART', 31, N'Çek Çıkışı(Cari Hesaba)', N'ÇÇC', 0),
+(N'KART', 32, N'Senet Girişi', N'SG', 0), (N'KART', 33, N'Senet Çıkışı(Cari Hesaba)', N'SÇC', 0);
 GO
 -- The first offer state, which a new offer takes.
 INSERT INTO [dbo].[tbl_FFF_tekdur] ([a_id], [a_kod], [a_adi]) VALUES (1, N'01', N'Beklemede');
