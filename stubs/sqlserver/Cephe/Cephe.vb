@@ -181,8 +181,8 @@ Class Oturum
     End Sub
 
     ' RPC: a stored procedure with its parameters becomes the batch
-    '   DECLARE @out type; EXEC name @a = value, ..., @out = @out OUTPUT; SELECT @out AS out
-    ' run through Veritabani.Tablo; the output values go back as RETURNVALUE
+    '   DECLARE @out type; EXEC name @a = @tds_p0, ..., @out = @out OUTPUT; SELECT @out AS out
+    ' run through Veritabani.Tablo with the values as its parameters (@tds_p0, ...); the output values go back as RETURNVALUE
     Private Sub Rpc(ByVal w As BinaryWriter, ByVal v() As Byte)
         Dim i = BitConverter.ToInt32(v, 0)
         Dim n As Integer = BitConverter.ToUInt16(v, i), ad As String
@@ -206,15 +206,21 @@ Class Oturum
             p.Deger = DegerOku(v, i, p)
             prm.Add(p)
         End While
-        Dim sb As New StringBuilder, cikan = prm.Where(Function(p) p.Cikti).ToList()
+        Dim sb As New StringBuilder, cikan = prm.Where(Function(p) p.Cikti).ToList(), degerler As New List(Of Object)
+        ' a value's parameter name, or NULL
+        Dim Deger = Function(p As Alan) As String
+                        If IsDBNull(p.Deger) Then Return "NULL"
+                        degerler.AddRange({"@tds_p" & prm.IndexOf(p), p.Deger})
+                        Return "@tds_p" & prm.IndexOf(p)
+                    End Function
         For Each p In cikan
-            sb.Append("DECLARE " & p.Ad & " " & TsqlTur(p) & If(IsDBNull(p.Deger), "", " = " & Deger(p.Deger)) & "; ")
+            sb.Append("DECLARE " & p.Ad & " " & TsqlTur(p) & If(IsDBNull(p.Deger), "", " = " & Deger(p)) & "; ")
         Next
-        sb.Append("EXEC " & ad & " " & String.Join(", ", prm.Select(Function(p) p.Ad & " = " & If(p.Cikti, p.Ad & " OUTPUT", Deger(p.Deger)))))
+        sb.Append("EXEC " & ad & " " & String.Join(", ", prm.Select(Function(p) p.Ad & " = " & If(p.Cikti, p.Ad & " OUTPUT", Deger(p)))))
         If cikan.Count > 0 Then sb.Append("; SELECT " & String.Join(", ", cikan.Select(Function(p) p.Ad & " AS " & p.Ad.TrimStart("@"c))))
         Dim t As DataTable
         Try
-            t = SqlServer.Veritabani.Tablo(Baglanti, sb.ToString())
+            t = SqlServer.Veritabani.Tablo(Baglanti, sb.ToString(), degerler.ToArray())
         Catch ex As Exception
             Hata(w, ex.Message)
             Bitti(w, &HFE, &H2, 0)
@@ -269,15 +275,6 @@ Class Oturum
                 If n = 4 Then Return New DateTime(1900, 1, 1).AddDays(BitConverter.ToUInt16(v, d)).AddMinutes(BitConverter.ToUInt16(v, d + 2))
                 Return New DateTime(1900, 1, 1).AddDays(BitConverter.ToInt32(v, d)).AddMilliseconds(Math.Round(BitConverter.ToUInt32(v, d + 4) / 0.3))
         End Select
-    End Function
-    ' a value as a T-SQL literal
-    Private Shared Function Deger(ByVal d As Object) As String
-        If IsDBNull(d) Then Return "NULL"
-        If TypeOf d Is String Then Return "N'" & CStr(d).Replace("'", "''") & "'"
-        If TypeOf d Is Boolean Then Return If(CBool(d), "1", "0")
-        If TypeOf d Is DateTime Then Return "'" & CDate(d).ToString("yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture) & "'"
-        If TypeOf d Is Double Then Return CDbl(d).ToString("R", CultureInfo.InvariantCulture)
-        Return Convert.ToString(d, CultureInfo.InvariantCulture)
     End Function
     Private Shared Function TsqlTur(ByVal p As Alan) As String
         Select Case p.Tip
