@@ -399,7 +399,8 @@ Namespace SqlServer
                                 CStr(Deger(Parca(argumanlar(0)(0), argumanlar(0)(1)), "nvarchar(max)"))
                         argumanlar.RemoveRange(0, Math.Min(2, argumanlar.Count))
                     Else
-                        Using c = Hazirla("SELECT metin FROM tsql_yordam WHERE ad = '" & ad.Replace("'", "''") & "'")
+                        Using c As New NpgsqlCommand("SELECT metin FROM tsql_yordam WHERE ad = @ad", Baglanti, Islem)
+                            c.Parameters.AddWithValue("ad", ad)
                             metin = c.ExecuteScalar()
                         End Using
                     End If
