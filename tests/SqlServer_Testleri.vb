@@ -1,7 +1,8 @@
 Imports eyaz.eyazdll4
 
 ''' <summary>
-''' The stored procedure Maliyet of the schema (src/Veritabani), called as rapor_stok calls it, and RAPOR_YARAT's report view.
+''' What the SQL Server stand-in runs of the T-SQL that the program sends, where no form job shows it alone: each statement has
+''' the shape of its call site (named in the test).
 ''' </summary>
 Public Class SqlServer_Testleri
 
@@ -25,6 +26,82 @@ Public Class SqlServer_Testleri
         Assert.Equal(22.5, Maliyet(4), 4)
         Assert.Equal(0.0, Maliyet(0), 4)
         Tablo("DELETE FROM tbl_001_01_stkhdet WHERE a_stok_id = @S", "@S", S)
+    End Sub
+
+    ''' <summary>FATURA_SAT.21's list of an invoice's waybills: STUFF((SELECT .. FOR XML PATH('')), 1, 1, ' ').</summary>
+    <Fact>
+    Public Sub Stuff_for_xml_satirlari_birlestirir()
+        Dim F = -9100 - Now.Second
+        Tablo("DELETE FROM tbl_001_01_stkhmas WHERE a_tur = 41 AND a_id IN (-1, -2); DELETE FROM tbl_001_01_stkhdet WHERE a_fatid = @F", "@F", F)
+        Tablo("INSERT INTO tbl_001_01_stkhmas (a_tur, a_id, a_bno, a_tarih) VALUES (41, -1, 'I1', '2026-12-01'), (41, -2, 'A&B', '2026-12-02')")
+        Tablo("INSERT INTO tbl_001_01_stkhdet (a_tur, a_id, a_sira, a_fattur, a_fatid) VALUES (41, -1, 1, 11, @F), (41, -1, 2, 11, @F), (41, -2, 1, 11, @F)", "@F", F)
+        Dim T = Tablo("SELECT STUFF( (SELECT ', ' + Stkhmass.a_bno + '-' + LEFT(CONVERT(VARCHAR,Stkhmass.a_tarih, 104), 10) " &
+                      " FROM tbl_001_01_stkhdet as StkhDett INNER JOIN tbl_001_01_stkhmas as Stkhmass ON StkhDett.a_tur = Stkhmass.a_tur AND StkhDett.a_id = Stkhmass.a_id" &
+                      " WHERE (StkhDett.a_fattur = 11) AND (StkhDett.a_fatid = " & F & ")" &
+                      " GROUP BY StkhDett.a_tur, StkhDett.a_id, Stkhmass.a_bno, Stkhmass.a_tarih FOR XML PATH('')) ,1,1,' ') as IRSALIYELER")
+        Dim L = CStr(T.Rows(0)("IRSALIYELER"))
+        Assert.StartsWith("  ", L)
+        Assert.Equal({"A&amp;B-02.12.2026", "I1-01.12.2026"}, L.Split(","c).Select(Function(x) x.Trim()).OrderBy(Function(x) x).ToArray())
+        ' no row: NULL, as SQL Server gives it
+        Assert.True(IsDBNull(Tablo("SELECT STUFF((SELECT ', ' + a_bno FROM tbl_001_01_stkhmas WHERE a_id = 1 AND a_tur = -5 FOR XML PATH('')), 1, 1, ' ') AS L").Rows(0)("L")))
+        Tablo("DELETE FROM tbl_001_01_stkhmas WHERE a_tur = 41 AND a_id IN (-1, -2); DELETE FROM tbl_001_01_stkhdet WHERE a_fatid = @F", "@F", F)
+    End Sub
+
+    ''' <summary>UPDATE and DELETE that name their target by the alias of the FROM clause: only the joined rows change.</summary>
+    <Fact>
+    Public Sub Takma_adla_guncelleme_ve_silme_yalniz_eslesen_satirlara()
+        Tablo("DELETE FROM tbl_001_01_sipdet WHERE a_tur = -7; DELETE FROM tbl_001_01_sipmas WHERE a_tur = -7")
+        Tablo("INSERT INTO tbl_001_01_sipmas (a_tur, a_id, a_kapat) VALUES (-7, 1, 1), (-7, 2, 0)")
+        Tablo("INSERT INTO tbl_001_01_sipdet (a_tur, a_id, a_sira, a_kapamik) VALUES (-7, 1, 1, 0), (-7, 1, 2, 0), (-7, 2, 1, 0)")
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE d SET d.a_kapamik = 5 FROM tbl_001_01_sipdet d INNER JOIN tbl_001_01_sipmas m ON m.a_tur = d.a_tur AND m.a_id = d.a_id WHERE m.a_kapat = 1")
+        Assert.Equal({5.0, 5.0, 0.0}, Tablo("SELECT a_kapamik FROM tbl_001_01_sipdet WHERE a_tur = -7 ORDER BY a_id, a_sira").Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r(0))).ToArray())
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE d FROM tbl_001_01_sipdet AS d JOIN tbl_001_01_sipmas m ON m.a_tur = d.a_tur AND m.a_id = d.a_id WHERE m.a_kapat = 0")
+        Assert.Equal(2, Tablo("SELECT a_id FROM tbl_001_01_sipdet WHERE a_tur = -7").Rows.Count)
+        Tablo("DELETE FROM tbl_001_01_sipdet WHERE a_tur = -7; DELETE FROM tbl_001_01_sipmas WHERE a_tur = -7")
+    End Sub
+
+    ''' <summary>TOP in one branch of a UNION, TOP n PERCENT and TOP n WITH TIES.</summary>
+    <Fact>
+    Public Sub Top_birlesim_dalinda_yuzde_ve_esitlerle()
+        Tablo("DELETE FROM tbl_001_01_sipdet WHERE a_tur = -8")
+        Tablo("INSERT INTO tbl_001_01_sipdet (a_tur, a_id, a_sira, a_mik) VALUES (-8, 1, 1, 1), (-8, 1, 2, 2), (-8, 1, 3, 2), (-8, 1, 4, 3)")
+        Dim U = Tablo("SELECT TOP 1 a_sira FROM tbl_001_01_sipdet WHERE a_tur = -8 ORDER BY a_sira DESC UNION ALL SELECT a_sira FROM tbl_001_01_sipdet WHERE a_tur = -8 AND a_sira = 1")
+        Assert.Equal({4, 1}, U.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).OrderByDescending(Function(x) x).ToArray())
+        Assert.Equal(2, Tablo("SELECT TOP 50 PERCENT a_sira FROM tbl_001_01_sipdet WHERE a_tur = -8 ORDER BY a_sira").Rows.Count)
+        Assert.Equal(3, Tablo("SELECT TOP 2 WITH TIES a_sira FROM tbl_001_01_sipdet WHERE a_tur = -8 ORDER BY a_mik").Rows.Count)
+        Tablo("DELETE FROM tbl_001_01_sipdet WHERE a_tur = -8")
+    End Sub
+
+    ''' <summary>PDKS_IO's first entry of a day: { fn HOUR/MINUTE/SECOND(MIN(a_saat)) }.</summary>
+    <Fact>
+    Public Sub Odbc_saat_dakika_saniye()
+        Tablo("DELETE FROM tbl_001_eyaz_gircik WHERE a_user = 'T9'")
+        Tablo("INSERT INTO tbl_001_eyaz_gircik (a_user, a_tarih, a_saat) VALUES ('T9', '2026-12-01', '1900-01-01 08:15:30'), ('T9', '2026-12-01', '1900-01-01 17:45:10')")
+        Dim T = Tablo("SELECT eyaz_gircik.a_tarih, { fn HOUR(MIN(eyaz_gircik.a_saat)) } AS a_xsaat, { fn MINUTE(MIN(eyaz_gircik.a_saat))} AS a_xdakika, " &
+                      "{ fn SECOND(MIN(eyaz_gircik.a_saat))} AS a_xsaniye FROM tbl_001_eyaz_gircik as eyaz_gircik WHERE a_user = N'T9' GROUP BY eyaz_gircik.a_tarih")
+        Assert.Equal({8, 15, 30}, {CInt(T.Rows(0)("a_xsaat")), CInt(T.Rows(0)("a_xdakika")), CInt(T.Rows(0)("a_xsaniye"))})
+        Tablo("DELETE FROM tbl_001_eyaz_gircik WHERE a_user = 'T9'")
+    End Sub
+
+    ''' <summary>SQL Server's implicit conversions: '' against a number and a date, a time alone against a date and time, a number into a date column.</summary>
+    <Fact>
+    Public Sub Ortuk_donusumler()
+        Tablo("DELETE FROM tbl_001_eyaz_gircik WHERE a_user = 'T8'")
+        Tablo("INSERT INTO tbl_001_eyaz_gircik (a_user, a_sira, a_tarih, a_saat) VALUES ('T8', 0, 2, '10:20:30')")
+        Assert.Equal(1, Tablo("SELECT a_user FROM tbl_001_eyaz_gircik WHERE a_user = 'T8' AND a_sira = N'' AND a_tarih > '' AND a_saat = '10:20:30'").Rows.Count)
+        Assert.Equal(New Date(1900, 1, 3), CDate(Tablo("SELECT a_tarih FROM tbl_001_eyaz_gircik WHERE a_user = 'T8'").Rows(0)(0)))
+        Tablo("DELETE FROM tbl_001_eyaz_gircik WHERE a_user = 'T8'")
+    End Sub
+
+    ''' <summary>FIS_DIZ lists the print designs without ORDER BY and finds one again by its place: an updated design keeps its place.</summary>
+    <Fact>
+    Public Sub Sirasiz_okuma_kume_anahtari_sirasinda()
+        Tablo("DELETE FROM tbl_001_fisdizmas WHERE a_tur = -3")
+        Tablo("INSERT INTO tbl_001_fisdizmas (a_kid, a_tur, a_aciklama) VALUES (-30, -3, 'A'), (-20, -3, 'B'), (-10, -3, 'C')")
+        Tablo("UPDATE tbl_001_fisdizmas SET a_aciklama = 'A2' WHERE a_kid = -30")
+        Dim T = Tablo("SELECT a_kid, a_tur, a_aciklama, a_ondeger, a_yazdosya, a_sql FROM tbl_001_fisdizmas WHERE(a_tur = -3)")
+        Assert.Equal({"A2", "B", "C"}, T.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("a_aciklama"))).ToArray())
+        Tablo("DELETE FROM tbl_001_fisdizmas WHERE a_tur = -3")
     End Sub
 
     ''' <summary>RAPOR_YARAT drops the report view with IF EXISTS (..sysobjects..) BEGIN DROP VIEW END before it makes it again.</summary>
