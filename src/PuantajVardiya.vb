@@ -64,7 +64,7 @@ Public Class PuantajVardiya
         PersonelComb.ValueMember = "a_id"
         ' Only active personnel can be chosen.
         PersonelComb.DataSource = eyaz.eyazdll4.SQL_TABLO("select a_id,a_adi from " & eyaz.eyazdll4.KUL.tfrm & "personel where a_statu='Aktif'")
-        PersonelComb.SelectedIndex = 0
+        If PersonelComb.Items.Count > 0 Then PersonelComb.SelectedIndex = 0
 
         GrupCombo.DisplayMember = "a_adi"
         GrupCombo.ValueMember = "a_id"

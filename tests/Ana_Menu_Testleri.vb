@@ -389,4 +389,29 @@ Public Class Ana_Menu_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Calisma_suresi_plani_aktif_personel_yokken_acilir_ve_firma_geneli_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            ' a firm with no active personnel: the rows of other tests are set aside for this test
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "personel SET a_statu = N'Bekle' WHERE a_statu = N'Aktif'")
+                            Try
+                                Dim KOD As String = Oturum.Kod("V")
+                                Dim F As GALBEREX.PuantajVardiya = Menuden_Ac(Of GALBEREX.PuantajVardiya)("MenuItem268")
+                                Assert.Equal(0, F.turSecComb.SelectedIndex)
+                                F.B_EKLE.PerformClick()
+                                F.TmKod.Metin.Text = KOD
+                                F.TmAdi.Metin.Text = "Plan " & KOD
+                                F.turSecComb.SelectedIndex = 2
+                                F.btnBaslikKaydet.PerformClick()
+                                Dim DT As DataTable = Oturum.Tablo("SELECT a_personelid, a_grupid FROM " & KUL.tfrm & "personelvardiyamas WHERE a_kod = @KOD", "@KOD", KOD)
+                                Assert.Equal(1, DT.Rows.Count)
+                                Assert.True(IsDBNull(DT.Rows(0)("a_personelid")) AndAlso IsDBNull(DT.Rows(0)("a_grupid")))
+                                F.Close()
+                            Finally
+                                Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "personel SET a_statu = N'Aktif' WHERE a_statu = N'Bekle'")
+                            End Try
+                        End Sub)
+    End Sub
 End Class
