@@ -42,4 +42,26 @@ Public Class Tanim_Teklif_R_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>The revisions of the chosen depot are listed by date (the depot filter is one of the grouped columns).</summary>
+    <Fact>
+    Public Sub Teklif_revizyonlari_tarihe_ve_depoya_gore_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim ID As Integer = CInt(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tfrm & "teklifrmas WHERE a_tur = 39"), 0, "N"))
+                            Dim DURUM As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "tekdur WHERE a_kod = @KOD", "@KOD", Teklif_Testleri.Durum_Ac()), 0, "a_id"))
+                            Dim F As New GALBEREX.TEKLIFLER_R
+                            F.Show()
+                            Dim DEPO As Integer = CInt(F.D_Combo.SelectedValue)
+                            Assert.NotEqual(0, DEPO)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "teklifrmas (a_tur, a_id, a_ref_id, a_rev_no, a_kod, a_tarih, a_cari_id, a_ambar_id, a_tuttop, a_kesin, a_durum) SELECT 39, @ID, 1, N'1', N'R1', @TAR, a_id, @DEPO, 175, 0, @DURUM FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD",
+                                "@ID", ID, "@TAR", Date.Today, "@DEPO", DEPO, "@KOD", Cari, "@DURUM", DURUM)
+                            F.ComboBox1.SelectedValue = 39
+                            F.Button2.PerformClick()
+                            Dim DT As DataTable = DirectCast(F.DGV1.DataSource, DataTable)
+                            Assert.Equal(175.0, CDbl(DT.Rows.Cast(Of DataRow)().Single(Function(r) CInt(r("a_id")) = ID)("a_tuttop")), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
