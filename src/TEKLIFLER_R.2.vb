@@ -340,6 +340,7 @@ Partial Public Class TEKLIFLER_R
         SQL &= " " & KUL.tfrm & "TeklifRmas.a_durum, "
         SQL &= " " & KUL.tfrm & "Tekdur.a_adi, "
         SQL &= " " & KUL.tfrm & "sube.a_adi, "
+        SQL &= " " & KUL.tfrm & "TeklifRmas.a_ambar_id, "
         SQL &= " " & KUL.tfrm & "TeklifRmas.a_ack "
 
         If Val(Trim(TextBox38.Text)) = 0 Then

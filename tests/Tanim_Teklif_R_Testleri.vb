@@ -42,4 +42,28 @@ Public Class Tanim_Teklif_R_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Opened from the main menu, the list finds an offer of the chosen depot by its date (the depot filter is grouped).</summary>
+    <Fact>
+    Public Sub Teklif_raporu_ana_menuden_tarihe_ve_depoya_gore_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                            A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem358").PerformClick()
+                            Dim F As GALBEREX.TEKLIFLER_R = A.MdiChildren.OfType(Of GALBEREX.TEKLIFLER_R)().Last()
+                            F.ComboBox1.SelectedValue = 39
+                            Dim AMBAR As Integer = CInt(F.D_Combo.SelectedValue)
+                            Assert.NotEqual(0, AMBAR)
+                            Dim KOD As String = Oturum.Kod("T"), Cari As String = Cari_Ac()
+                            Dim ID As Integer = CInt(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tfrm & "teklifrmas WHERE a_tur = 39"), 0, "N"))
+                            Dim DURUM As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "tekdur WHERE a_kod = @KOD", "@KOD", Teklif_Testleri.Durum_Ac()), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "teklifrmas (a_tur, a_id, a_ref_id, a_rev_no, a_kod, a_tarih, a_cari_id, a_ambar_id, a_tuttop, a_kesin, a_durum) SELECT 39, @ID, 1, N'1', @K, @TAR, a_id, @AMB, 120, 0, @DURUM FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD",
+                                "@ID", ID, "@K", KOD, "@TAR", Date.Today, "@AMB", AMBAR, "@KOD", Cari, "@DURUM", DURUM)
+                            F.TextBox4.Text = KOD
+                            F.Button2.PerformClick()
+                            Assert.Equal(1, F.DGV1.RowCount)
+                            Assert.Equal(120.0, F.DGV1.X_NULD(0, "a_tuttop"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
