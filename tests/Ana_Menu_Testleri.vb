@@ -414,4 +414,32 @@ Public Class Ana_Menu_Testleri
                             End Try
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Hizmetler_dizayn_programini_oturumun_degerleriyle_baslatir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            ' the program runs in its own folder: ccon.ini is written there and the outside programs lie there
+                            Dim Klasor As String = Environment.CurrentDirectory
+                            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+                            Try
+                                IO.File.Delete("hizmet.txt")
+                                Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                                A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem247").PerformClick()
+                                Dim Satirlar As String() = {}
+                                Dim Son As Date = Date.Now.AddSeconds(60)
+                                Do While Satirlar.Length < 11 AndAlso Date.Now < Son
+                                    Threading.Thread.Sleep(200)
+                                    Try
+                                        If IO.File.Exists("hizmet.txt") Then Satirlar = IO.File.ReadAllLines("hizmet.txt")
+                                    Catch ex As IO.IOException
+                                    End Try
+                                Loop
+                                Assert.Equal(11, Satirlar.Length)
+                                Process.GetProcessById(CInt(Satirlar(1))).Kill()
+                                Assert.Equal({"DIZAYN.exe", SQL_TUR, KUL.KOD, KUL.FIRMA, KUL.tfrm, KUL.tper, "0", "0", "0", "ccon.ini: " & B_SQL.Replace("""", "'")}, Satirlar.Where(Function(x, i) i <> 1))
+                            Finally
+                                Environment.CurrentDirectory = Klasor
+                            End Try
+                        End Sub)
+    End Sub
 End Class
