@@ -702,7 +702,7 @@ Partial Class IDEF_ISLEM
         Me.Controls.Add(Me.V_SQL)
         Me.Name = "IDEF_ISLEM"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "İade Faturası İşlemleri"
+        Me.Text = "Defter Gelir/Gider Kaydı"
         Me.TabControl1.ResumeLayout(False)
         Me.GroupBox2.ResumeLayout(False)
         Me.GroupBox1.ResumeLayout(False)

@@ -23,7 +23,7 @@ Partial Public Class rapor_satis
 
     ''' <summary>
     ''' Satış satırlarının ortak süzgeci (stkhdet D, stkhmas M, stok S): belge türü (seçim yoksa satış
-    ''' faturaları), tarih aralığı, depo ve şube; başlığa firma ve tarihler eklenir.
+    ''' faturaları), tarih aralığı, depo ve şube.
     ''' </summary>
     Private Function Satis_Suzgec(ByVal Prm As List(Of Object), Optional ByVal Turler As String = "") As String
         Dim W As String = " WHERE M.a_tarih BETWEEN @BTAR AND @STAR"
@@ -45,10 +45,6 @@ Partial Public Class rapor_satis
 
     Private Function Hareket_Tablo() As String
         Return KUL.tper & String.Format(HAREKET, KUL.tfrm, KUL.tper)
-    End Function
-
-    Private Function Baslik(ByVal Prm As List(Of Object)) As String
-        Return ""
     End Function
 
     ' Raporun başlığı: firma adı ve tarih aralığı sütunları.
@@ -74,7 +70,7 @@ Partial Public Class rapor_satis
     ''' <summary>En Çok Satılanlar: dönemde satılan stoklar, satış miktarına göre çoktan aza.</summary>
     Sub encoksat()
         Dim Prm As New List(Of Object)
-        Dim SQL As String = "SELECT S.a_kod, S.a_adi, S.a_birim, SUM(D.a_mik) AS a_mik, SUM(D.a_tutar) AS a_tutar" & Baslik(Prm) &
+        Dim SQL As String = "SELECT S.a_kod, S.a_adi, S.a_birim, SUM(D.a_mik) AS a_mik, SUM(D.a_tutar) AS a_tutar" &
             " FROM " & Hareket_Tablo() & Satis_Suzgec(Prm) &
             " GROUP BY S.a_kod, S.a_adi, S.a_birim ORDER BY SUM(D.a_mik) DESC"
         Rapor_Goster(SQL, Prm, "r_encoksat.frx")
@@ -85,7 +81,7 @@ Partial Public Class rapor_satis
         Dim Prm As New List(Of Object)
         Dim SQL As String = "SELECT S.a_kod, S.a_adi, S.a_birim, SUM(D.a_mik) AS a_mik, SUM(D.a_tutar) AS a_tutar," &
             " (SELECT SUM(G.a_mik) FROM " & KUL.tper & "stkhdet AS G WHERE G.a_gc = N'G' AND G.a_stok_id = S.a_id AND G.a_tarih BETWEEN @BTAR AND @STAR) AS a_girmik" &
-            Baslik(Prm) & " FROM " & Hareket_Tablo() & Satis_Suzgec(Prm) &
+            " FROM " & Hareket_Tablo() & Satis_Suzgec(Prm) &
             " GROUP BY S.a_id, S.a_kod, S.a_adi, S.a_birim ORDER BY SUM(D.a_mik) DESC"
         Rapor_Goster(SQL, Prm, "r_encoksatdep.frx")
     End Sub
@@ -99,7 +95,7 @@ Partial Public Class rapor_satis
         Dim SQL As String = "SELECT S.a_kod, S.a_adi, S.a_birim," &
             " SUM(CASE WHEN D.a_gc = N'G' THEN D.a_mik ELSE 0 END) AS alis_mik, SUM(CASE WHEN D.a_gc = N'G' THEN D.a_tutar ELSE 0 END) AS alis_tutar," &
             " SUM(CASE WHEN D.a_gc = N'C' THEN D.a_mik ELSE 0 END) AS satis_mik, SUM(CASE WHEN D.a_gc = N'C' THEN D.a_tutar ELSE 0 END) AS satis_tutar" &
-            Baslik(Prm) & " FROM " & Hareket_Tablo() & W & " GROUP BY S.a_kod, S.a_adi, S.a_birim ORDER BY S.a_kod"
+            " FROM " & Hareket_Tablo() & W & " GROUP BY S.a_kod, S.a_adi, S.a_birim ORDER BY S.a_kod"
         Rapor_Goster(SQL, Prm, "r_stokalsat.frx")
     End Sub
 
@@ -111,7 +107,7 @@ Partial Public Class rapor_satis
         Dim Prm As New List(Of Object)
         Dim SQL As String = "SELECT C.a_kod AS cari_kod, C.a_adi AS cari_adi, S.a_kod, S.a_adi, S.a_birim, SUM(D.a_mik) AS satis_mik," &
             " (SELECT SUM(I.a_mik) FROM " & KUL.tper & "stkhdet AS I WHERE I.a_fattur IN (12, 13) AND I.a_stok_id = S.a_id AND I.a_cari_id = M.a_cari_id) AS iade_mik" &
-            Baslik(Prm) & " FROM " & Hareket_Tablo() & " INNER JOIN " & KUL.tfrm & "cari AS C ON M.a_cari_id = C.a_id" & Satis_Suzgec(Prm) &
+            " FROM " & Hareket_Tablo() & " INNER JOIN " & KUL.tfrm & "cari AS C ON M.a_cari_id = C.a_id" & Satis_Suzgec(Prm) &
             " GROUP BY C.a_kod, C.a_adi, S.a_id, S.a_kod, S.a_adi, S.a_birim, M.a_cari_id ORDER BY C.a_kod, S.a_kod"
         Dim VERI As DataTable = SqlServer.Veritabani.Tablo(B_SQL, SQL, Prm.ToArray())
         VERI.Columns.Add("kalan_mik", GetType(Double))
@@ -131,7 +127,7 @@ Partial Public Class rapor_satis
     Sub Stok_Grup_SatMus()
         Dim Prm As New List(Of Object)
         Dim SQL As String = "SELECT S.a_grup1 AS grup, C.a_kod AS cari_kod, C.a_adi AS cari_adi, SUM(D.a_mik) AS a_mik, SUM(D.a_tutar) AS a_tutar" &
-            Baslik(Prm) & " FROM " & Hareket_Tablo() & " INNER JOIN " & KUL.tfrm & "cari AS C ON M.a_cari_id = C.a_id" & Satis_Suzgec(Prm) &
+            " FROM " & Hareket_Tablo() & " INNER JOIN " & KUL.tfrm & "cari AS C ON M.a_cari_id = C.a_id" & Satis_Suzgec(Prm) &
             " GROUP BY S.a_grup1, C.a_kod, C.a_adi ORDER BY S.a_grup1, C.a_kod"
         Rapor_Goster(SQL, Prm, "r_stkgrpsatmus.frx")
     End Sub

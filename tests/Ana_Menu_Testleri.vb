@@ -66,6 +66,7 @@ Public Class Ana_Menu_Testleri
                             D.B_KAYIT.PerformClick()
                             D.Close()
                             Dim F As GALBEREX.IDEF_ISLEM = Menuden_Ac(Of GALBEREX.IDEF_ISLEM)("MenuItem110")
+                            Assert.Equal("Defter Gelir/Gider Kaydı", F.Text)
                             F.Button3.PerformClick()
                             F.TextBox8.Text = KOD
                             F.TextBox5.Text = Date.Today.ToString("dd.MM.yyyy")

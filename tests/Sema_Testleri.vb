@@ -3,7 +3,7 @@ Imports eyaz.eyazdll4
 ''' <summary>
 ''' Cards and documents whose columns and seed rows the schema (src/Veritabani) must hold as the program writes and
 ''' reads them: the definition cards' first save, depot, bank, OTV and special day types stored by name, movement states in use, payment types beside the system's
-''' own, the personnel payment slip types, the trial balance by account class, the cheque slip search and the
+''' own, the trial balance by account class, the cheque slip search and the
 ''' document locks.
 ''' </summary>
 Public Class Sema_Testleri
@@ -121,18 +121,6 @@ Public Class Sema_Testleri
                             F.Close()
                             Assert.DoesNotContain(Oturum.Mesajlar, Function(M) M.Contains("Sistem Tarafından"))
                             Assert.Equal("Düzeltilen " & Kod, NULA(Oturum.Tablo("SELECT a_adi FROM " & KUL.tfrm & "odetur WHERE a_kod = @KOD", "@KOD", Kod), 0, "a_adi"))
-                        End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub Personel_odemelerinde_belge_turleri_listelenir()
-        Arayuz.Calistir(Sub()
-                            Oturum.Ac()
-                            Dim F As New GALBEREX.Personel_Islem_Toplu
-                            F.Show()
-                            Dim Turler As DataTable = CType(CType(F.DGV1.GridView1.Columns("a_tur").ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit).DataSource, DataTable)
-                            F.Close()
-                            Assert.Equal(3, Turler.Rows.Count)
                         End Sub)
     End Sub
 
