@@ -121,6 +121,7 @@ Partial Public Class MUH_ENTEGRE
         ComboBox3.ValueMember = "a_id"
         SUBE_DOLDUR()
         SABLON_DOLDUR()
+        Gelen_Yer_Sec()
 
         Me.Location = New Point(0, 0)
 

@@ -27,6 +27,11 @@ Partial Public Class MUH_ENTEGRE
 
     ''' <summary>The filter of the listing: dates, branch (0 all) and posted or not (CB_Entegre: all, yes, no).</summary>
     Private Function Liste_Sart(ByVal Prm As List(Of Object), ByVal Tarih As String, ByVal Sube As String, ByVal MfTur As String) As String
+        If GELEN_IDD <> 0 Then
+            Dim A As String = Tarih.Substring(0, Tarih.IndexOf("."c) + 1)
+            Prm.AddRange({"@GID", GELEN_IDD, "@GTUR", GELEN_TUR})
+            Return " AND " & A & "a_id = @GID" & If(GELEN_TUR <> 0, " AND " & A & "a_tur = @GTUR", "")
+        End If
         Dim S As String = " AND " & Tarih & " BETWEEN @T1 AND @T2"
         Prm.AddRange({"@T1", Tarih_Prm(TbTarih1.TextBox1.Text), "@T2", Tarih_Prm(TbTarih2.TextBox1.Text)})
         If Sube <> "" AndAlso Val(If(ComboBox3.SelectedValue, 0).ToString) <> 0 Then
@@ -45,7 +50,7 @@ Partial Public Class MUH_ENTEGRE
             If Not DT.Columns.Contains(H) Then DT.Columns.Add(H, GetType(String)).DefaultValue = ""
         Next
         For Each R As DataRow In DT.Rows
-            R("a_sec") = False
+            R("a_sec") = (GELEN_IDD <> 0)
             For Each H As String In Hatalar
                 R(H) = ""
             Next
@@ -128,6 +133,8 @@ Partial Public Class MUH_ENTEGRE
                 Case Sozlukde_Bul("Kasa İşlemleri", L_LISAN) : Kasa_Listele()
                 Case Sozlukde_Bul("Banka İşlemleri", L_LISAN) : Banka_Listele()
                 Case Sozlukde_Bul("Çek / Senet İşlemleri", L_LISAN) : CekSenet_Listele()
+                Case Sozlukde_Bul("Alış Faturaları + İadeleri", L_LISAN) : Fatura_Listele(XGrid1, "17, 18, 20, 21, 22, 54, 71, 87")
+                Case Sozlukde_Bul("Satış Faturaları + İadeleri", L_LISAN) : Fatura_Listele(XGrid2, "10, 11, 12, 13, 14, 16, 70, 75")
                 Case Else
                     SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü listelenemiyor.", L_LISAN), "T")
             End Select
@@ -190,6 +197,11 @@ Partial Public Class MUH_ENTEGRE
                     CEK_SENET_KONTROL()
                     If DT_Hata.Rows.Count = 0 Then CEK_SENET_MUHASEBELES()
                 Case Else
+                    If Belge_Satirlari() IsNot Nothing Then
+                        Belge_Kontrol(G, Belge_Satirlari())
+                        If DT_Hata.Rows.Count = 0 Then Belge_Muhasebeles(G, Belge_Satirlari())
+                        Exit Select
+                    End If
                     FARE(Me, 0)
                     SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü entegre edilemiyor.", L_LISAN), "T")
                     Exit Sub
@@ -279,7 +291,11 @@ Partial Public Class MUH_ENTEGRE
     ''' <summary>The other tabs show posted documents in red and a row with a missing account (hata) in yellow.</summary>
     Private Sub Diger_RowCellStyle(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles XGrid1.XGrid_RowCellStyle, XGrid2.XGrid_RowCellStyle, XGrid6.XGrid_RowCellStyle, XGrid7.XGrid_RowCellStyle, XGrid8.XGrid_RowCellStyle, XGrid9.XGrid_RowCellStyle, XGrid10.XGrid_RowCellStyle, XGrid11.XGrid_RowCellStyle, XGrid12.XGrid_RowCellStyle
         Dim G As eyaz.XGrid = Gorunum_Grid(sender)
-        If G IsNot Nothing Then Boya(G, e, "hata", Color.Yellow)
+        If G Is XGrid1 OrElse G Is XGrid2 Then
+            Boya(G, e, "hata", Color.Yellow, "hatak", Color.Magenta, "hatav", Color.Magenta, "hatas", Color.Green)
+        ElseIf G IsNot Nothing Then
+            Boya(G, e, "hata", Color.Yellow)
+        End If
     End Sub
 
     ''' <summary>Muhasebe Fişi (and a double click): the accounting voucher that the chosen document was posted to opens.</summary>

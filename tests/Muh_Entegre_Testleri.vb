@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-''' <summary>The accounting integration (MUH_ENTEGRE): a listed document opens in its own window.</summary>
+''' <summary>The accounting integration (MUH_ENTEGRE): a listed document opens in its own window; documents post into balanced vouchers and are taken back.</summary>
 Public Class Muh_Entegre_Testleri
     <Fact>
     Public Sub Listelenen_kasa_fisi_kaynak_belgede_acilir()
@@ -34,6 +34,146 @@ Public Class Muh_Entegre_Testleri
                             Assert.Equal(X_ESKI_KAYIT, A.KKON.Text)
                             Assert.Equal(KOD, A.TextBox6.Text)
                             F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>A sub-account of the chart (muhpln) that vouchers take.</summary>
+    Private Function Hesap_Ac() As String
+        Dim Kod As String = "E." & Oturum.Kod("")
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "muhpln (a_id, a_kod, a_adi, a_tur, a_calis) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, N'T', N'E' FROM " & KUL.tfrm & "muhpln", "@KOD", Kod)
+        Return Kod
+    End Function
+
+    Private Function Hesap_Id(ByVal Kod As String) As Long
+        Return CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "muhpln WHERE a_kod = @KOD", "@KOD", Kod), 0, "a_id"))
+    End Function
+
+    ''' <summary>The template the form takes first gets only a VAT row: rate Oran on account Kod, for sales and purchases alike.</summary>
+    Private Sub Kdv_Sablonu(ByVal Oran As Double, ByVal Kod As String)
+        If Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "muhentsabl").Rows.Count = 0 Then Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "muhentsabl (a_adi) VALUES (N'Genel')")
+        Dim S As Long = CLng(NULN(Oturum.Tablo("SELECT TOP 1 a_id FROM " & KUL.tfrm & "muhentsabl ORDER BY a_adi"), 0, "a_id"))
+        For Each T As String In {"fatura", "stokfis", "cari"}
+            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_me_" & T & " WHERE a_sabid = @S", "@S", S)
+        Next
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_me_fatura (a_fid, a_sabid, a_hkdv1, a_hkdv1h, a_ikdv1, a_ikdv1h) VALUES (1, @S, @O, @K, @O, @K)", "@S", S, "@O", Oran, "@K", Kod)
+    End Sub
+
+    ''' <summary>The voucher's lines as account code and debit minus credit.</summary>
+    Private Function Fis_Satirlari(ByVal Tur As Long, ByVal Id As Long) As Dictionary(Of String, Double)
+        Dim D = Oturum.Tablo("SELECT p.a_kod, SUM(d.a_borc - d.a_alacak) AS t FROM " & KUL.tper & "muhdet d JOIN " & KUL.tfrm & "muhpln p ON p.a_id = d.a_kod WHERE d.a_tur = @T AND d.a_id = @I GROUP BY p.a_kod", "@T", Tur, "@I", Id)
+        Return D.Rows.Cast(Of DataRow).ToDictionary(Function(R) CStr(R("a_kod")), Function(R) Math.Round(CDbl(R("t")), 2))
+    End Function
+
+    ''' <summary>Lists kind Sira on a new form (or F again), ticks the document and gives the form.</summary>
+    Private Function Listele(ByVal Sira As Integer, ByVal Tur As Long, ByVal Id As Long, Optional ByVal F As GALBEREX.MUH_ENTEGRE = Nothing) As GALBEREX.MUH_ENTEGRE
+        If F Is Nothing Then
+            F = New GALBEREX.MUH_ENTEGRE
+            F.MdiParent = GALBEREX.genel.F_ANA
+            F.Show()
+            F.ComboBox6.SelectedIndex = Sira
+            F.TbTarih1.TextBox1.Text = "01.01.2000" : F.TbTarih2.TextBox1.Text = "31.12.2099"
+            F.ComboBox3.SelectedValue = 0
+        End If
+        F.SimpleButton1.PerformClick()
+        Dim G As eyaz.XGrid = {F.XGrid1, F.XGrid2, F.XGrid3, F.XGrid4, F.XGrid5, F.XGrid6, F.XGrid7, F.XGrid8, F.XGrid9, F.XGrid10, F.XGrid11, F.XGrid12, F.XGrid13, F.XGrid14}(Sira)
+        Dim T As DataTable = G.DataSource
+        G.GridView1.SetRowCellValue(T.Rows.IndexOf(T.Select("a_tur = " & Tur & " AND a_id = " & Id)(0)), "a_sec", True)
+        Return F
+    End Function
+
+    Private Function Fatura_Fisi(ByVal Tur As Long, ByVal Id As Long) As DataTable
+        Return Oturum.Tablo("SELECT mf_tur, mf_id FROM " & KUL.tper & "stkhmas WHERE a_tur = @T AND a_id = @I", "@T", Tur, "@I", Id)
+    End Function
+
+    ''' <summary>The invoice's own "Faturayı Muhasebeleştir" posts it: customer 324 debit, sales 300 and VAT 54 credit, discount 30 debit; cancelled from the list it is unmarked and its voucher gone.</summary>
+    <Fact>
+    Public Sub Satis_faturasi_kendi_menusunden_muhasebelesir_ve_iptal_edilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim HC As String = Hesap_Ac(), HS As String = Hesap_Ac(), HI As String = Hesap_Ac(), HK As String = Hesap_Ac()
+                            Kdv_Sablonu(20, HK)
+                            Dim Cari As String = Cari_Ac(), Stok As String = Stok_Ac(20, 100)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari SET a_hpid = @H WHERE a_kod = @K", "@H", Hesap_Id(HC), "@K", Cari)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_msatis = @S, a_msatis_indirim = @I WHERE a_kod = @K", "@S", HS, "@I", HI, "@K", Stok)
+                            Dim F As New GALBEREX.FATURA_SAT
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 11
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Cari
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 3)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 100)
+                            Hucre_Yaz(F.XGrid1, 0, "sisko", 10)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.MenuItem51.PerformClick()
+                            F.Close()
+
+                            Dim M = Fatura_Fisi(11, ID)
+                            Assert.Equal(45, NULN(M, 0, "mf_tur"))
+                            Dim L = Fis_Satirlari(45, NULN(M, 0, "mf_id"))
+                            Assert.Equal(4, L.Count)
+                            Assert.Equal(324.0, L(HC), 2)
+                            Assert.Equal(-300.0, L(HS), 2)
+                            Assert.Equal(30.0, L(HI), 2)
+                            Assert.Equal(-54.0, L(HK), 2)
+
+                            Dim E = Listele(1, 11, ID)
+                            E.EntegrasyonuİptelEtToolStripMenuItem.PerformClick()
+                            E.Close()
+                            Assert.Equal(0, NULN(Fatura_Fisi(11, ID), 0, "mf_tur"))
+                            Assert.Equal(0, Fis_Satirlari(45, NULN(M, 0, "mf_id")).Count)
+                        End Sub)
+    End Sub
+
+    ''' <summary>A purchase invoice listed and posted: with no purchase account on the stock card or template the check lists the stock and posts nothing; with one, stock 200 and VAT 20 debit, seller 220 credit; then cancelled.</summary>
+    <Fact>
+    Public Sub Alis_faturasi_hesapsiz_stokta_durur_hesapla_muhasebelesir_ve_iptal_edilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim HC As String = Hesap_Ac(), HS As String = Hesap_Ac(), HK As String = Hesap_Ac()
+                            Kdv_Sablonu(10, HK)
+                            Dim Cari As String = Cari_Ac(), Stok As String = Stok_Ac(10, 50)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari SET a_hpidsat = @H WHERE a_kod = @K", "@H", Hesap_Id(HC), "@K", Cari)
+                            Dim A As New GALBEREX.FATURA_AL
+                            A.Show()
+                            A.ComboBox2.SelectedValue = 17
+                            A.Button3.PerformClick()
+                            A.TextBox8.Text = Oturum.Kod("B")
+                            A.TextBox19.Text = Cari
+                            A.TextBox19_LostFocus(A.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(A.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(A.XGrid1, 0, "sbrmmik", 4)
+                            A.Button7.PerformClick()
+                            A.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(A.K_ID.Text)
+                            A.Close()
+
+                            Dim F = Listele(0, 17, ID)
+                            F.B_KAYIT.PerformClick()
+                            Assert.True(F.Panel5.Visible)
+                            Assert.Equal(1, CType(F.DGV_Hata.DataSource, DataTable).Select("a_tur = 'Stok' AND a_kod = '" & Stok & "'").Length)
+                            Assert.Equal(0, NULN(Fatura_Fisi(17, ID), 0, "mf_tur"))
+
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_malim = @S WHERE a_kod = @K", "@S", HS, "@K", Stok)
+                            F.B_KAYIT.PerformClick()
+                            Dim M = Fatura_Fisi(17, ID)
+                            Assert.Equal(45, NULN(M, 0, "mf_tur"))
+                            Dim L = Fis_Satirlari(45, NULN(M, 0, "mf_id"))
+                            Assert.Equal(3, L.Count)
+                            Assert.Equal(-220.0, L(HC), 2)
+                            Assert.Equal(200.0, L(HS), 2)
+                            Assert.Equal(20.0, L(HK), 2)
+
+                            Listele(0, 17, ID, F)
+                            F.EntegrasyonuİptelEtToolStripMenuItem.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, NULN(Fatura_Fisi(17, ID), 0, "mf_tur"))
+                            Assert.Equal(0, Fis_Satirlari(45, NULN(M, 0, "mf_id")).Count)
                         End Sub)
     End Sub
 End Class

@@ -1,0 +1,190 @@
+Imports eyaz.eyazdll4
+
+''' <summary>
+''' The document kinds of the accounting integration beside cash, bank and cheques: each kind's
+''' listing (Bul) and the voucher lines of one listed document (account code, debit, credit, and what
+''' the error list names when the code is no account). Belge_Kontrol marks and lists the lines with
+''' no account as BANKA_KONTROL does; Belge_Muhasebeles stages the lines in tbl_gmuhent as
+''' KASA_MUHASEBELES does and MUH_MUHASEBELESTIR posts them into a mahsup voucher (45), which marks
+''' the source table (Muhasebelestir_Isaretle). Every document's lines balance: the last line of an
+''' invoice takes what its stock and VAT lines leave of its total (the template's VAT rounding account).
+''' </summary>
+Partial Public Class MUH_ENTEGRE
+
+    ''' <summary>One line of a document's voucher.</summary>
+    Private Class Fis_Satiri
+        Public Kod As String, Borc As Double, Alacak As Double
+        Public Hata As String, HTur As String, HId As Long, HKod As String, HAdi As String
+    End Class
+
+    ''' <summary>A line of Tutar on the debit (Borcmu) or credit side; a negative amount goes to the other side.</summary>
+    Private Shared Function Satir(ByVal Kod As String, ByVal Tutar As Double, ByVal Borcmu As Boolean, ByVal Hata As String, ByVal HTur As String, ByVal HId As Long, ByVal HKod As String, ByVal HAdi As String) As Fis_Satiri
+        If Tutar < 0 Then Tutar = -Tutar : Borcmu = Not Borcmu
+        Tutar = kurus(Tutar, 2)
+        Return New Fis_Satiri With {.Kod = Trim(Kod), .Borc = If(Borcmu, Tutar, 0), .Alacak = If(Borcmu, 0, Tutar), .Hata = Hata, .HTur = HTur, .HId = HId, .HKod = HKod, .HAdi = HAdi}
+    End Function
+
+    ''' <summary>The card's own account, else the template's.</summary>
+    Private Shared Function Ilk(ByVal Kart As String, ByVal Sablon As String) As String
+        Return If(Trim(Kart) <> "", Kart, Sablon)
+    End Function
+
+    ''' <summary>The chosen integration template's (ComboBox5) row of a tbl_me_ table.</summary>
+    Private Function Sablon(ByVal Tablo As String) As DataTable
+        Return Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM tbl_me_" & Tablo & " WHERE a_fid = @F AND a_sabid = @S", "@F", CInt(Val(KUL.FIRMA)), "@S", CInt(Val(ComboBox5.SelectedValue & "")))
+    End Function
+
+    ''' <summary>
+    ''' Purchase (XGrid1) and sales (XGrid2) invoices and their returns, approved (stkhmas), with the
+    ''' customer's accounts; the type's name comes from the period's document types (maxid).
+    ''' </summary>
+    Private Sub Fatura_Listele(ByVal G As eyaz.XGrid, ByVal Turler As String)
+        Dim F As String = KUL.tfrm, P As String = KUL.tper
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT M.a_tur, M.a_id, M.mf_tur, M.mf_id, T.a_adi, T.a_adi AS m_adi, M.a_kod, M.a_bno, ISNULL(NULLIF(M.a_bno, N''), M.a_kod) AS m_bno," &
+            " M.a_tarih, M.a_ack, M.a_ack AS m_ack, M.a_cari_id AS c_id, C.a_kod AS c_kod, C.a_adi AS c_adi, C.a_hpid, HA.a_kod AS aliskod, HA.a_adi AS alisadi," &
+            " C.a_hpidsat, HS.a_kod AS satiskod, HS.a_adi AS satisadi, M.a_tuttop, M.a_kdvtop, M.a_isktop, M.a_giskonto, M.a_ka, M.a_kdvtevora, M.a_kdvtevtut, M.a_kdvyuv," &
+            " M.a_did, M.a_dkur, M.a_yurtdisi, M.a_vadetarihi, M.a_vadetarihi AS m_vtar, N'' AS EFatBelgeNo" &
+            " FROM " & P & "stkhmas AS M LEFT OUTER JOIN " & P & "maxid AS T ON T.a_id = M.a_tur" &
+            " LEFT OUTER JOIN " & F & "cari AS C ON C.a_id = M.a_cari_id LEFT OUTER JOIN " & F & "muhpln AS HA ON HA.a_id = C.a_hpid LEFT OUTER JOIN " & F & "muhpln AS HS ON HS.a_id = C.a_hpidsat" &
+            " WHERE M.a_tur IN (" & Turler & ")" & Liste_Sart(Prm, "M.a_tarih", "M.a_sube_id", "M.mf_tur") &
+            " ORDER BY M.a_tarih, M.a_tur, M.a_id"
+        G.DataSource = Liste_Al(SQL, Prm, "hata", "hatas", "hatak", "hatav")
+    End Sub
+
+    ''' <summary>
+    ''' An invoice's lines: the customer takes the total (sales: the buyer's account, purchases: the
+    ''' seller's), each stock line its amount before VAT and discount on the stock card's (else the
+    ''' template's) sales, export sales, purchase or return account and its discount on the discount
+    ''' account, each VAT rate its VAT on the template's calculated (sales) or deductible (purchases)
+    ''' VAT account of that rate, normal or return; what is left goes to the VAT rounding account.
+    ''' Returns (12, 13, 20) post the other way round.
+    ''' </summary>
+    Private Function Fatura_Satirlari(ByVal G As eyaz.XGrid, ByVal X As Integer, ByVal Satis As Boolean) As List(Of Fis_Satiri)
+        Dim L As New List(Of Fis_Satiri)
+        Dim Tur As Integer = CInt(G.X_NULN(X, "a_tur"))
+        Dim Iade As Boolean = If(Satis, Tur = 12 Or Tur = 13, Tur = 20)
+        Dim CariBorc As Boolean = (Satis <> Iade)
+        Dim ME_C As DataTable = Sablon("cari"), ME_S As DataTable = Sablon("stokfis"), ME_F As DataTable = Sablon("fatura")
+        Dim Kalan As Double = G.X_NULD(X, "a_tuttop")
+        L.Add(Satir(If(Satis, Ilk(G.X_NULA(X, "aliskod"), NULA(ME_C, 0, "a_alici")), Ilk(G.X_NULA(X, "satiskod"), NULA(ME_C, 0, "a_satici"))), Kalan, CariBorc,
+                    "hata", "Cari", CLng(G.X_NULN(X, "c_id")), G.X_NULA(X, "c_kod"), G.X_NULA(X, "c_adi")))
+
+        Dim DT As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT D.a_stok_id, S.a_kod, S.a_adi, S.a_msatis, S.a_mydsatis, S.a_msatis_iade, S.a_msatis_indirim," &
+            " S.a_malim, S.a_malim_iade, S.a_malim_indirim, D.a_kdv, D.a_kdvtut, D.a_isktut, D.a_tutar" &
+            " FROM " & KUL.tper & "stkhdet AS D LEFT OUTER JOIN " & KUL.tfrm & "stok AS S ON S.a_id = D.a_stok_id WHERE D.a_tur = @TUR AND D.a_id = @ID ORDER BY D.a_sira",
+            "@TUR", Tur, "@ID", CLng(G.X_NULN(X, "a_id")))
+        Dim Kdvler As New Dictionary(Of Double, Double)
+        For I As Integer = 0 To DT.Rows.Count - 1
+            Dim Hesap, Indirim As String
+            If Satis Then
+                Hesap = If(Iade, Ilk(NULA(DT, I, "a_msatis_iade"), NULA(ME_S, 0, "a_satisiade")),
+                        If(G.X_NULN(X, "a_yurtdisi") <> 0, Ilk(NULA(DT, I, "a_mydsatis"), NULA(ME_S, 0, "a_ydsatis")), Ilk(NULA(DT, I, "a_msatis"), NULA(ME_S, 0, "a_satis"))))
+                Indirim = Ilk(NULA(DT, I, "a_msatis_indirim"), NULA(ME_S, 0, "a_satisindirim"))
+            Else
+                Hesap = If(Iade, Ilk(NULA(DT, I, "a_malim_iade"), NULA(ME_S, 0, "a_alisiade")), Ilk(NULA(DT, I, "a_malim"), NULA(ME_S, 0, "a_ticarimal")))
+                Indirim = Ilk(NULA(DT, I, "a_malim_indirim"), NULA(ME_S, 0, "a_alisindirim"))
+            End If
+            Dim Isk As Double = NULD(DT, I, "a_isktut"), Net As Double = NULD(DT, I, "a_tutar") - NULD(DT, I, "a_kdvtut")
+            L.Add(Satir(Hesap, Net + Isk, Not CariBorc, "hatas", "Stok", NULN(DT, I, "a_stok_id"), NULA(DT, I, "a_kod"), NULA(DT, I, "a_adi")))
+            L.Add(Satir(Indirim, Isk, CariBorc, "hatas", "Stok", NULN(DT, I, "a_stok_id"), NULA(DT, I, "a_kod"), NULA(DT, I, "a_adi")))
+            Kalan -= Net
+            Dim Oran As Double = NULD(DT, I, "a_kdv")
+            Kdvler(Oran) = If(Kdvler.ContainsKey(Oran), Kdvler(Oran), 0) + NULD(DT, I, "a_kdvtut")
+        Next
+
+        Dim On_Ek As String = If(Satis, "a_hkdv", "a_ikdv")
+        For Each K As KeyValuePair(Of Double, Double) In Kdvler
+            Dim Hesap As String = ""
+            For N As Integer = 1 To 5
+                If NULA(ME_F, 0, On_Ek & N) <> "" AndAlso NULD(ME_F, 0, On_Ek & N) = K.Key Then Hesap = NULA(ME_F, 0, On_Ek & N & If(Iade, "i", "h")) : Exit For
+            Next
+            L.Add(Satir(Hesap, K.Value, Not CariBorc, "hatak", "Kdv", CLng(K.Key), "% " & K.Key, "KDV Oranı"))
+            Kalan -= K.Value
+        Next
+        L.Add(Satir(NULA(ME_F, 0, On_Ek & "yuv"), Kalan, Not CariBorc, "hatav", "Kdv", 0, "", "KDV Yuvarlaması"))
+        Return L
+    End Function
+
+    ''' <summary>The lines of the kind chosen in ComboBox6 for a row of its grid, or Nothing for the kinds that have their own check and staging.</summary>
+    Private Function Belge_Satirlari() As Func(Of Integer, List(Of Fis_Satiri))
+        Select Case ComboBox6.Text
+            Case Sozlukde_Bul("Alış Faturaları + İadeleri", L_LISAN) : Return Function(X) Fatura_Satirlari(XGrid1, X, False)
+            Case Sozlukde_Bul("Satış Faturaları + İadeleri", L_LISAN) : Return Function(X) Fatura_Satirlari(XGrid2, X, True)
+        End Select
+        Return Nothing
+    End Function
+
+    ''' <summary>A ticked row that this run posts (with the first ComboBox7 option, not one posted before).</summary>
+    Private Function Islenecek(ByVal G As eyaz.XGrid, ByVal X As Integer) As Boolean
+        If G.X_NULA(X, "a_sec") <> True Then Return False
+        Return Not (ComboBox7.SelectedIndex = 0 AndAlso G.X_NULN(X, "mf_tur") <> 0)
+    End Function
+
+    ''' <summary>Marks each posted row whose line has no account (or a main account) and lists the card in DGV_Hata, as BANKA_KONTROL does.</summary>
+    Private Sub Belge_Kontrol(ByVal G As eyaz.XGrid, ByVal Satirlar As Func(Of Integer, List(Of Fis_Satiri)))
+        For X As Integer = 0 To G.X_RowCount - 1
+            If Islenecek(G, X) Then
+                For Each S As Fis_Satiri In Satirlar(X)
+                    If (S.Borc <> 0 Or S.Alacak <> 0) AndAlso (S.Kod = "" OrElse genel.MuhPlnVarYok(S.Kod) = "") Then
+                        SW = True
+                        G.GridView1.SetRowCellValue(X, S.Hata, "X")
+                        SW = False
+                        Hata_Ekle(S.HTur, S.HId, S.HKod, S.HAdi)
+                    End If
+                Next
+            End If
+        Next
+        If DT_Hata.Rows.Count <> 0 Then
+            DGV_Hata.DataSource = DT_Hata
+            Panel5.Visible = True
+        Else
+            Panel5.Visible = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Stages each posted row's lines in tbl_gmuhent (mahsup, MA) through one FIS_ISLE, as
+    ''' KASA_MUHASEBELES does, and with the first ComboBox8 option posts the row's voucher at once.
+    ''' </summary>
+    Private Sub Belge_Muhasebeles(ByVal G As eyaz.XGrid, ByVal Satirlar As Func(Of Integer, List(Of Fis_Satiri)))
+        Dim SinF As New sinifmuh.FIS_ISLE : SinF.BILGI_TEMIZLE()
+        SinF.BILGI.P01_MSAY = NULN(SQL_TABLO("SELECT MAX(a_sira) AS EB FROM tbl_gmuhent", "DT", False, False, False), 0, "EB") + 1
+        For X As Integer = 0 To G.X_RowCount - 1
+            If Islenecek(G, X) Then
+                Dim ACIKLAMA As String = G.X_NULA(X, "m_bno") & " Belge Numaralı " & G.X_NULA(X, "m_adi")
+                For Each S As Fis_Satiri In Satirlar(X)
+                    If S.Borc = 0 And S.Alacak = 0 Then Continue For
+                    SinF.BILGI.P02_MTUR = "MA" : SinF.BILGI.P13_ACKTUR = 1
+                    SinF.BILGI.P03_a_tur = CLng(G.X_NULN(X, "a_tur"))
+                    SinF.BILGI.P04_a_id = CLng(G.X_NULN(X, "a_id"))
+                    SinF.BILGI.P05_a_tar = G.X_NULA(X, "a_tarih")
+                    SinF.BILGI.P05_a_vtar = G.X_NULA(X, "m_vtar")
+                    SinF.BILGI.P11_BELGENO = G.X_NULA(X, "m_bno")
+                    SinF.BILGI.P12_CARIADI = G.X_NULA(X, "m_adi")
+                    SinF.BILGI.P17_FISACK = G.X_NULA(X, "m_ack")
+                    SinF.BILGI.P07_MUHKOD = S.Kod
+                    If HPS.F_HP_BUL(S.Kod) = True Then SinF.BILGI.P06_MUHID = HPS.BILGI.a_01_id Else SinF.BILGI.P06_MUHID = 0
+                    SinF.BILGI.P09_MBORC = S.Borc : SinF.BILGI.P10_MALAC = S.Alacak
+                    SinF.BILGI.P15_AKTIP = UCase(S.HTur) : SinF.BILGI.P16_AKID = S.HId
+                    SinF.BILGI.P18_DID = CLng(G.X_NULN(X, "a_did"))
+                    SinF.BILGI.P19_DKUR = G.X_NULD(X, "a_dkur")
+                    SinF.BILGI.P01_MSAY = SinF.BILGI.P01_MSAY + 1
+                    SinF.FISE_EKLE(ComboBox4.SelectedIndex)
+                Next
+                If ComboBox8.SelectedIndex = 0 Then MUH_MUHASEBELESTIR(G.X_NULA(X, "a_tarih"), G.X_NULA(X, "a_tarih"), ACIKLAMA)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A document's own posting call (GELEN_YER: FAT_AL, FAT_SAT, BANKA, CEKSEN) chooses its kind;
+    ''' Liste_Sart then keeps the listing to that one document (GELEN_IDD, GELEN_TUR) and Liste_Al ticks it.
+    ''' </summary>
+    Private Sub Gelen_Yer_Sec()
+        Dim Sira As Integer = Array.IndexOf({"FAT_AL", "FAT_SAT", "", "BANKA", "CEKSEN"}, GELEN_YER)
+        If GELEN_YER = "" OrElse Sira < 0 Then Exit Sub
+        ComboBox6.SelectedIndex = Sira
+        If GELEN_TAR <> "" Then TbTarih1.TextBox1.Text = GELEN_TAR : TbTarih2.TextBox1.Text = GELEN_TAR
+    End Sub
+End Class
