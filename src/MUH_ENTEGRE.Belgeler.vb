@@ -35,21 +35,22 @@ Partial Public Class MUH_ENTEGRE
     End Function
 
     ''' <summary>
-    ''' Purchase (XGrid1) and sales (XGrid2) invoices and their returns, approved (stkhmas), with the
-    ''' customer's accounts; the type's name comes from the period's document types (maxid).
+    ''' Purchase (XGrid1) and sales (XGrid2) invoices and their returns, and production in and out
+    ''' (XGrid13, XGrid14), approved (stkhmas), with the customer's accounts; the type's name comes
+    ''' from the period's document types (maxid).
     ''' </summary>
-    Private Sub Fatura_Listele(ByVal G As eyaz.XGrid, ByVal Turler As String)
+    Private Sub Fatura_Listele(ByVal G As eyaz.XGrid, ByVal Turler As String, ByVal ParamArray Hatalar() As String)
         Dim F As String = KUL.tfrm, P As String = KUL.tper
         Dim Prm As New List(Of Object)
         Dim SQL As String = "SELECT M.a_tur, M.a_id, M.mf_tur, M.mf_id, T.a_adi, T.a_adi AS m_adi, M.a_kod, M.a_bno, ISNULL(NULLIF(M.a_bno, N''), M.a_kod) AS m_bno," &
             " M.a_tarih, M.a_ack, M.a_ack AS m_ack, M.a_cari_id AS c_id, C.a_kod AS c_kod, C.a_adi AS c_adi, C.a_hpid, HA.a_kod AS aliskod, HA.a_adi AS alisadi," &
             " C.a_hpidsat, HS.a_kod AS satiskod, HS.a_adi AS satisadi, M.a_tuttop, M.a_kdvtop, M.a_isktop, M.a_giskonto, M.a_ka, M.a_kdvtevora, M.a_kdvtevtut, M.a_kdvyuv," &
-            " M.a_did, M.a_dkur, M.a_yurtdisi, M.a_vadetarihi, M.a_vadetarihi AS m_vtar, N'' AS EFatBelgeNo" &
+            " M.a_did, M.a_dkur, M.a_yurtdisi, M.a_vadetarihi, M.a_vadetarihi AS m_vtar, N'' AS EFatBelgeNo, T.a_adi AS a_maxadi, M.a_tuttop AS a_tutar, M.a_bno AS a_belgeno" &
             " FROM " & P & "stkhmas AS M LEFT OUTER JOIN " & P & "maxid AS T ON T.a_id = M.a_tur" &
             " LEFT OUTER JOIN " & F & "cari AS C ON C.a_id = M.a_cari_id LEFT OUTER JOIN " & F & "muhpln AS HA ON HA.a_id = C.a_hpid LEFT OUTER JOIN " & F & "muhpln AS HS ON HS.a_id = C.a_hpidsat" &
             " WHERE M.a_tur IN (" & Turler & ")" & Liste_Sart(Prm, "M.a_tarih", "M.a_sube_id", "M.mf_tur") &
             " ORDER BY M.a_tarih, M.a_tur, M.a_id"
-        G.DataSource = Liste_Al(SQL, Prm, "hata", "hatas", "hatak", "hatav")
+        G.DataSource = Liste_Al(SQL, Prm, Hatalar)
     End Sub
 
     ''' <summary>
@@ -106,11 +107,128 @@ Partial Public Class MUH_ENTEGRE
         Return L
     End Function
 
+    ''' <summary>
+    ''' Debit / credit notes (23, 24: XGrid6) and personnel transactions (31, 32, 81: XGrid12) of the
+    ''' period's nakitgc, with the customer's, the row's own (a_hplan_id), the cash box's and the bank's accounts.
+    ''' </summary>
+    Private Sub Nakit_Listele(ByVal G As eyaz.XGrid, ByVal Turler As String, ByVal ParamArray Hatalar() As String)
+        Dim F As String = KUL.tfrm, P As String = KUL.tper
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT N.a_tur, N.a_id, N.mf_tur, N.mf_id, T.a_adi, T.a_adi AS a_maxadi, T.a_adi AS m_adi, N.a_islemno, N.a_belgeno, ISNULL(NULLIF(N.a_belgeno, N''), N.a_islemno) AS m_bno," &
+            " N.a_tarih, N.a_ack, N.a_ack AS m_ack, N.a_vtarih, N.a_vtarih AS m_vtar, N.a_gc, N.a_mebla, N.a_did, N.a_dkur, N.a_odyer," &
+            " N.a_cari_id AS c_id, C.a_kod AS cari_kod, C.a_adi AS cari_adi, C.a_hpid, HA.a_kod AS aliskod, HA.a_adi AS alisadi, C.a_hpidsat, HS.a_kod AS satiskod, HS.a_adi AS satisadi," &
+            " N.a_personel_id, PE.a_kod, PE.a_adi AS per_adi, N.a_hplan_id AS a_normal_id, HN.a_kod AS a_normal_muhkod, HN.a_adi AS a_normal_adi," &
+            " K.a_id AS a_kasa_id, K.a_kod AS a_kasa_kod, K.a_adi AS a_kasa_adi, K.a_hpid AS a_kasa_muhid, HK.a_kod AS a_kasa_muhkod, HK.a_adi AS a_kasa_muhadi," &
+            " B.a_id AS a_banka_id, B.a_kod AS a_banka_kod, B.a_adi AS a_banka_adi, B.a_hpid AS a_banka_muhid, HB.a_kod AS a_banka_muhkod, HB.a_adi AS a_banka_muhadi" &
+            " FROM " & P & "nakitgc AS N LEFT OUTER JOIN " & P & "maxid AS T ON T.a_id = N.a_tur" &
+            " LEFT OUTER JOIN " & F & "cari AS C ON C.a_id = N.a_cari_id LEFT OUTER JOIN " & F & "muhpln AS HA ON HA.a_id = C.a_hpid LEFT OUTER JOIN " & F & "muhpln AS HS ON HS.a_id = C.a_hpidsat" &
+            " LEFT OUTER JOIN " & F & "personel AS PE ON PE.a_id = N.a_personel_id LEFT OUTER JOIN " & F & "muhpln AS HN ON HN.a_id = N.a_hplan_id" &
+            " LEFT OUTER JOIN " & F & "kasa AS K ON K.a_id = (CASE WHEN N.a_odyer = N'Kasa' THEN N.a_odid ELSE N.a_kasa_id END) LEFT OUTER JOIN " & F & "muhpln AS HK ON HK.a_id = K.a_hpid" &
+            " LEFT OUTER JOIN " & F & "banka AS B ON B.a_id = (CASE WHEN N.a_odyer = N'Banka' THEN N.a_odid ELSE N.a_banka_id END) LEFT OUTER JOIN " & F & "muhpln AS HB ON HB.a_id = B.a_hpid" &
+            " WHERE N.a_tur IN (" & Turler & ")" & Liste_Sart(Prm, "N.a_tarih", "N.a_sube_id", "N.mf_tur") &
+            " ORDER BY N.a_tarih, N.a_tur, N.a_id"
+        Dim DT As DataTable = Liste_Al(SQL, Prm, Hatalar)
+        ' the personnel grid shows the person's name under a_adi
+        If G Is XGrid12 Then
+            For Each R As DataRow In DT.Rows
+                R("a_adi") = R("per_adi")
+            Next
+        End If
+        G.DataSource = DT
+    End Sub
+
+    ''' <summary>
+    ''' A note's or personnel transaction's two lines. A credit note (23) credits the customer's buyer
+    ''' account, a debit note (24) debits its seller account (as the cash kinds take them), against the
+    ''' row's own account. A personnel payment (31, 32) debits the template's net wages account and a
+    ''' collection (81) credits it, against the cash box, the bank or the row's own account (a_odyer).
+    ''' </summary>
+    Private Function Nakit_Satirlari(ByVal G As eyaz.XGrid, ByVal X As Integer) As List(Of Fis_Satiri)
+        Dim L As New List(Of Fis_Satiri)
+        Dim Tur As Integer = CInt(G.X_NULN(X, "a_tur")), Tutar As Double = G.X_NULD(X, "a_mebla")
+        Dim Normal As Fis_Satiri
+        If Tur = 23 Or Tur = 24 Then
+            Dim ME_C As DataTable = Sablon("cari")
+            L.Add(Satir(If(Tur = 24, Ilk(G.X_NULA(X, "satiskod"), NULA(ME_C, 0, "a_satici")), Ilk(G.X_NULA(X, "aliskod"), NULA(ME_C, 0, "a_alici"))), Tutar, Tur = 24,
+                        "hata", "Cari", CLng(G.X_NULN(X, "c_id")), G.X_NULA(X, "cari_kod"), G.X_NULA(X, "cari_adi")))
+            Normal = Satir(G.X_NULA(X, "a_normal_muhkod"), Tutar, Tur <> 24, "hatai", "İşlem", CLng(G.X_NULN(X, "a_id")), G.X_NULA(X, "m_bno"), G.X_NULA(X, "m_adi"))
+        Else
+            L.Add(Satir(NULA(Sablon("bordro"), 0, "a_net"), Tutar, Tur <> 81, "hatap", "Personel", CLng(G.X_NULN(X, "a_personel_id")), G.X_NULA(X, "a_kod"), G.X_NULA(X, "a_adi")))
+            Normal = Satir(G.X_NULA(X, "a_normal_muhkod"), Tutar, Tur = 81, "hatan", "İşlem", CLng(G.X_NULN(X, "a_id")), G.X_NULA(X, "m_bno"), G.X_NULA(X, "m_adi"))
+            If G.X_NULA(X, "a_odyer") = "Kasa" Then Normal = Satir(Ilk(G.X_NULA(X, "a_kasa_muhkod"), NULA(Sablon("kasa"), 0, "a_gvmal")), Tutar, Tur = 81, "hatak", "Kasa", CLng(G.X_NULN(X, "a_kasa_id")), G.X_NULA(X, "a_kasa_kod"), G.X_NULA(X, "a_kasa_adi"))
+            If G.X_NULA(X, "a_odyer") = "Banka" Then Normal = Satir(Ilk(G.X_NULA(X, "a_banka_muhkod"), NULA(Sablon("banka"), 0, "a_carihesap")), Tutar, Tur = 81, "hatab", "Banka", CLng(G.X_NULN(X, "a_banka_id")), G.X_NULA(X, "a_banka_kod"), G.X_NULA(X, "a_banka_adi"))
+        End If
+        L.Add(Normal)
+        Return L
+    End Function
+
+    ''' <summary>The self-employment receipts received (smm, XGrid7) with the issuer's (customer's) accounts.</summary>
+    Private Sub Smm_Listele()
+        Dim F As String = KUL.tfrm, P As String = KUL.tper
+        Dim Prm As New List(Of Object)
+        Dim SQL As String = "SELECT M.a_tur, M.a_id, M.mf_tur, M.mf_id, T.a_adi, T.a_adi AS m_adi, M.a_islemno, M.a_belgeno, ISNULL(NULLIF(M.a_belgeno, N''), M.a_islemno) AS m_bno," &
+            " M.a_tarih, M.a_ack, M.a_ack AS m_ack, M.a_cid AS c_id, C.a_kod AS cari_kod, C.a_adi AS cari_adi, C.a_hpid, HA.a_kod AS aliskod, HA.a_adi AS alisadi," &
+            " C.a_hpidsat, HS.a_kod AS satiskod, HS.a_adi AS satisadi, M.a_mebla, M.a_gvs, M.a_kdv, M.a_ykdv, M.a_net" &
+            " FROM " & P & "smm AS M LEFT OUTER JOIN " & P & "maxid AS T ON T.a_id = M.a_tur" &
+            " LEFT OUTER JOIN " & F & "cari AS C ON C.a_id = M.a_cid LEFT OUTER JOIN " & F & "muhpln AS HA ON HA.a_id = C.a_hpid LEFT OUTER JOIN " & F & "muhpln AS HS ON HS.a_id = C.a_hpidsat" &
+            " WHERE 1 = 1" & Liste_Sart(Prm, "M.a_tarih", "", "M.mf_tur") &
+            " ORDER BY M.a_tarih, M.a_tur, M.a_id"
+        XGrid7.DataSource = Liste_Al(SQL, Prm, "hata", "hatak", "hatag")
+    End Sub
+
+    ''' <summary>
+    ''' A receipt's lines: the gross fee on the template's expense account (a_gyg) and its VAT on the
+    ''' deductible VAT account of its rate debited, the income tax withheld on the template's taxes
+    ''' payable account (a_ovf) and the rest on the issuer's seller account credited.
+    ''' </summary>
+    Private Function Smm_Satirlari(ByVal X As Integer) As List(Of Fis_Satiri)
+        Dim L As New List(Of Fis_Satiri)
+        Dim ME_M As DataTable = Sablon("smm"), ME_F As DataTable = Sablon("fatura")
+        Dim Mebla As Double = XGrid7.X_NULD(X, "a_mebla"), Kdv As Double = XGrid7.X_NULD(X, "a_kdv"), Gvs As Double = XGrid7.X_NULD(X, "a_gvs")
+        Dim Kdv_Hesap As String = ""
+        For N As Integer = 1 To 5
+            If NULA(ME_F, 0, "a_ikdv" & N) <> "" AndAlso NULD(ME_F, 0, "a_ikdv" & N) = XGrid7.X_NULD(X, "a_ykdv") Then Kdv_Hesap = NULA(ME_F, 0, "a_ikdv" & N & "h") : Exit For
+        Next
+        L.Add(Satir(NULA(ME_M, 0, "a_gyg"), Mebla, True, "hatag", "İşlem", CLng(XGrid7.X_NULN(X, "a_id")), XGrid7.X_NULA(X, "m_bno"), XGrid7.X_NULA(X, "m_adi")))
+        L.Add(Satir(Kdv_Hesap, Kdv, True, "hatak", "Kdv", CLng(XGrid7.X_NULN(X, "a_ykdv")), "% " & XGrid7.X_NULA(X, "a_ykdv"), "KDV Oranı"))
+        L.Add(Satir(NULA(ME_M, 0, "a_ovf"), Gvs, False, "hatag", "İşlem", CLng(XGrid7.X_NULN(X, "a_id")), XGrid7.X_NULA(X, "m_bno"), XGrid7.X_NULA(X, "m_adi")))
+        L.Add(Satir(Ilk(XGrid7.X_NULA(X, "satiskod"), NULA(Sablon("cari"), 0, "a_satici")), Mebla + Kdv - Gvs, False, "hata", "Cari", CLng(XGrid7.X_NULN(X, "c_id")), XGrid7.X_NULA(X, "cari_kod"), XGrid7.X_NULA(X, "cari_adi")))
+        Return L
+    End Function
+
+    ''' <summary>
+    ''' A production slip's lines, one pair a stock line: in (51) the stock's purchase account is debited
+    ''' against its production-in account (the template's production account), out (52) its consumption
+    ''' account (the template's) is debited against its purchase account.
+    ''' </summary>
+    Private Function Uretim_Satirlari(ByVal G As eyaz.XGrid, ByVal X As Integer, ByVal Giris As Boolean) As List(Of Fis_Satiri)
+        Dim L As New List(Of Fis_Satiri)
+        Dim ME_S As DataTable = Sablon("stokfis")
+        Dim DT As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT D.a_stok_id, S.a_kod, S.a_adi, S.a_malim, S.a_muretim_giris, S.a_msarf, D.a_tutar - ISNULL(D.a_kdvtut, 0) AS a_net" &
+            " FROM " & KUL.tper & "stkhdet AS D LEFT OUTER JOIN " & KUL.tfrm & "stok AS S ON S.a_id = D.a_stok_id WHERE D.a_tur = @TUR AND D.a_id = @ID ORDER BY D.a_sira",
+            "@TUR", CInt(G.X_NULN(X, "a_tur")), "@ID", CLng(G.X_NULN(X, "a_id")))
+        For I As Integer = 0 To DT.Rows.Count - 1
+            Dim Stok As Fis_Satiri = Satir(Ilk(NULA(DT, I, "a_malim"), NULA(ME_S, 0, "a_ticarimal")), NULD(DT, I, "a_net"), Giris, "hataal", "Stok", NULN(DT, I, "a_stok_id"), NULA(DT, I, "a_kod"), NULA(DT, I, "a_adi"))
+            L.Add(Stok)
+            If Giris Then
+                L.Add(Satir(Ilk(NULA(DT, I, "a_muretim_giris"), NULA(ME_S, 0, "a_uretim")), NULD(DT, I, "a_net"), False, "hataug", "Stok", Stok.HId, Stok.HKod, Stok.HAdi))
+            Else
+                L.Add(Satir(Ilk(NULA(DT, I, "a_msarf"), NULA(ME_S, 0, "a_sarf")), NULD(DT, I, "a_net"), True, "hatauc", "Stok", Stok.HId, Stok.HKod, Stok.HAdi))
+            End If
+        Next
+        Return L
+    End Function
+
     ''' <summary>The lines of the kind chosen in ComboBox6 for a row of its grid, or Nothing for the kinds that have their own check and staging.</summary>
     Private Function Belge_Satirlari() As Func(Of Integer, List(Of Fis_Satiri))
         Select Case ComboBox6.Text
             Case Sozlukde_Bul("Alış Faturaları + İadeleri", L_LISAN) : Return Function(X) Fatura_Satirlari(XGrid1, X, False)
             Case Sozlukde_Bul("Satış Faturaları + İadeleri", L_LISAN) : Return Function(X) Fatura_Satirlari(XGrid2, X, True)
+            Case Sozlukde_Bul("Borç / Alacak Dekontları", L_LISAN) : Return Function(X) Nakit_Satirlari(XGrid6, X)
+            Case Sozlukde_Bul("Personel İşlemleri", L_LISAN) : Return Function(X) Nakit_Satirlari(XGrid12, X)
+            Case Sozlukde_Bul("Alınan Serbest Meslek Makbuzu", L_LISAN) : Return Function(X) Smm_Satirlari(X)
+            Case Sozlukde_Bul("Üretimden Giriş", L_LISAN) : Return Function(X) Uretim_Satirlari(XGrid13, X, True)
+            Case Sozlukde_Bul("Üretime Çıkış", L_LISAN) : Return Function(X) Uretim_Satirlari(XGrid14, X, False)
         End Select
         Return Nothing
     End Function

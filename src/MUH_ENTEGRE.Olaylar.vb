@@ -133,8 +133,13 @@ Partial Public Class MUH_ENTEGRE
                 Case Sozlukde_Bul("Kasa İşlemleri", L_LISAN) : Kasa_Listele()
                 Case Sozlukde_Bul("Banka İşlemleri", L_LISAN) : Banka_Listele()
                 Case Sozlukde_Bul("Çek / Senet İşlemleri", L_LISAN) : CekSenet_Listele()
-                Case Sozlukde_Bul("Alış Faturaları + İadeleri", L_LISAN) : Fatura_Listele(XGrid1, "17, 18, 20, 21, 22, 54, 71, 87")
-                Case Sozlukde_Bul("Satış Faturaları + İadeleri", L_LISAN) : Fatura_Listele(XGrid2, "10, 11, 12, 13, 14, 16, 70, 75")
+                Case Sozlukde_Bul("Alış Faturaları + İadeleri", L_LISAN) : Fatura_Listele(XGrid1, "17, 18, 20, 21, 22, 54, 71, 87", "hata", "hatas", "hatak", "hatav")
+                Case Sozlukde_Bul("Satış Faturaları + İadeleri", L_LISAN) : Fatura_Listele(XGrid2, "10, 11, 12, 13, 14, 16, 70, 75", "hata", "hatas", "hatak", "hatav")
+                Case Sozlukde_Bul("Üretimden Giriş", L_LISAN) : Fatura_Listele(XGrid13, "51", "hataal", "hataug")
+                Case Sozlukde_Bul("Üretime Çıkış", L_LISAN) : Fatura_Listele(XGrid14, "52", "hataal", "hatauc")
+                Case Sozlukde_Bul("Borç / Alacak Dekontları", L_LISAN) : Nakit_Listele(XGrid6, "23, 24", "hata", "hatai")
+                Case Sozlukde_Bul("Personel İşlemleri", L_LISAN) : Nakit_Listele(XGrid12, "31, 32, 81", "hatap", "hatak", "hatab", "hatan")
+                Case Sozlukde_Bul("Alınan Serbest Meslek Makbuzu", L_LISAN) : Smm_Listele()
                 Case Else
                     SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü listelenemiyor.", L_LISAN), "T")
             End Select
@@ -293,6 +298,12 @@ Partial Public Class MUH_ENTEGRE
         Dim G As eyaz.XGrid = Gorunum_Grid(sender)
         If G Is XGrid1 OrElse G Is XGrid2 Then
             Boya(G, e, "hata", Color.Yellow, "hatak", Color.Magenta, "hatav", Color.Magenta, "hatas", Color.Green)
+        ElseIf G Is XGrid6 Then
+            Boya(G, e, "hata", Color.Yellow, "hatai", Color.HotPink)
+        ElseIf G Is XGrid7 Then
+            Boya(G, e, "hata", Color.Yellow, "hatak", Color.HotPink, "hatag", Color.Green)
+        ElseIf G Is XGrid12 Then
+            Boya(G, e, "hatak", Color.Yellow, "hatab", Color.Magenta, "hatap", Color.Green, "hatan", Color.Olive)
         ElseIf G IsNot Nothing Then
             Boya(G, e, "hata", Color.Yellow)
         End If
@@ -358,7 +369,7 @@ Partial Public Class MUH_ENTEGRE
 
     ''' <summary>Diğer sekmelerin ızgaralarında boşluk tuşu seçili satırın seçim kutusunu çevirir (tıklama gibi).</summary>
     Private Sub Diger_KeyDown(sender As Object, e As KeyEventArgs) Handles XGrid6.XGrid_KeyDown, XGrid7.XGrid_KeyDown, XGrid8.XGrid_KeyDown, XGrid9.XGrid_KeyDown, _
-            XGrid10.XGrid_KeyDown, XGrid11.XGrid_KeyDown, XGrid12.XGrid_KeyDown
+            XGrid10.XGrid_KeyDown, XGrid11.XGrid_KeyDown, XGrid12.XGrid_KeyDown, XGrid13.XGrid_KeyDown, XGrid14.XGrid_KeyDown
         If e.KeyCode <> Keys.Space Then Exit Sub
         Dim G As eyaz.XGrid = If(Gorunum_Grid(sender), Sekme_Grid())
         If G Is Nothing OrElse G.Rows.Count = 0 OrElse TryCast(G.DataSource, DataTable) Is Nothing OrElse Not CType(G.DataSource, DataTable).Columns.Contains("a_sec") Then Exit Sub

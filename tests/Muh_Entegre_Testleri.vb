@@ -52,7 +52,7 @@ Public Class Muh_Entegre_Testleri
     Private Sub Kdv_Sablonu(ByVal Oran As Double, ByVal Kod As String)
         If Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "muhentsabl").Rows.Count = 0 Then Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "muhentsabl (a_adi) VALUES (N'Genel')")
         Dim S As Long = CLng(NULN(Oturum.Tablo("SELECT TOP 1 a_id FROM " & KUL.tfrm & "muhentsabl ORDER BY a_adi"), 0, "a_id"))
-        For Each T As String In {"fatura", "stokfis", "cari"}
+        For Each T As String In {"fatura", "stokfis", "cari", "smm"}
             Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_me_" & T & " WHERE a_sabid = @S", "@S", S)
         Next
         Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_me_fatura (a_fid, a_sabid, a_hkdv1, a_hkdv1h, a_ikdv1, a_ikdv1h) VALUES (1, @S, @O, @K, @O, @K)", "@S", S, "@O", Oran, "@K", Kod)
@@ -174,6 +174,40 @@ Public Class Muh_Entegre_Testleri
                             F.Close()
                             Assert.Equal(0, NULN(Fatura_Fisi(17, ID), 0, "mf_tur"))
                             Assert.Equal(0, Fis_Satirlari(45, NULN(M, 0, "mf_id")).Count)
+                        End Sub)
+    End Sub
+
+    ''' <summary>A self-employment receipt made on its form posts: fee 1000 and VAT 180 debit, withheld tax 200 and the issuer 980 credit, and its row is marked.</summary>
+    <Fact>
+    Public Sub Serbest_meslek_makbuzu_muhasebelesir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim HC As String = Hesap_Ac(), HG As String = Hesap_Ac(), HV As String = Hesap_Ac(), HK As String = Hesap_Ac()
+                            Kdv_Sablonu(18, HK)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_me_smm (a_fid, a_sabid, a_gyg, a_ovf) SELECT 1, a_sabid, @G, @V FROM tbl_me_fatura", "@G", HG, "@V", HV)
+                            Dim Cari As String = Cari_Ac(), BNO As String = Oturum.Kod("M")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari SET a_hpidsat = @H WHERE a_kod = @K", "@H", Hesap_Id(HC), "@K", Cari)
+                            Dim S As New GALBEREX.SMMB
+                            S.Show()
+                            S.T_CARI.Text = Cari
+                            S.TextBox1.Text = BNO
+                            S.TextBox2.Text = "1000"
+                            S.TextBox3.Text = "18"
+                            S.TextBox4.Text = "20"
+                            S.B_KAYIT.PerformClick()
+                            S.Close()
+                            Dim ID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "smm WHERE a_belgeno = @B", "@B", BNO), 0, "a_id"))
+
+                            Dim F = Listele(6, 61, ID)
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Dim M = Oturum.Tablo("SELECT mf_tur, mf_id FROM " & KUL.tper & "smm WHERE a_id = @I", "@I", ID)
+                            Assert.Equal(45, NULN(M, 0, "mf_tur"))
+                            Dim L = Fis_Satirlari(45, NULN(M, 0, "mf_id"))
+                            Assert.Equal(1000.0, L(HG), 2)
+                            Assert.Equal(180.0, L(HK), 2)
+                            Assert.Equal(-200.0, L(HV), 2)
+                            Assert.Equal(-980.0, L(HC), 2)
                         End Sub)
     End Sub
 End Class
