@@ -330,7 +330,7 @@ Partial Public Class MUH_ENTEGRE
         U_YONET.CIKART("Muhasebe Entegrasyonu")
     End Sub
 
-    ''' <summary>Kaynak Belgeyi Göster: seçili satırın belgesi kendi ekranında açılır (kasa, banka ve çek / senet bordrosu).</summary>
+    ''' <summary>Kaynak Belgeyi Göster: seçili satırın belgesi kendi ekranında açılır (kasa, banka, çek / senet bordrosu, faturalar ve dekontlar).</summary>
     Private Sub TSM_Kaynak_Click(sender As Object, e As EventArgs) Handles TSM_Kaynak.Click
         Dim G As eyaz.XGrid = Sekme_Grid()
         If G Is Nothing OrElse G.Rows.Count = 0 Then Exit Sub
@@ -345,6 +345,21 @@ Partial Public Class MUH_ENTEGRE
             Case Sozlukde_Bul("Çek / Senet İşlemleri", L_LISAN)
                 Dim F As New CEKSENBOMAS
                 F.MdiParent = Me.MdiParent : F.Show() : F.Duzelt_Incele("I", ID)
+            Case Sozlukde_Bul("Alış Faturaları + İadeleri", L_LISAN)
+                Dim F As New FATURA_AL
+                F.MdiParent = Me.MdiParent : F.Show() : F.CbMs1.X_Temizle() : F.CbMs1.X_Sec(TUR, True)
+                F.TextBox4.Text = G.X_NULA(G.X_Secili_Satir, "a_kod")
+                F.TbTarih1.TextBox1.Text = G.X_NULA(G.X_Secili_Satir, "a_tarih") : F.TbTarih2.TextBox1.Text = F.TbTarih1.TextBox1.Text
+                F.Button2_Click(sender, e)
+            Case Sozlukde_Bul("Satış Faturaları + İadeleri", L_LISAN)
+                Dim F As New FATURA_SAT
+                F.MdiParent = Me.MdiParent : F.Show() : F.CbMs1.X_Temizle() : F.CbMs1.X_Sec(TUR, True)
+                F.TextBox4.Text = G.X_NULA(G.X_Secili_Satir, "a_kod")
+                F.TbTarih1.TextBox1.Text = G.X_NULA(G.X_Secili_Satir, "a_tarih") : F.TbTarih2.TextBox1.Text = F.TbTarih1.TextBox1.Text
+                F.Button2_Click(sender, e)
+            Case Sozlukde_Bul("Borç / Alacak Dekontları", L_LISAN)
+                Dim F As New CARI_ISLEM
+                F.MdiParent = Me.MdiParent : F.Show() : F.HIZLI_BUL(TUR, ID)
             Case Else
                 SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü listelenemiyor.", L_LISAN), "T")
         End Select
