@@ -27,6 +27,11 @@ Partial Public Class MUH_ENTEGRE
 
     ''' <summary>The filter of the listing: dates, branch (0 all) and posted or not (CB_Entegre: all, yes, no).</summary>
     Private Function Liste_Sart(ByVal Prm As List(Of Object), ByVal Tarih As String, ByVal Sube As String, ByVal MfTur As String) As String
+        If GELEN_IDD <> 0 Then
+            Dim A As String = Tarih.Substring(0, Tarih.IndexOf("."c) + 1)
+            Prm.AddRange({"@GID", GELEN_IDD, "@GTUR", GELEN_TUR})
+            Return " AND " & A & "a_id = @GID" & If(GELEN_TUR <> 0, " AND " & A & "a_tur = @GTUR", "")
+        End If
         Dim S As String = " AND " & Tarih & " BETWEEN @T1 AND @T2"
         Prm.AddRange({"@T1", Tarih_Prm(TbTarih1.TextBox1.Text), "@T2", Tarih_Prm(TbTarih2.TextBox1.Text)})
         If Sube <> "" AndAlso Val(If(ComboBox3.SelectedValue, 0).ToString) <> 0 Then
@@ -45,7 +50,7 @@ Partial Public Class MUH_ENTEGRE
             If Not DT.Columns.Contains(H) Then DT.Columns.Add(H, GetType(String)).DefaultValue = ""
         Next
         For Each R As DataRow In DT.Rows
-            R("a_sec") = False
+            R("a_sec") = (GELEN_IDD <> 0)
             For Each H As String In Hatalar
                 R(H) = ""
             Next
@@ -128,6 +133,13 @@ Partial Public Class MUH_ENTEGRE
                 Case Sozlukde_Bul("Kasa İşlemleri", L_LISAN) : Kasa_Listele()
                 Case Sozlukde_Bul("Banka İşlemleri", L_LISAN) : Banka_Listele()
                 Case Sozlukde_Bul("Çek / Senet İşlemleri", L_LISAN) : CekSenet_Listele()
+                Case Sozlukde_Bul("Alış Faturaları + İadeleri", L_LISAN) : Fatura_Listele(XGrid1, "17, 18, 20, 21, 22, 54, 71, 87", "hata", "hatas", "hatak", "hatav")
+                Case Sozlukde_Bul("Satış Faturaları + İadeleri", L_LISAN) : Fatura_Listele(XGrid2, "10, 11, 12, 13, 14, 16, 70, 75", "hata", "hatas", "hatak", "hatav")
+                Case Sozlukde_Bul("Üretimden Giriş", L_LISAN) : Fatura_Listele(XGrid13, "51", "hataal", "hataug")
+                Case Sozlukde_Bul("Üretime Çıkış", L_LISAN) : Fatura_Listele(XGrid14, "52", "hataal", "hatauc")
+                Case Sozlukde_Bul("Borç / Alacak Dekontları", L_LISAN) : Nakit_Listele(XGrid6, "23, 24", "hata", "hatai")
+                Case Sozlukde_Bul("Personel İşlemleri", L_LISAN) : Nakit_Listele(XGrid12, "31, 32, 81", "hatap", "hatak", "hatab", "hatan")
+                Case Sozlukde_Bul("Alınan Serbest Meslek Makbuzu", L_LISAN) : Smm_Listele()
                 Case Else
                     SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü listelenemiyor.", L_LISAN), "T")
             End Select
@@ -190,6 +202,11 @@ Partial Public Class MUH_ENTEGRE
                     CEK_SENET_KONTROL()
                     If DT_Hata.Rows.Count = 0 Then CEK_SENET_MUHASEBELES()
                 Case Else
+                    If Belge_Satirlari() IsNot Nothing Then
+                        Belge_Kontrol(G, Belge_Satirlari())
+                        If DT_Hata.Rows.Count = 0 Then Belge_Muhasebeles(G, Belge_Satirlari())
+                        Exit Select
+                    End If
                     FARE(Me, 0)
                     SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü entegre edilemiyor.", L_LISAN), "T")
                     Exit Sub
@@ -279,7 +296,17 @@ Partial Public Class MUH_ENTEGRE
     ''' <summary>The other tabs show posted documents in red and a row with a missing account (hata) in yellow.</summary>
     Private Sub Diger_RowCellStyle(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles XGrid1.XGrid_RowCellStyle, XGrid2.XGrid_RowCellStyle, XGrid6.XGrid_RowCellStyle, XGrid7.XGrid_RowCellStyle, XGrid8.XGrid_RowCellStyle, XGrid9.XGrid_RowCellStyle, XGrid10.XGrid_RowCellStyle, XGrid11.XGrid_RowCellStyle, XGrid12.XGrid_RowCellStyle
         Dim G As eyaz.XGrid = Gorunum_Grid(sender)
-        If G IsNot Nothing Then Boya(G, e, "hata", Color.Yellow)
+        If G Is XGrid1 OrElse G Is XGrid2 Then
+            Boya(G, e, "hata", Color.Yellow, "hatak", Color.Magenta, "hatav", Color.Magenta, "hatas", Color.Green)
+        ElseIf G Is XGrid6 Then
+            Boya(G, e, "hata", Color.Yellow, "hatai", Color.HotPink)
+        ElseIf G Is XGrid7 Then
+            Boya(G, e, "hata", Color.Yellow, "hatak", Color.HotPink, "hatag", Color.Green)
+        ElseIf G Is XGrid12 Then
+            Boya(G, e, "hatak", Color.Yellow, "hatab", Color.Magenta, "hatap", Color.Green, "hatan", Color.Olive)
+        ElseIf G IsNot Nothing Then
+            Boya(G, e, "hata", Color.Yellow)
+        End If
     End Sub
 
     ''' <summary>Muhasebe Fişi (and a double click): the accounting voucher that the chosen document was posted to opens.</summary>
@@ -303,7 +330,7 @@ Partial Public Class MUH_ENTEGRE
         U_YONET.CIKART("Muhasebe Entegrasyonu")
     End Sub
 
-    ''' <summary>Kaynak Belgeyi Göster: seçili satırın belgesi kendi ekranında açılır (kasa, banka ve çek / senet bordrosu).</summary>
+    ''' <summary>Kaynak Belgeyi Göster: seçili satırın belgesi kendi ekranında açılır (kasa, banka, çek / senet bordrosu, faturalar ve dekontlar).</summary>
     Private Sub TSM_Kaynak_Click(sender As Object, e As EventArgs) Handles TSM_Kaynak.Click
         Dim G As eyaz.XGrid = Sekme_Grid()
         If G Is Nothing OrElse G.Rows.Count = 0 Then Exit Sub
@@ -318,6 +345,21 @@ Partial Public Class MUH_ENTEGRE
             Case Sozlukde_Bul("Çek / Senet İşlemleri", L_LISAN)
                 Dim F As New CEKSENBOMAS
                 F.MdiParent = Me.MdiParent : F.Show() : F.Duzelt_Incele("I", ID)
+            Case Sozlukde_Bul("Alış Faturaları + İadeleri", L_LISAN)
+                Dim F As New FATURA_AL
+                F.MdiParent = Me.MdiParent : F.Show() : F.CbMs1.X_Temizle() : F.CbMs1.X_Sec(TUR, True)
+                F.TextBox4.Text = G.X_NULA(G.X_Secili_Satir, "a_kod")
+                F.TbTarih1.TextBox1.Text = G.X_NULA(G.X_Secili_Satir, "a_tarih") : F.TbTarih2.TextBox1.Text = F.TbTarih1.TextBox1.Text
+                F.Button2_Click(sender, e)
+            Case Sozlukde_Bul("Satış Faturaları + İadeleri", L_LISAN)
+                Dim F As New FATURA_SAT
+                F.MdiParent = Me.MdiParent : F.Show() : F.CbMs1.X_Temizle() : F.CbMs1.X_Sec(TUR, True)
+                F.TextBox4.Text = G.X_NULA(G.X_Secili_Satir, "a_kod")
+                F.TbTarih1.TextBox1.Text = G.X_NULA(G.X_Secili_Satir, "a_tarih") : F.TbTarih2.TextBox1.Text = F.TbTarih1.TextBox1.Text
+                F.Button2_Click(sender, e)
+            Case Sozlukde_Bul("Borç / Alacak Dekontları", L_LISAN)
+                Dim F As New CARI_ISLEM
+                F.MdiParent = Me.MdiParent : F.Show() : F.HIZLI_BUL(TUR, ID)
             Case Else
                 SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü listelenemiyor.", L_LISAN), "T")
         End Select
@@ -342,7 +384,7 @@ Partial Public Class MUH_ENTEGRE
 
     ''' <summary>Diğer sekmelerin ızgaralarında boşluk tuşu seçili satırın seçim kutusunu çevirir (tıklama gibi).</summary>
     Private Sub Diger_KeyDown(sender As Object, e As KeyEventArgs) Handles XGrid6.XGrid_KeyDown, XGrid7.XGrid_KeyDown, XGrid8.XGrid_KeyDown, XGrid9.XGrid_KeyDown, _
-            XGrid10.XGrid_KeyDown, XGrid11.XGrid_KeyDown, XGrid12.XGrid_KeyDown
+            XGrid10.XGrid_KeyDown, XGrid11.XGrid_KeyDown, XGrid12.XGrid_KeyDown, XGrid13.XGrid_KeyDown, XGrid14.XGrid_KeyDown
         If e.KeyCode <> Keys.Space Then Exit Sub
         Dim G As eyaz.XGrid = If(Gorunum_Grid(sender), Sekme_Grid())
         If G Is Nothing OrElse G.Rows.Count = 0 OrElse TryCast(G.DataSource, DataTable) Is Nothing OrElse Not CType(G.DataSource, DataTable).Columns.Contains("a_sec") Then Exit Sub
