@@ -68,6 +68,10 @@ Partial Public Class A_YARDIM
             Case "PSABLON_Y" : TABLO = KUL.tfrm & "psablon" : Baslik = "Puantaj Şablonları"
             Case "PuantajGrup_Y" : TABLO = KUL.tfrm & "PuantajGrup" : Baslik = "Puantaj Grupları"
             Case "FLISTE_Y" : TABLO = KUL.tfrm & "flistem" : Baslik = "Fiyat Listeleri"
+            Case "CARIHT_Y", "CARIHG_Y"
+                ' cariht / carihg yalnız a_adi tutar: adı hem kodu hem adıdır.
+                TABLO = "(SELECT 0 AS a_id, a_adi AS a_kod, a_adi FROM " & KUL.tfrm & Replace(KEY, "_Y", "").ToLowerInvariant & ") AS T"
+                Baslik = If(KEY = "CARIHT_Y", "Cari Hesap Türleri", "Cari Hesap Grupları")
             Case Else
                 TABLO = KUL.tfrm & Replace(KEY, "_Y", "").ToLowerInvariant
         End Select

@@ -655,10 +655,10 @@ Partial Public Class CARI
     Sub portfoy_yukle()
         Dim P As String = KUL.tper
         Dim SQL As String = "SELECT K.a_vadetar, K.a_portno, K.a_serino, K.a_tutar, D.a_adi AS a_durum FROM " & P & "cskart K" &
-            " LEFT OUTER JOIN " & P & "csdurum D ON K.a_durum = D.a_id LEFT OUTER JOIN " & P & "maxid M ON K.a_tur = M.a_id" &
-            " WHERE K.a_cid = @ID AND COALESCE(M.a_adi, N'') {0} LIKE N'%Sen%' ORDER BY K.a_vadetar"
-        XGrid3.DataSource = SqlServer.Veritabani.Tablo(B_SQL, String.Format(SQL, "NOT"), "@ID", Val(K_ID.Text))
-        XGrid4.DataSource = SqlServer.Veritabani.Tablo(B_SQL, String.Format(SQL, ""), "@ID", Val(K_ID.Text))
+            " LEFT OUTER JOIN " & P & "csdurum D ON K.a_durum = D.a_id" &
+            " WHERE K.a_cid = @ID AND COALESCE(K.a_tur, N'C') {0} N'S' ORDER BY K.a_vadetar"
+        XGrid3.DataSource = SqlServer.Veritabani.Tablo(B_SQL, String.Format(SQL, "<>"), "@ID", Val(K_ID.Text))
+        XGrid4.DataSource = SqlServer.Veritabani.Tablo(B_SQL, String.Format(SQL, "="), "@ID", Val(K_ID.Text))
     End Sub
 
     '==============================
@@ -1202,13 +1202,15 @@ Partial Public Class CARI
     End Sub
 
     ''' <summary>Fatura, irsaliye ya da sipariş formu: türü seçilir, yeni belge açılır ve cari kodu yazılıp okunur (kullanıcının yaptığı gibi).</summary>
-    Private Sub Belge_Ac(ByVal F As Object, ByVal TUR As Integer)
+    Private Sub Belge_Ac(ByVal F As Form, ByVal TUR As Integer)
         F.MdiParent = genel.F_ANA
         F.Show()
-        F.ComboBox2.SelectedValue = TUR
-        F.Button3.PerformClick()
-        F.TextBox19.Text = Trim(TextBox1.Text)
-        F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+        ' ComboBox2, Button3 ve TextBox19 bu formlarda Friend: geç bağlamayla değil adlarıyla bulunur.
+        CType(F.Controls.Find("ComboBox2", True)(0), ComboBox).SelectedValue = TUR
+        CType(F.Controls.Find("Button3", True)(0), Button).PerformClick()
+        Dim K As Control = F.Controls.Find("TextBox19", True)(0)
+        K.Text = Trim(TextBox1.Text)
+        CObj(F).TextBox19_LostFocus(K, EventArgs.Empty)
     End Sub
 
     ''' <summary>Kasa ya da cari fişi: türü seçilir, sıradaki numarası alınır ve cari kodu yazılır.</summary>
@@ -1227,5 +1229,22 @@ Partial Public Class CARI
 
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
         Tanim_Sec("CARIHG_Y", Tmetin6.Metin)
+    End Sub
+
+    ''' <summary>T.C. Kimlik Sorgula: kimlik no doğrulama sayfası (TC_KIMLIK).</summary>
+    Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
+        Dim F As New TC_KIMLIK
+        F.MdiParent = genel.F_ANA
+        F.Show()
+    End Sub
+
+    ''' <summary>Dökümanı veri tabanında sakla / oku: Dokuman_Takip'in aynı düğmeleri, kartın açık dökümanı için.</summary>
+    Private Sub Button48_Click(sender As Object, e As EventArgs) Handles Button48.Click, Button49.Click
+        Dim D As New Dokuman_Takip
+        D.DOK_TUR.Text = "C" : D.K_ID.Text = K_ID.Text
+        D.Button40.Text = Button40.Text : D.Button40.Tag = Button40.Tag
+        D.D_ORJINAL.Text = D_ORJINAL.Text : D.D_ARSIV.Text = D_ARSIV.Text
+        If sender Is Button48 Then D.Button48_Click(sender, e) Else D.Button49_Click(sender, e)
+        D.Dispose()
     End Sub
 End Class

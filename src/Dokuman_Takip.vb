@@ -373,7 +373,7 @@ Public Class Dokuman_Takip
     ''' Stores a gzip-compressed, hex-encoded copy of the original file in a_dokuman of an already
     ''' saved entry.
     ''' </summary>
-    Private Sub Button48_Click(sender As Object, e As EventArgs) Handles Button48.Click
+    Friend Sub Button48_Click(sender As Object, e As EventArgs) Handles Button48.Click
         Dim Sorgu As String = ""
         Dim nb As Integer = 0
         Dim SA As Long = 0
@@ -424,10 +424,9 @@ Public Class Dokuman_Takip
         Dim fileContents As String = ""
 
         Try
-            ' The original is read as text in the system default code page, so its content is
-            ' carried as characters rather than raw bytes. Button49 writes it back with the same
-            ' encoding.
-            fileContents = My.Computer.FileSystem.ReadAllText(D_ORJINAL.Text, System.Text.Encoding.Default)
+            ' The original's bytes are carried as characters, one a byte (Latin-1), so any file
+            ' comes back byte for byte; Button49 writes it back with the same encoding.
+            fileContents = System.Text.Encoding.GetEncoding(28591).GetString(System.IO.File.ReadAllBytes(D_ORJINAL.Text))
         Catch Ex As Exception
             MKUTU(Sozlukde_Bul("Dosya Hatası", L_LISAN) & Ex.Message, "T", "Uyarı")
             Exit Sub
@@ -539,7 +538,7 @@ Public Class Dokuman_Takip
     ''' Restores the file from a_dokuman by reversing Button48: hex decode, gunzip, write, then
     ''' open.
     ''' </summary>
-    Private Sub Button49_Click(sender As Object, e As EventArgs) Handles Button49.Click
+    Friend Sub Button49_Click(sender As Object, e As EventArgs) Handles Button49.Click
         Dim Sorgu As String = ""
         Dim adtab As New DataTable
         Dim nk As String = ""
@@ -628,9 +627,9 @@ Public Class Dokuman_Takip
         Dim myFile As System.IO.FileStream = New System.IO.FileStream(EVRAK_KLASORU & Val(KUL.FIRMA) & "\TMP.ZIP", IO.FileMode.Open)
         Dim gzipStream As New IO.Compression.GZipStream(myFile, IO.Compression.CompressionMode.Decompress)
         Dim reader As New IO.StreamReader(gzipStream)
-        ' The decompressed text is written with Encoding.Default to mirror the read in Button48.
+        ' The decompressed text is written one byte a character (Latin-1) to mirror the read in Button48.
         ' The result goes to a separate file so the archive copy is left untouched.
-        My.Computer.FileSystem.WriteAllText(EVRAK_KLASORU & Val(KUL.FIRMA) & "\" & "_" & nDos, reader.ReadToEnd, False, System.Text.Encoding.Default)
+        My.Computer.FileSystem.WriteAllText(EVRAK_KLASORU & Val(KUL.FIRMA) & "\" & "_" & nDos, reader.ReadToEnd, False, System.Text.Encoding.GetEncoding(28591))
         reader.Close()
         gzipStream.Close()
         myFile.Close()

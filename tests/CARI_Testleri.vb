@@ -265,4 +265,104 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Hizli_islem_satis_faturasini_carisiyle_acar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Kaydet(F, KOD, "Faturalı " & KOD)
+                            F.ComboBox4.Text = F.XL_COMBO4_ITEM02
+                            F.Button12.PerformClick()
+                            Dim S As GALBEREX.FATURA_SAT = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FATURA_SAT)().Last()
+                            Assert.Equal(11L, CLng(S.ComboBox2.SelectedValue))
+                            Assert.Equal(KOD, S.TextBox19.Text)
+                            Assert.Equal("Faturalı " & KOD, S.Label27.Text)
+                            S.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
+    <Fact>
+    Public Sub Cek_karti_olan_cari_bulunur_ve_cekleri_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim ID As Long = Oturum.Cari_Ac(KOD)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "cskart (a_tur, a_grpid, a_cid, a_portno, a_tutar, a_durum, a_vadetar) VALUES (N'C', 1, @ID, @KOD, 250, 1, GETDATE())", "@ID", ID, "@KOD", KOD)
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            Assert.Equal(X_ESKI_KAYIT, F.KKON.Text)
+                            Assert.Equal(1, CType(F.XGrid3.DataSource, DataTable).Rows.Count)
+                            Assert.Equal(0, CType(F.XGrid4.DataSource, DataTable).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+    <Fact>
+    Public Sub Hesap_turu_tanimlardan_secilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim TUR As String = Oturum.Kod("T")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "cariht (a_adi) VALUES (@AD)", "@AD", TUR)
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage4
+                            Arayuz.Acilinca(Of GALBEREX.A_YARDIM)(Sub(Y)
+                                                                      Y.ComboBox4.SelectedIndex = 1
+                                                                      Y.TextBox1.Text = TUR
+                                                                      Y.XBUL.PerformClick()
+                                                                      Y.XSEC.PerformClick()
+                                                                  End Sub)
+                            F.Button1.PerformClick()
+                            Assert.Equal(TUR, F.TextBox20.Text)
+                            F.Close()
+                        End Sub)
+    End Sub
+    <Fact>
+    Public Sub Kimlik_sorgulama_sayfasi_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage5
+                            F.Button18.PerformClick()
+                            Dim T As GALBEREX.TC_KIMLIK = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.TC_KIMLIK)().Last()
+                            Assert.True(T.Visible)
+                            T.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
+    <Fact>
+    Public Sub Dokuman_veri_tabaninda_saklanir_ve_aynen_okunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KLASOR As String = IO.Path.Combine(IO.Path.GetTempPath(), Oturum.Kod("EVRAK")) & "/"
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_parametre WHERE a_userid = -1 AND a_prmid = N'037'")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_parametre (a_userid, a_prmid, a_deger) VALUES (-1, N'037', @K)", "@K", KLASOR)
+                            IO.Directory.CreateDirectory(KLASOR & "1")
+                            Dim ASIL As String = KLASOR & "asil.bin"
+                            Dim VERI(299) As Byte
+                            For i As Integer = 0 To VERI.Length - 1 : VERI(i) = CByte(i Mod 256) : Next
+                            IO.File.WriteAllBytes(ASIL, VERI)
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Kaydet(F, KOD, "Dökümanlı " & KOD)
+                            F.TabControl1.SelectedTabPage = F.TabPage10
+                            F.Button33.PerformClick()
+                            F.D_ORJINAL.Text = ASIL
+                            F.Button40.PerformClick()
+                            F.Button37.PerformClick()
+                            F.Button48.PerformClick()
+                            IO.File.Delete(KLASOR & "1/" & F.D_ARSIV.Text)
+                            F.Button49.PerformClick()
+                            Assert.Equal(VERI, IO.File.ReadAllBytes(KLASOR & "1/_" & F.D_ARSIV.Text))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class

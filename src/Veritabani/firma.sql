@@ -642,7 +642,7 @@ CREATE TABLE [dbo].[tbl_FFF_dokuman] (
     [a_cdate] [datetime] NULL,
     [a_ctime] [nvarchar](50) NULL,
     [a_cuser] [int] NULL,
-    [a_dokuman] [nvarchar](255) NULL,
+    [a_dokuman] [nvarchar](max) NULL,
     [a_gid] [int] NULL,
     [a_i_dosya] [nvarchar](255) NULL,
     [a_mdate] [datetime] NULL,
