@@ -93,4 +93,38 @@ Public Class Ceksenbomas_Testleri
                             Assert.Equal(3, K.Rows.Cast(Of DataRow)().Select(Function(R) R("a_portno").ToString).Distinct().Count())
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Portfoydeki_cek_ciro_bordrosuyla_cariye_verilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Veren As Long = Oturum.Cari_Ac(Oturum.Kod("C"))
+                            Dim Alan As String = Belge_Yardim.Cari_Ac()
+                            Dim PNO As String = Oturum.Kod("PC")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "cskart (a_tur, a_grpid, a_cid, a_portno, a_tutar, a_durum, a_vadetar) VALUES (N'C', 1, @ID, @PNO, 700, 1, GETDATE())", "@ID", Veren, "@PNO", PNO)
+                            Dim F As New GALBEREX.CEKSENBOMAS
+                            F.Show()
+                            F.CMB_ETUR.SelectedValue = 102
+                            F.B_EKLE.PerformClick()
+                            Dim BNO As String = Oturum.Kod("B")
+                            F.TM_KOD.Metin.Text = BNO
+                            F.TB_CID.Metin.Text = Alan
+                            Kutudan_Cik(F.TB_CID.Metin)
+                            F.Cmb_Islem.SelectedValue = 5
+                            Assert.Equal("Çek Ciro", F.Cmb_Islem.Text)
+                            Arayuz.Acilinca(Of GALBEREX.CEKSENKART)(Sub(Kart)
+                                                                       Kart.CB_Alanlar.SelectedValue = KUL.tper & "cskart.a_portno"
+                                                                       Kart.Tm_Arama.Metin.Text = PNO
+                                                                       Kart.B_BUL.PerformClick()
+                                                                       Kart.B_SEC.PerformClick()
+                                                                   End Sub)
+                            F.Button2.PerformClick()
+                            Assert.Equal(1, F.XGrid2.RowCount)
+                            F.B_KAYDET.PerformClick()
+                            F.Close()
+                            Dim K As DataTable = Oturum.Tablo("SELECT D.a_adi FROM " & KUL.tper & "cskart K JOIN " & KUL.tper & "csdurum D ON D.a_id = K.a_durum WHERE K.a_portno = @PNO", "@PNO", PNO)
+                            Assert.Equal("Ciro Edildi", NULA(K, 0, "a_adi"))
+                            Dim H As DataTable = Oturum.Tablo("SELECT n.a_mebla FROM " & KUL.tper & "nakitgc n JOIN " & KUL.tfrm & "cari c ON c.a_id = n.a_cari_id WHERE n.a_tur = 24 AND c.a_kod = @KOD", "@KOD", Alan)
+                            Assert.Equal(700.0, NULD(H, 0, "a_mebla"), 2)
+                        End Sub)
+    End Sub
 End Class

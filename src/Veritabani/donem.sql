@@ -1304,8 +1304,15 @@ GO
 INSERT INTO [dbo].[tbl_FFF_PP_cskrtgrp] ([a_id], [a_adi], [a_cs]) VALUES
 (1, N'Müşteri Çeki', N'C'), (2, N'Müşteri Senedi', N'S'), (3, N'Kendi Çekimiz', N'C'), (4, N'Kendi Senedimiz', N'S');
 GO
-INSERT INTO [dbo].[tbl_FFF_PP_csdurum] ([a_id], [a_adi]) VALUES (1, N'Portföyde');
+INSERT INTO [dbo].[tbl_FFF_PP_csdurum] ([a_id], [a_adi]) VALUES (1, N'Portföyde'), (2, N'Kendi Çekimiz'), (3, N'Borç Senedimiz'), (4, N'Ciro Edildi'),
+(5, N'Tahsile Verildi'), (6, N'Teminata Verildi'), (8, N'Karşılıksız'), (9, N'Protesto Edildi'), (11, N'Tahsil Edilemiyor');
 GO
-INSERT INTO [dbo].[tbl_FFF_PP_csistur] ([a_id], [a_adi], [a_grp], [a_durumid], [a_cs], [a_bc]) VALUES (1, N'Çek Girişi', N'1', 1, N'1', N'B');
+-- The operation types as CEKSENKART_D names them (card group, state it leaves, C cheque / S note); the types that no code names are left out.
+INSERT INTO [dbo].[tbl_FFF_PP_csistur] ([a_id], [a_adi], [a_grp], [a_durumid], [a_cs], [a_bc]) VALUES (1, N'Çek Girişi', N'1', 1, N'C', N'B');
+INSERT INTO [dbo].[tbl_FFF_PP_csistur] ([a_id], [a_adi], [a_grp], [a_durumid], [a_cs]) VALUES
+(2, N'Senet Girişi', N'2', 1, N'S'), (3, N'Çek Çıkışımız', N'3', 2, N'C'), (4, N'Senet Çıkışı', N'4', 3, N'S'), (5, N'Çek Ciro', N'1', 4, N'C'),
+(6, N'Senet Cirosu', N'2', 4, N'S'), (7, N'Tahsile Verildi', N'1', 5, N'C'), (8, N'Senet Tahsile Verildi', N'2', 5, N'S'), (9, N'Teminata Verildi', N'1', 6, N'C'),
+(10, N'Senet Teminata Verildi', N'2', 6, N'S'), (14, N'Portföyde Karşılıksız', N'1', 8, N'C'), (20, N'Tahsil Edilemiyor', N'1', 11, N'C'),
+(24, N'Senet Protesto', N'2', 9, N'S'), (30, N'Senet Tahsil Edilemiyor', N'2', 11, N'S'), (35, N'Senet Protesto', N'4', 9, N'S'), (36, N'Tahsil Edilemiyor', N'4', 11, N'S');
 GO
 

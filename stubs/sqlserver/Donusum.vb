@@ -1,11 +1,26 @@
 ' Stands in for SQL Server: more of the T-SQL to PostgreSQL rewrite of Veritabani.Cevir (see stubs/sqlserver/README.md):
 ' UPDATE/DELETE naming their target by an alias of the FROM clause, STUFF((SELECT .. FOR XML PATH('')), ..), values that
-' SQL Server converts where they are compared, and the order in which SQL Server gives a table's rows (its clustered key).
+' SQL Server converts where they are compared, the order in which SQL Server gives a table's rows (its clustered key), and
+' DROP VIEW, which leaves the views built on the dropped one to work again once it is back.
 Imports System.Data.Common
 Imports Npgsql
 
 Namespace SqlServer
     Partial Public NotInheritable Class Veritabani
+        ' DROP VIEW v leaves the views built on v waiting for CREATE VIEW to build them again, as SQL Server keeps them (kurulum.sql)
+        Private Shared Sub Gorunum(ByVal l As List(Of Jeton))
+            For i = 0 To l.Count - 2
+                Dim n = Sonraki(l, i)
+                If l(n).Ad <> "view" Then Continue For
+                If l(i).Ad = "drop" Then
+                    Dim a = Sonraki(l, n)
+                    l(i).Metin = "CALL tsql_gorunum_sil('" & l(a).Metin.Replace("'", "''") & "')" : l(i).Ad = ""
+                    Sil(l, n, a)
+                ElseIf l(i).Ad = "create" Then
+                    l(l.Count - 1).Metin = "; CALL tsql_gorunum_bagla()"
+                End If
+            Next
+        End Sub
         ' tokens for a piece of text, to go into a token list
         Private Shared Function Jetonlar(ByVal metin As String) As List(Of Jeton)
             Dim l = Parcala(metin)

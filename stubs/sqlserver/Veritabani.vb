@@ -129,6 +129,7 @@ Namespace SqlServer
             Ust(l)
             Takma(l)
             Ata(l, metinler)
+            Gorunum(l)
             Dim sb As New StringBuilder
             For Each j In l
                 sb.Append(j.Once).Append(j.Metin)

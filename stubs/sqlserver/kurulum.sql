@@ -224,3 +224,37 @@ CREATE OR REPLACE FUNCTION tsql_sunucu_metin(text) RETURNS text LANGUAGE sql STA
     WHEN 'language' THEN current_setting('lc_messages')
     WHEN 'servername' THEN coalesce(nullif(current_setting('cluster_name'), ''), host(inet_server_addr()), 'localhost')
     ELSE 'postgresql' END $$;
+
+-- DROP VIEW as SQL Server runs it: the views built on the dropped one are not dropped with it; they keep their text and
+-- work again once a view of that name is back. Here their text waits in tsql_gorunum and each CREATE VIEW builds again
+-- those that can be built (Cevir sends DROP VIEW v as CALL tsql_gorunum_sil('v') and adds CALL tsql_gorunum_bagla()).
+CREATE TABLE IF NOT EXISTS tsql_gorunum (ad text PRIMARY KEY, tanim text NOT NULL);
+GRANT ALL ON tsql_gorunum TO PUBLIC;
+CREATE OR REPLACE PROCEDURE tsql_gorunum_sil(v text) LANGUAGE plpgsql AS $$
+BEGIN
+  INSERT INTO tsql_gorunum (ad, tanim)
+  WITH RECURSIVE bagli(oid) AS (
+      SELECT r.ev_class FROM pg_depend d JOIN pg_rewrite r ON r.oid = d.objid WHERE d.refobjid = v::regclass AND r.ev_class <> d.refobjid
+    UNION
+      SELECT r.ev_class FROM pg_depend d JOIN pg_rewrite r ON r.oid = d.objid JOIN bagli b ON d.refobjid = b.oid WHERE r.ev_class <> d.refobjid)
+  SELECT c.relname, pg_get_viewdef(c.oid) FROM pg_class c WHERE c.oid IN (SELECT oid FROM bagli) AND c.relkind = 'v'
+  ON CONFLICT (ad) DO UPDATE SET tanim = excluded.tanim;
+  EXECUTE 'DROP VIEW ' || v || ' CASCADE';
+END $$;
+CREATE OR REPLACE PROCEDURE tsql_gorunum_bagla() LANGUAGE plpgsql AS $$
+DECLARE g record; yapilan int := 1;
+BEGIN
+  DELETE FROM tsql_gorunum WHERE to_regclass(quote_ident(ad)) IS NOT NULL;
+  -- a view built on another waiting one comes in a later round
+  WHILE yapilan > 0 LOOP
+    yapilan := 0;
+    FOR g IN SELECT * FROM tsql_gorunum LOOP
+      BEGIN
+        EXECUTE format('CREATE VIEW %I AS %s', g.ad, g.tanim);
+        DELETE FROM tsql_gorunum WHERE ad = g.ad;
+        yapilan := yapilan + 1;
+      EXCEPTION WHEN OTHERS THEN NULL;
+      END;
+    END LOOP;
+  END LOOP;
+END $$;
