@@ -13,4 +13,9 @@ Public Class HPLAN
         Alanlar.Add({"a_sinifkod", "Sınıf Kodu", "T"})
         Alanlar.Add({"a_grupkod", "Grup Kodu", "T"})
     End Sub
+
+    ''' <summary>A new account takes its level from its code, as Muh_Hesap_Olustur sets a_seviye.</summary>
+    Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
+        Sabitler("a_seviye") = New sinifmuh().F_HP_SEVIYE_SAYISI(TextBox1.Text)
+    End Sub
 End Class

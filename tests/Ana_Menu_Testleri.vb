@@ -414,4 +414,77 @@ Public Class Ana_Menu_Testleri
                             End Try
                         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Hesap_plani_karti_hesabin_seviyesini_kodundan_yazar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("H") & ".01.001.01"
+                            Dim F As GALBEREX.HPLAN = Menuden_Ac(Of GALBEREX.HPLAN)("MenuItem87")
+                            F.TextBox1.Text = KOD : F.TextBox2.Text = "Detay " & KOD
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_seviye FROM " & KUL.tfrm & "muhpln WHERE a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal(3, CInt(NULN(T, 0, "a_seviye")))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Calisma_suresi_planinin_gunu_tatil_yapilip_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("V")
+                            Dim F As GALBEREX.PuantajVardiya = Menuden_Ac(Of GALBEREX.PuantajVardiya)("MenuItem268")
+                            F.B_EKLE.PerformClick()
+                            F.TmKod.Metin.Text = KOD
+                            F.TmAdi.Metin.Text = "Plan " & KOD
+                            F.turSecComb.SelectedIndex = 2
+                            F.btnBaslikKaydet.PerformClick()
+                            Dim Gun As Date = Date.Today.AddHours(8)
+                            F.tarihGrid.GridView1.SetRowCellValue(0, "a_bassaat", Gun)
+                            F.tarihGrid.GridView1.SetRowCellValue(0, "a_bitsaat", Gun.AddHours(9))
+                            F.tarihGrid.GridView1.SetRowCellValue(0, "a_tatil", True)
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Dim DT As DataTable = Oturum.Tablo("SELECT D.a_tatil, D.a_mesaikatsayi FROM " & KUL.tfrm & "personelvardiyadet D INNER JOIN " & KUL.tfrm & "personelvardiyamas M ON M.a_id = D.a_vardiyaid WHERE M.a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal(1.0, NULD(DT, 0, "a_tatil"))
+                            Assert.Equal(1.0, NULD(DT, 0, "a_mesaikatsayi"))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Pdks_tanimlari_cihazin_kullanici_adiyla_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As GALBEREX.PDKStanim = Menuden_Ac(Of GALBEREX.PDKStanim)("MenuItem269")
+                            F.TmDataSource.Metin.Text = "127.0.0.1" : F.TmCatalog.Metin.Text = "pdks"
+                            F.TmUserID.Metin.Text = "u" : F.TmPassword.Metin.Text = "p"
+                            F.btnKaydetPpdks.PerformClick()
+                            F.Close()
+                            Dim DT As DataTable = Oturum.Tablo("SELECT a_userid FROM " & KUL.tfrm & "perkonpdks")
+                            Assert.Equal(1, DT.Rows.Count)
+                            Assert.Equal("u", NULA(DT, 0, "a_userid"))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Pdks_giris_cikis_bul_girisi_olmayan_gunu_kirmiziyla_gosterir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("D")
+                            Dim PID As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tfrm & "personel"), 0, "N"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi, a_statu, a_pdks) VALUES (@ID, @KOD, @KOD, N'Aktif', @KOD)", "@ID", PID, "@KOD", KOD)
+                            Dim F As GALBEREX.PDKS_IO = Menuden_Ac(Of GALBEREX.PDKS_IO)("MenuItem246")
+                            F.HL_LISTE1.T_Kod.Tag = PID
+                            F.Button2.PerformClick()
+                            F.TabControl1.SelectedTab = F.TabPage5
+                            Application.DoEvents()
+                            ' the day's row is styled as the grid formats its cell: no punch in or out paints it red
+                            Dim Renk As System.Drawing.Color
+                            AddHandler F.DGV1.GridControl1.Izgara.CellFormatting, Sub(s, e) Renk = e.CellStyle.BackColor
+                            Assert.NotNull(F.DGV1.GridControl1.Izgara.Rows(0).Cells(0).FormattedValue)
+                            Assert.Equal(System.Drawing.Color.Red, Renk)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class

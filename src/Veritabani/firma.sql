@@ -1590,7 +1590,7 @@ CREATE TABLE [dbo].[tbl_FFF_perkonpdks] (
     [a_datasource] [nvarchar](255) NULL,
     [a_initialcatalog] [nvarchar](255) NULL,
     [a_password] [nvarchar](255) NULL,
-    [a_userid] [int] NULL
+    [a_userid] [nvarchar](255) NULL
 );
 GO
 
@@ -1680,9 +1680,9 @@ CREATE TABLE [dbo].[tbl_FFF_personelvardiyadet] (
     [a_id] [int] IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [a_bassaat] [datetime] NULL,
     [a_bitsaat] [datetime] NULL,
-    [a_mesaikatsayi] [float] NULL,
+    [a_mesaikatsayi] [float] NULL DEFAULT 1,
     [a_tarih] [datetime] NULL,
-    [a_tatil] [float] NULL,
+    [a_tatil] [float] NULL DEFAULT 0,
     [a_vardiyaid] [int] NULL
 );
 GO

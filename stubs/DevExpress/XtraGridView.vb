@@ -488,12 +488,14 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return GetRowCellValue(FocusedRowHandle, column)
         End Function
 
+        ''' <summary>The cell's text as its column shows it (a drop-down's text, the display format), without formatting the cell: a RowCellStyle handler may call it.</summary>
         Public Function GetRowCellDisplayText(rowHandle As Integer, column As Object) As String
-            If Not SatirGecerli(rowHandle) Then Return ""
-            Dim k = IzgaraKolonu(KolonBul(column))
-            If k IsNot Nothing Then Return Convert.ToString(_izgara.Rows(rowHandle).Cells(k.Index).FormattedValue)
+            Dim gc = KolonBul(column)
             Dim v = GetRowCellValue(rowHandle, column)
-            Return If(v Is Nothing OrElse v Is DBNull.Value, "", Convert.ToString(v))
+            If v Is Nothing OrElse v Is DBNull.Value Then Return ""
+            If Secim(gc) IsNot Nothing Then Return SecimMetni(Secim(gc), v)
+            Dim f = If(gc Is Nothing, "", gc.DisplayFormat.HucreBicimi)
+            Return If(f <> "" AndAlso TypeOf v Is IFormattable, DirectCast(v, IFormattable).ToString(f, Nothing), Convert.ToString(v))
         End Function
 
         Private Function GetDataRow(rowHandle As Integer) As DataRow
