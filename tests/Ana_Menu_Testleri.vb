@@ -415,6 +415,7 @@ Public Class Ana_Menu_Testleri
                             End Try
                         End Sub)
     End Sub
+
     <Fact>
     Public Sub Hizmetler_dizayn_programini_oturumun_degerleriyle_baslatir()
         Arayuz.Calistir(Sub()
