@@ -219,6 +219,42 @@ Partial Public Class MUH_ENTEGRE
         Return L
     End Function
 
+    ''' <summary>
+    ''' Currency revaluation (XGrid11): per account, the voucher lines in the currency of ComboBox3 in
+    ''' the date range, their local and foreign totals and balances, and the difference between the
+    ''' foreign balance at the rate of the last date (tbl_dovkur, shown in TN_DovizKur) and the local
+    ''' balance; the last revaluation voucher posted to the account (mf_id) is the row's posting.
+    ''' </summary>
+    Private Sub Doviz_Listele()
+        Dim Kur As Double = Kur_Getir(CLng(Val(ComboBox3.SelectedValue)), TbTarih2.TextBox1.Text, "S")
+        TN_DovizKur.TextBox1.Text = Kur
+        Dim Fark As String = "ROUND(X.bakiyed * @KUR - X.bakiye, 2)"
+        Dim SQL As String = "SELECT X.*, ABS(X.bakiye) AS top_bakiye, CASE WHEN X.bakiye < 0 THEN N'Alacak' ELSE N'Borç' END AS top_bakiyetur," &
+            " ABS(X.bakiyed) AS top_bakiyed, CASE WHEN X.bakiyed < 0 THEN N'Alacak' ELSE N'Borç' END AS top_bakiyedtur, @KUR AS a_dkur," &
+            " " & Fark & " AS m_fark, ABS(" & Fark & ") AS a_fark, CASE WHEN " & Fark & " < 0 THEN N'Zarar' ELSE N'Kar' END AS a_farktur," &
+            " CASE WHEN X.mf_id IS NULL THEN 0 ELSE 45 END AS mf_tur, @TAR AS a_tarih, N'Döviz Değerleme' AS m_adi, N'Döviz Değerleme' AS m_ack" &
+            " FROM (SELECT H.a_id, H.a_kod AS a_hkod, H.a_kod AS m_bno, H.a_adi, V.a_kod AS a_tur, SUM(D.a_borc) AS top_borc, SUM(D.a_alacak) AS top_alacak," &
+            " SUM(D.a_borc - D.a_alacak) AS bakiye, SUM(D.a_dtut) AS top_borcd, SUM(D.a_dtuta) AS top_alacakd, SUM(D.a_dtut - D.a_dtuta) AS bakiyed," &
+            " MAX(CASE WHEN D.a_tur = 45 AND D.a_dtut = 0 AND D.a_dtuta = 0 AND D.a_borc + D.a_alacak <> 0 THEN D.a_id END) AS mf_id" &
+            " FROM " & KUL.tper & "muhdet AS D INNER JOIN " & KUL.tfrm & "muhpln AS H ON H.a_id = D.a_kod LEFT OUTER JOIN tbl_doviz AS V ON V.a_id = D.a_did" &
+            " WHERE D.a_did = @DID AND D.a_tarih BETWEEN @T1 AND @T2 GROUP BY H.a_id, H.a_kod, H.a_adi, V.a_kod) AS X ORDER BY X.a_hkod"
+        Dim Prm As New List(Of Object)({"@KUR", Kur, "@TAR", TbTarih2.TextBox1.Text, "@DID", CInt(Val(ComboBox3.SelectedValue)),
+                                       "@T1", Tarih_Prm(TbTarih1.TextBox1.Text), "@T2", Tarih_Prm(TbTarih2.TextBox1.Text)})
+        XGrid11.DataSource = Liste_Al(SQL, Prm, "hatak", "hataz")
+    End Sub
+
+    ''' <summary>
+    ''' An account's revaluation: a rise in its value is debited to it and credited to the template's
+    ''' exchange profit account, a fall credited to it and debited to the exchange loss account.
+    ''' </summary>
+    Private Function Doviz_Satirlari(ByVal X As Integer) As List(Of Fis_Satiri)
+        Dim ME_K As DataTable = Sablon("kambiyo"), Fark As Double = XGrid11.X_NULD(X, "m_fark")
+        Dim Hata As String = If(Fark > 0, "hatak", "hataz")
+        Return New List(Of Fis_Satiri) From {
+            Satir(XGrid11.X_NULA(X, "a_hkod"), Fark, True, Hata, "Hesap", CLng(XGrid11.X_NULN(X, "a_id")), XGrid11.X_NULA(X, "a_hkod"), XGrid11.X_NULA(X, "a_adi")),
+            Satir(NULA(ME_K, 0, If(Fark > 0, "a_kar", "a_zarar")), Fark, False, Hata, "Kambiyo", 0, "", If(Fark > 0, "Kambiyo Karı", "Kambiyo Zararı"))}
+    End Function
+
     ''' <summary>The lines of the kind chosen in ComboBox6 for a row of its grid, or Nothing for the kinds that have their own check and staging.</summary>
     Private Function Belge_Satirlari() As Func(Of Integer, List(Of Fis_Satiri))
         Select Case ComboBox6.Text
@@ -229,6 +265,7 @@ Partial Public Class MUH_ENTEGRE
             Case Sozlukde_Bul("Alınan Serbest Meslek Makbuzu", L_LISAN) : Return Function(X) Smm_Satirlari(X)
             Case Sozlukde_Bul("Üretimden Giriş", L_LISAN) : Return Function(X) Uretim_Satirlari(XGrid13, X, True)
             Case Sozlukde_Bul("Üretime Çıkış", L_LISAN) : Return Function(X) Uretim_Satirlari(XGrid14, X, False)
+            Case Sozlukde_Bul("Döviz Değerleme", L_LISAN) : Return Function(X) Doviz_Satirlari(X)
         End Select
         Return Nothing
     End Function

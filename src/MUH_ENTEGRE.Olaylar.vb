@@ -140,6 +140,7 @@ Partial Public Class MUH_ENTEGRE
                 Case Sozlukde_Bul("Borç / Alacak Dekontları", L_LISAN) : Nakit_Listele(XGrid6, "23, 24", "hata", "hatai")
                 Case Sozlukde_Bul("Personel İşlemleri", L_LISAN) : Nakit_Listele(XGrid12, "31, 32, 81", "hatap", "hatak", "hatab", "hatan")
                 Case Sozlukde_Bul("Alınan Serbest Meslek Makbuzu", L_LISAN) : Smm_Listele()
+                Case Sozlukde_Bul("Döviz Değerleme", L_LISAN) : Doviz_Listele()
                 Case Else
                     SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü listelenemiyor.", L_LISAN), "T")
             End Select
@@ -211,6 +212,9 @@ Partial Public Class MUH_ENTEGRE
                     SORU("Bilgi", ComboBox6.Text & " : " & Sozlukde_Bul("bu evrak türü entegre edilemiyor.", L_LISAN), "T")
                     Exit Sub
             End Select
+            ' Toplu Entegrasyon: the staged lines of every ticked document post together, over their dates.
+            Dim DT_T As DataTable = SQL_TABLO("SELECT MIN(a_tarih) AS T1, MAX(a_tarih) AS T2 FROM tbl_gmuhent", "DT", False, False, False)
+            If ComboBox8.SelectedIndex = 1 AndAlso NULA(DT_T, 0, "T1") <> "" Then MUH_MUHASEBELESTIR(NULA(DT_T, 0, "T1"), NULA(DT_T, 0, "T2"), "")
         Catch ex As Exception
             MKUTU(ex.Message, "T", "Hata")
         End Try
@@ -302,6 +306,8 @@ Partial Public Class MUH_ENTEGRE
             Boya(G, e, "hata", Color.Yellow, "hatai", Color.HotPink)
         ElseIf G Is XGrid7 Then
             Boya(G, e, "hata", Color.Yellow, "hatak", Color.HotPink, "hatag", Color.Green)
+        ElseIf G Is XGrid11 Then
+            Boya(G, e, "hatak", Color.Red, "hataz", Color.Yellow)
         ElseIf G Is XGrid12 Then
             Boya(G, e, "hatak", Color.Yellow, "hatab", Color.Magenta, "hatap", Color.Green, "hatan", Color.Olive)
         ElseIf G IsNot Nothing Then
@@ -350,13 +356,13 @@ Partial Public Class MUH_ENTEGRE
                 F.MdiParent = Me.MdiParent : F.Show() : F.CbMs1.X_Temizle() : F.CbMs1.X_Sec(TUR, True)
                 F.TextBox4.Text = G.X_NULA(G.X_Secili_Satir, "a_kod")
                 F.TbTarih1.TextBox1.Text = G.X_NULA(G.X_Secili_Satir, "a_tarih") : F.TbTarih2.TextBox1.Text = F.TbTarih1.TextBox1.Text
-                F.Button2_Click(sender, e)
+                F.Button2_Click(sender, e) : F.Button4.PerformClick()
             Case Sozlukde_Bul("Satış Faturaları + İadeleri", L_LISAN)
                 Dim F As New FATURA_SAT
                 F.MdiParent = Me.MdiParent : F.Show() : F.CbMs1.X_Temizle() : F.CbMs1.X_Sec(TUR, True)
                 F.TextBox4.Text = G.X_NULA(G.X_Secili_Satir, "a_kod")
                 F.TbTarih1.TextBox1.Text = G.X_NULA(G.X_Secili_Satir, "a_tarih") : F.TbTarih2.TextBox1.Text = F.TbTarih1.TextBox1.Text
-                F.Button2_Click(sender, e)
+                F.Button2_Click(sender, e) : F.Button4.PerformClick()
             Case Sozlukde_Bul("Borç / Alacak Dekontları", L_LISAN)
                 Dim F As New CARI_ISLEM
                 F.MdiParent = Me.MdiParent : F.Show() : F.HIZLI_BUL(TUR, ID)

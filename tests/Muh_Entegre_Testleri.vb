@@ -123,6 +123,9 @@ Public Class Muh_Entegre_Testleri
                             Assert.Equal(-54.0, L(HK), 2)
 
                             Dim E = Listele(1, 11, ID)
+                            E.XGrid2.X_Secili_Satir = CType(E.XGrid2.DataSource, DataTable).Rows.IndexOf(CType(E.XGrid2.DataSource, DataTable).Select("a_sec = True")(0))
+                            E.TSM_Kaynak.PerformClick()
+                            Assert.Equal(ID, CLng(Val(GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FATURA_SAT)().Last().K_ID.Text)))
                             E.EntegrasyonuİptelEtToolStripMenuItem.PerformClick()
                             E.Close()
                             Assert.Equal(0, NULN(Fatura_Fisi(11, ID), 0, "mf_tur"))
@@ -208,6 +211,67 @@ Public Class Muh_Entegre_Testleri
                             Assert.Equal(180.0, L(HK), 2)
                             Assert.Equal(-200.0, L(HV), 2)
                             Assert.Equal(-980.0, L(HC), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A USD account revalued with Toplu Entegrasyon: 100 USD booked at 30 on MUHFIS is worth 3500 at the last date's
+    ''' rate 35, so the account is debited 500 against the template's exchange profit account; listed again it has no
+    ''' difference left and shows its voucher, which is cancelled.
+    ''' </summary>
+    <Fact>
+    Public Sub Doviz_hesabi_toplu_entegrasyonla_degerlenir_ve_iptal_edilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim HD As String = Hesap_Ac(), HT As String = Hesap_Ac(), HK As String = Hesap_Ac(), HZ As String = Hesap_Ac()
+                            Kdv_Sablonu(20, HT)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_me_kambiyo")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_me_kambiyo (a_fid, a_sabid, a_kar, a_zarar) SELECT 1, a_sabid, @K, @Z FROM tbl_me_fatura", "@K", HK, "@Z", HZ)
+                            Dim USD As Integer = CInt(NULN(Oturum.Tablo("SELECT a_id FROM tbl_doviz WHERE a_kod = N'USD'"), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_dovkur (a_did, a_spsatis, a_spalis, a_tarih) VALUES (@D, 35, 35, @T)", "@D", USD, "@T", New Date(2099, 12, 31))
+                            Dim M As New GALBEREX.MUHFIS
+                            M.Show()
+                            M.ComboBox2.SelectedValue = 45
+                            M.Button3.PerformClick()
+                            M.Button10.PerformClick()
+                            If M.XGrid1.Rows.Count = 0 Then M.XGrid1.GridView1.AddNewRow()
+                            Hucre_Yaz(M.XGrid1, 0, "skod", HD)
+                            Hucre_Yaz(M.XGrid1, 0, "sborc", 3000)
+                            Hucre_Yaz(M.XGrid1, 0, "sdov", USD)
+                            Hucre_Yaz(M.XGrid1, 0, "sdovkur", 30)
+                            If M.XGrid1.Rows.Count < 2 Then M.XGrid1.GridView1.AddNewRow()
+                            Hucre_Yaz(M.XGrid1, 1, "skod", HT)
+                            Hucre_Yaz(M.XGrid1, 1, "salacak", 3000)
+                            M.Button7.PerformClick()
+                            M.BFis_Kaydet.PerformClick()
+                            M.Close()
+
+                            Dim F As New GALBEREX.MUH_ENTEGRE
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            F.ComboBox6.SelectedIndex = 10
+                            F.TbTarih1.TextBox1.Text = "01.01.2000" : F.TbTarih2.TextBox1.Text = "31.12.2099"
+                            F.ComboBox3.SelectedValue = USD
+                            F.ComboBox8.SelectedIndex = 1
+                            F.SimpleButton1.PerformClick()
+                            Dim Satir = Function() CType(F.XGrid11.DataSource, DataTable).Select("a_hkod = '" & HD & "'")(0)
+                            Assert.Equal(500.0, CDbl(Satir()("a_fark")), 2)
+                            Assert.Equal("Kar", CStr(Satir()("a_farktur")))
+                            Satir()("a_sec") = True
+                            F.B_KAYIT.PerformClick()
+
+                            Assert.Equal(0.0, CDbl(Satir()("a_fark")), 2)
+                            Dim MF As Long = CLng(Satir()("mf_id"))
+                            Dim L = Fis_Satirlari(45, MF)
+                            Assert.Equal(2, L.Count)
+                            Assert.Equal(500.0, L(HD), 2)
+                            Assert.Equal(-500.0, L(HK), 2)
+                            Assert.Equal(2, NULN(Oturum.Tablo("SELECT a_statu FROM " & KUL.tper & "muhmas WHERE a_tur = 45 AND a_id = @I", "@I", MF), 0, "a_statu"))
+                            Satir()("a_sec") = True
+                            F.EntegrasyonuİptelEtToolStripMenuItem.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, Fis_Satirlari(45, MF).Count)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_dovkur WHERE a_tarih = @T", "@T", New Date(2099, 12, 31))
                         End Sub)
     End Sub
 End Class
