@@ -245,7 +245,8 @@ Partial Public Class STOK
         Next
         Label60.Text = "" : Label60.Tag = 0 : Label60.BackColor = SystemColors.Control
         Label74.Tag = 0 : Label75.Tag = 0 : Label80.Tag = 0
-        Label84.Text = ""
+        ' a new card is a free card (S): neither a reference card (A) nor one of its variants (T)
+        Label84.Text = "S"
         For Each C As CheckBox In New CheckBox() {CheckBox12, CheckBox13, CheckBox14, CheckBox15, CheckBox_Int_Aktif, CheckBox_WebAktif}
             C.Checked = False
         Next
