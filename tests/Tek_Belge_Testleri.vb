@@ -54,4 +54,37 @@ Public Class Tek_Belge_Testleri
                             Assert.Equal(0.0, NULD(Oturum.Tablo("SELECT a_bakiye FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_bakiye"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>Invoicing waybills (FATURA_TOP) offers the one-line waybill at its total with VAT, as the waybill form writes its lines: 3 x 100 + 20% = 360.</summary>
+    <Fact>
+    Public Sub Tek_urun_irsaliyesi_KDV_dahil_faturalanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Kaydet(New GALBEREX.IRSALIYE_TEK, 41, Cari, Stok_Ac(20, 100), 3)
+                            Dim F As New GALBEREX.FATURA_TOP
+                            F.Show()
+                            F.ComboBox1.SelectedValue = 41
+                            F.Y_CARI.T_Kod.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
+                            F.Button7.PerformClick()
+                            Dim T As DataTable = F.DGV1.DataSource
+                            F.Close()
+                            Assert.Equal(360.0, NULD(T, 0, "t_tuttop"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>The waybill form (IRSALIYE_SAT) opens the one-line waybill with its line: a plain line has no parent line (a_refsira NULL).</summary>
+    <Fact>
+    Public Sub Tek_urun_irsaliyesi_irsaliye_formunda_satiriyla_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim ID As Long = Kaydet(New GALBEREX.IRSALIYE_TEK, 41, Cari_Ac(), Stok_Ac(20, 100), 3)
+                            Dim F As New GALBEREX.IRSALIYE_SAT
+                            F.Show()
+                            F.stok_fisi(41, ID)
+                            Assert.Equal(1, F.XGrid1.GridView1.RowCount)
+                            Assert.Equal(360.0, F.XGrid1.X_NULD(0, "tut_top"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class

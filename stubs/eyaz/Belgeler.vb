@@ -168,6 +168,8 @@ Namespace eyaz
             Protected Function Det_Alanlari(ByVal s As TSatir, ByVal gc As String, ByVal id As Long, ByVal sira As Integer, ByVal depo As Long) As Dictionary(Of String, Object)
                 s.Hesapla()
                 Dim carp As Double = If(s.Satir_Birim_Carpani = 0, 1, s.Satir_Birim_Carpani)
+                ' a line's amount is its total with ÖTV and VAT, as the program's document forms write it (tut_top)
+                Dim tutar As Double = Math.Round(s.Satir_Tutari + s.Satir_Otv_Tutari + s.Satir_Kdv_Tutari, 2)
                 Dim a As New Dictionary(Of String, Object) From {
                     {"a_gc", gc}, {"a_tur", Tur}, {"a_id", id}, {"a_sira", sira}, {"a_tarih", Kayit.Tarih(Baslik.Tarihi)},
                     {"a_cari_id", Baslik.Cari_Id}, {"a_stok_id", s.Stok_Id}, {"a_ambar_id", If(s.Depo_Id = 0, depo, s.Depo_Id)}, {"a_sube_id", Baslik.Sube_Id},
@@ -177,11 +179,11 @@ Namespace eyaz
                     {"a_oivy", s.Satir_Ozel_Iletisim_Vergi_Orani}, {"a_oivt", s.Satir_Oiv_Tutari},
                     {"a_isk", s.Satir_Iskonto_1_Oran}, {"a_isk1", s.Satir_Iskonto_2_Oran}, {"a_isk2", s.Satir_Iskonto_3_Oran}, {"a_isk3", s.Satir_Iskonto_4_Oran},
                     {"a_isk4", s.Satir_Iskonto_5_Oran}, {"a_isk5", s.Satir_Iskonto_6_Oran}, {"a_isktut", s.Satir_Iskonto_Tutari},
-                    {"a_gsisko", s.Satir_Genel_İskonto_Orani}, {"a_gsiskt", s.Satir_Genel_İskonto_Tutari}, {"a_tutar", s.Satir_Tutari},
+                    {"a_gsisko", s.Satir_Genel_İskonto_Orani}, {"a_gsiskt", s.Satir_Genel_İskonto_Tutari}, {"a_tutar", tutar},
                     {"a_ack", s.Satir_Aciklamasi}, {"a_durum", s.Satir_Durumu}, {"a_atar", Kayit.Tarih(s.Satir_Durum_Tarihi)}, {"a_perid", s.Satir_Personel_Id},
-                    {"a_did", s.Satir_Doviz_Id}, {"a_dkur", s.Satir_Doviz_Kuru}, {"a_dtut", If(s.Satir_Doviz_Kuru = 0, 0, Math.Round(s.Satir_Tutari / s.Satir_Doviz_Kuru, 2))},
+                    {"a_did", s.Satir_Doviz_Id}, {"a_dkur", s.Satir_Doviz_Kuru}, {"a_dtut", If(s.Satir_Doviz_Kuru = 0, 0, Math.Round(tutar / s.Satir_Doviz_Kuru, 2))},
                     {"a_masmer", s.Masref_Merkezi}, {"a_masyer", s.Masref_Yeri}, {"a_fatfiyat", s.Fatura_Fiyat}, {"a_fateh", s.Fatura_Cikti},
-                    {"a_reftur", s.Siparis_Turu}, {"a_refsira", s.Siparis_Sira}, {"a_bloke", 0}, {"a_kesin", 0},
+                    {"a_reftur", s.Siparis_Turu}, {"a_refsira", If(s.Satir_Bagli_Satir_Id = 0, CObj(DBNull.Value), s.Satir_Bagli_Satir_Id)}, {"a_bloke", 0}, {"a_kesin", 0},
                     {"a_fattur", Tur}, {"a_fatid", id}, {"a_sirano", If(s.Satir_Sira_No = 0, sira, s.Satir_Sira_No)}}
                 Return a
             End Function
@@ -239,7 +241,7 @@ Namespace eyaz
                         .Satir_Genel_İskonto_Orani = n("a_gsisko"), .Satir_Aciklamasi = eyazdll4.NULA(d, i, "a_ack"), .Satir_Durumu = eyazdll4.NULA(d, i, "a_durum"),
                         .Satir_Personel_Id = CLng(n("a_perid")), .Satir_Doviz_Id = CLng(n("a_did")), .Satir_Doviz_Kuru = If(n("a_dkur") = 0, 1, n("a_dkur")),
                         .Masref_Merkezi = CLng(n("a_masmer")), .Masref_Yeri = CLng(n("a_masyer")), .Fatura_Fiyat = n("a_fatfiyat"),
-                        .Siparis_Turu = CLng(n("a_reftur")), .Siparis_Sira = CLng(n("a_refsira")), .Satir_Sira_No = CLng(n("a_sirano"))}
+                        .Siparis_Turu = CLng(n("a_reftur")), .Satir_Bagli_Satir_Id = CLng(n("a_refsira")), .Satir_Sira_No = CLng(n("a_sirano"))}
                     s.Hesapla()
                     Satirlar.Add(s)
                 Next
