@@ -189,6 +189,8 @@ Partial Public Class SIPARIS_AV
         XDG1.X_Kolon_Ekle("T", 34, "Ambar Adı", "a_ambar_adi", 150, 20, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, fenfont)
 
         XDG1.X_Tasarim_Yukle()
+        ' "Tümünü Seç" and "Seçilenleri Listeye At" work on several received lines at once.
+        XDG1.GridView1.OptionsSelection.MultiSelect = True
     End Sub
     ''' <summary>
     ''' Builds the order-line table that XDG2 is bound to. The column names here must match the

@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-''' <summary>Given orders from received ones (SIPARIS_AV): the automatic order takes every listed line, with its VAT.</summary>
+''' <summary>Given orders from received ones (SIPARIS_AV): the automatic order takes every listed line (the list selects several), with their VAT.</summary>
 Public Class Siparis_Av_Testleri
 
     <Fact>
@@ -16,9 +16,13 @@ Public Class Siparis_Av_Testleri
                             S.TextBox8.Text = Oturum.Kod("B")
                             S.TextBox19.Text = Musteri
                             S.TextBox19_LostFocus(S.TextBox19, EventArgs.Empty)
-                            Hucre_Yaz(S.XGrid1, 0, "skod", Stok_Ac(10, 30))
-                            Hucre_Yaz(S.XGrid1, 0, "sbrmmik", 2)
-                            Hucre_Yaz(S.XGrid1, 0, "sbrmfiy", 30)
+                            Hucre_Yaz(S.XGrid1, 0, "skod", Stok_Ac(20, 100))
+                            Hucre_Yaz(S.XGrid1, 0, "sbrmmik", 3)
+                            Hucre_Yaz(S.XGrid1, 0, "sbrmfiy", 100)
+                            S.XGrid1.GridView1.AddNewRow()
+                            Hucre_Yaz(S.XGrid1, 1, "skod", Stok_Ac(10, 50))
+                            Hucre_Yaz(S.XGrid1, 1, "sbrmmik", 2)
+                            Hucre_Yaz(S.XGrid1, 1, "sbrmfiy", 50)
                             S.Button7.PerformClick()
                             S.Close()
 
@@ -32,11 +36,11 @@ Public Class Siparis_Av_Testleri
                             F.SimpleButton1.PerformClick()
                             F.Close()
 
-                            ' 2 x 30 = 60, VAT 10% = 6, total 66 on the order given to the supplier.
+                            ' both lines: 3 x 100 + 20% VAT and 2 x 50 + 10% VAT, VAT 70, total 470 on the order given to the supplier.
                             Dim M = Oturum.Tablo("SELECT m.a_kdvtop, m.a_tuttop FROM " & KUL.tper & "sipmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 34 AND c.a_kod = @KOD", "@KOD", Tedarikci)
                             Assert.Equal(1, M.Rows.Count)
-                            Assert.Equal(6.0, NULD(M, 0, "a_kdvtop"), 2)
-                            Assert.Equal(66.0, NULD(M, 0, "a_tuttop"), 2)
+                            Assert.Equal(70.0, NULD(M, 0, "a_kdvtop"), 2)
+                            Assert.Equal(470.0, NULD(M, 0, "a_tuttop"), 2)
                         End Sub)
     End Sub
 End Class
