@@ -228,6 +228,8 @@ Partial Public Class FATURA_SAT_BAR
     ''' Yer 1 to 5 selects quantity, unit price, VAT, discount or description; package lines are skipped.
     ''' </summary>
     Private Sub Degeri_Yay(ByVal Satir As Integer, ByVal Deger As Object, ByVal Yer As Integer)
+        ' an empty grid has no focused line (an invalid handle): nothing to spread
+        If Satir < 0 Then Exit Sub
         If BFis_Kaydet.Text = XL_ONAYIPTAL Then MKUTU("Onaylanmış Belge Değiştirilemez. ", "T", "Uyarı") : Exit Sub
         Dim Sutun As String = Choose(Yer, "sbrmmik", "sbrmfiy", "skdvo", "sisko", "sack")
         If Sutun = "" Then Exit Sub

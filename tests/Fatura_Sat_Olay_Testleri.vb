@@ -31,6 +31,20 @@ Public Class Fatura_Sat_Olay_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>"Miktar" on an invoice with no line does nothing (and returns).</summary>
+    <Fact>
+    Public Sub Miktar_bos_faturada_bir_sey_yapmaz()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_SAT
+                            F.Show()
+                            Assert.Equal(0, F.XGrid1.GridView1.RowCount)
+                            F.Miktar_Yay.PerformClick()
+                            Assert.Equal(0, F.XGrid1.GridView1.RowCount)
+                            F.Close()
+                        End Sub)
+    End Sub
+
     ''' <summary>"Fatura Kapat" opens the payments of the saved invoice, for its number and total.</summary>
     <Fact>
     Public Sub Fatura_kapat_faturanin_tahsilatlarini_acar()
