@@ -16,6 +16,12 @@ Partial Public Class FATURA_SAT_BAR
         ComboBox1.Items.Add(Sozlukde_Bul("Barkod", L_LISAN))
         ComboBox1.Items.Add(Sozlukde_Bul("Stok Kodu", L_LISAN))
         ComboBox1.SelectedIndex = 0
+        ' the print kinds Button23 tells apart, as the sales invoice lists them
+        ComboBox13.Items.Clear()
+        For Each Tur As String In {"Yazıcı", "Ekran", "Grafik", "Grafik Özel", "Kullanıcı Tanımlı", "Kare Barkod"}
+            ComboBox13.Items.Add(Sozlukde_Bul(Tur, L_LISAN))
+        Next
+        ComboBox13.SelectedIndex = 0
         dov_doldur(ComboBox23)
         FTUR.Tag = 10
         FTUR.Text = VT_BILGI(KUL.tper & "maxid", "a_id", "a_adi", 10)

@@ -193,4 +193,26 @@ Public Class Fatura_Sat_Bar_Testleri
                             Assert.Equal(1, D.Rows.Count)
                         End Sub)
     End Sub
+
+    ''' <summary>Yazdır with the print kind "Grafik" opens the approved invoice's graphic print with its line.</summary>
+    <Fact>
+    Public Sub Onayli_fatura_grafik_yazdirilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_SAT_BAR
+                            F.Show()
+                            F.TextBox19.Text = Cari_Ac()
+                            GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TextBox19, New Object() {EventArgs.Empty})
+                            F.ComboBox1.SelectedIndex = 1
+                            F.TextBox1.Text = Stok_Ac(20, 120)
+                            Enter_Bas(F.TextBox1)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            F.ComboBox13.SelectedIndex = F.ComboBox13.FindStringExact("Grafik")
+                            F.Button23.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal(1, R.R_VERI1.Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
