@@ -173,6 +173,7 @@ Partial Public Class STOK_PAKET
 
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         Dim F As New A_YARDIM
+        F.URETIM_TUR = "0,1"
         F.YUKLE("AGAC_Y")
         F.ShowDialog()
         If F.KOD <> "" Then Agac_Oku(F.KOD)

@@ -106,4 +106,25 @@ Partial Public Class STOK_SAYIM
         Label19.Text = TABLO.Rows.Count
     End Sub
 
+    ''' <summary>
+    ''' Onayla books the saved count: Fis_Ekle writes the surplus (entry slip 8) and the shortage (exit slip 4) of the
+    ''' plain stocks, Fis_Ekle_Seri_Lot adds the lot stocks to those slips, and the count keeps both slip ids and is
+    ''' marked approved. Onay İptal takes both slips out again (Fis_Sil) and frees the count.
+    ''' </summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If TextBox3.Enabled = True Then SORU("Uyarı", "Belge henüz kaydedilmemiş", "T") : Exit Sub
+        Dim G As Int64 = -1, C As Int64 = -1, DURUM As String = Button1.Text
+        If DURUM = XL_ONAYLA Then
+            G = Fis_Ekle("G") : C = Fis_Ekle("C")
+            Fis_Ekle_Seri_Lot(G, C)
+        Else
+            Fis_Sil("G", LG_ID.Text) : Fis_Sil("C", LC_ID.Text)
+        End If
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "stsaymas SET a_kesin = @K, a_gfisid = @G, a_cfisid = @C WHERE a_id = @ID",
+            "@K", If(DURUM = XL_ONAYLA, 1, 0), "@G", G, "@C", C, "@ID", CLng(Val(TextBox3.Text)))
+        LG_ID.Text = G : LC_ID.Text = C
+        Onay_Durum(DURUM)
+        Button2_Click(sender, e)
+    End Sub
+
 End Class

@@ -322,6 +322,7 @@ Partial Public Class U_AGAC
     ''' <summary>F5 (and the button beside the code): the list of trees; the one picked is read.</summary>
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         Dim F As New A_YARDIM
+        F.URETIM_TUR = "0,1"
         F.YUKLE("AGAC_Y")
         F.ShowDialog()
         If F.KOD <> "" Then Agac_Oku(F.KOD)

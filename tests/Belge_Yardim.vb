@@ -26,4 +26,16 @@ Public Module Belge_Yardim
         G.GridView1.FocusedColumn = G.GridView1.Columns(Sutun)
         G.GridView1.SetRowCellValue(Satir, Sutun, Deger)
     End Sub
+
+    ''' <summary>Arms the next look-up (A_YARDIM) that opens: the record whose code is KOD is searched for and picked (closed when it is not listed).</summary>
+    Public Sub Listeden_Sec(ByVal KOD As String)
+        Arayuz.Acilinca(Of GALBEREX.A_YARDIM)(Sub(Y)
+                                                  Y.ComboBox1.SelectedIndex = 0
+                                                  Y.ComboBox4.SelectedIndex = 1
+                                                  Y.TextBox1.Text = KOD
+                                                  Y.XBUL.PerformClick()
+                                                  Y.XSEC.PerformClick()
+                                                  If Y.Visible Then Y.Close()
+                                              End Sub)
+    End Sub
 End Module

@@ -49,6 +49,37 @@ Public Class Stok_Islem_Testleri
                         End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Sayim_onayi_farki_stoka_yazar_iptali_geri_alir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim D As DataTable = Depo()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim NO As Long = CLng(NULN(Oturum.Tablo("SELECT MAX(a_id) AS M FROM " & KUL.tper & "stsaymas"), 0, "M")) + 1
+                            Dim F As New GALBEREX.STOK_SAYIM
+                            F.Show()
+                            F.TabControl1.SelectedIndex = 1
+                            F.TextBox3.Text = NO
+                            F.HL_LISTE1.T_Kod.Text = NULA(D, 0, "a_kod")
+                            Olay_Yardim.Birak(F.HL_LISTE1.T_Kod)
+                            F.Button7.PerformClick()
+                            ' 5 counted of a stock with none on hand (its a_selo is empty)
+                            F.TextBox6.Text = KOD
+                            Olay_Yardim.Birak(F.TextBox6)
+                            F.TextBox7.Text = "5"
+                            Olay_Yardim.Enter_Bas(F.TextBox8)
+                            Dim SQL As String = "SELECT a_kalan FROM " & KUL.tfrm & "stok WHERE a_kod = @K"
+                            F.Button1.PerformClick()
+                            Assert.Equal(5.0, NULD(Oturum.Tablo(SQL, "@K", KOD), 0, "a_kalan"), 2)
+                            Assert.Equal(1L, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "stsaymas WHERE a_id = @ID", "@ID", NO), 0, "a_kesin"))
+                            Assert.Equal(XL_ONAYIPTAL, F.Button1.Text)
+                            F.Button1.PerformClick()
+                            Assert.Equal(0.0, NULD(Oturum.Tablo(SQL, "@K", KOD), 0, "a_kalan"), 2)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhdet WHERE a_stok_id = @S", "@S", Stok_Id(KOD)).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+
     ''' <summary>A line typed into a new stock in slip: quantity 3 at the unit price 7.5 typed over the card's.</summary>
     Private Shared Function Giris_Fisi(ByVal KOD As String) As GALBEREX.STOK_ISLEM_G
         Dim G As New GALBEREX.STOK_ISLEM_G

@@ -100,28 +100,70 @@ Public Class Stok_Olay_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A plan of 10 on tree AGAC, started with Ekle on the list page and saved; its id.</summary>
+    Private Shared Function Plan_Ekle(ByVal U As GALBEREX.URETIM_PLANLAMA, ByVal AGAC As String) As Long
+        U.B_EKLE.PerformClick()
+        U.TM_KOD.Metin.Text = Oturum.Kod("P")
+        U.TB_UAID.Metin.Text = AGAC
+        ' the box is left: the entry box tells its form through its text box's Leave
+        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(U.TB_UAID.Metin, New Object() {EventArgs.Empty})
+        U.TN_MIKTAR.TextBox1.Text = "10"
+        U.B_KAYDET.PerformClick()
+        Return CLng(Val(U.KKON.Tag & ""))
+    End Function
+
+    Private Shared Function Plan_Agaci() As String
+        Dim AGAC As String = Oturum.Kod("A")
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "uagacmas (a_tur, a_id, a_kod, a_ack) SELECT 63, COALESCE(MAX(a_id), 0) + 1, @K, @K FROM " & KUL.tper & "uagacmas", "@K", AGAC)
+        Return AGAC
+    End Function
+
     <Fact>
     Public Sub Uretim_plani_tamamlandi_isaretlenir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim AGAC As String = Oturum.Kod("A")
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "uagacmas (a_tur, a_id, a_kod, a_ack) SELECT 63, COALESCE(MAX(a_id), 0) + 1, @K, @K FROM " & KUL.tper & "uagacmas", "@K", AGAC)
                             Dim U As New GALBEREX.URETIM_PLANLAMA
                             U.Show()
-                            U.B_EKLE.PerformClick()
-                            U.TM_KOD.Metin.Text = Oturum.Kod("P")
-                            U.TB_UAID.Metin.Text = AGAC
-                            ' the box is left: the entry box tells its form through its text box's Leave
-                            GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(U.TB_UAID.Metin, New Object() {EventArgs.Empty})
-                            U.TN_MIKTAR.TextBox1.Text = "10"
-                            U.B_KAYDET.PerformClick()
-                            Dim ID As Long = Val(U.KKON.Tag & "")
+                            Dim ID As Long = Plan_Ekle(U, Plan_Agaci())
                             Assert.NotEqual(0L, ID)
                             U.B_TAMAM.PerformClick()
                             U.Close()
                             Dim T As DataTable = Oturum.Tablo("SELECT a_kesin, a_kalan FROM " & KUL.tfrm & "urtplmas WHERE a_id = @ID", "@ID", ID)
                             Assert.Equal(1L, NULN(T, 0, "a_kesin"))
                             Assert.Equal(10.0, NULD(T, 0, "a_kalan"), 2)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Tamamlanan_plandan_donup_eklenen_plan_yeni_kayittir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim AGAC As String = Plan_Agaci()
+                            Dim U As New GALBEREX.URETIM_PLANLAMA
+                            U.Show()
+                            Dim ID As Long = Plan_Ekle(U, AGAC)
+                            U.B_TAMAM.PerformClick()
+                            U.B_KAPAT.PerformClick()
+                            Dim ID2 As Long = Plan_Ekle(U, AGAC)
+                            U.Close()
+                            Assert.NotEqual(0L, ID2)
+                            Assert.NotEqual(ID, ID2)
+                            Assert.Equal(1L, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tfrm & "urtplmas WHERE a_id = @ID", "@ID", ID), 0, "a_kesin"))
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Urun_agaci_listeden_secilerek_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("A")
+                            Dim P As GALBEREX.STOK_PAKET = Agac(KOD, Belge_Yardim.Stok_Ac(18, 10))
+                            P.Button11.PerformClick()
+                            Belge_Yardim.Listeden_Sec(KOD)
+                            P.Button10.PerformClick()
+                            Assert.Equal(KOD, P.TextBox7.Text)
+                            Assert.Equal(1, P.DGV3.RowCount)
+                            P.Close()
                         End Sub)
     End Sub
 End Class

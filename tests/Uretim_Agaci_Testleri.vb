@@ -73,4 +73,19 @@ Public Class Uretim_Agaci_Testleri
                             Assert.Equal(0, Malzemeler(KOD).Rows.Count)
                         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Agac_listeden_secilerek_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("A")
+                            Dim U As GALBEREX.U_AGAC = Agac(KOD, Belge_Yardim.Stok_Ac(18, 10))
+                            U.Button11.PerformClick()
+                            Belge_Yardim.Listeden_Sec(KOD)
+                            U.Button10.PerformClick()
+                            Assert.Equal(KOD, U.TextBox7.Text)
+                            Assert.Equal(1, U.DGV3.RowCount)
+                            U.Close()
+                        End Sub)
+    End Sub
 End Class

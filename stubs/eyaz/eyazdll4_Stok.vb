@@ -27,7 +27,7 @@ Namespace eyaz
             Public S17_afliste As String = ""
             Public S18_sfliste As String = ""
             Public S21_oivy As Double
-            Public S22_selo As String = ""
+            Public S22_selo As Long
             Public S24_a_1birim As String = ""
             Public S25_a_1brmcar As Double
             Public S27_a_1brmfiy As Double
@@ -127,7 +127,7 @@ Namespace eyaz
                     .S17_afliste = NULA(t, 0, "a_afliste")
                     .S18_sfliste = NULA(t, 0, "a_sfliste")
                     .S21_oivy = NULD(t, 0, "a_oivy")
-                    .S22_selo = NULA(t, 0, "a_selo")
+                    .S22_selo = CLng(NULN(t, 0, "a_selo"))
                     .S24_a_1birim = NULA(t, 0, "a_1birim")
                     .S25_a_1brmcar = NULD(t, 0, "a_1brmcar")
                     .S27_a_1brmfiy = NULD(t, 0, "a_1brmfiy")
