@@ -128,4 +128,36 @@ Public Class Muhfis_Testleri
                             Assert.Equal(4, D.Rows.Cast(Of DataRow)().Select(Function(R) CInt(R("a_sira"))).Distinct().Count())
                         End Sub)
     End Sub
+    ''' <summary>"Fiş Kopyala" copies an approved voucher under a number of its own, unapproved: opened and approved, it reaches the trial balance (mizdet).</summary>
+    <Fact>
+    Public Sub Kopyalanan_fis_acilip_onaylanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Fis_Gir(300, 300)
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Button8.PerformClick()
+                            F.TbTarih1.TextBox1.Text = "01.01.2000" : F.TbTarih2.TextBox1.Text = "31.12.2099"
+                            Dim Sec = Sub(Aranan As Long)
+                                          F.Button2.PerformClick()
+                                          For i As Integer = 0 To F.DGV1.Rows.Count - 1
+                                              If NULN(F.DGV1, i, "a_tur") = 45 AndAlso NULN(F.DGV1, i, "a_id") = Aranan Then F.DGV1.GridView1.FocusedRowHandle = i
+                                          Next
+                                      End Sub
+                            Sec(ID)
+                            F.Button24.PerformClick()
+                            Dim Kopya As Long = NULN(Oturum.Tablo("SELECT MAX(a_id) AS m FROM " & KUL.tper & "muhmas WHERE a_tur = 45"), 0, "m")
+                            Assert.NotEqual(ID, Kopya)
+                            Sec(Kopya)
+                            F.Button4.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            F.Close()
+                            Dim M = Oturum.Tablo("SELECT a_kod, a_kesin FROM " & KUL.tper & "muhmas WHERE a_tur = 45 AND a_id IN (@A, @B) ORDER BY a_id", "@A", ID, "@B", Kopya)
+                            Assert.NotEqual(NULA(M, 0, "a_kod"), NULA(M, 1, "a_kod"))
+                            Assert.Equal(1, NULN(M, 1, "a_kesin"))
+                            Dim D = Oturum.Tablo("SELECT SUM(a_borc) AS borc, COUNT(*) AS adet FROM " & KUL.tper & "mizdet WHERE a_tur = 45 AND a_id = @ID", "@ID", Kopya)
+                            Assert.Equal(2, NULN(D, 0, "adet"))
+                            Assert.Equal(300.0, NULD(D, 0, "borc"), 2)
+                        End Sub)
+    End Sub
 End Class
