@@ -56,6 +56,14 @@ Partial Public Class TEKLIFLER
         ComboBox8.Items.Add(Sozlukde_Bul("Dot Matrix", L_LISAN))
         ComboBox8.Items.Add(Sozlukde_Bul("Kare Barkod", L_LISAN))
         ComboBox8.SelectedIndex = 0
+        ComboBox11.Items.Clear()
+        ComboBox11.Items.Add(Sozlukde_Bul("Alış Fat.", L_LISAN))
+        ComboBox11.Items.Add(Sozlukde_Bul("Alış Fiş.", L_LISAN))
+        ComboBox11.Items.Add(Sozlukde_Bul("Satış Fat.", L_LISAN))
+        ComboBox11.Items.Add(Sozlukde_Bul("Satış Fiş.", L_LISAN))
+        ComboBox11.Items.Add(Sozlukde_Bul("Alınan Sip.", L_LISAN))
+        ComboBox11.Items.Add(Sozlukde_Bul("Verilen Sip.", L_LISAN))
+        ComboBox11.SelectedIndex = 0
 
         tur_doldur(ComboBox1)
         tur_doldur(ComboBox2)

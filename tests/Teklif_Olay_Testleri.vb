@@ -133,4 +133,27 @@ Public Class Teklif_Olay_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>"Fiş Oluştur" with "Alınan Sip." picked turns the approved offer into a received order (33) with its line.</summary>
+    <Fact>
+    Public Sub Onayli_tekliften_alinan_siparis_olusur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Teklif()
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            F.ComboBox11.Text = "Alınan Sip."
+                            F.Button27.PerformClick()
+                            Dim Cari As String = F.TextBox19.Text
+                            F.Close()
+                            ' 2 x 40 = 80, VAT 20% = 16, total 96.
+                            Dim M = Oturum.Tablo("SELECT m.a_id, m.a_tuttop FROM " & KUL.tper & "sipmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 33 AND c.a_kod = @KOD", "@KOD", Cari)
+                            Assert.Equal(1, M.Rows.Count)
+                            Assert.Equal(96.0, NULD(M, 0, "a_tuttop"), 2)
+                            Dim D = Oturum.Tablo("SELECT a_mik FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @ID", "@ID", NULN(M, 0, "a_id"))
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                        End Sub)
+    End Sub
 End Class

@@ -171,6 +171,8 @@ Namespace SqlServer
                         j += 1
                     End While
                     metin = s.Substring(i, j - i) : ad = metin.ToLowerInvariant()
+                    ' T-SQL reads a word glued to a number (30as) as two tokens; PostgreSQL needs the space
+                    If bos.Length = 0 AndAlso l.Count > 0 AndAlso l(l.Count - 1).Ad = "" AndAlso Char.IsDigit(l(l.Count - 1).Metin.Last()) Then bos.Append(" "c)
                 ElseIf Char.IsDigit(c) OrElse (c = "."c AndAlso Char.IsDigit(sonraki)) Then
                     metin = Sayi.Match(s, i).Value : j = i + metin.Length
                 Else
