@@ -50,10 +50,15 @@ Partial Public Class TEKLIFLER
         ComboBox9.Items.Add(Sozlukde_Bul("Satış Faturaları", L_LISAN))
         ComboBox9.SelectedIndex = 0
         ComboBox8.Items.Clear()
-        ComboBox8.Items.Add(Sozlukde_Bul("Ekrana", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Standart", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Özel", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Özel İsk.", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Özel KDVsiz", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Özel KDVsiz İsk.", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Dövizli", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Dövizli İsk.", L_LISAN))
         ComboBox8.Items.Add(Sozlukde_Bul("Grafik", L_LISAN))
         ComboBox8.Items.Add(Sozlukde_Bul("Kullanıcı Tanımlı", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Dot Matrix", L_LISAN))
         ComboBox8.Items.Add(Sozlukde_Bul("Kare Barkod", L_LISAN))
         ComboBox8.SelectedIndex = 0
         ComboBox11.Items.Clear()

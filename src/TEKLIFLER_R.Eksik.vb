@@ -15,10 +15,16 @@ Partial Public Class TEKLIFLER_R
         ComboBox3.Items.Add(XL_Tumu) : ComboBox3.Items.Add(XL_ONAYLI) : ComboBox3.Items.Add(XL_ONAYSIZ)
         ComboBox3.SelectedIndex = 0
         ComboBox8.Items.Clear()
-        ComboBox8.Items.Add(Sozlukde_Bul("Ekrana", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Standart", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Özel", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Özel İsk.", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Özel KDVsiz", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Özel KDVsiz İsk.", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Dövizli", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Dövizli İsk.", L_LISAN))
         ComboBox8.Items.Add(Sozlukde_Bul("Grafik", L_LISAN))
         ComboBox8.Items.Add(Sozlukde_Bul("Kullanıcı Tanımlı", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Dot Matrix", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Kare Barkod", L_LISAN))
         ComboBox8.SelectedIndex = 0
 
         tur_doldur(ComboBox1)

@@ -156,4 +156,21 @@ Public Class Teklif_Olay_Testleri
                             Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>Yazdır with the print kind "Özel" opens that layout (r_teklifler1.frx) with the offer's line.</summary>
+    <Fact>
+    Public Sub Teklif_secilen_baski_turuyle_yazdirilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Teklif()
+                            F.ComboBox8.Text = "Özel"
+                            F.Button23.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal("r_teklifler1.frx", R.R_DOSYA)
+                            Assert.Equal(1, R.R_VERI.Rows.Count)
+                            Assert.Equal(F.TextBox19.Text, NULA(R.R_VERI, 0, "ckod"))
+                            R.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
