@@ -50,12 +50,25 @@ Partial Public Class TEKLIFLER
         ComboBox9.Items.Add(Sozlukde_Bul("Satış Faturaları", L_LISAN))
         ComboBox9.SelectedIndex = 0
         ComboBox8.Items.Clear()
-        ComboBox8.Items.Add(Sozlukde_Bul("Ekrana", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Standart", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Özel", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Özel İsk.", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Özel KDVsiz", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Özel KDVsiz İsk.", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Dövizli", L_LISAN))
+        ComboBox8.Items.Add(Sozlukde_Bul("Dövizli İsk.", L_LISAN))
         ComboBox8.Items.Add(Sozlukde_Bul("Grafik", L_LISAN))
         ComboBox8.Items.Add(Sozlukde_Bul("Kullanıcı Tanımlı", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Dot Matrix", L_LISAN))
         ComboBox8.Items.Add(Sozlukde_Bul("Kare Barkod", L_LISAN))
         ComboBox8.SelectedIndex = 0
+        ComboBox11.Items.Clear()
+        ComboBox11.Items.Add(Sozlukde_Bul("Alış Fat.", L_LISAN))
+        ComboBox11.Items.Add(Sozlukde_Bul("Alış Fiş.", L_LISAN))
+        ComboBox11.Items.Add(Sozlukde_Bul("Satış Fat.", L_LISAN))
+        ComboBox11.Items.Add(Sozlukde_Bul("Satış Fiş.", L_LISAN))
+        ComboBox11.Items.Add(Sozlukde_Bul("Alınan Sip.", L_LISAN))
+        ComboBox11.Items.Add(Sozlukde_Bul("Verilen Sip.", L_LISAN))
+        ComboBox11.SelectedIndex = 0
 
         tur_doldur(ComboBox1)
         tur_doldur(ComboBox2)
