@@ -94,4 +94,32 @@ Public Class Banka_Islem_Testleri
                             K.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Kasaya_ve_bankaya_karsi_fis_karsi_hesabin_hareketini_yazar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Banka As String = Banka_Ac(), Hedef As String = Banka_Ac()
+                            Dim KASA As String = NULA(Oturum.Tablo("SELECT a_kod FROM " & KUL.tfrm & "kasa WHERE a_id = 1"), 0, "a_kod")
+                            For Each Fis In {New Object() {26, KASA, "kasa", "a_kasa_id", "C"}, New Object() {67, Hedef, "banka", "a_banka_id", "G"}}
+                                Dim F As New GALBEREX.BANKA_ISLEM
+                                F.Show()
+                                F.ComboBox4.SelectedValue = Fis(0)
+                                F.Button3.PerformClick()
+                                F.Button10.PerformClick()
+                                F.Txt_BnkKod.Text = Banka
+                                Birak(F.Txt_BnkKod)
+                                Listeden_Sec(Fis(1))
+                                F.Button7.PerformClick()
+                                F.TNsayi1.TextBox1.Text = "30"
+                                F.Button9.PerformClick()
+                                Dim ID As Long = Val(F.K_ID.Text)
+                                F.Close()
+                                Dim HID As Long = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & Fis(2) & " WHERE a_kod = @KOD", "@KOD", Fis(1)), 0, "a_id")
+                                Dim H = Oturum.Tablo("SELECT a_gc, a_cari_id FROM " & KUL.tper & "nakitgc WHERE a_tur = @TUR AND a_id = @ID AND " & Fis(3) & " = @HID", "@TUR", Fis(0), "@ID", ID, "@HID", HID)
+                                Assert.Equal(1, H.Rows.Count)
+                                Assert.Equal(Fis(4), NULA(H, 0, "a_gc"))
+                                Assert.Equal(0L, NULN(H, 0, "a_cari_id"))
+                            Next
+                        End Sub)
+    End Sub
 End Class

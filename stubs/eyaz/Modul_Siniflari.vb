@@ -32,10 +32,10 @@ Namespace eyaz
             ''' <summary>Normal: a customer account; Kasa: a cash box; Banka: a bank account.</summary>
             Public ODE_TUR As String = "Normal"
 
-            ''' <summary>Purchases and credit notes (12, 13, 23) credit the account (C); the other types debit it (G).</summary>
+            ''' <summary>Purchases and credit notes (12, 13, 23) and a cash box paying into a bank (26) credit the account (C); the other types debit it (G).</summary>
             Friend Shared Function GC_Bul(ByVal tur As Long) As String
                 Select Case tur
-                    Case 12, 13, 23, 27, 29, 30
+                    Case 12, 13, 23, 26, 27, 29, 30
                         Return If(tur = 27 OrElse tur = 29, "G", "C")
                     Case Else
                         Return "G"
@@ -46,11 +46,7 @@ Namespace eyaz
                 Dim a As New Dictionary(Of String, Object)
                 If yeni Then
                     a("a_tur") = tur : a("a_id") = id : a("a_gc") = GC_Bul(tur)
-                    Select Case UCase(ODE_TUR)
-                        Case "KASA" : a("a_kasa_id") = T03_T_ID
-                        Case "BANKA" : a("a_banka_id") = T03_T_ID
-                        Case Else : a("a_cari_id") = T03_T_ID
-                    End Select
+                    a(Hesap_Kolonu(tur)) = T03_T_ID
                     a("a_yer") = T10_YER : a("a_yerid") = T11_YER_ID : a("a_yertur") = T12_YER_TUR : a("a_tip") = T13_TIP
                 End If
                 a("a_islemno") = T04_ISLEM_NO : a("a_belgeno") = T05_BELGE_NO : a("a_ref_id") = T06_REF_ID
@@ -60,6 +56,18 @@ Namespace eyaz
                 a("a_sube_id") = T18_SUBE_ID
                 Kayit.Damga(a, yeni)
                 Return a
+            End Function
+
+            ''' <summary>The account's column: ODE_TUR's, or a bank slip's counter account (a cash box for 25 / 26, the other bank for a transfer 67 / 68).</summary>
+            Private Function Hesap_Kolonu(ByVal tur As Long) As String
+                Dim Tur_ As String = UCase(ODE_TUR)
+                If T10_YER = "BANKA" AndAlso (tur = 25 OrElse tur = 26) Then Tur_ = "KASA"
+                If T10_YER = "BANKA" AndAlso (tur = 67 OrElse tur = 68) Then Tur_ = "BANKA"
+                Select Case Tur_
+                    Case "KASA" : Return "a_kasa_id"
+                    Case "BANKA" : Return "a_banka_id"
+                    Case Else : Return "a_cari_id"
+                End Select
             End Function
 
             ''' <summary>Writes the movement of document T11_YER_ID of type tur (a_tur = tur, a_id = the document).</summary>
@@ -90,7 +98,7 @@ Namespace eyaz
                 Try
                     Dim a = Alanlar(tur, id, False)
                     a.Remove("a_ref_id")
-                    If T03_T_ID <> 0 Then a("a_cari_id") = T03_T_ID
+                    If T03_T_ID <> 0 Then a(Hesap_Kolonu(tur)) = T03_T_ID
                     Return Kayit.Guncelle(KUL.tper & "nakitgc", a, "a_yertur = @YT AND a_yerid = @YI AND NOT (a_tur = @YT AND a_id = @YI)", "@YT", tur, "@YI", id) >= 0
                 Catch ex As Exception
                     Return False
