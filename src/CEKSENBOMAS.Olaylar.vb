@@ -364,6 +364,8 @@ Partial Public Class CEKSENBOMAS
         SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "csislem SET a_ngc_tur = @NT, a_ngc_id = @NI WHERE a_id = @ID", "@NT", If(NgcId = 0, 0, NgcTur), "@NI", NgcId, "@ID", IslemId)
         SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "csbdet SET a_islemid = @ISL WHERE a_id = @ID", "@ISL", IslemId, "@ID", DetId)
         If CID <> 0 Then SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "cskart SET a_cid = @CID WHERE a_id = @ID AND COALESCE(a_cid, 0) = 0", "@CID", CID, "@ID", KID)
+        ' An item given to the bank for collection or as collateral (status 5, 6) keeps the bank (a_tahtembanka), where the bank card lists it.
+        SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "cskart SET a_tahtembanka = @BID WHERE a_id = @ID AND a_durum IN (5, 6)", "@BID", CLng(Val(TB_BID.Tag & "")), "@ID", KID)
     End Sub
 
     ''' <summary>

@@ -127,4 +127,43 @@ Public Class Ceksenbomas_Testleri
                             Assert.Equal(700.0, NULD(H, 0, "a_mebla"), 2)
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Tahsile_verilen_cek_banka_kartinda_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Veren As Long = Oturum.Cari_Ac(Oturum.Kod("C"))
+                            Dim PNO As String = Oturum.Kod("PT")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "cskart (a_tur, a_grpid, a_cid, a_portno, a_tutar, a_durum, a_vadetar) VALUES (N'C', 1, @ID, @PNO, 300, 1, GETDATE())", "@ID", Veren, "@PNO", PNO)
+                            Dim Banka As String = Oturum.Kod("BN")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD FROM " & KUL.tfrm & "banka", "@KOD", Banka)
+                            Dim F As New GALBEREX.CEKSENBOMAS
+                            F.Show()
+                            F.CMB_ETUR.SelectedValue = 102
+                            F.B_EKLE.PerformClick()
+                            F.TM_KOD.Metin.Text = Oturum.Kod("B")
+                            F.TB_BID.Metin.Text = Banka
+                            Kutudan_Cik(F.TB_BID.Metin)
+                            F.Cmb_Islem.SelectedValue = 7
+                            Arayuz.Acilinca(Of GALBEREX.CEKSENKART)(Sub(Kart)
+                                                                       Kart.CB_Alanlar.SelectedValue = KUL.tper & "cskart.a_portno"
+                                                                       Kart.Tm_Arama.Metin.Text = PNO
+                                                                       Kart.B_BUL.PerformClick()
+                                                                       Kart.B_SEC.PerformClick()
+                                                                   End Sub)
+                            F.Button2.PerformClick()
+                            F.B_KAYDET.PerformClick()
+                            F.Close()
+                            Dim K As New GALBEREX.BANKA
+                            K.Show()
+                            K.TextBox1.Text = Banka
+                            K.B_BUL.PerformClick()
+                            K.TabControl1.SelectedTab = K.TabPage9
+                            K.SimpleButton14.PerformClick()
+                            Dim L As DataTable = K.XGrid4.DataSource
+                            Assert.Equal(1, L.Rows.Count)
+                            Assert.Equal(PNO, NULA(L, 0, "a_portno"))
+                            Assert.Equal("Tahsile Verildi", NULA(L, 0, "a_durum"))
+                            K.Close()
+                        End Sub)
+    End Sub
 End Class
