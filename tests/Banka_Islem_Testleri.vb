@@ -99,7 +99,15 @@ Public Class Banka_Islem_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Banka As String = Banka_Ac(), Hedef As String = Banka_Ac()
-                            Dim KASA As String = NULA(Oturum.Tablo("SELECT a_kod FROM " & KUL.tfrm & "kasa WHERE a_id = 1"), 0, "a_kod")
+                            Dim KASA As String = Oturum.Kod("KS")
+                            Dim K As New GALBEREX.KASA
+                            K.Show()
+                            K.B_YENI.PerformClick()
+                            K.TextBox1.Text = KASA
+                            K.B_BUL.PerformClick()
+                            K.TextBox2.Text = "Kasa " & KASA
+                            K.B_KAYIT.PerformClick()
+                            K.Close()
                             For Each Fis In {New Object() {26, KASA, "kasa", "a_kasa_id", "C"}, New Object() {67, Hedef, "banka", "a_banka_id", "G"}}
                                 Dim F As New GALBEREX.BANKA_ISLEM
                                 F.Show()
