@@ -37,6 +37,39 @@ Public Class Muh_Entegre_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A template made in MUH_ENT (Kopyala under a new name) keeps the accounts typed on its pages: the purchase and sales
+    ''' maturity difference accounts and the expense voucher's customer account read back when it is chosen again.
+    ''' </summary>
+    <Fact>
+    Public Sub Sablon_sayfalarinin_hesaplari_saklanir_ve_geri_okunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Ac = Function() As GALBEREX.MUH_ENT
+                                         Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                                         A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem152").PerformClick()
+                                         Return A.MdiChildren.OfType(Of GALBEREX.MUH_ENT)().Last()
+                                     End Function
+                            Dim F As GALBEREX.MUH_ENT = Ac()
+                            Dim Adi As String = "Şablon " & Oturum.Kod("")
+                            F.SimpleButton1.PerformClick()
+                            F.TextBox85.Text = Adi
+                            F.SimpleButton2.PerformClick()
+                            F.ComboBox1.SelectedIndex = F.ComboBox1.FindStringExact(Adi)
+                            Dim Kutular = {F.TextBox4, F.TextBox8, F.TextBox102}
+                            Dim Kodlar = Kutular.Select(Function(T) Hesap_Ac()).ToArray
+                            For I As Integer = 0 To Kutular.Length - 1
+                                Kutular(I).Text = Kodlar(I)
+                            Next
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Dim G As GALBEREX.MUH_ENT = Ac()
+                            G.ComboBox1.SelectedIndex = G.ComboBox1.FindStringExact(Adi)
+                            Assert.Equal(Kodlar, {G.TextBox4.Text, G.TextBox8.Text, G.TextBox102.Text})
+                            G.Close()
+                        End Sub)
+    End Sub
+
     ''' <summary>A sub-account of the chart (muhpln) that vouchers take.</summary>
     Private Function Hesap_Ac() As String
         Dim Kod As String = "E." & Oturum.Kod("")

@@ -930,13 +930,13 @@ CREATE TABLE [dbo].[tbl_me_alsat] (
     [a_ahizmet] [nvarchar](255) NULL,
     [a_aindirim] [nvarchar](255) NULL,
     [a_amasraf] [nvarchar](255) NULL,
-    [a_avade] [datetime] NULL,
+    [a_avade] [nvarchar](255) NULL,
     [a_fid] [int] NULL,
     [a_sabid] [int] NULL,
     [a_shizmet] [nvarchar](255) NULL,
     [a_sindirim] [nvarchar](255) NULL,
     [a_smasraf] [nvarchar](255) NULL,
-    [a_svade] [datetime] NULL
+    [a_svade] [nvarchar](255) NULL
 );
 GO
 
@@ -1039,7 +1039,7 @@ CREATE TABLE [dbo].[tbl_me_fatura] (
 GO
 
 CREATE TABLE [dbo].[tbl_me_giderpus] (
-    [a_cari] [int] NULL,
+    [a_cari] [nvarchar](255) NULL,
     [a_fid] [int] NULL,
     [a_sabid] [int] NULL,
     [a_stok] [nvarchar](255) NULL,
