@@ -35,6 +35,10 @@ Partial Class DEKONT_ISLEM
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents B_HESAP As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents Label9 As System.Windows.Forms.Label
@@ -71,6 +75,10 @@ Partial Class DEKONT_ISLEM
         Me.Label13 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.ComboBox1 = New System.Windows.Forms.ComboBox()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.TextBox2 = New System.Windows.Forms.TextBox()
+        Me.B_HESAP = New DevExpress.XtraEditors.SimpleButton()
+        Me.Label12 = New System.Windows.Forms.Label()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.Label9 = New System.Windows.Forms.Label()
@@ -249,6 +257,40 @@ Partial Class DEKONT_ISLEM
         Me.ComboBox1.TabIndex = 17
         Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Panel2.Controls.Add(Me.ComboBox1)
+        '
+        'Label11
+        '
+        Me.Label11.Location = New System.Drawing.Point(8, 188)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(100, 20)
+        Me.Label11.TabIndex = 16
+        Me.Label11.Text = "Hesap Kodu"
+        Me.Panel2.Controls.Add(Me.Label11)
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New System.Drawing.Point(110, 185)
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New System.Drawing.Size(120, 23)
+        Me.TextBox2.TabIndex = 17
+        Me.Panel2.Controls.Add(Me.TextBox2)
+        '
+        'B_HESAP
+        '
+        Me.B_HESAP.Location = New System.Drawing.Point(236, 184)
+        Me.B_HESAP.Name = "B_HESAP"
+        Me.B_HESAP.Size = New System.Drawing.Size(40, 25)
+        Me.B_HESAP.TabIndex = 17
+        Me.B_HESAP.Text = "..."
+        Me.Panel2.Controls.Add(Me.B_HESAP)
+        '
+        'Label12
+        '
+        Me.Label12.Location = New System.Drawing.Point(282, 188)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(360, 20)
+        Me.Label12.TabIndex = 17
+        Me.Panel2.Controls.Add(Me.Label12)
         '
         'Label8
         '

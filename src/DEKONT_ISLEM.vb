@@ -6,7 +6,8 @@ Imports eyaz.eyazdll4
 ''' one, Button10 proposes the next number or finds the voucher of the number typed, Kaydet
 ''' (Button9) writes it and posts the balances, Sil (Button11) removes it. The list below shows
 ''' the vouchers of the types chosen in CbMs2; a double click or HIZLI_BUL opens one. The cash
-''' and customer voucher screens are such forms.
+''' and customer voucher screens are such forms; a voucher without a cash box names its
+''' accounting account (TextBox2, its id in the Tag), which the integration posts it against.
 ''' </summary>
 Public Class DEKONT_ISLEM
     Protected BASLIK As String = ""
@@ -43,6 +44,9 @@ Public Class DEKONT_ISLEM
         ComboBox4.DataSource = TURLER
         CbMs2.Ekle_Data(TURLER, "a_id", "a_adi", True)
         Label7.Visible = KASALI : ComboBox1.Visible = KASALI
+        For Each C As Control In New Control() {Label11, TextBox2, B_HESAP, Label12}
+            C.Visible = Not KASALI
+        Next
         If KASALI Then
             ComboBox1.DisplayMember = "a_adi"
             ComboBox1.ValueMember = "a_id"
@@ -66,6 +70,7 @@ Public Class DEKONT_ISLEM
         K_ID.Text = "0"
         TextBox7.Text = "" : TextBox8.Text = "" : TextBox6.Text = "" : Label13.Text = "" : TextBox1.Text = "" : TextBox9.Text = ""
         TbTarih1.TextBox1.Text = TTAR.TARIH
+        TextBox2.Text = "" : TextBox2.Tag = 0L : Label12.Text = ""
         Cari_ID = 0 : Eski_Cari = 0 : Eski_Kasa = 0 : Eski_Tutar = 0 : Eski_Tur = 0
         ComboBox4.Enabled = True
         KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green
@@ -95,6 +100,32 @@ Public Class DEKONT_ISLEM
             Cari_Bul()
         End If
         FRM.Dispose()
+    End Sub
+
+    ''' <summary>The accounting account of code KOD, as the bank slip reads its account.</summary>
+    Private Sub Hesap_Oku(ByVal KOD As String)
+        Dim DT As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tfrm & "muhpln WHERE a_kod = @KOD", "@KOD", KOD)
+        TextBox2.Tag = NULN(DT, 0, "a_id")
+        Label12.Text = NULA(DT, 0, "a_adi")
+    End Sub
+
+    Private Sub B_HESAP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_HESAP.Click
+        Dim FRM As New A_YARDIM
+        FRM.YUKLE("HPLAN_Y")
+        FRM.ShowDialog()
+        If FRM.KOD <> "" Then
+            TextBox2.Text = FRM.KOD
+            Hesap_Oku(FRM.KOD)
+        End If
+        FRM.Dispose()
+    End Sub
+
+    Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
+        If e.KeyCode = Keys.F3 Then B_HESAP.PerformClick()
+    End Sub
+
+    Private Sub TextBox2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.LostFocus
+        Hesap_Oku(Trim(TextBox2.Text))
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -131,6 +162,8 @@ Public Class DEKONT_ISLEM
         TextBox6.Text = VT_BILGI(KUL.tfrm & "cari", "a_id", "a_kod", Cari_ID)
         Label13.Text = VT_BILGI(KUL.tfrm & "cari", "a_id", "a_adi", Cari_ID)
         If KASALI Then ComboBox1.SelectedValue = CInt(D.V01_Kasa_Id)
+        TextBox2.Text = VT_BILGI(KUL.tfrm & "muhpln", "a_id", "a_kod", D.V20_HesapPlanID)
+        Hesap_Oku(TextBox2.Text)
         TextBox1.Text = Format(D.V07_Tutar, "0.00")
         TextBox9.Text = D.V06_Aciklama
         Eski_Tur = Tur_No : Eski_Cari = Cari_ID : Eski_Kasa = D.V01_Kasa_Id : Eski_Tutar = D.V07_Tutar : Eski_Sube = D.V15_SubeId
@@ -141,6 +174,7 @@ Public Class DEKONT_ISLEM
         Dim Tutar As Double = Val(V_SIL(TextBox1.Text))
         Dim D As XDekont = Dekont()
         Cari_Bul()
+        Hesap_Oku(Trim(TextBox2.Text))
         If Tur() = 0 Then SORU("Uyarı", "İşlem türü seçilmemiş.", "T") : ComboBox4.Focus() : Exit Sub
         If Cari_ID = 0 Then SORU("Uyarı", "Cari hesap bulunamadı.", "T") : TextBox6.Focus() : Exit Sub
         If KASALI And Kasa() = 0 Then SORU("Uyarı", "Kasa seçilmemiş.", "T") : ComboBox1.Focus() : Exit Sub
@@ -158,6 +192,7 @@ Public Class DEKONT_ISLEM
         D.V06_Aciklama = TextBox9.Text
         D.V07_Tutar = Tutar
         D.V08_IslemYeri = YER
+        D.V20_HesapPlanID = CLng(Val(TextBox2.Tag & ""))
         ' the branch of the user, as the bank slips take it (a corrected voucher keeps its own)
         D.V15_SubeId = If(KKON.Text = X_ESKI_KAYIT, Eski_Sube, KUL.ID_SUBE)
         If KKON.Text = X_ESKI_KAYIT Then

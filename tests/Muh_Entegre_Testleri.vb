@@ -247,6 +247,36 @@ Public Class Muh_Entegre_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A debit note made on the customer voucher form against an account posts: the customer 100 debit, the account 100 credit.</summary>
+    <Fact>
+    Public Sub Cari_borc_dekontu_islem_hesabina_karsi_muhasebelesir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim HC As String = Hesap_Ac(), HI As String = Hesap_Ac(), Cari As String = Cari_Ac(), NO As String = Oturum.Kod("D")
+                            Kdv_Sablonu(18, Hesap_Ac())
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari SET a_hpidsat = @H WHERE a_kod = @K", "@H", Hesap_Id(HC), "@K", Cari)
+                            Dim D As New GALBEREX.CARI_ISLEM
+                            D.MdiParent = GALBEREX.genel.F_ANA
+                            D.Show()
+                            D.ComboBox4.SelectedValue = 24L
+                            D.TextBox7.Text = NO
+                            D.TextBox6.Text = Cari
+                            D.TextBox2.Text = HI
+                            D.TextBox1.Text = "100"
+                            D.Button9.PerformClick()
+                            D.Close()
+                            Dim ID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_tur = 24 AND a_islemno = @N", "@N", NO), 0, "a_id"))
+
+                            Dim F = Listele(5, 24, ID)
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Dim M = Oturum.Tablo("SELECT mf_tur, mf_id FROM " & KUL.tper & "nakitgc WHERE a_tur = 24 AND a_id = @I", "@I", ID)
+                            Dim L = Fis_Satirlari(CLng(NULN(M, 0, "mf_tur")), CLng(NULN(M, 0, "mf_id")))
+                            Assert.Equal(100.0, L(HC), 2)
+                            Assert.Equal(-100.0, L(HI), 2)
+                        End Sub)
+    End Sub
+
     ''' <summary>
     ''' A USD account revalued with Toplu Entegrasyon: 100 USD booked at 30 on MUHFIS is worth 3500 at the last date's
     ''' rate 35, so the account is debited 500 against the template's exchange profit account; listed again it has no

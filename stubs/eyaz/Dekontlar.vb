@@ -59,7 +59,7 @@ Namespace eyaz
                     {"a_tarih", Kayit.Tarih(V05_Tarihi)}, {"a_vtarih", Kayit.Tarih(vade)}, {"a_ack", V06_Aciklama}, {"a_mebla", V07_Tutar},
                     {"a_yer", V08_IslemYeri}, {"a_yertur", V09_YerTur}, {"a_yerid", V10_YerId},
                     {"a_did", V11_Dovid}, {"a_dkur", If(V12_Dovkur = 0, 1, V12_Dovkur)}, {"a_dtut", If(V13_Dovtut = 0, V07_Tutar, V13_Dovtut)},
-                    {"a_masmer", V14_MasMer}, {"a_masyer", V14_MasYer}, {"a_sube_id", V15_SubeId}, {"a_tip", V17_BelgeTipi}}
+                    {"a_masmer", V14_MasMer}, {"a_masyer", V14_MasYer}, {"a_sube_id", V15_SubeId}, {"a_tip", V17_BelgeTipi}, {"a_hplan_id", V20_HesapPlanID}}
                 If yeni Then
                     a("a_tur") = tur : a("a_id") = id : a("a_gc") = GC_Bul(tur)
                 End If
@@ -99,7 +99,7 @@ Namespace eyaz
                     V09_YerTur = CLng(n("a_yertur")) : V10_YerId = CLng(n("a_yerid"))
                     V11_Dovid = CLng(n("a_did")) : V12_Dovkur = n("a_dkur") : V13_Dovtut = n("a_dtut")
                     V14_MasMer = CLng(n("a_masmer")) : V14_MasYer = CLng(n("a_masyer")) : V15_SubeId = CLng(n("a_sube_id"))
-                    V17_BelgeTipi = d("a_tip") : V18_Bloke = CLng(n("a_bloke"))
+                    V17_BelgeTipi = d("a_tip") : V18_Bloke = CLng(n("a_bloke")) : V20_HesapPlanID = CLng(n("a_hplan_id"))
                     Return True
                 Catch ex As Exception
                     Hata_text = ex.Message
@@ -200,7 +200,6 @@ Namespace eyaz
             Protected Overrides Function Alanlar(ByVal tur As Long, ByVal id As Long, ByVal yeni As Boolean) As Dictionary(Of String, Object)
                 Dim a = MyBase.Alanlar(tur, id, yeni)
                 a("a_banka_id") = V01_Banka_Id : a("a_cari_id") = V01_Cari_Id : a("a_bloke") = V18_Bloke
-                a("a_hplan_id") = V20_HesapPlanID
                 If V05_TahsilTarihi <> "" Then a("a_ttarih") = Kayit.Tarih(V05_TahsilTarihi)
                 Return a
             End Function
