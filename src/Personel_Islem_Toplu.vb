@@ -198,6 +198,7 @@ Public Class Personel_Islem_Toplu
                 DTPer.Rows.Add()
                 DTPer.Rows(DTPer.Rows.Count - 1).Item("a_tur") = NULN(DT2, Ix, "a_tur")
                 DTPer.Rows(DTPer.Rows.Count - 1).Item("a_ngc_id") = NULN(DT2, Ix, "a_ngc_id")
+                DTPer.Rows(DTPer.Rows.Count - 1).Item("a_gc") = NULA(DT2, Ix, "a_gc")
                 DTPer.Rows(DTPer.Rows.Count - 1).Item("a_tarih") = NULA(DT2, Ix, "a_tarih")
                 DTPer.Rows(DTPer.Rows.Count - 1).Item("a_ack") = NULA(DT2, Ix, "a_ack")
                 DTPer.Rows(DTPer.Rows.Count - 1).Item("a_per_id") = NULN(DT2, Ix, "a_per_id")

@@ -55,4 +55,45 @@ Public Class PERSONEL_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>A wage paid from the cash box (Personel Ödemeleri) is the box's outgoing row of its own number, and the slip reopens with its box.</summary>
+    <Fact>
+    Public Sub Kasadan_odeme_kasa_cikisi_olur_ve_kasasiyla_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Dim F As New GALBEREX.PERSONEL
+                            F.Show()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Personel " & KOD
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                            A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem103").PerformClick()
+                            Dim P As GALBEREX.PERSONEL_ISLEM = A.MdiChildren.OfType(Of GALBEREX.PERSONEL_ISLEM)().Last()
+                            P.Button3.PerformClick()
+                            Dim DT As DataTable = CType(P.DGV1.DataSource, DataTable)
+                            For Each R As DataRow In DT.Select("a_per_kod <> '" & KOD & "'")
+                                DT.Rows.Remove(R)
+                            Next
+                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tur", 31)
+                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tutar", 500.0)
+                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_ode_tur", 1)
+                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_kb_kod", NULA(Oturum.Tablo("SELECT a_kod FROM " & KUL.tfrm & "kasa WHERE a_id = 1"), 0, "a_kod"))
+                            P.B_EKLE.PerformClick()
+                            Dim K As DataTable = Oturum.Tablo("SELECT K.a_tur, K.a_gc FROM " & KUL.tper & "nakitgc AS N INNER JOIN " & KUL.tper & "nakitgc AS K ON K.a_yertur = N.a_tur AND K.a_yerid = N.a_id " &
+                                                             "INNER JOIN " & KUL.tfrm & "personel AS PR ON N.a_personel_id = PR.a_id WHERE PR.a_kod = @KOD AND K.a_kasa_id = 1", "@KOD", KOD)
+                            Assert.Equal(1, K.Rows.Count)
+                            Assert.Equal(30L, CLng(NULN(K, 0, "a_tur")))
+                            Assert.Equal("C", NULA(K, 0, "a_gc"))
+                            P.B_CIKIS.PerformClick()
+                            Dim L As DataTable = CType(P.XGrid1.DataSource, DataTable)
+                            P.XGrid1.X_Secili_Satir = L.Rows.IndexOf(L.Select("a_id = " & Val(P.KKON.Tag))(0))
+                            P.Button4.PerformClick()
+                            Assert.Equal(1L, CLng(P.DGV1.X_NULN(0, "a_kb_id")))
+                            Assert.Equal("G", P.DGV1.X_NULA(0, "a_gc"))
+                            P.Close()
+                        End Sub)
+    End Sub
 End Class

@@ -62,11 +62,23 @@ Namespace eyaz
                 Return a
             End Function
 
-            ''' <summary>Writes the movement of document T11_YER_ID of type tur (a_tur = tur, a_id = the document).</summary>
+            ''' <summary>
+            ''' Writes the movement of document T11_YER_ID of type tur (a_tur = tur, a_id = the document); paid from a cash
+            ''' box or bank (ODE_TUR), a cash/bank movement of its own number: money out (30, 91) for a document that
+            ''' debits (maxid a_gc G), in (29, 90) for one that credits.
+            ''' </summary>
             Public Function EKLE(ByVal tur As Long) As Boolean
                 Try
                     T00_TERS_ID = T11_YER_ID
-                    Return Kayit.Ekle(KUL.tper & "nakitgc", Alanlar(tur, T11_YER_ID, True)) > 0
+                    Dim a = Alanlar(tur, T11_YER_ID, True)
+                    If UCase(ODE_TUR) = "KASA" OrElse UCase(ODE_TUR) = "BANKA" Then
+                        Dim Giris As Boolean = NULA(Kayit.Oku("SELECT a_gc FROM " & KUL.tper & "maxid WHERE a_id = @T", "@T", tur), 0, "a_gc") = "C"
+                        a("a_tur") = If(UCase(ODE_TUR) = "KASA", If(Giris, 29, 30), If(Giris, 90, 91))
+                        a("a_gc") = If(Giris, "G", "C")
+                        T00_TERS_ID = Kayit.Yeni_No(CLng(a("a_tur")))
+                        a("a_id") = T00_TERS_ID
+                    End If
+                    Return Kayit.Ekle(KUL.tper & "nakitgc", a) > 0
                 Catch ex As Exception
                     Return False
                 End Try
