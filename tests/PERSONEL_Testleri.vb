@@ -69,6 +69,9 @@ Public Class PERSONEL_Testleri
                             F.TextBox2.Text = "Personel " & KOD
                             F.B_KAYIT.PerformClick()
                             F.Close()
+                            ' a cash box of its own: another test may have closed box 1 up to today
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "kasa (a_id, a_kod, a_adi) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD FROM " & KUL.tfrm & "kasa", "@KOD", KOD)
+                            Dim KID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "kasa WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
                             Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
                             A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem103").PerformClick()
                             Dim P As GALBEREX.PERSONEL_ISLEM = A.MdiChildren.OfType(Of GALBEREX.PERSONEL_ISLEM)().Last()
@@ -80,10 +83,10 @@ Public Class PERSONEL_Testleri
                             Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tur", 31)
                             Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tutar", 500.0)
                             Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_ode_tur", 1)
-                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_kb_kod", NULA(Oturum.Tablo("SELECT a_kod FROM " & KUL.tfrm & "kasa WHERE a_id = 1"), 0, "a_kod"))
+                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_kb_kod", KOD)
                             P.B_EKLE.PerformClick()
                             Dim K As DataTable = Oturum.Tablo("SELECT K.a_tur, K.a_gc FROM " & KUL.tper & "nakitgc AS N INNER JOIN " & KUL.tper & "nakitgc AS K ON K.a_yertur = N.a_tur AND K.a_yerid = N.a_id " &
-                                                             "INNER JOIN " & KUL.tfrm & "personel AS PR ON N.a_personel_id = PR.a_id WHERE PR.a_kod = @KOD AND K.a_kasa_id = 1", "@KOD", KOD)
+                                                             "INNER JOIN " & KUL.tfrm & "personel AS PR ON N.a_personel_id = PR.a_id WHERE PR.a_kod = @KOD AND K.a_kasa_id = @K", "@KOD", KOD, "@K", KID)
                             Assert.Equal(1, K.Rows.Count)
                             Assert.Equal(30L, CLng(NULN(K, 0, "a_tur")))
                             Assert.Equal("C", NULA(K, 0, "a_gc"))
@@ -91,7 +94,7 @@ Public Class PERSONEL_Testleri
                             Dim L As DataTable = CType(P.XGrid1.DataSource, DataTable)
                             P.XGrid1.X_Secili_Satir = L.Rows.IndexOf(L.Select("a_id = " & Val(P.KKON.Tag))(0))
                             P.Button4.PerformClick()
-                            Assert.Equal(1L, CLng(P.DGV1.X_NULN(0, "a_kb_id")))
+                            Assert.Equal(KID, CLng(P.DGV1.X_NULN(0, "a_kb_id")))
                             Assert.Equal("G", P.DGV1.X_NULA(0, "a_gc"))
                             P.Close()
                         End Sub)
