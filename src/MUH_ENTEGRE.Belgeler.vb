@@ -67,8 +67,7 @@ Partial Public Class MUH_ENTEGRE
         Dim Iade As Boolean = If(Satis, Tur = 12 Or Tur = 13, Tur = 20)
         Dim CariBorc As Boolean = (Satis <> Iade)
         Dim ME_C As DataTable = Sablon("cari"), ME_S As DataTable = Sablon("stokfis"), ME_F As DataTable = Sablon("fatura")
-        Dim Kalan As Double = G.X_NULD(X, "a_tuttop")
-        L.Add(Satir(If(Satis, Ilk(G.X_NULA(X, "aliskod"), NULA(ME_C, 0, "a_alici")), Ilk(G.X_NULA(X, "satiskod"), NULA(ME_C, 0, "a_satici"))), Kalan, CariBorc,
+        L.Add(Satir(If(Satis, Ilk(G.X_NULA(X, "aliskod"), NULA(ME_C, 0, "a_alici")), Ilk(G.X_NULA(X, "satiskod"), NULA(ME_C, 0, "a_satici"))), G.X_NULD(X, "a_tuttop"), CariBorc,
                     "hata", "Cari", CLng(G.X_NULN(X, "c_id")), G.X_NULA(X, "c_kod"), G.X_NULA(X, "c_adi")))
 
         Dim DT As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT D.a_stok_id, S.a_kod, S.a_adi, S.a_msatis, S.a_mydsatis, S.a_msatis_iade, S.a_msatis_indirim," &
@@ -89,7 +88,6 @@ Partial Public Class MUH_ENTEGRE
             Dim Isk As Double = NULD(DT, I, "a_isktut"), Net As Double = NULD(DT, I, "a_tutar") - NULD(DT, I, "a_kdvtut")
             L.Add(Satir(Hesap, Net + Isk, Not CariBorc, "hatas", "Stok", NULN(DT, I, "a_stok_id"), NULA(DT, I, "a_kod"), NULA(DT, I, "a_adi")))
             L.Add(Satir(Indirim, Isk, CariBorc, "hatas", "Stok", NULN(DT, I, "a_stok_id"), NULA(DT, I, "a_kod"), NULA(DT, I, "a_adi")))
-            Kalan -= Net
             Dim Oran As Double = NULD(DT, I, "a_kdv")
             Kdvler(Oran) = If(Kdvler.ContainsKey(Oran), Kdvler(Oran), 0) + NULD(DT, I, "a_kdvtut")
         Next
@@ -101,9 +99,9 @@ Partial Public Class MUH_ENTEGRE
                 If NULA(ME_F, 0, On_Ek & N) <> "" AndAlso NULD(ME_F, 0, On_Ek & N) = K.Key Then Hesap = NULA(ME_F, 0, On_Ek & N & If(Iade, "i", "h")) : Exit For
             Next
             L.Add(Satir(Hesap, K.Value, Not CariBorc, "hatak", "Kdv", CLng(K.Key), "% " & K.Key, "KDV Oranı"))
-            Kalan -= K.Value
         Next
-        L.Add(Satir(NULA(ME_F, 0, On_Ek & "yuv"), Kalan, Not CariBorc, "hatav", "Kdv", 0, "", "KDV Yuvarlaması"))
+        ' what the rounded lines leave unbalanced goes to the VAT rounding account
+        L.Add(Satir(NULA(ME_F, 0, On_Ek & "yuv"), L.Sum(Function(S) S.Borc - S.Alacak), False, "hatav", "Kdv", 0, "", "KDV Yuvarlaması"))
         Return L
     End Function
 

@@ -311,12 +311,7 @@ Public Class CARI_Testleri
                             F.Show()
                             F.S_Ekle.PerformClick()
                             F.TabControl1.SelectedTabPage = F.TabPage4
-                            Arayuz.Acilinca(Of GALBEREX.A_YARDIM)(Sub(Y)
-                                                                      Y.ComboBox4.SelectedIndex = 1
-                                                                      Y.TextBox1.Text = TUR
-                                                                      Y.XBUL.PerformClick()
-                                                                      Y.XSEC.PerformClick()
-                                                                  End Sub)
+                            Belge_Yardim.Listeden_Sec(TUR)
                             F.Button1.PerformClick()
                             Assert.Equal(TUR, F.TextBox20.Text)
                             F.Close()

@@ -112,43 +112,26 @@ Public Class Stok_Olay_Testleri
         Return CLng(Val(U.KKON.Tag & ""))
     End Function
 
-    Private Shared Function Plan_Agaci() As String
-        Dim AGAC As String = Oturum.Kod("A")
-        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "uagacmas (a_tur, a_id, a_kod, a_ack) SELECT 63, COALESCE(MAX(a_id), 0) + 1, @K, @K FROM " & KUL.tper & "uagacmas", "@K", AGAC)
-        Return AGAC
-    End Function
-
     <Fact>
     Public Sub Uretim_plani_tamamlandi_isaretlenir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim U As New GALBEREX.URETIM_PLANLAMA
-                            U.Show()
-                            Dim ID As Long = Plan_Ekle(U, Plan_Agaci())
-                            Assert.NotEqual(0L, ID)
-                            U.B_TAMAM.PerformClick()
-                            U.Close()
-                            Dim T As DataTable = Oturum.Tablo("SELECT a_kesin, a_kalan FROM " & KUL.tfrm & "urtplmas WHERE a_id = @ID", "@ID", ID)
-                            Assert.Equal(1L, NULN(T, 0, "a_kesin"))
-                            Assert.Equal(10.0, NULD(T, 0, "a_kalan"), 2)
-                        End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub Tamamlanan_plandan_donup_eklenen_plan_yeni_kayittir()
-        Arayuz.Calistir(Sub()
-                            Oturum.Ac()
-                            Dim AGAC As String = Plan_Agaci()
+                            Dim AGAC As String = Oturum.Kod("A")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "uagacmas (a_tur, a_id, a_kod, a_ack) SELECT 63, COALESCE(MAX(a_id), 0) + 1, @K, @K FROM " & KUL.tper & "uagacmas", "@K", AGAC)
                             Dim U As New GALBEREX.URETIM_PLANLAMA
                             U.Show()
                             Dim ID As Long = Plan_Ekle(U, AGAC)
+                            Assert.NotEqual(0L, ID)
                             U.B_TAMAM.PerformClick()
+                            ' back on the list, Ekle after the completed plan starts a new record
                             U.B_KAPAT.PerformClick()
                             Dim ID2 As Long = Plan_Ekle(U, AGAC)
                             U.Close()
                             Assert.NotEqual(0L, ID2)
                             Assert.NotEqual(ID, ID2)
-                            Assert.Equal(1L, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tfrm & "urtplmas WHERE a_id = @ID", "@ID", ID), 0, "a_kesin"))
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_kesin, a_kalan FROM " & KUL.tfrm & "urtplmas WHERE a_id = @ID", "@ID", ID)
+                            Assert.Equal(1L, NULN(T, 0, "a_kesin"))
+                            Assert.Equal(10.0, NULD(T, 0, "a_kalan"), 2)
                         End Sub)
     End Sub
 
