@@ -104,8 +104,8 @@ Partial Public Class VIRMAN_GENEL
     End Sub
 
     ''' <summary>
-    ''' Onayla / Onay İptal: onaylanacak fişin borç ve alacak toplamı eşit olmalıdır; onaylı fiş kilitlenir
-    ''' (başlık paneli ve satırlar), iptalde yeniden açılır.
+    ''' Onayla / Onay İptal: onaylanacak fişin borç ve alacak toplamı eşit olmalıdır; onayda cari, banka ve kasa satırları
+    ''' kartlarına işlenir (Hareket_Isle), iptalde geri alınır; onaylı fiş kilitlenir (başlık paneli ve satırlar), iptalde yeniden açılır.
     ''' </summary>
     Private Sub BFis_Kaydet_Click(sender As Object, e As EventArgs) Handles BFis_Kaydet.Click
         Dim MASID As Long = Val(KKON.Tag)
@@ -115,11 +115,45 @@ Partial Public Class VIRMAN_GENEL
         If Not ONAYLI AndAlso Math.Round(NULD(T, 0, "BTUT") - NULD(T, 0, "ATUT"), 2) <> 0 Then
             MKUTU("Borç ve alacak toplamları eşit olmayan fiş onaylanamaz.", "T", "Uyarı") : Exit Sub
         End If
+        Hareket_Isle(MASID, If(ONAYLI, "-", "+"))
         SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cvirmanmas SET a_onay = @ONAY, a_muser = @KUL, a_mdate = @TAR WHERE a_id = @ID",
                                       "@ONAY", If(ONAYLI, 0, 1), "@KUL", Val(KUL.KOD), "@TAR", Now, "@ID", MASID)
         BFis_Kaydet.Text = If(ONAYLI, "&Onayla", "&Onay İptal")
         Panel7.Enabled = ONAYLI
         XGrid2.GridView1.OptionsBehavior.Editable = ONAYLI
+    End Sub
+
+    ''' <summary>
+    ''' Fişin cari (1), banka (4) ve kasa (5) satırlarını kartlarına işler (ISARET "+") ya da geri alır ("-"), cari virmanın
+    ''' dekontları gibi (a_yer CARI-VİRMAN, a_yerid fiş): borç satırı borç dekontu (24) / bankaya para girişi (90) / kasa
+    ''' girişi (114) ve kartın borcu, alacak satırı alacak dekontu (23) / bankadan para çıkışı (91) / kasa çıkışı (115) ve alacağı.
+    ''' </summary>
+    Private Sub Hareket_Isle(ByVal MASID As Long, ByVal ISARET As String)
+        Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT D.a_ref_tur, D.a_ref_id, D.a_borc, D.a_alacak, D.a_aciklama, D.a_vtarih, D.a_masmer, D.a_masyer," &
+            " M.a_kod, M.a_adi, M.a_tarih FROM " & KUL.tfrm & "cvirmandet AS D INNER JOIN " & KUL.tfrm & "cvirmanmas AS M ON D.a_masid = M.a_id" &
+            " WHERE D.a_masid = @MAS AND D.a_ref_tur IN (1, 4, 5) AND D.a_ref_id <> 0 ORDER BY D.a_id", "@MAS", MASID)
+        For i As Integer = 0 To T.Rows.Count - 1
+            Dim TUR As Long = NULN(T, i, "a_ref_tur"), REF As Long = NULN(T, i, "a_ref_id")
+            Dim BORC As Boolean = NULD(T, i, "a_borc") <> 0
+            Dim TUTAR As Double = If(BORC, NULD(T, i, "a_borc"), NULD(T, i, "a_alacak"))
+            If TUTAR = 0 Then Continue For
+            Dim YON As String = If(BORC, "B", "A") & ISARET
+            If TUR = 1 Then BG.cari_guncelle(REF, TUTAR, YON)
+            If TUR = 4 Then BG.banka_guncelle(REF, TUTAR, YON)
+            If TUR = 5 Then BG.kasa_guncelle(REF, TUTAR, YON)
+            If ISARET = "-" Then Continue For
+            Dim D As XDekont
+            If TUR = 1 Then D = New XCari.XCari_Hesap_Dekontlari With {.V01_Cari_Id = REF} Else If TUR = 4 Then D = New XBanka_Dekontlari With {.V01_Banka_Id = REF} Else D = New XKasa_Dekontlari With {.V01_Kasa_Id = REF}
+            D.V03_BelgeNosu = NULA(T, i, "a_kod")
+            D.V05_Tarihi = Format(CDate(T.Rows(i)("a_tarih")), "dd.MM.yyyy")
+            If IsDate(T.Rows(i)("a_vtarih")) Then D.V16_VadeTarihi = Format(CDate(T.Rows(i)("a_vtarih")), "dd.MM.yyyy")
+            D.V06_Aciklama = If(NULA(T, i, "a_aciklama") <> "", NULA(T, i, "a_aciklama"), NULA(T, i, "a_adi"))
+            D.V07_Tutar = TUTAR : D.V13_Dovtut = TUTAR
+            D.V08_IslemYeri = "CARI-VİRMAN" : D.V10_YerId = MASID
+            D.V14_MasMer = NULN(T, i, "a_masmer") : D.V14_MasYer = NULN(T, i, "a_masyer")
+            If D.Dekont_Ekle(If(TUR = 1, If(BORC, 24, 23), If(TUR = 4, If(BORC, 90, 91), If(BORC, 114, 115)))) = 0 Then MKUTU(D.Hata_text, "T", "Hata")
+        Next
+        If ISARET = "-" Then SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "nakitgc WHERE a_yer = N'CARI-VİRMAN' AND a_yertur = 0 AND a_yerid = @MAS", "@MAS", MASID)
     End Sub
 
 End Class
