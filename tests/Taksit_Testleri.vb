@@ -63,6 +63,8 @@ Public Class Taksit_Testleri
                             Dim N As DataTable = Oturum.Tablo("SELECT a_mebla FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C", "@C", CARI)
                             Assert.Equal(1, N.Rows.Count)
                             Assert.Equal(100.0, NULD(N, 0, "a_mebla"))
+                            ' the payment credits the customer's balance as the cash box's collections do
+                            Assert.Equal(100.0, NULD(Oturum.Tablo("SELECT a_abakiye FROM " & KUL.tfrm & "cari WHERE a_id = @C", "@C", CARI), 0, "a_abakiye"))
                             O.Close()
                         End Sub)
     End Sub

@@ -60,7 +60,7 @@ CREATE TABLE [dbo].[tbl_FFF_avukat] (
 GO
 
 CREATE TABLE [dbo].[tbl_FFF_babsbey] (
-    [a_tur] [int] NULL,
+    [a_tur] [nvarchar](2) NULL,
     [a_ay] [int] NULL,
     [a_xml] [nvarchar](max) NULL,
     [a_yil] [int] NULL
