@@ -6,7 +6,7 @@ Partial Public Class rapor_bilanco2
     ''' <summary>
     ''' Varsayılan: satırı olmayan bilanço tablosuna tekdüzen hesap planının bilanço gruplarını yazar (aktif
     ''' a_tur 1, pasif a_tur 2): ana bölümler "Grup", her hesap grubu kendi kodunun bakiyesini alan "Hesap"
-    ''' satırı (rapor_karzar2'nin varsayılan gelir tablosu gibi).
+    ''' satırı (rapor_karzar2'nin varsayılan gelir tablosu gibi); hesap satırları grubuna eklenir, "(-)" olanlar çıkartılır.
     ''' </summary>
     Private Sub Button12_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button12.Click
         If Val(KKON.Tag) = 0 Then Exit Sub
@@ -35,9 +35,9 @@ Partial Public Class rapor_bilanco2
         For Each Satir As String In S
             Dim P() As String = Satir.Split("|"c)
             SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "malitablobil (a_mid, a_id, a_tur, a_kod, a_adi, a_ondon, a_caridon, a_hestur, a_hestip, a_hesid, a_formul, a_isltur)" &
-                " VALUES (@MID, @ID, @TUR, @KOD, @ADI, 0, 0, @HTUR, @HTIP, @HESID, N' ', 0)",
+                " VALUES (@MID, @ID, @TUR, @KOD, @ADI, 0, 0, @HTUR, @HTIP, @HESID, N' ', @ISL)",
                 "@MID", Val(KKON.Tag), "@ID", TSAY.MAX_malitablobil(1), "@TUR", CInt(P(0)), "@KOD", P(1), "@ADI", P(2),
-                "@HTUR", If(P(3) = "", "Grup", "Hesap"), "@HTIP", "Bakiye", "@HESID", If(P(3) = "", " ", P(3)))
+                "@HTUR", If(P(3) = "", "Grup", "Hesap"), "@HTIP", "Bakiye", "@HESID", If(P(3) = "", " ", P(3)), "@ISL", If(P(3) = "", 0, If(P(2).EndsWith("(-)"), -1, 1)))
         Next
         FARE(Me, 0)
         Grid_Yukle(4)

@@ -337,4 +337,47 @@ Public Class Muh_Entegre_Testleri
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_dovkur WHERE a_tarih = @T", "@T", New Date(2099, 12, 31))
                         End Sub)
     End Sub
+    ''' <summary>A salary paid from a cash box on PERSONEL_ISLEM is listed once and posts: the template's net wages 250 debit, the cash box 250 credit; then cancelled.</summary>
+    <Fact>
+    Public Sub Kasadan_personel_odemesi_bir_kez_listelenir_muhasebelesir_ve_iptal_edilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim HN As String = Hesap_Ac(), HK As String = Hesap_Ac(), PK As String = Oturum.Kod("P"), KK As String = Oturum.Kod("K")
+                            Kdv_Sablonu(20, Hesap_Ac())
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_me_bordro")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_me_bordro (a_fid, a_sabid, a_net) SELECT 1, a_sabid, @N FROM tbl_me_fatura", "@N", HN)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi, a_statu) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, N'Aktif' FROM " & KUL.tfrm & "personel", "@KOD", PK)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "kasa (a_id, a_kod, a_adi, a_hpid) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, @H FROM " & KUL.tfrm & "kasa", "@KOD", KK, "@H", Hesap_Id(HK))
+                            Dim P As New GALBEREX.PERSONEL_ISLEM
+                            P.MdiParent = GALBEREX.genel.F_ANA
+                            P.Show()
+                            P.Button3.PerformClick()
+                            Dim DT As DataTable = P.DGV1.DataSource
+                            For Each R As DataRow In DT.Select("a_per_kod <> '" & PK & "'")
+                                DT.Rows.Remove(R)
+                            Next
+                            Hucre_Yaz(P.DGV1, 0, "a_tur", 31)
+                            Hucre_Yaz(P.DGV1, 0, "a_ode_tur", 1)
+                            Hucre_Yaz(P.DGV1, 0, "a_kb_kod", KK)
+                            Hucre_Yaz(P.DGV1, 0, "a_tutar", 250)
+                            P.B_EKLE.PerformClick()
+                            P.Close()
+                            Dim ID As Long = CLng(NULN(Oturum.Tablo("SELECT N.a_id FROM " & KUL.tper & "nakitgc N INNER JOIN " & KUL.tfrm & "personel P ON P.a_id = N.a_personel_id WHERE N.a_tur = 31 AND P.a_kod = @K", "@K", PK), 0, "a_id"))
+
+                            Dim F = Listele(11, 31, ID)
+                            Assert.Single(CType(F.XGrid12.DataSource, DataTable).Select("a_tur = 31 AND a_id = " & ID))
+                            F.B_KAYIT.PerformClick()
+                            Dim Fis = Function() Oturum.Tablo("SELECT mf_tur, mf_id FROM " & KUL.tper & "nakitgc WHERE a_tur = 31 AND a_id = @I", "@I", ID)
+                            Dim M = Fis()
+                            Dim L = Fis_Satirlari(45, NULN(M, 0, "mf_id"))
+                            Assert.Equal(2, L.Count)
+                            Assert.Equal(250.0, L(HN), 2)
+                            Assert.Equal(-250.0, L(HK), 2)
+                            Listele(11, 31, ID, F)
+                            F.EntegrasyonuİptelEtToolStripMenuItem.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, NULN(Fis(), 0, "mf_tur"))
+                            Assert.Equal(0, Fis_Satirlari(45, NULN(M, 0, "mf_id")).Count)
+                        End Sub)
+    End Sub
 End Class

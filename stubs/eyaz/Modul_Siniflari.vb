@@ -32,10 +32,10 @@ Namespace eyaz
             ''' <summary>Normal: a customer account; Kasa: a cash box; Banka: a bank account.</summary>
             Public ODE_TUR As String = "Normal"
 
-            ''' <summary>Purchases and credit notes (12, 13, 23) and a cash box paying into a bank (26) credit the account (C); the other types debit it (G).</summary>
+            ''' <summary>Purchases and credit notes (12, 13, 23), a cash box paying into a bank (26) and cash or bank payments (30, 91) credit the account (C); the other types debit it (G).</summary>
             Friend Shared Function GC_Bul(ByVal tur As Long) As String
                 Select Case tur
-                    Case 12, 13, 23, 26, 27, 29, 30
+                    Case 12, 13, 23, 26, 27, 29, 30, 91
                         Return If(tur = 27 OrElse tur = 29, "G", "C")
                     Case Else
                         Return "G"
@@ -70,9 +70,19 @@ Namespace eyaz
                 End Select
             End Function
 
-            ''' <summary>Writes the movement of document T11_YER_ID of type tur (a_tur = tur, a_id = the document).</summary>
+            ''' <summary>
+            ''' Writes the movement of document T11_YER_ID of type tur (a_tur = tur, a_id = the document); paid through a
+            ''' cash box or bank (ODE_TUR), it is that account's own slip under a new number: a collection (81) cash in 29
+            ''' or bank in 90, a payment cash out 30 or bank out 91 (as Personel_Islem_Toplu reads it back).
+            ''' </summary>
             Public Function EKLE(ByVal tur As Long) As Boolean
                 Try
+                    Dim Kb As Integer = Array.IndexOf({"KASA", "BANKA"}, UCase(ODE_TUR))
+                    If Kb >= 0 Then
+                        Dim Tur_ As Long = {If(tur = 81, 29, 30), If(tur = 81, 90, 91)}(Kb)
+                        T00_TERS_ID = Kayit.Yeni_No(Tur_)
+                        Return Kayit.Ekle(KUL.tper & "nakitgc", Alanlar(Tur_, T00_TERS_ID, True)) > 0
+                    End If
                     T00_TERS_ID = T11_YER_ID
                     Return Kayit.Ekle(KUL.tper & "nakitgc", Alanlar(tur, T11_YER_ID, True)) > 0
                 Catch ex As Exception

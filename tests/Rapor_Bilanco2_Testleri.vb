@@ -1,0 +1,49 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The balance sheet (rapor_bilanco2) on vouchers made on MUHFIS.</summary>
+Public Class Rapor_Bilanco2_Testleri
+    ''' <summary>
+    ''' A voucher of cash 100 against capital 500; a new balance sheet takes the default lines and Hesapla gives the cash
+    ''' line its debit and each section the sum of its lines (I. Dönen Varlıklar, V. Özkaynaklar).
+    ''' </summary>
+    <Fact>
+    Public Sub Varsayilan_bilancoda_bolum_satirlarinin_toplamidir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Hesaplar = {"100", "500"}.Select(Function(U) U & "." & Oturum.Kod("")).ToArray
+                            For Each Kod As String In Hesaplar
+                                Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "muhpln (a_id, a_kod, a_adi, a_tur, a_calis) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, N'T', N'E' FROM " & KUL.tfrm & "muhpln", "@KOD", Kod)
+                            Next
+                            Dim M As New GALBEREX.MUHFIS
+                            M.Show()
+                            M.ComboBox2.SelectedValue = 45
+                            M.Button3.PerformClick()
+                            M.Button10.PerformClick()
+                            If M.XGrid1.Rows.Count = 0 Then M.XGrid1.GridView1.AddNewRow()
+                            Hucre_Yaz(M.XGrid1, 0, "skod", Hesaplar(0))
+                            Hucre_Yaz(M.XGrid1, 0, "sborc", 1000)
+                            If M.XGrid1.Rows.Count < 2 Then M.XGrid1.GridView1.AddNewRow()
+                            Hucre_Yaz(M.XGrid1, 1, "skod", Hesaplar(1))
+                            Hucre_Yaz(M.XGrid1, 1, "salacak", 1000)
+                            M.Button7.PerformClick()
+                            M.BFis_Kaydet.PerformClick()
+                            M.Close()
+
+                            Dim F As New GALBEREX.rapor_bilanco2
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            F.Button3.PerformClick()
+                            F.TextBox2.Text = Oturum.Kod("B")
+                            F.Button7.PerformClick()
+                            F.SimpleButton4.PerformClick()
+                            Dim T = Oturum.Tablo("SELECT a_kod, a_caridon FROM " & KUL.tfrm & "malitablobil WHERE a_mid = @M", "@M", Val(F.KKON.Tag))
+                            F.Close()
+                            Dim Deger = Function(K As String) CDbl(T.Select("a_kod = '" & K & "'")(0)("a_caridon"))
+                            Dim Toplam = Function(K As String) T.Select("a_kod LIKE '" & K & ".%'").Sum(Function(R) CDbl(R("a_caridon")))
+                            Assert.True(Deger("01.1") >= 1000)
+                            Assert.Equal(Toplam("01"), Deger("01"), 2)
+                            Assert.True(Deger("05.1") >= 1000)
+                            Assert.Equal(Toplam("05"), Deger("05"), 2)
+                        End Sub)
+    End Sub
+End Class
