@@ -75,6 +75,22 @@ Partial Public Class FATURA_AL
             ComboBox4.Items.Add(Yasla(NULA(PT, i, "a_adi"), 200, "SOL") & NULN(PT, i, "a_id"))
         Next
         ComboBox4.SelectedIndex = 0
+        ' The order panel's directions (those of Siparis_Yetki, given orders first) and the order and offer panels'
+        ' filters, as the sales invoice fills its own.
+        ComboBox15.Items.Clear()
+        If genel.Siparis_Yetki.Contains("34") Then ComboBox15.Items.Add(Sozlukde_Bul("Verilen", L_LISAN))
+        If genel.Siparis_Yetki.Contains("33") Then ComboBox15.Items.Add(Sozlukde_Bul("Alınan", L_LISAN))
+        If ComboBox15.Items.Count <> 0 Then ComboBox15.SelectedIndex = 0
+        For Each C As ComboBox In {ComboBox5, ComboBox24}
+            C.Items.Clear()
+            For Each s As String In New String() {"Stok bazında", "Cari bazında", "Stok + Cari bazında"}
+                C.Items.Add(Sozlukde_Bul(s, L_LISAN))
+            Next
+            C.SelectedIndex = 0
+        Next
+        ComboBox1.Items.Clear()
+        ComboBox1.Items.Add(Sozlukde_Bul("Alınan", L_LISAN)) : ComboBox1.Items.Add(Sozlukde_Bul("Verilen", L_LISAN))
+        ComboBox1.SelectedIndex = 0
 
         KULLANICI_DE_YETKI()
         Lisan_Yukle("T-SET", Me)

@@ -346,4 +346,52 @@ Public Class Fatura_Al_Testleri
         F.Close()
     End Sub
 
+    ''' <summary>A given order (34) approved on SIPARIS is listed in the purchase invoice's order panel under "Verilen" and taken in by Aktar: the line comes with its quantity and price and the order line is closed.</summary>
+    <Fact>
+    Public Sub Verilen_siparis_siparis_panelinden_faturaya_aktarilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac(), Stok As String = Stok_Ac(10, 30)
+                            Dim S As New GALBEREX.SIPARIS
+                            S.Show()
+                            S.ComboBox2.SelectedValue = 34
+                            S.Button3.PerformClick()
+                            S.Button10.PerformClick()
+                            S.TextBox8.Text = Oturum.Kod("B")
+                            S.TextBox19.Text = Cari
+                            S.TextBox19_LostFocus(S.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(S.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(S.XGrid1, 0, "sbrmmik", 4)
+                            Hucre_Yaz(S.XGrid1, 0, "sbrmfiy", 30)
+                            S.Button7.PerformClick()
+                            S.BFis_Kaydet.PerformClick()
+                            Dim SID As Long = Val(S.K_ID.Text)
+                            S.Close()
+
+                            Dim A As New GALBEREX.FATURA_AL
+                            A.MdiParent = GALBEREX.genel.F_ANA
+                            A.Show()
+                            A.ComboBox2.SelectedValue = 17
+                            A.Button3.PerformClick()
+                            A.TextBox8.Text = Oturum.Kod("B")
+                            A.TextBox19.Text = Cari
+                            A.TextBox19_LostFocus(A.TextBox19, EventArgs.Empty)
+                            A.MenuItem5.PerformClick()
+                            Assert.Equal("Verilen", A.ComboBox15.Text)
+                            A.ComboBox5.SelectedIndex = 1
+                            For i As Integer = 0 To A.XGrid2.Rows.Count - 1
+                                If A.XGrid2.X_NULN(i, "a_id") = SID Then A.XGrid2.GridView1.SelectRow(i)
+                            Next
+                            A.Button21.PerformClick()
+                            A.Button7.PerformClick()
+                            A.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(A.K_ID.Text)
+                            A.Close()
+                            Dim D = Oturum.Tablo("SELECT a_mik, a_brmfiy FROM " & KUL.tper & "stkhdet WHERE a_tur = 17 AND a_id = @I", "@I", ID)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(4.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Equal(30.0, NULD(D, 0, "a_brmfiy"), 2)
+                            Assert.Equal(4.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tper & "sipdet WHERE a_tur = 34 AND a_id = @I", "@I", SID), 0, "a_kapamik"), 2)
+                        End Sub)
+    End Sub
 End Class
