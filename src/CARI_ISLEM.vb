@@ -11,8 +11,4 @@ Public Class CARI_ISLEM
         TURLER.Rows.Add(23, "Cari Alacak Dekontu")
         TURLER.Rows.Add(24, "Cari Borç Dekontu")
     End Sub
-
-    Protected Overrides Sub Bakiye_Isle(ByVal Tur As Long, ByVal Cari As Long, ByVal Kasa As Long, ByVal Tutar As Double, ByVal Isaret As String)
-        BG.cari_guncelle(Cari, Tutar, If(Tur = 23, "A", "B") & Isaret)
-    End Sub
 End Class

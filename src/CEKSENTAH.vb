@@ -60,8 +60,6 @@ Public Class CEKSENTAH
         D.V10_YerId = CS_Kart_Id
         Dim Id As Long = D.Dekont_Ekle(29)
         If Id = 0 Then MKUTU(D.Hata_text, "T", "Hata") : Exit Sub
-        BG.cari_guncelle(Cari_ID, Tutar, "A+")
-        BG.kasa_guncelle(Kasa, Tutar, "B+")
         Try
             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "csislem (a_key, a_masid, a_bdetid, a_kartid, a_isturid, a_durum, a_vadetar, a_tanzimtar, a_cuser, a_cdate, a_ack, a_ngc_tur, a_ngc_id)" &
                 " SELECT N'', a_masid, a_bdetid, a_kartid, a_isturid, a_durum, a_vadetar, a_tanzimtar, @USER, @TARIH, @ACK, 29, @NGC FROM " & KUL.tper & "csislem WHERE a_id = @ISLEM",

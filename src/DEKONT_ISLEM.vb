@@ -4,7 +4,7 @@ Imports eyaz.eyazdll4
 ''' A voucher of the period's nakitgc against a customer (TextBox6 its code), of one of the types
 ''' its form offers (ComboBox4), through the eyaz voucher classes: Ekle (Button3) starts a new
 ''' one, Button10 proposes the next number or finds the voucher of the number typed, Kaydet
-''' (Button9) writes it and posts the balances, Sil (Button11) removes it. The list below shows
+''' (Button9) writes it, Sil (Button11) removes it; the voucher class moves the balances. The list below shows
 ''' the vouchers of the types chosen in CbMs2; a double click or HIZLI_BUL opens one. The cash
 ''' and customer voucher screens are such forms; a voucher without a cash box names its
 ''' accounting account (TextBox2, its id in the Tag), which the integration posts it against.
@@ -18,8 +18,8 @@ Public Class DEKONT_ISLEM
     Protected KASALI As Boolean = False
 
     Private Cari_ID As Long = 0
-    ''' <summary>The saved voucher's customer, cash box and amount, taken back from the balances when it changes.</summary>
-    Private Eski_Cari As Long = 0, Eski_Kasa As Long = 0, Eski_Tutar As Double = 0, Eski_Tur As Long = 0, Eski_Sube As Long = 0
+    ''' <summary>The saved voucher's type and branch.</summary>
+    Private Eski_Tur As Long = 0, Eski_Sube As Long = 0
 
     Public Sub New()
         InitializeComponent()
@@ -31,10 +31,6 @@ Public Class DEKONT_ISLEM
     Protected Overridable Function Dekont() As XDekont
         Return New XCari.XCari_Hesap_Dekontlari
     End Function
-
-    ''' <summary>Posts (Isaret "+") or takes back ("-") a voucher's amount on the customer's and the cash box's balances.</summary>
-    Protected Overridable Sub Bakiye_Isle(ByVal Tur As Long, ByVal Cari As Long, ByVal Kasa As Long, ByVal Tutar As Double, ByVal Isaret As String)
-    End Sub
 
     Private Sub DEKONT_ISLEM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = " " & BASLIK
@@ -71,7 +67,7 @@ Public Class DEKONT_ISLEM
         TextBox7.Text = "" : TextBox8.Text = "" : TextBox6.Text = "" : Label13.Text = "" : TextBox1.Text = "" : TextBox9.Text = ""
         TbTarih1.TextBox1.Text = TTAR.TARIH
         TextBox2.Text = "" : TextBox2.Tag = 0L : Label12.Text = ""
-        Cari_ID = 0 : Eski_Cari = 0 : Eski_Kasa = 0 : Eski_Tutar = 0 : Eski_Tur = 0
+        Cari_ID = 0 : Eski_Tur = 0
         ComboBox4.Enabled = True
         KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green
     End Sub
@@ -166,7 +162,7 @@ Public Class DEKONT_ISLEM
         Hesap_Oku(TextBox2.Text)
         TextBox1.Text = Format(D.V07_Tutar, "0.00")
         TextBox9.Text = D.V06_Aciklama
-        Eski_Tur = Tur_No : Eski_Cari = Cari_ID : Eski_Kasa = D.V01_Kasa_Id : Eski_Tutar = D.V07_Tutar : Eski_Sube = D.V15_SubeId
+        Eski_Tur = Tur_No : Eski_Sube = D.V15_SubeId
         KKON.Text = X_ESKI_KAYIT : KKON.ForeColor = Color.Red
     End Sub
 
@@ -197,11 +193,8 @@ Public Class DEKONT_ISLEM
         D.V15_SubeId = If(KKON.Text = X_ESKI_KAYIT, Eski_Sube, KUL.ID_SUBE)
         If KKON.Text = X_ESKI_KAYIT Then
             If Not D.Dekont_Duzelt(Eski_Tur, CLng(Val(K_ID.Text))) Then MKUTU(D.Hata_text, "T", "Hata") : Exit Sub
-            Bakiye_Isle(Eski_Tur, Eski_Cari, Eski_Kasa, Eski_Tutar, "-")
-            Bakiye_Isle(Eski_Tur, Cari_ID, Kasa(), Tutar, "+")
         Else
             If D.Dekont_Ekle(Tur()) = 0 Then MKUTU(D.Hata_text, "T", "Hata") : Exit Sub
-            Bakiye_Isle(Tur(), Cari_ID, Kasa(), Tutar, "+")
         End If
         Yeni()
         Listele()
@@ -213,7 +206,6 @@ Public Class DEKONT_ISLEM
         If SORU("Soru ?", "Kayıt Silinsin mi ?", "EH") <> XL_Evet Then Exit Sub
         Dim D As XDekont = Dekont()
         If Not D.Dekont_Sil(Eski_Tur, CLng(Val(K_ID.Text))) Then MKUTU(D.Hata_text, "T", "Hata") : Exit Sub
-        Bakiye_Isle(Eski_Tur, Eski_Cari, Eski_Kasa, Eski_Tutar, "-")
         Yeni()
         Listele()
     End Sub

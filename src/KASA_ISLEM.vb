@@ -16,10 +16,4 @@ Public Class KASA_ISLEM
     Protected Overrides Function Dekont() As XDekont
         Return New XKasa_Dekontlari
     End Function
-
-    ''' <summary>A collection credits the customer and debits the cash box; a payment the other way round.</summary>
-    Protected Overrides Sub Bakiye_Isle(ByVal Tur As Long, ByVal Cari As Long, ByVal Kasa As Long, ByVal Tutar As Double, ByVal Isaret As String)
-        BG.cari_guncelle(Cari, Tutar, If(Tur = 29, "A", "B") & Isaret)
-        BG.kasa_guncelle(Kasa, Tutar, If(Tur = 29, "B", "A") & Isaret)
-    End Sub
 End Class

@@ -110,7 +110,6 @@ Partial Public Class TAKSIT_ODE
                             ' and column 7 is added to the total only when that DELETE succeeds.
                             ' The total therefore covers only payments really removed.
                             If Banka_Dekont.XBANKA_SIL_65(oid) Then
-                                BG.cari_guncelle(Banka_Dekont.V01_Cari_Id, Banka_Dekont.V07_Tutar, "A-") : BG.banka_guncelle(Banka_Dekont.V01_Banka_Id, Banka_Dekont.V07_Tutar, "B-")
                                 mSQLCUM = ""
                                 mSQLCUM = "DELETE FROM " & KUL.tper & "takdetode"
                                 mSQLCUM = mSQLCUM & " WHERE (a_tur = " & tur & ") AND (a_id = " & gid & ") AND (a_sira = " & itur & ") AND (a_osira = " & iid & ")"
@@ -143,7 +142,6 @@ Partial Public Class TAKSIT_ODE
                             Sil_Log("Kasa İşlem", "Silindi", otur, oid, Kasa_Dekont.V02_IslemNosu, Kasa_Dekont.V03_BelgeNosu, Kasa_Dekont.V00_TurAdi, mmesaj)
 
                             If Kasa_Dekont.Dekont_Sil(otur, oid) Then
-                                BG.cari_guncelle(Kasa_Dekont.V01_Cari_Id, Kasa_Dekont.V07_Tutar, "A-") : BG.kasa_guncelle(Kasa_Dekont.V01_Kasa_Id, Kasa_Dekont.V07_Tutar, "B-")
                                 mSQLCUM = ""
                                 mSQLCUM = "DELETE FROM " & KUL.tper & "takdetode"
                                 mSQLCUM = mSQLCUM & " WHERE (a_tur = " & tur & ") AND (a_id = " & gid & ") AND (a_sira = " & itur & ") AND (a_osira = " & iid & ")"

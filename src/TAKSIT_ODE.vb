@@ -208,7 +208,6 @@ Partial Public Class TAKSIT_ODE
                                     bb_cari_id = XKasa_Pro.Dekont_Ekle(29)
 
                                     If bb_cari_id <> 0 Then
-                                        BG.cari_guncelle(Val(TextBox6.Tag), XKasa_Pro.V07_Tutar, "A+") : BG.kasa_guncelle(Val(TextBox11.Tag), XKasa_Pro.V07_Tutar, "B+")
                                         kmt = ""
                                         kmt = "Update " & eyazdll4.KUL.tper & "takdetode"
                                         kmt = kmt & " SET a_otur = 29, a_oid = " & bb_cari_id & ""
@@ -262,7 +261,6 @@ Partial Public Class TAKSIT_ODE
                                     bb_cari_id = XBanka_Pro.Dekont_Ekle(65)
 
                                     If bb_cari_id <> 0 Then
-                                        BG.cari_guncelle(Val(TextBox6.Tag), XBanka_Pro.V07_Tutar, "A+") : BG.banka_guncelle(Val(TextBox11.Tag), XBanka_Pro.V07_Tutar, "B+")
                                         kmt = ""
                                         kmt = "Update " & eyazdll4.KUL.tper & "takdetode"
                                         kmt = kmt & " SET a_otur = 65, a_oid = " & bb_cari_id & ""

@@ -137,11 +137,13 @@ Partial Public Class VIRMAN_GENEL
             Dim BORC As Boolean = NULD(T, i, "a_borc") <> 0
             Dim TUTAR As Double = If(BORC, NULD(T, i, "a_borc"), NULD(T, i, "a_alacak"))
             If TUTAR = 0 Then Continue For
-            Dim YON As String = If(BORC, "B", "A") & ISARET
-            If TUR = 1 Then BG.cari_guncelle(REF, TUTAR, YON)
-            If TUR = 4 Then BG.banka_guncelle(REF, TUTAR, YON)
-            If TUR = 5 Then BG.kasa_guncelle(REF, TUTAR, YON)
-            If ISARET = "-" Then Continue For
+            If ISARET = "-" Then
+                Dim YON As String = If(BORC, "B", "A") & ISARET
+                If TUR = 1 Then BG.cari_guncelle(REF, TUTAR, YON)
+                If TUR = 4 Then BG.banka_guncelle(REF, TUTAR, YON)
+                If TUR = 5 Then BG.kasa_guncelle(REF, TUTAR, YON)
+                Continue For
+            End If
             Dim D As XDekont
             If TUR = 1 Then D = New XCari.XCari_Hesap_Dekontlari With {.V01_Cari_Id = REF} Else If TUR = 4 Then D = New XBanka_Dekontlari With {.V01_Banka_Id = REF} Else D = New XKasa_Dekontlari With {.V01_Kasa_Id = REF}
             D.V03_BelgeNosu = NULA(T, i, "a_kod")

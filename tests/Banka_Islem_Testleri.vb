@@ -108,7 +108,7 @@ Public Class Banka_Islem_Testleri
                             K.TextBox2.Text = "Kasa " & KASA
                             K.B_KAYIT.PerformClick()
                             K.Close()
-                            For Each Fis In {New Object() {26, KASA, "kasa", "a_kasa_id", "C"}, New Object() {67, Hedef, "banka", "a_banka_id", "G"}}
+                            For Each Fis In {New Object() {26, KASA, "kasa", "a_kasa_id", "C", 30L}, New Object() {67, Hedef, "banka", "a_banka_id", "G", 90L}}
                                 Dim F As New GALBEREX.BANKA_ISLEM
                                 F.Show()
                                 F.ComboBox4.SelectedValue = Fis(0)
@@ -123,8 +123,9 @@ Public Class Banka_Islem_Testleri
                                 Dim ID As Long = Val(F.K_ID.Text)
                                 F.Close()
                                 Dim HID As Long = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & Fis(2) & " WHERE a_kod = @KOD", "@KOD", Fis(1)), 0, "a_id")
-                                Dim H = Oturum.Tablo("SELECT a_gc, a_cari_id FROM " & KUL.tper & "nakitgc WHERE a_tur = @TUR AND a_id = @ID AND " & Fis(3) & " = @HID", "@TUR", Fis(0), "@ID", ID, "@HID", HID)
+                                Dim H = Oturum.Tablo("SELECT a_tur, a_gc, a_cari_id FROM " & KUL.tper & "nakitgc WHERE a_yertur = @TUR AND a_yerid = @ID AND " & Fis(3) & " = @HID", "@TUR", Fis(0), "@ID", ID, "@HID", HID)
                                 Assert.Equal(1, H.Rows.Count)
+                                Assert.Equal(Fis(5), CLng(NULN(H, 0, "a_tur")))
                                 Assert.Equal(Fis(4), NULA(H, 0, "a_gc"))
                                 Assert.Equal(0L, NULN(H, 0, "a_cari_id"))
                             Next

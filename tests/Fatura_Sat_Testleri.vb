@@ -16,6 +16,53 @@ Public Class Fatura_Sat_Testleri
         Return F
     End Function
 
+    Private Shared Iterator Function Kutular(ByVal C As Control) As IEnumerable(Of CheckBox)
+        For Each A As Control In C.Controls
+            If TypeOf A Is CheckBox Then Yield CType(A, CheckBox)
+            For Each K In Kutular(A)
+                Yield K
+            Next
+        Next
+    End Function
+
+    ''' <summary>An approved invoice's customer movement is a debit note (24) of the invoice: the statement lists it and the maintenance's balance rebuild keeps it.</summary>
+    <Fact>
+    Public Sub Onaylanan_fatura_cari_ekstresinde_ve_bakim_bakiyesinde_kalir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim F = Yeni_Fatura(11, Cari, Stok_Ac(20, 50))
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 50)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Close()
+                            Dim CID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id"))
+
+                            Dim E As New GALBEREX.Cari_Info
+                            E.Show()
+                            E.Bul_Cari_Id(CID, Cari, Cari)
+                            Dim L As DataTable = CType(E.DGV1.DataSource, DataTable)
+                            E.Close()
+                            Assert.Equal(1, L.Rows.Count)
+                            Assert.Equal(11L, CLng(L.Rows(0)("a_yertur")))
+                            Assert.Equal(ID, CLng(L.Rows(0)("a_yerid")))
+                            Assert.Equal(120.0, CDbl(L.Rows(0)("Borc")), 2)
+
+                            Dim B As New GALBEREX.A_BAKIM_H
+                            B.Show()
+                            For Each K As CheckBox In Kutular(B)
+                                K.Checked = K Is B.CheckBox1
+                            Next
+                            B.Bakim_Basla()
+                            B.Close()
+                            Dim C = Oturum.Tablo("SELECT a_bakiye, a_bakiyetur FROM " & KUL.tfrm & "cari WHERE a_id = @ID", "@ID", CID)
+                            Assert.Equal(120.0, NULD(C, 0, "a_bakiye"), 2)
+                            Assert.Equal("B", NULA(C, 0, "a_bakiyetur"))
+                        End Sub)
+    End Sub
+
     <Fact>
     Public Sub Satis_faturasi_kalemi_ile_kaydedilir_ve_okunur()
         Arayuz.Calistir(Sub()

@@ -7,7 +7,8 @@ Namespace eyaz
 
         ''' <summary>
         ''' A voucher of the period's nakitgc, keyed by its type (a_tur) and number (a_id). The V fields are its
-        ''' columns; Dekont_Ekle writes it under a new number, Dekont_Bul reads one back.
+        ''' columns; Dekont_Ekle writes it under a new number, Dekont_Bul reads one back. Writing, changing and
+        ''' removing a voucher move its accounts' balances too (Bakiye_Isle): the callers do not.
         ''' </summary>
         Public MustInherit Class XDekont
             Public V00_id As Long
@@ -47,7 +48,7 @@ Namespace eyaz
             ''' <summary>Money in (G) for debit notes, collections and card sales; out (C) for the others.</summary>
             Protected Overridable Function GC_Bul(ByVal tur As Long) As String
                 Select Case tur
-                    Case 24, 27, 29, 65, 108, 114 : Return "G"
+                    Case 24, 27, 29, 65, 90, 108, 114 : Return "G"
                     Case Else : Return "C"
                 End Select
             End Function
@@ -67,6 +68,10 @@ Namespace eyaz
                 Return a
             End Function
 
+            ''' <summary>Posts (isaret "+") or takes back ("-") the voucher of type tur on its accounts' balances.</summary>
+            Protected Overridable Sub Bakiye_Isle(ByVal tur As Long, ByVal isaret As String)
+            End Sub
+
             ''' <summary>Writes the voucher under the next number of type tur; the number, or 0 with Hata_text.</summary>
             Public Function Dekont_Ekle(ByVal tur As Long) As Long
                 Hata_text = ""
@@ -75,6 +80,7 @@ Namespace eyaz
                     If id = 0 Then Hata_text = "Dekont numarası alınamadı." : Return 0
                     Kayit.Ekle(eyazdll4.KUL.tper & "nakitgc", Alanlar(tur, id, True))
                     V00_tur = tur : V00_id = id
+                    Bakiye_Isle(tur, "+")
                     Return id
                 Catch ex As Exception
                     Hata_text = ex.Message
@@ -107,19 +113,27 @@ Namespace eyaz
                 End Try
             End Function
 
-            ''' <summary>Writes the V fields over voucher (tur, id).</summary>
+            ''' <summary>Writes the V fields over voucher (tur, id); the balances drop the old amounts and take the new.</summary>
             Public Function Dekont_Duzelt(ByVal tur As Long, ByVal id As Long) As Boolean
                 Try
-                    Return Kayit.Guncelle(eyazdll4.KUL.tper & "nakitgc", Alanlar(tur, id, False), "a_tur = @T AND a_id = @I", "@T", tur, "@I", id) > 0
+                    Dim Eski = CType(MemberwiseClone(), XDekont)
+                    If Not Eski.Dekont_Bul(tur, id) Then Return False
+                    If Kayit.Guncelle(eyazdll4.KUL.tper & "nakitgc", Alanlar(tur, id, False), "a_tur = @T AND a_id = @I", "@T", tur, "@I", id) = 0 Then Return False
+                    Eski.Bakiye_Isle(tur, "-") : Bakiye_Isle(tur, "+")
+                    Return True
                 Catch ex As Exception
                     Hata_text = ex.Message
                     Return False
                 End Try
             End Function
 
+            ''' <summary>Removes voucher (tur, id) and takes it back from the balances.</summary>
             Public Function Dekont_Sil(ByVal tur As Long, ByVal id As Long) As Boolean
                 Try
-                    Return Kayit.Sil(eyazdll4.KUL.tper & "nakitgc", "a_tur = @T AND a_id = @I", "@T", tur, "@I", id) > 0
+                    If Not Dekont_Bul(tur, id) Then Return False
+                    If Kayit.Sil(eyazdll4.KUL.tper & "nakitgc", "a_tur = @T AND a_id = @I", "@T", tur, "@I", id) = 0 Then Return False
+                    Bakiye_Isle(tur, "-")
+                    Return True
                 Catch ex As Exception
                     Hata_text = ex.Message
                     Return False
@@ -191,6 +205,11 @@ Namespace eyaz
                     a("a_cari_id") = V01_Cari_Id
                     Return a
                 End Function
+
+                ''' <summary>A debit note (G) debits the customer, a credit note credits it.</summary>
+                Protected Overrides Sub Bakiye_Isle(ByVal tur As Long, ByVal isaret As String)
+                    BG.cari_guncelle(V01_Cari_Id, V07_Tutar, If(GC_Bul(tur) = "G", "B", "A") & isaret)
+                End Sub
             End Class
         End Class
 
@@ -203,6 +222,17 @@ Namespace eyaz
                 If V05_TahsilTarihi <> "" Then a("a_ttarih") = Kayit.Tarih(V05_TahsilTarihi)
                 Return a
             End Function
+
+            ''' <summary>
+            ''' Money in (G) debits the bank and credits the customer; money out the other way round. A card sale (65) and a
+            ''' blocked voucher reach the bank only when collected, as the maintenance's bank totals leave them out; a
+            ''' commission (66) is the bank's alone.
+            ''' </summary>
+            Protected Overrides Sub Bakiye_Isle(ByVal tur As Long, ByVal isaret As String)
+                Dim G As Boolean = GC_Bul(tur) = "G"
+                If V18_Bloke = 0 AndAlso tur <> 65 Then BG.banka_guncelle(V01_Banka_Id, V07_Tutar, If(G, "B", "A") & isaret)
+                If V01_Cari_Id <> 0 AndAlso tur <> 66 Then BG.cari_guncelle(V01_Cari_Id, V07_Tutar, If(G, "A", "B") & isaret)
+            End Sub
 
             ''' <summary>Removes card sale voucher 65 number id.</summary>
             Public Function XBANKA_SIL_65(ByVal Id As Long) As Boolean
@@ -219,6 +249,13 @@ Namespace eyaz
                 If V01_Banka_Id <> 0 Then a("a_banka_id") = V01_Banka_Id
                 Return a
             End Function
+
+            ''' <summary>A collection (G) debits the cash box and credits the customer; a payment the other way round.</summary>
+            Protected Overrides Sub Bakiye_Isle(ByVal tur As Long, ByVal isaret As String)
+                Dim G As Boolean = GC_Bul(tur) = "G"
+                BG.kasa_guncelle(V01_Kasa_Id, V07_Tutar, If(G, "B", "A") & isaret)
+                If V01_Cari_Id <> 0 Then BG.cari_guncelle(V01_Cari_Id, V07_Tutar, If(G, "A", "B") & isaret)
+            End Sub
         End Class
 
         ''' <summary>A cash voucher given column by column (VERI.Knn_column): collection (29) or payment (30).</summary>

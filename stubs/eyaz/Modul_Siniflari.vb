@@ -71,21 +71,23 @@ Namespace eyaz
             End Function
 
             ''' <summary>
-            ''' Writes the movement of document T11_YER_ID of type tur (a_tur = tur, a_id = the document); paid from a cash
-            ''' box or bank (ODE_TUR), a cash/bank movement of its own number: money out (30, 91) for a document that
-            ''' debits (maxid a_gc G), in (29, 90) for one that credits.
+            ''' Writes the account's movement of document T11_YER_ID of type tur (a_yertur / a_yerid) under its own type and
+            ''' number: a document that sends money or goods out (maxid a_gc C) debits the account, a customer's debit note
+            ''' (24), money into a cash box (29) or bank (90); one that takes in (G) credits it (23, 30, 91).
             ''' </summary>
             Public Function EKLE(ByVal tur As Long) As Boolean
                 Try
-                    T00_TERS_ID = T11_YER_ID
-                    Dim a = Alanlar(tur, T11_YER_ID, True)
-                    If UCase(ODE_TUR) = "KASA" OrElse UCase(ODE_TUR) = "BANKA" Then
-                        Dim Giris As Boolean = NULA(Kayit.Oku("SELECT a_gc FROM " & KUL.tper & "maxid WHERE a_id = @T", "@T", tur), 0, "a_gc") = "C"
-                        a("a_tur") = If(UCase(ODE_TUR) = "KASA", If(Giris, 29, 30), If(Giris, 90, 91))
-                        a("a_gc") = If(Giris, "G", "C")
-                        T00_TERS_ID = Kayit.Yeni_No(CLng(a("a_tur")))
-                        a("a_id") = T00_TERS_ID
-                    End If
+                    Dim a = Alanlar(tur, 0, True)
+                    Dim Gc As String = NULA(Kayit.Oku("SELECT a_gc FROM " & KUL.tper & "maxid WHERE a_id = @T", "@T", tur), 0, "a_gc")
+                    Dim Borc As Boolean = If(Gc = "", GC_Bul(tur) = "G", Gc = "C")
+                    Select Case Hesap_Kolonu(tur)
+                        Case "a_kasa_id" : a("a_tur") = If(Borc, 29, 30)
+                        Case "a_banka_id" : a("a_tur") = If(Borc, 90, 91)
+                        Case Else : a("a_tur") = If(Borc, 24, 23)
+                    End Select
+                    a("a_gc") = If(Borc, "G", "C")
+                    T00_TERS_ID = Kayit.Yeni_No(CLng(a("a_tur")))
+                    a("a_id") = T00_TERS_ID
                     Return Kayit.Ekle(KUL.tper & "nakitgc", a) > 0
                 Catch ex As Exception
                     Return False
@@ -117,10 +119,10 @@ Namespace eyaz
                 End Try
             End Function
 
-            ''' <summary>Removes the movement of document (tur, id).</summary>
+            ''' <summary>Removes the customer's movement (23 / 24) of document (tur, id), or customer voucher (tur, id) itself as CARI_EKLE wrote it.</summary>
             Public Function ISLEM_SIL(ByVal tur As Long, ByVal id As Long) As Boolean
                 Try
-                    Kayit.Sil(KUL.tper & "nakitgc", "a_tur = @T AND a_id = @I", "@T", tur, "@I", id)
+                    Kayit.Sil(KUL.tper & "nakitgc", "a_tur IN (23, 24) AND ((a_yertur = @T AND a_yerid = @I) OR (a_tur = @T AND a_id = @I))", "@T", tur, "@I", id)
                     Return True
                 Catch ex As Exception
                     Return False
