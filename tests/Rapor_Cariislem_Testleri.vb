@@ -6,6 +6,7 @@ Public Class Rapor_Cariislem_Testleri
     Public Sub Ikinci_listeleme_gorunumleri_yeniden_kurar()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
+                            Cari_Ac() ' the report leaves out customer 1, which a new database gives the first card
                             Dim Cari As String = Cari_Ac()
                             Dim S As New GALBEREX.FATURA_SAT
                             S.Show()
