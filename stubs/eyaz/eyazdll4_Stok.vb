@@ -55,11 +55,12 @@ Namespace eyaz
             Public SKART As New STOK_KART
             Public Tablo As New DataTable
 
-            ''' <summary>True when the text is a stock code, a barcode (main, first or second unit) or a lot barcode.</summary>
+            ''' <summary>True when the text is a stock code, a barcode (main, first or second unit) or a lot barcode; a number (a line's sid) is the card's id.</summary>
             Public Function BUL(ByVal kod As Object) As Boolean
                 Dim k As String = Metin(kod).Trim
                 SKART = New STOK_KART
                 If k = "" Then Return False
+                If TypeOf kod Is Long OrElse TypeOf kod Is Integer OrElse TypeOf kod Is Double Then Return Ara("a_id", CLng(kod))
                 If Ara("a_kod", k) Then Return True
                 Return BUL_BARKOD(k)
             End Function
