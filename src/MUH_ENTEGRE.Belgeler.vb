@@ -107,7 +107,8 @@ Partial Public Class MUH_ENTEGRE
 
     ''' <summary>
     ''' Debit / credit notes (23, 24: XGrid6) and personnel transactions (31, 32, 81: XGrid12) of the
-    ''' period's nakitgc, with the customer's, the row's own (a_hplan_id), the cash box's and the bank's accounts.
+    ''' period's nakitgc, with the customer's, the row's own (a_hplan_id), the cash box's and the bank's accounts; a cash or
+    ''' bank voucher's own customer movement (linked to it by a_yertur / a_yerid) posts with that voucher, not here.
     ''' </summary>
     Private Sub Nakit_Listele(ByVal G As eyaz.XGrid, ByVal Turler As String, ByVal ParamArray Hatalar() As String)
         Dim F As String = KUL.tfrm, P As String = KUL.tper
@@ -124,6 +125,7 @@ Partial Public Class MUH_ENTEGRE
             " LEFT OUTER JOIN " & F & "kasa AS K ON K.a_id = (CASE WHEN N.a_odyer = N'Kasa' THEN N.a_odid ELSE N.a_kasa_id END) LEFT OUTER JOIN " & F & "muhpln AS HK ON HK.a_id = K.a_hpid" &
             " LEFT OUTER JOIN " & F & "banka AS B ON B.a_id = (CASE WHEN N.a_odyer = N'Banka' THEN N.a_odid ELSE N.a_banka_id END) LEFT OUTER JOIN " & F & "muhpln AS HB ON HB.a_id = B.a_hpid" &
             " WHERE N.a_tur IN (" & Turler & ")" & Liste_Sart(Prm, "N.a_tarih", "N.a_sube_id", "N.mf_tur") &
+            " AND NOT EXISTS (SELECT 1 FROM " & P & "nakitgc AS V WHERE N.a_tur IN (23, 24) AND V.a_tur = N.a_yertur AND V.a_id = N.a_yerid AND V.a_tur NOT IN (23, 24))" &
             " ORDER BY N.a_tarih, N.a_tur, N.a_id"
         Dim DT As DataTable = Liste_Al(SQL, Prm, Hatalar)
         ' the personnel grid shows the person's name under a_adi

@@ -16,7 +16,7 @@ Public Class Fatura_Sat_Testleri
         Return F
     End Function
 
-    Private Shared Iterator Function Kutular(ByVal C As Control) As IEnumerable(Of CheckBox)
+    Friend Shared Iterator Function Kutular(ByVal C As Control) As IEnumerable(Of CheckBox)
         For Each A As Control In C.Controls
             If TypeOf A Is CheckBox Then Yield CType(A, CheckBox)
             For Each K In Kutular(A)

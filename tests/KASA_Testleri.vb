@@ -52,13 +52,51 @@ Public Class KASA_Testleri
                             F.Button9.PerformClick()
                             Assert.Equal(40.0, Bakiye("cari", "a_abakiye", CARI))
                             Assert.Equal(KASA_ONCE + 40, Bakiye("kasa", "a_bbakiye", 1), 2)
+                            Dim Cari_Hareketi = Function() Oturum.Tablo("SELECT a_mebla FROM " & KUL.tper & "nakitgc WHERE a_tur = 23 AND a_yertur = 29 AND a_yerid = @ID", "@ID", CLng(NULN(H, 0, "a_id")))
+                            Assert.Equal(40.0, NULD(Cari_Hareketi(), 0, "a_mebla"), 2)
 
                             F.HIZLI_BUL(29, CLng(NULN(H, 0, "a_id")))
                             F.Button11.PerformClick()
                             Assert.Equal(0.0, Bakiye("cari", "a_abakiye", CARI))
                             Assert.Equal(KASA_ONCE, Bakiye("kasa", "a_bbakiye", 1), 2)
                             Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID AND a_tur = 29", "@ID", CARI).Rows.Count)
+                            Assert.Equal(0, Cari_Hareketi().Rows.Count)
                             F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>A collection's customer movement is a credit note (23) of the voucher: the statement lists it and the maintenance's balance rebuild keeps it.</summary>
+    <Fact>
+    Public Sub Tahsilat_cari_ekstresinde_ve_bakim_bakiyesinde_kalir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("K")
+                            Dim CARI As Long = Oturum.Cari_Ac(KOD)
+                            Dim F As New GALBEREX.KASA_ISLEM
+                            F.Show()
+                            Tahsilat_Gir(F, KOD, "80")
+                            F.Close()
+                            Dim ID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID AND a_tur = 29", "@ID", CARI), 0, "a_id"))
+
+                            Dim E As New GALBEREX.Cari_Info
+                            E.Show()
+                            E.Bul_Cari_Id(CARI, KOD, KOD)
+                            Dim L As DataTable = CType(E.DGV1.DataSource, DataTable)
+                            E.Close()
+                            Assert.Equal(1, L.Rows.Count)
+                            Assert.Equal(29L, CLng(L.Rows(0)("a_yertur")))
+                            Assert.Equal(ID, CLng(L.Rows(0)("a_yerid")))
+                            Assert.Equal(80.0, CDbl(L.Rows(0)("Alacak")), 2)
+
+                            Dim B As New GALBEREX.A_BAKIM_H
+                            B.Show()
+                            For Each K As CheckBox In Fatura_Sat_Testleri.Kutular(B)
+                                K.Checked = K Is B.CheckBox1
+                            Next
+                            B.Bakim_Basla()
+                            B.Close()
+                            Assert.Equal(80.0, Bakiye("cari", "a_bakiye", CARI), 2)
+                            Assert.Equal("A", NULA(Oturum.Tablo("SELECT a_bakiyetur FROM " & KUL.tfrm & "cari WHERE a_id = @ID", "@ID", CARI), 0, "a_bakiyetur"))
                         End Sub)
     End Sub
     <Fact>

@@ -60,7 +60,7 @@ Public Class Taksit_Testleri
                             Assert.Equal(100.0, NULD(D, 0, "a_odenen"))
                             Assert.Equal(200.0, NULD(D, 0, "a_kalan"))
                             Assert.Equal(300.0, NULD(D, 1, "a_kalan"))
-                            Dim N As DataTable = Oturum.Tablo("SELECT a_mebla FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C", "@C", CARI)
+                            Dim N As DataTable = Oturum.Tablo("SELECT a_mebla FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C AND a_tur = 29", "@C", CARI)
                             Assert.Equal(1, N.Rows.Count)
                             Assert.Equal(100.0, NULD(N, 0, "a_mebla"))
                             ' the payment credits the customer's balance as the cash box's collections do

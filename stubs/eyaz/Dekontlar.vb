@@ -72,6 +72,26 @@ Namespace eyaz
             Protected Overridable Sub Bakiye_Isle(ByVal tur As Long, ByVal isaret As String)
             End Sub
 
+            ''' <summary>The type of the customer's own movement (23 credit, 24 debit) that voucher type tur carries; 0 for none.</summary>
+            Protected Overridable Function Cari_Turu(ByVal tur As Long) As Long
+                Return 0
+            End Function
+
+            ''' <summary>
+            ''' Writes anew the customer's movement of voucher (tur, id), linked to it by a_yertur / a_yerid, as the statements
+            ''' and the maintenance read the customer: the old one goes, and unless sil, V01_Cari_Id's takes its place.
+            ''' </summary>
+            Private Sub Cari_Hareketi(ByVal tur As Long, ByVal id As Long, ByVal sil As Boolean)
+                Dim ct As Long = Cari_Turu(tur)
+                If ct = 0 Then Return
+                Kayit.Sil(eyazdll4.KUL.tper & "nakitgc", "a_tur IN (23, 24) AND a_yertur = @T AND a_yerid = @I", "@T", tur, "@I", id)
+                If sil OrElse V01_Cari_Id = 0 Then Return
+                Dim a = MyClass.Alanlar(tur, id, True)
+                a("a_tur") = ct : a("a_id") = Kayit.Yeni_No(ct) : a("a_gc") = GC_Bul(ct)
+                a("a_cari_id") = V01_Cari_Id : a("a_yertur") = tur : a("a_yerid") = id
+                Kayit.Ekle(eyazdll4.KUL.tper & "nakitgc", a)
+            End Sub
+
             ''' <summary>Writes the voucher under the next number of type tur; the number, or 0 with Hata_text.</summary>
             Public Function Dekont_Ekle(ByVal tur As Long) As Long
                 Hata_text = ""
@@ -80,6 +100,7 @@ Namespace eyaz
                     If id = 0 Then Hata_text = "Dekont numarası alınamadı." : Return 0
                     Kayit.Ekle(eyazdll4.KUL.tper & "nakitgc", Alanlar(tur, id, True))
                     V00_tur = tur : V00_id = id
+                    Cari_Hareketi(tur, id, False)
                     Bakiye_Isle(tur, "+")
                     Return id
                 Catch ex As Exception
@@ -119,6 +140,7 @@ Namespace eyaz
                     Dim Eski = CType(MemberwiseClone(), XDekont)
                     If Not Eski.Dekont_Bul(tur, id) Then Return False
                     If Kayit.Guncelle(eyazdll4.KUL.tper & "nakitgc", Alanlar(tur, id, False), "a_tur = @T AND a_id = @I", "@T", tur, "@I", id) = 0 Then Return False
+                    Cari_Hareketi(tur, id, False)
                     Eski.Bakiye_Isle(tur, "-") : Bakiye_Isle(tur, "+")
                     Return True
                 Catch ex As Exception
@@ -132,6 +154,7 @@ Namespace eyaz
                 Try
                     If Not Dekont_Bul(tur, id) Then Return False
                     If Kayit.Sil(eyazdll4.KUL.tper & "nakitgc", "a_tur = @T AND a_id = @I", "@T", tur, "@I", id) = 0 Then Return False
+                    Cari_Hareketi(tur, id, True)
                     Bakiye_Isle(tur, "-")
                     Return True
                 Catch ex As Exception
@@ -234,6 +257,11 @@ Namespace eyaz
                 If V01_Cari_Id <> 0 AndAlso tur <> 66 Then BG.cari_guncelle(V01_Cari_Id, V07_Tutar, If(G, "A", "B") & isaret)
             End Sub
 
+            ''' <summary>Money in credits the customer (23), money out debits it (24); a commission (66) is the bank's alone.</summary>
+            Protected Overrides Function Cari_Turu(ByVal tur As Long) As Long
+                Return If(tur = 66, 0, If(GC_Bul(tur) = "G", 23, 24))
+            End Function
+
             ''' <summary>Removes card sale voucher 65 number id.</summary>
             Public Function XBANKA_SIL_65(ByVal Id As Long) As Boolean
                 Return Dekont_Sil(65, Id)
@@ -256,6 +284,11 @@ Namespace eyaz
                 BG.kasa_guncelle(V01_Kasa_Id, V07_Tutar, If(G, "B", "A") & isaret)
                 If V01_Cari_Id <> 0 Then BG.cari_guncelle(V01_Cari_Id, V07_Tutar, If(G, "A", "B") & isaret)
             End Sub
+
+            ''' <summary>A collection credits the customer (23), a payment debits it (24).</summary>
+            Protected Overrides Function Cari_Turu(ByVal tur As Long) As Long
+                Return If(GC_Bul(tur) = "G", 23, 24)
+            End Function
         End Class
 
         ''' <summary>A cash voucher given column by column (VERI.Knn_column): collection (29) or payment (30).</summary>
