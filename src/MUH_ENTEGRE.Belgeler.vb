@@ -125,7 +125,7 @@ Partial Public Class MUH_ENTEGRE
             " LEFT OUTER JOIN " & F & "kasa AS K ON K.a_id = (CASE WHEN N.a_odyer = N'Kasa' THEN N.a_odid ELSE N.a_kasa_id END) LEFT OUTER JOIN " & F & "muhpln AS HK ON HK.a_id = K.a_hpid" &
             " LEFT OUTER JOIN " & F & "banka AS B ON B.a_id = (CASE WHEN N.a_odyer = N'Banka' THEN N.a_odid ELSE N.a_banka_id END) LEFT OUTER JOIN " & F & "muhpln AS HB ON HB.a_id = B.a_hpid" &
             " WHERE N.a_tur IN (" & Turler & ")" & Liste_Sart(Prm, "N.a_tarih", "N.a_sube_id", "N.mf_tur") &
-            " AND NOT EXISTS (SELECT 1 FROM " & P & "nakitgc AS V WHERE N.a_tur IN (23, 24) AND V.a_tur = N.a_yertur AND V.a_id = N.a_yerid AND V.a_tur NOT IN (23, 24))" &
+            " AND (N.a_tur NOT IN (23, 24) OR ISNULL(N.a_yertur, 0) IN (0, 23, 24))" &
             " ORDER BY N.a_tarih, N.a_tur, N.a_id"
         Dim DT As DataTable = Liste_Al(SQL, Prm, Hatalar)
         ' the personnel grid shows the person's name under a_adi

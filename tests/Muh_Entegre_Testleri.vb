@@ -97,7 +97,7 @@ Public Class Muh_Entegre_Testleri
         Return D.Rows.Cast(Of DataRow).ToDictionary(Function(R) CStr(R("a_kod")), Function(R) Math.Round(CDbl(R("t")), 2))
     End Function
 
-    ''' <summary>Lists kind Sira on a new form (or F again), ticks the document and gives the form.</summary>
+    ''' <summary>Lists kind Sira on a new form (or F again), ticks the document (when Id is given) and gives the form.</summary>
     Private Function Listele(ByVal Sira As Integer, ByVal Tur As Long, ByVal Id As Long, Optional ByVal F As GALBEREX.MUH_ENTEGRE = Nothing) As GALBEREX.MUH_ENTEGRE
         If F Is Nothing Then
             F = New GALBEREX.MUH_ENTEGRE
@@ -110,7 +110,7 @@ Public Class Muh_Entegre_Testleri
         F.SimpleButton1.PerformClick()
         Dim G As eyaz.XGrid = {F.XGrid1, F.XGrid2, F.XGrid3, F.XGrid4, F.XGrid5, F.XGrid6, F.XGrid7, F.XGrid8, F.XGrid9, F.XGrid10, F.XGrid11, F.XGrid12, F.XGrid13, F.XGrid14}(Sira)
         Dim T As DataTable = G.DataSource
-        G.GridView1.SetRowCellValue(T.Rows.IndexOf(T.Select("a_tur = " & Tur & " AND a_id = " & Id)(0)), "a_sec", True)
+        If Id <> 0 Then G.GridView1.SetRowCellValue(T.Rows.IndexOf(T.Select("a_tur = " & Tur & " AND a_id = " & Id)(0)), "a_sec", True)
         Return F
     End Function
 
@@ -154,6 +154,10 @@ Public Class Muh_Entegre_Testleri
                             Assert.Equal(-300.0, L(HS), 2)
                             Assert.Equal(30.0, L(HI), 2)
                             Assert.Equal(-54.0, L(HK), 2)
+                            ' the invoice's customer movement (24, linked to the invoice) is not listed again as a debit note
+                            Dim N = Listele(5, 0, 0)
+                            Assert.Empty(CType(N.XGrid6.DataSource, DataTable).Select("c_id = " & NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @K", "@K", Cari), 0, "a_id")))
+                            N.Close()
 
                             Dim E = Listele(1, 11, ID)
                             E.XGrid2.X_Secili_Satir = CType(E.XGrid2.DataSource, DataTable).Rows.IndexOf(CType(E.XGrid2.DataSource, DataTable).Select("a_sec = True")(0))
