@@ -222,7 +222,9 @@ Public Class DEKONT_ISLEM
         If Turler.Count = 0 Then DGV1.DataSource = Nothing : Exit Sub
         Dim SQL As String = "SELECT N.a_tur, N.a_id, N.a_islemno, N.a_belgeno, N.a_tarih, C.a_kod, C.a_adi, N.a_mebla, N.a_ack"
         SQL &= " FROM " & KUL.tper & "nakitgc AS N LEFT OUTER JOIN " & KUL.tfrm & "cari AS C ON N.a_cari_id = C.a_id"
-        SQL &= " WHERE N.a_tur IN (" & String.Join(", ", Turler) & ") ORDER BY N.a_tarih DESC, N.a_id DESC"
+        ' only the form's own vouchers: the movements that documents leave on the same types (a_yer FATURA, ...) belong to them
+        SQL &= " WHERE N.a_tur IN (" & String.Join(", ", Turler) & ") AND N.a_yer = @YER ORDER BY N.a_tarih DESC, N.a_id DESC"
+        Prm.Add("@YER") : Prm.Add(YER)
         Try
             DGV1.DataSource = Global.SqlServer.Veritabani.Tablo(B_SQL, SQL, Prm.ToArray)
         Catch ex As Exception

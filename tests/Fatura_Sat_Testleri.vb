@@ -49,6 +49,11 @@ Public Class Fatura_Sat_Testleri
                             Assert.Equal(11L, CLng(L.Rows(0)("a_yertur")))
                             Assert.Equal(ID, CLng(L.Rows(0)("a_yerid")))
                             Assert.Equal(120.0, CDbl(L.Rows(0)("Borc")), 2)
+                            ' nor is it a voucher of the customer voucher screen
+                            Dim D As New GALBEREX.CARI_ISLEM
+                            D.Show()
+                            Assert.Empty(CType(D.DGV1.DataSource, DataTable).Select("a_kod = '" & Cari & "'"))
+                            D.Close()
 
                             Dim B As New GALBEREX.A_BAKIM_H
                             B.Show()
