@@ -124,11 +124,20 @@ Partial Public Class VIRMAN_GENEL
     End Sub
 
     ''' <summary>
-    ''' Fişin cari (1), banka (4) ve kasa (5) satırlarını kartlarına işler (ISARET "+") ya da geri alır ("-"), cari virmanın
+    ''' Fişin cari (1), banka (4) ve kasa (5) satırlarını kartlarına işler (ISARET "+") ya da dekontlarını silerek geri alır ("-"), cari virmanın
     ''' dekontları gibi (a_yer CARI-VİRMAN, a_yerid fiş): borç satırı borç dekontu (24) / bankaya para girişi (90) / kasa
     ''' girişi (114) ve kartın borcu, alacak satırı alacak dekontu (23) / bankadan para çıkışı (91) / kasa çıkışı (115) ve alacağı.
     ''' </summary>
     Private Sub Hareket_Isle(ByVal MASID As Long, ByVal ISARET As String)
+        If ISARET = "-" Then
+            Dim N As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_tur, a_id FROM " & KUL.tper & "nakitgc WHERE a_yer = N'CARI-VİRMAN' AND a_yertur = 0 AND a_yerid = @MAS", "@MAS", MASID)
+            For i As Integer = 0 To N.Rows.Count - 1
+                Dim NTUR As Long = NULN(N, i, "a_tur")
+                Dim S As XDekont = If(NTUR = 23 OrElse NTUR = 24, New XCari.XCari_Hesap_Dekontlari, If(NTUR = 90 OrElse NTUR = 91, New XBanka_Dekontlari, CType(New XKasa_Dekontlari, XDekont)))
+                S.Dekont_Sil(NTUR, NULN(N, i, "a_id"))
+            Next
+            Exit Sub
+        End If
         Dim T As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT D.a_ref_tur, D.a_ref_id, D.a_borc, D.a_alacak, D.a_aciklama, D.a_vtarih, D.a_masmer, D.a_masyer," &
             " M.a_kod, M.a_adi, M.a_tarih FROM " & KUL.tfrm & "cvirmandet AS D INNER JOIN " & KUL.tfrm & "cvirmanmas AS M ON D.a_masid = M.a_id" &
             " WHERE D.a_masid = @MAS AND D.a_ref_tur IN (1, 4, 5) AND D.a_ref_id <> 0 ORDER BY D.a_id", "@MAS", MASID)
@@ -137,13 +146,6 @@ Partial Public Class VIRMAN_GENEL
             Dim BORC As Boolean = NULD(T, i, "a_borc") <> 0
             Dim TUTAR As Double = If(BORC, NULD(T, i, "a_borc"), NULD(T, i, "a_alacak"))
             If TUTAR = 0 Then Continue For
-            If ISARET = "-" Then
-                Dim YON As String = If(BORC, "B", "A") & ISARET
-                If TUR = 1 Then BG.cari_guncelle(REF, TUTAR, YON)
-                If TUR = 4 Then BG.banka_guncelle(REF, TUTAR, YON)
-                If TUR = 5 Then BG.kasa_guncelle(REF, TUTAR, YON)
-                Continue For
-            End If
             Dim D As XDekont
             If TUR = 1 Then D = New XCari.XCari_Hesap_Dekontlari With {.V01_Cari_Id = REF} Else If TUR = 4 Then D = New XBanka_Dekontlari With {.V01_Banka_Id = REF} Else D = New XKasa_Dekontlari With {.V01_Kasa_Id = REF}
             D.V03_BelgeNosu = NULA(T, i, "a_kod")
@@ -155,7 +157,6 @@ Partial Public Class VIRMAN_GENEL
             D.V14_MasMer = NULN(T, i, "a_masmer") : D.V14_MasYer = NULN(T, i, "a_masyer")
             If D.Dekont_Ekle(If(TUR = 1, If(BORC, 24, 23), If(TUR = 4, If(BORC, 90, 91), If(BORC, 114, 115)))) = 0 Then MKUTU(D.Hata_text, "T", "Hata")
         Next
-        If ISARET = "-" Then SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "nakitgc WHERE a_yer = N'CARI-VİRMAN' AND a_yertur = 0 AND a_yerid = @MAS", "@MAS", MASID)
     End Sub
 
 End Class

@@ -16,15 +16,6 @@ Public Class Fatura_Sat_Testleri
         Return F
     End Function
 
-    Private Shared Iterator Function Kutular(ByVal C As Control) As IEnumerable(Of CheckBox)
-        For Each A As Control In C.Controls
-            If TypeOf A Is CheckBox Then Yield CType(A, CheckBox)
-            For Each K In Kutular(A)
-                Yield K
-            Next
-        Next
-    End Function
-
     ''' <summary>An approved invoice's customer movement is a debit note (24) of the invoice: the statement lists it and the maintenance's balance rebuild keeps it.</summary>
     <Fact>
     Public Sub Onaylanan_fatura_cari_ekstresinde_ve_bakim_bakiyesinde_kalir()
@@ -52,9 +43,7 @@ Public Class Fatura_Sat_Testleri
 
                             Dim B As New GALBEREX.A_BAKIM_H
                             B.Show()
-                            For Each K As CheckBox In Kutular(B)
-                                K.Checked = K Is B.CheckBox1
-                            Next
+                            B.CheckBox1.Checked = True
                             B.Bakim_Basla()
                             B.Close()
                             Dim C = Oturum.Tablo("SELECT a_bakiye, a_bakiyetur FROM " & KUL.tfrm & "cari WHERE a_id = @ID", "@ID", CID)

@@ -337,6 +337,7 @@ Public Class Muh_Entegre_Testleri
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_dovkur WHERE a_tarih = @T", "@T", New Date(2099, 12, 31))
                         End Sub)
     End Sub
+
     ''' <summary>A salary paid from a cash box on PERSONEL_ISLEM is listed once and posts: the template's net wages 250 debit, the cash box 250 credit; then cancelled.</summary>
     <Fact>
     Public Sub Kasadan_personel_odemesi_bir_kez_listelenir_muhasebelesir_ve_iptal_edilir()
