@@ -90,9 +90,7 @@ Public Class KASA_Testleri
 
                             Dim B As New GALBEREX.A_BAKIM_H
                             B.Show()
-                            For Each K As CheckBox In Fatura_Sat_Testleri.Kutular(B)
-                                K.Checked = K Is B.CheckBox1
-                            Next
+                            B.CheckBox1.Checked = True
                             B.Bakim_Basla()
                             B.Close()
                             Assert.Equal(80.0, Bakiye("cari", "a_bakiye", CARI), 2)
