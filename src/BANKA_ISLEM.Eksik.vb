@@ -14,7 +14,8 @@ Partial Public Class BANKA_ISLEM
         Dim SQL As String = "SELECT N.a_id, N.a_tur, MX.a_adi AS IslemTuru, N.a_tarih, N.a_vtarih, N.a_islemno, N.a_belgeno," &
             " B.a_adi AS BankaAdi, B.a_sadi AS BankaSubeAdi, B.a_skod, B.a_adi AS a_banka_adi, B.a_sadi, C.a_kod, C.a_adi, N.a_ack," &
             " CASE WHEN N.a_gc = N'G' THEN N.a_mebla ELSE 0 END AS a_gtutar, CASE WHEN N.a_gc = N'C' THEN N.a_mebla ELSE 0 END AS a_ctutar," &
-            " N.a_kkt_mas AS a_komtutar, S.a_adi AS a_subeadi, N.a_bloke, N.a_yer, N.a_banka_id, N.a_kkt_komy, N.a_yertur," &
+            " (SELECT MAX(K.a_mebla) FROM " & KUL.tper & "nakitgc AS K WHERE (N.a_tur = 65 AND ISNULL(N.a_bloke, 0) = 0 AND K.a_tur = 66 AND K.a_yertur = 65 AND K.a_yerid = N.a_id)" &
+            " OR (N.a_tur = 66 AND N.a_yertur <> 66 AND K.a_tur = N.a_yertur AND K.a_id = N.a_yerid)) AS a_komtutar, S.a_adi AS a_subeadi, N.a_bloke, N.a_yer, N.a_banka_id, N.a_kkt_komy, N.a_yertur," &
             " CU.a_adi AS Cusername, N.a_cdate, N.a_ctime, MU.a_adi AS Musername, N.a_mdate, N.a_mtime," &
             " H1.a_deger AS deger1, H2.a_deger AS deger2, H3.a_deger AS deger3, H4.a_deger AS deger4, H5.a_deger AS deger5" &
             " FROM " & KUL.tper & "nakitgc AS N LEFT OUTER JOIN " & KUL.tper & "maxid AS MX ON N.a_tur = MX.a_id" &

@@ -331,12 +331,6 @@ Partial Public Class BANKA_ISLEM
     End Sub
 
     '---------------------------------------------------------------- the voucher's boxes
-    ''' <summary>Taksit seçeneği ya da tutar değişince kart komisyonu (tutar × oran) gösterilir.</summary>
-    Private Sub Komisyon_Goster(sender As Object, e As EventArgs) Handles ComboBox6.SelectedIndexChanged, TNsayi1.xEYAZ_LostFocus
-        If Not ComboBox6.Visible OrElse ComboBox6.SelectedIndex < 0 Then Exit Sub
-        a_kkt_mas.Text = Format(kurus(TNsayi1.D_Deger * Val(ComboBox6.SelectedValue & "") / 100, 2), "###,##0.00")
-    End Sub
-
     ''' <summary>Tutar ve işlem tarihi: Enter sıradaki kutuya geçer; tutar yalnız sayı alır.</summary>
     Private Sub TNsayi1_xEYAZ_KeyDown(sender As Object, e As KeyEventArgs) Handles TNsayi1.xEYAZ_KeyDown, TbTarih5.xEYAZ_KeyDown
         If e.KeyCode = Keys.Enter Then e.Handled = True : Me.SelectNextControl(DirectCast(sender, Control), True, True, True, True)
