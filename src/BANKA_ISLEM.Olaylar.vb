@@ -142,10 +142,10 @@ Partial Public Class BANKA_ISLEM
     '---------------------------------------------------------------- the account of types 90 / 91
     ''' <summary>The accounting account of a bank money in / out slip: its id in TextBox12.Tag, its name in Label37.</summary>
     Private Sub Hesap_Oku(ByVal KOD As String)
-        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_kod, a_adi FROM " & KUL.tfrm & "muhpln WHERE a_kod = @KOD", "@KOD", KOD)
-        TextBox12.Tag = NULN(DT, 0, "a_id")
-        Label37.Text = NULA(DT, 0, "a_adi")
-        If DT.Rows.Count > 0 Then TextBox12.Text = NULA(DT, 0, "a_kod")
+        Dim HP As New sinifmuh
+        If HP.F_HP_BUL(KOD) Then TextBox12.Text = HP.BILGI.a_02_kod
+        TextBox12.Tag = HP.BILGI.a_01_id
+        Label37.Text = HP.BILGI.a_03_adi
     End Sub
 
     Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click

@@ -100,9 +100,10 @@ Public Class DEKONT_ISLEM
 
     ''' <summary>The accounting account of code KOD, as the bank slip reads its account.</summary>
     Private Sub Hesap_Oku(ByVal KOD As String)
-        Dim DT As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tfrm & "muhpln WHERE a_kod = @KOD", "@KOD", KOD)
-        TextBox2.Tag = NULN(DT, 0, "a_id")
-        Label12.Text = NULA(DT, 0, "a_adi")
+        Dim HP As New sinifmuh
+        HP.F_HP_BUL(KOD)
+        TextBox2.Tag = HP.BILGI.a_01_id
+        Label12.Text = HP.BILGI.a_03_adi
     End Sub
 
     Private Sub B_HESAP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_HESAP.Click
