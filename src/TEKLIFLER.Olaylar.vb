@@ -6,6 +6,9 @@ Imports eyaz.eyazdll4
 ' Teklifmas instead of TeklifRmas) and the order form (SIPARIS: load, buttons, customer and lines).
 Partial Public Class TEKLIFLER
 
+    ''' <summary>The print kinds of the offer and its revisions (ComboBox8), as the print picks the layout by them.</summary>
+    Friend Shared ReadOnly BASKI_TURLERI As String() = {"Standart", "Özel", "Özel İsk.", "Özel KDVsiz", "Özel KDVsiz İsk.", "Dövizli", "Dövizli İsk.", "Grafik", "Kullanıcı Tanımlı", "Kare Barkod"}
+
     ''' <summary>No piece builds the form: its layout (InitializeComponent) is laid out here, as the other document forms' constructors do.</summary>
     Public Sub New()
         InitializeComponent()
@@ -50,16 +53,9 @@ Partial Public Class TEKLIFLER
         ComboBox9.Items.Add(Sozlukde_Bul("Satış Faturaları", L_LISAN))
         ComboBox9.SelectedIndex = 0
         ComboBox8.Items.Clear()
-        ComboBox8.Items.Add(Sozlukde_Bul("Standart", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Özel", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Özel İsk.", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Özel KDVsiz", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Özel KDVsiz İsk.", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Dövizli", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Dövizli İsk.", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Grafik", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Kullanıcı Tanımlı", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Kare Barkod", L_LISAN))
+        For Each T As String In TEKLIFLER.BASKI_TURLERI
+            ComboBox8.Items.Add(Sozlukde_Bul(T, L_LISAN))
+        Next
         ComboBox8.SelectedIndex = 0
         ComboBox11.Items.Clear()
         ComboBox11.Items.Add(Sozlukde_Bul("Alış Fat.", L_LISAN))

@@ -15,16 +15,9 @@ Partial Public Class TEKLIFLER_R
         ComboBox3.Items.Add(XL_Tumu) : ComboBox3.Items.Add(XL_ONAYLI) : ComboBox3.Items.Add(XL_ONAYSIZ)
         ComboBox3.SelectedIndex = 0
         ComboBox8.Items.Clear()
-        ComboBox8.Items.Add(Sozlukde_Bul("Standart", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Özel", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Özel İsk.", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Özel KDVsiz", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Özel KDVsiz İsk.", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Dövizli", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Dövizli İsk.", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Grafik", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Kullanıcı Tanımlı", L_LISAN))
-        ComboBox8.Items.Add(Sozlukde_Bul("Kare Barkod", L_LISAN))
+        For Each T As String In TEKLIFLER.BASKI_TURLERI
+            ComboBox8.Items.Add(Sozlukde_Bul(T, L_LISAN))
+        Next
         ComboBox8.SelectedIndex = 0
 
         tur_doldur(ComboBox1)
