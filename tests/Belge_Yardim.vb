@@ -27,6 +27,26 @@ Public Module Belge_Yardim
         G.GridView1.SetRowCellValue(Satir, Sutun, Deger)
     End Sub
 
+    ''' <summary>An approved order of type Tur (33 received, 34 given) on SIPARIS, one line of Miktar × Fiyat of the stock; its id.</summary>
+    Public Function Siparis_Ac(ByVal Tur As Integer, ByVal Cari As String, ByVal Stok As String, ByVal Miktar As Double, ByVal Fiyat As Double) As Long
+        Dim S As New GALBEREX.SIPARIS
+        S.Show()
+        S.ComboBox2.SelectedValue = Tur
+        S.Button3.PerformClick()
+        S.Button10.PerformClick()
+        S.TextBox8.Text = Oturum.Kod("B")
+        S.TextBox19.Text = Cari
+        S.TextBox19_LostFocus(S.TextBox19, EventArgs.Empty)
+        Hucre_Yaz(S.XGrid1, 0, "skod", Stok)
+        Hucre_Yaz(S.XGrid1, 0, "sbrmmik", Miktar)
+        Hucre_Yaz(S.XGrid1, 0, "sbrmfiy", Fiyat)
+        S.Button7.PerformClick()
+        S.BFis_Kaydet.PerformClick()
+        Dim ID As Long = Val(S.K_ID.Text)
+        S.Close()
+        Return ID
+    End Function
+
     ''' <summary>Arms the next look-up (A_YARDIM) that opens: the record whose code is KOD is searched for and picked (closed when it is not listed).</summary>
     Public Sub Listeden_Sec(ByVal KOD As String)
         Arayuz.Acilinca(Of GALBEREX.A_YARDIM)(Sub(Y)

@@ -352,21 +352,7 @@ Public Class Fatura_Al_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Cari As String = Cari_Ac(), Stok As String = Stok_Ac(10, 30)
-                            Dim S As New GALBEREX.SIPARIS
-                            S.Show()
-                            S.ComboBox2.SelectedValue = 34
-                            S.Button3.PerformClick()
-                            S.Button10.PerformClick()
-                            S.TextBox8.Text = Oturum.Kod("B")
-                            S.TextBox19.Text = Cari
-                            S.TextBox19_LostFocus(S.TextBox19, EventArgs.Empty)
-                            Hucre_Yaz(S.XGrid1, 0, "skod", Stok)
-                            Hucre_Yaz(S.XGrid1, 0, "sbrmmik", 4)
-                            Hucre_Yaz(S.XGrid1, 0, "sbrmfiy", 30)
-                            S.Button7.PerformClick()
-                            S.BFis_Kaydet.PerformClick()
-                            Dim SID As Long = Val(S.K_ID.Text)
-                            S.Close()
+                            Dim SID As Long = Siparis_Ac(34, Cari, Stok, 4, 30)
 
                             Dim A As New GALBEREX.FATURA_AL
                             A.MdiParent = GALBEREX.genel.F_ANA

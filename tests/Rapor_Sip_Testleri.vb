@@ -3,31 +3,14 @@ Imports eyaz.eyazdll4
 ''' <summary>The order report (rapor_sip): the customer code box narrows the list to that customer's orders.</summary>
 Public Class Rapor_Sip_Testleri
 
-    Private Shared Sub Siparis_Ac(ByVal Cari As String, ByVal Stok As String)
-        Dim S As New GALBEREX.SIPARIS
-        S.Show()
-        S.ComboBox2.SelectedValue = 33
-        S.Button3.PerformClick()
-        S.Button10.PerformClick()
-        S.TextBox8.Text = Oturum.Kod("B")
-        S.TextBox19.Text = Cari
-        S.TextBox19_LostFocus(S.TextBox19, EventArgs.Empty)
-        Hucre_Yaz(S.XGrid1, 0, "skod", Stok)
-        Hucre_Yaz(S.XGrid1, 0, "sbrmmik", 4)
-        Hucre_Yaz(S.XGrid1, 0, "sbrmfiy", 10)
-        S.Button7.PerformClick()
-        S.BFis_Kaydet.PerformClick()
-        S.Close()
-    End Sub
-
     <Fact>
     Public Sub Cari_kodu_listeyi_o_carinin_siparislerine_suzer()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Stok As String = Stok_Ac(10, 10)
                             Dim Cari As String = Cari_Ac()
-                            Siparis_Ac(Cari, Stok)
-                            Siparis_Ac(Cari_Ac(), Stok)
+                            Siparis_Ac(33, Cari, Stok, 4, 10)
+                            Siparis_Ac(33, Cari_Ac(), Stok, 4, 10)
                             Dim F As New GALBEREX.rapor_sip
                             F.Show()
                             F.ComboBox4.Text = Sozlukde_Bul("Alınan Siparişler", L_LISAN)

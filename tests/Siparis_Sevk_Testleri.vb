@@ -9,21 +9,7 @@ Public Class Siparis_Sevk_Testleri
                             Oturum.Ac()
                             Dim Cari As String = Cari_Ac()
                             Dim Stok As String = Stok_Ac(10, 30)
-                            Dim S As New GALBEREX.SIPARIS
-                            S.Show()
-                            S.ComboBox2.SelectedValue = 33
-                            S.Button3.PerformClick()
-                            S.Button10.PerformClick()
-                            S.TextBox8.Text = Oturum.Kod("B")
-                            S.TextBox19.Text = Cari
-                            S.TextBox19_LostFocus(S.TextBox19, EventArgs.Empty)
-                            Hucre_Yaz(S.XGrid1, 0, "skod", Stok)
-                            Hucre_Yaz(S.XGrid1, 0, "sbrmmik", 5)
-                            Hucre_Yaz(S.XGrid1, 0, "sbrmfiy", 30)
-                            S.Button7.PerformClick()
-                            S.BFis_Kaydet.PerformClick()
-                            Dim SID As Long = Val(S.K_ID.Text)
-                            S.Close()
+                            Dim SID As Long = Siparis_Ac(33, Cari, Stok, 5, 30)
                             ' a_kapat has no default in the schema yet: an order is open until it is closed
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipmas SET a_kapat = 0 WHERE a_tur = 33 AND a_id = @ID AND a_kapat IS NULL", "@ID", SID)
                             Assert.Equal(1, NULN(Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "sipmas WHERE a_tur = 33 AND a_id = @ID", "@ID", SID), 0, "a_kesin"))
