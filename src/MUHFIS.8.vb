@@ -26,9 +26,10 @@ Partial Public Class MUHFIS
         sor = sor & " a_tur, a_id, a_kod, a_bno, a_yevmno, a_tarih, a_ack, a_borc, a_alacak, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime," & vbCrLf
         sor = sor & " a_bloke, a_kesin, a_grup1, a_grup2, a_grup3, a_grup4, a_statu" & vbCrLf
         sor = sor & " )" & vbCrLf
-        ' The copy takes its own id and number (the id padded to ten digits, as a new voucher's) and
-        ' is left unapproved, to be opened and approved; every other header value is carried over.
-        sor = sor & " SELECT a_tur, " & fid & " AS a_id, N'" & Format(fid, "0000000000") & "' AS a_kod, a_bno, a_yevmno, a_tarih, a_ack, a_borc, a_alacak, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime," & vbCrLf
+        ' Only a_id changes. Every other header value, including creator, dates and status, is
+        ' carried over unchanged.
+        ' The one exception is the approval (a_kesin): the copy is left unapproved, to be opened and approved.
+        sor = sor & " SELECT a_tur, " & fid & " AS a_id, a_kod, a_bno, a_yevmno, a_tarih, a_ack, a_borc, a_alacak, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime," & vbCrLf
         sor = sor & " a_bloke, 0 AS a_kesin, a_grup1, a_grup2, a_grup3, a_grup4, a_statu" & vbCrLf
         sor = sor & " FROM " & KUL.tper & "muhmas" & vbCrLf
         sor = sor & " WHERE (a_tur = " & ftur & ") AND (a_id = " & oid & ")" & vbCrLf

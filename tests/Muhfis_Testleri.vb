@@ -128,7 +128,7 @@ Public Class Muhfis_Testleri
                             Assert.Equal(4, D.Rows.Cast(Of DataRow)().Select(Function(R) CInt(R("a_sira"))).Distinct().Count())
                         End Sub)
     End Sub
-    ''' <summary>"Fiş Kopyala" copies an approved voucher under a number of its own, unapproved: opened and approved, it reaches the trial balance (mizdet).</summary>
+    ''' <summary>"Fiş Kopyala" copies an approved voucher unapproved: opened, given a number of its own and approved, it reaches the trial balance (mizdet).</summary>
     <Fact>
     Public Sub Kopyalanan_fis_acilip_onaylanir()
         Arayuz.Calistir(Sub()
@@ -150,6 +150,7 @@ Public Class Muhfis_Testleri
                             Assert.NotEqual(ID, Kopya)
                             Sec(Kopya)
                             F.Button4.PerformClick()
+                            F.TextBox7.Text = Oturum.Kod("K")
                             F.BFis_Kaydet.PerformClick()
                             F.Close()
                             Dim M = Oturum.Tablo("SELECT a_kod, a_kesin FROM " & KUL.tper & "muhmas WHERE a_tur = 45 AND a_id IN (@A, @B) ORDER BY a_id", "@A", ID, "@B", Kopya)
