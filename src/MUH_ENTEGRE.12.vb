@@ -62,12 +62,7 @@ Partial Public Class MUH_ENTEGRE
                     SQL_1 = SQL_1 & " WHERE (a_id = " & E_IDD & ")"
                     SQL_KOS(SQL_1, False)
                 Case Sozlukde_Bul("Döviz Değerleme", L_LISAN)
-                    ' The account's line (E_IDD) carries the currency with no foreign amount, so its
-                    ' next revaluation starts from the revalued local balance.
-                    For Each T As String In {"muhdet", "mizdet"}
-                        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & T & " SET a_did = @DID, a_dtut = 0, a_dtuta = 0 WHERE a_tur = 45 AND a_id = @EB AND a_kod = @HID",
-                                                             "@DID", CInt(Val(ComboBox3.SelectedValue)), "@EB", EB, "@HID", E_IDD)
-                    Next
+
             End Select
         Else
             SQL_1 = "Update " & KUL.tper & "nakitgc"

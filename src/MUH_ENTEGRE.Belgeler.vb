@@ -24,11 +24,6 @@ Partial Public Class MUH_ENTEGRE
         Return New Fis_Satiri With {.Kod = Trim(Kod), .Borc = If(Borcmu, Tutar, 0), .Alacak = If(Borcmu, 0, Tutar), .Hata = Hata, .HTur = HTur, .HId = HId, .HKod = HKod, .HAdi = HAdi}
     End Function
 
-    ''' <summary>The card's own account, else the template's.</summary>
-    Private Shared Function Ilk(ByVal Kart As String, ByVal Sablon As String) As String
-        Return If(Trim(Kart) <> "", Kart, Sablon)
-    End Function
-
     ''' <summary>The chosen integration template's (ComboBox5) row of a tbl_me_ table.</summary>
     Private Function Sablon(ByVal Tablo As String) As DataTable
         Return Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT * FROM tbl_me_" & Tablo & " WHERE a_fid = @F AND a_sabid = @S", "@F", CInt(Val(KUL.FIRMA)), "@S", CInt(Val(ComboBox5.SelectedValue & "")))
@@ -67,7 +62,7 @@ Partial Public Class MUH_ENTEGRE
         Dim Iade As Boolean = If(Satis, Tur = 12 Or Tur = 13, Tur = 20)
         Dim CariBorc As Boolean = (Satis <> Iade)
         Dim ME_C As DataTable = Sablon("cari"), ME_S As DataTable = Sablon("stokfis"), ME_F As DataTable = Sablon("fatura")
-        L.Add(Satir(If(Satis, Ilk(G.X_NULA(X, "aliskod"), NULA(ME_C, 0, "a_alici")), Ilk(G.X_NULA(X, "satiskod"), NULA(ME_C, 0, "a_satici"))), G.X_NULD(X, "a_tuttop"), CariBorc,
+        L.Add(Satir(If(Satis, If(Trim(G.X_NULA(X, "aliskod")) <> "", G.X_NULA(X, "aliskod"), NULA(ME_C, 0, "a_alici")), If(Trim(G.X_NULA(X, "satiskod")) <> "", G.X_NULA(X, "satiskod"), NULA(ME_C, 0, "a_satici"))), G.X_NULD(X, "a_tuttop"), CariBorc,
                     "hata", "Cari", CLng(G.X_NULN(X, "c_id")), G.X_NULA(X, "c_kod"), G.X_NULA(X, "c_adi")))
 
         Dim DT As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT D.a_stok_id, S.a_kod, S.a_adi, S.a_msatis, S.a_mydsatis, S.a_msatis_iade, S.a_msatis_indirim," &
@@ -78,12 +73,12 @@ Partial Public Class MUH_ENTEGRE
         For I As Integer = 0 To DT.Rows.Count - 1
             Dim Hesap, Indirim As String
             If Satis Then
-                Hesap = If(Iade, Ilk(NULA(DT, I, "a_msatis_iade"), NULA(ME_S, 0, "a_satisiade")),
-                        If(G.X_NULN(X, "a_yurtdisi") <> 0, Ilk(NULA(DT, I, "a_mydsatis"), NULA(ME_S, 0, "a_ydsatis")), Ilk(NULA(DT, I, "a_msatis"), NULA(ME_S, 0, "a_satis"))))
-                Indirim = Ilk(NULA(DT, I, "a_msatis_indirim"), NULA(ME_S, 0, "a_satisindirim"))
+                Hesap = If(Iade, If(Trim(NULA(DT, I, "a_msatis_iade")) <> "", NULA(DT, I, "a_msatis_iade"), NULA(ME_S, 0, "a_satisiade")),
+                        If(G.X_NULN(X, "a_yurtdisi") <> 0, If(Trim(NULA(DT, I, "a_mydsatis")) <> "", NULA(DT, I, "a_mydsatis"), NULA(ME_S, 0, "a_ydsatis")), If(Trim(NULA(DT, I, "a_msatis")) <> "", NULA(DT, I, "a_msatis"), NULA(ME_S, 0, "a_satis"))))
+                Indirim = If(Trim(NULA(DT, I, "a_msatis_indirim")) <> "", NULA(DT, I, "a_msatis_indirim"), NULA(ME_S, 0, "a_satisindirim"))
             Else
-                Hesap = If(Iade, Ilk(NULA(DT, I, "a_malim_iade"), NULA(ME_S, 0, "a_alisiade")), Ilk(NULA(DT, I, "a_malim"), NULA(ME_S, 0, "a_ticarimal")))
-                Indirim = Ilk(NULA(DT, I, "a_malim_indirim"), NULA(ME_S, 0, "a_alisindirim"))
+                Hesap = If(Iade, If(Trim(NULA(DT, I, "a_malim_iade")) <> "", NULA(DT, I, "a_malim_iade"), NULA(ME_S, 0, "a_alisiade")), If(Trim(NULA(DT, I, "a_malim")) <> "", NULA(DT, I, "a_malim"), NULA(ME_S, 0, "a_ticarimal")))
+                Indirim = If(Trim(NULA(DT, I, "a_malim_indirim")) <> "", NULA(DT, I, "a_malim_indirim"), NULA(ME_S, 0, "a_alisindirim"))
             End If
             Dim Isk As Double = NULD(DT, I, "a_isktut"), Net As Double = NULD(DT, I, "a_tutar") - NULD(DT, I, "a_kdvtut")
             L.Add(Satir(Hesap, Net + Isk, Not CariBorc, "hatas", "Stok", NULN(DT, I, "a_stok_id"), NULA(DT, I, "a_kod"), NULA(DT, I, "a_adi")))
@@ -149,14 +144,14 @@ Partial Public Class MUH_ENTEGRE
         Dim Normal As Fis_Satiri
         If Tur = 23 Or Tur = 24 Then
             Dim ME_C As DataTable = Sablon("cari")
-            L.Add(Satir(If(Tur = 24, Ilk(G.X_NULA(X, "satiskod"), NULA(ME_C, 0, "a_satici")), Ilk(G.X_NULA(X, "aliskod"), NULA(ME_C, 0, "a_alici"))), Tutar, Tur = 24,
+            L.Add(Satir(If(Tur = 24, If(Trim(G.X_NULA(X, "satiskod")) <> "", G.X_NULA(X, "satiskod"), NULA(ME_C, 0, "a_satici")), If(Trim(G.X_NULA(X, "aliskod")) <> "", G.X_NULA(X, "aliskod"), NULA(ME_C, 0, "a_alici"))), Tutar, Tur = 24,
                         "hata", "Cari", CLng(G.X_NULN(X, "c_id")), G.X_NULA(X, "cari_kod"), G.X_NULA(X, "cari_adi")))
             Normal = Satir(G.X_NULA(X, "a_normal_muhkod"), Tutar, Tur <> 24, "hatai", "İşlem", CLng(G.X_NULN(X, "a_id")), G.X_NULA(X, "m_bno"), G.X_NULA(X, "m_adi"))
         Else
             L.Add(Satir(NULA(Sablon("bordro"), 0, "a_net"), Tutar, Tur <> 81, "hatap", "Personel", CLng(G.X_NULN(X, "a_personel_id")), G.X_NULA(X, "a_kod"), G.X_NULA(X, "a_adi")))
             Normal = Satir(G.X_NULA(X, "a_normal_muhkod"), Tutar, Tur = 81, "hatan", "İşlem", CLng(G.X_NULN(X, "a_id")), G.X_NULA(X, "m_bno"), G.X_NULA(X, "m_adi"))
-            If G.X_NULA(X, "a_odyer") = "Kasa" Then Normal = Satir(Ilk(G.X_NULA(X, "a_kasa_muhkod"), NULA(Sablon("kasa"), 0, "a_gvmal")), Tutar, Tur = 81, "hatak", "Kasa", CLng(G.X_NULN(X, "a_kasa_id")), G.X_NULA(X, "a_kasa_kod"), G.X_NULA(X, "a_kasa_adi"))
-            If G.X_NULA(X, "a_odyer") = "Banka" Then Normal = Satir(Ilk(G.X_NULA(X, "a_banka_muhkod"), NULA(Sablon("banka"), 0, "a_carihesap")), Tutar, Tur = 81, "hatab", "Banka", CLng(G.X_NULN(X, "a_banka_id")), G.X_NULA(X, "a_banka_kod"), G.X_NULA(X, "a_banka_adi"))
+            If G.X_NULA(X, "a_odyer") = "Kasa" Then Normal = Satir(If(Trim(G.X_NULA(X, "a_kasa_muhkod")) <> "", G.X_NULA(X, "a_kasa_muhkod"), NULA(Sablon("kasa"), 0, "a_gvmal")), Tutar, Tur = 81, "hatak", "Kasa", CLng(G.X_NULN(X, "a_kasa_id")), G.X_NULA(X, "a_kasa_kod"), G.X_NULA(X, "a_kasa_adi"))
+            If G.X_NULA(X, "a_odyer") = "Banka" Then Normal = Satir(If(Trim(G.X_NULA(X, "a_banka_muhkod")) <> "", G.X_NULA(X, "a_banka_muhkod"), NULA(Sablon("banka"), 0, "a_carihesap")), Tutar, Tur = 81, "hatab", "Banka", CLng(G.X_NULN(X, "a_banka_id")), G.X_NULA(X, "a_banka_kod"), G.X_NULA(X, "a_banka_adi"))
         End If
         L.Add(Normal)
         Return L
@@ -192,7 +187,7 @@ Partial Public Class MUH_ENTEGRE
         L.Add(Satir(NULA(ME_M, 0, "a_gyg"), Mebla, True, "hatag", "İşlem", CLng(XGrid7.X_NULN(X, "a_id")), XGrid7.X_NULA(X, "m_bno"), XGrid7.X_NULA(X, "m_adi")))
         L.Add(Satir(Kdv_Hesap, Kdv, True, "hatak", "Kdv", CLng(XGrid7.X_NULN(X, "a_ykdv")), "% " & XGrid7.X_NULA(X, "a_ykdv"), "KDV Oranı"))
         L.Add(Satir(NULA(ME_M, 0, "a_ovf"), Gvs, False, "hatag", "İşlem", CLng(XGrid7.X_NULN(X, "a_id")), XGrid7.X_NULA(X, "m_bno"), XGrid7.X_NULA(X, "m_adi")))
-        L.Add(Satir(Ilk(XGrid7.X_NULA(X, "satiskod"), NULA(Sablon("cari"), 0, "a_satici")), Mebla + Kdv - Gvs, False, "hata", "Cari", CLng(XGrid7.X_NULN(X, "c_id")), XGrid7.X_NULA(X, "cari_kod"), XGrid7.X_NULA(X, "cari_adi")))
+        L.Add(Satir(If(Trim(XGrid7.X_NULA(X, "satiskod")) <> "", XGrid7.X_NULA(X, "satiskod"), NULA(Sablon("cari"), 0, "a_satici")), Mebla + Kdv - Gvs, False, "hata", "Cari", CLng(XGrid7.X_NULN(X, "c_id")), XGrid7.X_NULA(X, "cari_kod"), XGrid7.X_NULA(X, "cari_adi")))
         Return L
     End Function
 
@@ -208,12 +203,12 @@ Partial Public Class MUH_ENTEGRE
             " FROM " & KUL.tper & "stkhdet AS D LEFT OUTER JOIN " & KUL.tfrm & "stok AS S ON S.a_id = D.a_stok_id WHERE D.a_tur = @TUR AND D.a_id = @ID ORDER BY D.a_sira",
             "@TUR", CInt(G.X_NULN(X, "a_tur")), "@ID", CLng(G.X_NULN(X, "a_id")))
         For I As Integer = 0 To DT.Rows.Count - 1
-            Dim Stok As Fis_Satiri = Satir(Ilk(NULA(DT, I, "a_malim"), NULA(ME_S, 0, "a_ticarimal")), NULD(DT, I, "a_net"), Giris, "hataal", "Stok", NULN(DT, I, "a_stok_id"), NULA(DT, I, "a_kod"), NULA(DT, I, "a_adi"))
+            Dim Stok As Fis_Satiri = Satir(If(Trim(NULA(DT, I, "a_malim")) <> "", NULA(DT, I, "a_malim"), NULA(ME_S, 0, "a_ticarimal")), NULD(DT, I, "a_net"), Giris, "hataal", "Stok", NULN(DT, I, "a_stok_id"), NULA(DT, I, "a_kod"), NULA(DT, I, "a_adi"))
             L.Add(Stok)
             If Giris Then
-                L.Add(Satir(Ilk(NULA(DT, I, "a_muretim_giris"), NULA(ME_S, 0, "a_uretim")), NULD(DT, I, "a_net"), False, "hataug", "Stok", Stok.HId, Stok.HKod, Stok.HAdi))
+                L.Add(Satir(If(Trim(NULA(DT, I, "a_muretim_giris")) <> "", NULA(DT, I, "a_muretim_giris"), NULA(ME_S, 0, "a_uretim")), NULD(DT, I, "a_net"), False, "hataug", "Stok", Stok.HId, Stok.HKod, Stok.HAdi))
             Else
-                L.Add(Satir(Ilk(NULA(DT, I, "a_msarf"), NULA(ME_S, 0, "a_sarf")), NULD(DT, I, "a_net"), True, "hatauc", "Stok", Stok.HId, Stok.HKod, Stok.HAdi))
+                L.Add(Satir(If(Trim(NULA(DT, I, "a_msarf")) <> "", NULA(DT, I, "a_msarf"), NULA(ME_S, 0, "a_sarf")), NULD(DT, I, "a_net"), True, "hatauc", "Stok", Stok.HId, Stok.HKod, Stok.HAdi))
             End If
         Next
         Return L
@@ -235,11 +230,11 @@ Partial Public Class MUH_ENTEGRE
             " CASE WHEN X.mf_id IS NULL THEN 0 ELSE 45 END AS mf_tur, @TAR AS a_tarih, N'Döviz Değerleme' AS m_adi, N'Döviz Değerleme' AS m_ack" &
             " FROM (SELECT H.a_id, H.a_kod AS a_hkod, H.a_kod AS m_bno, H.a_adi, V.a_kod AS a_tur, SUM(D.a_borc) AS top_borc, SUM(D.a_alacak) AS top_alacak," &
             " SUM(D.a_borc - D.a_alacak) AS bakiye, SUM(D.a_dtut) AS top_borcd, SUM(D.a_dtuta) AS top_alacakd, SUM(D.a_dtut - D.a_dtuta) AS bakiyed," &
-            " MAX(CASE WHEN D.a_tur = 45 AND D.a_dtut = 0 AND D.a_dtuta = 0 AND D.a_borc + D.a_alacak <> 0 THEN D.a_id END) AS mf_id" &
+            " MAX(CASE WHEN D.a_tur = 45 AND D.a_dtut = 0 AND D.a_dtuta = 0 AND D.a_borc + D.a_alacak <> 0 AND D.a_ack LIKE @ACK THEN D.a_id END) AS mf_id" &
             " FROM " & KUL.tper & "muhdet AS D INNER JOIN " & KUL.tfrm & "muhpln AS H ON H.a_id = D.a_kod LEFT OUTER JOIN tbl_doviz AS V ON V.a_id = D.a_did" &
             " WHERE D.a_did = @DID AND D.a_tarih BETWEEN @T1 AND @T2 GROUP BY H.a_id, H.a_kod, H.a_adi, V.a_kod) AS X ORDER BY X.a_hkod"
         Dim Prm As New List(Of Object)({"@KUR", Kur, "@TAR", TbTarih2.TextBox1.Text, "@DID", CInt(Val(ComboBox3.SelectedValue)),
-                                       "@T1", Tarih_Prm(TbTarih1.TextBox1.Text), "@T2", Tarih_Prm(TbTarih2.TextBox1.Text)})
+                                       "@T1", Tarih_Prm(TbTarih1.TextBox1.Text), "@T2", Tarih_Prm(TbTarih2.TextBox1.Text), "@ACK", "%Döviz Değerleme"})
         XGrid11.DataSource = Liste_Al(SQL, Prm, "hatak", "hataz")
     End Sub
 
@@ -254,6 +249,22 @@ Partial Public Class MUH_ENTEGRE
             Satir(XGrid11.X_NULA(X, "a_hkod"), Fark, True, Hata, "Hesap", CLng(XGrid11.X_NULN(X, "a_id")), XGrid11.X_NULA(X, "a_hkod"), XGrid11.X_NULA(X, "a_adi")),
             Satir(NULA(ME_K, 0, If(Fark > 0, "a_kar", "a_zarar")), Fark, False, Hata, "Kambiyo", 0, "", If(Fark > 0, "Kambiyo Karı", "Kambiyo Zararı"))}
     End Function
+
+    ''' <summary>
+    ''' The revaluation lines posted on the ticked accounts (still in no currency, with the description
+    ''' the posting writes) take the currency of ComboBox3 with no foreign amount, so the account's next
+    ''' revaluation starts from its revalued local balance and the listing finds its voucher.
+    ''' </summary>
+    Private Sub Doviz_Satirlarini_Isle()
+        For X As Integer = 0 To XGrid11.X_RowCount - 1
+            If Islenecek(XGrid11, X) Then
+                For Each T As String In {"muhdet", "mizdet"}
+                    Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & T & " SET a_did = @DID, a_dtut = 0, a_dtuta = 0 WHERE a_tur = 45 AND a_did = 0 AND a_kod = @HID AND a_ack LIKE @ACK",
+                                                         "@DID", CInt(Val(ComboBox3.SelectedValue)), "@HID", CLng(XGrid11.X_NULN(X, "a_id")), "@ACK", "%Döviz Değerleme")
+                Next
+            End If
+        Next
+    End Sub
 
     ''' <summary>The lines of the kind chosen in ComboBox6 for a row of its grid, or Nothing for the kinds that have their own check and staging.</summary>
     Private Function Belge_Satirlari() As Func(Of Integer, List(Of Fis_Satiri))

@@ -215,6 +215,7 @@ Partial Public Class MUH_ENTEGRE
             ' Toplu Entegrasyon: the staged lines of every ticked document post together, over their dates.
             Dim DT_T As DataTable = SQL_TABLO("SELECT MIN(a_tarih) AS T1, MAX(a_tarih) AS T2 FROM tbl_gmuhent", "DT", False, False, False)
             If ComboBox8.SelectedIndex = 1 AndAlso NULA(DT_T, 0, "T1") <> "" Then MUH_MUHASEBELESTIR(NULA(DT_T, 0, "T1"), NULA(DT_T, 0, "T2"), "")
+            If G Is XGrid11 Then Doviz_Satirlarini_Isle()
         Catch ex As Exception
             MKUTU(ex.Message, "T", "Hata")
         End Try

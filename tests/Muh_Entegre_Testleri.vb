@@ -284,7 +284,7 @@ Public Class Muh_Entegre_Testleri
     ''' <summary>
     ''' A USD account revalued with Toplu Entegrasyon: 100 USD booked at 30 on MUHFIS is worth 3500 at the last date's
     ''' rate 35, so the account is debited 500 against the template's exchange profit account; listed again it has no
-    ''' difference left and shows its voucher, which is cancelled.
+    ''' difference left and shows its voucher, which is cancelled. A USD line made by hand with no foreign amount is not taken for a posting.
     ''' </summary>
     <Fact>
     Public Sub Doviz_hesabi_toplu_entegrasyonla_degerlenir_ve_iptal_edilir()
@@ -311,6 +311,8 @@ Public Class Muh_Entegre_Testleri
                             Hucre_Yaz(M.XGrid1, 1, "salacak", 3000)
                             M.Button7.PerformClick()
                             M.BFis_Kaydet.PerformClick()
+                            ' a line made by hand in USD with no foreign amount is no revaluation
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "muhdet SET a_did = @D, a_dtut = 0, a_dtuta = 0 WHERE a_tur = 45 AND a_id = @I AND a_kod = @H", "@D", USD, "@I", CLng(Val(M.K_ID.Text)), "@H", Hesap_Id(HT))
                             M.Close()
 
                             Dim F As New GALBEREX.MUH_ENTEGRE
@@ -324,6 +326,7 @@ Public Class Muh_Entegre_Testleri
                             Dim Satir = Function() CType(F.XGrid11.DataSource, DataTable).Select("a_hkod = '" & HD & "'")(0)
                             Assert.Equal(500.0, CDbl(Satir()("a_fark")), 2)
                             Assert.Equal("Kar", CStr(Satir()("a_farktur")))
+                            Assert.Equal(0, CInt(CType(F.XGrid11.DataSource, DataTable).Select("a_hkod = '" & HT & "'")(0)("mf_tur")))
                             Satir()("a_sec") = True
                             F.B_KAYIT.PerformClick()
 
