@@ -1244,7 +1244,8 @@ Partial Public Class CARI
         D.DOK_TUR.Text = "C" : D.K_ID.Text = K_ID.Text
         D.Button40.Text = Button40.Text : D.Button40.Tag = Button40.Tag
         D.D_ORJINAL.Text = D_ORJINAL.Text : D.D_ARSIV.Text = D_ARSIV.Text
-        If sender Is Button48 Then D.Button48_Click(sender, e) Else D.Button49_Click(sender, e)
+        D.Show() : D.GroupBox3.Visible = True
+        If sender Is Button48 Then D.Button48.PerformClick() Else D.Button49.PerformClick()
         D.Dispose()
     End Sub
 End Class

@@ -373,7 +373,7 @@ Public Class Dokuman_Takip
     ''' Stores a gzip-compressed, hex-encoded copy of the original file in a_dokuman of an already
     ''' saved entry.
     ''' </summary>
-    Friend Sub Button48_Click(sender As Object, e As EventArgs) Handles Button48.Click
+    Private Sub Button48_Click(sender As Object, e As EventArgs) Handles Button48.Click
         Dim Sorgu As String = ""
         Dim nb As Integer = 0
         Dim SA As Long = 0
@@ -538,7 +538,7 @@ Public Class Dokuman_Takip
     ''' Restores the file from a_dokuman by reversing Button48: hex decode, gunzip, write, then
     ''' open.
     ''' </summary>
-    Friend Sub Button49_Click(sender As Object, e As EventArgs) Handles Button49.Click
+    Private Sub Button49_Click(sender As Object, e As EventArgs) Handles Button49.Click
         Dim Sorgu As String = ""
         Dim adtab As New DataTable
         Dim nk As String = ""

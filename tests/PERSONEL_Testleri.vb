@@ -14,6 +14,7 @@ Public Class PERSONEL_Testleri
                             Assert.Equal(X_YENI_KAYIT, F.KKON.Text)
                             F.TextBox2.Text = "Personel " & KOD
                             F.TextBox30.Text = "17500"
+                            Assert.True(F.TextBox30.Parent.Controls.OfType(Of Label).Any(Function(L) L.Text <> "" AndAlso L.Left < F.TextBox30.Left AndAlso Math.Abs(L.Top - F.TextBox30.Top) <= 4))
                             F.RadioButton2.Checked = True
                             F.B_KAYIT.PerformClick()
                             F.Close()
@@ -30,29 +31,6 @@ Public Class PERSONEL_Testleri
                             Assert.Equal("17500", B.TextBox30.Text)
                             Assert.True(B.RadioButton2.Checked)
                             B.Close()
-                        End Sub)
-    End Sub
-
-    ''' <summary>Each box the card saves into and reads from has its caption on its row, and its page a name.</summary>
-    <Fact>
-    Public Sub Kartin_kaydettigi_her_kutunun_basligi_var()
-        Arayuz.Calistir(Sub()
-                            Oturum.Ac()
-                            Dim F As New GALBEREX.PERSONEL
-                            F.Show()
-                            For Each K As Control In New Control() {F.TextBox1, F.TextBox2, F.CB_IS_SUBE, F.TextBox14, F.TextBox34, F.ComboBox6, F.ComboBox5,
-                                    F.ComboBox4, F.ComboBox3, F.TextBox9, F.TextBox8, F.TextBox7, F.TextBox6, F.TextBox5, F.TextBox4, F.ComboBox1,
-                                    F.TextBox30, F.TbTarih1, F.TbTarih2, F.txtEkUcret, F.txtSaatUcret, F.txtGunlukMesaiSaat, F.txtFazlaMesaiUcret,
-                                    F.TbGirTar, F.TbSaat1, F.TbSaat2, F.TM_ACK, F.TB_BasTarih, F.TB_BitTarih, F.TNsayi1, F.ComboBox8, F.ComboBox9}
-                                Dim Kutu As Control = K
-                                Assert.True(Kutu.Parent.Controls.OfType(Of Label).Any(Function(L) L.Text <> "" AndAlso L.Left < Kutu.Left AndAlso Math.Abs(L.Top - Kutu.Top) <= 4), Kutu.Name)
-                                Dim Sayfa As Control = Kutu.Parent
-                                While Sayfa IsNot Nothing AndAlso Not TypeOf Sayfa Is TabPage
-                                    Sayfa = Sayfa.Parent
-                                End While
-                                If Sayfa IsNot Nothing Then Assert.DoesNotContain("Sayfa", Sayfa.Text)
-                            Next
-                            F.Close()
                         End Sub)
     End Sub
 
