@@ -340,8 +340,8 @@ Partial Public Class FATURA_SAT
 
     '---------------------------------------------------------------- the list's report, linked waybills, lines to cards and orders
 
-    ''' <summary>"Rapor" of the list's menu: the report options (GroupBox8) over the list.</summary>
-    Private Sub MenuItem36_Click(sender As Object, e As EventArgs) Handles MenuItem36.Click
+    ''' <summary>"Rapor" of the list's menu and the list's Rapor button: the report options (GroupBox8) over the list.</summary>
+    Private Sub MenuItem36_Click(sender As Object, e As EventArgs) Handles MenuItem36.Click, Button19.Click
         If ComboBox17.SelectedIndex < 0 Then ComboBox17.SelectedIndex = 0
         GroupBox8.BringToFront()
         GroupBox8.Visible = True
@@ -457,6 +457,87 @@ Partial Public Class FATURA_SAT
     ''' <summary>Lines tied to an order (a_sipdur 1, set by stok_fisi) are shown in their own colour.</summary>
     Private Sub XGrid1_XGrid_RowCellStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles XGrid1.XGrid_RowCellStyle
         If Val(XGrid1.X_NULA(e.RowHandle, "a_sipdur")) = 1 Then e.Appearance.BackColor = Color.LightYellow
+    End Sub
+
+    '---------------------------------------------------------------- the lines' menu, the list's İncele and the orders panel's Aktar
+
+    Private Sub MenuItem3_Click(sender As Object, e As EventArgs) Handles MenuItem3.Click
+        HIZ_DETAYBILGI()
+    End Sub
+
+    Private Sub MenuItem4_Click(sender As Object, e As EventArgs) Handles MenuItem4.Click
+        HIZ_IRSALIYEBAGLA()
+    End Sub
+
+    ''' <summary>"Sipariş Bağlantıları": the orders and offers the invoice's lines came from, as the sales waybill opens them.</summary>
+    Private Sub MenuItem5_Click(sender As Object, e As EventArgs) Handles MenuItem5.Click
+        Dim F As New SipTek_Baglanti
+        F.GelenYer = "IRSALIYE"
+        F.GelenIDD = Val(K_ID.Text)
+        F.GelenTUR = Val(FTUR.Tag)
+        F.Lbl_BelgeNo.Text = TextBox8.Text
+        F.Lbl_Cari.Text = Label27.Text
+        F.Lbl_IslemNo.Text = TextBox7.Text
+        F.ShowDialog()
+    End Sub
+
+    Private Sub MenuItem6_Click(sender As Object, e As EventArgs) Handles MenuItem6.Click
+        HIZ_TAKSITLISATIS()
+    End Sub
+
+    Private Sub MenuItem1_Click(sender As Object, e As EventArgs) Handles MenuItem1.Click
+        HIZ_SEC_SIL()
+    End Sub
+
+    ''' <summary>"İncele": the invoice chosen in the list opens as Düzelt opens it, read-only, as on the purchase invoice.</summary>
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
+        belge_duzelt()
+        Button7.Enabled = False
+        BFis_Kaydet.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' "Aktar": the selected open order lines of this customer (XGrid2, listed by SIP_BUL) become lines of the invoice, each
+    ''' value typed into its cell as a user does (the grid's change handler prices and saves it), and the orders close by what
+    ''' was taken (sipbag), as the barcode invoice's Aktar does. The panel is hidden meanwhile, so that moving through the
+    ''' cells does not list it again.
+    ''' </summary>
+    Private Sub Button25_Click(sender As Object, e As EventArgs) Handles Button25.Click
+        If BFis_Kaydet.Text = XL_ONAYIPTAL Then SORU("Uyarı", "Onaylanmış Bir Belgeye Sipariş Aktarılamaz.", "T") : Exit Sub
+        If KKON.Text = X_YENI_KAYIT Then
+            If EVRAK_EKLE() = False Then Exit Sub
+        End If
+        Dim SECILEN As New List(Of Integer)
+        For i As Integer = 0 To XGrid2.Rows.Count - 1
+            If XGrid2.Rows(i).Selected AndAlso XGrid2.X_NULA(i, "ckod") = TextBox19.Text AndAlso XGrid2.X_NULD(i, "kalan") > 0 Then SECILEN.Add(i)
+        Next
+        GroupBox4.Visible = False
+        For Each i As Integer In SECILEN
+            If XGrid1.Rows.Count = 0 OrElse XGrid1.X_NULN(XGrid1.Rows.Count - 1, "sid") <> 0 Then XGrid1.GridView1.AddNewRow()
+            Dim S As Integer = XGrid1.Rows.Count - 1
+            Hucreye_Yaz(S, "skod", XGrid2.X_NULA(i, "skod"))
+            If XGrid1.X_NULN(S, "sid") = 0 Then Continue For
+            Hucreye_Yaz(S, "skdvo", XGrid2.X_NULD(i, "a_kdv"))
+            Hucreye_Yaz(S, "sisko", XGrid2.X_NULD(i, "a_isk"))
+            Hucreye_Yaz(S, "sbrmfiy", XGrid2.X_NULD(i, "a_brmfiy"))
+            Hucreye_Yaz(S, "sbrmmik", XGrid2.X_NULD(i, "kalan"))
+            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipbag (a_siptur, a_sipid, a_sipsira, a_fistur, a_fisid, a_fissira) VALUES (@ST, @SI, @SS, @FT, @FI, @FS)",
+                "@ST", XGrid2.X_NULN(i, "a_tur"), "@SI", XGrid2.X_NULN(i, "a_id"), "@SS", XGrid2.X_NULN(i, "a_sira"), "@FT", Val(FTUR.Tag), "@FI", Val(K_ID.Text), "@FS", XGrid1.X_NULN(S, "sira"))
+            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipdet SET a_kapamik = a_kapamik + @MIK WHERE a_tur = @T AND a_id = @I AND a_sira = @S",
+                "@MIK", XGrid2.X_NULD(i, "kalan"), "@T", XGrid2.X_NULN(i, "a_tur"), "@I", XGrid2.X_NULN(i, "a_id"), "@S", XGrid2.X_NULN(i, "a_sira"))
+            SW = True
+            XGrid1.GridView1.SetRowCellValue(S, "a_sipdur", "1")
+            SW = False
+        Next
+        GroupBox4.Visible = True
+        SIP_BUL()
+        XGrid1.Focus()
+    End Sub
+
+    Private Sub Hucreye_Yaz(ByVal Satir As Integer, ByVal Sutun As String, ByVal Deger As Object)
+        XGrid1.GridView1.FocusedRowHandle = Satir
+        XGrid1.GridView1.FocusedColumn = XGrid1.GridView1.Columns(Sutun)
+        XGrid1.GridView1.SetRowCellValue(Satir, Sutun, Deger)
     End Sub
 
 End Class

@@ -177,4 +177,91 @@ Public Class Fatura_Sat_Olay_Testleri
                             Assert.Equal(120.0, NULD(S, 0, "a_tuttop"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>
+    ''' The lines' menu on a saved invoice: Detay Bilgi, İrsaliye and Sipariş Bağlantıları open for it; Seçilenleri Sil
+    ''' takes the selected line out of it; once approved, Taksitli Satış plans what is left.
+    ''' </summary>
+    <Fact>
+    Public Sub Satir_menusu_bilgileri_acar_secileni_siler_ve_taksitlendirir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Fatura(Cari_Ac(), Stok_Ac(20, 50))
+                            F.XGrid1.GridView1.AddNewRow()
+                            Hucre_Yaz(F.XGrid1, 1, "skod", Stok_Ac(20, 10))
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Dim Acilan As New List(Of String)
+                            Acilinca(Of GALBEREX.FATURA_DETBIL)(Sub(D)
+                                                                    Acilan.Add("DETBIL " & D.K_ID.Text)
+                                                                    D.Close()
+                                                                End Sub)
+                            F.MenuItem3.PerformClick()
+                            Acilinca(Of GALBEREX.FAT_IRS)(Sub(I)
+                                                              Acilan.Add("FAT_IRS " & I.K_ID.Text)
+                                                              I.Close()
+                                                          End Sub)
+                            F.MenuItem4.PerformClick()
+                            Acilinca(Of GALBEREX.SipTek_Baglanti)(Sub(S)
+                                                                      Acilan.Add("SIPTEK " & S.GelenIDD)
+                                                                      S.Close()
+                                                                  End Sub)
+                            F.MenuItem5.PerformClick()
+                            Assert.Equal(New String() {"DETBIL " & ID, "FAT_IRS " & ID, "SIPTEK " & ID}, Acilan.ToArray())
+                            F.XGrid1.GridView1.ClearSelection()
+                            F.XGrid1.GridView1.SelectRow(1)
+                            F.MenuItem1.PerformClick()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_sira FROM " & KUL.tper & "stkcdet WHERE a_tur = 11 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            F.BFis_Kaydet.PerformClick()
+                            Dim Borc As String = ""
+                            Acilinca(Of GALBEREX.TAKSIT)(Sub(T)
+                                                             Borc = T.L_BORC_TOPLAMI.Text
+                                                             T.Close()
+                                                         End Sub)
+                            F.MenuItem6.PerformClick()
+                            F.Close()
+                            ' 2 x 50 with VAT: the line left.
+                            Assert.Equal(120.0, Val(V_SIL(Borc)), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The orders panel's Aktar takes the customer's open order line onto the invoice and closes the order by it; back on the
+    ''' list, Rapor opens the report options and İncele opens the invoice read-only.
+    ''' </summary>
+    <Fact>
+    Public Sub Siparis_aktarilir_liste_raporu_ve_incele_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 120)
+                            Dim SIP As Long = Siparis_Ac(33, Cari, Stok, 5, 100)
+                            Dim F = Yeni_Fatura(Cari)
+                            F.ComboBox5.SelectedIndex = 1
+                            F.H_Combo.SelectedIndex = F.H_Combo.FindString("03")
+                            F.H_Islem.PerformClick()
+                            Assert.Equal(1, F.XGrid2.Rows.Count)
+                            F.XGrid2.Rows(0).Selected = True
+                            F.Button25.PerformClick()
+                            Assert.Equal(Stok, F.XGrid1.X_NULA(0, "skod"))
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Dim KOD As String = F.TextBox7.Text
+                            Assert.Equal(5.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @ID", "@ID", SIP), 0, "a_kapamik"), 2)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_fisid FROM " & KUL.tper & "sipbag WHERE a_siptur = 33 AND a_sipid = @S AND a_fistur = 11 AND a_fisid = @ID", "@S", SIP, "@ID", ID).Rows.Count)
+                            ' 5 x 100 with VAT.
+                            Assert.Equal(600.0, NULD(Oturum.Tablo("SELECT SUM(a_tutar) AS t FROM " & KUL.tper & "stkcdet WHERE a_tur = 11 AND a_id = @ID", "@ID", ID), 0, "t"), 2)
+                            F.Button7.PerformClick()
+                            Listele(F)
+                            F.Button19.PerformClick()
+                            Assert.True(F.GroupBox8.Visible)
+                            F.Button36.PerformClick()
+                            Dim T As DataTable = F.DGV1.GridView1.DataSource.Table
+                            F.DGV1.X_Secili_Satir = T.Rows.IndexOf(T.Select("a_tur = 11 AND a_id = " & ID)(0))
+                            F.Button9.PerformClick()
+                            Assert.Equal(KOD, F.TextBox7.Text)
+                            Assert.Equal(Stok, F.XGrid1.X_NULA(0, "skod"))
+                            Assert.False(F.Button7.Enabled)
+                            Assert.False(F.BFis_Kaydet.Enabled)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
