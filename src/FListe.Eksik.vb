@@ -19,6 +19,8 @@ Partial Public Class FListe
         Next
         XGrid1.X_Kolon_Ekle("T", 10, "@a_did", "a_did", 20, 10, "0", "", 0, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, FF)
         XGrid1.X_Tasarim_Yukle()
+        ' Several lines are selected for the buttons that work on the selected ones (Seçilen Satırları Sil, Seçilenlerin Fiyatlarını Güncelle, +).
+        XGrid1.GridView1.OptionsSelection.MultiSelect = True
     End Sub
 
     ''' <summary>Yeni liste için kart alanlarını boşaltır: tarihler bugün (günün başı / sonu), şube kullanıcının şubesi, liste aktif.</summary>

@@ -277,4 +277,24 @@ Partial Public Class FListe
         F.Show()
     End Sub
 
+    ''' <summary>Kopyala: the list chosen opens on the card as a new list with its lines; Kaydet writes it under the new code typed.</summary>
+    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
+        L_KKON.Tag = "0"
+        Liste_Ac(True)
+        If Val(L_KKON.Tag & "") = 0 Then Exit Sub
+        L_KKON.Tag = "0"
+        L_KKON.Text = X_YENI_KAYIT
+        L_KKON.ForeColor = Color.Green
+        TextBox4.Text = ""
+    End Sub
+
+    ''' <summary>"+" selects every line of the list and "-" none, for the buttons that work on the selected lines (as FAT_IRS's + and -).</summary>
+    Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
+        XGrid1.GridView1.SelectAll()
+    End Sub
+
+    Private Sub SimpleButton5_Click(sender As Object, e As EventArgs) Handles SimpleButton5.Click
+        XGrid1.GridView1.ClearSelection()
+    End Sub
+
 End Class

@@ -149,4 +149,42 @@ Public Class Stok_Olay_Testleri
                             P.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Kopyala opens the chosen price list as a new one with its lines, which Kaydet writes under a new code; "+" selects every line and "-" none.</summary>
+    <Fact>
+    Public Sub Fiyat_listesi_satirlariyla_kopyalanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FListe
+                            F.Show()
+                            F.Button2.PerformClick()
+                            Dim KOD As String = Oturum.Kod("L")
+                            F.TextBox4.Text = KOD
+                            F.TextBox1.Text = "Liste " & KOD
+                            For S As Integer = 0 To 1
+                                F.XGrid1.GridView1.AddNewRow()
+                                Belge_Yardim.Hucre_Yaz(F.XGrid1, S, "SKOD", Belge_Yardim.Stok_Ac(18, 10 + S))
+                            Next
+                            F.Button9.PerformClick()
+                            F.Button8.PerformClick()
+                            Dim T As DataTable = F.DGV1.GridView1.DataSource.Table
+                            F.DGV1.X_Secili_Satir = T.Rows.IndexOf(T.Select("a_kod = '" & KOD & "'")(0))
+                            F.SimpleButton3.PerformClick()
+                            Assert.Equal(X_YENI_KAYIT, F.L_KKON.Text)
+                            Assert.Equal(2, F.XGrid1.RowCount)
+                            F.SimpleButton4.PerformClick()
+                            Assert.Equal(2, F.XGrid1.GridView1.SelectedRowsCount)
+                            F.SimpleButton5.PerformClick()
+                            Assert.Equal(0, F.XGrid1.GridView1.SelectedRowsCount)
+                            F.TextBox4.Text = KOD & "K"
+                            F.Button9.PerformClick()
+                            F.Close()
+                            Dim L = Oturum.Tablo("SELECT m.a_kod, COUNT(d.a_stok_id) AS n, SUM(d.a_fiyat) AS f FROM " & KUL.tfrm & "flistem m JOIN " & KUL.tfrm & "flisted d ON d.a_mid = m.a_id WHERE m.a_kod IN (@K1, @K2) GROUP BY m.a_kod ORDER BY m.a_kod", "@K1", KOD, "@K2", KOD & "K")
+                            Assert.Equal(2, L.Rows.Count)
+                            For S As Integer = 0 To 1
+                                Assert.Equal(2, NULN(L, S, "n"))
+                                Assert.Equal(21.0, NULD(L, S, "f"), 2)
+                            Next
+                        End Sub)
+    End Sub
 End Class
