@@ -160,19 +160,19 @@ Partial Class IRSALIYE_ALISB
         Me.Button13.Size = New System.Drawing.Size(100, 30)
         Me.Button13.Name = "Button13"
         Me.Button13.TabIndex = 5
-        Me.Button13.Text = "..."
+        Me.Button13.Text = "Kalem Sil"
         '
         'Button19
         '
-        Me.Button19.Location = New System.Drawing.Point(642, 6)
-        Me.Button19.Size = New System.Drawing.Size(100, 30)
+        Me.Button19.Location = New System.Drawing.Point(810, 42)
+        Me.Button19.Size = New System.Drawing.Size(25, 21)
         Me.Button19.Name = "Button19"
         Me.Button19.TabIndex = 6
         Me.Button19.Text = "..."
         '
         'Button20
         '
-        Me.Button20.Location = New System.Drawing.Point(748, 6)
+        Me.Button20.Location = New System.Drawing.Point(642, 6)
         Me.Button20.Size = New System.Drawing.Size(100, 30)
         Me.Button20.Name = "Button20"
         Me.Button20.TabIndex = 7

@@ -34,4 +34,31 @@ Public Class Irsaliye_Alisb_Testleri
                             Assert.Equal(4.0, NULD(Oturum.Tablo("SELECT a_giren FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", Stok), 0, "a_giren"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>"Kalem Sil" takes the selected line out of the waybill and its total; "Yeni Belge" starts the next number with no lines.</summary>
+    <Fact>
+    Public Sub Secilen_kalem_silinir_ve_yeni_belge_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.IRSALIYE_ALISB With {.DEPO = 1}
+                            F.Show()
+                            F.TextBox14.Text = Cari_Ac()
+                            GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TextBox14, New Object() {EventArgs.Empty})
+                            For Each KOD As String In {Stok_Ac(10, 20), Stok_Ac(10, 30)}
+                                F.TextBox1.Text = KOD
+                                Tus(F.TextBox1, ChrW(13))
+                            Next
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.TGrid1.DGV.ClearSelection()
+                            F.TGrid1.DGV.Rows(0).Selected = True
+                            F.Button13.PerformClick()
+                            ' 30 with 10% VAT left.
+                            Assert.Equal(33.0, Val(V_SIL(F.Label5.Text)), 2)
+                            Assert.Equal(30.0, NULD(Oturum.Tablo("SELECT SUM(a_brmfiy) AS f FROM " & KUL.tper & "stkgdet WHERE a_tur = 43 AND a_id = @ID", "@ID", ID), 0, "f"), 2)
+                            F.Button11.PerformClick()
+                            Assert.Equal(ID + 1, CLng(Val(F.K_ID.Text)))
+                            Assert.Equal(0, Val(F.TGrid1.DGV.Item("sid", 0).Value & ""))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class

@@ -34,7 +34,7 @@ Namespace eyaz
             DGV.AllowUserToDeleteRows = False
             DGV.AllowUserToOrderColumns = True
             DGV.RowHeadersWidth = 20
-            DGV.SelectionMode = DataGridViewSelectionMode.CellSelect
+            DGV.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
             DGV.BackgroundColor = Color.White
             Controls.Add(DGV)
         End Sub
