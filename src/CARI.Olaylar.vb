@@ -52,4 +52,12 @@ Partial Public Class CARI
         Dim Tarih As eyaz.TbTarih = If(Birinci, TbTarih3, TbTarih4)
         If Not IsDBNull(DT.Rows(0)("a_dogtar")) Then Tarih.TextBox1.Text = CDate(DT.Rows(0)("a_dogtar")).ToString("dd.MM.yyyy")
     End Sub
+
+    ''' <summary>"Form Tanımı": the form's controls and their properties (eyaz.Ozellik), as the sales invoice's link opens them.</summary>
+    Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+        Dim SEC_POP As New eyaz.Ozellik
+        SEC_POP.MdiParent = genel.F_ANA
+        SEC_POP.F = Me
+        SEC_POP.Show()
+    End Sub
 End Class

@@ -195,4 +195,11 @@ Partial Public Class CARI_BILGI
         Panel4.Enabled = CheckBox1.Checked
     End Sub
 
+    ''' <summary>"Tablo": the list's column layout is kept for the next opening (Load reads it with X_Tasarim_Yukle).</summary>
+    Private Sub Button38_Click(sender As Object, e As EventArgs) Handles Button38.Click
+        XGrid1.X_Tasarim_Kaydet()
+        SORU("Bilgi", "Tablo Kolon Ayarları Kaydedildi", "T")
+        XGrid1.Focus()
+    End Sub
+
 End Class

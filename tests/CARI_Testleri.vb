@@ -360,4 +360,23 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>"Tablo" on the customer information list keeps its column layout: the list opened next shows the width set.</summary>
+    <Fact>
+    Public Sub Bilgi_listesinin_kolon_ayari_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.CARI_BILGI
+                            F.Show()
+                            F.XGrid1.GridView1.Columns("a_adi").Width = 333
+                            F.Button38.PerformClick()
+                            F.Close()
+                            Dim G As New GALBEREX.CARI_BILGI
+                            G.Show()
+                            Dim Genislik As Integer = G.XGrid1.GridView1.Columns("a_adi").Width
+                            G.XGrid1.X_Tasarim_Sil()
+                            G.Close()
+                            Assert.Equal(333, Genislik)
+                        End Sub)
+    End Sub
 End Class
