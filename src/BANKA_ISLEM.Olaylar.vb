@@ -42,13 +42,21 @@ Partial Public Class BANKA_ISLEM
         TabControl1.SelectedIndex = 1
     End Sub
 
-    ''' <summary>Ekran_yenile empties the counter account; an opened movement reads it again from its row.</summary>
+    ''' <summary>
+    ''' Ekran_yenile empties the counter account; an opened movement reads it again from its row, with the card sale's
+    ''' group number (a_kkt_mas, which an edit deletes before it saves) and its collection state (Label28, as a save sets it).
+    ''' </summary>
     Private Sub Ekran_yenile_Hesap()
         If KKON.Text <> X_ESKI_KAYIT Then Exit Sub
         Dim KOD As String = TextBox6.Text, ADI As String = Label13.Text
         Ekran_yenile()
         TextBox6.Text = KOD
         Label13.Text = ADI
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_kkt_mas, a_bloke FROM " & KUL.tper & "nakitgc WHERE a_tur = @TUR AND a_id = @ID",
+            "@TUR", Val(ComboBox4.SelectedValue & ""), "@ID", Val(K_ID.Text))
+        a_kkt_mas.Text = NULN(DT, 0, "a_kkt_mas")
+        Label28.Tag = NULN(DT, 0, "a_bloke")
+        Label28.Text = If(NULN(DT, 0, "a_bloke") = 0, "Tahsil Edilmiş", "Tahsil Edilmemiş")
     End Sub
 
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click

@@ -131,4 +131,51 @@ Public Class Banka_Islem_Testleri
                             Next
                         End Sub)
     End Sub
+    ''' <summary>A card sale (65) edited from the list leaves the customer the new amount once: one sale, one 23 voucher its a_kkt_mas names, and the maintenance finds nothing to warn of.</summary>
+    <Fact>
+    Public Sub Duzeltilen_kart_satisi_cariye_yeni_tutariyla_kalir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Banka As String = Banka_Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim CARI As Long = Oturum.Cari_Ac(KOD)
+                            Dim F As New GALBEREX.BANKA_ISLEM
+                            F.Show()
+                            F.ComboBox4.SelectedValue = 65
+                            F.Button3.PerformClick()
+                            F.Button10.PerformClick()
+                            F.Txt_BnkKod.Text = Banka
+                            Birak(F.Txt_BnkKod)
+                            Arayuz.Acilinca(Of GALBEREX.CARI_Y)(Sub(Y)
+                                                                   Y.ComboBox1.SelectedIndex = 0
+                                                                   Y.ComboBox4.SelectedIndex = 1
+                                                                   Y.TextBox1.Text = KOD
+                                                                   Y.XBUL.PerformClick()
+                                                                   Y.XSEC.PerformClick()
+                                                               End Sub)
+                            F.Button7.PerformClick()
+                            F.TNsayi1.TextBox1.Text = "100"
+                            F.Button9.PerformClick()
+                            F.Button8.PerformClick()
+                            F.HIZLI_BUL(65, NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_tur = 65 AND a_cari_id = @ID", "@ID", CARI), 0, "a_id"))
+                            F.Button4.PerformClick()
+                            F.TNsayi1.TextBox1.Text = "70"
+                            F.Button9.PerformClick()
+                            F.Close()
+
+                            Dim C = Oturum.Tablo("SELECT a_bakiye, a_bakiyetur FROM " & KUL.tfrm & "cari WHERE a_id = @ID", "@ID", CARI)
+                            Assert.Equal(70.0, NULD(C, 0, "a_bakiye"), 2)
+                            Assert.Equal("A", NULA(C, 0, "a_bakiyetur"))
+                            Dim H = Oturum.Tablo("SELECT S.a_mebla, S.a_kkt_mas, D.a_id, D.a_mebla AS d_mebla FROM " & KUL.tper & "nakitgc S LEFT JOIN " & KUL.tper & "nakitgc D ON D.a_tur = 23 AND D.a_cari_id = S.a_cari_id WHERE S.a_tur = 65 AND S.a_cari_id = @ID", "@ID", CARI)
+                            Assert.Equal(1, H.Rows.Count)
+                            Assert.Equal(70.0, NULD(H, 0, "a_mebla"), 2)
+                            Assert.Equal(70.0, NULD(H, 0, "d_mebla"), 2)
+                            Assert.Equal(NULN(H, 0, "a_id"), NULN(H, 0, "a_kkt_mas"))
+                            Dim B As New GALBEREX.A_BAKIM_H
+                            B.Show()
+                            B.SimpleButton1.PerformClick()
+                            B.Close()
+                            Assert.DoesNotContain("65 Dekontuna Bağlı 23 Fişi Bulunamadı.", Oturum.Mesajlar)
+                        End Sub)
+    End Sub
 End Class

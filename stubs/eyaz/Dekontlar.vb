@@ -79,16 +79,27 @@ Namespace eyaz
 
             ''' <summary>
             ''' Writes anew the customer's movement of voucher (tur, id), linked to it by a_yertur / a_yerid, as the statements
-            ''' and the maintenance read the customer: the old one goes, and unless sil, V01_Cari_Id's takes its place.
+            ''' and the maintenance read the customer: the old one goes, and unless sil, V01_Cari_Id's takes its place. A card
+            ''' sale (65) is linked the other way, as the bank slip and the maintenance read it: its a_kkt_mas is the number of
+            ''' its 23 voucher, which carries the sale's own a_yertur / a_yerid.
             ''' </summary>
             Private Sub Cari_Hareketi(ByVal tur As Long, ByVal id As Long, ByVal sil As Boolean)
                 Dim ct As Long = Cari_Turu(tur)
                 If ct = 0 Then Return
-                Kayit.Sil(eyazdll4.KUL.tper & "nakitgc", "a_tur IN (23, 24) AND a_yertur = @T AND a_yerid = @I", "@T", tur, "@I", id)
+                If tur = 65 Then
+                    Kayit.Sil(eyazdll4.KUL.tper & "nakitgc", "a_tur = 23 AND a_id IN (SELECT a_kkt_mas FROM " & eyazdll4.KUL.tper & "nakitgc WHERE a_tur = 65 AND a_id = @I)", "@I", id)
+                Else
+                    Kayit.Sil(eyazdll4.KUL.tper & "nakitgc", "a_tur IN (23, 24) AND a_yertur = @T AND a_yerid = @I", "@T", tur, "@I", id)
+                End If
                 If sil OrElse V01_Cari_Id = 0 Then Return
                 Dim a = MyClass.Alanlar(tur, id, True)
                 a("a_tur") = ct : a("a_id") = Kayit.Yeni_No(ct) : a("a_gc") = GC_Bul(ct)
-                a("a_cari_id") = V01_Cari_Id : a("a_yertur") = tur : a("a_yerid") = id
+                a("a_cari_id") = V01_Cari_Id
+                If tur = 65 Then
+                    Kayit.Guncelle(eyazdll4.KUL.tper & "nakitgc", New Dictionary(Of String, Object) From {{"a_kkt_mas", a("a_id")}}, "a_tur = 65 AND a_id = @I", "@I", id)
+                Else
+                    a("a_yertur") = tur : a("a_yerid") = id
+                End If
                 Kayit.Ekle(eyazdll4.KUL.tper & "nakitgc", a)
             End Sub
 
@@ -153,8 +164,8 @@ Namespace eyaz
             Public Function Dekont_Sil(ByVal tur As Long, ByVal id As Long) As Boolean
                 Try
                     If Not Dekont_Bul(tur, id) Then Return False
-                    If Kayit.Sil(eyazdll4.KUL.tper & "nakitgc", "a_tur = @T AND a_id = @I", "@T", tur, "@I", id) = 0 Then Return False
                     Cari_Hareketi(tur, id, True)
+                    If Kayit.Sil(eyazdll4.KUL.tper & "nakitgc", "a_tur = @T AND a_id = @I", "@T", tur, "@I", id) = 0 Then Return False
                     Bakiye_Isle(tur, "-")
                     Return True
                 Catch ex As Exception
