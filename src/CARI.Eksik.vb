@@ -506,7 +506,7 @@ Partial Public Class CARI
         Dim SQL As String = "SELECT " & P & ".a_yer AS Islem_Yeri, " & KUL.tper & "maxid.a_adi AS Islem_Turu, " & P & ".a_tarih AS Tarih, " & P & ".a_vtarih AS Vade, " & P & ".a_belgeno AS Belge_No, " & P & ".a_ack AS Aciklama," &
             " CASE WHEN " & P & ".a_gc = 'G' THEN " & P & ".a_mebla ELSE 0 END AS Borc, CASE WHEN " & P & ".a_gc = 'C' THEN " & P & ".a_mebla ELSE 0 END AS Alacak, 0.00 AS Bakiye, N'' AS Tur, " & P & ".a_tur, " & P & ".a_id" &
             " FROM " & P & " LEFT OUTER JOIN " & KUL.tper & "maxid ON " & P & ".a_yertur = " & KUL.tper & "maxid.a_id" &
-            " WHERE " & P & ".a_cari_id = @ID"
+            " WHERE " & P & ".a_cari_id = @ID AND " & P & ".a_tur IN (23, 24)"
         If CheckBox11.Checked = True Then
             SQL &= " AND " & P & ".a_tarih BETWEEN @T1 AND @T2"
             PRM.AddRange(New Object() {"@T1", TbTarih1.TarihUk, "@T2", TbTarih2.TarihUk})
@@ -533,7 +533,7 @@ Partial Public Class CARI
         V_SQL.Text = SQL
         Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, SQL, PRM.ToArray)
         If Cari_Id > 0 And CheckBox11.Checked = True Then
-            Dim DV As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT SUM(CASE WHEN a_gc = 'G' THEN a_mebla ELSE 0 END) AS BORC, SUM(CASE WHEN a_gc = 'C' THEN a_mebla ELSE 0 END) AS ALACAK FROM " & P & " WHERE a_cari_id = @ID AND a_tarih < @T1", "@ID", Cari_Id, "@T1", TbTarih1.TarihUk)
+            Dim DV As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT SUM(CASE WHEN a_gc = 'G' THEN a_mebla ELSE 0 END) AS BORC, SUM(CASE WHEN a_gc = 'C' THEN a_mebla ELSE 0 END) AS ALACAK FROM " & P & " WHERE a_cari_id = @ID AND a_tur IN (23, 24) AND a_tarih < @T1", "@ID", Cari_Id, "@T1", TbTarih1.TarihUk)
             If NULD(DV, 0, "BORC") <> 0 Or NULD(DV, 0, "ALACAK") <> 0 Then
                 Dim R As DataRow = DT.NewRow
                 R("Islem_Yeri") = "DEVIR" : R("Islem_Turu") = "DEVIR" : R("Belge_No") = "DEVIR"
@@ -568,7 +568,7 @@ Partial Public Class CARI
         Dim P As String = KUL.tper & "nakitgc"
         Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_yer AS Islem_Yeri, a_tarih AS Tarih, a_belgeno AS Belge_No, a_ack AS Aciklama, a_dkur AS Kur," &
             " CASE WHEN a_gc = 'G' THEN a_dtut ELSE 0 END AS Borc, CASE WHEN a_gc = 'C' THEN a_dtut ELSE 0 END AS Alacak, 0.00 AS Bakiye, N'' AS Tur, a_tur, a_id" &
-            " FROM " & P & " WHERE a_cari_id = @ID AND a_did = @DID ORDER BY a_tarih, a_gc DESC", "@ID", Cari_Id, "@DID", Val(ComboBox10.SelectedValue))
+            " FROM " & P & " WHERE a_cari_id = @ID AND a_tur IN (23, 24) AND a_did = @DID ORDER BY a_tarih, a_gc DESC", "@ID", Cari_Id, "@DID", Val(ComboBox10.SelectedValue))
         Dim B As Double = 0, TB As Double = 0, TA As Double = 0
         For t As Integer = 0 To DT.Rows.Count - 1
             TB += NULD(DT, t, "Borc") : TA += NULD(DT, t, "Alacak")
@@ -1167,8 +1167,8 @@ Partial Public Class CARI
             Case XL_COMBO4_ITEM21 : Belge_Ac(New IRSALIYE_SAT, 40)
             Case XL_COMBO4_ITEM22 : Belge_Ac(New IRSALIYE_SAT, 41)
             Case XL_COMBO4_ITEM20 : Belge_Ac(New IRSALIYE_AL, 43)
-            Case XL_COMBO4_ITEM26 : Belge_Ac(New SIPARIS, 33)
-            Case XL_COMBO4_ITEM27 : Belge_Ac(New SIPARIS, 34)
+            Case XL_COMBO4_ITEM26 : Belge_Ac(New SIPARIS With {.GelenIDD = 33}, 33)
+            Case XL_COMBO4_ITEM27 : Belge_Ac(New SIPARIS With {.GelenIDD = 34}, 34)
             Case XL_COMBO4_ITEM05 : Button8_Click(sender, e)
             Case XL_COMBO4_ITEM06
                 Dim rap As New rapor_ekstre

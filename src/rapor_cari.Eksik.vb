@@ -31,12 +31,12 @@ Partial Public Class rapor_cari
             Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT C.a_kod AS a_ckod, C.a_adi AS a_cadi, N.a_tarih, N.a_vtarih, N.a_tur, MX.a_adi, N.a_islemno," &
                 " N.a_belgeno, N.a_ack, CASE WHEN N.a_gc = N'G' THEN N.a_mebla ELSE 0 END AS a_mebla_b, CASE WHEN N.a_gc = N'C' THEN N.a_mebla ELSE 0 END AS a_mebla_a," &
                 " 0.0 AS a_ybakiye FROM " & KUL.tper & "nakitgc AS N INNER JOIN " & KUL.tfrm & "cari AS C ON N.a_cari_id = C.a_id" &
-                " LEFT OUTER JOIN " & KUL.tper & "maxid AS MX ON N.a_tur = MX.a_id WHERE N.a_cari_id = @C AND N.a_tarih BETWEEN @T1 AND @T2 ORDER BY N.a_tarih, N.a_ctime, N.a_id",
+                " LEFT OUTER JOIN " & KUL.tper & "maxid AS MX ON N.a_tur = MX.a_id WHERE N.a_cari_id = @C AND N.a_tur IN (23, 24) AND N.a_tarih BETWEEN @T1 AND @T2 ORDER BY N.a_tarih, N.a_ctime, N.a_id",
                 "@C", CID, "@T1", T1, "@T2", T2)
             Dim BAK As Double = 0
             If Bakiyeli Then
                 Dim DV As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT SUM(CASE WHEN a_gc = N'G' THEN a_mebla ELSE 0 END) AS B, SUM(CASE WHEN a_gc = N'C' THEN a_mebla ELSE 0 END) AS A" &
-                    " FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C AND a_tarih < @T1", "@C", CID, "@T1", T1)
+                    " FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C AND a_tur IN (23, 24) AND a_tarih < @T1", "@C", CID, "@T1", T1)
                 BAK = NULD(DV, 0, "B") - NULD(DV, 0, "A")
                 Dim D As DataRow = DT.NewRow
                 D("a_ckod") = VT_BILGI(KUL.tfrm & "cari", "a_id", "a_kod", CID) : D("a_cadi") = VT_BILGI(KUL.tfrm & "cari", "a_id", "a_adi", CID)
@@ -107,7 +107,7 @@ Partial Public Class rapor_cari
     Sub DETA_EKSTRE(ByVal Cari_Id As Long)
         Dim T1 As Date = CDate(TextBox5.Text), T2 As Date = CDate(TextBox6.Text)
         Dim DV As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT SUM(CASE WHEN a_gc = N'G' THEN a_mebla ELSE 0 END) AS B, SUM(CASE WHEN a_gc = N'C' THEN a_mebla ELSE 0 END) AS A" &
-            " FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C AND a_tarih < @T1", "@C", Cari_Id, "@T1", T1)
+            " FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C AND a_tur IN (23, 24) AND a_tarih < @T1", "@C", Cari_Id, "@T1", T1)
         Dim BAK As Double = NULD(DV, 0, "B") - NULD(DV, 0, "A")
         Dim SIRA As Long = CLng(Val(SqlServer.Veritabani.Deger(B_SQL, "SELECT MAX(a_sira) FROM tbl_geksdet WHERE a_uid = @U", "@U", Val(KUL.KOD)) & ""))
         Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT GC.a_tarih, GC.a_gc, GC.a_tur, GC.a_id, GC.a_ack, GC.a_mebla, GC.a_vtarih, MX.a_adi, GC.a_islemno, GC.a_belgeno," &
@@ -117,7 +117,7 @@ Partial Public Class rapor_cari
             " LEFT OUTER JOIN " & KUL.tper & "maxid AS MX ON GC.a_tur = MX.a_id" &
             " LEFT OUTER JOIN " & KUL.tper & "stkhdet AS SD ON GC.a_yer = N'FATURA' AND GC.a_yertur = SD.a_fattur AND GC.a_yerid = SD.a_fatid" &
             " LEFT OUTER JOIN " & KUL.tfrm & "stok AS S ON SD.a_stok_id = S.a_id" &
-            " WHERE GC.a_cari_id = @C AND GC.a_tarih BETWEEN @T1 AND @T2 ORDER BY GC.a_tarih, GC.a_ctime, GC.a_tur, GC.a_id, SD.a_sira",
+            " WHERE GC.a_cari_id = @C AND GC.a_tur IN (23, 24) AND GC.a_tarih BETWEEN @T1 AND @T2 ORDER BY GC.a_tarih, GC.a_ctime, GC.a_tur, GC.a_id, SD.a_sira",
             "@C", Cari_Id, "@T1", T1, "@T2", T2)
         Dim SonHareket As String = ""
         For Each R As DataRow In DT.Rows

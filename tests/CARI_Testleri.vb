@@ -360,4 +360,69 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    ''' <summary>Hızlı İşlem "Alınan / Verilen Sipariş": the order form opens on its kind with the card's customer.</summary>
+    <Fact>
+    Public Sub Hizli_islem_siparisi_carisiyle_acar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Kaydet(F, KOD, "Siparişli " & KOD)
+                            For Each Is_ In {New Object() {F.XL_COMBO4_ITEM26, 33L}, New Object() {F.XL_COMBO4_ITEM27, 34L}}
+                                F.ComboBox4.Text = Is_(0)
+                                F.Button12.PerformClick()
+                                Dim S As GALBEREX.SIPARIS = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.SIPARIS)().Last()
+                                Assert.Equal(Is_(1), CLng(S.ComboBox2.SelectedValue))
+                                Assert.Equal(KOD, S.TextBox19.Text)
+                                Assert.Equal("Siparişli " & KOD, S.Label27.Text)
+                                S.Close()
+                            Next
+                            F.Close()
+                        End Sub)
+    End Sub
+    ''' <summary>After a cash collection and an invoice, the card's statement and the report's balanced statement net to the customer's balance.</summary>
+    <Fact>
+    Public Sub Ekstre_tahsilat_ve_faturadan_sonra_bakiyeye_esittir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Kaydet(F, KOD, "Ekstreli " & KOD)
+                            F.ComboBox4.Text = F.XL_COMBO4_ITEM12
+                            F.Button12.PerformClick()
+                            Dim K As GALBEREX.KASA_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.KASA_ISLEM)().Last()
+                            K.TextBox1.Text = "500"
+                            K.Button9.PerformClick()
+                            K.Close()
+                            F.ComboBox4.Text = F.XL_COMBO4_ITEM02
+                            F.Button12.PerformClick()
+                            Dim S As GALBEREX.FATURA_SAT = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FATURA_SAT)().Last()
+                            S.TextBox8.Text = Oturum.Kod("B")
+                            Hucre_Yaz(S.XGrid1, 0, "skod", Stok_Ac(20, 100))
+                            Hucre_Yaz(S.XGrid1, 0, "sbrmmik", 2)
+                            Hucre_Yaz(S.XGrid1, 0, "sbrmfiy", 100)
+                            S.Button7.PerformClick()
+                            S.BFis_Kaydet.PerformClick()
+                            S.Close()
+                            F.B_BUL.PerformClick()
+                            Assert.Equal("260.00", F.H_BAKIYE.Text)
+                            Assert.Equal("A", F.H_BTUR.Text)
+                            F.Close()
+                            Assert.Equal(260.0, NULD(Oturum.Tablo("SELECT a_bakiye FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_bakiye"), 2)
+
+                            Dim R As New GALBEREX.rapor_cari
+                            R.MdiParent = GALBEREX.genel.F_ANA
+                            R.Show()
+                            R.TextBox2.Text = KOD : R.TextBox3.Text = KOD
+                            R.TextBox5.Text = "01.01.2000" : R.TextBox6.Text = "31.12.2099"
+                            R.ComboBox4.Text = Sozlukde_Bul("Cari Hesap Ekstresi Bakiyeli", L_LISAN)
+                            R.Button1.PerformClick()
+                            Dim V As DataTable = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last().R_VERI
+                            Assert.Equal(3, V.Rows.Count)
+                            Assert.Equal(-260.0, CDbl(V.Rows(2)("a_ybakiye")), 2)
+                            R.Close()
+                        End Sub)
+    End Sub
 End Class
