@@ -53,14 +53,14 @@ Public Class STOK_A
             If Var_Mi("a_kod", TextBox1.Text) Then SORU("Uyarı", "Kod tekrarı ", "T") : TextBox1.Focus() : Exit Sub
             If TextBox2.Text <> "" AndAlso Var_Mi("a_barkod", TextBox2.Text) Then SORU("Uyarı", "Barkod tekrarı ", "T") : TextBox2.Focus() : Exit Sub
             MXID = TSAY.MAX_Stok(1)
-            SQL = "INSERT INTO " & KUL.tfrm & "stok (a_id, a_kod, a_adi, a_barkod, a_tur, a_birim, a_afiyat, a_sfiyat, a_alkdvor, a_sakdvor,"
+            SQL = "INSERT INTO " & KUL.tfrm & "stok (a_id, a_kod, a_adi, a_barkod, a_tur, a_birim, a_afiyat, a_sfiyat, a_alkdvor, a_sakdvor, a_reftip,"
             SQL &= " a_giren, a_cikan, a_kalan, a_akpas, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime)"
-            SQL &= " VALUES (@ID, @KOD, @ADI, @BARKOD, @TUR, @BIRIM, @AFIYAT, @SFIYAT, @AKDV, @SKDV,"
+            SQL &= " VALUES (@ID, @KOD, @ADI, @BARKOD, @TUR, @BIRIM, @AFIYAT, @SFIYAT, @AKDV, @SKDV, @REFTIP,"
             SQL &= " 0, 0, 0, @AKPAS, @KUL, @TARIH, @SAAT, @KUL, @TARIH, @SAAT)"
             Global.SqlServer.Veritabani.Calistir(B_SQL, SQL, "@ID", MXID, "@KOD", TextBox1.Text, "@ADI", Trim(TextBox3.Text),
                 "@BARKOD", TextBox2.Text, "@TUR", ComboBox1.Text, "@BIRIM", Trim(ComboBox2.Text),
                 "@AFIYAT", Val(V_SIL(TextBox4.Text)), "@SFIYAT", Val(V_SIL(TextBox5.Text)),
-                "@AKDV", Val(V_SIL(TextBox6.Text)), "@SKDV", Val(V_SIL(TextBox7.Text)), "@AKPAS", XL_Aktif,
+                "@AKDV", Val(V_SIL(TextBox6.Text)), "@SKDV", Val(V_SIL(TextBox7.Text)), "@REFTIP", "S", "@AKPAS", XL_Aktif,
                 "@KUL", CLng(Val(KUL.KOD)), "@TARIH", Date.Now.Date, "@SAAT", Date.Now.ToShortTimeString)
         Catch ex As Exception
             MKUTU(ex.Message, "T", "Hata")

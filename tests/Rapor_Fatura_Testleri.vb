@@ -1,6 +1,10 @@
 Imports eyaz.eyazdll4
 
-''' <summary>The invoice list report (rapor_fatura): an approved sales invoice of a stock card saved through the STOK form (a free card, S) is listed in its table view.</summary>
+''' <summary>
+''' The invoice list report (rapor_fatura): an approved sales invoice is listed in its table view, its line of a stock card
+''' saved through the STOK form (a free card, S) and its line of a card opened on the main menu's quick stock card (STOK_A);
+''' the chosen depots head the report by name.
+''' </summary>
 Public Class Rapor_Fatura_Testleri
     <Fact>
     Public Sub Onayli_satis_faturasi_raporda_listelenir()
@@ -15,6 +19,14 @@ Public Class Rapor_Fatura_Testleri
                             S.TextBox3.Text = "ADET"
                             S.B_KAYIT.PerformClick()
                             S.Close()
+                            Dim Hizli As String = Oturum.Kod("H")
+                            Arayuz.Acilinca(Of GALBEREX.STOK_A)(Sub(A)
+                                                                    A.TextBox1.Text = Hizli
+                                                                    A.TextBox3.Text = "Hızlı Stok"
+                                                                    A.XKAYIT.PerformClick()
+                                                                    A.XCIK.PerformClick()
+                                                                End Sub)
+                            GALBEREX.genel.F_ANA.Menu_Ogeleri(GALBEREX.genel.F_ANA.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem220").PerformClick()
                             Dim F As New GALBEREX.FATURA_SAT
                             F.Show()
                             F.ComboBox2.SelectedValue = 11
@@ -26,6 +38,10 @@ Public Class Rapor_Fatura_Testleri
                             Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
                             Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 3)
                             Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 100)
+                            F.XGrid1.GridView1.AddNewRow()
+                            Hucre_Yaz(F.XGrid1, 1, "skod", Hizli)
+                            Hucre_Yaz(F.XGrid1, 1, "sbrmmik", 1)
+                            Hucre_Yaz(F.XGrid1, 1, "sbrmfiy", 50)
                             F.Button7.PerformClick()
                             F.BFis_Kaydet.PerformClick()
                             F.Close()
@@ -38,7 +54,9 @@ Public Class Rapor_Fatura_Testleri
                             R.Button1.PerformClick()
                             Dim T As DataTable = R.DGV1.DataSource
                             R.B_CIK.PerformClick()
-                            Assert.Equal(1, T.Select("F_BELNO = '" & BNO & "'").Length)
+                            Assert.Equal(2, T.Select("F_BELNO = '" & BNO & "'").Length)
+                            Dim Depolar = Oturum.Tablo("SELECT a_adi FROM " & KUL.tfrm & "ambar ORDER BY a_adi").Rows.Cast(Of DataRow)().Select(Function(D) CStr(D("a_adi")))
+                            Assert.Equal(String.Join(" -", Depolar), CStr(T.Rows(0)("RF_Depo")))
                         End Sub)
     End Sub
 End Class

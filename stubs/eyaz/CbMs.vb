@@ -57,14 +57,14 @@ Namespace eyaz
             Yazi_Guncelle()
         End Sub
 
-        ''' <summary>The chosen lines: "ID" gives 1,2,3; "AD" gives N'a',N'b'; "ADI" one SQL text N'a, b'.</summary>
+        ''' <summary>The chosen lines: "ID" gives 1,2,3; "AD" gives 'a','b'; "ADI" one SQL text N'a, b'.</summary>
         Public Function X_Secilenler(ByVal Tur As String) As String
             Dim secilen = Veri.Rows.Cast(Of DataRow)().Where(Function(r) CBool(r("DR"))).ToList()
             Select Case UCase(Tur)
                 Case "ID"
                     Return String.Join(",", secilen.Select(Function(r) CStr(r("ID"))))
                 Case "AD"
-                    Return String.Join(",", secilen.Select(Function(r) "N'" & CStr(r("AD")).Replace("'", "''") & "'"))
+                    Return String.Join(",", secilen.Select(Function(r) "'" & CStr(r("AD")).Replace("'", "''") & "'"))
                 Case Else
                     Return "N'" & String.Join(", ", secilen.Select(Function(r) CStr(r("AD")))).Replace("'", "''") & "'"
             End Select
