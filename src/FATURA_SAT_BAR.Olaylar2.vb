@@ -928,7 +928,8 @@ Partial Public Class FATURA_SAT_BAR
             If XGrid1.X_NULN(S, "sid") = 0 Then Continue For
             Hucreye_Yaz(S, "skdvo", NULD(DGV2, i, "a_kdv"))
             Hucreye_Yaz(S, "sisko", NULD(DGV2, i, "a_isk"))
-            Hucreye_Yaz(S, "sbrmfiy", NULD(DGV2, i, "a_brmfiy"))
+            ' The order's price is net; a retail invoice (10, 12) reads a typed price with its VAT (T_KALEM_HESAPLA "D").
+            Hucreye_Yaz(S, "sbrmfiy", NULD(DGV2, i, "a_brmfiy") * If(Val(FTUR.Tag) = 10 Or Val(FTUR.Tag) = 12, 1 + NULD(DGV2, i, "a_kdv") / 100, 1))
             Hucreye_Yaz(S, "sbrmmik", NULD(DGV2, i, "kalan"))
             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipbag (a_siptur, a_sipid, a_sipsira, a_fistur, a_fisid, a_fissira) VALUES (@ST, @SI, @SS, @FT, @FI, @FS)",
                 "@ST", NULN(DGV2, i, "a_tur"), "@SI", NULN(DGV2, i, "a_id"), "@SS", NULN(DGV2, i, "a_sira"), "@FT", Val(FTUR.Tag), "@FI", Val(K_ID.Text), "@FS", XGrid1.X_NULN(S, "sira"))

@@ -118,20 +118,22 @@ Public Class Fatura_Sat_Bar_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>"Sipariş Göster Aktar" lists the customer's open received order; "A" takes its line onto the invoice and closes the order by it.</summary>
+    ''' <summary>"Sipariş Göster Aktar" lists the customer's open received order; "A" takes its lines onto the invoice at the order's amounts (3 x 100 at 20% and 2 x 50 at 10%: 470) and closes the order by them.</summary>
     <Fact>
     Public Sub Siparis_satiri_faturaya_aktarilir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Cari As String = Cari_Ac()
-                            Dim Stok As String = Stok_Ac(20, 120)
                             Dim CID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id"))
-                            Dim SID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", Stok), 0, "a_id"))
+                            Dim Stok As String = Stok_Ac(20, 120)
                             Dim SIP As Long = TSAY.MAX_FIS_SIP(33, 1, "")
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipmas (a_tur, a_id, a_kod, a_tarih, a_teslim, a_cari_id, a_ambar_id, a_kesin, a_kapat) VALUES (33, @ID, @KOD, @T, @T, @C, 1, 1, 0)",
                                 "@ID", SIP, "@KOD", CStr(SIP), "@T", Date.Today, "@C", CID)
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipdet (a_tur, a_id, a_sira, a_sirano, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_kapamik, a_brmfiy, a_kdv, a_isk) VALUES (33, @ID, 1, 1, @T, @C, @S, 1, 5, 0, 100, 20, 0)",
-                                "@ID", SIP, "@T", Date.Today, "@C", CID, "@S", SID)
+                            For Each L In {New Object() {1, Stok, 3, 100, 20}, New Object() {2, Stok_Ac(10, 55), 2, 50, 10}}
+                                Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipdet (a_tur, a_id, a_sira, a_sirano, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_kapamik, a_brmfiy, a_kdv, a_isk)" &
+                                    " SELECT 33, @ID, @SIRA, @SIRA, @T, @C, a_id, 1, @MIK, 0, @FIY, @KDV, 0 FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD",
+                                    "@ID", SIP, "@SIRA", L(0), "@T", Date.Today, "@C", CID, "@KOD", L(1), "@MIK", L(2), "@FIY", L(3), "@KDV", L(4))
+                            Next
                             Dim F As New GALBEREX.FATURA_SAT_BAR
                             F.Show()
                             F.TextBox19.Text = Cari
@@ -139,16 +141,17 @@ Public Class Fatura_Sat_Bar_Testleri
                             F.ComboBox5.SelectedIndex = 1
                             F.H_Combo.SelectedIndex = F.H_Combo.FindString("03")
                             F.H_Islem.PerformClick()
-                            Assert.Equal(1, F.DGV2.Rows.Count)
-                            F.DGV2.Rows(0).Selected = True
+                            Assert.Equal(2, F.DGV2.Rows.Count)
+                            F.DGV2.SelectAll()
                             F.Button25.PerformClick()
                             Assert.Equal(Stok, F.XGrid1.X_NULA(0, "skod"))
-                            Assert.Equal(5.0, F.XGrid1.X_NULD(0, "sbrmmik"), 2)
+                            Assert.Equal(3.0, F.XGrid1.X_NULD(0, "sbrmmik"), 2)
+                            F.Button7.PerformClick()
                             Dim ID As Long = Val(F.K_ID.Text)
                             F.Close()
-                            Assert.Equal(5.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @ID", "@ID", SIP), 0, "a_kapamik"), 2)
-                            Assert.Equal(1, Oturum.Tablo("SELECT a_fisid FROM " & KUL.tper & "sipbag WHERE a_siptur = 33 AND a_sipid = @S AND a_fistur = 10 AND a_fisid = @ID", "@S", SIP, "@ID", ID).Rows.Count)
-                            Assert.Equal(5.0, NULD(Oturum.Tablo("SELECT SUM(a_mik) AS mik FROM " & KUL.tper & "stkcdet WHERE a_tur = 10 AND a_id = @ID", "@ID", ID), 0, "mik"), 2)
+                            Assert.Equal(5.0, NULD(Oturum.Tablo("SELECT SUM(a_kapamik) AS mik FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @ID", "@ID", SIP), 0, "mik"), 2)
+                            Assert.Equal(2, Oturum.Tablo("SELECT a_fisid FROM " & KUL.tper & "sipbag WHERE a_siptur = 33 AND a_sipid = @S AND a_fistur = 10 AND a_fisid = @ID", "@S", SIP, "@ID", ID).Rows.Count)
+                            Assert.Equal(470.0, NULD(Oturum.Tablo("SELECT a_tuttop FROM " & KUL.tper & "stkcmas WHERE a_tur = 10 AND a_id = @ID", "@ID", ID), 0, "a_tuttop"), 2)
                         End Sub)
     End Sub
 
