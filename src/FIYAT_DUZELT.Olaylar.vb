@@ -91,4 +91,96 @@ Partial Public Class FIYAT_DUZELT
         XGrid1.GridView1.ShowEditor()
     End Sub
 
+    ''' <summary>
+    ''' Fiyatları Güncelle: on the ticked stock cards (a_sec) Güncellenecek Fiyat (ComboBox1) becomes Kaynak Fiyat (ComboBox3: a
+    ''' card price, a price from the movements, FIYAT_BUL_X's kind; or "Değer" alone) changed by İşlem (ComboBox2) with Değer
+    ''' (TextBox7). CheckBox5 skips a card whose source price is 0, CheckBox8 keeps a greater price already there, CheckBox12
+    ''' turns a card price kept in a foreign currency into TL at today's rate.
+    ''' </summary>
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        Dim Hedefler() As String = {"a_afiyat", "a_sfiyat", "a_ofiyat1", "a_ofiyat2", "a_ofiyat3", "a_ofiyat4", "a_ofiyat5", "a_ofiyat6", "a_intpfiyat", "a_intvfiyat"}
+        ' the kind of each Kaynak Fiyat item; -1: the listed İnt.Piy.Fiy. column
+        Dim Turler() As Integer = {1, 0, 3, 2, 7, 6, 16, 17, 18, 19, 20, 21, 22, 23, 24, 25, -1, -1, 13}
+        Dim HEDEF As String = Hedefler(ComboBox1.SelectedIndex), KAYNAK As Integer = ComboBox3.SelectedIndex
+        Dim KURID As String = If(KAYNAK < 2, "a_" & {"af", "sf"}(KAYNAK) & "kurid", If(KAYNAK >= 6 And KAYNAK <= 11, "a_ofkurid" & (KAYNAK - 5), ""))
+        Dim DEGER As Double = Val(TextBox7.Text), SAY2 As Long = 0
+        If SORU("Uyarı", "Toplu Güncelleme işlemi başlayacaktır.", "HE") = XL_Hayir Then TextBox7.Focus() : Exit Sub
+        FARE(Me, 1)
+        For SAY1 As Integer = 0 To XGrid1.Rows.Count - 1
+            If Not XGrid1.X_NULA(SAY1, "a_sec") = True Then Continue For
+            Dim FIYAT As Double = DEGER
+            If ComboBox3.Text <> "Değer" Then
+                Dim K As Double = If(Turler(KAYNAK) < 0, XGrid1.X_NULD(SAY1, Hedefler(KAYNAK - 8)), FIYAT_BUL_X(Turler(KAYNAK), NULA(XGrid1, SAY1, "a_kod"), "", TTAR.TARIH))
+                If CheckBox5.Checked And K = 0 Then Continue For
+                If CheckBox12.Checked And KURID <> "" Then K *= Kur_Getir(VT_BILGI(KUL.tfrm & "stok", "a_id", KURID, NULN(XGrid1, SAY1, "a_id")), TTAR.TARIH, "S")
+                Select Case ComboBox2.Text
+                    Case "(%)+" : FIYAT = K + K * DEGER / 100
+                    Case "(%)-" : FIYAT = K - K * DEGER / 100
+                    Case "+" : FIYAT = K + DEGER
+                    Case "-" : FIYAT = K - DEGER
+                    Case "*" : FIYAT = K * DEGER
+                    Case "/" : FIYAT = If(DEGER = 0, K, K / DEGER)
+                End Select
+            End If
+            If CheckBox8.Checked And XGrid1.X_NULD(SAY1, HEDEF) > FIYAT Then Continue For
+            SAY2 += SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET " & HEDEF & " = @FIYAT, a_muser = @MUSER, a_mdate = @MDATE WHERE a_id = @ID",
+                "@FIYAT", FIYAT, "@MUSER", Val(KUL.KOD), "@MDATE", Now.Date, "@ID", NULN(XGrid1, SAY1, "a_id"))
+        Next
+        FARE(Me, 0)
+        SORU("Uyarı", Sozlukde_Bul("Fiyat güncellemesi tamamlandı ", L_LISAN) & SAY2 & Sozlukde_Bul(" adet kayıt güncellendi", L_LISAN), "T")
+        TextBox7.Focus()
+        Button1_Click(sender, e)
+    End Sub
+
+    ''' <summary>Kaydet: what was typed into the list's open columns on the rows the grid marked "X" is written to their stock cards.</summary>
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        XGrid1.GridView1.CloseEditor()
+        Dim ADET As Long = 0
+        FARE(Me, 1)
+        For S As Integer = 0 To XGrid1.Rows.Count - 1
+            If NULA(XGrid1, S, "bos") <> "X" Then Continue For
+            Dim SET_ As New List(Of String), PRM As New List(Of Object)
+            For Each C As DevExpress.XtraGrid.Columns.GridColumn In XGrid1.GridView1.Columns
+                If Not C.OptionsColumn.AllowEdit OrElse C.FieldName = "bos" Then Continue For
+                PRM.AddRange({"@P" & SET_.Count, XGrid1.GridView1.GetRowCellValue(S, C.FieldName)})
+                SET_.Add(C.FieldName & " = @P" & SET_.Count)
+            Next
+            PRM.AddRange({"@MUSER", Val(KUL.KOD), "@MDATE", Now.Date, "@ID", NULN(XGrid1, S, "a_id")})
+            ADET += SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET " & String.Join(", ", SET_) & ", a_muser = @MUSER, a_mdate = @MDATE WHERE a_id = @ID", PRM.ToArray())
+        Next
+        FARE(Me, 0)
+        SORU("Uyarı", ADET & Sozlukde_Bul(" adet kayıt güncellendi", L_LISAN), "T")
+        Button1_Click(sender, e)
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Close()
+    End Sub
+
+    ''' <summary>The "..." beside the code range (TextBox1, TextBox2) and the barcode range (TextBox3, TextBox4): the stock list fills the box.</summary>
+    Private Sub Stok_Kutusu_Sec(ByVal Kutu As TextBox, ByVal Barkod As Boolean)
+        Dim SS As New STOK_Y
+        SS.STU = ""
+        SS.ShowDialog()
+        If Trim(SS.KOD) <> "" Then Kutu.Text = If(Barkod, SS.BARKOD, SS.KOD)
+        SS.Dispose()
+        Kutu.Focus()
+    End Sub
+
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        Stok_Kutusu_Sec(TextBox1, False)
+    End Sub
+
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
+        Stok_Kutusu_Sec(TextBox2, False)
+    End Sub
+
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        Stok_Kutusu_Sec(TextBox3, True)
+    End Sub
+
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        Stok_Kutusu_Sec(TextBox4, True)
+    End Sub
+
 End Class

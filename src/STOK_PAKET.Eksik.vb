@@ -380,4 +380,32 @@ Partial Public Class STOK_PAKET
         INFO_GORSER(KUL.tper & "uagacmas", "H", AGAC_TUR, AGAC_ID)
     End Sub
 
+    ''' <summary>Reçete Kopyası Oluştur: the tree focused in the list opens as a new record with its head and material lines, for a new code.</summary>
+    Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
+        Dim R As DataRow = DGV1.GridView1.GetFocusedDataRow
+        If R Is Nothing OrElse Not Agac_Oku(R("a_kod").ToString) Then Exit Sub
+        AGAC_ID = 0
+        KKON.Text = "YENİ KAYIT" : K_ID.Text = "" : TextBox7.Text = "" : Ldegis.Text = "1"
+        Kayit_Goster()
+    End Sub
+
+    ''' <summary>Fiyatları Güncelle: the material lines of the trees selected in the list take their stock card's purchase price (as a line put from the stock list does) and the trees are saved again.</summary>
+    Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click
+        Dim KODLAR As New List(Of String)
+        For i As Integer = 0 To DGV1.Rows.Count - 1
+            If DGV1.X_IsRowSelected(i) Then KODLAR.Add(DGV1.X_NULA(i, "a_kod"))
+        Next
+        If KODLAR.Count = 0 Then SORU("Uyarı", "Güncellenecek kayıt seçilmemiş", "T") : Exit Sub
+        If SORU("Uyarı", "Seçilen ağaçların satır fiyatları stok kartlarındaki alış fiyatı ile değiştirilecektir.", "HE") = XL_Hayir Then Exit Sub
+        For Each KOD As String In KODLAR
+            Agac_Oku(KOD)
+            For Each R As DataRow In tablo.Rows
+                R("a_brmfiy") = Val(VT_BILGI(KUL.tfrm & "stok", "a_id", "a_afiyat", R("a_stok_id")))
+            Next
+            Kaydet(Val(VT_BILGI(KUL.tper & "uagacmas", "a_id", "a_kesin", AGAC_ID)))
+        Next
+        Yeni_Kayit()
+        SORU("Uyarı", KODLAR.Count & Sozlukde_Bul(" adet kayıt güncellendi", L_LISAN), "T")
+    End Sub
+
 End Class

@@ -1,7 +1,7 @@
 Imports eyaz.eyazdll4
 
 ''' <summary>
-''' Buttons of the stock forms that did nothing before: the product tree's print and notes, the price list's
+''' Buttons of the stock forms that did nothing before: the product tree's print, notes, price update and copy, the price list's
 ''' barcode labels, the price update screen's cash-register price change.
 ''' </summary>
 Public Class Stok_Olay_Testleri
@@ -147,6 +147,115 @@ Public Class Stok_Olay_Testleri
                             Assert.Equal(KOD, P.TextBox7.Text)
                             Assert.Equal(1, P.DGV3.RowCount)
                             P.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>The price form's list of the stock cards Kodlar (their code range), the ones in Secilen ticked.</summary>
+    Private Shared Sub Fiyat_Listele(ByVal F As GALBEREX.FIYAT_DUZELT, ByVal Kodlar() As String, ByVal Secilen() As String)
+        F.CheckBox1.Checked = True
+        F.TextBox1.Text = Kodlar.Min() : F.TextBox2.Text = Kodlar.Max()
+        F.Button1.PerformClick()
+        For i As Integer = 0 To F.XGrid1.RowCount - 1
+            If Secilen.Contains(NULA(F.XGrid1, i, "a_kod")) Then F.XGrid1.GridView1.SetRowCellValue(i, "a_sec", True)
+        Next
+    End Sub
+
+    Private Shared Function Satis_Fiyati(ByVal KOD As String) As Double
+        Return NULD(Oturum.Tablo("SELECT a_sfiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", KOD), 0, "a_sfiyat")
+    End Function
+
+    <Fact>
+    Public Sub Fiyatlar_secili_kartlarda_kaynak_fiyattan_guncellenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim A As String = Belge_Yardim.Stok_Ac(18, 10), B As String = Belge_Yardim.Stok_Ac(18, 0), C As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim F As New GALBEREX.FIYAT_DUZELT
+                            F.Show()
+                            Fiyat_Listele(F, {A, B, C}, {A, B})
+                            F.TabControl1.SelectedTab = F.TabPage2
+                            F.ComboBox1.SelectedIndex = 1 ' Satış Fiyatı = Alış Fiyatı + 2, not where the purchase price is 0
+                            F.ComboBox3.SelectedIndex = 0
+                            F.ComboBox2.SelectedIndex = 2
+                            F.TextBox7.Text = "2"
+                            F.CheckBox5.Checked = True
+                            F.Button6.PerformClick()
+                            Assert.Equal(12.0, Satis_Fiyati(A), 4)
+                            Assert.Equal(0.0, Satis_Fiyati(B), 4)
+                            Assert.Equal(10.0, Satis_Fiyati(C), 4)
+                            ' the value alone, a greater price kept
+                            Fiyat_Listele(F, {A, B, C}, {A, B})
+                            F.ComboBox3.SelectedIndex = F.ComboBox3.Items.Count - 1
+                            F.TextBox7.Text = "5"
+                            F.CheckBox8.Checked = True
+                            F.Button6.PerformClick()
+                            F.Close()
+                            Assert.Equal(12.0, Satis_Fiyati(A), 4)
+                            Assert.Equal(5.0, Satis_Fiyati(B), 4)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Listede_yazilan_fiyatlar_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim A As String = Belge_Yardim.Stok_Ac(18, 10), B As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim F As New GALBEREX.FIYAT_DUZELT
+                            F.Show()
+                            F.CheckBox1.Checked = True
+                            ' the code range from the stock list beside each box
+                            For Each D In {New With {.Dugme = F.Button4, .Kod = {A, B}.Min()}, New With {.Dugme = F.Button9, .Kod = {A, B}.Max()}}
+                                Dim KOD As String = D.Kod
+                                Arayuz.Acilinca(Of GALBEREX.STOK_Y)(Sub(S)
+                                                                        S.TextBox1.Text = "Test Stok " & KOD
+                                                                        S.XBUL.PerformClick()
+                                                                        S.XSEC.PerformClick()
+                                                                    End Sub)
+                                D.Dugme.PerformClick()
+                            Next
+                            F.Button1.PerformClick()
+                            Assert.Equal(2, F.XGrid1.RowCount)
+                            For i As Integer = 0 To 1
+                                Belge_Yardim.Hucre_Yaz(F.XGrid1, i, "a_sfiyat", 33.0)
+                                ' a key typed in A's cell marks its row
+                                If NULA(F.XGrid1, i, "a_kod") = A Then F.XGrid1.GridView1.ShowEditor() : Olay_Yardim.Tus(F.XGrid1.GridControl1.Izgara.EditingControl, Keys.D3)
+                            Next
+                            F.Button3.PerformClick()
+                            F.Button2.PerformClick()
+                            Assert.True(F.IsDisposed)
+                            Assert.Equal(33.0, Satis_Fiyati(A), 4)
+                            Assert.Equal(10.0, Satis_Fiyati(B), 4)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Urun_agacinin_fiyatlari_guncellenir_ve_recete_kopyasi_olusturulur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim HAM As String = Belge_Yardim.Stok_Ac(18, 10), KOD As String = Oturum.Kod("A"), YENI As String = Oturum.Kod("A")
+                            Dim P As GALBEREX.STOK_PAKET = Agac(KOD, HAM)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_afiyat = 15 WHERE a_kod = @K", "@K", HAM)
+                            Dim Agaci_Odakla = Sub()
+                                                   For i As Integer = 0 To P.DGV1.RowCount - 1
+                                                       If NULA(P.DGV1, i, "a_kod") = KOD Then P.DGV1.GridView1.FocusedRowHandle = i : P.DGV1.GridView1.SelectRow(i)
+                                                   Next
+                                               End Sub
+                            ' on the list page
+                            P.TabControl1.SelectedTab = P.TabPage1
+                            Agaci_Odakla()
+                            P.Button19.PerformClick()
+                            Agaci_Odakla()
+                            P.Button18.PerformClick()
+                            P.TextBox7.Text = YENI
+                            P.Button7.PerformClick()
+                            P.Close()
+                            For Each K As String In {KOD, YENI}
+                                Dim T As DataTable = Oturum.Tablo("SELECT S.a_kod, D.a_mik, D.a_brmfiy, D.a_tutar FROM " & KUL.tper & "uagacmas M INNER JOIN " & KUL.tper & "uagacdet D ON D.a_tur = M.a_tur AND D.a_id = M.a_id INNER JOIN " & KUL.tfrm & "stok S ON S.a_id = D.a_stok_id WHERE M.a_tur = 63 AND M.a_kod = @K", "@K", K)
+                                Assert.Equal(1, T.Rows.Count)
+                                Assert.Equal(HAM, NULA(T, 0, "a_kod"))
+                                Assert.Equal(2.0, NULD(T, 0, "a_mik"), 4)
+                                Assert.Equal(15.0, NULD(T, 0, "a_brmfiy"), 4)
+                                Assert.Equal(30.0, NULD(T, 0, "a_tutar"), 4)
+                            Next
                         End Sub)
     End Sub
 End Class
