@@ -4,7 +4,8 @@ Imports eyaz.eyazdll4
 ''' <summary>
 ''' The remaining group updates of the price / card update screen (Grup Bilgi Güncelleme tab): each
 ''' writes its box's value to the stock cards ticked in the list (a_sec), as the other Güncelle
-''' buttons of the tab do, and tells how many were changed.
+''' buttons of the tab do, and tells how many were changed; the price update of the Fiyat / Seviye tab, the list's
+''' Kaydet and Kapat, and the stock pickers of the search tab's code and barcode ranges.
 ''' </summary>
 Partial Public Class FIYAT_DUZELT
 
