@@ -6,7 +6,7 @@ Partial Public Class SIPARIS
 
     ''' <summary>
     ''' Bul: ComboBox1'deki sipariş türünün, TextBox1 - TextBox2 tarihleri arasındaki siparişlerini DGV1'e listeler
-    ''' (işlem no TextBox4, onay ComboBox3, kapanma ComboBox6, şubeler CbM_Sube süzer); satır toplamları
+    ''' (işlem no TextBox4, cari TextBox14, onay ComboBox3, kapanma ComboBox6, şubeler CbM_Sube süzer); satır toplamları
     ''' sipdet'ten. Başka pencereler türü, numarayı ve tarihleri verip bunu çağırır.
     ''' </summary>
     Public Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -45,6 +45,7 @@ Partial Public Class SIPARIS
         Else
             SQL &= " AND M.a_tarih BETWEEN @T1 AND @T2" : PRM.AddRange({"@T1", CDate(TextBox1.Text), "@T2", CDate(TextBox2.Text)})
             If Trim(TextBox4.Text) <> "" Then SQL &= " AND M.a_kod = @KOD" : PRM.AddRange({"@KOD", Trim(TextBox4.Text)})
+            If Trim(TextBox14.Text) <> "" Then SQL &= " AND C.a_kod = @CKOD" : PRM.AddRange({"@CKOD", Trim(TextBox14.Text)})
             If ComboBox3.Text = XL_ONAYLI Then SQL &= " AND M.a_kesin = 1"
             If ComboBox3.Text = XL_ONAYSIZ Then SQL &= " AND ISNULL(M.a_kesin, 0) = 0"
             If ComboBox6.SelectedIndex = 1 Or ComboBox6.SelectedIndex = 3 Then SQL &= " AND M.a_kapat = 1"
@@ -66,6 +67,19 @@ Partial Public Class SIPARIS
         FARE(Me, 0)
         toplam_bul()
         DGV1.Focus()
+    End Sub
+
+    ''' <summary>"..." beside the list's Cari Hesap: the customer whose orders Bul lists (as on the offer form).</summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim FORM As New CARI_Y
+        FORM.ShowDialog()
+        If FORM.KOD <> "" Then
+            TextBox14.Tag = FORM.ID
+            TextBox14.Text = FORM.KOD
+            Label9.Text = FORM.ADI
+        End If
+        FORM.Dispose()
+        TextBox14.Focus()
     End Sub
 
     '---------------------------------------------------------------- buttons of the order panel

@@ -12,6 +12,11 @@ Partial Public Class SIPARIS
         Next
     End Sub
 
+    ''' <summary>The lines menu (Kisa_Menu) opens on a right click in the lines, as the invoice's and the offer's do.</summary>
+    Private Sub XGrid1_XGrid_MouseDown(sender As Object, e As MouseEventArgs) Handles XGrid1.XGrid_MouseDown
+        If e.Button = MouseButtons.Right Then Kisa_Menu.Show(CType(XGrid1, Control), New Point(e.X, e.Y))
+    End Sub
+
     ''' <summary>The stock quantities of the line's stock.</summary>
     Private Sub StokMiktarListesiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StokMiktarListesiToolStripMenuItem.Click
         Stok_Miktarlari()
