@@ -32,8 +32,8 @@ Public Class Siparis_Olay_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>An order of 2 x 30 (VAT 10%) on SIPARIS opened as the main menu opens it, saved and approved; the form stays on it.</summary>
-    Private Shared Function Onayli_Siparis(ByVal Cari As String) As GALBEREX.SIPARIS
+    ''' <summary>A new received order of the customer on SIPARIS, opened as the main menu opens it.</summary>
+    Private Shared Function Yeni_Siparis(ByVal Cari As String) As GALBEREX.SIPARIS
         Dim F As New GALBEREX.SIPARIS With {.GelenIDD = 33, .MdiParent = GALBEREX.genel.F_ANA}
         F.Show()
         F.ComboBox2.SelectedValue = 33
@@ -42,6 +42,12 @@ Public Class Siparis_Olay_Testleri
         F.TextBox8.Text = Oturum.Kod("B")
         F.TextBox19.Text = Cari
         F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+        Return F
+    End Function
+
+    ''' <summary>An order of 2 x 30 (VAT 10%), saved and approved; the form stays on it.</summary>
+    Private Shared Function Onayli_Siparis(ByVal Cari As String) As GALBEREX.SIPARIS
+        Dim F As GALBEREX.SIPARIS = Yeni_Siparis(Cari)
         Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(10, 30))
         Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
         Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 30)
@@ -123,6 +129,66 @@ Public Class Siparis_Olay_Testleri
                             Assert.Equal(1, F.DGV1.RowCount)
                             Assert.Equal(Cari, F.DGV1.X_NULA(0, "c_kod"))
                             F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The lines menu: "Araya Satır Ekle" puts a blank line after the focused one of the saved order (filled, it stays there), "KDV Oran Matrah Bilgisi"
+    ''' shows each rate's VAT and base, "Satır Sipariş Değerlerini Yükle" the customer's confirmed orders of the line's stock in the
+    ''' days of parameter 097; the list's menu closes the chosen orders.
+    ''' </summary>
+    <Fact>
+    Public Sub Siparis_satir_ve_liste_menuleri_calisir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim F As GALBEREX.SIPARIS = Yeni_Siparis(Cari)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(10, 30))
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 30)
+                            F.XGrid1.GridView1.AddNewRow()
+                            Hucre_Yaz(F.XGrid1, 1, "skod", Stok_Ac(20, 50))
+                            Hucre_Yaz(F.XGrid1, 1, "sbrmmik", 1)
+                            Hucre_Yaz(F.XGrid1, 1, "sbrmfiy", 50)
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.XGrid1.GridView1.FocusedRowHandle = 0
+                            F.ArayaSatırEkleToolStripMenuItem.PerformClick()
+                            ' the blank line is filled and saved between the two
+                            Hucre_Yaz(F.XGrid1, 1, "skod", Stok_Ac(10, 30))
+                            Hucre_Yaz(F.XGrid1, 1, "sbrmmik", 3)
+                            Hucre_Yaz(F.XGrid1, 1, "sbrmfiy", 30)
+                            F.Button7.PerformClick()
+                            Dim D = Oturum.Tablo("SELECT a_mik FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @ID ORDER BY a_sirano", "@ID", ID)
+                            Assert.Equal({2.0, 3.0, 1.0}, D.Rows.Cast(Of DataRow).Select(Function(R) CDbl(R("a_mik"))).ToArray())
+                            Dim Oranlar As New List(Of String)
+                            Arayuz.Acilinca(Of GALBEREX.Kdv_Matrah_Goster)(Sub(K)
+                                                                               For Each L As Control In K.Panel1.Controls
+                                                                                   If "1".Equals(L.Tag & "") Then Oranlar.Add(L.Text)
+                                                                               Next
+                                                                               K.Close()
+                                                                           End Sub)
+                            F.KDVOranMatrahBiToolStripMenuItem.PerformClick()
+                            ' (2 + 3) x 30 at 10%: 15 on 150; 1 x 50 at 20%: 10 on 50
+                            Dim Satirlar = Enumerable.Range(0, Oranlar.Count \ 3).Select(Function(i) String.Join(" ", Oranlar.Skip(3 * i).Take(3))).OrderBy(Function(x) x).ToArray()
+                            Assert.Equal({"% 10 15.000 150.000", "% 20 10.000 50.000"}, Satirlar)
+                            F.BFis_Kaydet.PerformClick()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_parametre (a_userid, a_prmid, a_deger) VALUES (-1, N'097', N'30')")
+                            Try
+                                F.SatırSiparişDeğerleriniYükleToolStripMenuItem.PerformClick()
+                            Finally
+                                Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_parametre WHERE a_userid = -1 AND a_prmid = N'097'")
+                            End Try
+                            Assert.Equal(2.0, F.XGrid1.X_NULD(0, "siptopmik"), 2)
+                            Assert.Equal(2.0, F.XGrid1.X_NULD(0, "siptopkal"), 2)
+                            F.Button8.PerformClick()
+                            F.ComboBox1.SelectedValue = 33
+                            F.TextBox14.Text = Cari
+                            F.Button2.PerformClick()
+                            F.DGV1.Rows(0).Selected = True
+                            F.MenuItem1.PerformClick()
+                            F.Close()
+                            Assert.Equal(1.0, NULN(Oturum.Tablo("SELECT a_kapat FROM " & KUL.tper & "sipmas WHERE a_tur = 33 AND a_id = @ID", "@ID", ID), 0, "a_kapat"))
                         End Sub)
     End Sub
 End Class
