@@ -46,4 +46,37 @@ Partial Public Class TEKLIFLER_R
         D_Combo.Enabled = Degisir
     End Sub
 
+    ''' <summary>"..." beside the list's Cari Hesap: the customer whose revisions Bul lists (as on the offer form).</summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim FORM As New CARI_Y
+        FORM.ShowDialog()
+        If FORM.KOD <> "" Then
+            TextBox14.Tag = FORM.ID
+            TextBox14.Text = FORM.KOD
+            Label9.Text = FORM.ADI
+        End If
+        FORM.Dispose()
+        TextBox14.Focus()
+    End Sub
+
+    ''' <summary>İncele: the revision chosen in the list is shown (the revisions are read only).</summary>
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
+        belge_duzelt()
+    End Sub
+
+    ''' <summary>Kapat: back from the revision to the list, which is read again.</summary>
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        TAB_IZIN = True
+        TabControl1.SelectedTab = TabControl1.TabPages(0)
+        TAB_IZIN = False
+        GroupBox1.Visible = False
+        GroupBox2.Visible = True
+        Button2_Click(sender, e)
+    End Sub
+
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        U_YONET.CIKART("Teklif Takibi")
+        Me.Dispose()
+    End Sub
+
 End Class

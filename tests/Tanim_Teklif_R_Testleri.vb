@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-''' <summary>An invoice-type definition (FATURATUR) and the offer revisions list (TEKLIFLER_R).</summary>
+''' <summary>An invoice-type definition (FATURATUR) and the offer revisions list and screen (TEKLIFLER_R).</summary>
 Public Class Tanim_Teklif_R_Testleri
 
     ''' <summary>A new invoice type is saved and the form is cleared for the next one.</summary>
@@ -64,6 +64,60 @@ Public Class Tanim_Teklif_R_Testleri
                             Assert.Equal(1, F.DGV1.RowCount)
                             Assert.Equal(120.0, F.DGV1.X_NULD(0, "a_tuttop"), 2)
                             F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A revision the offer's "Onay İptal" kept, opened from the offer's "Revizyonlar": İncele shows its header, reason and lines,
+    ''' Kapat goes back to the list, the "..." picks the customer whose revisions Bul lists, Çıkış closes the screen.
+    ''' </summary>
+    <Fact>
+    Public Sub Teklif_revizyonu_incelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Teklif_Testleri.Durum_Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim T As New GALBEREX.TEKLIFLER With {.MdiParent = GALBEREX.genel.F_ANA}
+                            T.Show()
+                            T.ComboBox2.SelectedValue = 39
+                            T.Button3.PerformClick()
+                            T.TextBox19.Text = Cari
+                            T.TextBox19_LostFocus(T.TextBox19, EventArgs.Empty)
+                            Dim Stok As String = Stok_Ac(20, 40)
+                            Hucre_Yaz(T.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(T.XGrid1, 0, "sbrmmik", 2)
+                            T.Button7.PerformClick()
+                            Dim KOD As String = T.TextBox7.Text
+                            T.BFis_Kaydet.PerformClick()
+                            T.BFis_Kaydet.PerformClick()
+                            T.TextBox38.Text = "Fiyat değişti"
+                            T.SimpleButton8.PerformClick()
+                            T.SimpleButton10.PerformClick()
+                            T.Close()
+                            Dim F As GALBEREX.TEKLIFLER_R = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.TEKLIFLER_R)().Last()
+                            Assert.Equal(1, F.DGV1.RowCount)
+                            F.Button9.PerformClick()
+                            Assert.True(F.GroupBox1.Visible)
+                            Assert.Equal(KOD, F.TextBox7.Text)
+                            Assert.Equal(Cari, F.TextBox19.Text)
+                            Assert.Equal("Fiyat değişti", F.Label72.Text)
+                            Assert.Equal(Stok, F.XGrid1.X_NULA(0, "skod"))
+                            F.Button8.PerformClick()
+                            Assert.False(F.GroupBox1.Visible)
+                            F.TextBox38.Text = ""
+                            Arayuz.Acilinca(Of GALBEREX.CARI_Y)(Sub(Y)
+                                                                   Y.ComboBox1.SelectedIndex = 0
+                                                                   Y.ComboBox4.SelectedIndex = 1
+                                                                   Y.TextBox1.Text = Cari
+                                                                   Y.XBUL.PerformClick()
+                                                                   Y.XSEC.PerformClick()
+                                                               End Sub)
+                            F.Button1.PerformClick()
+                            F.Button2.PerformClick()
+                            Assert.Equal(1, F.DGV1.RowCount)
+                            Assert.Equal(Cari, F.DGV1.X_NULA(0, "c_kod"))
+                            F.Button6.PerformClick()
+                            Assert.True(F.IsDisposed)
                         End Sub)
     End Sub
 End Class
