@@ -543,4 +543,10 @@ Public Class Cari_Borc_Taksit
         BB.LBL_SUBEID.Text = KUL.ID_SUBE
         BB.ShowDialog()
     End Sub
+
+    ''' <summary>Kayıt Bilgisi: who made and last changed the instalment plan open (its id in KKON.Tag), and when.</summary>
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        INFO_GORSER(KUL.tfrm & "cari_borc_taksit", "K", 0, Val(KKON.Tag & ""))
+    End Sub
+
 End Class

@@ -32,4 +32,9 @@ Partial Public Class Stok_Kavala
         End If
     End Sub
 
+    ''' <summary>Kayıt Bilgisi: who made and last changed the length set open (its id in KKON.Tag), and when.</summary>
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        INFO_GORSER(KUL.tfrm & "stokkavala", "K", 0, Val(KKON.Tag & ""))
+    End Sub
+
 End Class

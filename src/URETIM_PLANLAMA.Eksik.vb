@@ -57,4 +57,9 @@ Partial Public Class URETIM_PLANLAMA
         SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "uretimgc WHERE a_tur = 64 AND a_id = @ID", "@ID", Emir_Id)
     End Sub
 
+    ''' <summary>Kayıt Bilgisi: who made and last changed the plan open (its id in KKON.Tag), and when.</summary>
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        INFO_GORSER(KUL.tfrm & "urtplmas", "K", 0, Val(KKON.Tag & ""))
+    End Sub
+
 End Class

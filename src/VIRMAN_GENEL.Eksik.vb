@@ -159,4 +159,9 @@ Partial Public Class VIRMAN_GENEL
         Next
     End Sub
 
+    ''' <summary>Kayıt Bilgisi: who made and last changed the transfer open (its id in KKON.Tag), and when.</summary>
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        INFO_GORSER(KUL.tfrm & "cvirmanmas", "K", 0, Val(KKON.Tag & ""))
+    End Sub
+
 End Class

@@ -101,7 +101,7 @@ Public Class Stok_Olay_Testleri
     End Sub
 
     ''' <summary>A plan of 10 on tree AGAC, started with Ekle on the list page and saved; its id.</summary>
-    Private Shared Function Plan_Ekle(ByVal U As GALBEREX.URETIM_PLANLAMA, ByVal AGAC As String) As Long
+    Friend Shared Function Plan_Ekle(ByVal U As GALBEREX.URETIM_PLANLAMA, ByVal AGAC As String) As Long
         U.B_EKLE.PerformClick()
         U.TM_KOD.Metin.Text = Oturum.Kod("P")
         U.TB_UAID.Metin.Text = AGAC

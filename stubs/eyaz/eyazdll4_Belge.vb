@@ -82,9 +82,9 @@ Namespace eyaz
         End Function
 
         '---------------------------------------------------------------- kayıt bilgisi, silme kaydı
-        ''' <summary>Who made and last changed a record and when: "K" a card (by a_id), "H" a document (by a_tur and a_id).</summary>
+        ''' <summary>Who made and last changed a record and when: "K" a card (by a_id), "H" a document (by a_tur and a_id); the times where the table keeps them apart (a_ctime, a_mtime).</summary>
         Public Sub INFO_GORSER(ByVal tablo As String, ByVal tip As String, ByVal tur As Object, ByVal id As Object)
-            Dim sql As String = "SELECT a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime FROM " & tablo & " WHERE a_id = @ID"
+            Dim sql As String = "SELECT * FROM " & tablo & " WHERE a_id = @ID"
             Dim t As DataTable
             If UCase(tip) = "H" Then
                 t = Sorgu(sql & " AND a_tur = @TUR", "@ID", CLng(Sayi(id)), "@TUR", CLng(Sayi(tur)))
