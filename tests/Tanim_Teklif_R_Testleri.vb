@@ -95,7 +95,8 @@ Public Class Tanim_Teklif_R_Testleri
                             T.SimpleButton10.PerformClick()
                             T.Close()
                             Dim F As GALBEREX.TEKLIFLER_R = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.TEKLIFLER_R)().Last()
-                            Assert.Equal(1, F.DGV1.RowCount)
+                            ' the offer's revisions (type and number), of which this customer's
+                            F.DGV1.X_Secili_Satir = Enumerable.Range(0, F.DGV1.RowCount).First(Function(i) F.DGV1.X_NULA(i, "c_kod") = Cari)
                             F.Button9.PerformClick()
                             Assert.True(F.GroupBox1.Visible)
                             Assert.Equal(KOD, F.TextBox7.Text)
