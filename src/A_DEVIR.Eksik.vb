@@ -28,6 +28,11 @@ Partial Public Class A_DEVIR
         Lisan_Yukle("T-SET", Me)
     End Sub
 
+    ''' <summary>The dialog's second button closes it; Devir_Basla disables it with Button1 while the transfer runs.</summary>
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
     ''' <summary>
     ''' Adds one line to the transfer report (ListBox1) from any thread; the list is sorted, so
     ''' each line starts with the number from SatNo.

@@ -14,7 +14,7 @@ Partial Public Class BANKA_ISLEM
         InitializeComponent()
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click, ToolStripMenuItem7.Click
         If ComboBox4.Items.Count = 0 Then
             SORU("Uyarı", "Belge türleri bulunamıyor", "T")
             Exit Sub
@@ -27,7 +27,7 @@ Partial Public Class BANKA_ISLEM
         ComboBox4.Focus()
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click, ToolStripMenuItem8.Click
         If DGV1.Rows.Count <= 0 Then Exit Sub
         Dim TUR As Long = NULN(DGV1, DGV1.X_Secili_Satir, "a_tur")
         Dim ISLEMNO As String = NULA(DGV1, DGV1.X_Secili_Satir, "a_islemno")
@@ -40,6 +40,46 @@ Partial Public Class BANKA_ISLEM
         Button10_Click(sender, e)
         Ekran_yenile_Hesap()
         TabControl1.SelectedIndex = 1
+    End Sub
+
+    ''' <summary>
+    ''' Sil: the chosen slip is taken back as Button9 wrote it (its correction takes the old amount back the same way): the
+    ''' bank's balance (unless blocked), the counter account's (cash box, customer, or the other bank of a transfer), the
+    ''' counter account's movement and the invoice settlements on it go with the slip. Card sales and commissions (65, 66)
+    ''' are written and removed through XBanka_Dekontlari. A movement that another module or another slip wrote is not
+    ''' deleted here.
+    ''' </summary>
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click, ToolStripMenuItem9.Click
+        If DGV1.Rows.Count <= 0 Then Exit Sub
+        Dim TUR As Long = NULN(DGV1, DGV1.X_Secili_Satir, "a_tur"), ID As Long = NULN(DGV1, DGV1.X_Secili_Satir, "a_id")
+        Dim YER As String = "", HATA As String = ""
+        If TUR = 0 Then SORU("Uyarı", "Silinmek istenilen kayıt seçilmemiş", "T") : Exit Sub
+        If Not Kayit_Silebilirmi(Me) Then Exit Sub
+        Dim N As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_gc, a_banka_id, a_ref_id, a_mebla, a_bloke, a_yertur, a_yerid FROM " & KUL.tper & "nakitgc WHERE a_tur = @TUR AND a_id = @ID", "@TUR", TUR, "@ID", ID)
+        If Not YER_KONTROL(TUR, ID, YER) Or (TUR <> 65 And TUR <> 66 And (NULN(N, 0, "a_yertur") <> TUR Or NULN(N, 0, "a_yerid") <> ID)) Then
+            SORU("Uyarı", "Bu hareket başka bir işlemin hareketidir, buradan silinemez.", "T") : Exit Sub
+        End If
+        If genel.MuhasebeKontrol("nakitgc", TUR, ID, HATA, Sozlukde_Bul("Evrak Silinemez", L_LISAN)) Then MKUTU(HATA, "T", "Uyarı") : Exit Sub
+        If SORU("Soru ?", "Kayıt Silinsin mi ?", "EH") <> XL_Evet Then Exit Sub
+        If TUR = 65 Or TUR = 66 Then
+            Dim BD As New XBanka_Dekontlari
+            If Not BD.Dekont_Sil(TUR, ID) Then MKUTU(BD.Hata_text, "T", "Hata") : Exit Sub
+        Else
+            Dim G As Boolean = NULA(N, 0, "a_gc") = "G", TUTAR As Double = NULD(N, 0, "a_mebla"), REF As Long = NULN(N, 0, "a_ref_id")
+            Dim ACIK As Boolean = NULN(N, 0, "a_bloke") = 0
+            Select Case TUR
+                Case 25, 26 : BG.kasa_guncelle(REF, TUTAR, If(G, "A-", "B-"))
+                Case 27, 28, 74 : BG.cari_guncelle(REF, TUTAR, If(G, "A-", "B-"))
+                Case 67, 68
+                    ' a transfer moves both banks only when money goes out (C)
+                    If G Then ACIK = False
+                    If ACIK Then BG.banka_guncelle(REF, TUTAR, "B-")
+            End Select
+            If ACIK Then BG.banka_guncelle(NULN(N, 0, "a_banka_id"), TUTAR, If(G, "B-", "A-"))
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "nakitgc WHERE a_yer = N'BANKA' AND a_yertur = @TUR AND a_yerid = @ID", "@TUR", TUR, "@ID", ID)
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "faturakapat WHERE a_etur = @TUR AND a_eid = @ID", "@TUR", TUR, "@ID", ID)
+        End If
+        HIZLI_BUL(0, 0)
     End Sub
 
     ''' <summary>Ekran_yenile empties the counter account; an opened movement reads it again from its row.</summary>

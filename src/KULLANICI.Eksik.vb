@@ -24,6 +24,29 @@ Partial Public Class KULLANICI
         TextBox2.Focus()
     End Sub
 
+    ''' <summary>
+    ''' Sil: kayıtlı kullanıcı ile yazılan satırları (firma ayarları, firma ve menü yetkileri, kısayollar, e-posta,
+    ''' çalışılan firmanın şube yetkileri) silinir; oturumu açık kullanıcı silinemez (FIRMA'nın çalışılan firması gibi).
+    ''' </summary>
+    Private Sub B_SIL_Click(sender As Object, e As EventArgs) Handles B_SIL.Click
+        Dim ID As Long = Val(K_ID.Text)
+        If Not Kayit_Silebilirmi(Me) Then TextBox1.Focus() : Exit Sub
+        If KKON.Text = X_YENI_KAYIT Or ID = 0 Then SORU("Uyarı", "Silinecek kayıt bulunamadı.", "T") : TextBox1.Focus() : Exit Sub
+        If ID = Val(KUL.KOD) Then SORU("Uyarı", "Çalışan kullanıcı silinemez.", "T") : TextBox1.Focus() : Exit Sub
+        If SORU("Soru ?", "Kayıt Silinsin mi ?", "EH") <> XL_Evet Then TextBox1.Focus() : Exit Sub
+        Sil_Log("Kullanıcı", "Silindi", 0, ID, TextBox1.Text, "", TextBox2.Text, "")
+        For Each Tablo As String In {"tbl_userfrm WHERE a_userid", "tbl_userfy WHERE a_userid", "tbl_yetki WHERE a_userid", "tbl_kisayol WHERE a_user",
+                                     "tbl_user_mail WHERE a_userid", KUL.tfrm & "sube_kul WHERE a_userid", "tbl_user WHERE a_id"}
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & Tablo & " = @ID", "@ID", ID)
+        Next
+        B_YENI_Click(sender, e)
+        TextBox1.Focus()
+    End Sub
+
+    Private Sub B_CIK_Click(sender As Object, e As EventArgs) Handles B_CIK.Click
+        Me.Close()
+    End Sub
+
     ''' <summary>Kısayol kutularının sırası: K_ComboBox1 ana penceredeki 1. düğme ... K_ComboBox15 15. düğme.</summary>
     Private Function Kisayol_Kutulari() As ComboBox()
         Return {K_ComboBox1, K_ComboBox2, K_ComboBox3, K_ComboBox4, K_ComboBox5, K_ComboBox6, K_ComboBox7, K_ComboBox8,

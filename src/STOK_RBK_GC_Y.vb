@@ -62,7 +62,7 @@ Public Class STOK_RBK_GC_Y
 
     End Sub
 
-    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click, B_CIKIS.Click
         Me.Tag = "0"
         Me.Visible = False
     End Sub

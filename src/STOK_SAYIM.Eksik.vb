@@ -127,4 +127,22 @@ Partial Public Class STOK_SAYIM
         Button2_Click(sender, e)
     End Sub
 
+    ''' <summary>Ekle: İşlem sayfasında yeni bir sayım (Yenile numarasını verir), STOK_ISLEM_G'nin Ekle'si gibi.</summary>
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        Yenile("Button3")
+        TabControl1.SelectedTab = TabControl1.TabPages(1)
+    End Sub
+
+    ''' <summary>
+    ''' Kapat: kaydedilmemiş yeni sayım sorulur; Yenile düzeltilen sayımın kilidini açar, liste sayfası (Düzelt'in
+    ''' kapattığı) açılır ve yeniden listelenir.
+    ''' </summary>
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        If TextBox3.Enabled AndAlso SORU("Dikkat", "Yeni belgeyi kaydetmeden çıkmak istiyormusunuz ? ", "HE") = XL_Hayir Then Exit Sub
+        Yenile("Button8")
+        TabControl1.TabPages(0).Enabled = True
+        TabControl1.SelectedTab = TabControl1.TabPages(0)
+        Button2_Click(sender, e)
+    End Sub
+
 End Class

@@ -131,4 +131,44 @@ Public Class Banka_Islem_Testleri
                             Next
                         End Sub)
     End Sub
+
+    ''' <summary>
+    ''' Sil takes a transfer between two banks back: both balances and the other bank's movement go with the slip; the
+    ''' other bank's movement alone (chosen through the list's menu) is not deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Silinen_virman_iki_bankanin_bakiyesini_geri_alir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Banka As String = Banka_Ac(), Hedef As String = Banka_Ac()
+                            Dim F As New GALBEREX.BANKA_ISLEM
+                            F.Show()
+                            F.ComboBox4.SelectedValue = 67
+                            F.Button3.PerformClick()
+                            F.Button10.PerformClick()
+                            F.Txt_BnkKod.Text = Banka
+                            Birak(F.Txt_BnkKod)
+                            Listeden_Sec(Hedef)
+                            F.Button7.PerformClick()
+                            F.TNsayi1.TextBox1.Text = "30"
+                            F.Button9.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Button8.PerformClick()
+                            Dim SQL As String = "SELECT COALESCE(a_abakiye, 0) + COALESCE(a_bbakiye, 0) AS T FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD"
+                            Assert.Equal(30.0, NULD(Oturum.Tablo(SQL, "@KOD", Banka), 0, "T"), 2)
+                            Assert.Equal(30.0, NULD(Oturum.Tablo(SQL, "@KOD", Hedef), 0, "T"), 2)
+                            Dim H As String = "SELECT a_tur, a_id FROM " & KUL.tper & "nakitgc WHERE a_yertur = 67 AND a_yerid = @ID"
+                            Dim KARSI As DataTable = Oturum.Tablo(H & " AND a_tur = 90", "@ID", ID)
+                            F.HIZLI_BUL(90, NULN(KARSI, 0, "a_id"))
+                            F.ToolStripMenuItem9.PerformClick()
+                            Assert.Contains("Bu hareket başka bir işlemin hareketidir, buradan silinemez.", Oturum.Mesajlar)
+                            Assert.Equal(2, Oturum.Tablo(H, "@ID", ID).Rows.Count)
+                            F.HIZLI_BUL(67, ID)
+                            F.Button5.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo(H, "@ID", ID).Rows.Count)
+                            Assert.Equal(0.0, NULD(Oturum.Tablo(SQL, "@KOD", Banka), 0, "T"), 2)
+                            Assert.Equal(0.0, NULD(Oturum.Tablo(SQL, "@KOD", Hedef), 0, "T"), 2)
+                        End Sub)
+    End Sub
 End Class

@@ -99,4 +99,29 @@ Public Class KULLANICI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Sil takes the user with its rights away, so it can no longer log in; the signed-in user is not deleted.</summary>
+    <Fact>
+    Public Sub Kullanici_silinir_calisan_kullanici_silinmez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("U")
+                            Dim ID As Long = Ekle(KOD, "s1", False)
+                            Dim F As New GALBEREX.KULLANICI
+                            F.Show()
+                            F.TextBox1.Text = "ADMIN"
+                            F.B_BUL.PerformClick()
+                            F.B_SIL.PerformClick()
+                            Assert.Contains("Çalışan kullanıcı silinemez.", Oturum.Mesajlar)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM tbl_user WHERE a_kod = N'ADMIN'").Rows.Count)
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.B_SIL.PerformClick()
+                            F.Close()
+                            For Each Tablo As String In {"tbl_user WHERE a_id", "tbl_userfrm WHERE a_userid", "tbl_userfy WHERE a_userid"}
+                                Assert.Equal(0, Oturum.Tablo("SELECT * FROM " & Tablo & " = @ID", "@ID", ID).Rows.Count)
+                            Next
+                            Assert.False(Gir(KOD, "s1"))
+                        End Sub)
+    End Sub
 End Class

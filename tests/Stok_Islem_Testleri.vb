@@ -80,6 +80,42 @@ Public Class Stok_Islem_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Ekle opens a new numbered count on the İşlem page; Kapat lists it again. Düzelt shuts the list page and locks the
+    ''' count; Kapat opens the page and frees the count.
+    ''' </summary>
+    <Fact>
+    Public Sub Sayim_ekle_ve_kapat_listeye_doner()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim D As DataTable = Depo()
+                            Dim NO As Long = CLng(NULN(Oturum.Tablo("SELECT MAX(a_id) AS M FROM " & KUL.tper & "stsaymas"), 0, "M")) + 1
+                            Dim F As New GALBEREX.STOK_SAYIM
+                            F.Show()
+                            F.Button3.PerformClick()
+                            Assert.Equal(1, F.TabControl1.SelectedIndex)
+                            Assert.Equal(CStr(NO), F.TextBox3.Text)
+                            F.HL_LISTE1.T_Kod.Text = NULA(D, 0, "a_kod")
+                            Olay_Yardim.Birak(F.HL_LISTE1.T_Kod)
+                            F.Button7.PerformClick()
+                            F.Button8.PerformClick()
+                            Assert.Equal(0, F.TabControl1.SelectedIndex)
+                            Assert.True(F.TextBox3.Enabled)
+                            F.TextBox1.Text = NO
+                            F.Button2.PerformClick()
+                            Assert.Equal(1, F.DGV1.Rows.Count)
+                            F.Button4.PerformClick()
+                            Assert.False(F.TabControl1.TabPages(0).Enabled)
+                            Dim KILIT As String = "SELECT a_id FROM " & KUL.tfrm & "kilit WHERE a_form = N'SAYIM' AND a_id = @ID"
+                            Assert.Equal(1, Oturum.Tablo(KILIT, "@ID", NO).Rows.Count)
+                            F.Button8.PerformClick()
+                            Assert.True(F.TabControl1.TabPages(0).Enabled)
+                            Assert.Equal(0, F.TabControl1.SelectedIndex)
+                            Assert.Equal(0, Oturum.Tablo(KILIT, "@ID", NO).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+
     ''' <summary>A line typed into a new stock in slip: quantity 3 at the unit price 7.5 typed over the card's.</summary>
     Private Shared Function Giris_Fisi(ByVal KOD As String) As GALBEREX.STOK_ISLEM_G
         Dim G As New GALBEREX.STOK_ISLEM_G
