@@ -29,7 +29,7 @@ Public Module Belge_Yardim
 
     ''' <summary>An approved order of type Tur (33 received, 34 given) on SIPARIS, one line of Miktar × Fiyat of the stock; its id.</summary>
     Public Function Siparis_Ac(ByVal Tur As Integer, ByVal Cari As String, ByVal Stok As String, ByVal Miktar As Double, ByVal Fiyat As Double) As Long
-        Dim S As New GALBEREX.SIPARIS
+        Dim S As New GALBEREX.SIPARIS With {.GelenIDD = Tur, .MdiParent = GALBEREX.genel.F_ANA}
         S.Show()
         S.ComboBox2.SelectedValue = Tur
         S.Button3.PerformClick()

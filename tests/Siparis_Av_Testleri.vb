@@ -8,7 +8,7 @@ Public Class Siparis_Av_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Musteri As String = Cari_Ac()
-                            Dim S As New GALBEREX.SIPARIS
+                            Dim S As New GALBEREX.SIPARIS With {.GelenIDD = 33, .MdiParent = GALBEREX.genel.F_ANA}
                             S.Show()
                             S.ComboBox2.SelectedValue = 33
                             S.Button3.PerformClick()

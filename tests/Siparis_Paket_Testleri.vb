@@ -16,7 +16,7 @@ Public Class Siparis_Paket_Testleri
                             Oturum.Tablo("INSERT INTO " & KUL.tper & "uagacmas (a_tur, a_id, a_cari_id, a_pakettur) VALUES (1, @ID, @S, 0)", "@ID", PID, "@S", Stok_Id(Paket))
                             Oturum.Tablo("INSERT INTO " & KUL.tper & "uagacdet (a_tur, a_id, a_sira, a_stok_id, a_mik, a_brmfiy, a_tutar) VALUES (1, @ID, 1, @A, 2, 10, 20), (1, @ID, 2, @B, 4, 5, 20)",
                                          "@ID", PID, "@A", Stok_Id(A), "@B", Stok_Id(B))
-                            Dim F As New GALBEREX.SIPARIS
+                            Dim F As New GALBEREX.SIPARIS With {.GelenIDD = 33, .MdiParent = GALBEREX.genel.F_ANA}
                             F.Show()
                             F.ComboBox2.SelectedValue = 33
                             F.Button3.PerformClick()

@@ -17,7 +17,7 @@ Public Class Stok_Yeterlilik_Testleri
                                 "@ID", STOK_ID, "@AMB", AMBAR_ID)
 
                             ' a received order of 25
-                            Dim F As New GALBEREX.SIPARIS
+                            Dim F As New GALBEREX.SIPARIS With {.GelenIDD = 33, .MdiParent = GALBEREX.genel.F_ANA}
                             F.Show()
                             F.ComboBox2.SelectedValue = 33
                             F.Button3.PerformClick()
