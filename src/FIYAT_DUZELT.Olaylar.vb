@@ -120,7 +120,7 @@ Partial Public Class FIYAT_DUZELT
                     Case "+" : FIYAT = K + DEGER
                     Case "-" : FIYAT = K - DEGER
                     Case "*" : FIYAT = K * DEGER
-                    Case "/" : FIYAT = If(DEGER = 0, K, K / DEGER)
+                    Case "/" : FIYAT = K / DEGER
                 End Select
             End If
             If CheckBox8.Checked And XGrid1.X_NULD(SAY1, HEDEF) > FIYAT Then Continue For
