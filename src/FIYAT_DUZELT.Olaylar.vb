@@ -87,9 +87,12 @@ Partial Public Class FIYAT_DUZELT
         Secili_Stok_Guncelle("a_ykfiydeg = @DEGER", "@DEGER", ComboBox17.Text)
     End Sub
 
-    ''' <summary>A click on a cell opens its editor, so one click ticks the selection (a_sec).</summary>
+    ''' <summary>
+    ''' A click on a cell opens its editor; on the selection (a_sec, a column the list keeps read-only) it ticks or unticks
+    ''' the card, as the integration lists' click does.
+    ''' </summary>
     Private Sub XGrid1_XGrid_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles XGrid1.XGrid_RowCellClick
-        XGrid1.GridView1.ShowEditor()
+        If e.Column IsNot Nothing AndAlso e.Column.FieldName = "a_sec" Then XGrid1.GridView1.SetRowCellValue(e.RowHandle, "a_sec", Not e.CellValue = True) Else XGrid1.GridView1.ShowEditor()
     End Sub
 
     ''' <summary>

@@ -194,7 +194,7 @@ Public Class Stok_Olay_Testleri
         F.TextBox1.Text = Kodlar.Min() : F.TextBox2.Text = Kodlar.Max()
         F.Button1.PerformClick()
         For i As Integer = 0 To F.XGrid1.RowCount - 1
-            If Secilen.Contains(NULA(F.XGrid1, i, "a_kod")) Then F.XGrid1.GridView1.SetRowCellValue(i, "a_sec", True)
+            If Secilen.Contains(NULA(F.XGrid1, i, "a_kod")) Then Tikla(F.XGrid1, i, "a_sec")
         Next
     End Sub
 
