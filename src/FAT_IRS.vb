@@ -199,6 +199,8 @@ Public Class FAT_IRS
         DGV2.X_Kolon_Ekle("T", 7, "Kdv Tev.Oran", "a_kdvtevora", 50, 200, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, font4)
         DGV2.X_Tasarim_Yukle()
         DGV2.GridView1.GroupPanelText = Sozlukde_Bul("Bu Faturaya Bağlı Olan İrsaliyeler", L_LISAN)
+        ' Several notes and lines are selected for the move buttons, which work on the selected rows (+ selects them all).
+        For Each G In {DGV1, DGV2, DGV1_D, DGV2_D} : G.GridView1.OptionsSelection.MultiSelect = True : Next
 
         ' This must run before IRSALIYE_BUL_Faturasiz, which reads D_Combo.Text for the warehouse
         ' filter.
