@@ -367,6 +367,8 @@ Partial Public Class CARI
         XGrid7.X_Kolon_Ekle("T", 13, "YayınEvi", "a_yayinevi", 150, 200, "", "", 0, True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
 
         XGrid7.X_Tasarim_Yukle()
+        ' BOSALT empties the three lists by selecting all their rows and deleting the selected ones.
+        For Each G In {XGrid5, XGrid6, XGrid7} : G.GridView1.OptionsSelection.MultiSelect = True : Next
 
         EVRAK_KLASORU = Parametre(-1, "037")
 

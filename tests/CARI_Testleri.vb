@@ -91,6 +91,7 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    ''' <summary>Satılan / Alınan Bul lists the stocks sold to the customer; another card empties the list.</summary>
     <Fact>
     Public Sub Satilan_stok_miktari_listelenir()
         Arayuz.Calistir(Sub()
@@ -107,6 +108,8 @@ Public Class CARI_Testleri
                             Hucre_Yaz(S.XGrid1, 0, "skod", Stok)
                             Hucre_Yaz(S.XGrid1, 0, "sbrmmik", 3)
                             Hucre_Yaz(S.XGrid1, 0, "sbrmfiy", 100)
+                            S.XGrid1.GridView1.AddNewRow()
+                            Hucre_Yaz(S.XGrid1, 1, "skod", Stok_Ac(20, 10))
                             S.Button7.PerformClick()
                             S.BFis_Kaydet.PerformClick()
                             S.Close()
@@ -119,10 +122,15 @@ Public Class CARI_Testleri
                             F.TbTarih9.TextBox1.Text = "01.01.2000" : F.TbTarih8.TextBox1.Text = "31.12.2099"
                             F.SimpleButton7.PerformClick()
                             Dim T As DataTable = F.XGrid5.DataSource
-                            Assert.Equal(1, T.Rows.Count)
-                            Assert.Equal(Stok, NULA(T, 0, "a_kod"))
-                            Assert.Equal(3.0, NULD(T, 0, "a_satis"), 2)
-                            Assert.Equal(0.0, NULD(T, 0, "a_alis"), 2)
+                            Assert.Equal(2, T.Rows.Count)
+                            Dim i As Integer = If(NULA(T, 0, "a_kod") = Stok, 0, 1)
+                            Assert.Equal(Stok, NULA(T, i, "a_kod"))
+                            Assert.Equal(3.0, NULD(T, i, "a_satis"), 2)
+                            Assert.Equal(0.0, NULD(T, i, "a_alis"), 2)
+                            ' Another card (a new one) starts with an empty list.
+                            F.TextBox1.Text = ""
+                            F.B_BUL.PerformClick()
+                            Assert.Equal(0, F.XGrid5.GridView1.RowCount)
                             F.Close()
                         End Sub)
     End Sub
