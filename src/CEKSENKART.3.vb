@@ -112,6 +112,8 @@ Partial Public Class CEKSENKART
                            DataGridViewColumnSortMode.Automatic, fntBaslik)
         '--------------------------------------------------------------------------------------------
         XGrid1.X_Tasarim_Yukle()
+        ' Several cards are selected for the total (toplam_bul) and the buttons that work on the selected cards (+ selects them all).
+        XGrid1.GridView1.OptionsSelection.MultiSelect = True
         '-----------------------------------------------------------------------------------------------------------2.0 GRİD YAPILANMASI
         XGrid2.X_Kolon_Ekle("T", 0, "@a_id", "a_id", 20, 10, "", "", 0, True, False, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, fntBaslik)
         XGrid2.X_Kolon_Ekle("T", 1, "İşlem Adı", "Islemi", 100, 10, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, fntBaslik)

@@ -5,7 +5,7 @@ Public Class Ceksenkart_Testleri
 
     ''' <summary>
     ''' "Benzer" finds the serial numbers that begin with the typed text; "Eşit" on the amount compares
-    ''' the typed text as a number, the amount column's own type.
+    ''' the typed text as a number, the amount column's own type; "+" totals every card found.
     ''' </summary>
     <Fact>
     Public Sub Kartlar_secilen_alan_ve_kosula_gore_bulunur()
@@ -25,6 +25,9 @@ Public Class Ceksenkart_Testleri
                             F.B_BUL.PerformClick()
                             Assert.Equal(2, F.XGrid1.RowCount)
                             Assert.Equal(Seri & "1", F.XGrid1.X_NULA(0, "SERINO"))
+                            ' "+" selects both cards and totals them.
+                            F.Button1.PerformClick()
+                            Assert.Equal(Format(Tutar * 2 + 1, "##,###.#0"), F.Label7.Text)
 
                             F.CB_Alanlar.SelectedValue = KUL.tper & "cskart.a_tutar"
                             F.CB_Kriter.Text = "Eşit"
