@@ -100,6 +100,9 @@ Partial Public Class STOK_Y
         ' This runs only after every column has been added, including the conditional author and
         ' publisher pair.
         DGV1.X_Tasarim_Yukle()
+        ' Several stocks are picked at once (the documents add each selected one as a line), and the list is emptied by
+        ' selecting all its rows and deleting them.
+        DGV1.GridView1.OptionsSelection.MultiSelect = True
     End Sub
 
 End Class

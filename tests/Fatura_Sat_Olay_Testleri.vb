@@ -45,6 +45,51 @@ Public Class Fatura_Sat_Olay_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The stock code's button opens the stock list: the stocks selected there together become lines of the invoice; with
+    ''' parameter 077 the list comes back empty the next time it shows.
+    ''' </summary>
+    <Fact>
+    Public Sub Stok_listesinde_secilen_stoklar_satir_olur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_parametre (a_userid, a_prmid, a_deger) VALUES (-1, N'077', N'1')")
+                            Try
+                                Dim Kodlar As String() = {Stok_Ac(20, 10), Stok_Ac(20, 10)}
+                                Dim F = Yeni_Fatura(Cari_Ac())
+                                Dim Stok_Dugmesi = Sub()
+                                                       F.XGrid1.GridView1.FocusedColumn = F.XGrid1.GridView1.Columns("skod")
+                                                       CType(F.XGrid1.GridView1.Columns("skod").ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit).DugmeBas(F.XGrid1)
+                                                   End Sub
+                                Acilinca(Of GALBEREX.STOK_Y)(Sub(S)
+                                                                 S.TextBox1.Text = "Test Stok"
+                                                                 S.XBUL.PerformClick()
+                                                                 S.DGV1.GridView1.ClearSelection()
+                                                                 For i As Integer = 0 To S.DGV1.RowCount - 1
+                                                                     If Kodlar.Contains(NULA(S.DGV1, i, "a_kod")) Then S.DGV1.GridView1.SelectRow(i)
+                                                                 Next
+                                                                 S.XSEC.PerformClick()
+                                                             End Sub)
+                                Stok_Dugmesi()
+                                Dim Satirlar As New List(Of String)
+                                For i As Integer = 0 To F.XGrid1.RowCount - 1
+                                    If F.XGrid1.X_NULA(i, "skod") <> "" Then Satirlar.Add(F.XGrid1.X_NULA(i, "skod"))
+                                Next
+                                Assert.Equal(Kodlar.OrderBy(Function(k) k), Satirlar.OrderBy(Function(k) k))
+                                Dim Kalan As Integer = -1
+                                Acilinca(Of GALBEREX.STOK_Y)(Sub(S)
+                                                                 Kalan = S.DGV1.RowCount
+                                                                 S.Close()
+                                                             End Sub)
+                                Stok_Dugmesi()
+                                F.Close()
+                                Assert.Equal(0, Kalan)
+                            Finally
+                                Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_parametre WHERE a_userid = -1 AND a_prmid = N'077'")
+                            End Try
+                        End Sub)
+    End Sub
+
     ''' <summary>"Fatura Kapat" opens the payments of the saved invoice, for its number and total.</summary>
     <Fact>
     Public Sub Fatura_kapat_faturanin_tahsilatlarini_acar()
