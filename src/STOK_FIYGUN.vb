@@ -214,6 +214,8 @@ Public Class STOK_FIYGUN
                   Color.WhiteSmoke, System.Drawing.Color.DimGray, DataGridViewColumnSortMode.NotSortable, FA)
 
         XGrid1.X_Tasarim_Yukle()
+        ' Several stocks are selected for the price update (SimpleButton1), which works on the selected rows (+ selects them all).
+        XGrid1.GridView1.OptionsSelection.MultiSelect = True
 
         '-Güncellenecek Fiyat alanı dolduruluyor.
         F_FADI.Items.Clear()

@@ -45,6 +45,46 @@ Public Class Depo_Trans_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The transfer's price update (STOK_FIYGUN): "+" selects every line, the chosen price gets the amount added on each, and
+    ''' Güncelle writes the new prices to the stock cards.
+    ''' </summary>
+    <Fact>
+    Public Sub Fiyat_guncellemede_arti_tum_satirlarin_fiyatini_degistirir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Kodlar As String() = {Stok_Ac(20, 10), Stok_Ac(20, 10)}
+                            Dim Cikis As Long = Depo_Ac(), Giris As Long = Depo_Ac()
+                            Dim F As New GALBEREX.DEPO_TRANS
+                            F.Show()
+                            F.Button3.PerformClick()
+                            Sec(F.CDEPO, Cikis)
+                            Sec(F.GDEPO, Giris)
+                            For i As Integer = 0 To 1
+                                If i > 0 Then F.XDG2.GridView1.AddNewRow()
+                                Hucre_Yaz(F.XDG2, i, "skod", Kodlar(i))
+                                Hucre_Yaz(F.XDG2, i, "sbrmmik", 1)
+                            Next
+                            F.BFis_Kaydet.PerformClick()
+                            Acilinca(Of GALBEREX.STOK_FIYGUN)(Sub(G)
+                                                                  Assert.Equal(2, G.XGrid1.RowCount)
+                                                                  G.Button24.PerformClick()
+                                                                  G.F_KAYNAK.Text = "Satış Fiyatı"
+                                                                  G.F_FADI.Text = "Satış Fiyatı"
+                                                                  G.F_FKOSUL.Text = "+"
+                                                                  G.F_FDEGER.TextBox1.Text = "5"
+                                                                  G.SimpleButton1.PerformClick()
+                                                                  G.F_GUNCELLE.PerformClick()
+                                                                  G.Close()
+                                                              End Sub)
+                            F.MenuItem5.PerformClick()
+                            F.Close()
+                            For Each K In Kodlar
+                                Assert.Equal(15.0, NULD(Oturum.Tablo("SELECT a_sfiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", K), 0, "a_sfiyat"), 4)
+                            Next
+                        End Sub)
+    End Sub
+
     <Fact>
     Public Sub Ayni_depoya_transfer_yapilmaz()
         Arayuz.Calistir(Sub()
