@@ -74,6 +74,8 @@ Public Class rapor_taksit
         XGrid1.X_Kolon_Ekle("T", 9, "Ödenen", "a_odenen", 80, 15, "0", "##,###.#0", 4, True, False, Color.White, Color.Black, System.Windows.Forms.DataGridViewColumnSortMode.Automatic, Font1)
         XGrid1.X_Kolon_Ekle("T", 10, "Kalan", "a_kalan", 80, 15, "0", "##,###.#0", 4, True, True, Color.White, Color.Black, System.Windows.Forms.DataGridViewColumnSortMode.Automatic, Font1)
         XGrid1.X_Kolon_Ekle("T", 11, "Mebla", "mebla", 80, 15, "0", "##,###.#0", 4, True, True, Color.White, Color.Black, System.Windows.Forms.DataGridViewColumnSortMode.Automatic, Font1)
+        ' A change of list (ComboBox4) empties the grid by selecting all its rows and deleting them.
+        XGrid1.GridView1.OptionsSelection.MultiSelect = True
 
     End Sub
 
