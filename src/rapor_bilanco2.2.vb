@@ -258,6 +258,8 @@ Partial Public Class rapor_bilanco2
         XGrid5.X_Kolon_Ekle("T", 3, "Adı", "a_adi", 200, 20, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Fnt)
         XGrid5.X_Kolon_Ekle("T", 4, "Türü", "a_isltur", 80, 20, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Fnt)
         XGrid5.X_Tasarim_Yukle()
+        ' Yeni and a new line empty the formula list by selecting all its rows and deleting them.
+        XGrid5.GridView1.OptionsSelection.MultiSelect = True
 
 
 

@@ -46,4 +46,37 @@ Public Class Rapor_Bilanco2_Testleri
                             Assert.Equal(Toplam("05"), Deger("05"), 2)
                         End Sub)
     End Sub
+    ''' <summary>
+    ''' A formula line added with Insert and opened with a double click lists the lines added to its formula; the next Insert
+    ''' starts a new line with that list empty.
+    ''' </summary>
+    <Fact>
+    Public Sub Formul_terimleri_listelenir_yeni_satirda_bosalir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.rapor_bilanco2
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            F.Button3.PerformClick()
+                            F.TextBox2.Text = Oturum.Kod("B")
+                            F.Button7.PerformClick()
+                            Olay_Yardim.Tus(F.XGrid2.GridControl1.Izgara, Keys.Insert)
+                            F.CB_Tur.SelectedIndex = 2
+                            F.TM_BKod.Metin.Text = "09"
+                            F.TM_BAdi.Metin.Text = "Formül"
+                            F.BT_DetKaydet.PerformClick()
+                            For i As Integer = 0 To F.XGrid2.RowCount - 1
+                                If F.XGrid2.X_NULA(i, "a_kod") = "09" Then F.XGrid2.GridView1.FocusedRowHandle = i
+                            Next
+                            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.XGrid2.GridControl1.Izgara, New Object() {EventArgs.Empty})
+                            For Each Kod In {"01", "01.1"}
+                                F.Tmetin3.Metin.Text = Kod
+                                F.SimpleButton3.PerformClick()
+                            Next
+                            Assert.Equal(2, F.XGrid5.GridView1.RowCount)
+                            Olay_Yardim.Tus(F.XGrid2.GridControl1.Izgara, Keys.Insert)
+                            Assert.Equal(0, F.XGrid5.GridView1.RowCount)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
