@@ -41,6 +41,8 @@ Partial Public Class rapor_karzar2
         XGrid5.X_Kolon_Ekle("T", 3, "Adı", "a_adi", 200, 20, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, FONTB)
         XGrid5.X_Kolon_Ekle("T", 4, "Türü", "a_isltur", 80, 20, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, FONTB)
         XGrid5.X_Tasarim_Yukle()
+        ' Yeni empties the formula list by selecting all its rows and deleting them.
+        XGrid5.GridView1.OptionsSelection.MultiSelect = True
         '------------------------------------------------------------------------------------------------
         CB_Tur.Items.Clear()
         CB_Tur.Items.Add(Sozlukde_Bul("Grup", L_LISAN))

@@ -44,4 +44,21 @@ Public Class Rapor_Karzar2_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    ''' <summary>Düzelt on a formula line of the new table lists its terms; back on the list, Yeni starts a table with that list empty.</summary>
+    <Fact>
+    Public Sub Formul_terimleri_listelenir_yeni_tabloda_bosalir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Tablo_Ac(Oturum.Kod("GT"))
+                            For i As Integer = 0 To F.XGrid2.RowCount - 1
+                                If F.XGrid2.X_NULA(i, "a_hestur") = "Formül" Then F.XGrid2.GridView1.FocusedRowHandle = i : Exit For
+                            Next
+                            F.DüzeltToolStripMenuItem.PerformClick()
+                            Assert.True(F.XGrid5.GridView1.RowCount > 1)
+                            F.Button8.PerformClick()
+                            F.Button3.PerformClick()
+                            Assert.Equal(0, F.XGrid5.GridView1.RowCount)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
