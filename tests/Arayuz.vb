@@ -11,6 +11,7 @@ Public Module Arayuz
                                 Try
                                     GALBEREX.My.MyApplication.Kultur_Ayarla()
                                     GALBEREX.My.MyApplication.Pencereleri_Geri_Ver()
+                                    GALBEREX.My.MyApplication.Olcegi_Koru()
                                     eyaz.eyazdll4.SORU_Cevaplayici = Function(baslik, metin, tur) If(tur = "T", eyaz.eyazdll4.XL_Tamam, eyaz.eyazdll4.XL_Evet)
                                     is_()
                                 Catch ex As Exception

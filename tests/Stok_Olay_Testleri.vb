@@ -211,6 +211,8 @@ Public Class Stok_Olay_Testleri
                             F.Show()
                             Fiyat_Listele(F, {A, B, C}, {A, B})
                             F.TabControl1.SelectedTab = F.TabPage2
+                            ' the value box and the button lie on their page, not behind the form's own buttons
+                            Assert.True(F.TabPage2.ClientRectangle.Contains(F.TextBox7.Bounds) AndAlso F.TabPage2.ClientRectangle.Contains(F.Button6.Bounds))
                             F.ComboBox1.SelectedIndex = 1 ' Satış Fiyatı = Alış Fiyatı + 2, not where the purchase price is 0
                             F.ComboBox3.SelectedIndex = 0
                             F.ComboBox2.SelectedIndex = 2

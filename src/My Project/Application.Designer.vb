@@ -24,6 +24,7 @@ Namespace My
         Protected Overrides Function OnInitialize(ByVal commandLineArgs As Global.System.Collections.ObjectModel.ReadOnlyCollection(Of String)) As Boolean
             Kultur_Ayarla()
             Pencereleri_Geri_Ver()
+            Olcegi_Koru()
             Return MyBase.OnInitialize(commandLineArgs)
         End Function
 
@@ -40,6 +41,18 @@ Namespace My
             CultureInfo.DefaultThreadCurrentUICulture = K
             Global.System.Threading.Thread.CurrentThread.CurrentCulture = K
             Global.System.Threading.Thread.CurrentThread.CurrentUICulture = K
+        End Sub
+
+        ''' <summary>
+        ''' The forms were laid out for the machines the program was made for, where their AutoScaleBaseSize (5, 13) is the
+        ''' size of the system font and .NET scales nothing. Mono measures the font it puts in its place wider and scales each
+        ''' form by about 1.28 as it loads: the forms outgrow a 1280-wide main window, a maximised order's totals cover its
+        ''' buttons, and the right-anchored controls on a TabControl's pages are moved twice (as the pages grow, then as
+        ''' they are scaled), behind the form's own buttons. Mono reads MONO_MWF_SCALING at each form's load; "disable"
+        ''' keeps the forms as they were laid out, as .NET does.
+        ''' </summary>
+        Friend Shared Sub Olcegi_Koru()
+            Global.System.Environment.SetEnvironmentVariable("MONO_MWF_SCALING", "disable")
         End Sub
 
         Private Shared Izleyici As Modal_Izleyici
