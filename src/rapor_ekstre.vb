@@ -78,19 +78,19 @@ Public Class rapor_ekstre
         ' totals before the period and within it. GROUP BY a_gc makes a subquery return NULL
         ' rather than 0 when nothing matches.
         sqls = sqls & "(SELECT SUM(a_mebla) FROM " & KUL.tper & "nakitgc" & vbCrLf
-        sqls = sqls & "WHERE a_gc='G' AND a_tarih< '" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "' AND a_cari_id=GC.a_cari_id" & vbCrLf
+        sqls = sqls & "WHERE a_gc='G' AND a_tarih< '" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "' AND a_cari_id=GC.a_cari_id AND a_tur IN (23, 24)" & vbCrLf
         sqls = sqls & "GROUP BY a_gc) AS DEVIRBORC," & vbCrLf & vbCrLf
 
         sqls = sqls & "(SELECT SUM(a_mebla) FROM " & KUL.tper & "nakitgc" & vbCrLf
-        sqls = sqls & "WHERE a_gc='C' AND a_tarih< '" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "' AND a_cari_id=GC.a_cari_id" & vbCrLf
+        sqls = sqls & "WHERE a_gc='C' AND a_tarih< '" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "' AND a_cari_id=GC.a_cari_id AND a_tur IN (23, 24)" & vbCrLf
         sqls = sqls & "GROUP BY a_gc) AS DEVIRALACAK," & vbCrLf & vbCrLf
 
         sqls = sqls & "(SELECT SUM(a_mebla) FROM " & KUL.tper & "nakitgc" & vbCrLf
-        sqls = sqls & "WHERE a_gc='G' AND a_tarih>= '" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "' AND a_tarih <='" & SQL_METIN(TTAR.TR2UK(TextBox6.Text)) & "' AND a_cari_id=GC.a_cari_id" & vbCrLf
+        sqls = sqls & "WHERE a_gc='G' AND a_tarih>= '" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "' AND a_tarih <='" & SQL_METIN(TTAR.TR2UK(TextBox6.Text)) & "' AND a_cari_id=GC.a_cari_id AND a_tur IN (23, 24)" & vbCrLf
         sqls = sqls & "GROUP BY a_gc) AS TOPLAMBORC," & vbCrLf & vbCrLf
 
         sqls = sqls & "(SELECT SUM(a_mebla) FROM " & KUL.tper & "nakitgc" & vbCrLf
-        sqls = sqls & "WHERE a_gc='C' AND a_tarih>= '" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "' AND a_tarih <='" & SQL_METIN(TTAR.TR2UK(TextBox6.Text)) & "' AND a_cari_id=GC.a_cari_id" & vbCrLf
+        sqls = sqls & "WHERE a_gc='C' AND a_tarih>= '" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "' AND a_tarih <='" & SQL_METIN(TTAR.TR2UK(TextBox6.Text)) & "' AND a_cari_id=GC.a_cari_id AND a_tur IN (23, 24)" & vbCrLf
         sqls = sqls & "GROUP BY a_gc) AS TOPLAMALACAK" & vbCrLf & vbCrLf
 
         sqls = sqls & "FROM " & KUL.tper & "nakitgc AS GC" & vbCrLf & vbCrLf
@@ -102,7 +102,7 @@ Public Class rapor_ekstre
         sqls = sqls & "LEFT OUTER JOIN " & KUL.tfrm & "stok AS S ON SD.a_stok_id=S.a_id" & vbCrLf
         sqls = sqls & "LEFT OUTER JOIN " & KUL.tfrm & "cari AS C ON GC.a_cari_id=C.a_id" & vbCrLf & vbCrLf
 
-        sqls = sqls & "WHERE (S.a_reftip!='A' OR S.a_reftip IS NULL) AND C.a_id ='" & CStr(K_ID) & "' AND GC.a_tarih>='" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "'AND GC.a_tarih<='" & SQL_METIN(TTAR.TR2UK(TextBox6.Text)) & "'" & vbCrLf & vbCrLf
+        sqls = sqls & "WHERE (S.a_reftip!='A' OR S.a_reftip IS NULL) AND C.a_id ='" & CStr(K_ID) & "' AND GC.a_tur IN (23, 24) AND GC.a_tarih>='" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "'AND GC.a_tarih<='" & SQL_METIN(TTAR.TR2UK(TextBox6.Text)) & "'" & vbCrLf & vbCrLf
 
         ' Index 0 is "Tarihe Göre" (by date). Any other selection sorts by movement type only.
         If ComboBox1.SelectedIndex = 0 Then
@@ -167,7 +167,7 @@ Public Class rapor_ekstre
         ' BETWEEN includes both ends, while the carried-forward queries use a_tarih < start. Each
         ' movement is therefore counted once, either before the period or inside it.
         sqls = sqls & " WHERE(dbo." & KUL.tper & "nakitgc.a_tarih BETWEEN N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "' AND N'" & SQL_METIN(TTAR.TR2UK(TextBox6.Text)) & "')"
-        sqls = sqls & " AND (dbo." & KUL.tper & "nakitgc.a_cari_id = " & K_ID & ") AND (" & KUL.tper & "nakitgc.a_did = " & CStr(DOVIZ_ID) & ")"
+        sqls = sqls & " AND (dbo." & KUL.tper & "nakitgc.a_cari_id = " & K_ID & ") AND (" & KUL.tper & "nakitgc.a_tur IN (23, 24)) AND (" & KUL.tper & "nakitgc.a_did = " & CStr(DOVIZ_ID) & ")"
 
 
         SQL_KOS(sqls, False)
@@ -178,7 +178,7 @@ Public Class rapor_ekstre
         ' returns NULL, and NULD is relied on to turn that into 0.
         sqls = "SELECT SUM(a_dtut) AS ALACAK"
         sqls = sqls & " FROM " & KUL.tper & "nakitgc"
-        sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'C')"
+        sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tur IN (23, 24)) AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'C')"
 
 
         sdt2 = SQL_TABLO(sqls)
@@ -187,7 +187,7 @@ Public Class rapor_ekstre
         sqls = ""
         sqls = "SELECT SUM(a_dtut) AS BORC"
         sqls = sqls & " FROM " & KUL.tper & "nakitgc"
-        sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'G')"
+        sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tur IN (23, 24)) AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'G')"
 
         sdt2 = SQL_TABLO(sqls)
         devir_borc = NULD(sdt2, 0, "BORC")
@@ -585,7 +585,7 @@ Public Class rapor_ekstre
 
 
         sqls = sqls & " WHERE(dbo." & KUL.tper & "nakitgc.a_tarih BETWEEN N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "' AND N'" & SQL_METIN(TTAR.TR2UK(TextBox6.Text)) & "')"
-        sqls = sqls & " AND (dbo." & KUL.tper & "nakitgc.a_cari_id = " & K_ID & ")"
+        sqls = sqls & " AND (dbo." & KUL.tper & "nakitgc.a_cari_id = " & K_ID & ") AND (" & KUL.tper & "nakitgc.a_tur IN (23, 24))"
 
 
         SQL_KOS(sqls, False)
@@ -593,7 +593,7 @@ Public Class rapor_ekstre
         sqls = ""
         sqls = "SELECT SUM(a_mebla) AS ALACAK"
         sqls = sqls & " FROM " & KUL.tper & "nakitgc"
-        sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'C')"
+        sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tur IN (23, 24)) AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'C')"
 
 
         sdt2 = SQL_TABLO(sqls)
@@ -602,7 +602,7 @@ Public Class rapor_ekstre
         sqls = ""
         sqls = "SELECT SUM(a_mebla) AS BORC"
         sqls = sqls & " FROM " & KUL.tper & "nakitgc"
-        sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'G')"
+        sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tur IN (23, 24)) AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'G')"
 
         sdt2 = SQL_TABLO(sqls)
         devir_borc = NULD(sdt2, 0, "BORC")
@@ -1152,14 +1152,14 @@ Public Class rapor_ekstre
                 sqls = ""
                 sqls = "SELECT SUM(a_mebla) AS ALACAK"
                 sqls = sqls & " FROM " & KUL.tper & "nakitgc"
-                sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'C')"
+                sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tur IN (23, 24)) AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'C')"
                 sdt1 = SQL_TABLO(sqls)
                 devir_alacak = NULD(sdt1, 0, "ALACAK")
 
                 sqls = ""
                 sqls = "SELECT SUM(a_mebla) AS BORC"
                 sqls = sqls & " FROM " & KUL.tper & "nakitgc"
-                sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'G')"
+                sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tur IN (23, 24)) AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'G')"
                 sdt1 = SQL_TABLO(sqls)
                 devir_borc = NULD(sdt1, 0, "BORC")
 
@@ -1184,7 +1184,7 @@ Public Class rapor_ekstre
                 sqls = sqls & " dbo." & KUL.tfrm & "cari ON dbo." & KUL.tper & "nakitgc.a_cari_id = dbo." & KUL.tfrm & "cari.a_id LEFT OUTER JOIN"
                 sqls = sqls & " tbl_doviz ON " & KUL.tper & "nakitgc.a_did = tbl_doviz.a_id "
                 sqls = sqls & " WHERE(dbo." & KUL.tper & "nakitgc.a_tarih BETWEEN N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "' AND N'" & SQL_METIN(TTAR.TR2UK(TextBox6.Text)) & "')"
-                sqls = sqls & " AND (dbo." & KUL.tfrm & "cari.a_id = " & K_ID & ")"
+                sqls = sqls & " AND (dbo." & KUL.tfrm & "cari.a_id = " & K_ID & ") AND (" & KUL.tper & "nakitgc.a_tur IN (23, 24))"
 
                 If ComboBox1.Text = "Tarihe Göre" Then
                     sqls = sqls & " ORDER BY dbo." & KUL.tper & "nakitgc.a_tarih, dbo." & KUL.tper & "nakitgc.a_gc DESC"

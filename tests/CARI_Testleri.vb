@@ -401,7 +401,7 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
-    ''' <summary>After a cash collection and an invoice, the card's statement and the report's balanced statement net to the customer's balance.</summary>
+    ''' <summary>After a cash collection and an invoice, the card's statement, its Ekstre and the report's balanced statement net to the customer's balance.</summary>
     <Fact>
     Public Sub Ekstre_tahsilat_ve_faturadan_sonra_bakiyeye_esittir()
         Arayuz.Calistir(Sub()
@@ -429,6 +429,11 @@ Public Class CARI_Testleri
                             F.B_BUL.PerformClick()
                             Assert.Equal("260.00", F.H_BAKIYE.Text)
                             Assert.Equal("A", F.H_BTUR.Text)
+                            Arayuz.Acilinca(Of GALBEREX.rapor_ekstre)(Sub(E) E.Button1.PerformClick())
+                            F.ComboBox4.Text = F.XL_COMBO4_ITEM05
+                            F.Button12.PerformClick()
+                            Dim EV As DataTable = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last().R_VERI
+                            Assert.Equal(-260.0, CDbl(EV.Rows(EV.Rows.Count - 1)("a_mebla_yekun")), 2)
                             F.Close()
                             Assert.Equal(260.0, NULD(Oturum.Tablo("SELECT a_bakiye FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_bakiye"), 2)
 

@@ -582,7 +582,7 @@ CREATE TABLE [dbo].[tbl_gnakitgc] (
     [a_personel_id] [int] NULL,
     [a_ref_id] [int] NULL,
     [a_tarih] [datetime] NULL,
-    [a_tip] [int] NULL,
+    [a_tip] [nvarchar](255) NULL,
     [a_user] [int] NULL,
     [a_vtarih] [datetime] NULL,
     [a_yer] [nvarchar](255) NULL,
