@@ -1195,7 +1195,7 @@ Partial Public Class CARI
                 B.ComboBox4.SelectedValue = If(ComboBox4.Text = XL_COMBO4_ITEM10, 27, 28)
                 B.Button3.PerformClick()
                 B.Button10.PerformClick()
-                B.TextBox6.Text = Trim(TextBox1.Text)
+                B.TextBox6.Text = Trim(TextBox1.Text) : B.Label13.Text = Trim(TextBox2.Text)
             Case Else
                 If ComboBox4.Text <> "" Then SORU("Bilgi", ComboBox4.Text & " : " & Sozlukde_Bul("bu iş buradan açılamıyor; ana menüden açınız.", L_LISAN), "T")
         End Select

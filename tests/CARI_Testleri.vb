@@ -388,6 +388,31 @@ Public Class CARI_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Hızlı İşlem "Alınan Havale": the bank slip opens with the card's customer, and saving it credits the customer.</summary>
+    <Fact>
+    Public Sub Hizli_islem_havalesi_cariye_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C"), BANKA As String = Oturum.Kod("BN")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi, a_isldov, a_bakiye, a_bbakiye, a_abakiye) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, N'0', 0, 0, 0 FROM " & KUL.tfrm & "banka", "@KOD", BANKA)
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Kaydet(F, KOD, "Havaleli " & KOD)
+                            F.ComboBox4.Text = F.XL_COMBO4_ITEM10
+                            F.Button12.PerformClick()
+                            Dim B As GALBEREX.BANKA_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.BANKA_ISLEM)().Last()
+                            B.Txt_BnkKod.Text = BANKA
+                            Birak(B.Txt_BnkKod)
+                            B.TNsayi1.TextBox1.Text = "70"
+                            B.Button9.PerformClick()
+                            B.Close()
+                            F.Close()
+                            Dim C = Oturum.Tablo("SELECT a_bakiye, a_bakiyetur FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal(70.0, NULD(C, 0, "a_bakiye"), 2)
+                            Assert.Equal("A", NULA(C, 0, "a_bakiyetur"))
+                        End Sub)
+    End Sub
+
     ''' <summary>Hızlı İşlem "Alınan / Verilen Sipariş": the order form opens on its kind with the card's customer.</summary>
     <Fact>
     Public Sub Hizli_islem_siparisi_carisiyle_acar()
