@@ -519,7 +519,8 @@ Partial Public Class FATURA_SAT
             If XGrid1.X_NULN(S, "sid") = 0 Then Continue For
             Hucreye_Yaz(S, "skdvo", XGrid2.X_NULD(i, "a_kdv"))
             Hucreye_Yaz(S, "sisko", XGrid2.X_NULD(i, "a_isk"))
-            Hucreye_Yaz(S, "sbrmfiy", XGrid2.X_NULD(i, "a_brmfiy"))
+            ' The order's price is net; a retail invoice (10, 12) reads a typed price with its VAT (T_KALEM_HESAPLA "D").
+            Hucreye_Yaz(S, "sbrmfiy", XGrid2.X_NULD(i, "a_brmfiy") * If(Val(FTUR.Tag) = 10 Or Val(FTUR.Tag) = 12, 1 + XGrid2.X_NULD(i, "a_kdv") / 100, 1))
             Hucreye_Yaz(S, "sbrmmik", XGrid2.X_NULD(i, "kalan"))
             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipbag (a_siptur, a_sipid, a_sipsira, a_fistur, a_fisid, a_fissira) VALUES (@ST, @SI, @SS, @FT, @FI, @FS)",
                 "@ST", XGrid2.X_NULN(i, "a_tur"), "@SI", XGrid2.X_NULN(i, "a_id"), "@SS", XGrid2.X_NULN(i, "a_sira"), "@FT", Val(FTUR.Tag), "@FI", Val(K_ID.Text), "@FS", XGrid1.X_NULN(S, "sira"))

@@ -3,10 +3,10 @@ Imports eyaz.eyazdll4
 ''' <summary>Sales invoice (FATURA_SAT) buttons joined since: spreading a line's value down, the invoice's customer fields.</summary>
 Public Class Fatura_Sat_Olay_Testleri
 
-    Private Function Yeni_Fatura(ByVal Cari As String) As GALBEREX.FATURA_SAT
+    Private Function Yeni_Fatura(ByVal Cari As String, Optional ByVal Tur As Integer = 11) As GALBEREX.FATURA_SAT
         Dim F As New GALBEREX.FATURA_SAT
         F.Show()
-        F.ComboBox2.SelectedValue = 11
+        F.ComboBox2.SelectedValue = Tur
         F.Button3.PerformClick()
         F.TextBox8.Text = Oturum.Kod("B")
         F.TextBox19.Text = Cari
@@ -225,7 +225,7 @@ Public Class Fatura_Sat_Olay_Testleri
     End Sub
 
     ''' <summary>
-    ''' The orders panel's Aktar takes the customer's open order line onto the invoice and closes the order by it; back on the
+    ''' The orders panel's Aktar takes the customer's open order line onto a retail invoice at the order's amounts and closes the order by it; back on the
     ''' list, Rapor opens the report options and İncele opens the invoice read-only.
     ''' </summary>
     <Fact>
@@ -235,7 +235,7 @@ Public Class Fatura_Sat_Olay_Testleri
                             Dim Cari As String = Cari_Ac()
                             Dim Stok As String = Stok_Ac(20, 120)
                             Dim SIP As Long = Siparis_Ac(33, Cari, Stok, 5, 100)
-                            Dim F = Yeni_Fatura(Cari)
+                            Dim F = Yeni_Fatura(Cari, 10)
                             F.ComboBox5.SelectedIndex = 1
                             F.H_Combo.SelectedIndex = F.H_Combo.FindString("03")
                             F.H_Islem.PerformClick()
@@ -246,16 +246,16 @@ Public Class Fatura_Sat_Olay_Testleri
                             Dim ID As Long = Val(F.K_ID.Text)
                             Dim KOD As String = F.TextBox7.Text
                             Assert.Equal(5.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @ID", "@ID", SIP), 0, "a_kapamik"), 2)
-                            Assert.Equal(1, Oturum.Tablo("SELECT a_fisid FROM " & KUL.tper & "sipbag WHERE a_siptur = 33 AND a_sipid = @S AND a_fistur = 11 AND a_fisid = @ID", "@S", SIP, "@ID", ID).Rows.Count)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_fisid FROM " & KUL.tper & "sipbag WHERE a_siptur = 33 AND a_sipid = @S AND a_fistur = 10 AND a_fisid = @ID", "@S", SIP, "@ID", ID).Rows.Count)
                             ' 5 x 100 with VAT.
-                            Assert.Equal(600.0, NULD(Oturum.Tablo("SELECT SUM(a_tutar) AS t FROM " & KUL.tper & "stkcdet WHERE a_tur = 11 AND a_id = @ID", "@ID", ID), 0, "t"), 2)
+                            Assert.Equal(600.0, NULD(Oturum.Tablo("SELECT SUM(a_tutar) AS t FROM " & KUL.tper & "stkcdet WHERE a_tur = 10 AND a_id = @ID", "@ID", ID), 0, "t"), 2)
                             F.Button7.PerformClick()
                             Listele(F)
                             F.Button19.PerformClick()
                             Assert.True(F.GroupBox8.Visible)
                             F.Button36.PerformClick()
                             Dim T As DataTable = F.DGV1.GridView1.DataSource.Table
-                            F.DGV1.X_Secili_Satir = T.Rows.IndexOf(T.Select("a_tur = 11 AND a_id = " & ID)(0))
+                            F.DGV1.X_Secili_Satir = T.Rows.IndexOf(T.Select("a_tur = 10 AND a_id = " & ID)(0))
                             F.Button9.PerformClick()
                             Assert.Equal(KOD, F.TextBox7.Text)
                             Assert.Equal(Stok, F.XGrid1.X_NULA(0, "skod"))
