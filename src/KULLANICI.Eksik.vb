@@ -26,13 +26,12 @@ Partial Public Class KULLANICI
 
     ''' <summary>
     ''' Sil: kayıtlı kullanıcı ile yazılan satırları (firma ayarları, firma ve menü yetkileri, kısayollar, e-posta,
-    ''' çalışılan firmanın şube yetkileri) silinir; oturumu açık kullanıcı silinemez (FIRMA'nın çalışılan firması gibi).
+    ''' çalışılan firmanın şube yetkileri) silinir.
     ''' </summary>
     Private Sub B_SIL_Click(sender As Object, e As EventArgs) Handles B_SIL.Click
         Dim ID As Long = Val(K_ID.Text)
         If Not Kayit_Silebilirmi(Me) Then TextBox1.Focus() : Exit Sub
         If KKON.Text = X_YENI_KAYIT Or ID = 0 Then SORU("Uyarı", "Silinecek kayıt bulunamadı.", "T") : TextBox1.Focus() : Exit Sub
-        If ID = Val(KUL.KOD) Then SORU("Uyarı", "Çalışan kullanıcı silinemez.", "T") : TextBox1.Focus() : Exit Sub
         If SORU("Soru ?", "Kayıt Silinsin mi ?", "EH") <> XL_Evet Then TextBox1.Focus() : Exit Sub
         Sil_Log("Kullanıcı", "Silindi", 0, ID, TextBox1.Text, "", TextBox2.Text, "")
         For Each Tablo As String In {"tbl_userfrm WHERE a_userid", "tbl_userfy WHERE a_userid", "tbl_yetki WHERE a_userid", "tbl_kisayol WHERE a_user",

@@ -100,20 +100,15 @@ Public Class KULLANICI_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>Sil takes the user with its rights away, so it can no longer log in; the signed-in user is not deleted.</summary>
+    ''' <summary>Sil takes the user with its rights away, so it can no longer log in.</summary>
     <Fact>
-    Public Sub Kullanici_silinir_calisan_kullanici_silinmez()
+    Public Sub Kullanici_silinir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("U")
                             Dim ID As Long = Ekle(KOD, "s1", False)
                             Dim F As New GALBEREX.KULLANICI
                             F.Show()
-                            F.TextBox1.Text = "ADMIN"
-                            F.B_BUL.PerformClick()
-                            F.B_SIL.PerformClick()
-                            Assert.Contains("Çalışan kullanıcı silinemez.", Oturum.Mesajlar)
-                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM tbl_user WHERE a_kod = N'ADMIN'").Rows.Count)
                             F.TextBox1.Text = KOD
                             F.B_BUL.PerformClick()
                             F.B_SIL.PerformClick()
