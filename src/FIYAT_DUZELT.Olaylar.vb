@@ -124,8 +124,8 @@ Partial Public Class FIYAT_DUZELT
                 End Select
             End If
             If CheckBox8.Checked And XGrid1.X_NULD(SAY1, HEDEF) > FIYAT Then Continue For
-            SAY2 += SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET " & HEDEF & " = @FIYAT, a_muser = @MUSER, a_mdate = @MDATE WHERE a_id = @ID",
-                "@FIYAT", FIYAT, "@MUSER", Val(KUL.KOD), "@MDATE", Now.Date, "@ID", NULN(XGrid1, SAY1, "a_id"))
+            SAY2 += SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET " & HEDEF & " = @FIYAT, a_muser = @MUSER, a_mdate = @MDATE, a_mtime = @MTIME WHERE a_id = @ID",
+                "@FIYAT", FIYAT, "@MUSER", Val(KUL.KOD), "@MDATE", Now.Date, "@MTIME", Now.ToShortTimeString, "@ID", NULN(XGrid1, SAY1, "a_id"))
         Next
         FARE(Me, 0)
         SORU("Uyarı", Sozlukde_Bul("Fiyat güncellemesi tamamlandı ", L_LISAN) & SAY2 & Sozlukde_Bul(" adet kayıt güncellendi", L_LISAN), "T")
@@ -146,8 +146,8 @@ Partial Public Class FIYAT_DUZELT
                 PRM.AddRange({"@P" & SET_.Count, XGrid1.GridView1.GetRowCellValue(S, C.FieldName)})
                 SET_.Add(C.FieldName & " = @P" & SET_.Count)
             Next
-            PRM.AddRange({"@MUSER", Val(KUL.KOD), "@MDATE", Now.Date, "@ID", NULN(XGrid1, S, "a_id")})
-            ADET += SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET " & String.Join(", ", SET_) & ", a_muser = @MUSER, a_mdate = @MDATE WHERE a_id = @ID", PRM.ToArray())
+            PRM.AddRange({"@MUSER", Val(KUL.KOD), "@MDATE", Now.Date, "@MTIME", Now.ToShortTimeString, "@ID", NULN(XGrid1, S, "a_id")})
+            ADET += SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET " & String.Join(", ", SET_) & ", a_muser = @MUSER, a_mdate = @MDATE, a_mtime = @MTIME WHERE a_id = @ID", PRM.ToArray())
         Next
         FARE(Me, 0)
         SORU("Uyarı", ADET & Sozlukde_Bul(" adet kayıt güncellendi", L_LISAN), "T")
