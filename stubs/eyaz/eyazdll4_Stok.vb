@@ -298,8 +298,8 @@ Namespace eyaz
                 Case 31 : Return NULD(t, 0, "a_mauretim")
                 Case 32 : Return NULD(t, 0, "a_maagort")
             End Select
-            ' movement prices: even kinds are sales (out), odd kinds purchases (in)
-            Dim gc As String = If(n Mod 2 = 0, "C", "G")
+            ' movement prices: even kinds are sales (out), odd kinds purchases (in); 22 to 25 the other way round
+            Dim gc As String = If((n Mod 2 = 0) <> (n >= 22 AndAlso n <= 25), "C", "G")
             Dim sart As String = " WHERE a_stok_id = @ID AND a_gc = @GC"
             Dim prm As New List(Of Object) From {"@ID", kart.SKART.S00_id, "@GC", gc}
             If n = 4 OrElse n = 5 OrElse n = 14 OrElse n = 15 Then
