@@ -242,8 +242,8 @@ Partial Public Class FATURA_SAT
         If GroupBox9.Visible AndAlso XGrid1.CurrentCell IsNot Nothing Then TEKLIF_BUL()
     End Sub
 
-    ''' <summary>The orders panel lists again when its kind changes, or on Enter in its barcode box.</summary>
-    Private Sub ComboBox21_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox21.SelectedIndexChanged
+    ''' <summary>The orders panel lists again when its kind, its basis (stock/customer) or its state (waiting, closed, all) changes, as on the barcode invoice, or on Enter in its barcode box.</summary>
+    Private Sub ComboBox21_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox21.SelectedIndexChanged, ComboBox5.SelectedIndexChanged, RadioButton1.Click, RadioButton2.Click, RadioButton3.Click
         If GroupBox4.Visible AndAlso XGrid1.CurrentCell IsNot Nothing Then SIP_BUL()
     End Sub
 

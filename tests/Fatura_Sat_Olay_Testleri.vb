@@ -270,7 +270,7 @@ Public Class Fatura_Sat_Olay_Testleri
     End Sub
 
     ''' <summary>
-    ''' The orders panel's Aktar takes the customer's open order line onto a retail invoice at the order's amounts and closes the order by it; back on the
+    ''' The orders panel lists by stock or by customer as its box says, and by state; its Aktar takes the customer's open order line onto a retail invoice at the order's amounts and closes the order by it; back on the
     ''' list, Rapor opens the report options and İncele opens the invoice read-only.
     ''' </summary>
     <Fact>
@@ -281,9 +281,11 @@ Public Class Fatura_Sat_Olay_Testleri
                             Dim Stok As String = Stok_Ac(20, 120)
                             Dim SIP As Long = Siparis_Ac(33, Cari, Stok, 5, 100)
                             Dim F = Yeni_Fatura(Cari, 10)
-                            F.ComboBox5.SelectedIndex = 1
                             F.H_Combo.SelectedIndex = F.H_Combo.FindString("03")
                             F.H_Islem.PerformClick()
+                            ' By stock (the box's first item) the invoice's empty line lists nothing; by customer the order is listed.
+                            Assert.Equal(0, F.XGrid2.Rows.Count)
+                            F.ComboBox5.SelectedIndex = 1
                             Assert.Equal(1, F.XGrid2.Rows.Count)
                             F.XGrid2.Rows(0).Selected = True
                             F.Button25.PerformClick()
@@ -292,6 +294,10 @@ Public Class Fatura_Sat_Olay_Testleri
                             Dim KOD As String = F.TextBox7.Text
                             Assert.Equal(5.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @ID", "@ID", SIP), 0, "a_kapamik"), 2)
                             Assert.Equal(1, Oturum.Tablo("SELECT a_fisid FROM " & KUL.tper & "sipbag WHERE a_siptur = 33 AND a_sipid = @S AND a_fistur = 10 AND a_fisid = @ID", "@S", SIP, "@ID", ID).Rows.Count)
+                            ' The closed order leaves the waiting list and stands among the closed ones.
+                            Assert.Equal(0, F.XGrid2.Rows.Count)
+                            F.RadioButton2.PerformClick()
+                            Assert.Equal(1, F.XGrid2.Rows.Count)
                             ' 5 x 100 with VAT.
                             Assert.Equal(600.0, NULD(Oturum.Tablo("SELECT SUM(a_tutar) AS t FROM " & KUL.tper & "stkcdet WHERE a_tur = 10 AND a_id = @ID", "@ID", ID), 0, "t"), 2)
                             F.Button7.PerformClick()
