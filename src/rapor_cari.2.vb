@@ -77,7 +77,7 @@ Partial Public Class rapor_cari
 
             ' The same branch rule is repeated in both sums; with no branch chosen only rows
             ' without a branch are counted.
-            sql_cumlesi_string &= " WHERE (a_cari_id = " & NULN(CariListe, i, "a_id") & ") AND (a_tarih <= N'" & TTAR.TR2UK(TextBox5.Text) & "') AND (a_gc = N'C')"
+            sql_cumlesi_string &= " WHERE (a_cari_id = " & NULN(CariListe, i, "a_id") & ") AND (a_tur IN (23, 24)) AND (a_tarih <= N'" & TTAR.TR2UK(TextBox5.Text) & "') AND (a_gc = N'C')"
             If CbM_Sube.X_Secilenler("ID") <> "" Then
                 sql_cumlesi_string &= " AND (" & KUL.tper & "nakitgc.a_sube_id IN( " & CbM_Sube.X_Secilenler("ID") & ") OR " & KUL.tper & "nakitgc.a_sube_id IS NULL )"
             Else
@@ -91,7 +91,7 @@ Partial Public Class rapor_cari
             sql_cumlesi_string = ""
             sql_cumlesi_string = "SELECT SUM(a_mebla) AS BORC"
             sql_cumlesi_string &= " FROM " & KUL.tper & "nakitgc"
-            sql_cumlesi_string &= " WHERE (a_cari_id = " & NULN(CariListe, i, "a_id") & ") AND (a_tarih <= N'" & TTAR.TR2UK(TextBox5.Text) & "') AND (a_gc = N'G')"
+            sql_cumlesi_string &= " WHERE (a_cari_id = " & NULN(CariListe, i, "a_id") & ") AND (a_tur IN (23, 24)) AND (a_tarih <= N'" & TTAR.TR2UK(TextBox5.Text) & "') AND (a_gc = N'G')"
             If CbM_Sube.X_Secilenler("ID") <> "" Then
                 sql_cumlesi_string &= " AND (" & KUL.tper & "nakitgc.a_sube_id IN( " & CbM_Sube.X_Secilenler("ID") & ") OR " & KUL.tper & "nakitgc.a_sube_id IS NULL )"
             Else
@@ -112,7 +112,7 @@ Partial Public Class rapor_cari
             End If
             If Topla < 0 Then
                 CariListe.Rows(i).Item("a_bbakiye") = 0
-                CariListe.Rows(i).Item("a_abakiye") = Topla
+                CariListe.Rows(i).Item("a_abakiye") = -Topla
                 CariListe.Rows(i).Item("a_bakiye") = Topla
                 CariListe.Rows(i).Item("a_bakiyetur") = "A"
             End If
