@@ -62,7 +62,7 @@ Partial Class A_DEVIR
         Me.Button2.Size = New System.Drawing.Size(100, 30)
         Me.Button2.Name = "Button2"
         Me.Button2.TabIndex = 0
-        Me.Button2.Text = "..."
+        Me.Button2.Text = "&Kapat"
         '
         'Button1
         '
@@ -70,7 +70,7 @@ Partial Class A_DEVIR
         Me.Button1.Size = New System.Drawing.Size(100, 30)
         Me.Button1.Name = "Button1"
         Me.Button1.TabIndex = 1
-        Me.Button1.Text = "..."
+        Me.Button1.Text = "Devri Başlat"
         '
         'ListBox1
         '

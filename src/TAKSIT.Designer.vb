@@ -144,7 +144,7 @@ Partial Class TAKSIT
         Me.Button1.Size = New System.Drawing.Size(100, 30)
         Me.Button1.Name = "Button1"
         Me.Button1.TabIndex = 0
-        Me.Button1.Text = "..."
+        Me.Button1.Text = "&Taksitlendir"
         '
         'Button2
         '
@@ -152,7 +152,7 @@ Partial Class TAKSIT
         Me.Button2.Size = New System.Drawing.Size(100, 30)
         Me.Button2.Name = "Button2"
         Me.Button2.TabIndex = 1
-        Me.Button2.Text = "..."
+        Me.Button2.Text = "Temizle"
         '
         'Label11
         '
