@@ -233,7 +233,7 @@ Partial Class FATURA_ALISB
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 0
-        Me.Button6.Text = "..."
+        Me.Button6.Text = "&Cıkış"
         '
         'Button11
         '
@@ -930,7 +930,7 @@ Partial Class FATURA_ALISB
         Me.Button7.Size = New System.Drawing.Size(100, 30)
         Me.Button7.Name = "Button7"
         Me.Button7.TabIndex = 3
-        Me.Button7.Text = "..."
+        Me.Button7.Text = "&Kaydet"
         '
         'Label12
         '

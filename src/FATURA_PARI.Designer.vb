@@ -603,7 +603,7 @@ Partial Class FATURA_PARI
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 0
-        Me.Button6.Text = "..."
+        Me.Button6.Text = "&Cıkış"
         '
         'TextBox5
         '
@@ -648,7 +648,7 @@ Partial Class FATURA_PARI
         Me.Button10.Size = New System.Drawing.Size(100, 30)
         Me.Button10.Name = "Button10"
         Me.Button10.TabIndex = 1
-        Me.Button10.Text = "..."
+        Me.Button10.Text = "F5"
         '
         'K_ID
         '
@@ -729,7 +729,7 @@ Partial Class FATURA_PARI
         Me.Button7.Size = New System.Drawing.Size(100, 30)
         Me.Button7.Name = "Button7"
         Me.Button7.TabIndex = 3
-        Me.Button7.Text = "..."
+        Me.Button7.Text = "&Kaydet"
         '
         'Label12
         '

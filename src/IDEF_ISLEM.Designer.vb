@@ -157,7 +157,7 @@ Partial Class IDEF_ISLEM
         Me.Button2.Size = New System.Drawing.Size(100, 30)
         Me.Button2.Name = "Button2"
         Me.Button2.TabIndex = 0
-        Me.Button2.Text = "..."
+        Me.Button2.Text = "&Listele"
         '
         'Label6
         '
@@ -230,7 +230,7 @@ Partial Class IDEF_ISLEM
         Me.Button4.Size = New System.Drawing.Size(100, 30)
         Me.Button4.Name = "Button4"
         Me.Button4.TabIndex = 2
-        Me.Button4.Text = "..."
+        Me.Button4.Text = "&Düzelt"
         '
         'Button5
         '
@@ -238,7 +238,7 @@ Partial Class IDEF_ISLEM
         Me.Button5.Size = New System.Drawing.Size(100, 30)
         Me.Button5.Name = "Button5"
         Me.Button5.TabIndex = 3
-        Me.Button5.Text = "..."
+        Me.Button5.Text = "Sil"
         '
         'Button6
         '
@@ -246,7 +246,7 @@ Partial Class IDEF_ISLEM
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 4
-        Me.Button6.Text = "..."
+        Me.Button6.Text = "&Çıkış"
         '
         'Button3
         '
@@ -254,7 +254,7 @@ Partial Class IDEF_ISLEM
         Me.Button3.Size = New System.Drawing.Size(100, 30)
         Me.Button3.Name = "Button3"
         Me.Button3.TabIndex = 5
-        Me.Button3.Text = "..."
+        Me.Button3.Text = "&Yeni Fiş"
         '
         'TextBox5
         '
@@ -383,7 +383,7 @@ Partial Class IDEF_ISLEM
         Me.Button9.Size = New System.Drawing.Size(100, 30)
         Me.Button9.Name = "Button9"
         Me.Button9.TabIndex = 8
-        Me.Button9.Text = "..."
+        Me.Button9.Text = "&Kaydet"
         '
         'ComboBox3
         '
@@ -445,7 +445,7 @@ Partial Class IDEF_ISLEM
         Me.Button11.Size = New System.Drawing.Size(100, 30)
         Me.Button11.Name = "Button11"
         Me.Button11.TabIndex = 1
-        Me.Button11.Text = "..."
+        Me.Button11.Text = "Yeni"
         '
         'Label10
         '
@@ -479,7 +479,7 @@ Partial Class IDEF_ISLEM
         Me.Button13.Size = New System.Drawing.Size(100, 30)
         Me.Button13.Name = "Button13"
         Me.Button13.TabIndex = 3
-        Me.Button13.Text = "..."
+        Me.Button13.Text = "Sil"
         '
         'CheckBox1
         '
@@ -495,7 +495,7 @@ Partial Class IDEF_ISLEM
         Me.LinkLabel1.Size = New System.Drawing.Size(102, 13)
         Me.LinkLabel1.Name = "LinkLabel1"
         Me.LinkLabel1.TabIndex = 11
-        Me.LinkLabel1.Text = ""
+        Me.LinkLabel1.Text = "Kayıt Bilgisi"
         '
         'ComboBox4
         '
@@ -519,7 +519,7 @@ Partial Class IDEF_ISLEM
         Me.Button14.Size = New System.Drawing.Size(100, 30)
         Me.Button14.Name = "Button14"
         Me.Button14.TabIndex = 4
-        Me.Button14.Text = "..."
+        Me.Button14.Text = "&Yazdır"
         '
         'GroupBox1
         '
