@@ -632,7 +632,7 @@ Partial Class rapor_ykonsol
         Me.SimpleButton2.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton2.Name = "SimpleButton2"
         Me.SimpleButton2.TabIndex = 2
-        Me.SimpleButton2.Text = "..."
+        Me.SimpleButton2.Text = "&Yazdır"
         '
         'Label71
         '
@@ -840,7 +840,7 @@ Partial Class rapor_ykonsol
         Me.Button3.Size = New System.Drawing.Size(100, 30)
         Me.Button3.Name = "Button3"
         Me.Button3.TabIndex = 0
-        Me.Button3.Text = "..."
+        Me.Button3.Text = "Bugün"
         '
         'Button4
         '
@@ -848,7 +848,7 @@ Partial Class rapor_ykonsol
         Me.Button4.Size = New System.Drawing.Size(100, 30)
         Me.Button4.Name = "Button4"
         Me.Button4.TabIndex = 1
-        Me.Button4.Text = "..."
+        Me.Button4.Text = "Son 1 Hafta"
         '
         'Button5
         '
@@ -856,7 +856,7 @@ Partial Class rapor_ykonsol
         Me.Button5.Size = New System.Drawing.Size(100, 30)
         Me.Button5.Name = "Button5"
         Me.Button5.TabIndex = 2
-        Me.Button5.Text = "..."
+        Me.Button5.Text = "Son 1 Ay"
         '
         'Label1
         '
@@ -1251,7 +1251,7 @@ Partial Class rapor_ykonsol
         Me.Button1.Size = New System.Drawing.Size(100, 30)
         Me.Button1.Name = "Button1"
         Me.Button1.TabIndex = 3
-        Me.Button1.Text = "..."
+        Me.Button1.Text = "Son 3 Ay"
         '
         'Button6
         '
@@ -1259,7 +1259,7 @@ Partial Class rapor_ykonsol
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 4
-        Me.Button6.Text = "..."
+        Me.Button6.Text = "Son 6 Ay"
         '
         'Button7
         '
@@ -1267,7 +1267,7 @@ Partial Class rapor_ykonsol
         Me.Button7.Size = New System.Drawing.Size(100, 30)
         Me.Button7.Name = "Button7"
         Me.Button7.TabIndex = 5
-        Me.Button7.Text = "..."
+        Me.Button7.Text = "Son 1 Yıl"
         '
         'Label61
         '
