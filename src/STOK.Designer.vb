@@ -1350,7 +1350,7 @@ Partial Class STOK
         Me.B_BUL.Size = New System.Drawing.Size(30, 23)
         Me.B_BUL.Name = "B_BUL"
         Me.B_BUL.TabIndex = 7
-        Me.B_BUL.Text = "..."
+        Me.B_BUL.Text = "&Bul"
         '
         'TextBox53
         '
@@ -2867,7 +2867,7 @@ Partial Class STOK
         Me.Button31.Size = New System.Drawing.Size(100, 30)
         Me.Button31.Name = "Button31"
         Me.Button31.TabIndex = 11
-        Me.Button31.Text = "..."
+        Me.Button31.Text = "Ekle"
         '
         'Button32
         '
@@ -2875,7 +2875,7 @@ Partial Class STOK
         Me.Button32.Size = New System.Drawing.Size(100, 30)
         Me.Button32.Name = "Button32"
         Me.Button32.TabIndex = 12
-        Me.Button32.Text = "..."
+        Me.Button32.Text = "Sil"
         '
         'L_ETIC_KRESIM
         '
@@ -3546,7 +3546,7 @@ Partial Class STOK
         Me.Button24.Size = New System.Drawing.Size(100, 30)
         Me.Button24.Name = "Button24"
         Me.Button24.TabIndex = 0
-        Me.Button24.Text = "..."
+        Me.Button24.Text = "Ekle"
         '
         'Button23
         '
@@ -3554,7 +3554,7 @@ Partial Class STOK
         Me.Button23.Size = New System.Drawing.Size(100, 30)
         Me.Button23.Name = "Button23"
         Me.Button23.TabIndex = 1
-        Me.Button23.Text = "..."
+        Me.Button23.Text = "Sil"
         '
         'Label16
         '
@@ -4572,7 +4572,7 @@ Partial Class STOK
         Me.SimpleButton8.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton8.Name = "SimpleButton8"
         Me.SimpleButton8.TabIndex = 0
-        Me.SimpleButton8.Text = "..."
+        Me.SimpleButton8.Text = "Beden Tanımları"
         Me.SimpleButton8.Enabled = False
         '
         'SimpleButton7
@@ -4581,7 +4581,7 @@ Partial Class STOK
         Me.SimpleButton7.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton7.Name = "SimpleButton7"
         Me.SimpleButton7.TabIndex = 1
-        Me.SimpleButton7.Text = "..."
+        Me.SimpleButton7.Text = "Kavala Tanımları"
         Me.SimpleButton7.Enabled = False
         '
         'Label77
@@ -5953,7 +5953,7 @@ Partial Class STOK
         Me.SimpleButton25.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton25.Name = "SimpleButton25"
         Me.SimpleButton25.TabIndex = 1
-        Me.SimpleButton25.Text = "..."
+        Me.SimpleButton25.Text = "Listele"
         '
         'XGrid7
         '
@@ -6238,7 +6238,7 @@ Partial Class STOK
         Me.SimpleButton30.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton30.Name = "SimpleButton30"
         Me.SimpleButton30.TabIndex = 4
-        Me.SimpleButton30.Text = "..."
+        Me.SimpleButton30.Text = "Stok Öznitelik Bilgileri"
         '
         'TextBox92
         '
