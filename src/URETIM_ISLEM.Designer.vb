@@ -159,7 +159,7 @@ Partial Class URETIM_ISLEM
         Me.Button10.Size = New System.Drawing.Size(150, 23)
         Me.Button10.Name = "Button10"
         Me.Button10.TabIndex = 0
-        Me.Button10.Text = "..."
+        Me.Button10.Text = "F5 Otomatik No,    Bul"
         '
         'K_ID
         '
@@ -292,7 +292,7 @@ Partial Class URETIM_ISLEM
         Me.SimpleButton3.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton3.Name = "SimpleButton3"
         Me.SimpleButton3.TabIndex = 2
-        Me.SimpleButton3.Text = "..."
+        Me.SimpleButton3.Text = "&Kaydet"
         '
         'Button13
         '
@@ -300,7 +300,7 @@ Partial Class URETIM_ISLEM
         Me.Button13.Size = New System.Drawing.Size(100, 30)
         Me.Button13.Name = "Button13"
         Me.Button13.TabIndex = 3
-        Me.Button13.Text = "..."
+        Me.Button13.Text = "&Sil"
         '
         'Label1
         '
@@ -341,7 +341,7 @@ Partial Class URETIM_ISLEM
         Me.Button5.Size = New System.Drawing.Size(100, 30)
         Me.Button5.Name = "Button5"
         Me.Button5.TabIndex = 7
-        Me.Button5.Text = "..."
+        Me.Button5.Text = "&Rapor"
         '
         'Label20
         '
@@ -358,7 +358,7 @@ Partial Class URETIM_ISLEM
         Me.LinkLabel1.Size = New System.Drawing.Size(102, 13)
         Me.LinkLabel1.Name = "LinkLabel1"
         Me.LinkLabel1.TabIndex = 34
-        Me.LinkLabel1.Text = ""
+        Me.LinkLabel1.Text = "Kayıt Bilgisi"
         '
         'PictureBox1
         '
