@@ -259,7 +259,7 @@ Partial Class CSLISTE
         Me.Button4.Size = New System.Drawing.Size(100, 30)
         Me.Button4.Name = "Button4"
         Me.Button4.TabIndex = 0
-        Me.Button4.Text = "..."
+        Me.Button4.Text = "&Yazdır"
         '
         'V_SQL
         '
@@ -322,7 +322,7 @@ Partial Class CSLISTE
         Me.Button2.Size = New System.Drawing.Size(100, 30)
         Me.Button2.Name = "Button2"
         Me.Button2.TabIndex = 1
-        Me.Button2.Text = "..."
+        Me.Button2.Text = "&İncele"
         '
         'Label6
         '
@@ -462,7 +462,7 @@ Partial Class CSLISTE
         Me.Button3.Size = New System.Drawing.Size(100, 30)
         Me.Button3.Name = "Button3"
         Me.Button3.TabIndex = 1
-        Me.Button3.Text = "..."
+        Me.Button3.Text = "Durum Değiştir"
         '
         'Button6
         '
@@ -470,7 +470,7 @@ Partial Class CSLISTE
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 2
-        Me.Button6.Text = "..."
+        Me.Button6.Text = "Vazgeç"
         '
         'Ttextbox1
         '
@@ -523,7 +523,7 @@ Partial Class CSLISTE
         Me.Button1.Size = New System.Drawing.Size(100, 30)
         Me.Button1.Name = "Button1"
         Me.Button1.TabIndex = 4
-        Me.Button1.Text = "..."
+        Me.Button1.Text = "&Listele"
         '
         'Label7
         '
@@ -548,7 +548,7 @@ Partial Class CSLISTE
         Me.Button5.Size = New System.Drawing.Size(100, 30)
         Me.Button5.Name = "Button5"
         Me.Button5.TabIndex = 5
-        Me.Button5.Text = "..."
+        Me.Button5.Text = "Uygula"
         '
         'CSLISTE
         '

@@ -279,7 +279,7 @@ Partial Class STOK_SORULAN
         Me.Button6.Size = New System.Drawing.Size(100, 30)
         Me.Button6.Name = "Button6"
         Me.Button6.TabIndex = 0
-        Me.Button6.Text = "..."
+        Me.Button6.Text = "Listele"
         '
         'TextBox5
         '
@@ -392,7 +392,7 @@ Partial Class STOK_SORULAN
         Me.Button8.Size = New System.Drawing.Size(100, 30)
         Me.Button8.Name = "Button8"
         Me.Button8.TabIndex = 2
-        Me.Button8.Text = "..."
+        Me.Button8.Text = "SMS Gönder"
         '
         'ComboBox2
         '
@@ -540,7 +540,7 @@ Partial Class STOK_SORULAN
         Me.SimpleButton1.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton1.Name = "SimpleButton1"
         Me.SimpleButton1.TabIndex = 0
-        Me.SimpleButton1.Text = "..."
+        Me.SimpleButton1.Text = "Stok Hareketleri"
         '
         'Label16
         '
@@ -564,7 +564,7 @@ Partial Class STOK_SORULAN
         Me.SimpleButton3.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton3.Name = "SimpleButton3"
         Me.SimpleButton3.TabIndex = 1
-        Me.SimpleButton3.Text = "..."
+        Me.SimpleButton3.Text = "Sipariş Oluştur"
         '
         'Label15
         '
@@ -630,7 +630,7 @@ Partial Class STOK_SORULAN
         Me.SimpleButton4.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton4.Name = "SimpleButton4"
         Me.SimpleButton4.TabIndex = 3
-        Me.SimpleButton4.Text = "..."
+        Me.SimpleButton4.Text = "Listele"
         '
         'TextBox1
         '
