@@ -181,7 +181,7 @@ Partial Class TAKSIT_ODE
         Me.Button5.Size = New System.Drawing.Size(100, 30)
         Me.Button5.Name = "Button5"
         Me.Button5.TabIndex = 1
-        Me.Button5.Text = "..."
+        Me.Button5.Text = "Sil"
         '
         'Label2
         '

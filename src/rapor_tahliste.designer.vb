@@ -487,7 +487,7 @@ Partial Class rapor_tahliste
         Me.SimpleButton1.Size = New System.Drawing.Size(100, 30)
         Me.SimpleButton1.Name = "SimpleButton1"
         Me.SimpleButton1.TabIndex = 3
-        Me.SimpleButton1.Text = "..."
+        Me.SimpleButton1.Text = "Ortalama Vade"
         '
         'TextBox4
         '
