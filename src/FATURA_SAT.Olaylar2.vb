@@ -522,10 +522,7 @@ Partial Public Class FATURA_SAT
             ' The order's price is net; a retail invoice (10, 12) reads a typed price with its VAT (T_KALEM_HESAPLA "D").
             Hucreye_Yaz(S, "sbrmfiy", XGrid2.X_NULD(i, "a_brmfiy") * If(Val(FTUR.Tag) = 10 Or Val(FTUR.Tag) = 12, 1 + XGrid2.X_NULD(i, "a_kdv") / 100, 1))
             Hucreye_Yaz(S, "sbrmmik", XGrid2.X_NULD(i, "kalan"))
-            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipbag (a_siptur, a_sipid, a_sipsira, a_fistur, a_fisid, a_fissira) VALUES (@ST, @SI, @SS, @FT, @FI, @FS)",
-                "@ST", XGrid2.X_NULN(i, "a_tur"), "@SI", XGrid2.X_NULN(i, "a_id"), "@SS", XGrid2.X_NULN(i, "a_sira"), "@FT", Val(FTUR.Tag), "@FI", Val(K_ID.Text), "@FS", XGrid1.X_NULN(S, "sira"))
-            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipdet SET a_kapamik = a_kapamik + @MIK WHERE a_tur = @T AND a_id = @I AND a_sira = @S",
-                "@MIK", XGrid2.X_NULD(i, "kalan"), "@T", XGrid2.X_NULN(i, "a_tur"), "@I", XGrid2.X_NULN(i, "a_id"), "@S", XGrid2.X_NULN(i, "a_sira"))
+            genel.Siparis_Satiri_Bagla(XGrid2.X_NULN(i, "a_tur"), XGrid2.X_NULN(i, "a_id"), XGrid2.X_NULN(i, "a_sira"), Val(FTUR.Tag), Val(K_ID.Text), XGrid1.X_NULN(S, "sira"), XGrid2.X_NULD(i, "kalan"))
             SW = True
             XGrid1.GridView1.SetRowCellValue(S, "a_sipdur", "1")
             SW = False

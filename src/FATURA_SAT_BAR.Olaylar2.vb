@@ -931,10 +931,7 @@ Partial Public Class FATURA_SAT_BAR
             ' The order's price is net; a retail invoice (10, 12) reads a typed price with its VAT (T_KALEM_HESAPLA "D").
             Hucreye_Yaz(S, "sbrmfiy", NULD(DGV2, i, "a_brmfiy") * If(Val(FTUR.Tag) = 10 Or Val(FTUR.Tag) = 12, 1 + NULD(DGV2, i, "a_kdv") / 100, 1))
             Hucreye_Yaz(S, "sbrmmik", NULD(DGV2, i, "kalan"))
-            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipbag (a_siptur, a_sipid, a_sipsira, a_fistur, a_fisid, a_fissira) VALUES (@ST, @SI, @SS, @FT, @FI, @FS)",
-                "@ST", NULN(DGV2, i, "a_tur"), "@SI", NULN(DGV2, i, "a_id"), "@SS", NULN(DGV2, i, "a_sira"), "@FT", Val(FTUR.Tag), "@FI", Val(K_ID.Text), "@FS", XGrid1.X_NULN(S, "sira"))
-            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipdet SET a_kapamik = a_kapamik + @MIK WHERE a_tur = @T AND a_id = @I AND a_sira = @S",
-                "@MIK", NULD(DGV2, i, "kalan"), "@T", NULN(DGV2, i, "a_tur"), "@I", NULN(DGV2, i, "a_id"), "@S", NULN(DGV2, i, "a_sira"))
+            genel.Siparis_Satiri_Bagla(NULN(DGV2, i, "a_tur"), NULN(DGV2, i, "a_id"), NULN(DGV2, i, "a_sira"), Val(FTUR.Tag), Val(K_ID.Text), XGrid1.X_NULN(S, "sira"), NULD(DGV2, i, "kalan"))
             SW = True
             XGrid1.GridView1.SetRowCellValue(S, "a_sipdur", "1")
             SW = False

@@ -11,4 +11,15 @@ Partial Module genel
         Next
         Return False
     End Function
+
+    ''' <summary>
+    ''' Order line Sira of order Tur/ID taken into line FisSira of document FisTur/FisID: the link (sipbag) is written and the
+    ''' order line closes by Miktar (a_kapamik), as the invoices' order transfers (Aktar) do.
+    ''' </summary>
+    Public Sub Siparis_Satiri_Bagla(ByVal Tur As Double, ByVal ID As Double, ByVal Sira As Double, ByVal FisTur As Double, ByVal FisID As Double, ByVal FisSira As Double, ByVal Miktar As Double)
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "sipbag (a_siptur, a_sipid, a_sipsira, a_fistur, a_fisid, a_fissira) VALUES (@ST, @SI, @SS, @FT, @FI, @FS)",
+            "@ST", Tur, "@SI", ID, "@SS", Sira, "@FT", FisTur, "@FI", FisID, "@FS", FisSira)
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipdet SET a_kapamik = a_kapamik + @MIK WHERE a_tur = @T AND a_id = @I AND a_sira = @S",
+            "@MIK", Miktar, "@T", Tur, "@I", ID, "@S", Sira)
+    End Sub
 End Module
