@@ -110,6 +110,11 @@ Partial Public Class TAKSIT_ODE
         End Select
     End Sub
 
+    ''' <summary>Choosing an instalment lists its payments in DG1, where Sil (Button5) takes them back.</summary>
+    Private Sub XGrid1_XGrid_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles XGrid1.XGrid_FocusedRowChanged
+        If e.FocusedRowHandle >= 0 Then TAKSIT_ODEDET_oku()
+    End Sub
+
     Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
         kaydet(True)
     End Sub

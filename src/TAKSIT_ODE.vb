@@ -348,6 +348,9 @@ issizlik:
         eb_kmt = eb_kmt.Replace("tbl_001_", eyazdll4.KUL.tfrm)
         tbl1 = SQL_TABLO(eb_kmt, "T", False, False, False)
 
+        ' DG1 lets go of tablo1 while it is filled and takes it again below: under Mono a DataGrid that
+        ' follows the rows one by one keeps the row count it had and shows none of them.
+        DG1.DataSource = Nothing
         ' The previous list is cleared and eb_sira ends up equal to the number of history rows.
         tablo1.Clear()
         eb_sira = 0

@@ -111,4 +111,49 @@ Public Class Taksit_Testleri
                             O.Close()
                         End Sub)
     End Sub
+    ''' <summary>The first instalment paid by cash, the second by bank; the window opened again lists each one's payment in DG1 as it is chosen, and Sil (Button5) takes it back with its vouchers and the customer's balance.</summary>
+    <Fact>
+    Public Sub Secilen_taksitin_odemesi_listelenir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("T")
+                            Dim CARI As Long = Oturum.Cari_Ac(KOD)
+                            Dim KID As Long = Plan_Kaydet(KOD, CARI)
+                            Dim O As New GALBEREX.TAKSIT_ODE With {.MdiParent = GALBEREX.genel.F_ANA}
+                            O.Show()
+                            O.TextBox6.Text = KOD
+                            O.Button1.PerformClick()
+                            For Each S In {New Object() {0, KUL.ID_KASA, 100.0}, New Object() {1, Finans_Testleri.Banka_Ac(), 50.0}}
+                                O.ComboBox1.SelectedIndex = S(0)
+                                O.TextBox11.Tag = S(1)
+                                O.XGrid1.GridView1.FocusedRowHandle = S(0)
+                                O.XGrid1.GridView1.SetRowCellValue(S(0), "a_sodenen", S(2))
+                                O.SimpleButton3.PerformClick()
+                            Next
+                            O.Close()
+                            Dim SQL As String = "SELECT a_tur FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C AND a_tur IN (23, 29, 65)"
+                            Assert.Equal(4, Oturum.Tablo(SQL, "@C", CARI).Rows.Count)
+                            O = New GALBEREX.TAKSIT_ODE With {.MdiParent = GALBEREX.genel.F_ANA}
+                            O.Show()
+                            O.TextBox6.Text = KOD
+                            O.Button1.PerformClick()
+                            For Each S In {New Object() {0, 29}, New Object() {1, 65}}
+                                O.XGrid1.GridView1.FocusedRowHandle = S(0)
+                                Assert.Equal(1, O.tablo1.Rows.Count)
+                                Assert.Equal(CDbl(S(1)), O.tablo1.Rows(0)("a_otur"))
+                                O.DG1.Select(0)
+                                O.Button5.PerformClick()
+                                Assert.Equal(0, O.tablo1.Rows.Count)
+                            Next
+                            Assert.Equal(0, Oturum.Tablo(SQL, "@C", CARI).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_osira FROM " & KUL.tper & "takdetode WHERE a_tur = 10 AND a_id = @ID", "@ID", KID).Rows.Count)
+                            Dim D As DataTable = Oturum.Tablo("SELECT a_odenen, a_kalan FROM " & KUL.tper & "takdet WHERE a_tur = 10 AND a_id = @ID ORDER BY a_sira", "@ID", KID)
+                            For i = 0 To 1
+                                Assert.Equal(0.0, NULD(D, i, "a_odenen"))
+                                Assert.Equal(300.0, NULD(D, i, "a_kalan"))
+                            Next
+                            Assert.Equal(0.0, NULD(Oturum.Tablo("SELECT a_abakiye - a_bbakiye AS B FROM " & KUL.tfrm & "cari WHERE a_id = @C", "@C", CARI), 0, "B"))
+                            O.Close()
+                        End Sub)
+    End Sub
 End Class
