@@ -21,6 +21,8 @@ Partial Public Class STOK_PAKET
         DGV1.X_Kolon_Ekle("T", 1, "Üretimin Adı", "a_sipadi", 250, 0, "", "", 0, True)
         DGV1.X_Kolon_Ekle("T", 2, "Çıktı Stok", "a_sadi", 250, 0, "", "", 0, True)
         DGV1.X_Kolon_Ekle("HM", 3, "Adet", "a_adet", 80, 0, "0", "##,##0.##", 4, True)
+        ' Fiyatları Güncelle (Button19) works on every tree selected in the list.
+        DGV1.GridView1.OptionsSelection.MultiSelect = True
         Yeni_Kayit()
         Listele()
     End Sub

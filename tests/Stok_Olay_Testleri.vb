@@ -271,13 +271,17 @@ Public Class Stok_Olay_Testleri
     Public Sub Urun_agacinin_fiyatlari_guncellenir_ve_recete_kopyasi_olusturulur()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim HAM As String = Belge_Yardim.Stok_Ac(18, 10), KOD As String = Oturum.Kod("A"), YENI As String = Oturum.Kod("A")
+                            Dim HAM As String = Belge_Yardim.Stok_Ac(18, 10), IKINCI As String = Oturum.Kod("A"), KOD As String = Oturum.Kod("A"), YENI As String = Oturum.Kod("A")
+                            Agac(IKINCI, HAM).Close()
                             Dim P As GALBEREX.STOK_PAKET = Agac(KOD, HAM)
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_afiyat = 15 WHERE a_kod = @K", "@K", HAM)
+                            ' the list filtered by the material (Enter) shows the two trees; Ctrl+A selects both, KOD focused
+                            P.TextBox23.Text = HAM : Olay_Yardim.Tus(P.TextBox23, Keys.Enter)
                             Dim Agaci_Odakla = Sub()
                                                    For i As Integer = 0 To P.DGV1.RowCount - 1
-                                                       If NULA(P.DGV1, i, "a_kod") = KOD Then P.DGV1.GridView1.FocusedRowHandle = i : P.DGV1.GridView1.SelectRow(i)
+                                                       If NULA(P.DGV1, i, "a_kod") = KOD Then P.DGV1.GridView1.FocusedRowHandle = i
                                                    Next
+                                                   Olay_Yardim.Tus(P.DGV1.GridControl1.Izgara, Keys.Control Or Keys.A)
                                                End Sub
                             ' on the list page
                             P.TabControl1.SelectedTab = P.TabPage1
@@ -288,7 +292,7 @@ Public Class Stok_Olay_Testleri
                             P.TextBox7.Text = YENI
                             P.Button7.PerformClick()
                             P.Close()
-                            For Each K As String In {KOD, YENI}
+                            For Each K As String In {IKINCI, KOD, YENI}
                                 Dim T As DataTable = Oturum.Tablo("SELECT S.a_kod, D.a_mik, D.a_brmfiy, D.a_tutar FROM " & KUL.tper & "uagacmas M INNER JOIN " & KUL.tper & "uagacdet D ON D.a_tur = M.a_tur AND D.a_id = M.a_id INNER JOIN " & KUL.tfrm & "stok S ON S.a_id = D.a_stok_id WHERE M.a_tur = 63 AND M.a_kod = @K", "@K", K)
                                 Assert.Equal(1, T.Rows.Count)
                                 Assert.Equal(HAM, NULA(T, 0, "a_kod"))
