@@ -257,7 +257,7 @@ Partial Public Class URETIM_ISLEM
                 TextBox6.Tag = TextBox6.Text
 
                 TNsayi10.Tag = TNsayi10.D_Deger
-                Label13.Text = VT_BILGI_D(KUL.tfrm + "uagacmas", "a_id", "a_sipadi", ID)
+                Label13.Text = VT_BILGI_D(KUL.tper + "uagacmas", "a_id", "a_sipadi", ID)
 
                 KKON.Text = X_ESKI_KAYIT
                 KKON.ForeColor = Color.Red

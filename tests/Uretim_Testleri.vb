@@ -12,6 +12,7 @@ Public Class Uretim_Testleri
         P.Show()
         P.Button3.PerformClick()
         P.TextBox7.Text = AGAC
+        P.TextBox3.Text = "Ağaç " & AGAC
         P.TextBox19.Text = URUN
         Olay_Yardim.Birak(P.TextBox19)
         P.DGV3.GridView1.AddNewRow()
@@ -64,6 +65,31 @@ Public Class Uretim_Testleri
                             Assert.Equal(0, Oturum.Tablo(SQL, "@S", Stok_Id(HAM)).Rows.Count)
                             Assert.Equal(0, Oturum.Tablo(SQL, "@S", Stok_Id(URUN)).Rows.Count)
                             U.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>A saved slip, its number typed in a new slip and looked up (F5), comes back with its tree's name.</summary>
+    <Fact>
+    Public Sub Kayitli_fis_numarasindan_agaciyla_acilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim AGAC As String = Oturum.Kod("A"), NO As String = Oturum.Kod("U")
+                            Agac_Kaydet(AGAC, Belge_Yardim.Stok_Ac(18, 0), Belge_Yardim.Stok_Ac(18, 10))
+                            Dim U As New GALBEREX.URETIM_ISLEM
+                            U.Show()
+                            U.TextBox6.Text = AGAC
+                            Olay_Yardim.Birak(U.TextBox6)
+                            U.TextBox7.Text = NO
+                            U.TNsayi10.TextBox1.Text = "5"
+                            U.SimpleButton3.PerformClick()
+                            U.Close()
+                            Dim Y As New GALBEREX.URETIM_ISLEM
+                            Y.Show()
+                            Y.TextBox7.Text = NO
+                            Olay_Yardim.Tus(Y.TextBox7, Keys.F5)
+                            Assert.Equal(AGAC, Y.TextBox6.Text)
+                            Assert.Equal("Ağaç " & AGAC, Y.Label13.Text)
+                            Y.Close()
                         End Sub)
     End Sub
 End Class
