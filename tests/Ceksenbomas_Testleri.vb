@@ -6,7 +6,7 @@ Imports eyaz.eyazdll4
 ''' </summary>
 Public Class Ceksenbomas_Testleri
     ''' <summary>The box is left as a user leaves it (the slip reads the customer when its code box loses focus).</summary>
-    Private Shared Sub Kutudan_Cik(ByVal C As Control)
+    Friend Shared Sub Kutudan_Cik(ByVal C As Control)
         GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, New Object() {EventArgs.Empty})
     End Sub
 

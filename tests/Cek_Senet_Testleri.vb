@@ -1,0 +1,136 @@
+Imports eyaz.eyazdll4
+
+''' <summary>
+''' The cheque and note slips of the firm (CSBORDRO with its lines CSBORDRODET), the list (CSLISTE: Listele,
+''' Durum Değiştir), the bank slip (CSBNKBORDRO) and the cheque / note report (rapor_ceksenet).
+''' </summary>
+Public Class Cek_Senet_Testleri
+
+    ''' <summary>A received-cheque slip (ÇG) of a new customer with one cheque of Tutar; gives the customer's code.</summary>
+    Private Function Cek_Girisi(ByVal PNO As String, ByVal Tutar As Double) As String
+        Dim Cari As String = Oturum.Kod("C")
+        Oturum.Cari_Ac(Cari)
+        Dim F As New GALBEREX.CSBORDRO
+        F.Show()
+        F.TextBox2.Text = Oturum.Kod("B")
+        F.TextBox3.Text = Cari
+        F.B_KAYIT.PerformClick()
+        Arayuz.Acilinca(Of GALBEREX.CSBORDRODET)(Sub(S)
+                                                     S.TextBox1.Text = PNO
+                                                     S.TextBox3.Text = "Borçlu " & PNO
+                                                     S.TextBox8.Text = Tutar.ToString
+                                                     S.B_KAYIT.PerformClick()
+                                                     S.B_CIK.PerformClick()
+                                                 End Sub)
+        F.B_EKLE.PerformClick()
+        Assert.Equal(Format(Tutar, "##,##0.00"), F.Label9.Text)
+        F.Close()
+        Return Cari
+    End Function
+
+    ''' <summary>The list of the customer's received cheques, its row of portfolio number PNO chosen.</summary>
+    Private Function Liste(ByVal Cari As String, ByVal PNO As String) As GALBEREX.CSLISTE
+        Dim L As New GALBEREX.CSLISTE
+        L.Show()
+        L.HL_LISTE3.T_Kod.Text = Cari
+        L.Button1.PerformClick()
+        For i As Integer = 0 To L.DGV1.Rows.Count - 1
+            If NULA(L.DGV1, i, "a_portno") = PNO Then L.DGV1.CurrentCell = L.DGV1.Rows(i).Cells("a_portno")
+        Next
+        Return L
+    End Function
+
+    ''' <summary>The debit (a_bbakiye) or credit (a_abakiye) side of the account of code KOD.</summary>
+    Private Function Bakiye(ByVal Tablo As String, ByVal Taraf As String, ByVal KOD As String) As Double
+        Return NULD(Oturum.Tablo("SELECT " & Taraf & " FROM " & KUL.tfrm & Tablo & " WHERE a_kod = @KOD", "@KOD", KOD), 0, Taraf)
+    End Function
+
+    <Fact>
+    Public Sub Cek_girisi_listelenir_ve_kasadan_tahsil_edilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim PNO As String = Oturum.Kod("P")
+                            Dim Cari As String = Cek_Girisi(PNO, 850)
+                            Assert.Equal(850.0, Bakiye("cari", "a_abakiye", Cari), 2)
+                            Dim Kasa As String = Oturum.Kod("K")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "kasa (a_id, a_kod, a_adi, a_bakiye, a_bbakiye, a_abakiye) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, 0, 0, 0 FROM " & KUL.tfrm & "kasa", "@KOD", Kasa)
+                            Dim L As GALBEREX.CSLISTE = Liste(Cari, PNO)
+                            Assert.Equal("1", L.Label25.Text)
+                            Assert.Equal("Portföyde", NULA(L.DGV1, 0, "a_durum"))
+                            L.Button3.PerformClick()
+                            L.ComboBox4.Text = "Tahsil Edildi"
+                            L.ComboBox5.SelectedIndex = 0
+                            L.HL_LISTE1.T_Kod.Tag = VT_BILGI(KUL.tfrm & "kasa", "a_kod", "a_id", Kasa)
+                            L.HL_LISTE1.T_Kod.Text = Kasa
+                            L.Button5.PerformClick()
+                            Assert.Equal("Tahsil Edildi", NULA(L.DGV1, 0, "a_durum"))
+                            L.Close()
+                            Assert.Equal(850.0, Bakiye("kasa", "a_bbakiye", Kasa), 2)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Bankaya_tahsile_verilen_cek_bankada_tahsil_edilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim PNO As String = Oturum.Kod("P")
+                            Dim Cari As String = Cek_Girisi(PNO, 620)
+                            Dim Banka As String = Oturum.Kod("BN")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi, a_bakiye, a_bbakiye, a_abakiye) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, 0, 0, 0 FROM " & KUL.tfrm & "banka", "@KOD", Banka)
+                            Dim B As New GALBEREX.CSBNKBORDRO
+                            B.Show()
+                            B.ComboBox1.SelectedValue = CInt(VT_BILGI(KUL.tfrm & "banka", "a_kod", "a_id", Banka))
+                            Dim P As DataTable = CType(B.DGV1.DataSource, DataTable)
+                            P.Select("a_portno = '" & PNO & "'")(0)("Seç") = True
+                            B.B_KAYIT.PerformClick()
+                            B.Close()
+                            Dim L As GALBEREX.CSLISTE = Liste(Cari, PNO)
+                            Assert.Equal("Banka Tahsil", NULA(L.DGV1, 0, "a_durum"))
+                            L.Button3.PerformClick()
+                            L.ComboBox4.Text = "Bankada Tahsil Edildi"
+                            L.Button5.PerformClick()
+                            Assert.Equal("Bankada Tahsil Edildi", NULA(L.DGV1, 0, "a_durum"))
+                            L.Close()
+                            Assert.Equal(620.0, Bakiye("banka", "a_bbakiye", Banka), 2)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Rapor_bordroyla_girilen_ceki_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Oturum.Kod("C")
+                            Oturum.Cari_Ac(Cari)
+                            Dim PNO As String = Oturum.Kod("PR")
+                            Dim F As New GALBEREX.CEKSENBOMAS
+                            F.Show()
+                            F.CMB_ETUR.SelectedValue = 100
+                            F.B_EKLE.PerformClick()
+                            F.TB_CID.Metin.Text = Cari
+                            Ceksenbomas_Testleri.Kutudan_Cik(F.TB_CID.Metin)
+                            F.Cmb_Islem.SelectedValue = 1
+                            Arayuz.Acilinca(Of GALBEREX.CEKSENKART)(Sub(Kart)
+                                                                       Kart.TM_PNOSU.Metin.Text = PNO
+                                                                       Kart.TN_TUTAR.TextBox1.Text = "430"
+                                                                       Kart.B_KAYDET.PerformClick()
+                                                                       Kart.B_KAPAT.PerformClick()
+                                                                   End Sub)
+                            F.Button2.PerformClick()
+                            Application.DoEvents()
+                            F.B_KAYDET.PerformClick()
+                            F.Close()
+                            Application.DoEvents()
+                            Dim R As New GALBEREX.rapor_ceksenet
+                            R.MdiParent = GALBEREX.genel.F_ANA
+                            R.Show()
+                            For Each Secim As String In {"Çek/Senet Kartlarını Yazdır", "Pörtföyde Duran Çekler"}
+                                R.ComboBox4.Text = Secim
+                                R.Button1.PerformClick()
+                                Dim G As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                                Assert.Equal(Secim & " 1", Secim & " " & G.R_VERI.Select("Kart_PortfoyNo = '" & PNO & "'").Length)
+                                G.Close()
+                            Next
+                            R.Close()
+                        End Sub)
+    End Sub
+End Class
