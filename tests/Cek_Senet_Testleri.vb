@@ -133,4 +133,47 @@ Public Class Cek_Senet_Testleri
                             R.Close()
                         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Portfoydeki_cek_cariye_ciro_edilir_ve_incelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim PNO As String = Oturum.Kod("P")
+                            Dim Veren As String = Cek_Girisi(PNO, 310)
+                            Dim Alan As String = Oturum.Kod("C")
+                            Oturum.Cari_Ac(Alan)
+                            Dim F As New GALBEREX.CSBORDRO
+                            F.Show()
+                            F.ComboBox1.SelectedIndex = 2
+                            F.TextBox2.Text = Oturum.Kod("B")
+                            F.TextBox3.Text = Alan
+                            F.B_KAYIT.PerformClick()
+                            Arayuz.Acilinca(Of GALBEREX.CSBORDROPOR)(Sub(P)
+                                                                         P.ComboBox1.Text = "Portföy No"
+                                                                         P.TextBox1.Text = PNO
+                                                                         P.Button3.PerformClick()
+                                                                         P.DGV1.Item("secim", 0).Value = 1
+                                                                         P.B_KAYIT.PerformClick()
+                                                                     End Sub)
+                            F.B_EKLE.PerformClick()
+                            Assert.Equal("310.00", F.Label9.Text)
+                            F.Close()
+                            Assert.Equal(310.0, Bakiye("cari", "a_bbakiye", Alan), 2)
+                            Dim L As GALBEREX.CSLISTE = Liste(Veren, PNO)
+                            Assert.Equal("Ciro", NULA(L.DGV1, 0, "a_durum"))
+                            Assert.Equal(Alan, NULA(L.DGV1, 0, "a_kckod"))
+                            L.ComboBox2.SelectedIndex = 1
+                            L.HL_LISTE3.T_Kod.Text = Alan
+                            L.Button1.PerformClick()
+                            L.DGV1.CurrentCell = L.DGV1.Rows(0).Cells("a_portno")
+                            Assert.Equal(Veren, NULA(L.DGV1, 0, "a_kckod"))
+                            Arayuz.Acilinca(Of GALBEREX.CSINCELE)(Sub(I)
+                                                                      Assert.Equal(Veren, I.DGV1.X_NULA(0, "Cari_Kodu"))
+                                                                      Assert.Equal(2, I.DGV2.RowCount)
+                                                                      I.B_CIK.PerformClick()
+                                                                  End Sub)
+                            L.Button2.PerformClick()
+                            L.Close()
+                        End Sub)
+    End Sub
 End Class

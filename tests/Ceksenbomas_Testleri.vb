@@ -166,4 +166,57 @@ Public Class Ceksenbomas_Testleri
                             K.Close()
                         End Sub)
     End Sub
+    <Fact>
+    Public Sub Karsiliksiz_cek_kasaya_tahsil_edilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Belge_Yardim.Cari_Ac()
+                            Dim PNO As String = Oturum.Kod("PK")
+                            Dim Kasa As String = Oturum.Kod("K")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "kasa (a_id, a_kod, a_adi, a_bakiye, a_bbakiye, a_abakiye) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, 0, 0, 0 FROM " & KUL.tfrm & "kasa", "@KOD", Kasa)
+                            Dim F As New GALBEREX.CEKSENBOMAS
+                            F.Show()
+                            For Each Adim In {New Object() {100, 1}, New Object() {102, 14}}
+                                F.CMB_ETUR.SelectedValue = Adim(0)
+                                F.B_EKLE.PerformClick()
+                                F.TM_KOD.Metin.Text = Oturum.Kod("B")
+                                F.TB_CID.Metin.Text = Cari
+                                Kutudan_Cik(F.TB_CID.Metin)
+                                F.Cmb_Islem.SelectedValue = Adim(1)
+                                Arayuz.Acilinca(Of GALBEREX.CEKSENKART)(Sub(Kart)
+                                                                           If Kart.XISLEM = "EKLE" Then
+                                                                               Kart.TM_PNOSU.Metin.Text = PNO
+                                                                               Kart.TN_TUTAR.TextBox1.Text = "900"
+                                                                               Kart.B_KAYDET.PerformClick()
+                                                                               Kart.B_KAPAT.PerformClick()
+                                                                           Else
+                                                                               Kart.CB_Alanlar.SelectedValue = KUL.tper & "cskart.a_portno"
+                                                                               Kart.Tm_Arama.Metin.Text = PNO
+                                                                               Kart.B_BUL.PerformClick()
+                                                                               Kart.B_SEC.PerformClick()
+                                                                           End If
+                                                                       End Sub)
+                                F.Button2.PerformClick()
+                                Application.DoEvents()
+                                F.B_KAYDET.PerformClick()
+                                F.B_KAPAT.PerformClick()
+                            Next
+                            F.B_BUL.PerformClick()
+                            F.XGrid1.X_Secili_Satir = F.XGrid1.RowCount - 1
+                            F.B_INCELE.PerformClick()
+                            Arayuz.Acilinca(Of GALBEREX.CEKSENTAH)(Sub(T)
+                                                                      T.ComboBox1.SelectedValue = CInt(VT_BILGI(KUL.tfrm & "kasa", "a_kod", "a_id", Kasa))
+                                                                      T.TextBox1.Text = "400"
+                                                                      T.B_KAYIT.PerformClick()
+                                                                      Assert.Equal("500.00", T.TextBox1.Text)
+                                                                      T.B_CIK.PerformClick()
+                                                                  End Sub)
+                            F.ParçalıTahsilatToolStripMenuItem.PerformClick()
+                            F.Close()
+                            Assert.Equal(400.0, NULD(Oturum.Tablo("SELECT a_bbakiye FROM " & KUL.tfrm & "kasa WHERE a_kod = @KOD", "@KOD", Kasa), 0, "a_bbakiye"), 2)
+                            Dim C As DataTable = Oturum.Tablo("SELECT a_abakiye, a_bbakiye FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari)
+                            Assert.Equal(900.0 + 400.0, NULD(C, 0, "a_abakiye"), 2)
+                            Assert.Equal(900.0, NULD(C, 0, "a_bbakiye"), 2)
+                        End Sub)
+    End Sub
 End Class
