@@ -957,7 +957,7 @@ Partial Public Class CSLISTE
 
             ' Undoes a bank collection or bounce. It deletes the 'ÇSBORDRO' cash row found by
             ' BankaTahsil and TB2's a_tahtur/a_tahid. B- is applied to the slip's bank only when
-            ' that delete succeeds.
+            ' that delete succeeds and a collection is undone; a bounce put nothing in the bank.
             If Label11.Text = "Bankada Tahsil Edildi" Or Label11.Text = "Bankada Karşılıksız" Then
 
                 If CSTUR.Text = "ÇG" Then
@@ -976,7 +976,7 @@ Partial Public Class CSLISTE
                 sorgu = sorgu & " AND a_yertur = " & eyaz.eyazdll4.NULN(TB2, 0, "a_tahtur") & " "
                 sorgu = sorgu & " AND a_yerid  = " & eyaz.eyazdll4.NULN(TB2, 0, "a_tahid") & " "
 
-                If eyaz.eyazdll4.SQL_KOS(sorgu) = True Then
+                If eyaz.eyazdll4.SQL_KOS(sorgu) = True And Label11.Text = "Bankada Tahsil Edildi" Then
                     'TAHSİL EDİLDİM GERİ AL
                     eyaz.eyazdll4.BG.banka_guncelle(x1, Val(eyaz.eyazdll4.V_SIL(Label22.Text)), "B-")
 

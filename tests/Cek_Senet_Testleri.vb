@@ -176,4 +176,32 @@ Public Class Cek_Senet_Testleri
                             L.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>A bounce at the bank writes no money in, so taking it back takes none out of the bank.</summary>
+    <Fact>
+    Public Sub Bankada_karsiliksiz_geri_alininca_banka_bakiyesi_degismez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim PNO As String = Oturum.Kod("P")
+                            Dim Cari As String = Cek_Girisi(PNO, 270)
+                            Dim Banka As String = Oturum.Kod("BN")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi, a_bakiye, a_bbakiye, a_abakiye) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, 0, 0, 0 FROM " & KUL.tfrm & "banka", "@KOD", Banka)
+                            Dim B As New GALBEREX.CSBNKBORDRO
+                            B.Show()
+                            B.ComboBox1.SelectedValue = CInt(VT_BILGI(KUL.tfrm & "banka", "a_kod", "a_id", Banka))
+                            CType(B.DGV1.DataSource, DataTable).Select("a_portno = '" & PNO & "'")(0)("Seç") = True
+                            B.B_KAYIT.PerformClick()
+                            B.Close()
+                            Dim L As GALBEREX.CSLISTE = Liste(Cari, PNO)
+                            For Each Yeni As String In {"Bankada Karşılıksız", "Önceki Duruma Dön"}
+                                L.DGV1.CurrentCell = L.DGV1.Rows(0).Cells("a_portno")
+                                L.Button3.PerformClick()
+                                L.ComboBox4.Text = Yeni
+                                L.Button5.PerformClick()
+                            Next
+                            Assert.Equal("Portföyde", NULA(L.DGV1, 0, "a_durum"))
+                            L.Close()
+                            Assert.Equal(0.0, Bakiye("banka", "a_bbakiye", Banka), 2)
+                        End Sub)
+    End Sub
 End Class
