@@ -315,4 +315,46 @@ Public Class Fatura_Sat_Olay_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>
+    ''' Taksitli Satış with a down payment by bank closes the approved invoice by its own card sale, on a period whose customer
+    ''' vouchers (23) are numbered ahead of its card sales (65).
+    ''' </summary>
+    <Fact>
+    Public Sub Taksitli_satis_banka_pesinati_faturayi_kendi_satisiyla_kapatir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Sayac = Function(Tur As Integer) NULN(Oturum.Tablo("SELECT a_max FROM " & KUL.tper & "maxid WHERE a_id = @T", "@T", Tur), 0, "a_max")
+                            Do While Sayac(23) <= Sayac(65)
+                                Dim D As New eyaz.XCari.XCari_Hesap_Dekontlari With {.V01_Cari_Id = VT_BILGI(KUL.tfrm & "cari", "a_kod", "a_id", Cari), .V05_Tarihi = TTAR.TARIH, .V07_Tutar = 1}
+                                D.Dekont_Ekle(23)
+                            Loop
+                            Dim Banka As String = Oturum.Kod("BN")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi, a_isldov, a_bakiye, a_bbakiye, a_abakiye) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, N'0', 0, 0, 0 FROM " & KUL.tfrm & "banka", "@KOD", Banka)
+                            Dim F = Kayitli_Fatura(Cari, Stok_Ac(20, 50))
+                            F.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Acilinca(Of GALBEREX.TAKSIT)(Sub(T)
+                                                             T.TN_Pesin.TextBox1.Text = "30"
+                                                             T.ComboBox2.SelectedIndex = 2
+                                                             T.L_BanKas.Tag = VT_BILGI(KUL.tfrm & "banka", "a_kod", "a_id", Banka)
+                                                             T.TN_TakSay.TextBox1.Text = "3"
+                                                             T.RadioButton1.Checked = True
+                                                             T.ComboBox1.SelectedIndex = 14
+                                                             T.Button1.PerformClick()
+                                                             T.B_KAYIT.PerformClick()
+                                                             T.Close()
+                                                         End Sub)
+                            F.MenuItem6.PerformClick()
+                            F.Close()
+                            Dim Satis As DataTable = Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_tur = 65 AND a_yer = @YER", "@YER", "TPK-11/" & ID)
+                            Dim K As DataTable = Oturum.Tablo("SELECT a_etur, a_eid, a_tutar FROM " & KUL.tper & "faturakapat WHERE a_ftur = 11 AND a_fid = @ID", "@ID", ID)
+                            Assert.Equal(1, Satis.Rows.Count)
+                            Assert.Equal(1, K.Rows.Count)
+                            Assert.Equal(65.0, NULN(K, 0, "a_etur"))
+                            Assert.Equal(NULN(Satis, 0, "a_id"), NULN(K, 0, "a_eid"))
+                            Assert.Equal(30.0, NULD(K, 0, "a_tutar"), 2)
+                        End Sub)
+    End Sub
 End Class

@@ -81,7 +81,7 @@ Namespace eyaz
             ''' Writes anew the customer's movement of voucher (tur, id), linked to it by a_yertur / a_yerid, as the statements
             ''' and the maintenance read the customer: the old one goes, and unless sil, V01_Cari_Id's takes its place. A card
             ''' sale (65) is linked the other way, as the bank slip and the maintenance read it: its a_kkt_mas is the number of
-            ''' its 23 voucher, which carries the sale's own a_yertur / a_yerid.
+            ''' its 23 voucher, which carries the sale's own a_yertur / a_yerid and is written under the sale's own number.
             ''' </summary>
             Private Sub Cari_Hareketi(ByVal tur As Long, ByVal id As Long, ByVal sil As Boolean)
                 Dim ct As Long = Cari_Turu(tur)
@@ -93,7 +93,7 @@ Namespace eyaz
                 End If
                 If sil OrElse V01_Cari_Id = 0 Then Return
                 Dim a = MyClass.Alanlar(tur, id, True)
-                a("a_tur") = ct : a("a_id") = Kayit.Yeni_No(ct) : a("a_gc") = GC_Bul(ct)
+                a("a_tur") = ct : a("a_id") = If(tur = 65, id, Kayit.Yeni_No(ct)) : a("a_gc") = GC_Bul(ct)
                 a("a_cari_id") = V01_Cari_Id
                 If tur = 65 Then
                     Kayit.Guncelle(eyazdll4.KUL.tper & "nakitgc", New Dictionary(Of String, Object) From {{"a_kkt_mas", a("a_id")}}, "a_tur = 65 AND a_id = @I", "@I", id)
@@ -103,11 +103,14 @@ Namespace eyaz
                 Kayit.Ekle(eyazdll4.KUL.tper & "nakitgc", a)
             End Sub
 
-            ''' <summary>Writes the voucher under the next number of type tur; the number, or 0 with Hata_text.</summary>
+            ''' <summary>
+            ''' Writes the voucher under the next number of type tur; the number, or 0 with Hata_text. A card sale (65) takes
+            ''' the next number free in both 65 and 23, for its customer voucher too.
+            ''' </summary>
             Public Function Dekont_Ekle(ByVal tur As Long) As Long
                 Hata_text = ""
                 Try
-                    Dim id As Long = Kayit.Yeni_No(tur)
+                    Dim id As Long = If(tur = 65, Kayit.Ortak_No(65, 23), Kayit.Yeni_No(tur))
                     If id = 0 Then Hata_text = "Dekont numarası alınamadı." : Return 0
                     Kayit.Ekle(eyazdll4.KUL.tper & "nakitgc", Alanlar(tur, id, True))
                     V00_tur = tur : V00_id = id

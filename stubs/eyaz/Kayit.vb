@@ -99,6 +99,21 @@ Namespace eyaz
             Return eyazdll4.max_id.Sayac(eyazdll4.B_SQL, eyazdll4.KUL.tper & "maxid", tur, "FIS", 1)
         End Function
 
+        ''' <summary>
+        ''' One next number for several voucher types of the period's nakitgc, free in each: every type's counter is raised
+        ''' to it, so none hands it out again (a card sale and its customer voucher share it).
+        ''' </summary>
+        Friend Function Ortak_No(ByVal ParamArray turler As Long()) As Long
+            Dim no As Long = 0, ayni As Integer = 0, i As Integer = 0
+            Do While ayni < turler.Length
+                Dim n As Long = eyazdll4.max_id.Sayac(eyazdll4.B_SQL, eyazdll4.KUL.tper & "maxid", turler(i), "FIS", 1, eyazdll4.KUL.tper & "nakitgc", " WHERE a_tur = @ID", no)
+                If n = 0 Then Return 0
+                ayni = If(n = no, ayni + 1, 1) : no = n
+                i = (i + 1) Mod turler.Length
+            Loop
+            Return no
+        End Function
+
         Friend Function Hucre(ByVal t As DataTable, ByVal kolon As String) As Object
             If t Is Nothing OrElse t.Rows.Count = 0 OrElse Not t.Columns.Contains(kolon) Then Return Nothing
             Dim d As Object = t.Rows(0)(kolon)

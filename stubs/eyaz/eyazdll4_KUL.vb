@@ -205,10 +205,10 @@ Namespace eyaz
             ''' <summary>
             ''' The counter row (a_id, a_tur) of a maxid table: n = 1 raises a_max by one and returns it; n = 0 returns a_max + 1.
             ''' A counter never gives an id that veri_tablo (the table it numbers, when known; veri_sart narrows it to the
-            ''' counter's document type) already holds.
+            ''' counter's document type) already holds, nor one under en_az.
             ''' </summary>
             Friend Shared Function Sayac(ByVal baglanti As String, ByVal tablo As String, ByVal id As Long, ByVal tur As String, ByVal n As Integer,
-                                         Optional ByVal veri_tablo As String = "", Optional ByVal veri_sart As String = "") As Long
+                                         Optional ByVal veri_tablo As String = "", Optional ByVal veri_sart As String = "", Optional ByVal en_az As Long = 0) As Long
                 Dim dolu As Long = 0
                 If veri_tablo <> "" Then
                     Try
@@ -226,7 +226,7 @@ Namespace eyaz
                             k.Transaction = tx
                             Dim o As Object = k.ExecuteScalar
                             Dim varmi As Boolean = o IsNot Nothing
-                            Dim yeni As Long = Math.Max(CLng(Sayi(o)), dolu) + 1
+                            Dim yeni As Long = Math.Max(Math.Max(CLng(Sayi(o)), dolu) + 1, en_az)
                             If n <> 0 Then
                                 Dim u As Common.DbCommand
                                 If varmi Then
