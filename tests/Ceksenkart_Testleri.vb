@@ -38,4 +38,33 @@ Public Class Ceksenkart_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>
+    ''' A cheque carried over as given to a bank for collection (Devir Ekle, status 5) is written with its entry slip
+    ''' and a collection slip (type 104); the card's history lists both steps.
+    ''' </summary>
+    <Fact>
+    Public Sub Tahsile_devredilen_cekin_iki_adimi_kart_gecmisinde_gorunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Oturum.Kod("C")
+                            Dim CariId As Long = Oturum.Cari_Ac(Cari)
+                            Dim BankaId As Long = Finans_Testleri.Banka_Ac()
+                            Dim PNO As String = Oturum.Kod("DV")
+                            Dim F As New GALBEREX.CEKSENKART
+                            F.Show()
+                            Arayuz.Acilinca(Of GALBEREX.CEKSENKART_D)(Sub(D)
+                                                                         D.ComboBox1.SelectedValue = 5
+                                                                         D.T_Carisi.Metin.Text = Cari : D.T_Carisi.Metin.Tag = CariId
+                                                                         D.TB_BANKID.Metin.Tag = BankaId
+                                                                         D.TM_PNOSU.Metin.Text = PNO
+                                                                         D.TN_TUTAR.TextBox1.Text = "750"
+                                                                         D.B_KAYDET.PerformClick()
+                                                                     End Sub)
+                            F.SU_MenuItem1.PerformClick()
+                            F.DETAY_YUKLE(CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "cskart WHERE a_portno = @PNO", "@PNO", PNO), 0, "a_id")))
+                            Assert.Equal(2, F.XGrid2.RowCount)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class

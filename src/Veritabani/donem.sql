@@ -1294,12 +1294,20 @@ INSERT INTO [dbo].[tbl_FFF_PP_maxid] ([a_tur], [a_id], [a_adi], [a_gc], [a_deger
 GO
 
 -- Cheque and note slips: the slip types (maxid CSBRD; even numbers cheques, odd numbers notes), the card groups, the first
--- operation and the portfolio state, so that a period can take its first slip.
+-- operation and the portfolio state, so that a period can take its first slip. 104-111 are the carry-over slips that
+-- CEKSENKART_D and A_DEVIR write for a card's state after its entry slip (110 is written by neither and left out).
 INSERT INTO [dbo].[tbl_FFF_PP_maxid] ([a_tur], [a_id], [a_adi], [a_gc], [a_deger], [a_kod], [a_max]) VALUES
 (N'CSBRD', 100, N'Çek Giriş Bordrosu', N'G', 0, N'', 0),
 (N'CSBRD', 101, N'Senet Giriş Bordrosu', N'G', 0, N'', 0),
 (N'CSBRD', 102, N'Çek Çıkış Bordrosu', N'C', 0, N'', 0),
-(N'CSBRD', 103, N'Senet Çıkış Bordrosu', N'C', 0, N'', 0);
+(N'CSBRD', 103, N'Senet Çıkış Bordrosu', N'C', 0, N'', 0),
+(N'CSBRD', 104, N'Çek Tahsile Devir Bordrosu', N'C', 0, N'', 0),
+(N'CSBRD', 105, N'Senet Tahsile Devir Bordrosu', N'C', 0, N'', 0),
+(N'CSBRD', 106, N'Çek Teminata Devir Bordrosu', N'C', 0, N'', 0),
+(N'CSBRD', 107, N'Senet Teminata Devir Bordrosu', N'C', 0, N'', 0),
+(N'CSBRD', 108, N'Çek Ciro / Karşılıksız Devir Bordrosu', N'C', 0, N'', 0),
+(N'CSBRD', 109, N'Senet Ciro / Protesto Devir Bordrosu', N'C', 0, N'', 0),
+(N'CSBRD', 111, N'Borç Senedi Protesto Devir Bordrosu', N'C', 0, N'', 0);
 GO
 INSERT INTO [dbo].[tbl_FFF_PP_cskrtgrp] ([a_id], [a_adi], [a_cs]) VALUES
 (1, N'Müşteri Çeki', N'C'), (2, N'Müşteri Senedi', N'S'), (3, N'Kendi Çekimiz', N'C'), (4, N'Kendi Senedimiz', N'S');
