@@ -16,7 +16,8 @@ Partial Public Class CEKSENBOMAS
     Private Sub CEKSENBOMAS_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim fnt As New Font("Arial", 8, FontStyle.Bold)
         Dim Turler As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tper & "maxid WHERE a_tur = @TUR ORDER BY a_id", "@TUR", "CSBRD")
-        CMB_ETUR.DisplayMember = "a_adi" : CMB_ETUR.ValueMember = "a_id" : CMB_ETUR.DataSource = Turler
+        ' A new slip takes one of the slip types 100-103; 104 and on are the carry-over slips CEKSENKART_D and A_DEVIR write.
+        CMB_ETUR.DisplayMember = "a_adi" : CMB_ETUR.ValueMember = "a_id" : CMB_ETUR.DataSource = Turler.Select("a_id < 104").CopyToDataTable
         CbMs2.X_Temizle() : CbMs2.Ekle_Data(Turler, "a_id", "a_adi")
         Dim Subeler As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tfrm & "sube ORDER BY a_id")
         CbMs1.X_Temizle() : CbMs1.Ekle_Data(Subeler, "a_id", "a_adi")
