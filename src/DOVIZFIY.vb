@@ -38,6 +38,8 @@ Public Class DOVIZFIY
             For I As Integer = 0 To DT.Rows.Count - 1
                 Kurlar.Rows.Add(NULN(DT, I, "a_id"), NULA(DT, I, "a_kod"), NULA(DT, I, "a_adi"), NULD(DT, I, "a_spalis"), NULD(DT, I, "a_spsatis"))
             Next
+            ' The rows are the currencies of tbl_doviz: a row typed below them has no currency to keep its rate under.
+            DGV1.AllowUserToAddRows = False
             DGV1.DataSource = Kurlar
             DGV1.Columns("a_id").Visible = False
             DGV1.Columns("Kod").ReadOnly = True
