@@ -141,4 +141,37 @@ Public Class Stok_Arac_Testleri
                             Assert.Contains("12.5000", I.ListBox1.Items(0).ToString)
                         End Sub)
     End Sub
+    ''' <summary>The movement window the documents point at their line's stock: an out slip's line is listed.</summary>
+    <Fact>
+    Public Sub Stok_hareketleri_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Stok_Islem_Testleri.Cikis_Fisi(KOD).Close()
+                            Dim H As GALBEREX.STOK_HRKT = GALBEREX.genel.F_STOKHRK
+                            H.Stok_ID = Stok_Id(KOD) : H.Cari_ID = 0 : H.FTUR = 0 : H.Tarih = TTAR.TARIH
+                            H.Visible = True
+                            H.HareketBulGetir()
+                            Assert.Equal(1, H.XGrid2.GridView1.RowCount)
+                            Assert.Equal({"C", "3"}, {H.XGrid2.X_NULA(0, "a_gc"), H.XGrid2.X_NULA(0, "miktar")})
+                            H.Visible = False
+                        End Sub)
+    End Sub
+
+    ''' <summary>The order window of a stock: a received order's line is listed with what is left of it.</summary>
+    <Fact>
+    Public Sub Stok_siparisleri_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Belge_Yardim.Siparis_Ac(33, Belge_Yardim.Cari_Ac(), KOD, 5, 10)
+                            Dim S As GALBEREX.STOK_SIPHAR = GALBEREX.genel.F_STOKSIPHAR
+                            S.Stok_ID = Stok_Id(KOD) : S.Cari_ID = 0 : S.FTUR = 0 : S.Tarih = TTAR.TARIH
+                            S.Visible = True
+                            S.SIP_BUL()
+                            Assert.Equal(1, S.XGrid2.GridView1.RowCount)
+                            Assert.Equal(5.0, S.XGrid2.X_NULD(0, "kalan"))
+                            S.Visible = False
+                        End Sub)
+    End Sub
 End Class
