@@ -85,6 +85,13 @@ Public Class rapor_cari_vade
         ' Disposing the form closes the screen.
         Me.Dispose()
     End Sub
+
+    ''' <summary>The sum of a column; 0 when the table has no row to add.</summary>
+    Private Shared Function Topla(ByVal T As DataTable, ByVal Alan As String) As Double
+        Dim D As Object = T.Compute("Sum(" & Alan & ")", "")
+        Return If(IsDBNull(D), 0, CDbl(D))
+    End Function
+
     ''' <summary>
     ''' Loads both sides for the chosen account and fills every summary label. B_YAZDIR later reads
     ''' these labels back, so the report shows the last search.
@@ -151,9 +158,9 @@ Public Class rapor_cari_vade
 
             DTB = eyazdll4.SQL_TABLO(SQL, "T", True, True, True)
 
-            Gecikmet1 = DTB.Compute("Sum(Gecikme)", "")
-            Agirlik1 = DTB.Compute("Sum(Agirlik)", "")
-            Toplam1 = DTB.Compute("Sum(a_mebla)", "")
+            Gecikmet1 = Topla(DTB, "Gecikme")
+            Agirlik1 = Topla(DTB, "Agirlik")
+            Toplam1 = Topla(DTB, "a_mebla")
             ' With a zero total there is nothing to weigh, so the average is forced to 0 instead
             ' of dividing by zero.
             If Toplam1 = 0 Then
@@ -205,9 +212,9 @@ Public Class rapor_cari_vade
 
             DTA = eyazdll4.SQL_TABLO(SQL, "T", True, True, True)
 
-            Gecikmet1 = DTA.Compute("Sum(Gecikme)", "")
-            Agirlik1 = DTA.Compute("Sum(Agirlik)", "")
-            Toplam2 = DTA.Compute("Sum(a_mebla)", "")
+            Gecikmet1 = Topla(DTA, "Gecikme")
+            Agirlik1 = Topla(DTA, "Agirlik")
+            Toplam2 = Topla(DTA, "a_mebla")
 
             If Toplam2 = 0 Then
                 OrtalamaVadet2 = 0

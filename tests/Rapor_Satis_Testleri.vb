@@ -1,0 +1,236 @@
+Imports eyaz.eyazdll4
+
+''' <summary>
+''' The sales, VAT and customer reports as the main menu opens them, each read after an approved sales invoice of
+''' 2 x 100 at 20% VAT (200 net, 40 VAT, 240 in all) entered through FATURA_SAT.
+''' </summary>
+Public Class Rapor_Satis_Testleri
+    ''' <summary>A stock card saved through the STOK form with its sales VAT rate.</summary>
+    Private Shared Function Stok_Kart(ByVal Kdv As Double) As String
+        Dim S As New GALBEREX.STOK
+        S.Show()
+        Dim Kod As String = Oturum.Kod("S")
+        S.TextBox1.Text = Kod
+        S.TextBox2.Text = "Rapor Stok " & Kod
+        S.ComboBox1.Text = XL_MALZEME
+        S.TextBox3.Text = "ADET"
+        S.TextBox11.Text = Kdv
+        S.B_KAYIT.PerformClick()
+        S.Close()
+        Return Kod
+    End Function
+
+    ''' <summary>An approved sales invoice (type 11) of one line; its document number.</summary>
+    Private Shared Function Satis_Faturasi(ByVal Cari As String, ByVal Stok As String) As String
+        Dim F As New GALBEREX.FATURA_SAT
+        F.Show()
+        F.ComboBox2.SelectedValue = 11
+        F.Button3.PerformClick()
+        Dim BNO As String = Oturum.Kod("B")
+        F.TextBox8.Text = BNO
+        F.TextBox19.Text = Cari
+        F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+        Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+        Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+        Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 100)
+        F.Button7.PerformClick()
+        F.BFis_Kaydet.PerformClick()
+        F.Close()
+        Return BNO
+    End Function
+
+    ''' <summary>Clicks a main menu item; the window of type T it opened.</summary>
+    Private Shared Function Menuden(Of T As Form)(ByVal Oge As String) As T
+        Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+        A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = Oge).PerformClick()
+        Return A.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    Private Shared Function Son_Rapor() As DataTable
+        Return GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last().R_VERI
+    End Function
+
+    ''' <summary>Aylık KDV: the sales total of the year grows by the invoice's base and VAT.</summary>
+    <Fact>
+    Public Sub Kdv_raporu_faturanin_matrah_ve_kdvsini_satis_toplamina_ekler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Toplamlar = Function() As Double()
+                                                Dim R As GALBEREX.rapor_kdv = Menuden(Of GALBEREX.rapor_kdv)("MenuItem86")
+                                                R.CbMs1.X_Temizle() : R.CbMs2.X_Temizle() : R.CbMs1.X_Sec(11)
+                                                R.Button2.PerformClick()
+                                                Dim Satirlar = R.ListBox1.Items.Cast(Of Object).Select(Function(x) CStr(x)).ToList()
+                                                Dim i As Integer = Satirlar.IndexOf(Satirlar.Last(Function(x) x.StartsWith("Matrah Toplamı")))
+                                                R.B_CIK.PerformClick()
+                                                Return {CDbl(Satirlar(i).Split(":"c)(1)), CDbl(Satirlar(i + 1).Split(":"c)(1))}
+                                            End Function
+                            Dim Once As Double() = Toplamlar()
+                            Satis_Faturasi(Cari_Ac(), Stok_Kart(20))
+                            Dim Sonra As Double() = Toplamlar()
+                            Assert.Equal(200.0, Sonra(0) - Once(0), 2)
+                            Assert.Equal(40.0, Sonra(1) - Once(1), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>Mutabakat: the customer's balance on the report date, on the debit side and in words.</summary>
+    <Fact>
+    Public Sub Mutabakat_cari_borcunu_yazar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Satis_Faturasi(Cari, Stok_Kart(20))
+                            Dim M As GALBEREX.rapo_mutabakat = Menuden(Of GALBEREX.rapo_mutabakat)("MenuItem200")
+                            M.HL_LISTE1.T_Kod.Text = Cari : M.HL_LISTE2.T_Kod.Text = Cari
+                            M.Button1.PerformClick()
+                            M.B_CIK.PerformClick()
+                            Dim V As DataTable = Son_Rapor()
+                            Assert.Equal(1, V.Rows.Count)
+                            Assert.Equal(240.0, NULD(V, 0, "h_bakiye"), 2)
+                            Assert.Equal("B", NULA(V, 0, "h_bakiyetur"))
+                            Assert.Equal("Borç", NULA(V, 0, "Ust_Bakiye_BA"))
+                        End Sub)
+    End Sub
+
+    ''' <summary>Cari Vade: a customer with an invoice and no collection yet gets its debit total and balance.</summary>
+    <Fact>
+    Public Sub Vade_raporu_tahsilati_olmayan_cariyi_hesaplar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Satis_Faturasi(Cari, Stok_Kart(20))
+                            Dim F As GALBEREX.rapor_cari_vade = Menuden(Of GALBEREX.rapor_cari_vade)("MenuItem357")
+                            F.HL_LISTE1.T_Kod.Text = Cari
+                            Olay_Yardim.Birak(F.HL_LISTE1.T_Kod)
+                            F.B_BUL.PerformClick()
+                            Assert.Equal(240.0, CDbl(F.Label6.Text), 2)
+                            Assert.Equal(240.0, CDbl(F.Label15.Text), 2)
+                            Assert.Equal("(B)", F.Label19.Text)
+                            F.B_CIKIS.PerformClick()
+                        End Sub)
+    End Sub
+
+    ''' <summary>En Çok Satılanlar: the stock's quantity and amount in the date range, and nothing for a range before it.</summary>
+    <Fact>
+    Public Sub Satis_raporu_satilani_tarih_araliginda_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Kart(20)
+                            Satis_Faturasi(Cari_Ac(), Stok)
+                            Dim R As GALBEREX.rapor_satis = Menuden(Of GALBEREX.rapor_satis)("MenuItem127")
+                            R.ComboBox4.Text = Sozlukde_Bul("En Çok Satılanlar", L_LISAN)
+                            R.Button1.PerformClick()
+                            Dim S As DataRow() = Son_Rapor().Select("a_kod = '" & Stok & "'")
+                            Assert.Equal(1, S.Length)
+                            Assert.Equal(2.0, CDbl(S(0)("a_mik")), 2)
+                            Assert.Equal(240.0, CDbl(S(0)("a_tutar")), 2)
+                            R.TbTarih1.TextBox1.Text = Today.AddDays(-2).ToString("dd.MM.yyyy")
+                            R.TbTarih2.TextBox1.Text = Today.AddDays(-1).ToString("dd.MM.yyyy")
+                            R.Button1.PerformClick()
+                            Assert.Empty(Son_Rapor().Select("a_kod = '" & Stok & "'"))
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Fatura Raporları, Satış Faturaları: the invoice with its VAT and total.</summary>
+    <Fact>
+    Public Sub Fatura_raporu_satis_faturasini_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim BNO As String = Satis_Faturasi(Cari, Stok_Kart(20))
+                            Dim R As GALBEREX.rapor_fat = Menuden(Of GALBEREX.rapor_fat)("MenuItem105")
+                            R.ComboBox4.Text = Sozlukde_Bul("Satış Faturaları", L_LISAN)
+                            R.Button1.PerformClick()
+                            Dim S As DataRow() = Son_Rapor().Select("a_bno = '" & BNO & "'")
+                            Assert.Equal(1, S.Length)
+                            Assert.Equal(Cari, CStr(S(0)("cari_kodu")))
+                            Assert.Equal(40.0, CDbl(S(0)("a_kdvtop")), 2)
+                            Assert.Equal(240.0, CDbl(S(0)("a_tuttop")), 2)
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Stok Cari: the sales of the chosen stock, per customer.</summary>
+    <Fact>
+    Public Sub Stok_cari_raporu_stogun_carisine_satisini_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Kart(20)
+                            Satis_Faturasi(Cari, Stok)
+                            Dim R As GALBEREX.rapor_stokcari = Menuden(Of GALBEREX.rapor_stokcari)("MenuItem226")
+                            R.HL_Stok1.T_Kod.Text = Stok
+                            Olay_Yardim.Birak(R.HL_Stok1.T_Kod)
+                            R.Button2.PerformClick()
+                            Dim T As DataTable = R.XGrid1.DataSource
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(Cari, NULA(T, 0, "Cari_Kod"))
+                            Assert.Equal(2.0, NULD(T, 0, "Satis_Miktar"), 2)
+                            Assert.Equal(240.0, NULD(T, 0, "S_Net_Tutar"), 2)
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Cari Stok: what the chosen customer bought.</summary>
+    <Fact>
+    Public Sub Cari_stok_raporu_carinin_aldigini_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Kart(20)
+                            Satis_Faturasi(Cari, Stok)
+                            Dim R As GALBEREX.rapor_caristok = Menuden(Of GALBEREX.rapor_caristok)("MenuItem227")
+                            R.HL_Cari1.T_Kod.Text = Cari
+                            Olay_Yardim.Birak(R.HL_Cari1.T_Kod)
+                            R.Button1.PerformClick()
+                            Dim T As DataTable = Son_Rapor()
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(Stok, NULA(T, 0, "Stok_Kod"))
+                            Assert.Equal(2.0, NULD(T, 0, "T_Miktar"), 2)
+                            Assert.Equal(40.0, NULD(T, 0, "T_Kdv"), 2)
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Stok envanteri (norbevo): the sold stock's quantity left and its value at the purchase price.</summary>
+    <Fact>
+    Public Sub Envanter_raporu_stogun_kalanini_yazar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(20, 100)
+                            Satis_Faturasi(Cari_Ac(), Stok)
+                            Dim R As GALBEREX.rapor_norbevo = Menuden(Of GALBEREX.rapor_norbevo)("MenuItem267")
+                            R.Button2.PerformClick()
+                            Dim Satir As String = R.ListBox1.Items.Cast(Of Object).Select(Function(x) CStr(x)).Single(Function(x) x.Contains(Stok))
+                            Dim P As String() = Satir.Split(" "c).Where(Function(x) x <> "").ToArray()
+                            Assert.StartsWith("20 ", Satir)
+                            Assert.Equal({"-2", Format(100, "###,##0.00"), Format(-200, "###,##0.00")}, P.Skip(P.Length - 3).ToArray())
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Özel Günler: a customer's special day of today is listed.</summary>
+    <Fact>
+    Public Sub Ozel_gun_raporu_bugunku_gunu_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Kod As String = Oturum.Kod("G")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = Kod
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Cari " & Kod
+                            F.tbl_ozelgun.Rows.Add(Date.Today, "Evlilik", "", "Yıl Dönümü")
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Dim R As GALBEREX.rapor_cariozelgun = Menuden(Of GALBEREX.rapor_cariozelgun)("MenuItem242")
+                            R.Button2.PerformClick()
+                            Dim T As DataTable = R.DGV1.DataSource
+                            Dim S As DataRow() = T.Select("a_adi = 'Cari " & Kod & "'")
+                            Assert.Equal(1, S.Length)
+                            Assert.Equal("Yıl Dönümü", CStr(S(0)("a_tip")))
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+End Class
