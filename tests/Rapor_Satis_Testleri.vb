@@ -72,20 +72,35 @@ Public Class Rapor_Satis_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>Mutabakat: the customer's balance on the report date, on the debit side and in words.</summary>
+    ''' <summary>Mutabakat: the customer's balance on the report date, the invoice less a cash collection, on the debit side and in words.</summary>
     <Fact>
-    Public Sub Mutabakat_cari_borcunu_yazar()
+    Public Sub Mutabakat_tahsilattan_kalan_borcu_yazar()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim Cari As String = Cari_Ac()
-                            Satis_Faturasi(Cari, Stok_Kart(20))
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim Stok As String = Stok_Kart(20)
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Mutabakat " & KOD
+                            F.B_KAYIT.PerformClick()
+                            Satis_Faturasi(KOD, Stok)
+                            F.ComboBox4.Text = F.XL_COMBO4_ITEM12
+                            F.Button12.PerformClick()
+                            Dim K As GALBEREX.KASA_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.KASA_ISLEM)().Last()
+                            K.TextBox1.Text = "100"
+                            K.Button9.PerformClick()
+                            K.Close()
+                            F.Close()
                             Dim M As GALBEREX.rapo_mutabakat = Menuden(Of GALBEREX.rapo_mutabakat)("MenuItem200")
-                            M.HL_LISTE1.T_Kod.Text = Cari : M.HL_LISTE2.T_Kod.Text = Cari
+                            M.HL_LISTE1.T_Kod.Text = KOD : M.HL_LISTE2.T_Kod.Text = KOD
                             M.Button1.PerformClick()
                             M.B_CIK.PerformClick()
                             Dim V As DataTable = Son_Rapor()
                             Assert.Equal(1, V.Rows.Count)
-                            Assert.Equal(240.0, NULD(V, 0, "h_bakiye"), 2)
+                            Assert.Equal(140.0, NULD(V, 0, "h_bakiye"), 2)
                             Assert.Equal("B", NULA(V, 0, "h_bakiyetur"))
                             Assert.Equal("Borç", NULA(V, 0, "Ust_Bakiye_BA"))
                         End Sub)
@@ -230,6 +245,56 @@ Public Class Rapor_Satis_Testleri
                             Dim S As DataRow() = T.Select("a_adi = 'Cari " & Kod & "'")
                             Assert.Equal(1, S.Length)
                             Assert.Equal("Yıl Dönümü", CStr(S(0)("a_tip")))
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+    ''' <summary>Hareket Durumu: a sales line given a state and a date on the invoice's detail information (FATURA_DETBIL) is listed on that date.</summary>
+    <Fact>
+    Public Sub Hareket_raporu_durumu_verilen_satiri_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Kod As String = Oturum.Kod("H")
+                            Dim H As New GALBEREX.HAREKETTUR
+                            H.Show()
+                            H.TextBox1.Text = Kod
+                            H.B_BUL.PerformClick()
+                            H.TextBox2.Text = "Durum " & Kod
+                            H.B_KAYIT.PerformClick()
+                            H.Close()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Kart(20)
+                            Dim F As New GALBEREX.FATURA_SAT
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 11
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Cari
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 100)
+                            F.Button7.PerformClick()
+                            Acilinca(Of GALBEREX.FATURA_DETBIL)(Sub(D)
+                                                                    D.tablo.Rows(0)("a_durum") = "Durum " & Kod
+                                                                    D.tablo.Rows(0)("a_atar") = Today
+                                                                    D.Button7.PerformClick()
+                                                                    D.Close()
+                                                                End Sub)
+                            F.MenuItem3.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            F.Close()
+                            Dim R As GALBEREX.rapor_hareket = Menuden(Of GALBEREX.rapor_hareket)("MenuItem158")
+                            R.ComboBox1.Text = Sozlukde_Bul("Hareket Durumu", L_LISAN)
+                            R.Button1.PerformClick()
+                            Dim T As DataTable = Son_Rapor()
+                            Dim S As DataRow() = T.Select("stokkod = '" & Stok & "'")
+                            Assert.Equal(1, S.Length)
+                            Assert.Equal(Cari, CStr(S(0)("carikod")))
+                            Assert.Equal("Durum " & Kod, CStr(S(0)("hdrm")))
+                            Assert.Equal(2.0, CDbl(S(0)("a_mik")), 2)
+                            R.ComboBox1.Text = Sozlukde_Bul("Sevkiyat Raporu", L_LISAN)
+                            R.Button1.PerformClick()
+                            Assert.Single(Son_Rapor().Select("a_kod = '" & Stok & "'"))
                             R.B_CIK.PerformClick()
                         End Sub)
     End Sub
