@@ -298,4 +298,36 @@ Public Class Rapor_Satis_Testleri
                             R.B_CIK.PerformClick()
                         End Sub)
     End Sub
+    ''' <summary>Gelir tablosu (rapor_karzar): a line of a new table on an account code, saved under the table's name, takes that account's debit balance on Hesapla.</summary>
+    <Fact>
+    Public Sub Gelir_tablosu_hesap_satirina_borc_bakiyesini_yazar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = "78" & Date.Now.ToString("HHmmssf")
+                            Dim HID As Long = CLng(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS n FROM " & KUL.tfrm & "muhpln").Rows(0)(0))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "muhpln (a_id, a_kod, a_adi, a_tur, a_calis) VALUES (@ID, @KOD, N'Test', N'T', N'E')", "@ID", HID, "@KOD", KOD)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "mizdet (a_tur, a_id, a_sira, a_kod, a_borc, a_alacak, a_tarih) VALUES (45, -1, 1, @HID, 120, 20, @T)", "@HID", HID, "@T", Date.Today)
+                            Dim F As New GALBEREX.rapor_karzar
+                            F.Show()
+                            F.TextBox1.Text = "9" & KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Hesap " & KOD
+                            F.ComboBox1.Text = "Hesap"
+                            F.ComboBox2.Text = "Borç Bakiyesi"
+                            F.TextBox3.Text = KOD
+                            F.B_KAYIT.PerformClick()
+                            Dim ADI As String = Oturum.Kod("GT")
+                            F.Button10.PerformClick()
+                            F.TextBox6.Text = ADI
+                            F.Button15.PerformClick()
+                            F.Button11.PerformClick()
+                            F.ComboBox3.Text = ADI
+                            F.Button13.PerformClick()
+                            F.Button3.PerformClick()
+                            F.Button19.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_caridon FROM " & KUL.tfrm & "malitablo WHERE a_mid = @MID AND a_kod = @KOD", "@MID", F.MID, "@KOD", "9" & KOD)
+                            Assert.Equal(100.0, NULD(T, 0, "a_caridon"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
