@@ -224,30 +224,36 @@ Public Class Rapor_Satis_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>Özel Günler: a customer's special day of today is listed.</summary>
+    ''' <summary>Özel Günler: a customer's special day of today is listed; with Doğum Günleri, so is another customer's birthday of today.</summary>
     <Fact>
-    Public Sub Ozel_gun_raporu_bugunku_gunu_listeler()
+    Public Sub Ozel_gun_raporu_bugunku_gunleri_listeler()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim Kod As String = Oturum.Kod("G")
-                            Dim F As New GALBEREX.CARI
-                            F.Show()
-                            F.S_Ekle.PerformClick()
-                            F.TextBox1.Text = Kod
-                            F.B_BUL.PerformClick()
-                            F.TextBox2.Text = "Cari " & Kod
-                            F.tbl_ozelgun.Rows.Add(Date.Today, "Evlilik", "", "Yıl Dönümü")
-                            F.B_KAYIT.PerformClick()
-                            F.Close()
+                            Dim Kart = Sub(Kod As String, Doldur As Action(Of GALBEREX.CARI))
+                                           Dim F As New GALBEREX.CARI
+                                           F.Show()
+                                           F.S_Ekle.PerformClick()
+                                           F.TextBox1.Text = Kod
+                                           F.B_BUL.PerformClick()
+                                           F.TextBox2.Text = "Cari " & Kod
+                                           Doldur(F)
+                                           F.B_KAYIT.PerformClick()
+                                           F.Close()
+                                       End Sub
+                            Dim Kod1 As String = Oturum.Kod("G")
+                            Kart(Kod1, Sub(F) F.tbl_ozelgun.Rows.Add(Date.Today, "Evlilik", "", "Yıl Dönümü"))
+                            Dim Kod2 As String = Oturum.Kod("G")
+                            Kart(Kod2, Sub(F) F.TbTarih5.Deger_Ata(Today.AddYears(-30)))
                             Dim R As GALBEREX.rapor_cariozelgun = Menuden(Of GALBEREX.rapor_cariozelgun)("MenuItem242")
+                            R.CheckBox2.Checked = True
                             R.Button2.PerformClick()
                             Dim T As DataTable = R.DGV1.DataSource
-                            Dim S As DataRow() = T.Select("a_adi = 'Cari " & Kod & "'")
-                            Assert.Equal(1, S.Length)
-                            Assert.Equal("Yıl Dönümü", CStr(S(0)("a_tip")))
+                            Assert.Equal("Yıl Dönümü", CStr(T.Select("a_adi = 'Cari " & Kod1 & "'").Single()("a_tip")))
+                            Assert.Equal("DOĞUM GÜNÜ", CStr(T.Select("a_adi = 'Cari " & Kod2 & "'").Single()("a_tip")))
                             R.B_CIK.PerformClick()
                         End Sub)
     End Sub
+
     ''' <summary>Hareket Durumu: a sales line given a state and a date on the invoice's detail information (FATURA_DETBIL) is listed on that date.</summary>
     <Fact>
     Public Sub Hareket_raporu_durumu_verilen_satiri_listeler()
