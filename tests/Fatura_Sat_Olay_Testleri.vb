@@ -357,4 +357,32 @@ Public Class Fatura_Sat_Olay_Testleri
                             Assert.Equal(30.0, NULD(K, 0, "a_tutar"), 2)
                         End Sub)
     End Sub
+    ''' <summary>Kopyala of the list copies the chosen wholesale invoice (11) into a new retail one (10), picked in Evrak_Kopyala: the lines follow, their prices with VAT.</summary>
+    <Fact>
+    Public Sub Listeden_fatura_baska_ture_kopyalanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim F = Kayitli_Fatura(Cari, Stok_Ac(20, 50))
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Listele(F)
+                            Dim T As DataTable = F.DGV1.GridView1.DataSource.Table
+                            F.DGV1.X_Secili_Satir = T.Rows.IndexOf(T.Select("a_tur = 11 AND a_id = " & ID)(0))
+                            Acilinca(Of GALBEREX.Evrak_Kopyala)(Sub(K)
+                                                                    Dim L As DataTable = K.DGV1.DataSource
+                                                                    K.DGV1.CurrentCell = K.DGV1.Rows(L.Rows.IndexOf(L.Select("a_id = 10")(0))).Cells(2)
+                                                                    K.Button24.PerformClick()
+                                                                End Sub)
+                            F.Button21.PerformClick()
+                            F.Close()
+                            Dim M = Oturum.Tablo("SELECT m.a_id FROM " & KUL.tper & "stkcmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 10 AND c.a_kod = @KOD", "@KOD", Cari)
+                            Assert.Equal(1, M.Rows.Count)
+                            Dim Yeni As Long = NULN(M, 0, "a_id")
+                            Dim D = Oturum.Tablo("SELECT a_mik, a_sbrmfiy, a_fatid FROM " & KUL.tper & "stkcdet WHERE a_tur = 10 AND a_id = @ID", "@ID", Yeni)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Equal(60.0, NULD(D, 0, "a_sbrmfiy"), 2)
+                            Assert.Equal(Yeni, NULN(D, 0, "a_fatid"))
+                        End Sub)
+    End Sub
 End Class

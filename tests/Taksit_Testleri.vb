@@ -156,4 +156,27 @@ Public Class Taksit_Testleri
                             O.Close()
                         End Sub)
     End Sub
+    ''' <summary>Taksit İşlemleri of the payment screen lists the customer's instalments with their total.</summary>
+    <Fact>
+    Public Sub Taksit_islemleri_carinin_taksitlerini_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("T")
+                            Plan_Kaydet(KOD, Oturum.Cari_Ac(KOD))
+                            Dim O As New GALBEREX.TAKSIT_ODE
+                            O.Show()
+                            O.TextBox6.Text = KOD
+                            O.Button1.PerformClick()
+                            Dim Satir As Integer = -1, Toplam As String = ""
+                            Acilinca(Of GALBEREX.TAKSIT_ISLEM)(Sub(T)
+                                                                   Satir = T.DGV1.Rows.Count
+                                                                   Toplam = T.Label1.Text
+                                                                   T.Close()
+                                                               End Sub)
+                            O.Button15.PerformClick()
+                            O.Close()
+                            Assert.Equal(3, Satir)
+                            Assert.StartsWith("Taksit Toplamı : " & Format(900, "##,##0.00"), Toplam)
+                        End Sub)
+    End Sub
 End Class
