@@ -105,4 +105,39 @@ Public Class Depo_Trans_Testleri
                             Assert.Equal(0.0, Depoda(Depo, Stok, "a_cikan"), 2)
                         End Sub)
     End Sub
+    ''' <summary>Depo Nakil of the warehouse cards (AMBAR): a warehouse's transfer slip and stock moved onto another warehouse, its totals row gone.</summary>
+    <Fact>
+    Public Sub Depo_nakli_hareketleri_yeni_depoya_tasir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Eski As Long = Depo_Ac(), Yeni As Long = Depo_Ac(), Diger As Long = Depo_Ac()
+                            Dim Stok As String = Stok_Ac(20, 10)
+                            Dim F As New GALBEREX.DEPO_TRANS
+                            F.Show()
+                            F.Button3.PerformClick()
+                            Sec(F.CDEPO, Eski)
+                            Sec(F.GDEPO, Diger)
+                            Hucre_Yaz(F.XDG2, 0, "skod", Stok)
+                            Hucre_Yaz(F.XDG2, 0, "sbrmmik", 4)
+                            F.BFis_Kaydet.PerformClick()
+                            F.Close()
+                            Dim Sorular = Oturum.Mesajlar
+                            Acilinca(Of GALBEREX.Ambar_Nakil)(Sub(N)
+                                                                  N.ComboBox1.SelectedIndex = N.ComboBox1.FindString(VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_adi", Eski))
+                                                                  N.ComboBox2.SelectedIndex = N.ComboBox2.FindString(VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_adi", Yeni))
+                                                                  N.CheckBox1.Checked = True
+                                                                  N.B_YENI.PerformClick()
+                                                                  N.B_CIK.PerformClick()
+                                                              End Sub)
+                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                            A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem29").PerformClick()
+                            Dim D As GALBEREX.AMBAR = A.MdiChildren.OfType(Of GALBEREX.AMBAR)().Last()
+                            D.Button2.PerformClick()
+                            D.Close()
+                            Assert.DoesNotContain(Sorular, Function(x) x.StartsWith("SQL Hatası"))
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhmas WHERE a_tur = 49 AND a_ambar_id = @DEPO AND a_oplan_id = @DIGER", "@DEPO", Yeni, "@DIGER", Diger).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhdet WHERE a_ambar_id = @DEPO", "@DEPO", Eski).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stokdeg WHERE a_ambid = @DEPO", "@DEPO", Eski).Rows.Count)
+                        End Sub)
+    End Sub
 End Class

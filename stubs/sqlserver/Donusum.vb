@@ -90,6 +90,8 @@ Namespace SqlServer
                         If l(k).Metin = ")" Then d -= 1
                         If d = 0 AndAlso l(k).Metin = "," Then bas = True
                     Next
+                    ' UPDATE t SET .. FROM t WHERE ..: a FROM of the target alone is the target itself, so it goes
+                    If tablo = Sonraki(l, f) AndAlso {nerede, son}.Contains(Sonraki(l, tablo)) Then Sil(l, f, tablo) : Continue For
                 Else
                     l(i).Metin &= " FROM" : l(f).Metin = "USING" : l(f).Ad = "using"
                 End If
