@@ -60,4 +60,52 @@ Public Class Teklif_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    ''' <summary>Teklif Bağla of a received order (SIPARIS, quick action 18): the customer's given offer line is added to the order and closed on the offer.</summary>
+    <Fact>
+    Public Sub Teklif_alinan_siparise_baglanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Durum_Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim T As New GALBEREX.TEKLIFLER
+                            T.Show()
+                            T.ComboBox2.SelectedValue = 39
+                            T.Button3.PerformClick()
+                            T.TextBox19.Text = Cari
+                            T.TextBox19_LostFocus(T.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(T.XGrid1, 0, "skod", Stok_Ac(20, 40))
+                            Hucre_Yaz(T.XGrid1, 0, "sbrmmik", 5)
+                            Hucre_Yaz(T.XGrid1, 0, "sbrmfiy", 40)
+                            T.Button7.PerformClick()
+                            Dim TID As Long = Val(T.K_ID.Text)
+                            T.Close()
+
+                            Dim F As New GALBEREX.SIPARIS With {.GelenIDD = 33, .MdiParent = GALBEREX.genel.F_ANA}
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 33
+                            F.Button3.PerformClick()
+                            F.Button10.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Cari
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(10, 30))
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 1)
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Acilinca(Of GALBEREX.TeklifBagla)(Sub(B)
+                                                                  Assert.Equal(1, B.XGrid1.RowCount)
+                                                                  B.SimpleButton1.PerformClick()
+                                                                  B.Button3.PerformClick()
+                                                                  B.Button6.PerformClick()
+                                                              End Sub)
+                            F.H_Combo.SelectedIndex = F.H_Combo.FindString("18 ")
+                            F.H_Islem.PerformClick()
+                            Assert.Equal(2, F.XGrid1.GridView1.RowCount)
+                            F.Close()
+
+                            Dim D = Oturum.Tablo("SELECT a_mik FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @ID AND a_sira = 2", "@ID", ID)
+                            Assert.Equal(5.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Equal(5.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tfrm & "Teklifdet WHERE a_tur = 39 AND a_id = @ID", "@ID", TID), 0, "a_kapamik"), 2)
+                        End Sub)
+    End Sub
 End Class
