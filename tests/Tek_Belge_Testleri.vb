@@ -73,6 +73,33 @@ Public Class Tek_Belge_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Toplu Fatura of the menu invoices the customer's waybill: one wholesale invoice (11) at its total, owed by the customer, the waybill's line marked with it.</summary>
+    <Fact>
+    Public Sub Tek_urun_irsaliyesi_toplu_faturalanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim ID As Long = Kaydet(New GALBEREX.IRSALIYE_TEK, 41, Cari, Stok_Ac(20, 100), 3)
+                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                            A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem148").PerformClick()
+                            Dim F As GALBEREX.FATURA_TOP = A.MdiChildren.OfType(Of GALBEREX.FATURA_TOP)().Last()
+                            F.ComboBox1.SelectedValue = 41
+                            F.Y_CARI.T_Kod.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
+                            F.Button7.PerformClick()
+                            Dim BNO As String = Date.Now.ToString("HHmmssff")
+                            F.TextBox8.Text = BNO
+                            F.Button2.PerformClick()
+                            F.Close()
+                            Dim M = Oturum.Tablo("SELECT a_id, a_tuttop FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_bno = @BNO", "@BNO", BNO)
+                            Assert.Equal(1, M.Rows.Count)
+                            Assert.Equal(360.0, NULD(M, 0, "a_tuttop"), 2)
+                            Dim H = Oturum.Tablo("SELECT a_fattur, a_fatid FROM " & KUL.tper & "stkhdet WHERE a_tur = 41 AND a_id = @ID", "@ID", ID)
+                            Assert.Equal(11, NULN(H, 0, "a_fattur"))
+                            Assert.Equal(NULN(M, 0, "a_id"), NULN(H, 0, "a_fatid"))
+                            Assert.Equal(360.0, NULD(Oturum.Tablo("SELECT a_bakiye FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_bakiye"), 2)
+                        End Sub)
+    End Sub
+
     ''' <summary>The waybill form (IRSALIYE_SAT) opens the one-line waybill with its line: a plain line has no parent line (a_refsira NULL).</summary>
     <Fact>
     Public Sub Tek_urun_irsaliyesi_irsaliye_formunda_satiriyla_acilir()
