@@ -93,4 +93,25 @@ Public Class Finans_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    ''' <summary>A loan with interest (Kredi of the menu, Hesapla): equal instalments of Kredi_Taksit's annuity on the rate loaded with KKDF and BSMV.</summary>
+    <Fact>
+    Public Sub Faizli_kredi_taksitleri_hesaplanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                            A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem254").PerformClick()
+                            Dim K As GALBEREX.Kredi = A.MdiChildren.OfType(Of GALBEREX.Kredi)().Last()
+                            K.TextBox4.Text = "50000"
+                            K.TextBox5.Text = "1.39"
+                            K.TextBox6.Text = "12"
+                            K.TextBox7.Text = "15"
+                            K.TextBox8.Text = "5"
+                            K.B_HESAPLA.PerformClick()
+                            Dim T As DataTable = K.DGV2.DataSource
+                            K.Close()
+                            ' r = 1.39% x 1.20 = 1.668%: 50000 r (1 + r)^12 / ((1 + r)^12 - 1) = 4632.11
+                            Assert.Equal(12, T.Rows.Count)
+                            Assert.Equal(4632.11, CDbl(T.Rows(11)("Tutar")), 2)
+                        End Sub)
+    End Sub
 End Class
