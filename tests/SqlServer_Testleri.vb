@@ -53,9 +53,9 @@ Public Class SqlServer_Testleri
         Tablo("DELETE FROM tbl_001_01_sipdet WHERE a_tur = -7; DELETE FROM tbl_001_01_sipmas WHERE a_tur = -7")
         Tablo("INSERT INTO tbl_001_01_sipmas (a_tur, a_id, a_kapat) VALUES (-7, 1, 1), (-7, 2, 0)")
         Tablo("INSERT INTO tbl_001_01_sipdet (a_tur, a_id, a_sira, a_kapamik) VALUES (-7, 1, 1, 0), (-7, 1, 2, 0), (-7, 2, 1, 0)")
-        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE d SET d.a_kapamik = 5 FROM tbl_001_01_sipdet d INNER JOIN tbl_001_01_sipmas m ON m.a_tur = d.a_tur AND m.a_id = d.a_id WHERE m.a_kapat = 1")
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE d SET d.a_kapamik = 5 FROM tbl_001_01_sipdet d INNER JOIN tbl_001_01_sipmas m ON m.a_tur = d.a_tur AND m.a_id = d.a_id WHERE m.a_kapat = 1 AND d.a_tur = -7")
         Assert.Equal({5.0, 5.0, 0.0}, Tablo("SELECT a_kapamik FROM tbl_001_01_sipdet WHERE a_tur = -7 ORDER BY a_id, a_sira").Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r(0))).ToArray())
-        Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE d FROM tbl_001_01_sipdet AS d JOIN tbl_001_01_sipmas m ON m.a_tur = d.a_tur AND m.a_id = d.a_id WHERE m.a_kapat = 0")
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE d FROM tbl_001_01_sipdet AS d JOIN tbl_001_01_sipmas m ON m.a_tur = d.a_tur AND m.a_id = d.a_id WHERE m.a_kapat = 0 AND d.a_tur = -7")
         Assert.Equal(2, Tablo("SELECT a_id FROM tbl_001_01_sipdet WHERE a_tur = -7").Rows.Count)
         Tablo("DELETE FROM tbl_001_01_sipdet WHERE a_tur = -7; DELETE FROM tbl_001_01_sipmas WHERE a_tur = -7")
     End Sub
