@@ -361,9 +361,10 @@ Public Class PuantajVardiya
         Dim SQ = ""
         For Each dr As DataRow In degisenler
             SQ &= " UPDATE " & eyaz.eyazdll4.KUL.tfrm & "personelvardiyadet SET "
-            ' Times are written as strings in the current culture's short time format.
-            SQ &= "  a_bassaat='" & Convert.ToDateTime(dr("a_bassaat")).ToShortTimeString & "'"
-            SQ &= " ,a_bitsaat='" & Convert.ToDateTime(dr("a_bitsaat")).ToShortTimeString & "'"
+            ' Times are written as strings in the current culture's short time format; a day with no
+            ' time (a new day, a holiday) keeps NULL.
+            SQ &= "  a_bassaat=" & If(IsDBNull(dr("a_bassaat")), "NULL", "'" & Convert.ToDateTime(dr("a_bassaat")).ToShortTimeString & "'")
+            SQ &= " ,a_bitsaat=" & If(IsDBNull(dr("a_bitsaat")), "NULL", "'" & Convert.ToDateTime(dr("a_bitsaat")).ToShortTimeString & "'")
             SQ &= " ,a_tatil=" & IIf(dr("a_tatil"), "1", "0")
             SQ &= " ,a_mesaikatsayi=" & dr("a_mesaikatsayi").ToString
             SQ &= " where a_id=" & dr("a_id").ToString
