@@ -77,4 +77,39 @@ Public Class PERSONEL_Testleri
                             P.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>A wage paid from a bank moves the bank's balance; deleting the slip from the list (Sil) takes the payment, its bank row and the balance back.</summary>
+    <Fact>
+    Public Sub Bankadan_odeme_silinince_banka_bakiyesi_geri_alinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi, a_statu) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, @S FROM " & KUL.tfrm & "personel", "@KOD", KOD, "@S", XL_Aktif)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD FROM " & KUL.tfrm & "banka", "@KOD", KOD)
+                            Dim Banka As Func(Of DataTable) = Function() Oturum.Tablo("SELECT a_abakiye FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD", "@KOD", KOD)
+                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                            A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem103").PerformClick()
+                            Dim P As GALBEREX.PERSONEL_ISLEM = A.MdiChildren.OfType(Of GALBEREX.PERSONEL_ISLEM)().Last()
+                            P.Button3.PerformClick()
+                            Dim DT As DataTable = CType(P.DGV1.DataSource, DataTable)
+                            For Each R As DataRow In DT.Select("a_per_kod <> '" & KOD & "'")
+                                DT.Rows.Remove(R)
+                            Next
+                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tur", 31)
+                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tutar", 400.0)
+                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_ode_tur", 2)
+                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_kb_kod", KOD)
+                            P.B_EKLE.PerformClick()
+                            Assert.Equal(400.0, NULD(Banka(), 0, "a_abakiye"))
+                            Dim FID As Long = CLng(Val(P.KKON.Tag))
+                            P.B_CIKIS.PerformClick()
+                            Dim L As DataTable = CType(P.XGrid1.DataSource, DataTable)
+                            P.XGrid1.X_Secili_Satir = L.Rows.IndexOf(L.Select("a_id = " & FID)(0))
+                            P.Button5.PerformClick()
+                            Assert.Equal(0.0, NULD(Banka(), 0, "a_abakiye"))
+                            Assert.Equal(0, Oturum.Tablo("SELECT N.a_id FROM " & KUL.tper & "nakitgc AS N INNER JOIN " & KUL.tfrm & "personel AS PR ON N.a_personel_id = PR.a_id WHERE PR.a_kod = @KOD", "@KOD", KOD).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "personelgc_mas WHERE a_id = @F", "@F", FID).Rows.Count)
+                            P.Close()
+                        End Sub)
+    End Sub
 End Class

@@ -39,4 +39,25 @@ Public Class p_hakedis_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Maaşları Aktar puts each person's wage as the month's accrual, and Kaydet writes it to perhak on the first of the month.</summary>
+    <Fact>
+    Public Sub Maas_tahakkuku_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim P = Personel_Ac("1", "4250")
+                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                            A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem241").PerformClick()
+                            Dim F As GALBEREX.p_hakedis = A.MdiChildren.OfType(Of GALBEREX.p_hakedis)().Last()
+                            F.TextBox1.Text = "2026"
+                            F.ComboBox1.SelectedIndex = 1
+                            F.Button3.PerformClick()
+                            F.Button1.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_tarih, a_tutar FROM " & KUL.tfrm & "perhak WHERE a_tur = 1 AND a_pid = @P", "@P", P)
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(New Date(2026, 2, 1), CDate(T.Rows(0)("a_tarih")))
+                            Assert.Equal(4250.0, NULD(T, 0, "a_tutar"))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
