@@ -2,8 +2,8 @@ Imports eyaz.eyazdll4
 
 ''' <summary>
 ''' Yevmiye Madde Numaralama: gives the period's accounting vouchers (muhmas) their journal
-''' numbers (a_yevmno) in date order, from the number typed on, as the journal book and the
-''' voucher screen read them.
+''' numbers (a_yevmno) in date order, from the number typed on, in muhmas for the voucher screen
+''' and in the approved copy (mizmas) for the journal book.
 ''' </summary>
 Public Class MUH_FSIRA
 
@@ -22,6 +22,8 @@ Public Class MUH_FSIRA
             DT = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_tur, a_id FROM " & KUL.tper & "muhmas ORDER BY a_tarih, a_tur, a_id")
             For I As Integer = 0 To DT.Rows.Count - 1
                 Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "muhmas SET a_yevmno = @NO WHERE a_tur = @TUR AND a_id = @ID",
+                                                     "@NO", No + I, "@TUR", NULN(DT, I, "a_tur"), "@ID", NULN(DT, I, "a_id"))
+                Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "mizmas SET a_yevmno = @NO WHERE a_tur = @TUR AND a_id = @ID",
                                                      "@NO", No + I, "@TUR", NULN(DT, I, "a_tur"), "@ID", NULN(DT, I, "a_id"))
             Next
             Label2.Text = DT.Rows.Count & " fiş numaralandı."

@@ -4,7 +4,7 @@ Imports eyaz.eyazdll4
 Public Class Muhfis_Testleri
 
     ''' <summary>An account of the chart (muhpln), a sub-account so that vouchers take it.</summary>
-    Private Function Hesap_Ac() As String
+    Friend Shared Function Hesap_Ac() As String
         Dim Kod As String = "T." & Oturum.Kod("")
         Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "muhpln (a_id, a_kod, a_adi, a_tur, a_calis) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @ADI, N'T', N'E' FROM " & KUL.tfrm & "muhpln",
             "@KOD", Kod, "@ADI", "Test Hesap " & Kod)
@@ -12,7 +12,7 @@ Public Class Muhfis_Testleri
     End Function
 
     ''' <summary>A new journal voucher (45) with a debit line and a credit line, saved; the form stays open.</summary>
-    Private Function Fis_Gir(ByVal Borc As Double, ByVal Alacak As Double) As GALBEREX.MUHFIS
+    Friend Shared Function Fis_Gir(ByVal Borc As Double, ByVal Alacak As Double) As GALBEREX.MUHFIS
         Dim F As New GALBEREX.MUHFIS
         F.Show()
         F.ComboBox2.SelectedValue = 45

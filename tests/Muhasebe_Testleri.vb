@@ -1,0 +1,107 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The accounting jobs opened from the main menu: journal numbering, closing and opening vouchers, the receipts in bulk, the accountant's details.</summary>
+Public Class Muhasebe_Testleri
+
+    ''' <summary>Clicks the main menu item as the user does; gives the form it opened inside the main window.</summary>
+    Private Shared Function Menuden_Ac(Of T As Form)(ByVal Oge As String) As T
+        Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+        A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = Oge).PerformClick()
+        Return A.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    ''' <summary>Yevmiye Madde Numaralama gives an approved voucher its number where the journal book reads it (mizmas) too.</summary>
+    <Fact>
+    Public Sub Yevmiye_numarasi_onayli_fisin_defter_kaydina_da_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim M = Muhfis_Testleri.Fis_Gir(75, 75)
+                            M.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(M.K_ID.Text)
+                            M.Close()
+                            Dim F As GALBEREX.MUH_FSIRA = Menuden_Ac(Of GALBEREX.MUH_FSIRA)("MenuItem82")
+                            F.TextBox1.Text = "500000"
+                            F.B_NUMARALA.PerformClick()
+                            F.Close()
+                            Dim Muh = Oturum.Tablo("SELECT a_yevmno FROM " & KUL.tper & "muhmas WHERE a_tur = 45 AND a_id = @ID", "@ID", ID)
+                            Dim Miz = Oturum.Tablo("SELECT a_yevmno FROM " & KUL.tper & "mizmas WHERE a_tur = 45 AND a_id = @ID", "@ID", ID)
+                            Assert.True(NULN(Muh, 0, "a_yevmno") >= 500000)
+                            Assert.Equal(NULN(Muh, 0, "a_yevmno"), NULN(Miz, 0, "a_yevmno"))
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Kapanış/Açılış Fişi: an account with a debit balance of 300 in the old firm gets a credit line on the old firm's
+    ''' closing voucher (45) and a debit line on the new firm's opening voucher (48).
+    ''' </summary>
+    <Fact>
+    Public Sub Kapanis_fisi_eski_firmaya_acilis_fisi_yeni_firmaya_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim YID As Integer = CInt(NULN(Oturum.Tablo("SELECT MAX(a_id) AS m FROM tbl_firma"), 0, "m")) + 1
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_firma (a_id, a_kod, a_adi, a_peryot, a_bloke, a_efatura) VALUES (@ID, @KOD, @AD, 0, 0, 0)",
+                                                                 "@ID", YID, "@KOD", YID.ToString("000"), "@AD", "Yeni Firma " & YID)
+                            Dim P As New GALBEREX.F_MDONEM
+                            P.Show()
+                            P.ComboBox1.SelectedValue = YID
+                            P.Button1.PerformClick()
+                            P.TextBox5.Text = "Yeni Dönem"
+                            P.Button6.PerformClick()
+                            P.Close()
+                            Dim Kod As String = Muhfis_Testleri.Hesap_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "muhpln SET a_bakiye = 300, a_bakiyetur = N'B' WHERE a_kod = @KOD", "@KOD", Kod)
+                            Dim HID As Long = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "muhpln WHERE a_kod = @KOD", "@KOD", Kod), 0, "a_id")
+                            Dim F As GALBEREX.MUH_KAPAFIS = Menuden_Ac(Of GALBEREX.MUH_KAPAFIS)("MenuItem224")
+                            F.ComboBox1.SelectedIndex = F.ComboBox1.Items.Cast(Of String).ToList.FindIndex(Function(S) S.StartsWith("001 "))
+                            F.ComboBox2.SelectedIndex = F.ComboBox2.Items.Cast(Of String).ToList.FindIndex(Function(S) S.StartsWith(YID.ToString("000") & " "))
+                            F.Button1.PerformClick()
+                            F.Close()
+                            Dim Satir = Function(Onek As String, Tur As Integer) Oturum.Tablo("SELECT a_borc, a_alacak FROM " & Onek & "muhdet WHERE a_tur = @T AND a_kod = @H AND a_id = (SELECT MAX(a_id) FROM " & Onek & "muhmas WHERE a_tur = @T)", "@T", Tur, "@H", HID)
+                            Dim Kapanis = Satir(KUL.tper, 45), Acilis = Satir("tbl_" & YID.ToString("000") & "_01_", 48)
+                            Assert.Equal(300.0, NULD(Kapanis, 0, "a_alacak"), 2)
+                            Assert.Equal(300.0, NULD(Acilis, 0, "a_borc"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>Toplu Serbest Meslek Makbuzu: a customer's amount 1000 with VAT 18 and withholding 20 gives a receipt of 980 net, posted to the customer.</summary>
+    <Fact>
+    Public Sub Toplu_makbuz_cariye_islenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("SM")
+                            Dim CID As Long = Oturum.Cari_Ac(KOD)
+                            Dim F As GALBEREX.SMM_TOP = Menuden_Ac(Of GALBEREX.SMM_TOP)("MenuItem135")
+                            F.Button3.PerformClick()
+                            Dim T As DataTable = F.DG1.DataSource
+                            For Each R As DataRow In T.Rows
+                                R("a_tut") = If(CLng(R("a_id")) = CID, "1000", "")
+                                R("a_kdv") = "18" : R("a_gvs") = "20"
+                            Next
+                            F.TextBox8.Text = CStr(700000000 + CID)
+                            F.Button2.PerformClick()
+                            F.Close()
+                            Dim S = Oturum.Tablo("SELECT a_kdv, a_gvs, a_yekun, a_belgeno FROM " & KUL.tper & "smm WHERE a_cid = @C", "@C", CID)
+                            Assert.Equal(1, S.Rows.Count)
+                            Assert.Equal(180.0, NULD(S, 0, "a_kdv"), 2)
+                            Assert.Equal(200.0, NULD(S, 0, "a_gvs"), 2)
+                            Assert.Equal(980.0, NULD(S, 0, "a_yekun"), 2)
+                            Assert.Equal(980.0, NULD(Oturum.Tablo("SELECT a_bakiye FROM " & KUL.tfrm & "cari WHERE a_id = @C", "@C", CID), 0, "a_bakiye"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>Muhasebeci Bilgileri: what is saved comes back when the form opens again.</summary>
+    <Fact>
+    Public Sub Muhasebeci_bilgileri_kaydedilip_geri_okunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Ad As String = Oturum.Kod("Ad")
+                            Dim F As GALBEREX.muhasebeci = Menuden_Ac(Of GALBEREX.muhasebeci)("MenuItem141")
+                            F.Panel2.Controls.OfType(Of TextBox)().ElementAt(2).Text = Ad
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            F = Menuden_Ac(Of GALBEREX.muhasebeci)("MenuItem141")
+                            Assert.Equal(Ad, F.Panel2.Controls.OfType(Of TextBox)().ElementAt(2).Text)
+                            F.Close()
+                        End Sub)
+    End Sub
+End Class
