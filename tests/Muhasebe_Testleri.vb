@@ -104,4 +104,29 @@ Public Class Muhasebe_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Yevmiye Defteri: an approved voucher of today is printed to out.txt with its journal number.</summary>
+    <Fact>
+    Public Sub Yevmiye_defteri_onayli_fisi_yazar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim M = Muhfis_Testleri.Fis_Gir(40, 40)
+                            M.TextBox3.Text = "777777"
+                            M.BFis_Kaydet.PerformClick()
+                            M.Close()
+                            ' the program runs in its own folder, where yaz.bat lies
+                            Dim Klasor As String = Environment.CurrentDirectory
+                            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+                            Try
+                                Dim F As New GALBEREX.muhr_yev
+                                F.MdiParent = GALBEREX.genel.F_ANA
+                                F.Show()
+                                F.Button3.PerformClick()
+                                F.Close()
+                                Assert.Contains("Yevmiye No :777777", IO.File.ReadAllText("out.txt"))
+                            Finally
+                                Environment.CurrentDirectory = Klasor
+                            End Try
+                        End Sub)
+    End Sub
 End Class
