@@ -129,4 +129,69 @@ Public Class Muhasebe_Testleri
                             End Try
                         End Sub)
     End Sub
+
+    ''' <summary>Muhasebe Fiş Grup1 Tanımları from the voucher's group picker: a group added there and picked comes back into the voucher's box.</summary>
+    <Fact>
+    Public Sub Fis_grubu_eklenip_fise_secilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Ad As String = Oturum.Kod("Grup")
+                            Dim M As New GALBEREX.MUHFIS
+                            M.Show()
+                            M.ComboBox2.SelectedValue = 45
+                            M.Button3.PerformClick()
+                            Arayuz.Acilinca(Of GALBEREX.MUH_FIS_GRP)(Sub(G)
+                                                                         G.TextBox1.Text = Ad
+                                                                         G.Button1.PerformClick()
+                                                                         For i As Integer = 0 To G.DGV1.RowCount - 1
+                                                                             If G.DGV1.X_NULA(i, "a_adi") = Ad Then G.DGV1.GridView1.FocusedRowHandle = i
+                                                                         Next
+                                                                         G.Button4.PerformClick()
+                                                                     End Sub)
+                            M.SimpleButton6.PerformClick()
+                            Assert.Equal(Ad, M.Txt_Grp1.Text)
+                            Assert.Equal(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "muhfisgrup01 WHERE a_adi = @A", "@A", Ad), 0, "a_id"), CLng(M.Txt_Grp1.Tag))
+                            M.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>The balance sheet's line picker (rapor_bilanco_Y): a group line of the sheet found by its code is put into the formula box.</summary>
+    <Fact>
+    Public Sub Bilanco_satiri_secilip_formule_gelir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.rapor_bilanco2
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            F.Button3.PerformClick()
+                            F.TextBox2.Text = Oturum.Kod("B")
+                            F.Button7.PerformClick()
+                            Olay_Yardim.Tus(F.XGrid2.GridControl1.Izgara, Keys.Insert)
+                            F.CB_Tur.SelectedIndex = 0
+                            F.TM_BKod.Metin.Text = "08"
+                            F.TM_BAdi.Metin.Text = "Sekizinci Grup"
+                            F.BT_DetKaydet.PerformClick()
+                            ' the picker stands beside the formula box, which a formula line opened with a double click shows
+                            Olay_Yardim.Tus(F.XGrid2.GridControl1.Izgara, Keys.Insert)
+                            F.CB_Tur.SelectedIndex = 2
+                            F.TM_BKod.Metin.Text = "09"
+                            F.TM_BAdi.Metin.Text = "Formül"
+                            F.BT_DetKaydet.PerformClick()
+                            For i As Integer = 0 To F.XGrid2.RowCount - 1
+                                If F.XGrid2.X_NULA(i, "a_kod") = "09" Then F.XGrid2.GridView1.FocusedRowHandle = i
+                            Next
+                            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.XGrid2.GridControl1.Izgara, New Object() {EventArgs.Empty})
+                            Arayuz.Acilinca(Of GALBEREX.rapor_bilanco_Y)(Sub(Y)
+                                                                             Y.ComboBox1.SelectedIndex = 1
+                                                                             Y.ComboBox4.SelectedIndex = 1
+                                                                             Y.TextBox1.Text = "08"
+                                                                             Y.XBUL.PerformClick()
+                                                                             Y.XSEC.PerformClick()
+                                                                         End Sub)
+                            F.SimpleButton1.PerformClick()
+                            Assert.Equal("08", F.Tmetin3.Metin.Text)
+                            Assert.Equal("Sekizinci Grup", F.Label10.Text)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
