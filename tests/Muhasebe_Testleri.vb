@@ -194,4 +194,24 @@ Public Class Muhasebe_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Hesap Özeti: the account's approved debit of this month stands on the month's row, with its balance on the debit side.</summary>
+    <Fact>
+    Public Sub Hesap_ozeti_ayin_borcunu_gosterir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim M = Muhfis_Testleri.Fis_Gir(60, 60)
+                            M.BFis_Kaydet.PerformClick()
+                            Dim ID As Long = Val(M.K_ID.Text)
+                            M.Close()
+                            Dim Kod As String = NULA(Oturum.Tablo("SELECT p.a_kod FROM " & KUL.tper & "mizdet d JOIN " & KUL.tfrm & "muhpln p ON p.a_id = d.a_kod WHERE d.a_tur = 45 AND d.a_id = @ID AND d.a_borc > 0", "@ID", ID), 0, "a_kod")
+                            Dim F As New GALBEREX.MUH_HSP_OZET
+                            F.Label3.Text = Kod
+                            F.Show()
+                            Dim Ay As Integer = Date.Now.Month - 1
+                            Assert.Equal(60.0, CDbl(F.XGrid1.X_NULA(Ay, "a_borc")), 2)
+                            Assert.Equal("B", F.XGrid1.X_NULA(Ay, "a_tur"))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
