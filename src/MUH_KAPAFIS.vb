@@ -60,8 +60,8 @@ Public Class MUH_KAPAFIS
 
         ' The company id is read by position from the fixed-width item text built in Load, so the
         ' offsets here and the widths there must change together.
-        EF = Trim(Mid(ComboBox1.Text, 90, 10))
-        YF = Trim(Mid(ComboBox2.Text, 90, 10))
+        EF = Trim(Mid(ComboBox1.Text, 91, 10))
+        YF = Trim(Mid(ComboBox2.Text, 91, 10))
         If EF = "" Then
             SORU("Uyarı", "Kapanış Fişi Oluşturulacak Eski Firma Seçilmemiş.", "T")
             ComboBox1.Focus()

@@ -32,7 +32,7 @@ Public Class Muhasebe_Testleri
 
     ''' <summary>
     ''' Kapanış/Açılış Fişi: an account with a debit balance of 300 in the old firm gets a credit line on the old firm's
-    ''' closing voucher (45) and a debit line on the new firm's opening voucher (48).
+    ''' closing voucher (45) and a debit line on the new firm's opening voucher (48); the new firm's name fills its 80 places in the list.
     ''' </summary>
     <Fact>
     Public Sub Kapanis_fisi_eski_firmaya_acilis_fisi_yeni_firmaya_yazilir()
@@ -40,7 +40,7 @@ Public Class Muhasebe_Testleri
                             Oturum.Ac()
                             Dim YID As Integer = CInt(NULN(Oturum.Tablo("SELECT MAX(a_id) AS m FROM tbl_firma"), 0, "m")) + 1
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_firma (a_id, a_kod, a_adi, a_peryot, a_bloke, a_efatura) VALUES (@ID, @KOD, @AD, 0, 0, 0)",
-                                                                 "@ID", YID, "@KOD", YID.ToString("000"), "@AD", "Yeni Firma " & YID)
+                                                                 "@ID", YID, "@KOD", YID.ToString("000"), "@AD", ("Yeni Firma " & YID).PadRight(80, "X"c))
                             Dim P As New GALBEREX.F_MDONEM
                             P.Show()
                             P.ComboBox1.SelectedValue = YID
