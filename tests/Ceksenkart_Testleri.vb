@@ -64,6 +64,7 @@ Public Class Ceksenkart_Testleri
                             F.SU_MenuItem1.PerformClick()
                             F.DETAY_YUKLE(CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "cskart WHERE a_portno = @PNO", "@PNO", PNO), 0, "a_id")))
                             Assert.Equal(2, F.XGrid2.RowCount)
+                            Application.DoEvents()
                             F.Close()
                         End Sub)
     End Sub
