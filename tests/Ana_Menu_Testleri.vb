@@ -9,7 +9,7 @@ Public Class Ana_Menu_Testleri
     ' documents that the forms number in other tests.
 
     ''' <summary>Clicks the main menu item as the user does; gives the form it opened inside the main window.</summary>
-    Private Shared Function Menuden_Ac(Of T As Form)(ByVal Oge As String) As T
+    Friend Shared Function Menuden_Ac(Of T As Form)(ByVal Oge As String) As T
         Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
         Dim M As ToolStripMenuItem = A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = Oge)
         Assert.True(M.Enabled)

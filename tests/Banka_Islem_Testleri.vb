@@ -4,7 +4,7 @@ Imports eyaz.eyazdll4
 Public Class Banka_Islem_Testleri
 
     ''' <summary>A bank card (the banka table's a_id is not an identity, so the next id is taken).</summary>
-    Private Function Banka_Ac() As String
+    Friend Shared Function Banka_Ac() As String
         Dim Kod As String = Oturum.Kod("BN")
         Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi, a_isldov, a_bakiye, a_bbakiye, a_abakiye) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @ADI, N'0', 0, 0, 0 FROM " & KUL.tfrm & "banka",
             "@KOD", Kod, "@ADI", "Test Banka " & Kod)

@@ -3,12 +3,6 @@ Imports eyaz.eyazdll4
 ''' <summary>Moving documents as the main menu opens them: merging orders (SIPARIS_BIR) and freeing locked documents (BELGE_KILIT).</summary>
 Public Class Belge_Aktarim_Testleri
 
-    Private Function Menu_Ac(Of T As Form)(ByVal Oge As String) As T
-        Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
-        A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = Oge).PerformClick()
-        Return A.MdiChildren.OfType(Of T)().Last()
-    End Function
-
     ''' <summary>Two received orders of a customer merged: the later one's line and total go to the earlier one, its header goes.</summary>
     <Fact>
     Public Sub Alinan_siparisler_ilkinde_birlesir()
@@ -17,7 +11,7 @@ Public Class Belge_Aktarim_Testleri
                             Dim Cari As String = Cari_Ac()
                             Dim Ilk As Long = Siparis_Ac(33, Cari, Stok_Ac(10, 30), 2, 30)
                             Dim Son As Long = Siparis_Ac(33, Cari, Stok_Ac(10, 10), 1, 10)
-                            Dim F = Menu_Ac(Of GALBEREX.SIPARIS_BIR)("MenuItem178")
+                            Dim F = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.SIPARIS_BIR)("MenuItem178")
                             F.TextBox1.Text = Cari
                             Olay_Yardim.Tus(F.TextBox1, Keys.Enter)
                             Assert.Equal(2, F.DGV1.RowCount)
@@ -42,7 +36,7 @@ Public Class Belge_Aktarim_Testleri
                             Oturum.Ac()
                             Dim ID As Long = CLng(Date.Now.ToString("HHmmssff"))
                             Assert.True(Belge_Kilitle("FATURA_SAT", 11, ID, 0))
-                            Dim F = Menu_Ac(Of GALBEREX.BELGE_KILIT)("MenuItem13")
+                            Dim F = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.BELGE_KILIT)("MenuItem13")
                             Dim T As DataTable = F.DGV1.DataSource
                             F.DGV1.GridView1.ClearSelection()
                             F.DGV1.GridView1.SelectRow(T.Rows.IndexOf(T.Select("e_kod = " & ID)(0)))

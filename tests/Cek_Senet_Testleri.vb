@@ -29,6 +29,19 @@ Public Class Cek_Senet_Testleri
     End Function
 
     ''' <summary>The list of the customer's received cheques, its row of portfolio number PNO chosen.</summary>
+    ''' <summary>A cheque entered and given to the bank for collection on a bank slip (CSBNKBORDRO); the list on it.</summary>
+    Private Function Bankaya_Tahsile_Ver(ByVal Tutar As Double, ByVal Banka As String) As GALBEREX.CSLISTE
+        Dim PNO As String = Oturum.Kod("P")
+        Dim Cari As String = Cek_Girisi(PNO, Tutar)
+        Dim B As New GALBEREX.CSBNKBORDRO
+        B.Show()
+        B.ComboBox1.SelectedValue = CInt(VT_BILGI(KUL.tfrm & "banka", "a_kod", "a_id", Banka))
+        CType(B.DGV1.DataSource, DataTable).Select("a_portno = '" & PNO & "'")(0)("Seç") = True
+        B.B_KAYIT.PerformClick()
+        B.Close()
+        Return Liste(Cari, PNO)
+    End Function
+
     Private Function Liste(ByVal Cari As String, ByVal PNO As String) As GALBEREX.CSLISTE
         Dim L As New GALBEREX.CSLISTE
         L.Show()
@@ -73,18 +86,8 @@ Public Class Cek_Senet_Testleri
     Public Sub Bankaya_tahsile_verilen_cek_bankada_tahsil_edilir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim PNO As String = Oturum.Kod("P")
-                            Dim Cari As String = Cek_Girisi(PNO, 620)
-                            Dim Banka As String = Oturum.Kod("BN")
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi, a_bakiye, a_bbakiye, a_abakiye) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, 0, 0, 0 FROM " & KUL.tfrm & "banka", "@KOD", Banka)
-                            Dim B As New GALBEREX.CSBNKBORDRO
-                            B.Show()
-                            B.ComboBox1.SelectedValue = CInt(VT_BILGI(KUL.tfrm & "banka", "a_kod", "a_id", Banka))
-                            Dim P As DataTable = CType(B.DGV1.DataSource, DataTable)
-                            P.Select("a_portno = '" & PNO & "'")(0)("Seç") = True
-                            B.B_KAYIT.PerformClick()
-                            B.Close()
-                            Dim L As GALBEREX.CSLISTE = Liste(Cari, PNO)
+                            Dim Banka As String = Banka_Islem_Testleri.Banka_Ac()
+                            Dim L As GALBEREX.CSLISTE = Bankaya_Tahsile_Ver(620, Banka)
                             Assert.Equal("Banka Tahsil", NULA(L.DGV1, 0, "a_durum"))
                             L.Button3.PerformClick()
                             L.ComboBox4.Text = "Bankada Tahsil Edildi"
@@ -182,17 +185,8 @@ Public Class Cek_Senet_Testleri
     Public Sub Bankada_karsiliksiz_geri_alininca_banka_bakiyesi_degismez()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim PNO As String = Oturum.Kod("P")
-                            Dim Cari As String = Cek_Girisi(PNO, 270)
-                            Dim Banka As String = Oturum.Kod("BN")
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi, a_bakiye, a_bbakiye, a_abakiye) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, 0, 0, 0 FROM " & KUL.tfrm & "banka", "@KOD", Banka)
-                            Dim B As New GALBEREX.CSBNKBORDRO
-                            B.Show()
-                            B.ComboBox1.SelectedValue = CInt(VT_BILGI(KUL.tfrm & "banka", "a_kod", "a_id", Banka))
-                            CType(B.DGV1.DataSource, DataTable).Select("a_portno = '" & PNO & "'")(0)("Seç") = True
-                            B.B_KAYIT.PerformClick()
-                            B.Close()
-                            Dim L As GALBEREX.CSLISTE = Liste(Cari, PNO)
+                            Dim Banka As String = Banka_Islem_Testleri.Banka_Ac()
+                            Dim L As GALBEREX.CSLISTE = Bankaya_Tahsile_Ver(270, Banka)
                             For Each Yeni As String In {"Bankada Karşılıksız", "Önceki Duruma Dön"}
                                 L.DGV1.CurrentCell = L.DGV1.Rows(0).Cells("a_portno")
                                 L.Button3.PerformClick()

@@ -330,15 +330,14 @@ Public Class Fatura_Sat_Olay_Testleri
                                 Dim D As New eyaz.XCari.XCari_Hesap_Dekontlari With {.V01_Cari_Id = VT_BILGI(KUL.tfrm & "cari", "a_kod", "a_id", Cari), .V05_Tarihi = TTAR.TARIH, .V07_Tutar = 1}
                                 D.Dekont_Ekle(23)
                             Loop
-                            Dim Banka As String = Oturum.Kod("BN")
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi, a_isldov, a_bakiye, a_bbakiye, a_abakiye) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, N'0', 0, 0, 0 FROM " & KUL.tfrm & "banka", "@KOD", Banka)
+                            Dim Banka As Long = Finans_Testleri.Banka_Ac()
                             Dim F = Kayitli_Fatura(Cari, Stok_Ac(20, 50))
                             F.BFis_Kaydet.PerformClick()
                             Dim ID As Long = Val(F.K_ID.Text)
                             Acilinca(Of GALBEREX.TAKSIT)(Sub(T)
                                                              T.TN_Pesin.TextBox1.Text = "30"
                                                              T.ComboBox2.SelectedIndex = 2
-                                                             T.L_BanKas.Tag = VT_BILGI(KUL.tfrm & "banka", "a_kod", "a_id", Banka)
+                                                             T.L_BanKas.Tag = Banka
                                                              T.TN_TakSay.TextBox1.Text = "3"
                                                              T.RadioButton1.Checked = True
                                                              T.ComboBox1.SelectedIndex = 14

@@ -3,13 +3,6 @@ Imports eyaz.eyazdll4
 ''' <summary>The accounting jobs opened from the main menu: journal numbering, closing and opening vouchers, the receipts in bulk, the accountant's details.</summary>
 Public Class Muhasebe_Testleri
 
-    ''' <summary>Clicks the main menu item as the user does; gives the form it opened inside the main window.</summary>
-    Private Shared Function Menuden_Ac(Of T As Form)(ByVal Oge As String) As T
-        Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
-        A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = Oge).PerformClick()
-        Return A.MdiChildren.OfType(Of T)().Last()
-    End Function
-
     ''' <summary>Yevmiye Madde Numaralama gives an approved voucher its number where the journal book reads it (mizmas) too.</summary>
     <Fact>
     Public Sub Yevmiye_numarasi_onayli_fisin_defter_kaydina_da_yazilir()
@@ -19,7 +12,7 @@ Public Class Muhasebe_Testleri
                             M.BFis_Kaydet.PerformClick()
                             Dim ID As Long = Val(M.K_ID.Text)
                             M.Close()
-                            Dim F As GALBEREX.MUH_FSIRA = Menuden_Ac(Of GALBEREX.MUH_FSIRA)("MenuItem82")
+                            Dim F As GALBEREX.MUH_FSIRA = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.MUH_FSIRA)("MenuItem82")
                             F.TextBox1.Text = "500000"
                             F.B_NUMARALA.PerformClick()
                             F.Close()
@@ -51,7 +44,7 @@ Public Class Muhasebe_Testleri
                             Dim Kod As String = Muhfis_Testleri.Hesap_Ac()
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "muhpln SET a_bakiye = 300, a_bakiyetur = N'B' WHERE a_kod = @KOD", "@KOD", Kod)
                             Dim HID As Long = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "muhpln WHERE a_kod = @KOD", "@KOD", Kod), 0, "a_id")
-                            Dim F As GALBEREX.MUH_KAPAFIS = Menuden_Ac(Of GALBEREX.MUH_KAPAFIS)("MenuItem224")
+                            Dim F As GALBEREX.MUH_KAPAFIS = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.MUH_KAPAFIS)("MenuItem224")
                             F.ComboBox1.SelectedIndex = F.ComboBox1.Items.Cast(Of String).ToList.FindIndex(Function(S) S.StartsWith("001 "))
                             F.ComboBox2.SelectedIndex = F.ComboBox2.Items.Cast(Of String).ToList.FindIndex(Function(S) S.StartsWith(YID.ToString("000") & " "))
                             F.Button1.PerformClick()
@@ -70,7 +63,7 @@ Public Class Muhasebe_Testleri
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("SM")
                             Dim CID As Long = Oturum.Cari_Ac(KOD)
-                            Dim F As GALBEREX.SMM_TOP = Menuden_Ac(Of GALBEREX.SMM_TOP)("MenuItem135")
+                            Dim F As GALBEREX.SMM_TOP = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.SMM_TOP)("MenuItem135")
                             F.Button3.PerformClick()
                             Dim T As DataTable = F.DG1.DataSource
                             For Each R As DataRow In T.Rows
@@ -95,11 +88,11 @@ Public Class Muhasebe_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Ad As String = Oturum.Kod("Ad")
-                            Dim F As GALBEREX.muhasebeci = Menuden_Ac(Of GALBEREX.muhasebeci)("MenuItem141")
+                            Dim F As GALBEREX.muhasebeci = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.muhasebeci)("MenuItem141")
                             F.Panel2.Controls.OfType(Of TextBox)().ElementAt(2).Text = Ad
                             F.B_KAYIT.PerformClick()
                             F.Close()
-                            F = Menuden_Ac(Of GALBEREX.muhasebeci)("MenuItem141")
+                            F = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.muhasebeci)("MenuItem141")
                             Assert.Equal(Ad, F.Panel2.Controls.OfType(Of TextBox)().ElementAt(2).Text)
                             F.Close()
                         End Sub)

@@ -2,6 +2,23 @@ Imports eyaz.eyazdll4
 
 ''' <summary>The personnel card (PERSONEL): a new card saved by Kaydet is found again by its code through Bul.</summary>
 Public Class PERSONEL_Testleri
+
+    ''' <summary>Personel Ödemeleri from the main menu: Ekle lists the personnel; the person KOD is paid a wage (31) of Tutar by OdeTur (1 cash box, 2 bank) from the cash box or bank coded KOD.</summary>
+    Private Shared Function Maas_Ode(ByVal KOD As String, ByVal Tutar As Double, ByVal OdeTur As Integer) As GALBEREX.PERSONEL_ISLEM
+        Dim P As GALBEREX.PERSONEL_ISLEM = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL_ISLEM)("MenuItem103")
+        P.Button3.PerformClick()
+        Dim DT As DataTable = CType(P.DGV1.DataSource, DataTable)
+        For Each R As DataRow In DT.Select("a_per_kod <> '" & KOD & "'")
+            DT.Rows.Remove(R)
+        Next
+        Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tur", 31)
+        Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tutar", Tutar)
+        Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_ode_tur", OdeTur)
+        Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_kb_kod", KOD)
+        P.B_EKLE.PerformClick()
+        Return P
+    End Function
+
     <Fact>
     Public Sub Kart_kaydedilir_ve_koduyla_bulunur()
         Arayuz.Calistir(Sub()
@@ -50,19 +67,7 @@ Public Class PERSONEL_Testleri
                             ' a cash box of its own: another test may have closed box 1 up to today
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "kasa (a_id, a_kod, a_adi) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD FROM " & KUL.tfrm & "kasa", "@KOD", KOD)
                             Dim KID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "kasa WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
-                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
-                            A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem103").PerformClick()
-                            Dim P As GALBEREX.PERSONEL_ISLEM = A.MdiChildren.OfType(Of GALBEREX.PERSONEL_ISLEM)().Last()
-                            P.Button3.PerformClick()
-                            Dim DT As DataTable = CType(P.DGV1.DataSource, DataTable)
-                            For Each R As DataRow In DT.Select("a_per_kod <> '" & KOD & "'")
-                                DT.Rows.Remove(R)
-                            Next
-                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tur", 31)
-                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tutar", 500.0)
-                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_ode_tur", 1)
-                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_kb_kod", KOD)
-                            P.B_EKLE.PerformClick()
+                            Dim P As GALBEREX.PERSONEL_ISLEM = Maas_Ode(KOD, 500.0, 1)
                             Dim K As DataTable = Oturum.Tablo("SELECT K.a_tur, K.a_gc FROM " & KUL.tper & "nakitgc AS N INNER JOIN " & KUL.tper & "nakitgc AS K ON K.a_yertur = N.a_tur AND K.a_yerid = N.a_id " &
                                                              "INNER JOIN " & KUL.tfrm & "personel AS PR ON N.a_personel_id = PR.a_id WHERE PR.a_kod = @KOD AND K.a_kasa_id = @K", "@KOD", KOD, "@K", KID)
                             Assert.Equal(1, K.Rows.Count)
@@ -87,19 +92,7 @@ Public Class PERSONEL_Testleri
                             Oturum.Tablo("INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi, a_statu) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, @S FROM " & KUL.tfrm & "personel", "@KOD", KOD, "@S", XL_Aktif)
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD FROM " & KUL.tfrm & "banka", "@KOD", KOD)
                             Dim Banka As Func(Of DataTable) = Function() Oturum.Tablo("SELECT a_abakiye FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD", "@KOD", KOD)
-                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
-                            A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem103").PerformClick()
-                            Dim P As GALBEREX.PERSONEL_ISLEM = A.MdiChildren.OfType(Of GALBEREX.PERSONEL_ISLEM)().Last()
-                            P.Button3.PerformClick()
-                            Dim DT As DataTable = CType(P.DGV1.DataSource, DataTable)
-                            For Each R As DataRow In DT.Select("a_per_kod <> '" & KOD & "'")
-                                DT.Rows.Remove(R)
-                            Next
-                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tur", 31)
-                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tutar", 400.0)
-                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_ode_tur", 2)
-                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_kb_kod", KOD)
-                            P.B_EKLE.PerformClick()
+                            Dim P As GALBEREX.PERSONEL_ISLEM = Maas_Ode(KOD, 400.0, 2)
                             Assert.Equal(400.0, NULD(Banka(), 0, "a_abakiye"))
                             Dim FID As Long = CLng(Val(P.KKON.Tag))
                             P.B_CIKIS.PerformClick()

@@ -3,20 +3,13 @@ Imports eyaz.eyazdll4
 ''' <summary>The attendance windows of the personnel: shift plans (PuantajVardiya), the attendance list (p_puantaj) and the sales bonus report (R_PersonelPrim).</summary>
 Public Class Puantaj_Testleri
 
-    ''' <summary>Clicks the main menu item as the user does; gives the form it opened inside the main window.</summary>
-    Private Shared Function Menuden_Ac(Of T As Form)(ByVal Oge As String) As T
-        Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
-        A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = Oge).PerformClick()
-        Return A.MdiChildren.OfType(Of T)().Last()
-    End Function
-
     ''' <summary>A new plan for the whole firm makes a row for each day; Sunday marked a holiday (a day with no times) is saved by Kaydet.</summary>
     <Fact>
     Public Sub Vardiya_plani_gunleri_olusur_ve_tatil_gunu_saatsiz_kaydedilir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("V")
-                            Dim F As GALBEREX.PuantajVardiya = Menuden_Ac(Of GALBEREX.PuantajVardiya)("MenuItem268")
+                            Dim F As GALBEREX.PuantajVardiya = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PuantajVardiya)("MenuItem268")
                             F.B_EKLE.PerformClick()
                             F.TmKod.Metin.Text = KOD
                             F.TmAdi.Metin.Text = "Vardiya " & KOD
@@ -43,7 +36,7 @@ Public Class Puantaj_Testleri
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("P")
                             Oturum.Tablo("INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi, a_statu) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, @S FROM " & KUL.tfrm & "personel", "@KOD", KOD, "@S", XL_Aktif)
-                            Dim F As GALBEREX.p_puantaj = Menuden_Ac(Of GALBEREX.p_puantaj)("MenuItem183")
+                            Dim F As GALBEREX.p_puantaj = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.p_puantaj)("MenuItem183")
                             F.Button2.PerformClick()
                             Dim R As DataRow = CType(F.DG2.DataSource, DataTable).Select("skod = '" & KOD & "'").Single()
                             Assert.Equal(26.0, CDbl(R("sc_normal")))

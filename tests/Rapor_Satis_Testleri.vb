@@ -39,13 +39,6 @@ Public Class Rapor_Satis_Testleri
         Return BNO
     End Function
 
-    ''' <summary>Clicks a main menu item; the window of type T it opened.</summary>
-    Private Shared Function Menuden(Of T As Form)(ByVal Oge As String) As T
-        Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
-        A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = Oge).PerformClick()
-        Return A.MdiChildren.OfType(Of T)().Last()
-    End Function
-
     Private Shared Function Son_Rapor() As DataTable
         Return GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last().R_VERI
     End Function
@@ -56,7 +49,7 @@ Public Class Rapor_Satis_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Toplamlar = Function() As Double()
-                                                Dim R As GALBEREX.rapor_kdv = Menuden(Of GALBEREX.rapor_kdv)("MenuItem86")
+                                                Dim R As GALBEREX.rapor_kdv = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_kdv)("MenuItem86")
                                                 R.CbMs1.X_Temizle() : R.CbMs2.X_Temizle() : R.CbMs1.X_Sec(11)
                                                 R.Button2.PerformClick()
                                                 Dim Satirlar = R.ListBox1.Items.Cast(Of Object).Select(Function(x) CStr(x)).ToList()
@@ -94,7 +87,7 @@ Public Class Rapor_Satis_Testleri
                             K.Button9.PerformClick()
                             K.Close()
                             F.Close()
-                            Dim M As GALBEREX.rapo_mutabakat = Menuden(Of GALBEREX.rapo_mutabakat)("MenuItem200")
+                            Dim M As GALBEREX.rapo_mutabakat = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapo_mutabakat)("MenuItem200")
                             M.HL_LISTE1.T_Kod.Text = KOD : M.HL_LISTE2.T_Kod.Text = KOD
                             M.Button1.PerformClick()
                             M.B_CIK.PerformClick()
@@ -113,7 +106,7 @@ Public Class Rapor_Satis_Testleri
                             Oturum.Ac()
                             Dim Cari As String = Cari_Ac()
                             Satis_Faturasi(Cari, Stok_Kart(20))
-                            Dim F As GALBEREX.rapor_cari_vade = Menuden(Of GALBEREX.rapor_cari_vade)("MenuItem357")
+                            Dim F As GALBEREX.rapor_cari_vade = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_cari_vade)("MenuItem357")
                             F.HL_LISTE1.T_Kod.Text = Cari
                             Olay_Yardim.Birak(F.HL_LISTE1.T_Kod)
                             F.B_BUL.PerformClick()
@@ -131,7 +124,7 @@ Public Class Rapor_Satis_Testleri
                             Oturum.Ac()
                             Dim Stok As String = Stok_Kart(20)
                             Satis_Faturasi(Cari_Ac(), Stok)
-                            Dim R As GALBEREX.rapor_satis = Menuden(Of GALBEREX.rapor_satis)("MenuItem127")
+                            Dim R As GALBEREX.rapor_satis = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_satis)("MenuItem127")
                             R.ComboBox4.Text = Sozlukde_Bul("En Çok Satılanlar", L_LISAN)
                             R.Button1.PerformClick()
                             Dim S As DataRow() = Son_Rapor().Select("a_kod = '" & Stok & "'")
@@ -153,7 +146,7 @@ Public Class Rapor_Satis_Testleri
                             Oturum.Ac()
                             Dim Cari As String = Cari_Ac()
                             Dim BNO As String = Satis_Faturasi(Cari, Stok_Kart(20))
-                            Dim R As GALBEREX.rapor_fat = Menuden(Of GALBEREX.rapor_fat)("MenuItem105")
+                            Dim R As GALBEREX.rapor_fat = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_fat)("MenuItem105")
                             R.ComboBox4.Text = Sozlukde_Bul("Satış Faturaları", L_LISAN)
                             R.Button1.PerformClick()
                             Dim S As DataRow() = Son_Rapor().Select("a_bno = '" & BNO & "'")
@@ -173,7 +166,7 @@ Public Class Rapor_Satis_Testleri
                             Dim Cari As String = Cari_Ac()
                             Dim Stok As String = Stok_Kart(20)
                             Satis_Faturasi(Cari, Stok)
-                            Dim R As GALBEREX.rapor_stokcari = Menuden(Of GALBEREX.rapor_stokcari)("MenuItem226")
+                            Dim R As GALBEREX.rapor_stokcari = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_stokcari)("MenuItem226")
                             R.HL_Stok1.T_Kod.Text = Stok
                             Olay_Yardim.Birak(R.HL_Stok1.T_Kod)
                             R.Button2.PerformClick()
@@ -194,7 +187,7 @@ Public Class Rapor_Satis_Testleri
                             Dim Cari As String = Cari_Ac()
                             Dim Stok As String = Stok_Kart(20)
                             Satis_Faturasi(Cari, Stok)
-                            Dim R As GALBEREX.rapor_caristok = Menuden(Of GALBEREX.rapor_caristok)("MenuItem227")
+                            Dim R As GALBEREX.rapor_caristok = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_caristok)("MenuItem227")
                             R.HL_Cari1.T_Kod.Text = Cari
                             Olay_Yardim.Birak(R.HL_Cari1.T_Kod)
                             R.Button1.PerformClick()
@@ -214,7 +207,7 @@ Public Class Rapor_Satis_Testleri
                             Oturum.Ac()
                             Dim Stok As String = Stok_Ac(20, 100)
                             Satis_Faturasi(Cari_Ac(), Stok)
-                            Dim R As GALBEREX.rapor_norbevo = Menuden(Of GALBEREX.rapor_norbevo)("MenuItem267")
+                            Dim R As GALBEREX.rapor_norbevo = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_norbevo)("MenuItem267")
                             R.Button2.PerformClick()
                             Dim Satir As String = R.ListBox1.Items.Cast(Of Object).Select(Function(x) CStr(x)).Single(Function(x) x.Contains(Stok))
                             Dim P As String() = Satir.Split(" "c).Where(Function(x) x <> "").ToArray()
@@ -244,7 +237,7 @@ Public Class Rapor_Satis_Testleri
                             Kart(Kod1, Sub(F) F.tbl_ozelgun.Rows.Add(Date.Today, "Evlilik", "", "Yıl Dönümü"))
                             Dim Kod2 As String = Oturum.Kod("G")
                             Kart(Kod2, Sub(F) F.TbTarih5.Deger_Ata(Today.AddYears(-30)))
-                            Dim R As GALBEREX.rapor_cariozelgun = Menuden(Of GALBEREX.rapor_cariozelgun)("MenuItem242")
+                            Dim R As GALBEREX.rapor_cariozelgun = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_cariozelgun)("MenuItem242")
                             R.CheckBox2.Checked = True
                             R.Button2.PerformClick()
                             Dim T As DataTable = R.DGV1.DataSource
@@ -289,7 +282,7 @@ Public Class Rapor_Satis_Testleri
                             F.MenuItem3.PerformClick()
                             F.BFis_Kaydet.PerformClick()
                             F.Close()
-                            Dim R As GALBEREX.rapor_hareket = Menuden(Of GALBEREX.rapor_hareket)("MenuItem158")
+                            Dim R As GALBEREX.rapor_hareket = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_hareket)("MenuItem158")
                             R.ComboBox1.Text = Sozlukde_Bul("Hareket Durumu", L_LISAN)
                             R.Button1.PerformClick()
                             Dim T As DataTable = Son_Rapor()

@@ -33,7 +33,7 @@ Public Class Siparis_Olay_Testleri
     End Sub
 
     ''' <summary>A new received order of the customer on SIPARIS, opened as the main menu opens it.</summary>
-    Private Shared Function Yeni_Siparis(ByVal Cari As String) As GALBEREX.SIPARIS
+    Friend Shared Function Yeni_Siparis(ByVal Cari As String) As GALBEREX.SIPARIS
         Dim F As New GALBEREX.SIPARIS With {.GelenIDD = 33, .MdiParent = GALBEREX.genel.F_ANA}
         F.Show()
         F.ComboBox2.SelectedValue = 33

@@ -80,14 +80,7 @@ Public Class Teklif_Testleri
                             Dim TID As Long = Val(T.K_ID.Text)
                             T.Close()
 
-                            Dim F As New GALBEREX.SIPARIS With {.GelenIDD = 33, .MdiParent = GALBEREX.genel.F_ANA}
-                            F.Show()
-                            F.ComboBox2.SelectedValue = 33
-                            F.Button3.PerformClick()
-                            F.Button10.PerformClick()
-                            F.TextBox8.Text = Oturum.Kod("B")
-                            F.TextBox19.Text = Cari
-                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Dim F As GALBEREX.SIPARIS = Siparis_Olay_Testleri.Yeni_Siparis(Cari)
                             Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(10, 30))
                             Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 1)
                             F.Button7.PerformClick()
