@@ -241,6 +241,7 @@ Public Class rapor_cari_vade
                     Label15.Text = Format(Toplam2 - Toplam1, "##,###.#0")
                     Label19.Text = "(A)"
                 Else
+                    Label15.Text = Format(0, "##,###.#0")
                     Label19.Text = ""
                 End If
             End If

@@ -99,7 +99,7 @@ Public Class Rapor_Satis_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>Cari Vade: a customer with an invoice and no collection yet gets its debit total and balance.</summary>
+    ''' <summary>Cari Vade: a customer with an invoice and no collection yet gets its debit total and balance; a customer searched next with no movement has none.</summary>
     <Fact>
     Public Sub Vade_raporu_tahsilati_olmayan_cariyi_hesaplar()
         Arayuz.Calistir(Sub()
@@ -113,6 +113,11 @@ Public Class Rapor_Satis_Testleri
                             Assert.Equal(240.0, CDbl(F.Label6.Text), 2)
                             Assert.Equal(240.0, CDbl(F.Label15.Text), 2)
                             Assert.Equal("(B)", F.Label19.Text)
+                            F.HL_LISTE1.T_Kod.Text = Cari_Ac()
+                            Olay_Yardim.Birak(F.HL_LISTE1.T_Kod)
+                            F.B_BUL.PerformClick()
+                            Assert.Equal(0.0, CDbl(F.Label15.Text), 2)
+                            Assert.Equal("", F.Label19.Text)
                             F.B_CIKIS.PerformClick()
                         End Sub)
     End Sub
