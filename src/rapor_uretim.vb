@@ -584,7 +584,7 @@ Public Class rapor_uretim
         If G_depo.Text <> XL_Tumu Then sql += " AND GAM.a_id=" + Val(G_depo.SelectedValue).ToString
         If C_depo.Text <> XL_Tumu Then sql += " AND CAM.a_id=" + Val(C_depo.SelectedValue).ToString
         If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND REC.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
-        If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND UGC.a_cari_id = " & Val(TextBox2.Tag)
+        If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND REC.a_cari_id = " & Val(TextBox2.Tag)
 
         ' Every tbl_001_ is replaced by KUL.tfrm before running. tbl_001_stok becomes KUL.tfrm &
         ' "stok", and tbl_001_01_uretimgc becomes KUL.tfrm & "01_uretimgc". tbl_user has no such

@@ -7,7 +7,7 @@ Public Class Uretim_Testleri
     End Function
 
     ''' <summary>A tree: 2 of material HAM for one product URUN, typed into STOK_PAKET and saved.</summary>
-    Private Shared Sub Agac_Kaydet(ByVal AGAC As String, ByVal URUN As String, ByVal HAM As String)
+    Friend Shared Sub Agac_Kaydet(ByVal AGAC As String, ByVal URUN As String, ByVal HAM As String)
         Dim P As New GALBEREX.STOK_PAKET
         P.Show()
         P.Button3.PerformClick()
