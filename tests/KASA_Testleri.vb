@@ -6,7 +6,7 @@ Public Class KASA_Testleri
         Return NULD(Oturum.Tablo("SELECT " & KOLON & " FROM " & KUL.tfrm & TABLO & " WHERE a_id = @ID", "@ID", ID), 0, KOLON)
     End Function
 
-    Private Shared Sub Tahsilat_Gir(ByVal F As GALBEREX.KASA_ISLEM, ByVal CARI_KOD As String, ByVal TUTAR As String)
+    Friend Shared Sub Tahsilat_Gir(ByVal F As GALBEREX.KASA_ISLEM, ByVal CARI_KOD As String, ByVal TUTAR As String)
         F.ComboBox4.SelectedValue = 29L
         F.TextBox6.Text = CARI_KOD
         F.Button10.PerformClick()
