@@ -330,9 +330,16 @@ Namespace eyaz
             Return If(deger, 1, 0)
         End Function
 
-        ''' <summary>Shows a table in a grid.</summary>
+        ''' <summary>Copies a table's rows into a grid laid out with its columns (each named as the table's column), so the grid's own rows can still be added and removed.</summary>
         Public Sub DGV_Data_Yukle(ByVal izgara As DataGridView, ByVal tablo As DataTable)
-            izgara.DataSource = tablo
+            izgara.DataSource = Nothing
+            izgara.Rows.Clear()
+            For Each r As DataRow In tablo.Rows
+                Dim i As Integer = izgara.Rows.Add()
+                For Each k As DataGridViewColumn In izgara.Columns
+                    If tablo.Columns.Contains(k.Name) Then izgara.Item(k.Index, i).Value = r(k.Name)
+                Next
+            Next
         End Sub
 
     End Module
