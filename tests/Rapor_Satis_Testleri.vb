@@ -6,7 +6,7 @@ Imports eyaz.eyazdll4
 ''' </summary>
 Public Class Rapor_Satis_Testleri
     ''' <summary>A stock card saved through the STOK form with its sales VAT rate.</summary>
-    Private Shared Function Stok_Kart(ByVal Kdv As Double) As String
+    Friend Shared Function Stok_Kart(ByVal Kdv As Double) As String
         Dim S As New GALBEREX.STOK
         S.Show()
         Dim Kod As String = Oturum.Kod("S")
@@ -21,7 +21,7 @@ Public Class Rapor_Satis_Testleri
     End Function
 
     ''' <summary>An approved sales invoice (type 11) of one line; its document number.</summary>
-    Private Shared Function Satis_Faturasi(ByVal Cari As String, ByVal Stok As String) As String
+    Friend Shared Function Satis_Faturasi(ByVal Cari As String, ByVal Stok As String) As String
         Dim F As New GALBEREX.FATURA_SAT
         F.Show()
         F.ComboBox2.SelectedValue = 11
