@@ -16,9 +16,10 @@ Public Class Liste_Rapor_Testleri
                             KASA_Testleri.Tahsilat_Gir(F, KOD, "125.50")
                             F.Close()
                             Dim Sonra As DataTable = R.Listele()
+                            Dim Toplam = Function(T As DataTable, K As String) If(T.Rows.Count = 0, 0.0, CDbl(T.Compute("SUM(" & K & ")", "")))
                             Assert.Equal(Once.Rows.Count + 1, Sonra.Rows.Count)
-                            Assert.Equal(Val(Once.Compute("SUM(Giris)", "").ToString) + 125.5, CDbl(Sonra.Compute("SUM(Giris)", "")), 2)
-                            Assert.Equal(Val(Once.Compute("SUM(Cikis)", "").ToString), Val(Sonra.Compute("SUM(Cikis)", "").ToString), 2)
+                            Assert.Equal(Toplam(Once, "Giris") + 125.5, Toplam(Sonra, "Giris"), 2)
+                            Assert.Equal(Toplam(Once, "Cikis"), Toplam(Sonra, "Cikis"), 2)
                             R.Close()
                         End Sub)
     End Sub
