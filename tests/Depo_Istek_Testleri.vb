@@ -10,7 +10,7 @@ Public Class Depo_Istek_Testleri
     End Sub
 
     ''' <summary>A new request from a depot of its own to the user's depot (giriş), with 3 of stock KOD on its line.</summary>
-    Private Shared Function Istek(ByVal KOD As String) As GALBEREX.DEPISTEK
+    Friend Shared Function Istek(ByVal KOD As String) As GALBEREX.DEPISTEK
         Dim DKOD As String = Oturum.Kod("D")
         Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "ambar (a_id, a_kod, a_adi) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD FROM " & KUL.tfrm & "ambar", "@KOD", DKOD)
         Dim D As New GALBEREX.DEPISTEK
