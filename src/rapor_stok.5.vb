@@ -199,10 +199,10 @@ Partial Public Class rapor_stok
 
             If Not maliyt = 0 Then
                 ' For example, unit cost 10, quantity 5 and net amount 80 give a_maliyet 50, a_kar
-                ' 30 and a_okar 100*30/10 = 300.
+                ' 30 and a_okar 100*30/50 = 60.
                 Tablo1.Rows(i)("a_maliyet") = maliyt * NULD(Tablo1, i, "a_miktar")
                 KAR = NULD(Tablo1, i, "a_tutar") - maliyt * NULD(Tablo1, i, "a_miktar")
-                OKAR = (100 * KAR / maliyt)
+                OKAR = (100 * KAR / (maliyt * NULD(Tablo1, i, "a_miktar")))
                 Tablo1.Rows(i)("a_kar") = KAR
                 Tablo1.Rows(i)("a_okar") = OKAR
             Else

@@ -5,23 +5,28 @@ Imports eyaz.eyazdll4
 ''' here the incoming line of an approved purchase invoice.
 ''' </summary>
 Public Class Rapor_Stok_Har_Testleri
+    ''' <summary>An approved purchase invoice (type 17) of 4 of the stock at its card's price.</summary>
+    Friend Shared Sub Alis_Faturasi(ByVal KOD As String)
+        Dim A As New GALBEREX.FATURA_AL
+        A.Show()
+        A.ComboBox2.SelectedValue = 17
+        A.Button3.PerformClick()
+        A.TextBox8.Text = Oturum.Kod("B")
+        A.TextBox19.Text = Cari_Ac()
+        A.TextBox19_LostFocus(A.TextBox19, EventArgs.Empty)
+        Hucre_Yaz(A.XGrid1, 0, "skod", KOD)
+        Hucre_Yaz(A.XGrid1, 0, "sbrmmik", 4)
+        A.Button7.PerformClick()
+        A.BFis_Kaydet.PerformClick()
+        A.Close()
+    End Sub
+
     <Fact>
     Public Sub Stok_hareketleri_raporu_kartin_hareketini_verir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Stok_Ac(10, 50)
-                            Dim A As New GALBEREX.FATURA_AL
-                            A.Show()
-                            A.ComboBox2.SelectedValue = 17
-                            A.Button3.PerformClick()
-                            A.TextBox8.Text = Oturum.Kod("B")
-                            A.TextBox19.Text = Cari_Ac()
-                            A.TextBox19_LostFocus(A.TextBox19, EventArgs.Empty)
-                            Hucre_Yaz(A.XGrid1, 0, "skod", KOD)
-                            Hucre_Yaz(A.XGrid1, 0, "sbrmmik", 4)
-                            A.Button7.PerformClick()
-                            A.BFis_Kaydet.PerformClick()
-                            A.Close()
+                            Alis_Faturasi(KOD)
 
                             Dim F As New GALBEREX.rapor_stok
                             F.Show()

@@ -45,4 +45,25 @@ Public Class Rapor_Stok_Kar_Testleri
                             R.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Bought 4 at 50 and sold 2 at 100 (net 200): the cost 100, the profit 100, and the profit 100% of the cost.</summary>
+    <Fact>
+    Public Sub Satis_kar_zarar_raporu_kar_oranini_satirin_maliyetine_gore_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Rapor_Stok_Har_Testleri.Alis_Faturasi(Stok)
+                            Rapor_Satis_Testleri.Satis_Faturasi(Cari_Ac(), Stok)
+                            Dim R As New GALBEREX.rapor_stok
+                            R.Show()
+                            R.ComboBox4.Text = Sozlukde_Bul("Satış Kar/Zarar Raporu", L_LISAN)
+                            R.ComboBox7.Text = Sozlukde_Bul("Ağırlıklı Ortalama", L_LISAN)
+                            R.TextBox2.Text = Stok
+                            R.Button1.PerformClick()
+                            Dim G As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal({100.0, 100.0, 100.0}, {NULD(G.R_VERI, 0, "a_maliyet"), NULD(G.R_VERI, 0, "a_kar"), NULD(G.R_VERI, 0, "a_okar")})
+                            G.Close()
+                            R.Close()
+                        End Sub)
+    End Sub
 End Class
