@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-''' <summary>The order report (rapor_sip): the customer code box narrows the list to that customer's orders.</summary>
+''' <summary>The order report (rapor_sip): the customer code box narrows the list to that customer's orders, captioned with the chosen warehouses.</summary>
 Public Class Rapor_Sip_Testleri
 
     <Fact>
@@ -20,6 +20,7 @@ Public Class Rapor_Sip_Testleri
                             Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
                             Assert.Equal(1, R.R_VERI.Rows.Count)
                             Assert.Equal(Cari, NULA(R.R_VERI, 0, "ckod"))
+                            Assert.Equal(String.Join(", ", F.CBM_Depo.X_Liste().Select("DR = True").Select(Function(x) CStr(x("AD")))), NULA(R.R_VERI, 0, "Depo_Adi"))
                             F.Close()
                         End Sub)
     End Sub

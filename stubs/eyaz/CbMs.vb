@@ -57,7 +57,7 @@ Namespace eyaz
             Yazi_Guncelle()
         End Sub
 
-        ''' <summary>The chosen lines: "ID" gives 1,2,3; "AD" gives 'a','b'; "ADI" one SQL text N'a, b'.</summary>
+        ''' <summary>The chosen lines: "ID" gives 1,2,3; "AD" gives 'a','b'; "ADI" one SQL text 'a, b'.</summary>
         Public Function X_Secilenler(ByVal Tur As String) As String
             Dim secilen = Veri.Rows.Cast(Of DataRow)().Where(Function(r) CBool(r("DR"))).ToList()
             Select Case UCase(Tur)
@@ -66,7 +66,7 @@ Namespace eyaz
                 Case "AD"
                     Return String.Join(",", secilen.Select(Function(r) "'" & CStr(r("AD")).Replace("'", "''") & "'"))
                 Case Else
-                    Return "N'" & String.Join(", ", secilen.Select(Function(r) CStr(r("AD")))).Replace("'", "''") & "'"
+                    Return "'" & String.Join(", ", secilen.Select(Function(r) CStr(r("AD")))).Replace("'", "''") & "'"
             End Select
         End Function
 
