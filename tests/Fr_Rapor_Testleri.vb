@@ -35,4 +35,35 @@ Public Class Fr_Rapor_Testleri
                             R.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>A report of class 1011 (sales invoices plus 1000), chosen under "Kullanıcı Tanımlı" on a saved sales invoice, runs for that invoice.</summary>
+    <Fact>
+    Public Sub Belgenin_kullanici_raporu_belgeyi_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim AD As String = Oturum.Kod("R")
+                            Dim R As GALBEREX.Fr_Rapor = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.Fr_Rapor)("MenuItem193")
+                            R.B_YENI.PerformClick()
+                            R.TB_SINIF.Text = "1011"
+                            R.TB_ADI.Text = AD
+                            R.TB_DOSYA.Text = "r_kullanici.frx"
+                            R.TB_SQL.Text = "SELECT a_bno, a_tuttop FROM @tper@stkhmas WHERE a_tur = @TUR AND a_id = @ID"
+                            R.B_KAYDET.PerformClick()
+                            R.Close()
+                            Dim BNO As String = Rapor_Satis_Testleri.Satis_Faturasi(Cari_Ac(), Rapor_Satis_Testleri.Stok_Kart(20),
+                                Sub(F)
+                                    F.ComboBox13.Text = Sozlukde_Bul("Kullanıcı Tanımlı", L_LISAN)
+                                    F.Button23.PerformClick()
+                                    Dim S As GALBEREX.Fr_rapor_Sec = Application.OpenForms.OfType(Of GALBEREX.Fr_rapor_Sec)().Single()
+                                    Dim DT As DataTable = CType(S.DGV1.DataSource, DataTable)
+                                    S.DGV1.CurrentCell = S.DGV1.Rows(DT.Rows.IndexOf(DT.Select("a_adi = '" & AD & "'")(0))).Cells(0)
+                                    S.B_SEC.PerformClick()
+                                End Sub)
+                            Dim G As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal(1, G.R_VERI.Rows.Count)
+                            Assert.Equal(BNO, NULA(G.R_VERI, 0, "a_bno"))
+                            Assert.Equal(240.0, NULD(G.R_VERI, 0, "a_tuttop"), 2)
+                            G.Close()
+                        End Sub)
+    End Sub
 End Class

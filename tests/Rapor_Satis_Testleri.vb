@@ -20,8 +20,8 @@ Public Class Rapor_Satis_Testleri
         Return Kod
     End Function
 
-    ''' <summary>An approved sales invoice (type 11) of one line; its document number.</summary>
-    Friend Shared Function Satis_Faturasi(ByVal Cari As String, ByVal Stok As String) As String
+    ''' <summary>An approved sales invoice (type 11) of one line; its document number. Kayitli acts on the saved invoice before it closes.</summary>
+    Friend Shared Function Satis_Faturasi(ByVal Cari As String, ByVal Stok As String, Optional ByVal Kayitli As Action(Of GALBEREX.FATURA_SAT) = Nothing) As String
         Dim F As New GALBEREX.FATURA_SAT
         F.Show()
         F.ComboBox2.SelectedValue = 11
@@ -35,6 +35,7 @@ Public Class Rapor_Satis_Testleri
         Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 100)
         F.Button7.PerformClick()
         F.BFis_Kaydet.PerformClick()
+        If Kayitli IsNot Nothing Then Kayitli(F)
         F.Close()
         Return BNO
     End Function
