@@ -65,10 +65,16 @@ Public Class Kredi
         Next
         Try
             Id = CLng(Val(If(Global.SqlServer.Veritabani.Deger(B_SQL, "SELECT MAX(a_id) FROM " & KUL.tfrm & "bnk_kredimas"), 0).ToString)) + 1
-            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "bnk_kredimas (a_id, a_bid, a_tarih, a_islno, a_belno, a_aciklama, a_kreditutari, a_tutar, a_faizorani, a_faiztutari, a_vadeay)" &
-                " VALUES (@ID, @BANKA, @TARIH, @ISLNO, @BELNO, @ACK, @KREDI, @TUTAR, @FAIZ, @FAIZTUT, @VADEAY)",
-                "@ID", Id, "@BANKA", Banka, "@TARIH", Date.ParseExact(TbTarih1.TarihTr, "dd.MM.yyyy", Globalization.CultureInfo.InvariantCulture), "@ISLNO", Trim(TextBox1.Text), "@BELNO", Trim(TextBox2.Text), "@ACK", TextBox3.Text,
-                "@KREDI", Ana, "@TUTAR", Toplam, "@FAIZ", Val(V_SIL(TextBox5.Text)), "@FAIZTUT", Toplam - Ana, "@VADEAY", Taksitler.Rows.Count)
+            Dim Tarih As Date = Date.ParseExact(TbTarih1.TarihTr, "dd.MM.yyyy", Globalization.CultureInfo.InvariantCulture)
+            Dim Hareket As Long = TSAY.MAX_FIS_BANKA(85, 1)
+            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "bnk_kredimas (a_id, a_bid, a_tarih, a_islno, a_belno, a_aciklama, a_kreditutari, a_tutar, a_faizorani, a_faiztutari, a_vadeay, a_bnktur, a_bnkid)" &
+                " VALUES (@ID, @BANKA, @TARIH, @ISLNO, @BELNO, @ACK, @KREDI, @TUTAR, @FAIZ, @FAIZTUT, @VADEAY, 85, @HAREKET)",
+                "@ID", Id, "@BANKA", Banka, "@TARIH", Tarih, "@ISLNO", Trim(TextBox1.Text), "@BELNO", Trim(TextBox2.Text), "@ACK", TextBox3.Text,
+                "@KREDI", Ana, "@TUTAR", Toplam, "@FAIZ", Val(V_SIL(TextBox5.Text)), "@FAIZTUT", Toplam - Ana, "@VADEAY", Taksitler.Rows.Count, "@HAREKET", Hareket)
+            ' the loan comes into the bank as its movement 85 (Banka Kredi Kullanımı), as the repayments go out as 86
+            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_banka_id, a_islemno, a_belgeno, a_ref_id, a_tarih, a_ack, a_mebla, a_yer, a_yertur, a_yerid)" &
+                " VALUES (85, @HAREKET, N'G', @BANKA, @ISLNO, @BELNO, 0, @TARIH, @ACK, @KREDI, N'BNKKRD', 85, @HAREKET)",
+                "@HAREKET", Hareket, "@BANKA", Banka, "@ISLNO", Trim(TextBox1.Text), "@BELNO", Trim(TextBox2.Text), "@TARIH", Tarih, "@ACK", TextBox3.Text, "@KREDI", Ana)
             For Each R As DataRow In Taksitler.Rows
                 Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "bnk_kredidet (a_id, a_sira, a_ba, a_vtarih, a_aciklama, a_tutar) VALUES (@ID, @SIRA, N'B', @VADE, @ACK, @TUTAR)",
                     "@ID", Id, "@SIRA", R("Sıra"), "@VADE", R("Vade Tarihi"), "@ACK", (CInt(R("Sıra")) + 1) & ". Taksit", "@TUTAR", R("Tutar"))
@@ -92,7 +98,8 @@ Public Class Kredi
         End If
         If SORU("Soru ?", "Kayıt Silinsin mi ?", "EH") <> XL_Evet Then Exit Sub
         Try
-            Dim M As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_bid, a_kreditutari FROM " & KUL.tfrm & "bnk_kredimas WHERE a_id = @ID", "@ID", Id)
+            Dim M As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_bid, a_kreditutari, a_bnkid FROM " & KUL.tfrm & "bnk_kredimas WHERE a_id = @ID", "@ID", Id)
+            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "nakitgc WHERE a_tur = 85 AND a_id = @HAREKET", "@HAREKET", NULN(M, 0, "a_bnkid"))
             Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "bnk_kredidet WHERE a_id = @ID", "@ID", Id)
             Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "bnk_kredimas WHERE a_id = @ID", "@ID", Id)
             BG.banka_guncelle(NULN(M, 0, "a_bid"), NULD(M, 0, "a_kreditutari"), "B-")

@@ -67,30 +67,68 @@ Public Class Finans_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A loan of 1200 in 12 instalments without interest taken from the bank Banka (Kredi); gives its id.</summary>
+    Private Shared Function Kredi_Ac(ByVal Banka As Long) As Long
+        Dim K As New GALBEREX.Kredi
+        K.Show()
+        K.ComboBox1.SelectedValue = CInt(Banka)
+        K.TextBox4.Text = "1200"
+        K.TextBox5.Text = "0"
+        K.TextBox6.Text = "12"
+        K.B_HESAPLA.PerformClick()
+        K.B_KAYIT.PerformClick()
+        K.Close()
+        Return CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "bnk_kredimas WHERE a_bid = @B", "@B", Banka), 0, "a_id"))
+    End Function
+
+    ''' <summary>The repayment screen (Krediode) with loan ID chosen and its payment page open (Öde).</summary>
+    Private Shared Function Odeme_Ac(ByVal ID As Long) As GALBEREX.Krediode
+        Dim F As New GALBEREX.Krediode
+        F.Show()
+        Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+        F.DGV1.X_Secili_Satir = L.Rows.IndexOf(L.Select("a_id = " & ID)(0))
+        F.Button3.PerformClick()
+        Return F
+    End Function
+
     <Fact>
     Public Sub Kredi_odemesi_taksit_tutarini_onerir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim Banka As Long = Banka_Ac()
-                            Dim K As New GALBEREX.Kredi
-                            K.Show()
-                            K.ComboBox1.SelectedValue = CInt(Banka)
-                            K.TextBox4.Text = "1200"
-                            K.TextBox5.Text = "0"
-                            K.TextBox6.Text = "12"
-                            K.B_HESAPLA.PerformClick()
-                            K.B_KAYIT.PerformClick()
-                            K.Close()
-                            Dim ID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "bnk_kredimas WHERE a_bid = @B", "@B", Banka), 0, "a_id"))
-
-                            Dim F As New GALBEREX.Krediode
-                            F.Show()
-                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
-                            F.DGV1.X_Secili_Satir = L.Rows.IndexOf(L.Select("a_id = " & ID)(0))
-                            F.Button3.PerformClick()
+                            Dim F As GALBEREX.Krediode = Odeme_Ac(Kredi_Ac(Banka_Ac()))
                             Assert.Equal("12", F.Label12.Text)
                             Assert.Equal(100.0, Val(V_SIL(F.Label16.Text)), 2)
                             F.Close()
+                        End Sub)
+    End Sub
+    ''' <summary>
+    ''' A loan instalment paid from the cash box goes out of the cash box (30), not to a customer; deleting the payment takes it
+    ''' back and leaves the bank with the loan's own movement (85).
+    ''' </summary>
+    <Fact>
+    Public Sub Kasadan_odenen_kredi_taksiti_silinince_banka_kredi_tutarinda_kalir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Banka As Long = Banka_Ac()
+                            Dim ID As Long = Kredi_Ac(Banka)
+                            Dim F As GALBEREX.Krediode = Odeme_Ac(ID)
+                            F.ComboBox1.Text = "Kasa"
+                            F.O_KASA.T_Kod.Tag = 1
+                            F.Button7.PerformClick()
+                            Dim Odeme As DataTable = Oturum.Tablo("SELECT a_rtur, a_rid FROM " & KUL.tfrm & "bnk_kredidet WHERE a_id = @ID AND a_ba = N'A'", "@ID", ID)
+                            Dim Karsi As String = "SELECT a_tur, a_kasa_id FROM " & KUL.tper & "nakitgc WHERE a_yertur = @T AND a_yerid = @I AND NOT (a_tur = @T AND a_id = @I)"
+                            Dim K As DataTable = Oturum.Tablo(Karsi, "@T", NULN(Odeme, 0, "a_rtur"), "@I", NULN(Odeme, 0, "a_rid"))
+                            Assert.Equal(1, K.Rows.Count)
+                            Assert.Equal(30L, CLng(NULN(K, 0, "a_tur")))
+                            Assert.Equal(1L, CLng(NULN(K, 0, "a_kasa_id")))
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            F.DGV1.X_Secili_Satir = L.Rows.IndexOf(L.Select("a_id = " & ID)(0))
+                            F.DGV2.X_Secili_Satir = 0
+                            F.Button5.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo(Karsi, "@T", NULN(Odeme, 0, "a_rtur"), "@I", NULN(Odeme, 0, "a_rid")).Rows.Count)
+                            Dim B As DataTable = Oturum.Tablo("SELECT a_bbakiye, a_abakiye FROM " & KUL.tfrm & "banka WHERE a_id = @B", "@B", Banka)
+                            Assert.Equal(1200.0, NULD(B, 0, "a_bbakiye") - NULD(B, 0, "a_abakiye"), 2)
                         End Sub)
     End Sub
     ''' <summary>A loan with interest (Kredi of the menu, Hesapla): equal instalments of Kredi_Taksit's annuity on the rate loaded with KKDF and BSMV.</summary>

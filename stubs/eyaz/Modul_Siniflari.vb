@@ -58,10 +58,10 @@ Namespace eyaz
                 Return a
             End Function
 
-            ''' <summary>The account's column: ODE_TUR's, or a bank slip's counter account (a cash box for 25 / 26, the other bank for a transfer 67 / 68).</summary>
+            ''' <summary>The account's column: ODE_TUR's, or a bank slip's counter account (a cash box for 25 / 26, also when a loan is paid from it, the other bank for a transfer 67 / 68).</summary>
             Private Function Hesap_Kolonu(ByVal tur As Long) As String
                 Dim Tur_ As String = UCase(ODE_TUR)
-                If T10_YER = "BANKA" AndAlso (tur = 25 OrElse tur = 26) Then Tur_ = "KASA"
+                If (T10_YER = "BANKA" OrElse T10_YER = "BNKKRD") AndAlso (tur = 25 OrElse tur = 26) Then Tur_ = "KASA"
                 If T10_YER = "BANKA" AndAlso (tur = 67 OrElse tur = 68) Then Tur_ = "BANKA"
                 Select Case Tur_
                     Case "KASA" : Return "a_kasa_id"
