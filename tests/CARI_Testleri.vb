@@ -483,4 +483,45 @@ Public Class CARI_Testleri
                             R.Close()
                         End Sub)
     End Sub
+    ''' <summary>A lawyer defined (Avukat Tanımları) is given a customer in İcraya Verilen Cariler, listed, and taken off again (Sil).</summary>
+    <Fact>
+    Public Sub Icraya_verilen_cari_avukatiyla_listelenir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("V")
+                            Dim A As GALBEREX.AVUKAT = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.AVUKAT)("MenuItem187")
+                            A.TextBox1.Text = KOD : A.B_BUL()
+                            A.TextBox2.Text = "Avukat " & KOD
+                            A.B_KAYIT.PerformClick()
+                            A.Close()
+                            Dim CARI As String = Belge_Yardim.Cari_Ac()
+                            Dim F As GALBEREX.AVUKAT_ICRA = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.AVUKAT_ICRA)("MenuItem190")
+                            F.T_CARI.Text = CARI
+                            F.ComboBox1.SelectedValue = KOD
+                            F.B_KAYIT.PerformClick()
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            Dim S As DataRow = L.Select("a_kod = '" & CARI & "'").Single()
+                            Assert.Equal("Avukat " & KOD, S("avukat_adi").ToString)
+                            F.DGV1.X_Secili_Satir = L.Rows.IndexOf(S)
+                            F.B_SIL.PerformClick()
+                            Assert.Empty(CType(F.DGV1.DataSource, DataTable).Select("a_kod = '" & CARI & "'"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Müşteri Devam Kontrol Sistemi writes the typed customer's arrival and leaving and lists them.</summary>
+    <Fact>
+    Public Sub Musteri_girisi_ve_cikisi_yazilir_ve_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim CARI As String = Belge_Yardim.Cari_Ac()
+                            Dim F As GALBEREX.GC_KONTROL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.GC_KONTROL)("MenuItem136")
+                            F.TextBox1.Text = CARI
+                            F.B_GIRIS.PerformClick()
+                            F.B_CIKIS.PerformClick()
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            Assert.Equal("C G", String.Join(" ", L.Select("ckod = '" & CARI & "'").Select(Function(r) r("a_gc").ToString).OrderBy(Function(x) x)))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class

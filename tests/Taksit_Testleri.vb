@@ -179,4 +179,37 @@ Public Class Taksit_Testleri
                             Assert.StartsWith("Taksit Toplamı : " & Format(900, "##,##0.00"), Toplam)
                         End Sub)
     End Sub
+    ''' <summary>
+    ''' Çek / Senet of the payment screen (TAKSIT_ODE_CEKSEN): the customer's cheque in the portfolio pays the oldest instalments
+    ''' (Kullan), and taken back (Çıkart) leaves them unpaid again.
+    ''' </summary>
+    <Fact>
+    Public Sub Portfoydeki_cek_taksitleri_oder_geri_alininca_birakir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("T")
+                            Dim CARI As Long = Oturum.Cari_Ac(KOD)
+                            Dim KID As Long = Plan_Kaydet(KOD, CARI)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "cskart (a_tur, a_grpid, a_cid, a_portno, a_tutar, a_durum, a_vadetar) VALUES (N'C', 1, @ID, @PNO, 400, 1, GETDATE())", "@ID", CARI, "@PNO", KOD)
+                            Dim Kalan = Function() String.Join(" ", Oturum.Tablo("SELECT a_kalan FROM " & KUL.tper & "takdet WHERE a_tur = 10 AND a_id = @ID ORDER BY a_sira", "@ID", KID).Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("a_kalan"))))
+                            Dim Odenmis As String = ""
+                            Dim O As New GALBEREX.TAKSIT_ODE
+                            O.Show()
+                            O.TextBox6.Text = KOD
+                            O.Button1.PerformClick()
+                            Acilinca(Of GALBEREX.TAKSIT_ODE_CEKSEN)(Sub(C)
+                                                                        C.XGrid1.Rows(0).Selected = True
+                                                                        C.BT_Kullan.PerformClick()
+                                                                        Odenmis = Kalan()
+                                                                        C.XGrid2.Rows(0).Selected = True
+                                                                        C.BT_Cikart.PerformClick()
+                                                                        C.B_CIKIS.PerformClick()
+                                                                    End Sub)
+                            O.SimpleButton5.PerformClick()
+                            Application.DoEvents()
+                            O.Close()
+                            Assert.Equal("0 200 300", Odenmis)
+                            Assert.Equal("300 300 300", Kalan())
+                        End Sub)
+    End Sub
 End Class
