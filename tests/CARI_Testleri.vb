@@ -216,6 +216,27 @@ Public Class CARI_Testleri
                             Dim T As GALBEREX.Cari_Borc_Taksit = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.Cari_Borc_Taksit)().Last()
                             Assert.Equal(ID, T.CariIDD)
                             Assert.Equal(150.0, T.CariBorc, 2)
+                            ' Kaydet turns the debt into a debit note of its own and opens its instalment plan; Sil takes both back
+                            Acilinca(Of GALBEREX.TAKSIT)(Sub(P)
+                                                             P.TN_TakSay.TextBox1.Text = "3"
+                                                             P.RadioButton1.Checked = True
+                                                             P.ComboBox1.SelectedIndex = 14
+                                                             P.Button1.PerformClick()
+                                                             P.B_KAYIT.PerformClick()
+                                                             P.Close()
+                                                         End Sub)
+                            T.B_KAYDET.PerformClick()
+                            Application.DoEvents()
+                            Dim Plan As String = "SELECT a_kalan FROM " & KUL.tper & "takdet WHERE a_cari = @C AND a_tur = 24"
+                            Assert.Equal({50.0, 50.0, 50.0}, Oturum.Tablo(Plan, "@C", ID).Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("a_kalan"))))
+                            Dim Bakiye As String = "SELECT a_bbakiye - a_abakiye AS B FROM " & KUL.tfrm & "cari WHERE a_id = @C"
+                            Assert.Equal(150.0, NULD(Oturum.Tablo(Bakiye, "@C", ID), 0, "B"), 2)
+                            T.B_KAPAT.PerformClick()
+                            T.XGrid1.X_Secili_Satir = 0
+                            T.B_SIL.PerformClick()
+                            Assert.Empty(Oturum.Tablo(Plan, "@C", ID).Rows)
+                            Assert.Empty(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C AND a_yer = N'BORCYAP'", "@C", ID).Rows)
+                            Assert.Equal(150.0, NULD(Oturum.Tablo(Bakiye, "@C", ID), 0, "B"), 2)
                             T.Close()
                             F.Close()
                         End Sub)
