@@ -545,4 +545,37 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    ''' <summary>
+    ''' A customer whose document has a note to warn about is chosen on a sales invoice: the notes window (CARI_NOTLARI) shows the
+    ''' note, and "Bu not için uyarılmayacak" saved there turns the warning off.
+    ''' </summary>
+    <Fact>
+    Public Sub Uyarili_not_cari_secilince_gosterilir_ve_uyarisi_kaldirilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim CARI As String = Belge_Yardim.Cari_Ac()
+                            Dim ID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @K", "@K", CARI), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "stkhmas (a_tur, a_id, a_kod, a_tarih, a_cari_id) VALUES (12, -5000 - @C, @K, GETDATE(), @C)", "@C", ID, "@K", CARI)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nots (a_tur, a_id, a_not, a_uyar) VALUES (12, -5000 - @C, N'Dikkat', 1)", "@C", ID)
+                            Dim Eski As String = KUL.PRM_Uyari
+                            KUL.PRM_Uyari = XL_Evet
+                            Dim Not_ As String = ""
+                            Acilinca(Of GALBEREX.CARI_NOTLARI)(Sub(N)
+                                                                   N.DG1.CurrentCell = New DataGridCell(0, 7)
+                                                                   Not_ = N.TextBox1.Text
+                                                                   N.RadioButton2.Checked = True
+                                                                   N.Button3.PerformClick()
+                                                                   N.Button1.PerformClick()
+                                                               End Sub)
+                            Dim F As New GALBEREX.FATURA_SAT
+                            F.Show()
+                            F.TextBox19.Text = CARI
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Application.DoEvents()
+                            F.Close()
+                            KUL.PRM_Uyari = Eski
+                            Assert.Equal("Dikkat", Not_)
+                            Assert.Equal(0L, NULN(Oturum.Tablo("SELECT a_uyar FROM " & KUL.tper & "nots WHERE a_tur = 12 AND a_id = -5000 - @C", "@C", ID), 0, "a_uyar"))
+                        End Sub)
+    End Sub
 End Class
