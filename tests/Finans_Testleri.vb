@@ -131,6 +131,29 @@ Public Class Finans_Testleri
                             Assert.Equal(1200.0, NULD(B, 0, "a_bbakiye") - NULD(B, 0, "a_abakiye"), 2)
                         End Sub)
     End Sub
+    ''' <summary>A loan instalment paid from another bank opens for correction (Düzelt) with that bank, and the corrected amount goes out of it.</summary>
+    <Fact>
+    Public Sub Bankadan_odenen_kredi_taksiti_odeyen_bankasiyla_duzeltilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Odeyen As Long = Banka_Ac()
+                            Dim ID As Long = Kredi_Ac(Banka_Ac())
+                            Dim F As GALBEREX.Krediode = Odeme_Ac(ID)
+                            F.ComboBox1.Text = "Banka"
+                            F.O_BANKA.T_Kod.Tag = Odeyen
+                            F.Button7.PerformClick()
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            F.DGV1.X_Secili_Satir = L.Rows.IndexOf(L.Select("a_id = " & ID)(0))
+                            F.DGV2.X_Secili_Satir = 0
+                            F.Button4.PerformClick()
+                            Assert.Equal("Banka", F.ComboBox1.Text)
+                            Assert.Equal(Odeyen, CLng(Val(F.O_BANKA.T_Kod.Tag)))
+                            F.Tsayi1.TextBox1.Text = "150"
+                            F.Button7.PerformClick()
+                            F.Close()
+                            Assert.Equal(150.0, NULD(Oturum.Tablo("SELECT a_abakiye FROM " & KUL.tfrm & "banka WHERE a_id = @B", "@B", Odeyen), 0, "a_abakiye"), 2)
+                        End Sub)
+    End Sub
     ''' <summary>A loan with interest (Kredi of the menu, Hesapla): equal instalments of Kredi_Taksit's annuity on the rate loaded with KKDF and BSMV.</summary>
     <Fact>
     Public Sub Faizli_kredi_taksitleri_hesaplanir()
