@@ -185,7 +185,7 @@ Partial Public Class CARI
             SORU("Uyarı", "Cari kartı silme yetkiniz yok.", "T")
             TextBox1.Focus() : Exit Sub
         End If
-        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT COUNT(*) AS SAY FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID AND a_tur NOT IN (23, 24)", "@ID", ID)
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT COUNT(*) AS SAY FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID AND NOT (a_tur IN (23, 24) AND a_id = @YER)", "@ID", ID, "@YER", -ID)
         If NULN(DT, 0, "SAY") <> 0 Then
             SORU("Uyarı", "Hareket görmüş cari kart silinemez.", "T")
             TextBox1.Focus() : Exit Sub

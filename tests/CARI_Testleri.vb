@@ -578,4 +578,26 @@ Public Class CARI_Testleri
                             Assert.Equal(0L, NULN(Oturum.Tablo("SELECT a_uyar FROM " & KUL.tper & "nots WHERE a_tur = 12 AND a_id = -5000 - @C", "@C", ID), 0, "a_uyar"))
                         End Sub)
     End Sub
+    ''' <summary>Sil deletes a card with only its opening balance, and refuses one that has a customer voucher.</summary>
+    <Fact>
+    Public Sub Devirli_kart_silinir_dekontlu_kart_silinmez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Dim KOD As String = Oturum.Kod("C"), DEKONTLU As String = Oturum.Kod("C")
+                            Kaydet(F, KOD, "Devirli " & KOD, "40")
+                            Dim ID As Long = CLng(NULN(Kaydet(F, DEKONTLU, "Dekontlu " & DEKONTLU), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_cari_id, a_mebla, a_gc, a_yer) SELECT 24, COALESCE(MAX(a_id), 0) + 100000, @C, 60, N'G', N'CARI' FROM " & KUL.tper & "nakitgc WHERE a_tur = 24", "@C", ID)
+                            Dim Kart As String = "SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @K"
+                            For Each K As String In {KOD, DEKONTLU}
+                                F.TextBox1.Text = K
+                                F.B_BUL.PerformClick()
+                                F.B_SIL.PerformClick()
+                            Next
+                            F.Close()
+                            Assert.Empty(Oturum.Tablo(Kart, "@K", KOD).Rows)
+                            Assert.Single(Oturum.Tablo(Kart, "@K", DEKONTLU).Rows)
+                        End Sub)
+    End Sub
 End Class
