@@ -231,7 +231,7 @@ Partial Public Class BANKA
             SORU("Uyarı", "Kaydedilmemiş kayıt silinemez.", "T")
             TextBox1.Focus() : Exit Sub
         End If
-        If NULN(SqlServer.Veritabani.Tablo(B_SQL, "SELECT COUNT(*) AS SAY FROM " & KUL.tper & "nakitgc WHERE a_banka_id = @ID AND a_tur NOT IN (27, 28)", "@ID", ID), 0, "SAY") <> 0 Then
+        If NULN(SqlServer.Veritabani.Tablo(B_SQL, "SELECT COUNT(*) AS SAY FROM " & KUL.tper & "nakitgc WHERE a_banka_id = @ID AND NOT (a_tur IN (27, 28) AND a_id = @YER)", "@ID", ID, "@YER", -ID), 0, "SAY") <> 0 Then
             SORU("Uyarı", "Hareket görmüş banka silinemez.", "T")
             TextBox1.Focus() : Exit Sub
         End If

@@ -219,4 +219,25 @@ Public Class Banka_Islem_Testleri
                             Assert.DoesNotContain("65 Dekontuna Bağlı 23 Fişi Bulunamadı.", Oturum.Mesajlar)
                         End Sub)
     End Sub
+    ''' <summary>Sil deletes a bank with no movement, and refuses one that has a received transfer (27).</summary>
+    <Fact>
+    Public Sub Hareketsiz_banka_silinir_havalesi_olan_silinmez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim BOS As String = Banka_Ac(), HAVALELI As String = Banka_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_banka_id, a_mebla, a_gc, a_yer) SELECT 27, COALESCE(MAX(a_id), 0) + 100000, @B, 80, N'G', N'BANKA' FROM " & KUL.tper & "nakitgc WHERE a_tur = 27",
+                                                                 "@B", CLng(VT_BILGI(KUL.tfrm & "banka", "a_kod", "a_id", HAVALELI)))
+                            Dim K As New GALBEREX.BANKA
+                            K.Show()
+                            For Each B As String In {BOS, HAVALELI}
+                                K.TextBox1.Text = B
+                                K.B_BUL.PerformClick()
+                                K.B_SIL.PerformClick()
+                            Next
+                            K.Close()
+                            Dim Kart As String = "SELECT a_id FROM " & KUL.tfrm & "banka WHERE a_kod = @K"
+                            Assert.Empty(Oturum.Tablo(Kart, "@K", BOS).Rows)
+                            Assert.Single(Oturum.Tablo(Kart, "@K", HAVALELI).Rows)
+                        End Sub)
+    End Sub
 End Class
