@@ -38,7 +38,7 @@ Public Class FATURA_KAPAT
 
     ''' <summary>A purchase invoice or a given order is paid; the others are collected.</summary>
     Private Function Dekont_Turu() As Long
-        If Fatura_Turu = 34 OrElse Array.IndexOf({17L, 12L, 13L, 18L, 19L, 21L, 54L, 22L, 88L}, Fatura_Turu) >= 0 Then Return 30
+        If Fatura_Turu = 34 OrElse Array.IndexOf({17L, 12L, 13L, 18L, 19L, 21L, 54L, 22L, 71L, 87L, 88L}, Fatura_Turu) >= 0 Then Return 30
         Return 29
     End Function
 

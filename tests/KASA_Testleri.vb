@@ -132,4 +132,31 @@ Public Class KASA_Testleri
                             K.Close()
                         End Sub)
     End Sub
+    ''' <summary>"Fatura Kapat" of a purchase receipt (Alış Fişi, 71) pays it out of the cash box (30), as for a purchase invoice.</summary>
+    <Fact>
+    Public Sub Alis_fisi_kasadan_odenerek_kapatilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 71
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Belge_Yardim.Cari_Ac()
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Belge_Yardim.Hucre_Yaz(F.XGrid1, 0, "skod", Belge_Yardim.Stok_Ac(10, 50))
+                            Belge_Yardim.Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 40)
+                            F.Button7.PerformClick()
+                            Acilinca(Of GALBEREX.FATURA_KAPAT)(Sub(K)
+                                                                   K.B_TAHSIL.PerformClick()
+                                                                   K.Close()
+                                                               End Sub)
+                            F.SimpleButton2.PerformClick()
+                            Dim ID As Long = CLng(Val(F.K_ID.Text))
+                            F.Close()
+                            Dim H As DataTable = Oturum.Tablo("SELECT a_tur, a_gc FROM " & KUL.tper & "nakitgc WHERE a_kasa_id IS NOT NULL AND a_yertur = 71 AND a_yerid = @ID", "@ID", ID)
+                            Assert.Equal(1, H.Rows.Count)
+                            Assert.Equal(30L, CLng(NULN(H, 0, "a_tur")))
+                        End Sub)
+    End Sub
 End Class
