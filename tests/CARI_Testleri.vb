@@ -302,13 +302,16 @@ Public Class CARI_Testleri
                             Dim F As New GALBEREX.CARI
                             F.Show()
                             Kaydet(F, KOD, "Faturalı " & KOD)
-                            F.ComboBox4.Text = F.XL_COMBO4_ITEM02
-                            F.Button12.PerformClick()
-                            Dim S As GALBEREX.FATURA_SAT = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FATURA_SAT)().Last()
-                            Assert.Equal(11L, CLng(S.ComboBox2.SelectedValue))
-                            Assert.Equal(KOD, S.TextBox19.Text)
-                            Assert.Equal("Faturalı " & KOD, S.Label27.Text)
-                            S.Close()
+                            ' a wholesale invoice, and a sales receipt (Satış Fişi), of the same invoice window
+                            For Each Is_ As KeyValuePair(Of String, Long) In {New KeyValuePair(Of String, Long)(F.XL_COMBO4_ITEM02, 11), New KeyValuePair(Of String, Long)(F.XL_COMBO4_ITEM23, 70)}
+                                F.ComboBox4.Text = Is_.Key
+                                F.Button12.PerformClick()
+                                Dim S As GALBEREX.FATURA_SAT = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FATURA_SAT)().Last()
+                                Assert.Equal(Is_.Value, CLng(S.ComboBox2.SelectedValue))
+                                Assert.Equal(KOD, S.TextBox19.Text)
+                                Assert.Equal("Faturalı " & KOD, S.Label27.Text)
+                                S.Close()
+                            Next
                             F.Close()
                         End Sub)
     End Sub
