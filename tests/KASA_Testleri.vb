@@ -159,4 +159,29 @@ Public Class KASA_Testleri
                             Assert.Equal(30L, CLng(NULN(H, 0, "a_tur")))
                         End Sub)
     End Sub
+    ''' <summary>A customer ticked "İşlem Yapılamaz" in Cari İşlem Kontrol (from the firm card) takes no cash voucher.</summary>
+    <Fact>
+    Public Sub Islem_yapilamaz_isaretli_cariye_kasa_fisi_yazilmaz()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("K")
+                            Dim CARI As Long = Oturum.Cari_Ac(KOD)
+                            Dim Firma As New GALBEREX.FIRMA
+                            Firma.Show()
+                            Firma.SimpleButton2.PerformClick()
+                            Dim K As GALBEREX.Cari_Islem_Kontrol = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.Cari_Islem_Kontrol)().Last()
+                            K.TextBox1.Text = KOD
+                            K.B_LISTE.PerformClick()
+                            CType(K.DGV1.DataSource, DataTable).Rows(0)("İşlem Yapılamaz") = True
+                            K.B_KAYIT.PerformClick()
+                            K.Close()
+                            Firma.Close()
+                            Dim F As New GALBEREX.KASA_ISLEM
+                            F.Show()
+                            Tahsilat_Gir(F, KOD, "50")
+                            F.Close()
+                            Assert.Contains(KOD & " Cari " & KOD & " carisi ile işlem yapılamaz.", Oturum.Mesajlar)
+                            Assert.Empty(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID", "@ID", CARI).Rows)
+                        End Sub)
+    End Sub
 End Class
