@@ -603,4 +603,34 @@ Public Class CARI_Testleri
                             Assert.Single(Oturum.Tablo(Kart, "@K", DEKONTLU).Rows)
                         End Sub)
     End Sub
+    ''' <summary>Tanımlı Adres: a neighbourhood of the chosen country, city, district and branch picked in CARI_ADRES2 becomes the card's address (a_mahid) and stays with the saved card.</summary>
+    <Fact>
+    Public Sub Tanimli_adres_secilip_karta_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim ID As Long = Oturum.Cari_Ac(KOD)
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            Dim MAH As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM tbl_mahalle"), 0, "N"))
+                            Acilinca(Of GALBEREX.CARI_ADRES2)(Sub(A)
+                                                                  Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_mahalle (a_id, a_sira, a_adi, a_ulkeid, a_ilid, a_ilceid, a_subeid) VALUES (@ID, 1, @AD, @U, @I, @C, @S)", "@ID", MAH, "@AD", "Mahalle " & KOD,
+                                                                      "@U", CLng(Val(A.ComboBox5.SelectedValue & "")), "@I", CLng(Val(A.ComboBox2.SelectedValue & "")), "@C", CLng(Val(A.ComboBox6.SelectedValue & "")), "@S", CLng(Val(A.ComboBox1.SelectedValue & "")))
+                                                                  ' the branch chosen again lists the neighbourhoods anew
+                                                                  Dim Sube As Integer = A.ComboBox1.SelectedIndex
+                                                                  A.ComboBox1.SelectedIndex = -1 : A.ComboBox1.SelectedIndex = Sube
+                                                                  A.ComboBox3.SelectedValue = CInt(MAH)
+                                                                  A.B_KAYIT.PerformClick()
+                                                              End Sub)
+                            F.TabControl1.SelectedTabPage = F.TabPage1
+                            F.B_Tan_Adres.PerformClick()
+                            Application.DoEvents()
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Assert.Equal(MAH, CLng(NULN(Oturum.Tablo("SELECT a_mahid FROM " & KUL.tfrm & "cari WHERE a_id = @C", "@C", ID), 0, "a_mahid")))
+                        End Sub)
+    End Sub
 End Class
