@@ -240,4 +240,33 @@ Public Class Banka_Islem_Testleri
                             Assert.Single(Oturum.Tablo(Kart, "@K", HAVALELI).Rows)
                         End Sub)
     End Sub
+    ''' <summary>Yedekle: the chosen bank movement is copied, with its bank, into the firm's backup period (TRANSfER's Banka_Islem_Kopyala) and marked backed up.</summary>
+    <Fact>
+    Public Sub Secilen_banka_hareketi_yedek_doneme_kopyalanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Fatura_Al_Testleri.Yedek_Donemde(Sub()
+                                                                 Dim Banka As String = Banka_Ac()
+                                                                 Dim F As New GALBEREX.BANKA_ISLEM
+                                                                 F.Show()
+                                                                 F.ComboBox4.SelectedValue = 90
+                                                                 F.Button3.PerformClick()
+                                                                 F.Button10.PerformClick()
+                                                                 F.Txt_BnkKod.Text = Banka
+                                                                 Birak(F.Txt_BnkKod)
+                                                                 F.TNsayi1.TextBox1.Text = "45"
+                                                                 F.Button9.PerformClick()
+                                                                 Dim H As String = "SELECT n.a_mebla, n.a_yedekle FROM " & KUL.tper & "nakitgc n JOIN " & KUL.tfrm & "banka b ON b.a_id = n.a_banka_id WHERE n.a_tur = 90 AND b.a_kod = @K"
+                                                                 F.Button8.PerformClick()
+                                                                 F.HIZLI_BUL(90, NULN(Oturum.Tablo("SELECT n.a_id FROM " & KUL.tper & "nakitgc n JOIN " & KUL.tfrm & "banka b ON b.a_id = n.a_banka_id WHERE n.a_tur = 90 AND b.a_kod = @K", "@K", Banka), 0, "a_id"))
+                                                                 F.DGV1.GridView1.SelectAll()
+                                                                 F.Button16.PerformClick()
+                                                                 F.Close()
+                                                                 Assert.Equal(1L, NULN(Oturum.Tablo(H, "@K", Banka), 0, "a_yedekle"))
+                                                                 Dim Y As DataTable = Oturum.Tablo(H.Replace(KUL.tper, KUL.yper).Replace(KUL.tfrm, KUL.yfrm), "@K", Banka)
+                                                                 Assert.Equal(1, Y.Rows.Count)
+                                                                 Assert.Equal(45.0, NULD(Y, 0, "a_mebla"), 2)
+                                                             End Sub)
+                        End Sub)
+    End Sub
 End Class
