@@ -185,7 +185,7 @@ Partial Public Class CARI
             SORU("Uyarı", "Cari kartı silme yetkiniz yok.", "T")
             TextBox1.Focus() : Exit Sub
         End If
-        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT COUNT(*) AS SAY FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID AND a_tur NOT IN (23, 24)", "@ID", ID)
+        Dim DT As DataTable = SqlServer.Veritabani.Tablo(B_SQL, "SELECT COUNT(*) AS SAY FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID AND NOT (a_tur IN (23, 24) AND a_id = @YER)", "@ID", ID, "@YER", -ID)
         If NULN(DT, 0, "SAY") <> 0 Then
             SORU("Uyarı", "Hareket görmüş cari kart silinemez.", "T")
             TextBox1.Focus() : Exit Sub
@@ -1160,7 +1160,11 @@ Partial Public Class CARI
             Case XL_COMBO4_ITEM02 : Belge_Ac(New FATURA_SAT, 11)
             Case XL_COMBO4_ITEM16 : Belge_Ac(New FATURA_SAT, 14)
             Case XL_COMBO4_ITEM14 : Belge_Ac(New FATURA_SAT, 16)
+            Case XL_COMBO4_ITEM23 : Belge_Ac(New FATURA_SAT, 70)
             Case XL_COMBO4_ITEM03 : Belge_Ac(New FATURA_AL, 17)
+            Case XL_COMBO4_ITEM04 : Belge_Ac(New FATURA_AL, 54)
+            Case XL_COMBO4_ITEM24 : Belge_Ac(New FATURA_AL, 71)
+            Case XL_COMBO4_ITEM19 : Belge_Ac(New FATURA_AL, 88)
             Case XL_COMBO4_ITEM17 : Belge_Ac(New FATURA_AL, 18)
             Case XL_COMBO4_ITEM15 : Belge_Ac(New FATURA_AL, 21)
             Case XL_COMBO4_ITEM18 : Belge_Ac(New FATURA_AL, 22)

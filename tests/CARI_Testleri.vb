@@ -216,6 +216,27 @@ Public Class CARI_Testleri
                             Dim T As GALBEREX.Cari_Borc_Taksit = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.Cari_Borc_Taksit)().Last()
                             Assert.Equal(ID, T.CariIDD)
                             Assert.Equal(150.0, T.CariBorc, 2)
+                            ' Kaydet turns the debt into a debit note of its own and opens its instalment plan; Sil takes both back
+                            Acilinca(Of GALBEREX.TAKSIT)(Sub(P)
+                                                             P.TN_TakSay.TextBox1.Text = "3"
+                                                             P.RadioButton1.Checked = True
+                                                             P.ComboBox1.SelectedIndex = 14
+                                                             P.Button1.PerformClick()
+                                                             P.B_KAYIT.PerformClick()
+                                                             P.Close()
+                                                         End Sub)
+                            T.B_KAYDET.PerformClick()
+                            Application.DoEvents()
+                            Dim Plan As String = "SELECT a_kalan FROM " & KUL.tper & "takdet WHERE a_cari = @C AND a_tur = 24"
+                            Assert.Equal({50.0, 50.0, 50.0}, Oturum.Tablo(Plan, "@C", ID).Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("a_kalan"))))
+                            Dim Bakiye As String = "SELECT a_bbakiye - a_abakiye AS B FROM " & KUL.tfrm & "cari WHERE a_id = @C"
+                            Assert.Equal(150.0, NULD(Oturum.Tablo(Bakiye, "@C", ID), 0, "B"), 2)
+                            T.B_KAPAT.PerformClick()
+                            T.XGrid1.X_Secili_Satir = 0
+                            T.B_SIL.PerformClick()
+                            Assert.Empty(Oturum.Tablo(Plan, "@C", ID).Rows)
+                            Assert.Empty(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @C AND a_yer = N'BORCYAP'", "@C", ID).Rows)
+                            Assert.Equal(150.0, NULD(Oturum.Tablo(Bakiye, "@C", ID), 0, "B"), 2)
                             T.Close()
                             F.Close()
                         End Sub)
@@ -281,13 +302,16 @@ Public Class CARI_Testleri
                             Dim F As New GALBEREX.CARI
                             F.Show()
                             Kaydet(F, KOD, "Faturalı " & KOD)
-                            F.ComboBox4.Text = F.XL_COMBO4_ITEM02
-                            F.Button12.PerformClick()
-                            Dim S As GALBEREX.FATURA_SAT = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FATURA_SAT)().Last()
-                            Assert.Equal(11L, CLng(S.ComboBox2.SelectedValue))
-                            Assert.Equal(KOD, S.TextBox19.Text)
-                            Assert.Equal("Faturalı " & KOD, S.Label27.Text)
-                            S.Close()
+                            ' a wholesale invoice, and a sales receipt (Satış Fişi), of the same invoice window
+                            For Each Is_ As KeyValuePair(Of String, Long) In {New KeyValuePair(Of String, Long)(F.XL_COMBO4_ITEM02, 11), New KeyValuePair(Of String, Long)(F.XL_COMBO4_ITEM23, 70)}
+                                F.ComboBox4.Text = Is_.Key
+                                F.Button12.PerformClick()
+                                Dim S As GALBEREX.FATURA_SAT = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FATURA_SAT)().Last()
+                                Assert.Equal(Is_.Value, CLng(S.ComboBox2.SelectedValue))
+                                Assert.Equal(KOD, S.TextBox19.Text)
+                                Assert.Equal("Faturalı " & KOD, S.Label27.Text)
+                                S.Close()
+                            Next
                             F.Close()
                         End Sub)
     End Sub
@@ -481,6 +505,132 @@ Public Class CARI_Testleri
                             Assert.Equal(3, V.Rows.Count)
                             Assert.Equal(-260.0, CDbl(V.Rows(2)("a_ybakiye")), 2)
                             R.Close()
+                        End Sub)
+    End Sub
+    ''' <summary>A lawyer defined (Avukat Tanımları) is given a customer in İcraya Verilen Cariler, listed, and taken off again (Sil).</summary>
+    <Fact>
+    Public Sub Icraya_verilen_cari_avukatiyla_listelenir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("V")
+                            Dim A As GALBEREX.AVUKAT = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.AVUKAT)("MenuItem187")
+                            A.TextBox1.Text = KOD : A.B_BUL()
+                            A.TextBox2.Text = "Avukat " & KOD
+                            A.B_KAYIT.PerformClick()
+                            A.Close()
+                            Dim CARI As String = Belge_Yardim.Cari_Ac()
+                            Dim F As GALBEREX.AVUKAT_ICRA = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.AVUKAT_ICRA)("MenuItem190")
+                            F.T_CARI.Text = CARI
+                            F.ComboBox1.SelectedValue = KOD
+                            F.B_KAYIT.PerformClick()
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            Dim S As DataRow = L.Select("a_kod = '" & CARI & "'").Single()
+                            Assert.Equal("Avukat " & KOD, S("avukat_adi").ToString)
+                            F.DGV1.X_Secili_Satir = L.Rows.IndexOf(S)
+                            F.B_SIL.PerformClick()
+                            Assert.Empty(CType(F.DGV1.DataSource, DataTable).Select("a_kod = '" & CARI & "'"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Müşteri Devam Kontrol Sistemi writes the typed customer's arrival and leaving and lists them.</summary>
+    <Fact>
+    Public Sub Musteri_girisi_ve_cikisi_yazilir_ve_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim CARI As String = Belge_Yardim.Cari_Ac()
+                            Dim F As GALBEREX.GC_KONTROL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.GC_KONTROL)("MenuItem136")
+                            F.TextBox1.Text = CARI
+                            F.B_GIRIS.PerformClick()
+                            F.B_CIKIS.PerformClick()
+                            Dim L As DataTable = CType(F.DGV1.DataSource, DataTable)
+                            Assert.Equal("C G", String.Join(" ", L.Select("ckod = '" & CARI & "'").Select(Function(r) r("a_gc").ToString).OrderBy(Function(x) x)))
+                            F.Close()
+                        End Sub)
+    End Sub
+    ''' <summary>
+    ''' A customer whose document has a note to warn about is chosen on a sales invoice: the notes window (CARI_NOTLARI) shows the
+    ''' note, and "Bu not için uyarılmayacak" saved there turns the warning off.
+    ''' </summary>
+    <Fact>
+    Public Sub Uyarili_not_cari_secilince_gosterilir_ve_uyarisi_kaldirilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim CARI As String = Belge_Yardim.Cari_Ac()
+                            Dim ID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @K", "@K", CARI), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "stkhmas (a_tur, a_id, a_kod, a_tarih, a_cari_id) VALUES (12, -5000 - @C, @K, GETDATE(), @C)", "@C", ID, "@K", CARI)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nots (a_tur, a_id, a_not, a_uyar) VALUES (12, -5000 - @C, N'Dikkat', 1)", "@C", ID)
+                            Dim Eski As String = KUL.PRM_Uyari
+                            KUL.PRM_Uyari = XL_Evet
+                            Dim Not_ As String = ""
+                            Acilinca(Of GALBEREX.CARI_NOTLARI)(Sub(N)
+                                                                   N.DG1.CurrentCell = New DataGridCell(0, 7)
+                                                                   Not_ = N.TextBox1.Text
+                                                                   N.RadioButton2.Checked = True
+                                                                   N.Button3.PerformClick()
+                                                                   N.Button1.PerformClick()
+                                                               End Sub)
+                            Dim F As New GALBEREX.FATURA_SAT
+                            F.Show()
+                            F.TextBox19.Text = CARI
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Application.DoEvents()
+                            F.Close()
+                            KUL.PRM_Uyari = Eski
+                            Assert.Equal("Dikkat", Not_)
+                            Assert.Equal(0L, NULN(Oturum.Tablo("SELECT a_uyar FROM " & KUL.tper & "nots WHERE a_tur = 12 AND a_id = -5000 - @C", "@C", ID), 0, "a_uyar"))
+                        End Sub)
+    End Sub
+    ''' <summary>Sil deletes a card with only its opening balance, and refuses one that has a customer voucher.</summary>
+    <Fact>
+    Public Sub Devirli_kart_silinir_dekontlu_kart_silinmez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Dim KOD As String = Oturum.Kod("C"), DEKONTLU As String = Oturum.Kod("C")
+                            Kaydet(F, KOD, "Devirli " & KOD, "40")
+                            Dim ID As Long = CLng(NULN(Kaydet(F, DEKONTLU, "Dekontlu " & DEKONTLU), 0, "a_id"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_cari_id, a_mebla, a_gc, a_yer) SELECT 24, COALESCE(MAX(a_id), 0) + 100000, @C, 60, N'G', N'CARI' FROM " & KUL.tper & "nakitgc WHERE a_tur = 24", "@C", ID)
+                            Dim Kart As String = "SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @K"
+                            For Each K As String In {KOD, DEKONTLU}
+                                F.TextBox1.Text = K
+                                F.B_BUL.PerformClick()
+                                F.B_SIL.PerformClick()
+                            Next
+                            F.Close()
+                            Assert.Empty(Oturum.Tablo(Kart, "@K", KOD).Rows)
+                            Assert.Single(Oturum.Tablo(Kart, "@K", DEKONTLU).Rows)
+                        End Sub)
+    End Sub
+    ''' <summary>Tanımlı Adres: a neighbourhood of the chosen country, city, district and branch picked in CARI_ADRES2 becomes the card's address (a_mahid) and stays with the saved card.</summary>
+    <Fact>
+    Public Sub Tanimli_adres_secilip_karta_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim ID As Long = Oturum.Cari_Ac(KOD)
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            Dim MAH As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM tbl_mahalle"), 0, "N"))
+                            Acilinca(Of GALBEREX.CARI_ADRES2)(Sub(A)
+                                                                  Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_mahalle (a_id, a_sira, a_adi, a_ulkeid, a_ilid, a_ilceid, a_subeid) VALUES (@ID, 1, @AD, @U, @I, @C, @S)", "@ID", MAH, "@AD", "Mahalle " & KOD,
+                                                                      "@U", CLng(Val(A.ComboBox5.SelectedValue & "")), "@I", CLng(Val(A.ComboBox2.SelectedValue & "")), "@C", CLng(Val(A.ComboBox6.SelectedValue & "")), "@S", CLng(Val(A.ComboBox1.SelectedValue & "")))
+                                                                  ' the branch chosen again lists the neighbourhoods anew
+                                                                  Dim Sube As Integer = A.ComboBox1.SelectedIndex
+                                                                  A.ComboBox1.SelectedIndex = -1 : A.ComboBox1.SelectedIndex = Sube
+                                                                  A.ComboBox3.SelectedValue = CInt(MAH)
+                                                                  A.B_KAYIT.PerformClick()
+                                                              End Sub)
+                            F.TabControl1.SelectedTabPage = F.TabPage1
+                            F.B_Tan_Adres.PerformClick()
+                            Application.DoEvents()
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Assert.Equal(MAH, CLng(NULN(Oturum.Tablo("SELECT a_mahid FROM " & KUL.tfrm & "cari WHERE a_id = @C", "@C", ID), 0, "a_mahid")))
                         End Sub)
     End Sub
 End Class

@@ -132,4 +132,56 @@ Public Class KASA_Testleri
                             K.Close()
                         End Sub)
     End Sub
+    ''' <summary>"Fatura Kapat" of a purchase receipt (Alış Fişi, 71) pays it out of the cash box (30), as for a purchase invoice.</summary>
+    <Fact>
+    Public Sub Alis_fisi_kasadan_odenerek_kapatilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FATURA_AL
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 71
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Belge_Yardim.Cari_Ac()
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Belge_Yardim.Hucre_Yaz(F.XGrid1, 0, "skod", Belge_Yardim.Stok_Ac(10, 50))
+                            Belge_Yardim.Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 40)
+                            F.Button7.PerformClick()
+                            Acilinca(Of GALBEREX.FATURA_KAPAT)(Sub(K)
+                                                                   K.B_TAHSIL.PerformClick()
+                                                                   K.Close()
+                                                               End Sub)
+                            F.SimpleButton2.PerformClick()
+                            Dim ID As Long = CLng(Val(F.K_ID.Text))
+                            F.Close()
+                            Dim H As DataTable = Oturum.Tablo("SELECT a_tur, a_gc FROM " & KUL.tper & "nakitgc WHERE a_kasa_id IS NOT NULL AND a_yertur = 71 AND a_yerid = @ID", "@ID", ID)
+                            Assert.Equal(1, H.Rows.Count)
+                            Assert.Equal(30L, CLng(NULN(H, 0, "a_tur")))
+                        End Sub)
+    End Sub
+    ''' <summary>A customer ticked "İşlem Yapılamaz" in Cari İşlem Kontrol (from the firm card) takes no cash voucher.</summary>
+    <Fact>
+    Public Sub Islem_yapilamaz_isaretli_cariye_kasa_fisi_yazilmaz()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("K")
+                            Dim CARI As Long = Oturum.Cari_Ac(KOD)
+                            Dim Firma As New GALBEREX.FIRMA
+                            Firma.Show()
+                            Firma.SimpleButton2.PerformClick()
+                            Dim K As GALBEREX.Cari_Islem_Kontrol = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.Cari_Islem_Kontrol)().Last()
+                            K.TextBox1.Text = KOD
+                            K.B_LISTE.PerformClick()
+                            CType(K.DGV1.DataSource, DataTable).Rows(0)("İşlem Yapılamaz") = True
+                            K.B_KAYIT.PerformClick()
+                            K.Close()
+                            Firma.Close()
+                            Dim F As New GALBEREX.KASA_ISLEM
+                            F.Show()
+                            Tahsilat_Gir(F, KOD, "50")
+                            F.Close()
+                            Assert.Contains(KOD & " Cari " & KOD & " carisi ile işlem yapılamaz.", Oturum.Mesajlar)
+                            Assert.Empty(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "nakitgc WHERE a_cari_id = @ID", "@ID", CARI).Rows)
+                        End Sub)
+    End Sub
 End Class
