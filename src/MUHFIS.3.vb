@@ -95,7 +95,7 @@ Partial Public Class MUHFIS : Inherits System.Windows.Forms.Form
         Dim SQLCUM As String = ""
         Dim TBL As New DataTable
         Dim HSK As String
-        Dim HID, ORAN As Double
+        Dim HID As String, ORAN As Double
         Dim tutacak As Double
         Dim BORCTOPLAM, ALACAKTOPLAM As Double
         Dim sender As Object = New Object()
@@ -130,7 +130,7 @@ Partial Public Class MUHFIS : Inherits System.Windows.Forms.Form
         TBL = SQL_TABLO(SQLCUM, "T", False, False, False)
 
         If TBL.Rows.Count = 0 Then Exit Sub
-        HID = NULD(TBL, 0, "a_hpkod")
+        HID = NULA(TBL, 0, "a_hpkod")
         ORAN = NULD(TBL, 0, "a_oran")
 
 
@@ -191,7 +191,7 @@ Partial Public Class MUHFIS : Inherits System.Windows.Forms.Form
 
             SW = False
             T_TOPLAM_HESAPLA()
-            T_kalem_duzelt(AKATPS)
+            If XGrid1.X_NULN(AKATPS, "sira") = 0 Then T_kalem_ekle(AKATPS) Else T_kalem_duzelt(AKATPS)
         End If
 
 
@@ -221,7 +221,7 @@ Partial Public Class MUHFIS : Inherits System.Windows.Forms.Form
 
             SW = False
             T_TOPLAM_HESAPLA()
-            T_kalem_duzelt(AKATPS)
+            If XGrid1.X_NULN(AKATPS, "sira") = 0 Then T_kalem_ekle(AKATPS) Else T_kalem_duzelt(AKATPS)
             T_kalem_duzelt(AKATPS - 1)
 
         End If

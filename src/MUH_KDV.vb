@@ -11,5 +11,6 @@ Public Class MUH_KDV
         ID_VAR = False
         Alanlar.Add({"a_oran", "Oran", "N"})
         Alanlar.Add({"a_hpkod", "Hesap Kodu", "T"})
+        Sabitler.Add("a_gecerli", "E")
     End Sub
 End Class

@@ -128,6 +128,41 @@ Public Class Muhfis_Testleri
                             Assert.Equal(4, D.Rows.Cast(Of DataRow)().Select(Function(R) CInt(R("a_sira"))).Distinct().Count())
                         End Sub)
     End Sub
+    ''' <summary>Kdv Kartları (main menu) defines a VAT card of 18 on an account; the voucher's [F7] KDV lists it, and "KDV Ayır" splits the debit 1180 above into 1000 and a VAT line of 180 on that account.</summary>
+    <Fact>
+    Public Sub Kdv_karti_fiste_kdv_ayirir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KDV_KOD As String = Oturum.Kod("K")
+                            Dim KDV_HESAP As String = Hesap_Ac()
+                            Dim K As GALBEREX.MUH_KDV = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.MUH_KDV)("MenuItem88")
+                            K.TextBox1.Text = KDV_KOD : K.B_BUL()
+                            K.TextBox2.Text = "Kdv 18 " & KDV_KOD
+                            Dim Kutular = K.Panel2.Controls.OfType(Of TextBox)().Where(Function(T) T IsNot K.TextBox1 AndAlso T IsNot K.TextBox2).OrderBy(Function(T) T.TabIndex).ToList
+                            Kutular(0).Text = "18" : Kutular(1).Text = KDV_HESAP
+                            K.B_KAYIT.PerformClick()
+                            K.Close()
+
+                            Dim F As New GALBEREX.MUHFIS
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 45
+                            F.Button3.PerformClick()
+                            F.Button10.PerformClick()
+                            If F.XGrid1.Rows.Count = 0 Then F.XGrid1.GridView1.AddNewRow()
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Hesap_Ac())
+                            Hucre_Yaz(F.XGrid1, 0, "sborc", 1180)
+                            If F.XGrid1.Rows.Count < 2 Then F.XGrid1.GridView1.AddNewRow()
+                            F.XGrid1.GridView1.FocusedRowHandle = 1
+                            F.F7KDVToolStripMenuItem.PerformClick()
+                            F.ListBox1.SelectedValue = KDV_KOD
+                            Assert.Equal(KDV_KOD, F.ListBox1.SelectedValue)
+                            F.Button1.PerformClick()
+                            Assert.Equal(1000.0, F.XGrid1.X_NULD(0, "sborc"), 2)
+                            Assert.Equal(KDV_HESAP, F.XGrid1.X_NULA(1, "skod"))
+                            Assert.Equal(180.0, F.XGrid1.X_NULD(1, "sborc"), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
     ''' <summary>"Fiş Kopyala" copies an approved voucher unapproved: opened, given a number of its own and approved, it reaches the trial balance (mizdet).</summary>
     <Fact>
     Public Sub Kopyalanan_fis_acilip_onaylanir()
