@@ -110,4 +110,32 @@ Public Class Sistem_Testleri
                             Assert.Contains("Hareketleri Gösterilecek Stok Seçilmemiş", Oturum.Mesajlar)
                         End Sub)
     End Sub
+
+    ''' <summary>Meslek Tanımları (TANIM): a card saved and deleted is written to the firm's record log, and Kayıt Log (A_KAYLOG) lists it as deleted.</summary>
+    <Fact>
+    Public Sub Silinen_meslek_karti_kayit_logunda_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("M")
+                            Dim F As GALBEREX.TANIM = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.TANIM)("MenuItem23")
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Meslek " & KOD
+                            F.B_KAYIT.PerformClick()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "meslek WHERE a_kod = @KOD", "@KOD", KOD).Rows.Count)
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.B_SIL.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "meslek WHERE a_kod = @KOD", "@KOD", KOD).Rows.Count)
+                            F.Close()
+
+                            Dim L As GALBEREX.A_KAYLOG = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.A_KAYLOG)("MenuItem206")
+                            L.Button1.PerformClick()
+                            Dim Satir As DataRow = CType(L.XGrid1.DataSource, DataTable).Rows.Cast(Of DataRow)().Single(Function(R) R("a_kod").ToString = KOD)
+                            Assert.Equal("Silindi", Satir("a_islem").ToString)
+                            Assert.Equal("Meslek Kartı", Satir("a_sistem").ToString)
+                            Assert.Equal("ADMIN", Satir("ukod").ToString)
+                            L.Close()
+                        End Sub)
+    End Sub
 End Class

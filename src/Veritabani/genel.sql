@@ -138,21 +138,6 @@ CREATE TABLE [dbo].[tbl_kulparam] (
 );
 GO
 
-CREATE TABLE [dbo].[tbl_sillog] (
-    [a_firma] [int] NULL,
-    [a_modul] [nvarchar](255) NULL,
-    [a_islem] [nvarchar](255) NULL,
-    [a_tur] [int] NULL,
-    [a_id] [int] NULL,
-    [a_kod] [nvarchar](255) NULL,
-    [a_belgeno] [nvarchar](255) NULL,
-    [a_turadi] [nvarchar](255) NULL,
-    [a_ack] [nvarchar](max) NULL,
-    [a_user] [int] NULL,
-    [a_tarih] [datetime] NULL
-);
-GO
-
 CREATE TABLE [dbo].[tbl_earsivdurum] (
     [a_id] [int] NULL,
     [a_ack] [nvarchar](max) NULL

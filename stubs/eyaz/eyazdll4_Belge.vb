@@ -102,11 +102,11 @@ Namespace eyaz
             Return If(ad = "", id, ad)
         End Function
 
-        ''' <summary>Writes a deleted or cancelled document to the deletion log (tbl_sillog) with the user and the time.</summary>
+        ''' <summary>Writes a deleted or cancelled document to the firm's record log (kaylog, which A_KAYLOG lists) with the user, the day and the time.</summary>
         Public Sub Sil_Log(ByVal modul As String, ByVal islem As String, ByVal tur As Object, ByVal id As Object, ByVal kod As String, ByVal belge_no As String, ByVal tur_adi As String, ByVal aciklama As String)
-            Kos("INSERT INTO tbl_sillog (a_firma, a_modul, a_islem, a_tur, a_id, a_kod, a_belgeno, a_turadi, a_ack, a_user, a_tarih) VALUES (@FIRMA, @MODUL, @ISLEM, @TUR, @ID, @KOD, @BNO, @TURADI, @ACK, @USER, @TARIH)",
-                "@FIRMA", CLng(Val(KUL.FIRMA)), "@MODUL", modul, "@ISLEM", islem, "@TUR", CLng(Sayi(tur)), "@ID", CLng(Sayi(id)), "@KOD", Metin(kod), "@BNO", Metin(belge_no),
-                "@TURADI", Metin(tur_adi), "@ACK", Metin(aciklama), "@USER", CLng(Val(KUL.KOD)), "@TARIH", Date.Now)
+            Kos("INSERT INTO " & KUL.tfrm & "kaylog (a_sistem, a_islem, a_tur, a_id, a_kod, a_belge, a_adi, a_notlar, a_userid, a_starih, a_ssaat) VALUES (@MODUL, @ISLEM, @TUR, @ID, @KOD, @BNO, @TURADI, @ACK, @USER, @TARIH, @SAAT)",
+                "@MODUL", modul, "@ISLEM", islem, "@TUR", CLng(Sayi(tur)), "@ID", CLng(Sayi(id)), "@KOD", Metin(kod), "@BNO", Metin(belge_no),
+                "@TURADI", Metin(tur_adi), "@ACK", Metin(aciklama), "@USER", CLng(Val(KUL.KOD)), "@TARIH", Date.Today, "@SAAT", Date.Now.ToString("HH:mm:ss"))
         End Sub
 
         ''' <summary>The customer may be used: its card exists, is not blocked (a_bloke) and not passive (a_akpas); else a message and False.</summary>
