@@ -138,4 +138,92 @@ Public Class Sistem_Testleri
                             L.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Dışarıya Veri Transferi (SQL_DB) writes a table into a data store file; emptied, the table is filled again from the file by Dışarıdan Veri Transferi (SQL_DB_IC).</summary>
+    <Fact>
+    Public Sub Tablo_dosyaya_verilip_dosyadan_geri_alinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("V")
+                            Dim Tablo As String = KUL.tfrm & "meslek"
+                            Dim Dosya As String = IO.Path.Combine(IO.Path.GetTempPath(), KOD & ".vam")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & Tablo & " (a_id, a_kod, a_adi) VALUES (-1, @KOD, @ADI)", "@KOD", KOD, "@ADI", "Ad, 'tırnak' " & KOD)
+                            Dim Adet As Integer = Oturum.Tablo("SELECT a_id FROM " & Tablo).Rows.Count
+                            Dim F As GALBEREX.SQL_DB = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.SQL_DB)("MenuItem177")
+                            F.ComboBox1.SelectedValue = Tablo
+                            F.TextBox1.Text = Dosya
+                            F.Button1.PerformClick()
+                            F.Close()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & Tablo)
+                            Dim G As GALBEREX.SQL_DB_IC = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.SQL_DB_IC)("MenuItem179")
+                            G.TextBox1.Text = Dosya
+                            G.Button1.PerformClick()
+                            G.Close()
+                            IO.File.Delete(Dosya)
+                            Assert.Equal(Adet, Oturum.Tablo("SELECT a_id FROM " & Tablo).Rows.Count)
+                            Assert.Equal("Ad, 'tırnak' " & KOD, NULA(Oturum.Tablo("SELECT a_adi FROM " & Tablo & " WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_adi"))
+                        End Sub)
+    End Sub
+
+    ''' <summary>Bağlı Kullanıcılar (A_TINFO) lists the sign-in that GIRIS records (Giris_Cikis "G") as still connected, and after the exit ("C") as disconnected.</summary>
+    <Fact>
+    Public Sub Oturum_girisi_ve_cikisi_bagli_kullanicilarda_gorunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            GALBEREX.genel.Giris_Cikis("G")
+                            Dim PID As String = KUL.TPID
+                            Dim F As GALBEREX.A_TINFO = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.A_TINFO)("MenuItem218")
+                            Dim Bagli = Function() CType(F.DGV1.DataSource, DataTable).Rows.Cast(Of DataRow)().Count(Function(R) R("a_pid").ToString = PID)
+                            Assert.Equal(1, Bagli())
+                            GALBEREX.genel.Giris_Cikis("C")
+                            F.Button11.PerformClick()
+                            Assert.Equal(0, Bagli())
+                            F.ComboBox1.SelectedIndex = 2
+                            F.Button11.PerformClick()
+                            Assert.Equal(1, Bagli())
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Kısayol Tanımları (A_KISAYOL): a menu item put on shortcut 15 is opened by the main window's fifteenth shortcut button; Sil empties the slot.</summary>
+    <Fact>
+    Public Sub Kisayol_dugmesi_secilen_menuyu_acar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As GALBEREX.A_KISAYOL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.A_KISAYOL)("MenuItem208")
+                            F.ComboBox1.SelectedIndex = 14
+                            F.ComboBox2.SelectedIndex = F.ComboBox2.Items.IndexOf("Meslek Tanımları")
+                            F.B_KAYIT.PerformClick()
+                            Assert.Contains("15 - Meslek Tanımları", F.ListBox1.Items.Cast(Of Object).Select(Function(x) x.ToString))
+                            GALBEREX.genel.F_ANA.Button15.PerformClick()
+                            Dim T As GALBEREX.TANIM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.TANIM)().Single()
+                            Assert.Equal(KUL.tfrm & "meslek", T.TABLO)
+                            T.Close()
+                            F.B_SIL.PerformClick()
+                            Assert.DoesNotContain("15 - Meslek Tanımları", F.ListBox1.Items.Cast(Of Object).Select(Function(x) x.ToString))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Kayıt Adetleri (A_KAYADET): a cash collection voucher (29) of today counts once more under its type.</summary>
+    <Fact>
+    Public Sub Kayit_adetleri_bugunku_kasa_fisini_sayar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Adet = Function(K As GALBEREX.A_KAYADET) CType(K.DG1.DataSource, DataTable).Rows.Cast(Of DataRow)().Where(Function(R) CInt(R("a_id")) = 29).Sum(Function(R) CDbl(R("a_max")))
+                            Dim Once As Double = -1, Sonra As Double = -1
+                            Arayuz.Acilinca(Of GALBEREX.A_KAYADET)(Sub(K)
+                                                                        K.Button3.PerformClick()
+                                                                        Once = Adet(K)
+                                                                        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_tarih) VALUES (29, -1, @TARIH)", "@TARIH", Date.Today)
+                                                                        K.Button3.PerformClick()
+                                                                        Sonra = Adet(K)
+                                                                        Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "nakitgc WHERE a_tur = 29 AND a_id = -1")
+                                                                        K.Button1.PerformClick()
+                                                                    End Sub)
+                            GALBEREX.genel.F_ANA.Menu_Ogeleri(GALBEREX.genel.F_ANA.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem204").PerformClick()
+                            Application.DoEvents()
+                            Assert.Equal(Once + 1, Sonra)
+                        End Sub)
+    End Sub
 End Class
