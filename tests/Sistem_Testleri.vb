@@ -226,4 +226,59 @@ Public Class Sistem_Testleri
                             Assert.Equal(Once + 1, Sonra)
                         End Sub)
     End Sub
+
+    ''' <summary>Stok Arama Sırası (A_STOK_BUL, from the firm card): "Barkod" moved first and saved heads the stock look-up's search fields; the standard order loaded again restores it.</summary>
+    <Fact>
+    Public Sub Stok_arama_sirasi_kaydedilip_stok_aramada_kullanilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim K As GALBEREX.FIRMA = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.FIRMA)("MenuItem93")
+                            K.Button6.PerformClick()
+                            Dim F As GALBEREX.A_STOK_BUL = Application.OpenForms.OfType(Of GALBEREX.A_STOK_BUL)().Single()
+                            CType(F.DGV1.DataSource, DataTable).Select("a_baslik = 'Barkod'")(0)("a_sira") = 0
+                            F.Button3.PerformClick()
+                            Dim S As New GALBEREX.STOK_Y
+                            S.Show()
+                            Assert.Equal("Barkod", S.ComboBox1.Items(1))
+                            S.Close()
+                            F.RadioButton2.Checked = True
+                            F.Button1.PerformClick()
+                            Assert.Equal("Adı", CType(F.DGV1.DataSource, DataTable).Rows(0)("a_baslik"))
+                            F.Close()
+                            K.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Belge Numaraları (A_FISMAX): a counter's last number changed in the list is saved into the period's counter table.</summary>
+    <Fact>
+    Public Sub Belge_sayaci_degistirilip_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("S")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "maxid (a_tur, a_id, a_adi, a_max) VALUES (@KOD, -1, @KOD, 5)", "@KOD", KOD)
+                            Dim F As GALBEREX.A_FISMAX = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.A_FISMAX)("MenuItem189")
+                            Dim R As DataGridViewRow = F.DGV1.Rows.Cast(Of DataGridViewRow)().Single(Function(x) x.Cells("a_tur").Value.ToString = KOD)
+                            R.Cells("a_max").Value = 42
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Assert.Equal(42.0, NULN(Oturum.Tablo("SELECT a_max FROM " & KUL.tper & "maxid WHERE a_tur = @KOD", "@KOD", KOD), 0, "a_max"))
+                        End Sub)
+    End Sub
+
+    ''' <summary>İş Ajandası (Ajanda): a note a document leaves (Ajanda_Kayit) for a day of the coming month is listed, and Sil takes it away.</summary>
+    <Fact>
+    Public Sub Ajanda_belgenin_notunu_listeler_ve_siler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Not_ As String = "Tahsil " & Oturum.Kod("A")
+                            GALBEREX.AjandaIslem.Ajanda_Kayit(Date.Today.AddDays(5).ToString("dd.MM.yyyy"), 1, Not_, 24, -1)
+                            Dim F As GALBEREX.Ajanda = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.Ajanda)("MenuItem257")
+                            Dim Satir = Function() CType(F.XGrid1.DataSource, DataTable).Rows.Cast(Of DataRow)().ToList.FindIndex(Function(R) R("a_not").ToString = Not_)
+                            Assert.NotEqual(-1, Satir())
+                            F.XGrid1.X_Secili_Satir = Satir()
+                            F.B_SIL.PerformClick()
+                            Assert.Equal(-1, Satir())
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
