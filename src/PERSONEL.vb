@@ -63,8 +63,8 @@ Partial Public Class PERSONEL
         If SORU("Soru ?", "Kayıt Silinsin mi ?", "EH") = eyaz.eyazdll4.XL_Hayir Then Exit Sub
         SQ = ""
         SQ = "DELETE FROM " & KUL.tfrm & "personelizinleri"
-        ' Deletes the focused row, not every selected row.
-        SQ &= " WHERE a_id=" & XGrid1.X_NULN(XGrid1.GridView1.FocusedRowHandle, "a_id")
+        ' Deletes the focused row's leave (PIID; a_id is the person's), not every selected row.
+        SQ &= " WHERE a_id=" & XGrid1.X_NULN(XGrid1.GridView1.FocusedRowHandle, "PIID")
         ' The DELETE is sent only together with the refresh query, so it never runs when
         ' IzinDoldur's employee or date checks fail.
         IzinDoldur(SQ)

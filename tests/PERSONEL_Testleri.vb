@@ -105,4 +105,35 @@ Public Class PERSONEL_Testleri
                             P.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>İzinler on the personnel card: two leaves added are listed; Sil takes away the focused one, by its own id, and keeps the other.</summary>
+    <Fact>
+    Public Sub Izin_eklenir_ve_secilen_izin_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Dim F As GALBEREX.PERSONEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL)("MenuItem32")
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Personel " & KOD
+                            F.B_KAYIT.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTab = F.TabPage6
+                            For Each Izin As String() In {New String() {"01.03.2026", "05.03.2026", "Yıllık"}, New String() {"10.03.2026", "12.03.2026", "Mazeret"}}
+                                F.TB_BasTarih.TextBox1.Text = Izin(0) : F.TB_BitTarih.TextBox1.Text = Izin(1) : F.TM_ACK.Text = Izin(2)
+                                F.SimpleButton7.PerformClick()
+                            Next
+                            F.TB_BasTarih.TextBox1.Text = "01.03.2026"
+                            F.SimpleButton5.PerformClick()
+                            Dim L As DataTable = CType(F.XGrid1.DataSource, DataTable)
+                            Assert.Equal(2, L.Rows.Count)
+                            F.XGrid1.GridView1.FocusedRowHandle = L.Rows.IndexOf(L.Select("a_ack = 'Yıllık'")(0))
+                            F.SimpleButton6.PerformClick()
+                            Dim Kalan As DataTable = Oturum.Tablo("SELECT a_ack FROM " & KUL.tfrm & "personelizinleri WHERE a_perid = @P", "@P", CLng(Val(F.K_ID.Text)))
+                            Assert.Equal({"Mazeret"}, Kalan.Rows.Cast(Of DataRow)().Select(Function(R) R("a_ack").ToString).ToArray)
+                            Assert.Equal(1, CType(F.XGrid1.DataSource, DataTable).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
