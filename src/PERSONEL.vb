@@ -198,7 +198,7 @@ Partial Public Class PERSONEL
         Dim SQ As String = ""
         ' An edited percentage is written to the database as soon as the cell changes, with no
         ' confirmation.
-        If e.Column.Name = "a_yuzde" Then
+        If e.Column.FieldName = "a_yuzde" Then
             SQ = ""
             SQ = "UPDATE " & KUL.tfrm & "personel_stokgrup"
             SQ &= " SET "

@@ -136,4 +136,37 @@ Public Class PERSONEL_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Prim Yüzdeleri on the personnel card: a stock group's percentage added is listed with its group names; changed in the list it is saved; Sil takes the chosen row away.</summary>
+    <Fact>
+    Public Sub Stok_grubu_prim_yuzdesi_eklenir_degistirilir_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Dim GID As Integer = CInt(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS y FROM " & KUL.tfrm & "stoktur"), 0, "y"))
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "stoktur (a_id, a_adi) VALUES (@G, @KOD)", "@G", GID, "@KOD", KOD)
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "stoktur1 (a_id, a_gid, a_adi) VALUES (1, @G, @ALT)", "@G", GID, "@ALT", KOD & "A")
+                            Dim F As GALBEREX.PERSONEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL)("MenuItem32")
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Personel " & KOD
+                            F.B_KAYIT.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTab = F.TabPage7
+                            F.ComboBox8.SelectedValue = GID
+                            F.TNsayi1.TextBox1.Text = "5"
+                            F.SimpleButton8.PerformClick()
+                            Dim Yuzde = Function() Oturum.Tablo("SELECT a_yuzde FROM " & KUL.tfrm & "personel_stokgrup WHERE a_personel_id = @P", "@P", CLng(Val(F.K_ID.Text)))
+                            Dim R As DataRow = CType(F.XGrid2.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                            Assert.Equal(KOD & "A", R("a_adi1").ToString)
+                            Assert.Equal(5.0, NULD(Yuzde(), 0, "a_yuzde"))
+                            Belge_Yardim.Hucre_Yaz(F.XGrid2, 0, "a_yuzde", 7)
+                            Assert.Equal(7.0, NULD(Yuzde(), 0, "a_yuzde"))
+                            F.XGrid2.GridView1.SelectRow(0)
+                            F.SimpleButton9.PerformClick()
+                            Assert.Empty(Yuzde().Rows)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
