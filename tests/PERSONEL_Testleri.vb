@@ -169,4 +169,31 @@ Public Class PERSONEL_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Giriş / çıkış saatleri on the personnel card: a day's hours entered by hand are listed as a hand entry; Sil takes the focused one away.</summary>
+    <Fact>
+    Public Sub Elle_giris_cikis_saati_eklenir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Dim F As GALBEREX.PERSONEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL)("MenuItem32")
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Personel " & KOD
+                            F.B_KAYIT.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTab = F.TabPage5
+                            F.TbGirTar.TextBox1.Text = "02.03.2026" : F.TbSaat1.TextBox1.Text = "08:30" : F.TbSaat2.TextBox1.Text = "17:15"
+                            F.SimpleButton2.PerformClick()
+                            Dim R As DataRow = CType(F.DGV2.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                            Assert.Equal(New Date(2026, 3, 2), CDate(R("a_tarih")))
+                            Assert.Equal(New TimeSpan(17, 15, 0), CDate(R("a_ciksaat")).TimeOfDay)
+                            Assert.Equal("1", R("a_ellegiris").ToString)
+                            F.DGV2.GridView1.FocusedRowHandle = 0
+                            F.SimpleButton3.PerformClick()
+                            Assert.Empty(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "personelgiriscikis WHERE a_userid = @P", "@P", CLng(Val(F.K_ID.Text))).Rows)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
