@@ -105,4 +105,95 @@ Public Class PERSONEL_Testleri
                             P.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>İzinler on the personnel card: two leaves added are listed; Sil takes away the focused one, by its own id, and keeps the other.</summary>
+    <Fact>
+    Public Sub Izin_eklenir_ve_secilen_izin_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Dim F As GALBEREX.PERSONEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL)("MenuItem32")
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Personel " & KOD
+                            F.B_KAYIT.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTab = F.TabPage6
+                            For Each Izin As String() In {New String() {"01.03.2026", "05.03.2026", "Yıllık"}, New String() {"10.03.2026", "12.03.2026", "Mazeret"}}
+                                F.TB_BasTarih.TextBox1.Text = Izin(0) : F.TB_BitTarih.TextBox1.Text = Izin(1) : F.TM_ACK.Text = Izin(2)
+                                F.SimpleButton7.PerformClick()
+                            Next
+                            F.TB_BasTarih.TextBox1.Text = "01.03.2026"
+                            F.SimpleButton5.PerformClick()
+                            Dim L As DataTable = CType(F.XGrid1.DataSource, DataTable)
+                            Assert.Equal(2, L.Rows.Count)
+                            F.XGrid1.GridView1.FocusedRowHandle = L.Rows.IndexOf(L.Select("a_ack = 'Yıllık'")(0))
+                            F.SimpleButton6.PerformClick()
+                            Dim Kalan As DataTable = Oturum.Tablo("SELECT a_ack FROM " & KUL.tfrm & "personelizinleri WHERE a_perid = @P", "@P", CLng(Val(F.K_ID.Text)))
+                            Assert.Equal({"Mazeret"}, Kalan.Rows.Cast(Of DataRow)().Select(Function(R) R("a_ack").ToString).ToArray)
+                            Assert.Equal(1, CType(F.XGrid1.DataSource, DataTable).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Prim Yüzdeleri on the personnel card: a stock group's percentage added is listed with its group names; changed in the list it is saved; Sil takes the chosen row away.</summary>
+    <Fact>
+    Public Sub Stok_grubu_prim_yuzdesi_eklenir_degistirilir_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Dim GID As Integer = CInt(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS y FROM " & KUL.tfrm & "stoktur"), 0, "y"))
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "stoktur (a_id, a_adi) VALUES (@G, @KOD)", "@G", GID, "@KOD", KOD)
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "stoktur1 (a_id, a_gid, a_adi) VALUES (1, @G, @ALT)", "@G", GID, "@ALT", KOD & "A")
+                            Dim F As GALBEREX.PERSONEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL)("MenuItem32")
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Personel " & KOD
+                            F.B_KAYIT.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTab = F.TabPage7
+                            F.ComboBox8.SelectedValue = GID
+                            F.TNsayi1.TextBox1.Text = "5"
+                            F.SimpleButton8.PerformClick()
+                            Dim Yuzde = Function() Oturum.Tablo("SELECT a_yuzde FROM " & KUL.tfrm & "personel_stokgrup WHERE a_personel_id = @P", "@P", CLng(Val(F.K_ID.Text)))
+                            Dim R As DataRow = CType(F.XGrid2.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                            Assert.Equal(KOD & "A", R("a_adi1").ToString)
+                            Assert.Equal(5.0, NULD(Yuzde(), 0, "a_yuzde"))
+                            Belge_Yardim.Hucre_Yaz(F.XGrid2, 0, "a_yuzde", 7)
+                            Assert.Equal(7.0, NULD(Yuzde(), 0, "a_yuzde"))
+                            F.XGrid2.GridView1.SelectRow(0)
+                            F.SimpleButton9.PerformClick()
+                            Assert.Empty(Yuzde().Rows)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Giriş / çıkış saatleri on the personnel card: a day's hours entered by hand are listed as a hand entry; Sil takes the focused one away.</summary>
+    <Fact>
+    Public Sub Elle_giris_cikis_saati_eklenir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Dim F As GALBEREX.PERSONEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL)("MenuItem32")
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Personel " & KOD
+                            F.B_KAYIT.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTab = F.TabPage5
+                            F.TbGirTar.TextBox1.Text = "02.03.2026" : F.TbSaat1.TextBox1.Text = "08:30" : F.TbSaat2.TextBox1.Text = "17:15"
+                            F.SimpleButton2.PerformClick()
+                            Dim R As DataRow = CType(F.DGV2.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                            Assert.Equal(New Date(2026, 3, 2), CDate(R("a_tarih")))
+                            Assert.Equal(New TimeSpan(17, 15, 0), CDate(R("a_ciksaat")).TimeOfDay)
+                            Assert.Equal("1", R("a_ellegiris").ToString)
+                            F.DGV2.GridView1.FocusedRowHandle = 0
+                            F.SimpleButton3.PerformClick()
+                            Assert.Empty(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "personelgiriscikis WHERE a_userid = @P", "@P", CLng(Val(F.K_ID.Text))).Rows)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
