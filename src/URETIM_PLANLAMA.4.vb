@@ -52,8 +52,8 @@ Partial Public Class URETIM_PLANLAMA
         SQL &= " N'" & Date.Now.ToShortTimeString & "' AS a_mtime, "
         SQL &= " " & Plan_Det_ID & " AS a_planid, "
         SQL &= " 1 AS a_onay, "
-        SQL &= " " & AKasa_ID & " AS a_gdepo, "
-        SQL &= " " & ABanka_ID & " AS a_cdepo "
+        SQL &= " " & G_DEPO & " AS a_gdepo, "
+        SQL &= " " & C_DEPO & " AS a_cdepo "
 
         If SQL_KOS(SQL) = True Then
 

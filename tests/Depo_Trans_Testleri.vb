@@ -4,7 +4,7 @@ Imports eyaz.eyazdll4
 Public Class Depo_Trans_Testleri
 
     ''' <summary>A warehouse of its own (the ambar table's a_id is not an identity, so the next id is taken).</summary>
-    Private Function Depo_Ac() As Long
+    Friend Shared Function Depo_Ac() As Long
         Dim Kod As String = Oturum.Kod("A")
         Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "ambar (a_id, a_kod, a_adi) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @ADI FROM " & KUL.tfrm & "ambar",
             "@KOD", Kod, "@ADI", "Test Depo " & Kod)
@@ -17,7 +17,7 @@ Public Class Depo_Trans_Testleri
     End Function
 
     ''' <summary>The warehouse picked in a list by its name, as a user picks it.</summary>
-    Private Sub Sec(ByVal CB As ComboBox, ByVal Depo As Long)
+    Friend Shared Sub Sec(ByVal CB As ComboBox, ByVal Depo As Long)
         CB.SelectedIndex = CB.FindStringExact(VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_adi", Depo))
         Assert.NotEqual(-1, CB.SelectedIndex)
     End Sub

@@ -92,4 +92,67 @@ Public Class Uretim_Testleri
                             Y.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>A slip found in the list (Bul) by its tree, opened (İncele) and deleted (Sil).</summary>
+    <Fact>
+    Public Sub Listede_bulunan_fis_incelenir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim AGAC As String = Oturum.Kod("A"), NO As String = Oturum.Kod("U")
+                            Agac_Kaydet(AGAC, Belge_Yardim.Stok_Ac(18, 0), Belge_Yardim.Stok_Ac(18, 10))
+                            Dim U As GALBEREX.URETIM_ISLEM = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.URETIM_ISLEM)("MenuItem323")
+                            U.TextBox6.Text = AGAC
+                            Olay_Yardim.Birak(U.TextBox6)
+                            U.TextBox7.Text = NO
+                            U.TNsayi10.TextBox1.Text = "5"
+                            U.SimpleButton3.PerformClick()
+                            U.TabControl1.SelectedIndex = 0
+                            U.TextBox3.Text = AGAC
+                            U.Button2.PerformClick()
+                            U.DGV1.CurrentCell = U.DGV1.Rows(0).Cells("a_islemno")
+                            U.Button4.PerformClick()
+                            Assert.Equal(NO, U.TextBox7.Text)
+                            U.Button13.PerformClick()
+                            U.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "uretimgc WHERE a_islemno = @NO", "@NO", NO).Rows.Count)
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A plan (URETIM_PLANLAMA) with its own warehouses; a realized line makes its production order, which the
+    ''' production slip's list opens (İncele) with the plan's warehouses.
+    ''' </summary>
+    <Fact>
+    Public Sub Planin_uretim_emri_planin_depolariyla_incelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim AGAC As String = Oturum.Kod("A")
+                            Agac_Kaydet(AGAC, Belge_Yardim.Stok_Ac(18, 0), Belge_Yardim.Stok_Ac(18, 10))
+                            Dim GD As Long = Depo_Trans_Testleri.Depo_Ac(), CD As Long = Depo_Trans_Testleri.Depo_Ac()
+                            Dim P As GALBEREX.URETIM_PLANLAMA = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.URETIM_PLANLAMA)("MenuItem324")
+                            P.B_EKLE.PerformClick()
+                            P.TM_KOD.Metin.Text = Oturum.Kod("P")
+                            P.TB_UAID.Metin.Text = AGAC
+                            GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(P.TB_UAID.Metin, New Object() {EventArgs.Empty})
+                            P.TN_MIKTAR.TextBox1.Text = "10"
+                            Depo_Trans_Testleri.Sec(P.G_depo, GD)
+                            Depo_Trans_Testleri.Sec(P.C_depo, CD)
+                            P.B_KAYDET.PerformClick()
+                            P.XGrid2.GridView1.AddNewRow()
+                            Belge_Yardim.Hucre_Yaz(P.XGrid2, 0, "TAR", Date.Today)
+                            Belge_Yardim.Hucre_Yaz(P.XGrid2, 0, "GERCEK", 4.0)
+                            P.B_KAYDET.PerformClick()
+                            Dim EMIR As Long = P.XGrid2.X_NULN(0, "EMIRID")
+                            P.Close()
+                            Dim U As GALBEREX.URETIM_ISLEM = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.URETIM_ISLEM)("MenuItem323")
+                            U.TabControl1.SelectedIndex = 0
+                            U.ComboBox3.SelectedValue = 64
+                            U.TextBox4.Text = "UP-" & EMIR
+                            U.Button2.PerformClick()
+                            U.DGV1.CurrentCell = U.DGV1.Rows(0).Cells("a_islemno")
+                            U.Button4.PerformClick()
+                            Assert.Equal({GD, CD}, {CLng(U.G_depo.SelectedValue), CLng(U.C_depo.SelectedValue)})
+                            U.Close()
+                        End Sub)
+    End Sub
 End Class
