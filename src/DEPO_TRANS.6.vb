@@ -387,6 +387,7 @@ Partial Public Class DEPO_TRANS
         F_STOKSORULAN.Cari_ID = 0
         F_STOKSORULAN.FTUR = 49
         F_STOKSORULAN.Tarih = TextBox5.Text
+        F_STOKSORULAN.Visible = True
         F_STOKSORULAN.HareketBulGetir()
     End Sub
 End Class

@@ -140,4 +140,24 @@ Public Class Depo_Trans_Testleri
                             Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stokdeg WHERE a_ambid = @DEPO", "@DEPO", Eski).Rows.Count)
                         End Sub)
     End Sub
+
+    ''' <summary>"Sorulan Ürünler" on a line shows what customers asked for of the line's stock.</summary>
+    <Fact>
+    Public Sub Satirin_sorulan_urunleri_gosterilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(20, 10)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stoksoru (a_id, a_kod, a_adi, a_tarih, a_adet) VALUES (-1, @K, @K, @T, 2)", "@K", Stok, "@T", Date.Today)
+                            Dim F As New GALBEREX.DEPO_TRANS
+                            F.Show()
+                            F.Button3.PerformClick()
+                            Hucre_Yaz(F.XDG2, 0, "skod", Stok)
+                            F.Button18.PerformClick()
+                            Dim S As GALBEREX.Sorulan_Urun = GALBEREX.genel.F_STOKSORULAN
+                            Assert.True(S.Visible)
+                            Assert.Equal(Stok, NULA(S.XGrid2, 0, "a_kod"))
+                            S.Visible = False
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
