@@ -217,4 +217,35 @@ Public Class STOK_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A stock type (Stok Türleri Tanıtma, STOKTUR) with its VAT rates: a new card that takes the type gets the rates and
+    ''' is listed under the type in the stock list's group tree (STOK_Y).
+    ''' </summary>
+    <Fact>
+    Public Sub Stok_turu_oranlariyla_yeni_karta_gelir_ve_grup_agacinda_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim TUR As String = "Tür " & Oturum.Kod("T"), KOD As String = Oturum.Kod("S")
+                            Dim T As GALBEREX.STOKTUR = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.STOKTUR)("MenuItem130")
+                            T.TextBox1.Text = TUR : T.TextBox2.Text = TUR
+                            Dim Oranlar As List(Of TextBox) = T.Panel2.Controls.OfType(Of TextBox)().Where(Function(x) x IsNot T.TextBox1 AndAlso x IsNot T.TextBox2).ToList()
+                            Oranlar(0).Text = "8" : Oranlar(1).Text = "10"
+                            T.B_KAYIT.PerformClick()
+                            T.Close()
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            F.ComboBox3.SelectedIndex = F.ComboBox3.FindStringExact(TUR)
+                            Assert.Equal({"8", "10"}, {F.TextBox10.Text, F.TextBox11.Text})
+                            Kart_Kaydet(F, KOD, "Kart " & KOD)
+                            F.Close()
+                            Dim Y As New GALBEREX.STOK_Y
+                            Y.Show()
+                            Y.Button1.PerformClick()
+                            Y.TV1.SelectedNode = Y.TV1.Nodes("0").Nodes.Cast(Of TreeNode)().Single(Function(x) x.Text = TUR)
+                            Dim L As DataTable = Y.DGV1.DataSource
+                            Y.Close()
+                            Assert.Equal(1, L.Rows.Count)
+                            Assert.Equal(KOD, NULA(L, 0, "a_kod"))
+                        End Sub)
+    End Sub
 End Class

@@ -174,4 +174,82 @@ Public Class Stok_Arac_Testleri
                             S.Visible = False
                         End Sub)
     End Sub
+
+    ''' <summary>A lot taken in on a stock in slip (its line's "Seri Lot Çıkışı") is found by the lot query (STOK_LOT_SOR) among the entries.</summary>
+    <Fact>
+    Public Sub Lot_sorgusu_giris_fisindeki_lotu_bulur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10), LOT As String = Oturum.Kod("L")
+                            Dim G As GALBEREX.STOK_ISLEM_G = Stok_Islem_Testleri.Giris_Fisi(KOD)
+                            Arayuz.Acilinca(Of GALBEREX.STOK_LOT_GIR)(Sub(L)
+                                                                         Belge_Yardim.Hucre_Yaz(L.DGV1, 0, "a_lotno", LOT)
+                                                                         Belge_Yardim.Hucre_Yaz(L.DGV1, 0, "a_giren", 3.0)
+                                                                         L.B_KAYIT.PerformClick()
+                                                                         L.Close()
+                                                                     End Sub)
+                            G.ComboBox7.Text = "Seri Lot Çıkışı"
+                            G.SimpleButton2.PerformClick()
+                            Application.DoEvents()
+                            G.Close()
+                            Dim F As GALBEREX.STOK_LOT_SOR = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.STOK_LOT_SOR)("MenuItem231")
+                            F.CB_Hareket.SelectedValue = 1
+                            F.TM_LotNO.Metin.Text = LOT
+                            F.Btn_Bul.PerformClick()
+                            Dim T As DataTable = F.DGV1.DataSource
+                            F.Close()
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal({KOD, "3"}, {NULA(T, 0, "a_kod"), NULA(T, 0, "a_lotadet")})
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The scale's PLU file: PLU Gönder (PLU_AT) writes the cards that carry a PLU number; PLU Al (PLU_AL) reads such a file
+    ''' back and writes each line's price onto its card.
+    ''' </summary>
+    <Fact>
+    Public Sub Plu_dosyasi_gonderilir_ve_fiyati_geri_alinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_tplu = @P WHERE a_kod = @K", "@P", KOD, "@K", KOD)
+                            Dim A As GALBEREX.PLU_AT = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PLU_AT)("MenuItem125")
+                            Dim Satir As String = A.PLU_Satirlari(A.Listele()).Single(Function(x) x.StartsWith(KOD & ";"))
+                            A.Close()
+                            Assert.Equal(KOD & ";" & KOD & ";Test Stok " & KOD & ";10.00", Satir)
+                            Dim L As GALBEREX.PLU_AL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PLU_AL)("MenuItem131")
+                            Assert.Equal(1, L.Aktar(L.PLU_Oku({Satir.Replace(";10.00", ";12.50")})))
+                            L.Close()
+                            Assert.Equal(12.5, NULD(Oturum.Tablo("SELECT a_sfiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", KOD), 0, "a_sfiyat"))
+                        End Sub)
+    End Sub
+
+    ''' <summary>A card found by its barcode in Stok Sorgulama (STOK_SORGU), listed in Stok Barkod Tanımları (S_BARKOD) and printed on the price labels (STOK_FETIKET).</summary>
+    <Fact>
+    Public Sub Barkodlu_kart_sorgulanir_ve_etiketi_basilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10), BARKOD As String = Oturum.Kod("8")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_barkod = @B WHERE a_kod = @K", "@B", BARKOD, "@K", KOD)
+                            Dim S As GALBEREX.STOK_SORGU = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.STOK_SORGU)("MenuItem195")
+                            S.TextBox1.Text = BARKOD
+                            Dim T As DataTable = S.Listele()
+                            S.Close()
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(KOD, NULA(T, 0, "a_kod"))
+                            Dim B As GALBEREX.S_BARKOD = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.S_BARKOD)("MenuItem126")
+                            B.TextBox1.Text = KOD
+                            Assert.Equal(BARKOD, NULA(B.Listele(), 0, "a_barkod"))
+                            B.Close()
+                            Dim E As GALBEREX.STOK_FETIKET = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.STOK_FETIKET)("MenuItem44")
+                            E.TextBox1.Text = BARKOD
+                            E.Listele()
+                            E.B_YAZ.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal("r_fetiket.frx", R.R_DOSYA)
+                            Assert.Equal(10.0, NULD(R.R_VERI, 0, "a_sfiyat"))
+                            R.Close()
+                            E.Close()
+                        End Sub)
+    End Sub
 End Class

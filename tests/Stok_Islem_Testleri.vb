@@ -117,7 +117,7 @@ Public Class Stok_Islem_Testleri
     End Sub
 
     ''' <summary>A line typed into a new stock in slip: quantity 3 at the unit price 7.5 typed over the card's.</summary>
-    Private Shared Function Giris_Fisi(ByVal KOD As String) As GALBEREX.STOK_ISLEM_G
+    Friend Shared Function Giris_Fisi(ByVal KOD As String) As GALBEREX.STOK_ISLEM_G
         Dim G As New GALBEREX.STOK_ISLEM_G
         G.Show()
         G.Button3.PerformClick()
