@@ -248,4 +248,72 @@ Public Class STOK_Testleri
                             Assert.Equal(KOD, NULA(L, 0, "a_kod"))
                         End Sub)
     End Sub
+
+    ''' <summary>An additional barcode typed on a saved card is listed with it, refused on another card, and removed.</summary>
+    <Fact>
+    Public Sub Ek_barkod_eklenir_baska_kartta_reddedilir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim BARKOD As String = Oturum.Kod("9"), SQL As String = "SELECT a_sid FROM " & KUL.tfrm & "stoklot WHERE a_lotadi = @B"
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Dim ID As Long = CLng(NULN(Kart_Kaydet(F, Oturum.Kod("S"), "Ek Barkod"), 0, "a_id"))
+                            F.TabControl1.SelectedTabPage = F.TabPage2
+                            F.TextBox64.Text = BARKOD
+                            F.Button31.PerformClick()
+                            Assert.Equal(1, F.DG3.RowCount)
+                            F.B_YENI.PerformClick()
+                            Kart_Kaydet(F, Oturum.Kod("S"), "Ek Barkod 2")
+                            F.TabControl1.SelectedTabPage = F.TabPage2
+                            F.TextBox64.Text = BARKOD
+                            F.Button31.PerformClick()
+                            Assert.Equal({ID}, Oturum.Tablo(SQL, "@B", BARKOD).Rows.Cast(Of DataRow)().Select(Function(x) CLng(x("a_sid"))).ToArray())
+                            F.TextBox1.Text = NULA(Oturum.Tablo("SELECT a_kod FROM " & KUL.tfrm & "stok WHERE a_id = @ID", "@ID", ID), 0, "a_kod")
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage2
+                            F.Button32.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo(SQL, "@B", BARKOD).Rows.Count)
+                        End Sub)
+    End Sub
+
+    ''' <summary>Kopyala on a card and Yapıştır on a new one with its own code: the new card is saved with the copied name, unit and price.</summary>
+    <Fact>
+    Public Sub Kopyalanan_kart_yeni_koduyla_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("S")
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            F.TextBox16.Text = "12.5"
+                            Kart_Kaydet(F, Oturum.Kod("S"), "Kopya " & KOD)
+                            F.TabControl1.SelectedTabPage = F.TabPage3
+                            F.B_KOPYALA.PerformClick()
+                            F.B_YENI.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_YAPISTIR.PerformClick()
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_adi, a_birim, a_sfiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", KOD)
+                            Assert.Equal({"Kopya " & KOD, "ADET", "12.5"}, {NULA(T, 0, "a_adi"), NULA(T, 0, "a_birim"), NULA(T, 0, "a_sfiyat")})
+                        End Sub)
+    End Sub
+
+    ''' <summary>The card's maximum and minimum (Uygula) go into its row of the warehouse selected in its warehouse list.</summary>
+    <Fact>
+    Public Sub Depo_seviyeleri_secili_depoya_uygulanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Dim ID As Long = CLng(NULN(Kart_Kaydet(F, Oturum.Kod("S"), "Seviye"), 0, "a_id"))
+                            Dim DEPO As Long = F.XGrid3.X_NULN(F.XGrid3.X_Secili_Satir, "a_id")
+                            F.TabControl1.SelectedTabPage = F.TabPage0
+                            F.TextBox14.Text = "20" : F.TextBox15.Text = "3"
+                            F.B_DIG_UYGULA.PerformClick()
+                            F.Close()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_minstok, a_maxstok FROM " & KUL.tfrm & "stokdeg WHERE a_id = @ID AND a_ambid = @A", "@ID", ID, "@A", DEPO)
+                            Assert.Equal({3.0, 20.0}, {NULD(T, 0, "a_minstok"), NULD(T, 0, "a_maxstok")})
+                        End Sub)
+    End Sub
 End Class
