@@ -316,4 +316,28 @@ Public Class STOK_Testleri
                             Assert.Equal({3.0, 20.0}, {NULD(T, 0, "a_minstok"), NULD(T, 0, "a_maxstok")})
                         End Sub)
     End Sub
+
+    ''' <summary>The card's movement analysis (İşlemi Gerçekleştir): all entries list its stock in slip, all exits its stock out slip.</summary>
+    <Fact>
+    Public Sub Kartin_tum_giris_ve_cikislari_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Stok_Islem_Testleri.Giris_Fisi(KOD).Close()
+                            Stok_Islem_Testleri.Cikis_Fisi(KOD).Close()
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            For Each K In {New With {.Islem = LX_TUMGIRIS, .Evrak = "Stok Giriş Fişi"}, New With {.Islem = LX_TUMCIKIS, .Evrak = "Stok Çıkış Fişi"}}
+                                F.TabControl1.SelectedTabPage = F.TabPage5
+                                F.ComboBox15.Text = K.Islem
+                                F.B_ISLEM_GERCEK.PerformClick()
+                                Dim T As DataTable = F.DGV2.DataSource
+                                Assert.Equal(1, T.Rows.Count)
+                                Assert.Equal({K.Evrak, "3"}, {NULA(T, 0, "Evrak_Adi"), NULA(T, 0, "Miktar")})
+                            Next
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
