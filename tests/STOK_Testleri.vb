@@ -340,4 +340,49 @@ Public Class STOK_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>An alternative picked from the stock list (Ekle) is kept with the card and removed (Sil).</summary>
+    <Fact>
+    Public Sub Alternatif_stok_eklenir_ve_cikarilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10), ALT As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage6
+                            Arayuz.Acilinca(Of GALBEREX.STOK_Y)(Sub(S)
+                                                                    S.TextBox1.Text = "Test Stok " & ALT
+                                                                    S.XBUL.PerformClick()
+                                                                    S.XSEC.PerformClick()
+                                                                End Sub)
+                            F.Button24.PerformClick()
+                            Assert.Equal(ALT, F.DGV5.X_NULA(0, "a_kod"))
+                            F.Button23.PerformClick()
+                            Dim SAYI As Integer = F.DGV5.RowCount
+                            F.Close()
+                            Assert.Equal(0, SAYI)
+                        End Sub)
+    End Sub
+
+    ''' <summary>The card's orders page (Listele) lists its open received order with what is left of it.</summary>
+    <Fact>
+    Public Sub Kartin_acik_siparisi_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Belge_Yardim.Siparis_Ac(33, Belge_Yardim.Cari_Ac(), KOD, 5, 10)
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage19
+                            F.SimpleButton25.PerformClick()
+                            Dim T As DataTable = F.XGrid7.DataSource
+                            F.Close()
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(5.0, NULD(T, 0, "a_kalan"))
+                        End Sub)
+    End Sub
 End Class
