@@ -314,4 +314,42 @@ Public Class Stok_Islem_Testleri
                             Assert.Contains("Parti No : 001", Etiket)
                         End Sub)
     End Sub
+
+    ''' <summary>
+    ''' A count of a depot that holds 4 of a stock (moved in by a transfer): Sayılmayanları Bul lists the stock, Fişe Aktar
+    ''' writes it to the count as 0 counted, and the approval takes the 4 out of the depot.
+    ''' </summary>
+    <Fact>
+    Public Sub Sayilmayan_stok_sayima_aktarilir_onayla_sifirlanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cikis As Long = Depo_Trans_Testleri.Depo_Ac(), DEPO As Long = Depo_Trans_Testleri.Depo_Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim T As New GALBEREX.DEPO_TRANS
+                            T.Show()
+                            T.Button3.PerformClick()
+                            Depo_Trans_Testleri.Sec(T.CDEPO, Cikis)
+                            Depo_Trans_Testleri.Sec(T.GDEPO, DEPO)
+                            Belge_Yardim.Hucre_Yaz(T.XDG2, 0, "skod", KOD)
+                            Belge_Yardim.Hucre_Yaz(T.XDG2, 0, "sbrmmik", 4)
+                            T.BFis_Kaydet.PerformClick()
+                            T.Close()
+                            Dim NO As Long = CLng(NULN(Oturum.Tablo("SELECT MAX(a_id) AS M FROM " & KUL.tper & "stsaymas"), 0, "M")) + 1
+                            Dim F As New GALBEREX.STOK_SAYIM
+                            F.Show()
+                            F.TabControl1.SelectedIndex = 1
+                            F.TextBox3.Text = NO
+                            F.HL_LISTE1.T_Kod.Text = VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_kod", DEPO)
+                            Olay_Yardim.Birak(F.HL_LISTE1.T_Kod)
+                            F.Button7.PerformClick()
+                            F.Button16.PerformClick()
+                            F.Button19.PerformClick()
+                            F.Button1.PerformClick()
+                            F.Close()
+                            Dim L As DataTable = Oturum.Tablo("SELECT a_mevcut, a_sayilan, a_miktar FROM " & KUL.tper & "stsaydet WHERE a_id = @ID", "@ID", NO)
+                            Assert.Equal(1, L.Rows.Count)
+                            Assert.Equal({4.0, 0.0, -4.0}, {NULD(L, 0, "a_mevcut"), NULD(L, 0, "a_sayilan"), NULD(L, 0, "a_miktar")})
+                            Assert.Equal(0.0, NULD(Oturum.Tablo("SELECT a_kalan FROM " & KUL.tfrm & "stokdeg WHERE a_id = @S AND a_ambid = @D", "@S", Stok_Id(KOD), "@D", DEPO), 0, "a_kalan"))
+                        End Sub)
+    End Sub
 End Class
