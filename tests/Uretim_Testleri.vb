@@ -118,10 +118,24 @@ Public Class Uretim_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>
-    ''' A plan (URETIM_PLANLAMA) with its own warehouses; a realized line makes its production order, which the
-    ''' production slip's list opens (İncele) with the plan's warehouses.
-    ''' </summary>
+    ''' <summary>A plan (URETIM_PLANLAMA, from the main menu) of 10 on tree AGAC between the warehouses GD and CD, with a realized line of 4; its production order's id.</summary>
+    Private Shared Function Planli_Emir(ByVal P As GALBEREX.URETIM_PLANLAMA, ByVal AGAC As String, ByVal GD As Long, ByVal CD As Long) As Long
+        P.B_EKLE.PerformClick()
+        P.TM_KOD.Metin.Text = Oturum.Kod("P")
+        P.TB_UAID.Metin.Text = AGAC
+        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(P.TB_UAID.Metin, New Object() {EventArgs.Empty})
+        P.TN_MIKTAR.TextBox1.Text = "10"
+        Depo_Trans_Testleri.Sec(P.G_depo, GD)
+        Depo_Trans_Testleri.Sec(P.C_depo, CD)
+        P.B_KAYDET.PerformClick()
+        P.XGrid2.GridView1.AddNewRow()
+        Belge_Yardim.Hucre_Yaz(P.XGrid2, 0, "TAR", Date.Today)
+        Belge_Yardim.Hucre_Yaz(P.XGrid2, 0, "GERCEK", 4.0)
+        P.B_KAYDET.PerformClick()
+        Return P.XGrid2.X_NULN(0, "EMIRID")
+    End Function
+
+    ''' <summary>The production order of a plan's realized line, opened from the production slip's list (İncele), shows the plan's warehouses.</summary>
     <Fact>
     Public Sub Planin_uretim_emri_planin_depolariyla_incelenir()
         Arayuz.Calistir(Sub()
@@ -130,19 +144,7 @@ Public Class Uretim_Testleri
                             Agac_Kaydet(AGAC, Belge_Yardim.Stok_Ac(18, 0), Belge_Yardim.Stok_Ac(18, 10))
                             Dim GD As Long = Depo_Trans_Testleri.Depo_Ac(), CD As Long = Depo_Trans_Testleri.Depo_Ac()
                             Dim P As GALBEREX.URETIM_PLANLAMA = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.URETIM_PLANLAMA)("MenuItem324")
-                            P.B_EKLE.PerformClick()
-                            P.TM_KOD.Metin.Text = Oturum.Kod("P")
-                            P.TB_UAID.Metin.Text = AGAC
-                            GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(P.TB_UAID.Metin, New Object() {EventArgs.Empty})
-                            P.TN_MIKTAR.TextBox1.Text = "10"
-                            Depo_Trans_Testleri.Sec(P.G_depo, GD)
-                            Depo_Trans_Testleri.Sec(P.C_depo, CD)
-                            P.B_KAYDET.PerformClick()
-                            P.XGrid2.GridView1.AddNewRow()
-                            Belge_Yardim.Hucre_Yaz(P.XGrid2, 0, "TAR", Date.Today)
-                            Belge_Yardim.Hucre_Yaz(P.XGrid2, 0, "GERCEK", 4.0)
-                            P.B_KAYDET.PerformClick()
-                            Dim EMIR As Long = P.XGrid2.X_NULN(0, "EMIRID")
+                            Dim EMIR As Long = Planli_Emir(P, AGAC, GD, CD)
                             P.Close()
                             Dim U As GALBEREX.URETIM_ISLEM = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.URETIM_ISLEM)("MenuItem323")
                             U.TabControl1.SelectedIndex = 0
@@ -153,6 +155,31 @@ Public Class Uretim_Testleri
                             U.Button4.PerformClick()
                             Assert.Equal({GD, CD}, {CLng(U.G_depo.SelectedValue), CLng(U.C_depo.SelectedValue)})
                             U.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>A plan deleted from its list (Sil) takes its production order and the order's stock slips with it.</summary>
+    <Fact>
+    Public Sub Silinen_plan_uretim_emrini_ve_stogu_geri_alir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim AGAC As String = Oturum.Kod("A"), URUN As String = Belge_Yardim.Stok_Ac(18, 0)
+                            Agac_Kaydet(AGAC, URUN, Belge_Yardim.Stok_Ac(18, 10))
+                            Dim GD As Long = Depo_Trans_Testleri.Depo_Ac(), CD As Long = Depo_Trans_Testleri.Depo_Ac()
+                            Dim P As GALBEREX.URETIM_PLANLAMA = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.URETIM_PLANLAMA)("MenuItem324")
+                            Dim EMIR As Long = Planli_Emir(P, AGAC, GD, CD)
+                            Dim KOD As String = P.TM_KOD.Metin.Text, KALAN As String = "SELECT a_kalan FROM " & KUL.tfrm & "stok WHERE a_kod = @K"
+                            Assert.Equal(4.0, NULD(Oturum.Tablo(KALAN, "@K", URUN), 0, "a_kalan"))
+                            P.B_KAPAT.PerformClick()
+                            P.B_BUL.PerformClick()
+                            For i As Integer = 0 To P.XGrid1.RowCount - 1
+                                If P.XGrid1.X_NULA(i, "KOD") = KOD Then P.XGrid1.X_Secili_Satir = i
+                            Next
+                            P.B_SIL.PerformClick()
+                            P.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "uretimgc WHERE a_tur = 64 AND a_id = @ID", "@ID", EMIR).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkhdet WHERE a_stok_id = @S", "@S", Stok_Id(URUN)).Rows.Count)
+                            Assert.Equal(0.0, NULD(Oturum.Tablo(KALAN, "@K", URUN), 0, "a_kalan"))
                         End Sub)
     End Sub
 End Class
