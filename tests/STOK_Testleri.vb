@@ -217,4 +217,172 @@ Public Class STOK_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A stock type (Stok Türleri Tanıtma, STOKTUR) with its VAT rates: a new card that takes the type gets the rates and
+    ''' is listed under the type in the stock list's group tree (STOK_Y).
+    ''' </summary>
+    <Fact>
+    Public Sub Stok_turu_oranlariyla_yeni_karta_gelir_ve_grup_agacinda_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim TUR As String = "Tür " & Oturum.Kod("T"), KOD As String = Oturum.Kod("S")
+                            Dim T As GALBEREX.STOKTUR = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.STOKTUR)("MenuItem130")
+                            T.TextBox1.Text = TUR : T.TextBox2.Text = TUR
+                            Dim Oranlar As List(Of TextBox) = T.Panel2.Controls.OfType(Of TextBox)().Where(Function(x) x IsNot T.TextBox1 AndAlso x IsNot T.TextBox2).ToList()
+                            Oranlar(0).Text = "8" : Oranlar(1).Text = "10"
+                            T.B_KAYIT.PerformClick()
+                            T.Close()
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            F.ComboBox3.SelectedIndex = F.ComboBox3.FindStringExact(TUR)
+                            Assert.Equal({"8", "10"}, {F.TextBox10.Text, F.TextBox11.Text})
+                            Kart_Kaydet(F, KOD, "Kart " & KOD)
+                            F.Close()
+                            Dim Y As New GALBEREX.STOK_Y
+                            Y.Show()
+                            Y.Button1.PerformClick()
+                            Y.TV1.SelectedNode = Y.TV1.Nodes("0").Nodes.Cast(Of TreeNode)().Single(Function(x) x.Text = TUR)
+                            Dim L As DataTable = Y.DGV1.DataSource
+                            Y.Close()
+                            Assert.Equal(1, L.Rows.Count)
+                            Assert.Equal(KOD, NULA(L, 0, "a_kod"))
+                        End Sub)
+    End Sub
+
+    ''' <summary>An additional barcode typed on a saved card is listed with it, refused on another card, and removed.</summary>
+    <Fact>
+    Public Sub Ek_barkod_eklenir_baska_kartta_reddedilir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim BARKOD As String = Oturum.Kod("9"), SQL As String = "SELECT a_sid FROM " & KUL.tfrm & "stoklot WHERE a_lotadi = @B"
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Dim ID As Long = CLng(NULN(Kart_Kaydet(F, Oturum.Kod("S"), "Ek Barkod"), 0, "a_id"))
+                            F.TabControl1.SelectedTabPage = F.TabPage2
+                            F.TextBox64.Text = BARKOD
+                            F.Button31.PerformClick()
+                            Assert.Equal(1, F.DG3.RowCount)
+                            F.B_YENI.PerformClick()
+                            Kart_Kaydet(F, Oturum.Kod("S"), "Ek Barkod 2")
+                            F.TabControl1.SelectedTabPage = F.TabPage2
+                            F.TextBox64.Text = BARKOD
+                            F.Button31.PerformClick()
+                            Assert.Equal({ID}, Oturum.Tablo(SQL, "@B", BARKOD).Rows.Cast(Of DataRow)().Select(Function(x) CLng(x("a_sid"))).ToArray())
+                            F.TextBox1.Text = NULA(Oturum.Tablo("SELECT a_kod FROM " & KUL.tfrm & "stok WHERE a_id = @ID", "@ID", ID), 0, "a_kod")
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage2
+                            F.Button32.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo(SQL, "@B", BARKOD).Rows.Count)
+                        End Sub)
+    End Sub
+
+    ''' <summary>Kopyala on a card and Yapıştır on a new one with its own code: the new card is saved with the copied name, unit and price.</summary>
+    <Fact>
+    Public Sub Kopyalanan_kart_yeni_koduyla_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("S")
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            F.TextBox16.Text = "12.5"
+                            Kart_Kaydet(F, Oturum.Kod("S"), "Kopya " & KOD)
+                            F.TabControl1.SelectedTabPage = F.TabPage3
+                            F.B_KOPYALA.PerformClick()
+                            F.B_YENI.PerformClick()
+                            F.TextBox1.Text = KOD
+                            F.B_YAPISTIR.PerformClick()
+                            F.B_KAYIT.PerformClick()
+                            F.Close()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_adi, a_birim, a_sfiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", KOD)
+                            Assert.Equal({"Kopya " & KOD, "ADET", "12.5"}, {NULA(T, 0, "a_adi"), NULA(T, 0, "a_birim"), NULA(T, 0, "a_sfiyat")})
+                        End Sub)
+    End Sub
+
+    ''' <summary>The card's maximum and minimum (Uygula) go into its row of the warehouse selected in its warehouse list.</summary>
+    <Fact>
+    Public Sub Depo_seviyeleri_secili_depoya_uygulanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            Dim ID As Long = CLng(NULN(Kart_Kaydet(F, Oturum.Kod("S"), "Seviye"), 0, "a_id"))
+                            Dim DEPO As Long = F.XGrid3.X_NULN(F.XGrid3.X_Secili_Satir, "a_id")
+                            F.TabControl1.SelectedTabPage = F.TabPage0
+                            F.TextBox14.Text = "20" : F.TextBox15.Text = "3"
+                            F.B_DIG_UYGULA.PerformClick()
+                            F.Close()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_minstok, a_maxstok FROM " & KUL.tfrm & "stokdeg WHERE a_id = @ID AND a_ambid = @A", "@ID", ID, "@A", DEPO)
+                            Assert.Equal({3.0, 20.0}, {NULD(T, 0, "a_minstok"), NULD(T, 0, "a_maxstok")})
+                        End Sub)
+    End Sub
+
+    ''' <summary>The card's movement analysis (İşlemi Gerçekleştir): all entries list its stock in slip, all exits its stock out slip.</summary>
+    <Fact>
+    Public Sub Kartin_tum_giris_ve_cikislari_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Stok_Islem_Testleri.Giris_Fisi(KOD).Close()
+                            Stok_Islem_Testleri.Cikis_Fisi(KOD).Close()
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            For Each K In {New With {.Islem = LX_TUMGIRIS, .Evrak = "Stok Giriş Fişi"}, New With {.Islem = LX_TUMCIKIS, .Evrak = "Stok Çıkış Fişi"}}
+                                F.TabControl1.SelectedTabPage = F.TabPage5
+                                F.ComboBox15.Text = K.Islem
+                                F.B_ISLEM_GERCEK.PerformClick()
+                                Dim T As DataTable = F.DGV2.DataSource
+                                Assert.Equal(1, T.Rows.Count)
+                                Assert.Equal({K.Evrak, "3"}, {NULA(T, 0, "Evrak_Adi"), NULA(T, 0, "Miktar")})
+                            Next
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>An alternative picked from the stock list (Ekle) is kept with the card and removed (Sil).</summary>
+    <Fact>
+    Public Sub Alternatif_stok_eklenir_ve_cikarilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10), ALT As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage6
+                            Arayuz.Acilinca(Of GALBEREX.STOK_Y)(Sub(S)
+                                                                    S.TextBox1.Text = "Test Stok " & ALT
+                                                                    S.XBUL.PerformClick()
+                                                                    S.XSEC.PerformClick()
+                                                                End Sub)
+                            F.Button24.PerformClick()
+                            Assert.Equal(ALT, F.DGV5.X_NULA(0, "a_kod"))
+                            F.Button23.PerformClick()
+                            Dim SAYI As Integer = F.DGV5.RowCount
+                            F.Close()
+                            Assert.Equal(0, SAYI)
+                        End Sub)
+    End Sub
+
+    ''' <summary>The card's orders page (Listele) lists its open received order with what is left of it.</summary>
+    <Fact>
+    Public Sub Kartin_acik_siparisi_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Belge_Yardim.Siparis_Ac(33, Belge_Yardim.Cari_Ac(), KOD, 5, 10)
+                            Dim F As New GALBEREX.STOK
+                            F.Show()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage19
+                            F.SimpleButton25.PerformClick()
+                            Dim T As DataTable = F.XGrid7.DataSource
+                            F.Close()
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal(5.0, NULD(T, 0, "a_kalan"))
+                        End Sub)
+    End Sub
 End Class
