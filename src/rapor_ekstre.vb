@@ -18,8 +18,8 @@ Public Class rapor_ekstre
     ''' </summary>
     Public TUR As String
     ''' <summary>
-    ''' Currency id for the *_nakli_dov statements. The scratch copy keeps only rows whose a_did
-    ''' equals this, so the default 0 selects rows stored with a_did = 0.
+    ''' Currency id for the *_nakli_dov statements. The scratch copy and the carried-forward sums
+    ''' keep only rows whose a_did equals this, so the default 0 selects rows stored with a_did = 0.
     ''' </summary>
     Public DOVIZ_ID As Long = 0
     ''' <summary>
@@ -178,7 +178,7 @@ Public Class rapor_ekstre
         ' returns NULL, and NULD is relied on to turn that into 0.
         sqls = "SELECT SUM(a_dtut) AS ALACAK"
         sqls = sqls & " FROM " & KUL.tper & "nakitgc"
-        sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tur IN (23, 24)) AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'C')"
+        sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tur IN (23, 24)) AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'C') AND (a_did = " & CStr(DOVIZ_ID) & ")"
 
 
         sdt2 = SQL_TABLO(sqls)
@@ -187,7 +187,7 @@ Public Class rapor_ekstre
         sqls = ""
         sqls = "SELECT SUM(a_dtut) AS BORC"
         sqls = sqls & " FROM " & KUL.tper & "nakitgc"
-        sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tur IN (23, 24)) AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'G')"
+        sqls = sqls & " WHERE (a_cari_id = " & K_ID & ") AND (a_tur IN (23, 24)) AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'G') AND (a_did = " & CStr(DOVIZ_ID) & ")"
 
         sdt2 = SQL_TABLO(sqls)
         devir_borc = NULD(sdt2, 0, "BORC")
@@ -310,7 +310,7 @@ Public Class rapor_ekstre
         sqls = ""
         sqls = "SELECT SUM(a_dtut) AS ALACAK"
         sqls = sqls & " FROM " & KUL.tper & "nakitgc"
-        sqls = sqls & " WHERE (a_kasa_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'C')"
+        sqls = sqls & " WHERE (a_kasa_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'C') AND (a_did = " & CStr(DOVIZ_ID) & ")"
 
 
         sdt2 = SQL_TABLO(sqls)
@@ -319,7 +319,7 @@ Public Class rapor_ekstre
         sqls = ""
         sqls = "SELECT SUM(a_dtut) AS BORC"
         sqls = sqls & " FROM " & KUL.tper & "nakitgc"
-        sqls = sqls & " WHERE (a_kasa_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'G')"
+        sqls = sqls & " WHERE (a_kasa_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'G') AND (a_did = " & CStr(DOVIZ_ID) & ")"
 
         sdt2 = SQL_TABLO(sqls)
         devir_borc = NULD(sdt2, 0, "BORC")
@@ -449,7 +449,7 @@ Public Class rapor_ekstre
         sqls = ""
         sqls = "SELECT SUM(a_dtut) AS ALACAK"
         sqls = sqls & " FROM " & KUL.tper & "nakitgc"
-        sqls = sqls & " WHERE (a_banka_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'C')"
+        sqls = sqls & " WHERE (a_banka_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'C') AND (a_did = " & CStr(DOVIZ_ID) & ")"
         sqls = sqls & " AND (" & KUL.tper & "nakitgc.a_tur <> 65) "
         Select Case BLOKE
             Case 0
@@ -466,7 +466,7 @@ Public Class rapor_ekstre
         sqls = ""
         sqls = "SELECT SUM(a_dtut) AS BORC"
         sqls = sqls & " FROM " & KUL.tper & "nakitgc"
-        sqls = sqls & " WHERE (a_banka_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'G')"
+        sqls = sqls & " WHERE (a_banka_id = " & K_ID & ") AND (a_tarih < N'" & SQL_METIN(TTAR.TR2UK(TextBox5.Text)) & "') AND (a_gc = N'G') AND (a_did = " & CStr(DOVIZ_ID) & ")"
         sqls = sqls & " AND (" & KUL.tper & "nakitgc.a_tur <> 65) "
         Select Case BLOKE
             Case 0

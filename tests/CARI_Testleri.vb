@@ -483,4 +483,40 @@ Public Class CARI_Testleri
                             R.Close()
                         End Sub)
     End Sub
+    ''' <summary>The card's currency statement (Dövizli Ekstre) finds a TL cash collection under TL, and a USD statement carries no TL amount forward.</summary>
+    <Fact>
+    Public Sub Dovizli_ekstre_tl_tahsilatini_bulur_ve_baska_dovizi_devretmez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            Kaydet(F, KOD, "Dövizli " & KOD)
+                            F.ComboBox4.Text = F.XL_COMBO4_ITEM12
+                            F.Button12.PerformClick()
+                            Dim K As GALBEREX.KASA_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.KASA_ISLEM)().Last()
+                            K.TextBox1.Text = "500"
+                            K.Button9.PerformClick()
+                            K.Close()
+                            F.TabControl1.SelectedTabPage = F.TabPage13
+                            F.ComboBox10.SelectedIndex = F.ComboBox10.FindStringExact("Türk Lirası")
+                            Arayuz.Acilinca(Of GALBEREX.rapor_ekstre)(Sub(E) E.Button1.PerformClick())
+                            F.Button47.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal(1, R.R_VERI.Rows.Count)
+                            Assert.Equal(-500.0, CDbl(R.R_VERI.Rows(0)("a_mebla_yekun")), 2)
+                            R.Close()
+                            F.ComboBox10.SelectedIndex = F.ComboBox10.FindStringExact("Amerikan Doları")
+                            Arayuz.Acilinca(Of GALBEREX.rapor_ekstre)(Sub(E)
+                                                                          E.TextBox5.Text = "01.01." & (Now.Year + 1)
+                                                                          E.Button1.PerformClick()
+                                                                      End Sub)
+                            F.Button47.PerformClick()
+                            R = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal(0, R.R_VERI.Rows.Count)
+                            Assert.Equal(0.0, CDbl(R.R_VERI1.Rows(0)("dev_alacak")), 2)
+                            R.Close()
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class

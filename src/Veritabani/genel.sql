@@ -1557,7 +1557,10 @@ INSERT INTO [dbo].[tbl_parametre] ([a_userid], [a_prmid], [a_prmadi], [a_deger])
 GO
 INSERT INTO [dbo].[tbl_sevk_statu] ([a_id], [a_adi]) VALUES (0, N'Bekliyor');
 GO
-INSERT INTO [dbo].[tbl_doviz] ([a_tur], [a_kod], [a_adi], [a_bloke]) VALUES (0, N'TL', N'Türk Lirası', 0), (0, N'USD', N'Amerikan Doları', 0), (0, N'EUR', N'Euro', 0);
+-- The local currency is id 0: the program writes a_did 0 for a TL movement and reads the TL code as currency 0.
+SET IDENTITY_INSERT [dbo].[tbl_doviz] ON;
+INSERT INTO [dbo].[tbl_doviz] ([a_id], [a_tur], [a_kod], [a_adi], [a_bloke]) VALUES (0, 0, N'TL', N'Türk Lirası', 0), (1, 0, N'USD', N'Amerikan Doları', 0), (2, 0, N'EUR', N'Euro', 0);
+SET IDENTITY_INSERT [dbo].[tbl_doviz] OFF;
 GO
 -- The search fields of the stock and customer look-ups, as the default buttons of A_STOK_BUL and A_CARI_BUL write them.
 INSERT INTO [dbo].[tbl_arasira] ([a_modul], [a_baslik], [a_sira]) VALUES

@@ -267,7 +267,7 @@ Namespace eyaz
         ''' <summary>A currency's rate on or before a date: "S" selling (a_spsatis), "A" buying (a_spalis); 1 when none.</summary>
         Public Function Kur_Getir(ByVal doviz_id As Object, ByVal tarih As Object, ByVal tur As String) As Double
             Dim d As Long = CLng(Sayi(doviz_id))
-            If d <= 1 Then Return 1
+            If d <= 0 Then Return 1
             Dim gun As Date
             If Not TTAR.Coz(tarih, gun) Then gun = Date.Today
             Dim kolon As String = If(UCase(tur) = "A", "a_spalis", "a_spsatis")
