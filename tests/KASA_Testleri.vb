@@ -132,4 +132,33 @@ Public Class KASA_Testleri
                             K.Close()
                         End Sub)
     End Sub
+    ''' <summary>A new cash box's Ekstre (KASA's Button2, rapor_ekstre "kasanakli") lists its collection with the running balance and no carried-forward amount.</summary>
+    <Fact>
+    Public Sub Kasa_ekstresi_tahsilati_yuruyen_bakiyeyle_listeler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("K")
+                            Dim CARI As Long = Oturum.Cari_Ac(KOD)
+                            Dim K As New GALBEREX.KASA
+                            K.Show()
+                            K.TextBox1.Text = KOD
+                            K.B_BUL.PerformClick()
+                            K.TextBox2.Text = "Kasa " & KOD
+                            K.B_KAYIT.PerformClick()
+                            Dim F As New GALBEREX.KASA_ISLEM
+                            F.Show()
+                            F.ComboBox1.SelectedValue = CInt(Val(K.K_ID.Text))
+                            Tahsilat_Gir(F, KOD, "77")
+                            F.Close()
+                            Arayuz.Acilinca(Of GALBEREX.rapor_ekstre)(Sub(E) E.Button1.PerformClick())
+                            K.Button2.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal("r_kasaek_yek.frx", R.R_DOSYA)
+                            Assert.Equal(1, R.R_VERI.Rows.Count)
+                            Assert.Equal(77.0, CDbl(R.R_VERI.Rows(0)("a_mebla_yekun")), 2)
+                            Assert.Equal(0.0, CDbl(R.R_VERI1.Rows(0)("dev_bakiye")), 2)
+                            R.Close()
+                            K.Close()
+                        End Sub)
+    End Sub
 End Class
