@@ -1,0 +1,45 @@
+Imports eyaz.eyazdll4
+
+''' <summary>The small definition windows of the main menu: a card kept by code (KOD_TANIM, as YAZAR) and a list of names (AD_TANIM, as IS_NAKSEK).</summary>
+Public Class Tanim_Testleri
+    ''' <summary>Eser Sahipleri: a new author is saved, found again by its code with its name, and deleted.</summary>
+    <Fact>
+    Public Sub Yazar_karti_kaydedilir_bulunur_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("Y")
+                            Dim F As GALBEREX.YAZAR = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.YAZAR)("MenuItem78")
+                            F.TextBox1.Text = KOD
+                            F.B_BUL()
+                            F.TextBox2.Text = "Yazar " & KOD
+                            F.B_KAYIT.PerformClick()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "yazar WHERE a_kod = @KOD AND a_adi = @ADI", "@KOD", KOD, "@ADI", "Yazar " & KOD).Rows.Count)
+                            F.TextBox1.Text = KOD
+                            F.B_BUL()
+                            Assert.Equal("Yazar " & KOD, F.TextBox2.Text)
+                            Assert.Equal(X_ESKI_KAYIT, F.KKON.Text)
+                            F.B_SIL.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "yazar WHERE a_kod = @KOD", "@KOD", KOD).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Nakliye Şekli Tanımları: a name added is listed and kept in IS_NAKSEK; the selected name is deleted.</summary>
+    <Fact>
+    Public Sub Nakliye_sekli_eklenir_listelenir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim AD As String = "Nakliye " & Oturum.Kod("N")
+                            Dim F As GALBEREX.IS_NAKSEK = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.IS_NAKSEK)("MenuItem240")
+                            F.TextBox1.Text = AD
+                            F.B_KAYIT.PerformClick()
+                            Assert.Contains(AD, F.ListBox1.Items.Cast(Of String)())
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_adi FROM " & KUL.tfrm & "IS_NAKSEK WHERE a_adi = @ADI", "@ADI", AD).Rows.Count)
+                            F.ListBox1.SelectedItem = AD
+                            F.B_SIL.PerformClick()
+                            Assert.DoesNotContain(AD, F.ListBox1.Items.Cast(Of String)())
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_adi FROM " & KUL.tfrm & "IS_NAKSEK WHERE a_adi = @ADI", "@ADI", AD).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+End Class
