@@ -42,4 +42,29 @@ Public Class Tanim_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Marka / Model (MARMOD): a brand gets a model; renaming the brand carries its model along, deleting it removes both.</summary>
+    <Fact>
+    Public Sub Marka_modeliyle_degistirilir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("M")
+                            Dim Model = Function() Oturum.Tablo("SELECT a_marka FROM " & KUL.tfrm & "model WHERE a_adi = @ADI", "@ADI", "Model " & KOD)
+                            Dim F As GALBEREX.MARMOD = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.MARMOD)("MenuItem236")
+                            F.TextBox1.Text = "Marka " & KOD
+                            F.Button1.PerformClick()
+                            F.ListBox1.SelectedValue = "Marka " & KOD
+                            F.TextBox2.Text = "Model " & KOD
+                            F.Button7.PerformClick()
+                            Assert.Equal(1, F.ListBox2.Items.Count)
+                            F.TextBox1.Text = "Yeni " & KOD
+                            F.Button4.PerformClick()
+                            Assert.Equal("Yeni " & KOD, NULA(Model(), 0, "a_marka"))
+                            F.ListBox1.SelectedValue = "Yeni " & KOD
+                            F.Button2.PerformClick()
+                            Assert.Equal(0, Model().Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_adi FROM " & KUL.tfrm & "marka WHERE a_adi = @ADI", "@ADI", "Yeni " & KOD).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
