@@ -67,4 +67,30 @@ Public Class Tanim_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Vergi Daireleri (VergiDairesi, the firm card's VD picker) lists the offices of VDKodlar.xml and hands the chosen one's code and name to the card.</summary>
+    <Fact>
+    Public Sub Secilen_vergi_dairesi_firma_kartina_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            ' the list is read from the program's folder, which under the test runner is the runner's
+                            Dim VD As String = IO.Path.Combine(Application.StartupPath, "VDKodlar.xml")
+                            If Not IO.File.Exists(VD) Then IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VDKodlar.xml"), VD)
+                            Dim K As New GALBEREX.FIRMA
+                            K.Show()
+                            K.TabControl1.SelectedTab = K.TabPage5
+                            Dim Satir As Integer = -1
+                            Arayuz.Acilinca(Of GALBEREX.VergiDairesi)(Sub(V)
+                                                                          Satir = V.XG.GridView1.RowCount
+                                                                          V.XG.X_Secili_Satir = 1
+                                                                          V.Button3.PerformClick()
+                                                                      End Sub)
+                            K.VD.PerformClick()
+                            Assert.Equal(3, Satir)
+                            Assert.Equal("034101", K.TextBox40.Text)
+                            Assert.Equal("İstanbul Büyük Mükellefler Vergi Dairesi", K.TextBox35.Text)
+                            Application.DoEvents()
+                            K.Close()
+                        End Sub)
+    End Sub
 End Class
