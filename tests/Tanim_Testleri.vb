@@ -93,4 +93,31 @@ Public Class Tanim_Testleri
                             K.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Takvim (takvimx, shown as a dialog by its menu item): a note saved on the chosen day is listed on that day and stored for the user; the selected note is deleted.</summary>
+    <Fact>
+    Public Sub Takvim_notu_kaydedilir_listelenir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim NOTU As String = "Not " & Oturum.Kod("T")
+                            Dim Kayitli = Function() Oturum.Tablo("SELECT a_id FROM tbl_user_not WHERE a_not = @NOT AND a_tarih = @TARIH AND a_userid = @USER", "@NOT", NOTU, "@TARIH", Date.Today.AddDays(3), "@USER", CLng(Val(KUL.KOD))).Rows.Count
+                            Dim Listede As Boolean = False, Saklanan As Integer = 0
+                            Arayuz.Acilinca(Of GALBEREX.takvimx)(Sub(T)
+                                                                     T.MonthCalendar1.SetDate(Date.Today.AddDays(3))
+                                                                     T.TextBox1.Text = NOTU
+                                                                     T.B_KAYIT.PerformClick()
+                                                                     Listede = T.ListBox1.Items.Contains(NOTU)
+                                                                     Saklanan = Kayitli()
+                                                                     T.ListBox1.SelectedItem = NOTU
+                                                                     T.B_SIL.PerformClick()
+                                                                     T.B_CIK.PerformClick()
+                                                                 End Sub)
+                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                            A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem172").PerformClick()
+                            Application.DoEvents()
+                            Assert.True(Listede)
+                            Assert.Equal(1, Saklanan)
+                            Assert.Equal(0, Kayitli())
+                        End Sub)
+    End Sub
 End Class
