@@ -120,4 +120,22 @@ Public Class Tanim_Testleri
                             Assert.Equal(0, Kayitli())
                         End Sub)
     End Sub
+
+    ''' <summary>A shortcut defined in A_KISAYOL (its menu item) on slot 15 runs its menu item from the main window's fifteenth shortcut button.</summary>
+    <Fact>
+    Public Sub Kisayol_dugmesi_tanimlanan_menuyu_acar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                            Dim K As GALBEREX.A_KISAYOL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.A_KISAYOL)("MenuItem208")
+                            K.ComboBox1.SelectedItem = 15
+                            K.ComboBox2.SelectedIndex = K.ComboBox2.Items.IndexOf(A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem236").Text.Replace("&", ""))
+                            K.B_KAYIT.PerformClick()
+                            A.Button15.PerformClick()
+                            Dim M As GALBEREX.MARMOD = A.MdiChildren.OfType(Of GALBEREX.MARMOD)().Single()
+                            M.Close()
+                            K.B_SIL.PerformClick()
+                            K.Close()
+                        End Sub)
+    End Sub
 End Class
