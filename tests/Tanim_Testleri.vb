@@ -138,4 +138,26 @@ Public Class Tanim_Testleri
                             K.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Posta Kodu Tanımları (POSTAKODU): a new code is saved with its address, found again by its code, and deleted.</summary>
+    <Fact>
+    Public Sub Posta_kodu_kaydedilir_bulunur_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Dim F As GALBEREX.POSTAKODU = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.POSTAKODU)("MenuItem264")
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Adres " & KOD
+                            F.B_KAYIT.PerformClick()
+                            Assert.Equal("", F.TextBox1.Text)
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            Assert.Equal(X_ESKI_KAYIT, F.KKON.Text)
+                            Assert.Equal("Adres " & KOD, F.TextBox2.Text)
+                            F.B_SIL.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM tbl_postakodu WHERE a_kod = @KOD", "@KOD", KOD).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
