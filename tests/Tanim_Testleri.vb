@@ -160,4 +160,42 @@ Public Class Tanim_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Cari CRM Tanım (CRM_Tanim1, a dialog of its menu item): the saved campaign note, date, quantity and amount come back on the next opening.</summary>
+    <Fact>
+    Public Sub Crm_tanimi_kaydedilir_ve_geri_okunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                            Dim Oge As ToolStripMenuItem = A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem253")
+                            Dim ESKI As DataTable = Oturum.Tablo("SELECT a_id, a_adi, a_tarih, a_miktar, a_tutar FROM " & KUL.tfrm & "crm1 WHERE a_id = 0")
+                            Dim NOTU As String = "Kampanya " & Oturum.Kod("R")
+                            Dim Okunan As String() = Nothing
+                            Arayuz.Acilinca(Of GALBEREX.CRM_Tanim1)(Sub(C)
+                                                                        C.TextBox1.Text = NOTU
+                                                                        C.Ttextbox1.TextBox1.Text = "01.03.2025"
+                                                                        C.Tsayi1.TextBox1.Text = "5"
+                                                                        C.Tsayi2.TextBox1.Text = "250.5"
+                                                                        C.B_KAYIT.PerformClick()
+                                                                        C.B_CIK.PerformClick()
+                                                                    End Sub)
+                            Oge.PerformClick()
+                            Application.DoEvents()
+                            Arayuz.Acilinca(Of GALBEREX.CRM_Tanim1)(Sub(C)
+                                                                        Okunan = {C.TextBox1.Text, C.Ttextbox1.TextBox1.Text, C.Tsayi1.TextBox1.Text, C.Tsayi2.TextBox1.Text}
+                                                                        C.B_CIK.PerformClick()
+                                                                    End Sub)
+                            Oge.PerformClick()
+                            Application.DoEvents()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "crm1 WHERE a_id = 0")
+                            If ESKI.Rows.Count > 0 Then
+                                Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "crm1 (a_id, a_adi, a_tarih, a_miktar, a_tutar) VALUES (0, @ADI, @TARIH, @MIKTAR, @TUTAR)",
+                                    "@ADI", ESKI.Rows(0)("a_adi"), "@TARIH", ESKI.Rows(0)("a_tarih"), "@MIKTAR", ESKI.Rows(0)("a_miktar"), "@TUTAR", ESKI.Rows(0)("a_tutar"))
+                            End If
+                            Assert.Equal(NOTU, Okunan(0))
+                            Assert.Equal("01.03.2025", Okunan(1))
+                            Assert.Equal(5.0, Val(Okunan(2)))
+                            Assert.Equal(250.5, Val(Okunan(3)))
+                        End Sub)
+    End Sub
 End Class

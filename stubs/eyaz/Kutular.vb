@@ -225,6 +225,11 @@ Namespace eyaz
             Kutu.MaxLength = 10
         End Sub
 
+        ''' <summary>The box is a ten-place mask: a text set in code keeps its first ten places, so a database date's time is dropped.</summary>
+        Private Sub Kutu_Kisalt(ByVal sender As Object, ByVal e As EventArgs) Handles Kutu.TextChanged
+            If Kutu.TextLength > 10 Then Kutu.Text = Kutu.Text.Substring(0, 10)
+        End Sub
+
         Public ReadOnly Property TextBox1() As TextBox
             Get
                 Return Kutu
