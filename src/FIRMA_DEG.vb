@@ -87,6 +87,12 @@ Public Class FIRMA_DEG
             KUL.PRM_EHa_fisk = NULA(tbl2, 0, "a_fisk")
             KUL.PRM_EHa_fkdv = NULA(tbl2, 0, "a_fkdv")
             KUL.PRM_EHa_ffiyat = NULA(tbl2, 0, "a_ffiyat")
+            ' the right to change the warehouse, date, cash box and bank of a document (KULLANICI's "Değiştirebilir")
+            Dim Degisir As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_degdepo, a_degtari, a_degkasa, a_degbank FROM tbl_userfrm WHERE a_userid = @USER AND a_firma = @FIRMA", "@USER", Val(KUL.KOD), "@FIRMA", Val(KUL.FIRMA))
+            KUL.PRM_EHa_degdepo = Trim(NULA(Degisir, 0, "a_degdepo"))
+            KUL.PRM_EHa_degtari = Trim(NULA(Degisir, 0, "a_degtari"))
+            KUL.PRM_EHa_degkasa = Trim(NULA(Degisir, 0, "a_degkasa"))
+            KUL.PRM_EHa_degbank = Trim(NULA(Degisir, 0, "a_degbank"))
             ' Str puts a leading space before positive numbers, and Trim removes it.
             KUL.PRM_belgeuser = Trim(Str(Val(VT_BILGI("tbl_user", "a_kod", "a_id", Trim(NULA(tbl2, 0, "a_bbkod"))))))
             KUL.PERSONEL_ID = NULN(tbl2, 0, "a_perid")

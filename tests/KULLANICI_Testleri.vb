@@ -2,11 +2,12 @@ Imports eyaz.eyazdll4
 
 ''' <summary>The user card (KULLANICI): a user added there logs in through GIRIS; a passive one is refused.</summary>
 Public Class KULLANICI_Testleri
-    Private Shared Function Ekle(ByVal KOD As String, ByVal SIFRE As String, ByVal PASIF As Boolean) As Long
+    Private Shared Function Ekle(ByVal KOD As String, ByVal SIFRE As String, ByVal PASIF As Boolean, Optional ByVal Ayar As Action(Of GALBEREX.KULLANICI) = Nothing) As Long
         Dim F As New GALBEREX.KULLANICI
         F.Show()
         F.TextBox1.Text = KOD
         F.B_BUL.PerformClick()
+        If Ayar IsNot Nothing Then Ayar(F)
         F.TextBox2.Text = "Kullanıcı " & KOD
         F.TextBox3.Text = SIFRE
         F.ComboBox29.SelectedIndex = If(PASIF, 1, 0)
@@ -15,7 +16,8 @@ Public Class KULLANICI_Testleri
         Return CLng(NULN(Oturum.Tablo("SELECT a_id FROM tbl_user WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id"))
     End Function
 
-    Private Shared Function Gir(ByVal KOD As String, ByVal SIFRE As String) As Boolean
+    ''' <summary>Signs in through GIRIS; Firma_Sec opens the user's first firm in FIRMA_DEG as its Seç does, else it leaves.</summary>
+    Private Shared Function Gir(ByVal KOD As String, ByVal SIFRE As String, Optional ByVal Firma_Sec As Boolean = False) As Boolean
         Dim Firma_Acildi As Boolean = False
         KUL.KOD = ""
         Dim G As New GALBEREX.GIRIS
@@ -24,7 +26,7 @@ Public Class KULLANICI_Testleri
         G.TextBox2.Text = SIFRE
         Arayuz.Acilinca(Of GALBEREX.FIRMA_DEG)(Sub(F)
                                                    Firma_Acildi = True
-                                                   F.Button3.PerformClick()
+                                                   If Firma_Sec Then F.ListBox1.SelectedIndex = 0 : F.Button4.PerformClick() Else F.Button3.PerformClick()
                                                End Sub)
         G.Button1.PerformClick()
         G.Close()
@@ -97,6 +99,27 @@ Public Class KULLANICI_Testleri
                             F.SimpleButton7.PerformClick()
                             Assert.Equal(0, Oturum.Tablo("SELECT a_yetki FROM tbl_yetki WHERE a_userid = @ID AND a_yetki = N'H'", "@ID", ID).Rows.Count)
                             F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>The document rights set on the card hold for the user once signed in: with "Tarih" changeable the quick return's date is open.</summary>
+    <Fact>
+    Public Sub Tarih_degistirme_yetkisi_girilen_firmada_gecerli()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("U")
+                            Ekle(KOD, "d1", False, Sub(F)
+                                                       F.ComboBox25.Text = XL_Evet
+                                                       For I As Integer = 0 To F.ListBox1.Items.Count - 1
+                                                           F.ListBox1.SetSelected(I, Val(Mid(F.ListBox1.Items(I), 80)) = 1)
+                                                       Next
+                                                   End Sub)
+                            Assert.True(Gir(KOD, "d1", True))
+                            Dim P As New GALBEREX.FATURA_PARI
+                            P.DEPO = 1
+                            P.Show()
+                            Assert.False(P.TextBox5.ReadOnly)
+                            P.Close()
                         End Sub)
     End Sub
 
