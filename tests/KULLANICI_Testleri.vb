@@ -20,6 +20,7 @@ Public Class KULLANICI_Testleri
     Private Shared Function Gir(ByVal KOD As String, ByVal SIFRE As String, Optional ByVal Firma_Sec As Boolean = False) As Boolean
         Dim Firma_Acildi As Boolean = False
         KUL.KOD = ""
+        If Firma_Sec Then Oturum.Ana_Yeni()
         Dim G As New GALBEREX.GIRIS
         G.Show()
         G.TextBox1.Text = KOD
@@ -102,6 +103,37 @@ Public Class KULLANICI_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>The user may open firm 001 (the card's firm list).</summary>
+    Private Shared Sub Firma_001(ByVal F As GALBEREX.KULLANICI)
+        For I As Integer = 0 To F.ListBox1.Items.Count - 1
+            F.ListBox1.SetSelected(I, Val(Mid(F.ListBox1.Items(I), 80)) = 1)
+        Next
+    End Sub
+
+    ''' <summary>A menu closed in the rights tree (the orders menu, by its right-click "Hayır") is shut for the user once signed in; the others stay open.</summary>
+    <Fact>
+    Public Sub Kapatilan_menu_kullanici_girince_kapali()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("U")
+                            Ekle(KOD, "m1", False, AddressOf Firma_001)
+                            Dim F As New GALBEREX.KULLANICI
+                            F.Show()
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage7
+                            F.SimpleButton5.PerformClick()
+                            Dim Agac As TreeView = F.TV1
+                            Agac.SelectedNode = Agac.Nodes.Cast(Of TreeNode)().First(Function(N) CStr(CType(N.Tag, DevExpress.XtraTreeList.Nodes.TreeListNode).GetValue("Name")) = "MenuItem2")
+                            F.KMY_2.PerformClick()
+                            F.SimpleButton7.PerformClick()
+                            F.Close()
+                            Assert.True(Gir(KOD, "m1", True))
+                            Assert.False(GALBEREX.genel.F_ANA.MenuItem12.Enabled)
+                            Assert.True(GALBEREX.genel.F_ANA.MenuItem4.Enabled)
+                        End Sub)
+    End Sub
+
     ''' <summary>The document rights set on the card hold for the user once signed in: with "Tarih" changeable the quick return's date is open.</summary>
     <Fact>
     Public Sub Tarih_degistirme_yetkisi_girilen_firmada_gecerli()
@@ -110,9 +142,7 @@ Public Class KULLANICI_Testleri
                             Dim KOD As String = Oturum.Kod("U")
                             Ekle(KOD, "d1", False, Sub(F)
                                                        F.ComboBox25.Text = XL_Evet
-                                                       For I As Integer = 0 To F.ListBox1.Items.Count - 1
-                                                           F.ListBox1.SetSelected(I, Val(Mid(F.ListBox1.Items(I), 80)) = 1)
-                                                       Next
+                                                       Firma_001(F)
                                                    End Sub)
                             Assert.True(Gir(KOD, "d1", True))
                             Dim P As New GALBEREX.FATURA_PARI

@@ -19,16 +19,21 @@ Public NotInheritable Class Oturum
                                              Return Cevap(baslik, metin, tur)
                                          End Function
         KUL.KOD = "1"
-        ' the main window of an earlier test belongs to its ended thread: this thread gets its own
-        If Not GALBEREX.genel.F_ANA.IsDisposed Then GALBEREX.genel.F_ANA.Dispose()
-        ' Ends the old main window's SQL-error thread the way the program's own exit does.
-        If GALBEREX.genel.SQL_TH IsNot Nothing AndAlso GALBEREX.genel.SQL_TH.IsAlive Then GALBEREX.genel.SQL_TH.Abort()
-        GALBEREX.genel.F_ANA = New GALBEREX.Ana
+        Ana_Yeni()
         Dim F As New GALBEREX.FIRMA_DEG
         F.PRG_GIRIS("001", 1, 1, "ÖRNEK FİRMA")
         F.Dispose()
         ' the report folder beside the program
         GALBEREX.genel.RAP_YOL = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Raporlar") & IO.Path.DirectorySeparatorChar
+    End Sub
+
+    ''' <summary>A new main window, as the program's start makes one, loaded by the user that opens a firm next.</summary>
+    Public Shared Sub Ana_Yeni()
+        ' the main window of an earlier test belongs to its ended thread: this thread gets its own
+        If Not GALBEREX.genel.F_ANA.IsDisposed Then GALBEREX.genel.F_ANA.Dispose()
+        ' Ends the old main window's SQL-error thread the way the program's own exit does.
+        If GALBEREX.genel.SQL_TH IsNot Nothing AndAlso GALBEREX.genel.SQL_TH.IsAlive Then GALBEREX.genel.SQL_TH.Abort()
+        GALBEREX.genel.F_ANA = New GALBEREX.Ana
     End Sub
 
     Public Shared Function Kod(ByVal On_Ek As String) As String
