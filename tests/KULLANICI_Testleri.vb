@@ -134,6 +134,33 @@ Public Class KULLANICI_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A user without "Stok Silme" signs in and is refused the delete of a stock card; the card stays.</summary>
+    <Fact>
+    Public Sub Stok_silme_yetkisi_olmayan_karti_silemez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim SKOD As String = Oturum.Kod("S")
+                            Dim S As New GALBEREX.STOK
+                            S.Show()
+                            STOK_Testleri.Kart_Kaydet(S, SKOD, "Kalacak " & SKOD)
+                            S.Close()
+                            Dim KOD As String = Oturum.Kod("U")
+                            Ekle(KOD, "s2", False, Sub(F)
+                                                       F.ComboBox15.Text = XL_Hayir
+                                                       Firma_001(F)
+                                                   End Sub)
+                            Assert.True(Gir(KOD, "s2", True))
+                            S = New GALBEREX.STOK
+                            S.Show()
+                            S.TextBox1.Text = SKOD
+                            S.B_BUL.PerformClick()
+                            S.B_SIL.PerformClick()
+                            S.Close()
+                            Assert.Contains("Stok kartı silme yetkiniz yok.", Oturum.Mesajlar)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", SKOD).Rows.Count)
+                        End Sub)
+    End Sub
+
     ''' <summary>The document rights set on the card hold for the user once signed in: with "Tarih" changeable the quick return's date is open.</summary>
     <Fact>
     Public Sub Tarih_degistirme_yetkisi_girilen_firmada_gecerli()

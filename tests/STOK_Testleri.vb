@@ -2,7 +2,7 @@
 
 ''' <summary>The stock card (STOK): saved, found by its code, a second card with the same code refused, deleted.</summary>
 Public Class STOK_Testleri
-    Private Shared Function Kart_Kaydet(ByVal F As GALBEREX.STOK, ByVal KOD As String, ByVal AD As String) As DataTable
+    Friend Shared Function Kart_Kaydet(ByVal F As GALBEREX.STOK, ByVal KOD As String, ByVal AD As String) As DataTable
         F.TextBox1.Text = KOD
         F.TextBox2.Text = AD
         F.ComboBox1.Text = XL_MALZEME
