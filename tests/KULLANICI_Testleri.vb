@@ -161,14 +161,19 @@ Public Class KULLANICI_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>The document rights set on the card hold for the user once signed in: with "Tarih" changeable the quick return's date is open.</summary>
+    ''' <summary>
+    ''' The document rights set on the card hold for the user once signed in: with "Tarih" changeable the quick return's
+    ''' date is open; without "Belge Onaylama" its save is kept and its approval refused.
+    ''' </summary>
     <Fact>
-    Public Sub Tarih_degistirme_yetkisi_girilen_firmada_gecerli()
+    Public Sub Belge_yetkileri_girilen_firmada_gecerli()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
+                            Dim Stok As String = Belge_Yardim.Stok_Ac(10, 50)
                             Dim KOD As String = Oturum.Kod("U")
                             Ekle(KOD, "d1", False, Sub(F)
                                                        F.ComboBox25.Text = XL_Evet
+                                                       F.ComboBox26.Text = XL_Hayir
                                                        Firma_001(F)
                                                    End Sub)
                             Assert.True(Gir(KOD, "d1", True))
@@ -176,6 +181,14 @@ Public Class KULLANICI_Testleri
                             P.DEPO = 1
                             P.Show()
                             Assert.False(P.TextBox5.ReadOnly)
+                            P.ComboBox1.Text = Sozlukde_Bul("Stok Kodu", L_LISAN)
+                            P.TextBox1.Text = Stok
+                            P.TextBox2.Text = "2"
+                            Olay_Yardim.Enter_Bas(P.TextBox1)
+                            P.Button7.PerformClick()
+                            P.BFis_Kaydet.PerformClick()
+                            Assert.Contains("Kullanıcınızın Belge Onaylama Hakkı yok.", Oturum.Mesajlar)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_kesin FROM " & KUL.tper & "stkcmas WHERE a_tur = 12 AND a_id = @ID AND a_kesin = 0", "@ID", Val(P.K_ID.Text)).Rows.Count)
                             P.Close()
                         End Sub)
     End Sub
