@@ -193,6 +193,29 @@ Public Class KULLANICI_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>The signed-in user changes the password (A_PAROLA): a wrong old one is refused; then only the new one signs in.</summary>
+    <Fact>
+    Public Sub Sifre_degistirilince_yenisiyle_girilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("U")
+                            Ekle(KOD, "p1", False)
+                            Assert.True(Gir(KOD, "p1"))
+                            Dim P As New GALBEREX.A_PAROLA
+                            P.Show()
+                            P.TextBox1.Text = "yanlis"
+                            P.TextBox2.Text = "p2"
+                            P.TextBox3.Text = "p2"
+                            P.B_KAYIT.PerformClick()
+                            Assert.Contains("Eski şifre hatalı.", Oturum.Mesajlar)
+                            P.TextBox1.Text = "p1"
+                            P.B_KAYIT.PerformClick()
+                            Assert.False(P.Visible)
+                            Assert.True(Gir(KOD, "p2"))
+                            Assert.False(Gir(KOD, "p1"))
+                        End Sub)
+    End Sub
+
     ''' <summary>Sil takes the user with its rights away, so it can no longer log in.</summary>
     <Fact>
     Public Sub Kullanici_silinir()
