@@ -190,6 +190,17 @@ Partial Public Class KULLANICI
         End If
     End Sub
 
+    ''' <summary>
+    ''' Şube yetki ağacı (TV2, Sube_Yetki): bir şubeye çift tıklamak yetkisini (E) / (H) arasında değiştirir;
+    ''' Kaydet (SimpleButton3, Sube_Yetki_Kayit) "(E)-" olanları sube_kul'a yazar.
+    ''' </summary>
+    Private Sub TV2_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TV2.NodeMouseDoubleClick
+        If e.Node.Level <> 2 Then Exit Sub
+        Dim Evet As Boolean = Mid(e.Node.Text, 1, 4) <> "(E)-"
+        e.Node.Text = If(Evet, "(E)-", "(H)-") & Mid(e.Node.Text, 5)
+        e.Node.ForeColor = If(Evet, Color.Green, Color.Red)
+    End Sub
+
     ''' <summary>Yazılan şube kodundan kimlik ve ad (T_Gs_LostFocus gibi).</summary>
     Private Sub TextBox20_LostFocus(sender As Object, e As EventArgs) Handles TextBox20.LostFocus
         Me.TextBox20.Tag = Val(VT_BILGI(KUL.tfrm & "sube", "a_kod", "a_id", Me.TextBox20.Text))

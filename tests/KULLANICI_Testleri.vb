@@ -193,6 +193,41 @@ Public Class KULLANICI_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A branch given on the card's branch tree (a double click turns it to "(E)", Kaydet writes it) and set as the user's
+    ''' branch is offered and chosen on the user's new sales invoice.
+    ''' </summary>
+    <Fact>
+    Public Sub Sube_yetkisi_verilen_kullanici_belgede_subesiyle_calisir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim SUBE As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "sube WHERE a_kod = N'01'"), 0, "a_id"))
+                            Dim KOD As String = Oturum.Kod("U")
+                            Ekle(KOD, "b1", False, Sub(F)
+                                                       F.TextBox20.Text = "01"
+                                                       Olay_Yardim.Birak(F.TextBox20)
+                                                       Firma_001(F)
+                                                   End Sub)
+                            Dim K As New GALBEREX.KULLANICI
+                            K.Show()
+                            K.TextBox1.Text = KOD
+                            K.B_BUL.PerformClick()
+                            K.TabControl1.SelectedTabPage = K.TabPage5
+                            Dim N As TreeNode = K.TV2.Nodes("0").Nodes("1").Nodes(CStr(SUBE))
+                            GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(K.TV2,
+                                New Object() {New TreeNodeMouseClickEventArgs(N, MouseButtons.Left, 2, 0, 0)})
+                            K.SimpleButton3.PerformClick()
+                            K.Close()
+                            Assert.True(Gir(KOD, "b1", True))
+                            Dim S As New GALBEREX.FATURA_SAT
+                            S.Show()
+                            S.ComboBox2.SelectedValue = 11
+                            S.Button3.PerformClick()
+                            Assert.Equal(SUBE, CLng(Val(S.CB_IS_SUBE.SelectedValue)))
+                            S.Close()
+                        End Sub)
+    End Sub
+
     ''' <summary>The signed-in user changes the password (A_PAROLA): a wrong old one is refused; then only the new one signs in.</summary>
     <Fact>
     Public Sub Sifre_degistirilince_yenisiyle_girilir()
