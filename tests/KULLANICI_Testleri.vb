@@ -228,6 +228,36 @@ Public Class KULLANICI_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A user whose cash box may not change ("Kasa Değiştirebilir" Hayır, no box of its own) is refused a bank slip against the firm's cash box.</summary>
+    <Fact>
+    Public Sub Kasasi_sabit_kullanici_baska_kasaya_fis_kesemez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Banka As String = Banka_Islem_Testleri.Banka_Ac()
+                            Dim KASA As String = NULA(Oturum.Tablo("SELECT a_kod FROM " & KUL.tfrm & "kasa WHERE a_id = 1"), 0, "a_kod")
+                            Dim KOD As String = Oturum.Kod("U")
+                            Ekle(KOD, "k2", False, Sub(F)
+                                                       F.ComboBox23.Text = XL_Hayir
+                                                       Firma_001(F)
+                                                   End Sub)
+                            Assert.True(Gir(KOD, "k2", True))
+                            Dim B As New GALBEREX.BANKA_ISLEM
+                            B.Show()
+                            B.ComboBox4.SelectedValue = 26
+                            B.Button3.PerformClick()
+                            B.Button10.PerformClick()
+                            B.Txt_BnkKod.Text = Banka
+                            Olay_Yardim.Birak(B.Txt_BnkKod)
+                            Belge_Yardim.Listeden_Sec(KASA)
+                            B.Button7.PerformClick()
+                            B.TNsayi1.TextBox1.Text = "30"
+                            B.Button9.PerformClick()
+                            B.Close()
+                            Assert.Contains("İşlem Yapmak İstediğiniz Kasaya Yetkiniz Yoktur", Oturum.Mesajlar)
+                            Assert.Equal(0, Oturum.Tablo("SELECT n.a_id FROM " & KUL.tper & "nakitgc AS n INNER JOIN " & KUL.tfrm & "banka AS b ON b.a_id = n.a_banka_id WHERE b.a_kod = @KOD", "@KOD", Banka).Rows.Count)
+                        End Sub)
+    End Sub
+
     ''' <summary>The signed-in user changes the password (A_PAROLA): a wrong old one is refused; then only the new one signs in.</summary>
     <Fact>
     Public Sub Sifre_degistirilince_yenisiyle_girilir()
