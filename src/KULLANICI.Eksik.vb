@@ -162,8 +162,9 @@ Partial Public Class KULLANICI
 
     Public Sub New()
         InitializeComponent()
-        ' Menü yetki ağacının sağ tık menüsü (KMY_*).
+        ' Menü yetki ağacının sağ tık menüsü (KMY_*), şube ağacınınki (SU_MenuItem*).
         TV1.ContextMenu = ContextMenu2
+        TV2.ContextMenu = ContextMenu1
     End Sub
 
     ''' <summary>Şube seçimi (A_YARDIM "SUBE_Y"): kimlik Tag'e, kod kutuya, ad Label50'ye.</summary>
@@ -191,14 +192,22 @@ Partial Public Class KULLANICI
     End Sub
 
     ''' <summary>
-    ''' Şube yetki ağacı (TV2, Sube_Yetki): bir şubeye çift tıklamak yetkisini (E) / (H) arasında değiştirir;
+    ''' Şube yetki ağacının (TV2, Sube_Yetki) sağ tık menüsü: seçili şube Evet / Hayır;
     ''' Kaydet (SimpleButton3, Sube_Yetki_Kayit) "(E)-" olanları sube_kul'a yazar.
     ''' </summary>
-    Private Sub TV2_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TV2.NodeMouseDoubleClick
-        If e.Node.Level <> 2 Then Exit Sub
-        Dim Evet As Boolean = Mid(e.Node.Text, 1, 4) <> "(E)-"
-        e.Node.Text = If(Evet, "(E)-", "(H)-") & Mid(e.Node.Text, 5)
-        e.Node.ForeColor = If(Evet, Color.Green, Color.Red)
+    Private Sub SU_MenuItem7_Click(sender As Object, e As EventArgs) Handles SU_MenuItem7.Click
+        Secili_Sube(True)
+    End Sub
+
+    Private Sub SU_MenuItem8_Click(sender As Object, e As EventArgs) Handles SU_MenuItem8.Click
+        Secili_Sube(False)
+    End Sub
+
+    Private Sub Secili_Sube(ByVal Evet As Boolean)
+        Dim N As TreeNode = TV2.SelectedNode
+        If N Is Nothing OrElse N.Level <> 2 Then Exit Sub
+        N.Text = If(Evet, "(E)-", "(H)-") & Mid(N.Text, 5)
+        N.ForeColor = If(Evet, Color.Green, Color.Red)
     End Sub
 
     ''' <summary>Yazılan şube kodundan kimlik ve ad (T_Gs_LostFocus gibi).</summary>

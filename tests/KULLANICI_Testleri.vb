@@ -194,7 +194,7 @@ Public Class KULLANICI_Testleri
     End Sub
 
     ''' <summary>
-    ''' A branch given on the card's branch tree (a double click turns it to "(E)", Kaydet writes it) and set as the user's
+    ''' A branch given on the card's branch tree (its right-click menu's "Seçili Şube Evet" turns it to "(E)", Kaydet writes it) and set as the user's
     ''' branch is offered and chosen on the user's new sales invoice.
     ''' </summary>
     <Fact>
@@ -214,8 +214,8 @@ Public Class KULLANICI_Testleri
                             K.B_BUL.PerformClick()
                             K.TabControl1.SelectedTabPage = K.TabPage5
                             Dim N As TreeNode = K.TV2.Nodes("0").Nodes("1").Nodes(CStr(SUBE))
-                            GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(K.TV2,
-                                New Object() {New TreeNodeMouseClickEventArgs(N, MouseButtons.Left, 2, 0, 0)})
+                            K.TV2.SelectedNode = N
+                            K.SU_MenuItem7.PerformClick()
                             K.SimpleButton3.PerformClick()
                             K.Close()
                             Assert.True(Gir(KOD, "b1", True))
