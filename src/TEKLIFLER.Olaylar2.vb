@@ -231,10 +231,11 @@ Partial Public Class TEKLIFLER
         If KKON.Text = X_YENI_KAYIT OrElse XGrid1.CurrentCell Is Nothing Then Exit Sub
         If XGrid1.X_NULN(XGrid1.CurrentCell.RowIndex, "sid") = 0 Then Exit Sub
         TEKDET.Size = New Size(420, 250)
+        ' set before the table: Mono's DataGrid counts its new-row line when the table is bound, not when ReadOnly changes
+        DG5.ReadOnly = Not Button7.Enabled
         DG5.DataSource = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_ozellik, a_izahat FROM " & KUL.tfrm & "Teklifdetoz WHERE a_tur = @TUR AND a_id = @ID AND a_sira = @SIRA ORDER BY a_no",
             "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text), "@SIRA", XGrid1.X_NULN(XGrid1.CurrentCell.RowIndex, "sira"))
         DG5.CaptionText = "[" & XGrid1.X_NULA(XGrid1.CurrentCell.RowIndex, "sadi") & "] Özellikleri"
-        DG5.ReadOnly = Not Button7.Enabled
         Label34.Text = ""
         TEKDET.BringToFront()
         TEKDET.Visible = True

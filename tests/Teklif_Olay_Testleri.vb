@@ -103,6 +103,36 @@ Public Class Teklif_Olay_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A feature set defined on "Teklif Özellik Tanımları" (TEK_OZEL) is saved with its lines and, picked with "..." on a line's details, fills them.</summary>
+    <Fact>
+    Public Sub Teklif_ozellik_tanimi_satirin_ozelliklerine_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Kod As String = Oturum.Kod("O")
+                            Dim O As GALBEREX.TEK_OZEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.TEK_OZEL)("MenuItem210")
+                            O.TextBox1.Text = Kod
+                            O.B_BUL.PerformClick()
+                            O.TextBox2.Text = "Özellik " & Kod
+                            CType(O.DG1.DataSource, DataTable).Rows.Add("Renk", "Mavi")
+                            CType(O.DG1.DataSource, DataTable).Rows.Add("Boy", "2 m")
+                            O.B_KAYIT.PerformClick()
+                            O.TextBox1.Text = Kod
+                            O.B_BUL.PerformClick()
+                            Assert.Equal(2, CType(O.DG1.DataSource, DataTable).Rows.Count)
+                            O.Dispose()
+                            Dim F = Kayitli_Teklif()
+                            F.XGrid1.GridView1.FocusedRowHandle = 0
+                            F.TeklifDetay.PerformClick()
+                            Listeden_Sec(Kod)
+                            F.Button26.PerformClick()
+                            Application.DoEvents()
+                            Dim D As DataTable = CType(F.DG5.DataSource, DataTable)
+                            Assert.Equal(2, D.Rows.Count)
+                            Assert.Equal("2 m", NULA(D, 1, "a_izahat"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
     ''' <summary>"Döküman Bağla" opens the document list of the saved offer.</summary>
     <Fact>
     Public Sub Teklifin_dokumanlari_acilir()
