@@ -43,4 +43,31 @@ Public Class Siparis_Av_Testleri
                             Assert.Equal(470.0, NULD(M, 0, "a_tuttop"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>Min Stok Sipariş Oluştur: a stock left under its warehouse minimum gets a given order (34) to the chosen supplier up to its maximum.</summary>
+    <Fact>
+    Public Sub Min_stok_siparisi_eksigi_maksimuma_tamamlar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(10, 4)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_kalan = 2 WHERE a_kod = @K", "@K", Stok)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stokdeg (a_id, a_ambid, a_kalan, a_minstok, a_maxstok) SELECT a_id, 1, 2, 5, 20 FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", Stok)
+                            Dim F As GALBEREX.SIPARIS_MS = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.SIPARIS_MS)("MenuItem162")
+                            Arayuz.Acilinca(Of GALBEREX.CARI_Y)(Sub(Y)
+                                                                   Y.ComboBox1.SelectedIndex = 0
+                                                                   Y.ComboBox4.SelectedIndex = 1
+                                                                   Y.TextBox1.Text = Cari
+                                                                   Y.XBUL.PerformClick()
+                                                                   Y.XSEC.PerformClick()
+                                                               End Sub)
+                            F.B_SIPARIS.PerformClick()
+                            Application.DoEvents()
+                            F.Close()
+                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_tutar FROM " & KUL.tper & "sipdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id JOIN " & KUL.tfrm & "cari c ON c.a_id = d.a_cari_id WHERE d.a_tur = 34 AND s.a_kod = @S AND c.a_kod = @C", "@S", Stok, "@C", Cari)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(18.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Equal(79.2, NULD(D, 0, "a_tutar"), 2)
+                        End Sub)
+    End Sub
 End Class
