@@ -39,4 +39,46 @@ Public Class Irsaliye_Sat_Testleri
                             Assert.Equal(209.0, NULD(D, 0, "a_tutar"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>"Faturala" of the list on an approved waybill, then "Fatura Oluştur": a wholesale invoice (11) of its customer at its total, the waybill's line marked with it.</summary>
+    <Fact>
+    Public Sub Onayli_irsaliye_listeden_faturalanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim F As New GALBEREX.IRSALIYE_SAT
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 41
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Cari
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(10, 50))
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 50)
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.BFis_Kaydet.PerformClick()
+                            F.Button8.PerformClick()
+                            F.Button2.PerformClick()
+                            For i As Integer = 0 To F.DGV1.Rows.Count - 1
+                                If F.DGV1.X_NULN(i, "a_tur") = 41 AndAlso F.DGV1.X_NULN(i, "a_id") = ID Then F.DGV1.X_Secili_Satir = i
+                            Next
+                            F.Button22.PerformClick()
+                            Dim BNO As String = Oturum.Kod("F")
+                            F.Tmetin1.Metin.Text = BNO
+                            F.Button27.PerformClick()
+                            For Each A As Form In GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FATURA_SAT)().ToList
+                                A.Close()
+                            Next
+                            F.Close()
+                            Dim M = Oturum.Tablo("SELECT m.a_id, m.a_tuttop FROM " & KUL.tper & "stkcmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 11 AND m.a_bno = @B AND c.a_kod = @C", "@B", BNO, "@C", Cari)
+                            Assert.Equal(1, M.Rows.Count)
+                            Assert.Equal(110.0, NULD(M, 0, "a_tuttop"), 2)
+                            Dim D = Oturum.Tablo("SELECT a_fattur, a_fatid FROM " & KUL.tper & "stkcdet WHERE a_tur = 41 AND a_id = @ID", "@ID", ID)
+                            Assert.Equal(11.0, NULD(D, 0, "a_fattur"))
+                            Assert.Equal(NULD(M, 0, "a_id"), NULD(D, 0, "a_fatid"))
+                        End Sub)
+    End Sub
 End Class
