@@ -384,4 +384,31 @@ Public Class Fatura_Sat_Olay_Testleri
                             Assert.Equal(Yeni, NULN(D, 0, "a_fatid"))
                         End Sub)
     End Sub
+
+    ''' <summary>"Kare Barkod Oku": a square barcode read into the saved invoice (code, 3 x 40 less 5%) becomes its new line, with the line's VAT in the totals.</summary>
+    <Fact>
+    Public Sub Kare_barkod_faturaya_satir_ekler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(20, 10)
+                            Dim F = Kayitli_Fatura(Cari_Ac(), Stok_Ac(20, 50))
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Arayuz.Acilinca(Of GALBEREX.KareBarkodOku)(Sub(K)
+                                                                          K.TextBox1.Text = Stok.PadRight(20) & "3".PadRight(10) & "40".PadRight(10) & "5 "
+                                                                          K.XBUL.PerformClick()
+                                                                          K.XKAYIT.PerformClick()
+                                                                      End Sub)
+                            F.H_Combo.SelectedIndex = F.H_Combo.FindString("14")
+                            F.H_Islem.PerformClick()
+                            Application.DoEvents()
+                            Assert.Equal(Stok, F.XGrid1.X_NULA(1, "skod"))
+                            F.Button7.PerformClick()
+                            F.Close()
+                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_tutar FROM " & KUL.tper & "stkcdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 11 AND d.a_id = @ID AND s.a_kod = @S", "@ID", ID, "@S", Stok)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(3.0, NULD(D, 0, "a_mik"), 2)
+                            ' 2 x 50 + 20% = 120 and 3 x 40 less 5% = 114 + 20% = 136.8
+                            Assert.Equal(256.8, NULD(Oturum.Tablo("SELECT a_tuttop FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_id = @ID", "@ID", ID), 0, "a_tuttop"), 2)
+                        End Sub)
+    End Sub
 End Class
