@@ -251,35 +251,42 @@ Public Class Fatura_Al_Testleri
     Public Sub Onaylanan_alis_faturasi_yedek_doneme_kopyalanir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim YID As Integer = CInt(NULN(Oturum.Tablo("SELECT MAX(a_id) AS m FROM tbl_firma"), 0, "m")) + 1
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_firma (a_id, a_kod, a_adi, a_peryot, a_bloke, a_efatura) VALUES (@ID, @KOD, @AD, 0, 0, 0)",
-                                                                 "@ID", YID, "@KOD", YID.ToString("000"), "@AD", "Yedek Firma " & YID)
-                            Dim P As New GALBEREX.F_MDONEM
-                            P.Show()
-                            P.ComboBox1.SelectedValue = YID
-                            P.Button1.PerformClick()
-                            P.TextBox5.Text = "Yedek Dönem"
-                            P.Button6.PerformClick()
-                            P.Close()
-                            Dim ESKI() As String = {KUL.Y_SQL, KUL.yfrm, KUL.yper}
-                            KUL.Y_SQL = B_SQL : KUL.yfrm = "tbl_" & YID.ToString("000") & "_" : KUL.yper = KUL.yfrm & "01_"
-                            Try
-                                Dim F As New GALBEREX.FATURA_AL
-                                F.Show()
-                                Dim Stok As String = Stok_Ac(10, 50)
-                                Fatura_Ac(F, Stok)
-                                F.BFis_Kaydet.PerformClick()
-                                F.MenuItem18.PerformClick()
-                                F.Close()
-                                Assert.Contains(Sozlukde_Bul("Yedekleme Başarılı", L_LISAN), Oturum.Mesajlar)
-                                Dim D = Oturum.Tablo("SELECT d.a_mik FROM " & KUL.yper & "stkgmas m JOIN " & KUL.yper & "stkgdet d ON d.a_tur = m.a_tur AND d.a_id = m.a_id" &
-                                                     " JOIN " & KUL.yfrm & "stok s ON s.a_id = d.a_stok_id JOIN " & KUL.yfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 17 AND s.a_kod = @K", "@K", Stok)
-                                Assert.Equal(1, D.Rows.Count)
-                                Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
-                            Finally
-                                KUL.Y_SQL = ESKI(0) : KUL.yfrm = ESKI(1) : KUL.yper = ESKI(2)
-                            End Try
+                            Yedek_Donemde(Sub()
+                                              Dim F As New GALBEREX.FATURA_AL
+                                              F.Show()
+                                              Dim Stok As String = Stok_Ac(10, 50)
+                                              Fatura_Ac(F, Stok)
+                                              F.BFis_Kaydet.PerformClick()
+                                              F.MenuItem18.PerformClick()
+                                              F.Close()
+                                              Assert.Contains(Sozlukde_Bul("Yedekleme Başarılı", L_LISAN), Oturum.Mesajlar)
+                                              Dim D = Oturum.Tablo("SELECT d.a_mik FROM " & KUL.yper & "stkgmas m JOIN " & KUL.yper & "stkgdet d ON d.a_tur = m.a_tur AND d.a_id = m.a_id" &
+                                                                   " JOIN " & KUL.yfrm & "stok s ON s.a_id = d.a_stok_id JOIN " & KUL.yfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 17 AND s.a_kod = @K", "@K", Stok)
+                                              Assert.Equal(1, D.Rows.Count)
+                                              Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                                          End Sub)
                         End Sub)
+    End Sub
+
+    ''' <summary>Runs is_ with a new firm's period, opened on F_MDONEM, as the backup period (KUL.Y_SQL, yfrm, yper); the session's own is given back after.</summary>
+    Friend Shared Sub Yedek_Donemde(ByVal is_ As Action)
+        Dim YID As Integer = CInt(NULN(Oturum.Tablo("SELECT MAX(a_id) AS m FROM tbl_firma"), 0, "m")) + 1
+        Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_firma (a_id, a_kod, a_adi, a_peryot, a_bloke, a_efatura) VALUES (@ID, @KOD, @AD, 0, 0, 0)",
+                                             "@ID", YID, "@KOD", YID.ToString("000"), "@AD", "Yedek Firma " & YID)
+        Dim P As New GALBEREX.F_MDONEM
+        P.Show()
+        P.ComboBox1.SelectedValue = YID
+        P.Button1.PerformClick()
+        P.TextBox5.Text = "Yedek Dönem"
+        P.Button6.PerformClick()
+        P.Close()
+        Dim ESKI() As String = {KUL.Y_SQL, KUL.yfrm, KUL.yper}
+        KUL.Y_SQL = B_SQL : KUL.yfrm = "tbl_" & YID.ToString("000") & "_" : KUL.yper = KUL.yfrm & "01_"
+        Try
+            is_()
+        Finally
+            KUL.Y_SQL = ESKI(0) : KUL.yfrm = ESKI(1) : KUL.yper = ESKI(2)
+        End Try
     End Sub
 
     ''' <summary>"SFatura.ttx Olarak Dışarıya Yaz" writes the invoice's lines to SFatura.ttx; "SFatura.ttx Text Olarak Dışarıdan Oku" adds them to another invoice.</summary>

@@ -411,4 +411,24 @@ Public Class Fatura_Sat_Olay_Testleri
                             Assert.Equal(256.8, NULD(Oturum.Tablo("SELECT a_tuttop FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_id = @ID", "@ID", ID), 0, "a_tuttop"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>"Belgeyi Yedekle" copies the approved sales invoice, with its customer and stock, into the backup firm's period.</summary>
+    <Fact>
+    Public Sub Onaylanan_satis_faturasi_yedek_doneme_kopyalanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Fatura_Al_Testleri.Yedek_Donemde(Sub()
+                                                                 Dim Stok As String = Stok_Ac(20, 50)
+                                                                 Dim F = Kayitli_Fatura(Cari_Ac(), Stok)
+                                                                 F.BFis_Kaydet.PerformClick()
+                                                                 F.MenuItem17.PerformClick()
+                                                                 F.Close()
+                                                                 Assert.Contains(Sozlukde_Bul("Yedekleme Başarılı", L_LISAN), Oturum.Mesajlar)
+                                                                 Dim D = Oturum.Tablo("SELECT d.a_mik FROM " & KUL.yper & "stkcmas m JOIN " & KUL.yper & "stkcdet d ON d.a_tur = m.a_tur AND d.a_id = m.a_id" &
+                                                                                      " JOIN " & KUL.yfrm & "stok s ON s.a_id = d.a_stok_id JOIN " & KUL.yfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 11 AND s.a_kod = @K", "@K", Stok)
+                                                                 Assert.Equal(1, D.Rows.Count)
+                                                                 Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                                                             End Sub)
+                        End Sub)
+    End Sub
 End Class
