@@ -48,6 +48,7 @@ Public Class Fatura_Sat_Liste_Testleri
                             For i As Integer = 0 To F.DGV1.Rows.Count - 1
                                 If F.DGV1.X_NULA(i, "a_bno") = BNO Then F.DGV1.X_Secili_Satir = i
                             Next
+                            Assert.Equal(BNO, F.DGV1.X_NULA(F.DGV1.X_Secili_Satir, "a_bno"))
                             Dim ID As Long = F.DGV1.X_NULN(F.DGV1.X_Secili_Satir, "a_id")
                             F.Button5.PerformClick()
                             F.Close()

@@ -191,4 +191,28 @@ Public Class Siparis_Olay_Testleri
                             Assert.Equal(1.0, NULN(Oturum.Tablo("SELECT a_kapat FROM " & KUL.tper & "sipmas WHERE a_tur = 33 AND a_id = @ID", "@ID", ID), 0, "a_kapat"))
                         End Sub)
     End Sub
+
+    ''' <summary>Sil on the list deletes the chosen unapproved order with its lines.</summary>
+    <Fact>
+    Public Sub Listeden_secilen_siparis_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim F As GALBEREX.SIPARIS = Yeni_Siparis(Cari)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(10, 30))
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Button8.PerformClick()
+                            F.ComboBox1.SelectedValue = 33
+                            F.TextBox14.Text = Cari
+                            F.Button2.PerformClick()
+                            F.DGV1.X_Secili_Satir = 0
+                            Assert.Equal(ID, CLng(F.DGV1.X_NULN(0, "a_id")))
+                            F.Button5.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "sipmas WHERE a_tur = 33 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @ID", "@ID", ID).Rows.Count)
+                        End Sub)
+    End Sub
 End Class

@@ -203,4 +203,24 @@ Public Class Teklif_Olay_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Sil on the list deletes the chosen unconfirmed offer with its lines.</summary>
+    <Fact>
+    Public Sub Listeden_secilen_teklif_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Teklif()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Button8.PerformClick()
+                            F.ComboBox1.SelectedValue = 39
+                            F.TextBox38.Text = ID.ToString
+                            F.Button2.PerformClick()
+                            F.DGV1.X_Secili_Satir = 0
+                            Assert.Equal(ID, CLng(F.DGV1.X_NULN(0, "a_id")))
+                            F.Button5.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "Teklifmas WHERE a_tur = 39 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "Teklifdet WHERE a_tur = 39 AND a_id = @ID", "@ID", ID).Rows.Count)
+                        End Sub)
+    End Sub
 End Class
