@@ -46,18 +46,7 @@ Public Class Irsaliye_Sat_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Cari As String = Cari_Ac()
-                            Dim F As New GALBEREX.IRSALIYE_SAT
-                            F.MdiParent = GALBEREX.genel.F_ANA
-                            F.Show()
-                            F.ComboBox2.SelectedValue = 41
-                            F.Button3.PerformClick()
-                            F.TextBox8.Text = Oturum.Kod("B")
-                            F.TextBox19.Text = Cari
-                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
-                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(10, 50))
-                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
-                            Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 50)
-                            F.Button7.PerformClick()
+                            Dim F As GALBEREX.IRSALIYE_SAT = Kayitli_Irsaliye(Cari, Stok_Ac(10, 50))
                             Dim ID As Long = Val(F.K_ID.Text)
                             F.BFis_Kaydet.PerformClick()
                             F.Button8.PerformClick()
@@ -81,4 +70,47 @@ Public Class Irsaliye_Sat_Testleri
                             Assert.Equal(NULD(M, 0, "a_id"), NULD(D, 0, "a_fatid"))
                         End Sub)
     End Sub
+
+    ''' <summary>Onayla takes the waybill's quantity out of stock; the same button again gives it back, and Sil on the list then deletes the waybill with its line.</summary>
+    <Fact>
+    Public Sub Irsaliye_onayi_stoktan_duser_iptali_geri_verir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Dim F As GALBEREX.IRSALIYE_SAT = Kayitli_Irsaliye(Cari_Ac(), Stok)
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Dim Cikan = Function() NULD(Oturum.Tablo("SELECT a_cikan FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", Stok), 0, "a_cikan")
+                            F.BFis_Kaydet.PerformClick()
+                            Assert.Equal(2.0, Cikan(), 2)
+                            F.BFis_Kaydet.PerformClick()
+                            Assert.Equal(0.0, Cikan(), 2)
+                            F.Button8.PerformClick()
+                            F.Button2.PerformClick()
+                            For i As Integer = 0 To F.DGV1.Rows.Count - 1
+                                If F.DGV1.X_NULN(i, "a_tur") = 41 AndAlso F.DGV1.X_NULN(i, "a_id") = ID Then F.DGV1.X_Secili_Satir = i
+                            Next
+                            Assert.Equal(ID, CLng(F.DGV1.X_NULN(F.DGV1.X_Secili_Satir, "a_id")))
+                            F.Button5.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkcmas WHERE a_tur = 41 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkcdet WHERE a_tur = 41 AND a_id = @ID", "@ID", ID).Rows.Count)
+                        End Sub)
+    End Sub
+
+    ''' <summary>A saved sales waybill (41) of the customer with one line of the stock, 2 x 50.</summary>
+    Private Function Kayitli_Irsaliye(ByVal Cari As String, ByVal Stok As String) As GALBEREX.IRSALIYE_SAT
+        Dim F As New GALBEREX.IRSALIYE_SAT
+        F.MdiParent = GALBEREX.genel.F_ANA
+        F.Show()
+        F.ComboBox2.SelectedValue = 41
+        F.Button3.PerformClick()
+        F.TextBox8.Text = Oturum.Kod("B")
+        F.TextBox19.Text = Cari
+        F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+        Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+        Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+        Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 50)
+        F.Button7.PerformClick()
+        Return F
+    End Function
 End Class
