@@ -52,6 +52,10 @@ Partial Public Class TEKLIFLER
         ComboBox9.Items.Add(Sozlukde_Bul("Alış Faturaları", L_LISAN))
         ComboBox9.Items.Add(Sozlukde_Bul("Satış Faturaları", L_LISAN))
         ComboBox9.SelectedIndex = 0
+        ComboBox10.Items.Clear()
+        ComboBox10.Items.Add(Sozlukde_Bul("Alınan Siparişler", L_LISAN))
+        ComboBox10.Items.Add(Sozlukde_Bul("Verilen Siparişler", L_LISAN))
+        ComboBox10.SelectedIndex = 0
         ComboBox8.Items.Clear()
         For Each T As String In TEKLIFLER.BASKI_TURLERI
             ComboBox8.Items.Add(Sozlukde_Bul(T, L_LISAN))

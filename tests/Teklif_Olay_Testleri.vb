@@ -223,4 +223,33 @@ Public Class Teklif_Olay_Testleri
                             Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "Teklifdet WHERE a_tur = 39 AND a_id = @ID", "@ID", ID).Rows.Count)
                         End Sub)
     End Sub
+
+    ''' <summary>"Sipariş Göster" of the lines' menu lists the approved received orders (the panel's first choice) of the focused line's stock, with what is left of them.</summary>
+    <Fact>
+    Public Sub Satirin_stogunun_siparisleri_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 40)
+                            Siparis_Ac(33, Cari, Stok, 3, 40)
+                            Teklif_Testleri.Durum_Ac()
+                            Dim F As New GALBEREX.TEKLIFLER
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 39
+                            F.Button3.PerformClick()
+                            F.TextBox19.Text = Cari
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+                            F.Button7.PerformClick()
+                            F.XGrid1.GridView1.FocusedRowHandle = 0
+                            F.SiparisGoster.PerformClick()
+                            F.ComboBox10.SelectedIndex = 0
+                            Dim S As DataTable = CType(F.DG3.DataSource, DataTable)
+                            Assert.Equal(1, S.Rows.Count)
+                            Assert.Equal(3.0, CDbl(S.Rows(0)("kalan")), 2)
+                            F.Button18.PerformClick()
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
