@@ -84,6 +84,8 @@ Partial Public Class TEKLIFLER
         D_Combo.SelectedIndex = D_Combo.Items.Count - 1
 
         CbM_Sube_Doldur(CbM_Sube, Val(KUL.KOD), True, CB_IS_SUBE, True)
+        ' "Satış Personeli": the active staff after an empty choice (0), as the order form fills its own.
+        LCD_doldur(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tfrm & "personel WHERE a_statu = @STATU ORDER BY a_adi", "@STATU", XL_Aktif), "a_id", "a_adi", ComboBox14, 0, "")
         TAB_IZIN = False
         KULLANICI_DE_YETKI()
         Lisan_Yukle("T-SET", Me)

@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-''' <summary>The offer (TEKLIFLER): a given offer (39) with a stock line, saved into Teklifmas / Teklifdet and opened again from the list.</summary>
+''' <summary>The offer (TEKLIFLER): a given offer (39) with a stock line and its salesperson, saved into Teklifmas / Teklifdet and opened again from the list.</summary>
 Public Class Teklif_Testleri
 
     ''' <summary>An offer state made on its definition screen (TEK_DURUM) as a user does: a new code, Bul, a name, Kaydet.</summary>
@@ -24,12 +24,17 @@ Public Class Teklif_Testleri
                             Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "Tekdur WHERE a_kod = @KOD", "@KOD", Durum).Rows.Count)
                             Dim Cari As String = Cari_Ac()
                             Dim Stok As String = Stok_Ac(20, 40)
+                            ' the offer's "Satış Personeli", an active member of staff, goes onto its line
+                            Dim PKOD As String = Oturum.Kod("P")
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi, a_statu) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, @S FROM " & KUL.tfrm & "personel", "@KOD", PKOD, "@S", XL_Aktif)
+                            Dim PID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "personel WHERE a_kod = @KOD", "@KOD", PKOD), 0, "a_id"))
                             Dim F As New GALBEREX.TEKLIFLER
                             F.Show()
                             F.ComboBox2.SelectedValue = 39
                             F.Button3.PerformClick()
                             F.TextBox19.Text = Cari
                             F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            F.ComboBox14.SelectedValue = PID
                             Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
                             Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 5)
                             Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 40)
@@ -42,10 +47,11 @@ Public Class Teklif_Testleri
                             Assert.Equal(Cari, NULA(M, 0, "a_kod"))
                             Assert.Equal(240.0, NULD(M, 0, "a_tuttop"), 2)
                             Assert.NotEqual(0, NULN(M, 0, "a_durum"))
-                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_tutar, s.a_kod FROM " & KUL.tfrm & "Teklifdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 39 AND d.a_id = @ID", "@ID", ID)
+                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_tutar, d.a_perid, s.a_kod FROM " & KUL.tfrm & "Teklifdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 39 AND d.a_id = @ID", "@ID", ID)
                             Assert.Equal(1, D.Rows.Count)
                             Assert.Equal(Stok, NULA(D, 0, "a_kod"))
                             Assert.Equal(5.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Equal(PID, CLng(NULN(D, 0, "a_perid")))
 
                             ' Back to the list, the offer found by its id and opened again.
                             F.Button8.PerformClick()
