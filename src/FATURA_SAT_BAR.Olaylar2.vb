@@ -856,13 +856,17 @@ Partial Public Class FATURA_SAT_BAR
         H_Combo.Items.Add("15 " & Sozlukde_Bul("Stok Yeterlilik Durumu", L_LISAN))
         H_Combo.Items.Add("16 " & Sozlukde_Bul("Dosyadan Oku", L_LISAN))
         H_Combo.SelectedIndex = 0
-        ' The order panel's lists (SIP_BUL reads them), filled as the sales invoice fills them: the basis, and the
-        ' order directions the user is allowed.
+        ' The order panel's lists (SIP_BUL reads them), filled as the sales invoice fills them: the basis, what "Arama"
+        ' searches by, and the order directions the user is allowed.
         ComboBox5.Items.Clear()
         ComboBox5.Items.Add(Sozlukde_Bul("Stok bazında", L_LISAN))
         ComboBox5.Items.Add(Sozlukde_Bul("Cari bazında", L_LISAN))
         ComboBox5.Items.Add(Sozlukde_Bul("Stok + Cari bazında", L_LISAN))
         ComboBox5.SelectedIndex = 0
+        ComboBox22.Items.Clear()
+        ComboBox22.Items.Add(Sozlukde_Bul("Barkod", L_LISAN))
+        ComboBox22.Items.Add(Sozlukde_Bul("Adı", L_LISAN))
+        ComboBox22.SelectedIndex = 0
         ComboBox21.Items.Clear()
         If Menuye_Yetkili_mi("MenuItem12", Val(KUL.KOD)) Then ComboBox21.Items.Add(Sozlukde_Bul("Alınan", L_LISAN))
         If Menuye_Yetkili_mi("MenuItem361", Val(KUL.KOD)) Then ComboBox21.Items.Add(Sozlukde_Bul("Verilen", L_LISAN))

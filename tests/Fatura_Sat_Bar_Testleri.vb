@@ -118,7 +118,7 @@ Public Class Fatura_Sat_Bar_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>"Sipariş Göster Aktar" lists the customer's open received order; "A" takes its lines onto the invoice at the order's amounts (3 x 100 at 20% and 2 x 50 at 10%: 470) and closes the order by them.</summary>
+    ''' <summary>"Sipariş Göster Aktar" lists the customer's open received order (its "Arama" by stock name one line of it); "A" takes its lines onto the invoice at the order's amounts (3 x 100 at 20% and 2 x 50 at 10%: 470) and closes the order by them.</summary>
     <Fact>
     Public Sub Siparis_satiri_faturaya_aktarilir()
         Arayuz.Calistir(Sub()
@@ -141,6 +141,15 @@ Public Class Fatura_Sat_Bar_Testleri
                             F.ComboBox5.SelectedIndex = 1
                             F.H_Combo.SelectedIndex = F.H_Combo.FindString("03")
                             F.H_Islem.PerformClick()
+                            Assert.Equal(2, F.DGV2.Rows.Count)
+                            ' "Arama" by name lists the line whose stock name starts with the text typed; unticked, both again
+                            F.CheckBox4.Checked = True
+                            F.ComboBox22.SelectedIndex = 1
+                            F.TextBox31.Text = "Test Stok " & Stok
+                            Tus(F.TextBox31, Keys.Enter)
+                            Assert.Equal(1, F.DGV2.Rows.Count)
+                            F.CheckBox4.Checked = False
+                            Tus(F.TextBox31, Keys.Enter)
                             Assert.Equal(2, F.DGV2.Rows.Count)
                             F.DGV2.SelectAll()
                             F.Button25.PerformClick()
