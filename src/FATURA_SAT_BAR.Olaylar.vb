@@ -23,6 +23,14 @@ Partial Public Class FATURA_SAT_BAR
         Next
         ComboBox13.SelectedIndex = 0
         dov_doldur(ComboBox23)
+        ' "S.Personel": the active staff after an empty choice, each a name in 200 places and its id (the lines read
+        ' both), as the sales invoice fills its own.
+        ComboBox14.Items.Clear()
+        ComboBox14.Items.Add("")
+        For Each P As DataRow In Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_id, a_adi FROM " & KUL.tfrm & "personel WHERE a_statu = @STATU ORDER BY a_adi", "@STATU", XL_Aktif).Rows
+            ComboBox14.Items.Add(Yasla(P("a_adi") & "", 200, "SOL") & P("a_id"))
+        Next
+        ComboBox14.SelectedIndex = 0
         FTUR.Tag = 10
         FTUR.Text = VT_BILGI(KUL.tper & "maxid", "a_id", "a_adi", 10)
         Lisan_Yukle("T-SET", Me)

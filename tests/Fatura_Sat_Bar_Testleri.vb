@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-''' <summary>The barcode sales invoice (FATURA_SAT_BAR): a code typed into the barcode box adds the line, the total follows, the invoice is saved.</summary>
+''' <summary>The barcode sales invoice (FATURA_SAT_BAR): a code typed into the barcode box adds the line with the invoice's salesperson, the total follows, the invoice is saved.</summary>
 Public Class Fatura_Sat_Bar_Testleri
 
     <Fact>
@@ -9,8 +9,12 @@ Public Class Fatura_Sat_Bar_Testleri
                             Oturum.Ac()
                             Dim Cari As String = Cari_Ac()
                             Dim Stok As String = Stok_Ac(20, 120)
+                            ' the invoice's "S.Personel", an active member of staff, goes onto its line
+                            Dim PKOD As String = Oturum.Kod("P")
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi, a_statu) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, @S FROM " & KUL.tfrm & "personel", "@KOD", PKOD, "@S", XL_Aktif)
                             Dim F As New GALBEREX.FATURA_SAT_BAR
                             F.Show()
+                            F.ComboBox14.SelectedIndex = F.ComboBox14.FindString(PKOD)
                             ' Ctrl+F3 on the customer box searches the typed code; the list's Seç takes it.
                             F.TextBox19.Text = Cari
                             Arayuz.Acilinca(Of GALBEREX.CARI_Y)(Sub(Y) Y.XSEC.PerformClick())
@@ -32,11 +36,12 @@ Public Class Fatura_Sat_Bar_Testleri
                             Assert.Equal(1, M.Rows.Count)
                             Assert.Equal(Cari, NULA(M, 0, "a_kod"))
                             Assert.Equal(360.0, NULD(M, 0, "a_tuttop"), 2)
-                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_tutar, s.a_kod FROM " & KUL.tper & "stkcdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 10 AND d.a_id = @ID", "@ID", ID)
+                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_tutar, s.a_kod, p.a_kod AS pkod FROM " & KUL.tper & "stkcdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id LEFT JOIN " & KUL.tfrm & "personel p ON p.a_id = d.a_perid WHERE d.a_tur = 10 AND d.a_id = @ID", "@ID", ID)
                             Assert.Equal(1, D.Rows.Count)
                             Assert.Equal(Stok, NULA(D, 0, "a_kod"))
                             Assert.Equal(3.0, NULD(D, 0, "a_mik"), 2)
                             Assert.Equal(360.0, NULD(D, 0, "a_tutar"), 2)
+                            Assert.Equal(PKOD, NULA(D, 0, "pkod"))
                         End Sub)
     End Sub
 
