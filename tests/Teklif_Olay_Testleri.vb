@@ -224,14 +224,24 @@ Public Class Teklif_Olay_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>"Sipariş Göster" of the lines' menu lists the approved received orders (the panel's first choice) of the focused line's stock, with what is left of them.</summary>
+    ''' <summary>"Sipariş Göster" of the lines' menu lists the approved received orders (the panel's first choice) of the focused line's stock, with what is left of them; "Faturaları Göster" its sales invoices to the offer's customer.</summary>
     <Fact>
-    Public Sub Satirin_stogunun_siparisleri_listelenir()
+    Public Sub Satirin_stogunun_siparisleri_ve_faturalari_listelenir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Cari As String = Cari_Ac()
                             Dim Stok As String = Stok_Ac(20, 40)
                             Siparis_Ac(33, Cari, Stok, 3, 40)
+                            Dim T As New GALBEREX.FATURA_TEK
+                            T.Show()
+                            T.ComboBox1.SelectedValue = 11
+                            T.TextBox2.Text = Cari
+                            T.Cari_Bul()
+                            T.TextBox3.Text = Stok
+                            T.Stok_Bul()
+                            T.TextBox4.Text = "2"
+                            T.Kaydet()
+                            T.Close()
                             Teklif_Testleri.Durum_Ac()
                             Dim F As New GALBEREX.TEKLIFLER
                             F.MdiParent = GALBEREX.genel.F_ANA
@@ -249,6 +259,12 @@ Public Class Teklif_Olay_Testleri
                             Assert.Equal(1, S.Rows.Count)
                             Assert.Equal(3.0, CDbl(S.Rows(0)("kalan")), 2)
                             F.Button18.PerformClick()
+                            F.FaturaGoster.PerformClick()
+                            F.ComboBox9.SelectedIndex = 1
+                            Dim I As DataTable = CType(F.DG4.DataSource, DataTable)
+                            Assert.Equal(1, I.Rows.Count)
+                            Assert.Equal(2.0, CDbl(I.Rows(0)("Miktar")), 2)
+                            F.Button21.PerformClick()
                             F.Close()
                         End Sub)
     End Sub
