@@ -22,7 +22,9 @@ Partial Public Class FATURA_SAT_BAR
             ComboBox13.Items.Add(Sozlukde_Bul(Tur, L_LISAN))
         Next
         ComboBox13.SelectedIndex = 0
+        ' the invoice's currency and the print's "Döviz Türü", as the sales invoice fills both
         dov_doldur(ComboBox23)
+        dov_doldur(ComboBox25)
         ' "S.Personel": the active staff after an empty choice, each a name in 200 places and its id (the lines read
         ' both), as the sales invoice fills its own.
         ComboBox14.Items.Clear()

@@ -232,4 +232,27 @@ Public Class Fatura_Sat_Bar_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Yazdır to "Yazıcı" writes the approved invoice's amounts in words in the currency of the print's "Döviz Türü".</summary>
+    <Fact>
+    Public Sub Yaziciya_secilen_dovizle_yaziyla_basilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KID As Long = Fatura_Sat_Olay_Testleri.Matbu_Tasarla(10, "SELECT d.a_mik FROM tbl_001_01_stkcdet d WHERE d.a_tur = <#01fisturu#> AND d.a_id = <#02fisnosu#>", "Yazıyla", "a_mik")
+                            Dim F As New GALBEREX.FATURA_SAT_BAR
+                            F.Show()
+                            F.TextBox19.Text = Cari_Ac()
+                            GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TextBox19, New Object() {EventArgs.Empty})
+                            F.ComboBox1.SelectedIndex = 1
+                            F.TextBox2.Text = "3"
+                            F.TextBox1.Text = Stok_Ac(20, 10)
+                            Enter_Bas(F.TextBox1)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            F.ComboBox13.SelectedIndex = F.ComboBox13.FindStringExact("Yazıcı")
+                            F.ComboBox25.SelectedIndex = F.ComboBox25.FindStringExact("USD")
+                            Assert.Contains("YALNIZ UC USD", Fatura_Sat_Olay_Testleri.Yaziciya_Bas(KID, "YALNIZ", AddressOf F.Button23.PerformClick))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class

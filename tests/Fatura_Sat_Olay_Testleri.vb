@@ -440,53 +440,68 @@ Public Class Fatura_Sat_Olay_Testleri
     Public Sub Matbu_tasarimla_fatura_yaziciya_basilir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim D As GALBEREX.FIS_DIZ = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.FIS_DIZ)("MenuItem51")
-                            For i As Integer = 0 To D.DGV0.Rows.Count - 1
-                                If NULN(D.DGV0, i, "a_id") = 11 Then D.DGV0.CurrentCell = D.DGV0("a_adi", i)
-                            Next
-                            D.Button6.PerformClick()
-                            D.DGV1.CurrentCell = D.DGV1("a_aciklama", D.DGV1.Rows.Count - 1)
-                            Dim KID As Long = NULN(D.DGV1, D.DGV1.CurrentCell.RowIndex, "a_kid")
-                            D.Button1.PerformClick()
-                            D.TextBox6.Text = "Matbu " & KID
-                            D.TextBox8.Text = "yaz.bat"
-                            D.CheckBox1.Checked = True
-                            D.TextBox7.Text = "SELECT s.a_kod AS skod, d.a_mik FROM tbl_001_01_stkcdet d JOIN tbl_001_stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = <#01fisturu#> AND d.a_id = <#02fisnosu#>"
-                            D.TextBox1.Text = "10"
-                            D.TextBox2.Text = "60"
-                            D.TGrid_B.DGV("a_satir", 0).Value = 2
-                            D.TGrid_B.DGV("a_sutun", 0).Value = 1
-                            D.TGrid_B.DGV("a_uzunluk", 0).Value = 30
-                            D.TGrid_B.DGV("a_yasla", 0).Value = "SOL"
-                            D.TGrid_B.DGV("a_tip", 0).Value = "Text"
-                            D.TGrid_B.DGV("a_alan", 0).Value = "skod"
-                            D.B_KAYIT.PerformClick()
-                            D.Close()
-                            Dim Klasor As String = AppDomain.CurrentDomain.BaseDirectory
-                            Dim Eski As String = Environment.CurrentDirectory
-                            Dim Yazici As String = IO.Path.Combine(Klasor, "yazici.txt")
+                            Dim KID As Long = Matbu_Tasarla(11, "SELECT s.a_kod AS skod, d.a_mik FROM tbl_001_01_stkcdet d JOIN tbl_001_stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = <#01fisturu#> AND d.a_id = <#02fisnosu#>", "Text", "skod")
                             Dim Stok As String = Stok_Ac(20, 50)
                             Dim F = Kayitli_Fatura(Cari_Ac(), Stok)
                             F.BFis_Kaydet.PerformClick()
-                            Arayuz.Acilinca(Of GALBEREX.FIS_DIZAYN)(Sub(Y)
-                                                                       For i As Integer = 0 To Y.DGV1.Rows.Count - 1
-                                                                           If NULN(Y.DGV1, i, "a_kid") = KID Then Y.DGV1.CurrentCell = Y.DGV1("a_aciklama", i)
-                                                                       Next
-                                                                       Y.B_Sec.PerformClick()
-                                                                   End Sub)
-                            Environment.CurrentDirectory = Klasor
-                            Try
-                                F.ComboBox13.SelectedIndex = 0
-                                F.Button23.PerformClick()
-                            Finally
-                                Environment.CurrentDirectory = Eski
-                            End Try
+                            F.ComboBox13.SelectedIndex = 0
+                            Assert.Contains(Stok, Yaziciya_Bas(KID, Stok, AddressOf F.Button23.PerformClick))
                             F.Close()
-                            Dim Son As Date = Now.AddSeconds(10)
-                            While Now < Son AndAlso Not (IO.File.Exists(Yazici) AndAlso IO.File.ReadAllText(Yazici).Contains(Stok))
-                                Threading.Thread.Sleep(100)
-                            End While
-                            Assert.Contains(Stok, IO.File.ReadAllText(Yazici))
                         End Sub)
     End Sub
+
+    ''' <summary>
+    ''' A design of the document type Tur made on Matbu Evrak Tasarımı (FIS_DIZ, from its menu item) as a user does: Ekle on the
+    ''' type, the new design loaded, its query, size and script (yaz.bat) given and one line field (section B) of the kind Tip, Kaydet; its id.
+    ''' </summary>
+    Friend Shared Function Matbu_Tasarla(ByVal Tur As Integer, ByVal Sorgu As String, ByVal Tip As String, ByVal Alan As String) As Long
+        Dim D As GALBEREX.FIS_DIZ = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.FIS_DIZ)("MenuItem51")
+        For i As Integer = 0 To D.DGV0.Rows.Count - 1
+            If NULN(D.DGV0, i, "a_id") = Tur Then D.DGV0.CurrentCell = D.DGV0("a_adi", i)
+        Next
+        D.Button6.PerformClick()
+        D.DGV1.CurrentCell = D.DGV1("a_aciklama", D.DGV1.Rows.Count - 1)
+        Dim KID As Long = NULN(D.DGV1, D.DGV1.CurrentCell.RowIndex, "a_kid")
+        D.Button1.PerformClick()
+        D.TextBox6.Text = "Matbu " & KID
+        D.TextBox8.Text = "yaz.bat"
+        D.CheckBox1.Checked = True
+        D.TextBox7.Text = Sorgu
+        D.TextBox1.Text = "10"
+        D.TextBox2.Text = "60"
+        D.TGrid_B.DGV("a_satir", 0).Value = 2
+        D.TGrid_B.DGV("a_sutun", 0).Value = 1
+        D.TGrid_B.DGV("a_uzunluk", 0).Value = 50
+        D.TGrid_B.DGV("a_yasla", 0).Value = "SOL"
+        D.TGrid_B.DGV("a_tip", 0).Value = Tip
+        D.TGrid_B.DGV("a_alan", 0).Value = Alan
+        D.B_KAYIT.PerformClick()
+        D.Close()
+        Return KID
+    End Function
+
+    ''' <summary>Does Bas (a print to "Yazıcı") in the program's folder, where yaz.bat is, with the design KID chosen should the type have more; the printer stand-in's pages (emptied first) once one holds Aranan.</summary>
+    Friend Shared Function Yaziciya_Bas(ByVal KID As Long, ByVal Aranan As String, ByVal Bas As Action) As String
+        Dim Klasor As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim Eski As String = Environment.CurrentDirectory
+        Dim Yazici As String = IO.Path.Combine(Klasor, "yazici.txt")
+        If IO.File.Exists(Yazici) Then IO.File.Delete(Yazici)
+        Arayuz.Acilinca(Of GALBEREX.FIS_DIZAYN)(Sub(Y)
+                                                   For i As Integer = 0 To Y.DGV1.Rows.Count - 1
+                                                       If NULN(Y.DGV1, i, "a_kid") = KID Then Y.DGV1.CurrentCell = Y.DGV1("a_aciklama", i)
+                                                   Next
+                                                   Y.B_Sec.PerformClick()
+                                               End Sub)
+        Environment.CurrentDirectory = Klasor
+        Try
+            Bas()
+        Finally
+            Environment.CurrentDirectory = Eski
+        End Try
+        Dim Son As Date = Now.AddSeconds(10)
+        While Now < Son AndAlso Not (IO.File.Exists(Yazici) AndAlso IO.File.ReadAllText(Yazici).Contains(Aranan))
+            Threading.Thread.Sleep(100)
+        End While
+        Return If(IO.File.Exists(Yazici), IO.File.ReadAllText(Yazici), "")
+    End Function
 End Class
