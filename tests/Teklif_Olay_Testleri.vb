@@ -268,4 +268,31 @@ Public Class Teklif_Olay_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>"Fiş Oluştur" with "Satış Fat." picked turns the approved offer into a wholesale invoice (11) of its customer with its line and total.</summary>
+    <Fact>
+    Public Sub Onayli_tekliften_satis_faturasi_olusur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Teklif()
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            F.ComboBox11.Text = "Satış Fat."
+                            F.Button27.PerformClick()
+                            Dim Cari As String = F.TextBox19.Text
+                            For Each A As Form In GALBEREX.genel.F_ANA.MdiChildren.Where(Function(x) x IsNot F).ToList
+                                A.Close()
+                            Next
+                            F.Close()
+                            ' 2 x 40 = 80, VAT 20% = 16, total 96.
+                            Dim M = Oturum.Tablo("SELECT m.a_id, m.a_tuttop FROM " & KUL.tper & "stkcmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 11 AND c.a_kod = @KOD", "@KOD", Cari)
+                            Assert.Equal(1, M.Rows.Count)
+                            Assert.Equal(96.0, NULD(M, 0, "a_tuttop"), 2)
+                            Dim D = Oturum.Tablo("SELECT a_mik, a_tutar FROM " & KUL.tper & "stkcdet WHERE a_tur = 11 AND a_id = @ID", "@ID", NULN(M, 0, "a_id"))
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Equal(96.0, NULD(D, 0, "a_tutar"), 2)
+                        End Sub)
+    End Sub
 End Class
