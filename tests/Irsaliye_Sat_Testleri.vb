@@ -113,4 +113,34 @@ Public Class Irsaliye_Sat_Testleri
         F.Button7.PerformClick()
         Return F
     End Function
+
+    ''' <summary>The order panel (Button18) lists the customer's approved received order; Button25 takes its line onto the waybill, which is saved, and the order line is closed by it.</summary>
+    <Fact>
+    Public Sub Alinan_siparis_siparis_panelinden_irsaliyeye_aktarilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac(), Stok As String = Stok_Ac(10, 30)
+                            Dim SID As Long = Siparis_Ac(33, Cari, Stok, 4, 30)
+                            Dim F As New GALBEREX.IRSALIYE_SAT
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 41
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Cari
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            F.Button18.PerformClick()
+                            F.ComboBox5.SelectedIndex = 1
+                            For i As Integer = 0 To F.DGV2.Rows.Count - 1
+                                If NULN(F.DGV2, i, "a_id") = SID Then F.DGV2.Rows(i).Selected = True
+                            Next
+                            F.Button25.PerformClick()
+                            Assert.Equal(Stok, F.XGrid1.X_NULA(0, "skod"))
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Close()
+                            Assert.Equal(4.0, NULD(Oturum.Tablo("SELECT a_mik FROM " & KUL.tper & "stkcdet WHERE a_tur = 41 AND a_id = @ID", "@ID", ID), 0, "a_mik"), 2)
+                            Assert.Equal(4.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @I", "@I", SID), 0, "a_kapamik"), 2)
+                        End Sub)
+    End Sub
 End Class
