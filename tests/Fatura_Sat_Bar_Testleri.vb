@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-''' <summary>The barcode sales invoice (FATURA_SAT_BAR): a code typed into the barcode box adds the line, the total follows, the invoice is saved.</summary>
+''' <summary>The barcode sales invoice (FATURA_SAT_BAR): a code typed into the barcode box adds the line with the invoice's salesperson, the total follows, the invoice is saved.</summary>
 Public Class Fatura_Sat_Bar_Testleri
 
     <Fact>
@@ -9,8 +9,12 @@ Public Class Fatura_Sat_Bar_Testleri
                             Oturum.Ac()
                             Dim Cari As String = Cari_Ac()
                             Dim Stok As String = Stok_Ac(20, 120)
+                            ' the invoice's "S.Personel", an active member of staff, goes onto its line
+                            Dim PKOD As String = Oturum.Kod("P")
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi, a_statu) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, @S FROM " & KUL.tfrm & "personel", "@KOD", PKOD, "@S", XL_Aktif)
                             Dim F As New GALBEREX.FATURA_SAT_BAR
                             F.Show()
+                            F.ComboBox14.SelectedIndex = F.ComboBox14.FindString(PKOD)
                             ' Ctrl+F3 on the customer box searches the typed code; the list's Seç takes it.
                             F.TextBox19.Text = Cari
                             Arayuz.Acilinca(Of GALBEREX.CARI_Y)(Sub(Y) Y.XSEC.PerformClick())
@@ -32,11 +36,12 @@ Public Class Fatura_Sat_Bar_Testleri
                             Assert.Equal(1, M.Rows.Count)
                             Assert.Equal(Cari, NULA(M, 0, "a_kod"))
                             Assert.Equal(360.0, NULD(M, 0, "a_tuttop"), 2)
-                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_tutar, s.a_kod FROM " & KUL.tper & "stkcdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 10 AND d.a_id = @ID", "@ID", ID)
+                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_tutar, s.a_kod, p.a_kod AS pkod FROM " & KUL.tper & "stkcdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id LEFT JOIN " & KUL.tfrm & "personel p ON p.a_id = d.a_perid WHERE d.a_tur = 10 AND d.a_id = @ID", "@ID", ID)
                             Assert.Equal(1, D.Rows.Count)
                             Assert.Equal(Stok, NULA(D, 0, "a_kod"))
                             Assert.Equal(3.0, NULD(D, 0, "a_mik"), 2)
                             Assert.Equal(360.0, NULD(D, 0, "a_tutar"), 2)
+                            Assert.Equal(PKOD, NULA(D, 0, "pkod"))
                         End Sub)
     End Sub
 
@@ -118,7 +123,7 @@ Public Class Fatura_Sat_Bar_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>"Sipariş Göster Aktar" lists the customer's open received order; "A" takes its lines onto the invoice at the order's amounts (3 x 100 at 20% and 2 x 50 at 10%: 470) and closes the order by them.</summary>
+    ''' <summary>"Sipariş Göster Aktar" lists the customer's open received order (its "Arama" by stock name one line of it); "A" takes its lines onto the invoice at the order's amounts (3 x 100 at 20% and 2 x 50 at 10%: 470) and closes the order by them.</summary>
     <Fact>
     Public Sub Siparis_satiri_faturaya_aktarilir()
         Arayuz.Calistir(Sub()
@@ -141,6 +146,15 @@ Public Class Fatura_Sat_Bar_Testleri
                             F.ComboBox5.SelectedIndex = 1
                             F.H_Combo.SelectedIndex = F.H_Combo.FindString("03")
                             F.H_Islem.PerformClick()
+                            Assert.Equal(2, F.DGV2.Rows.Count)
+                            ' "Arama" by name lists the line whose stock name starts with the text typed; unticked, both again
+                            F.CheckBox4.Checked = True
+                            F.ComboBox22.SelectedIndex = 1
+                            F.TextBox31.Text = "Test Stok " & Stok
+                            Tus(F.TextBox31, Keys.Enter)
+                            Assert.Equal(1, F.DGV2.Rows.Count)
+                            F.CheckBox4.Checked = False
+                            Tus(F.TextBox31, Keys.Enter)
                             Assert.Equal(2, F.DGV2.Rows.Count)
                             F.DGV2.SelectAll()
                             F.Button25.PerformClick()
@@ -215,6 +229,29 @@ Public Class Fatura_Sat_Bar_Testleri
                             F.Button23.PerformClick()
                             Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
                             Assert.Equal(1, R.R_VERI1.Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Yazdır to "Yazıcı" writes the approved invoice's amounts in words in the currency of the print's "Döviz Türü".</summary>
+    <Fact>
+    Public Sub Yaziciya_secilen_dovizle_yaziyla_basilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KID As Long = Fatura_Sat_Olay_Testleri.Matbu_Tasarla(10, "SELECT d.a_mik FROM tbl_001_01_stkcdet d WHERE d.a_tur = <#01fisturu#> AND d.a_id = <#02fisnosu#>", "Yazıyla", "a_mik")
+                            Dim F As New GALBEREX.FATURA_SAT_BAR
+                            F.Show()
+                            F.TextBox19.Text = Cari_Ac()
+                            GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TextBox19, New Object() {EventArgs.Empty})
+                            F.ComboBox1.SelectedIndex = 1
+                            F.TextBox2.Text = "3"
+                            F.TextBox1.Text = Stok_Ac(20, 10)
+                            Enter_Bas(F.TextBox1)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            F.ComboBox13.SelectedIndex = F.ComboBox13.FindStringExact("Yazıcı")
+                            F.ComboBox25.SelectedIndex = F.ComboBox25.FindStringExact("USD")
+                            Assert.Contains("YALNIZ UC USD", Fatura_Sat_Olay_Testleri.Yaziciya_Bas(KID, "YALNIZ", AddressOf F.Button23.PerformClick))
                             F.Close()
                         End Sub)
     End Sub

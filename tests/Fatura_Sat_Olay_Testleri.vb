@@ -384,4 +384,124 @@ Public Class Fatura_Sat_Olay_Testleri
                             Assert.Equal(Yeni, NULN(D, 0, "a_fatid"))
                         End Sub)
     End Sub
+
+    ''' <summary>"Kare Barkod Oku": a square barcode read into the saved invoice (code, 3 x 40 less 5%) becomes its new line, with the line's VAT in the totals.</summary>
+    <Fact>
+    Public Sub Kare_barkod_faturaya_satir_ekler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(20, 10)
+                            Dim F = Kayitli_Fatura(Cari_Ac(), Stok_Ac(20, 50))
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Arayuz.Acilinca(Of GALBEREX.KareBarkodOku)(Sub(K)
+                                                                          K.TextBox1.Text = Stok.PadRight(20) & "3".PadRight(10) & "40".PadRight(10) & "5 "
+                                                                          K.XBUL.PerformClick()
+                                                                          K.XKAYIT.PerformClick()
+                                                                      End Sub)
+                            F.H_Combo.SelectedIndex = F.H_Combo.FindString("14")
+                            F.H_Islem.PerformClick()
+                            Application.DoEvents()
+                            Assert.Equal(Stok, F.XGrid1.X_NULA(1, "skod"))
+                            F.Button7.PerformClick()
+                            F.Close()
+                            Dim D = Oturum.Tablo("SELECT d.a_mik, d.a_tutar FROM " & KUL.tper & "stkcdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 11 AND d.a_id = @ID AND s.a_kod = @S", "@ID", ID, "@S", Stok)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(3.0, NULD(D, 0, "a_mik"), 2)
+                            ' 2 x 50 + 20% = 120 and 3 x 40 less 5% = 114 + 20% = 136.8
+                            Assert.Equal(256.8, NULD(Oturum.Tablo("SELECT a_tuttop FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_id = @ID", "@ID", ID), 0, "a_tuttop"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Belgeyi Yedekle" copies the approved sales invoice, with its customer and stock, into the backup firm's period.</summary>
+    <Fact>
+    Public Sub Onaylanan_satis_faturasi_yedek_doneme_kopyalanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Fatura_Al_Testleri.Yedek_Donemde(Sub()
+                                                                 Dim Stok As String = Stok_Ac(20, 50)
+                                                                 Dim F = Kayitli_Fatura(Cari_Ac(), Stok)
+                                                                 F.BFis_Kaydet.PerformClick()
+                                                                 F.MenuItem17.PerformClick()
+                                                                 F.Close()
+                                                                 Assert.Contains(Sozlukde_Bul("Yedekleme Başarılı", L_LISAN), Oturum.Mesajlar)
+                                                                 Dim D = Oturum.Tablo("SELECT d.a_mik FROM " & KUL.yper & "stkcmas m JOIN " & KUL.yper & "stkcdet d ON d.a_tur = m.a_tur AND d.a_id = m.a_id" &
+                                                                                      " JOIN " & KUL.yfrm & "stok s ON s.a_id = d.a_stok_id JOIN " & KUL.yfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 11 AND s.a_kod = @K", "@K", Stok)
+                                                                 Assert.Equal(1, D.Rows.Count)
+                                                                 Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                                                             End Sub)
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Matbu Evrak Tasarımı (FIS_DIZ, from its menu item): a design added for the wholesale invoice, loaded, given its query, size,
+    ''' script and a line field, and saved; Yazdır to "Yazıcı" prints the approved invoice's line through it to the printer (yaz.bat).
+    ''' </summary>
+    <Fact>
+    Public Sub Matbu_tasarimla_fatura_yaziciya_basilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KID As Long = Matbu_Tasarla(11, "SELECT s.a_kod AS skod, d.a_mik FROM tbl_001_01_stkcdet d JOIN tbl_001_stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = <#01fisturu#> AND d.a_id = <#02fisnosu#>", "Text", "skod")
+                            Dim Stok As String = Stok_Ac(20, 50)
+                            Dim F = Kayitli_Fatura(Cari_Ac(), Stok)
+                            F.BFis_Kaydet.PerformClick()
+                            F.ComboBox13.SelectedIndex = 0
+                            Assert.Contains(Stok, Yaziciya_Bas(KID, Stok, AddressOf F.Button23.PerformClick))
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A design of the document type Tur made on Matbu Evrak Tasarımı (FIS_DIZ, from its menu item) as a user does: Ekle on the
+    ''' type, the new design loaded, its query, size and script (yaz.bat) given and one line field (section B) of the kind Tip, Kaydet; its id.
+    ''' </summary>
+    Friend Shared Function Matbu_Tasarla(ByVal Tur As Integer, ByVal Sorgu As String, ByVal Tip As String, ByVal Alan As String) As Long
+        Dim D As GALBEREX.FIS_DIZ = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.FIS_DIZ)("MenuItem51")
+        For i As Integer = 0 To D.DGV0.Rows.Count - 1
+            If NULN(D.DGV0, i, "a_id") = Tur Then D.DGV0.CurrentCell = D.DGV0("a_adi", i)
+        Next
+        D.Button6.PerformClick()
+        D.DGV1.CurrentCell = D.DGV1("a_aciklama", D.DGV1.Rows.Count - 1)
+        Dim KID As Long = NULN(D.DGV1, D.DGV1.CurrentCell.RowIndex, "a_kid")
+        D.Button1.PerformClick()
+        D.TextBox6.Text = "Matbu " & KID
+        D.TextBox8.Text = "yaz.bat"
+        D.CheckBox1.Checked = True
+        D.TextBox7.Text = Sorgu
+        D.TextBox1.Text = "10"
+        D.TextBox2.Text = "60"
+        D.TGrid_B.DGV("a_satir", 0).Value = 2
+        D.TGrid_B.DGV("a_sutun", 0).Value = 1
+        D.TGrid_B.DGV("a_uzunluk", 0).Value = 50
+        D.TGrid_B.DGV("a_yasla", 0).Value = "SOL"
+        D.TGrid_B.DGV("a_tip", 0).Value = Tip
+        D.TGrid_B.DGV("a_alan", 0).Value = Alan
+        D.B_KAYIT.PerformClick()
+        D.Close()
+        Return KID
+    End Function
+
+    ''' <summary>Does Bas (a print to "Yazıcı") in the program's folder, where yaz.bat is, with the design KID chosen should the type have more; the printer stand-in's pages (emptied first) once one holds Aranan.</summary>
+    Friend Shared Function Yaziciya_Bas(ByVal KID As Long, ByVal Aranan As String, ByVal Bas As Action) As String
+        Dim Klasor As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim Eski As String = Environment.CurrentDirectory
+        Dim Yazici As String = IO.Path.Combine(Klasor, "yazici.txt")
+        If IO.File.Exists(Yazici) Then IO.File.Delete(Yazici)
+        Arayuz.Acilinca(Of GALBEREX.FIS_DIZAYN)(Sub(Y)
+                                                   For i As Integer = 0 To Y.DGV1.Rows.Count - 1
+                                                       If NULN(Y.DGV1, i, "a_kid") = KID Then Y.DGV1.CurrentCell = Y.DGV1("a_aciklama", i)
+                                                   Next
+                                                   Y.B_Sec.PerformClick()
+                                               End Sub)
+        Environment.CurrentDirectory = Klasor
+        Try
+            Bas()
+        Finally
+            Environment.CurrentDirectory = Eski
+        End Try
+        Dim Son As Date = Now.AddSeconds(10)
+        While Now < Son AndAlso Not (IO.File.Exists(Yazici) AndAlso IO.File.ReadAllText(Yazici).Contains(Aranan))
+            Threading.Thread.Sleep(100)
+        End While
+        Return If(IO.File.Exists(Yazici), IO.File.ReadAllText(Yazici), "")
+    End Function
 End Class

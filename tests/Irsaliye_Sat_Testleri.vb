@@ -39,4 +39,108 @@ Public Class Irsaliye_Sat_Testleri
                             Assert.Equal(209.0, NULD(D, 0, "a_tutar"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>"Faturala" of the list on an approved waybill, then "Fatura Oluştur": a wholesale invoice (11) of its customer at its total, the waybill's line marked with it.</summary>
+    <Fact>
+    Public Sub Onayli_irsaliye_listeden_faturalanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim F As GALBEREX.IRSALIYE_SAT = Kayitli_Irsaliye(Cari, Stok_Ac(10, 50))
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.BFis_Kaydet.PerformClick()
+                            F.Button8.PerformClick()
+                            F.Button2.PerformClick()
+                            For i As Integer = 0 To F.DGV1.Rows.Count - 1
+                                If F.DGV1.X_NULN(i, "a_tur") = 41 AndAlso F.DGV1.X_NULN(i, "a_id") = ID Then F.DGV1.X_Secili_Satir = i
+                            Next
+                            F.Button22.PerformClick()
+                            Dim BNO As String = Oturum.Kod("F")
+                            F.Tmetin1.Metin.Text = BNO
+                            F.Button27.PerformClick()
+                            For Each A As Form In GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FATURA_SAT)().ToList
+                                A.Close()
+                            Next
+                            F.Close()
+                            Dim M = Oturum.Tablo("SELECT m.a_id, m.a_tuttop FROM " & KUL.tper & "stkcmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 11 AND m.a_bno = @B AND c.a_kod = @C", "@B", BNO, "@C", Cari)
+                            Assert.Equal(1, M.Rows.Count)
+                            Assert.Equal(110.0, NULD(M, 0, "a_tuttop"), 2)
+                            Dim D = Oturum.Tablo("SELECT a_fattur, a_fatid FROM " & KUL.tper & "stkcdet WHERE a_tur = 41 AND a_id = @ID", "@ID", ID)
+                            Assert.Equal(11.0, NULD(D, 0, "a_fattur"))
+                            Assert.Equal(NULD(M, 0, "a_id"), NULD(D, 0, "a_fatid"))
+                        End Sub)
+    End Sub
+
+    ''' <summary>Onayla takes the waybill's quantity out of stock; the same button again gives it back, and Sil on the list then deletes the waybill with its line.</summary>
+    <Fact>
+    Public Sub Irsaliye_onayi_stoktan_duser_iptali_geri_verir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Ac(10, 50)
+                            Dim F As GALBEREX.IRSALIYE_SAT = Kayitli_Irsaliye(Cari_Ac(), Stok)
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Dim Cikan = Function() NULD(Oturum.Tablo("SELECT a_cikan FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", Stok), 0, "a_cikan")
+                            F.BFis_Kaydet.PerformClick()
+                            Assert.Equal(2.0, Cikan(), 2)
+                            F.BFis_Kaydet.PerformClick()
+                            Assert.Equal(0.0, Cikan(), 2)
+                            F.Button8.PerformClick()
+                            F.Button2.PerformClick()
+                            For i As Integer = 0 To F.DGV1.Rows.Count - 1
+                                If F.DGV1.X_NULN(i, "a_tur") = 41 AndAlso F.DGV1.X_NULN(i, "a_id") = ID Then F.DGV1.X_Secili_Satir = i
+                            Next
+                            Assert.Equal(ID, CLng(F.DGV1.X_NULN(F.DGV1.X_Secili_Satir, "a_id")))
+                            F.Button5.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkcmas WHERE a_tur = 41 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkcdet WHERE a_tur = 41 AND a_id = @ID", "@ID", ID).Rows.Count)
+                        End Sub)
+    End Sub
+
+    ''' <summary>A saved sales waybill (41) of the customer with one line of the stock, 2 x 50.</summary>
+    Private Function Kayitli_Irsaliye(ByVal Cari As String, ByVal Stok As String) As GALBEREX.IRSALIYE_SAT
+        Dim F As New GALBEREX.IRSALIYE_SAT
+        F.MdiParent = GALBEREX.genel.F_ANA
+        F.Show()
+        F.ComboBox2.SelectedValue = 41
+        F.Button3.PerformClick()
+        F.TextBox8.Text = Oturum.Kod("B")
+        F.TextBox19.Text = Cari
+        F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+        Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+        Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+        Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 50)
+        F.Button7.PerformClick()
+        Return F
+    End Function
+
+    ''' <summary>The order panel (Button18) lists the customer's approved received order; Button25 takes its line onto the waybill, which is saved, and the order line is closed by it.</summary>
+    <Fact>
+    Public Sub Alinan_siparis_siparis_panelinden_irsaliyeye_aktarilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac(), Stok As String = Stok_Ac(10, 30)
+                            Dim SID As Long = Siparis_Ac(33, Cari, Stok, 4, 30)
+                            Dim F As New GALBEREX.IRSALIYE_SAT
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 41
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Cari
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            F.Button18.PerformClick()
+                            F.ComboBox5.SelectedIndex = 1
+                            For i As Integer = 0 To F.DGV2.Rows.Count - 1
+                                If NULN(F.DGV2, i, "a_id") = SID Then F.DGV2.Rows(i).Selected = True
+                            Next
+                            F.Button25.PerformClick()
+                            Assert.Equal(Stok, F.XGrid1.X_NULA(0, "skod"))
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Close()
+                            Assert.Equal(4.0, NULD(Oturum.Tablo("SELECT a_mik FROM " & KUL.tper & "stkcdet WHERE a_tur = 41 AND a_id = @ID", "@ID", ID), 0, "a_mik"), 2)
+                            Assert.Equal(4.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tper & "sipdet WHERE a_tur = 33 AND a_id = @I", "@I", SID), 0, "a_kapamik"), 2)
+                        End Sub)
+    End Sub
 End Class

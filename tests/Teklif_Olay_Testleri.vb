@@ -103,6 +103,36 @@ Public Class Teklif_Olay_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A feature set defined on "Teklif Özellik Tanımları" (TEK_OZEL) is saved with its lines and, picked with "..." on a line's details, fills them.</summary>
+    <Fact>
+    Public Sub Teklif_ozellik_tanimi_satirin_ozelliklerine_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Kod As String = Oturum.Kod("O")
+                            Dim O As GALBEREX.TEK_OZEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.TEK_OZEL)("MenuItem210")
+                            O.TextBox1.Text = Kod
+                            O.B_BUL.PerformClick()
+                            O.TextBox2.Text = "Özellik " & Kod
+                            CType(O.DG1.DataSource, DataTable).Rows.Add("Renk", "Mavi")
+                            CType(O.DG1.DataSource, DataTable).Rows.Add("Boy", "2 m")
+                            O.B_KAYIT.PerformClick()
+                            O.TextBox1.Text = Kod
+                            O.B_BUL.PerformClick()
+                            Assert.Equal(2, CType(O.DG1.DataSource, DataTable).Rows.Count)
+                            O.Dispose()
+                            Dim F = Kayitli_Teklif()
+                            F.XGrid1.GridView1.FocusedRowHandle = 0
+                            F.TeklifDetay.PerformClick()
+                            Listeden_Sec(Kod)
+                            F.Button26.PerformClick()
+                            Application.DoEvents()
+                            Dim D As DataTable = CType(F.DG5.DataSource, DataTable)
+                            Assert.Equal(2, D.Rows.Count)
+                            Assert.Equal("2 m", NULA(D, 1, "a_izahat"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
     ''' <summary>"Döküman Bağla" opens the document list of the saved offer.</summary>
     <Fact>
     Public Sub Teklifin_dokumanlari_acilir()
@@ -171,6 +201,98 @@ Public Class Teklif_Olay_Testleri
                             Assert.Equal(F.TextBox19.Text, NULA(R.R_VERI, 0, "ckod"))
                             R.Close()
                             F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Sil on the list deletes the chosen unconfirmed offer with its lines.</summary>
+    <Fact>
+    Public Sub Listeden_secilen_teklif_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Teklif()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Button8.PerformClick()
+                            F.ComboBox1.SelectedValue = 39
+                            F.TextBox38.Text = ID.ToString
+                            F.Button2.PerformClick()
+                            F.DGV1.X_Secili_Satir = 0
+                            Assert.Equal(ID, CLng(F.DGV1.X_NULN(0, "a_id")))
+                            F.Button5.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "Teklifmas WHERE a_tur = 39 AND a_id = @ID", "@ID", ID).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "Teklifdet WHERE a_tur = 39 AND a_id = @ID", "@ID", ID).Rows.Count)
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Sipariş Göster" of the lines' menu lists the approved received orders (the panel's first choice) of the focused line's stock, with what is left of them; "Faturaları Göster" its sales invoices to the offer's customer.</summary>
+    <Fact>
+    Public Sub Satirin_stogunun_siparisleri_ve_faturalari_listelenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(20, 40)
+                            Siparis_Ac(33, Cari, Stok, 3, 40)
+                            Dim T As New GALBEREX.FATURA_TEK
+                            T.Show()
+                            T.ComboBox1.SelectedValue = 11
+                            T.TextBox2.Text = Cari
+                            T.Cari_Bul()
+                            T.TextBox3.Text = Stok
+                            T.Stok_Bul()
+                            T.TextBox4.Text = "2"
+                            T.Kaydet()
+                            T.Close()
+                            Teklif_Testleri.Durum_Ac()
+                            Dim F As New GALBEREX.TEKLIFLER
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 39
+                            F.Button3.PerformClick()
+                            F.TextBox19.Text = Cari
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
+                            F.Button7.PerformClick()
+                            F.XGrid1.GridView1.FocusedRowHandle = 0
+                            F.SiparisGoster.PerformClick()
+                            F.ComboBox10.SelectedIndex = 0
+                            Dim S As DataTable = CType(F.DG3.DataSource, DataTable)
+                            Assert.Equal(1, S.Rows.Count)
+                            Assert.Equal(3.0, CDbl(S.Rows(0)("kalan")), 2)
+                            F.Button18.PerformClick()
+                            F.FaturaGoster.PerformClick()
+                            F.ComboBox9.SelectedIndex = 1
+                            Dim I As DataTable = CType(F.DG4.DataSource, DataTable)
+                            Assert.Equal(1, I.Rows.Count)
+                            Assert.Equal(2.0, CDbl(I.Rows(0)("Miktar")), 2)
+                            F.Button21.PerformClick()
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Fiş Oluştur" with "Satış Fat." picked turns the approved offer into a wholesale invoice (11) of its customer with its line and total.</summary>
+    <Fact>
+    Public Sub Onayli_tekliften_satis_faturasi_olusur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F = Kayitli_Teklif()
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            F.ComboBox11.Text = "Satış Fat."
+                            F.Button27.PerformClick()
+                            Dim Cari As String = F.TextBox19.Text
+                            For Each A As Form In GALBEREX.genel.F_ANA.MdiChildren.Where(Function(x) x IsNot F).ToList
+                                A.Close()
+                            Next
+                            F.Close()
+                            ' 2 x 40 = 80, VAT 20% = 16, total 96.
+                            Dim M = Oturum.Tablo("SELECT m.a_id, m.a_tuttop FROM " & KUL.tper & "stkcmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 11 AND c.a_kod = @KOD", "@KOD", Cari)
+                            Assert.Equal(1, M.Rows.Count)
+                            Assert.Equal(96.0, NULD(M, 0, "a_tuttop"), 2)
+                            Dim D = Oturum.Tablo("SELECT a_mik, a_tutar FROM " & KUL.tper & "stkcdet WHERE a_tur = 11 AND a_id = @ID", "@ID", NULN(M, 0, "a_id"))
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                            Assert.Equal(96.0, NULD(D, 0, "a_tutar"), 2)
                         End Sub)
     End Sub
 End Class
