@@ -22,7 +22,7 @@ Public Class A_Devir_Testleri
     ''' <summary>
     ''' A new firm is opened on the firm card (FIRMA), then the carry-over copies firm 001 into it: a
     ''' customer card of 001 stands in the new firm, with what it owed before the carry-over date as
-    ''' its opening balance, once the transfer reports that it is done.
+    ''' its opening balance, and so does a bank's, once the transfer reports that it is done.
     ''' </summary>
     <Fact>
     Public Sub Kartlar_yeni_firmaya_devredilir()
@@ -33,6 +33,10 @@ Public Class A_Devir_Testleri
                             ' A debit note of 150 for the customer before the carry-over date becomes its opening balance.
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_cari_id, a_tarih, a_mebla) SELECT 24, (SELECT COALESCE(MAX(a_id), 0) + 1 FROM " & KUL.tper & "nakitgc), N'G', a_id, @TARIH, 150 FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD",
                                 "@TARIH", Date.Today, "@KOD", Cari)
+                            ' A bank's money in of 250 (90, as BANKA_ISLEM writes it) before the date becomes its opening balance.
+                            Dim Banka As Long = Finans_Testleri.Banka_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_banka_id, a_tarih, a_mebla, a_bloke) SELECT 90, (SELECT COALESCE(MAX(a_id), 0) + 1 FROM " & KUL.tper & "nakitgc), N'G', @ID, @TARIH, 250, 0",
+                                "@ID", Banka, "@TARIH", Date.Today)
                             Dim FKod As String = "D" & Right(Oturum.Kod(""), 9)
                             Dim K As New GALBEREX.FIRMA
                             K.Show()
@@ -63,6 +67,9 @@ Public Class A_Devir_Testleri
                             Assert.Equal(1, C.Rows.Count)
                             Assert.Equal(150.0, NULD(C, 0, "a_bakiye"), 2)
                             Assert.Equal("B", NULA(C, 0, "a_bakiyetur"))
+                            Dim B = Oturum.Tablo("SELECT a_bakiye, a_bakiyetur FROM " & YF & "banka WHERE a_id = @ID", "@ID", Banka)
+                            Assert.Equal(250.0, NULD(B, 0, "a_bakiye"), 2)
+                            Assert.Equal("B", NULA(B, 0, "a_bakiyetur"))
                         End Sub)
     End Sub
 
