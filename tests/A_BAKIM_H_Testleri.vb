@@ -36,4 +36,32 @@ Public Class A_BAKIM_H_Testleri
                             Oturum.Tablo("DELETE FROM " & KUL.tper & "stkhdet WHERE a_stok_id = @S", "@S", ID)
                         End Sub)
     End Sub
+
+    ''' <summary>
+    ''' "03- Banka" recalculates a bank card's totals from its movements, as the carry-over asks
+    ''' ("Yeni Firmada Toplamları Hesaplatınız"): in 300 (90), out 100 (91); a card sale (65) is left out.
+    ''' </summary>
+    <Fact>
+    Public Sub Banka_toplamlari_hareketlerden_yeniden_hesaplanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Banka As Long = Finans_Testleri.Banka_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_banka_id, a_tarih, a_mebla, a_bloke) SELECT T.TUR, (SELECT COALESCE(MAX(a_id), 0) FROM " & KUL.tper & "nakitgc) + T.SIRA, T.GC, @ID, @TARIH, T.MEBLA, 0" &
+                                " FROM (VALUES (90, 1, N'G', 300), (91, 2, N'C', 100), (65, 3, N'G', 50)) AS T (TUR, SIRA, GC, MEBLA)", "@ID", Banka, "@TARIH", Date.Today)
+                            Dim F As New GALBEREX.A_BAKIM_H
+                            F.Show()
+                            F.CheckBox3.Checked = True
+                            F.B_KAYIT.PerformClick()
+                            ' the recalculation runs on its own thread and reports on the form's: messages are let through until it ends
+                            While F.IS_PARCASI1.IsAlive
+                                Application.DoEvents()
+                            End While
+                            F.Close()
+                            Dim B = Oturum.Tablo("SELECT a_bbakiye, a_abakiye, a_bakiye, a_bakiyetur FROM " & KUL.tfrm & "banka WHERE a_id = @ID", "@ID", Banka)
+                            Assert.Equal(300.0, NULD(B, 0, "a_bbakiye"), 2)
+                            Assert.Equal(100.0, NULD(B, 0, "a_abakiye"), 2)
+                            Assert.Equal(200.0, NULD(B, 0, "a_bakiye"), 2)
+                            Assert.Equal("B", NULA(B, 0, "a_bakiyetur"))
+                        End Sub)
+    End Sub
 End Class
