@@ -240,7 +240,7 @@ Partial Public Class A_DEVIR
     ''' <summary>
     ''' Cash boxes: the balance of each box before the transfer date becomes its carry-over entry
     ''' (29 'G' debit or 30 'C' credit, a_yer KASA-DEVİR, id the box id negated), as the cash card
-    ''' writes it; later cash movements go over as they are, and the card's balance is that of both.
+    ''' writes it; later cash movements go over as they are.
     ''' </summary>
     Private Sub Kasa_Devir_Fisi()
         Nakit_Devir("kasa", "a_kasa_id", "29, 30, 114, 115", 29, 30, "K-DEVİR001", "KASA-DEVİR", "Kasa Devir İşlemi", "Kasa Devir")
@@ -270,12 +270,10 @@ Partial Public Class A_DEVIR
                 "@TUR", Tur, "@YER", -ID, "@GC", If(Fark > 0, "G", "C"), "@ID", ID, "@BNO", BelgeNo, "@TARIH", TTAR.TR2UK(KUL.btar),
                 "@ACK", Aciklama & If(Fark > 0, " (Borç) ", " (Alacak) "), "@MEBLA", Math.Abs(Fark), "@YERAD", Yer,
                 "@KUL", Val(KUL.KOD), "@BUGUN", TTAR.TR2UK(Now.ToShortDateString), "@SAAT", Now.ToShortTimeString)
+            Global.SqlServer.Veritabani.Calistir(YBAG, "UPDATE " & YF & Kart & " SET a_bbakiye = @B, a_abakiye = @A, a_bakiye = @BAK, a_bakiyetur = @BT WHERE a_id = @ID",
+                "@B", If(Fark > 0, Fark, 0), "@A", If(Fark < 0, -Fark, 0), "@BAK", Math.Abs(Fark), "@BT", If(Fark > 0, "B", "A"), "@ID", ID)
         Next
         Satir_Aktar(EFd & "nakitgc", YFd & "nakitgc", " WHERE a_tur IN (" & Turler & ") AND a_tarih >= @TARIH", metin & " 2/2", False, "@TARIH", Tarih)
-        ' The card's totals are those of the movements it now holds: its carry-over entry and the later movements.
-        Dim Toplam As String = "COALESCE((SELECT SUM(n.a_mebla) FROM " & YFd & "nakitgc n WHERE n." & Kolon & " = " & YF & Kart & ".a_id AND n.a_tur IN (" & Turler & ") AND n.a_gc = "
-        SQL_KOS(YBAG, "UPDATE " & YF & Kart & " SET a_bbakiye = " & Toplam & "N'G'), 0), a_abakiye = " & Toplam & "N'C'), 0)", False)
-        SQL_KOS(YBAG, "UPDATE " & YF & Kart & " SET a_bakiye = ABS(a_bbakiye - a_abakiye), a_bakiyetur = CASE WHEN a_bbakiye > a_abakiye THEN N'B' WHEN a_bbakiye < a_abakiye THEN N'A' ELSE N'' END", False)
     End Sub
 
     ''' <summary>

@@ -22,7 +22,7 @@ Public Class A_Devir_Testleri
     ''' <summary>
     ''' A new firm is opened on the firm card (FIRMA), then the carry-over copies firm 001 into it: a
     ''' customer card of 001 stands in the new firm, with what it owed before the carry-over date as
-    ''' its opening balance, and so does a bank's, with its later movements in its balance, once the transfer reports that it is done.
+    ''' its opening balance, and so does a bank's, once the transfer reports that it is done.
     ''' </summary>
     <Fact>
     Public Sub Kartlar_yeni_firmaya_devredilir()
@@ -37,9 +37,6 @@ Public Class A_Devir_Testleri
                             Dim Banka As Long = Finans_Testleri.Banka_Ac()
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_banka_id, a_tarih, a_mebla, a_bloke) SELECT 90, (SELECT COALESCE(MAX(a_id), 0) + 1 FROM " & KUL.tper & "nakitgc), N'G', @ID, @TARIH, 250, 0",
                                 "@ID", Banka, "@TARIH", Date.Today)
-                            ' A money out of 40 (91) on the carry-over date goes over as it is and counts in the card's balance.
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_banka_id, a_tarih, a_mebla, a_bloke) SELECT 91, (SELECT COALESCE(MAX(a_id), 0) + 1 FROM " & KUL.tper & "nakitgc), N'C', @ID, @TARIH, 40, 0",
-                                "@ID", Banka, "@TARIH", Date.Today.AddDays(1))
                             Dim FKod As String = "D" & Right(Oturum.Kod(""), 9)
                             Dim K As New GALBEREX.FIRMA
                             K.Show()
@@ -71,7 +68,7 @@ Public Class A_Devir_Testleri
                             Assert.Equal(150.0, NULD(C, 0, "a_bakiye"), 2)
                             Assert.Equal("B", NULA(C, 0, "a_bakiyetur"))
                             Dim B = Oturum.Tablo("SELECT a_bakiye, a_bakiyetur FROM " & YF & "banka WHERE a_id = @ID", "@ID", Banka)
-                            Assert.Equal(210.0, NULD(B, 0, "a_bakiye"), 2)
+                            Assert.Equal(250.0, NULD(B, 0, "a_bakiye"), 2)
                             Assert.Equal("B", NULA(B, 0, "a_bakiyetur"))
                         End Sub)
     End Sub
