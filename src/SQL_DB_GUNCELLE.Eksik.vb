@@ -22,7 +22,7 @@ Partial Public Class SQL_DB_GUNCELLE
                 DB.db_FIRMA(F)
                 G_SAYI += 1
                 ' A firm's periods are the ones that hold their number table tbl_FFF_PP_maxid.
-                Dim Donemler As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT name FROM sysobjects WHERE xtype = N'U' AND LOWER(name) LIKE @AD ORDER BY name",
+                Dim Donemler As DataTable = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT table_name AS name FROM information_schema.tables WHERE LOWER(table_name) LIKE LOWER(@AD) ORDER BY table_name",
                                                                                "@AD", "tbl_" & F & "%maxid")
                 For J As Integer = 0 To Donemler.Rows.Count - 1
                     Dim M = System.Text.RegularExpressions.Regex.Match(NULA(Donemler, J, "name"), "^tbl_" & F & "_(\d\d)_maxid$", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
