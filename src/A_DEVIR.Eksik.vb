@@ -248,7 +248,7 @@ Partial Public Class A_DEVIR
 
     ''' <summary>The same for the bank accounts: 27 'G' / 28 'C', a_yer BANKA-DEVİR, as BANKA writes it.</summary>
     Private Sub Banka_Devir_Fisi()
-        Nakit_Devir("banka", "a_banka_id", "25, 26, 27, 28, 65, 66, 67, 68, 74, 85, 86, 90, 91", 27, 28, "B-DEVİR001", "BANKA-DEVİR", "Banka Devir İşlemi", "Banka Devir")
+        Nakit_Devir("banka", "a_banka_id", "25, 26, 27, 28, 65, 66, 67, 68, 74, 77, 79, 85, 86, 90, 91", 27, 28, "B-DEVİR001", "BANKA-DEVİR", "Banka Devir İşlemi", "Banka Devir")
     End Sub
 
     Private Sub Nakit_Devir(ByVal Kart As String, ByVal Kolon As String, ByVal Turler As String, ByVal BorcTur As Integer, ByVal AlacakTur As Integer, ByVal BelgeNo As String, ByVal Yer As String, ByVal Aciklama As String, ByVal metin As String)
