@@ -6,7 +6,7 @@ Partial Public Class A_DEVIR
     ''' <summary>
     ''' Re-creates every open cheque and note card in the new period. KartId is a comma-separated id
     ''' list pasted into the SQL as it is; an empty string excludes no card. The first pass covers
-    ''' statuses 1 to 3, which need only the card itself. The second covers statuses 4 to 6, which
+    ''' statuses 1 to 3, 8 and 9, which need only the card itself. The second covers statuses 4 to 6, which
     ''' also need the last counterparty or bank from the card's history.
     ''' </summary>
     Sub Yeni_CekSenet_Devir(KartId As String)
@@ -18,7 +18,7 @@ Partial Public Class A_DEVIR
 
         Dim i, FORMNUM, GSTNO, ZKID, ZDETAYID, ZBID As Long
 
-        ' First pass, limited to cards in statuses 1 to 3. a_bankaid is read for the issued-cheque
+        ' First pass, limited to cards in statuses 1 to 3, 8 and 9. a_bankaid is read for the issued-cheque
         ' group.
         S = "" : S = "SELECT  a_grpid, a_cid, a_vadetar, a_tanzimtar, a_portno, a_odyeri, a_serino, a_borclu, a_tutar, a_banka, a_sube, a_did, a_dkur, a_durum, a_dtut,a_bankaid"
         S = S & " FROM " & EFd & "cskart"
@@ -26,7 +26,7 @@ Partial Public Class A_DEVIR
         If KartId <> "" Then
             S = S & " (a_id NOT IN (" & KartId & ")) AND"
         End If
-        S = S & " (a_durum IN (" & 1 & "," & 2 & "," & 3 & "))"
+        S = S & " (a_durum IN (" & 1 & "," & 2 & "," & 3 & "," & 8 & "," & 9 & "))"
         DTT = SQL_TABLO(EBAG, S, "VERI", False, False, False)
 
         ' Note links of types 100 and 101 are reset to zero so that no note stays tied to a card

@@ -22,7 +22,7 @@ Public Class A_Devir_Testleri
     ''' <summary>
     ''' A new firm is opened on the firm card (FIRMA), then the carry-over copies firm 001 into it: a
     ''' customer card of 001 stands in the new firm, with what it owed before the carry-over date as
-    ''' its opening balance, and so does a bank's, once the transfer reports that it is done.
+    ''' its opening balance, and so does a bank's, and a bounced cheque in the portfolio stands in the new period, once the transfer reports that it is done.
     ''' </summary>
     <Fact>
     Public Sub Kartlar_yeni_firmaya_devredilir()
@@ -37,6 +37,10 @@ Public Class A_Devir_Testleri
                             Dim Banka As Long = Finans_Testleri.Banka_Ac()
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_banka_id, a_tarih, a_mebla, a_bloke) SELECT 90, (SELECT COALESCE(MAX(a_id), 0) + 1 FROM " & KUL.tper & "nakitgc), N'G', @ID, @TARIH, 250, 0",
                                 "@ID", Banka, "@TARIH", Date.Today)
+                            ' A bounced cheque still in the portfolio (group 1, status 8) is still owed: it is created again in the new period.
+                            Dim Cek As String = Oturum.Kod("KS")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "cskart (a_id, a_grpid, a_tur, a_portno, a_durum, a_tutar, a_vadetar, a_tanzimtar) SELECT COALESCE(MAX(a_id), 0) + 1, 1, N'C', @NO, 8, 90, @TARIH, @TARIH FROM " & KUL.tper & "cskart",
+                                "@NO", Cek, "@TARIH", Date.Today)
                             Dim FKod As String = "D" & Right(Oturum.Kod(""), 9)
                             Dim K As New GALBEREX.FIRMA
                             K.Show()
@@ -47,6 +51,10 @@ Public Class A_Devir_Testleri
                             Dim YeniId As Long = NULN(Oturum.Tablo("SELECT a_id FROM tbl_firma WHERE a_kod = @KOD", "@KOD", FKod), 0, "a_id")
                             Assert.NotEqual(0L, YeniId)
 
+                            ' the carry-over is made on the new firm, as its question asks ("YENİ ŞİRKET ÜZERİNDE OLUNUZ")
+                            Dim G As New GALBEREX.FIRMA_DEG
+                            G.PRG_GIRIS(FKod, YeniId, 1, "Devir Firması " & FKod)
+                            G.Dispose()
                             Dim F As New GALBEREX.A_DEVIR
                             F.Show()
                             F.ComboBox1.SelectedIndex = Firma_Sirasi(F.ComboBox1, 1)
@@ -70,6 +78,9 @@ Public Class A_Devir_Testleri
                             Dim B = Oturum.Tablo("SELECT a_bakiye, a_bakiyetur FROM " & YF & "banka WHERE a_id = @ID", "@ID", Banka)
                             Assert.Equal(250.0, NULD(B, 0, "a_bakiye"), 2)
                             Assert.Equal("B", NULA(B, 0, "a_bakiyetur"))
+                            Dim K8 = Oturum.Tablo("SELECT a_durum, a_tutar FROM " & YF & "01_cskart WHERE a_portno = @NO", "@NO", Cek)
+                            Assert.Equal(1, K8.Rows.Count)
+                            Assert.Equal(8L, NULN(K8, 0, "a_durum"))
                         End Sub)
     End Sub
 
