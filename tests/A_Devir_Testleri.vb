@@ -39,7 +39,7 @@ Public Class A_Devir_Testleri
                                 "@ID", Banka, "@TARIH", Date.Today)
                             ' A bounced cheque still in the portfolio (group 1, status 8) is still owed: it is created again in the new period.
                             Dim Cek As String = Oturum.Kod("KS")
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "cskart (a_id, a_grpid, a_tur, a_portno, a_durum, a_tutar, a_vadetar, a_tanzimtar) SELECT COALESCE(MAX(a_id), 0) + 1, 1, N'C', @NO, 8, 90, @TARIH, @TARIH FROM " & KUL.tper & "cskart",
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "cskart (a_grpid, a_tur, a_portno, a_durum, a_tutar, a_vadetar, a_tanzimtar) VALUES (1, N'C', @NO, 8, 90, @TARIH, @TARIH)",
                                 "@NO", Cek, "@TARIH", Date.Today)
                             Dim FKod As String = "D" & Right(Oturum.Kod(""), 9)
                             Dim K As New GALBEREX.FIRMA
