@@ -458,21 +458,27 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    ''' <summary>A new card of KOD saved, with a cash collection of 500 entered through its Kasa Tahsilat action; the card stays open.</summary>
+    Private Shared Function Tahsilatli_Kart(ByVal KOD As String, ByVal AD As String) As GALBEREX.CARI
+        Dim F As New GALBEREX.CARI
+        F.Show()
+        Kaydet(F, KOD, AD)
+        F.ComboBox4.Text = F.XL_COMBO4_ITEM12
+        F.Button12.PerformClick()
+        Dim K As GALBEREX.KASA_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.KASA_ISLEM)().Last()
+        K.TextBox1.Text = "500"
+        K.Button9.PerformClick()
+        K.Close()
+        Return F
+    End Function
+
     ''' <summary>After a cash collection and an invoice, the card's statement, its Ekstre and the report's balanced statement net to the customer's balance.</summary>
     <Fact>
     Public Sub Ekstre_tahsilat_ve_faturadan_sonra_bakiyeye_esittir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("C")
-                            Dim F As New GALBEREX.CARI
-                            F.Show()
-                            Kaydet(F, KOD, "Ekstreli " & KOD)
-                            F.ComboBox4.Text = F.XL_COMBO4_ITEM12
-                            F.Button12.PerformClick()
-                            Dim K As GALBEREX.KASA_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.KASA_ISLEM)().Last()
-                            K.TextBox1.Text = "500"
-                            K.Button9.PerformClick()
-                            K.Close()
+                            Dim F As GALBEREX.CARI = Tahsilatli_Kart(KOD, "Ekstreli " & KOD)
                             F.ComboBox4.Text = F.XL_COMBO4_ITEM02
                             F.Button12.PerformClick()
                             Dim S As GALBEREX.FATURA_SAT = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FATURA_SAT)().Last()
@@ -639,15 +645,7 @@ Public Class CARI_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("C")
-                            Dim F As New GALBEREX.CARI
-                            F.Show()
-                            Kaydet(F, KOD, "Dövizli " & KOD)
-                            F.ComboBox4.Text = F.XL_COMBO4_ITEM12
-                            F.Button12.PerformClick()
-                            Dim K As GALBEREX.KASA_ISLEM = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.KASA_ISLEM)().Last()
-                            K.TextBox1.Text = "500"
-                            K.Button9.PerformClick()
-                            K.Close()
+                            Dim F As GALBEREX.CARI = Tahsilatli_Kart(KOD, "Dövizli " & KOD)
                             F.TabControl1.SelectedTabPage = F.TabPage13
                             F.ComboBox10.SelectedIndex = F.ComboBox10.FindStringExact("Türk Lirası")
                             Arayuz.Acilinca(Of GALBEREX.rapor_ekstre)(Sub(E) E.Button1.PerformClick())

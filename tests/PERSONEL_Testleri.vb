@@ -106,19 +106,25 @@ Public Class PERSONEL_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>The personnel card opened from its menu item with a new card of KOD saved and found again.</summary>
+    Private Shared Function Yeni_Kart(ByVal KOD As String) As GALBEREX.PERSONEL
+        Dim F As GALBEREX.PERSONEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL)("MenuItem32")
+        F.TextBox1.Text = KOD
+        F.B_BUL.PerformClick()
+        F.TextBox2.Text = "Personel " & KOD
+        F.B_KAYIT.PerformClick()
+        F.TextBox1.Text = KOD
+        F.B_BUL.PerformClick()
+        Return F
+    End Function
+
     ''' <summary>İzinler on the personnel card: two leaves added are listed; Sil takes away the focused one, by its own id, and keeps the other.</summary>
     <Fact>
     Public Sub Izin_eklenir_ve_secilen_izin_silinir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("P")
-                            Dim F As GALBEREX.PERSONEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL)("MenuItem32")
-                            F.TextBox1.Text = KOD
-                            F.B_BUL.PerformClick()
-                            F.TextBox2.Text = "Personel " & KOD
-                            F.B_KAYIT.PerformClick()
-                            F.TextBox1.Text = KOD
-                            F.B_BUL.PerformClick()
+                            Dim F As GALBEREX.PERSONEL = Yeni_Kart(KOD)
                             F.TabControl1.SelectedTab = F.TabPage6
                             For Each Izin As String() In {New String() {"01.03.2026", "05.03.2026", "Yıllık"}, New String() {"10.03.2026", "12.03.2026", "Mazeret"}}
                                 F.TB_BasTarih.TextBox1.Text = Izin(0) : F.TB_BitTarih.TextBox1.Text = Izin(1) : F.TM_ACK.Text = Izin(2)
@@ -146,13 +152,7 @@ Public Class PERSONEL_Testleri
                             Dim GID As Integer = CInt(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS y FROM " & KUL.tfrm & "stoktur"), 0, "y"))
                             Oturum.Tablo("INSERT INTO " & KUL.tfrm & "stoktur (a_id, a_adi) VALUES (@G, @KOD)", "@G", GID, "@KOD", KOD)
                             Oturum.Tablo("INSERT INTO " & KUL.tfrm & "stoktur1 (a_id, a_gid, a_adi) VALUES (1, @G, @ALT)", "@G", GID, "@ALT", KOD & "A")
-                            Dim F As GALBEREX.PERSONEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL)("MenuItem32")
-                            F.TextBox1.Text = KOD
-                            F.B_BUL.PerformClick()
-                            F.TextBox2.Text = "Personel " & KOD
-                            F.B_KAYIT.PerformClick()
-                            F.TextBox1.Text = KOD
-                            F.B_BUL.PerformClick()
+                            Dim F As GALBEREX.PERSONEL = Yeni_Kart(KOD)
                             F.TabControl1.SelectedTab = F.TabPage7
                             F.ComboBox8.SelectedValue = GID
                             F.TNsayi1.TextBox1.Text = "5"
@@ -176,13 +176,7 @@ Public Class PERSONEL_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("P")
-                            Dim F As GALBEREX.PERSONEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL)("MenuItem32")
-                            F.TextBox1.Text = KOD
-                            F.B_BUL.PerformClick()
-                            F.TextBox2.Text = "Personel " & KOD
-                            F.B_KAYIT.PerformClick()
-                            F.TextBox1.Text = KOD
-                            F.B_BUL.PerformClick()
+                            Dim F As GALBEREX.PERSONEL = Yeni_Kart(KOD)
                             F.TabControl1.SelectedTab = F.TabPage5
                             F.TbGirTar.TextBox1.Text = "02.03.2026" : F.TbSaat1.TextBox1.Text = "08:30" : F.TbSaat2.TextBox1.Text = "17:15"
                             F.SimpleButton2.PerformClick()
