@@ -246,9 +246,13 @@ Partial Public Class A_DEVIR
         Nakit_Devir("kasa", "a_kasa_id", "29, 30, 114, 115", 29, 30, "K-DEVİR001", "KASA-DEVİR", "Kasa Devir İşlemi", "Kasa Devir")
     End Sub
 
-    ''' <summary>The same for the bank accounts: 27 'G' / 28 'C', a_yer BANKA-DEVİR, as BANKA writes it.</summary>
+    ''' <summary>
+    ''' The same for the bank accounts: 27 'G' / 28 'C', a_yer BANKA-DEVİR, as BANKA writes it. A card sale (65) is
+    ''' left out of the balance, as the maintenance's bank totals and the bank statement leave it: its money reaches the
+    ''' bank as the collection (97) that copies it.
+    ''' </summary>
     Private Sub Banka_Devir_Fisi()
-        Nakit_Devir("banka", "a_banka_id", "25, 26, 27, 28, 65, 66, 67, 68, 74, 77, 79, 85, 86, 90, 91", 27, 28, "B-DEVİR001", "BANKA-DEVİR", "Banka Devir İşlemi", "Banka Devir")
+        Nakit_Devir("banka", "a_banka_id", "25, 26, 27, 28, 65, 66, 67, 68, 74, 77, 79, 85, 86, 90, 91, 97", 27, 28, "B-DEVİR001", "BANKA-DEVİR", "Banka Devir İşlemi", "Banka Devir")
     End Sub
 
     Private Sub Nakit_Devir(ByVal Kart As String, ByVal Kolon As String, ByVal Turler As String, ByVal BorcTur As Integer, ByVal AlacakTur As Integer, ByVal BelgeNo As String, ByVal Yer As String, ByVal Aciklama As String, ByVal metin As String)
@@ -256,7 +260,7 @@ Partial Public Class A_DEVIR
         SQL_KOS(YBAG, "UPDATE " & YF & Kart & " SET a_abakiye = 0, a_bbakiye = 0, a_bakiye = 0, a_bakiyetur = N''", False)
         Dim T As DataTable = Global.SqlServer.Veritabani.Tablo(EBAG,
             "SELECT " & Kolon & " AS KART, SUM(CASE WHEN a_gc = 'G' THEN a_mebla ELSE 0 END) AS BORC, SUM(CASE WHEN a_gc = 'C' THEN a_mebla ELSE 0 END) AS ALACAK" &
-            " FROM " & EFd & "nakitgc WHERE a_tur IN (" & Turler & ") AND a_tarih < @TARIH GROUP BY " & Kolon, "@TARIH", Tarih)
+            " FROM " & EFd & "nakitgc WHERE a_tur IN (" & Turler & ") AND a_tur <> 65 AND a_tarih < @TARIH GROUP BY " & Kolon, "@TARIH", Tarih)
         For i As Integer = 0 To T.Rows.Count - 1
             SetText2(metin & " 1/2 :" & i + 1 & "/" & T.Rows.Count)
             Dim ID As Long = NULN(T, i, "KART")

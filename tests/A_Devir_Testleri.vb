@@ -22,7 +22,7 @@ Public Class A_Devir_Testleri
     ''' <summary>
     ''' A new firm is opened on the firm card (FIRMA), then the carry-over copies firm 001 into it: a
     ''' customer card of 001 stands in the new firm, with what it owed before the carry-over date as
-    ''' its opening balance, and so does a bank's, and a bounced cheque in the portfolio stands in the new period, once the transfer reports that it is done.
+    ''' its opening balance, and so does a bank's (its card sales by their collection), and a bounced cheque in the portfolio stands in the new period, once the transfer reports that it is done.
     ''' </summary>
     <Fact>
     Public Sub Kartlar_yeni_firmaya_devredilir()
@@ -37,6 +37,14 @@ Public Class A_Devir_Testleri
                             Dim Banka As Long = Finans_Testleri.Banka_Ac()
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_banka_id, a_tarih, a_mebla, a_bloke) SELECT 90, (SELECT COALESCE(MAX(a_id), 0) + 1 FROM " & KUL.tper & "nakitgc), N'G', @ID, @TARIH, 250, 0",
                                 "@ID", Banka, "@TARIH", Date.Today)
+                            ' Card sales (65) reach the bank only as their collection (97): a blocked sale of 100 stays out, a collected one of 40 counts once.
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_banka_id, a_tarih, a_mebla, a_bloke) SELECT 65, (SELECT COALESCE(MAX(a_id), 0) + 1 FROM " & KUL.tper & "nakitgc), N'G', @ID, @TARIH, 100, 1",
+                                "@ID", Banka, "@TARIH", Date.Today)
+                            Dim Satis As Long = NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS NO FROM " & KUL.tper & "nakitgc"), 0, "NO")
+                            For Each Tur As Integer In {65, 97}
+                                Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_gc, a_banka_id, a_tarih, a_mebla, a_bloke) VALUES (@TUR, @NO, N'G', @ID, @TARIH, 40, 0)",
+                                    "@TUR", Tur, "@NO", Satis, "@ID", Banka, "@TARIH", Date.Today)
+                            Next
                             ' A bounced cheque still in the portfolio (group 1, status 8) is still owed: it is created again in the new period.
                             Dim Cek As String = Oturum.Kod("KS")
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "cskart (a_grpid, a_tur, a_portno, a_durum, a_tutar, a_vadetar, a_tanzimtar) VALUES (1, N'C', @NO, 8, 90, @TARIH, @TARIH)",
@@ -76,7 +84,7 @@ Public Class A_Devir_Testleri
                             Assert.Equal(150.0, NULD(C, 0, "a_bakiye"), 2)
                             Assert.Equal("B", NULA(C, 0, "a_bakiyetur"))
                             Dim B = Oturum.Tablo("SELECT a_bakiye, a_bakiyetur FROM " & YF & "banka WHERE a_id = @ID", "@ID", Banka)
-                            Assert.Equal(250.0, NULD(B, 0, "a_bakiye"), 2)
+                            Assert.Equal(290.0, NULD(B, 0, "a_bakiye"), 2)
                             Assert.Equal("B", NULA(B, 0, "a_bakiyetur"))
                             Dim K8 = Oturum.Tablo("SELECT a_durum, a_tutar FROM " & YF & "01_cskart WHERE a_portno = @NO", "@NO", Cek)
                             Assert.Equal(1, K8.Rows.Count)
