@@ -461,10 +461,9 @@ GECE:
             SORGU = SORGU & " a_ambid = " & Val(Trim(Mid(ComboBox22.Text, 200, 10))) & " AND  "
             SORGU = SORGU & " a_id    = " & NULN(XGrid1, i, "a_id") & " "
 
-            ' A False result from the update is taken to mean the item has no level row for this
-            ' warehouse. A row is then inserted with zero in, out and balance and a_bloke set to
-            ' 0.
-            If SQL_KOS_2005(B_SQL, SORGU) = False Then
+            ' An update that changes no row means the item has no level row for this warehouse.
+            ' A row is then inserted with zero in, out and balance and a_bloke set to 0.
+            If SqlServer.Veritabani.Calistir(B_SQL, SORGU) = 0 Then
                 SORGU = "INSERT INTO " & KUL.tfrm & "stokdeg (a_ambid, a_id, a_minstok, a_maxstok, a_giren, a_cikan, a_kalan, a_onem, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime, a_bloke)"
                 SORGU = SORGU & " VALUES "
                 SORGU = SORGU & " ( "

@@ -100,6 +100,50 @@ Public Class Stok_Olay_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Alış and Satış Kdv Oranı (Grup Bilgi Güncelleme) are written to the ticked cards only.</summary>
+    <Fact>
+    Public Sub Kdv_oranlari_secili_kartlara_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim A As String = Belge_Yardim.Stok_Ac(18, 10), B As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim F As New GALBEREX.FIYAT_DUZELT
+                            F.Show()
+                            Fiyat_Listele(F, {A, B}, {A})
+                            F.TabControl1.SelectedTab = F.TabPage3
+                            F.Tsayi1.TextBox1.Text = "8"
+                            F.Button12.PerformClick()
+                            Fiyat_Listele(F, {A, B}, {A})
+                            F.Tsayi2.TextBox1.Text = "1"
+                            F.Button13.PerformClick()
+                            F.Close()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_kod, a_alkdvor, a_sakdvor FROM " & KUL.tfrm & "stok WHERE a_kod IN (@A, @B) ORDER BY a_kod", "@A", A, "@B", B)
+                            Dim SA As Integer = If(NULA(T, 0, "a_kod") = A, 0, 1)
+                            Assert.Equal({8.0, 1.0, 18.0, 18.0}, {NULD(T, SA, "a_alkdvor"), NULD(T, SA, "a_sakdvor"), NULD(T, 1 - SA, "a_alkdvor"), NULD(T, 1 - SA, "a_sakdvor")})
+                        End Sub)
+    End Sub
+
+    ''' <summary>Stok Depo Seviyelerini Güncelle writes the levels of the chosen warehouse to a ticked card that has no row there yet.</summary>
+    <Fact>
+    Public Sub Depo_seviyesi_yeni_karta_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim A As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Dim F As New GALBEREX.FIYAT_DUZELT
+                            F.Show()
+                            Fiyat_Listele(F, {A}, {A})
+                            F.TabControl1.SelectedTab = F.TabPage2
+                            F.ComboBox22.SelectedIndex = 1
+                            Dim DEPO As Long = CLng(Val(Trim(Mid(F.ComboBox22.Text, 200, 10))))
+                            F.Tsayi5.TextBox1.Text = "3"
+                            F.Tsayi6.TextBox1.Text = "9"
+                            F.SimpleButton5.PerformClick()
+                            F.Close()
+                            Dim T As DataTable = Oturum.Tablo("SELECT d.a_minstok, d.a_maxstok FROM " & KUL.tfrm & "stokdeg d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_id WHERE s.a_kod = @A AND d.a_ambid = @D", "@A", A, "@D", DEPO)
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal({3.0, 9.0}, {NULD(T, 0, "a_minstok"), NULD(T, 0, "a_maxstok")})
+                        End Sub)
+    End Sub
+
     ''' <summary>A plan of 10 on tree AGAC, started with Ekle on the list page and saved; its id.</summary>
     Friend Shared Function Plan_Ekle(ByVal U As GALBEREX.URETIM_PLANLAMA, ByVal AGAC As String) As Long
         U.B_EKLE.PerformClick()
