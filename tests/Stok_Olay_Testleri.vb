@@ -144,6 +144,26 @@ Public Class Stok_Olay_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>İskonto Güncelle with the wholesale online discount writes the rate and the price it leaves (200 less 15%).</summary>
+    <Fact>
+    Public Sub Internet_toptan_iskontosu_fiyati_yeniden_hesaplar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim A As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_intpfiyat = 200 WHERE a_kod = @A", "@A", A)
+                            Dim F As New GALBEREX.FIYAT_DUZELT
+                            F.Show()
+                            Fiyat_Listele(F, {A}, {A})
+                            F.TabControl1.SelectedTab = F.TabPage4
+                            F.ComboBox18.SelectedIndex = 8
+                            F.TNsayi3.TextBox1.Text = "15"
+                            F.SimpleButton1.PerformClick()
+                            F.Close()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_intpfisk, a_int_sfiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @A", "@A", A)
+                            Assert.Equal({15.0, 170.0}, {NULD(T, 0, "a_intpfisk"), NULD(T, 0, "a_int_sfiyat")})
+                        End Sub)
+    End Sub
+
     ''' <summary>A plan of 10 on tree AGAC, started with Ekle on the list page and saved; its id.</summary>
     Friend Shared Function Plan_Ekle(ByVal U As GALBEREX.URETIM_PLANLAMA, ByVal AGAC As String) As Long
         U.B_EKLE.PerformClick()
