@@ -45,6 +45,29 @@ Public Class Depo_Trans_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A transfer of one of each card in Kodlar between two warehouses of its own, saved; its price update (STOK_FIYGUN,
+    ''' the transfer's menu) runs Is_.</summary>
+    Friend Shared Sub Transfer_Fiyatlari(ByVal Kodlar() As String, ByVal Is_ As Action(Of GALBEREX.STOK_FIYGUN))
+        Dim Cikis As Long = Depo_Ac(), Giris As Long = Depo_Ac()
+        Dim F As New GALBEREX.DEPO_TRANS
+        F.Show()
+        F.Button3.PerformClick()
+        Sec(F.CDEPO, Cikis)
+        Sec(F.GDEPO, Giris)
+        For i As Integer = 0 To Kodlar.Length - 1
+            If i > 0 Then F.XDG2.GridView1.AddNewRow()
+            Hucre_Yaz(F.XDG2, i, "skod", Kodlar(i))
+            Hucre_Yaz(F.XDG2, i, "sbrmmik", 1)
+        Next
+        F.BFis_Kaydet.PerformClick()
+        Acilinca(Of GALBEREX.STOK_FIYGUN)(Sub(G)
+                                              Is_(G)
+                                              G.Close()
+                                          End Sub)
+        F.MenuItem5.PerformClick()
+        F.Close()
+    End Sub
+
     ''' <summary>
     ''' The transfer's price update (STOK_FIYGUN): "+" selects every line, the chosen price gets the amount added on each, and
     ''' Güncelle writes the new prices to the stock cards.
@@ -54,34 +77,33 @@ Public Class Depo_Trans_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Kodlar As String() = {Stok_Ac(20, 10), Stok_Ac(20, 10)}
-                            Dim Cikis As Long = Depo_Ac(), Giris As Long = Depo_Ac()
-                            Dim F As New GALBEREX.DEPO_TRANS
-                            F.Show()
-                            F.Button3.PerformClick()
-                            Sec(F.CDEPO, Cikis)
-                            Sec(F.GDEPO, Giris)
-                            For i As Integer = 0 To 1
-                                If i > 0 Then F.XDG2.GridView1.AddNewRow()
-                                Hucre_Yaz(F.XDG2, i, "skod", Kodlar(i))
-                                Hucre_Yaz(F.XDG2, i, "sbrmmik", 1)
-                            Next
-                            F.BFis_Kaydet.PerformClick()
-                            Acilinca(Of GALBEREX.STOK_FIYGUN)(Sub(G)
-                                                                  Assert.Equal(2, G.XGrid1.RowCount)
-                                                                  G.Button24.PerformClick()
-                                                                  G.F_KAYNAK.Text = "Satış Fiyatı"
-                                                                  G.F_FADI.Text = "Satış Fiyatı"
-                                                                  G.F_FKOSUL.Text = "+"
-                                                                  G.F_FDEGER.TextBox1.Text = "5"
-                                                                  G.SimpleButton1.PerformClick()
-                                                                  G.F_GUNCELLE.PerformClick()
-                                                                  G.Close()
-                                                              End Sub)
-                            F.MenuItem5.PerformClick()
-                            F.Close()
+                            Transfer_Fiyatlari(Kodlar, Sub(G)
+                                                           Assert.Equal(2, G.XGrid1.RowCount)
+                                                           G.Button24.PerformClick()
+                                                           G.F_KAYNAK.Text = "Satış Fiyatı"
+                                                           G.F_FADI.Text = "Satış Fiyatı"
+                                                           G.F_FKOSUL.Text = "+"
+                                                           G.F_FDEGER.TextBox1.Text = "5"
+                                                           G.SimpleButton1.PerformClick()
+                                                           G.F_GUNCELLE.PerformClick()
+                                                       End Sub)
                             For Each K In Kodlar
                                 Assert.Equal(15.0, NULD(Oturum.Tablo("SELECT a_sfiyat FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", K), 0, "a_sfiyat"), 4)
                             Next
+                        End Sub)
+    End Sub
+
+    ''' <summary>"Maliyet, Kar ve Son Hareket Fiyatlarını Hesapla": a card never bought shows its card purchase price as the last purchase prices.</summary>
+    <Fact>
+    Public Sub Fiyat_guncellemede_son_alis_fiyati_karttan_hesaplanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Stok_Ac(20, 10)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_afiyat = 8 WHERE a_kod = @K", "@K", KOD)
+                            Transfer_Fiyatlari({KOD}, Sub(G)
+                                                          G.SimpleButton2.PerformClick()
+                                                          Assert.Equal({8.0, 8.0, 0.0}, {G.XGrid1.X_NULD(0, "a_sonalis"), G.XGrid1.X_NULD(0, "a_sonalisnet"), G.XGrid1.X_NULD(0, "a_maliyet")})
+                                                      End Sub)
                         End Sub)
     End Sub
 
