@@ -190,4 +190,20 @@ Public Class PERSONEL_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Personel Ödemeleri's Ekle shows each active person's accruals (perhak) less the payments as the balance due, marked (A).</summary>
+    <Fact>
+    Public Sub Odeme_listesi_hakedis_bakiyesini_gosterir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi, a_statu) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, @S FROM " & KUL.tfrm & "personel", "@KOD", KOD, "@S", XL_Aktif)
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "perhak (a_tur, a_id, a_pid, a_tarih, a_tutar) SELECT 1, 0, P.a_id, @T, T.a_tutar FROM " & KUL.tfrm & "personel AS P, (SELECT 1000 AS a_tutar UNION ALL SELECT 250) AS T WHERE P.a_kod = @KOD", "@T", Date.Today, "@KOD", KOD)
+                            Dim P As GALBEREX.PERSONEL_ISLEM = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL_ISLEM)("MenuItem103")
+                            P.Button3.PerformClick()
+                            Dim R As DataRow = CType(P.DGV1.DataSource, DataTable).Select("a_per_kod = '" & KOD & "'").Single()
+                            Assert.Equal(Format(1250.0, "##,###.#0") & " (A)", CStr(R("a_hakedis")))
+                            P.Close()
+                        End Sub)
+    End Sub
 End Class

@@ -75,4 +75,33 @@ Public Class Puantaj_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Dışarıdan veri (PDKS_VERI, from PDKS Giriş Çıkış): the rows read from a sheet are saved by Aktar as the card's entry and exit punches (AKTARIM), which the attendance queries read.</summary>
+    <Fact>
+    Public Sub Pdks_disaridan_veri_giris_cikis_saatleri_aktarilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("D")
+                            Dim F As GALBEREX.PDKS_IO = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PDKS_IO)("MenuItem246")
+                            Arayuz.Acilinca(Of GALBEREX.PDKS_VERI)(Sub(V)
+                                                                       Dim X_TABLO As New DataTable
+                                                                       For Each Ad As String In {"a_kod", "a_adi", "a_girsaat", "a_ciksaat"}
+                                                                           X_TABLO.Columns.Add(Ad, GetType(String))
+                                                                       Next
+                                                                       X_TABLO.Columns.Add("a_id", GetType(Integer))
+                                                                       X_TABLO.Columns.Add("a_tarih", GetType(Date))
+                                                                       X_TABLO.Rows.Add(KOD, KOD, "08:30", "17:15", 1, New Date(2026, 12, 7))
+                                                                       V.DG1.DataSource = X_TABLO
+                                                                       V.BFis_Kaydet.PerformClick()
+                                                                       V.Button6.PerformClick()
+                                                                   End Sub)
+                            F.SimpleButton1.PerformClick()
+                            Application.DoEvents()
+                            F.Close()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_tarih, a_xsaat, a_xdakika FROM " & KUL.tfrm & "eyaz_gircik WHERE a_ip = N'AKTARIM' AND a_user = @KOD ORDER BY a_saat", "@KOD", KOD)
+                            Assert.Equal(2, T.Rows.Count)
+                            Assert.Equal(New Date(2026, 12, 7), CDate(T.Rows(0)("a_tarih")))
+                            Assert.Equal({8.0, 30.0, 17.0, 15.0}, {NULD(T, 0, "a_xsaat"), NULD(T, 0, "a_xdakika"), NULD(T, 1, "a_xsaat"), NULD(T, 1, "a_xdakika")})
+                        End Sub)
+    End Sub
 End Class
