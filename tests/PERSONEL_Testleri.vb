@@ -106,6 +106,30 @@ Public Class PERSONEL_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A bank wage slip opened again from the list (Düzelt) with a new amount and saved again replaces its payment: one payment of the new amount, and the bank's balance moves by it alone.</summary>
+    <Fact>
+    Public Sub Bankadan_odeme_duzeltilince_yeni_tutarla_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("P")
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "personel (a_id, a_kod, a_adi, a_statu) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD, @S FROM " & KUL.tfrm & "personel", "@KOD", KOD, "@S", XL_Aktif)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "banka (a_id, a_kod, a_adi) SELECT COALESCE(MAX(a_id), 0) + 1, @KOD, @KOD FROM " & KUL.tfrm & "banka", "@KOD", KOD)
+                            Dim P As GALBEREX.PERSONEL_ISLEM = Maas_Ode(KOD, 400.0, 2)
+                            Dim FID As Long = CLng(Val(P.KKON.Tag))
+                            P.B_CIKIS.PerformClick()
+                            Dim L As DataTable = CType(P.XGrid1.DataSource, DataTable)
+                            P.XGrid1.X_Secili_Satir = L.Rows.IndexOf(L.Select("a_id = " & FID)(0))
+                            P.Button4.PerformClick()
+                            Belge_Yardim.Hucre_Yaz(P.DGV1, 0, "a_tutar", 300.0)
+                            P.B_EKLE.PerformClick()
+                            Assert.Equal(300.0, NULD(Oturum.Tablo("SELECT a_abakiye FROM " & KUL.tfrm & "banka WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_abakiye"))
+                            Dim N As DataTable = Oturum.Tablo("SELECT N.a_mebla FROM " & KUL.tper & "nakitgc AS N INNER JOIN " & KUL.tfrm & "personel AS PR ON N.a_personel_id = PR.a_id WHERE PR.a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal(1, N.Rows.Count)
+                            Assert.Equal(300.0, NULD(N, 0, "a_mebla"))
+                            P.Close()
+                        End Sub)
+    End Sub
+
     ''' <summary>The personnel card opened from its menu item with a new card of KOD saved and found again.</summary>
     Private Shared Function Yeni_Kart(ByVal KOD As String) As GALBEREX.PERSONEL
         Dim F As GALBEREX.PERSONEL = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PERSONEL)("MenuItem32")
