@@ -241,7 +241,7 @@ Public Class PuantajVardiya
         If eyaz.eyazdll4.MKUTU("Seçili kaydı silmek ister misiniz?", "HE", "SORU") = eyaz.eyazdll4.XL_Evet Then
             ' Both deletes use the focused row's id and are sent as one batch.
             eyaz.eyazdll4.SQL_KOS("DELETE from " & eyaz.eyazdll4.KUL.tfrm & "personelvardiyamas where a_id=" & DGV1.GridView1.GetFocusedRowCellValue("a_id").ToString &
-                                  " DELETE FROM " & eyaz.eyazdll4.KUL.tfrm & "personelvardiyamastatil where a_vardiyaid=" & DGV1.GridView1.GetFocusedRowCellValue("a_id").ToString
+                                  " DELETE FROM " & eyaz.eyazdll4.KUL.tfrm & "personelvardiyadet where a_vardiyaid=" & DGV1.GridView1.GetFocusedRowCellValue("a_id").ToString
                                   )
             ' Reruns the current search so the deleted plan disappears from the list.
             B_BUL_Click(Nothing, Nothing)

@@ -3,9 +3,9 @@ Imports eyaz.eyazdll4
 ''' <summary>The attendance windows of the personnel: shift plans (PuantajVardiya), the attendance list (p_puantaj) and the sales bonus report (R_PersonelPrim).</summary>
 Public Class Puantaj_Testleri
 
-    ''' <summary>A new plan for the whole firm makes a row for each day; Sunday marked a holiday (a day with no times) is saved by Kaydet.</summary>
+    ''' <summary>A new plan for the whole firm makes a row for each day; Sunday marked a holiday (a day with no times) is saved by Kaydet; Sil on the list deletes the plan and its days.</summary>
     <Fact>
-    Public Sub Vardiya_plani_gunleri_olusur_ve_tatil_gunu_saatsiz_kaydedilir()
+    Public Sub Vardiya_plani_gunleri_olusur_tatil_gunu_saatsiz_kaydedilir_ve_gunleriyle_silinir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("V")
@@ -25,6 +25,15 @@ Public Class Puantaj_Testleri
                             Dim T As DataTable = Oturum.Tablo("SELECT D.a_tarih, D.a_tatil FROM " & KUL.tfrm & "personelvardiyadet AS D INNER JOIN " & KUL.tfrm & "personelvardiyamas AS M ON M.a_id = D.a_vardiyaid WHERE M.a_kod = @KOD AND D.a_tatil = 1", "@KOD", KOD)
                             Assert.Equal(1, T.Rows.Count)
                             Assert.Equal(New Date(2026, 12, 13), CDate(T.Rows(0)("a_tarih")))
+                            ' Sil on the list takes the plan away with its days
+                            F.B_CIK2.PerformClick()
+                            F.ComboBox1.SelectedIndex = 0 : F.ComboBox4.SelectedIndex = 1 : F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.DGV1.X_Secili_Satir = 0
+                            Dim VID As Long = CLng(F.DGV1.X_NULN(0, "a_id"))
+                            F.B_SIL.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "personelvardiyamas WHERE a_id = @V", "@V", VID).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "personelvardiyadet WHERE a_vardiyaid = @V", "@V", VID).Rows.Count)
                             F.Close()
                         End Sub)
     End Sub
