@@ -38,6 +38,35 @@ Public Class Puantaj_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A plan's first day given its shift times, spread to the days below (Değeri Yay on each time column) and saved by Kaydet, gives every day those times.</summary>
+    <Fact>
+    Public Sub Vardiya_saatleri_alt_gunlere_yayilir_ve_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("V")
+                            Dim F As GALBEREX.PuantajVardiya = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PuantajVardiya)("MenuItem268")
+                            F.B_EKLE.PerformClick()
+                            F.TmKod.Metin.Text = KOD
+                            F.TmAdi.Metin.Text = "Vardiya " & KOD
+                            F.turSecComb.SelectedIndex = 2
+                            F.TbTarih1.Deger_Ata("07.12.2026")
+                            F.TbTarih2.Deger_Ata("09.12.2026")
+                            F.btnBaslikKaydet.PerformClick()
+                            F.tarihGrid.GridView1.FocusedRowHandle = 0
+                            F.tarihGrid.GridView1.SetRowCellValue(0, "a_bassaat", New Date(2026, 12, 7, 8, 0, 0))
+                            F.tarihGrid.GridView1.SetRowCellValue(0, "a_bitsaat", New Date(2026, 12, 7, 17, 30, 0))
+                            F.DeğeriYayToolStripMenuItem.PerformClick()
+                            F.DeğeriYayToolStripMenuItem1.PerformClick()
+                            F.B_KAYIT.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT D.a_bassaat, D.a_bitsaat FROM " & KUL.tfrm & "personelvardiyadet AS D INNER JOIN " & KUL.tfrm & "personelvardiyamas AS M ON M.a_id = D.a_vardiyaid WHERE M.a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal(3, T.Rows.Count)
+                            For Each R As DataRow In T.Rows
+                                Assert.Equal("08:00-17:30", CDate(R("a_bassaat")).ToString("HH:mm") & "-" & CDate(R("a_bitsaat")).ToString("HH:mm"))
+                            Next
+                            F.Close()
+                        End Sub)
+    End Sub
+
     ''' <summary>The attendance list (Puantaj) gives each active person 26 normal and 4 holiday days.</summary>
     <Fact>
     Public Sub Puantaj_aktif_personeli_listeler()
