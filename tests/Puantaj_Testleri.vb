@@ -3,9 +3,9 @@ Imports eyaz.eyazdll4
 ''' <summary>The attendance windows of the personnel: shift plans (PuantajVardiya), the attendance list (p_puantaj) and the sales bonus report (R_PersonelPrim).</summary>
 Public Class Puantaj_Testleri
 
-    ''' <summary>A new plan for the whole firm makes a row for each day; Sunday marked a holiday (a day with no times) is saved by Kaydet.</summary>
+    ''' <summary>A new plan for the whole firm makes a row for each day; Sunday marked a holiday (a day with no times) is saved by Kaydet; Sil on the list deletes the plan and its days.</summary>
     <Fact>
-    Public Sub Vardiya_plani_gunleri_olusur_ve_tatil_gunu_saatsiz_kaydedilir()
+    Public Sub Vardiya_plani_gunleri_olusur_tatil_gunu_saatsiz_kaydedilir_ve_gunleriyle_silinir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("V")
@@ -25,6 +25,44 @@ Public Class Puantaj_Testleri
                             Dim T As DataTable = Oturum.Tablo("SELECT D.a_tarih, D.a_tatil FROM " & KUL.tfrm & "personelvardiyadet AS D INNER JOIN " & KUL.tfrm & "personelvardiyamas AS M ON M.a_id = D.a_vardiyaid WHERE M.a_kod = @KOD AND D.a_tatil = 1", "@KOD", KOD)
                             Assert.Equal(1, T.Rows.Count)
                             Assert.Equal(New Date(2026, 12, 13), CDate(T.Rows(0)("a_tarih")))
+                            ' Sil on the list takes the plan away with its days
+                            F.B_CIK2.PerformClick()
+                            F.ComboBox1.SelectedIndex = 0 : F.ComboBox4.SelectedIndex = 1 : F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.DGV1.X_Secili_Satir = 0
+                            Dim VID As Long = CLng(F.DGV1.X_NULN(0, "a_id"))
+                            F.B_SIL.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "personelvardiyamas WHERE a_id = @V", "@V", VID).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "personelvardiyadet WHERE a_vardiyaid = @V", "@V", VID).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>A plan's first day given its shift times, spread to the days below (Değeri Yay on each time column) and saved by Kaydet, gives every day those times.</summary>
+    <Fact>
+    Public Sub Vardiya_saatleri_alt_gunlere_yayilir_ve_kaydedilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("V")
+                            Dim F As GALBEREX.PuantajVardiya = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PuantajVardiya)("MenuItem268")
+                            F.B_EKLE.PerformClick()
+                            F.TmKod.Metin.Text = KOD
+                            F.TmAdi.Metin.Text = "Vardiya " & KOD
+                            F.turSecComb.SelectedIndex = 2
+                            F.TbTarih1.Deger_Ata("07.12.2026")
+                            F.TbTarih2.Deger_Ata("09.12.2026")
+                            F.btnBaslikKaydet.PerformClick()
+                            F.tarihGrid.GridView1.FocusedRowHandle = 0
+                            F.tarihGrid.GridView1.SetRowCellValue(0, "a_bassaat", New Date(2026, 12, 7, 8, 0, 0))
+                            F.tarihGrid.GridView1.SetRowCellValue(0, "a_bitsaat", New Date(2026, 12, 7, 17, 30, 0))
+                            F.DeğeriYayToolStripMenuItem.PerformClick()
+                            F.DeğeriYayToolStripMenuItem1.PerformClick()
+                            F.B_KAYIT.PerformClick()
+                            Dim T As DataTable = Oturum.Tablo("SELECT D.a_bassaat, D.a_bitsaat FROM " & KUL.tfrm & "personelvardiyadet AS D INNER JOIN " & KUL.tfrm & "personelvardiyamas AS M ON M.a_id = D.a_vardiyaid WHERE M.a_kod = @KOD", "@KOD", KOD)
+                            Assert.Equal(3, T.Rows.Count)
+                            For Each R As DataRow In T.Rows
+                                Assert.Equal("08:00-17:30", CDate(R("a_bassaat")).ToString("HH:mm") & "-" & CDate(R("a_bitsaat")).ToString("HH:mm"))
+                            Next
                             F.Close()
                         End Sub)
     End Sub
@@ -73,6 +111,35 @@ Public Class Puantaj_Testleri
                             Assert.Equal(850.0, CDbl(R("Matrah")), 2)
                             Assert.Equal(42.5, CDbl(R("Per_" & PID)), 2)
                             F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Dışarıdan veri (PDKS_VERI, from PDKS Giriş Çıkış): the rows read from a sheet are saved by Aktar as the card's entry and exit punches (AKTARIM), which the attendance queries read.</summary>
+    <Fact>
+    Public Sub Pdks_disaridan_veri_giris_cikis_saatleri_aktarilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("D")
+                            Dim F As GALBEREX.PDKS_IO = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.PDKS_IO)("MenuItem246")
+                            Arayuz.Acilinca(Of GALBEREX.PDKS_VERI)(Sub(V)
+                                                                       Dim X_TABLO As New DataTable
+                                                                       For Each Ad As String In {"a_kod", "a_adi", "a_girsaat", "a_ciksaat"}
+                                                                           X_TABLO.Columns.Add(Ad, GetType(String))
+                                                                       Next
+                                                                       X_TABLO.Columns.Add("a_id", GetType(Integer))
+                                                                       X_TABLO.Columns.Add("a_tarih", GetType(Date))
+                                                                       X_TABLO.Rows.Add(KOD, KOD, "08:30", "17:15", 1, New Date(2026, 12, 7))
+                                                                       V.DG1.DataSource = X_TABLO
+                                                                       V.BFis_Kaydet.PerformClick()
+                                                                       V.Button6.PerformClick()
+                                                                   End Sub)
+                            F.SimpleButton1.PerformClick()
+                            Application.DoEvents()
+                            F.Close()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_tarih, a_xsaat, a_xdakika FROM " & KUL.tfrm & "eyaz_gircik WHERE a_ip = N'AKTARIM' AND a_user = @KOD ORDER BY a_saat", "@KOD", KOD)
+                            Assert.Equal(2, T.Rows.Count)
+                            Assert.Equal(New Date(2026, 12, 7), CDate(T.Rows(0)("a_tarih")))
+                            Assert.Equal({8.0, 30.0, 17.0, 15.0}, {NULD(T, 0, "a_xsaat"), NULD(T, 0, "a_xdakika"), NULD(T, 1, "a_xsaat"), NULD(T, 1, "a_xdakika")})
                         End Sub)
     End Sub
 End Class
