@@ -60,4 +60,41 @@ Public Class Rapor_Cari_Testleri
                             Assert.Equal(0.0, CDbl(V("v_tutar")), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>Cari Hesap Toplamı with the group list ticked: of two customers in the code range only the one that the card put in the chosen group (CGruplar) is listed.</summary>
+    <Fact>
+    Public Sub Cari_toplami_secilen_gruptaki_cariyle_sinirlanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim ADI As String = Oturum.Kod("G")
+                            Dim G As GALBEREX.Cari_Gruplari = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.Cari_Gruplari)("MenuItem322")
+                            G.TextBox1.Text = ADI
+                            G.Button1.PerformClick()
+                            G.Close()
+                            Dim GID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari_g1 WHERE a_adi = @A", "@A", ADI), 0, "a_id"))
+                            Dim KOD1 As String = Oturum.Kod("C")
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            F.TextBox1.Text = KOD1
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Gruplu " & KOD1
+                            F.B_KAYIT.PerformClick()
+                            F.TabControl1.SelectedTabPage = F.TabPage4
+                            F.CGrp1.G1_Id = GID
+                            F.Button58.PerformClick()
+                            F.Close()
+                            Dim KOD2 As String = Oturum.Kod("C")
+                            Oturum.Cari_Ac(KOD2)
+                            Dim R As GALBEREX.rapor_cari = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_cari)("MenuItem185")
+                            R.TextBox2.Text = KOD1 : R.TextBox3.Text = KOD2
+                            R.CheckBox1.Checked = True
+                            R.CGrp.G1_Id = GID
+                            R.ComboBox4.Text = Sozlukde_Bul("Cari Hesap Toplamı", L_LISAN)
+                            R.Button1.PerformClick()
+                            R.Close()
+                            Dim V As DataTable = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last().R_VERI
+                            Assert.Equal({KOD1}, V.Rows.Cast(Of DataRow)().Select(Function(x) x("a_kod").ToString()).ToArray())
+                        End Sub)
+    End Sub
 End Class
