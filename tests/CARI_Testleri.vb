@@ -639,6 +639,49 @@ Public Class CARI_Testleri
                             Assert.Equal(MAH, CLng(NULN(Oturum.Tablo("SELECT a_mahid FROM " & KUL.tfrm & "cari WHERE a_id = @C", "@C", ID), 0, "a_mahid")))
                         End Sub)
     End Sub
+    ''' <summary>Mahalle Tanımları, opened from the card's defined-address window: a neighbourhood typed is saved under the chosen country, city, district and branch and listed; Sil deletes it.</summary>
+    <Fact>
+    Public Sub Mahalle_tanimi_eklenir_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim ADI As String = "Mahalle " & Oturum.Kod("M")
+                            Dim Bulunan As Integer = -1
+                            Dim Kalan As Integer = -1
+                            ' a country, its city and the city's district of this test
+                            Dim Yeni = Function(Tablo As String) CInt(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & Tablo), 0, "N"))
+                            Dim U As Integer = Yeni("tbl_ulke")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_ulke (a_id, a_adi) VALUES (@ID, @AD)", "@ID", U, "@AD", ADI)
+                            Dim I As Integer = Yeni("tbl_il")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_il (a_id, a_adi, a_ulkeid) VALUES (@ID, @AD, @U)", "@ID", I, "@AD", ADI, "@U", U)
+                            Dim C As Integer = Yeni("tbl_ilce")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_ilce (a_id, a_adi, a_bid) VALUES (@ID, @AD, @I)", "@ID", C, "@AD", ADI, "@I", I)
+                            Dim F As New GALBEREX.CARI
+                            F.Show()
+                            F.S_Ekle.PerformClick()
+                            Acilinca(Of GALBEREX.CARI_ADRES2)(Sub(A)
+                                                                  Acilinca(Of GALBEREX.mahalle)(Sub(M)
+                                                                                                    M.ComboBox5.SelectedValue = U : M.ComboBox2.SelectedValue = I : M.ComboBox6.SelectedValue = C
+                                                                                                    M.TextBox1.Text = ADI
+                                                                                                    M.B_KAYIT.PerformClick()
+                                                                                                    Bulunan = Oturum.Tablo("SELECT a_id FROM tbl_mahalle WHERE a_adi = @AD AND a_ulkeid = @U AND a_ilid = @I AND a_ilceid = @C AND a_subeid = @S", "@AD", ADI,
+                                                                                                        "@U", U, "@I", I, "@C", C, "@S", CLng(Val(M.ComboBox1.SelectedValue & ""))).Rows.Count
+                                                                                                    M.ListBox1.SelectedIndex = M.ListBox1.FindStringExact(ADI)
+                                                                                                    M.B_SIL.PerformClick()
+                                                                                                    Kalan = Oturum.Tablo("SELECT a_id FROM tbl_mahalle WHERE a_adi = @AD", "@AD", ADI).Rows.Count
+                                                                                                    M.B_CIK.PerformClick()
+                                                                                                End Sub)
+                                                                  A.SimpleButton1.PerformClick()
+                                                                  Application.DoEvents()
+                                                                  A.B_CIK.PerformClick()
+                                                              End Sub)
+                            F.TabControl1.SelectedTabPage = F.TabPage1
+                            F.B_Tan_Adres.PerformClick()
+                            Application.DoEvents()
+                            F.Close()
+                            Assert.Equal(1, Bulunan)
+                            Assert.Equal(0, Kalan)
+                        End Sub)
+    End Sub
     ''' <summary>The card's currency statement (Dövizli Ekstre) finds a TL cash collection under TL, and a USD statement carries no TL amount forward.</summary>
     <Fact>
     Public Sub Dovizli_ekstre_tl_tahsilatini_bulur_ve_baska_dovizi_devretmez()
