@@ -190,9 +190,9 @@ Public Class Fatura_Sat_Bar_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>"Seçilenleri Duyuru Listesine Ekle" puts the selected line's stock on the user's campaign list with its price.</summary>
+    ''' <summary>"Seçilenleri Duyuru Listesine Ekle" puts the selected line's stock on the user's campaign list with its price; the list (stok_duyuru) shows it and deletes it.</summary>
     <Fact>
-    Public Sub Secilen_stok_duyuru_listesine_eklenir()
+    Public Sub Secilen_stok_duyuru_listesine_eklenir_ve_listeden_silinir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Stok As String = Stok_Ac(20, 120)
@@ -208,6 +208,16 @@ Public Class Fatura_Sat_Bar_Testleri
                             F.Close()
                             Dim D = Oturum.Tablo("SELECT k.a_brmfiy FROM tbl_fatklm k JOIN " & KUL.tfrm & "stok s ON s.a_id = k.a_stok_id WHERE k.a_gc = N'X' AND s.a_kod = @KOD", "@KOD", Stok)
                             Assert.Equal(1, D.Rows.Count)
+                            ' the campaign list (stok_duyuru) from the main menu shows it, and Sil takes it off
+                            Dim L As GALBEREX.stok_duyuru = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.stok_duyuru)("MenuItem146")
+                            Dim Bul = Function() Enumerable.Range(0, L.DGV1.Rows.Count).Where(Function(i) L.DGV1.X_NULA(i, "a_kod") = Stok).ToList()
+                            Dim Satir As Integer = Bul().Single()
+                            Assert.Equal(NULD(D, 0, "a_brmfiy"), L.DGV1.X_NULD(Satir, "kfiyat"), 2)
+                            L.DGV1.X_SetCurrentCell(Satir, "a_kod")
+                            L.B_SIL.PerformClick()
+                            Assert.Empty(Bul())
+                            L.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT k.a_sira FROM tbl_fatklm k JOIN " & KUL.tfrm & "stok s ON s.a_id = k.a_stok_id WHERE k.a_gc = N'X' AND s.a_kod = @KOD", "@KOD", Stok).Rows.Count)
                         End Sub)
     End Sub
 
