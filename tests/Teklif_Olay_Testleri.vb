@@ -133,9 +133,9 @@ Public Class Teklif_Olay_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>"Döküman Bağla" opens the document list of the saved offer.</summary>
+    ''' <summary>"Döküman Bağla" opens the document list of the saved offer; a document added there with a group made and chosen in the group list is listed under it.</summary>
     <Fact>
-    Public Sub Teklifin_dokumanlari_acilir()
+    Public Sub Teklifin_dokumanlari_acilir_ve_gruplu_dokuman_eklenir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim F = Kayitli_Teklif()
@@ -143,6 +143,22 @@ Public Class Teklif_Olay_Testleri
                             Dim D As GALBEREX.Dokuman_Takip = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.Dokuman_Takip)().Last()
                             Assert.Equal("39", D.DOK_TUR.Text)
                             Assert.Equal(F.K_ID.Text, D.K_ID.Text)
+                            ' Ekle, a new group made and chosen in the group list (DOKUMANG), saved
+                            Dim GRUP As String = Oturum.Kod("DG")
+                            D.Button33.PerformClick()
+                            D.D_ADI.Text = "Sözleşme " & GRUP
+                            Acilinca(Of GALBEREX.DOKUMANG)(Sub(G)
+                                                               G.TextBox1.Text = GRUP
+                                                               G.Button1.PerformClick()
+                                                               G.DGV1.X_SetCurrentCell(Enumerable.Range(0, G.DGV1.Rows.Count).Single(Function(i) G.DGV1.X_NULA(i, "a_adi") = GRUP), "a_adi")
+                                                               G.Button4.PerformClick()
+                                                           End Sub)
+                            D.Button38.PerformClick()
+                            Application.DoEvents()
+                            D.Button40.PerformClick()
+                            Assert.Equal(1, D.XGrid1.Rows.Count)
+                            Assert.Equal(GRUP, D.XGrid1.X_NULA(0, "a_gadi"))
+                            Assert.Equal("Sözleşme " & GRUP, D.XGrid1.X_NULA(0, "a_adi"))
                             D.Close()
                             F.Close()
                         End Sub)
