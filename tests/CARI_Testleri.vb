@@ -639,26 +639,35 @@ Public Class CARI_Testleri
                             Assert.Equal(MAH, CLng(NULN(Oturum.Tablo("SELECT a_mahid FROM " & KUL.tfrm & "cari WHERE a_id = @C", "@C", ID), 0, "a_mahid")))
                         End Sub)
     End Sub
-    ''' <summary>Mahalle Tanımları, opened from the card's defined-address window: a neighbourhood typed is saved under the chosen country, city, district and branch and listed; Sil deletes it.</summary>
+    ''' <summary>Ülke İl and Mahalle Tanımları, opened from the card's defined-address window: a city is saved under the chosen country (numbered), and a neighbourhood typed is saved under the chosen country, city, district and branch and listed; Sil deletes it.</summary>
     <Fact>
-    Public Sub Mahalle_tanimi_eklenir_ve_silinir()
+    Public Sub Il_ve_mahalle_tanimi_eklenir_ve_silinir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim ADI As String = "Mahalle " & Oturum.Kod("M")
                             Dim Bulunan As Integer = -1
                             Dim Kalan As Integer = -1
-                            ' a country, its city and the city's district of this test
+                            ' a country of this test
                             Dim Yeni = Function(Tablo As String) CInt(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & Tablo), 0, "N"))
                             Dim U As Integer = Yeni("tbl_ulke")
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_ulke (a_id, a_adi) VALUES (@ID, @AD)", "@ID", U, "@AD", ADI)
-                            Dim I As Integer = Yeni("tbl_il")
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_il (a_id, a_adi, a_ulkeid) VALUES (@ID, @AD, @U)", "@ID", I, "@AD", ADI, "@U", U)
-                            Dim C As Integer = Yeni("tbl_ilce")
-                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_ilce (a_id, a_adi, a_bid) VALUES (@ID, @AD, @I)", "@ID", C, "@AD", ADI, "@I", I)
+                            Dim I, C As Integer
                             Dim F As New GALBEREX.CARI
                             F.Show()
                             F.S_Ekle.PerformClick()
                             Acilinca(Of GALBEREX.CARI_ADRES2)(Sub(A)
+                                                                  ' the city through Ülke İl Tanımları (ulkeil) under the country chosen there
+                                                                  Acilinca(Of GALBEREX.ulkeil)(Sub(T)
+                                                                                                   T.ComboBox1.SelectedValue = U
+                                                                                                   T.TextBox1.Text = ADI
+                                                                                                   T.B_KAYIT.PerformClick()
+                                                                                                   T.B_CIK.PerformClick()
+                                                                                               End Sub)
+                                                                  A.Button8.PerformClick()
+                                                                  Application.DoEvents()
+                                                                  I = CInt(NULN(Oturum.Tablo("SELECT a_id FROM tbl_il WHERE a_adi = @AD AND a_ulkeid = @U", "@AD", ADI, "@U", U), 0, "a_id"))
+                                                                  C = Yeni("tbl_ilce")
+                                                                  Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_ilce (a_id, a_adi, a_bid) VALUES (@ID, @AD, @I)", "@ID", C, "@AD", ADI, "@I", I)
                                                                   Acilinca(Of GALBEREX.mahalle)(Sub(M)
                                                                                                     M.ComboBox5.SelectedValue = U : M.ComboBox2.SelectedValue = I : M.ComboBox6.SelectedValue = C
                                                                                                     M.TextBox1.Text = ADI
