@@ -198,4 +198,37 @@ Public Class Tanim_Testleri
                             Assert.Equal(250.5, Val(Okunan(3)))
                         End Sub)
     End Sub
+
+    ''' <summary>Mesaj Şablon Tanımları: a template saved with a message type made in Mesaj Tip Tanımları is found by its code in the search window (MESAJSABLON_Y), loads back with its type and text, and is deleted.</summary>
+    <Fact>
+    Public Sub Mesaj_sablonu_tipiyle_kaydedilir_aramada_bulunur_ve_silinir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("MS")
+                            Dim T As GALBEREX.MESAJTIP = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.MESAJTIP)("MenuItem310")
+                            T.TextBox1.Text = KOD : T.B_BUL.PerformClick() : T.TextBox2.Text = "Tip " & KOD : T.B_KAYIT.PerformClick() : T.Close()
+                            Dim F As GALBEREX.MESAJSABLON = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.MESAJSABLON)("MenuItem311")
+                            F.TextBox1.Text = KOD
+                            F.B_BUL.PerformClick()
+                            F.TextBox2.Text = "Şablon " & KOD
+                            F.ComboBox4.Text = "Tip " & KOD
+                            F.TextBox4.Text = "Sayın [Müşteri Adı-Soyadı]"
+                            F.B_KAYIT.PerformClick()
+                            Acilinca(Of GALBEREX.MESAJSABLON_Y)(Sub(Y)
+                                                                    Y.ComboBox1.SelectedIndex = 0
+                                                                    Y.TextBox1.Text = KOD
+                                                                    Y.DGV1.X_SetCurrentCell(0, "a_kod")
+                                                                    Y.XSEC.PerformClick()
+                                                                End Sub)
+                            F.B_ARA.PerformClick()
+                            Application.DoEvents()
+                            Assert.Equal(KOD, F.TextBox1.Text)
+                            Assert.Equal("Şablon " & KOD, F.TextBox2.Text)
+                            Assert.Equal("Tip " & KOD, F.ComboBox4.Text)
+                            Assert.Equal("Sayın [Müşteri Adı-Soyadı]", F.TextBox4.Text)
+                            F.B_SIL.PerformClick()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "mesajsablon WHERE a_kod = @KOD", "@KOD", KOD).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
