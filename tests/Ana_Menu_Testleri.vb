@@ -149,6 +149,34 @@ Public Class Ana_Menu_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Cari Grupları: a group with a subgroup is not deleted; once its subgroup is deleted, it is.</summary>
+    <Fact>
+    Public Sub Alt_grubu_olan_cari_grubu_silinmez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim ADI As String = Oturum.Kod("G")
+                            Dim F As GALBEREX.Cari_Gruplari = Menuden_Ac(Of GALBEREX.Cari_Gruplari)("MenuItem322")
+                            F.TextBox1.Text = ADI
+                            F.Button1.PerformClick()
+                            Dim Sec = Sub(G As eyaz.XGrid) G.X_SetCurrentCell(Enumerable.Range(0, G.Rows.Count).Single(Function(i) G.X_NULA(i, "a_adi") = ADI), "a_adi")
+                            Sec(F.DGV1)
+                            F.TextBox2.Text = ADI
+                            F.Button6.PerformClick()
+                            Dim Kalan = Function(Tablo As String) Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & Tablo & " WHERE a_adi = @A", "@A", ADI).Rows.Count
+                            Assert.Equal(1, Kalan("cari_g2"))
+                            F.Button2.PerformClick()
+                            Assert.Equal(1, Kalan("cari_g1"))
+                            Assert.Contains("Alt Kaydı Olan Bir Kayıt Silinemez.", Oturum.Mesajlar)
+                            Sec(F.DGV2)
+                            F.Button5.PerformClick()
+                            Assert.Equal(0, Kalan("cari_g2"))
+                            Sec(F.DGV1)
+                            F.Button2.PerformClick()
+                            Assert.Equal(0, Kalan("cari_g1"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
     <Fact>
     Public Sub Rapor_verisi_tablo_gorunumunde_acilir()
         Arayuz.Calistir(Sub()
