@@ -133,9 +133,9 @@ Public Class Teklif_Olay_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>"Döküman Bağla" opens the document list of the saved offer; a document added there with a group made and chosen in the group list is listed under it.</summary>
+    ''' <summary>"Döküman Bağla" opens the document list of the saved offer; a document added there with a group made and chosen in the group list is listed under it, and Sil deletes it.</summary>
     <Fact>
-    Public Sub Teklifin_dokumanlari_acilir_ve_gruplu_dokuman_eklenir()
+    Public Sub Teklifin_dokumanlari_acilir_gruplu_dokuman_eklenir_ve_silinir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim F = Kayitli_Teklif()
@@ -159,6 +159,9 @@ Public Class Teklif_Olay_Testleri
                             Assert.Equal(1, D.XGrid1.Rows.Count)
                             Assert.Equal(GRUP, D.XGrid1.X_NULA(0, "a_gadi"))
                             Assert.Equal("Sözleşme " & GRUP, D.XGrid1.X_NULA(0, "a_adi"))
+                            D.XGrid1.X_Secili_Satir = 0
+                            D.Button34.PerformClick()
+                            Assert.Equal(0, D.XGrid1.Rows.Count)
                             D.Close()
                             F.Close()
                         End Sub)
