@@ -100,7 +100,7 @@ Public Class Rapor_Satis_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>Cari Vade: a customer with an invoice and no collection yet gets its debit total and balance; a customer searched next with no movement has none.</summary>
+    ''' <summary>Cari Vade: a customer with an invoice and no collection yet gets its debit total and balance, and Rapor prints its card with that balance; a customer searched next with no movement has none.</summary>
     <Fact>
     Public Sub Vade_raporu_tahsilati_olmayan_cariyi_hesaplar()
         Arayuz.Calistir(Sub()
@@ -114,6 +114,13 @@ Public Class Rapor_Satis_Testleri
                             Assert.Equal(240.0, CDbl(F.Label6.Text), 2)
                             Assert.Equal(240.0, CDbl(F.Label15.Text), 2)
                             Assert.Equal("(B)", F.Label19.Text)
+                            Oturum.Mesajlar.Clear()
+                            F.B_YAZDIR.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Assert.Equal(Cari, NULA(R.R_VERI, 0, "a_kod"))
+                            Assert.Equal(240.0, CDbl(R.R_VERI3.Rows(0)("Bakiye_Toplami")), 2)
+                            Assert.Empty(Oturum.Mesajlar)
+                            R.Close()
                             F.HL_LISTE1.T_Kod.Text = Cari_Ac()
                             Olay_Yardim.Birak(F.HL_LISTE1.T_Kod)
                             F.B_BUL.PerformClick()
