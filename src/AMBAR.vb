@@ -112,6 +112,14 @@ Public Class AMBAR
             TextBox2.Text = ""
             TextBox3.Text = ""
             TextBox3.Tag = ""
+            TextBox10.Tag = ""
+            TextBox10.Text = ""
+            TextBox4.Text = ""
+            TextBox9.Text = ""
+            TextBox5.Text = ""
+            TextBox6.Text = ""
+            TextBox7.Text = ""
+            TextBox8.Text = ""
             ' Index 2 is the third item added in AMBAR_Load (XL_DEPOTALI), the default type.
             CDEPO.SelectedIndex = 2
 
@@ -581,6 +589,7 @@ L_1:
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim frm As New Ambar_Nakil
         frm.ShowDialog()
+        frm.Dispose()
 
 
     End Sub
