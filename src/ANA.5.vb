@@ -559,6 +559,7 @@ Partial Public Class Ana
         Else
             KASANO = NULN(TAB, 0, "a_kasaid")
         End If
+        BANKANO = NULN(TAB, 0, "a_bankaid")
 
         Dim yy1 As New FATURA_SAT_BAR()
         yy1.MdiParent = Me
