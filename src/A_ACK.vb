@@ -129,7 +129,7 @@ Public Class A_ACK
 
                 Sql_Dizi = ""
                 Sql_Dizi = "INSERT INTO " & KAYNAK & "(a_ack, a_yerid)" & vbNewLine
-                Sql_Dizi &= " SELECT N'" & Replace(TextBox1.Text, "'", "''") & "' AS a_ack , " & YERID & " AS a_yerid" & vbNewLine
+                Sql_Dizi &= " SELECT N'" & Replace(Trim(TextBox1.Text), "'", "''") & "' AS a_ack , " & YERID & " AS a_yerid" & vbNewLine
 
                 SQL_KOS(Sql_Dizi)
 
