@@ -335,7 +335,8 @@ Partial Public Class A_BAKIM_H
                   KUL.tfrm & "stok.a_id =  " & _
                   KUL.tper & "stkcdet.a_stok_id"
         Str_sql = Str_sql & " WHERE( " & _
-                  KUL.tfrm & "stok.a_id Is NULL)"
+                  KUL.tfrm & "stok.a_id Is NULL) AND (" & _
+                  KUL.tper & "stkcdet.a_stok_id IS NOT NULL)"
 
         dt = SQL_TABLO(Str_sql)
         If dt.Rows.Count > 0 Then
@@ -343,7 +344,7 @@ Partial Public Class A_BAKIM_H
                 esa_id = NULN(dt, i, "a_stok_id")
                 Call N_Text(TLOG, "Satış Faturası Stok Hareket Tutarlılığı :: " & i & "/" & dt.Rows.Count)
                 Str_sql = ""
-                Str_sql = "INSERT INTO " & KUL.tfrm & "stok"
+                Str_sql = "IF NOT EXISTS (SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_id = " & esa_id & ") INSERT INTO " & KUL.tfrm & "stok"
                 Str_sql = Str_sql & " (a_id, a_adi, a_kod)"
                 ' The recreated card reuses the missing id and gets "@" plus the id as both name
                 ' and code. For example, id 42 gives a_adi and a_kod "@42".
@@ -418,8 +419,8 @@ Partial Public Class A_BAKIM_H
         Str_sql = ""
         ' This runs after the cash deletes, so a movement removed above comes back here if its
         ' cheque/note line belongs to a bordro whose cari still exists. The inner join to cari
-        ' skips bordros whose cari is gone. nakitgc.a_cari_id is null when no movement has the
-        ' line's a_yertur/a_yerid, or when the one found has no cari.
+        ' skips bordros whose cari is gone. nakitgc.a_id is null only when no movement has the
+        ' line's a_yertur/a_yerid.
         Str_sql = "SELECT " & _
                   KUL.tfrm & "bordrodetay.a_yertur, " & _
                   KUL.tfrm & "bordrodetay.a_yerid, " & _
@@ -444,7 +445,7 @@ Partial Public Class A_BAKIM_H
 
         Str_sql = Str_sql & " " & KUL.tper & "nakitgc ON " & KUL.tfrm & "bordrodetay.a_yertur = " & KUL.tper & "nakitgc.a_tur AND " & KUL.tfrm & "bordrodetay.a_yerid = " & KUL.tper & "nakitgc.a_id"
 
-        Str_sql = Str_sql & " WHERE(" & KUL.tper & "nakitgc.a_cari_id Is NULL)"
+        Str_sql = Str_sql & " WHERE(" & KUL.tper & "nakitgc.a_id Is NULL)"
 
         dt_pr = SQL_TABLO(Str_sql)
         If dt_pr.Rows.Count > 0 Then
@@ -461,8 +462,8 @@ Partial Public Class A_BAKIM_H
                 Str_sql = Str_sql & " SELECT "
 
                 ' The new movement takes the line's a_yertur/a_yerid as its own a_tur/a_id. It
-                ' also carries the bordro's existing cari id, so on the next run the left join
-                ' matches it with a non-null a_cari_id and the line is not inserted again.
+                ' also carries the bordro's existing cari id. On the next run the left join
+                ' matches it, so the line is not inserted again.
                 Str_sql = Str_sql & " " & NULN(dt_pr, i, "a_yertur") & " AS a_tur, "
                 Str_sql = Str_sql & " " & NULN(dt_pr, i, "a_yerid") & " AS a_id, "
                 Str_sql = Str_sql & " N'" & SqlMetinDegeri(gc) & "' AS a_gc, "
