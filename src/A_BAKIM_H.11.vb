@@ -245,10 +245,11 @@ Partial Public Class A_BAKIM_H
 
         strSQL = ""
         ' Groups 5 and 6 are flat lists with no parent. GROUP BY gives one insert for each
-        ' distinct value found on the stock cards.
-        strSQL = "Select a_grup5"
-        strSQL = strSQL & " FROM " & tfrm & "stok"
-        strSQL = strSQL & " GROUP BY a_grup5"
+        ' distinct non-empty value on the stock cards that is not yet in the list.
+        strSQL = "Select " & tfrm & "stok.a_grup5"
+        strSQL = strSQL & " FROM " & tfrm & "stok LEFT OUTER JOIN " & tfrm & "stokgrup5 ON " & tfrm & "stok.a_grup5 = " & tfrm & "stokgrup5.a_adi"
+        strSQL = strSQL & " WHERE " & tfrm & "stokgrup5.a_adi Is NULL AND " & tfrm & "stok.a_grup5 <> ''"
+        strSQL = strSQL & " GROUP BY " & tfrm & "stok.a_grup5"
         TAB = SQL_TABLO(strSQL)
         For R = 0 To TAB.Rows.Count - 1
             strSQL = ""
@@ -259,9 +260,10 @@ Partial Public Class A_BAKIM_H
 
 
         strSQL = ""
-        strSQL = "Select a_grup6"
-        strSQL = strSQL & " FROM " & tfrm & "stok"
-        strSQL = strSQL & " GROUP BY a_grup6"
+        strSQL = "Select " & tfrm & "stok.a_grup6"
+        strSQL = strSQL & " FROM " & tfrm & "stok LEFT OUTER JOIN " & tfrm & "stokgrup6 ON " & tfrm & "stok.a_grup6 = " & tfrm & "stokgrup6.a_adi"
+        strSQL = strSQL & " WHERE " & tfrm & "stokgrup6.a_adi Is NULL AND " & tfrm & "stok.a_grup6 <> ''"
+        strSQL = strSQL & " GROUP BY " & tfrm & "stok.a_grup6"
         TAB = SQL_TABLO(strSQL)
         For R = 0 To TAB.Rows.Count - 1
             strSQL = ""
