@@ -154,6 +154,8 @@ Partial Public Class A_BAKIM_H
     End Sub
 
     Public Sub B_KAYIT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_KAYIT.Click
+        ' A click while the worker is still running starts nothing.
+        If IS_PARCASI1 IsNot Nothing AndAlso IS_PARCASI1.IsAlive Then Exit Sub
         TLOG.Text = ""
         TextBox1.Text = ""
         ' This question is asked before the thread exists, so answering No leaves nothing started.
@@ -162,7 +164,7 @@ Partial Public Class A_BAKIM_H
         End If
 
         ' Bakim_Basla runs on a new thread, so the form stays responsive. The groups are disabled
-        ' only once the worker starts, and each click replaces IS_PARCASI1 with a fresh thread.
+        ' only once the worker starts.
         IS_PARCASI1 = New System.Threading.Thread(AddressOf Bakim_Basla)
         IS_PARCASI1.Start()
 
@@ -385,7 +387,7 @@ Partial Public Class A_BAKIM_H
         SQL = SQL & " declare @KALAN float" & vbCrLf
         SQL = SQL & " " & vbCrLf
         SQL = SQL & " declare @maxkay float" & vbCrLf
-        SQL = SQL & " SELECT @maxkay = satno FROM @abc" & vbCrLf
+        SQL = SQL & " SELECT @maxkay = MAX(satno) FROM @abc" & vbCrLf
         SQL = SQL & " " & vbCrLf
         SQL = SQL & " " & vbCrLf
         SQL = SQL & " WHILE  @X <= @maxkay" & vbCrLf
@@ -393,15 +395,15 @@ Partial Public Class A_BAKIM_H
         SQL = SQL & "   SELECT @STOK_ID = a_id FROM @abc WHERE satno = @X" & vbCrLf
         SQL = SQL & " " & vbCrLf
         SQL = SQL & "   SELECT @GIREN = Grs.G_TOP FROM (" & vbCrLf
-        SQL = SQL & "             SELECT SUM(a_mik) AS G_TOP" & vbCrLf
+        SQL = SQL & "             SELECT ISNULL(SUM(a_mik), 0) AS G_TOP" & vbCrLf
         SQL = SQL & "             FROM " & KUL.tper & "stkhdet" & vbCrLf
         ' Movement types 50 and 49 are left out of both sums. A stock with no matching lines gets
-        ' NULL from SUM, and that NULL is written to the card.
+        ' 0 for that sum.
         SQL = SQL & "             WHERE a_tur <> 50 AND a_tur <> 49 AND a_gc = N'G' AND a_stok_id = @STOK_ID" & vbCrLf
         SQL = SQL & "                            ) AS Grs" & vbCrLf
         SQL = SQL & " " & vbCrLf
         SQL = SQL & "   SELECT @CIKAN = Cik.C_TOP FROM (" & vbCrLf
-        SQL = SQL & "             SELECT SUM(a_mik) AS C_TOP" & vbCrLf
+        SQL = SQL & "             SELECT ISNULL(SUM(a_mik), 0) AS C_TOP" & vbCrLf
         SQL = SQL & "             FROM " & KUL.tper & "stkhdet" & vbCrLf
         SQL = SQL & "             WHERE a_tur <> 50 AND a_tur <> 49 AND a_gc = N'C' AND a_stok_id = @STOK_ID" & vbCrLf
         SQL = SQL & "                            ) AS Cik" & vbCrLf
