@@ -144,6 +144,7 @@ Partial Public Class A_BAKIM_H
                             ' feeds the insert and the updates.
                             s += " WHERE (a_yertur = " & tur_k & ") AND (a_yerid = " & id_k & ") AND (a_tur = " & 29L & ")"
                             FTbl = SQL_TABLO(s, "T", False, False, False)
+                            If FTbl.Rows.Count = 0 Then Continue For
                             '
                             s = ""
                             ' Exactly 15 values follow, matching the column list. a_sira is always
@@ -205,6 +206,7 @@ Partial Public Class A_BAKIM_H
                             s += " FROM " & eyaz.eyazdll4.KUL.tper & "nakitgc"
                             s += " WHERE (a_yertur = " & tur_k & ") AND (a_yerid = " & id_k & ") AND (a_tur = " & 65L & ")"
                             FTbl = SQL_TABLO(s, "T", False, False, False)
+                            If FTbl.Rows.Count = 0 Then Continue For
                             '
                             s = ""
                             s = "INSERT INTO " & eyaz.eyazdll4.KUL.tper & "faturakapat "
@@ -287,6 +289,7 @@ Partial Public Class A_BAKIM_H
                             s += " FROM " & eyaz.eyazdll4.KUL.tper & "nakitgc"
                             s += " WHERE (a_yertur = " & tur_k & ") AND (a_yerid = " & id_k & ") AND (a_tur = " & 30L & ")"
                             FTbl = SQL_TABLO(s, "T", False, False, False)
+                            If FTbl.Rows.Count = 0 Then Continue For
                             '
                             s = ""
                             s = "INSERT INTO " & eyaz.eyazdll4.KUL.tper & "faturakapat "
@@ -340,6 +343,7 @@ Partial Public Class A_BAKIM_H
                             s += " FROM " & eyaz.eyazdll4.KUL.tper & "nakitgc"
                             s += " WHERE (a_yertur = " & tur_k & ") AND (a_yerid = " & id_k & ") AND (a_tur = " & 74L & ")"
                             FTbl = SQL_TABLO(s, "T", False, False, False)
+                            If FTbl.Rows.Count = 0 Then Continue For
 
                             s = ""
                             s = "INSERT INTO " & eyaz.eyazdll4.KUL.tper & "faturakapat "
