@@ -282,6 +282,7 @@ Partial Public Class A_BAKIM_H
             sql += " ORDER BY a_id DESC"
 
             DTK = eyaz.eyazdll4.SQL_TABLO(sql, "T", False, False, False)
+            If DTK.Rows.Count = 0 Then Continue For
 
             sql = ""
             sql = "UPDATE " & KUL.tper & "cskart"
