@@ -37,7 +37,7 @@ Partial Public Class A_BAKIM_H
             sql = sql & " SET "
             sql = sql & " a_tutar =  "
             sql = sql & " ("
-            sql = sql & " SELECT  SUM(cskart.a_tutar) AS TOPLAM"
+            sql = sql & " SELECT  ISNULL(SUM(cskart.a_tutar), 0) AS TOPLAM"
             sql = sql & " FROM "
             sql = sql & " " & KUL.tper & "csbdet AS csbdet INNER JOIN"
             sql = sql & " " & KUL.tper & "cskart AS cskart ON csbdet.a_kartid = cskart.a_id"
