@@ -19,7 +19,7 @@ Partial Public Class A_BAKIM_H
         SQL = ""
         SQL = "SELECT det.a_tur, det.a_id"
         SQL = SQL & " FROM  "
-        SQL = SQL & " " & KUL.tper & "stkhdet AS det INNER JOIN"
+        SQL = SQL & " " & KUL.tper & "stkhdet AS det LEFT OUTER JOIN"
         SQL = SQL & " " & KUL.tper & "stkhmas AS mas ON det.a_tur = mas.a_tur AND det.a_id = mas.a_id"
         SQL = SQL & " WHERE (det.a_tur = 49) AND (mas.a_id IS NULL)"
         SQL = SQL & " GROUP BY det.a_tur, det.a_id"
