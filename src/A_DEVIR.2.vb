@@ -513,10 +513,12 @@ Partial Public Class A_DEVIR
         ' Notes are processed in order of their own date, oldest first.
         Sorgu &= " ORDER BY " & EFd & "stkhmas_1.a_tarih"
         Ana_TH = SQL_TABLO(EBAG, Sorgu, "s", False, False, False)
-        ' A delivery note linked to several invoices appears once per link, and each time its rows
-        ' are read and inserted again. Nothing here checks whether it was already copied.
+        ' A delivery note linked to several invoices appears once per link, but its rows are read
+        ' and inserted only the first time it is met.
+        Dim Irs_Gorulen As New System.Collections.Generic.HashSet(Of String)
         For Yaz1& = 0 To Ana_TH.Rows.Count - 1
             SetText2("Fatura Devir 12/12 :" & Yaz1 & "/" & Ana_TH.Rows.Count)
+            If Not Irs_Gorulen.Add(NULN(Ana_TH, Yaz1&, "i_tur") & "/" & NULN(Ana_TH, Yaz1&, "i_id")) Then Continue For
             Virs = ""
             Virs$ = Alan_Adlari(YBAG, YFd & "stkcdet")
             Sorgu = ""
