@@ -109,8 +109,8 @@ Partial Public Class A_DEVIR
 
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
 
-        EF = Trim(Mid(ComboBox1.Text, 90, 10))
-        YF = Trim(Mid(ComboBox2.Text, 90, 10))
+        EF = Trim(Mid(ComboBox1.Text, 91, 10))
+        YF = Trim(Mid(ComboBox2.Text, 91, 10))
         If EF = "" Then
             SORU("Uyarı", "Devir Yapılacak Eski Firma Seçilmemiş.", "T")
             ComboBox1.Focus()
@@ -182,7 +182,7 @@ Partial Public Class A_DEVIR
         Label11.Text = TTAR.TAR & " " & TTAR.SAAT
         Label12.Text = ""
         Label15.Text = ""
-        Aktarim_F_Yetki("tbl_userfrm", CInt(Val(Trim(Mid(ComboBox1.Text, 90, 10)))), CInt(Val(Trim(Mid(ComboBox2.Text, 90, 10)))))
+        Aktarim_F_Yetki("tbl_userfrm", CInt(Val(Trim(Mid(ComboBox1.Text, 91, 10)))), CInt(Val(Trim(Mid(ComboBox2.Text, 91, 10)))))
         FARE(Me, 1)
         Dev_Tar = Ttextbox1.TextBox1.Text
         Gfiyatindex = ComboBox4.SelectedIndex
