@@ -71,14 +71,14 @@ Partial Public Class A_DEVIR
 
         SQL = ""
         SQL = "SELECT a_cid"
-        SQL = SQL & " FROM " & YF & "puancari"
+        SQL = SQL & " FROM " & EF & "puancari"
         SQL = SQL & " GROUP BY a_cid"
         TBL = SQL_TABLO(EBAG, SQL, "VERI", False, False, False)
 
         For SSY = 0 To TBL.Rows.Count - 1
             SQL = ""
             SQL = SQL & " SELECT SUM(a_kpuan) AS kpuan"
-            SQL = SQL & " FROM " & KUL.tfrm & "puancari"
+            SQL = SQL & " FROM " & EF & "puancari"
             SQL = SQL & " WHERE (a_cid = " & NULN(TBL, SSY, "a_cid") & ") AND (a_tip = 1)"
             SQL = SQL & " AND (a_fattar < N'" & TTAR.TR2UK(Dev_Tar) & "')"
             TBL_TARH = SQL_TABLO(EBAG, SQL, "T", False, False, False)
@@ -90,7 +90,7 @@ Partial Public Class A_DEVIR
 
             SQL = ""
             SQL = SQL & " SELECT SUM(a_hpuan) AS hpuan"
-            SQL = SQL & " FROM " & KUL.tfrm & "puancari"
+            SQL = SQL & " FROM " & EF & "puancari"
             SQL = SQL & " WHERE (a_cid = " & NULN(TBL, SSY, "a_cid") & ") AND (a_tip = 2)"
             SQL = SQL & " AND (a_fattar < N'" & TTAR.TR2UK(Dev_Tar) & "')"
             TBL_TARH = SQL_TABLO(EBAG, SQL, "T", False, False, False)
@@ -102,7 +102,7 @@ Partial Public Class A_DEVIR
 
             SQL = ""
             SQL = SQL & " SELECT SUM(a_kpuan) AS kpuan"
-            SQL = SQL & " FROM " & KUL.tfrm & "puancari"
+            SQL = SQL & " FROM " & EF & "puancari"
             SQL = SQL & " WHERE (a_cid = " & NULN(TBL, SSY, "a_cid") & ") AND (a_tip = 3)"
             SQL = SQL & " AND (a_fattar < N'" & TTAR.TR2UK(Dev_Tar) & "')"
             TBL_TARH = SQL_TABLO(EBAG, SQL, "T", False, False, False)
