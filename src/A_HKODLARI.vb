@@ -3,6 +3,7 @@ Imports DevExpress.XtraGrid.Views.Base
 Imports eyaz.eyazdll4
 
 Public Class A_HKODLARI
+    Private _KayitHatasi As Boolean = False
     ''' <summary>
     ''' Reloads the five field names and all six value lists for the type focused in DGV1. Each call
     ''' replaces the text boxes and the grid data sources, so unsaved edits in the name boxes and in
@@ -314,6 +315,7 @@ Public Class A_HKODLARI
         Dim _Sira As Long = 0
 
         ' Without a focused type there is no a_tur to write, so nothing is saved.
+        _KayitHatasi = False
         If DGV1.CurrentCell.RowIndex < 0 Then Exit Sub
         For i = 0 To DataGridView6.Rows.Count - 1
             Try
@@ -361,7 +363,8 @@ Public Class A_HKODLARI
                     SQL_KOS(Sorgu)
                 End If
             Catch ex As Exception
-                Dim _ex = ex
+                If Not _KayitHatasi Then SORU("Uyarı", "Kayıt Sırasında Hata: " & ex.Message)
+                _KayitHatasi = True
             End Try
         Next
     End Sub
@@ -374,6 +377,7 @@ Public Class A_HKODLARI
         ' by the DELETE. It also stores edits to unselected rows before the reload below replaces
         ' the grid contents.
         Button2.PerformClick()
+        If _KayitHatasi Then Exit Sub
         For _Satir = 0 To DataGridView1.Rows.Count - 1
             If DataGridView1.Rows(_Satir).Selected = True Then
                 Sorgu = ""
@@ -407,6 +411,7 @@ Public Class A_HKODLARI
         Dim _Satir As Integer = 0
 
         Button3.PerformClick()
+        If _KayitHatasi Then Exit Sub
         For _Satir = 0 To DataGridView2.Rows.Count - 1
             If DataGridView2.Rows(_Satir).Selected = True Then
                 Sorgu = ""
@@ -436,6 +441,7 @@ Public Class A_HKODLARI
         Dim _Satir As Integer = 0
 
         Button4.PerformClick()
+        If _KayitHatasi Then Exit Sub
         For _Satir = 0 To DataGridView3.Rows.Count - 1
             If DataGridView3.Rows(_Satir).Selected = True Then
                 Sorgu = ""
@@ -465,6 +471,7 @@ Public Class A_HKODLARI
         Dim _Satir As Integer = 0
 
         Button5.PerformClick()
+        If _KayitHatasi Then Exit Sub
         For _Satir = 0 To DataGridView4.Rows.Count - 1
             If DataGridView4.Rows(_Satir).Selected = True Then
                 Sorgu = ""
@@ -494,6 +501,7 @@ Public Class A_HKODLARI
         Dim _Satir As Integer = 0
 
         Button6.PerformClick()
+        If _KayitHatasi Then Exit Sub
         For _Satir = 0 To DataGridView5.Rows.Count - 1
             If DataGridView5.Rows(_Satir).Selected = True Then
                 Sorgu = ""
@@ -522,6 +530,7 @@ Public Class A_HKODLARI
         ' Same order as the other tabs: saving first gives new rows their keys before the selected
         ' rows are deleted.
         Button7.PerformClick()
+        If _KayitHatasi Then Exit Sub
         For _Satir = 0 To DataGridView6.Rows.Count - 1
             If DataGridView6.Rows(_Satir).Selected = True Then
                 Sorgu = ""
@@ -553,6 +562,7 @@ Public Class A_HKODLARI
         Dim _Sira As Long = 0
 
         ' Without a focused type there is no a_tur to write, so nothing is saved.
+        _KayitHatasi = False
         If DGV1.CurrentCell.RowIndex < 0 Then Exit Sub
         For i = 0 To DataGridView1.Rows.Count - 1
             Try
@@ -599,7 +609,8 @@ Public Class A_HKODLARI
                     SQL_KOS(Sorgu)
                 End If
             Catch ex As Exception
-                Dim _Ex = ex
+                If Not _KayitHatasi Then SORU("Uyarı", "Kayıt Sırasında Hata: " & ex.Message)
+                _KayitHatasi = True
             End Try
         Next
     End Sub
@@ -613,6 +624,7 @@ Public Class A_HKODLARI
         Dim DGV_SIRANO As DataTable = New DataTable
         Dim _Sira As Long = 0
 
+        _KayitHatasi = False
         If DGV1.CurrentCell.RowIndex < 0 Then Exit Sub
         For i = 0 To DataGridView2.Rows.Count - 1
             Try
@@ -646,7 +658,8 @@ Public Class A_HKODLARI
                     SQL_KOS(Sorgu)
                 End If
             Catch ex As Exception
-                Dim _Ex = ex
+                If Not _KayitHatasi Then SORU("Uyarı", "Kayıt Sırasında Hata: " & ex.Message)
+                _KayitHatasi = True
             End Try
         Next
     End Sub
@@ -660,6 +673,7 @@ Public Class A_HKODLARI
         Dim DGV_SIRANO As DataTable = New DataTable
         Dim _Sira As Long = 0
 
+        _KayitHatasi = False
         If DGV1.CurrentCell.RowIndex < 0 Then Exit Sub
         For i = 0 To DataGridView3.Rows.Count - 1
             Try
@@ -693,7 +707,8 @@ Public Class A_HKODLARI
                     SQL_KOS(Sorgu)
                 End If
             Catch ex As Exception
-                Dim _Ex = ex
+                If Not _KayitHatasi Then SORU("Uyarı", "Kayıt Sırasında Hata: " & ex.Message)
+                _KayitHatasi = True
             End Try
         Next
     End Sub
@@ -707,6 +722,7 @@ Public Class A_HKODLARI
         Dim DGV_SIRANO As DataTable = New DataTable
         Dim _Sira As Long = 0
 
+        _KayitHatasi = False
         If DGV1.CurrentCell.RowIndex < 0 Then Exit Sub
         For i = 0 To DataGridView4.Rows.Count - 1
             Try
@@ -740,7 +756,8 @@ Public Class A_HKODLARI
                     SQL_KOS(Sorgu)
                 End If
             Catch ex As Exception
-                Dim _Ex = ex
+                If Not _KayitHatasi Then SORU("Uyarı", "Kayıt Sırasında Hata: " & ex.Message)
+                _KayitHatasi = True
             End Try
         Next
     End Sub
@@ -754,6 +771,7 @@ Public Class A_HKODLARI
         Dim DGV_SIRANO As DataTable = New DataTable
         Dim _Sira As Long = 0
 
+        _KayitHatasi = False
         If DGV1.CurrentCell.RowIndex < 0 Then Exit Sub
         For i = 0 To DataGridView5.Rows.Count - 1
             Try
@@ -787,7 +805,8 @@ Public Class A_HKODLARI
                     SQL_KOS(Sorgu)
                 End If
             Catch ex As Exception
-                Dim _Ex = ex
+                If Not _KayitHatasi Then SORU("Uyarı", "Kayıt Sırasında Hata: " & ex.Message)
+                _KayitHatasi = True
             End Try
         Next
     End Sub
