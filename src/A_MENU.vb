@@ -87,16 +87,16 @@ Public Class A_MENU
         Dim Oge1 As New DevExpress.XtraNavBar.NavBarItem("O1")
         Oge1.Name = A
         Oge1.Caption = B : AddHandler Oge1.LinkClicked, AddressOf Link_Tiklandi
+        NavBarControl1.BeginUpdate()
         Try
-            NavBarControl1.BeginUpdate()
             ' Add a NavBarItem to the Items collection
             yGroup1.ItemLinks.Add(Oge1)
             ' Expanded the NavBarGroup
             yGroup1.Expanded = True
-            NavBarControl1.EndUpdate()
         Catch ex As Exception
 
         End Try
+        NavBarControl1.EndUpdate()
     End Sub
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         If Label2.Text = "" Then Exit Sub
