@@ -67,7 +67,7 @@ Public Class A_PRM
         ' code under every user id are updated.
         ssql = "UPDATE tbl_parametre "
         ssql += " SET "
-        ssql += " a_prmadi = N'" & eyaz.Sozlukde_Bul("Barkodlu Hızlı Satış Ekranında İmleç Nerde Dursun? Müşteri Kodu=0,Belge No=1, Stok Barkodu=2", eyaz.L_LISAN) & "'"
+        ssql += " a_prmadi = N'" & Replace(eyaz.Sozlukde_Bul("Barkodlu Hızlı Satış Ekranında İmleç Nerde Dursun? Müşteri Kodu=0,Belge No=1, Stok Barkodu=2", eyaz.L_LISAN), "'", "''") & "'"
         ssql += " Where a_prmid = N'020'"
         eyaz.SQL_KOS(ssql, False)
         Prm_Ekle(-1, "021", eyaz.Sozlukde_Bul("Kart Arama Öndeğeri İçinde Ara = 1 ,  Baştan Ara = 0", eyaz.L_LISAN), "0")
@@ -84,7 +84,7 @@ Public Class A_PRM
         ' and it also updates rows of every user id.
         ssql = "UPDATE tbl_parametre "
         ssql += " SET "
-        ssql += " a_prmadi = N'" & eyaz.Sozlukde_Bul("Döküman Takibi Dosya Klasör Yolu", eyaz.L_LISAN) & "'"
+        ssql += " a_prmadi = N'" & Replace(eyaz.Sozlukde_Bul("Döküman Takibi Dosya Klasör Yolu", eyaz.L_LISAN), "'", "''") & "'"
         ssql += " Where a_prmid = N'037'"
         eyaz.SQL_KOS(ssql, False)
         Prm_Ekle(-1, "038", eyaz.Sozlukde_Bul("Telefon Araması Yakalanacak mı (Evet,Hayır)", eyaz.L_LISAN), eyaz.Sozlukde_Bul("Hayır", eyaz.L_LISAN))
@@ -189,14 +189,14 @@ Public Class A_PRM
         ssql += " WHERE a_deger = 'EVET'"
         eyaz.SQL_KOS(ssql, False)
         ssql = "UPDATE tbl_parametre"
-        ssql += " SET a_deger = 'Hayır'"
-        ssql += " WHERE a_deger = 'HAYIR'"
+        ssql += " SET a_deger = N'Hayır'"
+        ssql += " WHERE a_deger = N'HAYIR'"
         eyaz.SQL_KOS(ssql, False)
         ' Prm_Ekle does not overwrite the label of an existing 062 row, so the label is refreshed
         ' here on every load.
         ssql = "UPDATE tbl_parametre"
-        ssql += " SET a_prmadi = '" & eyaz.Sozlukde_Bul("Alış Faturası Alış Fiyatı Güncelleme. 1 Evet-İskDahil 2 Evet-İskHariç 0 Hayır", eyaz.L_LISAN) & "'"
-        ssql += " WHERE a_prmid = '062'"
+        ssql += " SET a_prmadi = N'" & Replace(eyaz.Sozlukde_Bul("Alış Faturası Alış Fiyatı Güncelleme. 1 Evet-İskDahil 2 Evet-İskHariç 0 Hayır", eyaz.L_LISAN), "'", "''") & "'"
+        ssql += " WHERE a_prmid = N'062'"
         eyaz.SQL_KOS(ssql, False)
 
         ' The columns are defined before prm_yukle binds the table to the grid.
@@ -271,7 +271,7 @@ Public Class A_PRM
                 eyaz.SQL_KOS(ssql, False)
             End If
             'OZEL RAPOR YOLU EŞİTLEME
-            If eyaz.NULA(XGrid1, I, "a_prmid") = 121 Then
+            If eyaz.NULA(XGrid1, I, "a_prmid") = "121" Then
                 genel.RaporYoluRaServerKaydet(eyaz.NULA(XGrid1, I, "a_deger"))
             End If
         Next
