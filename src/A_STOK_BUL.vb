@@ -62,6 +62,7 @@ Public Class A_STOK_BUL
 
         ' The stored order comes from each row's a_sira value, not from its position in the grid.
         For I = 0 To DT.Rows.Count - 1
+            If DT.Rows(CInt(I)).RowState = DataRowState.Deleted Then Continue For
 
             DELETE_SQL = ""
 
