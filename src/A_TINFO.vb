@@ -16,8 +16,8 @@ Public Class A_TINFO
         DGV1.X_Kolon_Ekle("T", 2, "G.Saati", "a_gsaat", 100, 100, "", "HH:mm:ss", 0, True, True, System.Drawing.Color.WhiteSmoke, System.Drawing.Color.Blue, DataGridViewColumnSortMode.Automatic, fnt)
         DGV1.X_Kolon_Ekle("T", 3, "Tanım Kodu", "a_pid", 100, 100, "", "", 0, True, True, System.Drawing.Color.WhiteSmoke, System.Drawing.Color.Blue, DataGridViewColumnSortMode.Automatic, fnt)
 
-        DGV1.X_Kolon_Ekle("T", 4, "G.Tarih", "a_ctarih", 100, 100, "", "dd.MM.yyyy", 0, True, True, System.Drawing.Color.WhiteSmoke, System.Drawing.Color.Blue, DataGridViewColumnSortMode.Automatic, fnt)
-        DGV1.X_Kolon_Ekle("T", 5, "G.Saati", "a_csaat", 100, 100, "", "HH:mm:ss", 0, True, True, System.Drawing.Color.WhiteSmoke, System.Drawing.Color.Blue, DataGridViewColumnSortMode.Automatic, fnt)
+        DGV1.X_Kolon_Ekle("T", 4, "Ç.Tarih", "a_ctarih", 100, 100, "", "dd.MM.yyyy", 0, True, True, System.Drawing.Color.WhiteSmoke, System.Drawing.Color.Blue, DataGridViewColumnSortMode.Automatic, fnt)
+        DGV1.X_Kolon_Ekle("T", 5, "Ç.Saati", "a_csaat", 100, 100, "", "HH:mm:ss", 0, True, True, System.Drawing.Color.WhiteSmoke, System.Drawing.Color.Blue, DataGridViewColumnSortMode.Automatic, fnt)
 
         DGV1.X_Kolon_Ekle("T", 6, "Bilgisayar Adı", "a_bilgisayar", 100, 100, "", "", 0, True, True, System.Drawing.Color.WhiteSmoke, System.Drawing.Color.Blue, DataGridViewColumnSortMode.Automatic, fnt)
         DGV1.X_Kolon_Ekle("T", 7, "IP Adresi", "a_ip", 100, 100, "", "", 0, True, True, System.Drawing.Color.WhiteSmoke, System.Drawing.Color.Blue, DataGridViewColumnSortMode.Automatic, fnt)
