@@ -410,10 +410,7 @@ Partial Public Class A_YARDIM
 
                     Select Case KEY
                         Case "Birim_Y"
-                            ' This clause puts the text in without sart_alan, so for Benzer the
-                            ' match always starts at the beginning of the value, whatever
-                            ' CheckBox1 says.
-                            sqlsrg = " Where a_subeid = " & sube_id & " and a_depid = " & depar_id & " and " & alns & " " & st & " N'" & TextBox1.Text.Replace("'", "''") & bash_simgesi & "'"
+                            sqlsrg = " Where a_subeid = " & sube_id & " and a_depid = " & depar_id & " and " & alns & " " & st & " N'" & sart_alan & TextBox1.Text.Replace("'", "''") & bash_simgesi & "'"
                         Case "Departman_Y"
                             sqlsrg = " Where a_subeid = " & sube_id & " and " & alns & " " & st & "  N'" & sart_alan & TextBox1.Text.Replace("'", "''") & bash_simgesi & "'"
                         Case "AMBAR_Y"
