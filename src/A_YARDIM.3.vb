@@ -11,7 +11,7 @@ Partial Public Class A_YARDIM
         KOD = ""
         ADI = ""
         ID = 0
-        If DGV1.Rows.Count < 0 Then Exit Sub
+        If DGV1.Rows.Count = 0 Then Exit Sub
         Try
             KOD = DGV1.X_NULA(DGV1.CurrentCell.RowIndex, "a_kod")
             ADI = DGV1.X_NULA(DGV1.CurrentCell.RowIndex, "a_adi")
