@@ -24,6 +24,7 @@ Public Class Agac
         TV1.Nodes.Clear()
         TV1.Nodes.Add(KUL.FIRMA, KUL.FIRAD)
         TV1.Nodes(KUL.FIRMA).ForeColor = Color.Green
+        TV1.Nodes(KUL.FIRMA).Tag = KUL.FIRMA
 
         sorgu = ""
         sorgu = "SELECT a_id, a_adi "
