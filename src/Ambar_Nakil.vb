@@ -53,8 +53,8 @@ Public Class Ambar_Nakil
         ' of empty text is 0, so an unselected box gives 0.
         YeniDepoNo = Val(Trim(Mid(ComboBox2.Text, 200, Len(ComboBox2.Text))))
 
-        ' With neither box selected both numbers are 0 and the run stops here.
-        If EskiDepoNo = YeniDepoNo Then
+        ' An unselected target box gives 0, and the run stops here as for the same depot twice.
+        If EskiDepoNo = YeniDepoNo OrElse YeniDepoNo = 0 Then
             eyaz.SORU("Uyarı", "Aynı depo üzerinde transfer gerçekleştirilemez.", "T")
             ComboBox1.Focus()
             Exit Sub
