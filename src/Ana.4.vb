@@ -23,6 +23,7 @@ Partial Public Class Ana
             sorgu = "SELECT a_id, a_userid, a_tarih, a_not"
             sorgu = sorgu + " FROM tbl_user_not"
             sorgu = sorgu + " WHERE (a_tarih Between N'" & TTAR.TR2UK(TTAR.TARIH()) & "' and N'" + TTAR.TR2UK(CStr(DateAdd(DateInterval.Day, gun_sayisi, CDate(TTAR.TARIH())))) & "')"
+            sorgu = sorgu + " AND (a_userid = " & Val(KUL.KOD) & ")"
             Tablo = SQL_TABLO(sorgu, "T", False, False, False)
             If Tablo.Rows.Count <> 0 Then
                 Dim DFRM = New takvimx
