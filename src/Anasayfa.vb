@@ -665,10 +665,10 @@ Partial Public Class Ana
         Dim lines2 As String() = System.IO.File.ReadAllLines(
         "C:\PROJELER\GALBEREX\VB.TXT", System.Text.Encoding.Default)
         Dim lines As String()
-        For d = 0 To lines2.GetUpperBound(0) - 1
+        For d = 0 To lines2.GetUpperBound(0)
             lines = System.IO.File.ReadAllLines(
             "C:\PROJELER\GALBEREX\" & lines2(d).ToString, System.Text.Encoding.Default)
-            For e = 0 To lines.GetUpperBound(0) - 1
+            For e = 0 To lines.GetUpperBound(0)
                 sC = lines(e).ToString
                 iCINSTR = InStr(sC, "Sozlukde_Bul(")
                 If iCINSTR > 0 Then
@@ -711,10 +711,10 @@ Partial Public Class Ana
 
         ' This repeats the Sozlukde_Bul scan for the files listed in sinif\VB.TXT, and codes
         ' continue from lNumara.
-        For d = 0 To lines2.GetUpperBound(0) - 1
+        For d = 0 To lines2.GetUpperBound(0)
             lines = System.IO.File.ReadAllLines(
             "C:\PROJELER\GALBEREX\sinif\" & lines2(d).ToString, System.Text.Encoding.Default)
-            For e = 0 To lines.GetUpperBound(0) - 1
+            For e = 0 To lines.GetUpperBound(0)
                 sC = lines(e).ToString
                 iCINSTR = InStr(sC, "Sozlukde_Bul(")
                 If iCINSTR > 0 Then
@@ -753,10 +753,10 @@ Partial Public Class Ana
         sMETIN = ""
         lines2 = System.IO.File.ReadAllLines(
         "C:\PROJELER\GALBEREX\VB.TXT", System.Text.Encoding.Default)
-        For d = 0 To lines2.GetUpperBound(0) - 1
+        For d = 0 To lines2.GetUpperBound(0)
             lines = System.IO.File.ReadAllLines(
             "C:\PROJELER\GALBEREX\" & lines2(d).ToString, System.Text.Encoding.Default)
-            For e = 0 To lines.GetUpperBound(0) - 1
+            For e = 0 To lines.GetUpperBound(0)
                 sC = lines(e).ToString
                 iCINSTR = InStr(sC, "SORU(")
                 If iCINSTR > 0 Then
@@ -785,10 +785,10 @@ Partial Public Class Ana
         sMETIN = ""
         lines2 = System.IO.File.ReadAllLines(
        "C:\PROJELER\GALBEREX\sinif\VB.TXT", System.Text.Encoding.Default)
-        For d = 0 To lines2.GetUpperBound(0) - 1
+        For d = 0 To lines2.GetUpperBound(0)
             lines = System.IO.File.ReadAllLines(
             "C:\PROJELER\GALBEREX\sinif\" & lines2(d).ToString, System.Text.Encoding.Default)
-            For e = 0 To lines.GetUpperBound(0) - 1
+            For e = 0 To lines.GetUpperBound(0)
                 sC = lines(e).ToString
                 iCINSTR = InStr(sC, "SORU(")
                 If iCINSTR > 0 Then
@@ -827,7 +827,7 @@ Partial Public Class Ana
         ' ignored. These texts go into L_SOZLUK only and get no L_LISAN row.
         lines2 = System.IO.File.ReadAllLines(
         "C:\VB1.TXT", System.Text.Encoding.Default)
-        For e = 0 To lines2.GetUpperBound(0) - 1
+        For e = 0 To lines2.GetUpperBound(0)
             sC = lines2(e).ToString
             sCT = ""
             ' bTRNUM flips on every double quote. The first quote opens a literal, and the next
@@ -884,7 +884,7 @@ Partial Public Class Ana
         bTRNUM = False
         lines2 = System.IO.File.ReadAllLines(
         "C:\VB2.TXT", System.Text.Encoding.Default)
-        For e = 0 To lines2.GetUpperBound(0) - 1
+        For e = 0 To lines2.GetUpperBound(0)
             sC = lines2(e).ToString
             sCT = ""
             For d = 1 To Len(sC)
