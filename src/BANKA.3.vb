@@ -80,6 +80,7 @@ Partial Public Class BANKA
             ' and K_ID stays empty.
             If Sube_Yetki_Kontrol(Val(KUL.KOD), NULN(TBL, 0, "a_sube_id")) = False Then
                 MKUTU("Bu Kayıdın Şubesi Yetkiniz Dışındadır.", "T", "Uyarı")
+                Yenile()
                 Exit Sub
             End If
 
