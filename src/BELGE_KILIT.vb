@@ -143,14 +143,14 @@ Public Class BELGE_KILIT
             ' filter.
             Button0_Click(sender, e)
         Catch ex As Exception
-
+            SORU("Uyarı", ex.Message, "T")
         End Try
     End Sub
     Private Sub DGV1_XGrid_RowCellStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles DGV1.XGrid_RowCellStyle
         Dim i As Integer = 0
 
         For i = 0 To DGV1.Rows.Count - 1
-            If NULN(DGV1, i, "e_uid") = Val(KUL.KOD) Then
+            If i = e.RowHandle AndAlso NULN(DGV1, i, "e_uid") = Val(KUL.KOD) Then
                 e.Appearance.BackColor = Color.Yellow
                 e.Appearance.ForeColor = Color.Black
             End If
