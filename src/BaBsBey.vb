@@ -198,13 +198,12 @@ Public Class BaBsBey
         TeNoStart = aa.Length
         TonerNo = ""
         Dim i As Integer
-        i = 1
+        i = 0
         Try
             Do While i < TeNoStart
-                ' The codes from "/" to ":" are consecutive and cover "/", the digits 0 to 9 and
-                ' ":". So the result keeps those two signs as well as digits. Index 0 is never
-                ' read. For example, "(0212) 555-1234" gives "02125551234".
-                If Asc(aa.Substring(i, 1)) >= Asc("/") And Asc(aa.Substring(i, 1)) <= Asc(":") Then
+                ' Only the digits 0 to 9 are kept and every other sign is dropped. For example,
+                ' "(0212) 555-1234" gives "02125551234".
+                If Asc(aa.Substring(i, 1)) >= Asc("0") And Asc(aa.Substring(i, 1)) <= Asc("9") Then
                     TonerNo = TonerNo + aa.Substring(i, 1)
                 End If
                 i = i + 1
@@ -213,6 +212,10 @@ Public Class BaBsBey
             MessageBox.Show(ex.ToString)
         End Try
         Return TonerNo
+    End Function
+
+    Private Function XmlMetin(Deger As Object) As String
+        Return System.Security.SecurityElement.Escape(Convert.ToString(Deger))
     End Function
 
     Private Sub CmbAY_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbAY.SelectedIndexChanged
@@ -232,7 +235,7 @@ Public Class BaBsBey
     ''' <summary>
     ''' Shows only the tabs of the lists that are not declared empty. With both boxes checked no tab
     ''' remains and SelectedIndex becomes -1. Kaydet then takes the BS branch, because it treats
-    ''' every index other than 0 as BS.
+    ''' every state other than the BA tab as BS.
     ''' </summary>
     Private Sub TbPageKontrol()
         If CheckBox3.Checked And CheckBox4.Checked Then
@@ -381,9 +384,8 @@ Public Class BaBsBey
         Dim ls As Integer = 0
         Dim Z As String = ""
         Dim XD As String = ""
-        ' Tab index 0 is stored as BA. Every other index, including -1 when no tab is shown, is
-        ' stored as BS.
-        ls = TabControl1.SelectedIndex
+        ' The BA tab is stored as BA. Any other tab, or no tab shown, is stored as BS.
+        ls = If(TabControl1.SelectedTab Is TabPage1, 0, 1)
         Dim MESAJ As String = ""
         SQL = ""
         ' The table holds at most one row per year, month and type. An existing row is only
@@ -398,13 +400,19 @@ Public Class BaBsBey
             ' Any answer other than yes leaves the stored row unchanged.
             Z = MKUTU(MESAJ, "EH", " UYARI!!")
             If Z = XL_Evet Then
-                ' The old row is deleted before the new XML is built and inserted. Anything that
-                ' fails after this line leaves the month without a stored row.
+                DuzVn.Metin.Text = Replace(DuzVn.Metin.Text, " ", "")
+                DuzVn.Metin.Text = Replace(DuzVn.Metin.Text, "-", "")
+                GonVn.Metin.Text = Replace(GonVn.Metin.Text, " ", "")
+                GonVn.Metin.Text = Replace(GonVn.Metin.Text, "-", "")
+                FVN.Metin.Text = Replace(FVN.Metin.Text, " ", "")
+                FVN.Metin.Text = Replace(FVN.Metin.Text, "-", "")
+                ' The new XML is built before the old row is deleted, so a failure while building
+                ' it leaves the stored row in place.
+                XD = If(ls = 0, BAXMLString(), BSXMLString())
                 SQL = "Delete From  " & KUL.tfrm & "BaBsBey "
                 SQL = SQL & " Where a_yil = " & Val(Tyil.TText) & " And a_ay =" & CmbAY.SelectedValue.ToString
                 SQL = SQL & " And a_tur =" & IIf(ls = 0, "'BA'", "'BS'")
                 SQL_KOS(SQL)
-                XD = If(ls = 0, BAXMLString(), BSXMLString())
                 SQL = "INSERT INTO " & KUL.tfrm & "BaBsBey "
                 SQL = SQL & "(a_yil,a_ay,a_tur,a_xml) " & " VALUES "
                 SQL = SQL & "(" & Val(Tyil.TText) & ","
@@ -742,9 +750,9 @@ Public Class BaBsBey
         XD = XD & vbTab & vbTab & vbTab & "<vergiNo>" & FVN.TText & "</vergiNo>" & vbNewLine
         ' The soyadi element takes the first 30 characters of the name and adi takes the rest,
         ' following the split made at load.
-        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & FUnvan1.TText & "</soyadi>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<adi>" & FUnvan2.TText & "</adi>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<tcKimlikNo>" & FTCKimlik.TText & " </tcKimlikNo>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & XmlMetin(FUnvan1.TText) & "</soyadi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<adi>" & XmlMetin(FUnvan2.TText) & "</adi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<tcKimlikNo>" & FTCKimlik.TText & "</tcKimlikNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & vbTab & "<ticSicilNo>" & FTSicil.TText & "</ticSicilNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<eposta>" & FMail.TText & "</eposta>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<alanKodu>" & FBKod.TText & "</alanKodu>" & vbNewLine
@@ -754,8 +762,8 @@ Public Class BaBsBey
         ' otherwise.
         XD = XD & vbTab & vbTab & "<hsv sifat=" & Chr(34) & IIf(DuzSM.Checked, "temsilci", "kendisi") & Chr(34) & ">" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<vergiNo>" & DuzVn.TText & "</vergiNo>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & DuzUnv.TText & "</soyadi>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<adi>" & DuzUnv2.TText & "</adi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & XmlMetin(DuzUnv.TText) & "</soyadi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<adi>" & XmlMetin(DuzUnv2.TText) & "</adi>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<tcKimlikNo>" & DuzTC.TText & "</tcKimlikNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<ticSicilNo>" & DuzTsic.TText & "</ticSicilNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<eposta>" & DuzEposta.TText & "</eposta>" & vbNewLine
@@ -765,8 +773,8 @@ Public Class BaBsBey
 
         XD = XD & vbTab & vbTab & "<duzenleyen>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<vergiNo>" & DuzVn.TText & "</vergiNo>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & DuzUnv.TText & "</soyadi>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<adi>" & DuzUnv2.TText & "</adi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & XmlMetin(DuzUnv.TText) & "</soyadi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<adi>" & XmlMetin(DuzUnv2.TText) & "</adi>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<tcKimlikNo>" & DuzTC.TText & "</tcKimlikNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<ticSicilNo>" & DuzTsic.TText & "</ticSicilNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<eposta>" & DuzEposta.TText & "</eposta>" & vbNewLine
@@ -776,8 +784,8 @@ Public Class BaBsBey
 
         XD = XD & vbTab & vbTab & "<gonderen>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<vergiNo>" & GonVn.TText & "</vergiNo>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & GonUnv.TText & "</soyadi>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<adi>" & GonUnv2.TText & "</adi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & XmlMetin(GonUnv.TText) & "</soyadi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<adi>" & XmlMetin(GonUnv2.TText) & "</adi>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<tcKimlikNo>" & GonTC.TText & "</tcKimlikNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<ticSicilNo>" & GonTSic.TText & "</ticSicilNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<eposta>" & GonEposta.TText & "</eposta>" & vbNewLine
@@ -800,26 +808,26 @@ Public Class BaBsBey
 
         XD = XD & vbTab & "<ozel>" & vbNewLine
         XD = XD & vbTab & vbTab & "<alisBildirimi>" & vbNewLine
-        Dim ca As Long = 0
+        Dim ca As Decimal = 0
         For Each row As DataRow In XGBA.DataSource.Rows
             XD = XD & vbTab & vbTab & vbTab & "<ba>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & vbTab & "<siraNo>" & row("siraNo") & "</siraNo>" & vbNewLine
-            XD = XD & vbTab & vbTab & vbTab & vbTab & "<unvan>" & row("unvan") & "</unvan>" & vbNewLine
+            XD = XD & vbTab & vbTab & vbTab & vbTab & "<unvan>" & XmlMetin(row("unvan")) & "</unvan>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & vbTab & "<ulke>" & row("ulke") & "</ulke>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & vbTab & "<vkno>" & row("vkno") & "</vkno>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & vbTab & "<tckimlikno>" & row("tckimlikno") & "</tckimlikno>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & vbTab & "<belgeSayisi>" & row("belgeSayisi") & "</belgeSayisi>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & vbTab & "<malHizmetBedeli>" & row("malHizmetBedeli") & "</malHizmetBedeli>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & "</ba>" & vbNewLine
-            ' The running total is a Long, so the sum is rounded to a whole number after each row,
-            ' with halves going to even. For example, rows of 1000.6 and 2000.6 give 1001 after
-            ' the first row and 3002 after the second. The malHizmetBedeli values written above
-            ' are not rounded.
+            ' The running total keeps the fractions of every row and is rounded to a whole number
+            ' only when written, with halves going to even. For example, rows of 1000.6 and
+            ' 2000.6 give 3001.2, written as 3001. The malHizmetBedeli values written above are
+            ' not rounded.
             ca = ca + row("malHizmetBedeli")
         Next
         XD = XD & vbTab & vbTab & "</alisBildirimi>" & vbNewLine
-        ' The total is written after the list and is the rounded sum built in the loop.
-        XD = XD & vbTab & vbTab & "<toplamAlimBedeli>" & ca.ToString & "</toplamAlimBedeli>" & vbNewLine
+        ' The total is written after the list and is the sum built in the loop, rounded.
+        XD = XD & vbTab & vbTab & "<toplamAlimBedeli>" & Math.Round(ca).ToString & "</toplamAlimBedeli>" & vbNewLine
 
         XD = XD & vbTab & "</ozel>" & vbNewLine
 
@@ -847,9 +855,9 @@ Public Class BaBsBey
         XD = XD & vbTab & vbTab & "</idari>" & vbNewLine
         XD = XD & vbTab & vbTab & "<mukellef>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<vergiNo>" & FVN.TText & "</vergiNo>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & FUnvan1.TText & "</soyadi>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<adi>" & FUnvan2.TText & "</adi>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<tcKimlikNo>" & FTCKimlik.TText & " </tcKimlikNo>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & XmlMetin(FUnvan1.TText) & "</soyadi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<adi>" & XmlMetin(FUnvan2.TText) & "</adi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<tcKimlikNo>" & FTCKimlik.TText & "</tcKimlikNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<ticSicilNo>" & FTSicil.TText & "</ticSicilNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<eposta>" & FMail.TText & "</eposta>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<alanKodu>" & FBKod.TText & "</alanKodu>" & vbNewLine
@@ -857,8 +865,8 @@ Public Class BaBsBey
         XD = XD & vbTab & vbTab & "</mukellef>" & vbNewLine
         XD = XD & vbTab & vbTab & "<hsv sifat=" & Chr(34) & IIf(DuzSM.Checked, "temsilci", "kendisi") & Chr(34) & ">" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<vergiNo>" & DuzVn.TText & "</vergiNo>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & DuzUnv.TText & "</soyadi>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<adi>" & DuzUnv2.TText & "</adi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & XmlMetin(DuzUnv.TText) & "</soyadi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<adi>" & XmlMetin(DuzUnv2.TText) & "</adi>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<tcKimlikNo>" & DuzTC.TText & "</tcKimlikNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<ticSicilNo>" & DuzTsic.TText & "</ticSicilNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<eposta>" & DuzEposta.TText & "</eposta>" & vbNewLine
@@ -868,8 +876,8 @@ Public Class BaBsBey
 
         XD = XD & vbTab & vbTab & "<duzenleyen>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<vergiNo>" & DuzVn.TText & "</vergiNo>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & DuzUnv.TText & "</soyadi>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<adi>" & DuzUnv2.TText & "</adi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & XmlMetin(DuzUnv.TText) & "</soyadi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<adi>" & XmlMetin(DuzUnv2.TText) & "</adi>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<tcKimlikNo>" & DuzTC.TText & "</tcKimlikNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<ticSicilNo>" & DuzTsic.TText & "</ticSicilNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<eposta>" & DuzEposta.TText & "</eposta>" & vbNewLine
@@ -879,8 +887,8 @@ Public Class BaBsBey
 
         XD = XD & vbTab & vbTab & "<gonderen>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<vergiNo>" & GonVn.TText & "</vergiNo>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & GonUnv.TText & "</soyadi>" & vbNewLine
-        XD = XD & vbTab & vbTab & vbTab & "<adi>" & GonUnv2.TText & "</adi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<soyadi>" & XmlMetin(GonUnv.TText) & "</soyadi>" & vbNewLine
+        XD = XD & vbTab & vbTab & vbTab & "<adi>" & XmlMetin(GonUnv2.TText) & "</adi>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<tcKimlikNo>" & GonTC.TText & "</tcKimlikNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<ticSicilNo>" & GonTSic.TText & "</ticSicilNo>" & vbNewLine
         XD = XD & vbTab & vbTab & vbTab & "<eposta>" & GonEposta.TText & "</eposta>" & vbNewLine
@@ -903,22 +911,22 @@ Public Class BaBsBey
 
         XD = XD & vbTab & "<ozel>" & vbNewLine
         XD = XD & vbTab & vbTab & "<satisBildirimi>" & vbNewLine
-        Dim ca As Long = 0
+        Dim ca As Decimal = 0
         For Each row As DataRow In XGBS.DataSource.Rows
             XD = XD & vbTab & vbTab & vbTab & "<bs>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & vbTab & "<siraNo>" & row("siraNo") & "</siraNo>" & vbNewLine
-            XD = XD & vbTab & vbTab & vbTab & vbTab & "<unvan>" & row("unvan") & "</unvan>" & vbNewLine
+            XD = XD & vbTab & vbTab & vbTab & vbTab & "<unvan>" & XmlMetin(row("unvan")) & "</unvan>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & vbTab & "<ulke>" & row("ulke") & "</ulke>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & vbTab & "<vkno>" & row("vkno") & "</vkno>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & vbTab & "<tckimlikno>" & row("tckimlikno") & "</tckimlikno>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & vbTab & "<belgeSayisi>" & row("belgeSayisi") & "</belgeSayisi>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & vbTab & "<malHizmetBedeli>" & row("malHizmetBedeli") & "</malHizmetBedeli>" & vbNewLine
             XD = XD & vbTab & vbTab & vbTab & "</bs>" & vbNewLine
-            ' The total rounds after each row, the same way as in the BA writer.
+            ' The total is summed and rounded the same way as in the BA writer.
             ca = ca + row("malHizmetBedeli")
         Next
         XD = XD & vbTab & vbTab & "</satisBildirimi>" & vbNewLine
-        XD = XD & vbTab & vbTab & "<toplamSatisBedeli>" & ca.ToString & "</toplamSatisBedeli>" & vbNewLine
+        XD = XD & vbTab & vbTab & "<toplamSatisBedeli>" & Math.Round(ca).ToString & "</toplamSatisBedeli>" & vbNewLine
 
         XD = XD & vbTab & "</ozel>" & vbNewLine
 
@@ -935,8 +943,8 @@ Public Class BaBsBey
             Exit Sub
         End If
         ' Only the list on the selected tab is exported. With no tab shown, nothing is written.
-        If TabControl1.SelectedIndex = 0 Then XGBA.GridControl1.ExportToXlsx(XXFile)
-        If TabControl1.SelectedIndex = 1 Then XGBS.GridControl1.ExportToXlsx(XXFile)
+        If TabControl1.SelectedTab Is TabPage1 Then XGBA.GridControl1.ExportToXlsx(XXFile)
+        If TabControl1.SelectedTab Is TabPage2 Then XGBS.GridControl1.ExportToXlsx(XXFile)
     End Sub
 
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
@@ -953,20 +961,21 @@ Public Class BaBsBey
             XXFile = Svfl.FileName
             ' Opening the writer creates or empties the file at once, before the XML is built.
             ' ISO-8859-9 matches the encoding named in the XML header.
-            Dim sw2 As New StreamWriter(XXFile, False, System.Text.Encoding.GetEncoding("ISO-8859-9"))
-            Dim XString As String = ""
-            If TabControl1.SelectedIndex = 0 Then
-                XString = BAXMLString()
-                sw2.Write(XString)
-                sw2.Flush()
-                sw2.Close()
-            End If
-            If TabControl1.SelectedIndex = 1 Then
-                XString = BSXMLString()
-                sw2.Write(XString)
-                sw2.Flush()
-                sw2.Close()
-            End If
+            Using sw2 As New StreamWriter(XXFile, False, System.Text.Encoding.GetEncoding("ISO-8859-9"))
+                Dim XString As String = ""
+                If TabControl1.SelectedTab Is TabPage1 Then
+                    XString = BAXMLString()
+                    sw2.Write(XString)
+                    sw2.Flush()
+                    sw2.Close()
+                End If
+                If TabControl1.SelectedTab Is TabPage2 Then
+                    XString = BSXMLString()
+                    sw2.Write(XString)
+                    sw2.Flush()
+                    sw2.Close()
+                End If
+            End Using
         Else
             Exit Sub
         End If
@@ -994,7 +1003,7 @@ Public Class BaBsBey
         anadegistir.Columns.Add("yil", GetType(Integer))
         anadegistir.Columns.Add("ay", GetType(Integer))
         anadegistir.Columns.Add("Tur", GetType(String))
-        anadegistir.Rows.Add(VDKod.TText, VDKod.Metin.Tag, "aylik", Tyil.D_Deger, CmbAY.SelectedValue, IIf(TabControl1.SelectedIndex = 0, "BA Beyannamesi", "BS Beyannamesi"))
+        anadegistir.Rows.Add(VDKod.TText, VDKod.Metin.Tag, "aylik", Tyil.D_Deger, CmbAY.SelectedValue, IIf(TabControl1.SelectedTab Is TabPage1, "BA Beyannamesi", "BS Beyannamesi"))
 
         anadegistir1.Columns.Add("vergiNo", GetType(String))
         anadegistir1.Columns.Add("soyadi", GetType(String))
@@ -1041,11 +1050,11 @@ Public Class BaBsBey
         anadegistir4.Rows.Add(YMMVn.TText, YMMUnv.TText, YMMUnv2.TText, YMMTC.TText, YMMTSic.TText, YMMEPosta.TText, YMMTKod.TText, YMMTel.TText, 0)
 
         ' Both copies below are taken whatever tab is selected. IIf also evaluates both branches.
-        ' So both lists must already hold a DataTable from Bul, even to print only one of them.
+        ' A list that was never searched is passed as an empty table.
         anadegistir5 = XGBA.DataSource
         anadegistir6 = XGBS.DataSource
-        anadegistir8 = anadegistir5.Copy
-        anadegistir9 = anadegistir6.Copy
+        If anadegistir5 IsNot Nothing Then anadegistir8 = anadegistir5.Copy
+        If anadegistir6 IsNot Nothing Then anadegistir9 = anadegistir6.Copy
 
         Dim Yeni0 As New FR_Goster
         Yeni0.R_TUR = "DATA5"
@@ -1055,8 +1064,8 @@ Public Class BaBsBey
         Yeni0.R_VERI2 = anadegistir2
         Yeni0.R_VERI3 = anadegistir3
         Yeni0.R_VERI4 = anadegistir4
-        ' Tab index 0 selects the BA copy. Any other index selects BS.
-        Yeni0.R_VERI5 = IIf(TabControl1.SelectedIndex = 0, anadegistir8, anadegistir9)
+        ' The BA tab selects the BA copy. Any other state selects BS.
+        Yeni0.R_VERI5 = IIf(TabControl1.SelectedTab Is TabPage1, anadegistir8, anadegistir9)
         Yeni0.MdiParent = F_ANA
         Yeni0.Show()
     End Sub
