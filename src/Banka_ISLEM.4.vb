@@ -24,8 +24,13 @@ Partial Public Class BANKA_ISLEM
         Dim bloke As Long = 0
         Dim hata_msg As String = ""
 
-        ' A transaction type must be selected. ToString on a Nothing SelectedValue throws here
-        ' before any check runs.
+        ' A transaction type must be selected. With no SelectedValue the save stops with a
+        ' warning.
+        If ComboBox4.SelectedValue Is Nothing Then
+            SORU("Uyarı", "Lütfen İşlem Türü Seçiniz.", "T")
+            ComboBox4.Focus()
+            Exit Sub
+        End If
         Nakit_IslemTur = Val(Trim(ComboBox4.SelectedValue.ToString))
         ' The direction, "G" or "C", comes from the type's row and selects which side of each
         ' balance is moved. The balance code below acts only on these two values.
