@@ -348,7 +348,14 @@ Partial Public Class CARI
     Try : ComboBox11.Text = Parametre(-1, "052") : Catch : End Try
     Try : ComboBox1.Text = Parametre(-1, "056") : Catch : End Try
     ComboBox15.SelectedValue = 0
-    Try : PictureBox2.Image = Image.FromFile("bos.jpg") : Catch : End Try
+    Try
+      Dim eski As Image = PictureBox2.Image
+      Using bos As Image = Image.FromFile("bos.jpg")
+        PictureBox2.Image = New Bitmap(bos)
+      End Using
+      If eski IsNot Nothing Then eski.Dispose()
+    Catch
+    End Try
     Label115.Text = "0" : Label116.Text = "0" : Label117.Text = "0" : Label118.Text = "0"
     TNsayi3.TextBox1.Text = 0 : TextBox86.Tag = "" : TextBox86.Text = "" : Label128.Text = ""
     Tb_SipTar1.TextBox1.Text = TTAR.TARIH : Tb_SipTar2.TextBox1.Text = TTAR.TARIH
