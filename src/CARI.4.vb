@@ -102,13 +102,13 @@ Partial Public Class CARI
         XGrid5.X_Kolon_Ekle("T", 0, "Stok Kodu", "a_kod", 120, 50, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
         XGrid5.X_Kolon_Ekle("T", 1, "Stok Adı", "a_adi", 270, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
         XGrid5.X_Kolon_Ekle("T", 2, "Satış Mik", "a_satis", 150, 20, "0", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
-        XGrid5.X_Kolon_Ekle("T", 3, "Son Satış Tarih", "a_satistar", 120, 100, "", "dd.MM.YYY", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
+        XGrid5.X_Kolon_Ekle("T", 3, "Son Satış Tarih", "a_satistar", 120, 100, "", "dd.MM.yyyy", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
         XGrid5.X_Kolon_Ekle("T", 4, "Satış İade Mik", "a_isatis", 90, 100, "0", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
-        XGrid5.X_Kolon_Ekle("T", 5, "Son Satış İade Tarih", "a_isatistar", 120, 100, "", "dd.MM.YYY", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
+        XGrid5.X_Kolon_Ekle("T", 5, "Son Satış İade Tarih", "a_isatistar", 120, 100, "", "dd.MM.yyyy", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
         XGrid5.X_Kolon_Ekle("T", 6, "Alış Mik", "a_alis", 150, 20, "0", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
-        XGrid5.X_Kolon_Ekle("T", 7, "Son Alış Tarih", "a_alistar", 120, 100, "", "dd.MM.YYY", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
+        XGrid5.X_Kolon_Ekle("T", 7, "Son Alış Tarih", "a_alistar", 120, 100, "", "dd.MM.yyyy", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
         XGrid5.X_Kolon_Ekle("T", 8, "Alış İade Mik", "a_ialis", 90, 100, "0", "##,###.#0", 4, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
-        XGrid5.X_Kolon_Ekle("T", 9, "Son Alış İade Tarih", "a_ialistar", 120, 100, "", "dd.MM.YYY", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
+        XGrid5.X_Kolon_Ekle("T", 9, "Son Alış İade Tarih", "a_ialistar", 120, 100, "", "dd.MM.yyyy", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
         XGrid5.X_Kolon_Ekle("T", 1, "Grup1", "a_grup1", 70, 70, "", "", 0, True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
         XGrid5.X_Kolon_Ekle("T", 1, "Grup2", "a_grup2", 70, 70, "", "", 0, True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
         XGrid5.X_Kolon_Ekle("T", 1, "Grup3", "a_grup3", 70, 70, "", "", 0, True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, F)
@@ -476,12 +476,12 @@ Partial Public Class CARI
                     SorguSonuc = genel.DTCariAlanYetki.Select(W)
 
                     If SorguSonuc(0).Item("a_yetki") = "E" Then
-                        TabControl1.TabPages(DirectCast(tb, DevExpress.XtraTab.XtraTabPage).TabIndex).PageVisible = True
+                        DirectCast(tb, DevExpress.XtraTab.XtraTabPage).PageVisible = True
                     Else
-                        TabControl1.TabPages(DirectCast(tb, DevExpress.XtraTab.XtraTabPage).TabIndex).PageVisible = False
+                        DirectCast(tb, DevExpress.XtraTab.XtraTabPage).PageVisible = False
                     End If
                 Catch hata As Exception
-                    TabControl1.TabPages(DirectCast(tb, DevExpress.XtraTab.XtraTabPage).TabIndex).PageVisible = True
+                    DirectCast(tb, DevExpress.XtraTab.XtraTabPage).PageVisible = True
                 End Try
             Next tb
         End If
@@ -496,7 +496,9 @@ Partial Public Class CARI
                 SorguSonuc = genel.DTCariAlanYetki.Select(W)
 
                 If SorguSonuc(0).Item("a_yetki") = "E" Then
-                    TabControl1.SelectedTabPage = TabControl1.TabPages(KulPrm.Veri.a_6ideger)
+                    For Each tp As DevExpress.XtraTab.XtraTabPage In TabControl1.TabPages
+                        If tp.Name = "TabPage" & KulPrm.Veri.a_6ideger Then TabControl1.SelectedTabPage = tp
+                    Next tp
                     TabAdi = KulPrm.Veri.a_6ideger
                 End If
 
