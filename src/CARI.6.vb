@@ -32,6 +32,7 @@ Partial Public Class CARI
         D_TARIH.TextBox1.Text = TTAR.TARIH()
         D_ORJINAL.Text = ""
         D_ARSIV.Text = ""
+        D_GRUP.Tag = "0"
         D_GRUP.Text = ""
         D_ACIKLAMA.Text = ""
         Button40.Text = "Ekle"
@@ -72,6 +73,7 @@ Partial Public Class CARI
                 ' keeps "pdf" as its extension. If there is no dot, noktalen stays 0 and the
                 ' archive name gets no extension.
                 For i = uzunluk To 1 Step -1
+                    If Mid(D_ORJINAL.Text, i, 1) = "\" Or Mid(D_ORJINAL.Text, i, 1) = "/" Then Exit For
                     If Mid(D_ORJINAL.Text, i, 1) = "." Then
                         noktalen = i
                         Exit For
@@ -100,8 +102,9 @@ Partial Public Class CARI
                             SORU("Uyarı", EVRAK_KLASORU & Val(KUL.FIRMA) & "\" & Sozlukde_Bul(" Klasörü Oluşturulamıyor.", L_LISAN) & vbNewLine & vbNewLine & exx.Message, "T")
                             Exit Sub
                         End Try
+                    Else
+                        Exit Sub
                     End If
-                    Exit Sub
                 End Try
             End If
 
@@ -170,6 +173,7 @@ Partial Public Class CARI
         If OpenFileDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK Then D_ORJINAL.Text = OpenFileDialog1.FileName.ToString
         D_ORJINAL.Focus()
         ChDir(eskiKlasor)
+        OpenFileDialog1.Dispose()
     End Sub
 
     Private Sub Button37_Click(sender As Object, e As EventArgs) Handles Button37.Click
@@ -373,6 +377,7 @@ Partial Public Class CARI
         ' The statement needs both the account text and its id. If either is empty, the report is
         ' not opened.
         If TextBox1.Text = "" Or K_ID.Text = "" Then
+            FR.Dispose()
             Exit Sub
         End If
         FR.K_ID = K_ID.Text
@@ -380,6 +385,7 @@ Partial Public Class CARI
         ' The currency is taken from ComboBox10's selected value. With no selection, Val gives 0.
         FR.DOVIZ_ID = Val(ComboBox10.SelectedValue)
         FR.ShowDialog()
+        FR.Dispose()
         TextBox1.Focus()
     End Sub
 End Class
