@@ -193,6 +193,9 @@ Partial Public Class CARI_BILGI
                 SQL = SQL & " WHERE (" + KUL.tfrm + "cari.a_mdate BETWEEN N'" & Ttextbox1.TarihUk & "' AND N'" & Ttextbox2.TarihUk & "')"
                 If K_Combo.SelectedIndex <> 0 Then SQL = SQL & "  AND (" + KUL.tfrm + "cari.a_muser = " & Val(Trim(Mid(Me.K_Combo.Text, 200, 10))) & ")"
 
+            Case Else
+                SQL = SQL & " WHERE (" + KUL.tfrm + "cari.a_id > 0 )"
+
         End Select
         If ComboBox1.Text <> Sozlukde_Bul("Tüm Hesap Türleri", L_LISAN) Then SQL = SQL & "  AND (" + KUL.tfrm + "cari.a_htur = N'" & SQL_Temiz(Me.ComboBox1.Text) & "')"
 
