@@ -444,6 +444,7 @@ Partial Public Class CEKSENBOMAS
 
         ' The collection form is modal, so this screen waits until it is closed.
         FRM_TAH.ShowDialog()
+        FRM_TAH.Dispose()
 
         Exit Sub
 
