@@ -251,7 +251,7 @@ Partial Public Class CEKSENKART
             Case "DOV"
                 TN_TUTAR.TextBox1.Text = kurus(TN_DOVTUT.D_Deger * TN_DOVKUR.D_Deger)
             Case "TL"
-                TN_DOVTUT.TextBox1.Text = kurus(TN_TUTAR.D_Deger / TN_DOVKUR.D_Deger)
+                If TN_DOVKUR.D_Deger <> 0 Then TN_DOVTUT.TextBox1.Text = kurus(TN_TUTAR.D_Deger / TN_DOVKUR.D_Deger)
         End Select
     End Sub
 
@@ -530,6 +530,7 @@ Partial Public Class CEKSENKART
                 FRM.CS_Islem_Id = NULN(t, 0, "islem_id")
                 FRM.CS_Mas_Tur = NULN(t, 0, "a_tur")
                 FRM.ShowDialog()
+                FRM.Dispose()
             Case Else
                 MKUTU("Sadece Karşılıksız / İade Edildi / Protestolu Durumlarında Geçerlidir.", "T", "Uyarı")
                 Exit Sub
@@ -556,6 +557,7 @@ Partial Public Class CEKSENKART
         FRM.KKON.Tag = "0"
         FRM.KKON.ForeColor = Color.Green
         FRM.ShowDialog()
+        FRM.Dispose()
         B_BUL.PerformClick()
     End Sub
 
@@ -567,6 +569,7 @@ Partial Public Class CEKSENKART
         FRM.KKON.Tag = "0"
         FRM.KKON.ForeColor = Color.Green
         FRM.ShowDialog()
+        FRM.Dispose()
         B_BUL.PerformClick()
     End Sub
 
@@ -578,6 +581,7 @@ Partial Public Class CEKSENKART
         FRM.KKON.Tag = "0"
         FRM.KKON.ForeColor = Color.Green
         FRM.ShowDialog()
+        FRM.Dispose()
         B_BUL.PerformClick()
     End Sub
 
@@ -589,6 +593,7 @@ Partial Public Class CEKSENKART
         FRM.KKON.Tag = "0"
         FRM.KKON.ForeColor = Color.Green
         FRM.ShowDialog()
+        FRM.Dispose()
         B_BUL.PerformClick()
     End Sub
 
