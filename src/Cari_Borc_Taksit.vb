@@ -344,6 +344,7 @@ Public Class Cari_Borc_Taksit
         If KKON.Text = X_YENI_KAYIT Then
             Me.Tag = "0"
             Dispose()
+            Exit Sub
         End If
         '----------------------------------------------------------
         If Me.Tag = "BF" Then
