@@ -79,6 +79,7 @@ Public Class Cari_Info
         ' Only a_tur 23 and 24 rows for this customer are read. C_Id is a Long, so CStr yields
         ' only digits.
         Sorgu += " WHERE (" + KUL.TPER + "nakitgc.a_tur = 23 OR " + KUL.TPER + "nakitgc.a_tur = 24) AND (" + KUL.TPER + "nakitgc.a_cari_id = " + CStr(C_Id) + ") "
+        Sorgu += " ORDER BY " + KUL.TPER + "nakitgc.a_tarih, " + KUL.TPER + "nakitgc.a_id "
 
         Tablo = New DataTable
 
