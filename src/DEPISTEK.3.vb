@@ -99,6 +99,22 @@ Partial Public Class DEPISTEK
                 Exit Sub
             End If
 
+            If Val(GG_Combo.SelectedValue) = 0 Then
+                eyaz.eyazdll4.MKUTU("Giriş Deposu Seçiniz", "T", "Uyarı")
+                Exit Sub
+            End If
+
+            If Val(CC_Combo.SelectedValue) = 0 Then
+                eyaz.eyazdll4.MKUTU("Çıkış Deposu Seçiniz", "T", "Uyarı")
+                Exit Sub
+            End If
+
+            If Val(GG_Combo.SelectedValue) = Val(CC_Combo.SelectedValue) Then
+                eyaz.eyazdll4.SORU("Uyarı", "Giriş ve çıkış deposu aynı olamaz.", "T")
+                GG_Combo.Focus()
+                Exit Sub
+            End If
+
             Sorgu = ""
             Sorgu = "Update " & eyaz.eyazdll4.KUL.tper & "depistmas"
             Sorgu = Sorgu & " SET "
@@ -394,7 +410,10 @@ Partial Public Class DEPISTEK
         Sorgu = Sorgu & " N'" & Date.Now.ToShortTimeString & "' as a_mtime, "
         Sorgu = Sorgu & " " & 0 & " as a_statu"
 
-        eyaz.eyazdll4.SQL_KOS(Sorgu, False)
+        If eyaz.eyazdll4.SQL_KOS(Sorgu, False) = False Then
+            EVRAK_EKLE = False
+            Exit Function
+        End If
 
         ' From here on, saves on this screen update the inserted row.
         KKON.Text = eyaz.eyazdll4.X_ESKI_KAYIT
@@ -454,7 +473,7 @@ Partial Public Class DEPISTEK
         ' for entry.
         If Irs_Table.Rows.Count = 0 Then
             XGrid2.GridView1.AddNewRow()
-            XGrid2.GridView1.FocusedRowHandle = XGrid2.GridView1.RowCount
+            XGrid2.GridView1.FocusedRowHandle = GridControl.NewItemRowHandle
             XGrid2.GridView1.FocusedColumn = XGrid2.GridView1.Columns("a_kod")
         End If
 

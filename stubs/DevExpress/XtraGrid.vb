@@ -64,6 +64,7 @@ Namespace DevExpress.XtraGrid
         Implements ISupportInitialize
 
         Public Const InvalidRowHandle As Integer = Integer.MinValue
+        Public Const NewItemRowHandle As Integer = Integer.MinValue + 1
 
         Private _mainView As BaseView
         Private _dataSource As Object
