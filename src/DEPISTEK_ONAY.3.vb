@@ -385,6 +385,7 @@ Partial Public Class DEPISTEK_ONAY
         ssql = ssql & " a_mtime    = N'" & Date.Now.ToShortTimeString & "'"
         ssql = ssql + " WHERE  a_id = " & Val(K_ID.Text) & ""
         If SQL_KOS(ssql) = False Then
+            SORU("Uyarı", "Belge kaydedilemedi tekrar deneyiniz", "T")
         End If
     End Sub
     Sub belge_kaydet(ByVal kesin As Long)
