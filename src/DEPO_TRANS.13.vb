@@ -105,7 +105,7 @@ Partial Public Class DEPO_TRANS
             If SQL_KOS(SorguStr, True) Then
                BG.depo_stok_miktar(ADEPO_ID, ST_KART.SKART.S00_id, 1, "C+")
                SorguStr = "Update " & KUL.tper & "stkhmas"
-               SorguStr = SorguStr & " SET  a_isktop = a_isktop + " & 0 & ", a_tuttop = a_tuttop + " & ST_KART.SKART.S06_sfiyat & ""
+               SorguStr = SorguStr & " SET  a_isktop = a_isktop + " & 0 & ", a_tuttop = a_tuttop + " & Stok_Fiyat & ""
                SorguStr = SorguStr & " WHERE  (a_gc = N'C') AND (a_tur = " & Val(ComboBox2.SelectedValue) & ") AND (a_id = " & Val(K_ID.Text) & ")"
                SQL_KOS(SorguStr)
             End If
