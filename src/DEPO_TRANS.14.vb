@@ -47,8 +47,8 @@ Partial Public Class DEPO_TRANS
         DT = SQL_TABLO(S, "T", False, False, False)
         If DT.Rows.Count <> 0 Then
             i = 0
-            ' Only the first two voucher rows found (i = 0 and 1) are deleted and reversed.
-            Do While i <= 1
+            ' Every voucher row found is deleted and reversed.
+            Do While i <= DT.Rows.Count - 1
                 S = ""
                 S = "DELETE "
                 S = S + " FROM " & KUL.tper & "nakitgc "
