@@ -14,8 +14,8 @@ Partial Public Class DEPO_TRANS
     ''' user's saved price choice.
     ''' </summary>
     Private Sub STOK_ISLEM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The four lookups are chained through T_ENT_GIT. The debit lookups point to HL_CarAlac,
-        ' and both credit lookups point to TextBox7.
+        ' The four lookups are chained through T_ENT_GIT. Each debit lookup points to the credit
+        ' lookup of its own panel, and both credit lookups point to TextBox7.
         With HL_CarBorc
             .T_BASLIK.Text = Sozlukde_Bul("Borçlu", L_LISAN)
             .T_BASLIK.Tag = "CARI_Y"
@@ -31,7 +31,7 @@ Partial Public Class DEPO_TRANS
         With HL_BorcDegis
             .T_BASLIK.Text = Sozlukde_Bul("Borçlu", L_LISAN)
             .T_BASLIK.Tag = "CARI_Y"
-            .T_ENT_GIT = HL_CarAlac
+            .T_ENT_GIT = HL_AlacakDegis
         End With
 
         With HL_AlacakDegis
