@@ -66,6 +66,7 @@ Partial Public Class DEPO_TRANS
                 End If
             Next
         Catch ex As Exception
+            SORU("Uyarı", ex.Message, "T")
         End Try
         stok_fisi(Val(ComboBox2.SelectedValue.ToString), Val(K_ID.Text), 0, "skod")
         FIS_TOPLAM()
@@ -86,8 +87,8 @@ Partial Public Class DEPO_TRANS
         SQLSTR = "Update " & KUL.tper & "stkhmas"
         SQLSTR = SQLSTR & " SET "
         SQLSTR = SQLSTR & " a_kod =  N'" & TIRNAK(TextBox7.Text) & "', "
-        SQLSTR = SQLSTR & " a_bno =  N'" & TextBox8.Text & "', "
-        SQLSTR = SQLSTR & " a_ack =  N'" & TextBox9.Text & "', "
+        SQLSTR = SQLSTR & " a_bno =  N'" & TIRNAK(TextBox8.Text) & "', "
+        SQLSTR = SQLSTR & " a_ack =  N'" & TIRNAK(TextBox9.Text) & "', "
         SQLSTR = SQLSTR & " a_tarih = N'" & TIRNAK(TR2UK(TextBox5.Text)) & "',"
         SQLSTR = SQLSTR & " a_ambar_id = " & cdepo_id & ", "
         SQLSTR = SQLSTR & " a_oplan_id = " & gdepo_id & ", "
@@ -205,14 +206,14 @@ Partial Public Class DEPO_TRANS
         SQLSTR = SQLSTR & " " & KUL.tper & "stkhdet.a_sbrm as sbirim, "
 
         SQLSTR = SQLSTR & " N'" & TIRNAK(TextBox7.Text) & "' as Islem_No, "
-        SQLSTR = SQLSTR & " N'" & TextBox8.Text & "' as Belge_No, "
+        SQLSTR = SQLSTR & " N'" & TIRNAK(TextBox8.Text) & "' as Belge_No, "
         SQLSTR = SQLSTR & " N'" & TIRNAK(TextBox5.Text) & "' as Islem_Tarihi, "
         SQLSTR = SQLSTR & " N'" & TIRNAK(cdepoadi) & "' as CD_Kod, "
         SQLSTR = SQLSTR & " N'" & TIRNAK(CDEPO.Text) & "' as CD_Adi, "
         SQLSTR = SQLSTR & " N'" & TIRNAK(gdepoadi) & "' as GD_Kod, "
         SQLSTR = SQLSTR & " N'" & TIRNAK(GDEPO.Text) & "' as GD_Adi, "
 
-        SQLSTR = SQLSTR & " N'" & TextBox9.Text & "' as Aciklama, "
+        SQLSTR = SQLSTR & " N'" & TIRNAK(TextBox9.Text) & "' as Aciklama, "
         SQLSTR = SQLSTR & " N'" & KUL.FIRAD & "' as Firma_Adi "
         SQLSTR = SQLSTR & " FROM " & KUL.tper & "stkhdet, " & KUL.tfrm & "stok"
 
@@ -245,9 +246,6 @@ Partial Public Class DEPO_TRANS
             Case Keys.F3 'f3
                 Call Button1_Click_2(sender, e)
         End Select
-    End Sub
-    Private Sub TextBox8_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox8.LostFocus
-        TextBox8.Text = TIRNAK(TextBox8.Text)
     End Sub
     Private Sub TextBox8_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox8.TextChanged
 
@@ -298,9 +296,6 @@ Partial Public Class DEPO_TRANS
         End If
     End Sub
 
-    Private Sub TextBox9_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox9.LostFocus
-        TextBox9.Text = TIRNAK(TextBox9.Text)
-    End Sub
     Private Sub GrupluYazdir()
 
         ''raporlu yazdır
@@ -340,14 +335,14 @@ Partial Public Class DEPO_TRANS
         SQLSTR = SQLSTR & " " & KUL.tfrm & "stok.a_grup3 as grup3, "
 
         SQLSTR = SQLSTR & " N'" & TIRNAK(TextBox7.Text) & "' as Islem_No, "
-        SQLSTR = SQLSTR & " N'" & TextBox8.Text & "' as Belge_No, "
+        SQLSTR = SQLSTR & " N'" & TIRNAK(TextBox8.Text) & "' as Belge_No, "
         SQLSTR = SQLSTR & " N'" & TIRNAK(TextBox5.Text) & "' as Islem_Tarihi, "
         SQLSTR = SQLSTR & " N'" & TIRNAK(cdepoadi) & "' as CD_Kod, "
         SQLSTR = SQLSTR & " N'" & TIRNAK(CDEPO.Text) & "' as CD_Adi, "
         SQLSTR = SQLSTR & " N'" & TIRNAK(gdepoadi) & "' as GD_Kod, "
         SQLSTR = SQLSTR & " N'" & TIRNAK(GDEPO.Text) & "' as GD_Adi, "
 
-        SQLSTR = SQLSTR & " N'" & TextBox9.Text & "' as Aciklama, "
+        SQLSTR = SQLSTR & " N'" & TIRNAK(TextBox9.Text) & "' as Aciklama, "
         SQLSTR = SQLSTR & " N'" & KUL.FIRAD & "' as Firma_Adi "
         SQLSTR = SQLSTR & " FROM " & KUL.tper & "stkhdet, " & KUL.tfrm & "stok"
 
