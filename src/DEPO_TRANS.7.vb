@@ -104,7 +104,7 @@ Partial Public Class DEPO_TRANS 'Formun dışına kod Eklemeyiniz.
     ''' <summary>
     ''' Copies each selected line's transfer price sfiy into the stok column named by Alan. Alan
     ''' goes into the SQL text as is, so it must be a column name of the stok table. An exception
-    ''' ends the loop quietly. Rows already written stay written, and Kac_Sat counts only those.
+    ''' ends the loop and is shown. Rows already written stay written, and Kac_Sat counts only those.
     ''' </summary>
     Public Sub Fiyat_Guncelle(ByVal Alan As String)
         Dim Sat As Integer = 0
@@ -127,6 +127,7 @@ Partial Public Class DEPO_TRANS 'Formun dışına kod Eklemeyiniz.
                 End If
             Next
         Catch ex As Exception
+            SORU("Hata", ex.Message, "T")
         End Try
 
         ' Kac_Sat counts only rows actually sent to the database, so zero also covers a loop that
@@ -229,9 +230,10 @@ Partial Public Class DEPO_TRANS 'Formun dışına kod Eklemeyiniz.
             Next
 
         Catch ex As Exception
-
+            SORU("Hata", ex.Message, "T")
+            Exit Sub
         End Try
-        ' Shown even when the loop ended early on an exception.
+        ' Shown only when the loop ran to the end.
         SORU("Bilgi", "Grup 5 Güncellemesi tamamlandı", "T")
         Me.C_grup5.Focus()
     End Sub
@@ -257,7 +259,8 @@ Partial Public Class DEPO_TRANS 'Formun dışına kod Eklemeyiniz.
             Next
 
         Catch ex As Exception
-
+            SORU("Hata", ex.Message, "T")
+            Exit Sub
         End Try
 
         SORU("Bilgi", "Grup 6 Güncellemesi tamamlandı", "T")
@@ -332,6 +335,7 @@ Partial Public Class DEPO_TRANS 'Formun dışına kod Eklemeyiniz.
                 End If
             Next
         Catch ex As Exception
+            SORU("Hata", ex.Message, "T")
         End Try
 
         If Sat_Say = 0 Then
