@@ -44,7 +44,7 @@ Partial Public Class DEPO_TRANS
         dt = SQL_TABLO(Sql_Kom, "T", False, False, False)
         If dt.Rows.Count Then
             xi = 0
-            Do While xi <= 1
+            Do While xi <= dt.Rows.Count - 1
                 Sql_Kom = ""
                 Sql_Kom = "DELETE "
                 Sql_Kom = Sql_Kom + " FROM " & KUL.tper & "nakitgc "
