@@ -33,8 +33,8 @@ Public Class Dizayn
         End If
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            ' TASI keeps the control being dragged, and Form1_DragDrop moves it. DoDragDrop does
-            ' not return until the drop ends, so TASI must be set before this call.
+            ' TASI keeps the control being dragged, and Form1_DragDrop moves it and clears TASI, so
+            ' TASI must be set before this call.
             TASI = sender
             sender.DoDragDrop(sender.Text, DragDropEffects.Move)
         End If
@@ -193,7 +193,9 @@ Public Class Dizayn
         Dim U As Long
         For U = 0 To m - 1
             If SAHA(U).BackColor.ToString = "Color [Red]" Then
-                SAHA(U).Width = SAHA(U).Width - KX
+                If SAHA(U).Width - KX >= KX Then
+                    SAHA(U).Width = SAHA(U).Width - KX
+                End If
             End If
         Next
     End Sub
@@ -221,6 +223,7 @@ Public Class Dizayn
     End Sub
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+        If m > EB Then Exit Sub
         SAHA(m) = New Label
         SAHA(m).AllowDrop = True
         SAHA(m).Name = "ALAN" & m
@@ -285,7 +288,11 @@ Public Class Dizayn
         End If
     End Sub
     Private Sub Form1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragEnter
-        e.Effect = DragDropEffects.Move
+        If TASI Is Nothing Then
+            e.Effect = DragDropEffects.None
+        Else
+            e.Effect = DragDropEffects.Move
+        End If
     End Sub
 
     Private Sub Form1_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragOver
@@ -301,6 +308,7 @@ Public Class Dizayn
     ''' Me.Top=0: 200-41=159, 159\15=10, so Top=150.
     ''' </summary>
     Private Sub Form1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragDrop
+        If TASI Is Nothing Then Exit Sub
         Dim XCO As Integer
         Dim YCO As Integer
         YCO = e.Y - Me.Top - 41
@@ -313,6 +321,7 @@ Public Class Dizayn
         TASI.Top = YCO
         ' The marker lines C1 and C2 only move up and down, so their left edge at 0 stays fixed.
         If TASI.NAME <> "C1" And TASI.NAME <> "C2" Then TASI.Left = XCO
+        TASI = Nothing
 
     End Sub
 
