@@ -85,6 +85,7 @@ Public Class EMailGonder
 
         Dim msaj As New MailMessage
 
+        Try
         msaj.From = New MailAddress(NULA(rtdt, 0, "a_eposta"))
 
         Dim ck As String()
@@ -107,21 +108,23 @@ Public Class EMailGonder
         msaj.BodyEncoding = System.Text.Encoding.UTF8
 
         Dim ek As System.Net.Mail.Attachment
-        ' PdfYol must be set by the caller to an existing file. Only the Send below is inside the
-        ' Try.
+        ' PdfYol must be set by the caller to an existing file. A missing file is reported by the
+        ' Catch below.
         ek = New System.Net.Mail.Attachment(PdfYol)
         msaj.Attachments.Add(ek)
 
-        Dim smtp As New SmtpClient(NULA(rtdt, 0, "a_smtpuri"), NULN(rtdt, 0, "a_smtpprt"))
-        smtp.Credentials = New NetworkCredential(NULA(rtdt, 0, "a_username"), NULA(rtdt, 0, "a_userpass"))
+        Using smtp As New SmtpClient(NULA(rtdt, 0, "a_smtpuri"), NULN(rtdt, 0, "a_smtpprt"))
         smtp.UseDefaultCredentials = False
+        smtp.Credentials = New NetworkCredential(NULA(rtdt, 0, "a_username"), NULA(rtdt, 0, "a_userpass"))
         smtp.DeliveryMethod = SmtpDeliveryMethod.Network
 
-        Try
             smtp.Send(msaj)
+        End Using
             MKUTU("Mail Gönderildi", "T", "Bilgi")
         Catch ex As Exception
             MKUTU(ex.ToString, "T", "Uyarı")
+        Finally
+            msaj.Dispose()
         End Try
 
     End Sub
