@@ -215,7 +215,7 @@ Public Class Evrak_Kopyala
         'CARI ÇALISMA İZİNİ YOK İSE KOPYALAMA DURDURULUR
         If Val(eyaz.eyazdll4.Parametre(-1, "098")) = 1 Then 'CARI BAZLI KAYIT IZINLENDI
             ' The permission is tested against the target type, not the source type.
-            If CariIslemKontrol(eyaz.eyazdll4.NULN(CARI, 0, "a_cari_id"), OLUSAN_ANA_TUR) = False Then Exit Sub
+            If CariIslemKontrol(eyaz.eyazdll4.NULN(CARI, 0, "a_cari_id"), OLUSAN_ANA_TUR) = False Then Call FARE(Me, 0) : Exit Sub
         End If
         Dim FIYAT As String = String.Empty
         Dim SBRMFIY As String = String.Empty
@@ -285,16 +285,24 @@ Public Class Evrak_Kopyala
                 sql &= " " & OLUSAN_ANA_TUR & " As a_fattur, " & OLUSAN_ANA_ID & " As a_fatid, a_sbrm, a_sbrmcrp, a_sbrmmik," & FIYAT & " AS  a_sbrmfiy, a_oivy, a_oivt, a_sube_id, a_gsisko, a_gsiskt, a_refsira,a_reftur"
                 sql &= " FROM " & KUL.tper & KAYNAK_ALT_TABLO & " AS " & KUL.tper & KAYNAK_ALT_TABLO & "_1"
                 sql &= " WHERE (a_tur = " & XTUR & ") AND (a_id = " & XID & ")"
-                If SQL_KOS(sql, False) = True Then
+                If NULA(TUR, 0, "a_tur") <> "SGFIS" AndAlso NULA(TUR, 0, "a_tur") <> "SCFIS" AndAlso SQL_KOS(sql, False) = False Then
+                    MKUTU("Evrak kopyalanamadı !", "T", "UYARI")
+                    Call FARE(Me, 0)
+                    Exit Sub
 
                 End If
+            Else
+                MKUTU("Evrak kopyalanamadı !", "T", "UYARI")
+                Call FARE(Me, 0)
+                Exit Sub
             End If
         Else
             ' Kopyalanmak istenen belge Paket stok to Kalem olmus.
             ' Kalemleri Paket stoklara kopyalanmaz.
             MKUTU("Kopyalanmak istenen belge paket stok içeriyor." & vbNewLine & "Bu belge alım belgelerine kopyalanamaz !", "T", "UYARI")
-            ' Exits before anything has been written. The wait cursor set by FARE(Me, 1) is not
-            ' reset on this path.
+            ' Exits before anything has been written. The wait cursor set by FARE(Me, 1) is
+            ' reset first.
+            Call FARE(Me, 0)
             Exit Sub
         End If
 
@@ -302,7 +310,7 @@ Public Class Evrak_Kopyala
         If NULA(TUR, 0, "a_tur") = "SGFIS" Or NULA(TUR, 0, "a_tur") = "SCFIS" Then
             'ALT TABLO
             sql = "" : sql = "INSERT INTO " & KUL.tper & HEDEF_ALT_TABLO
-            ' For SCFIS and SGFIS sources, detail rows are also inserted here. Prices are copied
+            ' For SCFIS and SGFIS sources, detail rows are inserted here only. Prices are copied
             ' without the conversion above, and a_gsisko, a_gsiskt, a_refsira and a_reftur are not
             ' included.
             sql &= " (a_tur, a_id, a_sira, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isk1, a_isk2, a_isktut, a_otv, a_otvtut, a_tutar, a_ack, "
@@ -313,7 +321,10 @@ Public Class Evrak_Kopyala
             sql &= " " & OLUSAN_ANA_TUR & " As a_fattur, " & OLUSAN_ANA_ID & " As a_fatid, a_sbrm, a_sbrmcrp, a_sbrmmik, a_sbrmfiy, a_oivy, a_oivt, a_sube_id"
             sql &= " FROM " & KUL.tper & KAYNAK_ALT_TABLO & " AS " & KUL.tper & KAYNAK_ALT_TABLO & "_1"
             sql &= " WHERE (a_tur = " & XTUR & ") AND (a_id = " & XID & ")"
-            If SQL_KOS(sql, False) = True Then
+            If SQL_KOS(sql, False) = False Then
+                MKUTU("Evrak kopyalanamadı !", "T", "UYARI")
+                Call FARE(Me, 0)
+                Exit Sub
 
             End If
 
@@ -350,7 +361,7 @@ Public Class Evrak_Kopyala
             SORU("Bilgi", "Evrak Kopyalama Tamamlandı.", "T")
         End If
 
-        ' The form closes after the copy. The results of the insert and update calls are not
+        ' The form closes after the copy. The results of the update calls are not
         ' checked first.
         Me.Dispose()
     End Sub
