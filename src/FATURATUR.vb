@@ -38,9 +38,12 @@ Public Class FATURATUR
         Dim TBL As New DataTable
         K_ID.Tag = ""
         If Trim(TextBox1.Text) = "" Then
-            ' An empty code is filled from TSAY.MAX_faturatur(0) and no lookup runs, so KKON and
-            ' TextBox2 keep their previous state.
+            ' An empty code is filled from TSAY.MAX_faturatur(0) and no lookup runs; KKON is set to
+            ' a new record and TextBox2 keeps its previous state.
             TextBox1.Text = TSAY.MAX_faturatur(0)
+            KKON.Text = X_YENI_KAYIT
+            KKON.ForeColor = Color.Green
+            K_ID.Text = ""
         Else
             SQL_S = ""
             SQL_S = "Select " & ALANLAR
