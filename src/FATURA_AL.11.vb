@@ -25,6 +25,7 @@ Partial Public Class FATURA_AL
                 f_Sonuc.FTUR.Tag = FTUR.Tag
                 f_Sonuc.FTUR.Text = FTUR.Text
                 f_Sonuc.ShowDialog()
+                f_Sonuc.Dispose()
             End If
             TextBox7.Focus()
         Else
@@ -73,6 +74,7 @@ Partial Public Class FATURA_AL
             If Button7.Enabled = True Then f_Sonuc.ONAY.Text = "0"
             If Button7.Enabled = False Then f_Sonuc.ONAY.Text = "1"
             f_Sonuc.ShowDialog()
+            f_Sonuc.Dispose()
             ' ShowDialog blocks, so the re-read and save run only after the linking dialog has
             ' closed.
             belge_oku(0)
@@ -171,16 +173,15 @@ Partial Public Class FATURA_AL
         str = str & "  AND (" & KUL.tfrm & "Teklifmas.a_kesin = 1 )"
 
         ' Filter modes: 0 uses the item on the current XGrid1 row, 1 uses the supplier on screen,
-        ' 2 uses both. Modes 0 and 2 need XGrid1.CurrentCell to be set, or reading its RowIndex
-        ' throws.
+        ' 2 uses both. Modes 0 and 2 match no item when XGrid1 has no current cell.
         If ComboBox24.SelectedIndex = 0 Then
-            str = str & " AND (" & KUL.tfrm & "Teklifdet.a_stok_id = " & NULN(XGrid1, XGrid1.CurrentCell.RowIndex, "sid") & ") "
+            str = str & " AND (" & KUL.tfrm & "Teklifdet.a_stok_id = " & If(XGrid1.CurrentCell Is Nothing, 0, NULN(XGrid1, XGrid1.CurrentCell.RowIndex, "sid")) & ") "
         End If
         If ComboBox24.SelectedIndex = 1 Then
             str = str & " AND (" & KUL.tfrm & "Teklifdet.a_cari_id = " & Val(TextBox19.Tag) & ")"
         End If
         If ComboBox24.SelectedIndex = 2 Then
-            str = str & " AND (" & KUL.tfrm & "Teklifdet.a_stok_id = " & NULN(XGrid1, XGrid1.CurrentCell.RowIndex, "sid") & ") "
+            str = str & " AND (" & KUL.tfrm & "Teklifdet.a_stok_id = " & If(XGrid1.CurrentCell Is Nothing, 0, NULN(XGrid1, XGrid1.CurrentCell.RowIndex, "sid")) & ") "
             str = str & " AND (" & KUL.tfrm & "Teklifdet.a_cari_id = " & Val(TextBox19.Tag) & ")"
         End If
 
