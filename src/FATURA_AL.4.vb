@@ -121,12 +121,12 @@ Partial Public Class FATURA_AL
         If RadioButton1.Checked = True Then sorgu += " AND (" & KUL.tper & "sipdet.a_mik - " & KUL.tper & "sipdet.a_kapamik > 0) "
         If RadioButton2.Checked = True Then sorgu += " AND (" & KUL.tper & "sipdet.a_mik - " & KUL.tper & "sipdet.a_kapamik = 0) "
         ' Index 0 filters by the product of the current XGrid1 row, 1 by the selected account and
-        ' 2 by both. Indexes 0 and 2 need XGrid1 to have a current cell.
-        If ComboBox5.SelectedIndex = 0 Then sorgu += " AND (" & KUL.tper & "sipdet.a_stok_id = " & NULN(XGrid1, XGrid1.CurrentCell.RowIndex, "sid") & ") "
+        ' 2 by both. With no current cell in XGrid1, indexes 0 and 2 match no product.
+        If ComboBox5.SelectedIndex = 0 Then sorgu += " AND (" & KUL.tper & "sipdet.a_stok_id = " & If(XGrid1.CurrentCell Is Nothing, 0, NULN(XGrid1, XGrid1.CurrentCell.RowIndex, "sid")) & ") "
 
         If ComboBox5.SelectedIndex = 1 Then sorgu += " AND (" & KUL.tper & "sipdet.a_cari_id = " & Val(TextBox19.Tag) & ")"
         If ComboBox5.SelectedIndex = 2 Then
-            sorgu += " AND (" & KUL.tper & "sipdet.a_stok_id = " & NULN(XGrid1, XGrid1.CurrentCell.RowIndex, "sid") & ") "
+            sorgu += " AND (" & KUL.tper & "sipdet.a_stok_id = " & If(XGrid1.CurrentCell Is Nothing, 0, NULN(XGrid1, XGrid1.CurrentCell.RowIndex, "sid")) & ") "
             sorgu += " AND (" & KUL.tper & "sipdet.a_cari_id = " & Val(TextBox19.Tag) & ")"
         End If
 
@@ -273,7 +273,7 @@ Partial Public Class FATURA_AL
             ' Foreign-currency unit price excluding VAT: the currency total is divided by (1 + VAT
             ' rate/100) and then by the quantity. For example, 118 with 18 % VAT and quantity 2
             ' gives 118 / 1.18 / 2 = 50. The next line rounds it to 2 decimals.
-            satir("sdovtutharic") = NULD(tablo, i1, "sdovtut") / (1 + (NULD(tablo, i1, "skdvo") / 100)) / NULD(tablo, i1, "smik")
+            satir("sdovtutharic") = If(NULD(tablo, i1, "smik") <> 0, NULD(tablo, i1, "sdovtut") / (1 + (NULD(tablo, i1, "skdvo") / 100)) / NULD(tablo, i1, "smik"), 0)
             satir("sdovtutharic") = kurus(Val(satir("sdovtutharic")), 2)
 
             satir("a_indirim") = NULD(tablo, i1, "a_indirim")
@@ -317,7 +317,7 @@ Partial Public Class FATURA_AL
             satir("a_selo") = NULN(tablo, i1, "a_selo")
             ' Per-unit value taken from the stored line total, e.g. 37.5 / 3 = 12.5. It can differ
             ' from sfiyat when the stored total includes other amounts.
-            satir("sbrmfykdv") = (NULD(tablo, i1, "stutar") / NULD(tablo, i1, "smik"))
+            satir("sbrmfykdv") = If(NULD(tablo, i1, "smik") <> 0, NULD(tablo, i1, "stutar") / NULD(tablo, i1, "smik"), 0)
             Me.tablo.Rows.Add(satir)
         Next
         ' Shows the row count of the whole invoice table, including rows that were there before
