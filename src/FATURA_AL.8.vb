@@ -115,7 +115,7 @@ Partial Public Class FATURA_AL
             satir("sdovkur") = NULD(dt, i, "sdovkur")
             ' Foreign amount per unit with VAT taken out, e.g. sdovtut 118, skdvo 18, smik 2 gives
             ' 118 / 1.18 / 2 = 50.
-            satir("sdovtutharic") = NULD(dt, i, "sdovtut") / (1 + NULD(dt, i, "skdvo") / 100) / NULD(dt, i, "smik")
+            satir("sdovtutharic") = If(NULD(dt, i, "smik") <> 0, NULD(dt, i, "sdovtut") / (1 + NULD(dt, i, "skdvo") / 100) / NULD(dt, i, "smik"), 0)
             satir("sdovtutharic") = kurus(Val(satir("sdovtutharic")), 2)
             satir("a_indirim") = NULD(dt, i, "a_indirim")
             satir("a_gsisko") = NULD(dt, i, "a_gsisko")
@@ -155,7 +155,7 @@ Partial Public Class FATURA_AL
             satir("MMSEV") = 0
             satir("a_selo") = NULN(dt, i, "a_selo")
             ' Stored total divided by quantity.
-            satir("sbrmfykdv") = NULD(dt, i, "stutar") / NULD(dt, i, "smik")
+            satir("sbrmfykdv") = If(NULD(dt, i, "smik") <> 0, NULD(dt, i, "stutar") / NULD(dt, i, "smik"), 0)
 
             tablo.Rows.Add(satir)
         Next
