@@ -70,9 +70,9 @@ Partial Public Class FATURA_AL
                     S += " FROM "
                     S += " " & KUL.tper & "stkgdet AS stkgdet INNER JOIN"
                     S += " " & KUL.tper & "stkgmas AS stkgmas ON stkgdet.a_tur = stkgmas.a_tur AND stkgdet.a_id = stkgmas.a_id"
-                    ' Rows whose type or id equals this invoice's are left out. Only delivery
+                    ' Rows whose type and id both equal this invoice's are left out. Only delivery
                     ' notes billed to this invoice through a_fattur/a_fatid remain.
-                    S += " WHERE    (stkgdet.a_tur <> " & Val(FTUR.Tag) & ") AND (stkgdet.a_id <> " & Val(K_ID.Tag) & ")"
+                    S += " WHERE    NOT ((stkgdet.a_tur = " & Val(FTUR.Tag) & ") AND (stkgdet.a_id = " & Val(K_ID.Tag) & "))"
                     S += " AND (stkgdet.a_fattur = " & Val(FTUR.Tag) & ") AND (stkgdet.a_fatid = " & Val(K_ID.Tag) & ")"
                     S += " ORDER BY stkgmas.a_tarih DESC"
                     V = SQL_TABLO(S, "T", False, False, False)
