@@ -441,6 +441,7 @@ Partial Public Class FATURA_ALISB
             tablo.Clear()
             stok_fisi(Val(FTUR.Tag), Val(K_ID.Text))
         Catch r As Exception
+            SORU("Uyarı", "Kalem silinemedi: " + r.Message, "T")
         End Try
         TOPLAM_HESAPLA()
         belge_toplam()
