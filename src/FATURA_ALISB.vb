@@ -292,7 +292,7 @@ TEKRARAL:
             NRT("stutar") = NULD(Ttbl, SAT, "smik") * NULD(Ttbl, SAT, "sfiyat")
             NRT("sisktut") = NULD(Ttbl, SAT, "sisktut") : NRT("skdvtut") = NULD(Ttbl, SAT, "skdvtut")
             NRT("sdovtur") = "" : NRT("sdovtut") = 0 : NRT("sdovkur") = 0
-            NRT("itur") = NULN(Btbl, ben, "a_tur") : NRT("ino") = NULN(Btbl, ben, "a_id")
+            NRT("itur") = NULN(Ttbl, SAT, "a_tur") : NRT("ino") = NULN(Ttbl, SAT, "a_id")
             NRT("tut_kdv") = NULD(Ttbl, SAT, "skdvtut") : NRT("tut_isk") = NULD(Ttbl, SAT, "sisktut")
             NRT("tut_top") = NULD(Ttbl, SAT, "stutar")
             tablo.Rows.Add(NRT)
