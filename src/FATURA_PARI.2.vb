@@ -279,8 +279,8 @@ Partial Public Class FATURA_PARI
             SQL_S = SQL_S & " a_ack =  N'" & TIRNAK_KORU(TextBox9.Text) & "', "
             SQL_S = SQL_S & " a_cari_id = " & Val(TextBox14.Tag) & ", "
             SQL_S = SQL_S & " a_ambar_id = " & DEPO & ", "
-            ' The payment plan is always cleared on save, even though a loaded one is displayed.
-            SQL_S = SQL_S & " a_oplan_id = 0, "
+            ' The payment plan shown on the form is saved with the invoice.
+            SQL_S = SQL_S & " a_oplan_id = " & Val(TextBox10.Tag) & ", "
             SQL_S = SQL_S & " a_tarih = N'" & TIRNAK_KORU(TTAR.TR2UK(TextBox5.Text)) & "', "
             SQL_S = SQL_S & " a_giskonto = " & Val(V_SIL(TextBox20.Text)) & ", "
             SQL_S = SQL_S & " a_isktop = " & Val(V_SIL(Label17.Text)) & ", "
