@@ -185,6 +185,7 @@ Partial Public Class FATURA_PARI
                 STAF.TextBox1.Text = brc
                 STAF.TextBox2.Text = brc
                 STAF.ShowDialog()
+                STAF.Dispose()
             Else
                 Exit While
             End If
