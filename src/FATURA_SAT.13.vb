@@ -55,9 +55,9 @@ TEKRAR:
 
         '-------------
         If eyaz.Parametre(-1, "050") <> eyaz.XL_Hayir Then
-            ' Types 12 and 13 skip the duplicate document number check. The query has no a_tur
+            ' Types 12 and 13 and a blank number skip the duplicate document number check. The query has no a_tur
             ' filter, so a number used by any other invoice type also counts as a duplicate.
-            If Val(FTUR.Tag) = 12 Or Val(FTUR.Tag) = 13 Then
+            If Val(FTUR.Tag) = 12 Or Val(FTUR.Tag) = 13 Or Trim(TextBox8.Text) = "" Then
             Else
                 SQL = "SELECT a_bno" : SQL = SQL & " FROM " & eyaz.KUL.tper & "stkcmas"
                 SQL = SQL & " WHERE a_bno=N'" & Replace(TextBox8.Text, "'", "''") & "';"
