@@ -137,7 +137,7 @@ Partial Public Class FATURA_SAT
             ' Removes VAT from the stored currency amount, then divides it by quantity to get a
             ' net unit price in that currency. Example: sdovtut 118, skdvo 18, smik 2 gives 118 /
             ' 1.18 / 2 = 50.
-            Drow.Item("sdovtutharic") = NULD(Dtset, i, "sdovtut") / (1 + NULD(Dtset, i, "skdvo") / 100) / NULD(Dtset, i, "smik")
+            Drow.Item("sdovtutharic") = If(NULD(Dtset, i, "smik") <> 0, NULD(Dtset, i, "sdovtut") / (1 + NULD(Dtset, i, "skdvo") / 100) / NULD(Dtset, i, "smik"), 0)
             ' Rounded to 2 decimals so the grid shows the same unit price that later calculations
             ' read back.
             Drow.Item("sdovtutharic") = kurus(Val(Drow.Item("sdovtutharic")), 2)
@@ -180,7 +180,7 @@ Partial Public Class FATURA_SAT
             End If
 
             ' Stored line total per unit of quantity. Example: stutar 236, smik 2 gives 118.
-            Drow.Item("sbrmfykdv") = NULD(Dtset, i, "stutar") / NULD(Dtset, i, "smik")
+            Drow.Item("sbrmfykdv") = If(NULD(Dtset, i, "smik") <> 0, NULD(Dtset, i, "stutar") / NULD(Dtset, i, "smik"), 0)
             Drow.Item("a_reftip") = NULA(Dtset, i, "a_reftip")
             Drow.Item("MMSEV") = 0
             Drow.Item("a_selo") = NULN(Dtset, i, "a_selo")
