@@ -416,14 +416,15 @@ Partial Public Class FATURA_SAT
         ' Indexes stay valid during the loop because the rows are only removed after it ends.
         For i = 0 To XGrid1.RowCount - 1
             If XGrid1.Rows(i).Selected = True Then
-                Sip_Bag_Sil(i)
 
                 ' A row can be removed when it belongs to this invoice type or is not yet saved
                 ' (sid 0). Any other row is unselected, so DeleteSelectedRows leaves it in place.
                 If XGrid1.X_NULN(i, "itur") <> 0 And Val(FTUR.Tag) = XGrid1.X_NULN(i, "itur") Then
+                    Sip_Bag_Sil(i)
                     T_kalem_sil(XGrid1.X_NULN(i, "sira"), XGrid1.X_NULN(i, "sid"), i)
                 Else
                     If XGrid1.X_NULN(i, "sid") = 0 Then
+                        Sip_Bag_Sil(i)
                         T_kalem_sil(XGrid1.X_NULN(i, "sira"), XGrid1.X_NULN(i, "sid"), i)
                     Else
                         SILS = True
