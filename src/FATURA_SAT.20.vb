@@ -137,6 +137,7 @@ Partial Public Class FATURA_SAT
             TAK.TbTarih2.TextBox1.Text = TextBox5.Text
             TAK.LBL_SUBEID.Text = CB_IS_SUBE.SelectedValue
             TAK.ShowDialog()
+            TAK.Dispose()
 
             TextBox9.Focus()
         Else
