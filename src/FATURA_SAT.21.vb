@@ -326,6 +326,7 @@ Partial Public Class FATURA_SAT
                 ' fixed-width text block. Its columns are 25, 25, 25, 15 and 10 characters: color,
                 ' size, kavala, quantity and unit, one line each.
                 If XGrid1.X_NULA(x, "a_reftip") = "A" Then
+                    aciklamas = ""
                     sql_cumle = ""
                     sql_cumle = "SELECT  Det.a_stok_id, stok.a_adi, Det.a_mik, stok.a_kavala, stok.a_beden, Det.a_asorti_id, Det.a_refsira, stok.a_birim, Renk.a_adi AS a_renk"
                     sql_cumle += "  FROM   " & KUL.tper & "stkhdet AS Det INNER JOIN"
@@ -715,7 +716,7 @@ Partial Public Class FATURA_SAT
             sql_cumle += "    CR.a_ilgili AS CARIYETKILI, " & vbCrLf
             sql_cumle += "    CR.a_unvan1 + CR.a_unvan2 AS CARIUNVAN, " & vbCrLf
             sql_cumle += "    CR.a_fadres1 AS CRFATURAADRES1, " & vbCrLf
-            sql_cumle += "    CR.a_fadres2 AS CRFATURAADRES1, " & vbCrLf
+            sql_cumle += "    CR.a_fadres2 AS CRFATURAADRES2, " & vbCrLf
             sql_cumle += "    CR.a_fadres3 AS CRFATURAADRES3, " & vbCrLf
             sql_cumle += "    CR.a_fsehir AS CRFATURASEHIR, " & vbCrLf
             sql_cumle += "    CR.a_vn AS VERGINO, " & vbCrLf
@@ -731,7 +732,7 @@ Partial Public Class FATURA_SAT
             sql_cumle += "    END AS ONCEKIBAKIYETUR," & vbCrLf
             sql_cumle += "    a_fcari AS FATURACARI , SM.a_fadres1 AS FATURAADRES1, SM.a_fadres2 AS FATURAADRES2, SM.a_fvno AS FATURAVERGINO, SM.a_fvda AS FATURAVERGIDAIRESI, " & vbCrLf
             sql_cumle += "    CRADRES.a_adi AS SEVKADRESADI , CRADRES.a_adres1 AS SEVKADRES1, CRADRES.a_adres2 AS SEVKADRES2, CRADRES.a_adres3 AS SEVKADRES3," & vbCrLf
-            sql_cumle += "    CRADRES.a_tel AS SEVKTEL, CRADRES.a_fax AS SEVKTEL , CRADRES.a_gsm SEVKGSM , CRADRES.a_pkod SEVKPKOD, CRADRES.a_sehir AS SEVKSEHIR ,  " & vbCrLf
+            sql_cumle += "    CRADRES.a_tel AS SEVKTEL, CRADRES.a_fax AS SEVKFAX , CRADRES.a_gsm SEVKGSM , CRADRES.a_pkod SEVKPKOD, CRADRES.a_sehir AS SEVKSEHIR ,  " & vbCrLf
             sql_cumle += "    CRADRES.a_vdaire AS SEVKVERGIDAIRE , CRADRES.a_vnosu AS SEVKVERGINO ," & vbCrLf
             sql_cumle += "    STK.a_id AS STOKID, " & vbCrLf
             sql_cumle += "    STK.a_reftip AS STOKTUR, " & vbCrLf
