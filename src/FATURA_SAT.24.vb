@@ -467,7 +467,7 @@ Partial Public Class FATURA_SAT
             tablo.Rows.Clear()
             XGrid1.GridView1.SelectAll()
             XGrid1.GridView1.DeleteSelectedRows()
-            stok_fisi(Val(FTUR.Tag), Val(K_ID.Tag))
+            stok_fisi(Val(FTUR.Tag), Val(K_ID.Text))
 
 
         End If
