@@ -78,6 +78,7 @@ Partial Public Class FATURA_SAT
 
             For dongu = 0 To UBound(SatirlarDizi)
                 Par_Dizi = SatirlarDizi(dongu).Split(Chr(BP_Kaynak))
+                If UBound(Par_Dizi) < 1 Then Continue For
                 'Stokcdet tablosunda yer alan stokları bul
                 Bul_Barkod = Trim(Par_Dizi(0))
                 ' Val stops at the first character it cannot read and always takes a dot as the
