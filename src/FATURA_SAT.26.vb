@@ -61,9 +61,8 @@ Partial Public Class FATURA_SAT
         SQL = SQL & _
         " WHERE a_id=" & Val(K_ID.Text) & " AND a_tur=" & Val(FTUR.Tag)
         TAB = SQL_TABLO(SQL, "T", False, False, False)
-        ' Printing is refused only when both fields are zero, so a row with just one of them set
-        ' still goes on to YAZDIR.
-        If NULN(TAB, 0, "mf_tur") = 0 And NULN(TAB, 0, "mf_id") = 0 Then
+        ' Printing needs both mf_tur and mf_id to be nonzero.
+        If NULN(TAB, 0, "mf_tur") = 0 Or NULN(TAB, 0, "mf_id") = 0 Then
             MKUTU("Entegrasyon İşlemi Yapılmamış Belgenin Muhasebe Evrakı Yazdırılamaz", "T", "Uyarı")
             Exit Sub
         End If
