@@ -1375,7 +1375,7 @@ Partial Public Class FATURA_SAT
                             80,
                             10,
                             "",
-                            "##.###,#0",
+                            "##,###.#0",
                             0,
                             True,
                             False,
