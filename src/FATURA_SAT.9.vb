@@ -234,7 +234,7 @@ Partial Public Class FATURA_SAT
 		Button10.PerformClick()
 		CB_ihracat.Enabled = True
 		CB_ihracat.Checked = False
-		If Val(FTUR.Tag) = 11 Then
+		If Val(FTUR.Tag) = 10 Then
 			CB_ihracat.Enabled = True
 		Else
 			CB_ihracat.Enabled = False
