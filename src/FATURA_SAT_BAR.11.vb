@@ -326,7 +326,7 @@ Partial Public Class FATURA_SAT_BAR
                     sorgu += " " + eyaz.KUL.tper + "stkcmas AS stkcmas ON stkcdet.a_tur = stkcmas.a_tur AND stkcdet.a_id = stkcmas.a_id"
                     ' This takes the most recent waybill whose lines point to this invoice,
                     ' excluding the document's own rows.
-                    sorgu += " WHERE    (stkcdet.a_tur <> " & Val(FTUR.Tag) & ") AND (stkcdet.a_id <> " & Val(K_ID.Tag) & ") AND (stkcdet.a_fattur = " & Val(FTUR.Tag) & ") AND (stkcdet.a_fatid = " & Val(K_ID.Tag) & ")"
+                    sorgu += " WHERE    NOT ((stkcdet.a_tur = " & Val(FTUR.Tag) & ") AND (stkcdet.a_id = " & Val(K_ID.Tag) & ")) AND (stkcdet.a_fattur = " & Val(FTUR.Tag) & ") AND (stkcdet.a_fatid = " & Val(K_ID.Tag) & ")"
                     sorgu += " ORDER BY stkcmas.a_tarih DESC"
 
                     TBL = SQL_TABLO(sorgu, "T", False, False, False)
@@ -397,6 +397,7 @@ Partial Public Class FATURA_SAT_BAR
 
         K.not_oku()
         K.ShowDialog()
+        K.Dispose()
         TextBox9.Focus()
     End Sub
 
