@@ -112,6 +112,7 @@ Partial Public Class FATURA_SAT_BAR
                         _Taksit.LBL_SUBEID.Text = KUL.ID_SUBE
 
                         _Taksit.ShowDialog()
+                        _Taksit.Dispose()
                         TextBox9.Focus()
                     End If
                 Else
