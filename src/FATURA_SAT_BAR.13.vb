@@ -291,6 +291,7 @@ Partial Public Class FATURA_SAT_BAR
                 SQL_Cmd = SQL_Cmd & "  " & eyaz.eyazdll4.KUL.tfrm & "stokrenk AS Renk ON stok.a_renkid = Renk.a_id"
                 SQL_Cmd = SQL_Cmd & "  WHERE  (Det.a_tur = " & Val(Me.FTUR.Tag) & ") AND (Det.a_id = " & Val(Me.K_ID.Text) & ") AND (Det.a_refsira = " & eyaz.eyazdll4.NULN(XGrid1, XX, "sira") & ")"
                 Tablo4 = eyaz.eyazdll4.SQL_TABLO(SQL_Cmd, "T", False, False, False)
+                Renkbedenler = ""
                 If Tablo4.Rows.Count <> 0 Then
                     Dim zz As Integer = 0
                     ' The column widths are 25 + 25 + 25 + 15 + 10, so each heading and data line
@@ -505,7 +506,7 @@ Partial Public Class FATURA_SAT_BAR
             SQL_Cmd = SQL_Cmd & " a_adr_gsm    = N'" & eyaz.eyazdll4.NULA(Tablo1, 0, "a_fgsm").Replace("'", "''") & "', "
             SQL_Cmd = SQL_Cmd & " a_adr_pkod   = N'" & eyaz.eyazdll4.NULA(Tablo1, 0, "a_fpkod").Replace("'", "''") & "', "
             SQL_Cmd = SQL_Cmd & " a_adr_ulke   = " & eyaz.eyazdll4.NULN(Tablo1, 0, "a_fulke") & " , "
-            SQL_Cmd = SQL_Cmd & " a_adr_ulkes  = N'" & eyaz.eyazdll4.VT_BILGI("tbl_ULKE", "a_id", "a_adi", eyaz.eyazdll4.NULN(Tablo1, 0, "a_fulke")) & "', "
+            SQL_Cmd = SQL_Cmd & " a_adr_ulkes  = N'" & eyaz.eyazdll4.VT_BILGI("tbl_ULKE", "a_id", "a_adi", eyaz.eyazdll4.NULN(Tablo1, 0, "a_fulke")).Replace("'", "''") & "', "
             SQL_Cmd = SQL_Cmd & " a_adr_sehir  = N'" & eyaz.eyazdll4.NULA(Tablo1, 0, "a_fsehir").Replace("'", "''") & "', "
             SQL_Cmd = SQL_Cmd & " a_adr_email  = N'" & eyaz.eyazdll4.NULA(Tablo1, 0, "a_femail").Replace("'", "''") & "', "
             SQL_Cmd = SQL_Cmd & " a_adr_web    = N'" & eyaz.eyazdll4.NULA(Tablo1, 0, "a_fweb").Replace("'", "''") & "', "
@@ -610,7 +611,7 @@ Partial Public Class FATURA_SAT_BAR
                 SQL_Cmd = SQL_Cmd & "    CR.a_ilgili AS CARIYETKILI, " & vbCrLf
                 SQL_Cmd = SQL_Cmd & "    CR.a_unvan1 + CR.a_unvan2 AS CARIUNVAN, " & vbCrLf
                 SQL_Cmd = SQL_Cmd & "    CR.a_fadres1 AS CRFATURAADRES1, " & vbCrLf
-                SQL_Cmd = SQL_Cmd & "    CR.a_fadres2 AS CRFATURAADRES1, " & vbCrLf
+                SQL_Cmd = SQL_Cmd & "    CR.a_fadres2 AS CRFATURAADRES2, " & vbCrLf
                 SQL_Cmd = SQL_Cmd & "    CR.a_fadres3 AS CRFATURAADRES3, " & vbCrLf
                 SQL_Cmd = SQL_Cmd & "    CR.a_fsehir AS CRFATURASEHIR, " & vbCrLf
                 SQL_Cmd = SQL_Cmd & "    CR.a_vn AS VERGINO, " & vbCrLf
@@ -628,7 +629,7 @@ Partial Public Class FATURA_SAT_BAR
                 SQL_Cmd = SQL_Cmd & "    END AS ONCEKIBAKIYETUR," & vbCrLf
                 SQL_Cmd = SQL_Cmd & "    a_fcari AS FATURACARI , SM.a_fadres1 AS FATURAADRES1, SM.a_fadres2 AS FATURAADRES2, SM.a_fvno AS FATURAVERGINO, SM.a_fvda AS FATURAVERGIDAIRESI, "
                 SQL_Cmd = SQL_Cmd & "    CRADRES.a_adi AS SEVKADRESADI , CRADRES.a_adres1 AS SEVKADRES1, CRADRES.a_adres2 AS SEVKADRES2, CRADRES.a_adres3 AS SEVKADRES3," & vbCrLf
-                SQL_Cmd = SQL_Cmd & "    CRADRES.a_tel AS SEVKTEL, CRADRES.a_fax AS SEVKTEL , CRADRES.a_gsm SEVKGSM , CRADRES.a_pkod SEVKPKOD, CRADRES.a_sehir AS SEVKSEHIR ,  " & vbCrLf
+                SQL_Cmd = SQL_Cmd & "    CRADRES.a_tel AS SEVKTEL, CRADRES.a_fax AS SEVKFAX , CRADRES.a_gsm SEVKGSM , CRADRES.a_pkod SEVKPKOD, CRADRES.a_sehir AS SEVKSEHIR ,  " & vbCrLf
                 SQL_Cmd = SQL_Cmd & "    CRADRES.a_vdaire AS SEVKVERGIDAIRE , CRADRES.a_vnosu AS SEVKVERGINO ," & vbCrLf
                 SQL_Cmd = SQL_Cmd & "    STK.a_id AS STOKID, " & vbCrLf
                 SQL_Cmd = SQL_Cmd & "    STK.a_reftip AS STOKTUR, " & vbCrLf
