@@ -117,11 +117,11 @@ Partial Public Class FATURA_SAT_BAR
         SS.ShowDialog()
         If KKON.Text = X_YENI_KAYIT Then
             ' The header is created once the picker closes, even when nothing was chosen.
-            If EVRAK_EKLE() = False Then Exit Sub
+            If EVRAK_EKLE() = False Then SS.Dispose() : Exit Sub
         End If
         ' Several selected rows are added directly; a single pick only fills TextBox1, in the
         ' field the lookup mode asks for, and is added on Enter.
-        If SS.DGV1.SelectedRowsCount > 1 Then Secilenleri_Ekle(SS.DGV1) : Exit Sub
+        If SS.DGV1.SelectedRowsCount > 1 Then Secilenleri_Ekle(SS.DGV1) : SS.Dispose() : Exit Sub
         If SS.KOD = "" Then SS.Dispose() : TextBox1.Focus() : Exit Sub
         If ComboBox1.Text = Sozlukde_Bul("Stok Kodu", L_LISAN) Then TextBox1.Text = SS.KOD
         If ComboBox1.Text = Sozlukde_Bul("Barkod", L_LISAN) Then TextBox1.Text = SS.BARKOD
@@ -383,6 +383,8 @@ VARROW:
             For I = 0 To XGrid1.RowCount - 1
                 XGrid1.GridView1.SetRowCellValue(I, "sisko", 0)
             Next
+            T_TOPLAM_HESAPLA()
+            belge_toplam()
             BELGETUT = Val(V_SIL(Label5.Text))
             YENI_TUT = Val(V_SIL(TextBox24.Text))
             ' K_TUT is the amount to take off the document total. A target above the total makes
