@@ -144,7 +144,7 @@ Partial Public Class FATURA_SAT_BAR
         XGrid1.X_Kolon_Ekle("T", 57, "SeriLot", "a_selo", 80, 10, "", "", eyaz.eyazdll4.DGHC.Saga, True, False, Color.Turquoise, Color.Blue, DataGridViewColumnSortMode.NotSortable, P)
         XGrid1.X_Kolon_Ekle("T", 58, "Ötv Türü", "a_otvturu", 80, 10, "", "", eyaz.eyazdll4.DGHC.Sol, True, False, Color.Turquoise, Color.Blue, DataGridViewColumnSortMode.NotSortable, P)
         XGrid1.X_Kolon_Ekle("T", 59, "Opsiyon Günü", "sopsgun", 80, 10, "", "", eyaz.eyazdll4.DGHC.Saga, True, False, Color.Turquoise, Color.Blue, DataGridViewColumnSortMode.NotSortable, P)
-        XGrid1.X_Kolon_Ekle("T", 60, "Brm Fiy Kdvli", "sbrmfykdv", 80, 10, "", "##.###,#0", eyaz.eyazdll4.DGHC.Saga, True, False, Color.Turquoise, Color.Blue, DataGridViewColumnSortMode.NotSortable, P)
+        XGrid1.X_Kolon_Ekle("T", 60, "Brm Fiy Kdvli", "sbrmfykdv", 80, 10, "", "##,###.#0", eyaz.eyazdll4.DGHC.Saga, True, False, Color.Turquoise, Color.Blue, DataGridViewColumnSortMode.NotSortable, P)
 
         ' This call comes after every X_Kolon_Ekle. Keep any new column above it so the column
         ' exists when the call runs.
