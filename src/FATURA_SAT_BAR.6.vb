@@ -112,7 +112,7 @@ Partial Public Class FATURA_SAT_BAR
             SATIR.Item("sdovkur") = NULD(T, SATIRSAY, "sdovkur")
             ' Foreign-currency unit price without VAT: line total / (1 + VAT% / 100) / quantity.
             ' For example, 118 / 1.18 / 2 = 50.
-            SATIR.Item("sdovtutharic") = NULD(T, SATIRSAY, "sdovtut") / (1 + (NULD(T, SATIRSAY, "skdvo") / 100)) / NULD(T, SATIRSAY, "smik")
+            SATIR.Item("sdovtutharic") = If(NULD(T, SATIRSAY, "smik") <> 0, NULD(T, SATIRSAY, "sdovtut") / (1 + (NULD(T, SATIRSAY, "skdvo") / 100)) / NULD(T, SATIRSAY, "smik"), 0)
             SATIR.Item("sdovtutharic") = kurus(Val(SATIR.Item("sdovtutharic")), 2)
             SATIR.Item("a_indirim") = NULD(T, SATIRSAY, "a_indirim")
             SATIR.Item("a_gsisko") = NULD(T, SATIRSAY, "a_gsisko")
@@ -148,7 +148,7 @@ Partial Public Class FATURA_SAT_BAR
                 SATIR.Item("sbrmfiy") = NULD(T, SATIRSAY, "sfiyat")
             End If
             ' Unit price from the stored line amount: stutar 59 over quantity 2 gives 29.5.
-            SATIR.Item("sbrmfykdv") = NULD(T, SATIRSAY, "stutar") / NULD(T, SATIRSAY, "smik")
+            SATIR.Item("sbrmfykdv") = If(NULD(T, SATIRSAY, "smik") <> 0, NULD(T, SATIRSAY, "stutar") / NULD(T, SATIRSAY, "smik"), 0)
             SATIR.Item("a_reftip") = NULA(T, SATIRSAY, "a_reftip")
             SATIR.Item("MMSEV") = 0
             ' This overwrites the sopsgun value set earlier, so a_selo ends up holding the stock's
