@@ -296,11 +296,11 @@ Partial Public Class FATURA_SAT_BAR
                         Mak1$ += " " & Brmmik & " as a_sbrmmik, "
                         Mak1$ += " '" + Replace(NULA(TmpT1, TT1, "a_birim"), "'", "''") + "' as a_sbrm, "
                         Mak1$ += " " & 1 & " as a_sbrmcrp, "
-                        ' A zero parent price writes 0 instead of dividing by zero.
-                        If NULD(TmpT1, TT1, "ANA_SAFIY") = 0 Then
+                        ' A zero piece count writes 0 instead of dividing by zero.
+                        If Brmmik = 0 Then
                             Mak1$ += " " & 0 & " as a_sbrmfiy, "
                         Else
-                            Mak1$ += " " & BoyBrmmik / NULD(TmpT1, TT1, "ANA_SAFIY") & " as a_sbrmfiy, "
+                            Mak1$ += " " & BoyBrmmik / Brmmik & " as a_sbrmfiy, "
                         End If
                         Mak1$ += " N'" & Replace(TTAR.TR2UK(TextBox5.Text), "'", "''") & "' as a_tarih,"
                         Mak1$ += " 0 as a_cari_id,"
@@ -308,10 +308,10 @@ Partial Public Class FATURA_SAT_BAR
                         Mak1$ += " " & NULN(TmpT1, TT1, "a_ambar_id") & " as a_ambar_id,"
                         Mak1$ += " " & Brmmik & " as a_mik,"
                         ' Same zero guard as the unit-price field above.
-                        If NULD(TmpT1, TT1, "ANA_SAFIY") = 0 Then
+                        If Brmmik = 0 Then
                             Mak1$ += " " & 0 & " as a_brmfiy,"
                         Else
-                            Mak1$ += " " & BoyBrmmik / NULD(TmpT1, TT1, "ANA_SAFIY") & " as a_brmfiy,"
+                            Mak1$ += " " & BoyBrmmik / Brmmik & " as a_brmfiy,"
                         End If
                         Mak1$ += " 0 as a_kdv,"
                         Mak1$ += " 0 as a_kdvtut,"
@@ -423,11 +423,11 @@ Partial Public Class FATURA_SAT_BAR
                         Mak1$ += " " & Brmmik & " as a_sbrmmik, "
                         Mak1$ += " '" + Replace(NULA(TmpT1, TT1, "a_birim"), "'", "''") + "' as a_sbrm, "
                         Mak1$ += " " & 1 & " as a_sbrmcrp, "
-                        ' A zero parent price writes 0 instead of dividing by zero.
-                        If NULD(TmpT1, TT1, "ANA_SAFIY") = 0 Then
+                        ' A zero piece count writes 0 instead of dividing by zero.
+                        If Brmmik = 0 Then
                             Mak1$ += " " & 0 & " as a_sbrmfiy, "
                         Else
-                            Mak1$ += " " & BoyBrmmik / NULD(TmpT1, TT1, "ANA_SAFIY") & " as a_sbrmfiy, "
+                            Mak1$ += " " & BoyBrmmik / Brmmik & " as a_sbrmfiy, "
                         End If
                         Mak1$ += " N'" & Replace(TTAR.TR2UK(TextBox5.Text), "'", "''") & "' as a_tarih,"
                         Mak1$ += " 0 as a_cari_id,"
@@ -435,10 +435,10 @@ Partial Public Class FATURA_SAT_BAR
                         Mak1$ += " " & NULN(TmpT1, TT1, "a_ambar_id") & " as a_ambar_id,"
                         Mak1$ += " " & Brmmik & " as a_mik,"
                         ' Same zero guard as the unit-price field above.
-                        If NULD(TmpT1, TT1, "ANA_SAFIY") = 0 Then
+                        If Brmmik = 0 Then
                             Mak1$ += " " & 0 & " as a_brmfiy,"
                         Else
-                            Mak1$ += " " & BoyBrmmik / NULD(TmpT1, TT1, "ANA_SAFIY") & " as a_brmfiy,"
+                            Mak1$ += " " & BoyBrmmik / Brmmik & " as a_brmfiy,"
                         End If
                         Mak1$ += " 0 as a_kdv,"
                         Mak1$ += " 0 as a_kdvtut,"
