@@ -112,9 +112,11 @@ DNG4:
             K_TABLO = SQL_TABLO_2005(B_SQL, SQL, "T", False, False, False, False)
 
             ' The row is read back after the insert. If its a_cuser is not this user, another user
-            ' saved the same a_tur/a_id first, so control returns to DNG4 to draw a new id and
-            ' insert again.
+            ' saved the same a_tur/a_id first, so this user's row is deleted and control returns to
+            ' DNG4 to draw a new id and insert again.
             If NULN(K_TABLO, 0, "a_cuser") <> Val(KUL.KOD) Then
+                Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tper & "stkcmas WHERE a_tur = @TUR AND a_id = @ID AND a_cuser = @KUL AND a_kod = @KOD",
+                    "@TUR", CLng(Val(FTUR.Tag)), "@ID", CLng(Val(K_ID.Text)), "@KUL", CLng(Val(KUL.KOD)), "@KOD", TextBox7.Text)
                 GoTo DNG4
             Else
                 KKON.Text = X_ESKI_KAYIT
@@ -247,7 +249,7 @@ DNG4:
             dr("sdovkur") = NULD(kayit, sayac, "sdovkur")
             ' Per-unit foreign amount without VAT. Example: sdovtut 236, VAT 18, quantity 2 gives
             ' 236 / 1.18 / 2 = 100.00.
-            dr("sdovtutharic") = NULD(kayit, sayac, "sdovtut") / (1 + NULD(kayit, sayac, "skdvo") / 100) / NULD(kayit, sayac, "smik")
+            dr("sdovtutharic") = If(NULD(kayit, sayac, "smik") <> 0, NULD(kayit, sayac, "sdovtut") / (1 + NULD(kayit, sayac, "skdvo") / 100) / NULD(kayit, sayac, "smik"), 0)
             dr("sdovtutharic") = kurus(Val(dr("sdovtutharic")), 2)
 
             dr("a_indirim") = NULD(kayit, sayac, "a_indirim")
@@ -283,7 +285,7 @@ DNG4:
                 dr("sbrmfiy") = NULD(kayit, sayac, "sfiyat")
             End If
 
-            dr("sbrmfykdv") = NULD(kayit, sayac, "stutar") / NULD(kayit, sayac, "smik")
+            dr("sbrmfykdv") = If(NULD(kayit, sayac, "smik") <> 0, NULD(kayit, sayac, "stutar") / NULD(kayit, sayac, "smik"), 0)
             dr("a_reftip") = NULA(kayit, sayac, "a_reftip")
             dr("MMSEV") = 0
 
