@@ -295,7 +295,7 @@ Public Class FAT_IRS
         Dim table As New DataTable
         Dim KdvSifirFirmaSayisi As Long = 0
         Dim table2 As New DataTable
-        ' An exception leaves the loop with no message. Updates already run stay in place, and the
+        ' An exception leaves the loop and its message is shown. Updates already run stay in place, and the
         ' lists below are still refreshed.
         Try
             For i = 0 To DGV1.RowCount - 1
@@ -317,7 +317,7 @@ Public Class FAT_IRS
                         SQL2 = SQL2 & " SET "
                         SQL2 = SQL2 & " a_fattur = " & Val(FTUR.Tag) & ", "
                         SQL2 = SQL2 & " a_fatid  = " & Val(K_ID.Text) & " "
-                        SQL2 = SQL2 & " WHERE (a_tur =" & NULN(table2, t, "a_tur") & ") AND (a_id =" & NULN(table2, t, "a_id") & ")" & " AND (a_sira = " & NULN(table2, t, "a_sira") & " )"
+                        SQL2 = SQL2 & " WHERE (a_tur =" & NULN(table2, t, "a_tur") & ") AND (a_id =" & NULN(table2, t, "a_id") & ")" & " AND (a_sira = " & NULN(table2, t, "a_sira") & " or a_refsira =" & NULN(table2, t, "a_sira") & ")"
                         If SQL_KOS(SQL2, False) Then
                         End If
 
@@ -326,7 +326,7 @@ Public Class FAT_IRS
                         SQL2 = SQL2 & " SET "
                         SQL2 = SQL2 & " a_fattur = " & Val(FTUR.Tag) & ", "
                         SQL2 = SQL2 & " a_fatid  = " & Val(K_ID.Text) & " "
-                        SQL2 = SQL2 & " WHERE (a_tur =" & NULN(table2, t, "a_tur") & ") AND (a_id =" & NULN(table2, t, "a_id") & ")" & " AND (a_sira = " & NULN(table2, t, "a_sira") & " )"
+                        SQL2 = SQL2 & " WHERE (a_tur =" & NULN(table2, t, "a_tur") & ") AND (a_id =" & NULN(table2, t, "a_id") & ")" & " AND (a_sira = " & NULN(table2, t, "a_sira") & " or a_refsira =" & NULN(table2, t, "a_sira") & ")"
                         If SQL_KOS(SQL2, False) Then
                         End If
 
@@ -335,13 +335,14 @@ Public Class FAT_IRS
                         SQL2 = SQL2 & " SET "
                         SQL2 = SQL2 & " a_fattur = " & Val(FTUR.Tag) & ", "
                         SQL2 = SQL2 & " a_fatid  = " & Val(K_ID.Text) & " "
-                        SQL2 = SQL2 & " WHERE (a_tur =" & NULN(table2, t, "a_tur") & ") AND (a_id =" & NULN(table2, t, "a_id") & ")" & " AND (a_sira = " & NULN(table2, t, "a_sira") & " )"
+                        SQL2 = SQL2 & " WHERE (a_tur =" & NULN(table2, t, "a_tur") & ") AND (a_id =" & NULN(table2, t, "a_id") & ")" & " AND (a_sira = " & NULN(table2, t, "a_sira") & " or a_refsira =" & NULN(table2, t, "a_sira") & ")"
                         If SQL_KOS(SQL2, False) Then
                         End If
                     Next
                 End If
             Next
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         IRSALIYE_BUL_Faturali()
         IRSALIYE_BUL_Faturasiz()
@@ -423,7 +424,7 @@ Public Class FAT_IRS
                 End If
             Next
         Catch ex As Exception
-            ' Unlike linking, a failure here is shown. Updates run before the failure remain.
+            ' A failure here is shown. Updates run before the failure remain.
             MsgBox(ex.Message)
         End Try
         IRSALIYE_BUL_Faturali()
@@ -666,6 +667,7 @@ Public Class FAT_IRS
                 End If
             Next
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         ' Indexes are saved after the updates but before the requery, while the grids still hold
         ' the old rows.
@@ -690,6 +692,13 @@ Public Class FAT_IRS
         i = 0
         Dim KdvSifirFirmaSayisi As Long = 0
         Dim table2 As New DataTable
+
+        ' ONAY "1" marks an approved invoice. Nothing is unlinked from it.
+        If ONAY.Text = "1" Then
+            SORU("Uyarı", "Onaylanmış fatura değiştirilemez. ", "T")
+            TextBox1.Focus()
+            Exit Sub
+        End If
 
         Try
             For i = 0 To DGV2_D.RowCount - 1
@@ -739,6 +748,7 @@ Public Class FAT_IRS
                 End If
             Next
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         ' Indexes are saved after the updates but before the requery, while the grids still hold
         ' the old rows.
@@ -800,7 +810,7 @@ Public Class FAT_IRS
         SQL = SQL & " " & KUL.tfrm & "stok AS stok ON stkhdet.a_stok_id = stok.a_id"
         SQL = SQL & " WHERE "
         SQL = SQL & " (stkhdet.a_fattur = " & Val(FTUR.Tag) & ") "
-        SQL = SQL & " AND (stkhdet.a_fatid = " & Val(K_ID.Tag) & ")"
+        SQL = SQL & " AND (stkhdet.a_fatid = " & Val(K_ID.Text) & ")"
         SQL = SQL & " ORDER BY stkhdet.a_tur,stkhdet.a_id"
         table = SQL_TABLO(SQL, "T", False, False, False)
 
