@@ -17,8 +17,8 @@ Partial Public Class FIRMA
     Friend WithEvents TextBox27 As System.Windows.Forms.TextBox
 
     ''' <summary>
-    ''' Makes sure rows 1, 2 and 3 of TBL exist with their fixed codes and names, then writes a row
-    ''' count into the maxid table. Running it again changes no data except the modification user,
+    ''' Makes sure rows 1, 2 and 3 of TBL exist with their fixed codes and names, then writes the
+    ''' highest a_id into the maxid table. Running it again changes no data except the modification user,
     ''' date and time.
     ''' </summary>
     Public Sub odetur_guncelle(ByVal TBL As String)
@@ -120,17 +120,17 @@ Partial Public Class FIRMA
             SQL_KOS(SQL, False)
         End If
         SQL = ""
-        ' The count reads KUL.tfrm & "odetur" whatever TBL was passed. The three blocks above only
-        ' affect this count when TBL names that same table.
+        ' The highest id is read from KUL.tfrm & "odetur" whatever TBL was passed. The three blocks
+        ' above only affect it when TBL names that same table.
         SQL = "Select a_id"
         SQL += " FROM " & KUL.tfrm & "odetur"
         DT = SQL_TABLO(SQL)
         If DT.Rows.Count > 0 Then
             SQL = ""
             SQL = "Update " & KUL.tfrm & "maxid"
-            ' This stores the number of rows, not the highest a_id. For example, ids 1, 2, 3 and 7
-            ' give a_max = 4, not 7.
-            SQL += " set a_max = " & DT.Rows.Count & ""
+            ' This stores the highest a_id, not the number of rows. For example, ids 1, 2, 3 and 7
+            ' give a_max = 7, not 4.
+            SQL += " set a_max = " & Val(DT.Compute("MAX(a_id)", "").ToString()) & ""
             ' If no maxid row matches a_id 22 and a_tur 'KART', the update changes nothing and no
             ' row is created.
             SQL += " WHERE (a_id = 22) AND (a_tur = N'KART')"
