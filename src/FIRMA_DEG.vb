@@ -38,6 +38,8 @@ Public Class FIRMA_DEG
         If tbl1.Rows.Count = 0 Then
             SORU("Uyarı", "Lütfen bir firma ve çalışma dönemi seçiniz.", "T")
             ListBox1.Focus()
+            Button4.Enabled = True
+            Button3.Enabled = True
         Else
             '------------------------------------------------------------------
             Dim S1 As String = FKOD
@@ -63,7 +65,7 @@ Public Class FIRMA_DEG
             '------------------------------------------------------------------
             stsql = ""
             stsql = "SELECT a_userid, a_firma, a_depoid, a_kasaid, a_bankaid, a_perid, "
-            stsql = stsql & " a_onay, a_onaylar, a_silme, a_uyar, a_sfiyon, a_sfbseri, a_sfbno, a_sibseri, a_sibno, a_prnbas, a_prnson, "
+            stsql = stsql & " a_onay, a_onaylar, (SELECT a_rip FROM tbl_user WHERE tbl_user.a_id = tbl_userfrm.a_userid) AS a_rip, (SELECT a_tipi FROM tbl_user WHERE tbl_user.a_id = tbl_userfrm.a_userid) AS a_tipi, a_silme, a_uyar, a_sfiyon, a_sfbseri, a_sfbno, a_sibseri, a_sibno, a_prnbas, a_prnson, "
             stsql = stsql & " a_iisk, a_ikdv, a_ifiyat, a_fisk, a_fkdv, a_ffiyat, a_bbkod, a_sekler, a_sduzelt, a_ssiler, "
             stsql = stsql & " a_cekler, a_cduzelt, a_csiler, a_frmdiz, a_afbseri, a_afbno, a_otoyedek, a_yedekfiyat"
             stsql = stsql & " FROM tbl_userfrm"
@@ -148,12 +150,13 @@ Public Class FIRMA_DEG
             ' The default report folder is written only when no value is stored for parameter 121.
             If genel.RAP_YOL = "" Then
                 genel.SetProgramParametre(121, "C:\T-SET\RAPOR\", "")
+                genel.RAP_YOL = "C:\T-SET\RAPOR\"
             End If
             genel.F_ANA.Text = "[Ticari Set]  LannoLix Yazılım A.Ş.    Firma : " & FKK & "  " & KUL.FIRAD
             genel.F_ANA.MenuItem266.Text = "  Firma : " & FKK & "  " & KUL.FIRAD
             genel.F_ANA.Show()
             Me.Visible = False
-            ' The buttons are enabled again only at the end of this branch.
+            ' The buttons are enabled again at the end of each branch.
             Button4.Enabled = True
             Button3.Enabled = True
         End If
