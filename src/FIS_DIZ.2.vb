@@ -22,6 +22,7 @@ Partial Public Class FIS_DIZ
         If EXPR = 0 Then
             SORU("Uyarı", "Düzeltilmek istenilen kayıt seçilmemiş", "T")
             TextBox1.Focus()
+            Exit Sub
         End If
         TextBox6.Text = NULA(DGV1, DGV1.CurrentCell.RowIndex, "a_aciklama")
         ' The layout key kept in TextBox6.Tag drives the page query and all five section queries
