@@ -47,6 +47,7 @@ Partial Public Class FIS_DIZ
 
         Dim SQL, YAZI As String
         Dim ix, ex, vx As Integer
+        Dim KHATA As Boolean = False
         FARE(Me, 1)
 
         SQL = ""
@@ -103,8 +104,9 @@ Partial Public Class FIS_DIZ
                 ' is selected, and reordering the items changes the meaning of stored values.
                 SQL &= " " & ComboBox10.SelectedIndex & " "
                 SQL &= " )"
-                SQL_KOS(SQL)
+                If Not SQL_KOS(SQL) Then KHATA = True
             Catch ex0 As Exception
+                KHATA = True
             End Try
         Next ix
         For ix = 0 To TGrid_B.DGV.Rows.Count - 1
@@ -130,9 +132,9 @@ Partial Public Class FIS_DIZ
                 SQL &= " " & Val(V_SIL(Tsayi1.TextBox1.Text)) & ", "
                 SQL &= " " & ComboBox10.SelectedIndex & " "
                 SQL &= " )"
-                SQL_KOS(SQL)
+                If Not SQL_KOS(SQL) Then KHATA = True
             Catch ex0 As Exception
-
+                KHATA = True
             End Try
         Next ix
         For ix = 0 To TGrid_C.DGV.Rows.Count - 1
@@ -158,8 +160,9 @@ Partial Public Class FIS_DIZ
                 SQL &= " " & Val(V_SIL(Tsayi1.TextBox1.Text)) & ", "
                 SQL &= " " & ComboBox10.SelectedIndex & " "
                 SQL &= " )"
-                SQL_KOS(SQL)
+                If Not SQL_KOS(SQL) Then KHATA = True
             Catch ex0 As Exception
+                KHATA = True
             End Try
         Next ix
         For ix = 0 To TGrid_D.DGV.Rows.Count - 1
@@ -185,8 +188,9 @@ Partial Public Class FIS_DIZ
                 SQL &= " " & Val(V_SIL(Tsayi1.TextBox1.Text)) & ", "
                 SQL &= " " & ComboBox10.SelectedIndex & " "
                 SQL &= " )"
-                SQL_KOS(SQL)
+                If Not SQL_KOS(SQL) Then KHATA = True
             Catch ex0 As Exception
+                KHATA = True
             End Try
         Next ix
         For ix = 0 To TGrid_E.DGV.Rows.Count - 1
@@ -212,14 +216,18 @@ Partial Public Class FIS_DIZ
                 SQL &= " " & Val(V_SIL(Tsayi1.TextBox1.Text)) & ", "
                 SQL &= " " & ComboBox10.SelectedIndex & " "
                 SQL &= " )"
-                SQL_KOS(SQL)
+                If Not SQL_KOS(SQL) Then KHATA = True
             Catch ex0 As Exception
-
+                KHATA = True
             End Try
         Next ix
 
         FARE(Me, 0)
-        SORU("Bilgi", "Belge şablonu saklandı", "T")
+        If KHATA Then
+            SORU("Uyarı", "Belge şablonu satırlarının bir kısmı saklanamadı", "T")
+        Else
+            SORU("Bilgi", "Belge şablonu saklandı", "T")
+        End If
 
         ' Remember the current rows of DGV0 and DGV1 so the selection can be put back after the
         ' lists are read again. A missing current cell throws, and the row falls back to 0.
