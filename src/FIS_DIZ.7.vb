@@ -21,10 +21,12 @@ Partial Public Class FIS_DIZ
         SQL_EE = "Select a_id"
         SQL_EE = SQL_EE + " FROM " + KUL.tfrm + "fisdiz"
         SQL_EE = SQL_EE + " GROUP BY a_id"
-        ' Nothing here checks fisdizmas for rows already moved, so every run adds another master
-        ' and detail set under fresh a_kid values.
+        ' A document type that already has a master row in fisdizmas is skipped, so a second run
+        ' adds no new master or detail set.
         DT0 = SQL_TABLO(SQL_EE, "T", False, False, False)
         For T_N = 0 To DT0.Rows.Count - 1
+            DT2 = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_kid FROM " + KUL.tfrm + "fisdizmas WHERE a_tur = @TUR", "@TUR", CLng(NULN(DT0, T_N, "a_id")))
+            If DT2.Rows.Count > 0 Then Continue For
             SQL_EE = ""
 
             SQL_EE = "SELECT MAX(a_kid) AS EB"
