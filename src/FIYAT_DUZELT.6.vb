@@ -44,7 +44,7 @@ Partial Public Class FIYAT_DUZELT
                 S_Sql += " a_malim = N'" & HL_LISTE1.T_Kod.Text.Replace("'", "''") & "',"
                 S_Sql += " a_muser = N'" & KUL.KOD & "',"
                 S_Sql += " a_mdate = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & "',"
-                S_Sql += " a_mtime = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.Date.ToShortTimeString & "'"
+                S_Sql += " a_mtime = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.ToShortTimeString & "'"
                 S_Sql += " WHERE(a_id = " & NULN(XGrid1, S_AKTAR, "a_id") & ")"
                 If SQL_KOS(S_Sql, False) Then
                     S_KONTROL += 1
@@ -87,7 +87,7 @@ Partial Public Class FIYAT_DUZELT
                 S_Sql += " a_msatis = N'" & HL_LISTE2.T_Kod.Text.Replace("'", "''") & "',"
                 S_Sql += " a_muser  = N'" & KUL.KOD & "',"
                 S_Sql += " a_mdate  = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & "',"
-                S_Sql += " a_mtime = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.Date.ToShortTimeString & "'"
+                S_Sql += " a_mtime = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.ToShortTimeString & "'"
                 S_Sql += " WHERE(a_id = " & NULN(XGrid1, S_AKTAR, "a_id") & ")"
                 If SQL_KOS(S_Sql, False) Then
                     S_KONTROL += 1
@@ -397,7 +397,7 @@ Partial Public Class FIYAT_DUZELT
                 S_Sql += " a_grup5 = N'" & ComboBox4.Text.Replace("'", "''") & "', "
                 S_Sql += " a_muser = N'" & KUL.KOD & "',"
                 S_Sql += " a_mdate = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & "',"
-                S_Sql += " a_mtime = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.Date.ToShortTimeString & "'"
+                S_Sql += " a_mtime = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.ToShortTimeString & "'"
                 S_Sql += " WHERE(a_id = " & NULN(XGrid1, S_AKTAR, "a_id") & ")"
                 If SQL_KOS(S_Sql, False) Then
                     S_KONTROL += 1
@@ -426,7 +426,7 @@ Partial Public Class FIYAT_DUZELT
                 S_Sql += " a_grup6 = N'" & ComboBox5.Text.Replace("'", "''") & "', "
                 S_Sql += " a_muser = N'" & KUL.KOD & "',"
                 S_Sql += " a_mdate = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & "',"
-                S_Sql += " a_mtime = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.Date.ToShortTimeString & "'"
+                S_Sql += " a_mtime = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.ToShortTimeString & "'"
                 S_Sql += " WHERE(a_id = " & NULN(XGrid1, S_AKTAR, "a_id") & ")"
                 If SQL_KOS(S_Sql, False) Then
                     S_KONTROL += 1
