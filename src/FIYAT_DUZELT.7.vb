@@ -30,7 +30,7 @@ Partial Public Class FIYAT_DUZELT
 
             SORGU &= " a_muser = N'" & KUL.KOD & "',"
             SORGU &= " a_mdate = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & "',"
-            SORGU &= " a_mtime = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.Date.ToShortTimeString & "'"
+            SORGU &= " a_mtime = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.ToShortTimeString & "'"
             SORGU &= " WHERE(a_id = " & NULN(XGrid1, i, "a_id") & ")"
             ' y counts only the statements that SQL_KOS reports as successful, so the final
             ' message can be lower than the number of selected rows.
@@ -70,7 +70,7 @@ GECE:
 
             SORGU &= " a_muser = N'" & KUL.KOD & "',"
             SORGU &= " a_mdate = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & "',"
-            SORGU &= " a_mtime = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.Date.ToShortTimeString & "'"
+            SORGU &= " a_mtime = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.ToShortTimeString & "'"
             SORGU &= " WHERE(a_id = " & NULN(XGrid1, i, "a_id") & ")"
             If SQL_KOS(SORGU) = True Then
                 y = y + 1
@@ -239,7 +239,7 @@ GECE:
             SORGU &= " a_puan    = " & Tsayi4.D_Deger & ", "
             SORGU &= " a_muser   =  " & Val(KUL.KOD) & " ,"
             SORGU &= " a_mdate   = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & "',"
-            SORGU &= " a_mtime   = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.Date.ToShortTimeString & "'"
+            SORGU &= " a_mtime   = N'" & TTAR.TR2UK(Now.Date.ToShortDateString) & " " & Now.ToShortTimeString & "'"
             SORGU &= " WHERE(a_id = " & STKID & ")"
             SQL_KOS(SORGU)
 GECE:
@@ -454,7 +454,7 @@ GECE:
             SORGU = SORGU & " a_onem    = '" & SQL_METIN(ComboBox23.Text) & "', "
             SORGU = SORGU & " a_muser   = " & Val(KUL.KOD) & " ,"
             SORGU = SORGU & " a_mdate   = '" & TTAR.TR2UK(TTAR.TARIH) & "', "
-            SORGU = SORGU & " a_mtime   = '" & TTAR.TR2UK(TTAR.TARIH) & " " & Now.Date.ToShortTimeString & "' "
+            SORGU = SORGU & " a_mtime   = '" & TTAR.TR2UK(TTAR.TARIH) & " " & Now.ToShortTimeString & "' "
             SORGU = SORGU & " WHERE "
             ' The warehouse id is read from characters 200 to 209 of the combo text, so the list
             ' items must carry it at that offset. Val of a blank slice gives 0.
@@ -477,10 +477,10 @@ GECE:
                 SORGU = SORGU & " '" & SQL_METIN(ComboBox23.Text) & "' , "
                 SORGU = SORGU & " " & Val(KUL.KOD) & " , "
                 SORGU = SORGU & " '" & TTAR.TR2UK(TTAR.TARIH) & "' , "
-                SORGU = SORGU & " '" & TTAR.TR2UK(TTAR.TARIH) & " " & Now.Date.ToShortTimeString & "' , "
+                SORGU = SORGU & " '" & TTAR.TR2UK(TTAR.TARIH) & " " & Now.ToShortTimeString & "' , "
                 SORGU = SORGU & " " & Val(KUL.KOD) & " , "
                 SORGU = SORGU & " '" & TTAR.TR2UK(TTAR.TARIH) & "' , "
-                SORGU = SORGU & " '" & TTAR.TR2UK(TTAR.TARIH) & " " & Now.Date.ToShortTimeString & "' , "
+                SORGU = SORGU & " '" & TTAR.TR2UK(TTAR.TARIH) & " " & Now.ToShortTimeString & "' , "
                 SORGU = SORGU & " " & 0 & "  "
                 SORGU = SORGU & " ) "
                 SQL_KOS_2005(B_SQL, SORGU)
