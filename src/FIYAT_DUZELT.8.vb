@@ -372,7 +372,7 @@ BARKOD2:
 
         ' F5 turns a price typed into a discount column into a percentage of that column's base
         ' price. For example, base 80 and typed 60 give 100*60/80 = 75, so 25 is stored. With a
-        ' base of 0 the Double division yields Infinity, or NaN for 0/0, rather than an exception.
+        ' base of 0 no percentage is computed and the typed value stays in the cell.
         If e.KeyCode = Keys.F5 Then
             ' Commits the typed value first, so the read below sees it rather than the old cell
             ' value.
@@ -409,9 +409,11 @@ BARKOD2:
                     Exit Sub
             End Select
 
-            YENI = 100 * SONUC / ESKI
-            YENI = 100 - YENI
-            XGrid1.GridView1.SetRowCellValue(XGrid1.X_Secili_Satir, FName, YENI)
+            If ESKI <> 0 Then
+                YENI = 100 * SONUC / ESKI
+                YENI = 100 - YENI
+                XGrid1.GridView1.SetRowCellValue(XGrid1.X_Secili_Satir, FName, YENI)
+            End If
         End If
 
         ' Navigation and Enter keys never mark the row as edited.
