@@ -87,7 +87,7 @@ Public Class FListe_Y
         SQLStr &= " WHERE (" & KUL.tfrm & "flistem.a_id <> 0 ) AND "
         ' Backslash and quote are both doubled so the group value stays literal text inside the
         ' MySQL string.
-        SQLStr &= "  (" & KUL.tfrm & "flistem.a_c_id = " & CStr(Cari_Id) & " OR " & KUL.tfrm & "flistem.a_hgrp = '" & Replace(Replace(Hgrp, "\", "\\"), "'", "''") & "') "
+        SQLStr &= "  (" & KUL.tfrm & "flistem.a_c_id = " & CStr(Cari_Id) & " OR (" & KUL.tfrm & "flistem.a_hgrp = '" & Replace(Replace(Hgrp, "\", "\\"), "'", "''") & "' AND " & KUL.tfrm & "flistem.a_hgrp <> '')) "
         SQLTbl = SQL_TABLO(B_SQL, SQLStr, "T", False, False, False)
         DGV1.DataSource = SQLTbl
 
