@@ -572,5 +572,6 @@ Public Class FR_VeriTablo
         End Select
 
         BF.ShowDialog()
+        BF.Dispose()
     End Sub
 End Class
