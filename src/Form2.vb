@@ -69,7 +69,7 @@ Public Class Form2
         BasTarih = Now
         Dim i As Integer = 0
         Dim x As Double = 0
-        For i = 1 To Me.GridView1.RowCount - 1
+        For i = 0 To Me.GridView1.RowCount - 1
             ' The total is worked out before price and quantity are raised. For example, at i = 3
             ' with price 10 and quantity 2, the total is 20, then price becomes 13 and quantity 5.
             ' Repeated clicks therefore change the inputs.
@@ -87,7 +87,7 @@ Public Class Form2
         BasTarih = Now
         Dim i As Integer = 0
         Dim x As Double = 0
-        For i = 1 To Me.XGrid1.RowCount - 1
+        For i = 0 To Me.XGrid1.RowCount - 1
             ' Same steps in the same order as Button2_Click, so the two timings compare the same
             ' work.
             x = Me.XGrid1.X_NULD(i, "a_sfiyat") * Me.XGrid1.X_NULD(i, "a_kalan")
