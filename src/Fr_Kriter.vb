@@ -50,6 +50,8 @@ Public Class Fr_Kriter
 
         A = ""
 
+        K_SQL = K_SQL.Replace(Chr(13), " ").Replace(Chr(10), " ").Replace(Chr(9), " ")
+
         For ES = 1 To Len(K_SQL)
 
             If Mid(K_SQL, ES, 1) <> " " Then
@@ -370,7 +372,7 @@ Public Class Fr_Kriter
                 Tmetin2.Visible = True
             End If
 
-        ElseIf A = "System.Int32" Or A = "System.Int64" Or A = "System.Double" Then
+        ElseIf A = "System.Int32" Or A = "System.Int64" Or A = "System.Double" Or A = "System.Decimal" Or A = "System.Int16" Or A = "System.Boolean" Then
             TNsayi1.Location = New Point(335, 29)
             TNsayi2.Location = New Point(440, 29)
             TNsayi1.Visible = True
@@ -567,7 +569,7 @@ Public Class Fr_Kriter
                 Case "System.String"
                     SQL = SQL & " a_deg1  = N'" & SQL_Tirnak(ilk_text.Text) & "' , "
                     SQL = SQL & " a_deg2  = N'" & SQL_Tirnak(son_text.Text) & "' , "
-                Case "System.Int32"
+                Case "System.Int32", "System.Int64"
                     SQL = SQL & " a_deg1  = N'" & SQL_Tirnak(ilk_say.TextBox1.Text) & "' , "
                     SQL = SQL & " a_deg2  = N'" & SQL_Tirnak(son_say.TextBox1.Text) & "' , "
                 Case "System.Double"
@@ -596,7 +598,7 @@ Public Class Fr_Kriter
             Case "System.String"
                 DGV1.Item("a_deg1", S).Value = ilk_text.Text
                 DGV1.Item("a_deg2", S).Value = son_text.Text
-            Case "System.Int32"
+            Case "System.Int32", "System.Int64"
                 DGV1.Item("a_deg1", S).Value = ilk_say.TextBox1.Text
                 DGV1.Item("a_deg2", S).Value = son_say.TextBox1.Text
             Case "System.Double"
@@ -614,12 +616,15 @@ Public Class Fr_Kriter
                 Case "System.String"
                     DGV1.Item("a_deg1", S).Value = ilk_CB.SelectedValue
                     DGV1.Item("a_deg2", S).Value = son_CB.SelectedValue
-                Case "System.Int32"
+                Case "System.Int32", "System.Int64"
                     DGV1.Item("a_deg1", S).Value = Val(ilk_CB.SelectedValue)
                     DGV1.Item("a_deg2", S).Value = Val(son_CB.SelectedValue)
                 Case "System.Double"
                     DGV1.Item("a_deg1", S).Value = Val(ilk_CB.SelectedValue)
                     DGV1.Item("a_deg2", S).Value = Val(son_CB.SelectedValue)
+                Case "System.DateTime"
+                    DGV1.Item("a_deg1", S).Value = ilk_CB.SelectedValue
+                    DGV1.Item("a_deg2", S).Value = son_CB.SelectedValue
                 Case Else
 
             End Select
@@ -641,6 +646,8 @@ Public Class Fr_Kriter
         Dim A As String = ""
         Dim DT As New DataTable
         Dim DT1 As New DataTable
+
+        If e.RowIndex < 0 OrElse DGV1.CurrentCell Is Nothing Then Exit Sub
 
         GroupBox1.Visible = True
         TextBox1.Enabled = True
@@ -697,7 +704,7 @@ Public Class Fr_Kriter
                     End Try
                 End If
 
-            Case "System.Int32"
+            Case "System.Int32", "System.Int64"
                 ilk_say.TextBox1.Text = NULA(DGV1, DGV1.CurrentCell.RowIndex, "a_deg1")
                 son_say.TextBox1.Text = NULA(DGV1, DGV1.CurrentCell.RowIndex, "a_deg2")
                 If TextBox1.Text <> "" Then
@@ -787,7 +794,7 @@ Public Class Fr_Kriter
                         ilk_text.Size = New Size(542, 22)
                         ilk_text.Visible = True
                     End If
-                Case "System.Int32"
+                Case "System.Int32", "System.Int64"
                     If CB3.Text = "Aralık" Then
                         ilk_say.Location = New Point(6, 151)
                         son_say.Location = New Point(280, 151)
