@@ -272,7 +272,7 @@ Partial Module genel
                         ' field after it.
                         SS = CSKOD & New String(CChar(CDOLG), 20 - Len(CSKOD))
                     Else        '20 Karakter ise değiştirmiyor..
-                        SS = CSKOD.ToString()
+                        SS = Left(CSKOD.ToString(), 20)
                     End If
                     CSMIK = NULD(SDT, nSKA, "smik")
                     If Len(CSMIK.ToString) < 10 Then
@@ -280,13 +280,13 @@ Partial Module genel
                         ' "12.5" plus six spaces.
                         SM = CSMIK & New String(CChar(CDOLG), 10 - Len(CSMIK.ToString()))
                     Else        '10 Karakter ise değiştirmiyor..
-                        SM = CSMIK.ToString()
+                        SM = Left(CSMIK.ToString(), 10)
                     End If
                     CSFIY = NULD(SDT, nSKA, "sbrmfiy")
                     If Len(CSFIY.ToString) < 10 Then
                         SF = CSFIY & New String(CChar(CDOLG), 10 - Len(CSFIY.ToString()))
                     Else        '10 Karakter ise değiştirmiyor..
-                        SF = CSFIY.ToString()
+                        SF = Left(CSFIY.ToString(), 10)
                     End If
                     '+++++ İsko(2).Haneye Tamamlanıyor..
                     CSISKO = NULD(SDT, nSKA, "sisko")
@@ -294,7 +294,7 @@ Partial Module genel
                         ' The discount gets only two characters: 5 becomes "5 ".
                         SI = CSISKO & New String(CChar(CDOLG), 2 - Len(CSISKO.ToString()))
                     Else        '2 Karakter ise değiştirmiyor..
-                        SI = CSISKO.ToString()
+                        SI = Left(CSISKO.ToString(), 2)
                     End If
                     KareBarkod(ii) = KareBarkod(ii) & SS & SM & SF & SI
                 End If
