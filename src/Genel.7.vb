@@ -220,9 +220,9 @@ Partial Module genel
             Sorgu += " N'" & "" & "' as a_durum,"
             Sorgu += " N'" & NULA(Dt, 0, "a_sbrm").Replace("'", "''") & "' as a_sbrm,"
             Sorgu += " " & NULD(Dt, 0, "a_sbrmcrp") & " as a_sbrmcrp,"
-            ' Unlike a_mik, a_sbrmmik here is copied from the original line, not from the
-            ' component.
-            Sorgu += " " & NULD(Dt, 0, "a_sbrmmik") & " as a_sbrmmik,"
+            ' Like a_mik, a_sbrmmik here is taken from the component, not from the
+            ' original line.
+            Sorgu += " " & NULD(DtAsorti, sn, "a_miktar") & " as a_sbrmmik,"
             Sorgu += " " & NULD(Dt, 0, "a_sbrmfiy") & " as a_sbrmfiy,"
             Sorgu += " " & NULN(Dt, 0, "a_did") & " as a_did,"
             Sorgu += " " & NULD(Dt, 0, "a_dtut") & " as a_dtut,"
