@@ -105,7 +105,8 @@ Public Class HAREKETTUR
             sorgu = sorgu & " N'" & KUL.KOD & "' as a_muser,"
             sorgu = sorgu & " N'" & TTAR.TR2UK(DateTime.Now.ToShortDateString) & "' as a_mdate,"
             sorgu = sorgu & " N'" & DateTime.Now.ToShortTimeString & "' as a_mtime"
-            If SQL_KOS(sorgu) = True Then
+            If SQL_KOS(sorgu) = False Then
+                Exit Sub
             End If
             ' When TextBox3 holds 1 the form hides after saving instead of clearing for the next
             ' entry.
@@ -179,6 +180,11 @@ Public Class HAREKETTUR
         TBL5 = SQL_TABLO(sorgu, "T", False, False, False)
         If TBL5.Rows.Count <> 0 Then
             SORU("Uyarı", "Kullanımda olan bir kaydı silemezsiniz.", "T")
+            TextBox1.Focus() : Exit Sub
+        End If
+
+        If K_ID.Text = "1" Or K_ID.Text = "2" Then
+            SORU("Dikkat", "Bu kayıt Sistem Tarafından Açılmıştır Değiştiremezsiniz!!!", "T")
             TextBox1.Focus() : Exit Sub
         End If
 
