@@ -225,7 +225,7 @@ Public Class HL_LISTE
             Case "AVUKAT_Y"
                 TABLO = KUL.tfrm & "avukat"
             Case Else
-                TABLO = "cari"
+                TABLO = KUL.tfrm & "cari"
         End Select
         If TABLO = KUL.tfrm & "cari" Then
             Dim DC As New DataTable
