@@ -277,10 +277,11 @@ Partial Public Class IDEF_ISLEM
         SQL = SQL + " FROM " + tper + "idefter "
         SQL = SQL + " WHERE a_tur=" & Val(FTUR.Tag) & " AND a_id=" & Val(K_ID.Text) & ";"
         ' The form is cleared only if the delete reports success.
-        If SQL_KOS(SQL) = True Then Button11_Click(sender, e)
+        If SQL_KOS(SQL) = False Then Exit Sub
+        Button11_Click(sender, e)
 
-        ' This branch runs whether or not the delete succeeded; when it did and CheckBox1 is
-        ' ticked, Button11_Click runs a second time.
+        ' This branch runs only after the delete succeeded; when CheckBox1 is ticked,
+        ' Button11_Click runs a second time.
         If CheckBox1.Checked = False Then
             Button2_Click(sender, e)
             TabControl1.SelectedTab = TabControl1.TabPages(0)
