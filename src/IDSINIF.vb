@@ -20,10 +20,13 @@ Public Class IDSINIF
         Dim SORGU As String
         Dim D_TABLO As New DataTable
         K_ID.Tag = ""
-        ' With an empty code, Find only fills in a code from TSAY and does not query. Mode and
-        ' K_ID stay as they were.
+        ' With an empty code, Find only fills in a code from TSAY and does not query. The screen
+        ' switches to new mode and K_ID is cleared.
         If Trim(TextBox1.Text) = "" Then
             TextBox1.Text = TSAY.MAX_idsinif(0)
+            KKON.Text = X_YENI_KAYIT
+            KKON.ForeColor = Color.Green
+            K_ID.Text = ""
         Else
             SORGU = ""
             SORGU = "Select " & ALANLAR
@@ -233,7 +236,7 @@ Public Class IDSINIF
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim D_TABLO As New DataTable
-        Dim SORGU As String = "SELECT a_kod, a_adi, N'" & KUL.FIRAD & "' as firma"
+        Dim SORGU As String = "SELECT a_kod, a_adi, N'" & Replace(KUL.FIRAD, "'", "''") & "' as firma"
         SORGU += " FROM dbo." & KUL.tfrm & "idsinif"
         D_TABLO = SQL_TABLO(SORGU, "VERI", True, True, True)
         Dim FRA As New FR_Goster
