@@ -155,6 +155,7 @@ Partial Public Class IRSALIYE_AL
         EKN.FTUR.Tag = FTUR.Tag
         EKN.not_oku()
         EKN.ShowDialog()
+        EKN.Dispose()
         TextBox7.Focus()
     End Sub
     Private Sub TextBox20_GotFocus(sender As Object, e As EventArgs) Handles TextBox20.GotFocus
