@@ -453,7 +453,7 @@ Partial Public Class IRSALIYE_AL
             sSQL = sSQL & " tbl_fatklm ON " & KUL.tper & "stkhmas.a_gc = tbl_fatklm.a_gc AND " & KUL.tper & "stkhmas.a_tur = tbl_fatklm.a_tur AND "
             sSQL = sSQL & " " & KUL.tper & "stkhmas.a_id = tbl_fatklm.a_id INNER JOIN "
             sSQL = sSQL & " " & KUL.tfrm & "stok ON tbl_fatklm.a_stok_id = " & KUL.tfrm & "stok.a_id "
-            sSQL = sSQL & " WHERE     (" & KUL.tper & "stkhmas.a_tur = " & Val(FTUR.Tag) & ") AND (" & KUL.tper & "stkhmas.a_id = " & Val(K_ID.Text) & ") "
+            sSQL = sSQL & " WHERE     (" & KUL.tper & "stkhmas.a_tur = " & Val(FTUR.Tag) & ") AND (" & KUL.tper & "stkhmas.a_id = " & Val(K_ID.Text) & ") AND (tbl_fatklm.a_user = " & KUL.KOD & ") "
             sSQL = sSQL & " ORDER BY tbl_fatklm.a_sira"
 
             dt_yaz = SQL_TABLO(sSQL, "VERI", True, True, True)
