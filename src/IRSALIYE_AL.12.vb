@@ -257,11 +257,11 @@ Partial Public Class IRSALIYE_AL
 
         ' Index 0 filters by the current line's stock, 1 by the supplier in TextBox19.Tag, and
         ' 2 by both. Any other index adds no filter. Indexes 0 and 2 read XGrid1.CurrentCell,
-        ' so the grid needs a current row.
-        If ComboBox5.SelectedIndex = 0 Then Sql = Sql & " AND (" & KUL.tper & "sipdet.a_stok_id = " & XGrid1.X_NULN(XGrid1.CurrentCell.RowIndex, "sid") & ") "
+        ' and when the grid has no current row the stock id is taken as 0.
+        If ComboBox5.SelectedIndex = 0 Then Sql = Sql & " AND (" & KUL.tper & "sipdet.a_stok_id = " & If(XGrid1.CurrentCell Is Nothing, 0, XGrid1.X_NULN(XGrid1.CurrentCell.RowIndex, "sid")) & ") "
         If ComboBox5.SelectedIndex = 1 Then Sql = Sql & " AND (" & KUL.tper & "sipdet.a_cari_id = " & Val(TextBox19.Tag) & ")"
         If ComboBox5.SelectedIndex = 2 Then
-            Sql = Sql & " AND (" & KUL.tper & "sipdet.a_stok_id = " & XGrid1.X_NULN(XGrid1.CurrentCell.RowIndex, "sid") & ") "
+            Sql = Sql & " AND (" & KUL.tper & "sipdet.a_stok_id = " & If(XGrid1.CurrentCell Is Nothing, 0, XGrid1.X_NULN(XGrid1.CurrentCell.RowIndex, "sid")) & ") "
             Sql = Sql & " AND (" & KUL.tper & "sipdet.a_cari_id = " & Val(TextBox19.Tag) & ")"
         End If
         Sql = Sql & " ORDER BY " & KUL.tper & "sipdet.a_tarih, " & KUL.tper & "sipdet.a_sirano"
