@@ -343,6 +343,7 @@ Partial Public Class IRSALIYE_AL
         stmt = stmt & " FROM " & KUL.tper & "stkgdet"
         stmt = stmt & " WHERE  (a_tur = " & Val(Me.FTUR.Tag) & ") AND (a_id = " & Val(Me.K_ID.Text) & ") AND (a_sira = " & Me.XGrid1.X_NULN(RowHandle, "sira") & ")"
         TBLa = eyaz.eyazdll4.SQL_TABLO(stmt, "T", False, False, False)
+        If eyaz.eyazdll4.NULD(TBLa, 0, "a_mik") = 0 OrElse eyaz.eyazdll4.NULD(TBLa, 0, "a_sbrmcrp") = 0 Then Exit Sub
 
         stmt = ""
         stmt = "SELECT   a_tur, a_id, a_sira, a_tarih, a_teslim, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isk1, a_isk2, a_isktut, a_otv, a_otvtut, a_tutar, "
