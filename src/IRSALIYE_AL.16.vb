@@ -171,7 +171,8 @@ Partial Public Class IRSALIYE_AL
                     SQL = SQL & " " & NULD(Tablo0, 0, "a_dkur") & " as a_dkur,"
                     SQL = SQL & " " & NULD(Tablo0, 0, "a_dtut") & " as a_dtut,"
                     SQL = SQL & " " & NULD(Tablo0, 0, "a_sube_id") & " as a_sube_id;"
-                    If SQL_KOS(SQL) Then
+                    If Not SQL_KOS(SQL) Then
+                        Exit Sub
                     End If
 
                     ' Each uninvoiced line is relinked in both stkgdet and stkhdet by the note's
@@ -184,7 +185,8 @@ Partial Public Class IRSALIYE_AL
                         SQL = SQL & " a_fattur = " & G_Tur & ", "
                         SQL = SQL & " a_fatid  = " & FF1 & " "
                         SQL = SQL & " WHERE (a_tur =" & NULN(Tablo, Sira, "a_tur") & ") AND (a_id =" & NULN(Tablo, Sira, "a_id") & ") AND (a_sira =" & NULN(Tablo, Sira, "a_sira") & ")"
-                        If SQL_KOS(SQL, False) Then
+                        If Not SQL_KOS(SQL) Then
+                            Exit Sub
                         End If
 
                         SQL = ""
@@ -193,7 +195,8 @@ Partial Public Class IRSALIYE_AL
                         SQL = SQL & " a_fattur = " & G_Tur & ", "
                         SQL = SQL & " a_fatid  = " & FF1 & " "
                         SQL = SQL & " WHERE (a_tur =" & NULN(Tablo, Sira, "a_tur") & ") AND (a_id =" & NULN(Tablo, Sira, "a_id") & ") AND (a_sira =" & NULN(Tablo, Sira, "a_sira") & ")"
-                        If SQL_KOS(SQL, False) Then
+                        If Not SQL_KOS(SQL) Then
+                            Exit Sub
                         End If
                     Next
 
@@ -224,9 +227,10 @@ Partial Public Class IRSALIYE_AL
                 End If
             End If
         Catch ex As Exception
-
+            MKUTU(ex.Message, "T", "Uyarı")
+            Exit Sub
         End Try
-        ' Reached on success, on the silent exits inside the Try and after a caught error.
+        ' Reached on success and on the silent exits inside the Try.
         GroupBox4.Visible = False
 
     End Sub
