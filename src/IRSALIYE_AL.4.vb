@@ -46,6 +46,8 @@ Partial Public Class IRSALIYE_AL
         End If
         ' A zero exchange rate becomes 1 before sdovtut is divided by it.
         If XGrid1.X_NULD(SATIR, "sdovkur") = 0 Then XGrid1.GridView1.SetRowCellValue(SATIR, "sdovkur", 1)
+        ' A zero unit multiplier becomes 1 before sbrmfiy is divided by it.
+        If XGrid1.X_NULD(SATIR, "sbrmcarp") = 0 Then XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmcarp", 1)
 
         ' Quantity and price are moved to the base unit. Two boxes with multiplier 12 give smik
         ' 24, and a box price of 60 gives sfiyat 5.
