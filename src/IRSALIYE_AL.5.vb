@@ -105,8 +105,12 @@ Partial Public Class IRSALIYE_AL
                 sql = sql + " WHERE a_tur = " & Val(FTUR.Tag) & " AND a_id = " & Val(K_ID.Text) & ""
                 If SQL_KOS(sql, False) Then
                     durum = True
+                Else
+                    durum = False
                 End If
 
+            Else
+                durum = False
             End If
         End If
         Return durum
