@@ -46,7 +46,7 @@ Partial Public Class IRSALIYE_AL
         S = S & "  FROM          " & eyazdll4.KUL.tper & "stkgdet AS " & eyazdll4.KUL.tper & "stkgdet_1"
         ' Counts detail rows whose invoice reference differs from the note's own type and ID, so
         ' those rows are treated as already invoiced.
-        S = S & "  WHERE      (a_fattur <> a_tur) AND (a_fatid <> a_id)"
+        S = S & "  WHERE      ((a_fattur <> a_tur) OR (a_fatid <> a_id))"
         S = S & "  GROUP BY a_tur, a_id) AS Faturali ON " & eyazdll4.KUL.tper & "stkgmas.a_tur = Faturali.a_tur AND " & eyazdll4.KUL.tper & "stkgmas.a_id = Faturali.a_id LEFT OUTER JOIN"
 
         S = S & " (SELECT     COUNT(a_sira) AS FSIZ, a_tur, a_id"
