@@ -28,8 +28,8 @@ Partial Public Class IRSALIYE_AL
         DGV1.X_Kolon_Ekle("T", 14, "İrsaliye Ch.Adı", "a_fcari", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
         DGV1.X_Kolon_Ekle("T", 15, "İrsaliye Ch.Adres1", "a_fadres1", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
         DGV1.X_Kolon_Ekle("T", 16, "İrsaliye Ch.Adres2", "a_fadres2", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
-        DGV1.X_Kolon_Ekle("T", 16, "İrsaliye Ch.VD", "a_fvda", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
-        DGV1.X_Kolon_Ekle("T", 17, "İrsaliye Ch.VNo", "a_fvno", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
+        DGV1.X_Kolon_Ekle("T", 17, "İrsaliye Ch.VD", "a_fvda", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
+        DGV1.X_Kolon_Ekle("T", 18, "İrsaliye Ch.VNo", "a_fvno", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Ft)
         ' a_onay is computed from a_kesin and is checked only when a_kesin equals 1. Any other
         ' value, including 0, leaves it unchecked.
         DGV1.GridView1.Columns.Item("a_onay").UnboundExpression = "Iif([a_kesin]==1, True , False)"
