@@ -122,7 +122,7 @@ Partial Public Class IRSALIYE_AL
             Exit Sub
         End If
 
-        If FATURALI_MI(Val(FTUR.Tag), Val(K_ID.Text)) = True Then
+        If FATURALI_MI(Val(s_tur_id), Val(s_id)) = True Then
             eyaz.SORU("Uyarı", "Faturalaştırılmış irsaliye Silinemez.", "T")
             TextBox1.Focus()
             Exit Sub
