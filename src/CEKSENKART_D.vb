@@ -836,9 +836,8 @@ Public Class CEKSENKART_D
                 TN_TUTAR.TextBox1.Text = eyazdll4.kurus(TN_DOVTUT.D_Deger * TN_DOVKUR.D_Deger, 2)
             Case "TL" '''TL TUTARA GİRİLİRSE
                 ' A changed TL amount recomputes the foreign amount, e.g. 3250 / 32.5 = 100.00. A
-                ' zero rate gives a non-finite Double quotient here, and saving refuses a zero
-                ' rate.
-                TN_DOVTUT.TextBox1.Text = eyazdll4.kurus(TN_TUTAR.D_Deger / TN_DOVKUR.D_Deger, 2)
+                ' zero rate leaves the foreign amount as it is, and saving refuses a zero rate.
+                If TN_DOVKUR.D_Deger <> 0 Then TN_DOVTUT.TextBox1.Text = eyazdll4.kurus(TN_TUTAR.D_Deger / TN_DOVKUR.D_Deger, 2)
         End Select
     End Sub
 
