@@ -215,7 +215,7 @@ Partial Public Class FATURA_SAT
             ROW("sdovkur") = eyaz.eyazdll4.NULD(DT, i, "sdovkur")
             ' Foreign-currency unit price without VAT: amount / (1 + VAT% / 100) / quantity. For
             ' example 118 / 1.18 / 2 = 50.
-            ROW("sdovtutharic") = eyaz.eyazdll4.NULD(DT, i, "sdovtut") / (1 + (eyaz.eyazdll4.NULD(DT, i, "skdvo") / 100)) / eyaz.eyazdll4.NULD(DT, i, "smik")
+            ROW("sdovtutharic") = If(eyaz.eyazdll4.NULD(DT, i, "smik") <> 0, eyaz.eyazdll4.NULD(DT, i, "sdovtut") / (1 + (eyaz.eyazdll4.NULD(DT, i, "skdvo") / 100)) / eyaz.eyazdll4.NULD(DT, i, "smik"), 0)
             ROW("sdovtutharic") = eyaz.eyazdll4.kurus(Val(ROW("sdovtutharic")), 2)
 
             ROW("a_indirim") = eyaz.eyazdll4.NULD(DT, i, "a_indirim")
@@ -256,7 +256,7 @@ Partial Public Class FATURA_SAT
                 ROW("sbrmfiy") = eyaz.eyazdll4.NULD(DT, i, "sfiyat")
             End If
             ' Unit price taken from the stored line total, for example 59 / 2 = 29.50.
-            ROW("sbrmfykdv") = eyaz.eyazdll4.NULD(DT, i, "stutar") / eyaz.eyazdll4.NULD(DT, i, "smik")
+            ROW("sbrmfykdv") = If(eyaz.eyazdll4.NULD(DT, i, "smik") <> 0, eyaz.eyazdll4.NULD(DT, i, "stutar") / eyaz.eyazdll4.NULD(DT, i, "smik"), 0)
             ROW("a_reftip") = eyaz.eyazdll4.NULA(DT, i, "a_reftip")
             ROW("a_reftur") = eyaz.eyazdll4.NULA(DT, i, "a_reftur")
             ROW("MMSEV") = 0
