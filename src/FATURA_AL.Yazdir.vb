@@ -689,7 +689,7 @@ Partial Public Class FATURA_AL
             sql_cumle += "    CR.a_ilgili AS CARIYETKILI, " & vbCrLf
             sql_cumle += "    CR.a_unvan1 + CR.a_unvan2 AS CARIUNVAN, " & vbCrLf
             sql_cumle += "    CR.a_fadres1 AS CRFATURAADRES1, " & vbCrLf
-            sql_cumle += "    CR.a_fadres2 AS CRFATURAADRES1, " & vbCrLf
+            sql_cumle += "    CR.a_fadres2 AS CRFATURAADRES2, " & vbCrLf
             sql_cumle += "    CR.a_fadres3 AS CRFATURAADRES3, " & vbCrLf
             sql_cumle += "    CR.a_fsehir AS CRFATURASEHIR, " & vbCrLf
             sql_cumle += "    CR.a_vn AS VERGINO, " & vbCrLf
@@ -705,7 +705,7 @@ Partial Public Class FATURA_AL
             sql_cumle += "    END AS ONCEKIBAKIYETUR," & vbCrLf
             sql_cumle += "    a_fcari AS FATURACARI , SM.a_fadres1 AS FATURAADRES1, SM.a_fadres2 AS FATURAADRES2, SM.a_fvno AS FATURAVERGINO, SM.a_fvda AS FATURAVERGIDAIRESI, " & vbCrLf
             sql_cumle += "    CRADRES.a_adi AS SEVKADRESADI , CRADRES.a_adres1 AS SEVKADRES1, CRADRES.a_adres2 AS SEVKADRES2, CRADRES.a_adres3 AS SEVKADRES3," & vbCrLf
-            sql_cumle += "    CRADRES.a_tel AS SEVKTEL, CRADRES.a_fax AS SEVKTEL , CRADRES.a_gsm SEVKGSM , CRADRES.a_pkod SEVKPKOD, CRADRES.a_sehir AS SEVKSEHIR ,  " & vbCrLf
+            sql_cumle += "    CRADRES.a_tel AS SEVKTEL, CRADRES.a_fax AS SEVKFAX , CRADRES.a_gsm SEVKGSM , CRADRES.a_pkod SEVKPKOD, CRADRES.a_sehir AS SEVKSEHIR ,  " & vbCrLf
             sql_cumle += "    CRADRES.a_vdaire AS SEVKVERGIDAIRE , CRADRES.a_vnosu AS SEVKVERGINO ," & vbCrLf
             sql_cumle += "    STK.a_id AS STOKID, " & vbCrLf
             sql_cumle += "    STK.a_reftip AS STOKTUR, " & vbCrLf
@@ -1000,8 +1000,8 @@ Partial Public Class FATURA_AL
                         P1 = LS
                         ' @a_tl carries the sale price scaled by 1,000,000. Commas from the format
                         ' become spaces, so 1.5 prints as "1 500 000.00".
-                        P2 = Format(NULD(dsx, 0, "a_sfiyat") * 1000000, "###,##0.00")
-                        OneLine = Format(NULD(dsx, 0, "a_sfiyat"), "###,##0.00")
+                        P2 = Format(NULD(dsx, I, "a_sfiyat") * 1000000, "###,##0.00")
+                        OneLine = Format(NULD(dsx, I, "a_sfiyat"), "###,##0.00")
 
                         P2 = P2.Replace(",", " ")
                         OneLine = OneLine.Replace(",", " ")
