@@ -185,7 +185,7 @@ Partial Public Class FATURA_AL
         XGrid1.X_Kolon_Ekle("T", 55, "MinMax Seviye", "MMSEV", 80, 10, "", "", 0, True, False, Color.Turquoise, Color.Blue, DataGridViewColumnSortMode.NotSortable, Font)
         XGrid1.X_Kolon_Ekle("T", 56, "SeriLot", "a_selo", 80, 10, "", "", 0, True, False, Color.Turquoise, Color.Blue, DataGridViewColumnSortMode.NotSortable, Font)
         XGrid1.X_Kolon_Ekle("T", 57, "Opsiyon Gun", "sopsgun", 80, 10, "", "", 0, True, False, Color.Turquoise, Color.Blue, DataGridViewColumnSortMode.NotSortable, Font)
-        XGrid1.X_Kolon_Ekle("T", 58, "Brm Fiy Kdvli", "sbrmfykdv", 80, 10, "", "##.###,#0", 0, True, False, Color.Turquoise, Color.Blue, DataGridViewColumnSortMode.NotSortable, Font)
+        XGrid1.X_Kolon_Ekle("T", 58, "Brm Fiy Kdvli", "sbrmfykdv", 80, 10, "", "##,###.#0", 0, True, False, Color.Turquoise, Color.Blue, DataGridViewColumnSortMode.NotSortable, Font)
 
         XGrid1.X_Kolon_Ekle("T", 59, "Referans Türü", "a_reftur", 80, 10, "", "##.###,#0", 0, True, True, Color.Turquoise, Color.Blue, DataGridViewColumnSortMode.NotSortable, Font)
 
