@@ -519,13 +519,9 @@ Partial Public Class FATURA_SAT_BAR
                     YMIK = 0
                     YMIK = NULD(XGrid1, X, "sbrmfiy")
                     If YMIK > 0 Then
-                        If Len(Trim(Str(FT_))) = 1 Then
-                            ' Zero-padding makes one-digit percentages work: 5 gives 1.05, 15
-                            ' gives 1.15. A price of 105 with 5 becomes 100.
-                            YMIK = YMIK / Val("1.0" & FT_)
-                        Else
-                            YMIK = YMIK / Val("1." & FT_)
-                        End If
+                        ' The divisor is 1 plus the percentage over 100: 5 gives 1.05, 15
+                        ' gives 1.15. A price of 105 with 5 becomes 100.
+                        YMIK = YMIK / (1 + FT_ / 100)
                         ' SW is True only while the code itself writes to the grid, and it is
                         ' cleared right after each write.
                         SW = True : XGrid1.GridView1.SetRowCellValue(X, "sbrmfiy", YMIK) : SW = False
