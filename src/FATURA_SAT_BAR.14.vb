@@ -222,7 +222,7 @@ Partial Public Class FATURA_SAT_BAR
                 XGrid1.GridView1.SelectAll()
                 XGrid1.GridView1.DeleteSelectedRows()
 
-                stok_fisi(Val(FTUR.Tag), Val(K_ID.Tag))
+                stok_fisi(Val(FTUR.Tag), Val(K_ID.Text))
 
             End If
         End If
@@ -265,6 +265,7 @@ Partial Public Class FATURA_SAT_BAR
         sql = sql + " WHERE  (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ") AND (a_sira = " & XGrid1.X_NULN(RowHandle, "sira") & ")"
         ' Parent line; all parent values below are read from its first row.
         rs1 = SQL_TABLO(sql, "T", False, False, False)
+        If NULD(rs1, 0, "a_mik") = 0 OrElse NULD(rs1, 0, "a_sbrmcrp") = 0 Then Exit Sub
 
         sql = ""
         sql = "SELECT   a_tur, a_id, a_sira, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isk1, a_isk2, a_isktut, a_otv, a_otvtut, a_tutar, "
