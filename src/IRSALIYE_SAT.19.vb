@@ -33,6 +33,7 @@ Partial Public Class IRSALIYE_SAT
         Sql = Sql & " FROM " & KUL.tper & "stkcdet"
         Sql = Sql & " WHERE  (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ") AND (a_sira = " & XGrid1.X_NULN(RowHandle, "sira") & ")"
         T2 = SQL_TABLO(Sql, "T", False, False, False)
+        If NULD(T2, 0, "a_mik") = 0 OrElse NULD(T2, 0, "a_sbrmcrp") = 0 Then Exit Sub
 
         Sql = ""
         Sql = "SELECT   a_tur, a_id, a_sira, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isk1, a_isk2, a_isktut, a_otv, a_otvtut, a_tutar, "
