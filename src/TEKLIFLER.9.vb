@@ -32,6 +32,7 @@ Partial Public Class TEKLIFLER
         a += " WHERE  (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ") AND (a_sira = " & XGrid1.X_NULN(RowHandle, "sira") & ")"
         ' tbI is the parent line itself. Only its first row is read below.
         tbI = SQL_TABLO(a, , False)
+        If NULD(tbI, 0, "a_mik") = 0 OrElse NULD(tbI, 0, "a_sbrmcrp") = 0 Then Exit Sub
 
 
         a = ""
