@@ -341,11 +341,11 @@ Partial Public Class IRSALIYE_SAT
         SQLCMD &= " " & KUL.tper & "stkcmas AS stkcmas INNER JOIN"
         SQLCMD &= " " & KUL.tfrm & "cari AS cari ON stkcmas.a_cari_id = cari.a_id LEFT OUTER JOIN"
         SQLCMD &= " ("
-        ' A line counts as invoiced only when both a_fattur and a_fatid differ from the note's own
-        ' type and id. It counts as not invoiced when both are equal.
+        ' A line counts as invoiced when a_fattur or a_fatid differs from the note's own type and
+        ' id. It counts as not invoiced when both are equal.
         SQLCMD &= "SELECT COUNT(a_sira) AS FLI, a_tur, a_id"
         SQLCMD &= " FROM  " & KUL.tper & "stkcdet AS " & KUL.tper & "stkcdet_1"
-        SQLCMD &= " WHERE (a_fattur <> a_tur) AND (a_fatid <> a_id)"
+        SQLCMD &= " WHERE ((a_fattur <> a_tur) OR (a_fatid <> a_id))"
         ' Left joins leave FLI or FSIZ NULL when no lines match. NULL <> 0 is not true, so such
         ' notes drop out under the invoice filters.
         SQLCMD &= " GROUP BY a_tur, a_id) AS Faturali ON stkcmas.a_tur = Faturali.a_tur AND stkcmas.a_id = Faturali.a_id LEFT OUTER JOIN"
