@@ -555,7 +555,7 @@ Partial Public Class IRSALIYE_SAT
             txt = txt & " tbl_fatklm ON " & KUL.tper & "stkhmas.a_gc = tbl_fatklm.a_gc AND " & KUL.tper & "stkhmas.a_tur = tbl_fatklm.a_tur AND "
             txt = txt & " " & KUL.tper & "stkhmas.a_id = tbl_fatklm.a_id INNER JOIN "
             txt = txt & " " & KUL.tfrm & "stok ON tbl_fatklm.a_stok_id = " & KUL.tfrm & "stok.a_id "
-            txt = txt & " WHERE     (" & KUL.tper & "stkhmas.a_tur = " & Val(FTUR.Tag) & ") AND (" & KUL.tper & "stkhmas.a_id = " & Val(K_ID.Text) & ") "
+            txt = txt & " WHERE     (" & KUL.tper & "stkhmas.a_tur = " & Val(FTUR.Tag) & ") AND (" & KUL.tper & "stkhmas.a_id = " & Val(K_ID.Text) & ") AND (tbl_fatklm.a_user = " & KUL.KOD & ") "
             txt += " ORDER BY tbl_fatklm.a_sira"
 
             t = SQL_TABLO(txt, "VERI", True, True, True)
