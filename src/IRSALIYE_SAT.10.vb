@@ -60,8 +60,8 @@ Partial Public Class IRSALIYE_SAT
         DGV1.X_Kolon_Ekle("T", 14, "İrsaliye Ch.Adı", "a_fcari", 150, 200, , , Nothing, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, XF)
         DGV1.X_Kolon_Ekle("T", 15, "İrsaliye Ch.Adres1", "a_fadres1", 150, 200, , , Nothing, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, XF)
         DGV1.X_Kolon_Ekle("T", 16, "İrsaliye Ch.Adres2", "a_fadres2", 150, 200, , , Nothing, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, XF)
-        DGV1.X_Kolon_Ekle("T", 16, "İrsaliye Ch.VD", "a_fvda", 150, 200, , , Nothing, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, XF)
-        DGV1.X_Kolon_Ekle("T", 17, "İrsaliye Ch.VNo", "a_fvno", 150, 200, , , Nothing, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, XF)
+        DGV1.X_Kolon_Ekle("T", 17, "İrsaliye Ch.VD", "a_fvda", 150, 200, , , Nothing, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, XF)
+        DGV1.X_Kolon_Ekle("T", 18, "İrsaliye Ch.VNo", "a_fvno", 150, 200, , , Nothing, True, True, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, XF)
         ' Onay is derived, not stored: it shows checked only when a_kesin equals 1, so a_kesin of
         ' 0 or 2 both show unchecked. This must follow the a_onay column call above, since the
         ' lookup by field name finds no column before that.
