@@ -191,7 +191,7 @@ Partial Public Class FATURA_ALISB
             ' TextBox19.
             sorgu = sorgu & " a_cari_id = " & Val(TextBox14.Tag) & ", "
             sorgu = sorgu & " a_ambar_id = " & DEPO & ", "
-            sorgu = sorgu & " a_oplan_id = " & 0 & ", "
+            sorgu = sorgu & " a_oplan_id = " & Val(TextBox10.Tag) & ", "
             sorgu = sorgu & " a_tarih = N'" & SQL_TIRNAK(TTAR.TR2UK(TextBox5.Text)) & "', "
 
             sorgu = sorgu & " a_giskonto = " & Val(V_SIL(TextBox20.Text)) & ", "
