@@ -12,6 +12,9 @@ Public Class A_BAKIM_H_Testleri
                             ' in 12 and 3, out 5; a depot move (50) counts in neither
                             Oturum.Tablo("INSERT INTO " & KUL.tper & "stkhdet (a_tur, a_id, a_sira, a_stok_id, a_gc, a_mik) VALUES " &
                                          "(1, -1, 1, @S, N'G', 12), (1, -2, 1, @S, N'G', 3), (2, -3, 1, @S, N'C', 5), (50, -4, 1, @S, N'C', 7)", "@S", ID)
+                            ' a card with entries only: its exits are 0, not NULL
+                            Dim ID2 = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", Stok_Ac(18, 10)), 0, "a_id"))
+                            Oturum.Tablo("INSERT INTO " & KUL.tper & "stkhdet (a_tur, a_id, a_sira, a_stok_id, a_gc, a_mik) VALUES (1, -5, 1, @S, N'G', 12)", "@S", ID2)
                             ' the button ends with MsgBox("ok"): it is closed as a user closes it
                             Dim Zaman As New System.Windows.Forms.Timer With {.Interval = 100}
                             AddHandler Zaman.Tick, Sub()
@@ -33,7 +36,9 @@ Public Class A_BAKIM_H_Testleri
                             Assert.Equal(15.0, NULD(K, 0, "a_giren"), 2)
                             Assert.Equal(5.0, NULD(K, 0, "a_cikan"), 2)
                             Assert.Equal(10.0, NULD(K, 0, "a_kalan"), 2)
-                            Oturum.Tablo("DELETE FROM " & KUL.tper & "stkhdet WHERE a_stok_id = @S", "@S", ID)
+                            Dim K2 = Oturum.Tablo("SELECT a_cikan, a_kalan FROM " & KUL.tfrm & "stok WHERE a_id = @S AND a_cikan = 0 AND a_kalan = 12", "@S", ID2)
+                            Assert.Equal(1, K2.Rows.Count)
+                            Oturum.Tablo("DELETE FROM " & KUL.tper & "stkhdet WHERE a_stok_id IN (@S, @S2)", "@S", ID, "@S2", ID2)
                         End Sub)
     End Sub
 

@@ -22,7 +22,8 @@ Public Class A_Devir_Testleri
     ''' <summary>
     ''' A new firm is opened on the firm card (FIRMA), then the carry-over copies firm 001 into it: a
     ''' customer card of 001 stands in the new firm, with what it owed before the carry-over date as
-    ''' its opening balance, and so does a bank's (its card sales by their collection), and a bounced cheque in the portfolio stands in the new period, once the transfer reports that it is done.
+    ''' its opening balance, and so does a bank's (its card sales by their collection), and the customer's points earned before the date
+    ''' as its opening points, and a bounced cheque in the portfolio stands in the new period, once the transfer reports that it is done.
     ''' </summary>
     <Fact>
     Public Sub Kartlar_yeni_firmaya_devredilir()
@@ -49,6 +50,10 @@ Public Class A_Devir_Testleri
                             Dim Cek As String = Oturum.Kod("KS")
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "cskart (a_grpid, a_tur, a_portno, a_durum, a_tutar, a_vadetar, a_tanzimtar) VALUES (1, N'C', @NO, 8, 90, @TARIH, @TARIH)",
                                 "@NO", Cek, "@TARIH", Date.Today)
+                            ' Points of 30 earned before the date become the customer's opening points.
+                            Dim CariId As Long = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "puancari (a_cid, a_tip, a_sira, a_fattar, a_kpuan) VALUES (@ID, 1, 1, @TARIH, 30)",
+                                "@ID", CariId, "@TARIH", Date.Today)
                             Dim FKod As String = "D" & Right(Oturum.Kod(""), 9)
                             Dim K As New GALBEREX.FIRMA
                             K.Show()
@@ -89,6 +94,9 @@ Public Class A_Devir_Testleri
                             Dim K8 = Oturum.Tablo("SELECT a_durum, a_tutar FROM " & YF & "01_cskart WHERE a_portno = @NO", "@NO", Cek)
                             Assert.Equal(1, K8.Rows.Count)
                             Assert.Equal(8L, NULN(K8, 0, "a_durum"))
+                            Dim P = Oturum.Tablo("SELECT a_kpuan FROM " & YF & "puancari WHERE a_cid = @ID AND a_tip = 1 AND a_sira = 0", "@ID", CariId)
+                            Assert.Equal(1, P.Rows.Count)
+                            Assert.Equal(30.0, NULD(P, 0, "a_kpuan"), 2)
                         End Sub)
     End Sub
 

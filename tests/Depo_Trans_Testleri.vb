@@ -146,8 +146,11 @@ Public Class Depo_Trans_Testleri
                             Dim Sorular = Oturum.Mesajlar
                             Acilinca(Of GALBEREX.Ambar_Nakil)(Sub(N)
                                                                   N.ComboBox1.SelectedIndex = N.ComboBox1.FindString(VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_adi", Eski))
-                                                                  N.ComboBox2.SelectedIndex = N.ComboBox2.FindString(VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_adi", Yeni))
                                                                   N.CheckBox1.Checked = True
+                                                                  ' with no target warehouse chosen nothing is moved
+                                                                  N.B_YENI.PerformClick()
+                                                                  Assert.Contains("Aynı depo üzerinde transfer gerçekleştirilemez.", Sorular)
+                                                                  N.ComboBox2.SelectedIndex = N.ComboBox2.FindString(VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_adi", Yeni))
                                                                   N.B_YENI.PerformClick()
                                                                   N.B_CIK.PerformClick()
                                                               End Sub)

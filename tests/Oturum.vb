@@ -34,6 +34,9 @@ Public NotInheritable Class Oturum
         ' Ends the old main window's SQL-error thread the way the program's own exit does.
         If GALBEREX.genel.SQL_TH IsNot Nothing AndAlso GALBEREX.genel.SQL_TH.IsAlive Then GALBEREX.genel.SQL_TH.Abort()
         GALBEREX.genel.F_ANA = New GALBEREX.Ana
+        ' so is the shared message board (genel.F_mpan) that the main window shows at its load (parameter 009)
+        If Not GALBEREX.genel.F_mpan.IsDisposed Then GALBEREX.genel.F_mpan.Dispose()
+        GALBEREX.genel.F_mpan = New GALBEREX.A_MPANO
     End Sub
 
     Public Shared Function Kod(ByVal On_Ek As String) As String

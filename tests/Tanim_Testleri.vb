@@ -1,6 +1,7 @@
 Imports eyaz.eyazdll4
 
-''' <summary>The small definition windows of the main menu: a card kept by code (KOD_TANIM, as YAZAR) and a list of names (AD_TANIM, as IS_NAKSEK).</summary>
+''' <summary>The small definition windows of the main menu: a card kept by code (KOD_TANIM, as YAZAR), a list of names (AD_TANIM, as IS_NAKSEK)
+''' and the program parameters (A_PRM).</summary>
 Public Class Tanim_Testleri
     ''' <summary>Eser Sahipleri: a new author is saved, found again by its code with its name, and deleted.</summary>
     <Fact>
@@ -229,6 +230,25 @@ Public Class Tanim_Testleri
                             F.B_SIL.PerformClick()
                             Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "mesajsablon WHERE a_kod = @KOD", "@KOD", KOD).Rows.Count)
                             F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>The program parameters (A_PRM) are saved with an empty row in the list: the row is not written, every other parameter is.</summary>
+    <Fact>
+    Public Sub Parametreler_bos_satirla_saklanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Sorular = Oturum.Mesajlar
+                            Dim P As New GALBEREX.A_PRM
+                            P.Show()
+                            Dim Sayi As Long = NULN(Oturum.Tablo("SELECT COUNT(*) AS N FROM tbl_parametre WHERE a_userid = -1"), 0, "N")
+                            ' the empty row stands first in the list
+                            Dim T As DataTable = DirectCast(P.XGrid1.DataSource, DataTable)
+                            T.Rows.InsertAt(T.NewRow(), 0)
+                            P.Button3.PerformClick()
+                            P.Close()
+                            Assert.Contains("Kayıt başarıyla saklandı", Sorular)
+                            Assert.Equal(Sayi, NULN(Oturum.Tablo("SELECT COUNT(*) AS N FROM tbl_parametre WHERE a_userid = -1"), 0, "N"))
                         End Sub)
     End Sub
 End Class
