@@ -245,9 +245,7 @@ TEKRARAL:
     ''' </summary>
     Sub irsaliye_bagla(ByVal tur As Int64, ByVal id As Int64)
         Dim Komut As String
-        Dim Btbl As New DataTable
         Dim Ttbl As New DataTable
-        Dim ben As Int32 = 0
         Dim sat As Int32 = 0
         Komut = ""
         Komut = "SELECT "
