@@ -53,6 +53,7 @@ Public Class Fatura_Sat_Olay_Testleri
     Public Sub Stok_listesinde_secilen_stoklar_satir_olur()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_parametre WHERE a_userid = -1 AND a_prmid = N'077'")
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_parametre (a_userid, a_prmid, a_deger) VALUES (-1, N'077', N'1')")
                             Try
                                 Dim Kodlar As String() = {Stok_Ac(20, 10), Stok_Ac(20, 10)}

@@ -173,6 +173,7 @@ Public Class Siparis_Olay_Testleri
                             Dim Satirlar = Enumerable.Range(0, Oranlar.Count \ 3).Select(Function(i) String.Join(" ", Oranlar.Skip(3 * i).Take(3))).OrderBy(Function(x) x).ToArray()
                             Assert.Equal({"% 10 15.000 150.000", "% 20 10.000 50.000"}, Satirlar)
                             F.BFis_Kaydet.PerformClick()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_parametre WHERE a_userid = -1 AND a_prmid = N'097'")
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_parametre (a_userid, a_prmid, a_deger) VALUES (-1, N'097', N'30')")
                             Try
                                 F.SatırSiparişDeğerleriniYükleToolStripMenuItem.PerformClick()
