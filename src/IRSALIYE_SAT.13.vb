@@ -197,8 +197,8 @@ Partial Public Class IRSALIYE_SAT
                 ' characters still takes "-" plus a whole document number and can run well past
                 ' 80. Numbers beyond the fifth bucket are left out.
                 If belgeno.Length < 80 Then
-                    ' Each bucket keeps the "-" from its first append, since nothing strips it the
-                    ' way the lot strings are stripped. One entry is added per matching detail
+                    ' Each bucket's first append puts a "-" in front, which is removed after the
+                    ' loop the way the lot strings are stripped. One entry is added per matching detail
                     ' line, so a document linked by three lines shows its number three times.
                     belgeno = belgeno & "-" & NULA(tdet, t1d, "a_bno")
                 Else
@@ -221,6 +221,11 @@ Partial Public Class IRSALIYE_SAT
             Next
 
         belgeno = belgeno & ""
+        If Mid(belgeno, 1, 1) = "-" Then belgeno = Mid(belgeno, 2, Len(belgeno))
+        If Mid(belgeno1, 1, 1) = "-" Then belgeno1 = Mid(belgeno1, 2, Len(belgeno1))
+        If Mid(belgeno2, 1, 1) = "-" Then belgeno2 = Mid(belgeno2, 2, Len(belgeno2))
+        If Mid(belgeno3, 1, 1) = "-" Then belgeno3 = Mid(belgeno3, 2, Len(belgeno3))
+        If Mid(belgeno4, 1, 1) = "-" Then belgeno4 = Mid(belgeno4, 2, Len(belgeno4))
 
         txt = ""
         ' Clears this user's earlier rows for the same note, so a reprint does not double the
@@ -238,7 +243,8 @@ Partial Public Class IRSALIYE_SAT
                 txt = txt & " FROM " & KUL.tper & "stkcdet "
                 txt = txt & " WHERE (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ") AND (a_sira = " & NULN(XGrid1, i, "sira") & ")"
 
-                ' Only a_ack from this result is used below.
+                ' a_ack from this result is used in the insert; status and status date are copied
+                ' by the update that follows it.
                 tm = SQL_TABLO(txt)
 
                 txt = ""
@@ -299,6 +305,11 @@ Partial Public Class IRSALIYE_SAT
 
                 SQL_KOS(txt, False)
 
+                txt = "UPDATE tbl_fatklm SET a_durum = D.a_durum, a_atar = D.a_atar"
+                txt = txt & " FROM tbl_fatklm INNER JOIN " & KUL.tper & "stkcdet AS D ON D.a_tur = tbl_fatklm.a_tur AND D.a_id = tbl_fatklm.a_id AND D.a_sira = @DSIRA"
+                txt = txt & " WHERE tbl_fatklm.a_gc = @GC AND tbl_fatklm.a_tur = @TUR AND tbl_fatklm.a_id = @ID AND tbl_fatklm.a_user = @USER AND tbl_fatklm.a_sira = @SIRA"
+                Global.SqlServer.Veritabani.Calistir(B_SQL, txt, "@DSIRA", NULN(XGrid1, i, "sira"), "@GC", tt, "@TUR", Val(FTUR.Tag), "@ID", Val(K_ID.Text), "@USER", Val(KUL.KOD), "@SIRA", i)
+
             End If
         Next
 
@@ -332,9 +343,8 @@ Partial Public Class IRSALIYE_SAT
             txt = txt & " a_adr_web    = N'" & NULA(tbarkod, 0, "a_fweb").Replace("'", "''") & "', "
             txt = txt & " a_adr_vdaire = N'" & NULA(tbarkod, 0, "a_vd").Replace("'", "''") & "', "
             txt = txt & " a_adr_vnosu  = N'" & NULA(tbarkod, 0, "a_vn").Replace("'", "''") & "' "
-            ' Filtered by user only, so the address lands on every tbl_fatklm row of this user,
-            ' not only on this note's rows.
-            txt = txt & " WHERE (a_user = " & KUL.KOD & ")"
+            ' Filtered by user and note, so the address lands only on this note's rows of this user.
+            txt = txt & " WHERE (a_gc = N'" & tt & "') AND (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ") AND (a_user = " & KUL.KOD & ")"
 
             SQL_KOS(txt, False)
         Else
@@ -364,7 +374,7 @@ Partial Public Class IRSALIYE_SAT
             txt = txt & " a_adr_web    = N'" & NULA(tbarkod, 0, "a_web").Replace("'", "''") & "', "
             txt = txt & " a_adr_vdaire = N'" & NULA(tbarkod, 0, "a_vdaire").Replace("'", "''") & "', "
             txt = txt & " a_adr_vnosu  = N'" & NULA(tbarkod, 0, "a_vnosu").Replace("'", "''") & "' "
-            txt = txt & " WHERE (a_user = " & KUL.KOD & ")"
+            txt = txt & " WHERE (a_gc = N'" & tt & "') AND (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ") AND (a_user = " & KUL.KOD & ")"
 
             SQL_KOS(txt, False)
         End If
