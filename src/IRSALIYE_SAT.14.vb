@@ -258,7 +258,7 @@ Kar:
             SQLCMD = SQLCMD + " " + TABLO.Rows(I).Item("a_mik").ToString + " as a_mik,"
             SQLCMD = SQLCMD + " " & TABLO.Rows(I).Item("a_brmfiy") & " as a_brmfiy,"
             SQLCMD = SQLCMD + " " + kdv.ToString + " as a_kdv,"
-            SQLCMD = SQLCMD + " N'" & TABLO.Rows(I).Item("sadi").ToString.Replace("'", "''") & "' as a_ack,"
+            SQLCMD = SQLCMD + " N'" & TABLO.Rows(I).Item("sadi").ToString.Replace("'", "''").Replace("{", "{{").Replace("}", "}}") & "' as a_ack,"
             SQLCMD = SQLCMD + " " & 0 & " as a_otv,"
             SQLCMD = SQLCMD + " " & 0 & " as a_otvtut,"
             SQLCMD = SQLCMD + " " & 0 & " as a_oivy,"
@@ -268,7 +268,7 @@ Kar:
             SQLCMD = SQLCMD + " {0} as a_fattur,"
             SQLCMD = SQLCMD + " {1} as a_fatid,"
             SQLCMD = SQLCMD + " " & 1 & " as a_sbrmcrp,"
-            SQLCMD = SQLCMD + " '" & TABLO.Rows(I).Item("sbrm").ToString.Replace("'", "''") & "' as a_sbrm,"
+            SQLCMD = SQLCMD + " '" & TABLO.Rows(I).Item("sbrm").ToString.Replace("'", "''").Replace("{", "{{").Replace("}", "}}") & "' as a_sbrm,"
             SQLCMD = SQLCMD + " " & 0 & " as a_indirim,"
             SQLCMD = SQLCMD + " 0 as a_gsisko,"
             SQLCMD = SQLCMD + " " + dovtur + " as a_did,"
@@ -281,7 +281,7 @@ Kar:
             SQLCMD = SQLCMD + " 0 as a_isk3,"
             SQLCMD = SQLCMD + " 0 as a_isk4,"
             SQLCMD = SQLCMD + " 0 as a_isk5 " + vbNewLine + " UNION ALL"
-            EKlenecekStok_QRY = EKlenecekStok_QRY + " SET @ilktali = (@ilktali+" + I.ToString + ") "
+            EKlenecekStok_QRY = EKlenecekStok_QRY + " SET @ilktali = (@ilktali+" + Math.Min(I, 1).ToString + ") "
             EKlenecekStok_QRY = EKlenecekStok_QRY + " EXEC KalemDegerGuncelle @TFRM='" & KUL.tfrm & "', @BTUR={0},@BID={1},@BSIRA=@ilktali " + vbNewLine
 
             If I = TABLO.Rows.Count - 1 Then
