@@ -232,7 +232,7 @@ Partial Public Class IRSALIYE_SAT
                             XGrid1.GridView1.SetRowCellValue(SS, "sdovkur", Dovkur)
                             XGrid1.GridView1.SetRowCellValue(SS, "sdovadi", VT_BILGI("tbl_doviz", "a_id", "a_kod", NULN(DGV2, i, "a_did")))
                             XGrid1.GridView1.SetRowCellValue(SS, "a_reftur", NULA(DGV2, i, "a_reftur"))
-                            XGrid1.GridView1.SetRowCellValue(SS, "stutar", NULD(DGV2, i, "a_brmfiy") * NULD(DGV2, i, "kalan"))
+                            XGrid1.GridView1.SetRowCellValue(SS, "stutar", Fiyat * NULD(DGV2, i, "kalan"))
                             XGrid1.GridView1.SetRowCellValue(SS, "sabirim", NULA(DGV2, i, "a_sbrm"))
                             XGrid1.GridView1.SetRowCellValue(SS, "sbrmcarp", NULD(DGV2, i, "a_sbrmcrp"))
                             ' This converts the base quantity to the secondary unit. For example,
@@ -283,10 +283,10 @@ Partial Public Class IRSALIYE_SAT
                                 ' a_refsira, which ties it to its parent line.
                                 SQL = SQL & "  [a_sbrmfiy],[a_gsisko],[a_gsiskt]," & rsira & "[a_refsira],[a_sube_id],[a_asorti_id],[a_asorti_mik],[a_barkod],[a_reftur] "
                                 ' Only lines whose a_refsira equals the order line's sira are
-                                ' copied. The table prefix is swapped for KUL.tfrm just before
+                                ' copied. The table prefix is swapped for KUL.tper just before
                                 ' running.
                                 SQL = SQL & "  FROM tbl_001_01_sipdet where a_tur=" & sip_tur & " and a_id=" & sip_id & " and a_refsira=" & sip_sira
-                                SQL_KOS(SQL.Replace("tbl_001_", KUL.tfrm))
+                                SQL_KOS(SQL.Replace("tbl_001_01_", KUL.tper))
                             End If
 
 
