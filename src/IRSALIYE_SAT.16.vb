@@ -158,7 +158,7 @@ Partial Public Class IRSALIYE_SAT
                     Me.XGrid1.GridView1.SetRowCellValue(SATIR, "per_id", Val(Trim(Mid(ComboBox14.Text, 201, Len(ComboBox14.Text)))))
                     Me.XGrid1.GridView1.SetRowCellValue(SATIR, "per_ad", Trim(Mid(ComboBox14.Text, 1, 200)))
                     ' Each selected row is saved right after its staff cells change. An exception
-                    ' stops the loop at the row that failed, and no message is shown.
+                    ' stops the loop at the row that failed, and a message is shown.
                     T_kalem_duzelt(SATIR, eyaz.eyazdll4.NULA(XGrid1, SATIR, "skod"))
                     SW = False
                 End If
@@ -166,7 +166,8 @@ Partial Public Class IRSALIYE_SAT
             Next SATIR
 
         Catch ex As Exception
-
+            SW = False
+            eyaz.eyazdll4.SORU("Uyarı", ex.Message, "T")
         End Try
 
 
@@ -370,6 +371,7 @@ Partial Public Class IRSALIYE_SAT
 
 
     Private Sub Button22_Click(sender As System.Object, e As System.EventArgs) Handles Button22.Click
+        If DGV1.CurrentCell Is Nothing Then Exit Sub
         Dim TTUR As Integer = Val(DGV1.Item("a_tur", DGV1.CurrentCell.RowIndex).Value)
         Dim TTURG As Integer
         Dim SORGU As String = ""
