@@ -203,7 +203,8 @@ Partial Public Class IRSALIYE_SAT
                     SQL = SQL & " " & NULD(TBL3, 0, "a_dkur") & " as a_dkur,"
                     SQL = SQL & " " & NULD(TBL3, 0, "a_dtut") & " as a_dtut,"
                     SQL = SQL & " " & NULD(TBL3, 0, "a_sube_id") & " as a_sube_id"
-                    If SQL_KOS(SQL) Then
+                    If Not SQL_KOS(SQL) Then
+                        Exit Try
                     End If
 
                     ' Each uninvoiced line is pointed at the new invoice in both stkcdet and
@@ -229,11 +230,11 @@ Partial Public Class IRSALIYE_SAT
                     Next
                     ' This rights check runs after the invoice and line updates are already
                     ' written. A user without rights still gets the invoice, but the form does not
-                    ' open. This exit also skips the number correction and leaves GroupBox3
-                    ' visible.
+                    ' open. The number correction still runs and GroupBox3 is hidden.
                     If Not Menuye_Yetkili_mi("MenuItem17", Val(KUL.KOD)) Then
                         SORU("Uyarı", "Satış Faturaları Formuna Yetkiniz Yok.", "T")
-                        Exit Sub
+                        X_Belge_No_Duzelt(FAT_TUR, 0)
+                        Exit Try
                     End If
                     Dim F As New FATURA_SAT
                     F.MdiParent = F_ANA
@@ -255,10 +256,11 @@ Partial Public Class IRSALIYE_SAT
 
             End If
 
-            ' Any exception in this block is swallowed. GroupBox3 is hidden afterwards in every
+            ' Any exception in this block is shown to the user. GroupBox3 is hidden afterwards in every
             ' case that gets this far.
             X_Belge_No_Duzelt(FAT_TUR, 0)
         Catch ex As Exception
+            MKUTU(ex.Message, "T", "HATA!")
         End Try
         GroupBox3.Visible = False
     End Sub
