@@ -70,14 +70,16 @@ Partial Public Class IRSALIYE_SAT
         ' Package lines (SPK, DPK) may not get a zero or negative unit price. The price captured
         ' when the column or row got focus is put back.
         If e.Column.Name = "sbrmfiy" And XGrid1.X_NULD(e.RowHandle, "sbrmfiy") <= 0 And (XGrid1.X_NULA(e.RowHandle, "a_reftur") = "SPK" Or XGrid1.X_NULA(e.RowHandle, "a_reftur") = "DPK") Then
+            SW = True
             XGrid1.GridView1.SetRowCellValue(e.RowHandle, e.Column, eskibrmfiy)
+            SW = False
 
             Exit Sub
         End If
         ' Only SPK lines have quantity guarded here. eskiMik is taken from smik when the column
         ' gets focus.
         If e.Column.Name = "sbrmmik" And XGrid1.X_NULD(e.RowHandle, "sbrmmik") <= 0 And XGrid1.X_NULA(e.RowHandle, "a_reftur") = "SPK" Then
-            XGrid1.GridView1.SetRowCellValue(e.RowHandle, e.Column, eskiMik)
+            XGrid1.GridView1.SetRowCellValue(e.RowHandle, e.Column, eskiMik / XGrid1.X_NULD(e.RowHandle, "sbrmcarp"))
 
 
             Exit Sub
@@ -112,9 +114,9 @@ Partial Public Class IRSALIYE_SAT
         End If
         If str = "sbrmmik" Then
             If NULN(XGrid1, XGrid1.CurrentCell.RowIndex, "sid") <> 0 Then
-                ' The critical-level check uses smik, the base-unit quantity, in the warehouse
+                ' The critical-level check uses the base-unit quantity (sbrmmik times sbrmcarp), in the warehouse
                 ' held in TextBox12.Tag. It only warns and keeps the edit.
-                If STOK_SEVIYE(NULN(XGrid1, XGrid1.CurrentCell.RowIndex, "sid"), CLng(Val(TextBox12.Tag)), "C", NULD(XGrid1, XGrid1.CurrentCell.RowIndex, "smik")) Then
+                If STOK_SEVIYE(NULN(XGrid1, XGrid1.CurrentCell.RowIndex, "sid"), CLng(Val(TextBox12.Tag)), "C", NULD(XGrid1, XGrid1.CurrentCell.RowIndex, "sbrmmik") * NULD(XGrid1, XGrid1.CurrentCell.RowIndex, "sbrmcarp")) Then
                     str2 = ""
                     str2 = str2 & NULA(XGrid1, XGrid1.Sec_Sat, "sadi") & " adlı stok" & vbCrLf
                     str2 = str2 & Label21.Text & " deposunda" & vbCrLf
@@ -244,6 +246,7 @@ Partial Public Class IRSALIYE_SAT
                 End If
 
                 P_SER.Close()
+                P_SER.Dispose()
                 Exit Sub
             End If
         End If
@@ -334,8 +337,8 @@ Partial Public Class IRSALIYE_SAT
             tBir = XGrid1.X_NULA(XGrid1.X_Secili_Satir, "sabirim")
             tCar = XGrid1.X_NULD(XGrid1.X_Secili_Satir, "sbrmcarp")
 
-            cp.X = cp.X + 1
-            ' The cell rectangle is relative to the grid, so the grid's top is added to place the
+            cp.X = cp.X + XGrid1.Location.X + 1
+            ' The cell rectangle is relative to the grid, so the grid's left and top are added to place the
             ' combo on the form.
             cp.Y = cp.Y + XGrid1.Location.Y
 
