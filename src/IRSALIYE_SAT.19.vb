@@ -117,6 +117,7 @@ Partial Public Class IRSALIYE_SAT
         Dim Fmm As New STOK_MIKTAR
         Fmm.BUL_KOD(NULA(XGrid1, XGrid1.CurrentCell.RowIndex, "skod"))
         Fmm.ShowDialog()
+        Fmm.Dispose()
     End Sub
 
     Private Sub B_FLST_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_FLST.Click
@@ -238,6 +239,7 @@ Partial Public Class IRSALIYE_SAT
         FORM.XTUR = Val(FTUR.Tag)
         FORM.XID = Val(K_ID.Text)
         FORM.ShowDialog()
+        FORM.Dispose()
     End Sub
 
     Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
@@ -253,6 +255,7 @@ Partial Public Class IRSALIYE_SAT
         SipTek_Baglanti_F.Lbl_Cari.Text = Label27.Text
         SipTek_Baglanti_F.Lbl_IslemNo.Text = TextBox7.Text
         SipTek_Baglanti_F.ShowDialog()
+        SipTek_Baglanti_F.Dispose()
     End Sub
 
 
@@ -268,6 +271,7 @@ Partial Public Class IRSALIYE_SAT
         FAT_KAR_F.TABLO = KUL.tper & "stkcdet"
         FAT_KAR_F.TUR = "IRSALIYE"
         FAT_KAR_F.ShowDialog()
+        FAT_KAR_F.Dispose()
     End Sub
 
     Private Sub TextBox5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox5.TextChanged
@@ -319,6 +323,7 @@ Partial Public Class IRSALIYE_SAT
         Kdv_Matrah_Goster_F.TUR = Val(FTUR.Tag)
         Kdv_Matrah_Goster_F.Frm = "IRS_SAT"
         Kdv_Matrah_Goster_F.ShowDialog()
+        Kdv_Matrah_Goster_F.Dispose()
     End Sub
 
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
