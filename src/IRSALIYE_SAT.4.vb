@@ -280,7 +280,7 @@ Partial Public Class IRSALIYE_SAT
         cins = cins + " SET "
         cins = cins + " a_sirano   =  " & XGrid1.X_NULN(Satirx, "sirano") & ", "
         cins = cins + " a_tarih    =  N'" + eyazdll4.TTAR.TR2UK(Me.TextBox5.Text) + "', "
-        cins = cins + " a_cari_id  =  " & TextBox19.Tag & ", "
+        cins = cins + " a_cari_id  =  " & Val(TextBox19.Tag) & ", "
         cins = cins + " a_stok_id  =  " & XGrid1.X_NULN(Satirx, "sid") & ", "
         cins = cins + " a_ambar_id =  " & XGrid1.X_NULN(Satirx, "a_ambar_id") & ", "
         cins = cins + " a_mik      =  " & XGrid1.X_NULD(Satirx, "smik") & ", "
