@@ -123,12 +123,12 @@ Partial Public Class IRSALIYE_SAT
         If O <> 0 Then XGrid1.GridView1.SetRowCellValue(N, "sisko", O)
 
         'Eger Liste ve stok gruplarindan iskonto gelmis ise
-        XGrid1.GridView1.SetRowCellValue(N, "sisko", XPF.RET_Isk1)
-        XGrid1.GridView1.SetRowCellValue(N, "sisko1", XPF.RET_Isk2)
-        XGrid1.GridView1.SetRowCellValue(N, "sisko2", XPF.RET_Isk3)
-        XGrid1.GridView1.SetRowCellValue(N, "sisko3", XPF.RET_Isk4)
-        XGrid1.GridView1.SetRowCellValue(N, "sisko4", XPF.RET_Isk5)
-        XGrid1.GridView1.SetRowCellValue(N, "sisko5", XPF.RET_Isk6)
+        If XPF.RET_Isk1 <> 0 Then XGrid1.GridView1.SetRowCellValue(N, "sisko", XPF.RET_Isk1)
+        If XPF.RET_Isk2 <> 0 Then XGrid1.GridView1.SetRowCellValue(N, "sisko1", XPF.RET_Isk2)
+        If XPF.RET_Isk3 <> 0 Then XGrid1.GridView1.SetRowCellValue(N, "sisko2", XPF.RET_Isk3)
+        If XPF.RET_Isk4 <> 0 Then XGrid1.GridView1.SetRowCellValue(N, "sisko3", XPF.RET_Isk4)
+        If XPF.RET_Isk5 <> 0 Then XGrid1.GridView1.SetRowCellValue(N, "sisko4", XPF.RET_Isk5)
+        If XPF.RET_Isk6 <> 0 Then XGrid1.GridView1.SetRowCellValue(N, "sisko5", XPF.RET_Isk6)
 
         XGrid1.GridView1.SetRowCellValue(N, "stutar", eyaz.eyazdll4.NULD(XGrid1, N, "sfiyat"))
         XGrid1.GridView1.SetRowCellValue(N, "sira", S)
