@@ -48,10 +48,11 @@ Partial Public Class KASA
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim rap As New rapor_ekstre
-        If TextBox1.Text = "" Or K_ID.Text = "" Then Exit Sub
+        If TextBox1.Text = "" Or K_ID.Text = "" Then rap.Dispose() : Exit Sub
         rap.K_ID = K_ID.Text
         rap.TUR = "kasanakli"
         rap.ShowDialog()
+        rap.Dispose()
         TextBox2.Focus() : Exit Sub
     End Sub
 
@@ -416,7 +417,7 @@ Partial Public Class KASA
         '---------------------
         Dim SORT_TABLO = New DataTable
         '----------------------
-        dv.Sort = "Tarih"
+        dv.Sort = "Tarih, Kasa_Kodu"
         SORT_TABLO = dv.ToTable
         '----------------------
         H_BORC.Text = "0"
