@@ -199,6 +199,8 @@ Partial Public Class KULLANICI
 
                     End If
                 Next k_k
+            Else
+                Exit Sub
             End If
             KKON.Text = X_ESKI_KAYIT
             KKON.ForeColor = Color.Red
@@ -287,14 +289,14 @@ Partial Public Class KULLANICI
             SQL = SQL & " a_aiffbno  = " & Val(TextBox31.Text) & " "
             SQL = SQL & " WHERE tbl_user.a_id = " & Val(K_ID.Text) & ""
 
-            SQL_KOS(SQL, False)
+            If SQL_KOS(SQL, False) = False Then Exit Sub
 
             KUL.PRM_SFiyon = ComboBox5.SelectedIndex
 
             SQL = ""
             SQL = "DELETE FROM tbl_userfrm"
             SQL = SQL & " WHERE (a_userid = " & Val(K_ID.Text) & ") AND (a_firma = " & Val(KUL.FIRMA) & ")"
-            SQL_KOS(SQL, False)
+            If SQL_KOS(SQL, False) = False Then Exit Sub
 
             SQL = ""
             SQL = "INSERT INTO tbl_userfrm"
@@ -351,7 +353,7 @@ Partial Public Class KULLANICI
             SQL = SQL & " N'" & SqlMetin(TextBox32.Text) & "' ,"
             SQL = SQL & "  " & Val(TextBox31.Text) & " "
             SQL = SQL & ")"
-            SQL_KOS(SQL, True)
+            If SQL_KOS(SQL, True) = False Then Exit Sub
 
             SQL = ""
             SQL = "DELETE FROM tbl_userfy"
