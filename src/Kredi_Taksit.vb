@@ -54,6 +54,7 @@ Public Class Kredi_Taksit
         If IsDate(Tb_BasTar.TextBox1.Text) Then
             Tar = CDate(Tb_BasTar.TextBox1.Text)
         End If
+        Dim BasTar As Date = Tar
         c_kredi_kalantut = T_ANAPARA.D_Deger
         For c_ilk_sira = 1 To T_AYSAYISI.L_Deger
             dSatir = dTablosu.NewRow
@@ -78,9 +79,9 @@ Public Class Kredi_Taksit
             dSatir("a_kalantut") = (c_kredi_kalantut)
 
             dTablosu.Rows.Add(dSatir)
-            ' Adding a month clamps to the month's last day, and later dates keep the clamped day,
-            ' so 31 Jan is followed by 28 Feb, then 28 Mar.
-            Tar = DateAdd(DateInterval.Month, 1, Tar)
+            ' Each due date is counted from the start date, so a clamped day does not carry over:
+            ' 31 Jan is followed by 28 Feb, then 31 Mar.
+            Tar = DateAdd(DateInterval.Month, c_ilk_sira, BasTar)
 
         Next
 
@@ -104,7 +105,11 @@ Public Class Kredi_Taksit
 
         ' Annuity formula on the tax-loaded rate r = Faiz_Orani/100 * (1 + (KKDF+BSMV)/100):
         ' P*r*(1+r)^n/((1+r)^n-1). Defaults 50000, 1.39, 15, 5, 12 give r = 0.01668 and about 4632
-        ' per month. A zero rate makes the denominator zero.
+        ' per month. A zero rate would make the denominator zero, so it is handled first.
+        If Faiz_Orani = 0 Then
+            Kredi_Taksit_Hesapla = Ana_Para / Taksit_Sayisi
+            Exit Function
+        End If
         [dO] = ((1 + (Faiz_Orani / 100) * dOran_Toplam) ^ Taksit_Sayisi) / (100 * ((1 + (Faiz_Orani / 100) * dOran_Toplam) ^ Taksit_Sayisi - 1))
         dKredi_Tutar = Ana_Para * Faiz_Orani * dOran_Toplam * [dO]
 
