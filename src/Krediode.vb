@@ -275,6 +275,9 @@ Public Class Krediode
                         K_IDD.Text = IDD
 
                         If BNK_TUR.Text = "86" Then
+                            BNK_TBL = Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT a_yertur, a_yerid FROM " & KUL.tper & "nakitgc WHERE a_tur = 86 AND a_id = @ID", "@ID", NULN(Tbl_Det, 0, "a_rid"))
+                        End If
+                        If BNK_TUR.Text = "86" AndAlso NULN(BNK_TBL, 0, "a_yertur") <> 91 Then
                             ComboBox1.SelectedIndex = 0
                             O_KASA.T_Kod.Tag = ""
                             O_KASA.T_Kod.Text = ""
@@ -299,13 +302,19 @@ Public Class Krediode
                             O_BANKA.T_Kod.Text = ""
                             O_BANKA.T_Adi.Text = ""
                         End If
-                        If BNK_TUR.Text = "67" Or BNK_TUR.Text = "91" Then
+                        If BNK_TUR.Text = "67" Or BNK_TUR.Text = "91" Or (BNK_TUR.Text = "86" AndAlso NULN(BNK_TBL, 0, "a_yertur") = 91) Then
+                            Dim B_TUR As Long = NULN(Tbl_Det, 0, "a_rtur")
+                            Dim B_ID As Long = NULN(Tbl_Det, 0, "a_rid")
+                            If BNK_TUR.Text = "86" Then
+                                B_TUR = NULN(BNK_TBL, 0, "a_yertur")
+                                B_ID = NULN(BNK_TBL, 0, "a_yerid")
+                            End If
 
                             ComboBox1.SelectedIndex = 2
                             SQMT_STR = ""
                             SQMT_STR = "SELECT a_tur, a_id, a_banka_id, a_mebla"
                             SQMT_STR = SQMT_STR & " FROM " & KUL.tper & "nakitgc"
-                            SQMT_STR = SQMT_STR & " WHERE (a_tur = " & NULN(Tbl_Det, 0, "a_rtur") & ") AND (a_id = " & NULN(Tbl_Det, 0, "a_rid") & ")"
+                            SQMT_STR = SQMT_STR & " WHERE (a_tur = " & B_TUR & ") AND (a_id = " & B_ID & ")"
                             BNK_TBL = SQL_TABLO(SQMT_STR, "T", False, False, False)
                             O_KASA.T_Kod.Tag = ""
                             O_KASA.T_Kod.Text = ""
@@ -507,9 +516,7 @@ Public Class Krediode
             End If
         End If
 
-        If BNK_TUR.Text <> "0" Then
-            KrediOdemeSil(Val(K_ID.Tag), Val(K_IDD.Text))
-        End If
+        Dim ESKI_SIL As Boolean = (BNK_TUR.Text <> "0")
 
         BNK_TUR.Text = "0"
         If ComboBox1.Text = Sozlukde_Bul("Açık", L_LISAN) Then
@@ -561,6 +568,7 @@ Public Class Krediode
                 SQMT_STR = SQMT_STR & " " & Str(Val(V_SIL(Tsayi1.TextBox1.Text))) & " "
                 SQMT_STR = SQMT_STR & " ) "
                 If SQL_KOS(SQMT_STR, False) = True Then
+                    If ESKI_SIL Then KrediOdemeSil(Val(K_ID.Tag), Val(K_IDD.Text))
                     SORU("Bilgi", "Kayıt Eklendi", "T")
                     Button1.PerformClick()
                     DGV1.Focus()
@@ -644,6 +652,7 @@ Public Class Krediode
                     SQMT_STR = SQMT_STR & " " & Str(Val(V_SIL(Tsayi1.TextBox1.Text))) & " "
                     SQMT_STR = SQMT_STR & " ) "
                     If SQL_KOS(SQMT_STR, False) = True Then
+                        If ESKI_SIL Then KrediOdemeSil(Val(K_ID.Tag), Val(K_IDD.Text))
                         SORU("Bilgi", "Kayıt Eklendi", "T")
                         Button1.PerformClick()
                         DGV1.Focus()
@@ -743,6 +752,7 @@ Public Class Krediode
                 SQMT_STR = SQMT_STR & " " & Str(Val(V_SIL(Tsayi1.TextBox1.Text))) & " "
                 SQMT_STR = SQMT_STR & " ) "
                 If SQL_KOS(SQMT_STR, False) = True Then
+                    If ESKI_SIL Then KrediOdemeSil(Val(K_ID.Tag), Val(K_IDD.Text))
                     SORU("Bilgi", "Kayıt Eklendi", "T")
                     Button1.PerformClick()
                     DGV1.Focus()
@@ -759,7 +769,7 @@ Public Class Krediode
 
         Try
             K_ID = DGV1.X_NULN(DGV1.X_Secili_Satir, "a_id")
-            TUTAR = DGV1.X_NULN(DGV1.X_Secili_Satir, "a_kreditutari")
+            TUTAR = DGV1.X_NULD(DGV1.X_Secili_Satir, "a_kreditutari")
         Catch ex As Exception
             K_ID = 0
             TUTAR = 0
