@@ -118,12 +118,12 @@ Public Class MARMOD
         S = S & " WHERE (a_marka = N'" & xmarka & "')"
         TBL_MOD = eyaz.eyazdll4.SQL_TABLO(S, "T", False, False, False)
         If TBL_MOD.Rows.Count <> 0 Then
-            eyaz.eyazdll4.SORU("Uyarı", xmarka & eyaz.eyazdll4.Sozlukde_Bul(" Markası Stok kartlarında kullanılıyor. Silinemez.", eyaz.eyazdll4.L_LISAN), "T")
+            eyaz.eyazdll4.SORU("Uyarı", CStr(ListBox1.SelectedValue) & eyaz.eyazdll4.Sozlukde_Bul(" Markası Stok kartlarında kullanılıyor. Silinemez.", eyaz.eyazdll4.L_LISAN), "T")
             TextBox1.Focus()
             Exit Sub
         Else
             ' Only the XL_Hayir answer cancels. Any other answer goes on to delete.
-            If eyaz.eyazdll4.SORU("Uyarı", xmarka & eyaz.eyazdll4.Sozlukde_Bul(" Markası ve ona bağlı modeller silinecektir. Onaylıyormusunuz ?", eyaz.eyazdll4.L_LISAN), "HE") = eyaz.eyazdll4.XL_Hayir Then
+            If eyaz.eyazdll4.SORU("Uyarı", CStr(ListBox1.SelectedValue) & eyaz.eyazdll4.Sozlukde_Bul(" Markası ve ona bağlı modeller silinecektir. Onaylıyormusunuz ?", eyaz.eyazdll4.L_LISAN), "HE") = eyaz.eyazdll4.XL_Hayir Then
                 TextBox1.Focus() : Exit Sub
             End If
         End If
@@ -281,11 +281,11 @@ Public Class MARMOD
         S = S & " WHERE (a_marka = N'" & xmarka & "') and (a_model = N'" & xmodel & "')"
         TBL_MOD = eyaz.eyazdll4.SQL_TABLO(S, "T", False, False, False)
         If TBL_MOD.Rows.Count <> 0 Then
-            eyaz.eyazdll4.SORU("Uyarı", xmodel & eyaz.eyazdll4.Sozlukde_Bul(" Modeli Stok kartlarında kullanılıyor. Silinemez.", eyaz.eyazdll4.L_LISAN), "T")
+            eyaz.eyazdll4.SORU("Uyarı", ListBox2.Text & eyaz.eyazdll4.Sozlukde_Bul(" Modeli Stok kartlarında kullanılıyor. Silinemez.", eyaz.eyazdll4.L_LISAN), "T")
             TextBox1.Focus()
             Exit Sub
         Else
-            If eyaz.eyazdll4.SORU("Uyarı", xmodel & eyaz.eyazdll4.Sozlukde_Bul(" Model silinecektir. Onaylıyormusunuz ?", eyaz.eyazdll4.L_LISAN), "HE") = eyaz.eyazdll4.XL_Hayir Then
+            If eyaz.eyazdll4.SORU("Uyarı", ListBox2.Text & eyaz.eyazdll4.Sozlukde_Bul(" Model silinecektir. Onaylıyormusunuz ?", eyaz.eyazdll4.L_LISAN), "HE") = eyaz.eyazdll4.XL_Hayir Then
                 TextBox2.Focus() : Exit Sub
             End If
         End If
