@@ -46,6 +46,8 @@ Public Class MESAJSABLON
                 ComboBox4.Text = VT_BILGI(KUL.tfrm & "mesajtip", "a_id", "a_adi", NULA(VERI, 0, "a_tip"))
 
                 TextBox4.Text = NULA(VERI, 0, "a_mesaj")
+                Label6.Text = ""
+                Label7.Text = ""
             Else
                 KKON.Text = X_YENI_KAYIT
                 KKON.ForeColor = Color.Green
@@ -84,6 +86,11 @@ Public Class MESAJSABLON
             TextBox2.Focus()
             Exit Sub
         End If
+        If Me.ComboBox4.SelectedValue Is Nothing Then
+            SORU("Uyarı", "Mesaj tipi seçmelisiniz.", "T")
+            Me.ComboBox4.Focus()
+            Exit Sub
+        End If
         ' If KKON holds neither marker, nothing is saved.
         If KKON.Text = X_YENI_KAYIT Then
             'YENI KAYIT EKLE
@@ -112,8 +119,8 @@ Public Class MESAJSABLON
             ' back to a_adi through VT_BILGI.
             SQL = SQL & " N'" & Me.ComboBox4.SelectedValue.ToString & "' as a_tip,"
             SQL = SQL & " N'" & TIRNAK_TEM(TextBox4.Text) & "' as a_mesaj"
-            If SQL_KOS(SQL) Then
-
+            If Not SQL_KOS(SQL) Then
+                Exit Sub
             End If
             ' A TextBox3 value of 1 hides the form after saving. Any other value clears it for the
             ' next entry.
