@@ -23,8 +23,10 @@ Public Class MESAJTIP
         Dim TBL As New DataTable
         K_ID.Tag = ""
         If Trim(TextBox1.Text) = "" Then
-            ' An empty code is filled from TSAY.MAX_MESAJTIP(0) without a lookup, so KKON and K_ID
-            ' keep their previous state.
+            ' An empty code is filled from TSAY.MAX_MESAJTIP(0) without a lookup, and KKON and K_ID
+            ' are set to the new-record state.
+            KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green
+            K_ID.Text = ""
             TextBox1.Text = TSAY.MAX_MESAJTIP(0)
         Else
             strSQL = ""
