@@ -169,8 +169,6 @@ Partial Public Class MUHFIS
             TUR = NULN(DGV1, DGV1.CurrentCell.RowIndex, "a_tur")
             No = NULN(DGV1, DGV1.CurrentCell.RowIndex, "a_id")
             KESIN = NULN(DGV1, DGV1.CurrentCell.RowIndex, "a_kesin")
-            K_ID.Text = No.ToString
-            K_ID.Tag = K_ID.Text
 
             ' a_kesin is re-read from the database because the list row may be stale. If no row
             ' comes back, the voucher was removed and loading stops.
@@ -196,6 +194,8 @@ Partial Public Class MUHFIS
                 If Belge_Kilitle("MUHFIS", TUR, No, 0) = False Then TbTarih1.Focus() : Exit Sub
             End If
         End If
+        K_ID.Text = No.ToString
+        K_ID.Tag = K_ID.Text
 
         ' A finalized voucher becomes read-only. The save button then offers to cancel approval
         ' instead of approving.
