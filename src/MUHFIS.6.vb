@@ -436,7 +436,9 @@ Partial Public Class MUHFIS
             ' recalculated from the reloaded lines.
             muhasebe_fisi(Val(FTUR.Tag), Val(K_ID.Text))
         Catch ex As Exception
-
+            SORU("Uyarı", ex.Message, "T")
+            TextBox7.Focus()
+            Exit Sub
         End Try
 
 
@@ -458,7 +460,8 @@ Partial Public Class MUHFIS
         Dim IND1, IND2, YENI_TARIH As Date
         IND1 = KUL.btar
         IND2 = KUL.star
-        ' The date text is converted here, before any of the checks below run.
+        ' The date text is checked and converted here, before any of the checks below run.
+        If Not IsDate(TextBox5.Text) Then SORU("Uyarı", "Tarih hatalı.", "T") : TextBox5.Focus() : Exit Sub
         YENI_TARIH = TextBox5.Text
         Dim SQL As String
         Dim sdr As DataTable = New DataTable
