@@ -192,6 +192,8 @@ Partial Public Class MUHFIS
                     XGrid1.X_SetCurrentCell(satir_no, "skod")
                 End If
             Catch ex As Exception
+                SW = False
+                MKUTU(ex.Message, "T", "Uyarı")
             End Try
 
         End If
