@@ -44,7 +44,14 @@ Partial Public Class MUHFIS
             sor = sor & " SELECT a_tur, " & fid & " AS a_id, a_sira, a_tarih, a_kod, a_ack, a_borc, a_alacak, a_bloke, 0 AS a_kesin, a_did, a_dtut, a_dkur, a_bno, a_sirano, a_dtuta, a_belgetur, a_btarih, a_cdepo, a_vtarih" & vbCrLf
             sor = sor & " FROM " & KUL.tper & "muhdet" & vbCrLf
             sor = sor & " WHERE (a_tur = " & ftur & ") AND (a_id = " & oid & ")" & vbCrLf
-            SQL_KOS(sor, False)
+            If SQL_KOS(sor, False) = False Then
+                SQL_KOS("DELETE FROM " & KUL.tper & "muhmas WHERE (a_tur = " & ftur & ") AND (a_id = " & fid & ")", False)
+                SORU("Uyarı", "Mahsup fişi kopyalanamadı!", "T")
+                Exit Sub
+            End If
+        Else
+            SORU("Uyarı", "Mahsup fişi kopyalanamadı!", "T")
+            Exit Sub
         End If
         SORU("Bilgi", "Mahsup fişi kopyalandı! " & vbCrLf & "Onaylamak için belgeyi açınız. ", "T")
         ' Reloads the list so the copy shows up.
