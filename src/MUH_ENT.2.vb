@@ -299,9 +299,9 @@ Partial Public Class MUH_ENT
         SQL += " FROM tbl_me_mustahsil"
         SQL += " WHERE(a_fid = " & eyaz.eyazdll4.KUL.FIRMA & ") AND (a_sabid = " & Val(ComboBox1.SelectedValue) & ")"
         tb = eyaz.eyazdll4.SQL_TABLO(SQL)
-        TextBox75.Text = eyaz.eyazdll4.NULA(tb, 0, "a_stopaj")
-        TextBox76.Text = eyaz.eyazdll4.NULA(tb, 0, "a_fon")
-        TextBox77.Text = eyaz.eyazdll4.NULA(tb, 0, "a_bagkur")
+        TextBox75.Text = genel.MuhPlnVarYok(eyaz.eyazdll4.NULA(tb, 0, "a_stopaj"))
+        TextBox76.Text = genel.MuhPlnVarYok(eyaz.eyazdll4.NULA(tb, 0, "a_fon"))
+        TextBox77.Text = genel.MuhPlnVarYok(eyaz.eyazdll4.NULA(tb, 0, "a_bagkur"))
 
         H75.Text = eyaz.eyazdll4.VT_BILGI(eyaz.eyazdll4.KUL.tfrm & "muhpln", "a_kod", "a_adi", TextBox75.Text)
         H76.Text = eyaz.eyazdll4.VT_BILGI(eyaz.eyazdll4.KUL.tfrm & "muhpln", "a_kod", "a_adi", TextBox76.Text)
