@@ -197,7 +197,7 @@ Partial Public Class MUH_ENTEGRE
             End If
         Next
 
-        FARE(Me, 1)
+        FARE(Me, 0)
 
         ' This message appears even when some rows were skipped by the cvirmanmas check.
         MKUTU("Secilen Evrakların Muhasebe Entegrasyonu İptal Edildi", "T", "Bilgi")
