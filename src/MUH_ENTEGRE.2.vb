@@ -115,7 +115,7 @@ Partial Public Class MUH_ENTEGRE
                     ' SW back to False, or every later write ends the method.
                     If SW = True Then Exit Sub
                     SW = True
-                    XGrid5.GridView1.SetRowCellValue(R, "a_banka_id", NULN(DT_SERICERI, Z, "a_banka_id"))
+                    XGrid5.GridView1.SetRowCellValue(R, "a_banka_id", NULN(DT_SERICERI, Z, "banka_id"))
                     XGrid5.GridView1.SetRowCellValue(R, "banka_kod", NULA(DT_SERICERI, Z, "banka_kod"))
                     XGrid5.GridView1.SetRowCellValue(R, "banka_adi", NULA(DT_SERICERI, Z, "banka_adi"))
                     XGrid5.GridView1.SetRowCellValue(R, "bankamkod", NULA(DT_SERICERI, Z, "muhkod"))
