@@ -86,7 +86,7 @@ Partial Public Class MUH_ENTEGRE
         FIS_ISLE.BILGI.p16_akid = 0
 
         For K = 0 To XGrid5.X_RowCount - 1
-            ' Only ticked rows add lines. DNMKAY is reset here once per grid row, not per detail
+            ' Only ticked rows add lines. DNMKAY is reset here and again for each detail
             ' row.
             If XGrid5.X_NULA(K, "a_sec") Then
                 DNMKAY = False
@@ -124,9 +124,9 @@ Partial Public Class MUH_ENTEGRE
                 dt = SQL_TABLO(TRH2, "T", True, True, True)
                 For J = 0 To dt.Rows.Count - 1
 
-                    ' A type code with no line below leaves DNMKAY unchanged. Such a detail row
-                    ' follows the decision made for the previous detail row of the same bordro, or
-                    ' False if it is the first.
+                    ' A type code with no line below leaves DNMKAY False, so such a detail row
+                    ' adds no journal lines.
+                    DNMKAY = False
                     ISLEMTURID = NULN(dt, J, "isltur")
 
 
