@@ -276,7 +276,7 @@ Partial Public Class MUH_ENTEGRE
 
                         FIS.BILGI.P14_AKDV = 0
                         FIS.BILGI.P15_AKTIP = "CARİ"
-                        FIS.BILGI.P16_AKID = NULN(DT, sy, "c_id")
+                        FIS.BILGI.P16_AKID = XGrid4.X_NULN(sy, "c_id")
                         If ZA = 27 Or ZA = 26 Or ZA = 65 Or ZA = 97 Or ZA = 90 Then
                             FIS.BILGI.P09_MBORC = 0 : FIS.BILGI.P10_MALAC = XGrid4.X_NULD(sy, "a_mebla")
                         End If
@@ -293,10 +293,10 @@ Partial Public Class MUH_ENTEGRE
                     End If
                 End If
             End If
-            ' This check sits outside the selection test. With the first ComboBox8 option,
-            ' MUH_MUHASEBELESTIR runs once for every grid row, passing the row's date as both ends
+            ' With the first ComboBox8 option, MUH_MUHASEBELESTIR runs once for every selected and
+            ' accepted grid row, passing the row's date as both ends
             ' of the range.
-            If ComboBox8.SelectedIndex = 0 Then
+            If ComboBox8.SelectedIndex = 0 AndAlso XGrid4.X_NULA(sy, "a_sec") = True AndAlso FS = True Then
                 MUH_MUHASEBELESTIR(XGrid4.X_NULA(sy, "a_tarih"), XGrid4.X_NULA(sy, "a_tarih"), HESAPLAMAKODU)
             End If
         Next
