@@ -163,7 +163,7 @@ Partial Public Class MUH_ENTEGRE
 
                         SinF.BILGI.P14_AKDV = 0
                         SinF.BILGI.P15_AKTIP = "CARİ"
-                        SinF.BILGI.P16_AKID = eyaz.NULN(DT_GMUHENT, X, "c_id")
+                        SinF.BILGI.P16_AKID = XGrid3.X_NULN(X, "c_id")
                         ' This mirrors the cash line above: 29 and 114 credit the counter account,
                         ' while 30 and 115 debit it.
                         If TurX = 29 Or TurX = 114 Then SinF.BILGI.P09_MBORC = 0 : SinF.BILGI.P10_MALAC = XGrid3.X_NULD(X, "a_mebla")
@@ -208,7 +208,7 @@ Partial Public Class MUH_ENTEGRE
             End If
 
 
-            If ComboBox8.SelectedIndex = 0 Then
+            If ComboBox8.SelectedIndex = 0 AndAlso XGrid3.X_NULA(X, "a_sec") = True AndAlso KoduOkur = True Then
                 Call MUH_MUHASEBELESTIR(XGrid3.X_NULA(X, "a_tarih"), XGrid3.X_NULA(X, "a_tarih"), zKASAKOD)
             End If
         Next
