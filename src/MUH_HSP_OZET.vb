@@ -152,6 +152,7 @@ Public Class MUH_HSP_OZET
         fnew.LBL_Ad.Text = Label4.Text
 
         fnew.ShowDialog()
+        fnew.Dispose()
 
     End Sub
 End Class
