@@ -48,6 +48,7 @@ Public Class NotificationScreenLib
             .Location = notifyLocation
             .FormBorderStyle = FormBorderStyle.None
             .BackColor = Color.WhiteSmoke
+            .Controls.Clear()
 
         End With
         With viewNotificationTitle
@@ -69,6 +70,8 @@ Public Class NotificationScreenLib
             .Visible = True
             .Location = New Point(84, 39)
         End With
+        notifyScreen.Controls.Add(viewNotificationTitle)
+        notifyScreen.Controls.Add(viewNotificationDesc)
 
     End Sub
 
@@ -77,6 +80,9 @@ Public Class NotificationScreenLib
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub ShowNewForm(baslik As String, aciklama As String)
+        If notifyScreen.IsDisposed Then
+            notifyScreen = New System.Windows.Forms.Form
+        End If
         InitForm(baslik, aciklama)
         CheckSumNotifyController()
         notifyScreen.Show()
