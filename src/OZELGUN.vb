@@ -14,10 +14,13 @@ Public Class OZELGUN
         Dim STR As String
         Dim DT As New DataTable
         K_ID.Tag = ""
-        ' A blank code is filled from TSAY.MAX_OZELGUN(0) and no search is run, so KKON keeps its
-        ' previous mode.
+        ' A blank code is filled from TSAY.MAX_OZELGUN(0) and no search is run, so KKON is set to
+        ' new-record mode.
         If Trim(TextBox1.Text) = "" Then
             TextBox1.Text = TSAY.MAX_OZELGUN(0)
+            KKON.Text = X_YENI_KAYIT
+            KKON.ForeColor = Color.Green
+            K_ID.Text = ""
         Else
             STR = ""
             STR = "Select " & ALANLAR
