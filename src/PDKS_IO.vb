@@ -366,9 +366,10 @@ Public Class PDKS_IO
 
                     If NULN(VRD, 0, "a_vid") = -1 Or NULN(VRD, 0, "a_vid") = -2 Then
                         GRS = "06:00:00"
+                    Else
+                        GRS = Mid(NULA(VRY, 0, "a_gdonum"), 11, Len(NULA(VRY, 0, "a_gdonum")))
+                        GRS = Trim(GRS)
                     End If
-                    GRS = Mid(NULA(VRY, 0, "a_gdonum"), 11, Len(NULA(VRY, 0, "a_gdonum")))
-                    GRS = Trim(GRS)
                     GEcBAS = Mid(NULA(VRY, 0, "a_GecBasSaat"), 11, Len(NULA(VRY, 0, "a_GecBasSaat")))
                     GEcBAS = Trim(GEcBAS)
 
@@ -417,7 +418,7 @@ Public Class PDKS_IO
                         End If
 
                         tTAr = bitsTRY.Day & "." & bitsTRY.Month & "." & bitsTRY.Year
-                        If DateDiff(DateInterval.Minute, bitsTRY, CDate(tTAr & " " & ERKBIT)) > DateDiff(DateInterval.Minute, CDate(tTAr & " " & ERKBIT), CDate(tTAr & " " & BITS)) Then
+                        If DateDiff(DateInterval.Minute, bitsTRY, CDate(tTAr & " " & BITS)) > DateDiff(DateInterval.Minute, CDate(tTAr & " " & ERKBIT), CDate(tTAr & " " & BITS)) Then
                             ERK = DateDiff(DateInterval.Minute, bitsTRY, CDate(tTAr & " " & BITS))
                             ERTOP = SaatHesapla(ERK)
                         Else
