@@ -148,10 +148,10 @@ Public Class PDKS_VERI
                     KOM = KOM & "  " & eyaz.eyazdll4.TTAR.SENE(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " , "
                     KOM = KOM & "  " & eyaz.eyazdll4.TTAR.AY(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " , "
                     KOM = KOM & "  " & eyaz.eyazdll4.TTAR.GUN(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " , "
-                    ' Hour and minute are read from fixed positions 1-2 and 4-5, which assume a
-                    ' two-digit hour: "08:30" gives 8 and 30.
+                    ' The hour is read from positions 1-2 and the minute is the part after the
+                    ' first colon: "08:30" gives 8 and 30.
                     KOM = KOM & "  " & CInt(Val(Mid(eyaz.eyazdll4.NULA(DG1, sayac, "a_girsaat"), 1, 2))) & " , "
-                    KOM = KOM & "  " & CInt(Val(Mid(eyaz.eyazdll4.NULA(DG1, sayac, "a_girsaat"), 4, 2))) & "  "
+                    KOM = KOM & "  " & CInt(Val(eyaz.eyazdll4.NULA(DG1, sayac, "a_girsaat").Split(":")(1))) & "  "
                     KOM = KOM & " )"
                     ' The result is not checked, so the loop goes on to the next row whatever the
                     ' insert returns.
@@ -187,7 +187,7 @@ Public Class PDKS_VERI
                     KOM = KOM & "  " & eyaz.eyazdll4.TTAR.AY(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " , "
                     KOM = KOM & "  " & eyaz.eyazdll4.TTAR.GUN(eyaz.eyazdll4.NULA(DG1, sayac, "a_tarih")) & " , "
                     KOM = KOM & "  " & CInt(Val(Mid(eyaz.eyazdll4.NULA(DG1, sayac, "a_ciksaat"), 1, 2))) & " , "
-                    KOM = KOM & "  " & CInt(Val(Mid(eyaz.eyazdll4.NULA(DG1, sayac, "a_ciksaat"), 4, 2))) & "  "
+                    KOM = KOM & "  " & CInt(Val(eyaz.eyazdll4.NULA(DG1, sayac, "a_ciksaat").Split(":")(1))) & "  "
                     KOM = KOM & " )"
                     If eyaz.eyazdll4.SQL_KOS_2005(eyaz.eyazdll4.B_SQL, KOM, True) = True Then
                     End If
@@ -201,7 +201,7 @@ Public Class PDKS_VERI
         Dim openFD1 As New OpenFileDialog
 
         ' The current folder is kept and restored after the dialog, which can change it. Relative
-        ' paths such as ERRPDKS.TXT then still point to the same folder.
+        ' paths then still point to the same folder.
         FileToOpen = CurDir()
         openFD1.Filter = "EXCEL Dosyaları (*.xls)|*.xls|Tüm Dosyalar (*.*)|*.*"
         openFD1.FilterIndex = 1
@@ -279,11 +279,9 @@ Public Class PDKS_VERI
                 For sayac01 = 0 To bulunamayan_kayitlar.Count - 1
                     errstr = errstr + bulunamayan_kayitlar.Item(sayac01) & vbNewLine
                 Next
-                ' The file is written to the current folder, but Notepad opens it from the path
-                ' returned by X_EXE_Yolu. The two are the same only when the current folder is
-                ' that path.
-                File.WriteAllText("ERRPDKS.TXT", errstr)
-                Shell("NOTEPAD.EXE " & genel.X_EXE_Yolu() & "ERRPDKS.TXT", AppWinStyle.NormalFocus)
+                ' The file is written to and opened from the path returned by X_EXE_Yolu.
+                File.WriteAllText(genel.X_EXE_Yolu() & "ERRPDKS.TXT", errstr)
+                Shell("NOTEPAD.EXE """ & genel.X_EXE_Yolu() & "ERRPDKS.TXT""", AppWinStyle.NormalFocus)
             End If
         Else
             Label1.Visible = False
