@@ -84,7 +84,7 @@ Public Class PDKStanim
             End If
             FARE(Me, 1)
             Dim SSds = "Data Source=" & TmDataSource.TText.Trim & ";"
-            SSds = SSds & "Integrated Security=True;Initial Catalog=" & TmCatalog.TText.Trim & ";"
+            SSds = SSds & "Integrated Security=False;Initial Catalog=" & TmCatalog.TText.Trim & ";"
             SSds = SSds & "User ID=" & TmUserID.TText.Trim & ";Password=" & TmPassword.TText.Trim
             SQ1 = " select P.perKayitNo personelId, convert( date,SUBSTRING(girisTarih,4,3)+SUBSTRING( girisTarih,1,3)+SUBSTRING(girisTarih,7,4)) girisTarih,girisSaat,cikisSaat from girisCikisTablo GC"
             SQ1 = SQ1 & " INNER JOIN personelTablo P ON P.perKno = GC.personelId"
@@ -110,16 +110,16 @@ Public Class PDKStanim
                     Aktarma = Aktarma & " (SELECT GC.a_id FROM ("
                     Aktarma = Aktarma & AKTARIMTABLO
                     Aktarma = Aktarma & " ) AS X INNER JOIN " & KUL.tfrm & "personel P on P.a_pdks=CONVERT(nvarchar,X.a_perkonuser)"
-                    Aktarma = Aktarma & " INNER JOIN " & KUL.tfrm & "personelgiriscikis as GC ON gc.a_tarih=X.a_tarih and P.a_pdks=CONVERT(nvarchar,X.a_perkonuser) ) "
+                    Aktarma = Aktarma & " INNER JOIN " & KUL.tfrm & "personelgiriscikis as GC ON gc.a_tarih=X.a_tarih and GC.a_userid=P.a_id ) "
                 End If
                 Aktarma = Aktarma & " INSERT INTO " & KUL.tfrm & "personelgiriscikis (a_pdksid,a_userid,a_tarih,a_girsaat,a_ciksaat,a_ellegiris)"
                 Aktarma = Aktarma & " SELECT X.a_perkonuser,P.a_id a_userid,X.a_tarih,x.a_girsaat,X.a_ciksaat,0 as a_ellegiris FROM ("
                 Aktarma = Aktarma & AKTARIMTABLO
                 ' The inner join drops source rows whose id matches no personnel a_pdks.
                 Aktarma = Aktarma & "  ) AS X INNER JOIN " & KUL.tfrm & "personel P on P.a_pdks=CONVERT(nvarchar,X.a_perkonuser) AND 0="
-                ' A row is inserted only when no record exists for that date. In keep mode the
-                ' existing data therefore wins.
-                Aktarma = Aktarma & " (SELECT COUNT(gc.a_id) FROM " & KUL.tfrm & "personelgiriscikis as GC where gc.a_tarih=X.a_tarih and P.a_pdks=CONVERT(nvarchar,X.a_perkonuser))"
+                ' A row is inserted only when no record exists for that person on that date. In
+                ' keep mode the existing data therefore wins.
+                Aktarma = Aktarma & " (SELECT COUNT(gc.a_id) FROM " & KUL.tfrm & "personelgiriscikis as GC where gc.a_tarih=X.a_tarih and GC.a_userid=P.a_id)"
 
                 FARE(Me, 0)
                 If SQL_KOS(Aktarma) Then
@@ -161,12 +161,15 @@ Public Class PDKStanim
                 Exit Sub
             End Try
 
-            ' This adapter builds its own connection from the string, and Fill is outside the Try,
-            ' so a failure here throws.
+            ' This adapter builds its own connection from the string. A failure in Fill still
+            ' throws, after the opened connection is released.
             databaseFetchData = New MySqlDataAdapter(SQ1, databaseConnectionString)
-            databaseFetchData.Fill(DT)
-            databaseConnection.Close()
-            databaseConnection.Dispose()
+            Try
+                databaseFetchData.Fill(DT)
+            Finally
+                databaseConnection.Close()
+                databaseConnection.Dispose()
+            End Try
             If DT.Rows.Count > 0 Then
                 Dim AKTARIMTABLO As String = ""
                 For Each dr As DataRow In DT.Rows
@@ -195,13 +198,13 @@ Public Class PDKStanim
                     Aktarma = Aktarma & " (SELECT GC.a_id FROM ("
                     Aktarma = Aktarma & AKTARIMTABLO
                     Aktarma = Aktarma & " ) AS X INNER JOIN " & KUL.tfrm & "personel P on P.a_pdks=CONVERT(nvarchar,X.a_perkonuser)"
-                    Aktarma = Aktarma & " INNER JOIN " & KUL.tfrm & "personelgiriscikis as GC ON gc.a_tarih=X.a_tarih and P.a_pdks=CONVERT(nvarchar,X.a_perkonuser) ) "
+                    Aktarma = Aktarma & " INNER JOIN " & KUL.tfrm & "personelgiriscikis as GC ON gc.a_tarih=X.a_tarih and GC.a_userid=P.a_id ) "
                 End If
                 Aktarma = Aktarma & " INSERT INTO " & KUL.tfrm & "personelgiriscikis (a_pdksid,a_userid,a_tarih,a_girsaat,a_ciksaat,a_ellegiris)"
                 Aktarma = Aktarma & " SELECT X.a_perkonuser,P.a_id a_userid,X.a_tarih,x.a_girsaat,X.a_ciksaat,0 as a_ellegiris FROM ("
                 Aktarma = Aktarma & AKTARIMTABLO
                 Aktarma = Aktarma & "  ) AS X INNER JOIN " & KUL.tfrm & "personel P on P.a_pdks=CONVERT(nvarchar,X.a_perkonuser) AND 0="
-                Aktarma = Aktarma & " (SELECT COUNT(gc.a_id) FROM " & KUL.tfrm & "personelgiriscikis as GC where gc.a_tarih=X.a_tarih and P.a_pdks=CONVERT(nvarchar,X.a_perkonuser))"
+                Aktarma = Aktarma & " (SELECT COUNT(gc.a_id) FROM " & KUL.tfrm & "personelgiriscikis as GC where gc.a_tarih=X.a_tarih and GC.a_userid=P.a_id)"
 
                 FARE(Me, 0)
                 If SQL_KOS(Aktarma) Then
@@ -227,7 +230,7 @@ Public Class PDKStanim
                     For Each dr As DataRow In DTEkFa.Rows
                         ' Val of a NULL column gives 0, so a row counts only when a shortfall or
                         ' an excess exists.
-                        If Val(dr("eksiksaat").ToString) <> 0 Or Val(dr("fazlasaat").ToString) <> 0 Then
+                        If Not IsDBNull(dr("a_personel_id")) AndAlso (Val(dr("eksiksaat").ToString) <> 0 Or Val(dr("fazlasaat").ToString) <> 0) Then
                             ' A shortfall takes precedence: a_tur 1 marks a shortfall and 2 marks
                             ' extra hours.
                             If Val(dr("eksiksaat").ToString) <> 0 Then
@@ -251,7 +254,10 @@ Public Class PDKStanim
                         AKTARIMTABLO = AKTARIMTABLO.Substring(0, AKTARIMTABLO.Length - 9)
                         Aktarma = " INSERT INTO " & KUL.tfrm & "IK_personeleksikfazla (a_tur, a_personel_id, a_yil, a_ay, a_saat,  a_islemtur)"
                         Aktarma = Aktarma & AKTARIMTABLO
-                        SQL_KOS(Aktarma, False)
+                        If Not SQL_KOS(Aktarma, False) Then
+                            MKUTU("Aktarım sırasında bir hata oluştu.", "T", "UYARI")
+                            Exit Sub
+                        End If
                     End If
                     FARE(Me, 0)
                     MKUTU("Aktarım Tamamlandı", "T", "BİLGİ")
