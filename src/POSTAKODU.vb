@@ -247,6 +247,8 @@ Public Class POSTAKODU
 
         TextBox1.Text = ""
         TextBox2.Text = ""
+        TextBox3.Text = ""
+        TextBox4.Text = ""
         TextBox1.Focus()
 
         ' The default country comes from a program parameter; a failure leaves the current
