@@ -343,6 +343,7 @@ Public Class Personel_Islem_Toplu
                 DT2 = SQL_TABLO(Sorgu2, "T", X_OFF, X_OFF, X_OFF)
                 BTUTAR = NULD(DT2, 0, "Tutar")
                 FARK = KTUTAR - BTUTAR
+                DTPer.Rows(Satir).Item("a_hakedis") = ""
                 If FARK > 0 Then
                     DTPer.Rows(Satir).Item("a_hakedis") = Format(FARK, "##,###.#0") & " (A)"
                 End If
@@ -543,6 +544,12 @@ SATIR:
 
 
         For Ix = 0 To DTPer.Rows.Count - 1
+
+            If NULN(DTPer, Ix, "a_ngc_id") <> 0 Then
+                Dim DTV As New DataTable
+                DTV = SQL_TABLO("SELECT a_id FROM " & tper & "nakitgc WHERE a_tur=" & NULN(DTPer, Ix, "a_tur") & " AND a_id=" & NULN(DTPer, Ix, "a_ngc_id"), "T", X_OFF, X_OFF, X_OFF)
+                If DTV.Rows.Count <> 0 Then Continue For
+            End If
 
             FM_ID = TSAY.MAX_FIS_PERSONEL(NULN(DTPer, Ix, "a_tur"), 1)
 
@@ -862,7 +869,7 @@ SATIR:
                     If Val(KKON.Tag) = 0 Then
                         DTPer.Rows.RemoveAt(I)
                     Else
-                        If Satir_Sil(NULN(DTPer, DGV1.X_Secili_Satir, "a_tur"), NULN(DTPer, DGV1.X_Secili_Satir, "a_ngc_id")) = True Then
+                        If Satir_Sil(NULN(DTPer, I, "a_tur"), NULN(DTPer, I, "a_ngc_id")) = True Then
                             DTPer.Rows.RemoveAt(I)
                         End If
 
