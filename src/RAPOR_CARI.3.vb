@@ -415,19 +415,18 @@ Partial Public Class rapor_cari
         End If
         Sql &= " FROM VIEW11"
 
-        ' All three balance choices add the same Borc - Alacak comparison. The choice only decides
-        ' whether a condition is added at all.
+        ' Debtor and creditor add the same Borc - Alacak comparison, and only when an operator
+        ' is chosen.
         Select Case ComboBox1.Text
             Case Sozlukde_Bul("Borçlu", L_LISAN)
-                Sql &= " WHERE (Borc - Alacak  "
-                If SQL_Karsilastirma() <> "" Then Sql &= "  " & SQL_Karsilastirma() & " " & Val(TextBox1.Text) & ")"
+                If SQL_Karsilastirma() <> "" Then Sql &= " WHERE (Borc - Alacak  " & "  " & SQL_Karsilastirma() & " " & Val(TextBox1.Text) & ")"
             Case Sozlukde_Bul("Alacaklı", L_LISAN)
-                Sql &= " WHERE(Borc - Alacak "
-                If SQL_Karsilastirma() <> "" Then Sql &= "  " & SQL_Karsilastirma() & " " & Val(TextBox1.Text) & ")"
+                If SQL_Karsilastirma() <> "" Then Sql &= " WHERE(Borc - Alacak " & "  " & SQL_Karsilastirma() & " " & Val(TextBox1.Text) & ")"
 
             Case Sozlukde_Bul("Bakiyesiz", L_LISAN)
-                Sql &= " WHERE(Borc - Alacak "
-                If SQL_Karsilastirma() <> "" Then Sql &= "  " & SQL_Karsilastirma() & " " & Val(TextBox1.Text) & ")"
+                ' The operator box is cleared and disabled for this choice, so the zero balance is
+                ' the condition.
+                Sql &= " WHERE(Borc - Alacak = 0)"
 
             Case XL_Tumu
                 Sql &= " "
