@@ -172,7 +172,7 @@ Public Class R_PersonelPrim
                     " " & KUL.tfrm & "stoktur AS TUR ON YUZ.a_grup_id = TUR.a_id"
                 ' The percentage row is found by matching the stock's group texts against the
                 ' group names. This runs one query per group per staff member.
-                TRH &= " WHERE(YUZ.a_personel_id = " & TUN_SIRALAMA_IDS(JDX) & ") AND" &
+                TRH &= " WHERE(YUZ.a_personel_id = " & Val(TUN_SIRALAMA_IDS(JDX)) & ") AND" &
                         " (TUR.a_adi ='" & NULA(DTT, SAY, "a_grup1").Replace("'", "''") & "') AND" &
                         " (TUR1.a_adi='" & NULA(DTT, SAY, "a_grup2").Replace("'", "''") & "')"
                 DTX = SQL_TABLO(TRH, "T", False, False, False)
