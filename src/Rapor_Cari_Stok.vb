@@ -746,6 +746,7 @@ Public Class Rapor_Cari_Stok
             CARDB.Kayit_Bul_KOD(NULA(DRAR, z, "a_kod"))
 
             Dim XSIP As New X_Siparis
+            ZZSAY = 0
 
             XSIP.Siparis_Baslik.Mas_Tur = 33
             XSIP.Siparis_Baslik.Aciklamasi = "Oto Sipariş"
@@ -828,7 +829,7 @@ Public Class Rapor_Cari_Stok
                 End If
             Next
 
-            ' No order is sent while no line has been added yet in this run.
+            ' No order is sent while no line has been added yet for this customer.
             If ZZSAY > 0 Then
                 Dim SRET As Int64 = XSIP.Siparis_Ekle
                 ' A zero result from Siparis_Ekle means failure: Hata_text is shown and the loop
@@ -836,6 +837,7 @@ Public Class Rapor_Cari_Stok
                 ' here.
                 If SRET = 0 Then
                     MKUTU("Hata : " & XSIP.Hata_text, "T", "Uyarı")
+                    FARE(Me, 0)
                     Exit Sub
                 End If
             End If
