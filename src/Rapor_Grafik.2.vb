@@ -35,9 +35,9 @@ Partial Public Class Rapor_Grafik
         If E_TURLER <> "" Then Sql += " AND (MAS.a_tur IN (" & E_TURLER & ")) "
         If E_SUBE <> "" Then
             Sql += " AND (MAS.a_sube_id IN (" & E_SUBE & ") "
-            ' When the selected ID text contains a "0", documents with no branch are taken in as
+            ' When the selected ID list contains the ID 0, documents with no branch are taken in as
             ' well.
-            If E_SUBE.IndexOf("0") > -1 Then
+            If Sube_Sifir_Secili(E_SUBE) Then
                 Sql += " OR MAS.a_sube_id IS NULL)"
             Else
                 Sql += " )"
@@ -103,14 +103,18 @@ Partial Public Class Rapor_Grafik
         Sql += " " & KUL.tfrm & "sube AS sube ON StkHMas.a_sube_id = sube.a_id"
         Sql += " WHERE "
         ' Types 12, 13 and 88 are always included, whatever types are selected.
-        Sql += "  (StkHMas.a_tur IN (" & E_TURLER & ",12, 13, 88)) AND"
+        If E_TURLER <> "" Then
+            Sql += "  (StkHMas.a_tur IN (" & E_TURLER & ",12, 13, 88)) AND"
+        Else
+            Sql += "  (StkHMas.a_tur IN (12, 13, 88)) AND"
+        End If
         Sql += " (StkHMas.a_tarih BETWEEN '" & Ttextbox1.TarihUk() & "' AND '" & Ttextbox2.TarihUk() & "') "
         If CheckBox2.Checked = True Then
             Sql &= " AND (StkhMas.a_ctime BETWEEN '" & TbSaat1.TextBox1.Text.Replace("'", "''") & "' AND '" & TbSaat2.TextBox1.Text.Replace("'", "''") & "')"
         End If
         If E_SUBE <> "" Then
             Sql += " AND (sube.a_id IN (" & E_SUBE & ")"
-            If E_SUBE.IndexOf("0") > -1 Then
+            If Sube_Sifir_Secili(E_SUBE) Then
                 Sql += " OR (sube.a_id IS NULL))"
             Else
                 Sql += " )"
@@ -132,4 +136,10 @@ Partial Public Class Rapor_Grafik
         Next
         XGrid6.DataSource = DT
     End Sub
+    Private Function Sube_Sifir_Secili(ByVal liste As String) As Boolean
+        For Each s As String In liste.Split(","c)
+            If s.Trim().Trim("'"c).Trim() = "0" Then Return True
+        Next
+        Return False
+    End Function
 End Class
