@@ -110,7 +110,7 @@ Partial Public Class Rapor_Grafik
         Sorgu_Str += " CASE nakitgc.a_tur WHEN 29 THEN 'Kasa Tahsilat' WHEN 114 THEN 'Kasa Nakit Giriş' WHEN 65 THEN 'KK Banka Tahsilat' WHEN 27 THEN 'Banka Tahsilat' WHEN 77 THEN 'Çek Tahsilat' WHEN 79 THEN 'Senet Tahsilat' END AS a_evrak"
         Sorgu_Str += " FROM " & tper & "nakitgc AS nakitgc"
         ' The IDs selected in CbMs2 extend the fixed a_yertur list.
-        Sorgu_Str += " WHERE a_tur IN(27,29,114,65,77,79) AND a_yertur IN(27,29,114,108,109,65," & yertur & ")"
+        Sorgu_Str += " WHERE a_tur IN(27,29,114,65,77,79) AND a_yertur IN(27,29,114,108,109,65" & If(yertur <> "", "," & yertur, "") & ")"
         ' When Fark is below 31, each XGrid3 row is one day. Otherwise a row stands for a 31-day
         ' window starting at its date. For example, a_tarih 01.03 gives BETWEEN 01.03 AND 31.03,
         ' with both ends included.
@@ -152,7 +152,7 @@ Partial Public Class Rapor_Grafik
             Sorgu_Str = "SELECT nakitgc.a_banka_id as a_ref_id, banka.a_adi, SUM(nakitgc.a_dtut) AS Tahsilat"
             Sorgu_Str += " FROM " & tper & "nakitgc AS nakitgc INNER JOIN"
             Sorgu_Str += " " & tfrm & "banka AS banka ON nakitgc.a_banka_id = banka.a_id"
-            Sorgu_Str += " WHERE (nakitgc.a_tur = " & XGrid4.X_NULN(XGrid4.Sec_Sat, "a_etur") & ") AND a_yertur IN(27,29,108,109,65," & yertur & ")"
+            Sorgu_Str += " WHERE (nakitgc.a_tur = " & XGrid4.X_NULN(XGrid4.Sec_Sat, "a_etur") & ") AND a_yertur IN(27,29,108,109,65" & If(yertur <> "", "," & yertur, "") & ")"
             If Fark < 31 Then
                 Sorgu_Str += " AND (nakitgc.a_tarih = '" & TR2UK(XGrid3.X_NULA(XGrid3.Sec_Sat, "a_tarih")) & "')"
             Else
@@ -180,7 +180,7 @@ Partial Public Class Rapor_Grafik
             Sorgu_Str += " " & tfrm & "kasa AS banka ON nakitgc.a_kasa_id = banka.a_id"
             ' Types 29 and 114 are both summed whichever of the two is selected. The bank branch
             ' filters on the single selected type.
-            Sorgu_Str += " WHERE (nakitgc.a_tur IN(29,114))  AND a_yertur IN(27,29,114, 108,109,65," & yertur & ")"
+            Sorgu_Str += " WHERE (nakitgc.a_tur IN(29,114))  AND a_yertur IN(27,29,114, 108,109,65" & If(yertur <> "", "," & yertur, "") & ")"
             If Fark < 31 Then
                 Sorgu_Str += " AND (nakitgc.a_tarih = '" & TR2UK(XGrid3.X_NULA(XGrid3.Sec_Sat, "a_tarih")) & "')"
             Else
@@ -205,7 +205,7 @@ Partial Public Class Rapor_Grafik
             Sorgu_Str = "SELECT nakitgc.a_ref_id, banka.a_adi, SUM(nakitgc.a_mebla) AS Tahsilat"
             Sorgu_Str += " FROM " & tper & "nakitgc AS nakitgc INNER JOIN"
             Sorgu_Str += " " & tfrm & "cari AS banka ON nakitgc.a_ref_id = banka.a_id"
-            Sorgu_Str += " WHERE (nakitgc.a_tur = " & XGrid4.X_NULN(XGrid4.Sec_Sat, "a_etur") & ") AND a_yertur IN(27,29,108,109,65," & yertur & ")"
+            Sorgu_Str += " WHERE (nakitgc.a_tur = " & XGrid4.X_NULN(XGrid4.Sec_Sat, "a_etur") & ") AND a_yertur IN(27,29,108,109,65" & If(yertur <> "", "," & yertur, "") & ")"
             If Fark < 31 Then
                 Sorgu_Str += " AND (nakitgc.a_tarih = '" & TR2UK(XGrid3.X_NULA(XGrid3.Sec_Sat, "a_tarih")) & "')"
             Else
@@ -251,7 +251,7 @@ Partial Public Class Rapor_Grafik
             End If
         Next
         ' Fixed type codes added after the maxid IDs to complete the a_yertur list.
-        fistur += "," & 30
+        fistur += If(fistur = "", "", ",") & 30
         fistur += "," & 115
         fistur += "," & 28
         fistur += "," & 74
@@ -305,7 +305,7 @@ Partial Public Class Rapor_Grafik
                 fistur = NULN(D_Table, fissayi, "a_id")
             End If
         Next
-        fistur += "," & 30
+        fistur += If(fistur = "", "", ",") & 30
         fistur += "," & 115
         fistur += "," & 28
         fistur += "," & 74
@@ -388,9 +388,9 @@ Partial Public Class Rapor_Grafik
 
         If subeid <> "" Then
             Sorgu_Str += " AND (SUBE.a_id IN (" & subeid & ") "
-            ' When the selected list contains the character 0, detail rows with no matching branch
+            ' When the selected list contains the ID 0, detail rows with no matching branch
             ' are taken in as well.
-            If subeid.IndexOf("0") > -1 Then
+            If Array.Exists(subeid.Split(","c), Function(s) s.Trim() = "0") Then
                 Sorgu_Str += " OR SUBE.a_id IS NULL )  "
             Else
                 Sorgu_Str += " )"
@@ -443,7 +443,7 @@ Partial Public Class Rapor_Grafik
 
         If subeid <> "" Then
             Sorgu_Str += " AND (SUBE.a_id IN (" & subeid & ") "
-            If subeid.IndexOf("0") > -1 Then
+            If Array.Exists(subeid.Split(","c), Function(s) s.Trim() = "0") Then
                 Sorgu_Str += " OR SUBE.a_id IS NULL )  "
             Else
                 Sorgu_Str += " )"
