@@ -433,6 +433,7 @@ Partial Public Class SIPARIS
         _Taksit.TbTarih2.TextBox1.Text = TextBox5.Text
         _Taksit.LBL_SUBEID.Text = CB_IS_SUBE.SelectedValue
         _Taksit.ShowDialog()
+        _Taksit.Dispose()
         TextBox9.Focus()
     End Sub
 
