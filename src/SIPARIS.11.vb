@@ -328,6 +328,7 @@ Partial Public Class SIPARIS
             TF_TAK.TbTarih2.TextBox1.Text = TextBox5.Text
             TF_TAK.LBL_SUBEID.Text = CB_IS_SUBE.SelectedValue
             TF_TAK.ShowDialog()
+            TF_TAK.Dispose()
             TextBox9.Focus()
             Exit Sub
         Else
