@@ -307,7 +307,7 @@ Partial Public Class SIPARIS
                                 vSQL = vSQL & "  [a_did],[a_dtut],[a_dkur],[a_indirim],[a_isk3],[a_isk4],[a_isk5]," & FT_TUR.ToString & "," & ft_id.ToString & ",[a_sbrm],[a_sbrmcrp],[a_sbrmmik],"
                                 vSQL = vSQL & "  [a_sbrmfiy],[a_gsisko],[a_gsiskt],[a_refsira],[a_sube_id],[a_asorti_id],[a_asorti_mik],[a_barkod],[a_reftur] "
                                 vSQL = vSQL & "  FROM tbl_001_01_sipdet where a_tur=" & FTUR.Tag.ToString & " and a_id=" & Val(K_ID.Text) & " and a_refsira=" & NULN(XGrid1, i, "sira").ToString
-                                SQL_KOS(vSQL.Replace("tbl_001_", KUL.tfrm))
+                                SQL_KOS(vSQL.Replace("tbl_001_01_", KUL.tper))
                             End If
                         End If
                         vSQL = ""
@@ -714,6 +714,11 @@ Partial Public Class SIPARIS
                         E_H_BRMFIY = NULD(XGrid1, i, "sfiyat")
 
                         E_H_ISK = NULD(XGrid1, i, "sisko")
+                        E_H_ISK1 = XGrid1.X_NULD(i, "sisko1")
+                        E_H_ISK2 = XGrid1.X_NULD(i, "sisko2")
+                        E_H_ISK3 = XGrid1.X_NULD(i, "sisko3")
+                        E_H_ISK4 = XGrid1.X_NULD(i, "sisko4")
+                        E_H_ISK5 = XGrid1.X_NULD(i, "sisko5")
                         E_H_KDVTUT = NULD(XGrid1, i, "skdvo")
                         ISK_TUT_T = NULD(XGrid1, i, "a_gsiskt")
                         TUTAR_T = E_H_MIK * E_H_BRMFIY
