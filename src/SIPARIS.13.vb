@@ -186,7 +186,7 @@ Partial Public Class SIPARIS
                 sorgu += " 0 as a_perid,"
                 sorgu += " " & Val(TUR) & " as a_fattur,"
                 sorgu += " " & Val(F_ID) & " as a_fatid,"
-                sorgu += " N'" & Replace(NULA(TBLGNL, row, "abrm"), "'", "''") & "' as a_sbrm,"
+                sorgu += " N'" & Replace(NULA(TBLGNL, row, "sabirim"), "'", "''") & "' as a_sbrm,"
                 ' The second unit is written with factor 1, mirroring the main quantity and price,
                 ' whatever unit factor the order line had.
                 sorgu += " " & 1 & " as a_sbrmcrp,"
@@ -276,7 +276,7 @@ Partial Public Class SIPARIS
                 sorgu += " " & Val(TextBox19.Tag) & " as a_cari_id,"
                 sorgu += " " & NULN(TBLGNL, row, "sid") & " as a_stok_id,"
                 sorgu += " " & Val(TextBox12.Tag) & " as a_ambar_id,"
-                sorgu += " " & NULD(TBLGNL, row, "smik") & " as a_mik,"
+                sorgu += " " & NULD(TBLGNL, row, "skalan") & " as a_mik,"
                 sorgu += " " & NULD(TBLGNL, row, "sfiyat") & " as a_brmfiy,"
                 sorgu += " " & NULD(TBLGNL, row, "skdvo") & " as a_kdv,"
                 sorgu += " " & detkdvttmp & " as a_kdvtut,"
@@ -302,9 +302,9 @@ Partial Public Class SIPARIS
                 sorgu += " 0 as a_perid,"
                 sorgu += " " & Val(TUR) & " as a_fattur,"
                 sorgu += " " & Val(F_ID) & " as a_fatid,"
-                sorgu += " N'" & Replace(NULA(TBLGNL, row, "abrm"), "'", "''") & "' as a_sbrm,"
+                sorgu += " N'" & Replace(NULA(TBLGNL, row, "sabirim"), "'", "''") & "' as a_sbrm,"
                 sorgu += " " & 1 & " as a_sbrmcrp,"
-                sorgu += " " & NULD(TBLGNL, row, "smik") & " as a_sbrmmik,"
+                sorgu += " " & NULD(TBLGNL, row, "skalan") & " as a_sbrmmik,"
                 sorgu += " " & NULD(TBLGNL, row, "sfiyat") & " as a_sbrmfiy,"
 
                 sorgu += " " & NULD(TBLGNL, row, "a_gsisko") & " as a_gsisko,"
