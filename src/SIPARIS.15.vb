@@ -120,6 +120,7 @@ Partial Public Class SIPARIS
         NOT_.FTUR.Tag = FTUR.Tag
         NOT_.not_oku()
         NOT_.ShowDialog()
+        NOT_.Dispose()
         TextBox9.Focus()
     End Sub
 
@@ -300,8 +301,7 @@ Partial Public Class SIPARIS
         Dim sira As Long = 0
         kolon = e.Column.ColumnHandle
         SATIR = e.RowHandle
-        ' A negative row handle is treated as row 0, and the values read below come from that row.
-        If SATIR < 0 Then SATIR = 0
+        ' A negative row handle (the new-item row) is kept, and the values read below come from that row.
         SUTUN = e.Column.Name
         SUTUN1 = e.Column.Name
         aid = XGrid1.X_NULN(SATIR, "a_id")
