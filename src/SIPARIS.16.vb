@@ -133,6 +133,7 @@ Partial Public Class SIPARIS
         Dim FRM_CARI As New CARI_KartBilgi
         FRM_CARI.Cari_Id = Val(TextBox19.Tag)
         FRM_CARI.ShowDialog()
+        FRM_CARI.Dispose()
     End Sub
 
     Private Sub SiparişBağlıEvrakListesiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SiparişBağlıEvrakListesiToolStripMenuItem.Click
@@ -153,6 +154,7 @@ Partial Public Class SIPARIS
         FRM_SLST.Lbl_IslemNo.Text = TextBox7.Text
         FRM_SLST.Lbl_Stok.Text = XGrid1.X_NULA(XGrid1.X_Secili_Satir, "sadi")
         FRM_SLST.ShowDialog()
+        FRM_SLST.Dispose()
     End Sub
 
     Private Sub B_RezDep_Click(sender As Object, e As EventArgs) Handles B_RezDep.Click
@@ -173,7 +175,7 @@ Partial Public Class SIPARIS
 
     ''' <summary>
     ''' Onay = 1 creates one transfer document per distinct warehouse on the order's lines; Onay = 0
-    ''' deletes the first linked document found; any other value does nothing.
+    ''' deletes every linked document found; any other value does nothing.
     ''' </summary>
     Public Sub Depo_Trans_Kes(Onay As Long)
         Dim CLS As New eyaz.X_DepoTransfer
@@ -298,9 +300,9 @@ Partial Public Class SIPARIS
 
                 'REÇETELİ ÜRETİMDEN GELEN KALEMLER
                 YAZ_SQL = "SELECT   sipdet.a_tur, sipdet.a_id, sipdet.a_mik, sipdet.a_recete_id, uagacdet.a_stok_id AS hm_s_id, uagacdet.a_brmfiy AS hm_s_fiy, "
-                ' Each raw material's transfer quantity is order quantity × recipe a_adet ×
-                ' material a_mik, e.g. 5 ordered × 2 × 3 = 30.
-                YAZ_SQL &= " sipdet.a_mik * uagacmas.a_adet * uagacdet.a_mik AS ADET"
+                ' Each raw material's transfer quantity is order quantity × material a_mik /
+                ' recipe a_adet, e.g. 5 ordered × 3 / 2 = 7.5.
+                YAZ_SQL &= " sipdet.a_mik * uagacdet.a_mik / uagacmas.a_adet AS ADET"
                 YAZ_SQL &= " FROM  "
                 YAZ_SQL &= " " + eyazdll4.KUL.tper + "sipdet AS sipdet INNER JOIN"
                 YAZ_SQL &= " " + eyazdll4.KUL.tper + "uagacmas AS uagacmas ON sipdet.a_recete_id = uagacmas.a_id INNER JOIN"
@@ -357,8 +359,10 @@ Partial Public Class SIPARIS
             YAZ_SQL &= " WHERE a_tur = 49 AND a_yer = N'SİPARİŞ' and a_yertur = " & Val(FTUR.Tag) & " AND a_yerid = " & Val(K_ID.Text) & ""
             FIY_DS = eyazdll4.SQL_TABLO(YAZ_SQL, "T", False, False, False)
             If FIY_DS.Rows.Count <> 0 Then
-                ' Only the document in the first returned row is deleted.
-                CLS.Belge_Sil(eyazdll4.NULN(FIY_DS, 0, "a_id"))
+                ' The document in every returned row is deleted.
+                For i = 0 To FIY_DS.Rows.Count - 1
+                    CLS.Belge_Sil(eyazdll4.NULN(FIY_DS, i, "a_id"))
+                Next
             End If
         End If
     End Sub
