@@ -274,6 +274,8 @@ Partial Public Class SIPARIS
             For A = 0 To UBound(D_SATIR1)
 
                 D_SATIR2 = D_SATIR1(A).Split(Chr(ayrac))
+                ' Lines without a separator have no quantity and are skipped.
+                If D_SATIR2.Length < 2 Then GoTo ZZ
                 ' Each line is read as barcode, separator, quantity.
                 X_ERR_A = Trim(D_SATIR2(0))  'BARKOD
                 ' Val always uses '.' as the decimal mark and stops at the first character it
@@ -337,7 +339,7 @@ Partial Public Class SIPARIS
                         SQL = ""
                         SQL = "Update " & KUL.tper & "sipdet"
                         SQL = SQL & " SET "
-                        SQL = SQL & " a_miktar  = " & X_TUTAR & ", "
+                        SQL = SQL & " a_mik  = " & X_TUTAR & ", "
                         SQL = SQL & " a_tutar   = a_brmfiy * " & X_TUTAR & " "
                         SQL = SQL & " WHERE (a_tur= " & Me.FTUR.Tag & ") AND (a_id = " & Val(K_ID.Text) & ") AND (a_sira = " & NULN(tb_1, 0, "a_sira") & ")"
                         SQL_KOS(SQL)
@@ -478,9 +480,9 @@ ZZ:
                 Next
 
                 ' The list holds missing barcodes and skipped ones. It is written relative to the
-                ' current directory, while Notepad is given the executable folder.
+                ' current directory, and Notepad is given the full path of that same file.
                 File.WriteAllText("ERRBAR.TXT", tx)
-                Shell("NOTEPAD.EXE " & genel.X_EXE_Yolu() & "ERRBAR.TXT", AppWinStyle.NormalFocus)
+                Shell("NOTEPAD.EXE " & Chr(34) & Path.GetFullPath("ERRBAR.TXT") & Chr(34), AppWinStyle.NormalFocus)
             End If
 
 
