@@ -86,6 +86,7 @@ Partial Public Class SIPARIS
             .Yukle()
             .ShowDialog()
         End With
+        Test.Dispose()
     End Sub
 
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
@@ -241,6 +242,7 @@ Partial Public Class SIPARIS
             Case "SPK"
                 Dim Ek_Spk As New eyaz.PAKET_SERBEST("SIP", CInt(FTUR.Tag), CLng(K_ID.Text), XGrid1.X_NULN(RH, "sira"), CLng(XGrid1.X_NULN(RH, "sid")), XGrid1.X_NULA(RH, "sadi"), True)
                 Ek_Spk.ShowDialog()
+                Ek_Spk.Dispose()
             Case Else
                 Exit Sub
         End Select
