@@ -24,6 +24,7 @@ Partial Public Class SIPARIS
                     X_STOK_A.TextBox1.Text = KOD
                     X_STOK_A.TextBox2.Text = KOD
                     X_STOK_A.ShowDialog()
+                    X_STOK_A.Dispose()
                 End If
                 If Not ST_KART.BUL(KOD) Then
                     XGrid1.GridView1.SetRowCellValue(Satirx, "skod", "")
