@@ -262,7 +262,7 @@ Partial Public Class SIPARIS
         If kesin = 0 Then
             If ComboBox7.Text = "E" Then
 
-                If I1.ISLEM_SIL(Val(FTUR.Tag), Val(K_ID.Tag)) = True Then
+                If I1.ISLEM_SIL(Val(FTUR.Tag), Val(K_ID.Text)) = True Then
                     If Val(FTUR.Tag) = 33 Then
                         eyaz.eyazdll4.BG.cari_guncelle(Val(TextBox19.Tag), Val(eyaz.eyazdll4.V_SIL(Label5.Text)), "B-")
                     End If
