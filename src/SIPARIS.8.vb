@@ -17,7 +17,7 @@ Partial Public Class SIPARIS
         TextBox1.Text = eyazdll4.TARIH_FILTE_OKU(1, Me.Name)
         TextBox2.Text = eyazdll4.TARIH_FILTE_OKU(2, Me.Name)
         TextBox3.Text = eyazdll4.TTAR.TARIH()
-        If GelenIDD = 0 Then MyBase.Dispose()
+        If GelenIDD = 0 Then MyBase.Dispose() : Exit Sub
 
         Grid1_Yukle()
 
@@ -402,6 +402,7 @@ Partial Public Class SIPARIS
             Dim ftar As New A_FTARIH
             ftar.Form_Adi = Me.Name
             ftar.ShowDialog()
+            ftar.Dispose()
         End If
         KeyDown_DATE(TextBox1, e)
     End Sub
@@ -421,6 +422,7 @@ Partial Public Class SIPARIS
             Dim ftar As New A_FTARIH
             ftar.Form_Adi = Me.Name
             ftar.ShowDialog()
+            ftar.Dispose()
         End If
         KeyDown_DATE(TextBox2, e)
     End Sub

@@ -9,7 +9,7 @@ Public Class Siparis_Olay_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Stok As String = Stok_Ac(10, 30)
-                            Dim F As New GALBEREX.SIPARIS
+                            Dim F As New GALBEREX.SIPARIS With {.GelenIDD = 33}
                             F.Show()
                             F.ComboBox2.SelectedValue = 33
                             F.Button3.PerformClick()
