@@ -34,9 +34,9 @@ Partial Public Class SIPARIS_AV
             ComboBox3.Items.Add(Yasla(NULA(LTAR, I, "a_adi"), 200, "SOL") & NULN(LTAR, I, "a_id"))
         Next
         D_Combo.SelectedIndex = 0
-        ' ComboBox3 needs at least one ambar row. Setting SelectedIndex to 0 on an empty ComboBox
-        ' throws.
-        ComboBox3.SelectedIndex = 0
+        ' ComboBox3 is left without a selection when there is no ambar row. Setting SelectedIndex
+        ' to 0 on an empty ComboBox throws.
+        If ComboBox3.Items.Count > 0 Then ComboBox3.SelectedIndex = 0
     End Sub
     ''' <summary>
     ''' Works out one order line in XDG2 from its quantity, price, VAT rate, five stacked discount
