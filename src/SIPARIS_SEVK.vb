@@ -409,13 +409,13 @@ Public Class SIPARIS_SEVK
                 SQLCum1 += " ORDER BY a_tarih DESC"
                 Tablo = SQL_TABLO(SQLCum1, "T", False, False, False)
 
-                If NULD(Tablo, 0, "a_kur") > NULD(XGrid1, I, "a_dkur") Then
+                If NULD(XGrid1, I, "a_dkur") <> 0 AndAlso NULD(Tablo, 0, "a_kur") > NULD(XGrid1, I, "a_dkur") Then
                     SQLCum += " " & NULD(Tablo, 0, "a_kur") & ","
-                    ' When the latest selling rate in tbl_dovkur is above the order's rate, a_dkur
-                    ' gets the latest rate and a_brmfiy gets a_tutar rescaled to it. For example,
-                    ' a_tutar 1000 at a_dkur 20 with a latest rate of 25 gives 1000 / 20 * 25 =
-                    ' 1250. Otherwise the order's own rate and unit price are kept.
-                    SQLCum += " " & NULD(XGrid1, I, "a_tutar") / NULD(XGrid1, I, "a_dkur") * NULD(Tablo, 0, "a_kur") & ""
+                    ' When the latest selling rate in tbl_dovkur is above the order's nonzero rate,
+                    ' a_dkur gets the latest rate and a_brmfiy gets the unit price rescaled to it.
+                    ' For example, a_brmfiy 100 at a_dkur 20 with a latest rate of 25 gives
+                    ' 100 / 20 * 25 = 125. Otherwise the order's own rate and unit price are kept.
+                    SQLCum += " " & NULD(XGrid1, I, "a_brmfiy") / NULD(XGrid1, I, "a_dkur") * NULD(Tablo, 0, "a_kur") & ""
                 Else
                     SQLCum += " " & NULD(XGrid1, I, "a_dkur") & ","
                     SQLCum += " " & NULD(XGrid1, I, "a_brmfiy") & ""
@@ -684,8 +684,8 @@ Public Class SIPARIS_SEVK
 
         For I = 0 To GelenDGV.Rows.Count - 1
             VDetay = New X_Fatura.Veri_Detay
-            ' Every line takes the depot of the first staged row, the same as the header.
-            VDetay.Depo_Id = NULN(GelenDGV, 0, "a_ambar_id")
+            ' Every line takes the depot of its own staged row.
+            VDetay.Depo_Id = NULN(GelenDGV, I, "a_ambar_id")
             VDetay.Fatura_Cikti = "E"
             VDetay.Fatura_Fiyat = NULD(GelenDGV, I, "a_brmfiy")
             VDetay.Masref_Merkezi = 0
