@@ -175,22 +175,37 @@ Public Class SMM_TOP
         Dim tbl As DataTable
         Dim tbl2 As DataTable
         Dim i As Integer
-        ' Only the starting number is checked against saved receipts. The numbers after it are
-        ' not.
+        ' The starting number and the numbers after it, one per listed account with an amount,
+        ' are checked against saved receipts.
         If Microsoft.VisualBasic.Trim(TextBox8.Text) = "" Then
             SORU("Uyarı", "Başlangıç belge nosu boş olamaz.", "T")
             TextBox8.Focus()
             Exit Sub
         End If
 
+        tbl = DG1.DataSource
+        If tbl Is Nothing Then
+            SORU("Uyarı", "Önce cari listesini yükleyin.", "T")
+            Exit Sub
+        End If
+
         Dim sqlq As String
+        Dim BAS_NO As Long = CLng(Val(TextBox8.Text))
+        Dim ADET As Long = 0
+        For i = 0 To tbl.Rows.Count - 1
+            If NULD(tbl, i, "a_tut") <> 0 Then ADET += 1
+        Next i
         sqlq = "SELECT a_islemno"
         sqlq = sqlq & " FROM " & KUL.tper & "smm"
-        sqlq = sqlq & " WHERE  a_belgeno=N'" & Replace(TextBox8.Text, "'", "''") & "';"
+        sqlq = sqlq & " WHERE  a_belgeno IN (N'" & BAS_NO & "'"
+        For i = 1 To ADET - 1
+            sqlq = sqlq & ", N'" & (BAS_NO + i) & "'"
+        Next i
+        sqlq = sqlq & ");"
         tbl2 = SQL_TABLO(sqlq, "T", False, False, False)
         If tbl2.Rows.Count <> 0 Then
             SORU("Uyarı", "Bu belge nosu başka bir evrakta kullanılmış", "T")
-            TextBox1.Focus()
+            TextBox8.Focus()
             Exit Sub
         End If
 
@@ -287,9 +302,8 @@ Public Class SMM_TOP
                 Dim EX As New TERS_ISLEM
                 EX.T03_T_ID = ID_Cari ' Evrak Cari ID    
                 EX.T04_ISLEM_NO = islemno ' REF İşlem No
-                ' The ledger entry carries the starting number from TextBox8, not the running
-                ' MAKBUZ_NO.
-                EX.T05_BELGE_NO = TextBox8.Text  ' Fatura No
+                ' The ledger entry carries the running MAKBUZ_NO of this receipt.
+                EX.T05_BELGE_NO = MAKBUZ_NO.ToString  ' Fatura No
                 EX.T06_REF_ID = ID_Cari  '  REF ID
                 EX.T07_TARIH = TextBox5.Text
                 ' The ledger and the account balance are both posted with NET_TOP2, the amount
