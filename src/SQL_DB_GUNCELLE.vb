@@ -178,6 +178,7 @@ Public Class SQL_DB_GUNCELLE
 
                 FileClose(1)
             Catch ex As Exception
+                FileClose(1)
                 SORU("Bilgi", "Güncelleme Paket Bilgisi Okunamadı " & EXE_YOL & "versiyon.txt", "T")
                 Exit Sub
             End Try
@@ -216,6 +217,12 @@ Public Class SQL_DB_GUNCELLE
             End Try
 
 
+            IS1 = "init"
+            IS2 = "init"
+            IS3 = "init"
+            mg1 = New Threading.Thread(AddressOf ExeYukle)
+            mg2 = New Threading.Thread(AddressOf RaporYukle)
+            mg3 = New Threading.Thread(AddressOf DLLYukle)
             mg1.Start()
 
             mg2.Start()
@@ -274,16 +281,28 @@ Public Class SQL_DB_GUNCELLE
 
         If IS1 = "stop" Then
             Timer1.Enabled = False
+            FARE(Me, 0)
+            Button1.Enabled = True
+            Button2.Enabled = True
+            PictureBox3.Visible = False
             Exit Sub
 
         End If
         If IS2 = "stop" Then
             Timer1.Enabled = False
+            FARE(Me, 0)
+            Button1.Enabled = True
+            Button2.Enabled = True
+            PictureBox3.Visible = False
             Exit Sub
 
         End If
         If IS3 = "stop" Then
             Timer1.Enabled = False
+            FARE(Me, 0)
+            Button1.Enabled = True
+            Button2.Enabled = True
+            PictureBox3.Visible = False
             Exit Sub
 
         End If
@@ -332,7 +351,7 @@ Public Class SQL_DB_GUNCELLE
 
             hata = False
             Try
-                Process.Start("winrar.exe", " x " & EXE_YOL & "tsetmlexe.rar " & EXE_YOL) 'EXE dosyaları
+                Process.Start("winrar.exe", " x """ & EXE_YOL & "tsetmlexe.rar"" """ & EXE_YOL & """") 'EXE dosyaları
             Catch ex As Exception
                 hata = True
                 MsgBox("HATA : " & ex.Message)
@@ -347,7 +366,7 @@ Public Class SQL_DB_GUNCELLE
 
             hata = False
             Try
-                Process.Start("winrar.exe", " x " & RAP_YOL & "tsetmlrap.rar " & RAP_YOL) 'Rapor dosyaları
+                Process.Start("winrar.exe", " x """ & RAP_YOL & "tsetmlrap.rar"" """ & RAP_YOL & """") 'Rapor dosyaları
             Catch ex As Exception
                 hata = True
                 MsgBox("HATA : " & ex.Message)
@@ -363,7 +382,7 @@ Public Class SQL_DB_GUNCELLE
 
             hata = False
             Try
-                Process.Start("winrar.exe", " x " & EXE_YOL & "eyazdll4.rar " & EXE_YOL) 'DLL dosyaları
+                Process.Start("winrar.exe", " x """ & EXE_YOL & "eyazdll4.rar"" """ & EXE_YOL & """") 'DLL dosyaları
             Catch ex As Exception
                 hata = True
                 MsgBox("HATA : " & ex.Message)
