@@ -34,10 +34,10 @@ Public Class SQL_DB_IC
         Dim prg_adet_ As Long = 0
 
         '2 bilgi ilk satırda tablo adı ikinci satır alan adları taslak halinde , ile ayrık olacak şekilde oluşturulacak
-        Dim File_Line() As String = IO.File.ReadAllLines(TextBox1.Text)
-        prg_adet_ = File_Line.Length - 1
         'SERİ / SS  AÇ
         Try
+            Dim File_Line() As String = IO.File.ReadAllLines(TextBox1.Text)
+            prg_adet_ = File_Line.Length - 1
             FileOpen(1, TextBox1.Text, OpenMode.Input)
         Catch ex As Exception
             SORU("Hata", ex.Message, "T")
