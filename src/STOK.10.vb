@@ -66,7 +66,7 @@ Partial Public Class STOK
             _DtTemp = SQL_TABLO_2005(E_SQL, _EcQueryStr, "A", False, False, False, False)
             If _DtTemp.Rows.Count > 0 Then
                 MKUTU(TextBox4.Text & Sozlukde_Bul(" kodu ", L_LISAN) & NULA(_DtTemp, 0, "a_adi") & Sozlukde_Bul(" ürününde kullanılmış. Lütfen kodu değiştiriniz.", L_LISAN), "T", "Uyarı")
-                Tmetin1.Focus()
+                TextBox4.Focus()
                 Exit Sub
             End If
             _EcQueryStr = ""
@@ -76,7 +76,7 @@ Partial Public Class STOK
             _DtTemp = SQL_TABLO_2005(E_SQL, _EcQueryStr, "A", False, False, False, False)
             If _DtTemp.Rows.Count > 0 Then
                 MKUTU(TextBox12.Text & Sozlukde_Bul("  adı  ", L_LISAN) & NULA(_DtTemp, 0, "a_kod") & Sozlukde_Bul(" kodlu  ürününde kullanılmış. Lütfen adı değiştiriniz.", L_LISAN), "T", "Uyarı")
-                Tmetin2.Focus()
+                TextBox12.Focus()
                 Exit Sub
             End If
         End If
