@@ -210,7 +210,7 @@ Partial Public Class STOK
                 Dim Frm19 As New STOK_ISLEM_G
                 Frm19.MdiParent = F_ANA
                 Frm19.Show()
-                ComboBox1.SelectedValue = TUR
+                Frm19.ComboBox1.SelectedValue = TUR
                 KOD = ID_TO_KOD(TUR, ID)
                 If Trim(KOD) <> "" Then
                     Frm19.TextBox4.Text = KOD
@@ -229,7 +229,7 @@ Partial Public Class STOK
                 Dim Frm20xxx As New STOK_ISLEM_C
                 Frm20xxx.MdiParent = F_ANA
                 Frm20xxx.Show()
-                ComboBox1.SelectedValue = TUR
+                Frm20xxx.ComboBox1.SelectedValue = TUR
                 KOD = ID_TO_KOD(TUR, ID)
                 If Trim(KOD) <> "" Then
                     Frm20xxx.TextBox4.Text = KOD
