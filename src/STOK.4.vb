@@ -33,6 +33,7 @@ Partial Public Class STOK
             End If
             TextBox1.Focus()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub PaketTanimGuncelle()
