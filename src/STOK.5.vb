@@ -203,7 +203,7 @@ Partial Public Class STOK
         If Not Stok_Zorunlu_Alanlar() Then Exit Sub
 
         If Val(Txt_DipFiyat.Text) <> 0 Then
-            If Val(Txt_DipFiyat.Text) < Val(TextBox17.Text) Then
+            If Val(Txt_DipFiyat.Text) < Val(V_SIL(TextBox17.Text)) Then
                 If MKUTU("Dip Fiyat Alış Fiyatından Düşük Girilmiştir.Devam Edilsin Mi?", "HE", "Uyarı") = XL_Hayir Then Exit Sub
             End If
         End If
@@ -597,8 +597,8 @@ Partial Public Class STOK
                     STR = STR & " a_boyid        =   " & Me.B_BOYGRUP.SelectedValue & ", "
                     STR = STR & " a_1brmbartip   = N'" & eyaz.eyazdll4.TIRNAK_TEM(Me.C_BARKOD1BRM.Text) & "', "
                     STR = STR & " a_2brmbartip   = N'" & eyaz.eyazdll4.TIRNAK_TEM(Me.C_BARKOD2BRM.Text) & "' ,"
-                    STR = STR & " a_mafiyatfarki = N'" & eyaz.eyazdll4.TIRNAK_TEM(Me.TextBox80.Text) & "'  , "
-                    STR = STR & " a_msfiyatfarki = N'" & eyaz.eyazdll4.TIRNAK_TEM(Me.TextBox78.Text) & "'  ,"
+                    STR = STR & " a_mafiyatfarki = N'" & MuhPlnVarYok(Me.TextBox80.Text) & "'  , "
+                    STR = STR & " a_msfiyatfarki = N'" & MuhPlnVarYok(Me.TextBox78.Text) & "'  ,"
                     STR = STR & " a_dipfiyat     =   " & Val(Txt_DipFiyat.Text) & ", "
                     STR = STR & " a_dipdov       =   " & Me.CB_DipDov.SelectedValue & "  ,"
                     STR = STR & " a_grup7        = N'" & eyaz.eyazdll4.TIRNAK_TEM(Txt_Grup7.Text) & "',"
@@ -614,7 +614,7 @@ Partial Public Class STOK
 
                     If SQL_KOS(STR, False) Then
                         If Val(eyaz.eyazdll4.Parametre(-1, "110")) = 1 Then
-                            If Val(L_SAT_FIYAT.Tag) <> Val(TextBox16.Text) Then
+                            If Val(L_SAT_FIYAT.Tag) <> Val(V_SIL(TextBox16.Text)) Then
                                 Barkod_Fiyat_Guncelle(Val(K_ID.Text), Val(V_SIL(TextBox16.Text)))
                             End If
                         End If
@@ -624,11 +624,13 @@ Partial Public Class STOK
                         Call PaketTanimGuncelle()
                         SORU("Bilgi", "Kayıt Güncellendi", "T")
                         TextBox1.Focus()
-                    End If
-                    If CheckBox2.Checked Then
-                        temizle()
-                        KKON.Text = X_YENI_KAYIT
-                        KKON.ForeColor = Color.Green
+                        If CheckBox2.Checked Then
+                            temizle()
+                            KKON.Text = X_YENI_KAYIT
+                            KKON.ForeColor = Color.Green
+                        End If
+                    Else
+                        SORU("Uyarı", "Kayıt Güncellenemedi", "T")
                     End If
                     TextBox1.Focus()
                     Exit Sub
