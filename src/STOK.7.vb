@@ -238,7 +238,7 @@ Partial Public Class STOK
         ' Each field gets a key, the next field and the previous field. Following the next links,
         ' the ring runs Tmetin3 to Tmetin12, then Tmetin22 down to Tmetin13, then back to Tmetin3.
         ' Adding or removing a field means relinking both neighbours.
-        Tmetin3.Yukle2("Ozellik1", Tmetin4, Tmetin22, Color.Black, Color.WhiteSmoke, Color.Black, Color.White, 500, "", Me)
+        Tmetin3.Yukle2("Ozellik1", Tmetin4, Tmetin13, Color.Black, Color.WhiteSmoke, Color.Black, Color.White, 500, "", Me)
         Tmetin4.Yukle2("Ozellik2", Tmetin5, Tmetin3, Color.Black, Color.WhiteSmoke, Color.Black, Color.White, 500, "", Me)
         Tmetin5.Yukle2("Ozellik3", Tmetin6, Tmetin4, Color.Black, Color.WhiteSmoke, Color.Black, Color.White, 500, "", Me)
         Tmetin6.Yukle2("Ozellik4", Tmetin7, Tmetin5, Color.Black, Color.WhiteSmoke, Color.Black, Color.White, 500, "", Me)
@@ -256,7 +256,7 @@ Partial Public Class STOK
         Tmetin17.Yukle2("Ozellik16", Tmetin16, Tmetin18, Color.Black, Color.WhiteSmoke, Color.Black, Color.White, 500, "", Me)
         Tmetin16.Yukle2("Ozellik17", Tmetin15, Tmetin17, Color.Black, Color.WhiteSmoke, Color.Black, Color.White, 500, "", Me)
         Tmetin15.Yukle2("Ozellik18", Tmetin14, Tmetin16, Color.Black, Color.WhiteSmoke, Color.Black, Color.White, 500, "", Me)
-        Tmetin14.Yukle2("Ozellik18", Tmetin13, Tmetin15, Color.Black, Color.WhiteSmoke, Color.Black, Color.White, 500, "", Me)
+        Tmetin14.Yukle2("Ozellik19", Tmetin13, Tmetin15, Color.Black, Color.WhiteSmoke, Color.Black, Color.White, 500, "", Me)
         Tmetin13.Yukle2("Ozellik20", Tmetin3, Tmetin14, Color.Black, Color.WhiteSmoke, Color.Black, Color.White, 500, "", Me)
 
         ' The first entry is the placeholder for choosing an action, and it is the default.
@@ -504,7 +504,7 @@ Partial Public Class STOK
             ComboBox26.Items.Add("Vitrin2")
             ComboBox26.Items.Add("Vitrin3")
             ComboBox26.Items.Add("Vitrin4")
-            ComboBox26.SelectedText = "Vitrin1"
+            ComboBox26.SelectedIndex = 0
         End If
         Lisan_Yukle("T-SET", Me)
         KKON.Text = X_YENI_KAYIT
