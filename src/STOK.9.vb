@@ -131,9 +131,8 @@ Partial Public Class STOK
                     Next
                 End If
                 DGV2.DataSource = TT
-                ' The print branch matches Label56 against the literal 'Alış Hareketleri', not the
-                ' translated text. If Sozlukde_Bul returns anything else, printing this list
-                ' matches no case and only switches the tab.
+                ' The print branch matches Label56 against the same translated text from
+                ' Sozlukde_Bul, so printing this list finds its case in any interface language.
                 Label56.Text = Sozlukde_Bul("Alış Hareketleri", L_LISAN)
             Case LX_SATISBUL
                 SQL1 = "" : SQL1 = SQL1 & "SELECT " & KUL.tper & "stkhdet.a_tarih AS Tarih, " & KUL.tper & "maxid.a_adi AS Evrak_Adi, "
@@ -200,7 +199,7 @@ Partial Public Class STOK
                     Next
                 End If
                 DGV2.DataSource = TT
-                ' Same coupling as above: printing looks for the literal 'Satış Hareketleri' in
+                ' Same coupling as above: printing looks for the translated 'Satış Hareketleri' in
                 ' Label56.
                 Label56.Text = Sozlukde_Bul("Satış Hareketleri", L_LISAN)
             ' All incoming uses a different join shape from the purchase list. stkhmas and cari
@@ -343,7 +342,7 @@ Partial Public Class STOK
             ' join follows the box.
             Case LX_YAZDIR
                 Select Case Label56.Text
-                    Case "Satış Hareketleri"
+                    Case Sozlukde_Bul("Satış Hareketleri", L_LISAN)
                         SQL1 = ""
                         SQL1 = SQL1 & "SELECT " & KUL.tper & "stkhdet.a_tarih As Tarih, " & KUL.tper & "maxid.a_adi As Evrak_Adi, " & KUL.tper & "stkhmas.a_kod As Evrak_No, " & KUL.tper & "stkhmas.a_bno As Belge_No, " & KUL.tfrm & "cari.a_kod AS Musteri_Kodu, "
                         SQL1 = SQL1 & " " & KUL.tfrm & "cari.a_adi AS Musteri_Adi, " & KUL.tper & "stkhdet.a_mik As Miktar, " & KUL.tper & "stkhdet.a_brmfiy As Birim_Fiyat, " & KUL.tper & "stkhdet.a_tutar As Tutar, " & KUL.tper & "stkhdet.a_isk As Iskonto_Orani, "
@@ -385,7 +384,7 @@ Partial Public Class STOK
                         ' Exit Sub leaves the tab on screen unchanged, since the report has its
                         ' own window.
                         Exit Sub
-                    Case "Alış Hareketleri"
+                    Case Sozlukde_Bul("Alış Hareketleri", L_LISAN)
                         SQL1 = ""
                         SQL1 = SQL1 & "SELECT " & KUL.tper & "stkhdet.a_tarih As Tarih, " & KUL.tper & "maxid.a_adi As Evrak_Adi, " & KUL.tper & "stkhmas.a_kod As Evrak_No, " & KUL.tper & "stkhmas.a_bno As Belge_No, " & KUL.tfrm & "cari.a_kod AS Musteri_Kodu, "
                         SQL1 = SQL1 & " " & KUL.tfrm & "cari.a_adi AS Musteri_Adi, " & KUL.tper & "stkhdet.a_mik As Miktar, " & KUL.tper & "stkhdet.a_brmfiy As Birim_Fiyat, " & KUL.tper & "stkhdet.a_tutar As Tutar, " & KUL.tper & "stkhdet.a_isk As Iskonto_Orani, "
