@@ -367,7 +367,8 @@ Partial Public Class Stok_Beden
                         End If
                     Else
                         ' The message shows only when Guncelle reports failure after the row was
-                        ' inserted. The loop exits either way.
+                        ' inserted. The loop exits either way. The bare inserted row is removed first.
+                        SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "stokbeden WHERE a_id = @ID", "@ID", NULN(SQL_TABLO_1, 0, "DEGER"))
                         MKUTU("Kayıt Ekleme Başarısız.", "T", "Hata")
                     End If
                     Exit Sub
