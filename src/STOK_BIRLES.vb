@@ -226,6 +226,11 @@ Public Class STOK_BIRLES
 
         For i = 0 To dt.Rows.Count - 1
 
+            ' When the target has no row for this warehouse, the source row is handed over to the target.
+            If SqlServer.Veritabani.Calistir(eyaz.eyazdll4.B_SQL, "UPDATE " & eyaz.eyazdll4.KUL.tfrm & "stokdeg SET a_id = @HE WHERE a_id = @KA AND a_ambid = @AMB" &
+                " AND NOT EXISTS (SELECT 1 FROM " & eyaz.eyazdll4.KUL.tfrm & "stokdeg AS D WHERE D.a_id = @HE AND D.a_ambid = @AMB)",
+                "@HE", he, "@KA", ka, "@AMB", eyaz.eyazdll4.NULN(dt, i, "a_ambid")) > 0 Then Continue For
+
             sorgu = ""
             sorgu = "Update " & eyaz.eyazdll4.KUL.tfrm & "stokdeg"
             sorgu = sorgu & " SET "
