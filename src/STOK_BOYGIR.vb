@@ -81,6 +81,7 @@ Public Class STOK_BOYGIR
         XGrid1.GridView1.FocusedRowHandle = XGrid1.GridView1.RowCount
         XGrid1.GridView1.FocusedColumn = XGrid1.GridView1.Columns("refkod")
         ' The new row is assumed to be the last one, at RowCount - 1.
+        SW = True
         XGrid1.GridView1.SetRowCellValue(XGrid1.GridView1.RowCount - 1, "a_id", NULN(TBLSTK, 0, "a_id"))
         XGrid1.GridView1.SetRowCellValue(XGrid1.GridView1.RowCount - 1, "refid", NULN(TBLSTK, 0, "refid"))
         XGrid1.GridView1.SetRowCellValue(XGrid1.GridView1.RowCount - 1, "refkod", NULA(TBLSTK, 0, "refkod"))
@@ -96,6 +97,7 @@ Public Class STOK_BOYGIR
         Dim DEN As Double = 0 : Dim DBO As Double = 0 : Dim DYU As Double = 0 : Dim DHC As Double = 0
         DEN = NULD(TBLSTK, 0, "a_xen") : DBO = NULD(TBLSTK, 0, "a_xboy") : DYU = NULD(TBLSTK, 0, "a_xyuk") : DHC = DEN * DBO * DYU / 1000000
         XGrid1.GridView1.SetRowCellValue(XGrid1.GridView1.RowCount - 1, "m3", DHC)
+        SW = False
 
     End Sub
 
@@ -410,6 +412,7 @@ Public Class STOK_BOYGIR
         ' Setting refkod from the picker or by typing comes through here. It loads the reference
         ' name and unit price and, once all sizes exist, finds or creates the sized card.
         If kolon = "refkod" Then
+            SW = True
             If eyaz.ST_KART.BUL(XGrid1.X_NULA(e.RowHandle, "refkod")) Then
                 ' Only cards with no a_refstokid are taken as references. A sized card entered
                 ' here leaves the row unchanged.
@@ -438,7 +441,7 @@ Public Class STOK_BOYGIR
                     End If
                 End If
             End If
-
+            SW = False
         End If
 
         If kolon = "a_xen" Or kolon = "a_xboy" Or kolon = "a_xyuk" Then
