@@ -309,18 +309,19 @@ Public Class STOK_FIYGUN
         CSQL = CSQL & " Stok.a_kod, Stok.a_grup1, Stok.a_grup2, Stok.a_grup3, Stok.a_grup4, Stok.a_grup5, Stok.a_grup6 ,"
         ' Net unit price of the document line: a_tutar 1180 with a_kdvtut 180 and a_mik 10 gives
         ' 100. Grid_Doldur never converts this column, so it stays VAT-exclusive in both views. A
-        ' line with a_mik 0 reaches a division by zero in the query.
-        CSQL = CSQL & " (Ref.a_tutar - Ref.a_kdvtut) / Ref.a_mik AS a_netfiyat, 0.00 as a_maliyet, 0.00 as a_ortkar, 0.00 as a_netkar,"
+        ' line with a_mik 0 gets 0.
+        CSQL = CSQL & " CASE WHEN Ref.a_mik = 0 THEN 0 ELSE (Ref.a_tutar - Ref.a_kdvtut) / Ref.a_mik END AS a_netfiyat, 0.00 as a_maliyet, 0.00 as a_ortkar, 0.00 as a_netkar,"
         CSQL = CSQL & " 0.00 as a_sonalis , 0.0 as a_sonalisnet, STOK.a_alkdvor, STOK.a_sakdvor, STOK.a_kdvdh , Ref.a_kdv"
         CSQL = CSQL & " FROM " & ETabloAdi & " AS Ref INNER JOIN"
         CSQL = CSQL & " " & eyazdll4.KUL.tfrm & "stok AS Stok ON Ref.a_stok_id = Stok.a_id"
 
-        ' Order lines are matched on a_tur and a_id. Any table other than the two named is matched
+        ' Order and quote lines are matched on a_tur and a_id. Any table other than the two named is matched
         ' on a_fattur and a_fatid.
         Select Case ETabloAdi
             Case eyazdll4.KUL.tper & "sipdet"
                 CSQL = CSQL & " WHERE Ref.a_tur=" & Etur & " AND Ref.a_id=" & Eid
             Case eyazdll4.KUL.tfrm & "teklifdet"
+                CSQL = CSQL & " WHERE Ref.a_tur=" & Etur & " AND Ref.a_id=" & Eid
             Case Else
                 CSQL = CSQL & " WHERE Ref.a_fattur=" & Etur & " AND Ref.a_fatid=" & Eid
         End Select
@@ -803,7 +804,7 @@ Son:
                 If TBL.Rows.Count > 0 Then
                     XSONALIS = eyazdll4.NULD(TBL, 0, "Fiyat")
                     If eyazdll4.NULN(TBL, 0, "a_afkurid") <> 0 Then
-                        XSONALIS = XSONALIS * eyazdll4.doviz_kuru(eyazdll4.NULN(TBL, 0, "a_afkurid"), eyazdll4.NULA(TBL, 0, "TARIH"))
+                        XSONALIS = XSONALIS * eyazdll4.doviz_kuru(eyazdll4.NULN(TBL, 0, "a_afkurid"), ETarih)
                     End If
                     If CB_KDV_DAHIL.Checked = True Then
                         Select Case XGrid1.X_NULA(Zi, "a_kdvdh")
@@ -881,7 +882,7 @@ Son:
                 If TBL.Rows.Count > 0 Then
                     XSONALISNET = eyazdll4.NULD(TBL, 0, "Fiyat")
                     If eyazdll4.NULN(TBL, 0, "a_afkurid") <> 0 Then
-                        XSONALISNET = XSONALISNET * eyazdll4.doviz_kuru(eyazdll4.NULN(TBL, 0, "a_afkurid"), eyazdll4.NULA(TBL, 0, "TARIH"))
+                        XSONALISNET = XSONALISNET * eyazdll4.doviz_kuru(eyazdll4.NULN(TBL, 0, "a_afkurid"), ETarih)
                     End If
                     If CB_KDV_DAHIL.Checked = True Then
                         Select Case XGrid1.X_NULA(Zi, "a_kdvdh")
