@@ -127,8 +127,8 @@ Partial Public Class STOK_ISLEM_C
                 ' total stock and warehouse stock. This runs only if the UPDATE succeeded.
                 BG.stok_miktar(Val(TextBox6.Tag), NULD(dt, 0, "a_mik"), "C-")
                 BG.depo_stok_miktar(Val(TextBox12.Tag), Val(TextBox6.Tag), NULD(dt, 0, "a_mik"), "C-")
-                BG.stok_miktar(Val(TextBox6.Tag), Val(TextBox18.Text), "C+")
-                BG.depo_stok_miktar(Val(TextBox12.Tag), Val(TextBox6.Tag), Val(TextBox18.Text), "C+")
+                BG.stok_miktar(Val(TextBox6.Tag), Val(V_SIL(TextBox18.Text)), "C+")
+                BG.depo_stok_miktar(Val(TextBox12.Tag), Val(TextBox6.Tag), Val(V_SIL(TextBox18.Text)), "C+")
             End If
             Panel5.Enabled = True
             Panel3.Enabled = True
