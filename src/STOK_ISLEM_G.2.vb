@@ -170,8 +170,8 @@ Partial Public Class STOK_ISLEM_G
                     ' This runs only when the UPDATE succeeded.
                     BG.stok_miktar(Val(TextBox6.Tag), NULD(T, 0, "a_mik"), "G-")
                     BG.depo_stok_miktar(Val(TextBox12.Tag), Val(TextBox6.Tag), NULD(T, 0, "a_mik"), "G-")
-                    BG.stok_miktar(Val(TextBox6.Tag), Val(TextBox18.Text), "G+")
-                    BG.depo_stok_miktar(Val(TextBox12.Tag), Val(TextBox6.Tag), Val(TextBox18.Text), "G+")
+                    BG.stok_miktar(Val(TextBox6.Tag), Val(V_SIL(TextBox18.Text)), "G+")
+                    BG.depo_stok_miktar(Val(TextBox12.Tag), Val(TextBox6.Tag), Val(V_SIL(TextBox18.Text)), "G+")
                 End If
                 Panel5.Enabled = True
                 Panel3.Enabled = True
