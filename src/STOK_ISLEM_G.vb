@@ -140,6 +140,7 @@ Partial Public Class STOK_ISLEM_G
             Dim FRM As New A_FTARIH
             FRM.Form_Adi = Me.Name
             FRM.ShowDialog()
+            FRM.Dispose()
         End If
         eyaz.eyazdll4.KeyDown_DATE(Me.TextBox1, e)
     End Sub
@@ -159,6 +160,7 @@ Partial Public Class STOK_ISLEM_G
             Dim FRM As New A_FTARIH
             FRM.Form_Adi = Me.Name
             FRM.ShowDialog()
+            FRM.Dispose()
         End If
         eyaz.eyazdll4.KeyDown_DATE(Me.TextBox2, e)
     End Sub
