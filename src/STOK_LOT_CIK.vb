@@ -47,7 +47,7 @@ Public Class STOK_LOT_CIK
         '--------------------------------------------------------------------------
         'Lot Miktarı Çıkan Miktardan farklı ise hata ver
         '--------------------------------------------------------------------------
-        If Not SonMiktar = Val(L_MIK.Text) Then
+        If Not CDec(SonMiktar) = CDec(Val(L_MIK.Text)) Then
             SORU("Uyarı", "Lot miktarı çıkan miktardan farklı", "T")
             DGV2.Focus()
             Exit Sub
@@ -291,7 +291,7 @@ Public Class STOK_LOT_CIK
                     SQL = ""
                     SQL = "DELETE FROM " & KUL.tfrm & "stokparti"
                     SQL = SQL & " WHERE "
-                    SQL = SQL & " (a_tur = " & LOT_Fis_Tur & ") AND "
+                    SQL = SQL & " (a_tur IN (" & LOT_Fis_Tur & If(LOT_Fis_Tur = 49, ", 50", "") & ")) AND "
                     SQL = SQL & " (a_id = " & LOT_Fis_Id & ") AND "
                     SQL = SQL & " (a_sira = " & LOT_Fis_Sira & ") AND "
                     SQL = SQL & " (a_stok_id = " & LOT_Stok_Id & ") AND "
@@ -319,9 +319,9 @@ Public Class STOK_LOT_CIK
         Dim T As New DataTable
         Dim IXS As Integer = 0
         Dim A1 As Boolean = False
-        Dim GirenMiktar As Long = 0
-        Dim CikanMiktar As Long = 0
-        Dim KalaMiktar As Long = 0
+        Dim GirenMiktar As Double = 0
+        Dim CikanMiktar As Double = 0
+        Dim KalaMiktar As Double = 0
 
         If LotKaydet = True Then Yukle()
 
@@ -372,14 +372,14 @@ Public Class STOK_LOT_CIK
                 SQL = SQL & " FROM " & KUL.tfrm & "stokparti"
                 SQL = SQL & " WHERE (a_stok_id = " & LOT_Stok_Id & ") AND (a_lotno = N'" & SQL_Metin(NULA(DGV2, IXS, "a_lotno")) & "')"
                 T = SQL_TABLO(SQL, "T", False, False, False)
-                GirenMiktar = NULN(T, 0, "TOPLAM")
+                GirenMiktar = NULD(T, 0, "TOPLAM")
                 'Çıkış Miktarı
                 SQL = ""
                 SQL = "SELECT SUM(a_cikan) AS TOPLAM"
                 SQL = SQL & " FROM " & KUL.tfrm & "stokparti"
                 SQL = SQL & " WHERE (a_stok_id = " & LOT_Stok_Id & ") AND (a_lotno = N'" & SQL_Metin(NULA(DGV2, IXS, "a_lotno")) & "')"
                 T = SQL_TABLO(SQL, "T", False, False, False)
-                CikanMiktar = NULN(T, 0, "TOPLAM")
+                CikanMiktar = NULD(T, 0, "TOPLAM")
                 'Kalan Miktar
                 KalaMiktar = GirenMiktar - CikanMiktar
 
