@@ -71,7 +71,7 @@ Public Class STOK_LOT_SOR
         Me.DGV1.X_Tasarim_Yukle()
 
 
-        Tb_BasTar.Yukle2("Tb_BasTar", Tb_BasTar, Tb_BitTar, Color.Blue, Color.LightSteelBlue, Color.Black, Color.White, 10, TTAR.TARIH(), Me)
+        Tb_BasTar.Yukle2("Tb_BasTar", Tb_BitTar, Tb_BasTar, Color.Blue, Color.LightSteelBlue, Color.Black, Color.White, 10, TTAR.TARIH(), Me)
         Tb_BitTar.Yukle2("Tb_BitTar", Btn_StokY, Tb_BitTar, Color.Blue, Color.LightSteelBlue, Color.Black, Color.White, 10, TTAR.TARIH(), Me)
 
         TM_PartNO.Yukle2("TM_PartNO", TM_LotNO, Tb_BitTar, Color.Blue, Color.LightSteelBlue, Color.Black, Color.White, 50, "", Me)
@@ -262,6 +262,7 @@ Public Class STOK_LOT_SOR
             dosya_istir = InputString(1, LOF(1))
             FileClose(1)
         Catch ex As Exception
+            FileClose(1)
             SORU("Hata : ", Sozlukde_Bul("barkod tasarım dosyası açılamadı  ", L_LISAN) & TextBox42.Text, "T")
             Exit Sub
         End Try
