@@ -178,18 +178,18 @@ Public Class STOK_Oznitelik
             Exit Sub
         End If
 
-        ' Every selected attribute becomes a link to the stock id in L_STOK.Tag.
+        ' Every selected attribute not yet linked becomes a link to the stock id in L_STOK.Tag.
         For i = 0 To DGV1.RowCount - 1
             If DGV1.Rows(i).Selected = True Then
                 Dim ID1 As String = DGV1.X_NULN(i, "a_id")
                 SID = Val(L_STOK.Tag)
                 Dim SORGU = ""
                 SORGU = "INSERT INTO " & KUL.tfrm & "stok_oznitelikveri (a_stok_id, a_nit_id)"
-                SORGU += " VALUES "
-                SORGU += " ( "
+                SORGU += " SELECT "
                 SORGU += " " & SID & " "
                 SORGU += " ," & ID1 & " "
-                SORGU += " ) "
+                SORGU += " WHERE NOT EXISTS (SELECT 1 FROM " & KUL.tfrm & "stok_oznitelikveri"
+                SORGU += " WHERE a_stok_id = " & SID & " AND a_nit_id = " & ID1 & ") "
 
                 SQL_KOS(SORGU)
             End If
