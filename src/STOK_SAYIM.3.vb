@@ -141,7 +141,7 @@ Partial Public Class STOK_SAYIM
     ''' new stock is inserted with the next line number.
     ''' </summary>
     Private Sub TextBox8_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox8.KeyPress
-        Dim S_Giris As Double = TextBox7.Text
+        Dim S_Giris As Double = If(TextBox7.Text = "", 0, CDbl(TextBox7.Text))
         Dim S_Sayilan As Double = 0
         Dim S_Miktar As Double = 0
         Dim S_Mikdur As Double = 0
