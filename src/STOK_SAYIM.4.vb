@@ -109,8 +109,6 @@ Partial Public Class STOK_SAYIM
         ' This runs before TextBox3 is cleared, because it needs the current document number.
         eyazdll4.Belge_Ac("SAYIM", 999, Val(TextBox3.Text), 0)
 
-        Label20.Text = DGV2.Rows.Count
-
 
         TextBox3.Enabled = True
         TextBox3.Text = ""
@@ -145,6 +143,8 @@ Partial Public Class STOK_SAYIM
         ' TextBox3 is empty at this point, so Val gives 0 and the detail grid is loaded for
         ' document 0.
         Detay_Yukle(Val(TextBox3.Text))
+
+        Label20.Text = DGV2.Rows.Count
 
     End Sub
 
