@@ -97,7 +97,7 @@ Partial Public Class STOK_SAYIM
             sql = sql & " " & -miktar & ","                  'a_miktar
             sql = sql & " 'E',"                         'a_mikdur
             sql = sql & " " & fiy & ","                  'a_fiyat
-            sql = sql & " " & fiy * miktar & ","                  'a_tutar
+            sql = sql & " " & fiy * -miktar & ","                  'a_tutar
             sql = sql & " 0,"                  'a_kesin
             sql = sql & " " & Val(KUL.KOD) & ","                  'a_cuser
             sql = sql & " N'" & eyaz.eyazdll4.TTAR.TR2UK(eyaz.eyazdll4.TTAR.TARIH()) & "'," 'a_cdate
@@ -138,7 +138,7 @@ olk51:
 
         eyaz.eyazdll4.FARE(Me, 1)
         sql = ""
-        sql = "DELETE FROM tbl_gsmik"
+        sql = "DELETE FROM tbl_gsmik WHERE a_user = " & Val(eyaz.eyazdll4.KUL.KOD)
         eyaz.eyazdll4.SQL_KOS(sql, False)
 
         sql = ""
@@ -171,7 +171,7 @@ olk51:
         sql = sql & " " & eyaz.eyazdll4.KUL.tfrm & "stok.a_sfiyat"
         sql = sql & " FROM " & eyaz.eyazdll4.KUL.tfrm & "stok INNER JOIN"
         sql = sql & " " & eyaz.eyazdll4.KUL.tfrm & "stokdeg ON " & eyaz.eyazdll4.KUL.tfrm & "stok.a_id = " & eyaz.eyazdll4.KUL.tfrm & "stokdeg.a_id LEFT OUTER JOIN"
-        sql = sql & " tbl_gsmik ON " & eyaz.eyazdll4.KUL.tfrm & "stokdeg.a_id = tbl_gsmik.a_id"
+        sql = sql & " tbl_gsmik ON " & eyaz.eyazdll4.KUL.tfrm & "stokdeg.a_id = tbl_gsmik.a_id AND tbl_gsmik.a_user = " & Val(eyaz.eyazdll4.KUL.KOD)
         sql = sql & " WHERE "
         sql = sql & " (" & eyaz.eyazdll4.KUL.tfrm & "stokdeg.a_ambid = " & Val(HL_LISTE1.T_Kod.Tag) & ") AND "
         sql = sql & " (" & eyaz.eyazdll4.KUL.tfrm & "stokdeg.a_kalan <> 0) AND "
