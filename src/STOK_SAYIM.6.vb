@@ -81,6 +81,7 @@ Partial Public Class STOK_SAYIM
 
             For ii = 0 To UBound(Dosya_Satirlar) '' Satır sayısınca
                 Dosya_Alanlar = Dosya_Satirlar(ii).Split(Microsoft.VisualBasic.Chr(kod)) ''satır alanlarını okur
+                If Dosya_Alanlar.Length < 2 Then Continue For
 
                 stok_kod = Trim(Dosya_Alanlar(0))
                 stok_mik = Val(Trim(Dosya_Alanlar(1)))
@@ -188,8 +189,8 @@ Partial Public Class STOK_SAYIM
                     sato = sato & kod_list(ii) & vbCrLf
                 Next
 
-                System.IO.File.WriteAllText("ERRBAR.TXT", sato)
-                Shell("NOTEPAD.EXE " & genel.X_EXE_Yolu() & "ERRBAR.TXT", AppWinStyle.NormalFocus, False, -1)
+                System.IO.File.WriteAllText(genel.X_EXE_Yolu() & "ERRBAR.TXT", sato)
+                Shell("NOTEPAD.EXE """ & genel.X_EXE_Yolu() & "ERRBAR.TXT""", AppWinStyle.NormalFocus, False, -1)
 
             End If
         Else
