@@ -16,7 +16,7 @@ Public Class STOK_SIPHAR
         Me.Visible = False
         ' Cancelling keeps this instance alive so callers can show it again. A user close only
         ' hides the form and never disposes it.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
     Private Sub STOK_SIPHAR_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim G2_Font As New Font("Arial", 8, FontStyle.Bold)
