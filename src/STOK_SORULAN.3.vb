@@ -157,13 +157,15 @@ Partial Public Class STOK_SORULAN
                             MKUTU("Hata : " & sXXk5.Hata_text, "T", "Uyarı")
                             Exit Sub
                         End If
-                        ' After the order is saved, each selected tab-0 row with no order gets the
+                        ' After the order is saved, each selected tab-0 row with no order and a
+                        ' stock code found by BUL gets the
                         ' new order id. From then on the selection count skips that row. If a_id
                         ' cannot be read, the sub exits with the order already saved. Rows after
                         ' that point stay unlinked, and the refresh does not run.
                         For K1 = 0 To XGrid1.RowCount - 1
                             If XGrid1.Rows(K1).Selected = True Then
-                                If XGrid1.X_NULN(K1, "a_sip_id") = 0 Then
+                                STK5 = New STOK_BILGI
+                                If XGrid1.X_NULN(K1, "a_sip_id") = 0 AndAlso STK5.BUL(XGrid1.X_NULA(K1, "a_kod")) Then
                                     Try
                                         ARNO = XGrid1.X_NULA(K1, "a_id")
                                     Catch ex As Exception
