@@ -53,19 +53,19 @@ Partial Public Class STOK_Y
             DT = SQL_TABLO(SORGU, "T", False, False, False)
         End If
         If ComboBox2.GetItemText(If(ComboBox2.SelectedItem, "")).ToString = Sozlukde_Bul("Barkod", L_LISAN) Then
-            SORGU &= " WHERE a_lotadi =N'" + SQL_Guvenli(TextBox2.Text) + "'"
+            SORGU = "SELECT a_sid FROM " + KUL.tfrm + "stoklot WHERE a_lotadi =N'" + SQL_Guvenli(TextBox2.Text) + "'"
             DT = SQL_TABLO(SORGU, "T", False, False, False)
         End If
         If ComboBox5.GetItemText(If(ComboBox5.SelectedItem, "")).ToString = Sozlukde_Bul("Barkod", L_LISAN) Then
-            SORGU &= " WHERE a_lotadi =N'" + SQL_Guvenli(TextBox3.Text) + "'"
+            SORGU = "SELECT a_sid FROM " + KUL.tfrm + "stoklot WHERE a_lotadi =N'" + SQL_Guvenli(TextBox3.Text) + "'"
             DT = SQL_TABLO(SORGU, "T", False, False, False)
         End If
 
         SORGU = ""
 
-        ' Criteria are chained without outer parentheses, so SQL precedence decides the grouping.
-        ' AND binds tighter than OR, so "A OR B AND C" reads as "A OR (B AND C)". The filters
-        ' added further down are appended the same way.
+        ' Criteria are chained without inner parentheses, so SQL precedence decides the grouping.
+        ' AND binds tighter than OR, so "A OR B AND C" reads as "A OR (B AND C)". The whole chain
+        ' is wrapped in parentheses before the filters further down are appended.
         If RadioButton1.Checked = True Then OP = " AND "
         If RadioButton2.Checked = True Then OP = " OR "
 
@@ -140,10 +140,11 @@ Partial Public Class STOK_Y
                             where = " Where "
                             where &= " (" + KUL.tfrm + "stok.a_barkod " + YOLD + " N'" + sonu + SQL_Guvenli(TextBox1.Text) + YOLD1 + "'"
                             where &= " OR " + KUL.tfrm + "stok.a_1brmbar " + YOLD + " N'" + sonu + SQL_Guvenli(TextBox1.Text) + YOLD1 + "'"
-                            where &= " OR " + KUL.tfrm + "stok.a_2brmbar " + YOLD + " N'" + sonu + SQL_Guvenli(TextBox1.Text) + YOLD1 + "')"
+                            where &= " OR " + KUL.tfrm + "stok.a_2brmbar " + YOLD + " N'" + sonu + SQL_Guvenli(TextBox1.Text) + YOLD1 + "'"
                             ' DT is empty unless a barcode lookup above found a lot, and in that
                             ' case no id term is added.
                             If DT.Rows.Count <> 0 Then where &= " OR " + KUL.tfrm + "stok.a_id =" & NULN(DT, 0, "a_sid")
+                            where &= ")"
                         ' The text is split on single spaces and one group is ANDed per word. A
                         ' word matches when any listed field starts with it, so "vida 8" needs one
                         ' field starting with "vida" and one starting with "8". The operator combo
@@ -368,6 +369,7 @@ Partial Public Class STOK_Y
                 End If
             End If
         End If
+        If where <> "" Then where = " Where (" & where.Substring(7) & ")"
         ' REFTUR goes into IN (...) unchanged, so it must already be a comma-separated list of
         ' quoted values. When REFTUR is empty, a type condition is added only if STU is the
         ' material type.
