@@ -41,6 +41,7 @@ Partial Public Class STOK_Y
         BARKOD = ""
         ARA_TUR = ""
         ARA_DEG = ""
+        REFID = ""
         Try
             ' If the grid has no current cell, reading RowIndex throws. Execution then goes to the
             ' Catch, which warns and keeps the window open.
@@ -481,6 +482,10 @@ Partial Public Class STOK_Y
         ' later condition can begin with AND. Selecting the "Ana" root (level 0) adds no group
         ' condition and lists all stock.
         Kosul = " WHERE " & KUL.tfrm & "stok.a_id <> 0 "
+
+        If e.Node.Level = 0 Then
+            Me.Text = "Stok Listesi  "
+        End If
 
         If e.Node.Level = 1 Then
             ' Stock rows are matched on the group names shown in the tree, not on their ids.
