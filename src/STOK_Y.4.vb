@@ -18,6 +18,7 @@ Partial Public Class STOK_Y
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         Dim F As New A_STOK_BUL
         F.ShowDialog()
+        F.Dispose()
     End Sub
     Private Sub DGV1_XGrid_DoubleClick(sender As Object, e As EventArgs) Handles DGV1.XGrid_DoubleClick
         sec()
@@ -159,6 +160,7 @@ Partial Public Class STOK_Y
         If Menuye_Yetkili_mi("MenuItem4", Val(KUL.KOD)) = False Then Exit Sub
         Dim F As New STOK
         F.ShowDialog()
+        F.Dispose()
     End Sub
     Private Sub SMI_KampanyaListesi_Click(sender As Object, e As EventArgs) Handles SMI_KampanyaListesi.Click
         Dim SQLCMD As String = ""
@@ -241,6 +243,7 @@ Partial Public Class STOK_Y
         Next I
         F = New Stok_MinMax
         F.ShowDialog()
+        F.Dispose()
     End Sub
     Private Sub StokYeterlilikToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StokYeterlilikToolStripMenuItem.Click
         Dim F As New Stok_Yeterlilik
