@@ -146,13 +146,13 @@ Partial Public Class SIPARIS
                     ' with a multiplier of 1 and copies sfiyat as the unit price.
                     Select Case ST_KART.SKART.S99_Nerede_Buldun
                         Case "a_1brmbar"
-                            BRMFITMP = BRMFITMP * ST_KART.SKART.S25_a_1brmcar
+                            BRMFITMP = NULD(XGrid1, STK_SATIR, "sfiyat") * ST_KART.SKART.S25_a_1brmcar
                             XGrid1.GridView1.SetRowCellValue(STK_SATIR, "sbrmmik", DEGER_01)
                             XGrid1.GridView1.SetRowCellValue(STK_SATIR, "sabirim", ST_KART.SKART.S24_a_1birim)
                             XGrid1.GridView1.SetRowCellValue(STK_SATIR, "sbrmfiy", BRMFITMP)
                             XGrid1.GridView1.SetRowCellValue(STK_SATIR, "sbrmcarp", ST_KART.SKART.S25_a_1brmcar)
                         Case "a_2brmbar"
-                            BRMFITMP = BRMFITMP * ST_KART.SKART.S30_a_2brmcar
+                            BRMFITMP = NULD(XGrid1, STK_SATIR, "sfiyat") * ST_KART.SKART.S30_a_2brmcar
                             XGrid1.GridView1.SetRowCellValue(STK_SATIR, "sbrmmik", DEGER_01)
                             XGrid1.GridView1.SetRowCellValue(STK_SATIR, "sabirim", ST_KART.SKART.S29_a_2birim)
                             XGrid1.GridView1.SetRowCellValue(STK_SATIR, "sbrmfiy", BRMFITMP)
