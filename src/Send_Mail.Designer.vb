@@ -127,7 +127,7 @@ Partial Class Send_Mail
         Me.TextBox3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.TextBox3.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(162, Byte))
         Me.TextBox3.Location = New System.Drawing.Point(153, 76)
-        Me.TextBox3.MaxLength = 50
+        Me.TextBox3.MaxLength = 32767
         Me.TextBox3.Multiline = True
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.ScrollBars = System.Windows.Forms.ScrollBars.Both
