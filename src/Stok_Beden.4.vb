@@ -125,9 +125,9 @@ Partial Public Class Stok_Beden
         SQL += " ,a_bed18                    = N'" & Trim(TM_BED18.Metin.Text).Replace("'", "''") & "'  "
         SQL += " ,a_bed19                    = N'" & Trim(TM_BED19.Metin.Text).Replace("'", "''") & "'  "
         SQL += " ,a_bed20                    = N'" & Trim(TM_BED20.Metin.Text).Replace("'", "''") & "'  "
-        SQL += " ,a_cuser                     = " & Val(KUL.KOD) & "  "
+        SQL += " ,a_cuser                     = ISNULL(a_cuser, " & Val(KUL.KOD) & ")  "
         ' The timestamp text is the converted date, one space, then the time.
-        SQL += " ,a_cdate                    = N'" & TTAR.TR2UK(TTAR.TARIH) & " " & TTAR.SAAT & "'  "
+        SQL += " ,a_cdate                    = ISNULL(a_cdate, N'" & TTAR.TR2UK(TTAR.TARIH) & " " & TTAR.SAAT & "')  "
         SQL += " ,a_muser                     = " & Val(KUL.KOD) & "  "
         SQL += " ,a_mdate                    = N'" & TTAR.TR2UK(TTAR.TARIH) & " " & TTAR.SAAT & "'  "
         SQL += " WHERE (a_id = " & Id & ")"
