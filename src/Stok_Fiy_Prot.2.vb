@@ -66,11 +66,11 @@ Partial Public Class Stok_Fiy_Prot
         XGrid1.X_Kolon_Ekle("T", 29, "Stok Grup(4)", "a_grup4", 100, 100, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, AyFont)
         XGrid1.X_Kolon_Ekle("T", 30, "Stok Grup(6)", "a_grup6", 100, 100, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, AyFont)
 
-        XGrid1.X_Kolon_Ekle("T", 30, "Cari Türü", "a_cturu", 100, 100, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, AyFont)
-        XGrid1.X_Kolon_Ekle("T", 31, "Cari Grup(1)", "a_ogrup1", 100, 100, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, AyFont)
-        XGrid1.X_Kolon_Ekle("T", 32, "Cari Grup(2)", "a_ogrup2", 100, 100, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, AyFont)
-        XGrid1.X_Kolon_Ekle("T", 33, "Cari Grup(3)", "a_ogrup3", 100, 100, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, AyFont)
-        XGrid1.X_Kolon_Ekle("T", 34, "Cari Grup(4)", "a_ogrup4", 100, 100, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, AyFont)
+        XGrid1.X_Kolon_Ekle("T", 31, "Cari Türü", "a_cturu", 100, 100, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, AyFont)
+        XGrid1.X_Kolon_Ekle("T", 32, "Cari Grup(1)", "a_ogrup1", 100, 100, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, AyFont)
+        XGrid1.X_Kolon_Ekle("T", 33, "Cari Grup(2)", "a_ogrup2", 100, 100, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, AyFont)
+        XGrid1.X_Kolon_Ekle("T", 34, "Cari Grup(3)", "a_ogrup3", 100, 100, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, AyFont)
+        XGrid1.X_Kolon_Ekle("T", 35, "Cari Grup(4)", "a_ogrup4", 100, 100, "", "", 0, True, True, Color.White, Color.Black, DataGridViewColumnSortMode.Automatic, AyFont)
 
         ' The stored layout is loaded only after every column has been added.
         XGrid1.X_Tasarim_Yukle()
