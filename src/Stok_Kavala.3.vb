@@ -443,6 +443,10 @@ D100:
                 End If
                 MKUTU("Kayıt Eklendi.", "T", "Bilgi")
             Else
+                SQL = "DELETE FROM tbl_001_stokkavala WHERE (a_id = " & NULN(TBL, 0, "DEGER") & ")"
+                SQL = SQL.Replace("tbl_001_01_", KUL.tper)
+                SQL = SQL.Replace("tbl_001_", KUL.tfrm)
+                SQL_KOS_2005(B_SQL, SQL)
                 MKUTU("Kayıt Ekleme Başarısız.", "T", "Hata")
             End If
         Else
