@@ -131,9 +131,9 @@ Partial Public Class Stok_Kavala
         SQL &= " ,a_kav19                    = N'" & Trim(TM_KAV19.Metin.Text).Replace("'", "''") & "'  "
         SQL &= " ,a_kav20                    = N'" & Trim(TM_KAV20.Metin.Text).Replace("'", "''") & "'  "
         ' Val turns KUL.KOD into a number. A non-numeric code gives 0.
-        SQL &= " ,a_cuser                     = " & Val(KUL.KOD) & "  "
+        SQL &= " ,a_cuser                     = ISNULL(a_cuser, " & Val(KUL.KOD) & ")  "
         ' The timestamp is the converted date from TTAR.TR2UK, a space, then TTAR.SAAT.
-        SQL &= " ,a_cdate                    = N'" & TTAR.TR2UK(TTAR.TARIH) & " " & TTAR.SAAT & "'  "
+        SQL &= " ,a_cdate                    = ISNULL(a_cdate, N'" & TTAR.TR2UK(TTAR.TARIH) & " " & TTAR.SAAT & "')  "
         SQL &= " ,a_muser                     = " & Val(KUL.KOD) & "  "
         SQL &= " ,a_mdate                    = N'" & TTAR.TR2UK(TTAR.TARIH) & " " & TTAR.SAAT & "'  "
         SQL &= " WHERE (a_id = " & Id & ")"
