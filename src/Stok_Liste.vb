@@ -144,9 +144,9 @@ Public Class Stok_Liste
         Dim Renk1 As Color = Color.Red
         Dim Renk2 As Color = Color.Black
 
-        ' Strictly greater: a row whose stock equals the document quantity keeps the normal
+        ' Strictly less: a row whose stock equals the document quantity keeps the normal
         ' blue-on-WhiteSmoke look, so 10 in stock against 10 on the document is not red.
-        If XGrid1.X_NULD(e.RowHandle, "a_kalan") > XGrid1.X_NULD(e.RowHandle, "a_mik") Then
+        If XGrid1.X_NULD(e.RowHandle, "a_kalan") < XGrid1.X_NULD(e.RowHandle, "a_mik") Then
             e.Appearance.ForeColor = Renk2
             e.Appearance.BackColor = Renk1
         Else
