@@ -118,7 +118,7 @@ Public Class Stok_Yeterlilik
         DD.Columns.Add("a_id", GetType(Long))
         DD.Columns.Add("a_kod", GetType(String))
         DD.Columns.Add("a_adi", GetType(String))
-        For S = 0 To D_Geri.Rows.Count
+        For S = 0 To D_Geri.Rows.Count - 1
             ' The column name carries the warehouse id. The grid columns and the per-item values
             ' below must build the same a_depo_ name.
             DD.Columns.Add("a_depo_" & NULN(D_Geri, S, "a_id"), GetType(Double))
@@ -208,11 +208,11 @@ Public Class Stok_Yeterlilik
             V_Toplam = 0
             D_Alinan = DegerOkuGetir("Depo", NULN(DUY, N, "a_id"), conn)
             For S = 0 To D_Alinan.Rows.Count - 1
-                ' Stock values are matched to warehouses by position, not by id. The Nth row of
-                ' stokdeg (ordered by a_ambid) fills the column of the Nth warehouse (ordered by
-                ' a_id). This only lines up when stokdeg holds one row per warehouse in the same
-                ' order.
-                GR.Item("a_depo_" & NULN(D_Geri, S, "a_id")) = NULD(D_Alinan, S, "a_kalan")
+                ' Stock values are matched to warehouses by id. Each stokdeg row fills the column
+                ' named after its a_ambid.
+                If DD.Columns.Contains("a_depo_" & NULN(D_Alinan, S, "a_ambid")) Then
+                    GR.Item("a_depo_" & NULN(D_Alinan, S, "a_ambid")) = NULD(D_Alinan, S, "a_kalan")
+                End If
                 V_Toplam += NULD(D_Alinan, S, "a_kalan")
             Next
             GR.Item("a_topmik") = V_Toplam
@@ -259,7 +259,7 @@ Public Class Stok_Yeterlilik
         Select Case Veri
             Case "Depo"
                 MsgData = ""
-                MsgData = "Select a_kalan"
+                MsgData = "Select a_kalan, a_ambid"
                 MsgData += " FROM " + KUL.tfrm + "stokdeg"
                 MsgData += " WHERE  (a_id = " & Stok_ID & ")"
                 MsgData += " ORDER BY a_ambid"
@@ -283,11 +283,11 @@ Public Class Stok_Yeterlilik
             DD.Tables(Veri).DefaultView.AllowEdit = False
             DT = DD.Tables(Veri)
         Catch ex As Exception
+            MKUTU("Hata : " & ex.Message, "T", "Uyarı")
         End Try
 
-        ' When the query fails, the empty table created above is returned. For Depo this leaves
-        ' the item with no warehouse values and a total of 0. An unknown Veri leaves the command
-        ' text empty, so it ends the same way.
+        ' When the query fails, the user is told and the empty table created above is returned.
+        ' An unknown Veri leaves the command text empty, so it ends the same way.
         Return DT
     End Function
 
