@@ -42,7 +42,7 @@ Public Class Stokboyoz
         Dim dt1 As New DataTable
         Dim i As Long = 0
 
-        TextBox1.Text = TextBox1.Text.Replace("'", "'N'")
+        Dim sAdi As String = TextBox1.Text.Replace("'", "''")
         If TextBox1.Text = "" Then
             SORU("Uyarı", "Boyut Adı boş olamaz.", "T")
             TextBox1.Focus()
@@ -51,7 +51,7 @@ Public Class Stokboyoz
 
         msql = "Select a_adi " _
              + " From " + KUL.tfrm + "stokboyut"
-        msql = msql + " WHERE a_adi = N'" + TextBox1.Text + "'"
+        msql = msql + " WHERE a_adi = N'" + sAdi + "'"
         dt1 = SQL_TABLO(msql, "T", False, False, False)
         If dt1.Rows.Count <> 0 Then
             SORU("Uyarı", "Boyut zaten kayıtlı", "T")
@@ -67,7 +67,7 @@ Public Class Stokboyoz
 
         msql = ""
         msql = "INSERT INTO " + KUL.tfrm + "stokboyut (a_id, a_adi) "
-        msql = msql + " VALUES (" + CStr(i) + ", N'" + TextBox1.Text + "')"
+        msql = msql + " VALUES (" + CStr(i) + ", N'" + sAdi + "')"
 
         SQL_KOS(msql, False)
 
@@ -131,7 +131,7 @@ Public Class Stokboyoz
 
         If i = 0 Then Exit Sub
 
-        TextBox1.Text = TextBox1.Text.Replace("'", "'N'")
+        Dim sAdi As String = TextBox1.Text.Replace("'", "''")
         If TextBox1.Text = "" Then
             SORU("Uyarı", "Güncellenecek Boyut Adı boş olamaz.", "T")
             TextBox1.Focus()
@@ -140,7 +140,7 @@ Public Class Stokboyoz
 
         msql = "Select a_adi " _
              + " From " + KUL.tfrm + "stokboyut"
-        msql = msql + " WHERE a_adi = N'" + TextBox1.Text + "'"
+        msql = msql + " WHERE a_adi = N'" + sAdi + "'"
         dt1 = SQL_TABLO(msql, "T", False, False, False)
         If dt1.Rows.Count <> 0 Then
             SORU("Uyarı", "Değiştirilecek Boyut zaten kayıtlı", "T")
@@ -150,7 +150,7 @@ Public Class Stokboyoz
 
         msql = ""
         msql = "Update " + KUL.tfrm + "stokboyut"
-        msql = msql + " SET a_adi = N'" + TextBox1.Text + "'"
+        msql = msql + " SET a_adi = N'" + sAdi + "'"
         msql = msql + " WHERE (a_id = " + CStr(i) + ")"
 
         SQL_KOS(msql, False)
@@ -179,7 +179,7 @@ Public Class Stokboyoz
 
         If k = 0 Then Exit Sub
 
-        TextBox2.Text = TextBox2.Text.Replace("'", "'N'")
+        Dim sAdi As String = TextBox2.Text.Replace("'", "''")
         If TextBox2.Text = "" Then
             SORU("Uyarı", "Özellik Adı boş olamaz.", "T")
             TextBox2.Focus()
@@ -188,7 +188,7 @@ Public Class Stokboyoz
 
         msql = "Select a_adi " _
              + " From " + KUL.tfrm + "stokboyutozellik"
-        msql = msql + " WHERE a_boyid = " + CStr(k) + " and a_adi = N'" + TextBox2.Text + "'"
+        msql = msql + " WHERE a_boyid = " + CStr(k) + " and a_adi = N'" + sAdi + "'"
         dt1 = SQL_TABLO(msql, "T", False, False, False)
         If dt1.Rows.Count <> 0 Then
             SORU("Uyarı", "Boyut Özelliği zaten kayıtlı", "T")
@@ -204,7 +204,7 @@ Public Class Stokboyoz
 
         msql = ""
         msql = "INSERT INTO " + KUL.tfrm + "stokboyutozellik (a_id, a_adi, a_boyid) "
-        msql = msql + " VALUES (" + CStr(i) + ", N'" + TextBox2.Text + "', " + CStr(k) + ")"
+        msql = msql + " VALUES (" + CStr(i) + ", N'" + sAdi + "', " + CStr(k) + ")"
 
         SQL_KOS(msql, False)
 
@@ -275,7 +275,7 @@ Public Class Stokboyoz
         If i = 0 Then Exit Sub
         If k = 0 Then Exit Sub
 
-        TextBox2.Text = TextBox2.Text.Replace("'", "'N'")
+        Dim sAdi As String = TextBox2.Text.Replace("'", "''")
         If TextBox2.Text = "" Then
             SORU("Uyarı", "Güncellenecek Özellik boş olamaz.", "T")
             TextBox2.Focus()
@@ -284,7 +284,7 @@ Public Class Stokboyoz
 
         msql = "Select a_adi " _
              + " From " + KUL.tfrm + "stokboyutozellik"
-        msql = msql + " WHERE a_boyid = " + CStr(k) + " and a_adi = N'" + TextBox2.Text + "'"
+        msql = msql + " WHERE a_boyid = " + CStr(k) + " and a_adi = N'" + sAdi + "'"
         dt1 = SQL_TABLO(msql, "T", False, False, False)
         If dt1.Rows.Count <> 0 Then
             SORU("Uyarı", "Değiştirilecek Boyut Özelliği zaten kayıtlı", "T")
@@ -295,7 +295,7 @@ Public Class Stokboyoz
 
         msql = ""
         msql = "Update " + KUL.tfrm + "stokboyutozellik"
-        msql = msql + " SET a_adi = N'" + TextBox2.Text + "'"
+        msql = msql + " SET a_adi = N'" + sAdi + "'"
         msql = msql + " WHERE (a_id = " + CStr(i) + ")"
 
         SQL_KOS(msql, False)
