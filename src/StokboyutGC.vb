@@ -18,7 +18,7 @@ Public Class StokboyutGC
         Sorgu += " WHERE BOYMAS.a_grpid = 2"
         Sorgu += " ORDER BY BOYMAS.a_sira"
         tbl_stkboyut = eyaz.eyazdll4.SQL_TABLO(Sorgu, "T", False, False, False)
-        say = tbl_stkboyut.Rows.Count
+        say = tbl_stkboyut.Rows.Count - 1
         ' The loop below is inclusive, so say is the last combo column index. Capping it at 4
         ' keeps the grid to five combo columns, indexes 0 to 4.
         If say > 4 Then say = 4
@@ -39,7 +39,7 @@ Public Class StokboyutGC
         Dim dfont As System.Drawing.Font
         dfont = New System.Drawing.Font("Arial", 8, FontStyle.Regular)
 
-        ' This runs at least once, so column 0 is added even when the size group returns no rows.
+        ' This adds one column per size group row; when the group returns no rows the padding below adds column 0.
         ' Each header comes from row i of tbl_stkboyut, in a_sira order.
         For i = 0 To say Step 1
             Sorgu = "SELECT a_id, a_adi As a_tip"
