@@ -283,8 +283,8 @@ Partial Public Class TAKSIT
         '*********************************************************************************************
         '**     ESKİDEN BULUNAN, AMA O DA DÜZELTME İŞLEMİ GÖRMÜŞ MÜDÜR SORGULAMA
         '*********************************************************************************************
-        If Val(L_Vade_Farki.Text) <> 0 Or Val(L_Vade_Farki.Tag) <> 0 Then
-            If Val(L_Vade_Farki.Text) <> Val(L_Vade_Farki.Tag) Then
+        If Val(eyaz.eyazdll4.V_SIL(L_Vade_Farki.Text)) <> 0 Or Val(eyaz.eyazdll4.V_SIL(L_Vade_Farki.Tag & "")) <> 0 Then
+            If Val(eyaz.eyazdll4.V_SIL(L_Vade_Farki.Text)) <> Val(eyaz.eyazdll4.V_SIL(L_Vade_Farki.Tag & "")) Then
                 '*********************************************************************************************
                 '**     TABLOMUZDA BULUNAN VERİYİ SORGULAYIP GÖRÜYORUZ
                 '*********************************************************************************************
