@@ -239,10 +239,10 @@ Partial Public Class TAKSIT
         Dim DD_O As Double = 0
         Dim DD_O_F As Double = 0
 
-        ' Any gap between L_BORC_TOPLAMI and the down payment plus the remaining total is added to
-        ' the last row. L_Kal_Top is read back as formatted text, so the gap is measured at two
-        ' decimals. This target leaves L_Vade_Farki out, although TUT above included it.
-        DD_T = Val(V_SIL(L_BORC_TOPLAMI.Text))
+        ' Any gap between L_BORC_TOPLAMI plus L_Vade_Farki and the down payment plus the remaining
+        ' total is added to the last row. L_Kal_Top is read back as formatted text, so the gap is
+        ' measured at two decimals. This target includes L_Vade_Farki, as TUT above did.
+        DD_T = Val(V_SIL(L_BORC_TOPLAMI.Text)) + Val(V_SIL(L_Vade_Farki.Text))
         DD_O = Val(V_SIL(L_Kal_Top.Text))
         DD_O_F = DD_T - ((TN_Pesin.D_Deger + DD_O))
 
@@ -371,7 +371,7 @@ Partial Public Class TAKSIT
             XGrid1.GridView1.SetRowCellValue(XGrid1.GridView1.RowCount - 1, "a_odenen", 0)
             SW = False
         Next
-        XGrid1.GridView1.FocusedRowHandle = XGrid1.GridView1.RowCount
+        XGrid1.GridView1.FocusedRowHandle = XGrid1.GridView1.RowCount - 1
         XGrid1.GridView1.FocusedColumn = XGrid1.GridView1.Columns("a_gun")
     End Sub
     ''' <summary>
@@ -446,6 +446,7 @@ Partial Public Class TAKSIT
         If KUL.ID_KASA = 0 Then
             SORU("Dikkat!!!", "Kullanıcının Kasa Tanımları Yapılmamıştır.Lütfen Kullanıcı Tanımlarından Kullanıcıya Bir Kasa Tanıtınız.", "T")
             Me.Dispose()
+            Exit Sub
         End If
         KASA_ID = KUL.ID_KASA
 
