@@ -102,14 +102,13 @@ Partial Public Class TAKSIT_ODE
                             mmesaj = mmesaj & "Tutar       : " & Banka_Dekont.V07_Tutar & vbCrLf
                             mmesaj = mmesaj & "Tipi        : Kasa İşlemi (Taksitli Satış)" & vbCrLf
 
-                            ' The log entry is written before the delete is tried, so it exists
-                            ' even when the delete fails.
-                            Sil_Log("Banka İşlem", "Silindi", otur, oid, Banka_Dekont.V02_IslemNosu, Banka_Dekont.V03_BelgeNosu, Banka_Dekont.V00_TurAdi, mmesaj)
+                            ' The log entry is written only after the voucher delete succeeds.
 
                             ' The takdetode row is removed only after the voucher delete succeeds,
                             ' and column 7 is added to the total only when that DELETE succeeds.
                             ' The total therefore covers only payments really removed.
                             If Banka_Dekont.XBANKA_SIL_65(oid) Then
+                                Sil_Log("Banka İşlem", "Silindi", otur, oid, Banka_Dekont.V02_IslemNosu, Banka_Dekont.V03_BelgeNosu, Banka_Dekont.V00_TurAdi, mmesaj)
                                 mSQLCUM = ""
                                 mSQLCUM = "DELETE FROM " & KUL.tper & "takdetode"
                                 mSQLCUM = mSQLCUM & " WHERE (a_tur = " & tur & ") AND (a_id = " & gid & ") AND (a_sira = " & itur & ") AND (a_osira = " & iid & ")"
@@ -139,15 +138,16 @@ Partial Public Class TAKSIT_ODE
                             mmesaj = mmesaj & "Tutar       : " & Kasa_Dekont.V07_Tutar & vbCrLf
                             mmesaj = mmesaj & "Tipi        : Kasa İşlemi (Taksitli Satış)" & vbCrLf
 
-                            Sil_Log("Kasa İşlem", "Silindi", otur, oid, Kasa_Dekont.V02_IslemNosu, Kasa_Dekont.V03_BelgeNosu, Kasa_Dekont.V00_TurAdi, mmesaj)
-
                             If Kasa_Dekont.Dekont_Sil(otur, oid) Then
+                                Sil_Log("Kasa İşlem", "Silindi", otur, oid, Kasa_Dekont.V02_IslemNosu, Kasa_Dekont.V03_BelgeNosu, Kasa_Dekont.V00_TurAdi, mmesaj)
                                 mSQLCUM = ""
                                 mSQLCUM = "DELETE FROM " & KUL.tper & "takdetode"
                                 mSQLCUM = mSQLCUM & " WHERE (a_tur = " & tur & ") AND (a_id = " & gid & ") AND (a_sira = " & itur & ") AND (a_osira = " & iid & ")"
                                 If SQL_KOS(mSQLCUM) Then
                                     Odenen_Toplam = Odenen_Toplam + Val(DG1.Item(nK, 7))
                                 End If
+                            Else
+                                MKUTU("Kasa İşlemi Silinemez", "T", "Uyarı")
                             End If
                         End If
                     End If
@@ -159,7 +159,7 @@ Partial Public Class TAKSIT_ODE
 
             Next
         Catch ex As Exception
-
+            MKUTU(ex.Message, "T", "Uyarı")
         End Try
 
         ' The whole total goes to one installment: the keys come from the last selected row
