@@ -42,6 +42,7 @@ Partial Public Class TAKSIT_ODE
 
         frm.Tag = "YAPMA"
         frm.ShowDialog()
+        frm.Dispose()
         TextBox6.Focus()
 
     End Sub
@@ -55,6 +56,7 @@ Partial Public Class TAKSIT_ODE
         Dim mtab As New DataTable
         Dim mkod As String = ""
 
+        If XGrid2.CurrentCell Is Nothing Then Exit Sub
         tur = XGrid2.X_NULN(XGrid2.CurrentCell.RowIndex, "a_tur")
         id = XGrid2.X_NULN(XGrid2.CurrentCell.RowIndex, "a_id")
         ' A row without a type or id has nothing behind it to open.
