@@ -175,6 +175,8 @@ Partial Public Class TAKSIT_ODE
 
                         If SQL_KOS(kmt) Then
 
+                            sayac_1 = sayac_1 + 1
+
                             ' A voucher is posted only after both the history insert and the
                             ' installment update succeed.
                             If ComboBox1.Text = Sozlukde_Bul("Kasa", L_LISAN) Then
@@ -215,9 +217,9 @@ Partial Public Class TAKSIT_ODE
                                         ' above.
                                         kmt = kmt & " WHERE (a_tur = " & s_tur & ") AND (a_id = " & s_id & ") AND (a_sira = " & s_sira & ") AND (a_osira = " & sayac1 & ")"
                                         If SQL_KOS(kmt) Then
-                                            ' The counter rises only when the voucher is linked,
-                                            ' so a payment saved with neither cash box nor bank
-                                            ' chosen does not count as a change.
+                                            ' The counter already rose when the installment row
+                                            ' was written, so linking the voucher only adds to
+                                            ' it.
                                             sayac_1 = sayac_1 + 1
                                         End If
                                     End If
@@ -395,8 +397,10 @@ issizlik:
 
             tbl1 = SQL_TABLO(kmt, "T", False, False, False)
 
-            ' Only row 0 of each result is added, so each plan contributes at most one record.
-            Pesinat_Tutari = Pesinat_Tutari + NULD(tbl1, 0, "a_mebla")
+            ' Every matching record of each plan is added.
+            For j As Integer = 0 To tbl1.Rows.Count - 1
+                Pesinat_Tutari = Pesinat_Tutari + NULD(tbl1, j, "a_mebla")
+            Next
         Next
 
     End Function
