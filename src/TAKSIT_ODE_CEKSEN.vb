@@ -60,8 +60,8 @@ Public Class TAKSIT_ODE_CEKSEN
         sqlstr &= " AND (cskart.a_grpid IN (1, 2,3,4)) "
         sqlstr &= " AND (fatura_kapat.a_eid IS NULL)"
 
-        sqlstr = sqlstr.Replace("tbl_001_", eyaz.eyazdll4.KUL.tfrm)
         sqlstr = sqlstr.Replace("tbl_001_01_", eyaz.eyazdll4.KUL.tper)
+        sqlstr = sqlstr.Replace("tbl_001_", eyaz.eyazdll4.KUL.tfrm)
 
         TMP = eyaz.eyazdll4.SQL_TABLO(sqlstr, "T", False, False, False)
         XGrid1.DataSource = TMP
@@ -81,8 +81,8 @@ Public Class TAKSIT_ODE_CEKSEN
         sqlstr &= " AND (cskart.a_grpid IN (1, 2,3,4)) "
         sqlstr &= " AND (fatura_kapat.a_eid IS NOT NULL)"
 
-        sqlstr = sqlstr.Replace("tbl_001_", eyaz.eyazdll4.KUL.tfrm)
         sqlstr = sqlstr.Replace("tbl_001_01_", eyaz.eyazdll4.KUL.tper)
+        sqlstr = sqlstr.Replace("tbl_001_", eyaz.eyazdll4.KUL.tfrm)
 
         TMP2 = eyaz.eyazdll4.SQL_TABLO(sqlstr, "T", False, False, False)
         XGrid2.DataSource = TMP2
@@ -122,8 +122,8 @@ Public Class TAKSIT_ODE_CEKSEN
         sqlstr &= " AND (cskart.a_grpid IN (1, 2)) "
         sqlstr &= " AND (takdetodecs.a_cskartid IS NULL)"
 
-        sqlstr = sqlstr.Replace("tbl_001_", eyaz.eyazdll4.KUL.tfrm)
         sqlstr = sqlstr.Replace("tbl_001_01_", eyaz.eyazdll4.KUL.tper)
+        sqlstr = sqlstr.Replace("tbl_001_", eyaz.eyazdll4.KUL.tfrm)
 
         TMP = eyaz.eyazdll4.SQL_TABLO(sqlstr, "T", False, False, False)
         XGrid1.DataSource = TMP
@@ -152,8 +152,8 @@ Public Class TAKSIT_ODE_CEKSEN
         sqlstr &= " AND (cskart.a_grpid IN (1, 2)) "
         sqlstr &= " AND (NOT (takdetodecs.a_cskartid IS NULL))"
 
-        sqlstr = sqlstr.Replace("tbl_001_", eyaz.eyazdll4.KUL.tfrm)
         sqlstr = sqlstr.Replace("tbl_001_01_", eyaz.eyazdll4.KUL.tper)
+        sqlstr = sqlstr.Replace("tbl_001_", eyaz.eyazdll4.KUL.tfrm)
 
         TMP2 = eyaz.eyazdll4.SQL_TABLO(sqlstr, "T", False, False, False)
         XGrid2.DataSource = TMP2
