@@ -29,8 +29,8 @@ Public Class TAKSIT_ODE_FAIZ
 
     Private Sub B_KAYIT_Click(sender As Object, e As EventArgs) Handles B_KAYIT.Click
         If RB_Taksit.Checked = True Then
-            Call FaizTaksiti()
             Me.Tag = 1
+            Call FaizTaksiti()
             Me.Visible = False
         Else
 
@@ -102,6 +102,11 @@ Public Class TAKSIT_ODE_FAIZ
         Gelir.V16_VadeTarihi = TTAR.TARIH
         Gelir.V17_BelgeTipi = "FAİZ"
         Son_Tahsilat_No = Gelir.Dekont_Ekle(24)
+        If Son_Tahsilat_No = 0 Then
+            MKUTU("Dekont kaydı yapılamadı.", "T", "Uyarı")
+            Me.Tag = 0
+            Exit Sub
+        End If
 
         Sorgu = ""
         Sorgu = "INSERT INTO " & KUL.tfrm & "caritaksit (a_cari_id, a_tur, a_id, a_tarih, a_tutar, a_taksay, a_taktut)"
@@ -118,10 +123,11 @@ Public Class TAKSIT_ODE_FAIZ
         SQL_KOS(Sorgu)
 
         Sorgu = ""
-        ' Reads the most recent instalment row by a_ttarih, with no customer filter, to derive the
+        ' Reads this customer's most recent instalment row by a_ttarih to derive the
         ' new due date and delay days.
         Sorgu = "SELECT   TOP 1 a_tbtarih, a_ttarih"
         Sorgu = Sorgu & " FROM " & KUL.tper & "takdet"
+        Sorgu = Sorgu & " WHERE a_cari = " & Cari_ID
         Sorgu = Sorgu & " ORDER BY a_ttarih DESC"
         Gelir_Dt = SQL_TABLO(Sorgu)
 
