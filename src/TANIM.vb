@@ -14,8 +14,8 @@ Public Class TANIM
     Public max_id As Integer
     Public max_tur As Integer
     ''' <summary>
-    ''' Set in Load by language. B_ARA loads a help list only when this equals "Meslek", "Bölüm" or
-    ''' "Görev".
+    ''' Set in Load by language. B_ARA picks its help list from max_tur, so it does not depend on
+    ''' this text.
     ''' </summary>
     Public metin As String
     Private Sub B_BUL_Click(sender As Object, e As EventArgs) Handles B_BUL.Click
@@ -60,10 +60,10 @@ Public Class TANIM
 
     Private Sub B_ARA_Click(sender As Object, e As EventArgs) Handles B_ARA.Click
         Dim A_YARDIM As New A_YARDIM
-        Select Case metin
-            Case "Meslek" : A_YARDIM.YUKLE("Meslek_Y")
-            Case "Bölüm" : A_YARDIM.YUKLE("Bölüm_Y")
-            Case "Görev" : A_YARDIM.YUKLE("Görev_Y")
+        Select Case max_tur
+            Case 0 : A_YARDIM.YUKLE("Meslek_Y")
+            Case 1 : A_YARDIM.YUKLE("Bölüm_Y")
+            Case 2 : A_YARDIM.YUKLE("Görev_Y")
         End Select
         A_YARDIM.ShowDialog()
         ' An empty KOD means the dialog closed without a choice, so the fields are left as they
@@ -339,7 +339,7 @@ Public Class TANIM
         Dim TBL As New DataTable
         Dim SQL$ = ""
         ' baslik and firma repeat on every row so the report can print them as a header.
-        SQL = SQL & "SELECT a_kod, a_adi, N'" & metin & " Listesi' as baslik, N'" & KUL.FIRAD & "' as firma"
+        SQL = SQL & "SELECT a_kod, a_adi, N'" & Replace(metin, "'", "''") & " Listesi' as baslik, N'" & Replace(KUL.FIRAD, "'", "''") & "' as firma"
         SQL = SQL & " FROM dbo." & TABLO & " "
         SQL = SQL & " ORDER BY a_adi"
         TBL = SQL_TABLO(SQL, "VERI", True, True, True)
