@@ -33,7 +33,7 @@ Partial Class TC_KIMLIK
         Me.WebBrowser1.Name = "WebBrowser1"
         Me.WebBrowser1.Size = New System.Drawing.Size(826, 345)
         Me.WebBrowser1.TabIndex = 0
-        Me.WebBrowser1.Url = New System.Uri("http://tckimlik.nvi.gov.tr/Web/VerifyIdentityNumber.aspx", System.UriKind.Absolute)
+        Me.WebBrowser1.Url = New System.Uri("https://tckimlik.nvi.gov.tr/Web/VerifyIdentityNumber.aspx", System.UriKind.Absolute)
         '
         'TC_KIMLIK
         '
