@@ -4,7 +4,7 @@ Public Class TC_KIMLIK
 
     Private Sub TC_KIMLIK_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            WebBrowser1.Navigate("http://tckimlik.nvi.gov.tr/Web/VerifyIdentityNumber.aspx")
+            WebBrowser1.Navigate("https://tckimlik.nvi.gov.tr/Web/VerifyIdentityNumber.aspx")
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
