@@ -170,8 +170,9 @@ Partial Public Class TEKLIFLER
         iskon = Val(VT_BILGI(KUL.tfrm & "cari", "a_id", "a_iskoran", Val(TextBox19.Tag)))
         If iskon <> 0 Then
             XGrid1.GridView1.SetRowCellValue(Satir, "sisko", iskon)
+        Else
+            XGrid1.GridView1.SetRowCellValue(Satir, "sisko", fiyat_bilgi.RET_Isk1)
         End If
-        XGrid1.GridView1.SetRowCellValue(Satir, "sisko", fiyat_bilgi.RET_Isk1)
 
 
         XGrid1.GridView1.SetRowCellValue(Satir, "stutar", NULD(XGrid1, Satir, "sfiyat"))
