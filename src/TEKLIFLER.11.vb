@@ -88,15 +88,15 @@ Partial Public Class TEKLIFLER
             ' With a VAT-inclusive price the amount discount is taken as VAT-inclusive too, so it
             ' is turned into a percentage of the gross with VAT. Example: B4 100, VAT 18,
             ' a_indirim 11.8 gives 11.8 / (118 / 100) = 10%.
-            If KDV_DH = "D" Then ISK1 = (GSISK) / (B4 * KDV_KATSAYI / 100)
-            If KDV_DH = "H" Then ISK1 = (GSISK) / (B4 / 100)
+            If KDV_DH = "D" AndAlso B4 <> 0 Then ISK1 = (GSISK) / (B4 * KDV_KATSAYI / 100)
+            If KDV_DH = "H" AndAlso B4 <> 0 Then ISK1 = (GSISK) / (B4 / 100)
             B5 = (B4 / 100) * ISK1
             B5 = kurus(B5, 2)
             B6 = B4 - B5
             ' The amount is consumed here: a_indirim is cleared and the percentage is kept in
             ' sisko, so the next recalculation uses the stored percentage and does not convert
             ' again.
-            XGrid1.GridView1.SetRowCellValue(SATIR, "a_indirim", 0)
+            If B4 <> 0 Then XGrid1.GridView1.SetRowCellValue(SATIR, "a_indirim", 0)
             XGrid1.GridView1.SetRowCellValue(SATIR, "sisko", ISK1)
         End If
         ' Discounts stack: each later rate applies to what remains after the earlier ones, and the
@@ -381,6 +381,8 @@ Partial Public Class TEKLIFLER
                 ' Only lines with a zero skar quantity are deleted from the saved quotation.
                 If NULD(XGrid1, X, "skar") = 0 Then
                     Call T_kalem_sil(X, XGrid1.X_NULN(X, "sira"))
+                Else
+                    XGrid1.GridView1.UnselectRow(X)
                 End If
             End If
         Next
