@@ -304,6 +304,7 @@ Partial Public Class TEKLIFLER
                 If SQL_KOS(ses) = False Then
                     SORU("Uyarı", "Belge kaydedilemedi tekrar deneyiniz", "T")
                     TextBox9.Focus()
+                    Exit Sub
                 End If
 
                 ses = ""
