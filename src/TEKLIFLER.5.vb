@@ -187,6 +187,7 @@ Partial Public Class TEKLIFLER
             vData.TextBox1.Focus()
             vData.Tag = "YAPMA"
             vData.ShowDialog()
+            vData.Dispose()
             Me.TextBox9.Focus()
         End If
     End Sub
