@@ -29,7 +29,7 @@ Partial Public Class TEKLIFLER
         SQL &= " " & KUL.tfrm & "Teklifdet.a_mik as smik, "
         SQL &= " " & KUL.tfrm & "Teklifdet.a_kapamik as skar, "
         ' skalan is the quantity still open on the quotation line. For example, 10 ordered minus 4
-        ' closed gives 6. Only the TUR 33 branch reads it, as a_sbrmmik, while TUR 34 takes
+        ' closed gives 6. No insert branch reads it; TUR 33 and TUR 34 both take
         ' sbrmmik.
         SQL &= " " & KUL.tfrm & "Teklifdet.a_mik - " & KUL.tfrm & "Teklifdet.a_kapamik as skalan, "
         SQL &= " " & KUL.tfrm & "Teklifdet.a_brmfiy as sfiyat, "
@@ -243,7 +243,7 @@ Partial Public Class TEKLIFLER
                 SQL &= " 0 as a_kesin,"
                 SQL &= " N'" & Replace(NULA(S, iSAY, "sabirim"), "'", "''") & "' as a_sbrm,"
                 SQL &= " " & NULD(S, iSAY, "sbrmcarp") & " as a_sbrmcrp,"
-                SQL &= " " & NULD(S, iSAY, "skalan") & " as a_sbrmmik,"
+                SQL &= " " & NULD(S, iSAY, "sbrmmik") & " as a_sbrmmik,"
                 SQL &= " " & NULD(S, iSAY, "sbrmfiy") & " as a_sbrmfiy, "
                 If Not Val(CB_IS_SUBE.SelectedValue) = 0 Then SQL &= " " & Val(CB_IS_SUBE.SelectedValue) & " as a_sube_id ,"
                 If Val(CB_IS_SUBE.SelectedValue) = 0 Then SQL &= " NULL as a_sube_id ,"
