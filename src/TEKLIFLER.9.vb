@@ -84,6 +84,7 @@ Partial Public Class TEKLIFLER
             a += " a_kdvtut  = " & yenikdvtut & ", "
             a += " a_isk     = " & NULD(tbI, 0, "a_isk") & ", "
             a += " a_isktut  = " & yeniisktut & ", "
+            a += " a_dtut    = " & yenidtut & ", "
             a += " a_tutar   = " & yenitutar & " "
             ' Each sub-row is addressed by its own a_sira.
             a += " WHERE  (a_tur = " & Val(FTUR.Tag) & ") AND (a_id = " & Val(K_ID.Text) & ") AND (a_sira = " & NULN(tb, i, "a_sira") & ")"
