@@ -93,6 +93,7 @@ Partial Public Class TEKLIFLER_R
             CARI.TextBox1.Focus()
             CARI.Tag = "YAPMA"
             CARI.ShowDialog()
+            CARI.Dispose()
             TextBox9.Focus()
         End If
     End Sub
