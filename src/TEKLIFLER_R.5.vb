@@ -46,6 +46,11 @@ Partial Public Class TEKLIFLER_R
             XGrid1.GridView1.SetRowCellValue(SATIR, "sdovkur", 1)
         End If
 
+        ' A zero multiplier is replaced by 1 before the unit price division below.
+        If XGrid1.X_NULD(SATIR, "sbrmcarp") = 0 Then
+            XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmcarp", 1)
+        End If
+
         ' Quantity is unit quantity times multiplier, and the unit price below divides by the same
         ' multiplier. So 2 units of 12 at 120 give 24 at 10, an amount of 240.
         XGrid1.GridView1.SetRowCellValue(SATIR, "smik", eyaz.eyazdll4.NULD(XGrid1, SATIR, "sbrmmik") * eyaz.eyazdll4.NULD(XGrid1, SATIR, "sbrmcarp"))
@@ -85,7 +90,7 @@ Partial Public Class TEKLIFLER_R
         tutar = eyaz.eyazdll4.kurus(tutar, 2)
 
         'İSKONTO YOKSA GENEL İSKONTOYU GÖSTER
-        If iskotar = 0 Then
+        If iskotar = 0 OrElse tutar = 0 Then
             Giskontar = tutar / 100 * TR_iskontar
             Giskontar = eyaz.eyazdll4.kurus(Giskontar, 2)
             geneltutar = tutar - Giskontar
