@@ -25,6 +25,10 @@ Public Class TEK_DURUM
         ' again to check it.
         If Trim(Me.TextBox1.Text) = "" Then
             Me.TextBox1.Text = TSAY.MAX_TEK_DURUM(0)
+            Me.KKON.Text = X_YENI_KAYIT
+            Me.KKON.ForeColor = Color.Green
+            Me.K_ID.Text = ""
+            Me.TextBox2.Text = ""
             Exit Sub
         End If
 
