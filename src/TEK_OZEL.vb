@@ -311,6 +311,7 @@ Public Class TEK_OZEL
             X = ""
             X = "Delete From " & TABLO & " Where a_id = " & (Val(Me.K_ID.Text)) & ""
             SQL_KOS(X)
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "Tekozdet WHERE a_id = @ID", "@ID", CLng(Val(Me.K_ID.Text)))
             Call B_YENI_Click(sender, e)
         End If
     End Sub
@@ -379,7 +380,7 @@ Public Class TEK_OZEL
         Dim S As String = "", DT As New DataTable
         S = ""
 
-        S = S & "SELECT " & KUL.tfrm & "Tekozmas.a_kod, " & KUL.tfrm & "Tekozmas.a_adi, N'" & KUL.FIRAD & "' AS firma, " & KUL.tfrm & "Tekozdet.a_id, "
+        S = S & "SELECT " & KUL.tfrm & "Tekozmas.a_kod, " & KUL.tfrm & "Tekozmas.a_adi, N'" & Replace(KUL.FIRAD, "'", "''") & "' AS firma, " & KUL.tfrm & "Tekozdet.a_id, "
         S = S & " " & KUL.tfrm & "Tekozdet.a_sira, " & KUL.tfrm & "Tekozdet.a_ozellik, " & KUL.tfrm & "Tekozdet.a_izahat"
         ' The inner join leaves features with no detail lines out of the report. The ordering
         ' groups lines by feature, in a_sira order.
