@@ -311,7 +311,7 @@ Partial Public Class transfer
                             St = St & " )"
 
                             ' This builds a type 97 row from target-table rows that match the
-                            ' original Tur and Id. Its a_tarih is taken from a_vtarih, a_bloke is
+                            ' Tur and the new number of the row just inserted. Its a_tarih is taken from a_vtarih, a_bloke is
                             ' forced to 0 and a_sube_id is set to the new branch. Every other
                             ' column is carried over as it stands.
                             St = St & " SELECT " & " 97 As a_tur, a_id, a_gc, a_kasa_id, a_cari_id, a_banka_id, " &
@@ -324,7 +324,7 @@ Partial Public Class transfer
 
                             St = St & " FROM " & Yeni_Tablo
 
-                            St = St & " WHERE (a_tur = " & Tur & ") AND (a_id = " & Id & ")"
+                            St = St & " WHERE (a_tur = " & Tur & ") AND (a_id = " & Yeni_Fis_ID & ")"
                             SQL_KOS(HB_SQL, St, True)
 
                             St = ""
@@ -333,7 +333,7 @@ Partial Public Class transfer
 
                             St = St & " a_odyer, a_odid, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime," &
                             " a_bloke, a_did, a_dtut, a_dkur, mf_tur, mf_id, a_vtarih, a_tip, a_cka, a_ckasa_id," &
-                            " a_masmer, a_masyer, a_tektal, a_taksay"
+                            " a_masmer, a_masyer, a_tektal, a_taksay, a_sube_id"
 
                             St = St & " FROM " & KUL.tper & "nakitgc"
                             ' Linked type 66 rows are found by a_yertur and a_yerid pointing back
@@ -362,26 +362,26 @@ Partial Public Class transfer
                                 For j As Integer = 0 To Yedekle_Ekleme_Tablosu.Columns.Count - 1
                                     Yedek_Bilgiler(j).S_1Adi = Yedekle_Ekleme_Tablosu.Columns(j).ColumnName
                                     Yedek_Bilgiler(j).S_2Tip = Yedekle_Ekleme_Tablosu.Columns(j).DataType.Name
-                                    Yedek_Bilgiler(j).S_3Veri = NULA(Yedekle_Ekleme_Tablosu, i, DT.Columns(j).ColumnName)
+                                    Yedek_Bilgiler(j).S_3Veri = NULA(Yedekle_Ekleme_Tablosu, 0, Yedekle_Ekleme_Tablosu.Columns(j).ColumnName)
                                 Next
 
                                 'Sube Id değişir
-                                Yedek_Bilgiler(Index_Bul(Mevcut_Bilgiler, "a_id")).S_3Veri = Yeni_Fis_ID  'yeni satır için id
-                                Yedek_Bilgiler(Index_Bul(Mevcut_Bilgiler, "a_yerid")).S_3Veri = Yeni_Fis_ID
-                                Yedek_Bilgiler(Index_Bul(Mevcut_Bilgiler, "a_ref_id")).S_3Veri = Yeni_Cari_Id
-                                Yedek_Bilgiler(Index_Bul(Mevcut_Bilgiler, "a_banka_id")).S_3Veri = Yeni_Banka_Id
-                                Mevcut_Bilgiler(Index_Bul(Mevcut_Bilgiler, "a_sube_id")).S_3Veri = Yeni_Sube_Id
-                                Mebla = Val(Yedek_Bilgiler(Index_Bul(Mevcut_Bilgiler, "a_mebla")).S_3Veri)
+                                Yedek_Bilgiler(Index_Bul(Yedek_Bilgiler, "a_id")).S_3Veri = Yeni_Fis_ID  'yeni satır için id
+                                Yedek_Bilgiler(Index_Bul(Yedek_Bilgiler, "a_yerid")).S_3Veri = Yeni_Fis_ID
+                                Yedek_Bilgiler(Index_Bul(Yedek_Bilgiler, "a_ref_id")).S_3Veri = Yeni_Cari_Id
+                                Yedek_Bilgiler(Index_Bul(Yedek_Bilgiler, "a_banka_id")).S_3Veri = Yeni_Banka_Id
+                                Yedek_Bilgiler(Index_Bul(Yedek_Bilgiler, "a_sube_id")).S_3Veri = Yeni_Sube_Id
+                                Mebla = Val(Yedek_Bilgiler(Index_Bul(Yedek_Bilgiler, "a_mebla")).S_3Veri)
                                 Alanlar = ""
                                 Degerler = ""
                                 For j As Integer = 0 To Yedekle_Ekleme_Tablosu.Columns.Count - 1
 
                                     If Alanlar = "" Then
                                         Alanlar = Yedek_Bilgiler(j).S_1Adi
-                                        Degerler = Tip_Don(Yedek_Bilgiler(j).S_3Veri, Mevcut_Bilgiler(j).S_2Tip)
+                                        Degerler = Tip_Don(Yedek_Bilgiler(j).S_3Veri, Yedek_Bilgiler(j).S_2Tip)
                                     Else
                                         Alanlar = Alanlar & ", " & Yedek_Bilgiler(j).S_1Adi
-                                        Degerler = Degerler & ", " & Tip_Don(Yedek_Bilgiler(j).S_3Veri, Mevcut_Bilgiler(j).S_2Tip)
+                                        Degerler = Degerler & ", " & Tip_Don(Yedek_Bilgiler(j).S_3Veri, Yedek_Bilgiler(j).S_2Tip)
                                     End If
                                 Next
 
@@ -618,6 +618,7 @@ Partial Public Class transfer
                     zet_Sonuc = 2
                     zet_Bilgi = "SQL ekleme işlemi başarısız."
                     Fisi_Yedekle = zet_Islem
+                    Return False
                 End If
 
                 ' Linked rows are those whose a_yertur and a_yerid point at this fis but whose
@@ -813,6 +814,7 @@ Partial Public Class transfer
                     zet_Sonuc = 2
                     zet_Bilgi = "SQL ekleme işlemi başarısız."
                     Fisi_Yedekle = zet_Islem
+                    Return False
                 End If
 
 
@@ -971,6 +973,7 @@ Partial Public Class transfer
                     zet_Sonuc = 2
                     zet_Bilgi = "SQL ekleme işlemi başarısız."
                     Fisi_Yedekle = zet_Islem
+                    Return False
                 End If
 
                 St = "Select * "
@@ -1162,6 +1165,7 @@ Partial Public Class transfer
                     zet_Sonuc = 2
                     zet_Bilgi = "SQL ekleme işlemi başarısız."
                     Fisi_Yedekle = zet_Islem
+                    Return False
                 End If
 
 
@@ -1332,6 +1336,7 @@ Partial Public Class transfer
                     zet_Sonuc = 2
                     zet_Bilgi = "SQL ekleme işlemi başarısız."
                     Fisi_Yedekle = zet_Islem
+                    Return False
                 End If
 
                 St = "Select * "
@@ -1901,7 +1906,7 @@ Partial Public Class transfer
 
             End If
 
-            Return True
+            Return Fisi_Yedekle
         End Function
 #End Region
 
