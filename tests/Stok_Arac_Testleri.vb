@@ -33,6 +33,25 @@ Public Class Stok_Arac_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>The source's quantity in a warehouse where the target has no row goes over to the target.</summary>
+    <Fact>
+    Public Sub Birlestirmede_hedefte_olmayan_depo_aktarilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KAYNAK As String = Belge_Yardim.Stok_Ac(18, 10), HEDEF As String = Belge_Yardim.Stok_Ac(18, 10)
+                            Miktar_Koy(Stok_Id(KAYNAK), 4)
+                            Dim F As New GALBEREX.STOK_BIRLES
+                            F.MdiParent = GALBEREX.genel.F_ANA : F.Show()
+                            F.TextBox1.Text = KAYNAK : Olay_Yardim.Birak(F.TextBox1)
+                            F.TextBox3.Text = HEDEF : Olay_Yardim.Birak(F.TextBox3)
+                            F.Button3.PerformClick()
+                            F.Close()
+                            Dim T As DataTable = Oturum.Tablo("SELECT a_ambid, a_kalan FROM " & KUL.tfrm & "stokdeg WHERE a_id = @H", "@H", Stok_Id(HEDEF))
+                            Assert.Equal(1, T.Rows.Count)
+                            Assert.Equal({1.0, 4.0}, {NULD(T, 0, "a_ambid"), NULD(T, 0, "a_kalan")})
+                        End Sub)
+    End Sub
+
     ''' <summary>Five of a lot come in on one line; three go out of it on another, chosen from the lots in the warehouse.</summary>
     <Fact>
     Public Sub Lot_girilir_ve_cikilir()
@@ -59,6 +78,28 @@ Public Class Stok_Arac_Testleri
                             Dim T As DataTable = Oturum.Tablo("SELECT a_tur, a_lotno, a_giren, a_cikan, a_depo_id FROM " & KUL.tfrm & "stokparti WHERE a_stok_id = @ID ORDER BY a_tur", "@ID", ID)
                             Assert.Equal(2, T.Rows.Count)
                             Assert.Equal({LOT, "5", "0", LOT, "0", "3"}, {NULA(T, 0, "a_lotno"), NULA(T, 0, "a_giren"), NULA(T, 0, "a_cikan"), NULA(T, 1, "a_lotno"), NULA(T, 1, "a_giren"), NULA(T, 1, "a_cikan")})
+                        End Sub)
+    End Sub
+
+    ''' <summary>A lot taken out on a warehouse transfer (kind 49, mirrored as kind 50 into the receiving warehouse) and then deleted leaves neither row.</summary>
+    <Fact>
+    Public Sub Transferde_silinen_lot_giris_kaydini_da_siler()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10), LOT As String = Oturum.Kod("L")
+                            Dim ID As Long = Stok_Id(KOD)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stokparti (a_tur, a_id, a_sira, a_stok_id, a_lotno, a_giren, a_cikan, a_depo_id) VALUES (16, @ID, 1, @ID, @LOT, 5, 0, 1)", "@ID", ID, "@LOT", LOT)
+                            Dim C As New GALBEREX.STOK_LOT_CIK
+                            C.LOT_Stok_Id = ID : C.LOT_Stok_Kodu = KOD : C.LOT_Stok_Miktar = 3
+                            C.LOT_Fis_Tur = 49 : C.LOT_Fis_Id = ID : C.LOT_Fis_Sira = 1 : C.LOT_Depo_Cik = 1 : C.LOT_Depo_Gir = 2
+                            C.Show()
+                            C.DGV1.X_Secili_Satir = 0
+                            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C.DGV1.GridControl1.Izgara, New Object() {EventArgs.Empty})
+                            C.B_KAYIT.PerformClick()
+                            C.DGV2.GridView1.SelectRow(0)
+                            C.B_SIL.PerformClick()
+                            C.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_tur FROM " & KUL.tfrm & "stokparti WHERE a_stok_id = @ID AND a_tur IN (49, 50)", "@ID", ID).Rows.Count)
                         End Sub)
     End Sub
 
