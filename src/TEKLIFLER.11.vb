@@ -53,6 +53,7 @@ Partial Public Class TEKLIFLER
         ' A zero rate is replaced by 1 so the foreign-currency divisions below keep the local
         ' amount.
         If XGrid1.X_NULD(SATIR, "sdovkur") = 0 Then XGrid1.GridView1.SetRowCellValue(SATIR, "sdovkur", 1)
+        If XGrid1.X_NULD(SATIR, "sbrmcarp") = 0 Then XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmcarp", 1)
         XGrid1.GridView1.SetRowCellValue(SATIR, "smik", NULD(XGrid1, SATIR, "sbrmmik") * NULD(XGrid1, SATIR, "sbrmcarp"))
         ' sfiyat is derived from the unrounded sbrmfiy, before the rounding on the next line.
         ' Example: 2 packs of 12 at 120 give smik 24 and sfiyat 10.
