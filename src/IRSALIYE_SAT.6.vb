@@ -61,6 +61,7 @@ Partial Public Class IRSALIYE_SAT
             If XGrid1.X_NULD(SATIR, "sdovkur") = 0 Then
                 XGrid1.GridView1.SetRowCellValue(SATIR, "sdovkur", 1)
             End If
+            If XGrid1.X_NULD(SATIR, "sbrmcarp") = 0 Then XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmcarp", 1)
 
             ' Base quantity is unit quantity times the multiplier. For example, 3 boxes of 12
             ' gives 36.
@@ -104,7 +105,7 @@ Partial Public Class IRSALIYE_SAT
             ' then cleared, so the next recalculation uses only the percentage. With "H", 10 off
             ' 100 gives 10%. With "D", the amount is measured against the VAT-inclusive total, so
             ' 12 off 100 × 1.20 also gives 10%.
-            If INDIRIM = 0 Then
+            If INDIRIM = 0 OrElse TOPTUT = 0 Then
                 ISKTUT = TOPTUT / 100.0! * ISKOR
                 ISKTUT = kurus(ISKTUT, 2)
                 araisktut = TOPTUT - ISKTUT
