@@ -96,6 +96,7 @@ Partial Public Class SIPARIS
         ' The rate is divided into the row total, so an empty rate becomes 1 and the currency
         ' amount then equals the local amount.
         If XGrid1.X_NULD(SATIR, "sdovkur") = 0 Then XGrid1.GridView1.SetRowCellValue(SATIR, "sdovkur", 1)
+        If XGrid1.X_NULD(SATIR, "sbrmcarp") = 0 Then XGrid1.GridView1.SetRowCellValue(SATIR, "sbrmcarp", 1)
         ' Unit figures give base figures: 3 units of 12 at 24 per unit give smik 36 and sfiyat 2.
         XGrid1.GridView1.SetRowCellValue(SATIR, "smik", NULD(XGrid1, SATIR, "sbrmmik") * NULD(XGrid1, SATIR, "sbrmcarp"))
         XGrid1.GridView1.SetRowCellValue(SATIR, "sfiyat", NULD(XGrid1, SATIR, "sbrmfiy") / NULD(XGrid1, SATIR, "sbrmcarp"))
@@ -129,7 +130,7 @@ Partial Public Class SIPARIS
         m_STUTAR = eyaz.eyazdll4.kurus(m_STUTAR, 2)
         ' A nonzero a_indirim is a discount amount. It becomes a percentage in sisko and is then
         ' cleared, so the next pass uses only the percentage.
-        If m_GEN_ISK_TUT = 0 Then
+        If m_GEN_ISK_TUT = 0 OrElse m_STUTAR = 0 Then
             m_ISKONTO_TUT = m_STUTAR / 100 * m_ISK
             m_ISKONTO_TUT = eyaz.eyazdll4.kurus(m_ISKONTO_TUT, 2)
             m_TUTAR = m_STUTAR - m_ISKONTO_TUT
