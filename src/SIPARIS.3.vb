@@ -142,7 +142,7 @@ Partial Public Class SIPARIS
             X_Fiyat_Bilgi.RET_Isk1 = Val(ST_KART.SKART.S10_sisk)
         End If
 
-        XGrid1.GridView1.SetRowCellValue(I, "sisko", X_Fiyat_Bilgi.RET_Isk1)
+        If TISK = 0 Then XGrid1.GridView1.SetRowCellValue(I, "sisko", X_Fiyat_Bilgi.RET_Isk1)
         XGrid1.GridView1.SetRowCellValue(I, "sisko1", X_Fiyat_Bilgi.RET_Isk2)
         XGrid1.GridView1.SetRowCellValue(I, "sisko2", X_Fiyat_Bilgi.RET_Isk3)
         XGrid1.GridView1.SetRowCellValue(I, "sisko3", X_Fiyat_Bilgi.RET_Isk4)
