@@ -3,7 +3,7 @@ Imports eyaz.eyazdll4
 ''' <summary>The instalment plan (TAKSIT, opened as the customer debt voucher opens it) and its payment (TAKSIT_ODE).</summary>
 Public Class Taksit_Testleri
     ''' <summary>A plan of 900 in 3 instalments on day 15 for a new customer, saved through TAKSIT; gives the voucher id.</summary>
-    Private Shared Function Plan_Kaydet(ByVal KOD As String, ByVal CARI As Long, Optional ByVal TARIH As String = "15.12.2026") As Long
+    Private Shared Function Plan_Kaydet(ByVal KOD As String, ByVal CARI As Long, Optional ByVal TARIH As String = "15.12.2026", Optional ByVal VADE_FARKI As String = "") As Long
         Dim KID As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tper & "takdet WHERE a_tur = 10"), 0, "N"))
         Dim T As New GALBEREX.TAKSIT
         T.EV_TARIH = TARIH
@@ -13,6 +13,7 @@ Public Class Taksit_Testleri
         T.TbTarih2.TextBox1.Text = TARIH
         T.Show()
         T.TbTarih1.TextBox1.Text = TARIH
+        If VADE_FARKI <> "" Then T.L_Vade_Farki.Text = VADE_FARKI
         T.TN_TakSay.TextBox1.Text = "3"
         T.RadioButton1.Checked = True
         T.ComboBox1.SelectedIndex = 14
@@ -38,6 +39,21 @@ Public Class Taksit_Testleri
                                 Assert.Equal(15, Vade.Day)
                                 If i > 0 Then Assert.Equal(Onceki.AddMonths(1), Vade)
                                 Onceki = Vade
+                            Next
+                        End Sub)
+    End Sub
+
+    ''' <summary>A charge of 90 on the plan of 900 is split with it: each of the 3 instalments is 330.</summary>
+    <Fact>
+    Public Sub Vade_farki_taksitlere_esit_bolunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("T")
+                            Dim KID As Long = Plan_Kaydet(KOD, Oturum.Cari_Ac(KOD), VADE_FARKI:="90")
+                            Dim D As DataTable = Oturum.Tablo("SELECT a_borcu FROM " & KUL.tper & "takdet WHERE a_tur = 10 AND a_id = @ID ORDER BY a_sira", "@ID", KID)
+                            Assert.Equal(3, D.Rows.Count)
+                            For i = 0 To 2
+                                Assert.Equal(330.0, NULD(D, i, "a_borcu"))
                             Next
                         End Sub)
     End Sub
