@@ -256,7 +256,7 @@ olk51:
         sql = sql & " " & eyaz.eyazdll4.KUL.tfrm & "stok.a_sfiyat"
         sql = sql & " FROM " & eyaz.eyazdll4.KUL.tfrm & "stok INNER JOIN"
         sql = sql & " " & eyaz.eyazdll4.KUL.tfrm & "stokdeg ON " & eyaz.eyazdll4.KUL.tfrm & "stok.a_id = " & eyaz.eyazdll4.KUL.tfrm & "stokdeg.a_id LEFT OUTER JOIN"
-        sql = sql & " tbl_gsmik ON " & eyaz.eyazdll4.KUL.tfrm & "stokdeg.a_id = tbl_gsmik.a_id"
+        sql = sql & " tbl_gsmik ON " & eyaz.eyazdll4.KUL.tfrm & "stokdeg.a_id = tbl_gsmik.a_id AND tbl_gsmik.a_user = " & Val(eyaz.eyazdll4.KUL.KOD)
         sql = sql & " WHERE "
         sql = sql & " (" & eyaz.eyazdll4.KUL.tfrm & "stokdeg.a_ambid = " & Val(HL_LISTE1.T_Kod.Tag) & ") AND "
         sql = sql & " (" & eyaz.eyazdll4.KUL.tfrm & "stokdeg.a_kalan <> 0) AND "
