@@ -352,4 +352,55 @@ Public Class Stok_Islem_Testleri
                             Assert.Equal(0.0, NULD(Oturum.Tablo("SELECT a_kalan FROM " & KUL.tfrm & "stokdeg WHERE a_id = @S AND a_ambid = @D", "@S", Stok_Id(KOD), "@D", DEPO), 0, "a_kalan"))
                         End Sub)
     End Sub
+
+    ''' <summary>
+    ''' The count's Sanal Kayıt writes each stock on hand in the depot as 0 counted: 4 at the purchase price 10 is -4
+    ''' short, an amount of -40.
+    ''' </summary>
+    <Fact>
+    Public Sub Sanal_kayit_tutari_farkla_ayni_isaretlidir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cikis As Long = Depo_Trans_Testleri.Depo_Ac(), DEPO As Long = Depo_Trans_Testleri.Depo_Ac()
+                            Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
+                            ' a_reftip as the stock card saves it; Sanal Kayıt leaves out stocks without one
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_reftip = N'' WHERE a_kod = @K", "@K", KOD)
+                            Dim T As New GALBEREX.DEPO_TRANS
+                            T.Show()
+                            T.Button3.PerformClick()
+                            Depo_Trans_Testleri.Sec(T.CDEPO, Cikis)
+                            Depo_Trans_Testleri.Sec(T.GDEPO, DEPO)
+                            Belge_Yardim.Hucre_Yaz(T.XDG2, 0, "skod", KOD)
+                            Belge_Yardim.Hucre_Yaz(T.XDG2, 0, "sbrmmik", 4)
+                            T.BFis_Kaydet.PerformClick()
+                            T.Close()
+                            Dim NO As Long = CLng(NULN(Oturum.Tablo("SELECT MAX(a_id) AS M FROM " & KUL.tper & "stsaymas"), 0, "M")) + 1
+                            Dim F As New GALBEREX.STOK_SAYIM
+                            F.Show()
+                            F.TabControl1.SelectedIndex = 1
+                            F.TextBox3.Text = NO
+                            F.HL_LISTE1.T_Kod.Text = VT_BILGI(KUL.tfrm & "ambar", "a_id", "a_kod", DEPO)
+                            Olay_Yardim.Birak(F.HL_LISTE1.T_Kod)
+                            F.Button7.PerformClick()
+                            F.Button15.PerformClick()
+                            F.Close()
+                            Dim L As DataTable = Oturum.Tablo("SELECT a_miktar, a_tutar FROM " & KUL.tper & "stsaydet WHERE a_id = @ID", "@ID", NO)
+                            Assert.Equal(1, L.Rows.Count)
+                            Assert.Equal({-4.0, -40.0}, {NULD(L, 0, "a_miktar"), NULD(L, 0, "a_tutar")})
+                        End Sub)
+    End Sub
+
+    ''' <summary>A key in the price box of a cleared count, whose quantity box is empty, is taken like any other.</summary>
+    <Fact>
+    Public Sub Sayimda_bos_miktarla_fiyat_tusu_kabul_edilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.STOK_SAYIM
+                            F.Show()
+                            F.TextBox7.Text = ""
+                            Olay_Yardim.Enter_Bas(F.TextBox8)
+                            Assert.Contains("Belge henüz kaydedilmemiş", String.Join("|", Oturum.Mesajlar))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
