@@ -55,4 +55,29 @@ Public Class Kayit_Bilgisi_Testleri
                             U.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>A length set added on its form is made by the user who added it; saved again later, it keeps its maker and day.</summary>
+    <Fact>
+    Public Sub Kavala_yeniden_kaydedilince_yapani_korunur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("K"), ONCE As Date = Date.Today.AddDays(-3)
+                            Dim SQL As String = "SELECT a_cuser, a_cdate FROM " & KUL.tfrm & "stokkavala WHERE a_kod = @K"
+                            Dim K As New GALBEREX.Stok_Kavala
+                            K.Show()
+                            K.B_EKLE.PerformClick()
+                            K.Chb_Sgir.Checked = False
+                            K.TM_KOD.Metin.Text = KOD
+                            K.TM_KAV1.Metin.Text = "40"
+                            K.B_KAYDET.PerformClick()
+                            Assert.Equal(CLng(Val(KUL.KOD)), NULN(Oturum.Tablo(SQL, "@K", KOD), 0, "a_cuser"))
+                            ' made by another user three days ago
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stokkavala SET a_cuser = 2, a_cdate = @T WHERE a_kod = @K", "@T", ONCE, "@K", KOD)
+                            K.B_KAYDET.PerformClick()
+                            K.Close()
+                            Dim T As DataTable = Oturum.Tablo(SQL, "@K", KOD)
+                            Assert.Equal(2L, NULN(T, 0, "a_cuser"))
+                            Assert.Equal(ONCE, CDate(T.Rows(0)("a_cdate")).Date)
+                        End Sub)
+    End Sub
 End Class
