@@ -307,11 +307,13 @@ Partial Public Class FATURA_SAT
         ' Package lines may not get a zero or negative unit price or quantity: the value captured
         ' when the cell got focus is put back.
         If e.Column.Name = "sbrmfiy" And XGrid1.X_NULD(e.RowHandle, "sbrmfiy") <= 0 And (XGrid1.X_NULA(e.RowHandle, "a_reftur") = "SPK" Or XGrid1.X_NULA(e.RowHandle, "a_reftur") = "DPK") Then
+            SW = True
             XGrid1.GridView1.SetRowCellValue(e.RowHandle, e.Column, eskibrmfiy)
+            SW = False
             Exit Sub
         End If
         If e.Column.Name = "sbrmmik" And XGrid1.X_NULD(e.RowHandle, "sbrmmik") <= 0 And XGrid1.X_NULA(e.RowHandle, "a_reftur") = "SPK" Then
-            XGrid1.GridView1.SetRowCellValue(e.RowHandle, e.Column, eskiMik)
+            XGrid1.GridView1.SetRowCellValue(e.RowHandle, e.Column, eskiMik / XGrid1.X_NULD(e.RowHandle, "sbrmcarp"))
             Exit Sub
         End If
 
