@@ -279,7 +279,9 @@ Partial Public Class SIPARIS
         ' On SPK or DPK lines a zero or negative unit price is replaced by the value held in
         ' eskibrmfiy, and nothing else runs.
         If e.Column.Name = "sbrmfiy" And XGrid1.X_NULD(e.RowHandle, "sbrmfiy") <= 0 And (XGrid1.X_NULA(e.RowHandle, "a_reftur") = "SPK" Or XGrid1.X_NULA(e.RowHandle, "a_reftur") = "DPK") Then
+            SW = True
             XGrid1.GridView1.SetRowCellValue(e.RowHandle, e.Column, eskibrmfiy)
+            SW = False
             Exit Sub
         End If
 
