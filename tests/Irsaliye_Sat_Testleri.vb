@@ -97,6 +97,56 @@ Public Class Irsaliye_Sat_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A package stock of three components typed on a waybill (paket_stok): each component line is computed by KalemDegerGuncelle at its own sira.</summary>
+    <Fact>
+    Public Sub Uc_bilesenli_paket_stok_irsaliyede_her_satiri_hesaplar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Paket As String = Stok_Ac(10, 30)
+                            Dim K = {Stok_Ac(10, 10), Stok_Ac(10, 5), Stok_Ac(10, 8)}
+                            Dim Stok_Id = Function(Kod As String) CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", Kod), 0, "a_id"))
+                            Oturum.Tablo("UPDATE " & KUL.tfrm & "stok SET a_tur = N'PAKET' WHERE a_kod = @K", "@K", Paket)
+                            ' the package: 2 of the first at 10, 4 of the second at 5, 1 of the third at 8
+                            Dim PID = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS y FROM " & KUL.tper & "uagacmas"), 0, "y"))
+                            Oturum.Tablo("INSERT INTO " & KUL.tper & "uagacmas (a_tur, a_id, a_cari_id, a_pakettur) VALUES (1, @ID, @S, 0)", "@ID", PID, "@S", Stok_Id(Paket))
+                            Oturum.Tablo("INSERT INTO " & KUL.tper & "uagacdet (a_tur, a_id, a_sira, a_stok_id, a_mik, a_brmfiy, a_tutar) VALUES (1, @ID, 1, @A, 2, 10, 20), (1, @ID, 2, @B, 4, 5, 20), (1, @ID, 3, @C, 1, 8, 8)",
+                                         "@ID", PID, "@A", Stok_Id(K(0)), "@B", Stok_Id(K(1)), "@C", Stok_Id(K(2)))
+                            Dim F As New GALBEREX.IRSALIYE_SAT
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 41
+                            F.Button3.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Cari_Ac()
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Paket)
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Close()
+
+                            Dim D = Oturum.Tablo("SELECT d.a_tutar, s.a_kod FROM " & KUL.tper & "stkcdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 41 AND d.a_id = @ID AND d.a_refsira IS NOT NULL ORDER BY d.a_sira", "@ID", ID)
+                            Assert.Equal(3, D.Rows.Count)
+                            ' with VAT 10%: 2 x 10 = 22, 4 x 5 = 22, 1 x 8 = 8.80
+                            For S As Integer = 0 To 2
+                                Assert.Equal(K(S), NULA(D, S, "a_kod"))
+                                Assert.Equal({22.0, 22.0, 8.8}(S), NULD(D, S, "a_tutar"), 2)
+                            Next
+                        End Sub)
+    End Sub
+
+    ''' <summary>A customer with a discount rate and a stock line with no list discount: the line keeps the customer's discount.</summary>
+    <Fact>
+    Public Sub Cari_iskontosu_irsaliye_satirinda_kalir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Oturum.Tablo("UPDATE " & KUL.tfrm & "cari SET a_iskoran = 10 WHERE a_kod = @K", "@K", Cari)
+                            Dim F As GALBEREX.IRSALIYE_SAT = Kayitli_Irsaliye(Cari, Stok_Ac(10, 50))
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            F.Close()
+                            Assert.Equal(10.0, NULD(Oturum.Tablo("SELECT a_isk FROM " & KUL.tper & "stkcdet WHERE a_tur = 41 AND a_id = @ID", "@ID", ID), 0, "a_isk"), 2)
+                        End Sub)
+    End Sub
+
     ''' <summary>A saved sales waybill (41) of the customer with one line of the stock, 2 x 50.</summary>
     Private Function Kayitli_Irsaliye(ByVal Cari As String, ByVal Stok As String) As GALBEREX.IRSALIYE_SAT
         Dim F As New GALBEREX.IRSALIYE_SAT
