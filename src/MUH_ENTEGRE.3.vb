@@ -7,7 +7,7 @@ Partial Public Class MUH_ENTEGRE
     ''' <summary>
     ''' This walks the ticked bordro rows in XGrid5. For each qualifying cheque or note detail it
     ''' adds one debit line and one credit line to FIS_ISLE. When ComboBox8 is on its first entry,
-    ''' it then posts each grid row through MUH_MUHASEBELESTIR.
+    ''' it then posts each ticked grid row through MUH_MUHASEBELESTIR.
     ''' </summary>
     Sub CEK_SENET_MUHASEBELES()
 
@@ -572,11 +572,10 @@ Partial Public Class MUH_ENTEGRE
                 Next
 
             End If
-            ' This sits outside the a_sec check, so it runs once for every grid row when ComboBox8
-            ' is on its first entry, ticked or not. The row's a_tarih is passed as both the start
-            ' and the end. ACIKLAMA holds the text built for the last posted line, whether from
-            ' this row or an earlier one.
-            If ComboBox8.SelectedIndex = 0 Then
+            ' With the first ComboBox8 entry this runs once for every ticked grid row. The row's
+            ' a_tarih is passed as both the start and the end. ACIKLAMA holds the text built for
+            ' the last posted line.
+            If ComboBox8.SelectedIndex = 0 AndAlso XGrid5.X_NULA(K, "a_sec") = True Then
                 MUH_MUHASEBELESTIR(XGrid5.X_NULA(K, "a_tarih"), XGrid5.X_NULA(K, "a_tarih"), ACIKLAMA)
             End If
         Next
