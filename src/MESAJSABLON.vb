@@ -26,7 +26,8 @@ Public Class MESAJSABLON
         K_ID.Tag = ""
         If Trim(TextBox1.Text) = "" Then
             ' With an empty code, a value from TSAY.MAX_MESAJSABLON(0) is filled in and no lookup
-            ' is run.
+            ' is run; the form is set to the new-record state.
+            KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green : K_ID.Text = ""
             TextBox1.Text = TSAY.MAX_MESAJSABLON(0)
             Exit Sub
         Else
