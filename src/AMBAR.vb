@@ -69,6 +69,7 @@ Public Class AMBAR
         Dim TBL As New DataTable
         K_ID.Tag = ""
         If Trim(TextBox1.Text) = "" Then
+            KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green : K_ID.Text = ""
             TextBox1.Text = TSAY.MAX_Ambar(0)
             Exit Sub
         End If
