@@ -28,9 +28,10 @@ Public Class ODETUR
         Dim SQL_Str As String = ""
         Dim DT As New DataTable
         K_ID.Tag = ""
-        ' An empty code is not looked up. The box is filled from TSAY.MAX_odetur(0) and the user
-        ' must press find again.
+        ' An empty code is not looked up. The box is filled from TSAY.MAX_odetur(0) and the form
+        ' is set to the new-record state.
         If Trim(TextBox1.Text) = "" Then
+            KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green : K_ID.Text = ""
             TextBox1.Text = TSAY.MAX_odetur(0)
             Exit Sub
         End If
