@@ -14,6 +14,7 @@ Public Class OTV
         Dim SQLCUMLE As String
         K_ID.Tag = ""
         If Trim(TextBox1.Text) = "" Then
+            KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green : K_ID.Text = ""
             TextBox1.Text = TSAY.MAX_OTV(0)
             Exit Sub
         End If
