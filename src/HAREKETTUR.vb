@@ -19,7 +19,8 @@ Public Class HAREKETTUR
 
         If Trim(TextBox1.Text) = "" Then
             ' An empty code is replaced by the value from TSAY.MAX_harekettur(0) and no lookup
-            ' runs; find must be pressed again.
+            ' runs; the form is set to the new-record state.
+            KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green : K_ID.Text = ""
             TextBox1.Text = TSAY.MAX_harekettur(0)
         Else
             sorgu = ""
