@@ -50,8 +50,10 @@ Public Class TEK_OZEL
         Dim DT As New DataTable
         Me.K_ID.Tag = ""
 
-        ' An empty code does no lookup. It fills the box from TSAY.MAX_TEK_OZEL(0) and stops.
+        ' An empty code does no lookup. It fills the box from TSAY.MAX_TEK_OZEL(0), sets the
+        ' new-record state and stops.
         If Trim(Me.TextBox1.Text) = "" Then
+            Me.KKON.Text = X_YENI_KAYIT : Me.KKON.ForeColor = Color.Green : Me.K_ID.Text = ""
             Me.TextBox1.Text = TSAY.MAX_TEK_OZEL(0)
             Exit Sub
         End If
