@@ -24,9 +24,10 @@ Public Class TANIM
         Dim SQL$
         Dim TBL As New DataTable
 
-        ' With an empty code, the next code is proposed and the method exits without a lookup, so
-        ' the user presses again to check it. This happens only when max_id is 12.
+        ' With an empty code, the next code is proposed (only when max_id is 12), the form is set
+        ' to the new-record state and the method exits without a lookup.
         If Trim(TextBox1.Text) = "" Then
+            KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green : K_ID.Text = ""
             If max_id = 12 And max_tur = 0 Then TextBox1.Text = TSAY.MAX_Meslek(0)
             If max_id = 12 And max_tur = 1 Then TextBox1.Text = TSAY.MAX_Bolum(0)
             If max_id = 12 And max_tur = 2 Then TextBox1.Text = TSAY.MAX_Gorev(0)
