@@ -20,6 +20,7 @@ Partial Public Class BANKA
         CekSenet_TahsilTeminat()
         KK_Blokaj()
         If Trim(TextBox1.Text) = "" Then
+            KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green
             TextBox1.Text = TSAY.MAX_Banka(0)
         Else
 
