@@ -523,7 +523,8 @@ Partial Public Class rapor_bilanco
         K_ID.Tag = ""
         If Trim(TextBox1.Text) = "" Then
            ' An empty code is not looked up. The box is filled with TSAY.MAX_malitablo(0) and the
-           ' user must press find again.
+           ' form is set to the new-record state.
+           KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green : K_ID.Text = ""
            TextBox1.Text = TSAY.MAX_malitablo(0)
            Exit Sub
         End If
