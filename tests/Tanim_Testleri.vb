@@ -233,6 +233,24 @@ Public Class Tanim_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Mesaj Tip Tanımları: a loaded type whose code is cleared and looked up again gets the proposed code as a new record; the loaded one keeps its code.</summary>
+    <Fact>
+    Public Sub Mesaj_tipi_bos_kodla_yeni_kayit_olur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("MT")
+                            Dim T As GALBEREX.MESAJTIP = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.MESAJTIP)("MenuItem310")
+                            T.TextBox1.Text = KOD : T.B_BUL.PerformClick() : T.TextBox2.Text = "Tip " & KOD : T.B_KAYIT.PerformClick()
+                            T.TextBox1.Text = KOD : T.B_BUL.PerformClick()
+                            T.TextBox1.Text = "" : T.B_BUL.PerformClick()
+                            Dim YENI As String = T.TextBox1.Text
+                            T.TextBox2.Text = "Tip2 " & KOD : T.B_KAYIT.PerformClick()
+                            T.Close()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "mesajtip WHERE a_kod = @KOD", "@KOD", KOD).Rows.Count)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "mesajtip WHERE a_kod = @KOD AND a_adi = @ADI", "@KOD", YENI, "@ADI", "Tip2 " & KOD).Rows.Count)
+                        End Sub)
+    End Sub
+
     ''' <summary>The program parameters (A_PRM) are saved with an empty row in the list: the row is not written, every other parameter is.</summary>
     <Fact>
     Public Sub Parametreler_bos_satirla_saklanir()
