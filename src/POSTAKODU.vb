@@ -48,9 +48,12 @@ Public Class POSTAKODU
         Dim KAYITLAR As New DataTable
         K_ID.Tag = ""
 
-        ' An empty code field is filled with the next id instead of looking a record up.
+        ' An empty code field is filled with the next id instead of looking a record up, in
+        ' new-record mode.
         If Trim(TextBox1.Text) = "" Then
             TextBox1.Text = CStr(MAX_POSTAKODU())
+            KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green
+            K_ID.Text = ""
         Else
             SQL_SORGUSU = ""
             SQL_SORGUSU = "Select " & ALANLAR
