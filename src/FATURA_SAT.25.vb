@@ -56,8 +56,8 @@ Partial Public Class FATURA_SAT
         ' them would skip the second call.
         eyaz.eyazdll4.FARE(Me, 1)
 
-        ' The file dialog can change the current directory. Restoring it keeps relative paths such
-        ' as ERRBAR.TXT below resolving where they did before the dialog opened.
+        ' The file dialog can change the current directory. Restoring it keeps relative paths
+        ' resolving where they did before the dialog opened.
         DOsyaYolu = CurDir()
         Dialog1.Filter = "Text Dosyaları (*.txt)|*.txt|Tüm Dosyalar (*.*)|*.*"
         Dialog1.FilterIndex = 1
@@ -249,7 +249,7 @@ Partial Public Class FATURA_SAT
                 For dongu_son = 0 To gelenler.Count - 1
                     TMP_yaz += gelenler.Item(dongu_son) & vbNewLine
                 Next
-                System.IO.File.WriteAllText("ERRBAR.TXT", TMP_yaz)
+                System.IO.File.WriteAllText(genel.X_EXE_Yolu() & "ERRBAR.TXT", TMP_yaz)
                 Shell("NOTEPAD.EXE " & genel.X_EXE_Yolu() & "ERRBAR.TXT", AppWinStyle.NormalFocus, False)
             End If
         Else
@@ -307,7 +307,7 @@ Partial Public Class FATURA_SAT
         Next
         If errs_sayi > 0 Then
             If eyaz.eyazdll4.MKUTU("Yedeklenemeyen Kayıt Bilgisini Görmek İstermisiniz?", "HE", "Uyarı") = XL_Evet Then
-                System.IO.File.WriteAllText("ERRALYDK.TXT", uyari_msj)
+                System.IO.File.WriteAllText(genel.X_EXE_Yolu() & "ERRALYDK.TXT", uyari_msj)
                 Dim atbselay As String = Shell("NOTEPAD.EXE " & genel.X_EXE_Yolu() & "ERRALYDK.TXT", AppWinStyle.NormalFocus, False)
             End If
         Else
