@@ -162,6 +162,24 @@ Public Class Tanim_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Özel Gün Tanımları (OZELGUN): after a record is found, a blank find gives a fresh code in new-record mode, so the save adds a row and leaves the found one.</summary>
+    <Fact>
+    Public Sub Ozel_gun_bos_kodla_bulununca_yeni_kayit_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("O")
+                            Dim F As New GALBEREX.OZELGUN : F.Show()
+                            F.TextBox1.Text = KOD : F.B_BUL.PerformClick() : F.TextBox2.Text = "Gün " & KOD : F.B_KAYIT.PerformClick()
+                            F.TextBox1.Text = KOD : F.B_BUL.PerformClick()
+                            F.TextBox1.Text = "" : F.B_BUL.PerformClick()
+                            Dim YENI As String = F.TextBox1.Text
+                            F.TextBox2.Text = "Yeni " & KOD : F.B_KAYIT.PerformClick() : F.Close()
+                            Dim SQL As String = "SELECT a_adi FROM " & KUL.tfrm & "OZELGUNTAN WHERE a_kod = @KOD"
+                            Assert.Equal("Gün " & KOD, NULA(Oturum.Tablo(SQL, "@KOD", KOD), 0, "a_adi"))
+                            Assert.Equal("Yeni " & KOD, NULA(Oturum.Tablo(SQL, "@KOD", YENI), 0, "a_adi"))
+                        End Sub)
+    End Sub
+
     ''' <summary>Cari CRM Tanım (CRM_Tanim1, a dialog of its menu item): the saved campaign note, date, quantity and amount come back on the next opening.</summary>
     <Fact>
     Public Sub Crm_tanimi_kaydedilir_ve_geri_okunur()
