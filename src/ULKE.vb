@@ -34,9 +34,11 @@ Public Class ULKE
         Dim dt As New DataTable
         K_ID.Tag = ""
         If Trim(TextBox1.Text) = "" Then
-            ' An empty code is filled with the next id as a proposed code. No lookup runs, so KKON
-            ' keeps its current mode.
+            ' An empty code is filled with the next id as a proposed code. No lookup runs, and KKON
+            ' is set to new-record mode.
             TextBox1.Text = MAX_ULKE()
+            KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green
+            K_ID.Text = ""
         Else
             s = ""
             s = "Select a_id, a_kod, a_adi "
