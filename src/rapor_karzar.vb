@@ -327,6 +327,8 @@ Partial Public Class rapor_karzar
 
         If Trim(TextBox1.Text) = "" Then
             TextBox1.Text = TSAY.MAX_malitablo(0)
+            KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green
+            K_ID.Text = ""
         Else
 
             SQL = ""
