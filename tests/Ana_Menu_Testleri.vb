@@ -381,6 +381,26 @@ Public Class Ana_Menu_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Otomatik sipariş (Rapor_Cari_Stok): a customer whose selected stocks are all unknown gets no order after a customer that got one.</summary>
+    <Fact>
+    Public Sub Otomatik_sipariste_satirsiz_cariye_siparis_acilmaz()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim SKOD As String = Belge_Yardim.Stok_Ac(18, 10), C1 As String = Belge_Yardim.Cari_Ac(), C2 As String = Belge_Yardim.Cari_Ac()
+                            Dim F As GALBEREX.Rapor_Cari_Stok = Menuden_Ac(Of GALBEREX.Rapor_Cari_Stok)("MenuItem350")
+                            Dim T As New DataTable
+                            T.Columns.Add("CKod", GetType(String)) : T.Columns.Add("SKod", GetType(String))
+                            T.Rows.Add(C1, SKOD) : T.Rows.Add(C2, "YOK" & SKOD)
+                            F.XGrid4.DataSource = T
+                            F.XGrid4.Rows(0).Selected = True : F.XGrid4.Rows(1).Selected = True
+                            F.SimpleButton8.PerformClick()
+                            F.Close()
+                            Dim SQL As String = "SELECT a_id FROM " & KUL.tper & "sipmas WHERE a_tur = 33 AND a_cari_id = @C"
+                            Assert.Equal(1, Oturum.Tablo(SQL, "@C", Cari_Id(C1)).Rows.Count)
+                            Assert.Equal(0, Oturum.Tablo(SQL, "@C", Cari_Id(C2)).Rows.Count)
+                        End Sub)
+    End Sub
+
     <Fact>
     Public Sub Departman_personeli_secilen_departmanin_personelini_listeler()
         Arayuz.Calistir(Sub()
