@@ -129,6 +129,7 @@ Public Class Puantaj_Testleri
                                                                        X_TABLO.Columns.Add("a_id", GetType(Integer))
                                                                        X_TABLO.Columns.Add("a_tarih", GetType(Date))
                                                                        X_TABLO.Rows.Add(KOD, KOD, "08:30", "17:15", 1, New Date(2026, 12, 7))
+                                                                       X_TABLO.Rows.Add(KOD, KOD, "8:30", "", 1, New Date(2026, 12, 8))
                                                                        V.DG1.DataSource = X_TABLO
                                                                        V.BFis_Kaydet.PerformClick()
                                                                        V.Button6.PerformClick()
@@ -137,9 +138,11 @@ Public Class Puantaj_Testleri
                             Application.DoEvents()
                             F.Close()
                             Dim T As DataTable = Oturum.Tablo("SELECT a_tarih, a_xsaat, a_xdakika FROM " & KUL.tfrm & "eyaz_gircik WHERE a_ip = N'AKTARIM' AND a_user = @KOD ORDER BY a_saat", "@KOD", KOD)
-                            Assert.Equal(2, T.Rows.Count)
+                            Assert.Equal(3, T.Rows.Count)
                             Assert.Equal(New Date(2026, 12, 7), CDate(T.Rows(0)("a_tarih")))
                             Assert.Equal({8.0, 30.0, 17.0, 15.0}, {NULD(T, 0, "a_xsaat"), NULD(T, 0, "a_xdakika"), NULD(T, 1, "a_xsaat"), NULD(T, 1, "a_xdakika")})
+                            ' a one-digit hour, which the check accepts, keeps its own minute
+                            Assert.Equal({8.0, 30.0}, {NULD(T, 2, "a_xsaat"), NULD(T, 2, "a_xdakika")})
                         End Sub)
     End Sub
 End Class
