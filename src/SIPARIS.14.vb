@@ -326,8 +326,8 @@ Partial Public Class SIPARIS
                             End If
                             ' For SPK and DPK lines, every sipdet row whose a_refsira equals this
                             ' line's sira is copied into the note's line table under the new note
-                            ' type and id. Before the statement runs, every "tbl_001_" in it is
-                            ' replaced with KUL.tfrm, so table names written here must keep
+                            ' type and id. Before the statement runs, every "tbl_001_01_" in it is
+                            ' replaced with KUL.tper, so table names written here must keep
                             ' exactly that prefix.
                             If NULA(Me.XGrid1, pSAY_i, "a_reftur") = "SPK" Or NULA(Me.XGrid1, pSAY_i, "a_reftur") = "DPK" Then
                                 '' 20220926 sipdet tablosunda bulunan ürünün kardex hareketleri ilgilendiren siparişin refür ve refsira bilgileri ile bir tabloya kayıt yapılmış bu tablodan siparişil geilgili kardex kayıtları gerçekleştirlmiştir.
@@ -343,7 +343,7 @@ Partial Public Class SIPARIS
                                 sor = sor & "  [a_did],[a_dtut],[a_dkur],[a_indirim],[a_isk3],[a_isk4],[a_isk5]," & pTUR.ToString & "," & pID.ToString & ",[a_sbrm],[a_sbrmcrp],[a_sbrmmik],"
                                 sor = sor & "  [a_sbrmfiy],[a_gsisko],[a_gsiskt],[a_refsira],[a_sube_id],[a_asorti_id],[a_asorti_mik],[a_barkod],[a_reftur] "
                                 sor = sor & "  FROM tbl_001_01_sipdet where a_tur=" & CLng(Val(fTUR.Tag)).ToString & " and a_id=" & CLng(Val(K_ID.Text)).ToString & " and a_refsira=" & NULN(Me.XGrid1, pSAY_i, "sira").ToString
-                                eyaz.eyazdll4.SQL_KOS(sor.Replace("tbl_001_", eyaz.eyazdll4.KUL.tfrm))
+                                eyaz.eyazdll4.SQL_KOS(sor.Replace("tbl_001_01_", eyaz.eyazdll4.KUL.tper))
                             End If
 
                         End If
