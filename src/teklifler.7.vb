@@ -320,7 +320,7 @@ atla301:
                             sqlst += "  [a_did],[a_dtut],[a_dkur],[a_indirim],[a_isk3],[a_isk4],[a_isk5]," & YENI_ID.ToString & "," & YENI_KOD.ToString & ",[a_sbrm],[a_sbrmcrp],[a_sbrmmik],"
                             sqlst += "  [a_sbrmfiy],[a_gsisko],[a_gsiskt],[a_refsira],[a_sube_id],[a_asorti_id],[a_asorti_mik],[a_barkod],[a_reftur] "
                             sqlst += "  FROM tbl_001_teklifdet where a_tur=" & FTUR.Tag.ToString & " and a_id=" & K_ID.Text & " and a_refsira=" & NULN(XGrid1, r1, "sira").ToString
-                            SQL_KOS(sqlst.Replace("tbl_001_", KUL.tfrm))
+                            SQL_KOS(sqlst.Replace("tbl_001_01_", KUL.tper).Replace("tbl_001_", KUL.tfrm))
                         End If
                     End If
 atla302:
@@ -446,7 +446,7 @@ atla302:
                             sqlst += "  [a_did],[a_dtut],[a_dkur],[a_indirim],[a_isk3],[a_isk4],[a_isk5],[a_sbrm],[a_sbrmcrp],[a_sbrmmik],"
                             sqlst += "  [a_sbrmfiy],[a_gsisko],[a_gsiskt],[a_refsira],[a_sube_id],[a_asorti_id],[a_asorti_mik],[a_barkod],[a_reftur] "
                             sqlst += "  FROM tbl_001_teklifdet where a_tur=" & FTUR.Tag.ToString & " and a_id=" & K_ID.Text & " and a_refsira=" & NULN(XGrid1, r1, "sira").ToString
-                            SQL_KOS(sqlst.Replace("tbl_001_", KUL.tfrm))
+                            SQL_KOS(sqlst.Replace("tbl_001_01_", KUL.tper).Replace("tbl_001_", KUL.tfrm))
                         End If
                     End If
 atla303:
