@@ -39,4 +39,34 @@ Public Class Siparis_Sevk_Testleri
                             Assert.Equal(1, NULN(D, 0, "a_kesin"))
                         End Sub)
     End Sub
+
+    ''' <summary>Two orders of one customer from two warehouses, shipped together: each invoice line leaves its own order's warehouse.</summary>
+    <Fact>
+    Public Sub Her_satir_kendi_deposundan_sevk_edilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Ac(10, 30)
+                            Dim S1 As Long = Siparis_Ac(33, Cari, Stok, 5, 30), S2 As Long = Siparis_Ac(33, Cari, Stok, 4, 30)
+                            Dim D1 As Long = Depo_Trans_Testleri.Depo_Ac(), D2 As Long = Depo_Trans_Testleri.Depo_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipmas SET a_kapat = 0 WHERE a_tur = 33 AND a_id IN (@A, @B) AND a_kapat IS NULL", "@A", S1, "@B", S2)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tper & "sipdet SET a_ambar_id = CASE WHEN a_id = @A THEN @D1 ELSE @D2 END WHERE a_tur = 33 AND a_id IN (@A, @B)", "@A", S1, "@B", S2, "@D1", D1, "@D2", D2)
+
+                            Dim F As New GALBEREX.SIPARIS_SEVK With {.XTUR = 33}
+                            F.Show()
+                            F.TbTarih1.TextBox1.Text = Date.Today.AddDays(-1).ToString("dd.MM.yyyy")
+                            F.B_BUL.PerformClick()
+                            For i As Integer = 0 To F.XGrid1.RowCount - 1
+                                ' written without moving the focus, which would put the open editor's old value back
+                                If F.XGrid1.X_NULA(i, "s_kod") = Stok Then F.XGrid1.GridView1.SetRowCellValue(i, "a_sevk", 1)
+                            Next
+                            F.ComboBox2.SelectedIndex = 0
+                            F.Button7.PerformClick()
+                            F.Close()
+
+                            Dim FID As Long = NULN(Oturum.Tablo("SELECT a_fisid FROM " & KUL.tper & "sipbag WHERE a_siptur = 33 AND a_sipid = @ID", "@ID", S1), 0, "a_fisid")
+                            Dim D = Oturum.Tablo("SELECT a_ambar_id FROM " & KUL.tper & "stkcdet WHERE a_tur = 11 AND a_id = @ID ORDER BY a_ambar_id", "@ID", FID)
+                            Assert.Equal({D1, D2}, D.Rows.Cast(Of DataRow).Select(Function(R) CLng(R("a_ambar_id"))).ToArray())
+                        End Sub)
+    End Sub
 End Class
