@@ -85,6 +85,38 @@ Public Class Siparis_Olay_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A given order's line of 2 x 30 with a second discount of 10% gives a purchase invoice (17) that takes that discount off: 6 off, VAT 5.40, total 59.40.</summary>
+    <Fact>
+    Public Sub Verilen_siparisten_faturada_ikinci_iskonto_duser()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim F As New GALBEREX.SIPARIS With {.GelenIDD = 34, .MdiParent = GALBEREX.genel.F_ANA}
+                            F.Show()
+                            F.ComboBox2.SelectedValue = 34
+                            F.Button3.PerformClick()
+                            F.Button10.PerformClick()
+                            F.TextBox8.Text = Oturum.Kod("B")
+                            F.TextBox19.Text = Cari
+                            F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(10, 30))
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 30)
+                            Hucre_Yaz(F.XGrid1, 0, "sisko1", 10)
+                            F.Button7.PerformClick()
+                            F.BFis_Kaydet.PerformClick()
+                            F.H_Combo.SelectedIndex = F.H_Combo.FindString("01")
+                            F.H_Islem.PerformClick()
+                            F.BT_FatIrs.PerformClick()
+                            F.Close()
+                            Dim D = Oturum.Tablo("SELECT d.a_isktut, d.a_kdvtut, d.a_tutar FROM " & KUL.tper & "stkgdet d JOIN " & KUL.tfrm & "cari c ON c.a_id = d.a_cari_id WHERE d.a_tur = 17 AND c.a_kod = @KOD", "@KOD", Cari)
+                            Assert.Equal(1, D.Rows.Count)
+                            Assert.Equal(6.0, NULD(D, 0, "a_isktut"), 2)
+                            Assert.Equal(5.4, NULD(D, 0, "a_kdvtut"), 2)
+                            Assert.Equal(59.4, NULD(D, 0, "a_tutar"), 2)
+                        End Sub)
+    End Sub
+
     ''' <summary>
     ''' The order's customer panel ("Sipariş Cari": Temizle, Siparişten Al, Kapat) gives the name that the waybill made from the
     ''' order ("İrsaliye Oluştur", Vazgeç, "Fat/Irs Oluştur") carries; the list's "..." picks the customer whose orders Bul lists.
