@@ -262,12 +262,12 @@ Partial Public Class SIPARIS
             sql = sql & " " & tbl.Rows(I)("a_mik").ToString & " as a_mik,"
             sql = sql & " " & tbl.Rows(I)("a_brmfiy") & " as a_brmfiy,"
             sql = sql & " " & SKDVO.ToString & " as a_kdv,"
-            sql = sql & " N'" & Replace(tbl.Rows(I)("sadi").ToString, "'", "''") & "' as a_ack,"
+            sql = sql & " N'" & Replace(tbl.Rows(I)("sadi").ToString, "'", "''").Replace("{", "{{").Replace("}", "}}") & "' as a_ack,"
             sql = sql & " 0 as a_bloke,"
             sql = sql & " 0 as a_kesin,"
             sql = sql & " 0 as a_kapamik,"
             sql = sql & " " & 1 & " as a_sbrmcrp,"
-            sql = sql & " '" & Replace(tbl.Rows(I)("sbrm").ToString, "'", "''") & "' as a_sbrm,"
+            sql = sql & " '" & Replace(tbl.Rows(I)("sbrm").ToString, "'", "''").Replace("{", "{{").Replace("}", "}}") & "' as a_sbrm,"
             sql = sql & " " & 0 & " as a_indirim,"
             sql = sql & " 0 as a_gsisko,"
             sql = sql & " " & SDOVTUR & " as a_did,"
@@ -433,6 +433,7 @@ Partial Public Class SIPARIS
         _Taksit.TbTarih2.TextBox1.Text = TextBox5.Text
         _Taksit.LBL_SUBEID.Text = CB_IS_SUBE.SelectedValue
         _Taksit.ShowDialog()
+        _Taksit.Dispose()
         TextBox9.Focus()
     End Sub
 

@@ -14,8 +14,8 @@ Public Class TANIM
     Public max_id As Integer
     Public max_tur As Integer
     ''' <summary>
-    ''' Set in Load by language. B_ARA loads a help list only when this equals "Meslek", "Bölüm" or
-    ''' "Görev".
+    ''' Set in Load by language. B_ARA picks its help list from max_tur, so it does not depend on
+    ''' this text.
     ''' </summary>
     Public metin As String
     Private Sub B_BUL_Click(sender As Object, e As EventArgs) Handles B_BUL.Click
@@ -24,9 +24,10 @@ Public Class TANIM
         Dim SQL$
         Dim TBL As New DataTable
 
-        ' With an empty code, the next code is proposed and the method exits without a lookup, so
-        ' the user presses again to check it. This happens only when max_id is 12.
+        ' With an empty code, the next code is proposed (only when max_id is 12), the form is set
+        ' to the new-record state and the method exits without a lookup.
         If Trim(TextBox1.Text) = "" Then
+            KKON.Text = X_YENI_KAYIT : KKON.ForeColor = Color.Green : K_ID.Text = ""
             If max_id = 12 And max_tur = 0 Then TextBox1.Text = TSAY.MAX_Meslek(0)
             If max_id = 12 And max_tur = 1 Then TextBox1.Text = TSAY.MAX_Bolum(0)
             If max_id = 12 And max_tur = 2 Then TextBox1.Text = TSAY.MAX_Gorev(0)
@@ -60,10 +61,10 @@ Public Class TANIM
 
     Private Sub B_ARA_Click(sender As Object, e As EventArgs) Handles B_ARA.Click
         Dim A_YARDIM As New A_YARDIM
-        Select Case metin
-            Case "Meslek" : A_YARDIM.YUKLE("Meslek_Y")
-            Case "Bölüm" : A_YARDIM.YUKLE("Bölüm_Y")
-            Case "Görev" : A_YARDIM.YUKLE("Görev_Y")
+        Select Case max_tur
+            Case 0 : A_YARDIM.YUKLE("Meslek_Y")
+            Case 1 : A_YARDIM.YUKLE("Bölüm_Y")
+            Case 2 : A_YARDIM.YUKLE("Görev_Y")
         End Select
         A_YARDIM.ShowDialog()
         ' An empty KOD means the dialog closed without a choice, so the fields are left as they
@@ -339,7 +340,7 @@ Public Class TANIM
         Dim TBL As New DataTable
         Dim SQL$ = ""
         ' baslik and firma repeat on every row so the report can print them as a header.
-        SQL = SQL & "SELECT a_kod, a_adi, N'" & metin & " Listesi' as baslik, N'" & KUL.FIRAD & "' as firma"
+        SQL = SQL & "SELECT a_kod, a_adi, N'" & Replace(metin, "'", "''") & " Listesi' as baslik, N'" & Replace(KUL.FIRAD, "'", "''") & "' as firma"
         SQL = SQL & " FROM dbo." & TABLO & " "
         SQL = SQL & " ORDER BY a_adi"
         TBL = SQL_TABLO(SQL, "VERI", True, True, True)

@@ -50,8 +50,10 @@ Public Class TEK_OZEL
         Dim DT As New DataTable
         Me.K_ID.Tag = ""
 
-        ' An empty code does no lookup. It fills the box from TSAY.MAX_TEK_OZEL(0) and stops.
+        ' An empty code does no lookup. It fills the box from TSAY.MAX_TEK_OZEL(0), sets the
+        ' new-record state and stops.
         If Trim(Me.TextBox1.Text) = "" Then
+            Me.KKON.Text = X_YENI_KAYIT : Me.KKON.ForeColor = Color.Green : Me.K_ID.Text = ""
             Me.TextBox1.Text = TSAY.MAX_TEK_OZEL(0)
             Exit Sub
         End If
@@ -311,6 +313,7 @@ Public Class TEK_OZEL
             X = ""
             X = "Delete From " & TABLO & " Where a_id = " & (Val(Me.K_ID.Text)) & ""
             SQL_KOS(X)
+            SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "Tekozdet WHERE a_id = @ID", "@ID", CLng(Val(Me.K_ID.Text)))
             Call B_YENI_Click(sender, e)
         End If
     End Sub
@@ -379,7 +382,7 @@ Public Class TEK_OZEL
         Dim S As String = "", DT As New DataTable
         S = ""
 
-        S = S & "SELECT " & KUL.tfrm & "Tekozmas.a_kod, " & KUL.tfrm & "Tekozmas.a_adi, N'" & KUL.FIRAD & "' AS firma, " & KUL.tfrm & "Tekozdet.a_id, "
+        S = S & "SELECT " & KUL.tfrm & "Tekozmas.a_kod, " & KUL.tfrm & "Tekozmas.a_adi, N'" & Replace(KUL.FIRAD, "'", "''") & "' AS firma, " & KUL.tfrm & "Tekozdet.a_id, "
         S = S & " " & KUL.tfrm & "Tekozdet.a_sira, " & KUL.tfrm & "Tekozdet.a_ozellik, " & KUL.tfrm & "Tekozdet.a_izahat"
         ' The inner join leaves features with no detail lines out of the report. The ordering
         ' groups lines by feature, in a_sira order.

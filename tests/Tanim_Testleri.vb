@@ -162,6 +162,24 @@ Public Class Tanim_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Özel Gün Tanımları (OZELGUN): after a record is found, a blank find gives a fresh code in new-record mode, so the save adds a row and leaves the found one.</summary>
+    <Fact>
+    Public Sub Ozel_gun_bos_kodla_bulununca_yeni_kayit_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("O")
+                            Dim F As New GALBEREX.OZELGUN : F.Show()
+                            F.TextBox1.Text = KOD : F.B_BUL.PerformClick() : F.TextBox2.Text = "Gün " & KOD : F.B_KAYIT.PerformClick()
+                            F.TextBox1.Text = KOD : F.B_BUL.PerformClick()
+                            F.TextBox1.Text = "" : F.B_BUL.PerformClick()
+                            Dim YENI As String = F.TextBox1.Text
+                            F.TextBox2.Text = "Yeni " & KOD : F.B_KAYIT.PerformClick() : F.Close()
+                            Dim SQL As String = "SELECT a_adi FROM " & KUL.tfrm & "OZELGUNTAN WHERE a_kod = @KOD"
+                            Assert.Equal("Gün " & KOD, NULA(Oturum.Tablo(SQL, "@KOD", KOD), 0, "a_adi"))
+                            Assert.Equal("Yeni " & KOD, NULA(Oturum.Tablo(SQL, "@KOD", YENI), 0, "a_adi"))
+                        End Sub)
+    End Sub
+
     ''' <summary>Cari CRM Tanım (CRM_Tanim1, a dialog of its menu item): the saved campaign note, date, quantity and amount come back on the next opening.</summary>
     <Fact>
     Public Sub Crm_tanimi_kaydedilir_ve_geri_okunur()
@@ -230,6 +248,24 @@ Public Class Tanim_Testleri
                             F.B_SIL.PerformClick()
                             Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "mesajsablon WHERE a_kod = @KOD", "@KOD", KOD).Rows.Count)
                             F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Mesaj Tip Tanımları: a loaded type whose code is cleared and looked up again gets the proposed code as a new record; the loaded one keeps its code.</summary>
+    <Fact>
+    Public Sub Mesaj_tipi_bos_kodla_yeni_kayit_olur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Oturum.Kod("MT")
+                            Dim T As GALBEREX.MESAJTIP = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.MESAJTIP)("MenuItem310")
+                            T.TextBox1.Text = KOD : T.B_BUL.PerformClick() : T.TextBox2.Text = "Tip " & KOD : T.B_KAYIT.PerformClick()
+                            T.TextBox1.Text = KOD : T.B_BUL.PerformClick()
+                            T.TextBox1.Text = "" : T.B_BUL.PerformClick()
+                            Dim YENI As String = T.TextBox1.Text
+                            T.TextBox2.Text = "Tip2 " & KOD : T.B_KAYIT.PerformClick()
+                            T.Close()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "mesajtip WHERE a_kod = @KOD", "@KOD", KOD).Rows.Count)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "mesajtip WHERE a_kod = @KOD AND a_adi = @ADI", "@KOD", YENI, "@ADI", "Tip2 " & KOD).Rows.Count)
                         End Sub)
     End Sub
 
