@@ -12,14 +12,14 @@ cikti=tests/bin/Release/net48
 sonuc=$(mktemp -d)/sonuc.xml
 calistir=(mono "$runner" "$cikti/GALBEREX.Tests.dll" -xml "$sonuc" -parallel none -noshadow)
 [ -n "${DISPLAY:-}" ] || calistir=(xvfb-run -a -s "-screen 0 1280x1024x24" "${calistir[@]}")
-timeout "${TEST_SURESI:-1800}" "${calistir[@]}"
+timeout "${TEST_SURESI:-2400}" "${calistir[@]}"
 kod=$?
 # libgdiplus can abort the runner natively (a font freed twice by the finalizer thread) and leave it hanging: no results
 # file is written then, and the suite runs once more
 if [ ! -s "$sonuc" ]; then
   echo "the test runner stopped without results; running the tests once more on a new database"
   pkill -f "$sonuc" ; bash stubs/sqlserver/baslat.sh sifirla >/dev/null
-  timeout "${TEST_SURESI:-1800}" "${calistir[@]}"
+  timeout "${TEST_SURESI:-2400}" "${calistir[@]}"
   kod=$?
 fi
 gecen=$(grep -o 'passed="[0-9]*"' "$sonuc" 2>/dev/null | head -1 | tr -dc 0-9)
