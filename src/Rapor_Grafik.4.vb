@@ -390,7 +390,7 @@ Partial Public Class Rapor_Grafik
             Sorgu_Str += " AND (SUBE.a_id IN (" & subeid & ") "
             ' When the selected list contains the ID 0, detail rows with no matching branch
             ' are taken in as well.
-            If Array.Exists(subeid.Split(","c), Function(s) s.Trim() = "0") Then
+            If Sube_Sifir_Secili(subeid) Then
                 Sorgu_Str += " OR SUBE.a_id IS NULL )  "
             Else
                 Sorgu_Str += " )"
@@ -443,7 +443,7 @@ Partial Public Class Rapor_Grafik
 
         If subeid <> "" Then
             Sorgu_Str += " AND (SUBE.a_id IN (" & subeid & ") "
-            If Array.Exists(subeid.Split(","c), Function(s) s.Trim() = "0") Then
+            If Sube_Sifir_Secili(subeid) Then
                 Sorgu_Str += " OR SUBE.a_id IS NULL )  "
             Else
                 Sorgu_Str += " )"

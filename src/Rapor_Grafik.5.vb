@@ -57,7 +57,7 @@ Partial Public Class Rapor_Grafik
         KMT = KMT & "             (Stkhdet.a_fattur IN (" & S1 & ",12, 13, 88)) AND "
         KMT = KMT & "             (Stkhdet.a_tarih BETWEEN '" & MySqlHelper.EscapeString(Ttextbox1.TarihUk()) & "' AND '" & MySqlHelper.EscapeString(Ttextbox2.TarihUk()) & "') AND"
         KMT = KMT & "             (Stkhdet.a_sube_id IN (" & S2 & ") "
-        If ("," & S2.Replace(" ", "") & ",").IndexOf(",0,") > -1 Then KMT = KMT & " OR Stkhdet.a_sube_id IS NULL)  " Else KMT = KMT & " )"
+        If Sube_Sifir_Secili(S2) Then KMT = KMT & " OR Stkhdet.a_sube_id IS NULL)  " Else KMT = KMT & " )"
         KMT = KMT & "             AND (Stok.a_reftip IN ('S','T'))) AS StokSatis ON " & KUL.tfrm & "sube.a_id = StokSatis.a_sube_id"
         KMT = KMT & " GROUP BY StokSatis.a_id, StokSatis.a_kod, StokSatis.a_adi, StokSatis.a_grup1, StokSatis.a_grup2, StokSatis.a_grup3, StokSatis.a_grup4, StokSatis.a_grup5, "
         KMT = KMT & " StokSatis.a_grup6, StokSatis." & Fyt & " , StokSatis.a_kdvdh , StokSatis.a_alkdvor, StokSatis.MALIYET, StokSatis.KAR, StokSatis.NetMiktar, StokSatis.NetSatis, StokSatis.KarYuzde, StokSatis.a_aadi, StokSatis.a_okod"

@@ -279,25 +279,7 @@ Public Class SQL_DB_GUNCELLE
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Dim hata As Boolean = False
 
-        If IS1 = "stop" Then
-            Timer1.Enabled = False
-            FARE(Me, 0)
-            Button1.Enabled = True
-            Button2.Enabled = True
-            PictureBox3.Visible = False
-            Exit Sub
-
-        End If
-        If IS2 = "stop" Then
-            Timer1.Enabled = False
-            FARE(Me, 0)
-            Button1.Enabled = True
-            Button2.Enabled = True
-            PictureBox3.Visible = False
-            Exit Sub
-
-        End If
-        If IS3 = "stop" Then
+        If IS1 = "stop" Or IS2 = "stop" Or IS3 = "stop" Then
             Timer1.Enabled = False
             FARE(Me, 0)
             Button1.Enabled = True
