@@ -24,6 +24,14 @@ Public Class TeklifBagla
     End Sub
 
     ''' <summary>
+    ''' Returns the highest a_sira of the open document in the given detail table.
+    ''' </summary>
+    Private Function Son_Sira(ByVal Tablo As String) As Long
+        Dim TBL As DataTable = SQL_TABLO("SELECT MAX(a_sira) as EB FROM " & tper & Tablo & " WHERE a_id=" & F_ID.Text & " and a_tur=" & TUR.Text, "T", False, False, False)
+        Return NULN(TBL, 0, "EB")
+    End Function
+
+    ''' <summary>
     ''' Copies the component lines of one quote line into the open document. FisTur and FisID
     ''' identify the quote, and FisSira is the parent quote line's a_sira. MasSira is the line
     ''' number the parent got in the target document; it is written to a_refsira of each component
@@ -450,6 +458,7 @@ Public Class TeklifBagla
                                 ' the next line. Detay_Ekle works out its own numbers from
                                 ' MAX(a_sira), so the parent insert must already have succeeded.
                                 Detay_Ekle(XGrid1.X_NULN(sat, "a_tur"), XGrid1.X_NULN(sat, "a_id"), XGrid1.X_NULN(sat, "sira"), Sira)
+                                Sira = Son_Sira("stkgdet")
                             End If
                             ' Sira moves on only after a successful insert. A failed row leaves no
                             ' gap: with MAX(a_sira) = 4, if the first selected row fails, the next
@@ -461,6 +470,10 @@ Public Class TeklifBagla
                     End If
                 End If
             Next
+            Call stok_fisi()
+            If XGrid1.Rows.Count = 0 Then
+                Me.Visible = False
+            End If
 
         Else
 
@@ -525,6 +538,7 @@ Public Class TeklifBagla
                                 Teklif_Baglanti_Ekle(NULN(XGrid1, sat, "a_tur"), NULN(XGrid1, sat, "a_id"), NULN(XGrid1, sat, "sira"), TUR.Text, F_ID.Text, Sira, XGrid1.X_NULD(sat, "skalan"))
                                 If VT_BILGI(tfrm & "stok", "a_id", "a_reftip", XGrid1.X_NULN(sat, "sid")) = "A" Then
                                     Detay_Ekle(XGrid1.X_NULN(sat, "a_tur"), XGrid1.X_NULN(sat, "a_id"), XGrid1.X_NULN(sat, "sira"), Sira)
+                                    Sira = Son_Sira("stkcdet")
                                 End If
                                 Sira = Sira + 1
                             End If
@@ -605,6 +619,7 @@ Public Class TeklifBagla
                                 Teklif_Baglanti_Ekle(NULN(XGrid1, sat, "a_tur"), NULN(XGrid1, sat, "a_id"), NULN(XGrid1, sat, "sira"), TUR.Text, F_ID.Text, Sira, XGrid1.X_NULD(sat, "skalan"))
                                 If VT_BILGI(tfrm & "stok", "a_id", "a_reftip", XGrid1.X_NULN(sat, "sid")) = "A" Then
                                     Detay_Ekle(XGrid1.X_NULN(sat, "a_tur"), XGrid1.X_NULN(sat, "a_id"), XGrid1.X_NULN(sat, "sira"), Sira)
+                                    Sira = Son_Sira("sipdet")
                                 End If
                                 Sira = Sira + 1
                             End If
@@ -672,6 +687,7 @@ Public Class TeklifBagla
                                 Teklif_Baglanti_Ekle(NULN(XGrid1, sat, "a_tur"), NULN(XGrid1, sat, "a_id"), NULN(XGrid1, sat, "sira"), TUR.Text, F_ID.Text, Sira, XGrid1.X_NULD(sat, "skalan"))
                                 If VT_BILGI(tfrm & "stok", "a_id", "a_reftip", XGrid1.X_NULN(sat, "sid")) = "A" Then
                                     Detay_Ekle(XGrid1.X_NULN(sat, "a_tur"), XGrid1.X_NULN(sat, "a_id"), XGrid1.X_NULN(sat, "sira"), Sira)
+                                    Sira = Son_Sira("sipdet")
                                 End If
                                 Sira = Sira + 1
                             End If
@@ -681,7 +697,7 @@ Public Class TeklifBagla
             End If
 
 
-            ' Only the Else branch reloads the grid, so this never happens for TUR 17. The reload
+            ' The TUR 17 branch above reloads the grid in the same way. The reload
             ' applies the same filter as on load, so only lines that still have a remaining
             ' quantity stay listed. When none remain, the dialog is hidden.
             Call stok_fisi()
@@ -702,7 +718,7 @@ Public Class TeklifBagla
         ' values on to Teklif_Baglanti_Ekle and Detay_Ekle, so they have to stay in the grid.
         XGrid1.X_Kolon_Ekle("T", 0, " ", "bos", 5, 5, "0", "", 4, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.NotSortable, Fnt)
         XGrid1.X_Kolon_Ekle("T", 1, "Sıra", "sira", 20, 5, "0", "", 4, True, False, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.NotSortable, Fnt)
-        XGrid1.X_Kolon_Ekle("T", 2, "Sıra No", "sira", 50, 5, "0", "", 4, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.NotSortable, Fnt)
+        XGrid1.X_Kolon_Ekle("T", 2, "Sıra No", "sirano", 50, 5, "0", "", 4, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.NotSortable, Fnt)
         XGrid1.X_Kolon_Ekle("T", 3, "Stok_Id", "sid", 20, 5, "0", "", 4, True, False, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.NotSortable, Fnt)
         XGrid1.X_Kolon_Ekle("BT", 4, "Stok Kodu", "skod", 70, 20, "", "", 0, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.NotSortable, Fnt)
         XGrid1.X_Kolon_Ekle("T", 5, "Stok Adı", "sadi", 150, 200, "", "", 0, True, True, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.NotSortable, Fnt)
@@ -763,8 +779,7 @@ Public Class TeklifBagla
     End Sub
 
     ''' <summary>
-    ''' Reloads the grid from the quote lines. It runs on load and after each copy, except for TUR
-    ''' 17.
+    ''' Reloads the grid from the quote lines. It runs on load and after each copy.
     ''' </summary>
     Public Sub stok_fisi()
         Dim SQL_Kod As String = ""
