@@ -47,12 +47,13 @@ Partial Public Class URETIM_ISLEM
         PMIK = TNsayi10.D_Deger()
 
         S = ""
-        ' Need per material = tree line quantity × master a_adet × entered quantity. Shortage =
-        ' need − stock. For example, a_mik 2, a_adet 1 and quantity 5 give a need of 10; with
-        ' depot stock 7, depoeksik is 3.
+        ' Need per material = tree line quantity × entered quantity, the run count: a run uses
+        ' a_mik of each material and gives a_adet of the product, as the save books it. Shortage =
+        ' need − stock. For example, a_mik 2 and quantity 5 give a need of 10; with depot stock 7,
+        ' depoeksik is 3.
         S = "SELECT DET.a_tur, DET.a_id, SD.a_ambid, DET.a_sira, DET.a_stok_id, S.a_adi, MAS.a_adet, DET.a_mik / MAS.a_adet AS agacmik, "
-        S &= " DET.a_mik * MAS.a_adet * " & PMIK & " AS ihtiyacmik, S.a_kalan AS genelmik, SD.a_kalan AS depomik, DET.a_mik * MAS.a_adet * " & PMIK & " - S.a_kalan AS geneleksik, "
-        S &= " DET.a_mik * MAS.a_adet * " & PMIK & " - SD.a_kalan AS depoeksik"
+        S &= " DET.a_mik * " & PMIK & " AS ihtiyacmik, S.a_kalan AS genelmik, SD.a_kalan AS depomik, DET.a_mik * " & PMIK & " - S.a_kalan AS geneleksik, "
+        S &= " DET.a_mik * " & PMIK & " - SD.a_kalan AS depoeksik"
         S &= " FROM " & eyaz.eyazdll4.KUL.tper & "uagacdet AS DET INNER JOIN"
         S &= " " & eyaz.eyazdll4.KUL.tfrm & "stok AS S ON DET.a_stok_id = S.a_id INNER JOIN"
         S &= " " & eyaz.eyazdll4.KUL.tper & "uagacmas AS MAS ON DET.a_tur = MAS.a_tur AND DET.a_id = MAS.a_id INNER JOIN"
@@ -250,8 +251,8 @@ Partial Public Class URETIM_ISLEM
             S = S & " N'" & eyaz.eyazdll4.TTAR.TR2UK(Now.ToShortDateString).ToString & "' AS a_mdate, "
             S = S & " N'" & Now.ToShortTimeString & "' AS a_mtime;"
 
-            If eyaz.eyazdll4.SQL_KOS(S) = True Then
-
+            If eyaz.eyazdll4.SQL_KOS(S) = False Then
+                Exit Sub
             End If
 
             ' The depot slip is printed only after the insert has run, so it sees the saved
