@@ -373,7 +373,7 @@ Public Class URETIM_ISLEM_KARKAS
             Me.Tb_T2.Focus()
             Exit Sub
         End If
-        Dim ML_CARI_AKT As Long : ML_CARI_AKT = Val(eyazdll4.VT_BILGI(KUL.tper & "uagacmas", "a_kod", "a_sipadi", TextBox3.Text))
+        Dim ML_CARI_AKT As Long : ML_CARI_AKT = Val(eyazdll4.VT_BILGI(KUL.tper & "uagacmas", "a_kod", "a_id", TextBox3.Text))
         Dim Tur_ As Long : Tur_ = Val(Trim(ComboBox3.SelectedValue.ToString))
 
         sqlcmd = "SELECT " & KUL.tper & "uretimgc.a_id"
@@ -662,7 +662,10 @@ Public Class URETIM_ISLEM_KARKAS
             SQLCMD = SQLCMD & " N'" & TTAR.TR2UK(DateTime.Now.ToShortDateString).ToString & "' AS a_mdate, "
             SQLCMD = SQLCMD & " N'" & DateTime.Now.ToShortTimeString & "' AS a_mtime;"
 
-            If eyazdll4.SQL_KOS(SQLCMD) Then
+            If eyazdll4.SQL_KOS(SQLCMD) = False Then
+                STOK_SIL(L_G_ID, L_C_ID)
+                eyazdll4.MKUTU("Üretim kaydı yapılamadı.")
+                Exit Sub
             End If
             ' After insert the screen switches to view mode and type, tree, number and quantity
             ' are locked.
@@ -1118,8 +1121,10 @@ Public Class URETIM_ISLEM_KARKAS
 
         ' The stock document ids are read from the production row before that row is deleted
         ' below. Reversing the order would leave nothing to read them from.
-        L_G_ID = Val(Trim(eyazdll4.VT_BILGI(KUL.tper & "uretimgc", "a_id", "a_kasa_id", DV)))
-        L_C_ID = Val(Trim(eyazdll4.VT_BILGI(KUL.tper & "uretimgc", "a_id", "a_banka_id", DV)))
+        SQLCMD = "SELECT a_kasa_id, a_banka_id FROM " & KUL.tper & "uretimgc WHERE a_tur=" & GR & " AND a_id=" & DV & ";"
+        Eskitablo = eyazdll4.SQL_TABLO(SQLCMD, "T")
+        L_G_ID = NULN(Eskitablo, 0, "a_kasa_id")
+        L_C_ID = NULN(Eskitablo, 0, "a_banka_id")
         STOK_SIL(L_G_ID, L_C_ID)
 
 
@@ -1346,6 +1351,7 @@ Public Class URETIM_ISLEM_KARKAS
             Dim AF As New A_FTARIH
             AF.Form_Adi = Me.Name
             AF.ShowDialog()
+            AF.Dispose()
         End If
 
     End Sub
@@ -1355,6 +1361,7 @@ Public Class URETIM_ISLEM_KARKAS
             Dim AF As New A_FTARIH
             AF.Form_Adi = Me.Name
             AF.ShowDialog()
+            AF.Dispose()
         End If
 
     End Sub
