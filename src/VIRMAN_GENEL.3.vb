@@ -213,8 +213,10 @@ Partial Public Class VIRMAN_GENEL
         SQL = SQL & " ,a_dkur                      = " & 1 & "  "
         SQL = SQL & " ,a_dtut                      = " & V_SIL(L_Borc.Text) & "  "
         SQL = SQL & " ,a_dtuta                     = " & V_SIL(L_Alacak.Text) & "  "
-        SQL = SQL & " ,a_cuser                     = " & Val(KUL.KOD) & "  "
-        SQL = SQL & " ,a_cdate                    = N'" & TR2UK(TARIH()) & " " & SAAT() & "'  "
+        If YENI_ESKI = "YENI" Then
+            SQL = SQL & " ,a_cuser                     = " & Val(KUL.KOD) & "  "
+            SQL = SQL & " ,a_cdate                    = N'" & TR2UK(TARIH()) & " " & SAAT() & "'  "
+        End If
         SQL = SQL & " ,a_muser                     = " & Val(KUL.KOD) & "  "
         SQL = SQL & " ,a_mdate                    = N'" & TR2UK(TARIH()) & " " & SAAT() & "'  "
         SQL = SQL & " WHERE (a_id = " & Id & ")"
