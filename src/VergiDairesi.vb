@@ -21,6 +21,7 @@ Public Class VergiDairesi
             DS.ReadXml(DosyaYol)
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+            Exit Sub
         End Try
         ' Index 1 is the second table ReadXml builds; columns bind by vdkod, vdad and vdil.
         XG.DataSource = DS.Tables(1)
