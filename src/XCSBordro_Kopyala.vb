@@ -504,6 +504,16 @@ Partial Public Class transfer
                 ' record.
                 xCSKart_Kop.Kopyala_Kart(NULN(t_Adt, i, "a_kartid"))
 
+                If xCSKart_Kop.zet_Islem = False Then
+                    If xCSKart_Kop.zet_Sonuc <> 1 Then
+                        Me.Yeni_ID = Id
+                        Me.zet_Islem = False
+                        Me.zet_Sonuc = xCSKart_Kop.zet_Sonuc
+                        Me.zet_Bilgi = xCSKart_Kop.zet_Bilgi
+                        Return False
+                    End If
+                End If
+
 
                 'evrak islemleri için kaynak islem okunacak... kaynak varmı kontrol  evraklar eşleşecek... bordro islemleri eşleşecek
                 SQL = "SELECT a_id, a_key, a_isturid, a_masid, a_kartid, a_durum, a_vadetar, a_tanzimtar, a_cuser, a_cdate, a_bdetid, a_ngc_tur, a_ngc_id, a_ack"
