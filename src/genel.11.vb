@@ -292,6 +292,7 @@ Partial Module genel
 
             BA_OGUN = 0
             BA_VADE = ""
+            BA_TUR = ""
 
             G_BORC = 0
             G_ALAC = 0
