@@ -56,7 +56,7 @@ Partial Module genel
         '
         dg.CaptionText += "       " & NULA(AMyTable, 0, "a_adi") & _
                           "  Deposundaki Miktar : " & NULA(SMyTable, 0, "a_kalan")
-        dg.Text = dg.Text & " Envanter Miktar : " & NULA(MyTable, 0, "a_kalan")
+        dg.CaptionText += " Envanter Miktar : " & NULA(MyTable, 0, "a_kalan")
         '
         sql = ""
         sql = "SELECT a_id, a_kod, a_adi, a_uyar, a_renk"
@@ -71,6 +71,7 @@ Partial Module genel
                 dg.BackColor = Color.FromArgb(NULN(AMyTable, 0, "a_renk"))
             End If
         Else
+            dg.ResetBackColor()
             dg.CaptionBackColor = Color.DimGray
         End If
         '
@@ -228,7 +229,7 @@ Partial Module genel
         Dim B As Integer = FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly.Location).FileMinorPart
         Dim C As Integer = FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly.Location).FileBuildPart
         Dim P As String = FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly.Location).ProductVersion
-        Return Str(a) & "." & Str(B) & "." & Str(C)
+        Return CStr(a) & "." & CStr(B) & "." & CStr(C)
     End Function
 
     Public Sub Menuye_Tikla(ByVal Menu_Adi As String)
@@ -295,7 +296,12 @@ Partial Module genel
         Try
             ds = Dns.GetHostName().ToString()
             ipb = Dns.GetHostEntry(Dns.GetHostName().ToString()).AddressList
-            dm = ipb(2).ToString()
+            For Each ip As IPAddress In ipb
+                If ip.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then
+                    dm = ip.ToString()
+                    Exit For
+                End If
+            Next
         Catch ex As Exception
             ds = ""
             dm = ""
