@@ -48,8 +48,8 @@ Partial Module genel
 
             DTST.Rows(0).Item("a_ekbrmbarkod") = NULA(DTEkBar, 0, "a_ekbrmbarkod")
             DTST.Rows(0).Item("a_ekbirim") = NULA(DTEkBar, 0, "a_ekbirim")
-            DTST.Rows(0).Item("a_ekbrmcar") = NULA(DTEkBar, 0, "a_ekbrmcar")
-            DTST.Rows(0).Item("a_ekbrmfiy") = NULA(DTEkBar, 0, "a_ekbrmfiy")
+            DTST.Rows(0).Item("a_ekbrmcar") = NULD(DTEkBar, 0, "a_ekbrmcar")
+            DTST.Rows(0).Item("a_ekbrmfiy") = NULD(DTEkBar, 0, "a_ekbrmfiy")
         End If
 
 
