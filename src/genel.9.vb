@@ -26,7 +26,7 @@ Partial Module genel
             ' 12 is the length of "Data Source=". The value runs up to the next ";". If the key is
             ' the last entry and has no trailing ";", the length is negative, Mid throws, and
             ' DBSERVER stays empty. The key match on the line above is case-sensitive.
-            DBSERVER = Mid(Kos, BirNo + 12, IkiNo - BirNo - 12)
+            If BirNo > 0 Then DBSERVER = Mid(Kos, BirNo + 12, IkiNo - BirNo - 12)
         Catch ex As Exception
         End Try
 
@@ -35,7 +35,7 @@ Partial Module genel
             IkiNo = InStr(BirNo + 1, Kos, ";", 1)
             ' 16 is the length of "Initial Catalog=". The same trailing ";" rule applies as for
             ' the server name.
-            DBName = Mid(Kos, BirNo + 16, IkiNo - BirNo - 16)
+            If BirNo > 0 Then DBName = Mid(Kos, BirNo + 16, IkiNo - BirNo - 16)
         Catch ex As Exception
         End Try
 
@@ -187,9 +187,10 @@ Partial Module genel
         Guncelle &= " SET a_deger = N'" & Replace(ParamDeger, "'", "''") & "' "
         ' The update matches the parameter id for every a_userid.
         Guncelle &= " WHERE a_prmid = " & paramID.ToString
+        Guncelle &= " SELECT @@ROWCOUNT AS adet"
 
         Dim Tablo1 As DataTable = SQL_TABLO_2005(Guncelle)
-        If Tablo1.Rows.Count > 0 Then
+        If Tablo1.Rows.Count > 0 AndAlso CInt(Tablo1.Rows(0)("adet")) > 0 Then
             Return True
         Else
             ' Inserted rows always carry a_userid -1. ParamAdi is used only here.
