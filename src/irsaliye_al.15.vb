@@ -70,6 +70,7 @@ Partial Public Class IRSALIYE_AL
                     Tali_Satir_Guncelle(Satirno)
                     SW = False
                 End If
+                BASKAS.Dispose()
             End If
 
 
@@ -95,6 +96,7 @@ Partial Public Class IRSALIYE_AL
             Dim SMIK As New STOK_MIKTAR
             SMIK.BUL_KOD(SMKD)
             SMIK.ShowDialog()
+            SMIK.Dispose()
         End If
     End Sub
 
@@ -225,6 +227,7 @@ Partial Public Class IRSALIYE_AL
         ssayfa.XTUR = Val(FTUR.Tag)
         ssayfa.XID = Val(K_ID.Text)
         ssayfa.ShowDialog()
+        ssayfa.Dispose()
     End Sub
 
     Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
