@@ -44,6 +44,7 @@ Public Class muhr_yev
         ' Output mode empties any existing out.txt. File number 1 stays open until FileClose, so
         ' no other code may use number 1 while this runs.
         FileOpen(1, "out.txt", OpenMode.Output)
+        Try
         matraks = ""
         matraks = "SELECT SUM(a_borc) AS d_borc, SUM(a_alacak) AS d_alacak"
         matraks = matraks & " FROM " & KUL.tper & "mizmas "
@@ -117,12 +118,14 @@ Public Class muhr_yev
             xCDT = SQL_TABLO(matraks, "T", False, False, False)
             For x002 = 0 To xCDT.Rows.Count - 1
                 'fişin başı
+                If x002 = 0 Then
                 xSTR = "Tarih : " & TTAR.KTAR(NULA(xCDT, x002, "a_tarih")) & "  Yevmiye No :" & Trim(NULA(xCDT, x002, "a_yevmno")) & "  Yevmiye Tipi : " & Trim(NULA(xCDT, x002, "a_adi")) & "  Genel Açıklama : " & Trim(NULA(xCDT, x002, "a_ack"))
                 PrintLine(1, TURK(xSTR, 1))
                 xSATIRSAYISI = xSATIRSAYISI + 1
                 xSTR = "--------------- --------------------- ----------------------- -------------------------- --------------------- ---------------------"
                 PrintLine(1, TURK(xSTR, 1))
                 xSATIRSAYISI = xSATIRSAYISI + 1
+                End If
                 'fişin gövdesi
                 xSTR = ""
                 PrintLine(1, TURK(xSTR, 1))
@@ -132,9 +135,11 @@ Public Class muhr_yev
                 xSATIRSAYISI = xSATIRSAYISI + 1
             Next
         Next
+        Finally
         ' The file must be closed before the batch starts so that the batch reads the complete
         ' output.
         FileClose(1)
+        End Try
         Shell("yaz.bat", AppWinStyle.Hide)
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
