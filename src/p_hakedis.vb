@@ -212,6 +212,7 @@ Public Class p_hakedis
             Case Is = "10 Ekim" : Ay = "10"
             Case Is = "11 Kasım" : Ay = "11"
             Case Is = "12 Aralık" : Ay = "12"
+            Case Else : Ay = Mid(ComboBox1.Text, 1, 2)
         End Select
         Sonsene = TTAR.TR2UK(SonGunBul(Sene, Ay, 2))
         Dim NTAR As String = ""
@@ -226,7 +227,7 @@ Public Class p_hakedis
         myTable = SQL_TABLO("EXEC dbo.MAASHESABISAATLIKtbl_001_ @PERID=-1000,@ILKTAR='01.01.2000',@SONTAR='01.01.2000'".Replace("tbl_001_", KUL.tfrm))
         myTable.Rows.Clear()
         For Id = 0 To XGrid1.RowCount - 1
-            Sorgu = " DECLARE @BASTAR DATE='" & NTAR & "'"
+            Sorgu = " DECLARE @BASTAR DATE='" & TTAR.TR2UK(NTAR) & "'"
             Sorgu = Sorgu & "	DECLARE @BITTAR DATE='" & Sonsene & "'"
             Sorgu = Sorgu & "	DECLARE @PID INT=" & XGrid1.X_NULN(Id, "a_id").ToString
             Sorgu = Sorgu & " DECLARE @YONTEM INT = (SELECT a_saathesapyontem FROM tbl_001_personel where a_id=@PID)"
@@ -251,7 +252,7 @@ Public Class p_hakedis
         FARE(Me, 0)
     End Sub
     ''' <summary>
-    ''' Returns the last day of the month as dd.MM.yyyy. February is always 28, tur is not used, and
+    ''' Returns the last day of the month as dd.MM.yyyy. February is 28 or 29 by year, tur is not used, and
     ''' a month outside 1–12 returns an empty string.
     ''' </summary>
     Private Function SonGunBul(ByVal sene As Integer, ByVal ay As Integer, ByVal tur As Byte) As String
@@ -261,7 +262,7 @@ Public Class p_hakedis
             Case Is = 1
                 deger = "31.01." & sene
             Case Is = 2
-                deger = "28.02." & sene
+                deger = DateTime.DaysInMonth(sene, 2) & ".02." & sene
             Case Is = 3
                 deger = "31.03." & sene
             Case Is = 4
