@@ -17,9 +17,8 @@ Public Class p_puantaj
         tablo.Columns.Add("bos", GetType(String))
         tablo.Columns.Add("sira", GetType(String))
         tablo.Columns.Add("sid", GetType(String))
-        tablo.Columns.Add("sadi", GetType(String))
         tablo.Columns.Add("skod", GetType(String))
-        tablo.Columns.Add("stur", GetType(String))
+        tablo.Columns.Add("sadi", GetType(String))
         tablo.Columns.Add("sc_normal", GetType(Double))
         tablo.Columns.Add("sc_tatil", GetType(Double))
         tablo.Columns.Add("si_rapor", GetType(Double))
@@ -28,6 +27,7 @@ Public Class p_puantaj
         tablo.Columns.Add("sfm_normal", GetType(Double))
         tablo.Columns.Add("sfm_hson", GetType(Double))
         tablo.Columns.Add("sfm_bayram", GetType(Double))
+        tablo.Columns.Add("stur", GetType(String))
 
         DG2.ReadOnly = True
 
@@ -253,7 +253,7 @@ Public Class p_puantaj
             Exit Sub
         End If
 
-        If tablo.Columns(DG2.CurrentCell.ColumnNumber).ColumnName = "smik" Then
+        If Array.IndexOf(New String() {"sc_normal", "sc_tatil", "si_rapor", "si_yizin", "si_bayram", "sfm_normal", "sfm_hson", "sfm_bayram"}, tablo.Columns(DG2.CurrentCell.ColumnNumber).ColumnName) >= 0 Then
             If filtre_s(TextBox13, e.KeyChar) = False Then
                 e.Handled = True
             End If
@@ -361,8 +361,8 @@ Public Class p_puantaj
 
             End If
 
-            ' The typed value is written only for rows with a code. Any error while writing is
-            ' ignored, and the cursor still moves on.
+            ' The typed value is written only for rows with a code. If writing fails, the error
+            ' is shown and the cursor stays on the cell.
             Try
                 If NULA(tablo, DG2.CurrentCell.RowNumber, "skod") <> "" Then
                     If DG2(DG2.CurrentCell.RowNumber, DG2.CurrentCell.ColumnNumber) <> TextBox13.Text Then
@@ -372,6 +372,8 @@ Public Class p_puantaj
                     End If
                 End If
             Catch ex As Exception
+                MKUTU(ex.Message, "T", "Hata")
+                Exit Sub
 
 
             End Try
@@ -410,8 +412,8 @@ Public Class p_puantaj
         ' Every staff row starts with 26 normal days, 4 holiday days, and zero leave and overtime.
         ' The aliases must match the MappingName values in Grid2_Olustur, or those grid columns
         ' stay empty.
-        sql = "SELECT 0 AS bos, 0 AS sira, a_id AS sid, a_adi AS sadi, a_kod AS skod, 'A' AS stur, 26 AS sc_normal, 4 AS sc_tatil, 0 AS si_rapor, 0 AS si_yizin, 0 AS si_bayram, "
-        sql = sql & " 0 AS sfm_normal, 0 AS sfm_hson, 0 AS sfm_bayram"
+        sql = "SELECT 0 AS bos, 0 AS sira, a_id AS sid, a_kod AS skod, a_adi AS sadi, 26 AS sc_normal, 4 AS sc_tatil, 0 AS si_rapor, 0 AS si_yizin, 0 AS si_bayram, "
+        sql = sql & " 0 AS sfm_normal, 0 AS sfm_hson, 0 AS sfm_bayram, 'A' AS stur"
 
         sql = sql & " FROM " & KUL.tfrm & "personel"
 
