@@ -32,9 +32,9 @@ Partial Public Class rapor_bilanco
         ' matching the line's a_kod, so parts from other sections or templates never appear.
         sor_ = sor_ & " " & KUL.tfrm & "malitablobil ON " & KUL.tfrm & "maliformulbil.a_tur = " & KUL.tfrm & "malitablobil.a_tur AND " & KUL.tfrm & "maliformulbil.a_islid = " & KUL.tfrm & "malitablobil.a_kod AND "
         sor_ = sor_ & " " & KUL.tfrm & "maliformulbil.a_mid = " & KUL.tfrm & "malitablobil.a_mid"
-        ' K_ID.Text goes into the SQL without quotes, so it must hold the numeric a_id set by
-        ' B_BUL_Click before this runs.
-        sor_ = sor_ & " WHERE " & KUL.tfrm & "maliformulbil.a_tur = " & TUR & " AND " & KUL.tfrm & "maliformulbil.a_id = " & K_ID.Text & " and " & KUL.tfrm & "maliformulbil.a_mid = " & MID & ""
+        ' K_ID.Text goes into the SQL through Val, so an empty id becomes 0 and matches no
+        ' formula part until B_BUL_Click sets the numeric a_id.
+        sor_ = sor_ & " WHERE " & KUL.tfrm & "maliformulbil.a_tur = " & TUR & " AND " & KUL.tfrm & "maliformulbil.a_id = " & Val(K_ID.Text) & " and " & KUL.tfrm & "maliformulbil.a_mid = " & MID & ""
         FARE(Me, 1)
         DT = SQL_TABLO(sor_, TABLO, False, False, False)
         DG2.DataSource = DT
@@ -516,9 +516,8 @@ Partial Public Class rapor_bilanco
     Private Sub B_BUL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_BUL.Click
         Dim sor As String = ""
         Dim DT As New DataTable
-        ' This local TUR hides the form's TUR field, so choosing a section here never changes the
-        ' field that Button2_Click uses to place GroupBox1.
-        Dim TUR As Byte = 0
+        ' Choosing a section here sets the form's TUR field, which Button2_Click uses to place
+        ' GroupBox1.
 
         K_ID.Tag = ""
         If Trim(TextBox1.Text) = "" Then
@@ -530,6 +529,7 @@ Partial Public Class rapor_bilanco
         End If
 
         ' Any ComboBox5 text other than these three leaves TUR at 0, which matches no section.
+        TUR = 0
         If ComboBox5.Text = "Aktifler" Then TUR = 1
         If ComboBox5.Text = "Pasifler" Then TUR = 2
         If ComboBox5.Text = "Açıklama" Then TUR = 3
@@ -541,12 +541,7 @@ Partial Public Class rapor_bilanco
         ' is sent as N'A''1'.
         sor = sor & " Where a_tur = " & TUR & " and a_kod = N'" & TextBox1.Text.Replace("'", "''") & "' and a_mid = " & MID & ""
         DT = SQL_TABLO(sor, "T", False, False, False)
-        ' When no line matches, the sub returns with the edit fields unchanged; only K_ID.Tag has
-        ' been cleared.
-        If DT.Rows.Count = 0 Then
-            Exit Sub
-        End If
-
+        ' When no line matches, the edit fields are cleared below for a new record.
         If DT.Rows.Count <> 0 Then
             KKON.Text = X_ESKI_KAYIT
             KKON.ForeColor = Color.Red
