@@ -245,7 +245,7 @@ Partial Public Class rapor_bilanco2
         XGrid3.X_Kolon_Ekle("T", 9, "Hesap Adı", "a_hesap", 100, 20, "", "", 0, True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Fnt)
         XGrid3.X_Kolon_Ekle("T", 10, "İşlem Tur", "a_isltur", 100, 20, "", "", 0, True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Fnt)
         XGrid3.X_Kolon_Ekle("T", 11, "Formul", "a_formul", 100, 20, "", "", 0, True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.NotSortable, Fnt)
-        XGrid2.X_Tasarim_Yukle()
+        XGrid3.X_Tasarim_Yukle()
 
 
         XGrid4.X_Kolon_Ekle("T", 1, "Evrak Id", "a_id", 0, 10, "", "", 0, True, False, Color.WhiteSmoke, Color.Blue, DataGridViewColumnSortMode.Automatic, Fnt)
