@@ -92,9 +92,9 @@ Partial Public Class rapor_bilanco2
                 SQLc += " N'" & Replace(TM_HKod.Metin.Text, "'", "''") & "' as a_hesid,"
                 SQLc += " ' ' as a_formul,"
             End If
-            ' With the account panel hidden, the line neither adds nor subtracts, so a_isltur is
-            ' 0. Otherwise it is 1 for add and -1 for subtract.
-            If Pnl_Hesap.Visible = False Then
+            ' With the account panel hidden or neither operation chosen, the line neither adds
+            ' nor subtracts, so a_isltur is 0. Otherwise it is 1 for add and -1 for subtract.
+            If Pnl_Hesap.Visible = False OrElse (CB_Islem.Text <> Sozlukde_Bul("Eklenecek", L_LISAN) AndAlso CB_Islem.Text <> Sozlukde_Bul("Çıkartılacak", L_LISAN)) Then
                 SQLc += " 0 as a_isltur"
             Else
                 If CB_Islem.Text = Sozlukde_Bul("Eklenecek", L_LISAN) Then SQLc += " 1 as a_isltur "
@@ -136,7 +136,7 @@ Partial Public Class rapor_bilanco2
                 End If
                 ' a_formul is not touched here, so an update keeps whatever formula value the row
                 ' already has.
-                If Pnl_Hesap.Visible = False Then
+                If Pnl_Hesap.Visible = False OrElse (CB_Islem.Text <> Sozlukde_Bul("Eklenecek", L_LISAN) AndAlso CB_Islem.Text <> Sozlukde_Bul("Çıkartılacak", L_LISAN)) Then
                     SQLc += "  a_isltur = 0 "
                 Else
                     If CB_Islem.Text = Sozlukde_Bul("Eklenecek", L_LISAN) Then SQLc += " a_isltur = 1  "
@@ -221,10 +221,10 @@ Partial Public Class rapor_bilanco2
             Case Sozlukde_Bul("Alacak Bakiyesi", L_LISAN)
                 CB_HTip.SelectedIndex = 4
         End Select
-        Select Case NULA(dTable, 0, "a_isltur")
-            Case Sozlukde_Bul("Eklenecek", L_LISAN)
+        Select Case NULN(dTable, 0, "a_isltur")
+            Case 1
                 CB_Islem.SelectedIndex = 0
-            Case Sozlukde_Bul("Çıkartılacak", L_LISAN)
+            Case -1
                 CB_Islem.SelectedIndex = 1
 
         End Select
@@ -354,9 +354,10 @@ Partial Public Class rapor_bilanco2
         SQLc = ""
         SQLc = "Select a_kod, a_adi, a_id, a_tur"
         SQLc += " From " & KUL.tfrm & "malitablobil"
-        ' This lookup filters on code and report type only, not on a_mid.
+        ' This lookup filters on code, report type and a_mid.
         SQLc += " WHERE a_kod='" & Replace(Tmetin3.Metin.Text, "'", "''") & "'"
         SQLc += " AND a_tur  = " & Val(LBL_TUR.Text) & ""
+        SQLc += " AND a_mid = " & Val(KKON.Tag) & ""
         dTable = SQL_TABLO(SQLc, "T", False, False, False)
         ' The typed text is replaced by whatever the lookup returns, so the box only ever shows a
         ' code read from malitablobil.
