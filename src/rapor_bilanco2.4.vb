@@ -135,13 +135,13 @@ Partial Public Class rapor_bilanco2
         End If
 
         sql = "DELETE FROM " & KUL.tfrm & "malitablobil"
-        ' Neither delete filters on a_tur. Every line with this a_id in the report is removed,
+        ' Both deletes filter on a_tur. Only the line with this a_id on the given side is removed,
         ' along with its formula rows.
-        sql += " WHERE a_id =" & IDD & " AND a_mid=" & Val(KKON.Tag)
+        sql += " WHERE a_id =" & IDD & " AND a_mid=" & Val(KKON.Tag) & " AND a_tur=" & Tur
         ' Formula rows are removed only when the line itself was deleted.
         If SQL_KOS(sql, False) = True Then
             sql = "DELETE FROM " & KUL.tfrm & "maliformulbil"
-            sql += " WHERE a_id =" & IDD & " AND a_mid=" & Val(KKON.Tag)
+            sql += " WHERE a_id =" & IDD & " AND a_mid=" & Val(KKON.Tag) & " AND a_tur=" & Tur
 
             SQL_KOS(sql, False)
 
@@ -358,8 +358,8 @@ Partial Public Class rapor_bilanco2
                     sql += " FROM " & KUL.tfrm & "malitablobil"
                     ' Only Hesap lines are summed, each multiplied by its a_isltur. A group never
                     ' adds nested group lines, only the accounts whose a_kod starts with its own
-                    ' code. For example, 300 with a_isltur 1 and 100 with a_isltur -1 give 200.
-                    sql += " WHERE (a_mid = " & Val(Me.KKON.Tag) & ") AND (a_tur = " & tur & " ) AND (a_hestur = N'Hesap') AND (a_kod LIKE N'" & Replace(Trim(NULA(DT_BILANCO, I_B, "a_kod")), "'", "''") & "%')"
+                    ' code plus a dot. For example, 300 with a_isltur 1 and 100 with a_isltur -1 give 200.
+                    sql += " WHERE (a_mid = " & Val(Me.KKON.Tag) & ") AND (a_tur = " & tur & " ) AND (a_hestur = N'Hesap') AND (a_kod LIKE N'" & Replace(Trim(NULA(DT_BILANCO, I_B, "a_kod")), "'", "''") & ".%')"
 
                     DT_BHESAP = SQL_TABLO(sql, "T", False, False, False)
                     If DT_BHESAP.Rows.Count = 0 Then
