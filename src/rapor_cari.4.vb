@@ -355,7 +355,6 @@ Partial Public Class rapor_cari
     Private Sub TextBox2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox2.KeyPress
         If e.KeyChar = Chr(13) Then
             If ComboBox4.Text = Sozlukde_Bul("Çoklu Cari Hesap Ekstresi Bakiyeli", L_LISAN) Then Button6.Focus() Else TextBox3.Focus()
-            TextBox3.Focus()
             e.Handled = 1
         End If
     End Sub
