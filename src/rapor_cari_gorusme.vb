@@ -58,12 +58,12 @@ Public Class rapor_cari_gorusme
         SQL = SQL & " FROM " & KUL.tfrm & "cari_telgor AS Telgor INNER JOIN"
         SQL = SQL & " " & KUL.tfrm & "cari ON Telgor.a_cari_id = " & KUL.tfrm & "cari.a_id LEFT OUTER JOIN"
         SQL = SQL & " tbl_user AS Kullanici ON Telgor.a_kul_id = Kullanici.a_id"
-        ' The user filter sits in WHERE on the outer-joined user table, so conversations with no
-        ' matching user row never appear, here or in the report.
-        SQL = SQL & " WHERE  (Kullanici.a_id IN (" & CbM_Sube.X_Secilenler("ID") & ")) "
-        ' BETWEEN includes both ends. For 01.03 to 05.03 the range runs from 01.03 00:00:00
-        ' through 05.03 23:59:00, so times after 23:59:00 on the last day fall outside it.
-        SQL = SQL & " AND (Telgor.a_tarih BETWEEN '" & SqlMetin(TbTarih1.TarihUk()) & " 00:00:00' AND '" & SqlMetin(TbTarih2.TarihUk) & " 23:59:00')"
+        ' The user filter sits in WHERE on the outer-joined user table; conversations with no
+        ' matching user row count as id 0, the added 'none' entry, here and in the report.
+        SQL = SQL & " WHERE  (ISNULL(Kullanici.a_id, 0) IN (" & CbM_Sube.X_Secilenler("ID") & ")) "
+        ' For 01.03 to 05.03 the range runs from 01.03 00:00:00 up to, but not including,
+        ' 06.03 00:00:00, so every time on the last day falls inside it.
+        SQL = SQL & " AND (Telgor.a_tarih >= '" & SqlMetin(TbTarih1.TarihUk()) & " 00:00:00' AND Telgor.a_tarih < DATEADD(DAY, 1, '" & SqlMetin(TbTarih2.TarihUk) & " 00:00:00'))"
 
         TBL = SQL_TABLO(SQL, "T", False, False, False)
         XGrid2.DataSource = TBL
@@ -209,7 +209,7 @@ Public Class rapor_cari_gorusme
         SQL = SQL & " tbl_user AS Kullanici ON Telgor.a_kul_id = Kullanici.a_id"
         ' Same user and date filter as the grid query; keep the two in step so the report matches
         ' the listed rows.
-        SQL = SQL & " WHERE  (Kullanici.a_id IN (" & CbM_Sube.X_Secilenler("ID") & ")) AND (Telgor.a_tarih BETWEEN '" & SqlMetin(TbTarih1.TarihUk()) & " 00:00:00' AND '" & SqlMetin(TbTarih2.TarihUk) & " 23:59:00')"
+        SQL = SQL & " WHERE  (ISNULL(Kullanici.a_id, 0) IN (" & CbM_Sube.X_Secilenler("ID") & ")) AND (Telgor.a_tarih >= '" & SqlMetin(TbTarih1.TarihUk()) & " 00:00:00' AND Telgor.a_tarih < DATEADD(DAY, 1, '" & SqlMetin(TbTarih2.TarihUk) & " 00:00:00'))"
 
         TBL = SQL_TABLO(SQL, "VERI", True, True, True)
 
