@@ -320,7 +320,7 @@ Public Class rapor_cariislem
         Select Case ComboBox1.SelectedIndex
 
             Case 0 'Hedef Müşteri Kitlesi
-                DT = DG1.DataSource
+                If DG1.DataSource IsNot Nothing Then DT = DG1.DataSource
                 For L = 0 To DT.Rows.Count - 1
                     If NULA(DT, L, "a_fgsm") <> "" And NULA(DT, L, "a_adi") <> "" And NULA(DT, L, "a_kod") <> "" Then
                         A_GSM = NULA(DT, L, "a_fgsm")
@@ -335,7 +335,7 @@ Public Class rapor_cariislem
                 Next
 
             Case 1 'Alanlar Listesi
-                DT = DG4.DataSource
+                If DG4.DataSource IsNot Nothing Then DT = DG4.DataSource
                 For L = 0 To DT.Rows.Count - 1
                     If NULA(DT, L, "a_fgsm") <> "" And NULA(DT, L, "a_adi") <> "" And NULA(DT, L, "a_kod") <> "" Then
                         A_GSM = NULA(DT, L, "a_fgsm")
@@ -350,7 +350,7 @@ Public Class rapor_cariislem
                 Next
 
             Case 2 'Almayanlar Listesi
-                DT = DG5.DataSource
+                If DG5.DataSource IsNot Nothing Then DT = DG5.DataSource
                 For L = 0 To DT.Rows.Count - 1
                     If NULA(DT, L, "a_fgsm") <> "" And NULA(DT, L, "a_adi") <> "" And NULA(DT, L, "a_kod") <> "" Then
                         A_GSM = NULA(DT, L, "a_fgsm")
