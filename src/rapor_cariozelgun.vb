@@ -129,10 +129,9 @@ Public Class rapor_cariozelgun
         ' Apostrophes are doubled so they stay inside the quoted literal.
         If ComboBox1.Text <> eyaz.eyazdll4.XL_Tumu Then A &= " AND (" & eyaz.eyazdll4.KUL.tfrm & "ozelgun.a_tip = N'" & Replace(ComboBox1.Text, "'", "''") & "') "
         If CheckBox1.Checked = False Then
-            ' The day and the month are compared as two separate ranges, each taken from its own
-            ' date box.
-            A &= " AND (" & eyaz.eyazdll4.KUL.tfrm & "ozelgun.a_gun BETWEEN " & CStr(Gun1) & " AND  " & CStr(Gun2) & ")  "
-            A &= " AND  (" & eyaz.eyazdll4.KUL.tfrm & "ozelgun.a_ay BETWEEN " & CStr(Ay1) & " AND " & CStr(Ay2) & ")"
+            ' The day and the month are compared together as one range, taken from the two date
+            ' boxes.
+            A &= " AND " & AyGunKosul("(" & eyaz.eyazdll4.KUL.tfrm & "ozelgun.a_ay * 100 + " & eyaz.eyazdll4.KUL.tfrm & "ozelgun.a_gun)", Ay1 * 100 + Gun1, Ay2 * 100 + Gun2)
         End If
         If ComboBox2.Text <> eyaz.eyazdll4.XL_Tumu Then A &= " AND (" & eyaz.eyazdll4.KUL.tfrm & "cari.a_htur = N'" & Replace(ComboBox2.Text, "'", "''") & "')"
         If ComboBox3.Text <> eyaz.eyazdll4.XL_Tumu Then A &= " AND (" & eyaz.eyazdll4.KUL.tfrm & "cari.a_hgrp = N'" & Replace(ComboBox3.Text, "'", "''") & "')"
@@ -150,8 +149,7 @@ Public Class rapor_cariozelgun
             A &= " " & eyaz.eyazdll4.KUL.tfrm & "kimlik AS Kimlik ON Cari.a_id = Kimlik.a_id"
             ' This query applies only the date and branch filters. The occasion type, account type
             ' and account group choices do not restrict birthday rows.
-            A &= " WHERE (Kimlik.a_tur = 2) AND (MONTH(Kimlik.a_dogtar) BETWEEN " & CStr(Ay1) & " AND  " & CStr(Ay2) & ") "
-            A &= "  AND (DAY(Kimlik.a_dogtar) BETWEEN " & CStr(Gun1) & " AND " & CStr(Gun2) & ")"
+            A &= " WHERE (Kimlik.a_tur = 2) AND " & AyGunKosul("(MONTH(Kimlik.a_dogtar) * 100 + DAY(Kimlik.a_dogtar))", Ay1 * 100 + Gun1, Ay2 * 100 + Gun2)
             If CbM_Sube.X_Secilenler("ID") <> "" Then
                 A &= " AND (Cari.a_subeid IN( " & CbM_Sube.X_Secilenler("ID") & ") OR Cari.a_subeid IS NULL )"
             Else
@@ -230,6 +228,11 @@ Public Class rapor_cariozelgun
         Next
         eyaz.eyazdll4.SORU("Dikkat!!!", "Mesajlar Oluşturuldu!!SMS Modülünden gönderebilirsiniz.", "T")
     End Sub
+
+    Private Function AyGunKosul(ByVal Ifade As String, ByVal K1 As Long, ByVal K2 As Long) As String
+        If K1 <= K2 Then Return "(" & Ifade & " BETWEEN " & CStr(K1) & " AND " & CStr(K2) & ")"
+        Return "(" & Ifade & " >= " & CStr(K1) & " OR " & Ifade & " <= " & CStr(K2) & ")"
+    End Function
 
     Private Sub DG1_Navigate(ByVal sender As System.Object, ByVal ne As System.Windows.Forms.NavigateEventArgs)
 
