@@ -14,6 +14,17 @@ Partial Public Class rapor_caristok
         Dim S_Ozniteliks_Id As String = ""
         'Seçili Nitelikleri Al
         S_Ozniteliks_Id = CbMs7.X_Secilenler("ID")
+        ' With no movement type ticked the a_tur IN list below would be empty.
+        If ComboBox1.Text = Sozlukde_Bul("Satışlar", L_LISAN) And CbM_Sat.X_Secilenler("ID") = "" Then
+            MKUTU("Satış Türleri Seçilmelidir.", "T", "Uyarı")
+            CbM_Sat.Focus()
+            Exit Sub
+        End If
+        If ComboBox1.Text = Sozlukde_Bul("Alışlar", L_LISAN) And CbM_Al.X_Secilenler("ID") = "" Then
+            MKUTU("Alış Türleri Seçilmelidir.", "T", "Uyarı")
+            CbM_Al.Focus()
+            Exit Sub
+        End If
 
         SQL1 = ""
         SQL1 = "DELETE "
