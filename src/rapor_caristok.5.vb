@@ -13,6 +13,17 @@ Partial Public Class rapor_caristok
             HL_Cari1.Focus()
             Exit Sub
         End If
+        ' With no movement type ticked the a_tur IN list below would be empty.
+        If ComboBox1.Text = Sozlukde_Bul("Satışlar", L_LISAN) And CbM_Sat.X_Secilenler("ID") = "" Then
+            MKUTU("Satış Türleri Seçilmelidir.", "T", "Uyarı")
+            CbM_Sat.Focus()
+            Exit Sub
+        End If
+        If ComboBox1.Text = Sozlukde_Bul("Alışlar", L_LISAN) And CbM_Al.X_Secilenler("ID") = "" Then
+            MKUTU("Alış Türleri Seçilmelidir.", "T", "Uyarı")
+            CbM_Al.Focus()
+            Exit Sub
+        End If
         FARE(Me, 1)
         Button1.Enabled = False
         Dim FG As FR_Goster
@@ -30,7 +41,7 @@ Partial Public Class rapor_caristok
         Cumle &= " N'" & Replace(ComboBox1.Text, "'", "''") & "' As Bel_BelgeTuru, "
         ' Quotes are dropped here rather than doubled, so warehouse names containing an apostrophe
         ' print without it.
-        Cumle &= " N'" & CbM_Sat.X_Secilenler("AD").Replace("'", "") & "' As Bel_BelgeDepo ,"
+        Cumle &= " N'" & CbM_Depo.X_Secilenler("AD").Replace("'", "") & "' As Bel_BelgeDepo ,"
         Cumle &= " " & KUL.tper & "stkhdet.a_sbrm, " & KUL.tper & "stkhdet.a_sbrmcrp, " & KUL.tper & "stkhdet.a_sbrmmik, " & KUL.tper & "stkhdet.a_sbrmfiy"
         Cumle &= " FROM " & KUL.tper & "stkhdet INNER JOIN"
         Cumle &= " " & KUL.tfrm & "ambar ON " & KUL.tper & "stkhdet.a_ambar_id = " & KUL.tfrm & "ambar.a_id INNER JOIN"
