@@ -266,7 +266,7 @@ Partial Public Class rapor_caristok
         SIP_CLS.Siparis_Baslik.Cari_Id = Cari_Id
         SIP_CLS.Siparis_Baslik.Cariye_Yansit = "H"
         SIP_CLS.Siparis_Baslik.Cikis_Depo_Id = 0
-        ' The header warehouse is the user's KUL.ID_DEPO, while each line below sets Depo_Id to 1.
+        ' The header warehouse is the user's KUL.ID_DEPO, and each line below uses the same Depo_Id.
         SIP_CLS.Siparis_Baslik.Depo_Id = Val(KUL.ID_DEPO)
         SIP_CLS.Siparis_Baslik.Doviz_Id = 0
         SIP_CLS.Siparis_Baslik.Doviz_Kuru = 1
@@ -300,7 +300,7 @@ Partial Public Class rapor_caristok
             SDET.Atama_Tarihi = TTAR.TARIH
             SDET.Barkod = ""
             SDET.Bloke = 0
-            SDET.Depo_Id = 1
+            SDET.Depo_Id = Val(KUL.ID_DEPO)
             SDET.Doviz_Id = 0
             SDET.Doviz_Kuru = 1
             SDET.Durum = ""
