@@ -133,7 +133,11 @@ Partial Public Class rapor_caristok
             sql &= " FROM " & KUL.tper & "stkhdet"
             sql &= " WHERE   "
             sql &= " ("
-            sql &= " a_tur IN (" & secs & ") "
+            If secs <> "" Then
+                sql &= " a_tur IN (" & secs & ") "
+            Else
+                sql &= " 1 = 0 "
+            End If
             sql &= " ) "
             If secd <> "" Then
                 sql &= " AND (a_ambar_id IN(" & secd & "))"
@@ -158,7 +162,11 @@ Partial Public Class rapor_caristok
             sql &= " FROM " & KUL.tper & "stkhdet"
             sql &= " WHERE   "
             sql &= " ("
-            sql &= " a_tur IN (" & secs & ") "
+            If secs <> "" Then
+                sql &= " a_tur IN (" & secs & ") "
+            Else
+                sql &= " 1 = 0 "
+            End If
             sql &= " ) "
             If secd <> "" Then
                 sql &= " AND (a_ambar_id IN(" & secd & "))"
