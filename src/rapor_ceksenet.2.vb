@@ -350,8 +350,8 @@ Partial Public Class rapor_ceksenet
                 ESK_TABLO.Rows(Say)("Ciro_Cari_Grup1") = NULA(CR_TABLO, 0, "Ciro_Cari_Grup1")
                 YNI_TABLO.Rows(Say)("Ciro_Cari_Grup1") = NULA(CR_TABLO, 0, "Ciro_Cari_Grup1")
 
-                ESK_TABLO.Rows(Say)("Ciro_Cari_Grup2") = NULD(CR_TABLO, 0, "Ciro_Cari_Grup2")
-                YNI_TABLO.Rows(Say)("Ciro_Cari_Grup2") = NULD(CR_TABLO, 0, "Ciro_Cari_Grup2")
+                ESK_TABLO.Rows(Say)("Ciro_Cari_Grup2") = NULA(CR_TABLO, 0, "Ciro_Cari_Grup2")
+                YNI_TABLO.Rows(Say)("Ciro_Cari_Grup2") = NULA(CR_TABLO, 0, "Ciro_Cari_Grup2")
 
                 ESK_TABLO.Rows(Say)("Ciro_Cari_Grup3") = NULA(CR_TABLO, 0, "Ciro_Cari_Grup3")
                 YNI_TABLO.Rows(Say)("Ciro_Cari_Grup3") = NULA(CR_TABLO, 0, "Ciro_Cari_Grup3")
