@@ -101,7 +101,7 @@ Partial Public Class rapor_ceksenet
         ' The Filtre_* columns repeat the chosen filters on every row so the template can print
         ' them in its header. Single quotes are doubled so the text stays inside its N'...'
         ' literal.
-        sqlcumle += " , N'" & KUL.FIRMA & " / " & KUL.FIRAD & "' As Filtre_Firma "
+        sqlcumle += " , N'" & CStr(KUL.FIRMA).Replace("'", "''") & " / " & CStr(KUL.FIRAD).Replace("'", "''") & "' As Filtre_Firma "
         ' This must follow the same RadioButton1 choice as the WHERE below, or the printed range
         ' would not match the filtered one.
         If RadioButton1.Checked Then
@@ -267,7 +267,7 @@ Partial Public Class rapor_ceksenet
         sqlcumle += " bankasube.a_fax AS Banka_Sube_Fax, bankasube.a_adres AS Banka_Sube_Adres , cskrtgrp.a_adi, cskrtgrp.a_cs, csdurum.a_adi As Kart_Durum_Adi ,"
         sqlcumle += " 0 as ort_vade, '' as ort_vade_tar"
 
-        sqlcumle += " , N'" & KUL.FIRMA & " / " & KUL.FIRAD & "' As Filtre_Firma "
+        sqlcumle += " , N'" & CStr(KUL.FIRMA).Replace("'", "''") & " / " & CStr(KUL.FIRAD).Replace("'", "''") & "' As Filtre_Firma "
         If RadioButton1.Checked Then
             sqlcumle += " , N'" + TbTarih1.TextBox1.Text.Replace("'", "''") + "' As Filtre_BasTar "
             sqlcumle += " , N'" + TbTarih2.TextBox1.Text.Replace("'", "''") + "' As Filtre_SonTar "
