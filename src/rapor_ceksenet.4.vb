@@ -209,11 +209,12 @@ Partial Public Class rapor_ceksenet
             T1.Rows(i).Item("ort_vade") = orta_vade
             T1.Rows(i).Item("ort_vade_tar") = orta_vade_tar
 
-            ' T2 is indexed with T1's row count, so both tables must hold the same number of rows.
-            ' This holds as long as the data does not change between the two queries.
+        Next
+
+        ' T2 is walked with its own row count, since the data may change between the two queries.
+        For i = 0 To T2.Rows.Count - 1
             T2.Rows(i).Item("ort_vade") = orta_vade
             T2.Rows(i).Item("ort_vade_tar") = orta_vade_tar
-
         Next
 
 
