@@ -197,9 +197,9 @@ Partial Public Class rapor_ceksenet
         'Şube Filtresi 
         SUBE_ID = CbM_Sube.X_Secilenler("ID")
         ' When the selected branch IDs include 0, the filter uses the ID list and also lets
-        ' through rows whose bordro has no branch. Otherwise it filters by branch name. Contains
-        ' tests the text, so a list such as "10" also takes the first branch.
-        If SUBE_ID.Contains("0") Then
+        ' through rows whose bordro has no branch. Otherwise it filters by branch name. Only an
+        ' element equal to 0 counts, so a list such as "10" does not take this path.
+        If ("," & SUBE_ID.Replace(" ", "").Replace("'", "") & ",").Contains(",0,") Then
             SORGU = SORGU & " AND (cmas.a_subeid IN(" & CbM_Sube.X_Secilenler("ID") & ") OR cmas.a_subeid  IS NULL )   "
         Else
             SORGU = SORGU & " AND sube.a_adi IN(" & CbM_Sube.X_Secilenler("Hiçbiri") & ") "
