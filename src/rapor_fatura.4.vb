@@ -53,8 +53,8 @@ Partial Public Class rapor_fatura
         DGV1.X_Kolon_Ekle("T", 25, "Web", "C_SWEB", 150, 200, , , , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
         DGV1.X_Kolon_Ekle("T", 26, "P.Kodu", "C_SPKOD", 150, 200, , , , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
         DGV1.X_Kolon_Ekle("T", 27, "Ülke", "C_SULKE", 150, 200, , , , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
-        DGV1.X_Kolon_Ekle("T", 28, "Vergi Dairesi", "C_VERGINO", 150, 200, , , , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
-        DGV1.X_Kolon_Ekle("T", 29, "Vergi Nosu", "C_VERGIDA", 150, 200, , , , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
+        DGV1.X_Kolon_Ekle("T", 28, "Vergi Nosu", "C_VERGINO", 150, 200, , , , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
+        DGV1.X_Kolon_Ekle("T", 29, "Vergi Dairesi", "C_VERGIDA", 150, 200, , , , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
 
         ' As a .NET custom numeric format, "##,##0.#0######" shows at least two and at most nine
         ' decimals. For example, 1234.5 shows as 1,234.50 and 0.123456789 shows as 0.123456789.
@@ -170,7 +170,7 @@ Partial Public Class rapor_fatura
         DGV1.X_Kolon_Ekle("T", 118, "Vergi Dairesi", "FatCariVD", 150, 200, , , , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
 
         DGV1.X_Kolon_Ekle("T", 119, "Yayıncı", "a_yayinevi", 150, 200, , , , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
-        DGV1.X_Kolon_Ekle("T", 120, "Yayın Evi", "a_yazar", 150, 200, , , , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
+        DGV1.X_Kolon_Ekle("T", 120, "Eser Sahibi", "a_yazar", 150, 200, , , , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
 
         DGV1.X_Kolon_Ekle("T", 121, "Kullaıcı Adı", "KullaniciAdi", 150, 200, , , , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
         DGV1.X_Kolon_Ekle("T", 122, "Kay.Tar.", "KayitTarih", 100, 20, , "dd.MM.yyyy", , True, False, Color.WhiteSmoke, Color.DimGray, DataGridViewColumnSortMode.Automatic, Gfont)
