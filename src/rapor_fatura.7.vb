@@ -127,11 +127,12 @@ Partial Public Class rapor_fatura
             End If
 
             YONSTR = "(" & YONSTR & ")"
+            sorgu = sorgu + " AND " & YONSTR
         End If
 
         If CheckBox2.Checked Then
             ' grup to grup4 are not declared in this method. When CheckBox2 is unchecked they are
-            ' not assigned here, and whatever they last held is appended below. XL_Tumu or an
+            ' cleared in the Else branch. XL_Tumu or an
             ' empty group means no condition.
             If SGruplar1.G1.Text = XL_Tumu Or SGruplar1.G1.Text = "" Then
                 grup = ""
@@ -165,6 +166,11 @@ Partial Public Class rapor_fatura
 
             End If
 
+        Else
+            grup = ""
+            grup2 = ""
+            grup3 = ""
+            grup4 = ""
         End If
 
         If CbMs1.X_Secilenler("AD") <> "" Then sorgu = sorgu + " AND (STOK.a_reftip IN(" & CbMs1.X_Secilenler("AD") & "))"
