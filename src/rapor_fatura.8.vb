@@ -231,6 +231,10 @@ Partial Public Class rapor_fatura
                 eyaz.FARE(Me, 0)
                 Exit Sub
             End If
+        Else
+            eyaz.MKUTU("Seçilen Stoklar Bulunamadı, Sipariş Oluşturulamadı.", "T", "Bilgi")
+            eyaz.FARE(Me, 0)
+            Exit Sub
         End If
 
         eyaz.MKUTU(eyaz.TTAR.TARIH & " Tarihli Sipariş Fişi Oluşturuldu. ", "T", "Bilgi")
