@@ -45,11 +45,11 @@ Partial Public Class rapor_karzar
             A1 = A1 + " WHERE (a_mid = 0) AND (a_tur = 1)"
             If SQL_KOS(A1) = False Then Exit Sub
 
-            ' Formulas are moved with no a_tur filter, so every formula row with a_mid = 0 joins
-            ' the new table.
+            ' Formulas are moved with the same a_tur filter, so only the default formula rows of
+            ' this report type join the new table.
             A1 = "" : A1 = "Update " + KUL.tfrm + "maliformul"
             A1 = A1 + " SET a_mid = " + CStr(nid) + ""
-            A1 = A1 + " WHERE(a_mid = 0)"
+            A1 = A1 + " WHERE (a_mid = 0) AND (a_tur = 1)"
             If SQL_KOS(A1) = False Then Exit Sub
             SORU("Dikkat", "İşlem Tamamlandı!!!", "T") : GroupBox3.Visible = False
         Else
