@@ -419,6 +419,11 @@ Partial Public Class rapor_karzar
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
 
+        If K_ID.Text = "" Then
+            SORU("Dikkat", "Lütfen Önce Kaydı Kaydediniz...!!!", "T")
+            Exit Sub
+        End If
+
         GroupBox1.Visible = True
 
         Label8.Text = TextBox2.Text
@@ -541,6 +546,11 @@ Partial Public Class rapor_karzar
         Dim SQL As String = ""
         Dim TB As New DataTable
 
+        If K_ID.Text = "" Then
+            SORU("Dikkat", "Lütfen Önce Kaydı Kaydediniz...!!!", "T")
+            Exit Sub
+        End If
+
         If TextBox5.Text = "" Then
             SORU("Dikkat", "Lütfen Kar / Zarar Kodunu Giriniz...!!!", "T")
             TextBox5.Focus()
@@ -550,7 +560,7 @@ Partial Public Class rapor_karzar
         SQL = ""
         SQL = "SELECT a_id, a_tur, a_islid"
         SQL = SQL & " FROM " & KUL.tfrm & "maliformul"
-        SQL = SQL & " WHERE a_id = " & K_ID.Text & " AND a_tur = 1 AND a_islid = N'" & TextBox5.Tag & "' and a_mid = " & MID & ""
+        SQL = SQL & " WHERE a_id = " & K_ID.Text & " AND a_tur = 1 AND a_islid = N'" & Replace(TextBox5.Text, "'", "''") & "' and a_mid = " & MID & ""
 
         TB = SQL_TABLO(SQL, "T")
 
@@ -582,6 +592,11 @@ Partial Public Class rapor_karzar
         Dim SQL As String = ""
         Dim TB As New DataTable
 
+        If K_ID.Text = "" Then
+            SORU("Dikkat", "Lütfen Önce Kaydı Kaydediniz...!!!", "T")
+            Exit Sub
+        End If
+
         If TextBox5.Text = "" Then
             SORU("Dikkat", "Lütfen Kar  / Zarar Kodunu Giriniz...!!!", "T")
             TextBox5.Focus()
@@ -591,7 +606,7 @@ Partial Public Class rapor_karzar
         SQL = ""
         SQL = "SELECT a_id, a_tur, a_islid"
         SQL = SQL & " FROM " & KUL.tfrm & "maliformul"
-        SQL = SQL & " WHERE a_id = " & K_ID.Text & " AND a_tur = 1 AND a_islid = N'" & TextBox5.Tag & "' and a_mid = " & MID & ""
+        SQL = SQL & " WHERE a_id = " & K_ID.Text & " AND a_tur = 1 AND a_islid = N'" & Replace(TextBox5.Text, "'", "''") & "' and a_mid = " & MID & ""
 
         TB = SQL_TABLO(SQL, "T")
 
@@ -646,6 +661,8 @@ Partial Public Class rapor_karzar
         TextBox2.Text = ""
         TextBox3.Text = ""
         K_ID.Text = ""
+        KKON.Text = X_YENI_KAYIT
+        KKON.ForeColor = Color.Green
 
     End Sub
 
