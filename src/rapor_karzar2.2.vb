@@ -141,7 +141,7 @@ Partial Public Class rapor_karzar2
             SORGU &= " ( a_id,   a_adi, a_btarih, a_starih)"
             ' The name is quote-doubled like the search text. Both dates go through TTAR.TR2UK
             ' before being placed in the statement.
-            SORGU &= " VALUES (" & EBID & ",  '" & Replace(TextBox2.Text, "'", "''") & "','" & TTAR.TR2UK(TbTarih1.TextBox1.Text) & "','" & TTAR.TR2UK(TbTarih2.TextBox1.Text) & "' )"
+            SORGU &= " VALUES (" & EBID & ",  N'" & Replace(TextBox2.Text, "'", "''") & "','" & TTAR.TR2UK(TbTarih1.TextBox1.Text) & "','" & TTAR.TR2UK(TbTarih2.TextBox1.Text) & "' )"
             If SQL_KOS(SORGU) Then
                 ' Tag, Text and colour are switched together to the saved state; goster reads Text
                 ' and this method reads Tag, so setting only one would leave them disagreeing.
