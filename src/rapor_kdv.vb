@@ -107,6 +107,7 @@ Public Class rapor_kdv
 
         VTABLO1 = SQL_TABLO(vsor, "T", False, False, False)
         ListBox1.Items.Clear()
+        DTD.Rows.Clear()
         For SAY1 = 0 To VTABLO1.Rows.Count - 1
 
             ' For each rate the purchase block is listed before the sales block.
@@ -146,10 +147,9 @@ Public Class rapor_kdv
                         ' feed the general totals below.
                         ALMATRAHKDV(SAY, 1) += kurus(NULD(VTABLO2, 0, "Matrah") - NULD(VTABLO2, 0, "Kdv"), 2)
                         ALMATRAHKDV(SAY, 2) += kurus(NULD(VTABLO2, 0, "Kdv"), 2)
-                        ' s_matrah and s_kdv are running totals for this rate, so each DTD row
-                        ' holds the sum from Ocak up to that month, not the month alone. With a
-                        ' base of 100 in Ocak and 50 in Şubat, the Şubat row holds 150.
-                        DTD.Rows.Add("AL", KDV, AYLISTE(SAY), s_matrah, s_kdv)
+                        ' s_matrah and s_kdv are running totals for this rate, while each DTD row
+                        ' holds the amounts of that month alone.
+                        DTD.Rows.Add("AL", KDV, AYLISTE(SAY), kurus(NULD(VTABLO2, 0, "Matrah") - NULD(VTABLO2, 0, "Kdv"), 2), kurus(NULD(VTABLO2, 0, "Kdv"), 2))
 
                     Else
                         satir = ""
@@ -227,7 +227,7 @@ Public Class rapor_kdv
                         s_kdv += kurus(NULD(VTABLO2, 0, "Kdv"), 2)
                         SATMATRAHKDV(SAY, 1) += kurus(NULD(VTABLO2, 0, "Matrah") - NULD(VTABLO2, 0, "Kdv"), 2)
                         SATMATRAHKDV(SAY, 2) += kurus(NULD(VTABLO2, 0, "Kdv"), 2)
-                        DTD.Rows.Add("SAT", KDV, AYLISTE(SAY), s_matrah, s_kdv)
+                        DTD.Rows.Add("SAT", KDV, AYLISTE(SAY), kurus(NULD(VTABLO2, 0, "Matrah") - NULD(VTABLO2, 0, "Kdv"), 2), kurus(NULD(VTABLO2, 0, "Kdv"), 2))
 
                     Else
                         satir = ""
