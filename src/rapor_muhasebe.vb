@@ -1014,7 +1014,7 @@ Public Class rapor_muhasebe
                         DTM.Rows(DTM.Rows.Count - 1)("a_tur") = NULN(DT, x, "a_tur")
                         DTM.Rows(DTM.Rows.Count - 1)("a_id") = NULN(DT, x, "a_id")
                         DTM.Rows(DTM.Rows.Count - 1)("a_tarih") = NULA(DT, x, "a_tarih")
-                        DTM.Rows(DTM.Rows.Count - 1)("tur") = NULA(DT, x, "a_tur")
+                        DTM.Rows(DTM.Rows.Count - 1)("tur") = NULA(DT, x, "tur")
                         DTM.Rows(DTM.Rows.Count - 1)("kod") = NULA(DT, x, "kod")
                         DTM.Rows(DTM.Rows.Count - 1)("hadi") = NULA(DT, x, "hadi")
                         DTM.Rows(DTM.Rows.Count - 1)("a_ack") = NULA(DT, x, "a_ack")
