@@ -65,14 +65,14 @@ Public Class rapor_norbevo
             YAZI = YAZI & Yasla(NULA(TABLO, i, "a_kalan"), 10, "SAG") & " "
             ' Format uses the current culture's separators; for example, 1234.5 gives "1,234.50"
             ' under en-US.
-            YAZI = YAZI & Yasla(Format(NULD(TABLO, i, "a_afiyat"), "###,##0.00"), 11, "SAG") & " "
+            YAZI = YAZI & Yasla(Format(NULD(TABLO, i, "a_afiyat"), "###,##0.00"), 12, "SAG") & " "
             YAZI = YAZI & Yasla(Format(NULD(TABLO, i, "Deger"), "###,##0.00"), 16, "SAG") & " "
             ListBox1.Items.Add(YAZI)
             ' A page holds 60 data rows, then a control character and a repeated header start the
             ' next page.
             If YC = 60 Then
                 YC = 0
-                ListBox1.Items.Add(Chr(15))
+                ListBox1.Items.Add(Chr(12))
                 ListBox1.Items.Add("")
                 YAZI = "                         STOK ENVANTER RAPORU                                                       "
                 ListBox1.Items.Add(YAZI)
@@ -95,8 +95,8 @@ Public Class rapor_norbevo
         Dim veri As String
         For i = 0 To ListBox1.Items.Count - 1
             veri = ListBox1.Items(i)
-            ' Chr(15) goes before every line, so the file has two lines for each list item.
-            PrintLine(1, Chr(15))
+            ' Chr(15) goes before every line, on the same line as the list item.
+            Print(1, Chr(15))
             PrintLine(1, TURK(veri, 1))
         Next
         ' The file must be closed before yaz.bat runs, or its last lines may not be written yet.
