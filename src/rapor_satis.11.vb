@@ -101,10 +101,10 @@ Partial Public Class rapor_satis
         fatursor = fatursor & "dbo." & KUL.tper & "stkhdet.a_tur IN(12,13) "
         fatursor = fatursor & ")"
         For x = 0 To DT.Rows.Count - 1
-            DT.Rows(x)("Yuzde_Tut") = 100 * NULD(DT, x, "toplam") / topl_Tut
-            DT.Rows(x)("Yuzde_Mik") = 100 * NULD(DT, x, "mik") / Topl_Mik
-            DT1.Rows(x)("Yuzde_Tut") = 100 * NULD(DT, x, "toplam") / topl_Tut
-            DT1.Rows(x)("Yuzde_Mik") = 100 * NULD(DT, x, "mik") / Topl_Mik
+            DT.Rows(x)("Yuzde_Tut") = If(topl_Tut = 0, 0.0, 100 * NULD(DT, x, "toplam") / topl_Tut)
+            DT.Rows(x)("Yuzde_Mik") = If(Topl_Mik = 0, 0.0, 100 * NULD(DT, x, "mik") / Topl_Mik)
+            DT1.Rows(x)("Yuzde_Tut") = If(topl_Tut = 0, 0.0, 100 * NULD(DT, x, "toplam") / topl_Tut)
+            DT1.Rows(x)("Yuzde_Mik") = If(Topl_Mik = 0, 0.0, 100 * NULD(DT, x, "mik") / Topl_Mik)
             st_grup1 = " AND (" & KUL.tfrm & "stok.a_grup1 =N'" & NULA(DT, x, "a_grup1").Replace("'", "''") & "')"
             st_grup2 = " AND (" & KUL.tfrm & "stok.a_grup2 =N'" & NULA(DT, x, "a_grup2").Replace("'", "''") & "')"
             st_grup3 = " AND (" & KUL.tfrm & "stok.a_grup3 =N'" & NULA(DT, x, "a_grup3").Replace("'", "''") & "')"
