@@ -152,8 +152,6 @@ Partial Public Class rapor_satis
         TbTarih1.TextBox1.Text = TTAR.TARIH()
         TbTarih2.TextBox1.Text = TTAR.TARIH()
 
-        ComboBox4.Text = Sozlukde_Bul("Günlük Satışlar", L_LISAN)
-
         ComboBox2.Text = Sozlukde_Bul("Stok Koduna Göre", L_LISAN)
 
         ComboBox10.Items.Clear()
@@ -213,7 +211,7 @@ Partial Public Class rapor_satis
 
         Sql = ""
 
-        Sql = "SELECT StkhMas.a_bno, StkhMas.a_tarih, Stok.a_kod, Stok.a_adi, Stok.a_birim, SUM(StkhDet.a_mik) AS a_mik, SUM(StkhDet.a_brmfiy) AS a_brmfiy, SUM(StkhDet.a_kdvtut) "
+        Sql = "SELECT StkhMas.a_bno, StkhMas.a_tarih, Stok.a_kod, Stok.a_adi, Stok.a_birim, SUM(StkhDet.a_mik) AS a_mik, AVG(StkhDet.a_brmfiy) AS a_brmfiy, SUM(StkhDet.a_kdvtut) "
         Sql = Sql & " AS a_kdv, SUM(StkhDet.a_isktut) AS a_isktut, SUM(StkhDet.a_tutar) AS a_tutar, Banka.a_kod AS bankakod, Banka.a_adi AS banka, N'" & Replace(KUL.FIRAD & "", "'", "''") & "' AS firma, "
         Sql = Sql & " N'" & Replace(TbTarih1.TextBox1.Text & "", "'", "''") & "' AS itar, N'" & Replace(TbTarih2.TextBox1.Text & "", "'", "''") & "' AS star,  "
         Sql = Sql & " FaturaKapat.a_evrak AS tur, FaturaKapat.a_etur AS turkod"
