@@ -132,7 +132,7 @@ Partial Public Class rapor_satis
             Case Sozlukde_Bul("Stok Adına Göre", L_LISAN)
                 sirala = " ORDER BY stok.a_adi"
             Case Sozlukde_Bul("Stok Barkoduna Göre", L_LISAN)
-                sirala = " ORDER BY stok.a_barkod"
+                sirala = " ORDER BY MAX(stok.a_barkod)"
             Case Sozlukde_Bul("Saat", L_LISAN)
                 sirala = ""
             Case Else
@@ -211,7 +211,7 @@ Partial Public Class rapor_satis
         sql_deyim$ &= " stkhdet.a_id, stkhdet.a_tarih, "
         sql_deyim$ &= " CASE " & "stok." & mfiyat & " WHEN 0 THEN  100 ELSE ((stkhdet.a_tutar - stkhdet.a_kdvtut) * 100) / (" & "stok." & mfiyat & " * stkhdet.a_mik) - 100 END, "
         sql_deyim$ &= " (stkhdet.a_tutar - stkhdet.a_kdvtut) - " & "stok." & mfiyat & " * stkhdet.a_mik"
-        sql_deyim$ &= " ORDER BY stok.a_kod"
+        sql_deyim$ &= sirala
 
         PERSONEL30 = SQL_TABLO(sql_deyim$, "VERI", True, True, True)
         fr_ac = New FR_Goster
