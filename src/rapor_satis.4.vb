@@ -206,6 +206,10 @@ Partial Public Class rapor_satis
         ' Returns are chosen by this fixed type list instead of the document types picked in
         ' CbM_Belge.
         sql_iade &= " AND (SHD.a_fattur IN (12,13,88))"
+        If CbMs1.X_Secilenler("AD") <> "" Then
+            sql_iade &= " AND (STK.a_reftip IN(" & CbMs1.X_Secilenler("AD") & "))"
+        End If
+        sql_iade &= " " & sql_depo
 
         sql_iade &= " " & filtre1
         sql_iade &= " " & filtre2
@@ -218,24 +222,24 @@ Partial Public Class rapor_satis
         dt_iade = SQL_TABLO(sql_iade, "VERI", True, True, True)
         Dim secim() As DataRow
         For i As Integer = 0 To dt_iade.Rows.Count - 1
-            ' Rows are matched by stock id alone, although both queries group per stock and
-            ' warehouse. The first sales row with that stock takes the return totals, and each
-            ' matching return row assigns rather than adds.
-            secim = SL_TUTAR.Select("a_stok_id =" & NULN(dt_iade, i, "a_stok_id"))
+            ' Rows are matched by stock id and warehouse, as both queries group per stock and
+            ' warehouse. The first matching sales row takes the return totals, and each
+            ' matching return row adds to them.
+            secim = SL_TUTAR.Select("a_stok_id =" & NULN(dt_iade, i, "a_stok_id") & " AND a_ambar_id =" & NULN(dt_iade, i, "a_ambar_id"))
             If secim.Length <> 0 Then
                 Dim satir As Integer = SL_TUTAR.Rows.IndexOf(secim(0))
-                SL_TUTAR.Rows(satir)("IadeMiktar") = NULD(dt_iade, i, "Miktar")
-                SL_TUTAR.Rows(satir)("IadeKdv") = NULD(dt_iade, i, "Kdv")
-                SL_TUTAR.Rows(satir)("IadeIskonto") = NULD(dt_iade, i, "Iskonto")
-                SL_TUTAR.Rows(satir)("IadeTutar") = NULD(dt_iade, i, "Tutar")
+                SL_TUTAR.Rows(satir)("IadeMiktar") = NULD(SL_TUTAR, satir, "IadeMiktar") + NULD(dt_iade, i, "Miktar")
+                SL_TUTAR.Rows(satir)("IadeKdv") = NULD(SL_TUTAR, satir, "IadeKdv") + NULD(dt_iade, i, "Kdv")
+                SL_TUTAR.Rows(satir)("IadeIskonto") = NULD(SL_TUTAR, satir, "IadeIskonto") + NULD(dt_iade, i, "Iskonto")
+                SL_TUTAR.Rows(satir)("IadeTutar") = NULD(SL_TUTAR, satir, "IadeTutar") + NULD(dt_iade, i, "Tutar")
 
                 ' This writes at the row index found in SL_TUTAR, so both tables must hold the
                 ' same rows in the same order. Any filtering or sorting of one table before this
                 ' loop would misplace the return values.
-                SL_TUTAR_2.Rows(satir)("IadeMiktar") = NULD(dt_iade, i, "Miktar")
-                SL_TUTAR_2.Rows(satir)("IadeKdv") = NULD(dt_iade, i, "Kdv")
-                SL_TUTAR_2.Rows(satir)("IadeIskonto") = NULD(dt_iade, i, "Iskonto")
-                SL_TUTAR_2.Rows(satir)("IadeTutar") = NULD(dt_iade, i, "Tutar")
+                SL_TUTAR_2.Rows(satir)("IadeMiktar") = NULD(SL_TUTAR_2, satir, "IadeMiktar") + NULD(dt_iade, i, "Miktar")
+                SL_TUTAR_2.Rows(satir)("IadeKdv") = NULD(SL_TUTAR_2, satir, "IadeKdv") + NULD(dt_iade, i, "Kdv")
+                SL_TUTAR_2.Rows(satir)("IadeIskonto") = NULD(SL_TUTAR_2, satir, "IadeIskonto") + NULD(dt_iade, i, "Iskonto")
+                SL_TUTAR_2.Rows(satir)("IadeTutar") = NULD(SL_TUTAR_2, satir, "IadeTutar") + NULD(dt_iade, i, "Tutar")
             Else
 
                 ' This is a stock that has returns but no sales in range. Only the listed columns
