@@ -167,7 +167,7 @@ Partial Public Class rapor_satis
         Select Case ComboBox2.Text
             Case Sozlukde_Bul("Stok Koduna Göre", L_LISAN) : siralama = " ORDER BY " & KUL.tfrm & "stok.a_kod"
             Case Sozlukde_Bul("Stok Adına Göre", L_LISAN) : siralama = " ORDER BY " & KUL.tfrm & "stok.a_adi"
-            Case Sozlukde_Bul("Stok Barkoduna Göre", L_LISAN) : siralama = " ORDER BY " & KUL.tfrm & "stok.a_barkod"
+            Case Sozlukde_Bul("Stok Barkoduna Göre", L_LISAN) : siralama = " ORDER BY MAX(" & KUL.tfrm & "stok.a_barkod)"
             Case Sozlukde_Bul("Eser Sahibi", L_LISAN) : siralama = " ORDER BY " & KUL.tfrm & "yazar.a_adi"
             Case Sozlukde_Bul("Yayınlayan", L_LISAN) : siralama = " ORDER BY " & KUL.tfrm & "yayinevi.a_adi"
             Case Sozlukde_Bul("Saat", L_LISAN) : siralama = ""
