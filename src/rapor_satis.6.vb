@@ -106,7 +106,7 @@ Partial Public Class rapor_satis
         KOMUT = KOMUT & " S.a_xboy, S.a_xyuk, S.a_xagir, S.a_xrenk, S.a_xursur,    S.a_maagort,   S.a_maagorttar,"
         ' Company, dates and warehouse names are repeated on every row for the report header.
         ' Commas in the warehouse list become hyphens, so "A,B" prints as "A-B".
-        KOMUT = KOMUT & " N'" & KUL.FIRAD & "' as firma, N'" & Replace(TbTarih1.TextBox1.Text, "'", "''") & "' as btar, N'" & Replace(TbTarih2.TextBox1.Text, "'", "''") & "' as star, N'" & TIRNAK_TEM(CbM_Depo.X_Secilenler("AD")).Replace(",", "-") & "' as depo"
+        KOMUT = KOMUT & " N'" & Replace(KUL.FIRAD, "'", "''") & "' as firma, N'" & Replace(TbTarih1.TextBox1.Text, "'", "''") & "' as btar, N'" & Replace(TbTarih2.TextBox1.Text, "'", "''") & "' as star, N'" & TIRNAK_TEM(CbM_Depo.X_Secilenler("AD")).Replace(",", "-") & "' as depo"
         KOMUT = KOMUT & " FROM         "
         KOMUT = KOMUT & " " & KUL.tfrm & "g_stok AS GS INNER JOIN"
         KOMUT = KOMUT & " " & KUL.tfrm & "stok AS S ON GS.a_id = S.a_id"
