@@ -96,7 +96,7 @@ Partial Public Class rapor_satis
         Sql = Sql & " ORDER BY a_id "
         TAHLAR = SQL_TABLO(Sql, "VERI", True, True, True)
         For ix = 0 To TAHLAR.Rows.Count - 1
-            If ix + 1 < 5 Then
+            If ix + 1 <= 5 Then
                 Bankalar(ix + 1) = NULN(TAHLAR, ix, "a_id")
             End If
         Next
