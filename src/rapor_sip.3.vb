@@ -59,12 +59,12 @@ Partial Public Class rapor_sip
 
         CikisLbl = CbMs1.X_Secilenler("ID")
         If CikisLbl <> "" Then
-            CikisLbl = " AND (a_tur IN (" & CikisLbl & ") "
+            CikisLbl = " AND (a_tur IN (" & CikisLbl & ")) "
         End If
 
         CikisTur = CbMs2.X_Secilenler("ID")
         If CikisTur <> "" Then
-            CikisTur = " AND (a_tur IN (" & CikisTur & ") "
+            CikisTur = " AND (a_tur IN (" & CikisTur & ")) "
         End If
 
         If ComboBox4.Text = Sozlukde_Bul("Alınan Siparişler Kapanan Detaylı", L_LISAN) Then
@@ -246,13 +246,13 @@ Partial Public Class rapor_sip
         'Giris toplam  stok  cari bazında
         SQL += "       (SELECT        a_cari_id AS G_Cari, a_stok_id AS G_Stok, SUM(a_mik) AS G_Top"
         SQL += "         FROM            " & KUL.tper & "stkhdet AS SHDG"
-        SQL += "         WHERE        (a_tarih Between '" & TbTarih3.TarihUk & "' and '" & TbTarih4.TarihUk & "') " & CikisTur & ") "
+        SQL += "         WHERE        (a_tarih Between '" & TbTarih3.TarihUk & "' and '" & TbTarih4.TarihUk & "') " & CikisTur & " "
         SQL += "         GROUP BY a_cari_id, a_stok_id) AS Giris ON D.a_cari_id = Giris.G_Cari AND D.a_stok_id = Giris.G_Stok LEFT OUTER JOIN"
 
         'Cikis toplam  stok  cari bazında
         SQL += "       (SELECT        a_cari_id AS C_Cari, a_stok_id AS C_Stok, SUM(a_mik) AS C_Top"
         SQL += "         FROM            " & KUL.tper & "stkhdet AS SHDC"
-        SQL += "         WHERE        (a_tarih Between '" & TbTarih3.TarihUk & "' and '" & TbTarih4.TarihUk & "') " & CikisLbl & ") "
+        SQL += "         WHERE        (a_tarih Between '" & TbTarih3.TarihUk & "' and '" & TbTarih4.TarihUk & "') " & CikisLbl & " "
         SQL += "         GROUP BY a_cari_id, a_stok_id) AS Cikis ON D.a_stok_id = Cikis.C_Stok AND D.a_cari_id = Cikis.C_Cari LEFT OUTER JOIN"
 
         SQL += "   " & KUL.tfrm & "yayinevi AS Y ON S.a_yayinevi = Y.a_id LEFT OUTER JOIN"
