@@ -32,9 +32,9 @@ Partial Public Class rapor_stok
     ''' </summary>
     Private Sub ComboBox4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox4.SelectedIndexChanged
         ' SGruplar1 and Label11 are not part of this reset, so a case that does not set them keeps
-        ' whatever the previous report left. For SGruplar1 that happens in Satış Kar/Zarar Raporu,
-        ' the two price cases and Stok Ekstra Raporu. For Label11 it happens in Satış Kar/Zarar
-        ' Raporu, Stok Ekstra Raporu and Stok Sayım Raporu.
+        ' whatever the previous report left. For SGruplar1 that happens in the two price cases and
+        ' Stok Ekstra Raporu. For Label11 it happens in Satış Kar/Zarar Raporu and Stok Sayım
+        ' Raporu.
         TbTarih1.Enabled = False
         TbTarih2.Enabled = False
         CBM_Depo.Enabled = False
@@ -76,6 +76,7 @@ Partial Public Class rapor_stok
                 ' ComboBox7 is enabled here without a preset text, so it keeps whatever was chosen
                 ' last. CBM_Depo and TextBox12 stay off from the reset.
                 ComboBox7.Enabled = True
+                SGruplar1.Enabled = False
                 TextBox2.Enabled = True
                 TextBox3.Enabled = True
                 Button5.Enabled = True
@@ -764,6 +765,7 @@ Partial Public Class rapor_stok
                 YAZAR.Enabled = False
                 YAYINCI.Enabled = False
                 TextBox1.Enabled = True
+                Label11.Text = ""
             ' Only the dates, warehouse and SGruplar1 are on, and every other filter is explicitly
             ' off. CheckBox1 is left unticked even though SGruplar1 is enabled, unlike every other
             ' case that enables SGruplar1.
