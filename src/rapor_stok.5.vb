@@ -176,6 +176,7 @@ Partial Public Class rapor_stok
 
         Tablo1 = SQL_TABLO(SORGU, "T", False, False, False)
         ' One connection is opened for all procedure calls and closed after the loop.
+        Try
         sqlConnection1.Open()
         For i = 0 To Tablo1.Rows.Count - 1
             Dim maliyt, KAR, OKAR As Double
@@ -212,8 +213,10 @@ Partial Public Class rapor_stok
                 Tablo1.Rows(i)("a_okar") = 100
             End If
         Next i
+        Finally
         sqlConnection1.Close()
         FARE(Me, 0)
+        End Try
 
         Dim sform As New FR_Goster
 
