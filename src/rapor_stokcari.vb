@@ -192,8 +192,8 @@ Public Class rapor_stokcari
         ' differences equals the difference of the sums.
         SQL += " SUM(SATMiktar - SATIADEMiktar ) AS S_Net_Miktar  ,"
         SQL += " SUM(SATTutar - SATIADETutar) AS S_Net_Tutar , "
-        SQL += " SUM(ALMiktar - ALIADEMiktar) AS Al_Net_Miktar ,"
-        SQL += " SUM(ALTutar - ALIADETutar) AS Al_Net_Tutar,"
+        SQL += " SUM(ALMiktar - ALIADEMiktar) AS A_Net_Miktar ,"
+        SQL += " SUM(ALTutar - ALIADETutar) AS A_Net_Tutar,"
         SQL += " Yazar_Adi,"
         SQL += " Yayin_Evi"
         SQL += " FROM "
@@ -271,8 +271,8 @@ Public Class rapor_stokcari
         SQL += "Cari_Kod, Cari_Adi , Cari_Tel ,Cari_GSM, Yazar_Adi, Yayin_Evi, Cari_Tur, Cari_Grup "
         ' Table names in the query use placeholder prefixes that are swapped for the user's
         ' prefixes here. Any table added to the query must use these placeholders.
-        SQL = Replace(SQL, "tbl_001_", KUL.tfrm)
         SQL = Replace(SQL, "tbl_001_01_", KUL.tper)
+        SQL = Replace(SQL, "tbl_001_", KUL.tfrm)
 
         DAT = eyazdll4.SQL_TABLO(SQL, "TABLO", False, False, False)
         XGrid1.DataSource = DAT
@@ -321,9 +321,9 @@ Public Class rapor_stokcari
                 SQL = ""
                 SQL = "INSERT INTO tbl_smsgon"
                 SQL += " (a_kulid, a_kod, a_adi, a_gsm)"
-                ' Val keeps digits and ignores spaces, but stops at the first other character. For
-                ' example, "0532 123 45 67" is stored as 5321234567.
-                SQL += " VALUES (" & KUL.KOD & ", N'" & Replace(XGrid1.X_NULA(SAY, "Cari_Kod"), "'", "''") & "', N'" & Replace(XGrid1.X_NULA(SAY, "Cari_Adi"), "'", "''") & "', N'" & Val(XGrid1.X_NULA(SAY, "Cari_Gsm")) & "')"
+                ' Only the digits are kept. For
+                ' example, "0532 123 45 67" is stored as 05321234567.
+                SQL += " VALUES (" & KUL.KOD & ", N'" & Replace(XGrid1.X_NULA(SAY, "Cari_Kod"), "'", "''") & "', N'" & Replace(XGrid1.X_NULA(SAY, "Cari_Adi"), "'", "''") & "', N'" & New String(CStr(XGrid1.X_NULA(SAY, "Cari_Gsm")).Where(Function(c As Char) c >= "0"c AndAlso c <= "9"c).ToArray()) & "')"
 
                 eyazdll4.SQL_KOS(SQL)
             End If
@@ -516,13 +516,13 @@ Public Class rapor_stokcari
                     Select Case Val(ComboBox4.Text)
                         Case 33
                             Sipsatir.Islem_Birim_Fiyati = SB.SKART.S06_sfiyat
-                            Sipsatir.Islem_Birim_Miktari = XGrid1.X_NULD(SAY, "T_Miktar")
+                            Sipsatir.Islem_Birim_Miktari = XGrid1.X_NULD(SAY, "S_Net_Miktar")
                             Sipsatir.Islem_Birimi = SB.SKART.S03_birim
                             Sipsatir.Kdv_Orani = SB.SKART.S08_sakdvor
 
                         Case 34
                             Sipsatir.Islem_Birim_Fiyati = SB.SKART.S05_afiyat
-                            Sipsatir.Islem_Birim_Miktari = XGrid1.X_NULD(SAY, "T_Miktar")
+                            Sipsatir.Islem_Birim_Miktari = XGrid1.X_NULD(SAY, "A_Net_Miktar")
                             Sipsatir.Islem_Birimi = SB.SKART.S03_birim
                             Sipsatir.Kdv_Orani = SB.SKART.S07_alkdvor
                     End Select
