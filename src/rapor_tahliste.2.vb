@@ -50,7 +50,7 @@ Partial Public Class rapor_tahliste
             If dt.Rows.Count > 0 Then
                 For s = 0 To dt.Rows.Count - 1
                     tarih = NULA(dt, s, "a_tarih")
-                    tarih1 = NULA(dt, s, "a_vadetarihi")
+                    If NULA(dt, s, "a_vadetarihi") = "" Then tarih1 = KUL.btar Else tarih1 = NULA(dt, s, "a_vadetarihi")
                     ' This is the number of days from the document date to TTAR.TARIH, and it is
                     ' the value the day range is tested against.
                     farkgun = DateDiff("d", tarih, TTAR.TARIH)
@@ -95,7 +95,7 @@ Partial Public Class rapor_tahliste
             sql += " WHERE (a_cari_id = " & cari & ")" & " AND (a_tur = 23) AND (a_gc = N'C')" & " AND (a_yer = N'CARI' "
             If CheckBox7.Checked Then sql += " or a_yer = N'CARI-VİRMAN' "
             If CheckBox1.Checked Then sql += " or a_yer = N'KASA' "
-            If CheckBox2.Checked Then sql += " or a_yer = N'ÇEK GİRİŞİ' or a_yer = N'CEKSENET'"
+            If CheckBox2.Checked Then sql += " or a_yer = N'ÇEK GİRİŞİ' or a_yer = N'CEKSENET' or a_yer=N'ÇSBORDRO' "
             If CheckBox3.Checked Then sql += " or a_yer = N'BANKA' "
             If CheckBox5.Checked Then sql += " or a_yer = N'CARI-DEVİR' "
             sql += ")"
