@@ -118,12 +118,14 @@ Partial Public Class rapor_tahliste
                     key(2) = 0
                     kalant = 0
                     ort = 0
-                    sql = ""
-                    sql = "Update tbl_gaytahsilatliste"
-                    sql = sql & " SET a_gecgun = " & (gtoplam / gtoplam2) & ""
-                    sql = sql & " WHERE (a_user = " & KUL.KOD & ") AND (a_cari_id = " & cari0 & ")"
+                    If gtoplam2 <> 0 Then
+                        sql = ""
+                        sql = "Update tbl_gaytahsilatliste"
+                        sql = sql & " SET a_gecgun = " & (gtoplam / gtoplam2) & ""
+                        sql = sql & " WHERE (a_user = " & KUL.KOD & ") AND (a_cari_id = " & cari0 & ")"
 
-                    SQL_KOS(sql, False)
+                        SQL_KOS(sql, False)
+                    End If
                     gtoplam = 0
                     gtoplam2 = 0
                 End If
@@ -164,7 +166,8 @@ Partial Public Class rapor_tahliste
                     End If
 
                     sql = ""
-                    sql = "INSERT INTO tbl_gaytahsilatliste"
+                    sql = "IF NOT EXISTS (SELECT * FROM tbl_gaytahsilatliste WHERE (a_user = " & KUL.KOD & ") AND (a_cari_id = " & cari & ") AND (a_yil = " & yil & "))"
+                    sql = sql & " INSERT INTO tbl_gaytahsilatliste"
                     sql = sql & " (a_user, a_cari_id, a_yil)"
                     sql = sql & " VALUES(" & KUL.KOD & ", " & cari & ", " & yil & ")"
 
@@ -175,7 +178,7 @@ Partial Public Class rapor_tahliste
                             sql = ""
                             sql = "Update tbl_gaytahsilatliste"
                             sql = sql & " SET " _
-                                & " a_gectuttop = " & tut & ", a_gecodenetop = " & ode & ", a_geckalantop = " _
+                                & " a_gectuttop = ISNULL(a_gectuttop, 0) + " & tut & ", a_gecodenetop = ISNULL(a_gecodenetop, 0) + " & ode & ", a_geckalantop = " _
                                 & ort & ", a_gecgun = " & gtoplam & ""
                             sql = sql & " WHERE (a_user = " & KUL.KOD & ") AND (a_cari_id = " & cari & ") AND (a_yil = " & yil & ")"
 
@@ -184,7 +187,7 @@ Partial Public Class rapor_tahliste
                             sql = ""
                             sql = "Update tbl_gaytahsilatliste"
                             sql = sql & " SET " _
-                                & " a_sonratuttop = " & tut & ", a_sonraodenetop = " & ode & ", a_sonrakalantop = " _
+                                & " a_sonratuttop = ISNULL(a_sonratuttop, 0) + " & tut & ", a_sonraodenetop = ISNULL(a_sonraodenetop, 0) + " & ode & ", a_sonrakalantop = " _
                                 & kalant & ""
                             sql = sql & " WHERE (a_user = " & KUL.KOD & ") AND (a_cari_id = " & cari & ") AND (a_yil = " & yil & ")"
 
@@ -193,7 +196,7 @@ Partial Public Class rapor_tahliste
                             sql = ""
                             sql = "Update tbl_gaytahsilatliste"
                             sql = sql & " SET " _
-                                & " a_tuttop" & ki1 & " = " & tut & ", a_odenetop" & ki1 & " = " & ode & ", a_kalantop" & ki1 _
+                                & " a_tuttop" & ki1 & " = ISNULL(a_tuttop" & ki1 & ", 0) + " & tut & ", a_odenetop" & ki1 & " = ISNULL(a_odenetop" & ki1 & ", 0) + " & ode & ", a_kalantop" & ki1 _
                                 & " = " & key(ki1) & ""
                             sql = sql & " WHERE (a_user = " & KUL.KOD & ") AND (a_cari_id = " & cari & ") AND (a_yil = " & yil & ")"
 
@@ -203,6 +206,15 @@ Partial Public Class rapor_tahliste
                 End If
 
             Next
+
+            If gtoplam2 <> 0 Then
+                sql = ""
+                sql = "Update tbl_gaytahsilatliste"
+                sql = sql & " SET a_gecgun = " & (gtoplam / gtoplam2) & ""
+                sql = sql & " WHERE (a_user = " & KUL.KOD & ") AND (a_cari_id = " & cari0 & ")"
+
+                SQL_KOS(sql, False)
+            End If
 
             sql = ""
 
@@ -228,8 +240,8 @@ Partial Public Class rapor_tahliste
             sql = sql & " " & KUL.tfrm & "cari ON tbl_gaytahsilatliste.a_cari_id = " & KUL.tfrm & "cari.a_id"
 
 
-            ' yil is whatever the last processed row left it as.
-            sql = sql & " WHERE(tbl_gaytahsilatliste.a_user = " & KUL.KOD & ") AND (a_yil = " & yil & ")"
+            ' No stored year is earlier than yil1, the report date's year.
+            sql = sql & " WHERE(tbl_gaytahsilatliste.a_user = " & KUL.KOD & ") AND (a_yil >= " & yil1 & ")"
 
             ' If neither sort option matches, no ORDER BY is added.
             If ComboBox4.Text = Sozlukde_Bul("Cari Kodu", L_LISAN) Then
