@@ -29,6 +29,7 @@ Partial Public Class rapor_tahliste
         Dim Y1 As Int64
         Dim tablo1 As DataTable = New DataTable
         eyil = Year(eyazdll4.TTAR.TAR)
+        If ComboBox2.Text = Sozlukde_Bul("Tarih", L_LISAN) Then eyil = Year(Ttextbox1.TextBox1.Text)
         SQLTXT = ""
         ' Rows are keyed by a_user, and only the current user's rows are cleared before the
         ' list is rebuilt.
@@ -63,20 +64,20 @@ Partial Public Class rapor_tahliste
                         yil = Year(eyazdll4.TTAR.TAR)
                     End If
                 End If
-                ' Groups from any year before the system date's year are folded into that
-                ' year's row with month 0. That sends them to the earlier totals instead of a
-                ' month column.
+                ' Groups from any year before the chosen date's year in date mode, otherwise the
+                ' system date's year, are folded into that year's row with month 0. That sends
+                ' them to the earlier totals instead of a month column.
                 If yil < eyil Then
                     yil = eyil
                     AYNO = 0
                 End If
 
                 SQLTXT = ""
-                SQLTXT = "INSERT INTO tbl_gaytahsilatliste"
+                SQLTXT = "IF NOT EXISTS (SELECT a_cari_id FROM tbl_gaytahsilatliste WHERE (a_user = " & KUL.KOD & ") AND (a_cari_id = " & carID & ") AND (a_yil = " & yil & ")) INSERT INTO tbl_gaytahsilatliste"
                 SQLTXT = SQLTXT & " (a_user, a_cari_id, a_yil)"
-                ' One row is inserted per grouped row, so a customer with several months in
-                ' one year gets several rows with the same user, customer and year. The update
-                ' below writes to all of them.
+                ' A row is inserted only when the user, customer and year have none yet, so a
+                ' customer with several months in one year shares one row. The update
+                ' below writes to it.
                 SQLTXT = SQLTXT & " VALUES(" & KUL.KOD & ", " & carID & ", " & yil & ")"
                 SQL_KOS(SQLTXT, False)
 
@@ -85,7 +86,7 @@ Partial Public Class rapor_tahliste
                 If AYNO = 0 Then
                     SQLTXT = ""
                     SQLTXT = "Update tbl_gaytahsilatliste"
-                    SQLTXT = SQLTXT & " SET  a_gectuttop = " & TUT & ", a_gecodenetop = " & ODE & ", a_geckalantop = " & KAL & ""
+                    SQLTXT = SQLTXT & " SET  a_gectuttop = ISNULL(a_gectuttop, 0) + " & TUT & ", a_gecodenetop = ISNULL(a_gecodenetop, 0) + " & ODE & ", a_geckalantop = ISNULL(a_geckalantop, 0) + " & KAL & ""
                     SQLTXT = SQLTXT & " WHERE (a_user = " & KUL.KOD & ") AND (a_cari_id = " & carID & ") AND (a_yil = " & yil & ")"
                     SQL_KOS(SQLTXT)
                 Else
@@ -214,7 +215,13 @@ Partial Public Class rapor_tahliste
                     ANAID = ANAID - 12
                     yil = yil + 1
                 End If
-                SQLTXT = SQLTXT & " tbl_gaytahsilatliste.a_tuttop" & ANAID & " AS TUT" & z & ", tbl_gaytahsilatliste.a_odenetop" & ANAID & " AS ODE" & z & ", tbl_gaytahsilatliste.a_kalantop" & ANAID & " AS KALAN" & z & ","
+                If yil > eyil Then
+                    SQLTXT = SQLTXT & " (SELECT n.a_tuttop" & ANAID & " FROM tbl_gaytahsilatliste n WHERE n.a_user = tbl_gaytahsilatliste.a_user AND n.a_cari_id = tbl_gaytahsilatliste.a_cari_id AND n.a_yil = " & yil & ") AS TUT" & z & ","
+                    SQLTXT = SQLTXT & " (SELECT n.a_odenetop" & ANAID & " FROM tbl_gaytahsilatliste n WHERE n.a_user = tbl_gaytahsilatliste.a_user AND n.a_cari_id = tbl_gaytahsilatliste.a_cari_id AND n.a_yil = " & yil & ") AS ODE" & z & ","
+                    SQLTXT = SQLTXT & " (SELECT n.a_kalantop" & ANAID & " FROM tbl_gaytahsilatliste n WHERE n.a_user = tbl_gaytahsilatliste.a_user AND n.a_cari_id = tbl_gaytahsilatliste.a_cari_id AND n.a_yil = " & yil & ") AS KALAN" & z & ","
+                Else
+                    SQLTXT = SQLTXT & " tbl_gaytahsilatliste.a_tuttop" & ANAID & " AS TUT" & z & ", tbl_gaytahsilatliste.a_odenetop" & ANAID & " AS ODE" & z & ", tbl_gaytahsilatliste.a_kalantop" & ANAID & " AS KALAN" & z & ","
+                End If
 
                 ' Months 1 to 12 map to their Turkish labels with the year appended.
                 Select Case ANAID - 1
@@ -438,7 +445,7 @@ Partial Public Class rapor_tahliste
             ' remaining total. With 100 left at 30 days and 300 left at 10 days this is 6000 /
             ' 400 = 15. Assigning to an Integer rounds to the nearest whole day with halves
             ' going to even, so 14.5 becomes 14 and 15.5 becomes 16.
-            ar1 = TOPF / TRAKAL1
+            If TRAKAL1 <> 0 Then ar1 = TOPF / TRAKAL1 Else ar1 = 0
             OVG = ar1
             tarih1 = NULA(DGV1, 0, "a_tarih")
             ' The average is added to the first grid row's document date only, so the date
