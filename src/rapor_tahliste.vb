@@ -37,13 +37,13 @@ Partial Public Class rapor_tahliste
         If Me.ComboBox6.Text <> "" Then
             Select Case Me.ComboBox6.Text
                 Case ">="
-                    fark = "<="
-                Case ">"
                     fark = "<"
+                Case ">"
+                    fark = "<="
                 Case "<="
-                    fark = ">="
-                Case "<"
                     fark = ">"
+                Case "<"
+                    fark = ">="
                 Case "="
                     fark = "<>"
             End Select
@@ -115,9 +115,9 @@ Partial Public Class rapor_tahliste
                     satır = satır + 1
                 End While
                 ORT_V_GUN.Text = kurus(vad / tops, 2)
-                ' Int rounds down, so -2.5 becomes -3. Example: Gecgun 2000 over a remaining total
+                ' Int rounds down, so -2.5 becomes -3. Example: Gecgun 2000 over an invoice total
                 ' of 100 gives 20.
-                Label22.Text = Int(Math.Round(Gecgun) / Val(Label7.Text))
+                Label22.Text = Int(Math.Round(Gecgun) / tops)
                 ' This runs before the suffix is appended, because Val reads only the leading
                 ' number. A positive Label22 moves the date back from Fararihi.
                 ORT_V_TAR.Text = DateAdd(DateInterval.Day, Val(Label22.Text) * -1, Fararihi)
@@ -144,13 +144,13 @@ Partial Public Class rapor_tahliste
         If Me.ComboBox6.Text <> "" Then
             Select Case Me.ComboBox6.Text
                 Case ">="
-                    fark = "<="
-                Case ">"
                     fark = "<"
+                Case ">"
+                    fark = "<="
                 Case "<="
-                    fark = ">="
-                Case "<"
                     fark = ">"
+                Case "<"
+                    fark = ">="
                 Case "="
                     fark = "<>"
             End Select
@@ -203,7 +203,7 @@ Partial Public Class rapor_tahliste
                 Dim Gecgun As Double = 0
                 Dim tops As Double = 0
                 satır = 0
-                While (satır <= tablo.Rows.Count - 1)
+                While (satır <= tablo1.Rows.Count - 1)
                     vad = vad + NULD(tablo1, satır, "fattop") * NULN(tablo1, satır, "vade") ' vade gün hesapları
                     tops = tops + NULD(tablo1, satır, "fattop")
                     Gecgun = Gecgun + (NULD(tablo1, satır, "fattop") * NULN(tablo1, satır, "gecgun"))
@@ -211,7 +211,7 @@ Partial Public Class rapor_tahliste
                     satır = satır + 1
                 End While
                 ORT_V_GUN.Text = kurus(vad / tops, 2)
-                Label22.Text = Int(Math.Round(Gecgun) / Val(Label7.Text))
+                Label22.Text = Int(Math.Round(Gecgun) / tops)
                 ORT_V_TAR.Text = DateAdd(DateInterval.Day, Val(Label22.Text) * -1, Fararihi)
                 If Gecgun > 0 Then
                     Label22.Text = Label22.Text & vbNewLine & "Gün Geçti"
