@@ -254,6 +254,7 @@ Public Class rapor_taksit
             Case eyazdll4.Sozlukde_Bul("İcraya Verilmeyenler", eyazdll4.L_LISAN) : SORGU2 = ", " & KUL.tfrm & "icra.a_avukat" : SORGU3 = "  AND (" & KUL.tfrm & "icra.a_avukat IS NULL)"
         End Select
 
+        cari = ""
         ' The range needs both codes. BETWEEN includes both ends.
         If HL_Cari1.T_Kod.Text <> "" And HL_Cari2.T_Kod.Text <> "" Then
             ' Quotes are doubled so the codes stay inside the N'...' literals.
