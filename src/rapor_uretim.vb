@@ -203,7 +203,7 @@ Public Class rapor_uretim
         ' The range runs over recipe ids, not codes. Val(...) <> 0 stands for "a start recipe was
         ' picked", and the end is read from TextBox1.Tag the same way. Unticking CheckBox1 does
         ' not clear the tags; the range applies only while the box is ticked.
-        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND uagacmas.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
+        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += Agac_Araligi("uagacmas.a_id")
         If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND uagacmas.a_cari_id = " & Val(TextBox2.Tag)
         If ComboBox3.Text = XL_ONAYLI Then sql += " AND uretimgc.a_onay = 1"
         If ComboBox3.Text = XL_ONAYSIZ Then sql += " AND uretimgc.a_onay = 0"
@@ -271,7 +271,7 @@ Public Class rapor_uretim
         sql += " AND (uagacmas.a_isleyis =1)"
         If G_depo.Text <> XL_Tumu Then sql += " AND Tbl_girisDepo.a_id=" + Val(G_depo.SelectedValue).ToString
         If C_depo.Text <> XL_Tumu Then sql += " AND Tbl_cikisDepo.a_id=" + Val(C_depo.SelectedValue).ToString
-        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND uagacmas.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
+        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += Agac_Araligi("uagacmas.a_id")
         If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND uagacmas.a_cari_id = " & Val(TextBox2.Tag)
         If ComboBox3.Text = XL_ONAYLI Then sql += " AND uretimgc.a_onay = 1"
         If ComboBox3.Text = XL_ONAYSIZ Then sql += " AND uretimgc.a_onay = 0"
@@ -335,7 +335,7 @@ Public Class rapor_uretim
         sql += " AND (uagacmas.a_isleyis =2)"
         If G_depo.Text <> XL_Tumu Then sql += " AND Tbl_girisDepo.a_id=" + Val(G_depo.SelectedValue).ToString
         If C_depo.Text <> XL_Tumu Then sql += " AND Tbl_cikisDepo.a_id=" + Val(C_depo.SelectedValue).ToString
-        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND uagacmas.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
+        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += Agac_Araligi("uagacmas.a_id")
         If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND uagacmas.a_cari_id = " & Val(TextBox2.Tag)
         If ComboBox3.Text = XL_ONAYLI Then sql += " AND uretimgc.a_onay = 1"
         If ComboBox3.Text = XL_ONAYSIZ Then sql += " AND uretimgc.a_onay = 0"
@@ -397,7 +397,7 @@ Public Class rapor_uretim
         sql += " AND uagacmas.a_isleyis=0"
         If G_depo.Text <> XL_Tumu Then sql += " AND Tbl_girisDepo.a_id=" + Val(G_depo.SelectedValue).ToString
         If C_depo.Text <> XL_Tumu Then sql += " AND Tbl_cikisDepo.a_id=" + Val(C_depo.SelectedValue).ToString
-        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND uagacmas.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
+        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += Agac_Araligi("uagacmas.a_id")
         If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND uagacmas.a_cari_id = " & Val(TextBox2.Tag)
         If ComboBox3.Text = XL_ONAYLI Then sql += " AND uretimgc.a_onay = 1"
         If ComboBox3.Text = XL_ONAYSIZ Then sql += " AND uretimgc.a_onay = 0"
@@ -484,7 +484,7 @@ Public Class rapor_uretim
         sql += " AND uagacmas.a_isleyis=0"
         If G_depo.Text <> XL_Tumu Then sql += " AND Tbl_girisDepo.a_id=" + Val(G_depo.SelectedValue).ToString
         If C_depo.Text <> XL_Tumu Then sql += " AND Tbl_cikisDepo.a_id=" + Val(C_depo.SelectedValue).ToString
-        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND uagacmas.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
+        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += Agac_Araligi("uagacmas.a_id")
         If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND uagacmas.a_cari_id = " & Val(TextBox2.Tag)
         ' Every recipe column that is not summed must be listed here. A column added to the SELECT
         ' without being added here makes the query fail.
@@ -522,7 +522,7 @@ Public Class rapor_uretim
         sql += " AND (stkhmas.a_tur = 52)"
         If G_depo.Text <> XL_Tumu Then sql += " AND Tbl_girisDepo.a_id=" + Val(G_depo.SelectedValue).ToString
         If C_depo.Text <> XL_Tumu Then sql += " AND Tbl_cikisDepo.a_id=" + Val(C_depo.SelectedValue).ToString
-        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND uagacmas.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
+        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += Agac_Araligi("uagacmas.a_id")
         If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND uagacmas.a_cari_id = " & Val(TextBox2.Tag)
         sql += " ))"
         ' Lines are summed per production and item, so an item that appears on several lines of
@@ -583,7 +583,7 @@ Public Class rapor_uretim
         sql += " WHERE  UGC.a_tarih BETWEEN " + TbTarih1.Deger_Oku() + " AND " + TbTarih2.Deger_Oku()
         If G_depo.Text <> XL_Tumu Then sql += " AND GAM.a_id=" + Val(G_depo.SelectedValue).ToString
         If C_depo.Text <> XL_Tumu Then sql += " AND CAM.a_id=" + Val(C_depo.SelectedValue).ToString
-        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND REC.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
+        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += Agac_Araligi("REC.a_id")
         If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND REC.a_cari_id = " & Val(TextBox2.Tag)
 
         ' Every tbl_001_ is replaced by KUL.tfrm before running. tbl_001_stok becomes KUL.tfrm &
@@ -618,6 +618,14 @@ Public Class rapor_uretim
             TextBox2.Tag = STOK_BUL.ID : TextBox2.Text = STOK_BUL.KOD : Label10.Text = STOK_BUL.ADI
         End If : STOK_BUL.Dispose()
     End Sub
+    ''' <summary>
+    ''' The recipe range on the column Alan: from the start recipe (TextBox3.Tag) to the end recipe
+    ''' (TextBox1.Tag), or from the start recipe on when no end recipe is picked.
+    ''' </summary>
+    Private Function Agac_Araligi(ByVal Alan As String) As String
+        If Val(TextBox1.Tag) = 0 Then Return " AND " & Alan & " >= " & Val(TextBox3.Tag)
+        Return " AND " & Alan & " BETWEEN " & Val(TextBox3.Tag) & " AND " & Val(TextBox1.Tag)
+    End Function
     ''' <summary>
     ''' Unticking only disables the group. The recipe tags stay set, and the reports apply the range
     ''' only while the box is ticked.
@@ -706,7 +714,7 @@ Public Class rapor_uretim
         sql += " AND (uagacmas.a_isleyis =1)"
         If G_depo.Text <> XL_Tumu Then sql += " AND Tbl_girisDepo.a_id=" + Val(G_depo.SelectedValue).ToString
         If C_depo.Text <> XL_Tumu Then sql += " AND Tbl_cikisDepo.a_id=" + Val(C_depo.SelectedValue).ToString
-        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND uagacmas.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
+        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += Agac_Araligi("uagacmas.a_id")
         If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND uagacmas.a_cari_id = " & Val(TextBox2.Tag)
         If ComboBox3.Text = XL_ONAYLI Then sql += " AND uretimgc.a_onay = 1"
         If ComboBox3.Text = XL_ONAYSIZ Then sql += " AND uretimgc.a_onay = 0"
@@ -788,7 +796,7 @@ Public Class rapor_uretim
         sql += " AND (uagacmas.a_isleyis =2)"
         If G_depo.Text <> XL_Tumu Then sql += " AND Tbl_girisDepo.a_id=" + Val(G_depo.SelectedValue).ToString
         If C_depo.Text <> XL_Tumu Then sql += " AND Tbl_cikisDepo.a_id=" + Val(C_depo.SelectedValue).ToString
-        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND uagacmas.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
+        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += Agac_Araligi("uagacmas.a_id")
         If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND uagacmas.a_cari_id = " & Val(TextBox2.Tag)
         If ComboBox3.Text = XL_ONAYLI Then sql += " AND uretimgc.a_onay = 1"
         If ComboBox3.Text = XL_ONAYSIZ Then sql += " AND uretimgc.a_onay = 0"
@@ -866,7 +874,7 @@ Public Class rapor_uretim
         sql += " AND (uagacmas.a_isleyis =1)"
         If G_depo.Text <> XL_Tumu Then sql += " AND Tbl_girisDepo.a_id=" + Val(G_depo.SelectedValue).ToString
         If C_depo.Text <> XL_Tumu Then sql += " AND Tbl_cikisDepo.a_id=" + Val(C_depo.SelectedValue).ToString
-        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND uagacmas.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
+        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += Agac_Araligi("uagacmas.a_id")
         If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND uagacmas.a_cari_id = " & Val(TextBox2.Tag)
 
         tb1 = SQL_TABLO(sql, "TE", 0, 0, 0)
@@ -943,7 +951,7 @@ Public Class rapor_uretim
         sql += " AND (uagacmas.a_isleyis =1)"
         If G_depo.Text <> XL_Tumu Then sql += " AND Tbl_girisDepo.a_id=" + Val(G_depo.SelectedValue).ToString
         If C_depo.Text <> XL_Tumu Then sql += " AND Tbl_cikisDepo.a_id=" + Val(C_depo.SelectedValue).ToString
-        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND uagacmas.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
+        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += Agac_Araligi("uagacmas.a_id")
         If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND uagacmas.a_cari_id = " & Val(TextBox2.Tag)
         If ComboBox3.Text = XL_ONAYLI Then sql += " AND uretimgc.a_onay = 1"
         If ComboBox3.Text = XL_ONAYSIZ Then sql += " AND uretimgc.a_onay = 0"
@@ -1025,7 +1033,7 @@ Public Class rapor_uretim
         sql += " AND (uagacmas.a_isleyis =2)"
         If G_depo.Text <> XL_Tumu Then sql += " AND Tbl_girisDepo.a_id=" + Val(G_depo.SelectedValue).ToString
         If C_depo.Text <> XL_Tumu Then sql += " AND Tbl_cikisDepo.a_id=" + Val(C_depo.SelectedValue).ToString
-        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += " AND uagacmas.a_id BETWEEN " + Val(TextBox3.Tag).ToString + " AND " + Val(TextBox1.Tag).ToString
+        If CheckBox1.Checked = True Then If Val(TextBox3.Tag) <> 0 Then sql += Agac_Araligi("uagacmas.a_id")
         If CheckBox2.Checked = True Then If Val(TextBox2.Tag) <> 0 Then sql += " AND uagacmas.a_cari_id = " & Val(TextBox2.Tag)
         If ComboBox3.Text = XL_ONAYLI Then sql += " AND uretimgc.a_onay = 1"
         If ComboBox3.Text = XL_ONAYSIZ Then sql += " AND uretimgc.a_onay = 0"
