@@ -185,9 +185,8 @@ Partial Public Class rapor_ykonsol
                     Dim dx As Object = New Object
                     Dim dy As EventArgs = New EventArgs
                     CSGRM.TextBox4.Text = Dogrudan_Kod
-                    ' The search runs from the first day of the current year to the row's date. If
-                    ' the row's date falls in an earlier year, the start lies after the end.
-                    CSGRM.TbTarih1.TextBox1.Text = "01.01." & Now.Year
+                    ' Both bounds are the row's own date, so the search covers that single day.
+                    CSGRM.TbTarih1.TextBox1.Text = A_Tarih
                     CSGRM.TbTarih2.TextBox1.Text = A_Tarih
                     ' Button2_Click is called directly with placeholder arguments, so the search
                     ' runs without a user click.
@@ -212,7 +211,7 @@ Partial Public Class rapor_ykonsol
                     Dim dx As Object = New Object
                     Dim dy As EventArgs = New EventArgs
                     CSGRM.TextBox4.Text = Dogrudan_Kod
-                    CSGRM.TbTarih1.TextBox1.Text = "01.01." & Now.Year
+                    CSGRM.TbTarih1.TextBox1.Text = A_Tarih
                     CSGRM.TbTarih2.TextBox1.Text = A_Tarih
                     CSGRM.Button2_Click(dx, dy)
                 End If
@@ -419,8 +418,9 @@ Partial Public Class rapor_ykonsol
     ''' </summary>
     Private Sub CSKartGetir(ByVal IDD As Long)
         If Menuye_Yetkili_mi("MenuItem331", Val(KUL.KOD)) = False Then
+            Dim Tiklanan As Control = Me.ActiveControl
             SORU("Uyarı", "Cek & Senet İşlem Formuna Yetkiniz Yok.", "T")
-            DG5.Focus()
+            If Tiklanan IsNot Nothing Then Tiklanan.Focus()
             Exit Sub
         End If
         Dim CSGRM As New CEKSENKART
