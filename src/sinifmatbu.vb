@@ -1158,7 +1158,7 @@ Public Class sinifmatbu
         If S = "" Then SORU("Uyarı", "Evrağa ait SQL kaynağı boş.", "T") : Exit Sub
 
         DT = SQL_TABLO(S, "e_yaz", False, False, False)
-        If DT.Rows.Count < 0 Then
+        If DT.Rows.Count <= 0 Then
             SORU("Uyarı", "Yazdırılacak bilgi bulunamadı", "T")
             DT.Dispose()
             Exit Sub
@@ -1223,7 +1223,7 @@ Public Class sinifmatbu
         If AX.Evrak_Kurus = 4 Then AX.Evrak_KFormat = "###,###0.0000"
         If AX.Evrak_Kurus = 5 Then AX.Evrak_KFormat = "###,###0.00000"
 
-        ' Any exception from here on ends printing with no message and without reaching FileClose.
+        ' Any exception from here on ends printing with a message, after closing file number 1.
         Try
             ' Written to the current directory as user code-type-number.txt. Later sections all
             ' write to file number 1.
@@ -1263,6 +1263,8 @@ Public Class sinifmatbu
             Shell(cikti & " " & KUL.KOD & "-" & tur & "-" & id & ".txt", AppWinStyle.Hide)
 
         Catch ex As Exception
+            FileClose(1)
+            SORU("Uyarı", ex.Message, "T")
 
         End Try
 
@@ -1275,7 +1277,7 @@ Public Class sinifmatbu
         If SQL = "" Then Return ""
 
         S = SQL
-        S = S.Replace(KUL.tper, KUL.tper)
+        S = S.Replace("tbl_001_01_", KUL.tper)
         S = S.Replace("tbl_001_", KUL.tfrm)
         S = S.Replace("<#01fisturu#>", Trim(tur))
         S = S.Replace("<#02fisnosu#>", Trim(Str(id)))
@@ -1340,7 +1342,7 @@ Public Class sinifmatbu
         If S = "" Then SORU("Uyarı", "Evrağa ait SQL kaynağı boş.", "T") : Exit Sub
 
         DT = SQL_TABLO(S, "e_yaz", False, False, False)
-        If DT.Rows.Count < 0 Then
+        If DT.Rows.Count <= 0 Then
             SORU("Uyarı", "Yazdırılacak bilgi bulunamadı", "T")
             DT.Dispose()
             Exit Sub
@@ -1429,6 +1431,8 @@ Public Class sinifmatbu
             End If
 
         Catch ex As Exception
+            FileClose(1)
+            SORU("Uyarı", ex.Message, "T")
 
         End Try
 
