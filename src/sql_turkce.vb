@@ -86,7 +86,8 @@ Public Class sql_turkce
                 A = A + 1
             End If
         Next
-        ' WHERE values come from dt, which is read once before any update to this table is made.
+        ' WHERE values come from dt, which is read once before any update to this table is made
+        ' and then kept in step with each value written.
         For i = 0 To dt.Rows.Count - 1
             For j = 1 To A - 1
                 Eski = NULA(dt, i, FieldName(j))
@@ -137,6 +138,7 @@ Public Class sql_turkce
                     If Ana_Anahtar <> "" Then
                         sor = sor & " " & Ana_Anahtar
                         SQL_KOS(sor, False)
+                        dt.Rows(i).Item(FieldName(j)) = Eski
                         Button1.Refresh()
                         Button1.Text = Txt & "   Kayıt : " & i & " / " & dt.Rows.Count
                         Button1.Refresh()
@@ -178,7 +180,8 @@ Public Class sql_turkce
             FileClose(1)
             FileClose(2)
         Catch ex As Exception
-
+            FileClose(1)
+            FileClose(2)
         End Try
 
 
