@@ -172,14 +172,14 @@ Partial Public Class TEKLIFLER
                     sqlst += " N'" & XGrid1.X_NULA(r1, "a_reftur").Replace("'", "''") & "' as a_reftur"
                     If SQL_KOS(sqlst) Then
                         If VT_BILGI(KUL.tfrm + "stok", "a_id", "a_reftip", XGrid1.X_NULN(r1, "sid")) = "A" Then
-                            Detay_Ekle(XGrid1.X_NULN(r1, "a_tur"), XGrid1.X_NULN(r1, "a_id"), XGrid1.X_NULN(r1, "sira"), XGrid1.X_NULN(r1, "sira"), YENI_ID, YENI_KOD, YENI_KODs, TextBox8.Text)
+                            Detay_Ekle(XGrid1.X_NULN(r1, "a_tur"), XGrid1.X_NULN(r1, "a_id"), XGrid1.X_NULN(r1, "sira"), XGrid1.X_NULN(r1, "sira"), YENI_ID, YENI_KOD, YENI_KODs, YENI_BNO)
                         End If
                     End If
 atla301:
                 Next
                 X_Belge_No_Duzelt(YENI_ID, 0)
-                If YENI_ID = 17 Then SORU("Dikkat!!!", " " & TextBox8.Text & Sozlukde_Bul(" Belge Nolu Mal Alım Faturası oluşturuldu.Lütfen Alış Faturalarından belgeyi onaylayınız.", L_LISAN), "T")
-                If YENI_ID = 71 Then SORU("Dikkat!!!", " " & TextBox8.Text & Sozlukde_Bul(" Belge Nolu Alış Fişi oluşturuldu.Lütfen Alış Faturalarından belgeyi onaylayınız.", L_LISAN), "T")
+                If YENI_ID = 17 Then SORU("Dikkat!!!", " " & YENI_BNO & Sozlukde_Bul(" Belge Nolu Mal Alım Faturası oluşturuldu.Lütfen Alış Faturalarından belgeyi onaylayınız.", L_LISAN), "T")
+                If YENI_ID = 71 Then SORU("Dikkat!!!", " " & YENI_BNO & Sozlukde_Bul(" Belge Nolu Alış Fişi oluşturuldu.Lütfen Alış Faturalarından belgeyi onaylayınız.", L_LISAN), "T")
                 stok_fisi(Val(FTUR.Tag), Val(K_ID.Text))
                 Exit Sub
             End If
