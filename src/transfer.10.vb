@@ -186,9 +186,9 @@ Partial Public Class transfer
             sql = sql & " " & AlanDegerleri
             sql = sql & " )"
 
-            ' Only this insert of the slip itself sets zet_Islem and the return value. The detail,
-            ' cash and history inserts below ignore their results, so True does not mean every
-            ' child row was copied.
+            ' This insert of the slip itself sets zet_Islem and the return value; a failed cash
+            ' insert below sets them to False. The detail and history inserts ignore their
+            ' results, so True does not mean every child row was copied.
             zet_Islem = SQL_KOS(HB_SQL, sql, True)
             If zet_Islem = True Then ' Kayıt Eklendi Ise Derin Kayıt Yapılacak
                 Yeni_ID = maxid
@@ -269,14 +269,6 @@ Partial Public Class transfer
                     Yeni_nakitgc_ID = TSAY.MAX_FIS_CH(NULN(Sqltablo_nakitgc, 0, "a_tur"), 1)
 
 
-                    ' The balance moves before the cash row is inserted. "G" adds a_mebla to the
-                    ' "B+" side and "C" to the "A+" side; any other a_gc leaves the balance as it
-                    ' is. Example: a_gc "G" with a_mebla 1500 calls cari_guncelle(C_ID, 1500,
-                    ' "B+").
-                    If NULA(Sqltablo_nakitgc, 0, "a_gc") = "G" Then BG.cari_guncelle(C_ID, NULD(Sqltablo_nakitgc, 0, "a_mebla"), "B+")
-                    If NULA(Sqltablo_nakitgc, 0, "a_gc") = "C" Then BG.cari_guncelle(C_ID, NULD(Sqltablo_nakitgc, 0, "a_mebla"), "A+")
-
-
                     B_SQL = SQL_KB
                     KUL.tfrm = SQL_HB
                     KUL.tper = SQL_Where
@@ -319,7 +311,29 @@ Partial Public Class transfer
                     sql = sql & " " & NakitAlanDegerleri
                     sql = sql & " )"
 
-                    SQL_KOS(HB_SQL, sql, True)
+                    ' The balance moves only after the cash row is inserted. "G" adds a_mebla to the
+                    ' "B+" side and "C" to the "A+" side; any other a_gc leaves the balance as it
+                    ' is. Example: a_gc "G" with a_mebla 1500 calls cari_guncelle(C_ID, 1500,
+                    ' "B+").
+                    If SQL_KOS(HB_SQL, sql, True) Then
+                        SQL_KB = B_SQL
+                        SQL_HB = KUL.tfrm
+                        SQL_Where = KUL.tper
+
+                        B_SQL = HB_SQL
+                        KUL.tfrm = KUL.yfrm
+                        KUL.tper = KUL.yper
+                        If NULA(Sqltablo_nakitgc, 0, "a_gc") = "G" Then BG.cari_guncelle(C_ID, NULD(Sqltablo_nakitgc, 0, "a_mebla"), "B+")
+                        If NULA(Sqltablo_nakitgc, 0, "a_gc") = "C" Then BG.cari_guncelle(C_ID, NULD(Sqltablo_nakitgc, 0, "a_mebla"), "A+")
+                        B_SQL = SQL_KB
+                        KUL.tfrm = SQL_HB
+                        KUL.tper = SQL_Where
+                    Else
+                        zet_Islem = False
+                        zet_Sonuc = 2
+                        zet_Bilgi = "SQL ekleme işlemi başarısız."
+                        Kopyala_Bordro = False
+                    End If
 
                     ' Relink the detail row to the copies on the target side. Example: a source
                     ' row with a_masterid 57 and a_yerid 12 is written with a_masterid = maxid,
