@@ -65,6 +65,7 @@ Partial Public Class transfer
             sSQL &= " FROM " & eyaz.eyazdll4.KUL.tper & "virdet"
             sSQL &= " WHERE a_tur=" & Tur & " AND a_id=" & IDD
             tblXHEDEF = eyaz.eyazdll4.SQL_TABLO(sSQL, "T", False, False, False)
+            zet_Bilgi = ""
             For i = 0 To tblXHEDEF.Rows.Count - 1
                 Dim XCAR As New transfer.Cari_Kopyala
                 XCAR.KB_SQL = eyaz.eyazdll4.B_SQL
@@ -214,6 +215,10 @@ Partial Public Class transfer
                         eyaz.eyazdll4.B_SQL = XYedek_B_SQL
                         eyaz.eyazdll4.KUL.tfrm = XYedek_B_TEKLIF
                         eyaz.eyazdll4.KUL.tper = XYedek_T_PER
+                    Else
+                        zet_Islem = False
+                        zet_Bilgi = "İstenilen Fiş Satırı Eklenemedi"
+                        Return zet_Islem
                     End If
                 Next
             Else
