@@ -102,7 +102,7 @@ Partial Public Class transfer
                         sSQL = ""
                         sSQL = "SELECT   a_id, a_kod, a_adi"
                         sSQL &= " FROM " & Table_H
-                        sSQL &= " WHERE  (a_kod LIKE '" & PPKOD.Replace("'", "''") & "%') AND (a_seviye <> 0)"
+                        sSQL &= " WHERE  (a_kod LIKE '" & eyaz.eyazdll4.NULA(dt_Kaynak, 0, "a_kod").Replace("'", "''") & "%') AND (a_seviye <> 0)"
                         dt_HedefK = eyaz.eyazdll4.SQL_TABLO(eyaz.eyazdll4.KUL.Y_SQL, sSQL, "T", False, False, False)
                         If dt_HedefK.Rows.Count <> 0 Then
                             Yeni_ID = 0
@@ -317,9 +317,10 @@ Partial Public Class transfer
                 End If
 
             Next
-            ' Yeni_ID takes the id assigned by the last insert in this call. After the loop
+            ' Yeni_ID takes the target id of the last level, which is the full code. After the loop
             ' dt_Kaynak holds the row of the last level, which is the full code.
             Yeni_ID = XID
+            If dt_Hedef.Rows.Count > 0 Then Yeni_ID = eyaz.eyazdll4.NULN(dt_Hedef, 0, "a_id")
             Yeni_Kod = eyaz.eyazdll4.NULA(dt_Kaynak, 0, "a_kod")
             zet_Sonuc = 0
             zet_Bilgi = "Kayıt Başarı İle Eklendi."
