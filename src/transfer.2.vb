@@ -3,9 +3,8 @@ Partial Public Class transfer
 
     ''' <summary>
     ''' Copies every stokparti row with the given a_tur and a_id into the target table. Each copy is
-    ''' re-parented to YID and has its stock id remapped through the sid/sidnew columns of KK. The
-    ''' shown code always returns True, even when no row is copied or an insert fails, because the
-    ''' SQL_KOS result is not read.
+    ''' re-parented to YID and has its stock id remapped through the sid/sidnew columns of KK. It
+    ''' returns False when any insert fails, and True otherwise, also when there is no row to copy.
     ''' </summary>
     Public Shared Function SERI_LOT_KOPYALA(ByVal Tur As Int64, ByVal ID As Int64, ByVal YID As Int64, ByRef KK As DataGridView) As Boolean
         Dim T1, T2, Sql As String
@@ -16,6 +15,7 @@ Partial Public Class transfer
         Degerler = ""
         Dim sonc, tk As Int64
         Dim sto As String
+        Dim Sonuc As Boolean = True
         sonc = 0
         tk = 0
         sto = ""
@@ -77,11 +77,13 @@ Partial Public Class transfer
             Sql = Sql & " Values ( "
             Sql = Sql & " " & Degerler
             Sql = Sql & " )"
-            eyaz.eyazdll4.SQL_KOS(XHB_SQL, Sql, True)
+            If Not eyaz.eyazdll4.SQL_KOS(XHB_SQL, Sql, True) Then
+                Sonuc = False
+            End If
 
         Next
 
-        Return True
+        Return Sonuc
     End Function
     ''' <summary>
     ''' Copies one special-day record by its source a_id. It returns False when the source row is
