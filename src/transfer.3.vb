@@ -159,6 +159,8 @@ Partial Public Class transfer
 
         End If
 
+        Return G4_ID
+
     End Function
 
     ''' <summary>
