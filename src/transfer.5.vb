@@ -267,7 +267,7 @@ Partial Public Class transfer
                                 Bilgi(i).S_2Tip = XTable.Columns(i).DataType.Name
                                 Bilgi(i).S_3Veri = eyaz.eyazdll4.NULA(XTable, ii, XTable.Columns(i).ColumnName)
                             Next
-                            Bilgi(Index_Bul(Bilgi, "id")).S_3Veri = CStr(Yeni_ID)
+                            Bilgi(Index_Bul(Bilgi, "a_id")).S_3Veri = CStr(Yeni_ID)
                             For i = 0 To XTable.Columns.Count - 1
                                 If Alan_Liste = "" Then
                                     Alan_Liste = Bilgi(i).S_1Adi
