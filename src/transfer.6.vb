@@ -445,7 +445,7 @@ Partial Public Class transfer
                             X_Kolon2(X_IND).S_3Veri = NULA(M_TABLO, X_SAYI, M_TABLO.Columns(X_IND).ColumnName)
                         Next
 
-                        X_Kolon2(Index_Bul(X_Kolon2, "a_sid ")).S_3Veri = CStr(Yeni_ID)
+                        X_Kolon2(Index_Bul(X_Kolon2, "a_sid")).S_3Veri = CStr(Yeni_ID)
 
                         For X_IND = 0 To M_TABLO.Columns.Count - 1
                             If X_ALAN = "" Then
