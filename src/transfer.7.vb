@@ -213,6 +213,23 @@ Partial Public Class transfer
             End If
             NakTable = KUL.tper & "nakitgc"
             YNakTable = KUL.yper & "nakitgc"
+            ' A Tur 29 or 30 record is copied only with its counter-entry, so that is looked up
+            ' before anything is written.
+            If Tur = 29 Or Tur = 30 Then
+                Xt = "Select a_id "
+                Xt = Xt & "  From " & NakTable
+                Xt = Xt & "  Where a_yertur = " & Tur & " AND a_yerid = " & Id & " AND a_tur  <> " & Tur & ""
+                RdData = SQL_TABLO(Me.KB_SQL, Xt, "tablo", False, False, False)
+                If RdData.Rows.Count = 0 Then
+                    Me.Yeni_ID = -1
+                    Me.zet_Islem = False
+                    Me.zet_Sonuc = 2
+                    Me.zet_Bilgi = "Yedeklenmek istenilen veri Bulunamadı."
+                    Me.zet_Bilgi = zet_Bilgi & vbCrLf & " Başka bir kullanıcı bu kaydı silmiş olabilir."
+                    Me.zet_Bilgi = zet_Bilgi & vbCrLf & " ID : " & Id
+                    Return False
+                End If
+            End If
             ' Tur 29 and 114 share this path. Only 29 changes an account balance and writes a
             ' counter-entry.
             If Tur = 29 Or Tur = 114 Then
@@ -326,6 +343,7 @@ Partial Public Class transfer
                     Me.zet_Sonuc = 2
                     Me.zet_Bilgi = "SQL ekleme işlemi başarısız."
                     Fisi_Yedekle = zet_Islem
+                    Return False
                 End If
 
                 'Burda karşı işlemler yapılacak değişiklikler..
@@ -336,9 +354,8 @@ Partial Public Class transfer
                     ' record, with an a_tur other than Tur. Only the first matching row is copied.
                     Xt = Xt & "  Where a_yertur = " & Tur & " AND a_yerid = " & Id & " AND a_tur  <> " & Tur & ""
                     RdNak = SQL_TABLO(Me.KB_SQL, Xt, "tablo", False, False, False)
-                    ' By this point the main record is already inserted and the account and
-                    ' register balances already changed in the backup. This exit leaves them in
-                    ' place and only reports that the counter-entry is missing.
+                    ' The counter-entry was found before anything was written, so this exit is
+                    ' reached only if it was removed since.
                     If RdNak.Rows.Count = 0 Then
                         Me.Yeni_ID = -1
                         Me.zet_Islem = False
@@ -503,6 +520,7 @@ Partial Public Class transfer
                     Me.zet_Sonuc = 2
                     Me.zet_Bilgi = "SQL ekleme işlemi başarısız."
                     Fisi_Yedekle = zet_Islem
+                    Return False
                 End If
 
                 'Burda karşı işlemler yapılacak değişiklikler..
@@ -511,9 +529,8 @@ Partial Public Class transfer
                     Xt = Xt & "  From " & NakTable
                     Xt = Xt & "  Where a_yertur = " & Tur & " AND a_yerid = " & Id & " AND a_tur  <> " & Tur & ""
                     RdNak = SQL_TABLO(Me.KB_SQL, Xt, "tablo", False, False, False)
-                    ' By this point the main record is already inserted and its balances already
-                    ' changed in the backup. This exit leaves them in place and only reports that
-                    ' the counter-entry is missing.
+                    ' The counter-entry was found before anything was written, so this exit is
+                    ' reached only if it was removed since.
                     If RdNak.Rows.Count = 0 Then
                         Me.Yeni_ID = -1
                         Me.zet_Islem = False
@@ -655,6 +672,7 @@ Partial Public Class transfer
                     Me.zet_Sonuc = 2
                     Me.zet_Bilgi = "SQL ekleme işlemi başarısız."
                     Fisi_Yedekle = zet_Islem
+                    Return False
                 End If
                 Xt = "Select * "
                 Xt = Xt & "  From " & NakTable
@@ -734,6 +752,7 @@ Partial Public Class transfer
                     Me.zet_Sonuc = 2
                     Me.zet_Bilgi = "SQL ekleme işlemi başarısız."
                     Fisi_Yedekle = zet_Islem
+                    Return False
                 End If
                 Xt = "Select * "
                 Xt = Xt & "  From " & NakTable
@@ -821,10 +840,10 @@ Partial Public Class transfer
                     Fisi_Yedekle = zet_Islem
                 End If
             End If
-            ' Reaching this line returns True whatever the inserts above reported. The outcome of
-            ' the inserts is carried only in zet_Islem, zet_Sonuc, zet_Bilgi and Yeni_ID, and each
+            ' Reaching this line returns the result of the last insert above. The outcome of
+            ' the inserts is also carried in zet_Islem, zet_Sonuc, zet_Bilgi and Yeni_ID, and each
             ' later insert overwrites what the earlier one left there.
-            Return True
+            Return Fisi_Yedekle
         End Function
     End Class
 End Class
