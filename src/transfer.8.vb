@@ -472,6 +472,7 @@ Partial Public Class transfer
             Dim Yeni_SipKod As String = ""
 
             Dim XNT_fis As Boolean = False
+            Dim Satir_Hata As Boolean = False
 
             SofX_Tablo = KUL.tper + "sipmas"
             HofX_Tablo = KUL.yper + "sipmas"
@@ -627,9 +628,9 @@ Partial Public Class transfer
                         SQL = SQL + " Values ( "
                         SQL = SQL + " " + Kolon_Veriler
                         SQL = SQL + " )"
-                        ' Each line insert's result is ignored. A failed line does not change
-                        ' zet_Islem or the True return below.
-                        SQL_KOS(HB_SQL, SQL, False)
+                        ' A failed line is recorded, and the result below is then reported as
+                        ' False.
+                        If SQL_KOS(HB_SQL, SQL, False) = False Then Satir_Hata = True
                     Next
                 End If
 
@@ -637,11 +638,18 @@ Partial Public Class transfer
                 EK_NOT_KOPYALA(Tur, Id, Yeni_Sip_Fis_No)
 
                 Yeni_ID = Yeni_Sip_Fis_No
-                zet_Sonuc = 0
-                ' The message reports the padded code, while Yeni_ID holds the plain number.
-                zet_Bilgi = "Yeni İşlem No : " + SipKod
-                Kopyala_Sip = True
-                zet_Islem = True
+                If Satir_Hata Then
+                    zet_Sonuc = 2
+                    zet_Bilgi = "Sipariş satırları eklenemedi. Yeni İşlem No : " + SipKod
+                    Kopyala_Sip = False
+                    zet_Islem = False
+                Else
+                    zet_Sonuc = 0
+                    ' The message reports the padded code, while Yeni_ID holds the plain number.
+                    zet_Bilgi = "Yeni İşlem No : " + SipKod
+                    Kopyala_Sip = True
+                    zet_Islem = True
+                End If
             Else
                 Yeni_ID = -1
                 zet_Sonuc = 2
