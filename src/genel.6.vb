@@ -84,7 +84,7 @@ Partial Module genel
         SQLcmd = SQLcmd & " DET.a_dkur AS sdovkur, "
         SQLcmd = SQLcmd & " DET.a_perid AS perid,"
 
-        SQLcmd = SQLcmd & " DET.a_perid AS reftur, "
+        SQLcmd = SQLcmd & " DET.a_reftur, "
         SQLcmd = SQLcmd & " STK.a_reftip, "
         SQLcmd = SQLcmd & " DET.a_recete_id AS rid, "
         SQLcmd = SQLcmd & " RECETE.a_kod AS rkod, "
