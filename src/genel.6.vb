@@ -319,7 +319,7 @@ Partial Module genel
 
         SQLCmd = "SELECT a_lotno , a_giren"
         SQLCmd &= " FROM " & KUL.tfrm & "stokparti AS stokparti"
-        SQLCmd &= " WHERE  (a_tur = " & LOT_Fis_Tur & ") AND (a_id = " & LOT_Fis_Id & ")"
+        SQLCmd &= " WHERE  (a_tur = " & LOT_Fis_Tur & ") AND (a_id = " & LOT_Fis_Id & ") AND (a_stok_id = " & LOT_Stok_Id & ")"
         tbl_Ara = eyaz.eyazdll4.SQL_TABLO(SQLCmd, "T", False, False, False)
 
 
