@@ -187,6 +187,7 @@ Partial Public Class IRSALIYE_AL
         Dim F_MIK As New STOK_MIKTAR
         F_MIK.BUL_KOD(KOD)
         F_MIK.ShowDialog()
+        F_MIK.Dispose()
     End Sub
 
 End Class
