@@ -40,6 +40,29 @@ Public Class p_hakedis_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>February of a leap year runs to the 29th: the hours worked that day are paid.</summary>
+    <Fact>
+    Public Sub Artik_yilin_subat_hakedisi_29unu_de_sayar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Saatlik = Personel_Ac("2", "")
+                            ' Tuesday 29 February 2028, 08:00-12:00
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "personelgiriscikis (a_userid, a_tarih, a_girsaat, a_ciksaat) VALUES " &
+                                         "(@P, '2028-02-29', '1900-01-01 08:00', '1900-01-01 12:00')", "@P", Saatlik)
+                            Dim F As New GALBEREX.p_hakedis
+                            F.Show()
+                            F.TextBox1.Text = "2028"
+                            F.ComboBox1.SelectedIndex = 1
+                            F.SimpleButton1.PerformClick()
+                            Dim Det = F.Controls.OfType(Of GALBEREX.p_hakedispdksdet)().Single()
+                            Det.Button1.PerformClick()
+                            Dim T As DataTable = F.XGrid1.GridView1.DataSource.Table
+                            ' 4 normal hours x 20, extra pay 100
+                            Assert.Equal(180.0, CDbl(T.Select("a_id = " & Saatlik)(0)("a_tutar")), 2)
+                            F.Close()
+                        End Sub)
+    End Sub
+
     ''' <summary>Maaşları Aktar puts each person's wage as the month's accrual, and Kaydet writes it to perhak on the first of the month.</summary>
     <Fact>
     Public Sub Maas_tahakkuku_kaydedilir()
