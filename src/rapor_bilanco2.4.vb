@@ -67,10 +67,10 @@ Partial Public Class rapor_bilanco2
                 CB_HTip.SelectedIndex = 4
         End Select
 
-        Select Case NULA(DT_HB, 0, "a_isltur")
-            Case Sozlukde_Bul("Eklenecek", L_LISAN)
+        Select Case NULN(DT_HB, 0, "a_isltur")
+            Case 1
                 CB_Islem.SelectedIndex = 0
-            Case Sozlukde_Bul("Çıkartılacak", L_LISAN)
+            Case -1
                 CB_Islem.SelectedIndex = 1
         End Select
 
