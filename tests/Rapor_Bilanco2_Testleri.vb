@@ -79,4 +79,36 @@ Public Class Rapor_Bilanco2_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    ''' <summary>
+    ''' An account line saved to be subtracted, opened with a double click after an added line was saved, keeps its sign
+    ''' when it is saved again.
+    ''' </summary>
+    <Fact>
+    Public Sub Cikartilan_hesap_satiri_acilip_kaydedilince_isaretini_korur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.rapor_bilanco2
+                            F.MdiParent = GALBEREX.genel.F_ANA
+                            F.Show()
+                            F.Button3.PerformClick()
+                            F.TextBox2.Text = Oturum.Kod("B")
+                            F.Button7.PerformClick()
+                            For Each Satir In {Tuple.Create("06", 1), Tuple.Create("07", 0)}
+                                Olay_Yardim.Tus(F.XGrid2.GridControl1.Izgara, Keys.Insert)
+                                F.CB_Tur.SelectedIndex = 1
+                                F.TM_BKod.Metin.Text = Satir.Item1
+                                F.TM_BAdi.Metin.Text = "Hesap " & Satir.Item1
+                                F.CB_Islem.SelectedIndex = Satir.Item2
+                                F.BT_DetKaydet.PerformClick()
+                            Next
+                            For i As Integer = 0 To F.XGrid2.RowCount - 1
+                                If F.XGrid2.X_NULA(i, "a_kod") = "06" Then F.XGrid2.GridView1.FocusedRowHandle = i
+                            Next
+                            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.XGrid2.GridControl1.Izgara, New Object() {EventArgs.Empty})
+                            F.BT_DetKaydet.PerformClick()
+                            Dim T = Oturum.Tablo("SELECT a_isltur FROM " & KUL.tfrm & "malitablobil WHERE a_mid = @M AND a_kod = N'06'", "@M", Val(F.KKON.Tag))
+                            F.Close()
+                            Assert.Equal(-1.0, NULD(T, 0, "a_isltur"))
+                        End Sub)
+    End Sub
 End Class
