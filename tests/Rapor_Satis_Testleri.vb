@@ -21,11 +21,12 @@ Public Class Rapor_Satis_Testleri
     End Function
 
     ''' <summary>An approved sales invoice (type 11) of one line; its document number. Kayitli acts on the saved invoice before it closes.</summary>
-    Friend Shared Function Satis_Faturasi(ByVal Cari As String, ByVal Stok As String, Optional ByVal Kayitli As Action(Of GALBEREX.FATURA_SAT) = Nothing) As String
+    Friend Shared Function Satis_Faturasi(ByVal Cari As String, ByVal Stok As String, Optional ByVal Kayitli As Action(Of GALBEREX.FATURA_SAT) = Nothing, Optional ByVal Tarih As String = "") As String
         Dim F As New GALBEREX.FATURA_SAT
         F.Show()
         F.ComboBox2.SelectedValue = 11
         F.Button3.PerformClick()
+        If Tarih <> "" Then F.TextBox5.Text = Tarih : F.TextBox6.Text = Tarih
         Dim BNO As String = Oturum.Kod("B")
         F.TextBox8.Text = BNO
         F.TextBox19.Text = Cari
@@ -63,6 +64,32 @@ Public Class Rapor_Satis_Testleri
                             Dim Sonra As Double() = Toplamlar()
                             Assert.Equal(200.0, Sonra(0) - Once(0), 2)
                             Assert.Equal(40.0, Sonra(1) - Once(1), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>Aylık KDV printed after Hesapla is pressed twice: an invoice of Ocak stands once on Ocak's row and not on Aralık's.</summary>
+    <Fact>
+    Public Sub Kdv_raporu_ay_satirina_yalniz_o_ayi_yazar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Satirlar = Function() As Double()
+                                               Dim R As GALBEREX.rapor_kdv = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_kdv)("MenuItem86")
+                                               R.CbMs1.X_Temizle() : R.CbMs2.X_Temizle() : R.CbMs1.X_Sec(11)
+                                               R.Button2.PerformClick()
+                                               R.Button2.PerformClick()
+                                               R.Button1.PerformClick()
+                                               Dim V As DataTable = Son_Rapor()
+                                               R.B_CIK.PerformClick()
+                                               Dim Ay = Function(A As String) V.Select("a_tur = 'SAT' AND a_kdvor = 20 AND a_ay = '" & A & "'")
+                                               Return {Ay("Ocak").Sum(Function(x) CDbl(x("a_matrah"))), Ay("Aralık").Sum(Function(x) CDbl(x("a_matrah"))), Ay("Aralık").Length}
+                                           End Function
+                            Dim Once As Double() = Satirlar()
+                            Dim Ocak As String = New Date(Today.Year, 1, 15).ToString("dd.MM.yyyy")
+                            Satis_Faturasi(Cari_Ac(), Stok_Kart(20), Tarih:=Ocak)
+                            Dim Sonra As Double() = Satirlar()
+                            Assert.Equal(200.0, Sonra(0) - Once(0), 2)
+                            Assert.Equal(0.0, Sonra(1) - Once(1), 2)
+                            Assert.Equal(1.0, Sonra(2))
                         End Sub)
     End Sub
 
