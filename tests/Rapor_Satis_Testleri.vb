@@ -257,7 +257,8 @@ Public Class Rapor_Satis_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>Özel Günler: a customer's special day of today is listed; with Doğum Günleri, so is another customer's birthday of today.</summary>
+    ''' <summary>Özel Günler: a customer's special day of today is listed; with Doğum Günleri, so is another customer's birthday of today; so are both
+    ''' of 30.03 over a range that crosses a month.</summary>
     <Fact>
     Public Sub Ozel_gun_raporu_bugunku_gunleri_listeler()
         Arayuz.Calistir(Sub()
@@ -283,6 +284,18 @@ Public Class Rapor_Satis_Testleri
                             Dim T As DataTable = R.DGV1.DataSource
                             Assert.Equal("Yıl Dönümü", CStr(T.Select("a_adi = 'Cari " & Kod1 & "'").Single()("a_tip")))
                             Assert.Equal("DOĞUM GÜNÜ", CStr(T.Select("a_adi = 'Cari " & Kod2 & "'").Single()("a_tip")))
+                            ' over a range that crosses a month, 25.03 to 05.04: a special day and a birthday of 30.03
+                            Dim Gun As New Date(Today.Year, 3, 30)
+                            Dim Kod3 As String = Oturum.Kod("G")
+                            Kart(Kod3, Sub(F) F.tbl_ozelgun.Rows.Add(Gun, "Evlilik", "", "Yıl Dönümü"))
+                            Dim Kod4 As String = Oturum.Kod("G")
+                            Kart(Kod4, Sub(F) F.TbTarih5.Deger_Ata(Gun.AddYears(-30)))
+                            R.TbTarih1.TextBox1.Text = "25.03." & Today.Year
+                            R.TbTarih2.TextBox1.Text = "05.04." & Today.Year
+                            R.Button2.PerformClick()
+                            T = R.DGV1.DataSource
+                            Assert.Equal("Yıl Dönümü", CStr(T.Select("a_adi = 'Cari " & Kod3 & "'").Single()("a_tip")))
+                            Assert.Equal("DOĞUM GÜNÜ", CStr(T.Select("a_adi = 'Cari " & Kod4 & "'").Single()("a_tip")))
                             R.B_CIK.PerformClick()
                         End Sub)
     End Sub
