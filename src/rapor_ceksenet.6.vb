@@ -205,9 +205,8 @@ Partial Public Class rapor_ceksenet
             SORGU = SORGU & " AND sube.a_adi IN(" & CbM_Sube.X_Secilenler("Hiçbiri") & ") "
         End If
 
-        ' The same query fills two separate tables, T1 and T2, both passed to the viewer. The loop
-        ' below indexes TblBrdY with TblBrdX's row count, so both reads must return the same rows
-        ' in the same order.
+        ' The same query fills two separate tables, T1 and T2, both passed to the viewer. Each is
+        ' walked with its own row count below, since the data may change between the two reads.
         TblBrdX = SQL_TABLO(SORGU, "T1", False, False, False)
         TblBrdY = SQL_TABLO(SORGU, "T2", False, False, False)
 
@@ -221,6 +220,8 @@ Partial Public Class rapor_ceksenet
         For i = 0 To TblBrdX.Rows.Count - 1
             TblBrdX.Rows(i).Item("ort_vade") = Ort_Vade
             TblBrdX.Rows(i).Item("ort_vade_tar") = Ort_VadeTar
+        Next
+        For i = 0 To TblBrdY.Rows.Count - 1
             TblBrdY.Rows(i).Item("ort_vade") = Ort_Vade
             TblBrdY.Rows(i).Item("ort_vade_tar") = Ort_VadeTar
         Next
