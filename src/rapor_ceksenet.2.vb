@@ -216,10 +216,9 @@ Partial Public Class rapor_ceksenet
 
         'SQL coment satırını çalıştır
         ESK_TABLO = SQL_TABLO(TSQL, "T1", False, False, False)
-        ' The same query text is run a second time so the report gets two tables. The loop writes
-        ' into YNI_TABLO using ESK_TABLO's row positions, so both tables must come from identical
-        ' SQL and have the same row count.
-        YNI_TABLO = SQL_TABLO(TSQL, "T2", False, False, False) 'New1
+        ' The report gets two tables. The loop writes into YNI_TABLO using ESK_TABLO's row
+        ' positions, so YNI_TABLO is a copy of ESK_TABLO rather than a second run of the query.
+        YNI_TABLO = ESK_TABLO.Copy() 'New1
 
 
         '-------------------------Vade Hesapla--------------------
