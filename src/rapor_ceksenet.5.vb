@@ -253,10 +253,9 @@ Partial Public Class rapor_ceksenet
         '**************************************** tahsil edilecek ceklerin yandali BANKA bilgileri alınıyor  *************************************
 
         KR = eyazdll4.SQL_TABLO(sorgu, "T1", False, False, False)
-        ' KRS is a second result of the same query, not a copy of KR. Every loop below indexes
-        ' both tables with the same i, so it relies on the two results holding the same rows in
-        ' the same order.
-        KRS = eyazdll4.SQL_TABLO(sorgu, "T1", False, False, False)
+        ' KRS is a copy of KR, not a second run of the query. Every loop below indexes both
+        ' tables with the same i, so they must hold the same rows in the same order.
+        KRS = KR.Copy()
 
         '------------tum karttaki banka acılımlar aktarılıyor ve banka listesindeki bankalar okunuyor
         For i% = 0 To KR.Rows.Count - 1
