@@ -223,6 +223,39 @@ Public Class Ana_Menu_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Two debts of one customer, due a year and a month apart in the past: the weekly report gives the customer one row holding
+    ''' both, with their average overdue days; a purchase stored with no due date is listed in day mode.</summary>
+    <Fact>
+    Public Sub Tahsilat_listesi_haftalik_raporda_cariyi_tek_satirda_toplar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Belge_Yardim.Cari_Ac()
+                            Dim V1 As Date = Date.Today.AddYears(-1), V2 As Date = V1.AddMonths(-1)
+                            For Each V As Object() In {New Object() {300, V1}, New Object() {200, V2}}
+                                Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "nakitgc (a_tur, a_id, a_cari_id, a_mebla, a_gc, a_yer, a_belgeno, a_tarih, a_vtarih) SELECT 23, COALESCE(MAX(a_id), 0) + 100000, @C, @M, N'C', N'CARI', N'T1', @T, @T FROM " & KUL.tper & "nakitgc WHERE a_tur = 23",
+                                    "@C", Cari_Id(KOD), "@M", V(0), "@T", V(1))
+                            Next
+                            Dim F As GALBEREX.rapor_tahliste = Menuden_Ac(Of GALBEREX.rapor_tahliste)("MenuItem186")
+                            F.TextBox1.Text = KOD
+                            F.Button1.PerformClick()
+                            F.ComboBox5.Text = Sozlukde_Bul("Haftalık", L_LISAN)
+                            F.Button3.PerformClick()
+                            Dim R As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                            Dim Satir As DataRow = R.R_VERI.Rows.Cast(Of DataRow)().Single(Function(x) x("a_kod").ToString = KOD)
+                            Assert.Equal(500.0, CDbl(Satir("a_gectuttop")))
+                            Assert.Equal(500.0, CDbl(Satir("a_geckalantop")))
+                            Assert.Equal((DateDiff(DateInterval.Day, V1, CDate(TTAR.TARIH)) + DateDiff(DateInterval.Day, V2, CDate(TTAR.TARIH))) / 2, CDbl(Satir("a_gecgun")))
+                            R.Close()
+                            Dim KOD2 As String = Belge_Yardim.Cari_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "stkhmas (a_tur, a_id, a_gc, a_ka, a_cari_id, a_bno, a_tarih, a_tuttop) VALUES (-1, -1, N'G', N'A', @C, N'T2', @T, 90)",
+                                "@C", Cari_Id(KOD2), "@T", Date.Today.AddDays(-5))
+                            F.TextBox1.Text = KOD2
+                            F.Button1.PerformClick()
+                            Assert.Equal(90.0, NULD(CType(F.DGV1.DataSource, DataTable), 0, "a_kalantop"))
+                            F.Close()
+                        End Sub)
+    End Sub
+
     <Fact>
     Public Sub Grafik_raporunda_bul_stoklari_depo_miktarlariyla_listeler()
         Arayuz.Calistir(Sub()
