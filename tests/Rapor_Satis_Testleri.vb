@@ -219,7 +219,7 @@ Public Class Rapor_Satis_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>Cari Stok: what the chosen customer bought.</summary>
+    ''' <summary>Cari Stok: what the chosen customer bought; the order made from its bought list (Button5, BT_Sip1) goes in the user's warehouse.</summary>
     <Fact>
     Public Sub Cari_stok_raporu_carinin_aldigini_verir()
         Arayuz.Calistir(Sub()
@@ -236,6 +236,18 @@ Public Class Rapor_Satis_Testleri
                             Assert.Equal(Stok, NULA(T, 0, "Stok_Kod"))
                             Assert.Equal(2.0, NULD(T, 0, "T_Miktar"), 2)
                             Assert.Equal(40.0, NULD(T, 0, "T_Kdv"), 2)
+                            R.Button2.PerformClick()
+                            R.TabControl1.SelectedTab = R.TabPage2
+                            R.HL_Cari2.T_Kod.Text = Cari
+                            Olay_Yardim.Birak(R.HL_Cari2.T_Kod)
+                            R.Button5.PerformClick()
+                            KUL.ID_DEPO = 2
+                            R.CB_Sip1.SelectedValue = 33
+                            R.BT_Sip1.PerformClick()
+                            Dim S As DataTable = Oturum.Tablo("SELECT DET.a_ambar_id, MAS.a_ambar_id AS mas_ambar FROM " & KUL.tper & "sipdet DET INNER JOIN " & KUL.tper & "sipmas MAS ON DET.a_tur = MAS.a_tur AND DET.a_id = MAS.a_id" &
+                                " WHERE MAS.a_cari_id = @C", "@C", Val(R.HL_Cari2.T_Kod.Tag))
+                            Assert.Equal(1, S.Rows.Count)
+                            Assert.Equal({2.0, 2.0}, {NULD(S, 0, "a_ambar_id"), NULD(S, 0, "mas_ambar")})
                             R.B_CIK.PerformClick()
                         End Sub)
     End Sub
