@@ -84,19 +84,25 @@ Public Class Taksit_Testleri
                             O.Close()
                         End Sub)
     End Sub
-    ''' <summary>The instalment report (rapor_taksit) lists the customer's unpaid instalments; choosing the other list empties it.</summary>
+    ''' <summary>The instalment report (rapor_taksit) lists the customer's unpaid instalments, and with the codes cleared another customer's too;
+    ''' choosing the other list empties it.</summary>
     <Fact>
     Public Sub Taksit_raporu_odenmeyenleri_listeler_liste_degisince_bosalir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim KOD As String = Oturum.Kod("T")
                             Plan_Kaydet(KOD, Oturum.Cari_Ac(KOD))
+                            Dim KOD2 As String = Oturum.Kod("T")
+                            Plan_Kaydet(KOD2, Oturum.Cari_Ac(KOD2))
                             Dim R As New GALBEREX.rapor_taksit With {.MdiParent = GALBEREX.genel.F_ANA}
                             R.Show()
                             R.TextBox5.Text = "01.01.2000" : R.TextBox6.Text = "31.12.2099"
                             R.HL_Cari1.T_Kod.Text = KOD : R.HL_Cari2.T_Kod.Text = KOD
                             R.SimpleButton1.PerformClick()
                             Assert.Equal(3, R.XGrid1.RowCount)
+                            R.HL_Cari1.T_Kod.Text = "" : R.HL_Cari2.T_Kod.Text = ""
+                            R.SimpleButton1.PerformClick()
+                            Assert.Equal(3, CType(R.XGrid1.DataSource, DataTable).Select("a_kod = '" & KOD2 & "'").Length)
                             R.ComboBox4.SelectedIndex = 1
                             Assert.Equal(0, R.XGrid1.RowCount)
                             R.Close()
