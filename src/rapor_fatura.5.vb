@@ -413,13 +413,15 @@ Partial Public Class rapor_fatura
 
         If CheckBox2.Checked = True Then
 
-            ' The SGruplar1 groups 1–4 are set only when CheckBox2 is checked. Groups 5 and 6
+            ' The SGruplar1 groups 1–4 apply only when CheckBox2 is checked. Groups 5 and 6
             ' below apply whatever its state.
             If SGruplar1.G1.Text = XL_Tumu Or SGruplar1.G1.Text = "" Then grup = "" Else grup = " AND (STOK.a_grup1 =N'" & Trim(SGruplar1.G1.Text).Replace("'", "''") & "')"
             If SGruplar1.G2.Text = XL_Tumu Or SGruplar1.G2.Text = "" Then grup2 = "" Else grup2 = " AND (STOK.a_grup2 =N'" & Trim(SGruplar1.G2.Text).Replace("'", "''") & "')"
             If SGruplar1.G3.Text = XL_Tumu Or SGruplar1.G3.Text = "" Then grup3 = "" Else grup3 = " AND (STOK.a_grup3 =N'" & Trim(SGruplar1.G3.Text).Replace("'", "''") & "')"
             If SGruplar1.G4.Text = XL_Tumu Or SGruplar1.G4.Text = "" Then grup4 = "" Else grup4 = " AND (STOK.a_grup4 =N'" & Trim(SGruplar1.G4.Text).Replace("'", "''") & "')"
 
+        Else
+            grup = "" : grup2 = "" : grup3 = "" : grup4 = ""
         End If
         If TextBox8.Text <> "" Then grup5 = " AND (STOK.a_grup5 =N'" & TextBox8.Text.Replace("'", "''") & "')" Else grup5 = ""
         If TextBox9.Text <> "" Then grup6 = " AND (STOK.a_grup6 =N'" & TextBox9.Text.Replace("'", "''") & "')" Else grup6 = ""
