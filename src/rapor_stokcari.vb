@@ -557,6 +557,10 @@ Public Class rapor_stokcari
                 eyazdll4.FARE(Me, 0)
                 Exit Sub
             End If
+        Else
+            eyazdll4.MKUTU("Seçilen Stoklar Bulunamadı, Sipariş Oluşturulamadı.", "T", "Bilgi")
+            eyazdll4.FARE(Me, 0)
+            Exit Sub
         End If
 
         eyazdll4.MKUTU(TTAR.TARIH & " Tarihli Sipariş Fişi Oluşturuldu. ", "T", "Bilgi")
