@@ -21,6 +21,11 @@ Public Class Rapor_Sip_Testleri
                             Assert.Equal(1, R.R_VERI.Rows.Count)
                             Assert.Equal(Cari, NULA(R.R_VERI, 0, "ckod"))
                             Assert.Equal(String.Join(", ", F.CBM_Depo.X_Liste().Select("DR = True").Select(Function(x) CStr(x("AD")))), NULA(R.R_VERI, 0, "Depo_Adi"))
+                            ' with no exit or entry type chosen the report is still produced
+                            R.Close()
+                            F.CbMs1.X_Temizle() : F.CbMs2.X_Temizle()
+                            F.Button1.PerformClick()
+                            Assert.Equal(1, GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last().R_VERI.Rows.Count)
                             F.Close()
                         End Sub)
     End Sub
