@@ -215,6 +215,11 @@ Public Class Rapor_Satis_Testleri
                             Assert.Equal(Cari, NULA(T, 0, "Cari_Kod"))
                             Assert.Equal(2.0, NULD(T, 0, "Satis_Miktar"), 2)
                             Assert.Equal(240.0, NULD(T, 0, "S_Net_Tutar"), 2)
+                            ' a received order from the selected line takes its net sold quantity
+                            R.XGrid1.Rows(0).Selected = True
+                            R.Label12.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
+                            R.SimpleButton2.PerformClick()
+                            Assert.Equal(2.0, NULD(Oturum.Tablo("SELECT D.a_mik FROM " & KUL.tper & "sipdet AS D INNER JOIN " & KUL.tfrm & "cari AS C ON D.a_cari_id = C.a_id WHERE D.a_tur = 33 AND C.a_kod = @KOD", "@KOD", Cari), 0, "a_mik"), 2)
                             R.B_CIK.PerformClick()
                         End Sub)
     End Sub
