@@ -396,6 +396,14 @@ Public Class Rapor_Satis_Testleri
                             F.Button19.PerformClick()
                             Dim T As DataTable = Oturum.Tablo("SELECT a_caridon FROM " & KUL.tfrm & "malitablo WHERE a_mid = @MID AND a_kod = @KOD", "@MID", F.MID, "@KOD", "9" & KOD)
                             Assert.Equal(100.0, NULD(T, 0, "a_caridon"), 2)
+                            ' Yeni after finding a saved line starts a new one: a fresh code is added beside it
+                            F.TextBox1.Text = "9" & KOD
+                            F.B_BUL.PerformClick()
+                            F.B_YENI.PerformClick()
+                            F.TextBox1.Text = "8" & KOD
+                            F.TextBox2.Text = "Yeni " & KOD
+                            F.B_KAYIT.PerformClick()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "malitablo WHERE a_mid = @MID AND a_kod = @KOD", "@MID", F.MID, "@KOD", "8" & KOD).Rows.Count)
                             F.Close()
                         End Sub)
     End Sub
