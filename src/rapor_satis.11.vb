@@ -283,8 +283,8 @@ Partial Public Class rapor_satis
             Topl_Mik = Topl_Mik + NULD(DT, x, "Miktar")
         Next
         For x = 0 To DT.Rows.Count - 1
-            DT.Rows(x)("Yuzde_Tut") = 100 * NULD(DT, x, "Tutar") / topl_Tut
-            DT.Rows(x)("Yuzde_Mik") = 100 * NULD(DT, x, "Miktar") / Topl_Mik
+            DT.Rows(x)("Yuzde_Tut") = If(topl_Tut = 0, 0.0, 100 * NULD(DT, x, "Tutar") / topl_Tut)
+            DT.Rows(x)("Yuzde_Mik") = If(Topl_Mik = 0, 0.0, 100 * NULD(DT, x, "Miktar") / Topl_Mik)
         Next
         FRM = New FR_Goster
         FRM.R_TUR = "DATA"
