@@ -144,8 +144,8 @@ Partial Public Class rapor_satis
 
         For i = 0 To _TBL.Rows.Count - 1
 
-            _TBL.Rows(i)("Yuzde_Tut") = 100 * NULD(_TBL, i, "Tutar") / Ts
-            _TBL.Rows(i)("Yuzde_Mik") = 100 * NULD(_TBL, i, "Miktar") / Tms
+            _TBL.Rows(i)("Yuzde_Tut") = If(Ts = 0, 0.0, 100 * NULD(_TBL, i, "Tutar") / Ts)
+            _TBL.Rows(i)("Yuzde_Mik") = If(Tms = 0, 0.0, 100 * NULD(_TBL, i, "Miktar") / Tms)
 
         Next i
 
