@@ -252,7 +252,7 @@ Partial Public Class rapor_satis
         sql_deyim$ = ""
         ' No aliases are used, so every column repeats its table prefix.
         sql_deyim$ &= "SELECT TOP 100000000 dbo." & KUL.tper & "stkhdet.a_tarih, dbo." & KUL.tfrm & "stok.a_kod, dbo." & KUL.tfrm & "stok.a_adi, dbo." & KUL.tfrm & "stok.a_birim, "
-        sql_deyim$ &= " SUM(dbo." & KUL.tper & "stkhdet.a_mik) AS a_mik, SUM(dbo." & KUL.tper & "stkhdet.a_brmfiy) AS a_brmfiy, SUM(ROUND(dbo." & KUL.tper & "stkhdet.a_kdvtut, 2))"
+        sql_deyim$ &= " SUM(dbo." & KUL.tper & "stkhdet.a_mik) AS a_mik, AVG(dbo." & KUL.tper & "stkhdet.a_brmfiy) AS a_brmfiy, SUM(ROUND(dbo." & KUL.tper & "stkhdet.a_kdvtut, 2))"
         sql_deyim$ &= " AS a_kdv, SUM(dbo." & KUL.tper & "stkhdet.a_isktut) AS a_isktut, SUM(dbo." & KUL.tper & "stkhdet.a_tutar) AS a_tutar, N'" & KUL.FIRAD & "' as firma, " & CbM_Belge.X_Secilenler("ADI") & " as depo, N'" & TbTarih1.TextBox1.Text.Replace("'", "''") & "' as itar, N'" & TbTarih2.TextBox1.Text.Replace("'", "''") & "' as star"
         sql_deyim$ &= " FROM dbo." & KUL.tper & "stkhmas INNER JOIN"
         sql_deyim$ &= " dbo." & KUL.tper & "stkhdet ON dbo." & KUL.tper & "stkhmas.a_gc = dbo." & KUL.tper & "stkhdet.a_gc AND "
