@@ -157,7 +157,7 @@ Partial Public Class rapor_satis
         sql_deyim$ &= " SUM(stkhdet.a_mik) AS a_mik, SUM(stkhdet.a_isktut) AS a_isktut, SUM(stkhdet.a_tutar - stkhdet.a_kdvtut) AS a_tutar,"
 
         ' Constant columns carry the firm name and the filter captions into the report header.
-        sql_deyim$ &= " N'" & KUL.FIRAD & "' AS KFirma, "
+        sql_deyim$ &= " N'" & KUL.FIRAD.Replace("'", "''") & "' AS KFirma, "
         sql_deyim$ &= " N'" & ComboBox10.Text.Replace("'", "''") & "' AS MTuru,"
         ' This value is inserted without quotes, so X_Secilenler("ADI") must already be a valid
         ' SQL expression.
@@ -253,7 +253,7 @@ Partial Public Class rapor_satis
         ' No aliases are used, so every column repeats its table prefix.
         sql_deyim$ &= "SELECT TOP 100000000 dbo." & KUL.tper & "stkhdet.a_tarih, dbo." & KUL.tfrm & "stok.a_kod, dbo." & KUL.tfrm & "stok.a_adi, dbo." & KUL.tfrm & "stok.a_birim, "
         sql_deyim$ &= " SUM(dbo." & KUL.tper & "stkhdet.a_mik) AS a_mik, AVG(dbo." & KUL.tper & "stkhdet.a_brmfiy) AS a_brmfiy, SUM(ROUND(dbo." & KUL.tper & "stkhdet.a_kdvtut, 2))"
-        sql_deyim$ &= " AS a_kdv, SUM(dbo." & KUL.tper & "stkhdet.a_isktut) AS a_isktut, SUM(dbo." & KUL.tper & "stkhdet.a_tutar) AS a_tutar, N'" & KUL.FIRAD & "' as firma, " & CbM_Belge.X_Secilenler("ADI") & " as depo, N'" & TbTarih1.TextBox1.Text.Replace("'", "''") & "' as itar, N'" & TbTarih2.TextBox1.Text.Replace("'", "''") & "' as star"
+        sql_deyim$ &= " AS a_kdv, SUM(dbo." & KUL.tper & "stkhdet.a_isktut) AS a_isktut, SUM(dbo." & KUL.tper & "stkhdet.a_tutar) AS a_tutar, N'" & KUL.FIRAD.Replace("'", "''") & "' as firma, " & CbM_Belge.X_Secilenler("ADI") & " as depo, N'" & TbTarih1.TextBox1.Text.Replace("'", "''") & "' as itar, N'" & TbTarih2.TextBox1.Text.Replace("'", "''") & "' as star"
         sql_deyim$ &= " FROM dbo." & KUL.tper & "stkhmas INNER JOIN"
         sql_deyim$ &= " dbo." & KUL.tper & "stkhdet ON dbo." & KUL.tper & "stkhmas.a_gc = dbo." & KUL.tper & "stkhdet.a_gc AND "
         sql_deyim$ &= " dbo." & KUL.tper & "stkhmas.a_tur = dbo." & KUL.tper & "stkhdet.a_tur AND dbo." & KUL.tper & "stkhmas.a_id = dbo." & KUL.tper & "stkhdet.a_id INNER JOIN"
