@@ -57,7 +57,7 @@ Partial Public Class rapor_satis
         yazi = yazi + " " & KUL.tper & "stkhdet.a_isk5, "
         ' The K-prefixed constant columns carry the filter values into every row so the report can
         ' print them in its header.
-        yazi = yazi + " N'" & KUL.FIRAD & "' AS KFirma, "
+        yazi = yazi + " N'" & KUL.FIRAD.Replace("'", "''") & "' AS KFirma, "
         yazi = yazi + " " & CbM_Belge.X_Secilenler("ADI") & " AS KBelge_Tur, "
         yazi = yazi + " N'" & ComboBox2.Text.Replace("'", "''") & "' AS KSira, "
         ' Commas between the chosen warehouse names are turned into dashes so the list prints as
@@ -182,7 +182,7 @@ Partial Public Class rapor_satis
         ' rounded sum. For example, three lines of 0.333 give 0.99, not 1.00.
         yazi = yazi + " AS a_mik, SUM(ROUND(dbo." & KUL.tper & "stkhdet.a_kdvtut, 2)) AS a_kdv, SUM(dbo." & KUL.tper & "stkhdet.a_isktut) AS a_isktut, "
         yazi = yazi + " SUM(dbo." & KUL.tper & "stkhdet.a_tutar) AS a_tutar, "
-        yazi = yazi + " N'" & KUL.FIRAD & "' AS KFirma, "
+        yazi = yazi + " N'" & KUL.FIRAD.Replace("'", "''") & "' AS KFirma, "
         yazi = yazi + " " & CbM_Belge.X_Secilenler("ADI") & " AS KBelge_Tur, "
         yazi = yazi + " N'" & ComboBox2.Text.Replace("'", "''") & "' AS KSira, "
         yazi = yazi + " N'" & TIRNAK_TEM(CbM_Depo.X_Secilenler("AD")).Replace(",", "-") & "' AS KDepo_Adi, "
