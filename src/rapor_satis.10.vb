@@ -40,7 +40,7 @@ Partial Public Class rapor_satis
         ' 100 to net. Lines with no matching personnel row are grouped under an empty code and
         ' name.
         SORGU = "SELECT TOP 10000000 " & KUL.tfrm & "personel.a_kod, " & KUL.tfrm & "personel.a_adi, SUM(" & KUL.tper & "stkhdet.a_tutar - " & KUL.tper & "stkhdet.a_kdvtut) AS net, "
-        SORGU = SORGU & " SUM(" & KUL.tper & "stkhdet.a_kdvtut) AS kdvtut, SUM(" & KUL.tper & "stkhdet.a_isktut) AS isktut, SUM(" & KUL.tper & "stkhdet.a_tutar) AS tutar, N'" & KUL.FIRAD & "' AS firma, "
+        SORGU = SORGU & " SUM(" & KUL.tper & "stkhdet.a_kdvtut) AS kdvtut, SUM(" & KUL.tper & "stkhdet.a_isktut) AS isktut, SUM(" & KUL.tper & "stkhdet.a_tutar) AS tutar, N'" & KUL.FIRAD.Replace("'", "''") & "' AS firma, "
         SORGU = SORGU & " N'" & btar & "' AS btar, N'" & star & "' AS star,SUM(" & KUL.tper & "stkhdet.a_mik) AS miktartop"
         SORGU = SORGU & " FROM " & KUL.tper & "stkhdet INNER JOIN"
         SORGU = SORGU & " " & KUL.tper & "stkhmas ON " & KUL.tper & "stkhdet.a_fattur = " & KUL.tper & "stkhmas.a_tur AND "
@@ -65,7 +65,7 @@ Partial Public Class rapor_satis
         ' This query matches the first except that it always uses types 12, 13 and 88 and ignores
         ' the document type selection.
         SORGU = "SELECT TOP 10000000 " & KUL.tfrm & "personel.a_kod, " & KUL.tfrm & "personel.a_adi, SUM(" & KUL.tper & "stkhdet.a_tutar - " & KUL.tper & "stkhdet.a_kdvtut) AS net, "
-        SORGU = SORGU & " SUM(" & KUL.tper & "stkhdet.a_kdvtut) AS kdvtut, SUM(" & KUL.tper & "stkhdet.a_isktut) AS isktut, SUM(" & KUL.tper & "stkhdet.a_tutar) AS tutar, N'" & KUL.FIRAD & "' AS firma, "
+        SORGU = SORGU & " SUM(" & KUL.tper & "stkhdet.a_kdvtut) AS kdvtut, SUM(" & KUL.tper & "stkhdet.a_isktut) AS isktut, SUM(" & KUL.tper & "stkhdet.a_tutar) AS tutar, N'" & KUL.FIRAD.Replace("'", "''") & "' AS firma, "
         SORGU = SORGU & " N'" & btar & "' AS btar, N'" & star & "' AS star,SUM(" & KUL.tper & "stkhdet.a_mik) AS miktartop"
         SORGU = SORGU & " FROM " & KUL.tper & "stkhdet INNER JOIN"
         SORGU = SORGU & " " & KUL.tper & "stkhmas ON " & KUL.tper & "stkhdet.a_fattur = " & KUL.tper & "stkhmas.a_tur AND "
