@@ -69,7 +69,7 @@ Partial Public Class rapor_satis
         SQL = SQL & " SUM(dbo." & KUL.tper & "stkhdet.a_mik) AS mik, "
         SQL = SQL & " 0.0 AS i_toplam, "
         SQL = SQL & " 0.0 AS i_mik, "
-        SQL = SQL & " N'" & KUL.FIRAD & "' as firma, "
+        SQL = SQL & " N'" & KUL.FIRAD.Replace("'", "''") & "' as firma, "
         SQL = SQL & " N'" & TIRNAK_TEM(CbM_Depo.X_Secilenler("AD")).Replace(",", "-") & "' as depo, "
         SQL = SQL & " N'" & TbTarih1.TextBox1.Text.Replace("'", "''") & "' as itar, "
         SQL = SQL & " N'" & TbTarih2.TextBox1.Text.Replace("'", "''") & "' as star, "
@@ -165,7 +165,7 @@ Partial Public Class rapor_satis
         Dim SQL As String
         SQL = ""
         SQL = SQL & "SELECT TOP 10000000 SUM(a_kdvtut) AS toplam, "
-        SQL = SQL & " N'" & KUL.FIRAD & "' AS firma, "
+        SQL = SQL & " N'" & KUL.FIRAD.Replace("'", "''") & "' AS firma, "
         SQL = SQL & " N'" & TIRNAK_TEM(CbM_Depo.X_Secilenler("AD")).Replace(",", "-") & "' AS depo, "
         SQL = SQL & " N'" & TbTarih1.TextBox1.Text.Replace("'", "''") & "' AS itar,  "
         SQL = SQL & " N'" & TbTarih2.TextBox1.Text.Replace("'", "''") & "' AS star,  "
