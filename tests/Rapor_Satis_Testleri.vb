@@ -20,8 +20,8 @@ Public Class Rapor_Satis_Testleri
         Return Kod
     End Function
 
-    ''' <summary>An approved sales invoice (type 11) of one line; its document number. Kayitli acts on the saved invoice before it closes.</summary>
-    Friend Shared Function Satis_Faturasi(ByVal Cari As String, ByVal Stok As String, Optional ByVal Kayitli As Action(Of GALBEREX.FATURA_SAT) = Nothing, Optional ByVal Tarih As String = "") As String
+    ''' <summary>An approved sales invoice (type 11) of one line of 2 at Fiyat; its document number. Kayitli acts on the saved invoice before it closes.</summary>
+    Friend Shared Function Satis_Faturasi(ByVal Cari As String, ByVal Stok As String, Optional ByVal Kayitli As Action(Of GALBEREX.FATURA_SAT) = Nothing, Optional ByVal Tarih As String = "", Optional ByVal Fiyat As Double = 100) As String
         Dim F As New GALBEREX.FATURA_SAT
         F.Show()
         F.ComboBox2.SelectedValue = 11
@@ -33,7 +33,7 @@ Public Class Rapor_Satis_Testleri
         F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
         Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
         Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
-        Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 100)
+        Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", Fiyat)
         F.Button7.PerformClick()
         F.BFis_Kaydet.PerformClick()
         If Kayitli IsNot Nothing Then Kayitli(F)
@@ -175,6 +175,28 @@ Public Class Rapor_Satis_Testleri
                             R.TbTarih2.TextBox1.Text = Today.AddDays(-1).ToString("dd.MM.yyyy")
                             R.Button1.PerformClick()
                             Assert.Empty(Son_Rapor().Select("a_kod = '" & Stok & "'"))
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Günlük Gruplu Satışlar: a stock group whose only sale in the range is at price 0 gives its row, with 0 percent of a zero amount and all of the quantity.</summary>
+    <Fact>
+    Public Sub Gruplu_satis_raporu_sifir_tutarli_grubu_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Kart(20)
+                            Dim Grup As String = Oturum.Kod("G")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_grup5 = @G WHERE a_kod = @KOD", "@G", Grup, "@KOD", Stok)
+                            Satis_Faturasi(Cari_Ac(), Stok, Fiyat:=0)
+                            Dim R As GALBEREX.rapor_satis = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_satis)("MenuItem127")
+                            R.ComboBox4.Text = Sozlukde_Bul("Günlük Gruplu Satışlar", L_LISAN)
+                            R.TextBox8.Text = Grup
+                            R.Button1.PerformClick()
+                            Dim V As DataTable = Son_Rapor()
+                            Assert.Equal(1, V.Rows.Count)
+                            Assert.Equal(2.0, NULD(V, 0, "mik"), 2)
+                            Assert.Equal(0.0, NULD(V, 0, "Yuzde_Tut"), 2)
+                            Assert.Equal(100.0, NULD(V, 0, "Yuzde_Mik"), 2)
                             R.B_CIK.PerformClick()
                         End Sub)
     End Sub
