@@ -201,6 +201,28 @@ Public Class Rapor_Satis_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Sorting by barcode: Günlük Detaylı Satışlar and the customer's Müşteri Brüt Karlılık Durumu still list the sold stock.</summary>
+    <Fact>
+    Public Sub Barkod_siralamasi_satis_raporlarini_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Kart(20)
+                            Satis_Faturasi(Cari, Stok)
+                            Dim R As GALBEREX.rapor_satis = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_satis)("MenuItem127")
+                            R.ComboBox2.Text = Sozlukde_Bul("Stok Barkoduna Göre", L_LISAN)
+                            R.ComboBox4.Text = Sozlukde_Bul("Günlük Detaylı Satışlar", L_LISAN)
+                            R.Button1.PerformClick()
+                            Assert.Single(Son_Rapor().Select("a_kod = '" & Stok & "'"))
+                            R.ComboBox4.Text = Sozlukde_Bul("Müşteri Brüt Karlılık Durumu", L_LISAN)
+                            R.CARI.T_Kod.Text = Cari
+                            Olay_Yardim.Birak(R.CARI.T_Kod)
+                            R.Button1.PerformClick()
+                            Assert.Single(Son_Rapor().Select("a_kod = '" & Stok & "'"))
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+
     ''' <summary>Fatura Raporları, Satış Faturaları: the invoice with its VAT and total.</summary>
     <Fact>
     Public Sub Fatura_raporu_satis_faturasini_listeler()
