@@ -223,6 +223,32 @@ Public Class Rapor_Satis_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>A firm whose name has an apostrophe: Satılmayanlar lists a stock card of a group with no sale in the range under that name.</summary>
+    <Fact>
+    Public Sub Satilmayan_raporu_kesmeli_firma_adiyla_calisir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Kart(20)
+                            Dim Grup As String = Oturum.Kod("G")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_grup5 = @G WHERE a_kod = @KOD", "@G", Grup, "@KOD", Stok)
+                            Oturum.Ana_Yeni()
+                            Dim G As New GALBEREX.FIRMA_DEG
+                            G.PRG_GIRIS("001", 1, 1, "Ali'nin Ticaret")
+                            G.Dispose()
+                            Dim R As GALBEREX.rapor_satis = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_satis)("MenuItem127")
+                            R.ComboBox4.Text = Sozlukde_Bul("Satılmayanlar", L_LISAN)
+                            R.TextBox8.Text = Grup
+                            R.TbTarih1.TextBox1.Text = Today.AddDays(1).ToString("dd.MM.yyyy")
+                            R.TbTarih2.TextBox1.Text = Today.AddDays(1).ToString("dd.MM.yyyy")
+                            R.Button1.PerformClick()
+                            Dim V As DataTable = Son_Rapor()
+                            Assert.Equal(1, V.Rows.Count)
+                            Assert.Equal(Stok, NULA(V, 0, "a_kod"))
+                            Assert.Equal("Ali'nin Ticaret", NULA(V, 0, "firma"))
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+
     ''' <summary>Fatura Raporları, Satış Faturaları: the invoice with its VAT and total.</summary>
     <Fact>
     Public Sub Fatura_raporu_satis_faturasini_listeler()
