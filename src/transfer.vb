@@ -355,6 +355,7 @@ Partial Public Class transfer
         Dim BAS As Long = 0
         Dim BAS2 As Long = 0
         Dim SID As String = ""
+        Dim Sonuc As Boolean = True
         TTablo = KUL.tfrm & "stokparti"
         YTablo = KUL.yfrm & "stokparti"
 
@@ -410,10 +411,10 @@ Partial Public Class transfer
             SQL += " )"
 
 
-            SQL_KOS(XHB_SQL, SQL, True)
+            If Not SQL_KOS(XHB_SQL, SQL, True) Then Sonuc = False
         Next
-        ' Insert results are not checked; True is returned once every row has been tried.
-        Return True
+        ' False when any insert failed; True also when there is no row to copy.
+        Return Sonuc
 
     End Function
 End Class
