@@ -352,6 +352,7 @@ Partial Public Class transfer
         End If
 
         Dim Satirlar As DataTable = Global.SqlServer.Veritabani.Tablo(KB_SQL, "SELECT * FROM " & KUL.tper & Det & " WHERE a_tur = @TUR AND a_id = @ID", "@TUR", Tur, "@ID", Id)
+        Dim Satir_Hata As Boolean = False
         For kt As Integer = 0 To Satirlar.Rows.Count - 1
             Dim SatirDegisen As New Dictionary(Of String, Object)(Degisen)
             Dim Stok As String = NULA(Satirlar, kt, "a_stok_id")
@@ -363,13 +364,18 @@ Partial Public Class transfer
                     End If
                 Next
             End If
-            Satir_Yaz(HB_SQL, KUL.yper & Det, Satirlar, kt, SatirDegisen)
+            If Satir_Yaz(HB_SQL, KUL.yper & Det, Satirlar, kt, SatirDegisen) = 0 Then Satir_Hata = True
         Next
 
         EK_NOT_KOPYALA(Tur, Id, Yeni_No)
-        If Seri_Lot Then SERI_LOT_KOPYALA(Tur, Id, Yeni_No, KK)
+        If Seri_Lot AndAlso Not SERI_LOT_KOPYALA(Tur, Id, Yeni_No, KK) Then Satir_Hata = True
 
         Yeni_ID = Yeni_No
+        If Satir_Hata Then
+            zet_Sonuc = 2
+            zet_Bilgi = "Belge satırları eklenemedi. Yeni İşlem No : " & Yeni_No
+            Return False
+        End If
         zet_Sonuc = 0
         zet_Bilgi = "Yeni İşlem No : " & Yeni_No
         Return True
