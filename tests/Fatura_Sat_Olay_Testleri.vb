@@ -434,6 +434,32 @@ Public Class Fatura_Sat_Olay_Testleri
     End Sub
 
     ''' <summary>
+    ''' "Belgeyi Yedekle" with a customer saved on CARI (its identity row, kimlik a_tur 2) and a stock with an additional
+    ''' barcode (stoklot): both rows reach the backup firm joined to the backup's customer and stock.
+    ''' </summary>
+    <Fact>
+    Public Sub Yedeklenen_cari_kimligi_ve_stok_barkodu_yedekteki_kartlara_baglanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Fatura_Al_Testleri.Yedek_Donemde(Sub()
+                                                                 Dim Cari As String = Oturum.Kod("C")
+                                                                 Oturum.Cari_Ac(Cari)
+                                                                 Dim Stok As String = Stok_Ac(20, 50)
+                                                                 Dim Barkod As String = Oturum.Kod("L")
+                                                                 Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stoklot (a_sid, a_kod, a_lotadi, a_birim, a_bcarp) SELECT a_id, a_kod, @B, a_birim, 1 FROM " & KUL.tfrm & "stok WHERE a_kod = @K",
+                                                                                                      "@B", Barkod, "@K", Stok)
+                                                                 Dim F = Kayitli_Fatura(Cari, Stok)
+                                                                 F.BFis_Kaydet.PerformClick()
+                                                                 F.MenuItem17.PerformClick()
+                                                                 F.Close()
+                                                                 Assert.Contains(Sozlukde_Bul("Yedekleme Başarılı", L_LISAN), Oturum.Mesajlar)
+                                                                 Assert.Equal(1, Oturum.Tablo("SELECT k.a_id FROM " & KUL.yfrm & "kimlik k JOIN " & KUL.yfrm & "cari c ON c.a_id = k.a_id WHERE k.a_tur = 2 AND c.a_kod = @K", "@K", Cari).Rows.Count)
+                                                                 Assert.Equal(1, Oturum.Tablo("SELECT l.a_id FROM " & KUL.yfrm & "stoklot l JOIN " & KUL.yfrm & "stok s ON s.a_id = l.a_sid WHERE l.a_lotadi = @B AND s.a_kod = @K", "@B", Barkod, "@K", Stok).Rows.Count)
+                                                             End Sub)
+                        End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Matbu Evrak Tasarımı (FIS_DIZ, from its menu item): a design added for the wholesale invoice, loaded, given its query, size,
     ''' script and a line field, and saved; Yazdır to "Yazıcı" prints the approved invoice's line through it to the printer (yaz.bat).
     ''' </summary>
