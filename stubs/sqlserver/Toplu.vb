@@ -21,6 +21,7 @@ Namespace SqlServer
         Private Shared Function TopluMu(ByVal sql As String) As Boolean
             If String.IsNullOrWhiteSpace(sql) Then Return False
             Dim l = Parcala(sql)
+            If l.Exists(Function(j) j.Ad = "@@rowcount") Then Return True
             For i = 0 To l.Count - 2
                 Dim n = l(Sonraki(l, i)).Ad
                 Select Case l(i).Ad
@@ -79,6 +80,8 @@ Namespace SqlServer
             Public Degiskenler As New Dictionary(Of String, Degisken)
             Public Tablolar As New Dictionary(Of String, String)
             Public Sonuc As DataTable, Etkilenen As Integer
+            ' @@ROWCOUNT: the rows that the last plain statement touched
+            Private SonSatir As Integer
             Private Shared Sayac As Integer
             Private l As List(Of Jeton), Metin As String
             Private Donus, Kir, Devam As Boolean
@@ -261,6 +264,7 @@ Namespace SqlServer
             Private Function Hazirla(ByVal tsql As String) As NpgsqlCommand
                 Dim k As New NpgsqlCommand With {.Connection = Baglanti, .Transaction = Islem}
                 Dim metinler As New HashSet(Of String)
+                tsql = Regex.Replace(tsql, "@@rowcount\b", CStr(SonSatir), RegexOptions.IgnoreCase)
                 For Each j In Parcala(tsql)
                     Dim v As Degisken = Nothing
                     If Not Degiskenler.TryGetValue(j.Ad, v) OrElse k.Parameters.Contains(j.Ad.Substring(1)) Then Continue For
@@ -306,6 +310,7 @@ Namespace SqlServer
                         End If
                     Loop
                     If r.RecordsAffected > 0 Then Etkilenen += r.RecordsAffected
+                    SonSatir = Math.Max(r.RecordsAffected, 0)
                 End Using
             End Sub
             ' the value of an expression, as the type
