@@ -107,4 +107,57 @@ Public Class Teklif_Testleri
                             Assert.Equal(5.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tfrm & "Teklifdet WHERE a_tur = 39 AND a_id = @ID", "@ID", TID), 0, "a_kapamik"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>Teklif Bağla with two offer lines, the first a stock of type A with a component line: the component comes after its parent and the second line after the component, each with its own a_sira.</summary>
+    <Fact>
+    Public Sub Bilesenli_teklif_kalemleri_siparise_ayri_siralarla_baglanir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Durum_Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim A As String = Stok_Ac(20, 40), B As String = Stok_Ac(20, 10), C As String = Stok_Ac(20, 5)
+                            Dim T As New GALBEREX.TEKLIFLER
+                            T.Show()
+                            T.ComboBox2.SelectedValue = 39
+                            T.Button3.PerformClick()
+                            T.TextBox19.Text = Cari
+                            T.TextBox19_LostFocus(T.TextBox19, EventArgs.Empty)
+                            Hucre_Yaz(T.XGrid1, 0, "skod", A)
+                            Hucre_Yaz(T.XGrid1, 0, "sbrmmik", 5)
+                            Hucre_Yaz(T.XGrid1, 0, "sbrmfiy", 40)
+                            T.XGrid1.GridView1.AddNewRow()
+                            Hucre_Yaz(T.XGrid1, 1, "skod", B)
+                            Hucre_Yaz(T.XGrid1, 1, "sbrmmik", 2)
+                            Hucre_Yaz(T.XGrid1, 1, "sbrmfiy", 10)
+                            T.Button7.PerformClick()
+                            Dim TID As Long = Val(T.K_ID.Text)
+                            T.Close()
+                            ' A is a stock of type A whose offer line has one component line, 3 of C.
+                            Oturum.Tablo("UPDATE " & KUL.tfrm & "stok SET a_reftip = N'A' WHERE a_kod = @K", "@K", A)
+                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "Teklifdet (a_tur, a_id, a_sira, a_sirano, a_cari_id, a_stok_id, a_mik, a_kapamik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isktut, a_tutar, a_refsira)" &
+                                         " SELECT 39, d.a_id, 3, 3, d.a_cari_id, s.a_id, 3, 0, 5, 20, 3, 0, 0, 18, d.a_sira FROM " & KUL.tfrm & "Teklifdet d, " & KUL.tfrm & "stok s" &
+                                         " WHERE d.a_tur = 39 AND d.a_id = @ID AND d.a_stok_id = (SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @A) AND s.a_kod = @C", "@ID", TID, "@A", A, "@C", C)
+
+                            Dim F As GALBEREX.SIPARIS = Siparis_Olay_Testleri.Yeni_Siparis(Cari)
+                            Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(10, 30))
+                            Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 1)
+                            F.Button7.PerformClick()
+                            Dim ID As Long = Val(F.K_ID.Text)
+                            Acilinca(Of GALBEREX.TeklifBagla)(Sub(G)
+                                                                  Assert.Equal(2, G.XGrid1.RowCount)
+                                                                  G.SimpleButton1.PerformClick()
+                                                                  G.Button3.PerformClick()
+                                                                  G.Button6.PerformClick()
+                                                              End Sub)
+                            F.H_Combo.SelectedIndex = F.H_Combo.FindString("18 ")
+                            F.H_Islem.PerformClick()
+                            F.Close()
+
+                            ' The order's own line 1, then A as 2, its component C as 3 (a_refsira 2) and B as 4.
+                            Dim D = Oturum.Tablo("SELECT d.a_sira, d.a_refsira, s.a_kod FROM " & KUL.tper & "sipdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 33 AND d.a_id = @ID ORDER BY d.a_sira, s.a_kod", "@ID", ID)
+                            Assert.Equal({1L, 2L, 3L, 4L}, D.Rows.Cast(Of DataRow).Select(Function(R) CLng(R("a_sira"))).ToArray())
+                            Assert.Equal({A, C, B}, {NULA(D, 1, "a_kod"), NULA(D, 2, "a_kod"), NULA(D, 3, "a_kod")})
+                            Assert.Equal(2L, CLng(NULN(D, 2, "a_refsira")))
+                        End Sub)
+    End Sub
 End Class
