@@ -26,6 +26,13 @@ Public Class Rapor_Uretim_Testleri
                             Dim S = V.Select("a_islemno = '" & NO & "'")
                             Assert.Equal(1, S.Length)
                             Assert.Equal(5.0, CDbl(S(0)("a_uretilen")))
+                            ' The range of trees with only its start tree picked (no end tree) still lists it.
+                            R.CheckBox1.Checked = True
+                            Listeden_Sec(AGAC)
+                            R.Button1.PerformClick()
+                            R.SimpleButton2.PerformClick()
+                            Assert.Single(GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last().R_VERI.Select("a_islemno = '" & NO & "'"))
+                            R.CheckBox1.Checked = False
                             R.ComboBox4.Text = Sozlukde_Bul("Üretim Sarfiyat Kayıtları Detaylı", L_LISAN)
                             R.SimpleButton2.PerformClick()
                             Dim D As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
