@@ -15,11 +15,10 @@ Partial Public Class TEKLIFLER
 
     'TOPLU DETAY EKLEMELER
     Private Sub Detay_Ekle(ByVal FisTur As Integer, ByVal FisID As Long, ByVal FisSira As Integer, ByVal MasSira As Long, ByVal TUR As Integer, ByVal F_ID As Long, ByVal A_ISLEMNO As String, ByVal A_BELGENO As String)
-        Dim SQL$ = "", iSAY% = 0, AR As DataTable = New DataTable
+        Dim SQL$ = "", iSAY% = 0
         Dim ISLEMNO$ = ""
         Dim BELGENO$ = ""
         Dim S As DataTable = New DataTable
-        Dim RefSira& = 0
         SQL = "SELECT "
         SQL &= " '' As bos , "
         SQL &= " " & KUL.tfrm & "Teklifdet.a_tur, "
@@ -89,15 +88,10 @@ Partial Public Class TEKLIFLER
         ISLEMNO = A_ISLEMNO
         BELGENO = A_BELGENO
         If TUR = 17 Or TUR = 71 Then
-            SQL = ""
-            SQL = "SELECT MAX(a_sira) as EB"
-            SQL &= " FROM " & KUL.tper & "stkgdet"
-            SQL &= " WHERE a_id=" & F_ID & " and a_tur=" & TUR
-            AR = SQL_TABLO(SQL, "T", False, False, False)
-            RefSira = NULN(AR, 0, "EB") + 1
             iSAY = 0
-            ' With no matching quotation lines the loop does not run, and only the MAX query is
-            ' executed.
+            ' Each component keeps its quotation line's a_sira, as its parent line does in
+            ' Button27_Click and the SPK/DPK lines do, so it takes no number of a later parent line.
+            ' With no matching quotation lines the loop does not run.
             For iSAY = 0 To S.Rows.Count - 1
                 SQL = ""
                 SQL = "INSERT INTO " & KUL.tper & "stkgdet"
@@ -106,7 +100,7 @@ Partial Public Class TEKLIFLER
                 SQL &= " Select "
                 SQL &= " " & TUR & " as a_tur,"
                 SQL &= " " & F_ID & " as a_id,"
-                SQL &= " " & RefSira & " as a_sira,"
+                SQL &= " " & NULN(S, iSAY, "sira") & " as a_sira,"
                 ' Every copied line takes the date from TextBox5, the account from TextBox19.Tag
                 ' and the warehouse from TextBox12.Tag, not the values on the quotation line.
                 SQL &= " N'" & Replace(TTAR.TR2UK(TextBox5.Text), "'", "''") & "' as a_tarih,"
@@ -146,18 +140,10 @@ Partial Public Class TEKLIFLER
                 ' quotation line it came from.
                 SQL &= " " & MasSira & " as a_refsira, "
                 SQL &= " '" & Replace(NULA(S, iSAY, "a_reftur"), "'", "''") & "' as a_reftur "
-                ' The sequence number advances only when SQL_KOS returns True, so a failed insert
-                ' does not use up a number and the next quotation line takes the same a_sira.
-                If SQL_KOS(SQL) Then RefSira = RefSira + 1
+                SQL_KOS(SQL)
             Next
 
         ElseIf TUR = 11 Or TUR = 70 Then
-            SQL = ""
-            SQL = "SELECT MAX(a_sira) as EB"
-            SQL &= " FROM " & KUL.tper & "stkcdet"
-            SQL &= " WHERE a_id=" & F_ID & " and a_tur=" & TUR
-            AR = SQL_TABLO(SQL, "T", False, False, False)
-            RefSira = NULN(AR, 0, "EB") + 1
             iSAY = 0
             For iSAY = 0 To S.Rows.Count - 1
                 SQL = ""
@@ -167,7 +153,7 @@ Partial Public Class TEKLIFLER
                 SQL &= " Select "
                 SQL &= " " & TUR & " as a_tur,"
                 SQL &= " " & F_ID & " as a_id,"
-                SQL &= " " & RefSira & " as a_sira,"
+                SQL &= " " & NULN(S, iSAY, "sira") & " as a_sira,"
                 SQL &= " N'" & Replace(TTAR.TR2UK(TextBox5.Text), "'", "''") & "' as a_tarih,"
                 SQL &= " " & Val(TextBox19.Tag) & " as a_cari_id,"
                 SQL &= " " & NULN(S, iSAY, "sid") & " as a_stok_id,"
@@ -197,16 +183,10 @@ Partial Public Class TEKLIFLER
                 If Val(CB_IS_SUBE.SelectedValue) = 0 Then SQL &= " NULL as a_sube_id ,"
                 SQL &= " " & MasSira & " as a_refsira, "
                 SQL &= " N'" & Replace(NULA(S, iSAY, "a_reftur"), "'", "''") & "' as a_reftur"
-                If SQL_KOS(SQL) Then RefSira = RefSira + 1
+                SQL_KOS(SQL)
             Next
 
         ElseIf TUR = 33 Then
-            SQL = ""
-            SQL = "SELECT MAX(a_sira) as EB"
-            SQL &= " FROM " & KUL.tper & "sipdet"
-            SQL &= " WHERE a_id=" & F_ID & " and a_tur=" & TUR
-            AR = SQL_TABLO(SQL, "T", False, False, False)
-            RefSira = NULN(AR, 0, "EB") + 1
             iSAY = 0
             For iSAY = 0 To S.Rows.Count - 1
                 SQL = ""
@@ -219,7 +199,7 @@ Partial Public Class TEKLIFLER
                 SQL &= " Select "
                 SQL &= " " & TUR & " as a_tur,"
                 SQL &= " " & F_ID & " as a_id,"
-                SQL &= " " & RefSira & " as a_sira,"
+                SQL &= " " & NULN(S, iSAY, "sira") & " as a_sira,"
                 SQL &= " N'" & Replace(TTAR.TR2UK(TextBox5.Text), "'", "''") & "' as a_tarih,"
                 ' The delivery date and a_atar both take the same date as a_tarih.
                 SQL &= " N'" & Replace(TTAR.TR2UK(TextBox5.Text), "'", "''") & "' as a_teslim,"
@@ -249,16 +229,10 @@ Partial Public Class TEKLIFLER
                 If Val(CB_IS_SUBE.SelectedValue) = 0 Then SQL &= " NULL as a_sube_id ,"
                 SQL &= " " & MasSira & " as a_refsira, "
                 SQL &= " N'" & Replace(NULA(S, iSAY, "a_reftur"), "'", "''") & "' as a_reftur"
-                If SQL_KOS(SQL, False) Then RefSira = RefSira + 1
+                SQL_KOS(SQL, False)
             Next
 
         ElseIf TUR = 34 Then
-            SQL = ""
-            SQL = "SELECT MAX(a_sira) as EB"
-            SQL &= " FROM " & KUL.tper & "sipdet"
-            SQL &= " WHERE a_id=" & F_ID & " and a_tur=" & TUR
-            AR = SQL_TABLO(SQL, "T", False, False, False)
-            RefSira = NULN(AR, 0, "EB") + 1
             iSAY = 0
             For iSAY = 0 To S.Rows.Count - 1
                 SQL = ""
@@ -271,7 +245,7 @@ Partial Public Class TEKLIFLER
                 SQL &= " Select "
                 SQL &= " " & TUR & " as a_tur,"
                 SQL &= " " & F_ID & " as a_id,"
-                SQL &= " " & RefSira & " as a_sira,"
+                SQL &= " " & NULN(S, iSAY, "sira") & " as a_sira,"
                 SQL &= " N'" & Replace(TTAR.TR2UK(TextBox5.Text), "'", "''") & "' as a_tarih,"
                 SQL &= " N'" & Replace(TTAR.TR2UK(TextBox5.Text), "'", "''") & "' as a_teslim,"
                 SQL &= " " & Val(TextBox19.Tag) & " as a_cari_id,"
@@ -298,7 +272,7 @@ Partial Public Class TEKLIFLER
                 If Not Val(CB_IS_SUBE.SelectedValue) = 0 Then SQL &= " " & Val(CB_IS_SUBE.SelectedValue) & " as a_sube_id ,"
                 If Val(CB_IS_SUBE.SelectedValue) = 0 Then SQL &= " NULL as a_sube_id ,"
                 SQL &= " " & MasSira & " as a_refsira "
-                If SQL_KOS(SQL, False) Then RefSira = RefSira + 1
+                SQL_KOS(SQL, False)
             Next
 
         End If
