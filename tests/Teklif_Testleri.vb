@@ -108,36 +108,43 @@ Public Class Teklif_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>Teklif Bağla with two offer lines, the first a stock of type A with a component line: the component comes after its parent and the second line after the component, each with its own a_sira.</summary>
+    ''' <summary>A saved given offer (39) of Cari, left open: 5 of A, then 2 of B; A is a stock of type A whose line has one component line, 3 of C (a_sira 3).</summary>
+    Private Shared Function Bilesenli_Teklif(ByVal Cari As String, ByVal A As String, ByVal B As String, ByVal C As String) As GALBEREX.TEKLIFLER
+        Durum_Ac()
+        Dim T As New GALBEREX.TEKLIFLER With {.MdiParent = GALBEREX.genel.F_ANA}
+        T.Show()
+        T.ComboBox2.SelectedValue = 39
+        T.Button3.PerformClick()
+        T.TextBox19.Text = Cari
+        T.TextBox19_LostFocus(T.TextBox19, EventArgs.Empty)
+        Hucre_Yaz(T.XGrid1, 0, "skod", A)
+        Hucre_Yaz(T.XGrid1, 0, "sbrmmik", 5)
+        Hucre_Yaz(T.XGrid1, 0, "sbrmfiy", 40)
+        T.XGrid1.GridView1.AddNewRow()
+        Hucre_Yaz(T.XGrid1, 1, "skod", B)
+        Hucre_Yaz(T.XGrid1, 1, "sbrmmik", 2)
+        Hucre_Yaz(T.XGrid1, 1, "sbrmfiy", 10)
+        T.Button7.PerformClick()
+        Oturum.Tablo("UPDATE " & KUL.tfrm & "stok SET a_reftip = N'A' WHERE a_kod = @K", "@K", A)
+        Oturum.Tablo("INSERT INTO " & KUL.tfrm & "Teklifdet (a_tur, a_id, a_sira, a_sirano, a_cari_id, a_stok_id, a_mik, a_kapamik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isktut, a_tutar, a_refsira)" &
+                     " SELECT 39, d.a_id, 3, 3, d.a_cari_id, s.a_id, 3, 0, 5, 20, 3, 0, 0, 18, d.a_sira FROM " & KUL.tfrm & "Teklifdet d, " & KUL.tfrm & "stok s" &
+                     " WHERE d.a_tur = 39 AND d.a_id = @ID AND d.a_stok_id = (SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @A) AND s.a_kod = @C", "@ID", Val(T.K_ID.Text), "@A", A, "@C", C)
+        Return T
+    End Function
+
+    ''' <summary>The lines of the received order (33) ID: a_sira, a_refsira and stock code, in a_sira order.</summary>
+    Private Shared Function Siparis_Satirlari(ByVal ID As Long) As DataTable
+        Return Oturum.Tablo("SELECT d.a_sira, d.a_refsira, s.a_kod FROM " & KUL.tper & "sipdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 33 AND d.a_id = @ID ORDER BY d.a_sira, s.a_kod", "@ID", ID)
+    End Function
+
+    ''' <summary>Teklif Bağla with both lines of that offer selected: the component comes after its parent and the second line after the component, each with its own a_sira.</summary>
     <Fact>
     Public Sub Bilesenli_teklif_kalemleri_siparise_ayri_siralarla_baglanir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Durum_Ac()
                             Dim Cari As String = Cari_Ac()
                             Dim A As String = Stok_Ac(20, 40), B As String = Stok_Ac(20, 10), C As String = Stok_Ac(20, 5)
-                            Dim T As New GALBEREX.TEKLIFLER
-                            T.Show()
-                            T.ComboBox2.SelectedValue = 39
-                            T.Button3.PerformClick()
-                            T.TextBox19.Text = Cari
-                            T.TextBox19_LostFocus(T.TextBox19, EventArgs.Empty)
-                            Hucre_Yaz(T.XGrid1, 0, "skod", A)
-                            Hucre_Yaz(T.XGrid1, 0, "sbrmmik", 5)
-                            Hucre_Yaz(T.XGrid1, 0, "sbrmfiy", 40)
-                            T.XGrid1.GridView1.AddNewRow()
-                            Hucre_Yaz(T.XGrid1, 1, "skod", B)
-                            Hucre_Yaz(T.XGrid1, 1, "sbrmmik", 2)
-                            Hucre_Yaz(T.XGrid1, 1, "sbrmfiy", 10)
-                            T.Button7.PerformClick()
-                            Dim TID As Long = Val(T.K_ID.Text)
-                            T.Close()
-                            ' A is a stock of type A whose offer line has one component line, 3 of C.
-                            Oturum.Tablo("UPDATE " & KUL.tfrm & "stok SET a_reftip = N'A' WHERE a_kod = @K", "@K", A)
-                            Oturum.Tablo("INSERT INTO " & KUL.tfrm & "Teklifdet (a_tur, a_id, a_sira, a_sirano, a_cari_id, a_stok_id, a_mik, a_kapamik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isktut, a_tutar, a_refsira)" &
-                                         " SELECT 39, d.a_id, 3, 3, d.a_cari_id, s.a_id, 3, 0, 5, 20, 3, 0, 0, 18, d.a_sira FROM " & KUL.tfrm & "Teklifdet d, " & KUL.tfrm & "stok s" &
-                                         " WHERE d.a_tur = 39 AND d.a_id = @ID AND d.a_stok_id = (SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @A) AND s.a_kod = @C", "@ID", TID, "@A", A, "@C", C)
-
+                            Bilesenli_Teklif(Cari, A, B, C).Close()
                             Dim F As GALBEREX.SIPARIS = Siparis_Olay_Testleri.Yeni_Siparis(Cari)
                             Hucre_Yaz(F.XGrid1, 0, "skod", Stok_Ac(10, 30))
                             Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 1)
@@ -154,10 +161,29 @@ Public Class Teklif_Testleri
                             F.Close()
 
                             ' The order's own line 1, then A as 2, its component C as 3 (a_refsira 2) and B as 4.
-                            Dim D = Oturum.Tablo("SELECT d.a_sira, d.a_refsira, s.a_kod FROM " & KUL.tper & "sipdet d JOIN " & KUL.tfrm & "stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = 33 AND d.a_id = @ID ORDER BY d.a_sira, s.a_kod", "@ID", ID)
+                            Dim D = Siparis_Satirlari(ID)
                             Assert.Equal({1L, 2L, 3L, 4L}, D.Rows.Cast(Of DataRow).Select(Function(R) CLng(R("a_sira"))).ToArray())
                             Assert.Equal({A, C, B}, {NULA(D, 1, "a_kod"), NULA(D, 2, "a_kod"), NULA(D, 3, "a_kod")})
                             Assert.Equal(2L, CLng(NULN(D, 2, "a_refsira")))
+                        End Sub)
+    End Sub
+
+    ''' <summary>Fiş Oluştur (Alınan Sip.) from that offer, approved: each line keeps its offer a_sira, the component C its own 3 under A.</summary>
+    <Fact>
+    Public Sub Bilesenli_tekliften_olusan_sipariste_siralar_ayridir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim A As String = Stok_Ac(20, 40), B As String = Stok_Ac(20, 10), C As String = Stok_Ac(20, 5)
+                            Dim T = Bilesenli_Teklif(Cari, A, B, C)
+                            T.BFis_Kaydet.PerformClick()
+                            T.ComboBox11.Text = "Alınan Sip."
+                            T.Button27.PerformClick()
+                            T.Close()
+                            Dim D = Siparis_Satirlari(NULN(Oturum.Tablo("SELECT m.a_id FROM " & KUL.tper & "sipmas m JOIN " & KUL.tfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 33 AND c.a_kod = @KOD", "@KOD", Cari), 0, "a_id"))
+                            Assert.Equal({1L, 2L, 3L}, D.Rows.Cast(Of DataRow).Select(Function(R) CLng(R("a_sira"))).ToArray())
+                            Assert.Equal({A, B, C}, {NULA(D, 0, "a_kod"), NULA(D, 1, "a_kod"), NULA(D, 2, "a_kod")})
+                            Assert.Equal(1L, CLng(NULN(D, 2, "a_refsira")))
                         End Sub)
     End Sub
 End Class
