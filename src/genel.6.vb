@@ -84,7 +84,7 @@ Partial Module genel
         SQLcmd = SQLcmd & " DET.a_dkur AS sdovkur, "
         SQLcmd = SQLcmd & " DET.a_perid AS perid,"
 
-        SQLcmd = SQLcmd & " DET.a_perid AS reftur, "
+        SQLcmd = SQLcmd & " DET.a_reftur, "
         SQLcmd = SQLcmd & " STK.a_reftip, "
         SQLcmd = SQLcmd & " DET.a_recete_id AS rid, "
         SQLcmd = SQLcmd & " RECETE.a_kod AS rkod, "
@@ -319,7 +319,7 @@ Partial Module genel
 
         SQLCmd = "SELECT a_lotno , a_giren"
         SQLCmd &= " FROM " & KUL.tfrm & "stokparti AS stokparti"
-        SQLCmd &= " WHERE  (a_tur = " & LOT_Fis_Tur & ") AND (a_id = " & LOT_Fis_Id & ")"
+        SQLCmd &= " WHERE  (a_tur = " & LOT_Fis_Tur & ") AND (a_id = " & LOT_Fis_Id & ") AND (a_stok_id = " & LOT_Stok_Id & ")"
         tbl_Ara = eyaz.eyazdll4.SQL_TABLO(SQLCmd, "T", False, False, False)
 
 

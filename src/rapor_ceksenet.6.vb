@@ -197,17 +197,16 @@ Partial Public Class rapor_ceksenet
         'Şube Filtresi 
         SUBE_ID = CbM_Sube.X_Secilenler("ID")
         ' When the selected branch IDs include 0, the filter uses the ID list and also lets
-        ' through rows whose bordro has no branch. Otherwise it filters by branch name. Contains
-        ' tests the text, so a list such as "10" also takes the first branch.
-        If SUBE_ID.Contains("0") Then
+        ' through rows whose bordro has no branch. Otherwise it filters by branch name. Only an
+        ' element equal to 0 counts, so a list such as "10" does not take this path.
+        If ("," & SUBE_ID.Replace(" ", "").Replace("'", "") & ",").Contains(",0,") Then
             SORGU = SORGU & " AND (cmas.a_subeid IN(" & CbM_Sube.X_Secilenler("ID") & ") OR cmas.a_subeid  IS NULL )   "
         Else
             SORGU = SORGU & " AND sube.a_adi IN(" & CbM_Sube.X_Secilenler("Hiçbiri") & ") "
         End If
 
-        ' The same query fills two separate tables, T1 and T2, both passed to the viewer. The loop
-        ' below indexes TblBrdY with TblBrdX's row count, so both reads must return the same rows
-        ' in the same order.
+        ' The same query fills two separate tables, T1 and T2, both passed to the viewer. Each is
+        ' walked with its own row count below, since the data may change between the two reads.
         TblBrdX = SQL_TABLO(SORGU, "T1", False, False, False)
         TblBrdY = SQL_TABLO(SORGU, "T2", False, False, False)
 
@@ -221,6 +220,8 @@ Partial Public Class rapor_ceksenet
         For i = 0 To TblBrdX.Rows.Count - 1
             TblBrdX.Rows(i).Item("ort_vade") = Ort_Vade
             TblBrdX.Rows(i).Item("ort_vade_tar") = Ort_VadeTar
+        Next
+        For i = 0 To TblBrdY.Rows.Count - 1
             TblBrdY.Rows(i).Item("ort_vade") = Ort_Vade
             TblBrdY.Rows(i).Item("ort_vade_tar") = Ort_VadeTar
         Next

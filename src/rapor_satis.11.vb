@@ -69,7 +69,7 @@ Partial Public Class rapor_satis
         SQL = SQL & " SUM(dbo." & KUL.tper & "stkhdet.a_mik) AS mik, "
         SQL = SQL & " 0.0 AS i_toplam, "
         SQL = SQL & " 0.0 AS i_mik, "
-        SQL = SQL & " N'" & KUL.FIRAD & "' as firma, "
+        SQL = SQL & " N'" & KUL.FIRAD.Replace("'", "''") & "' as firma, "
         SQL = SQL & " N'" & TIRNAK_TEM(CbM_Depo.X_Secilenler("AD")).Replace(",", "-") & "' as depo, "
         SQL = SQL & " N'" & TbTarih1.TextBox1.Text.Replace("'", "''") & "' as itar, "
         SQL = SQL & " N'" & TbTarih2.TextBox1.Text.Replace("'", "''") & "' as star, "
@@ -101,10 +101,10 @@ Partial Public Class rapor_satis
         fatursor = fatursor & "dbo." & KUL.tper & "stkhdet.a_tur IN(12,13) "
         fatursor = fatursor & ")"
         For x = 0 To DT.Rows.Count - 1
-            DT.Rows(x)("Yuzde_Tut") = 100 * NULD(DT, x, "toplam") / topl_Tut
-            DT.Rows(x)("Yuzde_Mik") = 100 * NULD(DT, x, "mik") / Topl_Mik
-            DT1.Rows(x)("Yuzde_Tut") = 100 * NULD(DT, x, "toplam") / topl_Tut
-            DT1.Rows(x)("Yuzde_Mik") = 100 * NULD(DT, x, "mik") / Topl_Mik
+            DT.Rows(x)("Yuzde_Tut") = If(topl_Tut = 0, 0.0, 100 * NULD(DT, x, "toplam") / topl_Tut)
+            DT.Rows(x)("Yuzde_Mik") = If(Topl_Mik = 0, 0.0, 100 * NULD(DT, x, "mik") / Topl_Mik)
+            DT1.Rows(x)("Yuzde_Tut") = If(topl_Tut = 0, 0.0, 100 * NULD(DT, x, "toplam") / topl_Tut)
+            DT1.Rows(x)("Yuzde_Mik") = If(Topl_Mik = 0, 0.0, 100 * NULD(DT, x, "mik") / Topl_Mik)
             st_grup1 = " AND (" & KUL.tfrm & "stok.a_grup1 =N'" & NULA(DT, x, "a_grup1").Replace("'", "''") & "')"
             st_grup2 = " AND (" & KUL.tfrm & "stok.a_grup2 =N'" & NULA(DT, x, "a_grup2").Replace("'", "''") & "')"
             st_grup3 = " AND (" & KUL.tfrm & "stok.a_grup3 =N'" & NULA(DT, x, "a_grup3").Replace("'", "''") & "')"
@@ -165,7 +165,7 @@ Partial Public Class rapor_satis
         Dim SQL As String
         SQL = ""
         SQL = SQL & "SELECT TOP 10000000 SUM(a_kdvtut) AS toplam, "
-        SQL = SQL & " N'" & KUL.FIRAD & "' AS firma, "
+        SQL = SQL & " N'" & KUL.FIRAD.Replace("'", "''") & "' AS firma, "
         SQL = SQL & " N'" & TIRNAK_TEM(CbM_Depo.X_Secilenler("AD")).Replace(",", "-") & "' AS depo, "
         SQL = SQL & " N'" & TbTarih1.TextBox1.Text.Replace("'", "''") & "' AS itar,  "
         SQL = SQL & " N'" & TbTarih2.TextBox1.Text.Replace("'", "''") & "' AS star,  "
@@ -283,8 +283,8 @@ Partial Public Class rapor_satis
             Topl_Mik = Topl_Mik + NULD(DT, x, "Miktar")
         Next
         For x = 0 To DT.Rows.Count - 1
-            DT.Rows(x)("Yuzde_Tut") = 100 * NULD(DT, x, "Tutar") / topl_Tut
-            DT.Rows(x)("Yuzde_Mik") = 100 * NULD(DT, x, "Miktar") / Topl_Mik
+            DT.Rows(x)("Yuzde_Tut") = If(topl_Tut = 0, 0.0, 100 * NULD(DT, x, "Tutar") / topl_Tut)
+            DT.Rows(x)("Yuzde_Mik") = If(Topl_Mik = 0, 0.0, 100 * NULD(DT, x, "Miktar") / Topl_Mik)
         Next
         FRM = New FR_Goster
         FRM.R_TUR = "DATA"

@@ -20,19 +20,20 @@ Public Class Rapor_Satis_Testleri
         Return Kod
     End Function
 
-    ''' <summary>An approved sales invoice (type 11) of one line; its document number. Kayitli acts on the saved invoice before it closes.</summary>
-    Friend Shared Function Satis_Faturasi(ByVal Cari As String, ByVal Stok As String, Optional ByVal Kayitli As Action(Of GALBEREX.FATURA_SAT) = Nothing) As String
+    ''' <summary>An approved sales invoice (type 11) of one line of 2 at Fiyat; its document number. Kayitli acts on the saved invoice before it closes.</summary>
+    Friend Shared Function Satis_Faturasi(ByVal Cari As String, ByVal Stok As String, Optional ByVal Kayitli As Action(Of GALBEREX.FATURA_SAT) = Nothing, Optional ByVal Tarih As String = "", Optional ByVal Fiyat As Double = 100) As String
         Dim F As New GALBEREX.FATURA_SAT
         F.Show()
         F.ComboBox2.SelectedValue = 11
         F.Button3.PerformClick()
+        If Tarih <> "" Then F.TextBox5.Text = Tarih : F.TextBox6.Text = Tarih
         Dim BNO As String = Oturum.Kod("B")
         F.TextBox8.Text = BNO
         F.TextBox19.Text = Cari
         F.TextBox19_LostFocus(F.TextBox19, EventArgs.Empty)
         Hucre_Yaz(F.XGrid1, 0, "skod", Stok)
         Hucre_Yaz(F.XGrid1, 0, "sbrmmik", 2)
-        Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", 100)
+        Hucre_Yaz(F.XGrid1, 0, "sbrmfiy", Fiyat)
         F.Button7.PerformClick()
         F.BFis_Kaydet.PerformClick()
         If Kayitli IsNot Nothing Then Kayitli(F)
@@ -63,6 +64,32 @@ Public Class Rapor_Satis_Testleri
                             Dim Sonra As Double() = Toplamlar()
                             Assert.Equal(200.0, Sonra(0) - Once(0), 2)
                             Assert.Equal(40.0, Sonra(1) - Once(1), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>Aylık KDV printed after Hesapla is pressed twice: an invoice of Ocak stands once on Ocak's row and not on Aralık's.</summary>
+    <Fact>
+    Public Sub Kdv_raporu_ay_satirina_yalniz_o_ayi_yazar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Satirlar = Function() As Double()
+                                               Dim R As GALBEREX.rapor_kdv = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_kdv)("MenuItem86")
+                                               R.CbMs1.X_Temizle() : R.CbMs2.X_Temizle() : R.CbMs1.X_Sec(11)
+                                               R.Button2.PerformClick()
+                                               R.Button2.PerformClick()
+                                               R.Button1.PerformClick()
+                                               Dim V As DataTable = Son_Rapor()
+                                               R.B_CIK.PerformClick()
+                                               Dim Ay = Function(A As String) V.Select("a_tur = 'SAT' AND a_kdvor = 20 AND a_ay = '" & A & "'")
+                                               Return {Ay("Ocak").Sum(Function(x) CDbl(x("a_matrah"))), Ay("Aralık").Sum(Function(x) CDbl(x("a_matrah"))), Ay("Aralık").Length}
+                                           End Function
+                            Dim Once As Double() = Satirlar()
+                            Dim Ocak As String = New Date(Today.Year, 1, 15).ToString("dd.MM.yyyy")
+                            Satis_Faturasi(Cari_Ac(), Stok_Kart(20), Tarih:=Ocak)
+                            Dim Sonra As Double() = Satirlar()
+                            Assert.Equal(200.0, Sonra(0) - Once(0), 2)
+                            Assert.Equal(0.0, Sonra(1) - Once(1), 2)
+                            Assert.Equal(1.0, Sonra(2))
                         End Sub)
     End Sub
 
@@ -152,6 +179,76 @@ Public Class Rapor_Satis_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Günlük Gruplu Satışlar: a stock group whose only sale in the range is at price 0 gives its row, with 0 percent of a zero amount and all of the quantity.</summary>
+    <Fact>
+    Public Sub Gruplu_satis_raporu_sifir_tutarli_grubu_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Kart(20)
+                            Dim Grup As String = Oturum.Kod("G")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_grup5 = @G WHERE a_kod = @KOD", "@G", Grup, "@KOD", Stok)
+                            Satis_Faturasi(Cari_Ac(), Stok, Fiyat:=0)
+                            Dim R As GALBEREX.rapor_satis = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_satis)("MenuItem127")
+                            R.ComboBox4.Text = Sozlukde_Bul("Günlük Gruplu Satışlar", L_LISAN)
+                            R.TextBox8.Text = Grup
+                            R.Button1.PerformClick()
+                            Dim V As DataTable = Son_Rapor()
+                            Assert.Equal(1, V.Rows.Count)
+                            Assert.Equal(2.0, NULD(V, 0, "mik"), 2)
+                            Assert.Equal(0.0, NULD(V, 0, "Yuzde_Tut"), 2)
+                            Assert.Equal(100.0, NULD(V, 0, "Yuzde_Mik"), 2)
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Sorting by barcode: Günlük Detaylı Satışlar and the customer's Müşteri Brüt Karlılık Durumu still list the sold stock.</summary>
+    <Fact>
+    Public Sub Barkod_siralamasi_satis_raporlarini_verir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim Stok As String = Stok_Kart(20)
+                            Satis_Faturasi(Cari, Stok)
+                            Dim R As GALBEREX.rapor_satis = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_satis)("MenuItem127")
+                            R.ComboBox2.Text = Sozlukde_Bul("Stok Barkoduna Göre", L_LISAN)
+                            R.ComboBox4.Text = Sozlukde_Bul("Günlük Detaylı Satışlar", L_LISAN)
+                            R.Button1.PerformClick()
+                            Assert.Single(Son_Rapor().Select("a_kod = '" & Stok & "'"))
+                            R.ComboBox4.Text = Sozlukde_Bul("Müşteri Brüt Karlılık Durumu", L_LISAN)
+                            R.CARI.T_Kod.Text = Cari
+                            Olay_Yardim.Birak(R.CARI.T_Kod)
+                            R.Button1.PerformClick()
+                            Assert.Single(Son_Rapor().Select("a_kod = '" & Stok & "'"))
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+
+    ''' <summary>A firm whose name has an apostrophe: Satılmayanlar lists a stock card of a group with no sale in the range under that name.</summary>
+    <Fact>
+    Public Sub Satilmayan_raporu_kesmeli_firma_adiyla_calisir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Stok As String = Stok_Kart(20)
+                            Dim Grup As String = Oturum.Kod("G")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_grup5 = @G WHERE a_kod = @KOD", "@G", Grup, "@KOD", Stok)
+                            Oturum.Ana_Yeni()
+                            Dim G As New GALBEREX.FIRMA_DEG
+                            G.PRG_GIRIS("001", 1, 1, "Ali'nin Ticaret")
+                            G.Dispose()
+                            Dim R As GALBEREX.rapor_satis = Ana_Menu_Testleri.Menuden_Ac(Of GALBEREX.rapor_satis)("MenuItem127")
+                            R.ComboBox4.Text = Sozlukde_Bul("Satılmayanlar", L_LISAN)
+                            R.TextBox8.Text = Grup
+                            R.TbTarih1.TextBox1.Text = Today.AddDays(1).ToString("dd.MM.yyyy")
+                            R.TbTarih2.TextBox1.Text = Today.AddDays(1).ToString("dd.MM.yyyy")
+                            R.Button1.PerformClick()
+                            Dim V As DataTable = Son_Rapor()
+                            Assert.Equal(1, V.Rows.Count)
+                            Assert.Equal(Stok, NULA(V, 0, "a_kod"))
+                            Assert.Equal("Ali'nin Ticaret", NULA(V, 0, "firma"))
+                            R.B_CIK.PerformClick()
+                        End Sub)
+    End Sub
+
     ''' <summary>Fatura Raporları, Satış Faturaları: the invoice with its VAT and total.</summary>
     <Fact>
     Public Sub Fatura_raporu_satis_faturasini_listeler()
@@ -188,11 +285,16 @@ Public Class Rapor_Satis_Testleri
                             Assert.Equal(Cari, NULA(T, 0, "Cari_Kod"))
                             Assert.Equal(2.0, NULD(T, 0, "Satis_Miktar"), 2)
                             Assert.Equal(240.0, NULD(T, 0, "S_Net_Tutar"), 2)
+                            ' a received order from the selected line takes its net sold quantity
+                            R.XGrid1.Rows(0).Selected = True
+                            R.Label12.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
+                            R.SimpleButton2.PerformClick()
+                            Assert.Equal(2.0, NULD(Oturum.Tablo("SELECT D.a_mik FROM " & KUL.tper & "sipdet AS D INNER JOIN " & KUL.tfrm & "cari AS C ON D.a_cari_id = C.a_id WHERE D.a_tur = 33 AND C.a_kod = @KOD", "@KOD", Cari), 0, "a_mik"), 2)
                             R.B_CIK.PerformClick()
                         End Sub)
     End Sub
 
-    ''' <summary>Cari Stok: what the chosen customer bought.</summary>
+    ''' <summary>Cari Stok: what the chosen customer bought; the order made from its bought list (Button5, BT_Sip1) goes in the user's warehouse.</summary>
     <Fact>
     Public Sub Cari_stok_raporu_carinin_aldigini_verir()
         Arayuz.Calistir(Sub()
@@ -209,6 +311,18 @@ Public Class Rapor_Satis_Testleri
                             Assert.Equal(Stok, NULA(T, 0, "Stok_Kod"))
                             Assert.Equal(2.0, NULD(T, 0, "T_Miktar"), 2)
                             Assert.Equal(40.0, NULD(T, 0, "T_Kdv"), 2)
+                            R.Button2.PerformClick()
+                            R.TabControl1.SelectedTab = R.TabPage2
+                            R.HL_Cari2.T_Kod.Text = Cari
+                            Olay_Yardim.Birak(R.HL_Cari2.T_Kod)
+                            R.Button5.PerformClick()
+                            KUL.ID_DEPO = 2
+                            R.CB_Sip1.SelectedValue = 33
+                            R.BT_Sip1.PerformClick()
+                            Dim S As DataTable = Oturum.Tablo("SELECT DET.a_ambar_id, MAS.a_ambar_id AS mas_ambar FROM " & KUL.tper & "sipdet DET INNER JOIN " & KUL.tper & "sipmas MAS ON DET.a_tur = MAS.a_tur AND DET.a_id = MAS.a_id" &
+                                " WHERE MAS.a_cari_id = @C", "@C", Val(R.HL_Cari2.T_Kod.Tag))
+                            Assert.Equal(1, S.Rows.Count)
+                            Assert.Equal({2.0, 2.0}, {NULD(S, 0, "a_ambar_id"), NULD(S, 0, "mas_ambar")})
                             R.B_CIK.PerformClick()
                         End Sub)
     End Sub
@@ -230,7 +344,8 @@ Public Class Rapor_Satis_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>Özel Günler: a customer's special day of today is listed; with Doğum Günleri, so is another customer's birthday of today.</summary>
+    ''' <summary>Özel Günler: a customer's special day of today is listed; with Doğum Günleri, so is another customer's birthday of today; so are both
+    ''' of 30.03 over a range that crosses a month.</summary>
     <Fact>
     Public Sub Ozel_gun_raporu_bugunku_gunleri_listeler()
         Arayuz.Calistir(Sub()
@@ -256,6 +371,18 @@ Public Class Rapor_Satis_Testleri
                             Dim T As DataTable = R.DGV1.DataSource
                             Assert.Equal("Yıl Dönümü", CStr(T.Select("a_adi = 'Cari " & Kod1 & "'").Single()("a_tip")))
                             Assert.Equal("DOĞUM GÜNÜ", CStr(T.Select("a_adi = 'Cari " & Kod2 & "'").Single()("a_tip")))
+                            ' over a range that crosses a month, 25.03 to 05.04: a special day and a birthday of 30.03
+                            Dim Gun As New Date(Today.Year, 3, 30)
+                            Dim Kod3 As String = Oturum.Kod("G")
+                            Kart(Kod3, Sub(F) F.tbl_ozelgun.Rows.Add(Gun, "Evlilik", "", "Yıl Dönümü"))
+                            Dim Kod4 As String = Oturum.Kod("G")
+                            Kart(Kod4, Sub(F) F.TbTarih5.Deger_Ata(Gun.AddYears(-30)))
+                            R.TbTarih1.TextBox1.Text = "25.03." & Today.Year
+                            R.TbTarih2.TextBox1.Text = "05.04." & Today.Year
+                            R.Button2.PerformClick()
+                            T = R.DGV1.DataSource
+                            Assert.Equal("Yıl Dönümü", CStr(T.Select("a_adi = 'Cari " & Kod3 & "'").Single()("a_tip")))
+                            Assert.Equal("DOĞUM GÜNÜ", CStr(T.Select("a_adi = 'Cari " & Kod4 & "'").Single()("a_tip")))
                             R.B_CIK.PerformClick()
                         End Sub)
     End Sub
@@ -339,6 +466,14 @@ Public Class Rapor_Satis_Testleri
                             F.Button19.PerformClick()
                             Dim T As DataTable = Oturum.Tablo("SELECT a_caridon FROM " & KUL.tfrm & "malitablo WHERE a_mid = @MID AND a_kod = @KOD", "@MID", F.MID, "@KOD", "9" & KOD)
                             Assert.Equal(100.0, NULD(T, 0, "a_caridon"), 2)
+                            ' Yeni after finding a saved line starts a new one: a fresh code is added beside it
+                            F.TextBox1.Text = "9" & KOD
+                            F.B_BUL.PerformClick()
+                            F.B_YENI.PerformClick()
+                            F.TextBox1.Text = "8" & KOD
+                            F.TextBox2.Text = "Yeni " & KOD
+                            F.B_KAYIT.PerformClick()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "malitablo WHERE a_mid = @MID AND a_kod = @KOD", "@MID", F.MID, "@KOD", "8" & KOD).Rows.Count)
                             F.Close()
                         End Sub)
     End Sub
