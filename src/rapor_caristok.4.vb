@@ -5,6 +5,24 @@ Imports DevExpress.XtraGrid.Columns
 Partial Public Class rapor_caristok
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' With no movement type ticked the a_tur IN list of the reports would be empty: the user is told which list to tick and
+    ''' False is given.
+    ''' </summary>
+    Private Function Turler_Secili() As Boolean
+        If ComboBox1.Text = Sozlukde_Bul("Satışlar", L_LISAN) And CbM_Sat.X_Secilenler("ID") = "" Then
+            MKUTU("Satış Türleri Seçilmelidir.", "T", "Uyarı")
+            CbM_Sat.Focus()
+            Return False
+        End If
+        If ComboBox1.Text = Sozlukde_Bul("Alışlar", L_LISAN) And CbM_Al.X_Secilenler("ID") = "" Then
+            MKUTU("Alış Türleri Seçilmelidir.", "T", "Uyarı")
+            CbM_Al.Focus()
+            Return False
+        End If
+        Return True
+    End Function
+
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
 
@@ -14,17 +32,7 @@ Partial Public Class rapor_caristok
         Dim S_Ozniteliks_Id As String = ""
         'Seçili Nitelikleri Al
         S_Ozniteliks_Id = CbMs7.X_Secilenler("ID")
-        ' With no movement type ticked the a_tur IN list below would be empty.
-        If ComboBox1.Text = Sozlukde_Bul("Satışlar", L_LISAN) And CbM_Sat.X_Secilenler("ID") = "" Then
-            MKUTU("Satış Türleri Seçilmelidir.", "T", "Uyarı")
-            CbM_Sat.Focus()
-            Exit Sub
-        End If
-        If ComboBox1.Text = Sozlukde_Bul("Alışlar", L_LISAN) And CbM_Al.X_Secilenler("ID") = "" Then
-            MKUTU("Alış Türleri Seçilmelidir.", "T", "Uyarı")
-            CbM_Al.Focus()
-            Exit Sub
-        End If
+        If Not Turler_Secili() Then Exit Sub
 
         SQL1 = ""
         SQL1 = "DELETE "

@@ -13,17 +13,7 @@ Partial Public Class rapor_caristok
             HL_Cari1.Focus()
             Exit Sub
         End If
-        ' With no movement type ticked the a_tur IN list below would be empty.
-        If ComboBox1.Text = Sozlukde_Bul("Satışlar", L_LISAN) And CbM_Sat.X_Secilenler("ID") = "" Then
-            MKUTU("Satış Türleri Seçilmelidir.", "T", "Uyarı")
-            CbM_Sat.Focus()
-            Exit Sub
-        End If
-        If ComboBox1.Text = Sozlukde_Bul("Alışlar", L_LISAN) And CbM_Al.X_Secilenler("ID") = "" Then
-            MKUTU("Alış Türleri Seçilmelidir.", "T", "Uyarı")
-            CbM_Al.Focus()
-            Exit Sub
-        End If
+        If Not Turler_Secili() Then Exit Sub
         FARE(Me, 1)
         Button1.Enabled = False
         Dim FG As FR_Goster
