@@ -470,10 +470,6 @@ Public Class TeklifBagla
                     End If
                 End If
             Next
-            Call stok_fisi()
-            If XGrid1.Rows.Count = 0 Then
-                Me.Visible = False
-            End If
 
         Else
 
@@ -695,15 +691,14 @@ Public Class TeklifBagla
                     End If
                 Next
             End If
+        End If
 
-
-            ' The TUR 17 branch above reloads the grid in the same way. The reload
-            ' applies the same filter as on load, so only lines that still have a remaining
-            ' quantity stay listed. When none remain, the dialog is hidden.
-            Call stok_fisi()
-            If XGrid1.Rows.Count = 0 Then
-                Me.Visible = False
-            End If
+        ' After every copy the grid is reloaded. The reload applies the same filter as on load,
+        ' so only lines that still have a remaining quantity stay listed. When none remain, the
+        ' dialog is hidden.
+        Call stok_fisi()
+        If XGrid1.Rows.Count = 0 Then
+            Me.Visible = False
         End If
 
     End Sub
