@@ -1,4 +1,0 @@
-Partial Class FATURA_SAT
-    Inherits System.Windows.Forms.Form
-
-End Class
