@@ -48,4 +48,17 @@ Partial Class FIS_DIZ
     Friend WithEvents TGrid_B As eyaz.TGrid
     Friend WithEvents TGrid_C As eyaz.TGrid
     Friend WithEvents TGrid_D As eyaz.TGrid
+    Friend WithEvents TGrid_E As eyaz.TGrid
+    Friend WithEvents Button37 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button11 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button10 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button12 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button13 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button14 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button15 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button16 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button17 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button18 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button19 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ComboBox16 As ComboBox
 End Class
