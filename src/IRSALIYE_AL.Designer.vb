@@ -198,4 +198,6 @@ Partial Class IRSALIYE_AL
     Friend WithEvents Panel7 As System.Windows.Forms.Panel
     Friend WithEvents Label45 As System.Windows.Forms.Label
 
+    Public WithEvents TextBox12 As System.Windows.Forms.TextBox
+    Public WithEvents TextBox19 As System.Windows.Forms.TextBox
 End Class

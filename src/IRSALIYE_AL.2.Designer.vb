@@ -1,4 +1,0 @@
-Partial Class IRSALIYE_AL
-    Inherits System.Windows.Forms.Form
-
-End Class
