@@ -1,4 +1,0 @@
-Partial Class MUH_ENT
-    Inherits System.Windows.Forms.Form
-
-End Class
