@@ -1,4 +1,0 @@
-Partial Class rapor_KDVB
-    Inherits System.Windows.Forms.Form
-
-End Class
