@@ -1468,4 +1468,53 @@ Partial Class rapor_ykonsol
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents Button8 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents DG1 As eyaz.XGrid
+    Friend WithEvents DG2 As eyaz.XGrid
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents DG4 As eyaz.XGrid
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents DG3 As eyaz.XGrid
+    Friend WithEvents DG5 As eyaz.XGrid
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents DG6 As eyaz.XGrid
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents DG7 As eyaz.XGrid
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents DG9 As eyaz.XGrid
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents DGV2 As eyaz.XGrid
+    Friend WithEvents DGV1 As eyaz.XGrid
+    Friend WithEvents Ttextbox1 As eyaz.TbTarih
+    Friend WithEvents Ttextbox2 As eyaz.TbTarih
+    Friend WithEvents Chart1 As DevExpress.XtraCharts.ChartControl
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents DG8 As eyaz.XGrid
+    Friend WithEvents DG10 As eyaz.XGrid
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents TNsayi1 As eyaz.TNsayi
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label71 As Label
+    Friend WithEvents Label68 As Label
+    Friend WithEvents Label67 As Label
+    Friend WithEvents Label70 As Label
 End Class
