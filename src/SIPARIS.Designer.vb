@@ -1,3 +1,7 @@
+Imports DevExpress.XtraGrid.Views.Grid
+Imports System.Drawing.Printing
+Imports DevExpress.Utils
+Imports FastReport
 Partial Class SIPARIS
     Inherits System.Windows.Forms.Form
 
@@ -58,4 +62,153 @@ Partial Class SIPARIS
     Friend WithEvents Label69 As Label
     Friend WithEvents Label68 As Label
     Friend WithEvents Label67 As Label
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox13 As System.Windows.Forms.ComboBox
+    Friend WithEvents GBKDVT As System.Windows.Forms.GroupBox
+    Friend WithEvents KDVT_YUV As System.Windows.Forms.TextBox
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents KDVT_TUT As System.Windows.Forms.TextBox
+    Friend WithEvents KDVT_OR As System.Windows.Forms.TextBox
+    Friend WithEvents B_KDVT1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LKDVT2 As System.Windows.Forms.Label
+    Friend WithEvents LKDVT1 As System.Windows.Forms.Label
+    Friend WithEvents KdvTefkifatıToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents GRP_DOku As System.Windows.Forms.GroupBox
+    Friend WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents RadioButton6 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton7 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton8 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents Grp_Barkod As System.Windows.Forms.GroupBox
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents TxtBarkod As System.Windows.Forms.TextBox
+    Friend WithEvents SimpleButton6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents KDVOranMatrahBiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Tsayi1 As eyaz.TNsayi
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox23 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents DG3 As eyaz.XGrid
+    Friend WithEvents SatırSiparişDeğerleriniYükleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SimpleButton7 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button42 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button41 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button40 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton8 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextBox23 As System.Windows.Forms.TextBox
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents TextBox24 As System.Windows.Forms.TextBox
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents TextBox25 As System.Windows.Forms.TextBox
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents TextBox26 As System.Windows.Forms.TextBox
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents TextBox27 As System.Windows.Forms.TextBox
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Button7 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Button9 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Ldegis As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents Button23 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents sg1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Button15 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Button16 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents V_SQL As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox5 As System.Windows.Forms.ComboBox
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton5 As System.Windows.Forms.RadioButton
+    Friend WithEvents Button18 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents DG4 As System.Windows.Forms.DataGrid
+    Friend WithEvents Button21 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents TextBox10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D_Label As System.Windows.Forms.Label
+    Friend WithEvents D_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents TextBox15 As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox6 As System.Windows.Forms.ComboBox
+    Friend WithEvents Button27 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button28 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBox16 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox17 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox18 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox21 As System.Windows.Forms.TextBox
+    Friend WithEvents Button29 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button30 As DevExpress.XtraEditors.SimpleButton
+#Region "Designer Bölmesi"
+    Friend WithEvents Button31 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Button32 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Button33 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox7 As System.Windows.Forms.ComboBox
+    Friend WithEvents Button34 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ComboBox8 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Kisa_Menu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents StokMiktarListesiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FişiKopyalaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AlışFaturaListesiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SiparişListesiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VerilenSiparişListesiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ComboBox9 As System.Windows.Forms.ComboBox
+
+#End Region
+    Friend WithEvents TextBox12 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox19 As System.Windows.Forms.TextBox
 End Class
