@@ -7181,4 +7181,11 @@ Partial Class STOK
         Me.PerformLayout()
 
     End Sub
+    Public WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Public WithEvents B_BUL As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents SimpleButton17 As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents SimpleButton20 As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents TextBox53 As System.Windows.Forms.TextBox
+    Public WithEvents Button9 As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents TextBox58 As System.Windows.Forms.TextBox
 End Class

@@ -369,7 +369,7 @@ Partial Public Class STOK
         If e.KeyCode = Keys.F3 Then B_ARA_Click(sender, e)
     End Sub
 
-    ''' <summary>An apostrophe is swapped for ´ as the card's other text boxes do (STOK.8).</summary>
+    ''' <summary>An apostrophe is swapped for ´ as the card's other text boxes do (STOK.Barkod_Tipi_Sayim).</summary>
     Private Sub Tirnak_LostFocus(sender As Object, e As EventArgs) Handles TextBox1.LostFocus, TextBox2.LostFocus, TextBox3.LostFocus, TextBox40.LostFocus
         Dim T As TextBox = CType(sender, TextBox)
         T.Text = T.Text.Replace("'", "´")

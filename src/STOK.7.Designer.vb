@@ -1,4 +1,0 @@
-Partial Class STOK
-    Inherits System.Windows.Forms.Form
-
-End Class
