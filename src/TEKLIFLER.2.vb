@@ -1,3 +1,0 @@
-Partial Public Class TEKLIFLER
-    Inherits System.Windows.Forms.Form
-End Class
