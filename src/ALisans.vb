@@ -1,5 +1,5 @@
 ''' <summary>
-''' ALisans: only Ana.x_Lisan_Cevrimi (Anasayfa.vb) builds this window, to collect its caption; no menu
+''' ALisans: only Ana.x_Lisan_Cevrimi (Ana.Lisan_Cevrimi.vb) builds this window, to collect its caption; no menu
 ''' item or other form opens it or hands it any data, so it holds its caption only.
 ''' A licence window: it checks, sets or passes no licence; the program's licence checks stay where they are.
 ''' </summary>

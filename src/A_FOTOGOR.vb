@@ -1,5 +1,5 @@
 ''' <summary>
-''' A_FOTOGOR: only Ana.x_Lisan_Cevrimi (Anasayfa.vb) builds this window, to collect its caption; no menu
+''' A_FOTOGOR: only Ana.x_Lisan_Cevrimi (Ana.Lisan_Cevrimi.vb) builds this window, to collect its caption; no menu
 ''' item or other form opens it or hands it any data, so it holds its caption only.
 ''' </summary>
 Public Class A_FOTOGOR

@@ -3,7 +3,7 @@ Imports eyaz.eyazdll4
 ''' <summary>
 ''' The work agenda's entries that documents leave: a note in tbl_user_not for the signed-in user and
 ''' firm, tied to the document by its type (a_tur) and id (a_tid), the same pair by which an invoice's
-''' deletion (FATURA_SAT.18) and the period transfer (A_DEVIR) find it. Ajanda lists them.
+''' deletion (FATURA_SAT.Belge_Sil) and the period transfer (A_DEVIR) find it. Ajanda lists them.
 ''' </summary>
 Public Module AjandaIslem
 

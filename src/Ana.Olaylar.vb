@@ -218,7 +218,7 @@ Partial Public Class Ana
 #End Region
 
 #Region "Başka yerden açılmayan formlar"
-    ' ANA.5'in İşletme Defteri öğeleri (MenuItem106 = MenuItem132 Defter Sınıf Tanımları'nın yanında; rapor_idefter'i açan MenuItem122 ile)
+    ' Ana.Menu_Panel_Cikis'in İşletme Defteri öğeleri (MenuItem106 = MenuItem132 Defter Sınıf Tanımları'nın yanında; rapor_idefter'i açan MenuItem122 ile)
     Friend WithEvents MenuItem107 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItem110 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItem120 As System.Windows.Forms.ToolStripMenuItem

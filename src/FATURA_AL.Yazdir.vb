@@ -2,7 +2,7 @@
 Imports eyaz.eyazdll4
 
 ' The purchase invoice's print (Button23) and its back-to-the-list button (Button8), joined as
-' their twins on the sales invoice (FATURA_SAT.21 and FATURA_SAT.17) do the job: that print
+' their twins on the sales invoice (FATURA_SAT.Yazdir and FATURA_SAT.Belge_Butonlari) do the job: that print
 ' already names the purchase types 17 to 22 and their report files r_fat_sat_17..22.frx.
 ' The text label print (HIZ_BARKODBAS, MenuItem31/32) follows the sales invoice's the same way.
 Partial Public Class FATURA_AL

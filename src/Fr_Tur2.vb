@@ -2,7 +2,7 @@ Imports eyaz.eyazdll4
 
 ''' <summary>
 ''' Report types window. Nothing in the program opens it; Ana builds it only to collect its caption
-''' (Anasayfa.vb), so it holds no more than its title and a close button.
+''' (Ana.Lisan_Cevrimi.vb), so it holds no more than its title and a close button.
 ''' </summary>
 Public Class Fr_Tur2
 

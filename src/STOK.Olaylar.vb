@@ -4,7 +4,7 @@ Imports eyaz.eyazdll4
 ' The stock card's buttons and boxes that no piece joined, written after the forms that already do
 ' the same job: the stock report's card list (rapor_stok, r_stokkart.frx), the price list
 ' (STOK_FIYAT), the label print (Barkod_Bas), the group lists (STOK_GRUP6) and the card's own
-' handlers in STOK.Eksik.
+' handlers in STOK.Kart_Bul_Doldur.
 Partial Public Class STOK
 
     ''' <summary>"Rapor": the card on screen as the stock report's card list shows it (r_stokkart.frx).</summary>

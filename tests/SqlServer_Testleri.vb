@@ -28,7 +28,7 @@ Public Class SqlServer_Testleri
         Tablo("DELETE FROM tbl_001_01_stkhdet WHERE a_stok_id = @S", "@S", S)
     End Sub
 
-    ''' <summary>FATURA_SAT.21's list of an invoice's waybills: STUFF((SELECT .. FOR XML PATH('')), 1, 1, ' ').</summary>
+    ''' <summary>FATURA_SAT.Yazdir's list of an invoice's waybills: STUFF((SELECT .. FOR XML PATH('')), 1, 1, ' ').</summary>
     <Fact>
     Public Sub Stuff_for_xml_satirlari_birlestirir()
         Dim F = -9100 - Now.Second

@@ -353,7 +353,7 @@ Namespace eyaz
 
         ''' <summary>
         ''' The library's information window: the program keeps one (genel.BP) and lists it among its forms
-        ''' (Anasayfa); nothing reads or sets anything on it.
+        ''' (Ana.Lisan_Cevrimi); nothing reads or sets anything on it.
         ''' </summary>
         Public Class bilgi
             Inherits Form
