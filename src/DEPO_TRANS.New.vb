@@ -1,6 +1,5 @@
-' The constructor of the depot transfer form, which no piece held: without it the layout
-' (InitializeComponent) is never built. Written as the other document forms' constructors
-' (FATURA_SAT_BAR, IRSALIYE_SAT).
+' The constructor of the depot transfer form: it builds the layout (InitializeComponent), as the
+' other document forms' constructors (FATURA_SAT_BAR, IRSALIYE_SAT) do.
 Partial Public Class DEPO_TRANS
 
     Public Sub New()

@@ -1,9 +1,8 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Members of the purchase invoice that its other pieces (and IRSALIYE_AL, SIPARIS) call and that no
-' piece held: written after the sales invoice (FATURA_SAT), on the purchase tables stkgmas/stkgdet
-' and this form's own controls.
+' Members of the purchase invoice that its other pieces (and IRSALIYE_AL, SIPARIS) call: as on the
+' sales invoice (FATURA_SAT), on the purchase tables stkgmas/stkgdet and this form's own controls.
 Partial Public Class FATURA_AL
 
     ''' <summary>Recalculates one line; see Belge_Ortak.Fatura_Kalem_Hesapla.</summary>

@@ -2,7 +2,7 @@ Imports eyaz
 Imports eyaz.eyazdll4
 Imports DevExpress.XtraGrid.Views.Base
 
-' The purchase invoice's buttons, menu items, boxes and grids that no piece joined. Each follows
+' The purchase invoice's buttons, menu items, boxes and grids. Each works as
 ' its twin on the purchase waybill (IRSALIYE_AL), the sales invoice (FATURA_SAT) or the order
 ' (SIPARIS), on the purchase tables stkgmas/stkgdet and this form's own members.
 Partial Public Class FATURA_AL

@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Event handlers of the purchase invoice that no piece held: written after the sales invoice
+' Event handlers of the purchase invoice, as on the sales invoice
 ' (FATURA_SAT: its load, new, edit and process-number buttons, customer and warehouse boxes, line
 ' grid) on the purchase tables stkgmas/stkgdet and this form's own controls.
 Partial Public Class FATURA_AL

@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Handlers of the quick purchase invoice that the file lacked, written after its twin the quick
+' Handlers of the quick purchase invoice, as on its twin the quick
 ' purchase waybill (IRSALIYE_ALISB: Button7 saves, BFis_Kaydet approves or withdraws) on this
 ' form's line table (tablo, DG2) and its stkgmas/stkgdet pieces.
 Partial Public Class FATURA_ALISB

@@ -1,8 +1,8 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' The quick sales return invoice's load, numbering, save and approval, which no piece held: written
-' after its twin the quick purchase invoice (FATURA_ALISB: STOK_ISLEM_Load, Button10, Button7,
+' The quick sales return invoice's load, numbering, save and approval, as on
+' its twin the quick purchase invoice (FATURA_ALISB: STOK_ISLEM_Load, Button10, Button7,
 ' BFis_Kaydet) on this form's stkcmas/stkcdet pieces and its type 12 (FTUR.Tag).
 Partial Public Class FATURA_PARI
 

@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Members of the sales invoice that its other pieces call and that no piece held: written after the
+' Members of the sales invoice that its other pieces call, as on the
 ' sibling document forms (FATURA_SAT_BAR, IRSALIYE_SAT, SIPARIS).
 Partial Public Class FATURA_SAT
 

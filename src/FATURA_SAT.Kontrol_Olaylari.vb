@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Buttons, menu items and boxes of the sales invoice that no piece joined, written after the
+' Buttons, menu items and boxes of the sales invoice, working as the
 ' same controls of its twin, the sales waybill (IRSALIYE_SAT), on the invoice's own fields.
 Partial Public Class FATURA_SAT
 

@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Event handlers of the sales invoice that no piece held: written after the sibling document forms
+' Event handlers of the sales invoice, as on the sibling document forms
 ' (IRSALIYE_SAT's grid, unit and VAT-withholding handlers, FATURA_SAT_BAR's customer and date boxes,
 ' FATURA_AL's save button).
 Partial Public Class FATURA_SAT

@@ -1,8 +1,8 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Members of the barcode sales invoice that its other pieces call and that no piece held: taken over
-' from the sales invoice it copies (FATURA_SAT: T_TOPLAM_HESAPLA without the export choice this form
+' Members of the barcode sales invoice that its other pieces call, as on
+' the sales invoice it copies (FATURA_SAT: T_TOPLAM_HESAPLA without the export choice this form
 ' lacks, PuanHesaplaGoster, IslemNoGetir, belge_toplam) and from the sales waybill
 ' (IRSALIYE_SAT.T_kalem_ekle), with this form's own defaults: the user's branch and warehouse
 ' (KUL.ID_SUBE, KUL.ID_DEPO) and no price list.

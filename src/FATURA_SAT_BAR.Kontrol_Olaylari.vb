@@ -1,8 +1,8 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Handlers of the barcode sales invoice that no piece joined: the same controls of its twin, the
-' sales invoice (FATURA_SAT), do these jobs; they are written here after the twin's handlers.
+' Handlers of the barcode sales invoice: the same controls of its twin, the sales invoice
+' (FATURA_SAT), do these jobs there.
 Partial Public Class FATURA_SAT_BAR
 
     ''' <summary>The invoice is copied to the backup period by this object (Belgeyi Yedekle).</summary>

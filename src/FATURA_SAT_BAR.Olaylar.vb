@@ -1,8 +1,8 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' The start of the barcode sales invoice, which no piece held: the form's load and its new-document
-' set-up, written after the sales invoice it copies (FATURA_SAT: STOK_ISLEM_Load, yeni_belge) with
+' The start of the barcode sales invoice: the form's load and its new-document
+' set-up, as on the sales invoice it copies (FATURA_SAT: STOK_ISLEM_Load, yeni_belge) with
 ' this form's own defaults: a retail sales invoice (type 10 of maxid SCFAT), the user's warehouse
 ' (KUL.ID_DEPO, which EVRAK_EKLE writes) and the barcode box as the place of entry.
 Partial Public Class FATURA_SAT_BAR

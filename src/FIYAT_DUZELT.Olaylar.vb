@@ -9,7 +9,7 @@ Imports eyaz.eyazdll4
 ''' </summary>
 Partial Public Class FIYAT_DUZELT
 
-    ''' <summary>The pieces lost the designer's constructor: the controls are made here, before Load reads them.</summary>
+    ''' <summary>The designer's constructor: the controls are made here, before Load reads them.</summary>
     Public Sub New()
         InitializeComponent()
     End Sub

@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Event handlers of the purchase waybill that no piece held: written after its twin, the sales
+' Event handlers of the purchase waybill, as on its twin, the sales
 ' waybill (IRSALIYE_SAT: deleting the selected lines with their order links), and the purchase
 ' invoice's save and view buttons (FATURA_AL).
 Partial Public Class IRSALIYE_AL

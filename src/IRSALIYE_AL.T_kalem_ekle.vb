@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Members of the purchase waybill that its other pieces call and that no piece held: written after
+' Members of the purchase waybill that its other pieces call, as on
 ' the sales waybill (IRSALIYE_SAT.T_kalem_ekle) and this form's own T_kalem_duzelt (purchase price,
 ' purchase VAT and discount, purchase currency, the stkgdet lines).
 Partial Public Class IRSALIYE_AL

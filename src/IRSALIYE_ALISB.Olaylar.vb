@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Line entry of the quick purchase waybill, which no piece joined: the barcode box, its quantity,
+' Line entry of the quick purchase waybill: the barcode box, its quantity,
 ' the supplier's code and the lines grid, as on its twin FATURA_ALISB; T_kalem_ekle writes a new
 ' line, T_kalem_duzelt a changed one.
 Partial Public Class IRSALIYE_ALISB

@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Event handlers of the sales waybill that no piece held: written after its twin, the purchase
+' Event handlers of the sales waybill, as on its twin, the purchase
 ' waybill (IRSALIYE_AL: notes button, general discount box), and the purchase invoice's save and
 ' view buttons (FATURA_AL).
 Partial Public Class IRSALIYE_SAT

@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Members of the order form that its other pieces call and that no piece held: written after the
+' Members of the order form that its other pieces call, as on the
 ' sibling document forms (TEKLIFLER.stok_fisi and Tali_Satir_Guncelle, the waybills' T_kalem_duzelt,
 ' T_kalem_guncelle and LStok_Yeterlilik, FATURA_AL.tur_doldur) on the order tables sipmas/sipdet,
 ' with the line columns that this form's Detay_Ekle and T_kalem_ekle use.

@@ -1,8 +1,8 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Menu items of the order form's line menu (Kisa_Menu) and its resize, which no piece joined:
-' written after the same jobs on the sales invoice and waybill (FATURA_SAT, IRSALIYE_SAT, Belge_Yedekle).
+' Menu items of the order form's line menu (Kisa_Menu) and its resize,
+' as the same jobs on the sales invoice and waybill (FATURA_SAT, IRSALIYE_SAT, Belge_Yedekle).
 Partial Public Class SIPARIS
 
     ''' <summary>A panel shown over the lines (orders, invoices, offers) keeps filling Panel6 when the form is resized.</summary>

@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-' Load and the handlers of the order suggestion form that no piece held: written from the form's own
+' Load and the handlers of the order suggestion form, on the form's own
 ' column setup (Grid1_Olustur, Grid2_Olustur), its subs (depo_doldur, KALEM_HESAPLA, Button1_Click) and
 ' the order form SIPARIS (alınan sipariş = tür 33, verilen sipariş = tür 34).
 Partial Public Class SIPARIS_AV

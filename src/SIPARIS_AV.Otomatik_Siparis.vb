@@ -2,7 +2,7 @@ Imports eyaz
 Imports eyaz.eyazdll4
 
 ' The automatic order button and the given-order grid's stock code button of the order suggestion
-' form, which no piece joined: written from the form's own buttons and its twin's grid (DEPO_TRANS).
+' form, as the form's own buttons and its twin's grid (DEPO_TRANS) do.
 Partial Public Class SIPARIS_AV
 
     ''' <summary>Otomatik Sipariş Oluştur: every listed line goes to the given order, which is written at once (Tümünü Seç, Seçilenleri Listeye At, Verilen Sipariş Oluştur).</summary>

@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-' A handler of the order search form that TextBox7's F3 calls and that no piece held: written after
+' A handler of the order search form that TextBox7's F3 calls, as
 ' its twin Button12_Click (the publisher lookup), for the author field beside Button13.
 Partial Public Class SIPARIS_AV
 

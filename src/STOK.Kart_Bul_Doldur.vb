@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-' Members of the stock card that its other pieces call and that no piece held: the card is read
+' Members of the stock card that its other pieces call: the card is read
 ' (B_BUL_Click) and emptied (temizle) along the columns that B_KAYIT_Click writes; the warehouse
 ' rows of a new card follow STOK_BOYGIR.stok_ambar; the lists follow DEPO_TRANS and rapor_stok.
 Partial Public Class STOK

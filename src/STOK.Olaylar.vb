@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' The stock card's buttons and boxes that no piece joined, written after the forms that already do
+' The stock card's buttons and boxes, working as the forms that do
 ' the same job: the stock report's card list (rapor_stok, r_stokkart.frx), the price list
 ' (STOK_FIYAT), the label print (Barkod_Bas), the group lists (STOK_GRUP6) and the card's own
 ' handlers in STOK.Kart_Bul_Doldur.

@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-' Members of the stock count form that its other pieces call and that no piece held: the start
+' Members of the stock count form that its other pieces call: the start
 ' of the form (grid columns named as the pieces read them, the lists the pieces choose from) and
 ' the "Bul" list of count documents (stsaymas).
 Partial Public Class STOK_SAYIM

@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-' Members of the asked-products form that its other pieces call and that no piece held: the start
+' Members of the asked-products form that its other pieces call: the start
 ' of the form (the grids' columns from Xgrid1_yukle, Xgrid2_yukle, Xgrid3_yukle, the date range and
 ' the search kinds), the list of asked products (stoksoru) and FATURA_BUL, which keeps the stock
 ' movements window of SimpleButton1 on the focused row.

@@ -1,6 +1,6 @@
 Imports eyaz.eyazdll4
 
-' Members of the size-set form that its other pieces call and that no piece held.
+' Members of the size-set form that its other pieces call.
 Partial Public Class Stok_Beden
 
     ''' <summary>The form's controls are made by InitializeComponent (the designer piece), which nothing else calls.</summary>

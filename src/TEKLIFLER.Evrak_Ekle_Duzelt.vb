@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Members of the offer form that its other pieces call and that no piece held: written after the
+' Members of the offer form that its other pieces call, as on the
 ' order form (SIPARIS: EVRAK_EKLE, FATURA_BUL, KULLANICI_DE_YETKI, paket_stok) on the offer tables
 ' Teklifmas/Teklifdet (firm tables) and this form's own T_kalem_ekle (type 39 sells, 38 buys).
 Partial Public Class TEKLIFLER

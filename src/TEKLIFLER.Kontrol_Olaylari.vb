@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Menu items, buttons and boxes of the offer form that no piece joined, written after the same
+' Menu items, buttons and boxes of the offer form, working as the same
 ' controls of the order and invoice forms (SIPARIS, FATURA_SAT, IRSALIYE_AL) on the offer's tables.
 Partial Public Class TEKLIFLER
 

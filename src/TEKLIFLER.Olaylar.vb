@@ -1,7 +1,7 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Event handlers and members of the offer form that no piece held: written after its twins, the
+' Event handlers and members of the offer form, as on its twins, the
 ' offer revision screen (TEKLIFLER_R: tur_doldur, durum_doldur, the list and belge_duzelt, on
 ' Teklifmas instead of TeklifRmas) and the order form (SIPARIS: load, buttons, customer and lines).
 Partial Public Class TEKLIFLER
@@ -9,7 +9,7 @@ Partial Public Class TEKLIFLER
     ''' <summary>The print kinds of the offer and its revisions (ComboBox8), as the print picks the layout by them.</summary>
     Friend Shared ReadOnly BASKI_TURLERI As String() = {"Standart", "Özel", "Özel İsk.", "Özel KDVsiz", "Özel KDVsiz İsk.", "Dövizli", "Dövizli İsk.", "Grafik", "Kullanıcı Tanımlı", "Kare Barkod"}
 
-    ''' <summary>No piece builds the form: its layout (InitializeComponent) is laid out here, as the other document forms' constructors do.</summary>
+    ''' <summary>The form's constructor: its layout (InitializeComponent) is built here, as the other document forms' constructors do.</summary>
     Public Sub New()
         InitializeComponent()
     End Sub

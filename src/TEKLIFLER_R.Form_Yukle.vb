@@ -1,8 +1,8 @@
 Imports eyaz
 Imports eyaz.eyazdll4
 
-' Members of the offer revision form that its other pieces call and that no piece held: written
-' after the offer and order forms (TEKLIFLER, SIPARIS).
+' Members of the offer revision form that its other pieces call, as on the offer and order
+' forms (TEKLIFLER, SIPARIS).
 Partial Public Class TEKLIFLER_R
 
     ''' <summary>Fills the list's filters as the offer form's Load does: dates, offer types, states, currencies, warehouses and branches.</summary>
