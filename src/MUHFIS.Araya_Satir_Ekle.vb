@@ -5,7 +5,7 @@ Partial Public Class MUHFIS
     ''' <summary>
     ''' Araya Satır Ekle (and Shift+Insert in the lines): puts an empty line after the chosen one of a
     ''' saved, unapproved voucher (genel.Araya_Satir_Ekle on muhdet), reloads the voucher and keeps the
-    ''' chosen line selected, as S_PAR_S does for an order.
+    ''' chosen line selected, as SIPARIS.Barkod_Okuma (ArayaSatirEkle) does for an order.
     ''' </summary>
     Private Sub ArayaSatırEkleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ArayaSatırEkleToolStripMenuItem.Click
         Dim SSR_NO As Long = 0
