@@ -19,7 +19,7 @@ Public Class SQL_DB_GUNCELLE
         IS1 = "start"
         dg = New WebClient
         Try
-            dg.DownloadFile("http://updates.example/utsml/tsetmlexe.rar", EXE_YOL + "tsetmlexe.rar")
+            dg.DownloadFile("https://updates.example/utsml/tsetmlexe.rar", EXE_YOL + "tsetmlexe.rar")
         Catch nex As WebException
             hata = True
             MsgBox(nex.Message)
@@ -38,7 +38,7 @@ Public Class SQL_DB_GUNCELLE
         IS2 = "start"
         dg = New WebClient
         Try
-            dg.DownloadFile("http://updates.example/utsml/tsetmlrap.rar", RAP_YOL + "tsetmlrap.rar")
+            dg.DownloadFile("https://updates.example/utsml/tsetmlrap.rar", RAP_YOL + "tsetmlrap.rar")
         Catch nex As WebException
             hata = True
             MsgBox(nex.Message)
@@ -57,7 +57,7 @@ Public Class SQL_DB_GUNCELLE
         IS3 = "start"
         dg = New WebClient
         Try
-            dg.DownloadFile("http://updates.example/dosyalar/eyazdll4.rar", EXE_YOL + "eyazdll4.rar")
+            dg.DownloadFile("https://updates.example/dosyalar/eyazdll4.rar", EXE_YOL + "eyazdll4.rar")
         Catch nex As WebException
             hata = True
             MsgBox(nex.Message)
@@ -161,7 +161,7 @@ Public Class SQL_DB_GUNCELLE
             '-----------------------------------------------------------
             Dim PS_client1 As New WebClient
             Try
-                PS_client1.DownloadFile("http://updates.example/utsml/versiyon.txt", EXE_YOL & "versiyon.txt")
+                PS_client1.DownloadFile("https://updates.example/utsml/versiyon.txt", EXE_YOL & "versiyon.txt")
             Catch ex As WebException
                 SORU("Bilgi", Sozlukde_Bul("Güncelleme Paket Bilgisi İndirilemedi", L_LISAN) & vbNewLine & ex.Message, "T")
                 Exit Sub

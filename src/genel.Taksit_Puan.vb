@@ -27,7 +27,7 @@ Partial Module genel
         Dim Internet As Net.WebClient
         Internet = New Net.WebClient
         Try
-            Internet.DownloadFile("http://updates.example/dosyalar/eyazdll4.rar", YOL & "eyazdll4.rar")
+            Internet.DownloadFile("https://updates.example/dosyalar/eyazdll4.rar", YOL & "eyazdll4.rar")
         Catch ex As Net.WebException
             MsgBox(ex.Message)
             Exit Sub
