@@ -618,8 +618,12 @@ Public Class CEKSENKART_D
 
             ' An edit deletes the old card with all its bordro rows, then writes a new card with a
             ' new a_id. Because the delete comes first, the portfolio number check in
-            ' Bordro_Kart_Kaydet does not find the card's own unchanged number. If that save then
-            ' returns 0 because another card holds the number, the old card is not restored.
+            ' Bordro_Kart_Kaydet does not find the card's own unchanged number, so a number held by
+            ' another card is refused here, before the old card is deleted.
+            If Global.SqlServer.Veritabani.Tablo(eyazdll4.B_SQL, "SELECT a_id FROM " & eyazdll4.KUL.tper & "cskart WHERE a_portno = @PNO AND a_id <> @ID", "@PNO", TM_PNOSU.Metin.Text, "@ID", Val(KKON.Tag)).Rows.Count <> 0 Then
+                eyazdll4.MKUTU("Portföy Nosu Başka Bir Kayıtta Kullanılmış.", "T", "Uyarı")
+                Exit Sub
+            End If
             Call Karti_Sil(Val(KKON.Tag))
 
         End If

@@ -68,4 +68,36 @@ Public Class Ceksenkart_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>A carried-over card corrected to a portfolio number that another card holds is refused and stays as it was.</summary>
+    <Fact>
+    Public Sub Duzeltilen_kart_baska_kartin_portfoy_nosuyla_kaydedilmez()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Oturum.Kod("C")
+                            Dim CariId As Long = Oturum.Cari_Ac(Cari)
+                            Dim PNO() As String = {Oturum.Kod("DA"), Oturum.Kod("DB")}
+                            Dim F As New GALBEREX.CEKSENKART
+                            F.Show()
+                            For Each P As String In PNO
+                                Arayuz.Acilinca(Of GALBEREX.CEKSENKART_D)(Sub(D)
+                                                                             D.ComboBox1.SelectedValue = 1
+                                                                             D.T_Carisi.Metin.Text = Cari : D.T_Carisi.Metin.Tag = CariId
+                                                                             D.TM_PNOSU.Metin.Text = P
+                                                                             D.TN_TUTAR.TextBox1.Text = "300"
+                                                                             D.B_KAYDET.PerformClick()
+                                                                         End Sub)
+                                F.SU_MenuItem1.PerformClick()
+                            Next
+                            Dim ID As Long = CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "cskart WHERE a_portno = @PNO", "@PNO", PNO(0)), 0, "a_id"))
+                            Arayuz.Acilinca(Of GALBEREX.CEKSENKART_D)(Sub(D)
+                                                                         D.TM_PNOSU.Metin.Text = PNO(1)
+                                                                         D.B_KAYDET.PerformClick()
+                                                                         If Not D.IsDisposed Then D.Close()
+                                                                     End Sub)
+                            F.Duzelt_Incele("D", ID)
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "cskart WHERE a_id = @ID AND a_portno = @PNO", "@ID", ID, "@PNO", PNO(0)).Rows.Count)
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
