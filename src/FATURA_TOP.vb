@@ -194,7 +194,7 @@ Public Class FATURA_TOP
             CmdString = CmdString & " SELECT a_gc, " & tur & " as a_tur, " & id & " as a_id, a_sira + " & sr03 & " as a_sira, a_sirano + " & sr03 & " as a_sirano, a_tarih, a_cari_id, a_stok_id, a_ambar_id, a_mik, a_brmfiy, a_kdv, a_kdvtut, a_isk, a_isktut, a_tutar, a_ack, a_bloke, a_kesin, a_did, a_dtut, a_dkur, " & KUL.KOD & " as u_id, N'" & str1 & "' as a_irsaliyeler, N'" & str2 & "' as a_irsaliyeler1, N'" & str3 & "' as a_irsaliyeler2, N'" & str4 & "' as a_irsaliyeler3, N'" & str5 & "' as a_irsaliyeler4, "
             CmdString = CmdString & " a_sbrm, a_sbrmcrp, a_sbrmmik, a_sbrmfiy"
             CmdString = CmdString & " FROM   " & KUL.tper & "stkhdet"
-            CmdString = CmdString & " WHERE  (a_tur = " & eyaz.eyazdll4.NULN(DT1, sr02, "a_tur") & ") AND (a_id = " & eyaz.eyazdll4.NULN(DT1, sr02, "a_id") & ")"
+            CmdString = CmdString & " WHERE  (a_tur = " & eyaz.eyazdll4.NULN(DT1, sr02, "a_tur") & ") AND (a_id = " & eyaz.eyazdll4.NULN(DT1, sr02, "a_id") & ") AND (a_sira = " & eyaz.eyazdll4.NULN(DT1, sr02, "a_sira") & ")"
             eyaz.eyazdll4.SQL_KOS(CmdString)
             sr03 = sr03 + 1000
         Next sr02

@@ -1,4 +1,4 @@
-Imports eyaz.eyazdll4
+﻿Imports eyaz.eyazdll4
 
 ''' <summary>The one-line invoice and waybill (FATURA_TEK, IRSALIYE_TEK): the document rows as the document forms keep them.</summary>
 Public Class Tek_Belge_Testleri
@@ -112,6 +112,50 @@ Public Class Tek_Belge_Testleri
                             Assert.Equal(1, F.XGrid1.GridView1.RowCount)
                             Assert.Equal(360.0, F.XGrid1.X_NULD(0, "tut_top"), 2)
                             F.Close()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Printing the invoice made from a two-line waybill (FATURA_TOP, Yazdır) stages each waybill line once for the print.</summary>
+    <Fact>
+    Public Sub Iki_satirli_irsaliyenin_faturasi_satirlari_bir_kez_basar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim I As New GALBEREX.IRSALIYE_SAT
+                            I.Show()
+                            I.ComboBox2.SelectedValue = 41
+                            I.Button3.PerformClick()
+                            I.TextBox8.Text = Oturum.Kod("B")
+                            I.TextBox19.Text = Cari
+                            I.TextBox19_LostFocus(I.TextBox19, EventArgs.Empty)
+                            For S As Integer = 0 To 1
+                                If S > 0 Then I.XGrid1.GridView1.AddNewRow()
+                                Hucre_Yaz(I.XGrid1, S, "skod", Stok_Ac(20, 50))
+                                Hucre_Yaz(I.XGrid1, S, "sbrmmik", 1)
+                            Next
+                            I.Button7.PerformClick()
+                            I.BFis_Kaydet.PerformClick()
+                            I.Close()
+                            Dim F As New GALBEREX.FATURA_TOP
+                            F.Show()
+                            F.ComboBox1.SelectedValue = 41
+                            F.Y_CARI.T_Kod.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
+                            F.Button7.PerformClick()
+                            Dim BNO As String = Date.Now.ToString("HHmmssff")
+                            F.TextBox8.Text = BNO
+                            F.Button2.PerformClick()
+                            Dim ID As Long = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_bno = @BNO", "@BNO", BNO), 0, "a_id")
+                            ' the staged lines are counted while the print runs (no print design: its warning)
+                            Dim Satir As Integer = -1, Cevap = SORU_Cevaplayici
+                            SORU_Cevaplayici = Function(baslik, metin, tur)
+                                                   If metin.StartsWith("Evrak dizayn") Then Satir = Oturum.Tablo("SELECT a_sira FROM tbl_fatklm WHERE a_tur = 11 AND a_id = @ID AND a_sira >= 1000", "@ID", ID).Rows.Count
+                                                   Return Cevap(baslik, metin, tur)
+                                               End Function
+                            F.TextBox4.Text = BNO : F.TextBox3.Text = BNO
+                            F.Button5.PerformClick()
+                            SORU_Cevaplayici = Cevap
+                            F.Close()
+                            Assert.Equal(2, Satir)
                         End Sub)
     End Sub
 End Class
