@@ -209,10 +209,6 @@ Partial Public Class DEPO_TRANS 'Formun dışına kod Eklemeyiniz.
         Dim Sat As Integer = 0
         Dim CmdSTR As String = ""
 
-        ' All rows are selected first, so group 5 is written to every grid line. B_grup6 writes
-        ' only the lines the user selected.
-        XDG2.GridView1.SelectAll()
-
         Try
             For Sat = 0 To XDG2.RowCount - 1
                 If XDG2.Rows(Sat).Selected Then

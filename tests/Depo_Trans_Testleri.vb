@@ -185,4 +185,35 @@ Public Class Depo_Trans_Testleri
                             F.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>Grup 5 on the transfer's lines writes the chosen group to the selected line's stock only.</summary>
+    <Fact>
+    Public Sub Grup5_yalniz_secilen_satirin_stoguna_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Kodlar As String() = {Stok_Ac(20, 10), Stok_Ac(20, 10)}, Grup As String = Oturum.Kod("G5")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stokgrup5 (a_adi) VALUES (@ADI)", "@ADI", Grup)
+                            Dim Cikis As Long = Depo_Ac(), Giris As Long = Depo_Ac()
+                            Dim F As New GALBEREX.DEPO_TRANS
+                            F.Show()
+                            F.Button3.PerformClick()
+                            Sec(F.CDEPO, Cikis)
+                            Sec(F.GDEPO, Giris)
+                            For i As Integer = 0 To 1
+                                If i > 0 Then F.XDG2.GridView1.AddNewRow()
+                                Hucre_Yaz(F.XDG2, i, "skod", Kodlar(i))
+                                Hucre_Yaz(F.XDG2, i, "sbrmmik", 1)
+                            Next
+                            F.BFis_Kaydet.PerformClick()
+                            F.XDG2.GridView1.ClearSelection()
+                            F.XDG2.GridView1.SelectRow(0)
+                            F.MenuItem12.PerformClick()
+                            F.C_grup5.Text = Grup
+                            F.B_grup5.PerformClick()
+                            F.Close()
+                            For i As Integer = 0 To 1
+                                Assert.Equal(If(i = 0, Grup, ""), NULA(Oturum.Tablo("SELECT a_grup5 FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", Kodlar(i)), 0, "a_grup5"))
+                            Next
+                        End Sub)
+    End Sub
 End Class
