@@ -132,6 +132,9 @@ Partial Public Class rapor_karzar
                 If SQL_KOS(SORGULAMA) = True Then cid = 0 : cadon = 0
             End If
         Next
+        ' A confirmed recalculation empties the rows computed before (a_hesap = 1), so the step
+        ' below computes them again for the new dates.
+        If T1.Rows.Count <> 0 Then Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "malitablo SET a_caridon = 0 WHERE a_mid = @MID AND a_tur = 1 AND a_hestur = N'Hesap' AND a_hesap = 1", "@MID", MID)
 
         '>>> 0 Hesap Satýrlarý
 

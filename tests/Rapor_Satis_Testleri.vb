@@ -437,7 +437,7 @@ Public Class Rapor_Satis_Testleri
                             R.B_CIK.PerformClick()
                         End Sub)
     End Sub
-    ''' <summary>Gelir tablosu (rapor_karzar): a line of a new table on an account code, saved under the table's name, takes that account's debit balance on Hesapla.</summary>
+    ''' <summary>Gelir tablosu (rapor_karzar): a line of a new table on an account code, saved under the table's name, takes that account's debit balance on Hesapla, and a confirmed recalculation for another period replaces it.</summary>
     <Fact>
     Public Sub Gelir_tablosu_hesap_satirina_borc_bakiyesini_yazar()
         Arayuz.Calistir(Sub()
@@ -466,6 +466,12 @@ Public Class Rapor_Satis_Testleri
                             F.Button19.PerformClick()
                             Dim T As DataTable = Oturum.Tablo("SELECT a_caridon FROM " & KUL.tfrm & "malitablo WHERE a_mid = @MID AND a_kod = @KOD", "@MID", F.MID, "@KOD", "9" & KOD)
                             Assert.Equal(100.0, NULD(T, 0, "a_caridon"), 2)
+                            ' Recalculated, once confirmed, for a year with no movement: the line goes to 0
+                            F.Button3.PerformClick()
+                            F.TextBox7.Text = "01.01.2000" : F.TextBox8.Text = "31.12.2000"
+                            F.Button19.PerformClick()
+                            T = Oturum.Tablo("SELECT a_caridon FROM " & KUL.tfrm & "malitablo WHERE a_mid = @MID AND a_kod = @KOD", "@MID", F.MID, "@KOD", "9" & KOD)
+                            Assert.Equal(0.0, NULD(T, 0, "a_caridon"), 2)
                             ' Yeni after finding a saved line starts a new one: a fresh code is added beside it
                             F.TextBox1.Text = "9" & KOD
                             F.B_BUL.PerformClick()
