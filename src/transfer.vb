@@ -263,6 +263,8 @@ Partial Public Class transfer
 
                         Veri = Tip_Don(NULA(DTY, 0, "a_id"), SAHALAR(Y).S_2Tip)
 
+                    Else
+                        Veri = Tip_Don(SAHALAR(Y).S_3Veri, SAHALAR(Y).S_2Tip)
                     End If
                 Else
                     Veri = Tip_Don(SAHALAR(Y).S_3Veri, SAHALAR(Y).S_2Tip)

@@ -387,4 +387,27 @@ Public Class Fatura_Al_Testleri
                             Assert.Equal(4.0, NULD(Oturum.Tablo("SELECT a_kapamik FROM " & KUL.tper & "sipdet WHERE a_tur = 34 AND a_id = @I", "@I", SID), 0, "a_kapamik"), 2)
                         End Sub)
     End Sub
+
+    ''' <summary>A supplier copied to the backup firm a second time with parameter 101 on (the copy's update) keeps its empty account link 0, not the value of the column before it.</summary>
+    <Fact>
+    Public Sub Yedege_yeniden_kopyalanan_cari_bos_hesap_baglantisini_korur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Yedek_Donemde(Sub()
+                                              Dim KOD As String = Oturum.Kod("C")
+                                              Dim ID As Long = Oturum.Cari_Ac(KOD)
+                                              Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari SET a_hgrp = NULL, a_hpid = 0 WHERE a_id = @ID", "@ID", ID)
+                                              Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_parametre (a_userid, a_prmid, a_deger) VALUES (-1, N'101', N'1')")
+                                              Try
+                                                  For i As Integer = 1 To 2
+                                                      Dim KC As New transfer.Cari_Kopyala With {.KB_SQL = B_SQL, .HB_SQL = KUL.Y_SQL}
+                                                      KC.Kopyala_Cari(ID)
+                                                  Next
+                                              Finally
+                                                  Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_parametre WHERE a_userid = -1 AND a_prmid = N'101'")
+                                              End Try
+                                              Assert.Equal(1, Oturum.Tablo("SELECT a_id FROM " & KUL.yfrm & "cari WHERE a_kod = @K AND a_hpid = 0", "@K", KOD).Rows.Count)
+                                          End Sub)
+                        End Sub)
+    End Sub
 End Class
