@@ -32,7 +32,9 @@ Partial Module genel
             " Stok.a_2brmkurid, Stok.a_bilgi1, "
             SQLs = SQLs & " Stok.a_bilgi2, Stok.a_bilgi3, Stok.a_bilgi4, Stok.a_bilgi5, Stok.a_bilgi6, Stok.a_bilgi7, Stok.a_bilgi8," &
             " Stok.a_bilgi9, Stok.a_bilgi10, Stok.a_bilgi11, Stok.a_bilgi12, Stok.a_bilgi13, Stok.a_bilgi14, Stok.a_bilgi15, Stok.a_bilgi16, "
-            SQLs = SQLs & " Stok.a_bilgi17, Stok.a_bilgi18, Stok.a_bilgi19, Stok.a_bilgi20"
+            SQLs = SQLs & " Stok.a_bilgi17, Stok.a_bilgi18, Stok.a_bilgi19, Stok.a_bilgi20,"
+            SQLs = SQLs & " Stok.a_xen, Stok.a_xboy, Stok.a_xyuk, Stok.a_xagir, Stok.a_xrenk, Stok.a_xursur, Stok.a_kdvdh, Stok.a_renk, Stok.a_beden, Stok.a_kavala, Stok.a_renkadi, Stok.a_reftip," &
+            " Stok.a_ofiyisk1, Stok.a_ofiyisk2, Stok.a_ofiyisk3, Stok.a_ofiyisk4, Stok.a_ofiyisk5, Stok.a_ofiyisk6, Stok.a_1brmbartip, Stok.a_2brmbartip, Stok.a_intpfisk, Stok.a_intvfisk"
             ' With no depot, a blank a_deporaf literal keeps the column in the result so the
             ' a_deporaf read below still finds it.
             If DepoId <> 0 Then

@@ -63,6 +63,7 @@ Public Class Stok_Olay_Testleri
                             Dim KOD As String = Belge_Yardim.Stok_Ac(18, 10)
                             ' the label query reads the card through its warehouse row
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stokdeg (a_id, a_ambid, a_kalan) SELECT a_id, 1, 0 FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", KOD)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "stok SET a_beden = N'XL' WHERE a_kod = @K", "@K", KOD)
                             Dim F As New GALBEREX.FListe
                             F.Show()
                             F.Button2.PerformClick()
@@ -73,6 +74,7 @@ Public Class Stok_Olay_Testleri
                             Assert.Equal("stok_bar_1.frx", R.R_DOSYA)
                             Assert.Equal(1, R.R_VERI.Rows.Count)
                             Assert.Equal(KOD, NULA(R.R_VERI, 0, "a_kod"))
+                            Assert.Equal("XL", NULA(R.R_VERI, 0, "a_beden"))
                             R.Close()
                             F.Close()
                         End Sub)
