@@ -147,6 +147,9 @@ Partial Public Class rapor_ceksenet
         '-İşlem Türü
         tam_sor = tam_sor & "  " & islem_tur & " "
 
+        '- Bordro Türü
+        If CbMs_BrdTur.X_Secilenler("ID") <> "" Then tam_sor = tam_sor & " AND (csbmas.a_tur IN( " & CbMs_BrdTur.X_Secilenler("ID") & "))"
+
         '- Tutar Kriteri 
         Select Case ComboBox3.Text
             ' Any other text in the condition box adds no amount filter, though it still appears

@@ -133,6 +133,15 @@ Public Class Cek_Senet_Testleri
                                 Assert.Equal(Secim & " 1", Secim & " " & G.R_VERI.Select("Kart_PortfoyNo = '" & PNO & "'").Length)
                                 G.Close()
                             Next
+                            ' the operations report lists the cheque under its entry bordro's type (100) only
+                            R.ComboBox4.Text = "Çek/Senet İşlemlerini Yazdır"
+                            For Each Tur As Integer In {100, 101}
+                                R.CbMs_BrdTur.X_Temizle() : R.CbMs_BrdTur.X_Sec(Tur)
+                                R.Button1.PerformClick()
+                                Dim G As GALBEREX.FR_Goster = GALBEREX.genel.F_ANA.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last()
+                                Assert.Equal(Tur & " " & If(Tur = 100, 1, 0), Tur & " " & G.R_VERI.Select("Kart_PortfoyNo = '" & PNO & "'").Length)
+                                G.Close()
+                            Next
                             R.Close()
                         End Sub)
     End Sub
