@@ -357,7 +357,7 @@ Partial Public Class TAKSIT_ODE
         dgc(8).NullText = ""
         dgc(8).Alignment = HorizontalAlignment.Right
         dgc(8).Format = "###,###.00"
-        dgc(8) = New DataGridTextBoxColumn()
+        tablosytl.GridColumnStyles.Add(dgc(8))
         dgc(9) = New DataGridTextBoxColumn()
         dgc(9).HeaderText = "Ödeme Tür Id"
         dgc(9).MappingName = "a_otur"

@@ -81,6 +81,8 @@ Public Class Taksit_Testleri
                             Assert.Equal(100.0, NULD(N, 0, "a_mebla"))
                             ' the payment credits the customer's balance as the cash box's collections do
                             Assert.Equal(100.0, NULD(Oturum.Tablo("SELECT a_abakiye FROM " & KUL.tfrm & "cari WHERE a_id = @C", "@C", CARI), 0, "a_abakiye"))
+                            ' the payments list shows the instalment amount beside the paid one
+                            Assert.True(O.DG1.TableStyles(0).GridColumnStyles.Contains("a_tutar"))
                             O.Close()
                         End Sub)
     End Sub
