@@ -86,8 +86,8 @@ Public Class muh_xml
 
                     SORGUTBF = eyaz.eyazdll4.SQL_TABLO(SQL_METIN)
                     If SORGUTBF.Rows.Count > 0 Then
-                        ' Database values go into Metin as raw text. Whatever is appended here
-                        ' must therefore add up to well-formed XML for LoadXml to accept it.
+                        ' Database text goes into Metin escaped (SecurityElement.Escape), so a name
+                        ' holding & or < still adds up to well-formed XML for LoadXml.
                         Dim Metin As String = ""
                         ' XmlDocument.Save writes the file in the encoding named in this
                         ' declaration, so the output is ISO-8859-9 rather than UTF-8.
@@ -98,7 +98,7 @@ Public Class muh_xml
 
                         ' a_ebynvn fills vdKodu here and also sits at the front of the file name
                         ' built above.
-                        Metin += vbTab & vbTab & vbTab & "<vdKodu>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_ebynvn") & "</vdKodu>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<vdKodu>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_ebynvn")) & "</vdKodu>" & vbLf
 
                         Metin += vbTab & vbTab & vbTab & "<donem>" & vbLf
                         Metin += vbTab & vbTab & vbTab & vbTab & "<tip>aylik</tip>" & vbLf
@@ -110,48 +110,48 @@ Public Class muh_xml
                         Metin += vbTab & vbTab & "</idari>" & vbLf
 
                         Metin += vbTab & vbTab & "<mukellef>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<vergiNo>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_verno") & "</vergiNo>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<soyadi>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_soyadi") & "</soyadi>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<adi>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_aadi") & "</adi>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<tcKimlikNo>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_tckino") & "</tcKimlikNo>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<ticSicilNo>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_tsicil") & "</ticSicilNo>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<vergiNo>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_verno")) & "</vergiNo>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<soyadi>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_soyadi")) & "</soyadi>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<adi>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_aadi")) & "</adi>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<tcKimlikNo>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_tckino")) & "</tcKimlikNo>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<ticSicilNo>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_tsicil")) & "</ticSicilNo>" & vbLf
                         ' The eposta element is left out when the field is empty, rather than
                         ' written as an empty element.
                         If eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_eposta") <> "" Then
-                            Metin += vbTab & vbTab & vbTab & "<eposta>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_eposta") & "</eposta>" & vbLf
+                            Metin += vbTab & vbTab & vbTab & "<eposta>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_eposta")) & "</eposta>" & vbLf
                         End If
-                        Metin += vbTab & vbTab & vbTab & "<alanKodu>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_atel") & "</alanKodu>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<telNo>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_tel") & "</telNo>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<alanKodu>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_atel")) & "</alanKodu>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<telNo>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_tel")) & "</telNo>" & vbLf
                         Metin += vbTab & vbTab & "</mukellef>" & vbLf
 
 
                         ' The sifat attribute carries a_vertip as it is stored.
-                        Metin += vbTab & vbTab & "<hsv sifat=" & Chr(34) & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vertip") & Chr(34) & ">" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<vergiNo>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vervno") & "</vergiNo>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<soyadi>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_versoyadi") & "</soyadi>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<adi>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_veradi") & "</adi>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<tcKimlikNo>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vertckino") & "</tcKimlikNo>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<ticSicilNo>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vertsicil") & "</ticSicilNo>" & vbLf
+                        Metin += vbTab & vbTab & "<hsv sifat=" & Chr(34) & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vertip")) & Chr(34) & ">" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<vergiNo>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vervno")) & "</vergiNo>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<soyadi>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_versoyadi")) & "</soyadi>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<adi>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_veradi")) & "</adi>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<tcKimlikNo>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vertckino")) & "</tcKimlikNo>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<ticSicilNo>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vertsicil")) & "</ticSicilNo>" & vbLf
                         ' As for the filer, the representative's eposta is written only when it is
                         ' present.
                         If eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vereposta") <> "" Then
-                            Metin += vbTab & vbTab & vbTab & "<eposta>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vereposta") & "</eposta>" & vbLf
+                            Metin += vbTab & vbTab & vbTab & "<eposta>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vereposta")) & "</eposta>" & vbLf
                         End If
-                        Metin += vbTab & vbTab & vbTab & "<alanKodu>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_veralan") & "</alanKodu>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<telNo>" & eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vertelefon") & "</telNo>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<alanKodu>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_veralan")) & "</alanKodu>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<telNo>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBE, 0, "a_vertelefon")) & "</telNo>" & vbLf
                         Metin += vbTab & vbTab & "</hsv>" & vbLf
                         Metin += vbTab & vbTab & "<duzenleyen>" & vbLf
 
-                        Metin += vbTab & vbTab & vbTab & "<vergiNo>" & eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_verginosu") & "</vergiNo>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<soyadi>" & eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_soyadi") & "</soyadi>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<adi>" & eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_adi") & "</adi>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<tcKimlikNo>" & eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_tckimlik") & "</tcKimlikNo>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<ticSicilNo>" & eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_sicilno") & "</ticSicilNo>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<vergiNo>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_verginosu")) & "</vergiNo>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<soyadi>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_soyadi")) & "</soyadi>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<adi>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_adi")) & "</adi>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<tcKimlikNo>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_tckimlik")) & "</tcKimlikNo>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<ticSicilNo>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_sicilno")) & "</ticSicilNo>" & vbLf
                         ' The preparer's eposta is written on every export, as an empty element
                         ' when the field is blank.
-                        Metin += vbTab & vbTab & vbTab & "<eposta>" & eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_eposta") & "</eposta>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<alanKodu>" & eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_alankod") & "</alanKodu>" & vbLf
-                        Metin += vbTab & vbTab & vbTab & "<telNo>" & eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_telefon") & "</telNo>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<eposta>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_eposta")) & "</eposta>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<alanKodu>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_alankod")) & "</alanKodu>" & vbLf
+                        Metin += vbTab & vbTab & vbTab & "<telNo>" & Security.SecurityElement.Escape(eyaz.eyazdll4.NULA(SORGUTBF, 0, "a_telefon")) & "</telNo>" & vbLf
                         Metin += vbTab & vbTab & "</duzenleyen>" & vbLf & vbLf
                         Metin += vbTab & "</genel>" & vbLf
                         ' When a_beyanyok is "E", the document holds only the general section plus

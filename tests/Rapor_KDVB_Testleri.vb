@@ -34,4 +34,24 @@ Public Class Rapor_KDVB_Testleri
                             G.Close()
                         End Sub)
     End Sub
+
+    ''' <summary>The monthly return's XML file (muh_xml): a preparer name holding "&" is written escaped and the file is saved.</summary>
+    <Fact>
+    Public Sub Aylik_beyanname_xml_dosyasi_yazilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Klasor As String = IO.Path.Combine(IO.Path.GetTempPath(), Oturum.Kod("X")) & IO.Path.DirectorySeparatorChar
+                            IO.Directory.CreateDirectory(Klasor)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "kdvbeyan WHERE a_yil = 1998")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "kdvbeyan (a_yil, a_tur, a_donem, a_beyanyok) VALUES (1998, N'Aylık', 1, N'E')")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE tbl_firma SET a_xmlfile = @K WHERE a_id = 1", "@K", Klasor)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_muhbilgi WHERE a_id = 1")
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_muhbilgi (a_id, a_adi) VALUES (1, N'Ali & Veli')")
+                            Dim X As New GALBEREX.muh_xml
+                            X.KDV1_AY("1", 1998, 1, "KDV1_3")
+                            Dim D As New System.Xml.XmlDocument
+                            D.Load(IO.Directory.GetFiles(Klasor).Single())
+                            Assert.Equal("Ali & Veli", D.SelectSingleNode("//duzenleyen/adi").InnerText)
+                        End Sub)
+    End Sub
 End Class
