@@ -719,4 +719,25 @@ Public Class CARI_Testleri
                             F.Close()
                         End Sub)
     End Sub
+    ''' <summary>Adres baskısı (AdresBaski): a label template's @a_ack2 prints the second description, not the first one followed by "2".</summary>
+    <Fact>
+    Public Sub Adres_etiketi_ikinci_aciklamayi_basar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim ID As Long = Oturum.Cari_Ac(Oturum.Kod("C"))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari SET a_ack = N'Bir', a_ack2 = N'Iki' WHERE a_id = @ID", "@ID", ID)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM " & KUL.tfrm & "adres_etiket WHERE a_uid = @U", "@U", Val(KUL.KOD))
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "adres_etiket (a_uid, a_id, a_mik) VALUES (@U, @ID, 1)", "@U", Val(KUL.KOD), "@ID", ID)
+                            Dim Eski As String = Environment.CurrentDirectory
+                            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+                            IO.File.WriteAllText("cari.ldf", "@a_ack2/@a_ack")
+                            Dim F As New GALBEREX.AdresBaski
+                            F.Show()
+                            F.Button2.PerformClick()
+                            F.Close()
+                            Dim Cikti As String = IO.File.ReadAllText("out.txt")
+                            Environment.CurrentDirectory = Eski
+                            Assert.Equal("Iki/Bir", Cikti.Trim())
+                        End Sub)
+    End Sub
 End Class
