@@ -79,60 +79,61 @@ Public Class A_CARI_BUL
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim Sql As String = ""
         Dim Sql2 As String = ""
-        ' With "Yenileri" checked nothing is deleted, so loading the standard set again adds the
-        ' same fifteen titles a second time.
+        Dim Sql3 As String = ") AS X (a_modul, a_baslik, a_sira) WHERE NOT EXISTS (SELECT a_baslik FROM tbl_arasira AS A WHERE A.a_modul = X.a_modul AND A.a_baslik = X.a_baslik)"
+        ' With "Yenileri" checked nothing is deleted, and each standard title is added only when
+        ' the CARI rows do not hold it yet.
         If RadioButton2.Checked = True Then
             'Mevcut Olanları Sil
             Sql = "Delete From tbl_arasira Where a_modul = N'CARI'"
             eyaz.eyazdll4.SQL_KOS(Sql, False)
         End If
-        Sql2 = "INSERT INTO tbl_arasira (a_modul, a_baslik, a_sira) VALUES ('CARI', "
+        Sql2 = "INSERT INTO tbl_arasira (a_modul, a_baslik, a_sira) SELECT a_modul, a_baslik, a_sira FROM (VALUES ('CARI', "
 
-        Sql = Sql2 & "'Kodu', 1)"
+        Sql = Sql2 & "'Kodu', 1)" & Sql3
         eyaz.eyazdll4.SQL_KOS(Sql, False)
 
-        Sql = Sql2 & "'Adı', 2)"
+        Sql = Sql2 & "'Adı', 2)" & Sql3
         eyaz.eyazdll4.SQL_KOS(Sql, False)
 
-        Sql = Sql2 & "'Barkodu', 3)"
-        eyaz.eyazdll4.SQL_KOS(Sql, False)
-
-
-        Sql = Sql2 & "'Cep Telefonu', 4)"
-        eyaz.eyazdll4.SQL_KOS(Sql, False)
-
-        Sql = Sql2 & "'Alternatif Adı', 5)"
-        eyaz.eyazdll4.SQL_KOS(Sql, False)
-
-        Sql = Sql2 & "'Şehir', 6)"
-        eyaz.eyazdll4.SQL_KOS(Sql, False)
-
-        Sql = Sql2 & "'İlgili', 7)"
+        Sql = Sql2 & "'Barkodu', 3)" & Sql3
         eyaz.eyazdll4.SQL_KOS(Sql, False)
 
 
-        Sql = Sql2 & "'Ünvan(1)', 8)"
+        Sql = Sql2 & "'Cep Telefonu', 4)" & Sql3
         eyaz.eyazdll4.SQL_KOS(Sql, False)
 
-        Sql = Sql2 & "'Ünvan(2)', 9)"
+        Sql = Sql2 & "'Alternatif Adı', 5)" & Sql3
         eyaz.eyazdll4.SQL_KOS(Sql, False)
 
-        Sql = Sql2 & "'Vergi Nosu', 10)"
+        Sql = Sql2 & "'Şehir', 6)" & Sql3
         eyaz.eyazdll4.SQL_KOS(Sql, False)
 
-        Sql = Sql2 & "'Vergi Dairesi', 11)"
+        Sql = Sql2 & "'İlgili', 7)" & Sql3
         eyaz.eyazdll4.SQL_KOS(Sql, False)
 
-        Sql = Sql2 & "'Özel Grup (1)', 12)"
+
+        Sql = Sql2 & "'Ünvan(1)', 8)" & Sql3
         eyaz.eyazdll4.SQL_KOS(Sql, False)
 
-        Sql = Sql2 & "'Özel Grup (2)', 13)"
+        Sql = Sql2 & "'Ünvan(2)', 9)" & Sql3
         eyaz.eyazdll4.SQL_KOS(Sql, False)
 
-        Sql = Sql2 & "'Özel Grup (3)', 14)"
+        Sql = Sql2 & "'Vergi Nosu', 10)" & Sql3
         eyaz.eyazdll4.SQL_KOS(Sql, False)
 
-        Sql = Sql2 & "'Özel Grup (4)', 15)"
+        Sql = Sql2 & "'Vergi Dairesi', 11)" & Sql3
+        eyaz.eyazdll4.SQL_KOS(Sql, False)
+
+        Sql = Sql2 & "'Özel Grup (1)', 12)" & Sql3
+        eyaz.eyazdll4.SQL_KOS(Sql, False)
+
+        Sql = Sql2 & "'Özel Grup (2)', 13)" & Sql3
+        eyaz.eyazdll4.SQL_KOS(Sql, False)
+
+        Sql = Sql2 & "'Özel Grup (3)', 14)" & Sql3
+        eyaz.eyazdll4.SQL_KOS(Sql, False)
+
+        Sql = Sql2 & "'Özel Grup (4)', 15)" & Sql3
         eyaz.eyazdll4.SQL_KOS(Sql, False)
 
         eyaz.eyazdll4.SORU("Bilgi", "Standart Ayarlar Yüklendi", "T")

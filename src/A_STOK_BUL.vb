@@ -92,62 +92,63 @@ Public Class A_STOK_BUL
         Dim DELETE_SQL As String = ""
 
         Dim A_SQL As String = ""
+        Dim KOSUL_SQL As String = ") AS X (a_modul, a_baslik, a_sira) WHERE NOT EXISTS (SELECT a_baslik FROM tbl_arasira AS A WHERE A.a_modul = X.a_modul AND A.a_baslik = X.a_baslik)"
 
         ' With "Tümünü" chosen, the standard set replaces all STOK entries; otherwise existing
-        ' rows stay, and a heading already present gets a second row.
+        ' rows stay, and a heading already present is not added again.
         If RadioButton2.Checked = True Then
             DELETE_SQL = "Delete From tbl_arasira Where a_modul = N'STOK'"
             eyaz.eyazdll4.SQL_KOS(DELETE_SQL, False)
         End If
 
-        A_SQL = "INSERT INTO tbl_arasira (a_modul, a_baslik, a_sira) VALUES ('STOK', "
+        A_SQL = "INSERT INTO tbl_arasira (a_modul, a_baslik, a_sira) SELECT a_modul, a_baslik, a_sira FROM (VALUES ('STOK', "
 
-        SQL = A_SQL & "'Adı', 1)"
+        SQL = A_SQL & "'Adı', 1)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Kodu', 2)"
+        SQL = A_SQL & "'Kodu', 2)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Yazar', 3)"
+        SQL = A_SQL & "'Yazar', 3)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Yayın Evi', 4)"
+        SQL = A_SQL & "'Yayın Evi', 4)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Alternatif Adı', 5)"
+        SQL = A_SQL & "'Alternatif Adı', 5)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Türü', 6)"
+        SQL = A_SQL & "'Türü', 6)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Barkod', 7)"
+        SQL = A_SQL & "'Barkod', 7)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Özel Kod', 8)"
+        SQL = A_SQL & "'Özel Kod', 8)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Grup1', 9)"
+        SQL = A_SQL & "'Grup1', 9)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Grup2', 10)"
+        SQL = A_SQL & "'Grup2', 10)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Grup3', 11)"
+        SQL = A_SQL & "'Grup3', 11)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Grup4', 12)"
+        SQL = A_SQL & "'Grup4', 12)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Grup5', 13)"
+        SQL = A_SQL & "'Grup5', 13)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Grup6', 14)"
+        SQL = A_SQL & "'Grup6', 14)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Raf Yeri', 15)"
+        SQL = A_SQL & "'Raf Yeri', 15)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
-        SQL = A_SQL & "'Kombine', 16)"
+        SQL = A_SQL & "'Kombine', 16)" & KOSUL_SQL
         eyaz.eyazdll4.SQL_KOS(SQL, False)
 
 

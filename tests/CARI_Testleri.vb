@@ -740,4 +740,19 @@ Public Class CARI_Testleri
                             Assert.Equal("Iki/Bir", Cikti.Trim())
                         End Sub)
     End Sub
+
+    ''' <summary>The customer search titles (A_CARI_BUL): loading the standard set again with "Yenileri" adds no title twice.</summary>
+    <Fact>
+    Public Sub Standart_arama_basliklari_bir_kez_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.A_CARI_BUL
+                            F.Show()
+                            F.RadioButton1.Checked = True
+                            F.Button1.PerformClick()
+                            F.Button1.PerformClick()
+                            F.Close()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_sira FROM tbl_arasira WHERE a_modul = N'CARI' AND a_baslik = N'Kodu'").Rows.Count)
+                        End Sub)
+    End Sub
 End Class

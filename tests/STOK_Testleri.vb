@@ -385,4 +385,19 @@ Public Class STOK_Testleri
                             Assert.Equal(5.0, NULD(T, 0, "a_kalan"))
                         End Sub)
     End Sub
+
+    ''' <summary>The stock search titles (A_STOK_BUL): loading the standard set again with "Yenileri" adds no title twice.</summary>
+    <Fact>
+    Public Sub Standart_arama_basliklari_bir_kez_eklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.A_STOK_BUL
+                            F.Show()
+                            F.RadioButton1.Checked = True
+                            F.Button1.PerformClick()
+                            F.Button1.PerformClick()
+                            F.Close()
+                            Assert.Equal(1, Oturum.Tablo("SELECT a_sira FROM tbl_arasira WHERE a_modul = N'STOK' AND a_baslik = N'Kodu'").Rows.Count)
+                        End Sub)
+    End Sub
 End Class
