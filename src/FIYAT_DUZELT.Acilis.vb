@@ -494,6 +494,7 @@ Partial Public Class FIYAT_DUZELT
         Dim L_Sql As String = ""
         Dim Dt As New DataTable
         Dim ior As Long = 0
+        L_Sql = "SELECT a_id, a_adi FROM " & KUL.tfrm & "odetur ORDER BY a_id"
         ' cb is changed only when the query returns at least one row; otherwise it keeps its
         ' current items.
         Dt = SQL_TABLO(L_Sql, "T", False, False, False)

@@ -368,4 +368,19 @@ Public Class Stok_Olay_Testleri
                             Next
                         End Sub)
     End Sub
+
+    ''' <summary>The price form's payment type filler (odetur_doldur) fills a box with the firm's payment types.</summary>
+    <Fact>
+    Public Sub Fiyat_formu_odeme_turlerini_doldurur()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim F As New GALBEREX.FIYAT_DUZELT
+                            F.Show()
+                            Dim CB As New ComboBox
+                            F.Controls.Add(CB)
+                            F.odetur_doldur(CB)
+                            Assert.Equal("NAKİT", CB.GetItemText(CB.Items(0)))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
