@@ -38,6 +38,17 @@ Public Class Tek_Belge_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>Toplu Fatura (FATURA_TOP) of the customer's waybills (41) into a wholesale invoice; gives its document number.</summary>
+    Private Shared Function Faturala(ByVal F As GALBEREX.FATURA_TOP, ByVal Cari As String) As String
+        F.ComboBox1.SelectedValue = 41
+        F.Y_CARI.T_Kod.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
+        F.Button7.PerformClick()
+        Dim BNO As String = Date.Now.ToString("HHmmssff")
+        F.TextBox8.Text = BNO
+        F.Button2.PerformClick()
+        Return BNO
+    End Function
+
     ''' <summary>The waybill: kept in stkcmas, not booked to the customer, its movement line still to be invoiced (a_fattur its own type), so FATURA_TOP offers it.</summary>
     <Fact>
     Public Sub Tek_urun_irsaliyesi_faturalanmak_uzere_yazilir()
@@ -83,12 +94,7 @@ Public Class Tek_Belge_Testleri
                             Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
                             A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem148").PerformClick()
                             Dim F As GALBEREX.FATURA_TOP = A.MdiChildren.OfType(Of GALBEREX.FATURA_TOP)().Last()
-                            F.ComboBox1.SelectedValue = 41
-                            F.Y_CARI.T_Kod.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
-                            F.Button7.PerformClick()
-                            Dim BNO As String = Date.Now.ToString("HHmmssff")
-                            F.TextBox8.Text = BNO
-                            F.Button2.PerformClick()
+                            Dim BNO As String = Faturala(F, Cari)
                             F.Close()
                             Dim M = Oturum.Tablo("SELECT a_id, a_tuttop FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_bno = @BNO", "@BNO", BNO)
                             Assert.Equal(1, M.Rows.Count)
@@ -115,12 +121,13 @@ Public Class Tek_Belge_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>Printing the invoice made from a two-line waybill (FATURA_TOP, Yazdır) stages each waybill line once for the print.</summary>
+    ''' <summary>Printing the invoice made from a two-line waybill (FATURA_TOP, Yazdır) through a design on the print's staged lines prints each waybill line once.</summary>
     <Fact>
     Public Sub Iki_satirli_irsaliyenin_faturasi_satirlari_bir_kez_basar()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim Cari As String = Cari_Ac()
+                            Dim KID As Long = Fatura_Sat_Olay_Testleri.Matbu_Tasarla(11, "SELECT s.a_kod AS skod FROM tbl_fatklm d JOIN tbl_001_stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = <#01fisturu#> AND d.a_id = <#02fisnosu#>", "Text", "skod")
+                            Dim Cari As String = Cari_Ac(), Stoklar As String() = {Stok_Ac(20, 50), Stok_Ac(20, 50)}
                             Dim I As New GALBEREX.IRSALIYE_SAT
                             I.Show()
                             I.ComboBox2.SelectedValue = 41
@@ -130,7 +137,7 @@ Public Class Tek_Belge_Testleri
                             I.TextBox19_LostFocus(I.TextBox19, EventArgs.Empty)
                             For S As Integer = 0 To 1
                                 If S > 0 Then I.XGrid1.GridView1.AddNewRow()
-                                Hucre_Yaz(I.XGrid1, S, "skod", Stok_Ac(20, 50))
+                                Hucre_Yaz(I.XGrid1, S, "skod", Stoklar(S))
                                 Hucre_Yaz(I.XGrid1, S, "sbrmmik", 1)
                             Next
                             I.Button7.PerformClick()
@@ -138,24 +145,13 @@ Public Class Tek_Belge_Testleri
                             I.Close()
                             Dim F As New GALBEREX.FATURA_TOP
                             F.Show()
-                            F.ComboBox1.SelectedValue = 41
-                            F.Y_CARI.T_Kod.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
-                            F.Button7.PerformClick()
-                            Dim BNO As String = Date.Now.ToString("HHmmssff")
-                            F.TextBox8.Text = BNO
-                            F.Button2.PerformClick()
-                            Dim ID As Long = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_bno = @BNO", "@BNO", BNO), 0, "a_id")
-                            ' the staged lines are counted while the print runs (no print design: its warning)
-                            Dim Satir As Integer = -1, Cevap = SORU_Cevaplayici
-                            SORU_Cevaplayici = Function(baslik, metin, tur)
-                                                   If metin.StartsWith("Evrak dizayn") Then Satir = Oturum.Tablo("SELECT a_sira FROM tbl_fatklm WHERE a_tur = 11 AND a_id = @ID AND a_sira >= 1000", "@ID", ID).Rows.Count
-                                                   Return Cevap(baslik, metin, tur)
-                                               End Function
+                            Dim BNO As String = Faturala(F, Cari)
                             F.TextBox4.Text = BNO : F.TextBox3.Text = BNO
-                            F.Button5.PerformClick()
-                            SORU_Cevaplayici = Cevap
+                            Dim Baski As String = Fatura_Sat_Olay_Testleri.Yaziciya_Bas(KID, Stoklar(1), AddressOf F.Button5.PerformClick)
                             F.Close()
-                            Assert.Equal(2, Satir)
+                            For Each S As String In Stoklar
+                                Assert.Equal(S & " 1", S & " " & (Baski.Split({S}, StringSplitOptions.None).Length - 1))
+                            Next
                         End Sub)
     End Sub
 End Class
