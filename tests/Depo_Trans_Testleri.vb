@@ -45,9 +45,8 @@ Public Class Depo_Trans_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>A transfer of one of each card in Kodlar between two warehouses of its own, saved; its price update (STOK_FIYGUN,
-    ''' the transfer's menu) runs Is_.</summary>
-    Friend Shared Sub Transfer_Fiyatlari(ByVal Kodlar() As String, ByVal Is_ As Action(Of GALBEREX.STOK_FIYGUN))
+    ''' <summary>A transfer of one of each card in Kodlar between two warehouses of its own, saved and left open.</summary>
+    Private Shared Function Kayitli_Transfer(ByVal Kodlar() As String) As GALBEREX.DEPO_TRANS
         Dim Cikis As Long = Depo_Ac(), Giris As Long = Depo_Ac()
         Dim F As New GALBEREX.DEPO_TRANS
         F.Show()
@@ -60,6 +59,12 @@ Public Class Depo_Trans_Testleri
             Hucre_Yaz(F.XDG2, i, "sbrmmik", 1)
         Next
         F.BFis_Kaydet.PerformClick()
+        Return F
+    End Function
+
+    ''' <summary>The saved transfer of Kodlar (Kayitli_Transfer); its price update (STOK_FIYGUN, the transfer's menu) runs Is_.</summary>
+    Friend Shared Sub Transfer_Fiyatlari(ByVal Kodlar() As String, ByVal Is_ As Action(Of GALBEREX.STOK_FIYGUN))
+        Dim F As GALBEREX.DEPO_TRANS = Kayitli_Transfer(Kodlar)
         Acilinca(Of GALBEREX.STOK_FIYGUN)(Sub(G)
                                               Is_(G)
                                               G.Close()
@@ -193,18 +198,7 @@ Public Class Depo_Trans_Testleri
                             Oturum.Ac()
                             Dim Kodlar As String() = {Stok_Ac(20, 10), Stok_Ac(20, 10)}, Grup As String = Oturum.Kod("G5")
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tfrm & "stokgrup5 (a_adi) VALUES (@ADI)", "@ADI", Grup)
-                            Dim Cikis As Long = Depo_Ac(), Giris As Long = Depo_Ac()
-                            Dim F As New GALBEREX.DEPO_TRANS
-                            F.Show()
-                            F.Button3.PerformClick()
-                            Sec(F.CDEPO, Cikis)
-                            Sec(F.GDEPO, Giris)
-                            For i As Integer = 0 To 1
-                                If i > 0 Then F.XDG2.GridView1.AddNewRow()
-                                Hucre_Yaz(F.XDG2, i, "skod", Kodlar(i))
-                                Hucre_Yaz(F.XDG2, i, "sbrmmik", 1)
-                            Next
-                            F.BFis_Kaydet.PerformClick()
+                            Dim F As GALBEREX.DEPO_TRANS = Kayitli_Transfer(Kodlar)
                             F.XDG2.GridView1.ClearSelection()
                             F.XDG2.GridView1.SelectRow(0)
                             F.MenuItem12.PerformClick()
