@@ -5,7 +5,7 @@ Partial Public Class CSLISTE
     ''' Changes the status of the document in SCID/CSNO/CSTUR. Label11 holds the current status and
     ''' ComboBox4 the new one. Most branches leave through Exit Sub only after their writes succeed.
     ''' When a write fails, execution continues into the later checks and branches with the same
-    ''' ComboBox4 value.
+    ''' ComboBox4 value; only a failed cash or bank row of a collection or payment ends the click.
     ''' </summary>
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         'DURUM DEĞİŞTİR İŞLEMİ
@@ -557,10 +557,11 @@ Partial Public Class CSLISTE
                                 'TERS İŞLEM KAYIT BİTİŞ
 
                             End If
+                        Else
+                            ' No cash row was written: the status and its link stay as they were.
+                            Exit Sub
                         End If
 
-                        ' This update sits outside the insert's If. Status, a_tahtur and a_tahid
-                        ' therefore change even when no cash row was written.
                         sorgu = "Update " & eyaz.eyazdll4.KUL.tfrm & "bordrodetay"
                         sorgu = sorgu & " SET "
                         sorgu = sorgu & " a_odurum = '" & eyaz.eyazdll4.TIRNAK_TEM(Label11.Text) & "', "
@@ -677,6 +678,8 @@ Partial Public Class CSLISTE
                                 'TERS İŞLEM KAYIT BİTİŞ
 
                             End If
+                        Else
+                            Exit Sub
                         End If
 
                         sorgu = "Update " & eyaz.eyazdll4.KUL.tfrm & "bordrodetay"
@@ -798,6 +801,8 @@ Partial Public Class CSLISTE
                                 'TERS İŞLEM KAYIT BİTİŞ
 
                             End If
+                        Else
+                            Exit Sub
                         End If
 
                         sorgu = "Update " & eyaz.eyazdll4.KUL.tfrm & "bordrodetay"
@@ -910,6 +915,8 @@ Partial Public Class CSLISTE
                                 'TERS İŞLEM KAYIT BİTİŞ
 
                             End If
+                        Else
+                            Exit Sub
                         End If
 
                         sorgu = "Update " & eyaz.eyazdll4.KUL.tfrm & "bordrodetay"
