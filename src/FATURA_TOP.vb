@@ -273,7 +273,7 @@ Public Class FATURA_TOP
         ' doubled, so the stored value stays within those lengths.
         CmdString = CmdString & " N'" & Tirnak_Duzelt(Mid(cari1.Cari_Hesap_Adi, 1, 100)) & "' a_fcari,"
         CmdString = CmdString & " N'" & Tirnak_Duzelt(Mid(cari1.Fatura_Adres_1Satiri, 1, 100)) & "' a_fadres1,"
-        CmdString = CmdString & " N'" & Tirnak_Duzelt(Mid(cari1.Fatura_Adres_1Satiri, 1, 100)) & "' a_fadres2,"
+        CmdString = CmdString & " N'" & Tirnak_Duzelt(Mid(cari1.Fatura_Adres_2Satiri, 1, 100)) & "' a_fadres2,"
         CmdString = CmdString & " N'" & Tirnak_Duzelt(Mid(cari1.Vergi_Numarasi, 1, 50)) & "' a_fvno,"
         CmdString = CmdString & " N'" & Tirnak_Duzelt(Mid(cari1.Vergi_Dairesi, 1, 50)) & "' a_fvda,"
         CmdString = CmdString & " 'A' as a_ka,"
@@ -683,6 +683,9 @@ Public Class FATURA_TOP
         CmdString = CmdString & " (stkhmas.a_tur = " & irs_tur & ") "
         CmdString = CmdString & " AND (stkhmas.a_id IN (" & sids & "))"
         CmdString = CmdString & " AND (stkhdet.a_fattur = " & irs_tur & ")"
+        ' The totals take the same lines that are marked invoiced below: the date and note-number ranges.
+        CmdString = CmdString & " AND (stkhdet.a_tarih BETWEEN N'" & Me.TbTarih1.TarihUk & "' AND N'" & Me.TbTarih2.TarihUk & "') "
+        If Trim(Me.TextBox7.Text) <> "" And Trim(Me.TextBox9.Text) <> "" Then CmdString = CmdString & " AND  (stkhmas.a_bno BETWEEN N'" & Tirnak_Duzelt(Me.TextBox7.Text) & "' AND N'" & Tirnak_Duzelt(Me.TextBox9.Text) & "')"
         CmdString = CmdString & " GROUP BY stkhmas.a_cari_id"
         DT1 = eyaz.eyazdll4.SQL_TABLO(CmdString)
         If eyaz.eyazdll4.SORU("Uyarı", Str(DT1.Rows.Count) & eyaz.eyazdll4.Sozlukde_Bul(" adet Fatura kesilecek onaylıyormusunuz ?", eyaz.eyazdll4.L_LISAN), "HE") = eyaz.eyazdll4.XL_Hayir Then Exit Sub

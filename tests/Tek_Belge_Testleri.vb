@@ -90,19 +90,45 @@ Public Class Tek_Belge_Testleri
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
                             Dim Cari As String = Cari_Ac()
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "UPDATE " & KUL.tfrm & "cari SET a_fadres1 = N'Birinci Satır', a_fadres2 = N'İkinci Satır' WHERE a_kod = @KOD", "@KOD", Cari)
                             Dim ID As Long = Kaydet(New GALBEREX.IRSALIYE_TEK, 41, Cari, Stok_Ac(20, 100), 3)
                             Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
                             A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem148").PerformClick()
                             Dim F As GALBEREX.FATURA_TOP = A.MdiChildren.OfType(Of GALBEREX.FATURA_TOP)().Last()
                             Dim BNO As String = Faturala(F, Cari)
                             F.Close()
-                            Dim M = Oturum.Tablo("SELECT a_id, a_tuttop FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_bno = @BNO", "@BNO", BNO)
+                            Dim M = Oturum.Tablo("SELECT a_id, a_tuttop, a_fadres2 FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_bno = @BNO", "@BNO", BNO)
                             Assert.Equal(1, M.Rows.Count)
                             Assert.Equal(360.0, NULD(M, 0, "a_tuttop"), 2)
+                            Assert.Equal("İkinci Satır", NULA(M, 0, "a_fadres2"))
                             Dim H = Oturum.Tablo("SELECT a_fattur, a_fatid FROM " & KUL.tper & "stkhdet WHERE a_tur = 41 AND a_id = @ID", "@ID", ID)
                             Assert.Equal(11, NULN(H, 0, "a_fattur"))
                             Assert.Equal(NULN(M, 0, "a_id"), NULN(H, 0, "a_fatid"))
                             Assert.Equal(360.0, NULD(Oturum.Tablo("SELECT a_bakiye FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_bakiye"), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>Invoicing the selected waybills (FATURA_TOP, Button1) takes only their lines within the date range: a waybill of today with the range moved to last year makes no invoice and stays to be invoiced.</summary>
+    <Fact>
+    Public Sub Secilen_irsaliyenin_tarih_disindaki_satirlari_faturalanmaz()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim Cari As String = Cari_Ac()
+                            Dim ID As Long = Kaydet(New GALBEREX.IRSALIYE_TEK, 41, Cari, Stok_Ac(20, 100), 3)
+                            Dim F As New GALBEREX.FATURA_TOP
+                            F.Show()
+                            F.ComboBox1.SelectedValue = 41
+                            F.Y_CARI.T_Kod.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
+                            F.Button7.PerformClick()
+                            F.DGV2.Rows(0).Selected = True
+                            F.TbTarih1.TextBox1.Text = Date.Today.AddYears(-1).ToShortDateString
+                            F.TbTarih2.TextBox1.Text = Date.Today.AddYears(-1).ToShortDateString
+                            Dim BNO As String = Oturum.Kod("B")
+                            F.TextBox8.Text = BNO
+                            F.Button1.PerformClick()
+                            F.Close()
+                            Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.tper & "stkcmas WHERE a_tur = 11 AND a_bno = @BNO", "@BNO", BNO).Rows.Count)
+                            Assert.Equal(41, NULN(Oturum.Tablo("SELECT a_fattur FROM " & KUL.tper & "stkhdet WHERE a_tur = 41 AND a_id = @ID", "@ID", ID), 0, "a_fattur"))
                         End Sub)
     End Sub
 
