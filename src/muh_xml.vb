@@ -162,7 +162,12 @@ Public Class muh_xml
                             Metin += "</beyanname>" & vbLf
 
                             doc.LoadXml(Metin)
-                            doc.Save(DOSYA_ISIM)
+                            Try
+                                doc.Save(DOSYA_ISIM)
+                            Catch exx As Exception
+                                eyaz.eyazdll4.SORU("Dikkat!!!", "EBYN xml dosya yolu bulunamadı!!Lütfen Önce dosyaları Oluşturunuz!!!", "T")
+                                Exit Sub
+                            End Try
                             ' This success message also ends the early-return path, so the full
                             ' success message at the end is never shown for an empty return.
                             eyaz.eyazdll4.SORU("Dikkat", DOSYA_ISIM & eyaz.eyazdll4.Sozlukde_Bul(" adıyla oluşruldu.", eyaz.eyazdll4.L_LISAN), "T")

@@ -1,4 +1,4 @@
-Imports eyaz.eyazdll4
+﻿Imports eyaz.eyazdll4
 
 ''' <summary>The VAT return (rapor_KDVB): a saved return of a period is found again by its year, type and period.</summary>
 Public Class Rapor_KDVB_Testleri
@@ -48,6 +48,10 @@ Public Class Rapor_KDVB_Testleri
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "DELETE FROM tbl_muhbilgi WHERE a_id = 1")
                             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO tbl_muhbilgi (a_id, a_adi) VALUES (1, N'Ali & Veli')")
                             Dim X As New GALBEREX.muh_xml
+                            IO.Directory.Delete(Klasor)
+                            X.KDV1_AY("1", 1998, 1, "KDV1_3")
+                            Assert.Contains("EBYN xml dosya yolu bulunamadı!!Lütfen Önce dosyaları Oluşturunuz!!!", Oturum.Mesajlar)
+                            IO.Directory.CreateDirectory(Klasor)
                             X.KDV1_AY("1", 1998, 1, "KDV1_3")
                             Dim D As New System.Xml.XmlDocument
                             D.Load(IO.Directory.GetFiles(Klasor).Single())
