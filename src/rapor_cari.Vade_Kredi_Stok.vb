@@ -372,9 +372,10 @@ ciki:
             'FATURA KREDİ BORCU VE ÖDENENİ
             sql_cumlesi_string = "SELECT BRC.a_cari, BRC.a_borcu AS BORC, SUM(ODM.a_odenen) AS ODEME"
             ' The left join keeps credit-invoice debts that have no payments yet.
-            sql_cumlesi_string &= " FROM tbl_001_01_takdet AS BRC LEFT OUTER JOIN"
-            sql_cumlesi_string &= " tbl_001_01_takdetode AS ODM ON BRC.a_tur = ODM.a_tur AND BRC.a_id = ODM.a_id AND BRC.a_sira = ODM.a_sira"
-            sql_cumlesi_string &= " GROUP BY BRC.a_cari, BRC.a_borcu"
+            sql_cumlesi_string &= " FROM " & KUL.tper & "takdet AS BRC LEFT OUTER JOIN"
+            sql_cumlesi_string &= " " & KUL.tper & "takdetode AS ODM ON BRC.a_tur = ODM.a_tur AND BRC.a_id = ODM.a_id AND BRC.a_sira = ODM.a_sira"
+            ' One row per instalment, so two instalments of the same amount are both counted.
+            sql_cumlesi_string &= " GROUP BY BRC.a_tur, BRC.a_id, BRC.a_sira, BRC.a_cari, BRC.a_borcu"
             sql_cumlesi_string &= " HAVING(BRC.a_cari = " & NULN(CariListe, i, "a_id") & ")"
             sql_cumlesi_string &= " ORDER BY BRC.a_cari"
             Fatura = SQL_TABLO(sql_cumlesi_string, "FAT", True, True, True)

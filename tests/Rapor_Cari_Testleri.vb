@@ -1,4 +1,4 @@
-Imports eyaz.eyazdll4
+﻿Imports eyaz.eyazdll4
 
 ''' <summary>The customer reports (rapor_cari) as the main menu opens them.</summary>
 Public Class Rapor_Cari_Testleri
@@ -58,6 +58,24 @@ Public Class Rapor_Cari_Testleri
                             Assert.Equal(-160.0, CDbl(V("a_bakiye")), 2)
                             Assert.Equal("A", V("a_bakiyetur"))
                             Assert.Equal(0.0, CDbl(V("v_tutar")), 2)
+                        End Sub)
+    End Sub
+
+    ''' <summary>Açık / Kredi İşlem: a plan of three equal instalments (300 each) counts as a credit debt of 900.</summary>
+    <Fact>
+    Public Sub Kredi_raporu_esit_taksitlerin_hepsini_sayar()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Cari_Ac()
+                            Taksit_Testleri.Plan_Kaydet(KOD, CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id")))
+                            Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
+                            A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem185").PerformClick()
+                            Dim R As GALBEREX.rapor_cari = A.MdiChildren.OfType(Of GALBEREX.rapor_cari)().Last()
+                            R.TextBox2.Text = KOD : R.TextBox3.Text = KOD
+                            R.ComboBox4.Text = Sozlukde_Bul("Cari Hesap Açık / Kredi İşlem Raporu", L_LISAN)
+                            R.Button1.PerformClick()
+                            R.Close()
+                            Assert.Equal(900.0, CDbl(A.MdiChildren.OfType(Of GALBEREX.FR_Goster)().Last().R_VERI.Rows(0)("Kredi_Borc")), 2)
                         End Sub)
     End Sub
 

@@ -3,7 +3,7 @@ Imports eyaz.eyazdll4
 ''' <summary>The instalment plan (TAKSIT, opened as the customer debt voucher opens it) and its payment (TAKSIT_ODE).</summary>
 Public Class Taksit_Testleri
     ''' <summary>A plan of 900 in 3 instalments on day 15 for a new customer, saved through TAKSIT; gives the voucher id.</summary>
-    Private Shared Function Plan_Kaydet(ByVal KOD As String, ByVal CARI As Long, Optional ByVal TARIH As String = "15.12.2026", Optional ByVal VADE_FARKI As String = "") As Long
+    Friend Shared Function Plan_Kaydet(ByVal KOD As String, ByVal CARI As Long, Optional ByVal TARIH As String = "15.12.2026", Optional ByVal VADE_FARKI As String = "") As Long
         Dim KID As Long = CLng(NULN(Oturum.Tablo("SELECT COALESCE(MAX(a_id), 0) + 1 AS N FROM " & KUL.tper & "takdet WHERE a_tur = 10"), 0, "N"))
         Dim T As New GALBEREX.TAKSIT
         T.EV_TARIH = TARIH
