@@ -281,8 +281,7 @@ Partial Public Class transfer
             SQL += " " & SAHA
             SQL += " WHERE a_id=" & Y_ID
 
-            If SQL_KOS(KUL.Y_SQL, SQL, False) Then
-            End If
+            Yedek_Kayit_Guncelle = SQL_KOS(KUL.Y_SQL, SQL, False)
         Next
 
     End Function
@@ -305,7 +304,9 @@ Partial Public Class transfer
         SQL += "  Where a_tur = " & Tur & " and a_id = " & ID
 
         DT = SQL_TABLO(XKB_SQL, SQL, "tablo")
+        ' A document with no note has nothing to copy.
         If DT.Rows.Count = 0 Then
+            Return True
         End If
 
         ' Only the first row found is copied, with its a_id replaced by YID and every other column

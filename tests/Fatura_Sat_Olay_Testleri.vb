@@ -1,4 +1,4 @@
-Imports eyaz.eyazdll4
+﻿Imports eyaz.eyazdll4
 
 ''' <summary>Sales invoice (FATURA_SAT) buttons joined since: spreading a line's value down, the invoice's customer fields.</summary>
 Public Class Fatura_Sat_Olay_Testleri
@@ -413,7 +413,7 @@ Public Class Fatura_Sat_Olay_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>"Belgeyi Yedekle" copies the approved sales invoice, with its customer and stock, into the backup firm's period.</summary>
+    ''' <summary>"Belgeyi Yedekle" copies the approved sales invoice, with its customer and stock, into the backup firm's period; a note it lacks is not made there.</summary>
     <Fact>
     Public Sub Onaylanan_satis_faturasi_yedek_doneme_kopyalanir()
         Arayuz.Calistir(Sub()
@@ -429,6 +429,8 @@ Public Class Fatura_Sat_Olay_Testleri
                                                                                       " JOIN " & KUL.yfrm & "stok s ON s.a_id = d.a_stok_id JOIN " & KUL.yfrm & "cari c ON c.a_id = m.a_cari_id WHERE m.a_tur = 11 AND s.a_kod = @K", "@K", Stok)
                                                                  Assert.Equal(1, D.Rows.Count)
                                                                  Assert.Equal(2.0, NULD(D, 0, "a_mik"), 2)
+                                                                 ' The invoice has no note, so the backup gets none.
+                                                                 Assert.Equal(0, Oturum.Tablo("SELECT a_id FROM " & KUL.yper & "nots").Rows.Count)
                                                              End Sub)
                         End Sub)
     End Sub
