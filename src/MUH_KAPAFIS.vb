@@ -141,7 +141,10 @@ Public Class MUH_KAPAFIS
         s = s + " 0 as a_bloke,"
         s = s + " 0 as a_kesin;"
 
-        If SQL_KOS(s, True) Then
+        If SQL_KOS(s, True) = False Then
+            FARE(Me, 0)
+            Button1.Enabled = True
+            Exit Sub
         End If
 
         For Z = 0 To T.Rows.Count - 1
@@ -228,7 +231,10 @@ Public Class MUH_KAPAFIS
         s = s + " 0 as a_bloke,"
         s = s + " 0 as a_kesin;"
 
-        If SQL_KOS(s, True) Then
+        ' The closing voucher is written by now, so the button stays off.
+        If SQL_KOS(s, True) = False Then
+            FARE(Me, 0)
+            Exit Sub
         End If
 
         For Z = 0 To T.Rows.Count - 1
