@@ -55,10 +55,8 @@ Partial Public Class URETIM_PLANLAMA
         SQL &= " " & G_DEPO & " AS a_gdepo, "
         SQL &= " " & C_DEPO & " AS a_cdepo "
 
-        If SQL_KOS(SQL) = True Then
-
-        End If
-        ' The number is returned whatever SQL_KOS reports.
+        ' With no entry written there is no number to return.
+        If SQL_KOS(SQL) = False Then Return 0
         Return UpID
     End Function
 End Class
