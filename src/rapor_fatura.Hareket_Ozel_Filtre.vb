@@ -673,8 +673,8 @@ Partial Public Class rapor_fatura
 
     Private Sub SU_MenuItem8_Click(sender As Object, e As EventArgs) Handles SU_MenuItem8.Click
         'Stok Sipariş Hareketleri
-        F_STOKHRK.Stok_ID = NULN(DGV1, DGV1.X_Secili_Satir, "S_ID")
-        F_STOKHRK.Lbl_Stok.Text = NULA(DGV1, DGV1.X_Secili_Satir, "S_ADI") + " Hareket Kayıtları"
+        F_STOKSIPHAR.Stok_ID = NULN(DGV1, DGV1.X_Secili_Satir, "S_ID")
+        F_STOKSIPHAR.Lbl_Stok.Text = NULA(DGV1, DGV1.X_Secili_Satir, "S_ADI") + " Hareket Kayıtları"
         F_STOKSIPHAR.Cari_ID = NULN(DGV1, DGV1.X_Secili_Satir, "C_ID")
         F_STOKSIPHAR.FTUR = 0
         F_STOKSIPHAR.Tarih = TTAR.TARIH

@@ -1,9 +1,9 @@
-Imports eyaz.eyazdll4
+﻿Imports eyaz.eyazdll4
 
 ''' <summary>
 ''' The invoice list report (rapor_fatura): an approved sales invoice is listed in its table view, its line of a stock card
 ''' saved through the STOK form (a free card, S) and its line of a card opened on the main menu's quick stock card (STOK_A);
-''' the chosen depots head the report by name.
+''' the chosen depots head the report by name; a line's Stok Sipariş Hareketleri opens its stock's orders.
 ''' </summary>
 Public Class Rapor_Fatura_Testleri
     <Fact>
@@ -53,6 +53,11 @@ Public Class Rapor_Fatura_Testleri
                             R.ComboBox7.SelectedIndex = 1
                             R.Button1.PerformClick()
                             Dim T As DataTable = R.DGV1.DataSource
+                            ' Stok Sipariş Hareketleri of the line's row opens the stock's orders.
+                            R.DGV1.X_Secili_Satir = T.Rows.IndexOf(T.Select("F_BELNO = '" & BNO & "' AND S_KOD = '" & Stok & "'")(0))
+                            R.SU_MenuItem8.PerformClick()
+                            Assert.Equal(CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", Stok), 0, "a_id")), GALBEREX.genel.F_STOKSIPHAR.Stok_ID)
+                            GALBEREX.genel.F_STOKSIPHAR.Visible = False
                             R.B_CIK.PerformClick()
                             Assert.Equal(2, T.Select("F_BELNO = '" & BNO & "'").Length)
                             Dim Depolar = Oturum.Tablo("SELECT a_adi FROM " & KUL.tfrm & "ambar ORDER BY a_adi").Rows.Cast(Of DataRow)().Select(Function(D) CStr(D("a_adi")))
