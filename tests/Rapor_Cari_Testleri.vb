@@ -66,8 +66,8 @@ Public Class Rapor_Cari_Testleri
     Public Sub Kredi_raporu_esit_taksitlerin_hepsini_sayar()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim KOD As String = Cari_Ac()
-                            Taksit_Testleri.Plan_Kaydet(KOD, CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id")))
+                            Dim KOD As String = Oturum.Kod("C")
+                            Taksit_Testleri.Plan_Kaydet(KOD, Oturum.Cari_Ac(KOD))
                             Dim A As GALBEREX.Ana = GALBEREX.genel.F_ANA
                             A.Menu_Ogeleri(A.Ana_Menu.Items).First(Function(x) x.Name = "MenuItem185").PerformClick()
                             Dim R As GALBEREX.rapor_cari = A.MdiChildren.OfType(Of GALBEREX.rapor_cari)().Last()

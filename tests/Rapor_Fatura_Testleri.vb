@@ -55,9 +55,11 @@ Public Class Rapor_Fatura_Testleri
                             Dim T As DataTable = R.DGV1.DataSource
                             ' Stok Sipariş Hareketleri of the line's row opens the stock's orders.
                             R.DGV1.X_Secili_Satir = T.Rows.IndexOf(T.Select("F_BELNO = '" & BNO & "' AND S_KOD = '" & Stok & "'")(0))
+                            ' The shared order window is made anew on this test's thread and left unshown for the next test.
+                            GALBEREX.genel.F_STOKSIPHAR = New GALBEREX.STOK_SIPHAR
                             R.SU_MenuItem8.PerformClick()
                             Assert.Equal(CLng(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@K", Stok), 0, "a_id")), GALBEREX.genel.F_STOKSIPHAR.Stok_ID)
-                            GALBEREX.genel.F_STOKSIPHAR.Visible = False
+                            GALBEREX.genel.F_STOKSIPHAR.Dispose() : GALBEREX.genel.F_STOKSIPHAR = New GALBEREX.STOK_SIPHAR
                             R.B_CIK.PerformClick()
                             Assert.Equal(2, T.Select("F_BELNO = '" & BNO & "'").Length)
                             Dim Depolar = Oturum.Tablo("SELECT a_adi FROM " & KUL.tfrm & "ambar ORDER BY a_adi").Rows.Cast(Of DataRow)().Select(Function(D) CStr(D("a_adi")))
