@@ -1,4 +1,4 @@
-﻿Imports eyaz.eyazdll4
+Imports eyaz.eyazdll4
 
 ''' <summary>Sales invoice (FATURA_SAT) buttons joined since: spreading a line's value down, the invoice's customer fields.</summary>
 Public Class Fatura_Sat_Olay_Testleri

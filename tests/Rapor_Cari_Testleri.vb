@@ -1,4 +1,4 @@
-﻿Imports eyaz.eyazdll4
+Imports eyaz.eyazdll4
 
 ''' <summary>The customer reports (rapor_cari) as the main menu opens them.</summary>
 Public Class Rapor_Cari_Testleri

@@ -1,4 +1,4 @@
-﻿Imports eyaz.eyazdll4
+Imports eyaz.eyazdll4
 
 ''' <summary>
 ''' The invoice list report (rapor_fatura): an approved sales invoice is listed in its table view, its line of a stock card

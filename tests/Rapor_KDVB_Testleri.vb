@@ -1,4 +1,4 @@
-﻿Imports eyaz.eyazdll4
+Imports eyaz.eyazdll4
 
 ''' <summary>The VAT return (rapor_KDVB): a saved return of a period is found again by its year, type and period.</summary>
 Public Class Rapor_KDVB_Testleri

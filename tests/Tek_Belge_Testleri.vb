@@ -38,11 +38,16 @@ Public Class Tek_Belge_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>Toplu Fatura (FATURA_TOP) of the customer's waybills (41) into a wholesale invoice; gives its document number.</summary>
-    Private Shared Function Faturala(ByVal F As GALBEREX.FATURA_TOP, ByVal Cari As String) As String
+    ''' <summary>Bul of Toplu Fatura (FATURA_TOP) for the customer's waybills (41).</summary>
+    Private Shared Sub Listele(ByVal F As GALBEREX.FATURA_TOP, ByVal Cari As String)
         F.ComboBox1.SelectedValue = 41
         F.Y_CARI.T_Kod.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
         F.Button7.PerformClick()
+    End Sub
+
+    ''' <summary>Toplu Fatura (FATURA_TOP) of the customer's waybills (41) into a wholesale invoice; gives its document number.</summary>
+    Private Shared Function Faturala(ByVal F As GALBEREX.FATURA_TOP, ByVal Cari As String) As String
+        Listele(F, Cari)
         Dim BNO As String = Date.Now.ToString("HHmmssff")
         F.TextBox8.Text = BNO
         F.Button2.PerformClick()
@@ -75,9 +80,7 @@ Public Class Tek_Belge_Testleri
                             Kaydet(New GALBEREX.IRSALIYE_TEK, 41, Cari, Stok_Ac(20, 100), 3)
                             Dim F As New GALBEREX.FATURA_TOP
                             F.Show()
-                            F.ComboBox1.SelectedValue = 41
-                            F.Y_CARI.T_Kod.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
-                            F.Button7.PerformClick()
+                            Listele(F, Cari)
                             Dim T As DataTable = F.DGV1.DataSource
                             F.Close()
                             Assert.Equal(360.0, NULD(T, 0, "t_tuttop"), 2)
@@ -117,9 +120,7 @@ Public Class Tek_Belge_Testleri
                             Dim ID As Long = Kaydet(New GALBEREX.IRSALIYE_TEK, 41, Cari, Stok_Ac(20, 100), 3)
                             Dim F As New GALBEREX.FATURA_TOP
                             F.Show()
-                            F.ComboBox1.SelectedValue = 41
-                            F.Y_CARI.T_Kod.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
-                            F.Button7.PerformClick()
+                            Listele(F, Cari)
                             F.DGV2.Rows(0).Selected = True
                             F.TbTarih1.TextBox1.Text = Date.Today.AddYears(-1).ToShortDateString
                             F.TbTarih2.TextBox1.Text = Date.Today.AddYears(-1).ToShortDateString
