@@ -456,9 +456,10 @@ Public Class FATURA_TOP
                 son_bno = eyaz.eyazdll4.X_Belge_No(CInt(fat_tur))
             Else
                 ' Numbers after the first are the start value plus 1, 2, ...: start "500" with
-                ' three customers gives 500, 501, 502. CDbl needs a numeric start and drops
-                ' leading zeros, so "0500" continues with 501.
-                son_bno = CStr(CDbl(Me.TextBox8.Text) + bir)
+                ' three customers gives 500, 501, 502. A letter prefix stays ("A500" gives A501)
+                ' and the number drops leading zeros, so "0500" continues with 501.
+                Dim on_ek As String = Me.TextBox8.Text.TrimEnd("0123456789".ToCharArray)
+                son_bno = on_ek & CStr(Val(Mid(Me.TextBox8.Text, on_ek.Length + 1)) + bir)
                 bir = bir + 1
             End If
             CmdString = ""

@@ -38,17 +38,17 @@ Public Class Tek_Belge_Testleri
                         End Sub)
     End Sub
 
-    ''' <summary>Bul of Toplu Fatura (FATURA_TOP) for the customer's waybills (41).</summary>
-    Private Shared Sub Listele(ByVal F As GALBEREX.FATURA_TOP, ByVal Cari As String)
-        F.ComboBox1.SelectedValue = 41
+    ''' <summary>Bul of Toplu Fatura (FATURA_TOP) for the customer's waybills of the type (41 unless given).</summary>
+    Private Shared Sub Listele(ByVal F As GALBEREX.FATURA_TOP, ByVal Cari As String, Optional ByVal Tur As Integer = 41)
+        F.ComboBox1.SelectedValue = Tur
         F.Y_CARI.T_Kod.Tag = NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "cari WHERE a_kod = @KOD", "@KOD", Cari), 0, "a_id")
         F.Button7.PerformClick()
     End Sub
 
-    ''' <summary>Toplu Fatura (FATURA_TOP) of the customer's waybills (41) into a wholesale invoice; gives its document number.</summary>
-    Private Shared Function Faturala(ByVal F As GALBEREX.FATURA_TOP, ByVal Cari As String) As String
-        Listele(F, Cari)
-        Dim BNO As String = Date.Now.ToString("HHmmssff")
+    ''' <summary>Toplu Fatura (FATURA_TOP) of the customer's waybills (41 unless given) into a wholesale invoice, from a document number with a letter prefix; gives it.</summary>
+    Private Shared Function Faturala(ByVal F As GALBEREX.FATURA_TOP, ByVal Cari As String, Optional ByVal Tur As Integer = 41) As String
+        Listele(F, Cari, Tur)
+        Dim BNO As String = Oturum.Kod("B")
         F.TextBox8.Text = BNO
         F.Button2.PerformClick()
         Return BNO
