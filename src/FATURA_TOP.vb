@@ -576,8 +576,12 @@ Public Class FATURA_TOP
         eyaz.eyazdll4.FARE(Me, 1)
         irs_tur = CLng(Val(Trim(Me.ComboBox1.SelectedValue.ToString)))
         If irs_tur = 40 Then fat_tur = 10
-        ' Only types 40 and 41 get an invoice type here. Any other selection leaves fat_tur at 0.
+        ' The same note-to-invoice types as Button2. Any other selection leaves fat_tur at 0.
         If irs_tur = 41 Then fat_tur = 11
+        If irs_tur = 42 Then fat_tur = 11
+        If irs_tur = 94 Then fat_tur = 12
+        If irs_tur = 95 Then fat_tur = 13
+        If irs_tur = 96 Then fat_tur = 75
         '** sırayla bak
         CmdString = ""
         CmdString = "SELECT a_id, a_tur, a_bno"

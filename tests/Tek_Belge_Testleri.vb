@@ -181,4 +181,20 @@ Public Class Tek_Belge_Testleri
                             Next
                         End Sub)
     End Sub
+
+    ''' <summary>Toplu Fatura of consignment waybills (42, into wholesale invoices 11), then Yazdır over the numbers it gave, prints the invoice.</summary>
+    <Fact>
+    Public Sub Konsinye_irsaliyesinin_faturasi_toplu_basilir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KID As Long = Fatura_Sat_Olay_Testleri.Matbu_Tasarla(11, "SELECT s.a_kod AS skod FROM tbl_fatklm d JOIN tbl_001_stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = <#01fisturu#> AND d.a_id = <#02fisnosu#>", "Text", "skod")
+                            Dim Cari As String = Cari_Ac(), Stok As String = Stok_Ac(20, 50)
+                            Kaydet(New GALBEREX.IRSALIYE_TEK, 42, Cari, Stok, 1)
+                            Dim F As New GALBEREX.FATURA_TOP
+                            F.Show()
+                            Faturala(F, Cari, 42)
+                            Assert.Contains(Stok, Fatura_Sat_Olay_Testleri.Yaziciya_Bas(KID, Stok, AddressOf F.Button5.PerformClick))
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
