@@ -212,8 +212,7 @@ Public Class FATURA_TOP
     End Sub
     ''' <summary>
     ''' Writes one invoice header to stkcmas, copies it to stkhmas with a_gc 'C', and posts the
-    ''' amount to the customer. The new id is returned even when an insert fails, and callers link
-    ''' lines to it either way.
+    ''' amount to the customer. Gives the new id, or 0 when the header is not written.
     ''' </summary>
     Public Function scm_ekle(ByVal TUR As Int64, ByVal BNO As String, ByVal CARI As Int64, ByVal DEPO As Int64, ByVal GISK As Double, ByVal SISK As Double, ByVal KDV As Double, ByVal TUT As Double) As Int64
         Dim CmdString As String = ""
@@ -310,6 +309,8 @@ Public Class FATURA_TOP
                     If tmp1.EKLE(TUR) Then eyaz.eyazdll4.BG.cari_guncelle(CARI, TUT, "A+")
                 End If
             End If
+        Else
+            stid = 0
         End If
         Return stid
     End Function
@@ -451,6 +452,7 @@ Public Class FATURA_TOP
                 Exit Sub
             End If
             stid = scm_ekle(fat_tur, son_bno, eyaz.eyazdll4.NULN(DT1, sr01, "a_cari_id"), KUL.ID_DEPO, eyaz.eyazdll4.NULD(DT1, sr01, "t_giskonto"), eyaz.eyazdll4.NULD(DT1, sr01, "t_isktop"), eyaz.eyazdll4.NULD(DT1, sr01, "t_kdvtop"), eyaz.eyazdll4.NULD(DT1, sr01, "t_tuttop"))
+            If stid = 0 Then Exit Sub
             If Me.TextBox8.Text = "" Then
                 eyaz.eyazdll4.X_Belge_No_Duzelt(CInt(fat_tur), 0)
                 son_bno = eyaz.eyazdll4.X_Belge_No(CInt(fat_tur))
@@ -700,6 +702,7 @@ Public Class FATURA_TOP
                 Exit Sub
             End If
             stid = scm_ekle(fat_tur, son_bno, eyaz.eyazdll4.NULN(DT1, sr01, "a_cari_id"), eyaz.eyazdll4.KUL.ID_DEPO, eyaz.eyazdll4.NULD(DT1, sr01, "t_giskonto"), eyaz.eyazdll4.NULD(DT1, sr01, "t_isktop"), eyaz.eyazdll4.NULD(DT1, sr01, "t_kdvtop"), eyaz.eyazdll4.NULD(DT1, sr01, "t_tuttop"))
+            If stid = 0 Then Exit Sub
             ' Here numbers after the first come from X_Belge_No after X_Belge_No_Duzelt, not from
             ' counting up from TextBox8 as in Button2.
             eyaz.eyazdll4.X_Belge_No_Duzelt(CInt(fat_tur), 0)
