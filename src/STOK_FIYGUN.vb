@@ -854,21 +854,11 @@ Son:
 
             If TBL.Rows.Count > 0 Then
                 ' Net unit price of that movement: a_tutar 1180, a_kdvtut 180 and a_mik 10 give
-                ' 100.
+                ' 100. It is without VAT for every type, 54 included, so only the VAT-included
+                ' view changes it.
                 XSONALISNET = (eyazdll4.NULD(TBL, 0, "Tutar") - eyazdll4.NULD(TBL, 0, "Kdvsi")) / eyazdll4.NULD(TBL, 0, "Miktar")
                 If CB_KDV_DAHIL.Checked = True Then
-                    Select Case eyazdll4.NULN(TBL, 0, "a_tur")
-                        Case 54 '- Dip durumunda KDV eklenmiyor.
-                        Case Else
-                            D2 = XSONALISNET : D3 = XGrid1.X_NULD(Zi, "a_alkdvor") : D4 = (D2 / 100) * D3 : D2 += D4 : XSONALISNET = D2
-                    End Select
-
-                End If
-                If CB_KDV_HARIC.Checked = True Then
-                    Select Case eyazdll4.NULN(TBL, 0, "a_tur")
-                        Case 54
-                            D2 = XSONALISNET : D3 = 1 + (XGrid1.X_NULD(Zi, "a_alkdvor") / 100) : D2 /= D3 : XSONALISNET = D2
-                    End Select
+                    D2 = XSONALISNET : D3 = XGrid1.X_NULD(Zi, "a_alkdvor") : D4 = (D2 / 100) * D3 : D2 += D4 : XSONALISNET = D2
                 End If
             Else
                 ' This is the same fallback as for the last purchase price, so without a movement

@@ -112,6 +112,26 @@ Public Class Depo_Trans_Testleri
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The last purchase a VAT-included purchase invoice (54) of 1 × 120 with 20 VAT: its price includes VAT, its net (amount less
+    ''' VAT) does not, so the VAT-excluded view shows 100 for both and the VAT-included view 120 for both.
+    ''' </summary>
+    <Fact>
+    Public Sub Fiyat_guncellemede_kdv_dahil_alisin_net_fiyati_kdvsiz_kalir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Stok_Ac(20, 10)
+                            Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "stkhdet (a_gc, a_tur, a_id, a_sira, a_tarih, a_stok_id, a_mik, a_brmfiy, a_kdv, a_kdvtut, a_tutar) SELECT N'G', 54, a_id, 1, @T, a_id, 1, 120, 20, 20, 120 FROM " & KUL.tfrm & "stok WHERE a_kod = @K", "@T", Date.Today, "@K", KOD)
+                            Transfer_Fiyatlari({KOD}, Sub(G)
+                                                          G.SimpleButton2.PerformClick()
+                                                          Assert.Equal({100.0, 100.0}, {Math.Round(G.XGrid1.X_NULD(0, "a_sonalis"), 2), Math.Round(G.XGrid1.X_NULD(0, "a_sonalisnet"), 2)})
+                                                          G.CB_KDV_DAHIL.Checked = True
+                                                          G.SimpleButton2.PerformClick()
+                                                          Assert.Equal({120.0, 120.0}, {Math.Round(G.XGrid1.X_NULD(0, "a_sonalis"), 2), Math.Round(G.XGrid1.X_NULD(0, "a_sonalisnet"), 2)})
+                                                      End Sub)
+                        End Sub)
+    End Sub
+
     <Fact>
     Public Sub Ayni_depoya_transfer_yapilmaz()
         Arayuz.Calistir(Sub()
