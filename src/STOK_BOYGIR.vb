@@ -92,7 +92,7 @@ Public Class STOK_BOYGIR
         XGrid1.GridView1.SetRowCellValue(XGrid1.GridView1.RowCount - 1, "a_kod", NULA(TBLSTK, 0, "a_kod"))
         XGrid1.GridView1.SetRowCellValue(XGrid1.GridView1.RowCount - 1, "a_adi", NULA(TBLSTK, 0, "a_adi"))
         XGrid1.GridView1.SetRowCellValue(XGrid1.GridView1.RowCount - 1, "miktar", miktar)
-        XGrid1.GridView1.SetRowCellValue(XGrid1.GridView1.RowCount - 1, "fiyat", fiyat)
+        XGrid1.GridView1.SetRowCellValue(XGrid1.GridView1.RowCount - 1, "hbrmfiyat", fiyat)
         XGrid1.GridView1.SetRowCellValue(XGrid1.GridView1.RowCount - 1, "a_fcarp", NULD(TBLSTK, 0, "a_fcarp"))
         Dim DEN As Double = 0 : Dim DBO As Double = 0 : Dim DYU As Double = 0 : Dim DHC As Double = 0
         DEN = NULD(TBLSTK, 0, "a_xen") : DBO = NULD(TBLSTK, 0, "a_xboy") : DYU = NULD(TBLSTK, 0, "a_xyuk") : DHC = DEN * DBO * DYU / 1000000

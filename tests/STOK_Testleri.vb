@@ -400,4 +400,20 @@ Public Class STOK_Testleri
                             Assert.Equal(1, Oturum.Tablo("SELECT a_sira FROM tbl_arasira WHERE a_modul = N'STOK' AND a_baslik = N'Kodu'").Rows.Count)
                         End Sub)
     End Sub
+
+    ''' <summary>Sized cards (STOK_BOYGIR): an existing card loaded with a quantity and price gets the price as its line's unit price.</summary>
+    <Fact>
+    Public Sub Olculu_kart_fiyatiyla_yuklenir()
+        Arayuz.Calistir(Sub()
+                            Oturum.Ac()
+                            Dim KOD As String = Stok_Ac(20, 10)
+                            Dim F As New GALBEREX.STOK_BOYGIR
+                            F.Show()
+                            F.Grid_Kolon_Yukle()
+                            F.Grid_Stok_Yukle(CInt(NULN(Oturum.Tablo("SELECT a_id FROM " & KUL.tfrm & "stok WHERE a_kod = @KOD", "@KOD", KOD), 0, "a_id")), 2, 50)
+                            Dim Son As DataRow = F.VERI.Rows(F.VERI.Rows.Count - 1)
+                            Assert.Equal({KOD, "50"}, {Son("a_kod").ToString, Son("hbrmfiyat").ToString})
+                            F.Close()
+                        End Sub)
+    End Sub
 End Class
