@@ -36,7 +36,7 @@ Partial Module genel
         Rename(YOL & "eyazdll4.dll", YOL & "eyazdll4.tmp")
         '------------------------------------------------
         Try
-            Process.Start("winrar.exe", " x " & YOL & "eyazdll4.rar " & YOL)
+            Process.Start("winrar.exe", " x """ & YOL & "eyazdll4.rar"" """ & YOL & """")
         Catch ex As Exception
             MsgBox("HATA : " & ex.Message)
             Exit Sub
