@@ -104,7 +104,7 @@ Partial Public Class STOK_PAKET
             "@CID", Val(TextBox19.Tag), "@PTUR", Math.Max(PaketTurComb.SelectedIndex, 0), "@DUR", ComboBox1.Text, "@OZ1", TextBox18.Text, "@OZ2", TextBox21.Text, "@OZ3", TextBox22.Text,
             "@GISK", Val(TextBox20.Text), "@KDV", Kdv, "@TUT", Ara + Kdv, "@KESIN", Kesin, "@KUL", Val(KUL.KOD), "@TAR", Now.Date, "@SAAT", Now.ToString("HH:mm:ss")}
         If AGAC_ID = 0 Then
-            AGAC_ID = Val(NULA(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT MAX(a_id) AS a_id FROM " & KUL.tper & "uagacmas WHERE a_tur = @TUR", "@TUR", AGAC_TUR), 0, "a_id")) + 1
+            AGAC_ID = Val(NULA(Global.SqlServer.Veritabani.Tablo(B_SQL, "SELECT MAX(a_id) AS a_id FROM " & KUL.tper & "uagacmas"), 0, "a_id")) + 1
             P.AddRange({"@ID", AGAC_ID})
             Global.SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "uagacmas (a_tur, a_id, a_kod, a_bno, a_sipadi, a_ack, a_cari_id, a_adet, a_isleyis, a_pakettur, a_sipdur, a_sipozel1, a_sipozel2, a_sipozel3, a_giskonto, a_kdvtop, a_tuttop, a_kesin, a_bloke, a_tarih, a_cuser, a_cdate, a_ctime) VALUES (@TUR, @ID, @KOD, @BNO, @ADI, @ACK, @CID, 1, 0, @PTUR, @DUR, @OZ1, @OZ2, @OZ3, @GISK, @KDV, @TUT, @KESIN, 0, @TAR, @KUL, @TAR, @SAAT)", P.ToArray)
         Else

@@ -141,7 +141,7 @@ Partial Public Class U_AGAC
             "@CID", Val(TextBox19.Tag & ""), "@GISK", Val(TextBox20.Text), "@KDV", CDbl(Label13.Tag), "@TUT", CDbl(Label17.Tag), "@KESIN", Kesin,
             "@TARIH", CDate(TextBox5.Text), "@KUL", Val(KUL.KOD), "@TAR", Now.Date, "@SAAT", Now.ToString("HH:mm:ss")}
         If AGAC_ID = 0 Then
-            AGAC_ID = Val(NULA(SqlServer.Veritabani.Tablo(B_SQL, "SELECT MAX(a_id) AS a_id FROM " & KUL.tper & "uagacmas WHERE a_tur = @TUR", "@TUR", AGAC_TUR), 0, "a_id")) + 1
+            AGAC_ID = Val(NULA(SqlServer.Veritabani.Tablo(B_SQL, "SELECT MAX(a_id) AS a_id FROM " & KUL.tper & "uagacmas"), 0, "a_id")) + 1
             P.AddRange({"@ID", AGAC_ID})
             SqlServer.Veritabani.Calistir(B_SQL, "INSERT INTO " & KUL.tper & "uagacmas (a_tur, a_id, a_kod, a_bno, a_sipadi, a_ack, a_cari_id, a_adet, a_isleyis, a_giskonto, a_kdvtop, a_tuttop, a_kesin, a_bloke, a_tarih, a_cuser, a_cdate, a_ctime)" &
                 " VALUES (@TUR, @ID, @KOD, @BNO, @ADI, @ACK, @CID, 1, 0, @GISK, @KDV, @TUT, @KESIN, 0, @TARIH, @KUL, @TAR, @SAAT)", P.ToArray)
