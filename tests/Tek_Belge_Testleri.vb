@@ -2,6 +2,8 @@
 
 ''' <summary>The one-line invoice and waybill (FATURA_TEK, IRSALIYE_TEK): the document rows as the document forms keep them.</summary>
 Public Class Tek_Belge_Testleri
+    ''' <summary>The print design's query: the stock code of each line the invoice's print stages.</summary>
+    Private Const Basilan_Stoklar As String = "SELECT s.a_kod AS skod FROM tbl_fatklm d JOIN tbl_001_stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = <#01fisturu#> AND d.a_id = <#02fisnosu#>"
 
     Private Function Kaydet(ByVal F As GALBEREX.FATURA_TEK, ByVal Tur As Integer, ByVal Cari As String, ByVal Stok As String, ByVal Miktar As Integer) As Long
         F.Show()
@@ -153,7 +155,7 @@ Public Class Tek_Belge_Testleri
     Public Sub Iki_satirli_irsaliyenin_faturasi_satirlari_bir_kez_basar()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim KID As Long = Fatura_Sat_Olay_Testleri.Matbu_Tasarla(11, "SELECT s.a_kod AS skod FROM tbl_fatklm d JOIN tbl_001_stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = <#01fisturu#> AND d.a_id = <#02fisnosu#>", "Text", "skod")
+                            Dim KID As Long = Fatura_Sat_Olay_Testleri.Matbu_Tasarla(11, Basilan_Stoklar, "Text", "skod")
                             Dim Cari As String = Cari_Ac(), Stoklar As String() = {Stok_Ac(20, 50), Stok_Ac(20, 50)}
                             Dim I As New GALBEREX.IRSALIYE_SAT
                             I.Show()
@@ -187,7 +189,7 @@ Public Class Tek_Belge_Testleri
     Public Sub Konsinye_irsaliyesinin_faturasi_toplu_basilir()
         Arayuz.Calistir(Sub()
                             Oturum.Ac()
-                            Dim KID As Long = Fatura_Sat_Olay_Testleri.Matbu_Tasarla(11, "SELECT s.a_kod AS skod FROM tbl_fatklm d JOIN tbl_001_stok s ON s.a_id = d.a_stok_id WHERE d.a_tur = <#01fisturu#> AND d.a_id = <#02fisnosu#>", "Text", "skod")
+                            Dim KID As Long = Fatura_Sat_Olay_Testleri.Matbu_Tasarla(11, Basilan_Stoklar, "Text", "skod")
                             Dim Cari As String = Cari_Ac(), Stok As String = Stok_Ac(20, 50)
                             Kaydet(New GALBEREX.IRSALIYE_TEK, 42, Cari, Stok, 1)
                             Dim F As New GALBEREX.FATURA_TOP
